@@ -1,0 +1,60 @@
+Option Explicit On
+Option Strict On
+Namespace ELMEVEX
+<ToolboxBitmap(GetType(CrystalDecisions.Shared.ExportOptions), "report.bmp")> _
+Public Class CachedPaymentCheque
+    Inherits System.ComponentModel.Component
+    Implements CrystalDecisions.ReportSource.ICachedReport
+
+    ''' <summary>
+    ''' Builds a new PaymentCheque on each call and passes on this component's Site, so the report
+    ''' joins the same container.
+    ''' </summary>
+    Public Overridable Function CreateReport() As CrystalDecisions.CrystalReports.Engine.ReportDocument Implements CrystalDecisions.ReportSource.ICachedReport.CreateReport
+        Dim rpt As New PaymentCheque()
+        rpt.Site = Me.Site
+        Return rpt
+    End Function
+
+    ''' <summary>
+    ''' Always the library default timeout; the setter discards whatever is assigned.
+    ''' </summary>
+    Public Overridable Property CacheTimeOut() As System.TimeSpan Implements CrystalDecisions.ReportSource.ICachedReport.CacheTimeOut
+        Get
+            Return CrystalDecisions.ReportSource.CachedReportConstants.DEFAULT_TIMEOUT
+        End Get
+        Set(ByVal Value As System.TimeSpan)
+        End Set
+    End Property
+
+    ''' <summary>
+    ''' Always True; assigning False has no effect.
+    ''' </summary>
+    Public Overridable Property IsCacheable() As Boolean Implements CrystalDecisions.ReportSource.ICachedReport.IsCacheable
+        Get
+            Return True
+        End Get
+        Set(ByVal Value As Boolean)
+        End Set
+    End Property
+
+    ''' <summary>
+    ''' No custom key is built and the request is never read.
+    ''' </summary>
+    Public Overridable Function GetCustomizedCacheKey(ByVal request As CrystalDecisions.Shared.RequestContext) As String Implements CrystalDecisions.ReportSource.ICachedReport.GetCustomizedCacheKey
+        Dim key As String = Nothing
+        Return key
+    End Function
+
+    ''' <summary>
+    ''' Always False; the setter ignores its value.
+    ''' </summary>
+    Public Overridable Property ShareDBLogonInfo() As Boolean Implements CrystalDecisions.ReportSource.ICachedReport.ShareDBLogonInfo
+        Get
+            Return False
+        End Get
+        Set(ByVal Value As Boolean)
+        End Set
+    End Property
+End Class
+End Namespace

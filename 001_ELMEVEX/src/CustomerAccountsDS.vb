@@ -1,0 +1,5 @@
+Namespace ELMEVEX
+Partial Class CustomerAccountsDS
+
+End Class
+End Namespace

@@ -1,0 +1,1052 @@
+Option Strict Off
+Option Explicit On
+
+Namespace ELMEVEX
+'''<summary>
+'''Represents a strongly typed in-memory cache of data.
+'''</summary>
+<Global.System.Serializable(),  _
+ Global.System.ComponentModel.DesignerCategoryAttribute("code"),  _
+ Global.System.ComponentModel.ToolboxItem(true),  _
+ Global.System.Xml.Serialization.XmlSchemaProviderAttribute("GetTypedDataSetSchema"),  _
+ Global.System.Xml.Serialization.XmlRootAttribute("Delivery_Challan_Report"),  _
+ Global.System.ComponentModel.Design.HelpKeywordAttribute("vs.data.DataSet"),  _
+ Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "2.0.0.0")>  _
+Public Class Delivery_Challan_Report
+    Inherits Global.System.Data.DataSet
+    
+    Private tableUSP_Delivery_Challan_Details_Report As USP_Delivery_Challan_Details_ReportDataTable
+    
+    Private _schemaSerializationMode As Global.System.Data.SchemaSerializationMode = Global.System.Data.SchemaSerializationMode.IncludeSchema
+    
+    <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+    Public Sub New()
+        MyBase.New
+        Me.BeginInit
+        Me.InitClass
+        Dim schemaChangedHandler As Global.System.ComponentModel.CollectionChangeEventHandler = AddressOf Me.SchemaChanged
+        AddHandler MyBase.Tables.CollectionChanged, schemaChangedHandler
+        AddHandler MyBase.Relations.CollectionChanged, schemaChangedHandler
+        Me.EndInit
+    End Sub
+    
+    <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+    Protected Sub New(ByVal info As Global.System.Runtime.Serialization.SerializationInfo, ByVal context As Global.System.Runtime.Serialization.StreamingContext)
+        MyBase.New(info, context, false)
+        If (Me.IsBinarySerialized(info, context) = true) Then
+            Me.InitVars(false)
+            Dim schemaChangedHandler1 As Global.System.ComponentModel.CollectionChangeEventHandler = AddressOf Me.SchemaChanged
+            AddHandler Me.Tables.CollectionChanged, schemaChangedHandler1
+            AddHandler Me.Relations.CollectionChanged, schemaChangedHandler1
+            Return
+        End If
+        Dim strSchema As String = CType(info.GetValue("XmlSchema", GetType(String)),String)
+        If (Me.DetermineSchemaSerializationMode(info, context) = Global.System.Data.SchemaSerializationMode.IncludeSchema) Then
+            Dim ds As Global.System.Data.DataSet = New Global.System.Data.DataSet()
+            ds.ReadXmlSchema(New Global.System.Xml.XmlTextReader(New Global.System.IO.StringReader(strSchema)))
+            If (Not (ds.Tables("USP_Delivery_Challan_Details_Report")) Is Nothing) Then
+                MyBase.Tables.Add(New USP_Delivery_Challan_Details_ReportDataTable(ds.Tables("USP_Delivery_Challan_Details_Report")))
+            End If
+            Me.DataSetName = ds.DataSetName
+            Me.Prefix = ds.Prefix
+            Me.Namespace = ds.Namespace
+            Me.Locale = ds.Locale
+            Me.CaseSensitive = ds.CaseSensitive
+            Me.EnforceConstraints = ds.EnforceConstraints
+            Me.Merge(ds, false, Global.System.Data.MissingSchemaAction.Add)
+            Me.InitVars
+        Else
+            Me.ReadXmlSchema(New Global.System.Xml.XmlTextReader(New Global.System.IO.StringReader(strSchema)))
+        End If
+        Me.GetSerializationData(info, context)
+        Dim schemaChangedHandler As Global.System.ComponentModel.CollectionChangeEventHandler = AddressOf Me.SchemaChanged
+        AddHandler MyBase.Tables.CollectionChanged, schemaChangedHandler
+        AddHandler Me.Relations.CollectionChanged, schemaChangedHandler
+    End Sub
+    
+    <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+     Global.System.ComponentModel.Browsable(false),  _
+     Global.System.ComponentModel.DesignerSerializationVisibility(Global.System.ComponentModel.DesignerSerializationVisibility.Content)>  _
+    Public ReadOnly Property USP_Delivery_Challan_Details_Report() As USP_Delivery_Challan_Details_ReportDataTable
+        Get
+            Return Me.tableUSP_Delivery_Challan_Details_Report
+        End Get
+    End Property
+    
+    <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+     Global.System.ComponentModel.BrowsableAttribute(true),  _
+     Global.System.ComponentModel.DesignerSerializationVisibilityAttribute(Global.System.ComponentModel.DesignerSerializationVisibility.Visible)>  _
+    Public Overrides Property SchemaSerializationMode() As Global.System.Data.SchemaSerializationMode
+        Get
+            Return Me._schemaSerializationMode
+        End Get
+        Set
+            Me._schemaSerializationMode = value
+        End Set
+    End Property
+    
+    <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+     Global.System.ComponentModel.DesignerSerializationVisibilityAttribute(Global.System.ComponentModel.DesignerSerializationVisibility.Hidden)>  _
+    Public Shadows ReadOnly Property Tables() As Global.System.Data.DataTableCollection
+        Get
+            Return MyBase.Tables
+        End Get
+    End Property
+    
+    <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+     Global.System.ComponentModel.DesignerSerializationVisibilityAttribute(Global.System.ComponentModel.DesignerSerializationVisibility.Hidden)>  _
+    Public Shadows ReadOnly Property Relations() As Global.System.Data.DataRelationCollection
+        Get
+            Return MyBase.Relations
+        End Get
+    End Property
+    
+    <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+    Protected Overrides Sub InitializeDerivedDataSet()
+        Me.BeginInit
+        Me.InitClass
+        Me.EndInit
+    End Sub
+    
+    <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+    Public Overrides Function Clone() As Global.System.Data.DataSet
+        Dim cln As Delivery_Challan_Report = CType(MyBase.Clone,Delivery_Challan_Report)
+        cln.InitVars
+        cln.SchemaSerializationMode = Me.SchemaSerializationMode
+        Return cln
+    End Function
+    
+    <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+    Protected Overrides Function ShouldSerializeTables() As Boolean
+        Return false
+    End Function
+    
+    <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+    Protected Overrides Function ShouldSerializeRelations() As Boolean
+        Return false
+    End Function
+    
+    <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+    Protected Overrides Sub ReadXmlSerializable(ByVal reader As Global.System.Xml.XmlReader)
+        If (Me.DetermineSchemaSerializationMode(reader) = Global.System.Data.SchemaSerializationMode.IncludeSchema) Then
+            Me.Reset
+            Dim ds As Global.System.Data.DataSet = New Global.System.Data.DataSet()
+            ds.ReadXml(reader)
+            If (Not (ds.Tables("USP_Delivery_Challan_Details_Report")) Is Nothing) Then
+                MyBase.Tables.Add(New USP_Delivery_Challan_Details_ReportDataTable(ds.Tables("USP_Delivery_Challan_Details_Report")))
+            End If
+            Me.DataSetName = ds.DataSetName
+            Me.Prefix = ds.Prefix
+            Me.Namespace = ds.Namespace
+            Me.Locale = ds.Locale
+            Me.CaseSensitive = ds.CaseSensitive
+            Me.EnforceConstraints = ds.EnforceConstraints
+            Me.Merge(ds, false, Global.System.Data.MissingSchemaAction.Add)
+            Me.InitVars
+        Else
+            Me.ReadXml(reader)
+            Me.InitVars
+        End If
+    End Sub
+    
+    <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+    Protected Overrides Function GetSchemaSerializable() As Global.System.Xml.Schema.XmlSchema
+        Dim stream As Global.System.IO.MemoryStream = New Global.System.IO.MemoryStream()
+        Me.WriteXmlSchema(New Global.System.Xml.XmlTextWriter(stream, Nothing))
+        stream.Position = 0
+        Return Global.System.Xml.Schema.XmlSchema.Read(New Global.System.Xml.XmlTextReader(stream), Nothing)
+    End Function
+    
+    <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+    Friend Overloads Sub InitVars()
+        Me.InitVars(true)
+    End Sub
+    
+    <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+    Friend Overloads Sub InitVars(ByVal initTable As Boolean)
+        Me.tableUSP_Delivery_Challan_Details_Report = CType(MyBase.Tables("USP_Delivery_Challan_Details_Report"),USP_Delivery_Challan_Details_ReportDataTable)
+        If (initTable = true) Then
+            If (Not (Me.tableUSP_Delivery_Challan_Details_Report) Is Nothing) Then
+                Me.tableUSP_Delivery_Challan_Details_Report.InitVars
+            End If
+        End If
+    End Sub
+    
+    <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+    Private Sub InitClass()
+        Me.DataSetName = "Delivery_Challan_Report"
+        Me.Prefix = ""
+        Me.Namespace = "http://tempuri.org/Delivery_Challan_Report.xsd"
+        Me.EnforceConstraints = true
+        Me.SchemaSerializationMode = Global.System.Data.SchemaSerializationMode.IncludeSchema
+        Me.tableUSP_Delivery_Challan_Details_Report = New USP_Delivery_Challan_Details_ReportDataTable()
+        MyBase.Tables.Add(Me.tableUSP_Delivery_Challan_Details_Report)
+    End Sub
+    
+    <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+    Private Function ShouldSerializeUSP_Delivery_Challan_Details_Report() As Boolean
+        Return false
+    End Function
+    
+    <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+    Private Sub SchemaChanged(ByVal sender As Object, ByVal e As Global.System.ComponentModel.CollectionChangeEventArgs)
+        If (e.Action = Global.System.ComponentModel.CollectionChangeAction.Remove) Then
+            Me.InitVars
+        End If
+    End Sub
+    
+    <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+    Public Shared Function GetTypedDataSetSchema(ByVal xs As Global.System.Xml.Schema.XmlSchemaSet) As Global.System.Xml.Schema.XmlSchemaComplexType
+        Dim ds As Delivery_Challan_Report = New Delivery_Challan_Report()
+        Dim type As Global.System.Xml.Schema.XmlSchemaComplexType = New Global.System.Xml.Schema.XmlSchemaComplexType()
+        Dim sequence As Global.System.Xml.Schema.XmlSchemaSequence = New Global.System.Xml.Schema.XmlSchemaSequence()
+        Dim any As Global.System.Xml.Schema.XmlSchemaAny = New Global.System.Xml.Schema.XmlSchemaAny()
+        any.Namespace = ds.Namespace
+        sequence.Items.Add(any)
+        type.Particle = sequence
+        Dim dsSchema As Global.System.Xml.Schema.XmlSchema = ds.GetSchemaSerializable
+        If xs.Contains(dsSchema.TargetNamespace) Then
+            Dim s1 As Global.System.IO.MemoryStream = New Global.System.IO.MemoryStream()
+            Dim s2 As Global.System.IO.MemoryStream = New Global.System.IO.MemoryStream()
+            Try 
+                Dim schema As Global.System.Xml.Schema.XmlSchema = Nothing
+                dsSchema.Write(s1)
+                Dim schemas As Global.System.Collections.IEnumerator = xs.Schemas(dsSchema.TargetNamespace).GetEnumerator
+                Do While schemas.MoveNext
+                    schema = CType(schemas.Current,Global.System.Xml.Schema.XmlSchema)
+                    s2.SetLength(0)
+                    schema.Write(s2)
+                    If (s1.Length = s2.Length) Then
+                        s1.Position = 0
+                        s2.Position = 0
+                        
+                        Do While ((s1.Position <> s1.Length)  _
+                                    AndAlso (s1.ReadByte = s2.ReadByte))
+                            
+                            
+                        Loop
+                        If (s1.Position = s1.Length) Then
+                            Return type
+                        End If
+                    End If
+                    
+                Loop
+            Finally
+                If (Not (s1) Is Nothing) Then
+                    s1.Close
+                End If
+                If (Not (s2) Is Nothing) Then
+                    s2.Close
+                End If
+            End Try
+        End If
+        xs.Add(dsSchema)
+        Return type
+    End Function
+    
+    Public Delegate Sub USP_Delivery_Challan_Details_ReportRowChangeEventHandler(ByVal sender As Object, ByVal e As USP_Delivery_Challan_Details_ReportRowChangeEvent)
+    
+    '''<summary>
+    '''Represents the strongly named DataTable class.
+    '''</summary>
+    <Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "2.0.0.0"),  _
+     Global.System.Serializable(),  _
+     Global.System.Xml.Serialization.XmlSchemaProviderAttribute("GetTypedTableSchema")>  _
+    Public Class USP_Delivery_Challan_Details_ReportDataTable
+        Inherits Global.System.Data.DataTable
+        Implements Global.System.Collections.IEnumerable
+        
+        Private columnCustomer_Id As Global.System.Data.DataColumn
+        
+        Private columnCustomer_Name As Global.System.Data.DataColumn
+        
+        Private columnDelivery_Chellan_No As Global.System.Data.DataColumn
+        
+        Private columnDCDate As Global.System.Data.DataColumn
+        
+        Private columnDelivery_Chellan_Detail_Id As Global.System.Data.DataColumn
+        
+        Private columnDelivery_Chellan_Id As Global.System.Data.DataColumn
+        
+        Private columnProduct_Details_Id As Global.System.Data.DataColumn
+        
+        Private columnUOM_Id As Global.System.Data.DataColumn
+        
+        Private columnQuantity As Global.System.Data.DataColumn
+        
+        Private columnRate As Global.System.Data.DataColumn
+        
+        Private columnProduct_Details_Description As Global.System.Data.DataColumn
+        
+        Private columnCategory_Id As Global.System.Data.DataColumn
+        
+        Private columnCategory_Description As Global.System.Data.DataColumn
+        
+        Private columnUOM_Description As Global.System.Data.DataColumn
+        
+        Private columnPurchase_Rate As Global.System.Data.DataColumn
+        
+        Private columnInvoice_Raised As Global.System.Data.DataColumn
+        
+        Private columnTax_Id As Global.System.Data.DataColumn
+        
+        Private columnTax_Percentage As Global.System.Data.DataColumn
+        
+        Private columnTax_Description As Global.System.Data.DataColumn
+        
+        Private columnCompany_Id As Global.System.Data.DataColumn
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Public Sub New()
+            MyBase.New
+            Me.TableName = "USP_Delivery_Challan_Details_Report"
+            Me.BeginInit
+            Me.InitClass
+            Me.EndInit
+        End Sub
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Friend Sub New(ByVal table As Global.System.Data.DataTable)
+            MyBase.New
+            Me.TableName = table.TableName
+            If (table.CaseSensitive <> table.DataSet.CaseSensitive) Then
+                Me.CaseSensitive = table.CaseSensitive
+            End If
+            If (table.Locale.ToString <> table.DataSet.Locale.ToString) Then
+                Me.Locale = table.Locale
+            End If
+            If (table.Namespace <> table.DataSet.Namespace) Then
+                Me.Namespace = table.Namespace
+            End If
+            Me.Prefix = table.Prefix
+            Me.MinimumCapacity = table.MinimumCapacity
+        End Sub
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Protected Sub New(ByVal info As Global.System.Runtime.Serialization.SerializationInfo, ByVal context As Global.System.Runtime.Serialization.StreamingContext)
+            MyBase.New(info, context)
+            Me.InitVars
+        End Sub
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Public ReadOnly Property Customer_IdColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnCustomer_Id
+            End Get
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Public ReadOnly Property Customer_NameColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnCustomer_Name
+            End Get
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Public ReadOnly Property Delivery_Chellan_NoColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnDelivery_Chellan_No
+            End Get
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Public ReadOnly Property DCDateColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnDCDate
+            End Get
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Public ReadOnly Property Delivery_Chellan_Detail_IdColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnDelivery_Chellan_Detail_Id
+            End Get
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Public ReadOnly Property Delivery_Chellan_IdColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnDelivery_Chellan_Id
+            End Get
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Public ReadOnly Property Product_Details_IdColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnProduct_Details_Id
+            End Get
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Public ReadOnly Property UOM_IdColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnUOM_Id
+            End Get
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Public ReadOnly Property QuantityColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnQuantity
+            End Get
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Public ReadOnly Property RateColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnRate
+            End Get
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Public ReadOnly Property Product_Details_DescriptionColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnProduct_Details_Description
+            End Get
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Public ReadOnly Property Category_IdColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnCategory_Id
+            End Get
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Public ReadOnly Property Category_DescriptionColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnCategory_Description
+            End Get
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Public ReadOnly Property UOM_DescriptionColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnUOM_Description
+            End Get
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Public ReadOnly Property Purchase_RateColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnPurchase_Rate
+            End Get
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Public ReadOnly Property Invoice_RaisedColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnInvoice_Raised
+            End Get
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Public ReadOnly Property Tax_IdColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnTax_Id
+            End Get
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Public ReadOnly Property Tax_PercentageColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnTax_Percentage
+            End Get
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Public ReadOnly Property Tax_DescriptionColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnTax_Description
+            End Get
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Public ReadOnly Property Company_IdColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnCompany_Id
+            End Get
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.ComponentModel.Browsable(false)>  _
+        Public ReadOnly Property Count() As Integer
+            Get
+                Return Me.Rows.Count
+            End Get
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Public Default ReadOnly Property Item(ByVal index As Integer) As USP_Delivery_Challan_Details_ReportRow
+            Get
+                Return CType(Me.Rows(index),USP_Delivery_Challan_Details_ReportRow)
+            End Get
+        End Property
+        
+        Public Event USP_Delivery_Challan_Details_ReportRowChanging As USP_Delivery_Challan_Details_ReportRowChangeEventHandler
+        
+        Public Event USP_Delivery_Challan_Details_ReportRowChanged As USP_Delivery_Challan_Details_ReportRowChangeEventHandler
+        
+        Public Event USP_Delivery_Challan_Details_ReportRowDeleting As USP_Delivery_Challan_Details_ReportRowChangeEventHandler
+        
+        Public Event USP_Delivery_Challan_Details_ReportRowDeleted As USP_Delivery_Challan_Details_ReportRowChangeEventHandler
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Public Overloads Sub AddUSP_Delivery_Challan_Details_ReportRow(ByVal row As USP_Delivery_Challan_Details_ReportRow)
+            Me.Rows.Add(row)
+        End Sub
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Public Overloads Function AddUSP_Delivery_Challan_Details_ReportRow( _
+                    ByVal Customer_Id As Long,  _
+                    ByVal Customer_Name As String,  _
+                    ByVal Delivery_Chellan_No As Long,  _
+                    ByVal DCDate As String,  _
+                    ByVal Delivery_Chellan_Id As Long,  _
+                    ByVal Product_Details_Id As Long,  _
+                    ByVal UOM_Id As Long,  _
+                    ByVal Quantity As Decimal,  _
+                    ByVal Rate As Decimal,  _
+                    ByVal Product_Details_Description As String,  _
+                    ByVal Category_Description As String,  _
+                    ByVal UOM_Description As String,  _
+                    ByVal Purchase_Rate As Decimal,  _
+                    ByVal Invoice_Raised As String,  _
+                    ByVal Tax_Id As Long,  _
+                    ByVal Tax_Percentage As Decimal,  _
+                    ByVal Tax_Description As String,  _
+                    ByVal Company_Id As Long) As USP_Delivery_Challan_Details_ReportRow
+            Dim rowUSP_Delivery_Challan_Details_ReportRow As USP_Delivery_Challan_Details_ReportRow = CType(Me.NewRow,USP_Delivery_Challan_Details_ReportRow)
+            Dim columnValuesArray() As Object = New Object() {Customer_Id, Customer_Name, Delivery_Chellan_No, DCDate, Nothing, Delivery_Chellan_Id, Product_Details_Id, UOM_Id, Quantity, Rate, Product_Details_Description, Nothing, Category_Description, UOM_Description, Purchase_Rate, Invoice_Raised, Tax_Id, Tax_Percentage, Tax_Description, Company_Id}
+            rowUSP_Delivery_Challan_Details_ReportRow.ItemArray = columnValuesArray
+            Me.Rows.Add(rowUSP_Delivery_Challan_Details_ReportRow)
+            Return rowUSP_Delivery_Challan_Details_ReportRow
+        End Function
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Public Overridable Function GetEnumerator() As Global.System.Collections.IEnumerator Implements Global.System.Collections.IEnumerable.GetEnumerator
+            Return Me.Rows.GetEnumerator
+        End Function
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Public Overrides Function Clone() As Global.System.Data.DataTable
+            Dim cln As USP_Delivery_Challan_Details_ReportDataTable = CType(MyBase.Clone,USP_Delivery_Challan_Details_ReportDataTable)
+            cln.InitVars
+            Return cln
+        End Function
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Protected Overrides Function CreateInstance() As Global.System.Data.DataTable
+            Return New USP_Delivery_Challan_Details_ReportDataTable()
+        End Function
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Friend Sub InitVars()
+            Me.columnCustomer_Id = MyBase.Columns("Customer_Id")
+            Me.columnCustomer_Name = MyBase.Columns("Customer_Name")
+            Me.columnDelivery_Chellan_No = MyBase.Columns("Delivery_Chellan_No")
+            Me.columnDCDate = MyBase.Columns("DCDate")
+            Me.columnDelivery_Chellan_Detail_Id = MyBase.Columns("Delivery_Chellan_Detail_Id")
+            Me.columnDelivery_Chellan_Id = MyBase.Columns("Delivery_Chellan_Id")
+            Me.columnProduct_Details_Id = MyBase.Columns("Product_Details_Id")
+            Me.columnUOM_Id = MyBase.Columns("UOM_Id")
+            Me.columnQuantity = MyBase.Columns("Quantity")
+            Me.columnRate = MyBase.Columns("Rate")
+            Me.columnProduct_Details_Description = MyBase.Columns("Product_Details_Description")
+            Me.columnCategory_Id = MyBase.Columns("Category_Id")
+            Me.columnCategory_Description = MyBase.Columns("Category_Description")
+            Me.columnUOM_Description = MyBase.Columns("UOM_Description")
+            Me.columnPurchase_Rate = MyBase.Columns("Purchase_Rate")
+            Me.columnInvoice_Raised = MyBase.Columns("Invoice_Raised")
+            Me.columnTax_Id = MyBase.Columns("Tax_Id")
+            Me.columnTax_Percentage = MyBase.Columns("Tax_Percentage")
+            Me.columnTax_Description = MyBase.Columns("Tax_Description")
+            Me.columnCompany_Id = MyBase.Columns("Company_Id")
+        End Sub
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Private Sub InitClass()
+            Me.columnCustomer_Id = New Global.System.Data.DataColumn("Customer_Id", GetType(Long), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columnCustomer_Id)
+            Me.columnCustomer_Name = New Global.System.Data.DataColumn("Customer_Name", GetType(String), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columnCustomer_Name)
+            Me.columnDelivery_Chellan_No = New Global.System.Data.DataColumn("Delivery_Chellan_No", GetType(Long), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columnDelivery_Chellan_No)
+            Me.columnDCDate = New Global.System.Data.DataColumn("DCDate", GetType(String), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columnDCDate)
+            Me.columnDelivery_Chellan_Detail_Id = New Global.System.Data.DataColumn("Delivery_Chellan_Detail_Id", GetType(Long), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columnDelivery_Chellan_Detail_Id)
+            Me.columnDelivery_Chellan_Id = New Global.System.Data.DataColumn("Delivery_Chellan_Id", GetType(Long), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columnDelivery_Chellan_Id)
+            Me.columnProduct_Details_Id = New Global.System.Data.DataColumn("Product_Details_Id", GetType(Long), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columnProduct_Details_Id)
+            Me.columnUOM_Id = New Global.System.Data.DataColumn("UOM_Id", GetType(Long), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columnUOM_Id)
+            Me.columnQuantity = New Global.System.Data.DataColumn("Quantity", GetType(Decimal), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columnQuantity)
+            Me.columnRate = New Global.System.Data.DataColumn("Rate", GetType(Decimal), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columnRate)
+            Me.columnProduct_Details_Description = New Global.System.Data.DataColumn("Product_Details_Description", GetType(String), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columnProduct_Details_Description)
+            Me.columnCategory_Id = New Global.System.Data.DataColumn("Category_Id", GetType(Long), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columnCategory_Id)
+            Me.columnCategory_Description = New Global.System.Data.DataColumn("Category_Description", GetType(String), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columnCategory_Description)
+            Me.columnUOM_Description = New Global.System.Data.DataColumn("UOM_Description", GetType(String), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columnUOM_Description)
+            Me.columnPurchase_Rate = New Global.System.Data.DataColumn("Purchase_Rate", GetType(Decimal), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columnPurchase_Rate)
+            Me.columnInvoice_Raised = New Global.System.Data.DataColumn("Invoice_Raised", GetType(String), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columnInvoice_Raised)
+            Me.columnTax_Id = New Global.System.Data.DataColumn("Tax_Id", GetType(Long), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columnTax_Id)
+            Me.columnTax_Percentage = New Global.System.Data.DataColumn("Tax_Percentage", GetType(Decimal), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columnTax_Percentage)
+            Me.columnTax_Description = New Global.System.Data.DataColumn("Tax_Description", GetType(String), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columnTax_Description)
+            Me.columnCompany_Id = New Global.System.Data.DataColumn("Company_Id", GetType(Long), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columnCompany_Id)
+            Me.columnCustomer_Id.AllowDBNull = false
+            Me.columnCustomer_Name.AllowDBNull = false
+            Me.columnCustomer_Name.MaxLength = 50
+            Me.columnDelivery_Chellan_No.AllowDBNull = false
+            Me.columnDCDate.ReadOnly = true
+            Me.columnDCDate.MaxLength = 10
+            Me.columnDelivery_Chellan_Detail_Id.AutoIncrement = true
+            Me.columnDelivery_Chellan_Detail_Id.AllowDBNull = false
+            Me.columnDelivery_Chellan_Detail_Id.ReadOnly = true
+            Me.columnDelivery_Chellan_Id.AllowDBNull = false
+            Me.columnProduct_Details_Id.AllowDBNull = false
+            Me.columnUOM_Id.AllowDBNull = false
+            Me.columnQuantity.AllowDBNull = false
+            Me.columnRate.AllowDBNull = false
+            Me.columnProduct_Details_Description.AllowDBNull = false
+            Me.columnProduct_Details_Description.MaxLength = 50
+            Me.columnCategory_Id.AutoIncrement = true
+            Me.columnCategory_Id.AllowDBNull = false
+            Me.columnCategory_Id.ReadOnly = true
+            Me.columnCategory_Description.AllowDBNull = false
+            Me.columnCategory_Description.MaxLength = 50
+            Me.columnUOM_Description.AllowDBNull = false
+            Me.columnUOM_Description.MaxLength = 50
+            Me.columnPurchase_Rate.AllowDBNull = false
+            Me.columnInvoice_Raised.AllowDBNull = false
+            Me.columnInvoice_Raised.MaxLength = 1
+            Me.columnTax_Id.AllowDBNull = false
+            Me.columnTax_Description.MaxLength = 50
+            Me.columnCompany_Id.AllowDBNull = false
+        End Sub
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Public Function NewUSP_Delivery_Challan_Details_ReportRow() As USP_Delivery_Challan_Details_ReportRow
+            Return CType(Me.NewRow,USP_Delivery_Challan_Details_ReportRow)
+        End Function
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Protected Overrides Function NewRowFromBuilder(ByVal builder As Global.System.Data.DataRowBuilder) As Global.System.Data.DataRow
+            Return New USP_Delivery_Challan_Details_ReportRow(builder)
+        End Function
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Protected Overrides Function GetRowType() As Global.System.Type
+            Return GetType(USP_Delivery_Challan_Details_ReportRow)
+        End Function
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Protected Overrides Sub OnRowChanged(ByVal e As Global.System.Data.DataRowChangeEventArgs)
+            MyBase.OnRowChanged(e)
+            If (Not (Me.USP_Delivery_Challan_Details_ReportRowChangedEvent) Is Nothing) Then
+                RaiseEvent USP_Delivery_Challan_Details_ReportRowChanged(Me, New USP_Delivery_Challan_Details_ReportRowChangeEvent(CType(e.Row,USP_Delivery_Challan_Details_ReportRow), e.Action))
+            End If
+        End Sub
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Protected Overrides Sub OnRowChanging(ByVal e As Global.System.Data.DataRowChangeEventArgs)
+            MyBase.OnRowChanging(e)
+            If (Not (Me.USP_Delivery_Challan_Details_ReportRowChangingEvent) Is Nothing) Then
+                RaiseEvent USP_Delivery_Challan_Details_ReportRowChanging(Me, New USP_Delivery_Challan_Details_ReportRowChangeEvent(CType(e.Row,USP_Delivery_Challan_Details_ReportRow), e.Action))
+            End If
+        End Sub
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Protected Overrides Sub OnRowDeleted(ByVal e As Global.System.Data.DataRowChangeEventArgs)
+            MyBase.OnRowDeleted(e)
+            If (Not (Me.USP_Delivery_Challan_Details_ReportRowDeletedEvent) Is Nothing) Then
+                RaiseEvent USP_Delivery_Challan_Details_ReportRowDeleted(Me, New USP_Delivery_Challan_Details_ReportRowChangeEvent(CType(e.Row,USP_Delivery_Challan_Details_ReportRow), e.Action))
+            End If
+        End Sub
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Protected Overrides Sub OnRowDeleting(ByVal e As Global.System.Data.DataRowChangeEventArgs)
+            MyBase.OnRowDeleting(e)
+            If (Not (Me.USP_Delivery_Challan_Details_ReportRowDeletingEvent) Is Nothing) Then
+                RaiseEvent USP_Delivery_Challan_Details_ReportRowDeleting(Me, New USP_Delivery_Challan_Details_ReportRowChangeEvent(CType(e.Row,USP_Delivery_Challan_Details_ReportRow), e.Action))
+            End If
+        End Sub
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Public Sub RemoveUSP_Delivery_Challan_Details_ReportRow(ByVal row As USP_Delivery_Challan_Details_ReportRow)
+            Me.Rows.Remove(row)
+        End Sub
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Public Shared Function GetTypedTableSchema(ByVal xs As Global.System.Xml.Schema.XmlSchemaSet) As Global.System.Xml.Schema.XmlSchemaComplexType
+            Dim type As Global.System.Xml.Schema.XmlSchemaComplexType = New Global.System.Xml.Schema.XmlSchemaComplexType()
+            Dim sequence As Global.System.Xml.Schema.XmlSchemaSequence = New Global.System.Xml.Schema.XmlSchemaSequence()
+            Dim ds As Delivery_Challan_Report = New Delivery_Challan_Report()
+            Dim any1 As Global.System.Xml.Schema.XmlSchemaAny = New Global.System.Xml.Schema.XmlSchemaAny()
+            any1.Namespace = "http://www.w3.org/2001/XMLSchema"
+            any1.MinOccurs = New Decimal(0)
+            any1.MaxOccurs = Decimal.MaxValue
+            any1.ProcessContents = Global.System.Xml.Schema.XmlSchemaContentProcessing.Lax
+            sequence.Items.Add(any1)
+            Dim any2 As Global.System.Xml.Schema.XmlSchemaAny = New Global.System.Xml.Schema.XmlSchemaAny()
+            any2.Namespace = "urn:schemas-microsoft-com:xml-diffgram-v1"
+            any2.MinOccurs = New Decimal(1)
+            any2.ProcessContents = Global.System.Xml.Schema.XmlSchemaContentProcessing.Lax
+            sequence.Items.Add(any2)
+            Dim attribute1 As Global.System.Xml.Schema.XmlSchemaAttribute = New Global.System.Xml.Schema.XmlSchemaAttribute()
+            attribute1.Name = "namespace"
+            attribute1.FixedValue = ds.Namespace
+            type.Attributes.Add(attribute1)
+            Dim attribute2 As Global.System.Xml.Schema.XmlSchemaAttribute = New Global.System.Xml.Schema.XmlSchemaAttribute()
+            attribute2.Name = "tableTypeName"
+            attribute2.FixedValue = "USP_Delivery_Challan_Details_ReportDataTable"
+            type.Attributes.Add(attribute2)
+            type.Particle = sequence
+            Dim dsSchema As Global.System.Xml.Schema.XmlSchema = ds.GetSchemaSerializable
+            If xs.Contains(dsSchema.TargetNamespace) Then
+                Dim s1 As Global.System.IO.MemoryStream = New Global.System.IO.MemoryStream()
+                Dim s2 As Global.System.IO.MemoryStream = New Global.System.IO.MemoryStream()
+                Try 
+                    Dim schema As Global.System.Xml.Schema.XmlSchema = Nothing
+                    dsSchema.Write(s1)
+                    Dim schemas As Global.System.Collections.IEnumerator = xs.Schemas(dsSchema.TargetNamespace).GetEnumerator
+                    Do While schemas.MoveNext
+                        schema = CType(schemas.Current,Global.System.Xml.Schema.XmlSchema)
+                        s2.SetLength(0)
+                        schema.Write(s2)
+                        If (s1.Length = s2.Length) Then
+                            s1.Position = 0
+                            s2.Position = 0
+                            
+                            Do While ((s1.Position <> s1.Length)  _
+                                        AndAlso (s1.ReadByte = s2.ReadByte))
+                                
+                                
+                            Loop
+                            If (s1.Position = s1.Length) Then
+                                Return type
+                            End If
+                        End If
+                        
+                    Loop
+                Finally
+                    If (Not (s1) Is Nothing) Then
+                        s1.Close
+                    End If
+                    If (Not (s2) Is Nothing) Then
+                        s2.Close
+                    End If
+                End Try
+            End If
+            xs.Add(dsSchema)
+            Return type
+        End Function
+    End Class
+    
+    '''<summary>
+    '''Represents strongly named DataRow class.
+    '''</summary>
+    <Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "2.0.0.0")>  _
+    Public Class USP_Delivery_Challan_Details_ReportRow
+        Inherits Global.System.Data.DataRow
+        
+        Private tableUSP_Delivery_Challan_Details_Report As USP_Delivery_Challan_Details_ReportDataTable
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Friend Sub New(ByVal rb As Global.System.Data.DataRowBuilder)
+            MyBase.New(rb)
+            Me.tableUSP_Delivery_Challan_Details_Report = CType(Me.Table,USP_Delivery_Challan_Details_ReportDataTable)
+        End Sub
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Public Property Customer_Id() As Long
+            Get
+                Return CType(Me(Me.tableUSP_Delivery_Challan_Details_Report.Customer_IdColumn),Long)
+            End Get
+            Set
+                Me(Me.tableUSP_Delivery_Challan_Details_Report.Customer_IdColumn) = value
+            End Set
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Public Property Customer_Name() As String
+            Get
+                Return CType(Me(Me.tableUSP_Delivery_Challan_Details_Report.Customer_NameColumn),String)
+            End Get
+            Set
+                Me(Me.tableUSP_Delivery_Challan_Details_Report.Customer_NameColumn) = value
+            End Set
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Public Property Delivery_Chellan_No() As Long
+            Get
+                Return CType(Me(Me.tableUSP_Delivery_Challan_Details_Report.Delivery_Chellan_NoColumn),Long)
+            End Get
+            Set
+                Me(Me.tableUSP_Delivery_Challan_Details_Report.Delivery_Chellan_NoColumn) = value
+            End Set
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Public Property DCDate() As String
+            Get
+                Try 
+                    Return CType(Me(Me.tableUSP_Delivery_Challan_Details_Report.DCDateColumn),String)
+                Catch e As Global.System.InvalidCastException
+                    Throw New Global.System.Data.StrongTypingException("The value for column 'DCDate' in table 'USP_Delivery_Challan_Details_Report' is DBN"& _ 
+                            "ull.", e)
+                End Try
+            End Get
+            Set
+                Me(Me.tableUSP_Delivery_Challan_Details_Report.DCDateColumn) = value
+            End Set
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Public Property Delivery_Chellan_Detail_Id() As Long
+            Get
+                Return CType(Me(Me.tableUSP_Delivery_Challan_Details_Report.Delivery_Chellan_Detail_IdColumn),Long)
+            End Get
+            Set
+                Me(Me.tableUSP_Delivery_Challan_Details_Report.Delivery_Chellan_Detail_IdColumn) = value
+            End Set
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Public Property Delivery_Chellan_Id() As Long
+            Get
+                Return CType(Me(Me.tableUSP_Delivery_Challan_Details_Report.Delivery_Chellan_IdColumn),Long)
+            End Get
+            Set
+                Me(Me.tableUSP_Delivery_Challan_Details_Report.Delivery_Chellan_IdColumn) = value
+            End Set
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Public Property Product_Details_Id() As Long
+            Get
+                Return CType(Me(Me.tableUSP_Delivery_Challan_Details_Report.Product_Details_IdColumn),Long)
+            End Get
+            Set
+                Me(Me.tableUSP_Delivery_Challan_Details_Report.Product_Details_IdColumn) = value
+            End Set
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Public Property UOM_Id() As Long
+            Get
+                Return CType(Me(Me.tableUSP_Delivery_Challan_Details_Report.UOM_IdColumn),Long)
+            End Get
+            Set
+                Me(Me.tableUSP_Delivery_Challan_Details_Report.UOM_IdColumn) = value
+            End Set
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Public Property Quantity() As Decimal
+            Get
+                Return CType(Me(Me.tableUSP_Delivery_Challan_Details_Report.QuantityColumn),Decimal)
+            End Get
+            Set
+                Me(Me.tableUSP_Delivery_Challan_Details_Report.QuantityColumn) = value
+            End Set
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Public Property Rate() As Decimal
+            Get
+                Return CType(Me(Me.tableUSP_Delivery_Challan_Details_Report.RateColumn),Decimal)
+            End Get
+            Set
+                Me(Me.tableUSP_Delivery_Challan_Details_Report.RateColumn) = value
+            End Set
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Public Property Product_Details_Description() As String
+            Get
+                Return CType(Me(Me.tableUSP_Delivery_Challan_Details_Report.Product_Details_DescriptionColumn),String)
+            End Get
+            Set
+                Me(Me.tableUSP_Delivery_Challan_Details_Report.Product_Details_DescriptionColumn) = value
+            End Set
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Public Property Category_Id() As Long
+            Get
+                Return CType(Me(Me.tableUSP_Delivery_Challan_Details_Report.Category_IdColumn),Long)
+            End Get
+            Set
+                Me(Me.tableUSP_Delivery_Challan_Details_Report.Category_IdColumn) = value
+            End Set
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Public Property Category_Description() As String
+            Get
+                Return CType(Me(Me.tableUSP_Delivery_Challan_Details_Report.Category_DescriptionColumn),String)
+            End Get
+            Set
+                Me(Me.tableUSP_Delivery_Challan_Details_Report.Category_DescriptionColumn) = value
+            End Set
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Public Property UOM_Description() As String
+            Get
+                Return CType(Me(Me.tableUSP_Delivery_Challan_Details_Report.UOM_DescriptionColumn),String)
+            End Get
+            Set
+                Me(Me.tableUSP_Delivery_Challan_Details_Report.UOM_DescriptionColumn) = value
+            End Set
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Public Property Purchase_Rate() As Decimal
+            Get
+                Return CType(Me(Me.tableUSP_Delivery_Challan_Details_Report.Purchase_RateColumn),Decimal)
+            End Get
+            Set
+                Me(Me.tableUSP_Delivery_Challan_Details_Report.Purchase_RateColumn) = value
+            End Set
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Public Property Invoice_Raised() As String
+            Get
+                Return CType(Me(Me.tableUSP_Delivery_Challan_Details_Report.Invoice_RaisedColumn),String)
+            End Get
+            Set
+                Me(Me.tableUSP_Delivery_Challan_Details_Report.Invoice_RaisedColumn) = value
+            End Set
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Public Property Tax_Id() As Long
+            Get
+                Return CType(Me(Me.tableUSP_Delivery_Challan_Details_Report.Tax_IdColumn),Long)
+            End Get
+            Set
+                Me(Me.tableUSP_Delivery_Challan_Details_Report.Tax_IdColumn) = value
+            End Set
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Public Property Tax_Percentage() As Decimal
+            Get
+                Try 
+                    Return CType(Me(Me.tableUSP_Delivery_Challan_Details_Report.Tax_PercentageColumn),Decimal)
+                Catch e As Global.System.InvalidCastException
+                    Throw New Global.System.Data.StrongTypingException("The value for column 'Tax_Percentage' in table 'USP_Delivery_Challan_Details_Report"& _ 
+                            "' is DBNull.", e)
+                End Try
+            End Get
+            Set
+                Me(Me.tableUSP_Delivery_Challan_Details_Report.Tax_PercentageColumn) = value
+            End Set
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Public Property Tax_Description() As String
+            Get
+                Try 
+                    Return CType(Me(Me.tableUSP_Delivery_Challan_Details_Report.Tax_DescriptionColumn),String)
+                Catch e As Global.System.InvalidCastException
+                    Throw New Global.System.Data.StrongTypingException("The value for column 'Tax_Description' in table 'USP_Delivery_Challan_Details_Repo"& _ 
+                            "rt' is DBNull.", e)
+                End Try
+            End Get
+            Set
+                Me(Me.tableUSP_Delivery_Challan_Details_Report.Tax_DescriptionColumn) = value
+            End Set
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Public Property Company_Id() As Long
+            Get
+                Return CType(Me(Me.tableUSP_Delivery_Challan_Details_Report.Company_IdColumn),Long)
+            End Get
+            Set
+                Me(Me.tableUSP_Delivery_Challan_Details_Report.Company_IdColumn) = value
+            End Set
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Public Function IsDCDateNull() As Boolean
+            Return Me.IsNull(Me.tableUSP_Delivery_Challan_Details_Report.DCDateColumn)
+        End Function
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Public Sub SetDCDateNull()
+            Me(Me.tableUSP_Delivery_Challan_Details_Report.DCDateColumn) = Global.System.Convert.DBNull
+        End Sub
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Public Function IsTax_PercentageNull() As Boolean
+            Return Me.IsNull(Me.tableUSP_Delivery_Challan_Details_Report.Tax_PercentageColumn)
+        End Function
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Public Sub SetTax_PercentageNull()
+            Me(Me.tableUSP_Delivery_Challan_Details_Report.Tax_PercentageColumn) = Global.System.Convert.DBNull
+        End Sub
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Public Function IsTax_DescriptionNull() As Boolean
+            Return Me.IsNull(Me.tableUSP_Delivery_Challan_Details_Report.Tax_DescriptionColumn)
+        End Function
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Public Sub SetTax_DescriptionNull()
+            Me(Me.tableUSP_Delivery_Challan_Details_Report.Tax_DescriptionColumn) = Global.System.Convert.DBNull
+        End Sub
+    End Class
+    
+    '''<summary>
+    '''Row event argument class
+    '''</summary>
+    <Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "2.0.0.0")>  _
+    Public Class USP_Delivery_Challan_Details_ReportRowChangeEvent
+        Inherits Global.System.EventArgs
+        
+        Private eventRow As USP_Delivery_Challan_Details_ReportRow
+        
+        Private eventAction As Global.System.Data.DataRowAction
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Public Sub New(ByVal row As USP_Delivery_Challan_Details_ReportRow, ByVal action As Global.System.Data.DataRowAction)
+            MyBase.New
+            Me.eventRow = row
+            Me.eventAction = action
+        End Sub
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Public ReadOnly Property Row() As USP_Delivery_Challan_Details_ReportRow
+            Get
+                Return Me.eventRow
+            End Get
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Public ReadOnly Property Action() As Global.System.Data.DataRowAction
+            Get
+                Return Me.eventAction
+            End Get
+        End Property
+    End Class
+End Class
+End Namespace

@@ -1,0 +1,71 @@
+Namespace ELMEVEX
+Partial Class FormCustomerMaster
+    Inherits System.Windows.Forms.Form
+
+    Private WithEvents txtPanNo As System.Windows.Forms.TextBox
+    Friend WithEvents Label7 As System.Windows.Forms.Label
+    Private WithEvents txtGSTNo As System.Windows.Forms.TextBox
+    Friend WithEvents Label16 As System.Windows.Forms.Label
+    Private WithEvents txtSTNo As System.Windows.Forms.TextBox
+    Friend WithEvents Label9 As System.Windows.Forms.Label
+    Friend WithEvents Chkpromotional As System.Windows.Forms.CheckBox
+    Private WithEvents TextBoxCreditLimit As System.Windows.Forms.TextBox
+    Friend WithEvents Label17 As System.Windows.Forms.Label
+    Friend WithEvents DTPExpiryDate As System.Windows.Forms.DateTimePicker
+    Friend WithEvents DTPRegDate As System.Windows.Forms.DateTimePicker
+    Friend WithEvents Label18 As System.Windows.Forms.Label
+    Friend WithEvents Label19 As System.Windows.Forms.Label
+    Friend WithEvents Label20 As System.Windows.Forms.Label
+    Friend WithEvents Label26 As System.Windows.Forms.Label
+    Friend WithEvents Label25 As System.Windows.Forms.Label
+    Friend WithEvents Label27 As System.Windows.Forms.Label
+    Private WithEvents TextBoxBank As System.Windows.Forms.TextBox
+    Friend WithEvents Labelbank As System.Windows.Forms.Label
+    Private WithEvents txtTaxPer As System.Windows.Forms.TextBox
+    Friend WithEvents CmbTaxPerType As System.Windows.Forms.ComboBox
+    Friend WithEvents CmbOpenBalType As System.Windows.Forms.ComboBox
+    Friend WithEvents Label28 As System.Windows.Forms.Label
+    Friend WithEvents LbVAt As System.Windows.Forms.Label
+    Friend WithEvents cmbprefix As System.Windows.Forms.ComboBox
+    Friend WithEvents ChkBxWalkin As System.Windows.Forms.CheckBox
+    Friend WithEvents CmbTaxType As System.Windows.Forms.ComboBox
+    Friend WithEvents lblTaxType As System.Windows.Forms.Label
+    Friend WithEvents lblTaxTypeMan As System.Windows.Forms.Label
+    Friend WithEvents CmbCity As System.Windows.Forms.ComboBox
+    Friend WithEvents TabCustomer As System.Windows.Forms.TabControl
+    Friend WithEvents TabPage1 As System.Windows.Forms.TabPage
+    Friend WithEvents TabPage2 As System.Windows.Forms.TabPage
+    Friend WithEvents PnlBasic As System.Windows.Forms.Panel
+    Friend WithEvents CmbCountry As System.Windows.Forms.ComboBox
+    Friend WithEvents CmbState As System.Windows.Forms.ComboBox
+    Friend WithEvents Label3 As System.Windows.Forms.Label
+    Friend WithEvents PnlGSTDtls As System.Windows.Forms.Panel
+    Friend WithEvents Label6 As System.Windows.Forms.Label
+    Friend WithEvents CmbRegType As System.Windows.Forms.ComboBox
+    Friend WithEvents GroupBox1 As System.Windows.Forms.GroupBox
+    Friend WithEvents GrpOpenBal As System.Windows.Forms.GroupBox
+    Friend WithEvents GrpTaxDtls As System.Windows.Forms.GroupBox
+    Friend WithEvents lblTaxLedgerType As System.Windows.Forms.Label
+    Friend WithEvents Label21 As System.Windows.Forms.Label
+    Private WithEvents txtStateCode As System.Windows.Forms.TextBox
+    Friend WithEvents btnAddRef As System.Windows.Forms.Button
+    Friend WithEvents pnlRef As System.Windows.Forms.Panel
+    Friend WithEvents GridDetails As AxFPSpreadADO.AxfpSpread
+    Friend WithEvents Label22 As System.Windows.Forms.Label
+    Friend WithEvents Button1 As System.Windows.Forms.Button
+    Friend WithEvents txtsubTotal As System.Windows.Forms.TextBox
+    Friend WithEvents lbltotal As System.Windows.Forms.Label
+    Friend WithEvents Button3 As System.Windows.Forms.Button
+    Friend WithEvents Button2 As System.Windows.Forms.Button
+    Friend WithEvents ToolTip1 As System.Windows.Forms.ToolTip
+    Friend WithEvents Chckhldmail As System.Windows.Forms.CheckBox
+    Friend WithEvents Label24 As System.Windows.Forms.Label
+    Friend WithEvents Label23 As System.Windows.Forms.Label
+    Friend WithEvents BtnValidate As System.Windows.Forms.Button
+    Friend WithEvents ToolTip2 As System.Windows.Forms.ToolTip
+    Private WithEvents txtCRMId As System.Windows.Forms.TextBox
+    Friend WithEvents CheckBoxCity As System.Windows.Forms.CheckBox
+    Friend WithEvents CheckBoxState As System.Windows.Forms.CheckBox
+    Public WithEvents imgIcon As System.Windows.Forms.ImageList
+End Class
+End Namespace

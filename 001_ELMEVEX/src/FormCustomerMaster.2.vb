@@ -1,0 +1,455 @@
+Imports Microsoft.Office.Interop
+Namespace ELMEVEX
+Partial Public Class FormCustomerMaster
+    Inherits System.Windows.Forms.Form
+
+    Private WithEvents TextBoxCode As System.Windows.Forms.TextBox
+    Private WithEvents TextboxName As System.Windows.Forms.TextBox
+    Private WithEvents TextBoxContactPerson As System.Windows.Forms.TextBox
+    Private WithEvents txtPinCode As System.Windows.Forms.TextBox
+    Private WithEvents TextBoxTINNO As System.Windows.Forms.TextBox
+    Private WithEvents TextBoxAddress2 As System.Windows.Forms.TextBox
+    Private WithEvents TextBoxAddress1 As System.Windows.Forms.TextBox
+    Private WithEvents txtEmailId As System.Windows.Forms.TextBox
+    Private WithEvents txtPhone As System.Windows.Forms.TextBox
+    Private WithEvents TextBoxFax As System.Windows.Forms.TextBox
+    Private WithEvents txtAreaCode As System.Windows.Forms.TextBox
+    Private WithEvents TextBoxCompany As System.Windows.Forms.TextBox
+    Private WithEvents TextBoxPurchaseEmail As System.Windows.Forms.TextBox
+    Private WithEvents TextBoxAccountsEmail As System.Windows.Forms.TextBox
+    Private WithEvents DtpOpenDate As System.Windows.Forms.DateTimePicker
+    Private WithEvents txtOpeningBal As System.Windows.Forms.TextBox
+    Private WithEvents txtUnderGrp As System.Windows.Forms.TextBox
+    Private WithEvents txtSwiftCode As System.Windows.Forms.TextBox
+    Private WithEvents txtMICR As System.Windows.Forms.TextBox
+    Private WithEvents txtIFSC As System.Windows.Forms.TextBox
+    Private WithEvents txtBranch As System.Windows.Forms.TextBox
+    Private WithEvents txtAccNo As System.Windows.Forms.TextBox
+    Private WithEvents TextBoxGPAYNO As System.Windows.Forms.TextBox
+    Private WithEvents TextBoxDistance As System.Windows.Forms.TextBox
+    Private WithEvents TextBoxPEPwd As System.Windows.Forms.TextBox
+    Private WithEvents DtpClosingBalDate As System.Windows.Forms.DateTimePicker
+    Private WithEvents txtClosingBal As System.Windows.Forms.TextBox
+
+    ''' <summary>
+    ''' Builds a master table and, when opening bills are present, a detail table, then sends both
+    ''' to the web service. New, Edit and Delete all use this path, and OpType sets both what is
+    ''' sent and how the reply is read.
+    ''' </summary>
+    Private Function Save()
+        Dim strDtInfo As String
+        Dim Ds As DataSet
+        Dim Dt As DataTable
+        Dim Dr As DataRow
+        Dim itemno As Long
+
+        '-- Check whether operation is delete
+        If OpType <> "Delete" Then
+            ' Delete skips validation, but the combo reads below still need a selected item.
+            If Validate_ToSave() = False Then Exit Function
+        End If
+
+        Ds = New DataSet("ELMEVEX_CUSTOMER_MST")
+
+        Cursor = Cursors.AppStarting
+
+        '-- Define columns of the Master table
+
+        ''''' Tables of Dataset: Master Table ''''
+        Dt = New DataTable("ELMEVEX_CUSTOMER_MST")
+
+        With Dt
+            .Columns.Add("Customer_Id", Type.GetType("System.Int64"))
+            .Columns.Add("Customer_Name", Type.GetType("System.String"))
+            .Columns.Add("Contact_Person", Type.GetType("System.String"))
+            .Columns.Add("Type", Type.GetType("System.String"))
+            .Columns.Add("Address1", Type.GetType("System.String"))
+            .Columns.Add("Address2", Type.GetType("System.String"))
+            .Columns.Add("Area_Code", Type.GetType("System.String"))
+            .Columns.Add("City", Type.GetType("System.String"))
+            .Columns.Add("Zip_Code", Type.GetType("System.String"))
+            .Columns.Add("State", Type.GetType("System.String"))
+            .Columns.Add("Country", Type.GetType("System.String"))
+            .Columns.Add("Phone", Type.GetType("System.String"))
+            .Columns.Add("Fax", Type.GetType("System.String"))
+            .Columns.Add("EmailId", Type.GetType("System.String"))
+            .Columns.Add("AccountsMailId", Type.GetType("System.String"))
+            .Columns.Add("PurchaseMailId", Type.GetType("System.String"))
+            .Columns.Add("TIN_No", Type.GetType("System.String"))
+            .Columns.Add("Created_By", Type.GetType("System.Int64"))
+            .Columns.Add("Created_Date", Type.GetType("System.String"))
+            .Columns.Add("Modify_By", Type.GetType("System.Int64"))
+            .Columns.Add("Modify_Date", Type.GetType("System.String"))
+            .Columns.Add("Exceed_Days", Type.GetType("System.Int64"))
+            .Columns.Add("OpType", Type.GetType("System.String"))
+            .Columns.Add("Company_Id", Type.GetType("System.Int64"))
+            .Columns.Add("Common", Type.GetType("System.Int32"))
+            .Columns.Add("Active", Type.GetType("System.String"))
+            .Columns.Add("CreditLimit", Type.GetType("System.Int64"))
+            .Columns.Add("ZeroSales", Type.GetType("System.String"))
+            .Columns.Add("Bank", Type.GetType("System.String"))
+            .Columns.Add("IssueDate", Type.GetType("System.String"))
+            .Columns.Add("ExpiryDate", Type.GetType("System.String"))
+            .Columns.Add("Group_Id", Type.GetType("System.Int64"))
+            .Columns.Add("STNo", Type.GetType("System.String"))
+            .Columns.Add("GSTNo", Type.GetType("System.String"))
+            .Columns.Add("PANNo", Type.GetType("System.String"))
+            .Columns.Add("OpeningBal", Type.GetType("System.Double"))
+            .Columns.Add("OpeningDate", Type.GetType("System.String"))
+            .Columns.Add("AccNo", Type.GetType("System.String"))
+            .Columns.Add("AccBranch", Type.GetType("System.String"))
+            .Columns.Add("IFSCCode", Type.GetType("System.String"))
+            .Columns.Add("SwiftCode", Type.GetType("System.String"))
+            .Columns.Add("MICRCode", Type.GetType("System.String"))
+            .Columns.Add("Promotional", Type.GetType("System.String"))
+            .Columns.Add("OpenBalType", Type.GetType("System.String"))
+            .Columns.Add("TaxPer", Type.GetType("System.Double"))
+            .Columns.Add("TaxType", Type.GetType("System.String"))
+            .Columns.Add("TaxCat", Type.GetType("System.String"))
+            .Columns.Add("Prefix", Type.GetType("System.String"))
+            .Columns.Add("Customer_Code", Type.GetType("System.String"))
+
+
+            'Created 06-Feb-2023 Add Field is added WalkIn
+            .Columns.Add("WalkIn", Type.GetType("System.String"))
+            'Created 23-Feb-2023 Add Field is added CityId
+            .Columns.Add("CityId", Type.GetType("System.Int64"))
+            .Columns.Add("StateId", Type.GetType("System.Int64"))
+            .Columns.Add("CountryId", Type.GetType("System.Int64"))
+            .Columns.Add("RegisterType", Type.GetType("System.String"))
+            .Columns.Add("StateCode", Type.GetType("System.String"))
+            .Columns.Add("Holdmail_Status", Type.GetType("System.String"))
+
+            .Columns.Add("Cur_UserId", Type.GetType("System.Int64"))
+            .Columns.Add("Cold_Call_Id", Type.GetType("System.Int64"))
+
+            .Columns.Add("NatureOfTrans", Type.GetType("System.String"))
+            .Columns.Add("TransPer", Type.GetType("System.Double"))
+            .Columns.Add("indendreq", Type.GetType("System.String"))
+            .Columns.Add("apprvllevel", Type.GetType("System.String"))
+            .Columns.Add("IGSTApplicable", Type.GetType("System.String"))
+            .Columns.Add("GPAY_NO", Type.GetType("System.String"))
+
+            .Columns.Add("Distance", Type.GetType("System.Double"))
+            .Columns.Add("CustomerHO", Type.GetType("System.String"))
+            .Columns.Add("CustomerHo_id", Type.GetType("System.Int64"))
+            .Columns.Add("CustomerHo_Name", Type.GetType("System.String"))
+            .Columns.Add("PurchaseMail_Pwd", Type.GetType("System.String"))
+            .Columns.Add("Webportal", Type.GetType("System.String"))
+
+            'Created 05-March-2024 Add Field is added Credit_Limit_Flg
+            .Columns.Add("Credit_Limit_Flg", Type.GetType("System.String"))
+
+            'Created 08-March-2024 Add Field is added Closing Details
+            .Columns.Add("ClosingBal", Type.GetType("System.Double"))
+            .Columns.Add("ClosingBalType", Type.GetType("System.String"))
+            .Columns.Add("ClosingDate", Type.GetType("System.String"))
+
+        End With
+
+        '----- Add data to the Master table
+        Dr = Dt.NewRow()
+        ' Val returns 0 for an empty or non-numeric Tag, so a record with no id yet goes out with
+        ' Customer_Id 0.
+        Dr("Customer_Id") = Val(TextboxName.Tag)
+        Dr("Customer_Name") = Trim(TextboxName.Text)
+        Dr("Contact_Person") = Trim(TextBoxContactPerson.Text)
+        ' SelectedItem.ToString raises when nothing is selected, and nothing is sent. The same
+        ' applies to the open balance type, tax, register type and closing balance type combos.
+        Dr("Type") = Trim(ComboBoxType.SelectedItem.ToString)
+        Dr("Address1") = Trim(TextBoxAddress1.Text)
+        Dr("Address2") = Trim(TextBoxAddress2.Text)
+        Dr("Area_Code") = Trim(txtAreaCode.Text)
+        ' A disabled combo stores an empty name and id 0 rather than whatever it still shows.
+        If CmbCity.Enabled = False Then
+            Dr("City") = ""
+            Dr("CityId") = Val(0)
+        Else
+            Dr("City") = Trim(CmbCity.Text)
+            ' The trimmed SelectedValue text goes into an Int64 column, so it must be numeric or
+            ' the assignment raises.
+            Dr("CityId") = Trim(CmbCity.SelectedValue)
+        End If
+
+
+        Dr("Zip_Code") = Trim(txtPinCode.Text)
+        If CmbState.Enabled = False Then
+            Dr("State") = ""
+            Dr("StateId") = Val(0)
+            ' StateCode is a String column, so a disabled state stores "0", not an empty string.
+            Dr("StateCode") = Val(0)
+        Else
+            Dr("State") = Trim(CmbState.Text)
+            Dr("StateId") = Val(CmbState.SelectedValue)
+            Dr("StateCode") = Trim(txtStateCode.Text)
+        End If
+
+        Dr("Country") = Trim(CmbCountry.Text)
+        Dr("Phone") = Trim(txtPhone.Text)
+        Dr("Fax") = Trim(TextBoxFax.Text)
+        Dr("EmailId") = Trim(txtEmailId.Text)
+        Dr("AccountsMailId") = Trim(TextBoxAccountsEmail.Text)
+        Dr("PurchaseMailId") = Trim(TextBoxPurchaseEmail.Text)
+
+        Dr("Bank") = Trim(TextBoxBank.Text)
+        Dr("Customer_Code") = Trim(TextBoxCode.Text)
+        Dr("PurchaseMail_Pwd") = Trim(TextBoxPEPwd.Text)
+
+        '---- Pick issue date as dtpregdate value if regtype is Register Customer
+        If CmbRegType.SelectedIndex = 1 Then
+            Dr("IssueDate") = ""
+        Else
+            Dr("IssueDate") = DtToYMD(DTPRegDate.Value)
+        End If
+        'Created 02-March-2022 adding customer HO name 09-Jan-2023
+        If ComboBoxCustomerHo_id.SelectedIndex = 0 Then
+            Dr("CustomerHo_Name") = ""
+        Else
+            Dr("CustomerHo_Name") = Trim(ComboBoxCustomerHo_id.Text)
+        End If
+        Dr("CustomerHo_id") = Val(ComboBoxCustomerHo_id.SelectedValue)
+
+        Dr("CustomerHO") = Trim(IIf(CheckBoxCustomerHO.Checked, "Y", "N"))
+        ' Always the same fixed value, whatever the form holds.
+        Dr("ExpiryDate") = "19000101"
+        Dr("TIN_No") = Trim(TextBoxTINNO.Text)
+
+        ' Creator, modifier and both dates are set to the current user and today on every save,
+        ' including Edit and Delete.
+        Dr("Created_By") = gblUserId
+        Dr("Created_Date") = DtToYMD(Today)
+        Dr("Modify_By") = gblUserId
+        Dr("Modify_Date") = DtToYMD(Today)
+        Dr("Exceed_Days") = Val(TextBoxexceedamount.Text)
+        Dr("OpType") = OpType
+        Dr("Company_Id") = Val(TextBoxCompany.Tag)
+        ' Common is sent as 1 or 0. Most other flags use "Y" or "N".
+        If CheckBoxCompany.Checked = True Then
+            Dr("Common") = Val(1)
+        Else
+            Dr("Common") = Val(0)
+        End If
+        Dr("Active") = Trim(IIf(CheckBoxActive.Checked, "Y", "N"))
+        Dr("indendreq") = Trim(IIf(ChkAprovalIndened.Checked, "Y", "N"))
+        ' The column is a String, so the selected index goes out as text. When nothing is selected
+        ' it is "-1".
+        Dr("apprvllevel") = Val(CmbPoAprvalreq.SelectedIndex)
+
+        ' Val reads only the leading number, and the Int64 column rounds any fraction. For
+        ' example, "1500.75" is stored as 1501, and "1,500" as 1, because Val stops at the comma.
+        Dr("CreditLimit") = Val(TextBoxCreditLimit.Text)
+        ' ZeroSales and Promotional store "1" or "0" in String columns, unlike the "Y"/"N" flags.
+        If Chk0sales.Checked = True Then
+            Dr("ZeroSales") = Val(1)
+        Else
+            Dr("ZeroSales") = Val(0)
+        End If
+        Dr("Group_Id") = Val(txtUnderGrp.Tag)
+        ' Val stops at the first character it cannot read, so "12,500.50" saves an opening balance
+        ' of 12.
+        Dr("OpeningBal") = Val(txtOpeningBal.Text)
+        Dr("PANNo") = txtPanNo.Text.Trim.ToString()
+        Dr("STNo") = txtSTNo.Text.Trim.ToString()
+        Dr("GSTNo") = txtGSTNo.Text.Trim.ToString()
+        Dr("OpeningDate") = DtToYMD(DtpOpenDate.Value)
+        Dr("AccBranch") = txtBranch.Text.Trim.ToString()
+        Dr("AccNo") = txtAccNo.Text.Trim.ToString()
+        Dr("IFSCCode") = txtIFSC.Text.Trim.ToString()
+
+        Dr("GPAY_NO") = TextBoxGPAYNO.Text.Trim.ToString()
+        Dr("Distance") = Val(TextBoxDistance.Text)
+
+        Dr("MICRCode") = txtMICR.Text.Trim.ToString()
+        Dr("SwiftCode") = txtSwiftCode.Text.Trim.ToString()
+        If Chkpromotional.Checked = True Then
+            Dr("Promotional") = Val(1)
+        Else
+            Dr("Promotional") = Val(0)
+        End If
+        Dr("OpenBalType") = Trim(CmbOpenBalType.SelectedItem.ToString)
+        Dr("TaxPer") = Val(txtTaxPer.Text)
+        Dr("TaxType") = Trim(CmbTaxPerType.SelectedItem.ToString)
+
+        ' A Cess tax type is filed under the Excise category. Every other type is sent as it
+        ' stands.
+        If Trim(CmbTaxType.SelectedItem.ToString) = "Cess" Then
+            Dr("TaxCat") = "Excise"
+        Else
+            Dr("TaxCat") = Trim(CmbTaxType.SelectedItem.ToString)
+        End If
+        ' Trim turns a missing selection into an empty string, so the prefix combo may be left
+        ' unselected without raising.
+        Dr("Prefix") = Trim(cmbprefix.SelectedItem)
+        'Created 06-Feb-2023 Adding WalkIn Checkbox Value to Master Insertion
+        Dr("WalkIn") = Trim(IIf(ChkBxWalkin.Checked, "Y", "N"))
+        Dr("RegisterType") = Trim(CmbRegType.SelectedItem.ToString)
+        Dr("CountryId") = Val(CmbCountry.SelectedValue)
+        Dr("Holdmail_Status") = Trim(IIf(Chckhldmail.Checked, "Y", "N"))
+        Dr("Cur_UserId") = Val(gblUserId)
+
+        Dr("Cold_Call_Id") = Val(txtCRMId.Text)
+        ' Taken as typed, without trimming, and it need not be one of the list items.
+        Dr("NatureOfTrans") = CmbNatureofTrans.Text
+        Dr("TransPer") = Val(txtTransTax.Text)
+        Dr("IGSTApplicable") = Trim(IIf(ChckboxIgstApplicable.Checked, "Y", "N"))
+
+        Dr("Credit_Limit_Flg") = Trim(IIf(CheckBoxCreditLmt.Checked, "Y", "N"))
+        Dr("Webportal") = Trim(IIf(CheckBoxWportal.Checked, "Y", "N"))
+
+        Dr("ClosingBal") = Val(txtClosingBal.Text)
+        Dr("ClosingBalType") = Trim(CmbClosingBalType.SelectedItem.ToString)
+        Dr("ClosingDate") = DtToYMD(DtpClosingBalDate.Value)
+
+        Dt.Rows.Add(Dr)
+        Ds.Tables.Add(Dt)
+
+
+        '-------------------------- Opening Details --------------------------------
+
+        If TotalAmt <> 0 Then
+            Dt = New DataTable("ELMEVEX_OPEN_DTL")
+
+            '-- Define columns of the Details table
+            With Dt
+                .Columns.Add("BillNo", Type.GetType("System.Int64"))
+                .Columns.Add("Billdate", Type.GetType("System.String"))
+                .Columns.Add("Amount", Type.GetType("System.Double"))
+                .Columns.Add("Type", Type.GetType("System.String"))
+                .Columns.Add("OpType", Type.GetType("System.String"))
+                .Columns.Add("BranchId", Type.GetType("System.Int64"))
+            End With
+
+            '-- Add the rows of the details grid to the table
+            With GridDetails
+                ' Spread rows and columns are 1-based. A row is taken only when column 1 reads as
+                ' a nonzero number, and its data comes from columns 2 to 5.
+                For itemno = 1 To GridDetails.MaxRows
+                    .Row = itemno
+                    .Col = 1
+                    If Val(.Text) <> 0 Then
+                        Dr = Dt.NewRow()
+
+                        .Row = itemno
+                        .Col = 2
+                        Dr("BillNo") = Val(.Text)
+
+                        .Col = 3
+                        ' A blank or unparsable date in column 3 makes CDate raise here. Nothing
+                        ' is sent, and the wait cursor stays on.
+                        Dr("BillDate") = DtToYMD(CDate(.Text))
+
+                        .Col = 4
+                        Dr("Amount") = Val(.Text)
+
+                        .Col = 5
+                        Dr("Type") = Trim(.Text)
+                        Dr("OpType") = OpType
+                        Dr("BranchId") = gblBranchId
+                        Dt.Rows.Add(Dr)
+                    End If
+                Next
+            End With
+
+            Ds.Tables.Add(Dt)
+        End If
+        '---------------------------------------------------------
+
+        '-- Send data to Web service
+        Dim ws As New WovenServ.WovenService
+
+        Try
+            ' The reply is either the record id or error text.
+            strDtInfo = ws.CustomerSave(GetXMLDoc(Ds), TotalAmt)
+            ' An empty reply is treated as success, as if id 1 had been returned.
+            If Trim(strDtInfo) = "" Then strDtInfo = 1
+        Catch ex As Exception
+            ' On a service failure the form keeps everything entered, so the user can retry.
+            MsgBox(ex.Message, MsgBoxStyle.Critical, Me.Text)
+            Me.Cursor = Cursors.Default
+            Exit Function
+        End Try
+
+
+        '-- Check the return value of the web service
+        If OpType = "New" Or OpType = "Edit" Then
+            ' Any reply that Val reads as nonzero counts as success. Error text is examined only
+            ' when the reply does not start with a number.
+            If Val(strDtInfo) <> 0 Then
+                ' The new id must be in the Tag before RetriveCode runs, because that query looks
+                ' the code up by this id.
+                If OpType = "New" Then TextboxName.Tag = Val(strDtInfo)
+                Cursor = Cursors.Default
+                RetriveCode()
+                MsgBox("Record Saved", MsgBoxStyle.Information, Me.Text)
+                ' Forms opened with the COLDCALL tag close once the record is saved.
+                If Me.Tag = "COLDCALL" Then Me.Close()
+                Init()
+            Else
+                ' The service reports duplicates as numbered codes inside its reply. Text matching
+                ' none of them is shown as it was received.
+                If InStr(strDtInfo, "50001", CompareMethod.Text) > 0 Then
+                    MsgBox("Same Name Already Exists", MsgBoxStyle.Information, Me.Text)
+                ElseIf InStr(strDtInfo, "50002", CompareMethod.Text) > 0 Then
+                    MsgBox("Same GSTIN Already Exists", MsgBoxStyle.Information, Me.Text)
+                ElseIf InStr(strDtInfo, "50003", CompareMethod.Text) > 0 Then
+                    MsgBox("Same Percentage Already Exists", MsgBoxStyle.Information, Me.Text)
+                Else
+                    MsgBox(strDtInfo, MsgBoxStyle.Critical, Me.Text)
+                End If
+                Me.Cursor = Cursors.Default
+                If TextboxName.Enabled = True Then TextboxName.Focus()
+                Exit Function
+            End If
+        Else
+            ' Delete succeeds only on a positive reply. Any other reply, including error text,
+            ' shows the transaction-found message.
+            If Val(strDtInfo) > 0 Then
+                MsgBox("Record Deleted", MsgBoxStyle.Information, Me.Text)
+                Me.Cursor = Cursors.Default
+                ClearText()
+                Exit Function
+            Else
+                MsgBox(Global_Delete_Transaction_Found_Message, MsgBoxStyle.Information, Me.Text)
+                Me.Cursor = Cursors.Default
+                Exit Function
+            End If
+        End If
+
+        ' Reached only after a successful New or Edit, because every other path has already exited
+        ' and left OpType as it was.
+        ws.Dispose()
+        ' OpType is cleared, so the next save needs a fresh New, Edit or Delete.
+        OpType = ""
+        Cursor = Cursors.Default
+    End Function
+
+
+    ''' <summary>
+    ''' Fills the code box with the Customer_Code the server holds for the id in TextboxName.Tag. An
+    ''' empty result or any failure leaves the box unchanged, and no message is shown.
+    ''' </summary>
+    Private Sub RetriveCode()
+        Dim str1 As String
+        Dim strInfo As String
+        Dim ws As New WovenServ.WovenService
+        Dim ds As New DataSet
+
+        Try
+            '-- Get the code from the server
+            strInfo = "Select Customer_Code from ELMEVEX_CUSTOMER_MST where Customer_Id=" & Val(TextboxName.Tag)
+            str1 = ws.ExecuteQuery(Trim(strInfo)).OuterXml
+            ds = GetDataSet(str1, "")
+            If ds Is Nothing Then Exit Sub
+            If ds.Tables(0).Rows.Count = 0 Then Exit Sub
+
+            If ds.Tables.Count > 0 Then TextBoxCode.Text = Trim(ds.Tables(0).Rows(0).Item("Customer_Code"))
+        Catch ex As Exception
+
+        End Try
+
+    End Sub
+
+
+End Class
+
+End Namespace

@@ -1,0 +1,69 @@
+Namespace ELMEVEX
+Partial Class FormDCReport
+    Inherits System.Windows.Forms.Form
+
+    Private WithEvents panelFooter As System.Windows.Forms.Panel
+    Private WithEvents PanelHeader As System.Windows.Forms.Panel
+    Friend WithEvents LabelCaption As System.Windows.Forms.Label
+    Friend WithEvents PanelBody As System.Windows.Forms.Panel
+    Friend WithEvents Buttonload As System.Windows.Forms.Button
+    Friend WithEvents ButtonShowReport As System.Windows.Forms.Button
+    Friend WithEvents TextBoxCustomer As System.Windows.Forms.TextBox
+    Friend WithEvents LabelCustomerName As System.Windows.Forms.Label
+    Friend WithEvents LabelDate As System.Windows.Forms.Label
+    Friend WithEvents DateTimePickerFromDate As System.Windows.Forms.DateTimePicker
+    Friend WithEvents GroupBoxDateSelection As System.Windows.Forms.GroupBox
+    Friend WithEvents ComboBoxDateType As System.Windows.Forms.ComboBox
+    Friend WithEvents LabelTo As System.Windows.Forms.Label
+    Friend WithEvents DateTimePickerToDate As System.Windows.Forms.DateTimePicker
+    Friend WithEvents LabelDateType As System.Windows.Forms.Label
+    Friend WithEvents ButtonCancel As System.Windows.Forms.Button
+    Friend WithEvents Labeldelaydays As System.Windows.Forms.Label
+    Friend WithEvents TextBoxdelaydays As System.Windows.Forms.TextBox
+    Friend WithEvents LabelNameError As System.Windows.Forms.Label
+    Friend WithEvents TextBoxCompany As System.Windows.Forms.TextBox
+    Friend WithEvents Label1 As System.Windows.Forms.Label
+    Friend WithEvents LabelPayMode As System.Windows.Forms.Label
+    Friend WithEvents ComboBoxPayMode As System.Windows.Forms.ComboBox
+    Friend WithEvents LabelCustError As System.Windows.Forms.Label
+    Friend WithEvents PnlSD As System.Windows.Forms.Panel
+    Friend WithEvents RbtDetail As System.Windows.Forms.RadioButton
+    Friend WithEvents RbtSummary As System.Windows.Forms.RadioButton
+    Friend WithEvents ChkWithProfit As System.Windows.Forms.CheckBox
+    Friend WithEvents txtsalesman As System.Windows.Forms.TextBox
+    Friend WithEvents lblSalesMan As System.Windows.Forms.Label
+    Friend WithEvents PnlSalesRegister As System.Windows.Forms.Panel
+    Friend WithEvents GridSalesRegister As AxFPUSpreadADO.AxfpSpread
+    Friend WithEvents TabControl As System.Windows.Forms.TabControl
+    Friend WithEvents TabSalesRegister As System.Windows.Forms.TabPage
+    Friend WithEvents TabDN As System.Windows.Forms.TabPage
+    Friend WithEvents PnlDeliveryNote As System.Windows.Forms.Panel
+    Friend WithEvents TabStamtAccntCus As System.Windows.Forms.TabPage
+    Friend WithEvents PnlCusSOA As System.Windows.Forms.Panel
+    Friend WithEvents Label2 As System.Windows.Forms.Label
+    Friend WithEvents lblGT As System.Windows.Forms.Label
+    Friend WithEvents txtCB As System.Windows.Forms.TextBox
+    Friend WithEvents txtDebitT As System.Windows.Forms.TextBox
+    Friend WithEvents txtCreditT As System.Windows.Forms.TextBox
+    Friend WithEvents TabOSRecievable As System.Windows.Forms.TabPage
+    Friend WithEvents PnlOsRecievable As System.Windows.Forms.Panel
+    Friend WithEvents Label3 As System.Windows.Forms.Label
+    Friend WithEvents txtBAmt As System.Windows.Forms.TextBox
+    Friend WithEvents txtPAmt As System.Windows.Forms.TextBox
+    Friend WithEvents txtTAmt As System.Windows.Forms.TextBox
+    Friend WithEvents TabCusItemD As System.Windows.Forms.TabPage
+    Friend WithEvents Panel1 As System.Windows.Forms.Panel
+    Friend WithEvents AxfpSpread1 As AxFPSpreadADO.AxfpSpread
+    Friend WithEvents GridCusDtls As AxFPSpreadADO.AxfpSpread
+    Friend WithEvents GridDN As AxFPSpreadADO.AxfpSpread
+    Friend WithEvents GridCusSOA As AxFPSpreadADO.AxfpSpread
+    Friend WithEvents GridOSRecievable As AxFPSpreadADO.AxfpSpread
+    Friend WithEvents Label4 As Label
+    Friend WithEvents txtCusTotal As TextBox
+    Friend WithEvents lblBranchName As Label
+    Friend WithEvents txtBranchName As TextBox
+    Friend WithEvents lblBranchMandatory As Label
+    Friend WithEvents ChkPDC As CheckBox
+    Friend WithEvents TextBoxOpenBal As TextBox
+End Class
+End Namespace

@@ -1,0 +1,410 @@
+Namespace ELMEVEX
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
+Partial Class FormDriverMaster
+    Inherits System.Windows.Forms.Form
+
+    'Form overrides dispose to clean up the component list.
+    <System.Diagnostics.DebuggerNonUserCode()> _
+    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+        Try
+            If disposing AndAlso components IsNot Nothing Then
+                components.Dispose()
+            End If
+        Finally
+            MyBase.Dispose(disposing)
+        End Try
+    End Sub
+
+    'Required by the Windows Form Designer
+    Private components As System.ComponentModel.IContainer
+
+    'NOTE: The following procedure is required by the Windows Form Designer
+    'It can be modified using the Windows Form Designer.  
+    'Do not modify it using the code editor.
+    <System.Diagnostics.DebuggerStepThrough()> _
+    Private Sub InitializeComponent()
+        Me.PanelHeader = New System.Windows.Forms.Panel()
+        Me.Button2 = New System.Windows.Forms.Button()
+        Me.Button3 = New System.Windows.Forms.Button()
+        Me.LabelCaption = New System.Windows.Forms.Label()
+        Me.tbrGeneral = New System.Windows.Forms.ToolBar()
+        Me.ToolBarButton1 = New System.Windows.Forms.ToolBarButton()
+        Me.ToolBarButton2 = New System.Windows.Forms.ToolBarButton()
+        Me.ToolBarButton3 = New System.Windows.Forms.ToolBarButton()
+        Me.ToolBarButton4 = New System.Windows.Forms.ToolBarButton()
+        Me.ToolBarButton5 = New System.Windows.Forms.ToolBarButton()
+        Me.ToolBarButton6 = New System.Windows.Forms.ToolBarButton()
+        Me.ToolBarButton7 = New System.Windows.Forms.ToolBarButton()
+        Me.ToolBarButton8 = New System.Windows.Forms.ToolBarButton()
+        Me.ToolBarButton9 = New System.Windows.Forms.ToolBarButton()
+        Me.ToolBarButton10 = New System.Windows.Forms.ToolBarButton()
+        Me.PanelBody = New System.Windows.Forms.Panel()
+        Me.GroupBoxCategory = New System.Windows.Forms.GroupBox()
+        Me.Label3 = New System.Windows.Forms.Label()
+        Me.CheckBoxActive = New System.Windows.Forms.CheckBox()
+        Me.LabelDescriptionError = New System.Windows.Forms.Label()
+        Me.TextBoxDriverCode = New System.Windows.Forms.TextBox()
+        Me.TextboxDriverName = New System.Windows.Forms.TextBox()
+        Me.Label2 = New System.Windows.Forms.Label()
+        Me.TextBoxContactNumber = New System.Windows.Forms.TextBox()
+        Me.LabelCode = New System.Windows.Forms.Label()
+        Me.TextBoxGstIN = New System.Windows.Forms.TextBox()
+        Me.Label1 = New System.Windows.Forms.Label()
+        Me.panelFooter = New System.Windows.Forms.Panel()
+        Me.PanelHeader.SuspendLayout()
+        Me.PanelBody.SuspendLayout()
+        Me.GroupBoxCategory.SuspendLayout()
+        Me.panelFooter.SuspendLayout()
+        Me.SuspendLayout()
+        '
+        'PanelHeader
+        '
+        Me.PanelHeader.BackColor = System.Drawing.Color.LightBlue
+        Me.PanelHeader.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
+        Me.PanelHeader.Controls.Add(Me.Button2)
+        Me.PanelHeader.Controls.Add(Me.Button3)
+        Me.PanelHeader.Controls.Add(Me.LabelCaption)
+        Me.PanelHeader.Controls.Add(Me.tbrGeneral)
+        Me.PanelHeader.Location = New System.Drawing.Point(0, 0)
+        Me.PanelHeader.Name = "PanelHeader"
+        Me.PanelHeader.Size = New System.Drawing.Size(510, 45)
+        Me.PanelHeader.TabIndex = 2
+        Me.PanelHeader.TabStop = True
+        '
+        'Button2
+        '
+        Me.Button2.BackgroundImage = My.Resources.Resources.Mini__Orig___Copy2
+        Me.Button2.FlatStyle = System.Windows.Forms.FlatStyle.Popup
+        Me.Button2.Location = New System.Drawing.Point(450, 3)
+        Me.Button2.Name = "Button2"
+        Me.Button2.Size = New System.Drawing.Size(26, 26)
+        Me.Button2.TabIndex = 122
+        Me.Button2.UseVisualStyleBackColor = True
+        Me.Button2.Visible = False
+        '
+        'Button3
+        '
+        Me.Button3.BackgroundImage = My.Resources.Resources._Exit
+        Me.Button3.FlatStyle = System.Windows.Forms.FlatStyle.Popup
+        Me.Button3.Location = New System.Drawing.Point(479, 3)
+        Me.Button3.Name = "Button3"
+        Me.Button3.Size = New System.Drawing.Size(26, 26)
+        Me.Button3.TabIndex = 121
+        Me.Button3.UseVisualStyleBackColor = True
+        Me.Button3.Visible = False
+        '
+        'LabelCaption
+        '
+        Me.LabelCaption.AutoSize = True
+        Me.LabelCaption.BackColor = System.Drawing.Color.Transparent
+        Me.LabelCaption.Font = New System.Drawing.Font("Microsoft Sans Serif", 14.25!)
+        Me.LabelCaption.ForeColor = System.Drawing.Color.Black
+        Me.LabelCaption.Location = New System.Drawing.Point(289, 8)
+        Me.LabelCaption.Name = "LabelCaption"
+        Me.LabelCaption.RightToLeft = System.Windows.Forms.RightToLeft.Yes
+        Me.LabelCaption.Size = New System.Drawing.Size(120, 24)
+        Me.LabelCaption.TabIndex = 0
+        Me.LabelCaption.Text = "Driver Master"
+        Me.LabelCaption.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
+        '
+        'tbrGeneral
+        '
+        Me.tbrGeneral.Appearance = System.Windows.Forms.ToolBarAppearance.Flat
+        Me.tbrGeneral.AutoSize = False
+        Me.tbrGeneral.Buttons.AddRange(New System.Windows.Forms.ToolBarButton() {Me.ToolBarButton1, Me.ToolBarButton2, Me.ToolBarButton3, Me.ToolBarButton4, Me.ToolBarButton5, Me.ToolBarButton6, Me.ToolBarButton7, Me.ToolBarButton8, Me.ToolBarButton9, Me.ToolBarButton10})
+        Me.tbrGeneral.ButtonSize = New System.Drawing.Size(54, 37)
+        Me.tbrGeneral.Divider = False
+        Me.tbrGeneral.DropDownArrows = True
+        Me.tbrGeneral.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.tbrGeneral.Location = New System.Drawing.Point(0, 0)
+        Me.tbrGeneral.Name = "tbrGeneral"
+        Me.tbrGeneral.ShowToolTips = True
+        Me.tbrGeneral.Size = New System.Drawing.Size(508, 41)
+        Me.tbrGeneral.TabIndex = 3
+        Me.tbrGeneral.TabStop = True
+        Me.tbrGeneral.Wrappable = False
+        '
+        'ToolBarButton1
+        '
+        Me.ToolBarButton1.ImageIndex = 0
+        Me.ToolBarButton1.Name = "ToolBarButton1"
+        Me.ToolBarButton1.Tag = "Add"
+        Me.ToolBarButton1.Text = "&New"
+        Me.ToolBarButton1.ToolTipText = "Insert a  New Record(Alt+N)"
+        '
+        'ToolBarButton2
+        '
+        Me.ToolBarButton2.ImageIndex = 1
+        Me.ToolBarButton2.Name = "ToolBarButton2"
+        Me.ToolBarButton2.Tag = "Edit"
+        Me.ToolBarButton2.Text = "&Edit"
+        Me.ToolBarButton2.ToolTipText = "Edit An Existing Record(Alt+E)"
+        '
+        'ToolBarButton3
+        '
+        Me.ToolBarButton3.ImageIndex = 2
+        Me.ToolBarButton3.Name = "ToolBarButton3"
+        Me.ToolBarButton3.Tag = "Delete"
+        Me.ToolBarButton3.Text = "&Delete"
+        Me.ToolBarButton3.ToolTipText = "Delete An Existing Record(Alt+D)"
+        '
+        'ToolBarButton4
+        '
+        Me.ToolBarButton4.Enabled = False
+        Me.ToolBarButton4.Name = "ToolBarButton4"
+        Me.ToolBarButton4.Style = System.Windows.Forms.ToolBarButtonStyle.Separator
+        Me.ToolBarButton4.Visible = False
+        '
+        'ToolBarButton5
+        '
+        Me.ToolBarButton5.ImageIndex = 3
+        Me.ToolBarButton5.Name = "ToolBarButton5"
+        Me.ToolBarButton5.Tag = "Save"
+        Me.ToolBarButton5.Text = "&Save"
+        Me.ToolBarButton5.ToolTipText = "Save Record(Alt+S)"
+        '
+        'ToolBarButton6
+        '
+        Me.ToolBarButton6.ImageIndex = 4
+        Me.ToolBarButton6.Name = "ToolBarButton6"
+        Me.ToolBarButton6.Tag = "Mode"
+        Me.ToolBarButton6.Text = "&Cancel"
+        Me.ToolBarButton6.ToolTipText = "Cancel The Current Action(Alt+C)"
+        '
+        'ToolBarButton7
+        '
+        Me.ToolBarButton7.Name = "ToolBarButton7"
+        Me.ToolBarButton7.Style = System.Windows.Forms.ToolBarButtonStyle.Separator
+        Me.ToolBarButton7.Visible = False
+        '
+        'ToolBarButton8
+        '
+        Me.ToolBarButton8.ImageIndex = 5
+        Me.ToolBarButton8.Name = "ToolBarButton8"
+        Me.ToolBarButton8.Tag = "Exit"
+        Me.ToolBarButton8.Text = "E&xit"
+        Me.ToolBarButton8.ToolTipText = "Close Current Working Form(Alt+X)"
+        '
+        'ToolBarButton9
+        '
+        Me.ToolBarButton9.ImageIndex = 6
+        Me.ToolBarButton9.Name = "ToolBarButton9"
+        Me.ToolBarButton9.Tag = "Help"
+        Me.ToolBarButton9.Text = "Searc&h"
+        Me.ToolBarButton9.ToolTipText = "Search A Record(Alt+H)"
+        '
+        'ToolBarButton10
+        '
+        Me.ToolBarButton10.ImageIndex = 9
+        Me.ToolBarButton10.Name = "ToolBarButton10"
+        Me.ToolBarButton10.Tag = "Print"
+        Me.ToolBarButton10.Text = "Print"
+        Me.ToolBarButton10.ToolTipText = "Print Preview (Alt+P)"
+        Me.ToolBarButton10.Visible = False
+        '
+        'PanelBody
+        '
+        Me.PanelBody.BackColor = System.Drawing.Color.White
+        Me.PanelBody.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
+        Me.PanelBody.Controls.Add(Me.GroupBoxCategory)
+        Me.PanelBody.Location = New System.Drawing.Point(0, 44)
+        Me.PanelBody.Name = "PanelBody"
+        Me.PanelBody.Size = New System.Drawing.Size(510, 87)
+        Me.PanelBody.TabIndex = 0
+        '
+        'GroupBoxCategory
+        '
+        Me.GroupBoxCategory.Controls.Add(Me.Label3)
+        Me.GroupBoxCategory.Controls.Add(Me.CheckBoxActive)
+        Me.GroupBoxCategory.Controls.Add(Me.LabelDescriptionError)
+        Me.GroupBoxCategory.Controls.Add(Me.TextBoxDriverCode)
+        Me.GroupBoxCategory.Controls.Add(Me.TextboxDriverName)
+        Me.GroupBoxCategory.Controls.Add(Me.Label2)
+        Me.GroupBoxCategory.Controls.Add(Me.TextBoxContactNumber)
+        Me.GroupBoxCategory.Controls.Add(Me.LabelCode)
+        Me.GroupBoxCategory.Location = New System.Drawing.Point(7, 4)
+        Me.GroupBoxCategory.Name = "GroupBoxCategory"
+        Me.GroupBoxCategory.Size = New System.Drawing.Size(498, 71)
+        Me.GroupBoxCategory.TabIndex = 0
+        Me.GroupBoxCategory.TabStop = False
+        '
+        'Label3
+        '
+        Me.Label3.BackColor = System.Drawing.Color.Transparent
+        Me.Label3.Font = New System.Drawing.Font("Verdana", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.Label3.ForeColor = System.Drawing.Color.Red
+        Me.Label3.Location = New System.Drawing.Point(98, 41)
+        Me.Label3.Name = "Label3"
+        Me.Label3.Size = New System.Drawing.Size(13, 9)
+        Me.Label3.TabIndex = 11
+        Me.Label3.Text = "*"
+        '
+        'CheckBoxActive
+        '
+        Me.CheckBoxActive.AutoSize = True
+        Me.CheckBoxActive.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.0!)
+        Me.CheckBoxActive.Location = New System.Drawing.Point(417, 42)
+        Me.CheckBoxActive.Name = "CheckBoxActive"
+        Me.CheckBoxActive.Size = New System.Drawing.Size(57, 19)
+        Me.CheckBoxActive.TabIndex = 10
+        Me.CheckBoxActive.Text = "Active"
+        Me.CheckBoxActive.UseVisualStyleBackColor = True
+        '
+        'LabelDescriptionError
+        '
+        Me.LabelDescriptionError.BackColor = System.Drawing.Color.Transparent
+        Me.LabelDescriptionError.Font = New System.Drawing.Font("Verdana", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.LabelDescriptionError.ForeColor = System.Drawing.Color.Red
+        Me.LabelDescriptionError.Location = New System.Drawing.Point(98, 14)
+        Me.LabelDescriptionError.Name = "LabelDescriptionError"
+        Me.LabelDescriptionError.Size = New System.Drawing.Size(13, 9)
+        Me.LabelDescriptionError.TabIndex = 9
+        Me.LabelDescriptionError.Text = "*"
+        '
+        'TextBoxDriverCode
+        '
+        Me.TextBoxDriverCode.BackColor = System.Drawing.SystemColors.Info
+        Me.TextBoxDriverCode.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
+        Me.TextBoxDriverCode.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.0!)
+        Me.TextBoxDriverCode.ForeColor = System.Drawing.SystemColors.WindowText
+        Me.TextBoxDriverCode.Location = New System.Drawing.Point(406, 13)
+        Me.TextBoxDriverCode.MaxLength = 10
+        Me.TextBoxDriverCode.Name = "TextBoxDriverCode"
+        Me.TextBoxDriverCode.ReadOnly = True
+        Me.TextBoxDriverCode.Size = New System.Drawing.Size(85, 21)
+        Me.TextBoxDriverCode.TabIndex = 8
+        Me.TextBoxDriverCode.TabStop = False
+        '
+        'TextboxDriverName
+        '
+        Me.TextboxDriverName.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
+        Me.TextboxDriverName.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.TextboxDriverName.Location = New System.Drawing.Point(117, 14)
+        Me.TextboxDriverName.MaxLength = 50
+        Me.TextboxDriverName.Name = "TextboxDriverName"
+        Me.TextboxDriverName.Size = New System.Drawing.Size(283, 21)
+        Me.TextboxDriverName.TabIndex = 1
+        '
+        'Label2
+        '
+        Me.Label2.AutoSize = True
+        Me.Label2.BackColor = System.Drawing.Color.Transparent
+        Me.Label2.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.Label2.ForeColor = System.Drawing.Color.FromArgb(CType(CType(0, Byte), Integer), CType(CType(0, Byte), Integer), CType(CType(64, Byte), Integer))
+        Me.Label2.Location = New System.Drawing.Point(2, 47)
+        Me.Label2.Name = "Label2"
+        Me.Label2.Size = New System.Drawing.Size(96, 15)
+        Me.Label2.TabIndex = 4
+        Me.Label2.Text = "Contact Number"
+        '
+        'TextBoxContactNumber
+        '
+        Me.TextBoxContactNumber.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
+        Me.TextBoxContactNumber.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.TextBoxContactNumber.Location = New System.Drawing.Point(117, 41)
+        Me.TextBoxContactNumber.MaxLength = 50
+        Me.TextBoxContactNumber.Name = "TextBoxContactNumber"
+        Me.TextBoxContactNumber.Size = New System.Drawing.Size(259, 21)
+        Me.TextBoxContactNumber.TabIndex = 2
+        '
+        'LabelCode
+        '
+        Me.LabelCode.AutoSize = True
+        Me.LabelCode.BackColor = System.Drawing.Color.Transparent
+        Me.LabelCode.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.0!, System.Drawing.FontStyle.Underline, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.LabelCode.ForeColor = System.Drawing.Color.FromArgb(CType(CType(0, Byte), Integer), CType(CType(0, Byte), Integer), CType(CType(64, Byte), Integer))
+        Me.LabelCode.Location = New System.Drawing.Point(3, 19)
+        Me.LabelCode.Name = "LabelCode"
+        Me.LabelCode.Size = New System.Drawing.Size(76, 15)
+        Me.LabelCode.TabIndex = 0
+        Me.LabelCode.Text = "Driver Name"
+        '
+        'TextBoxGstIN
+        '
+        Me.TextBoxGstIN.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
+        Me.TextBoxGstIN.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.TextBoxGstIN.Location = New System.Drawing.Point(315, 6)
+        Me.TextBoxGstIN.MaxLength = 20
+        Me.TextBoxGstIN.Name = "TextBoxGstIN"
+        Me.TextBoxGstIN.Size = New System.Drawing.Size(24, 21)
+        Me.TextBoxGstIN.TabIndex = 3
+        Me.TextBoxGstIN.Visible = False
+        '
+        'Label1
+        '
+        Me.Label1.AutoSize = True
+        Me.Label1.BackColor = System.Drawing.Color.Transparent
+        Me.Label1.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.Label1.ForeColor = System.Drawing.Color.FromArgb(CType(CType(0, Byte), Integer), CType(CType(0, Byte), Integer), CType(CType(64, Byte), Integer))
+        Me.Label1.Location = New System.Drawing.Point(263, 8)
+        Me.Label1.Name = "Label1"
+        Me.Label1.Size = New System.Drawing.Size(46, 15)
+        Me.Label1.TabIndex = 2
+        Me.Label1.Text = "GSTIN "
+        Me.Label1.Visible = False
+        '
+        'panelFooter
+        '
+        Me.panelFooter.BackColor = System.Drawing.Color.LightBlue
+        Me.panelFooter.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
+        Me.panelFooter.Controls.Add(Me.Label1)
+        Me.panelFooter.Controls.Add(Me.TextBoxGstIN)
+        Me.panelFooter.Location = New System.Drawing.Point(0, 137)
+        Me.panelFooter.Name = "panelFooter"
+        Me.panelFooter.Size = New System.Drawing.Size(510, 37)
+        Me.panelFooter.TabIndex = 0
+        '
+        'FormDriverMaster
+        '
+        Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
+        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
+        Me.BackColor = System.Drawing.Color.LightBlue
+        Me.ClientSize = New System.Drawing.Size(511, 170)
+        Me.Controls.Add(Me.panelFooter)
+        Me.Controls.Add(Me.PanelBody)
+        Me.Controls.Add(Me.PanelHeader)
+        Me.KeyPreview = True
+        Me.MaximumSize = New System.Drawing.Size(527, 208)
+        Me.Name = "FormDriverMaster"
+        Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterScreen
+        Me.Text = "FormDriverMaster"
+        Me.PanelHeader.ResumeLayout(False)
+        Me.PanelHeader.PerformLayout()
+        Me.PanelBody.ResumeLayout(False)
+        Me.GroupBoxCategory.ResumeLayout(False)
+        Me.GroupBoxCategory.PerformLayout()
+        Me.panelFooter.ResumeLayout(False)
+        Me.panelFooter.PerformLayout()
+        Me.ResumeLayout(False)
+
+    End Sub
+    Friend WithEvents PanelHeader As System.Windows.Forms.Panel
+    Private WithEvents LabelCaption As System.Windows.Forms.Label
+    Friend WithEvents tbrGeneral As System.Windows.Forms.ToolBar
+    Friend WithEvents ToolBarButton1 As System.Windows.Forms.ToolBarButton
+    Friend WithEvents ToolBarButton2 As System.Windows.Forms.ToolBarButton
+    Friend WithEvents ToolBarButton3 As System.Windows.Forms.ToolBarButton
+    Friend WithEvents ToolBarButton4 As System.Windows.Forms.ToolBarButton
+    Friend WithEvents ToolBarButton5 As System.Windows.Forms.ToolBarButton
+    Friend WithEvents ToolBarButton6 As System.Windows.Forms.ToolBarButton
+    Friend WithEvents ToolBarButton7 As System.Windows.Forms.ToolBarButton
+    Friend WithEvents ToolBarButton8 As System.Windows.Forms.ToolBarButton
+    Friend WithEvents ToolBarButton9 As System.Windows.Forms.ToolBarButton
+    Friend WithEvents PanelBody As System.Windows.Forms.Panel
+    Friend WithEvents GroupBoxCategory As System.Windows.Forms.GroupBox
+    Friend WithEvents LabelCode As System.Windows.Forms.Label
+    Private WithEvents panelFooter As System.Windows.Forms.Panel
+    Private WithEvents TextBoxContactNumber As System.Windows.Forms.TextBox
+    Friend WithEvents ToolBarButton10 As System.Windows.Forms.ToolBarButton
+    Friend WithEvents Button2 As System.Windows.Forms.Button
+    Friend WithEvents Button3 As System.Windows.Forms.Button
+    Private WithEvents TextBoxGstIN As System.Windows.Forms.TextBox
+    Friend WithEvents Label1 As System.Windows.Forms.Label
+    Friend WithEvents Label2 As System.Windows.Forms.Label
+    Private WithEvents TextboxDriverName As System.Windows.Forms.TextBox
+    Private WithEvents TextBoxDriverCode As System.Windows.Forms.TextBox
+    Friend WithEvents LabelDescriptionError As System.Windows.Forms.Label
+    Friend WithEvents CheckBoxActive As System.Windows.Forms.CheckBox
+    Friend WithEvents Label3 As System.Windows.Forms.Label
+End Class
+End Namespace

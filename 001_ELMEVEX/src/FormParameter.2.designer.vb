@@ -1,0 +1,72 @@
+Namespace ELMEVEX
+Partial Class FormParameter
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents PanelHeader As System.Windows.Forms.Panel
+    Private WithEvents LabelCaption As System.Windows.Forms.Label
+    Friend WithEvents tbrGeneral As System.Windows.Forms.ToolBar
+    Friend WithEvents ToolBarButton5 As System.Windows.Forms.ToolBarButton
+    Friend WithEvents ToolBarButton8 As System.Windows.Forms.ToolBarButton
+    Friend WithEvents ToolBarButton9 As System.Windows.Forms.ToolBarButton
+    Private WithEvents panelFooter As System.Windows.Forms.Panel
+    Friend WithEvents PanelBody As System.Windows.Forms.Panel
+    Friend WithEvents TextboxCompanyName As System.Windows.Forms.TextBox
+    Friend WithEvents LabelCompanyName As System.Windows.Forms.Label
+    Friend WithEvents CheckBoxDirectPrint As System.Windows.Forms.CheckBox
+    Friend WithEvents ChkDN_Rate As System.Windows.Forms.CheckBox
+    Friend WithEvents CheckBoxInventory As System.Windows.Forms.CheckBox
+    Friend WithEvents CheckBoxSignatureRequired As System.Windows.Forms.CheckBox
+    Friend WithEvents TextBoxinvoicecopies As System.Windows.Forms.TextBox
+    Friend WithEvents TextBoxheaderleft As System.Windows.Forms.TextBox
+    Friend WithEvents TextBoxothercopies As System.Windows.Forms.TextBox
+    Friend WithEvents TextBoxdccopies As System.Windows.Forms.TextBox
+    Friend WithEvents TextBoxheadercenter As System.Windows.Forms.TextBox
+    Friend WithEvents TextBoxexceedamount As System.Windows.Forms.TextBox
+    Friend WithEvents lblreportheadercenter As System.Windows.Forms.Label
+    Friend WithEvents lblinvoicenoofcopies As System.Windows.Forms.Label
+    Friend WithEvents lbldcnoofcopies As System.Windows.Forms.Label
+    Friend WithEvents lblreportheaderleft As System.Windows.Forms.Label
+    Friend WithEvents lblothercopies As System.Windows.Forms.Label
+    Friend WithEvents lblExceedAmount As System.Windows.Forms.Label
+    Friend WithEvents TextBoxheaderright As System.Windows.Forms.TextBox
+    Friend WithEvents lblreportheaderright As System.Windows.Forms.Label
+    Friend WithEvents GroupBox1 As System.Windows.Forms.GroupBox
+    Friend WithEvents GroupBox2 As System.Windows.Forms.GroupBox
+    Friend WithEvents GroupBox3 As System.Windows.Forms.GroupBox
+    Friend WithEvents Label4 As System.Windows.Forms.Label
+    Friend WithEvents CheckBoxSignatureRequired1 As System.Windows.Forms.CheckBox
+    Friend WithEvents ToolBarButton1 As System.Windows.Forms.ToolBarButton
+    Friend WithEvents GroupBox4 As System.Windows.Forms.GroupBox
+    Friend WithEvents RadioButtonformat1 As System.Windows.Forms.RadioButton
+    Friend WithEvents RadioButtonformat3 As System.Windows.Forms.RadioButton
+    Friend WithEvents RadioButtonformat2 As System.Windows.Forms.RadioButton
+    Friend WithEvents cboFinyear As System.Windows.Forms.ComboBox
+    Friend WithEvents LabelFinYear As System.Windows.Forms.Label
+    Friend WithEvents CheckBoxLatestSalesBillPriceDetails As System.Windows.Forms.CheckBox
+    Friend WithEvents CheckBoxBillDcPastDate As System.Windows.Forms.CheckBox
+    Friend WithEvents LabelWithOdc As System.Windows.Forms.Label
+    Friend WithEvents CheckBoxWithOdc As System.Windows.Forms.CheckBox
+    Friend WithEvents Chkbranchadd As System.Windows.Forms.CheckBox
+    Friend WithEvents ChkSalesReq As System.Windows.Forms.CheckBox
+    Friend WithEvents GroupBox5 As System.Windows.Forms.GroupBox
+    Friend WithEvents CheckBoxAllowSO As System.Windows.Forms.CheckBox
+    Friend WithEvents CheckBoxAllowDCOut As System.Windows.Forms.CheckBox
+    Friend WithEvents GroupBox6 As System.Windows.Forms.GroupBox
+    Friend WithEvents CheckBoxSoApr As System.Windows.Forms.CheckBox
+    Friend WithEvents CheckBoxQuoApr As System.Windows.Forms.CheckBox
+    Friend WithEvents CheckBoxDebitNote As System.Windows.Forms.CheckBox
+    Friend WithEvents CheckBoxCreditNote As System.Windows.Forms.CheckBox
+    Friend WithEvents CheckBoxPayReq As System.Windows.Forms.CheckBox
+    Friend WithEvents GroupBox7 As System.Windows.Forms.GroupBox
+    Friend WithEvents RadioButtonSRDc As System.Windows.Forms.RadioButton
+    Friend WithEvents RadioButtonSRQuo As System.Windows.Forms.RadioButton
+    Friend WithEvents LabelNameError As System.Windows.Forms.Label
+    Friend WithEvents CheckBoxSalesmanTrack As System.Windows.Forms.CheckBox
+    Friend WithEvents CheckBoxChangeSR As System.Windows.Forms.CheckBox
+    Friend WithEvents CheckBoxAllowSB As System.Windows.Forms.CheckBox
+    Friend WithEvents CheckAllowDisc As System.Windows.Forms.CheckBox
+    Friend WithEvents TextBoxbranch As System.Windows.Forms.TextBox
+    Friend WithEvents Label6 As System.Windows.Forms.Label
+    Friend WithEvents lblBranch As System.Windows.Forms.Label
+End Class
+End Namespace

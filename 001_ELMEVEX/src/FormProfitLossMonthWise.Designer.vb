@@ -1,0 +1,376 @@
+Namespace ELMEVEX
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
+Partial Class FormProfitLossMonthWise
+    Inherits System.Windows.Forms.Form
+
+    'Form overrides dispose to clean up the component list.
+    <System.Diagnostics.DebuggerNonUserCode()> _
+    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+        Try
+            If disposing AndAlso components IsNot Nothing Then
+                components.Dispose()
+            End If
+        Finally
+            MyBase.Dispose(disposing)
+        End Try
+    End Sub
+
+    'Required by the Windows Form Designer
+    Private components As System.ComponentModel.IContainer
+
+    'NOTE: The following procedure is required by the Windows Form Designer
+    'It can be modified using the Windows Form Designer.  
+    'Do not modify it using the code editor.
+    <System.Diagnostics.DebuggerStepThrough()> _
+    Private Sub InitializeComponent()
+        Me.panelFooter = New System.Windows.Forms.Panel()
+        Me.PanelHeader = New System.Windows.Forms.Panel()
+        Me.LabelCaption = New System.Windows.Forms.Label()
+        Me.PanelBody = New System.Windows.Forms.Panel()
+        Me.lblBranchName = New System.Windows.Forms.Label()
+        Me.txtBranchName = New System.Windows.Forms.TextBox()
+        Me.TextBoxCompany = New System.Windows.Forms.TextBox()
+        Me.ComboBoxYear = New System.Windows.Forms.ComboBox()
+        Me.Label1 = New System.Windows.Forms.Label()
+        Me.LabelNameError = New System.Windows.Forms.Label()
+        Me.ButtonCancel = New System.Windows.Forms.Button()
+        Me.BtnChart = New System.Windows.Forms.Button()
+        Me.GroupBoxDateSelection = New System.Windows.Forms.GroupBox()
+        Me.LabelPayMode = New System.Windows.Forms.Label()
+        Me.LabelDateType = New System.Windows.Forms.Label()
+        Me.ComboBoxDateType = New System.Windows.Forms.ComboBox()
+        Me.ComboBoxPayMode = New System.Windows.Forms.ComboBox()
+        Me.ComboBoxMonth = New System.Windows.Forms.ComboBox()
+        Me.LabelMonth = New System.Windows.Forms.Label()
+        Me.LabelYear = New System.Windows.Forms.Label()
+        Me.TextBoxCustomer = New System.Windows.Forms.TextBox()
+        Me.LabelCustomerName = New System.Windows.Forms.Label()
+        Me.ButtonShowReport = New System.Windows.Forms.Button()
+        Me.ButtonExit = New System.Windows.Forms.Button()
+        Me.PanelHeader.SuspendLayout()
+        Me.PanelBody.SuspendLayout()
+        Me.GroupBoxDateSelection.SuspendLayout()
+        Me.SuspendLayout()
+        '
+        'panelFooter
+        '
+        Me.panelFooter.BackColor = System.Drawing.Color.Transparent
+        Me.panelFooter.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
+        Me.panelFooter.Location = New System.Drawing.Point(0, 243)
+        Me.panelFooter.Name = "panelFooter"
+        Me.panelFooter.Size = New System.Drawing.Size(455, 37)
+        Me.panelFooter.TabIndex = 0
+        '
+        'PanelHeader
+        '
+        Me.PanelHeader.BackColor = System.Drawing.Color.Transparent
+        Me.PanelHeader.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
+        Me.PanelHeader.Controls.Add(Me.LabelCaption)
+        Me.PanelHeader.Location = New System.Drawing.Point(0, 1)
+        Me.PanelHeader.Name = "PanelHeader"
+        Me.PanelHeader.Size = New System.Drawing.Size(455, 35)
+        Me.PanelHeader.TabIndex = 0
+        '
+        'LabelCaption
+        '
+        Me.LabelCaption.Font = New System.Drawing.Font("Microsoft Sans Serif", 11.0!)
+        Me.LabelCaption.ForeColor = System.Drawing.Color.Black
+        Me.LabelCaption.Location = New System.Drawing.Point(1, 0)
+        Me.LabelCaption.Name = "LabelCaption"
+        Me.LabelCaption.Size = New System.Drawing.Size(453, 31)
+        Me.LabelCaption.TabIndex = 0
+        Me.LabelCaption.Text = "Month wise Pofit & Loss"
+        Me.LabelCaption.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
+        '
+        'PanelBody
+        '
+        Me.PanelBody.BackColor = System.Drawing.Color.White
+        Me.PanelBody.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
+        Me.PanelBody.Controls.Add(Me.lblBranchName)
+        Me.PanelBody.Controls.Add(Me.txtBranchName)
+        Me.PanelBody.Controls.Add(Me.TextBoxCompany)
+        Me.PanelBody.Controls.Add(Me.Label1)
+        Me.PanelBody.Controls.Add(Me.LabelNameError)
+        Me.PanelBody.Controls.Add(Me.ButtonCancel)
+        Me.PanelBody.Controls.Add(Me.BtnChart)
+        Me.PanelBody.Controls.Add(Me.GroupBoxDateSelection)
+        Me.PanelBody.Controls.Add(Me.TextBoxCustomer)
+        Me.PanelBody.Controls.Add(Me.LabelCustomerName)
+        Me.PanelBody.Controls.Add(Me.ButtonShowReport)
+        Me.PanelBody.Controls.Add(Me.ButtonExit)
+        Me.PanelBody.Location = New System.Drawing.Point(0, 35)
+        Me.PanelBody.Name = "PanelBody"
+        Me.PanelBody.Size = New System.Drawing.Size(455, 209)
+        Me.PanelBody.TabIndex = 2
+        '
+        'lblBranchName
+        '
+        Me.lblBranchName.AutoSize = True
+        Me.lblBranchName.Enabled = False
+        Me.lblBranchName.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.0!, System.Drawing.FontStyle.Underline, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.lblBranchName.Location = New System.Drawing.Point(5, 69)
+        Me.lblBranchName.Name = "lblBranchName"
+        Me.lblBranchName.Size = New System.Drawing.Size(46, 15)
+        Me.lblBranchName.TabIndex = 0
+        Me.lblBranchName.Text = "Branch"
+        '
+        'txtBranchName
+        '
+        Me.txtBranchName.BackColor = System.Drawing.SystemColors.Info
+        Me.txtBranchName.Enabled = False
+        Me.txtBranchName.Location = New System.Drawing.Point(75, 66)
+        Me.txtBranchName.Name = "txtBranchName"
+        Me.txtBranchName.Size = New System.Drawing.Size(369, 20)
+        Me.txtBranchName.TabIndex = 3
+        '
+        'TextBoxCompany
+        '
+        Me.TextBoxCompany.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.TextBoxCompany.Location = New System.Drawing.Point(75, 11)
+        Me.TextBoxCompany.Name = "TextBoxCompany"
+        Me.TextBoxCompany.Size = New System.Drawing.Size(369, 21)
+        Me.TextBoxCompany.TabIndex = 1
+        '
+        'ComboBoxYear
+        '
+        Me.ComboBoxYear.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
+        Me.ComboBoxYear.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.ComboBoxYear.FormattingEnabled = True
+        Me.ComboBoxYear.Items.AddRange(New Object() {"2011", "2012", "2013", "2014", "2015", "2016", "2017", "2018", "2019", "2020", "2021", "2022", "2023", "2024", "2025", "2026", "2027", "2028", "2029", "2030", "2031", "2032", "2033", "2034", "2035", "2036", "2037", "2038", "2039", "2040"})
+        Me.ComboBoxYear.Location = New System.Drawing.Point(197, 48)
+        Me.ComboBoxYear.Name = "ComboBoxYear"
+        Me.ComboBoxYear.Size = New System.Drawing.Size(71, 23)
+        Me.ComboBoxYear.TabIndex = 8
+        '
+        'Label1
+        '
+        Me.Label1.AutoSize = True
+        Me.Label1.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.0!, System.Drawing.FontStyle.Underline, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.Label1.Location = New System.Drawing.Point(4, 14)
+        Me.Label1.Name = "Label1"
+        Me.Label1.Size = New System.Drawing.Size(59, 15)
+        Me.Label1.TabIndex = 0
+        Me.Label1.Text = "Company"
+        '
+        'LabelNameError
+        '
+        Me.LabelNameError.AutoSize = True
+        Me.LabelNameError.BackColor = System.Drawing.Color.Transparent
+        Me.LabelNameError.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.LabelNameError.ForeColor = System.Drawing.Color.Red
+        Me.LabelNameError.Location = New System.Drawing.Point(63, 6)
+        Me.LabelNameError.Name = "LabelNameError"
+        Me.LabelNameError.Size = New System.Drawing.Size(12, 15)
+        Me.LabelNameError.TabIndex = 0
+        Me.LabelNameError.Text = "*"
+        '
+        'ButtonCancel
+        '
+        Me.ButtonCancel.BackColor = System.Drawing.SystemColors.ButtonFace
+        Me.ButtonCancel.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.ButtonCancel.Location = New System.Drawing.Point(236, 176)
+        Me.ButtonCancel.Name = "ButtonCancel"
+        Me.ButtonCancel.Size = New System.Drawing.Size(75, 28)
+        Me.ButtonCancel.TabIndex = 11
+        Me.ButtonCancel.Text = "Cancel"
+        Me.ButtonCancel.UseVisualStyleBackColor = False
+        '
+        'BtnChart
+        '
+        Me.BtnChart.BackColor = System.Drawing.SystemColors.ButtonFace
+        Me.BtnChart.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.BtnChart.Location = New System.Drawing.Point(76, 176)
+        Me.BtnChart.Name = "BtnChart"
+        Me.BtnChart.Size = New System.Drawing.Size(75, 28)
+        Me.BtnChart.TabIndex = 9
+        Me.BtnChart.Text = "Chart"
+        Me.BtnChart.UseVisualStyleBackColor = False
+        '
+        'GroupBoxDateSelection
+        '
+        Me.GroupBoxDateSelection.Controls.Add(Me.LabelPayMode)
+        Me.GroupBoxDateSelection.Controls.Add(Me.LabelDateType)
+        Me.GroupBoxDateSelection.Controls.Add(Me.ComboBoxDateType)
+        Me.GroupBoxDateSelection.Controls.Add(Me.ComboBoxYear)
+        Me.GroupBoxDateSelection.Controls.Add(Me.ComboBoxPayMode)
+        Me.GroupBoxDateSelection.Controls.Add(Me.ComboBoxMonth)
+        Me.GroupBoxDateSelection.Controls.Add(Me.LabelMonth)
+        Me.GroupBoxDateSelection.Controls.Add(Me.LabelYear)
+        Me.GroupBoxDateSelection.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.GroupBoxDateSelection.Location = New System.Drawing.Point(4, 91)
+        Me.GroupBoxDateSelection.Name = "GroupBoxDateSelection"
+        Me.GroupBoxDateSelection.Size = New System.Drawing.Size(439, 79)
+        Me.GroupBoxDateSelection.TabIndex = 4
+        Me.GroupBoxDateSelection.TabStop = False
+        Me.GroupBoxDateSelection.Text = "Date Selection"
+        '
+        'LabelPayMode
+        '
+        Me.LabelPayMode.AutoSize = True
+        Me.LabelPayMode.BackColor = System.Drawing.Color.Transparent
+        Me.LabelPayMode.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.LabelPayMode.ForeColor = System.Drawing.Color.FromArgb(CType(CType(0, Byte), Integer), CType(CType(0, Byte), Integer), CType(CType(64, Byte), Integer))
+        Me.LabelPayMode.Location = New System.Drawing.Point(302, 21)
+        Me.LabelPayMode.Name = "LabelPayMode"
+        Me.LabelPayMode.Size = New System.Drawing.Size(41, 15)
+        Me.LabelPayMode.TabIndex = 0
+        Me.LabelPayMode.Text = "Order "
+        Me.LabelPayMode.Visible = False
+        '
+        'LabelDateType
+        '
+        Me.LabelDateType.AutoSize = True
+        Me.LabelDateType.BackColor = System.Drawing.Color.Transparent
+        Me.LabelDateType.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.LabelDateType.ForeColor = System.Drawing.Color.FromArgb(CType(CType(0, Byte), Integer), CType(CType(0, Byte), Integer), CType(CType(64, Byte), Integer))
+        Me.LabelDateType.Location = New System.Drawing.Point(6, 21)
+        Me.LabelDateType.Name = "LabelDateType"
+        Me.LabelDateType.Size = New System.Drawing.Size(62, 15)
+        Me.LabelDateType.TabIndex = 0
+        Me.LabelDateType.Text = "Date Type"
+        '
+        'ComboBoxDateType
+        '
+        Me.ComboBoxDateType.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
+        Me.ComboBoxDateType.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.ComboBoxDateType.FormattingEnabled = True
+        Me.ComboBoxDateType.Items.AddRange(New Object() {"Between Month", "On Month"})
+        Me.ComboBoxDateType.Location = New System.Drawing.Point(69, 17)
+        Me.ComboBoxDateType.Name = "ComboBoxDateType"
+        Me.ComboBoxDateType.Size = New System.Drawing.Size(199, 23)
+        Me.ComboBoxDateType.TabIndex = 5
+        '
+        'ComboBoxPayMode
+        '
+        Me.ComboBoxPayMode.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.ComboBoxPayMode.FormattingEnabled = True
+        Me.ComboBoxPayMode.Items.AddRange(New Object() {"Order > 0", "Order <= 0"})
+        Me.ComboBoxPayMode.Location = New System.Drawing.Point(348, 17)
+        Me.ComboBoxPayMode.Name = "ComboBoxPayMode"
+        Me.ComboBoxPayMode.Size = New System.Drawing.Size(83, 23)
+        Me.ComboBoxPayMode.TabIndex = 6
+        '
+        'ComboBoxMonth
+        '
+        Me.ComboBoxMonth.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
+        Me.ComboBoxMonth.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.ComboBoxMonth.FormattingEnabled = True
+        Me.ComboBoxMonth.Items.AddRange(New Object() {"Select", "Jan", "Feb", "Mar", "Apr", "May", "Jun", "Jul", "Aug", "Sep", "Oct", "Nov", "Dec"})
+        Me.ComboBoxMonth.Location = New System.Drawing.Point(69, 48)
+        Me.ComboBoxMonth.Name = "ComboBoxMonth"
+        Me.ComboBoxMonth.Size = New System.Drawing.Size(77, 23)
+        Me.ComboBoxMonth.TabIndex = 7
+        '
+        'LabelMonth
+        '
+        Me.LabelMonth.AutoSize = True
+        Me.LabelMonth.BackColor = System.Drawing.Color.Transparent
+        Me.LabelMonth.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.LabelMonth.ForeColor = System.Drawing.Color.FromArgb(CType(CType(0, Byte), Integer), CType(CType(0, Byte), Integer), CType(CType(64, Byte), Integer))
+        Me.LabelMonth.Location = New System.Drawing.Point(7, 48)
+        Me.LabelMonth.Name = "LabelMonth"
+        Me.LabelMonth.Size = New System.Drawing.Size(42, 15)
+        Me.LabelMonth.TabIndex = 0
+        Me.LabelMonth.Text = "Month"
+        '
+        'LabelYear
+        '
+        Me.LabelYear.AutoSize = True
+        Me.LabelYear.BackColor = System.Drawing.Color.Transparent
+        Me.LabelYear.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.LabelYear.ForeColor = System.Drawing.Color.FromArgb(CType(CType(0, Byte), Integer), CType(CType(0, Byte), Integer), CType(CType(64, Byte), Integer))
+        Me.LabelYear.Location = New System.Drawing.Point(161, 51)
+        Me.LabelYear.Name = "LabelYear"
+        Me.LabelYear.Size = New System.Drawing.Size(32, 15)
+        Me.LabelYear.TabIndex = 0
+        Me.LabelYear.Text = "Year"
+        '
+        'TextBoxCustomer
+        '
+        Me.TextBoxCustomer.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.TextBoxCustomer.Location = New System.Drawing.Point(75, 38)
+        Me.TextBoxCustomer.Name = "TextBoxCustomer"
+        Me.TextBoxCustomer.Size = New System.Drawing.Size(369, 21)
+        Me.TextBoxCustomer.TabIndex = 2
+        '
+        'LabelCustomerName
+        '
+        Me.LabelCustomerName.AutoSize = True
+        Me.LabelCustomerName.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.0!, System.Drawing.FontStyle.Underline, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.LabelCustomerName.Location = New System.Drawing.Point(6, 40)
+        Me.LabelCustomerName.Name = "LabelCustomerName"
+        Me.LabelCustomerName.Size = New System.Drawing.Size(46, 15)
+        Me.LabelCustomerName.TabIndex = 0
+        Me.LabelCustomerName.Text = "Ledger"
+        '
+        'ButtonShowReport
+        '
+        Me.ButtonShowReport.BackColor = System.Drawing.SystemColors.ButtonFace
+        Me.ButtonShowReport.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.ButtonShowReport.Location = New System.Drawing.Point(157, 176)
+        Me.ButtonShowReport.Name = "ButtonShowReport"
+        Me.ButtonShowReport.Size = New System.Drawing.Size(75, 28)
+        Me.ButtonShowReport.TabIndex = 10
+        Me.ButtonShowReport.Text = "OK"
+        Me.ButtonShowReport.UseVisualStyleBackColor = False
+        '
+        'ButtonExit
+        '
+        Me.ButtonExit.BackColor = System.Drawing.SystemColors.ButtonFace
+        Me.ButtonExit.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.ButtonExit.Location = New System.Drawing.Point(316, 176)
+        Me.ButtonExit.Name = "ButtonExit"
+        Me.ButtonExit.Size = New System.Drawing.Size(75, 28)
+        Me.ButtonExit.TabIndex = 12
+        Me.ButtonExit.Text = "Exit"
+        Me.ButtonExit.UseVisualStyleBackColor = False
+        '
+        'FormProfitLossMonthWise
+        '
+        Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
+        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
+        Me.BackColor = System.Drawing.Color.LightBlue
+        Me.ClientSize = New System.Drawing.Size(455, 281)
+        Me.Controls.Add(Me.PanelBody)
+        Me.Controls.Add(Me.PanelHeader)
+        Me.Controls.Add(Me.panelFooter)
+        Me.KeyPreview = True
+        Me.MaximumSize = New System.Drawing.Size(471, 319)
+        Me.Name = "FormProfitLossMonthWise"
+        Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterScreen
+        Me.Text = "Month wise Pofit & Loss"
+        Me.PanelHeader.ResumeLayout(False)
+        Me.PanelBody.ResumeLayout(False)
+        Me.PanelBody.PerformLayout()
+        Me.GroupBoxDateSelection.ResumeLayout(False)
+        Me.GroupBoxDateSelection.PerformLayout()
+        Me.ResumeLayout(False)
+
+    End Sub
+    Private WithEvents panelFooter As System.Windows.Forms.Panel
+    Private WithEvents PanelHeader As System.Windows.Forms.Panel
+    Friend WithEvents LabelCaption As System.Windows.Forms.Label
+    Friend WithEvents PanelBody As System.Windows.Forms.Panel
+    Friend WithEvents ButtonExit As System.Windows.Forms.Button
+    Friend WithEvents ButtonShowReport As System.Windows.Forms.Button
+    Friend WithEvents TextBoxCustomer As System.Windows.Forms.TextBox
+    Friend WithEvents LabelCustomerName As System.Windows.Forms.Label
+    Friend WithEvents LabelMonth As System.Windows.Forms.Label
+    Friend WithEvents GroupBoxDateSelection As System.Windows.Forms.GroupBox
+    Friend WithEvents ComboBoxDateType As System.Windows.Forms.ComboBox
+    Friend WithEvents LabelYear As System.Windows.Forms.Label
+    Friend WithEvents LabelDateType As System.Windows.Forms.Label
+    Friend WithEvents ButtonCancel As System.Windows.Forms.Button
+    Friend WithEvents LabelNameError As System.Windows.Forms.Label
+    Friend WithEvents TextBoxCompany As System.Windows.Forms.TextBox
+    Friend WithEvents Label1 As System.Windows.Forms.Label
+    Friend WithEvents LabelPayMode As System.Windows.Forms.Label
+    Friend WithEvents ComboBoxPayMode As System.Windows.Forms.ComboBox
+    Friend WithEvents ComboBoxYear As System.Windows.Forms.ComboBox
+    Friend WithEvents ComboBoxMonth As System.Windows.Forms.ComboBox
+    Friend WithEvents BtnChart As System.Windows.Forms.Button
+    Friend WithEvents lblBranchName As System.Windows.Forms.Label
+    Friend WithEvents txtBranchName As System.Windows.Forms.TextBox
+
+End Class
+End Namespace

@@ -1,0 +1,69 @@
+Namespace ELMEVEX
+Partial Class FormSalesBill
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents ComboBoxInvoice As System.Windows.Forms.ComboBox
+    Friend WithEvents LabelFromInvoice As System.Windows.Forms.Label
+    Friend WithEvents TbShipping_Details As System.Windows.Forms.TabPage
+    Friend WithEvents Label23 As System.Windows.Forms.Label
+    Private WithEvents tbContainerNo As System.Windows.Forms.TextBox
+    Private WithEvents tbCountryOfOrigin As System.Windows.Forms.TextBox
+    Friend WithEvents Label26 As System.Windows.Forms.Label
+    Private WithEvents tbWeight As System.Windows.Forms.TextBox
+    Friend WithEvents Label25 As System.Windows.Forms.Label
+    Private WithEvents tbSealNo As System.Windows.Forms.TextBox
+    Friend WithEvents Label24 As System.Windows.Forms.Label
+    Friend WithEvents BtnForward As System.Windows.Forms.Button
+    Friend WithEvents BtnBackward As System.Windows.Forms.Button
+    Friend WithEvents BtnUpdate As System.Windows.Forms.Button
+    Friend WithEvents BtnRaiseDN As System.Windows.Forms.Button
+    Friend WithEvents Label27 As System.Windows.Forms.Label
+    Friend WithEvents CmbState As System.Windows.Forms.ComboBox
+    Private WithEvents txtRegType As System.Windows.Forms.TextBox
+    Private WithEvents txtStateCode As System.Windows.Forms.TextBox
+    Friend WithEvents Label31 As System.Windows.Forms.Label
+    Friend WithEvents Label29 As System.Windows.Forms.Label
+    Private WithEvents txtIGSTAmt As System.Windows.Forms.TextBox
+    Friend WithEvents Label30 As System.Windows.Forms.Label
+    Private WithEvents txtSGSTAmt As System.Windows.Forms.TextBox
+    Friend WithEvents Label28 As System.Windows.Forms.Label
+    Friend WithEvents cmbRoundOff As System.Windows.Forms.ComboBox
+    Private WithEvents txtRoundOff As System.Windows.Forms.TextBox
+    Friend WithEvents lblRoundOff As System.Windows.Forms.Label
+    Private WithEvents TxtPaymentDetails As System.Windows.Forms.TextBox
+    Friend WithEvents GroupApprved As System.Windows.Forms.GroupBox
+    Friend WithEvents ChckApproval As System.Windows.Forms.CheckBox
+    Friend WithEvents ApprovedDate As System.Windows.Forms.DateTimePicker
+    Friend WithEvents Label32 As System.Windows.Forms.Label
+    Friend WithEvents LabelApporvebyDate As System.Windows.Forms.Label
+    Private WithEvents txtApprovdUser As System.Windows.Forms.TextBox
+    Friend WithEvents LblPaydetails As System.Windows.Forms.Label
+    Private WithEvents txtContactNo As System.Windows.Forms.TextBox
+    Private WithEvents txtContactPerson As System.Windows.Forms.TextBox
+    Friend WithEvents Label33 As System.Windows.Forms.Label
+    Friend WithEvents Label34 As System.Windows.Forms.Label
+    Friend WithEvents txtDispatchedBy As System.Windows.Forms.TextBox
+    Friend WithEvents txtOrderedBy As System.Windows.Forms.TextBox
+    Friend WithEvents GroupBox1 As System.Windows.Forms.GroupBox
+    Friend WithEvents RBFormatTwo As System.Windows.Forms.RadioButton
+    Friend WithEvents RBFormatOne As System.Windows.Forms.RadioButton
+    Friend WithEvents GrpPrint As System.Windows.Forms.GroupBox
+    Friend WithEvents RbtWithoutDetail As System.Windows.Forms.RadioButton
+    Friend WithEvents RbtWithDetail As System.Windows.Forms.RadioButton
+    Friend WithEvents ComboBoxTaxType As System.Windows.Forms.ComboBox
+    Friend WithEvents CheckBoxSignRequired As System.Windows.Forms.CheckBox
+    Friend WithEvents Label35 As System.Windows.Forms.Label
+    Friend WithEvents Label19 As System.Windows.Forms.Label
+    Private WithEvents txtDup_Copies As System.Windows.Forms.TextBox
+    Friend WithEvents ChkDuplicate As System.Windows.Forms.CheckBox
+    Friend WithEvents tbTaxes As System.Windows.Forms.TabPage
+    Friend WithEvents grdTaxes As AxFPUSpreadADO.AxfpSpread
+    Friend WithEvents lblSalesLedger As Label
+    Private WithEvents txtSalesLedger As TextBox
+    Private WithEvents txtSalesLedgerPer As TextBox
+    Friend WithEvents Label36 As Label
+    Friend WithEvents ChckQRcode As CheckBox
+    Friend WithEvents ChckboxIgstapplicable As CheckBox
+    Friend WithEvents chkwithpartno As CheckBox
+End Class
+End Namespace

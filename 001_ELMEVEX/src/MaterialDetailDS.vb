@@ -1,0 +1,4 @@
+Namespace ELMEVEX
+Partial Class MaterialDetailDS
+End Class
+End Namespace

@@ -1,0 +1,74 @@
+Imports System.Xml
+Imports System.Data.SqlClient
+
+Namespace ELMEVEX
+Module ModMain
+    Public DS As DataSet
+    Public OSDateFormat As String = "dd/MM/yyyy"
+    Public SQLDateFormat As String = "MM/dd/yyyy"
+    Public ServObj As WovenServ.WovenService
+    Public RefQuery As String
+
+
+    Public Sub InitServerObj()
+        '8/08/2008
+        ServObj = New WovenServ.WovenService()
+    End Sub
+
+    Public Function ExecuteQuery(ByVal Query As String) As DataSet
+        'changed to Woven service...
+        Dim MyDoc As New XmlDocument
+
+        If ServObj Is Nothing Then ServObj = New WovenServ.WovenService()
+        Dim Str As String = ServObj.ExecuteQuery(Query).OuterXml
+        MyDoc.LoadXml(Str)
+        DS = cnvtToDs(MyDoc)
+        Return DS
+    End Function
+
+    Public Function ExecuteProcedure(ByVal ProcName As String, ByVal Param() As WovenServ.SqlParameter) As String
+        If ServObj Is Nothing Then ServObj = New WovenServ.WovenService()
+        Dim MyDoc As String = ServObj.ExecuteProcedure(ProcName, Param)
+        Return MyDoc
+    End Function
+
+    Public Function FillDatasetFromProcedure(ByVal ProcName As String, ByVal Param() As WovenServ.SqlParameter) As DataSet
+        Dim MyDoc As New XmlDocument
+        If ServObj Is Nothing Then ServObj = New WovenServ.WovenService()
+        Dim Str As String = ServObj.FillDatasetFromProcedure(ProcName, Param).OuterXml
+        MyDoc.LoadXml(Str)
+        DS = cnvtToDs(MyDoc)
+        Return DS
+    End Function
+
+
+    Public Function FillDatasetFromQuery(ByVal Query As String, ByVal Param() As WovenServ.SqlParameter) As DataSet
+        Dim MyDoc As New XmlDocument
+        If ServObj Is Nothing Then ServObj = New WovenServ.WovenService()
+        Dim Str As String = ServObj.FillDatasetFromQuery(Query, Param).OuterXml
+        MyDoc.LoadXml(Str)
+        DS = cnvtToDs(MyDoc)
+        Return DS
+    End Function
+    Public Function IsExists_Query(ByVal Query As String) As Boolean
+
+        Dim ReturnVal As String
+        Dim MyDoc As New XmlDocument
+        If ServObj Is Nothing Then ServObj = New WovenServ.WovenService()
+        ReturnVal = ServObj.ExecuteQuery(Query).OuterXml
+        MyDoc.LoadXml(ReturnVal)
+        DS = cnvtToDs(MyDoc)
+        If DS Is Nothing Then
+            Return False
+        Else
+            If DS.Tables.Count = 0 Then
+                Return False
+            Else
+                Return True
+            End If
+        End If
+
+    End Function
+
+End Module
+End Namespace

@@ -1,0 +1,4 @@
+Namespace ELMEVEX
+Partial Class PurchaseOrder_Print
+End Class
+End Namespace

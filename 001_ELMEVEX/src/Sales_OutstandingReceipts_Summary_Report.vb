@@ -1,0 +1,4 @@
+Namespace ELMEVEX
+Partial Public Class Sales_OutstandingReceipts_Summary_Report
+End Class
+End Namespace

@@ -1,0 +1,4 @@
+Namespace ELMEVEX
+Partial Class Sales_Register_Report
+End Class
+End Namespace

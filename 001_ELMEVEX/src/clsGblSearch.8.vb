@@ -1,0 +1,439 @@
+Option Strict Off
+Option Explicit On
+Imports VB = Microsoft.VisualBasic
+
+Namespace ELMEVEX
+Partial Public Class clsGblSearch
+
+    Function ELMEVEX_ConsigneeHelp(Optional ByVal StrDefText As String = "", Optional ByVal StrCond As String = "") As ELMEVEX_ConsigneeType
+        StrColName = New Object(20) {}
+        StrColCap = New Object(20) {}
+        StrColWidth = New Object(20) {}
+        StrColName(0) = "Consignee_Id"
+        StrColName(1) = "Consignee_Name"
+        StrColName(2) = "Consignee_Code"
+        StrColName(3) = "Customer_Id"
+        StrColName(4) = "Contact_Person"
+        StrColName(5) = "Address1"
+        StrColName(6) = "Address2"
+        StrColName(7) = "Area_Code"
+        StrColName(8) = "City"
+        StrColName(9) = "Zip_Code"
+        StrColName(10) = "State"
+        StrColName(11) = "Country"
+        StrColName(12) = "Phone"
+        StrColName(13) = "Fax"
+        StrColName(14) = "EmailId"
+        StrColName(15) = "TIN_No"
+        StrColName(16) = "Company_Id"
+        StrColName(17) = "Active"
+        StrColName(18) = "Customer_Name"
+        StrColName(19) = "Customer_Code"
+
+        StrColCap(0) = "Consignee_Id"
+        StrColCap(1) = "Consignee Name"
+        StrColCap(2) = "Consignee Code"
+        StrColCap(3) = "Customer_Id"
+        StrColCap(4) = "Contact Person"
+        StrColCap(5) = "Address1"
+        StrColCap(6) = "Address2"
+        StrColCap(7) = "Area_Code"
+        StrColCap(8) = "City"
+        StrColCap(9) = "Zip_Code"
+        StrColCap(10) = "State"
+        StrColCap(11) = "Country"
+        StrColCap(12) = "Phone"
+        StrColCap(13) = "Fax"
+        StrColCap(14) = "EmailId"
+        StrColCap(15) = "TIN_No"
+        StrColCap(16) = "Company_Id"
+        StrColCap(17) = "Active"
+        StrColCap(18) = "Customer Name"
+        StrColCap(19) = "Customer Code"
+
+        StrColWidth(0) = 0
+        StrColWidth(1) = 250
+        StrColWidth(2) = 100
+        StrColWidth(3) = 0
+        StrColWidth(4) = 170
+        StrColWidth(5) = 0
+        StrColWidth(6) = 0
+        StrColWidth(7) = 0
+        StrColWidth(8) = 0
+        StrColWidth(9) = 0
+        StrColWidth(10) = 0
+        StrColWidth(11) = 0
+        StrColWidth(12) = 0
+        StrColWidth(13) = 0
+        StrColWidth(14) = 0
+        StrColWidth(15) = 0
+        StrColWidth(16) = 0
+        StrColWidth(17) = 0
+        StrColWidth(18) = 0
+        StrColWidth(19) = 0
+
+        HelpQry = " select CO.Consignee_Id,CO.Consignee_Name,CO.Consignee_Code,CO.Customer_Id,CO.Contact_Person,CO.Address1,CO.Address2,CO.Area_Code,CO.City, " & _
+                  " CO.Zip_Code,CO.State, " & _
+                  " CO.Country,CO.Phone,CO.Fax,CO.EmailId,CO.TIN_No,CO.Company_Id,CO.Active,CU.Customer_Name,CU.Customer_Code from TblConsigneeMaster as CO,ELMEVEX_CUSTOMER_MST as CU where 1=1 and CO.Customer_Id=CU.Customer_Id"
+
+        HelpQry = HelpQry & StrCond
+        HelpQry = HelpQry & " Order by CO.Consignee_Name asc"
+        Dim type As ELMEVEX_ConsigneeType
+        Dim FRMHLP As New frmHelp
+        If FRMHLP.PopulateControls(1, "Consignee Help", 1, Trim(StrDefText), True) = True Then
+            FRMHLP.ShowDialog()
+        End If
+        Try
+            If HelpDT.Rows.Count <> 0 Then
+                type.Ret = True
+                type.Consignee_Id = Val(HelpDT.Rows(0).Item("Consignee_Id"))
+                type.Consignee_Name = Trim(HelpDT.Rows(0).Item("Consignee_Name"))
+                type.Consignee_Code = Val(HelpDT.Rows(0).Item("Consignee_Code"))
+                type.Customer_Id = Val(HelpDT.Rows(0).Item("Customer_Id"))
+                type.Contact_Person = Trim(HelpDT.Rows(0).Item("Contact_Person"))
+                type.Address1 = Trim(HelpDT.Rows(0).Item("Address1"))
+                type.Address2 = Trim(HelpDT.Rows(0).Item("Address2"))
+                type.Area_Code = Trim(HelpDT.Rows(0).Item("Area_Code"))
+                type.City = Trim(HelpDT.Rows(0).Item("City"))
+                type.Zip_Code = Trim(HelpDT.Rows(0).Item("Zip_Code"))
+                type.State = Trim(HelpDT.Rows(0).Item("State"))
+                type.Country = Trim(HelpDT.Rows(0).Item("Country"))
+                type.Phone = Trim(HelpDT.Rows(0).Item("Phone"))
+                type.Fax = Trim(HelpDT.Rows(0).Item("Fax"))
+                type.EmailId = Trim(HelpDT.Rows(0).Item("EmailId"))
+                type.TIN_No = Trim(HelpDT.Rows(0).Item("TIN_No"))
+                type.Company_Id = Trim(HelpDT.Rows(0).Item("Company_Id"))
+                type.Active = Trim(HelpDT.Rows(0).Item("Active"))
+                type.Customer_Code = Val(HelpDT.Rows(0).Item("Customer_Code"))
+                type.Customer_Name = Trim(HelpDT.Rows(0).Item("Customer_Name"))
+            End If
+        Catch ex As System.Exception
+            MsgBox(ex.ToString)
+        End Try
+        Return type
+    End Function
+
+    Function ELMEVEX_ParameterHelp(Optional ByVal StrDefText As String = "", Optional ByVal StrCond As String = "") As ELMEVEX_ParameterType
+        StrColName = New Object(6) {}
+        StrColCap = New Object(6) {}
+        StrColWidth = New Object(6) {}
+
+        StrColName(0) = "Company_Id"
+        StrColName(1) = "Company_Name"
+        StrColName(2) = "With_DCRate"
+        StrColName(3) = "Direct_Print"
+        StrColName(4) = "With_Inventory"
+        StrColName(5) = "Signature_Required"
+
+        StrColCap(0) = "Company_Id"
+        StrColCap(1) = "Company_Name"
+        StrColCap(2) = "With_DCRate"
+        StrColCap(3) = "Direct_Print"
+        StrColCap(4) = "With_Inventory"
+        StrColCap(5) = "Signature_Required"
+
+        StrColWidth(0) = 0
+        StrColWidth(1) = 300
+        StrColWidth(2) = 50
+        StrColWidth(3) = 50
+        StrColWidth(4) = 50
+        StrColWidth(5) = 50
+
+        HelpQry = "SELECT P.COMPANY_ID,C.COMPANY_NAME, P.WITH_DCRATE,P.DIRECT_PRINT,P.WITH_INVENTORY ,P.SIGNATURE_REQUIRED" & _
+                  " FROM ELMEVEX_PARAMETERS_MST AS P,ELMEVEX_COMPANY_MST AS C WHERE(P.COMPANY_ID = C.COMPANY_ID)"
+
+        HelpQry = HelpQry & StrCond
+        HelpQry = HelpQry & " ORDER BY P.COMPANY_ID DESC"
+        Dim typ As ELMEVEX_ParameterType
+        Dim FRMHLP As New frmHelp
+        If FRMHLP.PopulateControls(1, "Parameter Help", 1, Trim(StrDefText), True) = True Then
+            FRMHLP.ShowDialog()
+        End If
+        Try
+            If HelpDT.Rows.Count <> 0 Then
+                typ.Ret = True
+                typ.Company_Id = Val(HelpDT.Rows(0).Item("Company_Id"))
+                typ.Company_Name = Trim(HelpDT.Rows(0).Item("Company_Name"))
+                typ.With_DCRate = Trim(HelpDT.Rows(0).Item("With_DCRate"))
+                typ.Direct_Print = Trim(HelpDT.Rows(0).Item("Direct_Print"))
+                typ.With_Inventory = Trim(HelpDT.Rows(0).Item("With_Inventory"))
+                typ.Signature_Required = Trim(HelpDT.Rows(0).Item("Signature_Required"))
+            End If
+        Catch ex As System.Exception
+            MsgBox(ex.ToString)
+        End Try
+        Return typ
+    End Function
+
+    Function ELMEVEX_TaxHelp(Optional ByVal StrDefText As String = "", Optional ByVal StrCond As String = "") As ELMEVEX_TaxType
+
+        StrColName = New Object(6) {}
+        StrColCap = New Object(6) {}
+        StrColWidth = New Object(6) {}
+
+        StrColName(0) = "Tax_Id"
+        StrColName(1) = "Tax_Description"
+        StrColName(2) = "Tax_Code"
+        StrColName(3) = "Tax_Percentage"
+        StrColName(4) = "Active"
+        StrColName(5) = "Tax_Type"
+        StrColName(6) = "Comp_Id"
+
+        StrColCap(0) = "Tax_Id"
+        StrColCap(1) = "Tax_Description"
+        StrColCap(2) = "Tax_Code"
+        StrColCap(3) = "Tax_Percentage"
+        StrColCap(4) = "Active"
+        StrColCap(5) = "Tax_Type"
+        StrColCap(6) = "Comp_Id"
+
+        StrColWidth(0) = 0
+        StrColWidth(1) = 300
+        StrColWidth(2) = 150
+        StrColWidth(3) = 150
+        StrColWidth(4) = 0
+        StrColWidth(5) = 100
+        StrColWidth(6) = 0
+
+        HelpQry = "select Tax_Id,Tax_Description,Tax_Code,Tax_Percentage,T.Active,Tax_Type,Comp_Id from ELMEVEX_TAX_MST T where 1=1  "
+
+        HelpQry = HelpQry & StrCond
+        HelpQry = HelpQry & " Order by Tax_Description Desc"
+        Dim type As ELMEVEX_TaxType
+        Dim FRMHLP As New frmHelp
+        If FRMHLP.PopulateControls(1, "Tax Help", 1, Trim(StrDefText), True) = True Then
+            FRMHLP.ShowDialog()
+        End If
+        Try
+            If HelpDT.Rows.Count <> 0 Then
+                type.Ret = True
+                type.Tax_Id = Val(HelpDT.Rows(0).Item(0))
+                type.Tax_Description = Trim(HelpDT.Rows(0).Item(1))
+                type.Tax_Code = Trim(HelpDT.Rows(0).Item(2))
+                type.Tax_Percentage = Format(Val(HelpDT.Rows(0).Item(3)), "#0.00")
+                type.Tax_Active = Trim(HelpDT.Rows(0).Item(4))
+                type.Tax_Type = Trim(HelpDT.Rows(0).Item(5))
+                type.Company_Id = Val(HelpDT.Rows(0).Item(6))
+
+            End If
+        Catch ex As System.Exception
+            MsgBox(ex.ToString)
+        End Try
+        Return type
+    End Function
+
+    Function ELMEVEX_UOMHelp(Optional ByVal StrDefText As String = "", Optional ByVal StrCond As String = "") As ELMEVEX_UOMType
+
+        StrColName = New Object(6) {}
+        StrColCap = New Object(6) {}
+        StrColWidth = New Object(6) {}
+
+        StrColName(0) = "UOM_Id"
+        StrColName(1) = "UOM_Code"
+        StrColName(2) = "UOM_Description"
+        StrColName(3) = "formalName"
+        StrColName(4) = "UQC"
+        StrColName(5) = "Active"
+
+        StrColCap(0) = "UOM_Id"
+        StrColCap(1) = "UOM_Code"
+        StrColCap(2) = "UOM_Description"
+        StrColCap(3) = "formalName"
+        StrColCap(4) = "UQC"
+        StrColCap(5) = "Active"
+
+        StrColWidth(0) = 0
+        StrColWidth(1) = 100
+        StrColWidth(2) = 150
+        StrColWidth(3) = 250
+        StrColWidth(4) = 250
+        StrColWidth(5) = 0
+
+        HelpQry = " select UOM_Id,UOM_Code,UOM_Description,formalName,UQC,Active  from ELMEVEX_UOM_MST where 1=1 "
+
+        HelpQry = HelpQry & StrCond
+        HelpQry = HelpQry & " Order by UOM_Description Desc"
+        Dim type As ELMEVEX_UOMType
+        Dim FRMHLP As New frmHelp
+        If FRMHLP.PopulateControls(2, "UOM Help", 1, Trim(StrDefText), True) = True Then
+            FRMHLP.ShowDialog()
+        End If
+        Try
+            If HelpDT.Rows.Count <> 0 Then
+                type.Ret = True
+                type.UOM_Id = Val(HelpDT.Rows(0).Item(0))
+                type.UOM_Code = Val(HelpDT.Rows(0).Item(1))
+                type.UOM_Description = Trim(HelpDT.Rows(0).Item(2))
+                type.formalName = Trim(HelpDT.Rows(0).Item(3))
+                type.UQC = Trim(HelpDT.Rows(0).Item(4))
+                type.Active = Trim(HelpDT.Rows(0).Item(5))
+            End If
+        Catch ex As System.Exception
+            MsgBox(ex.ToString)
+        End Try
+        Return type
+    End Function
+
+    Function ELMEVEX_ProductCategoryHelp(Optional ByVal StrDefText As String = "", Optional ByVal StrCond As String = "") As ELMEVEX_ProductCategoryType
+
+        StrColName = New Object(8) {}
+        StrColCap = New Object(8) {}
+        StrColWidth = New Object(8) {}
+
+        StrColName(0) = "Category_Id"
+        StrColName(1) = "Category_Code"
+        StrColName(2) = "Category_Description"
+        StrColName(3) = "CHSNCode"
+        StrColName(4) = "Active"
+        StrColName(5) = "Tax_Id"
+        StrColName(6) = "VAT_Percentage"
+        StrColName(7) = "ApplicableForAll"
+
+        StrColCap(0) = "Category Id"
+        StrColCap(1) = "Category Code"
+        StrColCap(2) = "Category Description"
+        StrColCap(3) = "HSNCode"
+        StrColCap(4) = "Active"
+        StrColCap(5) = "Tax_Id"
+        StrColCap(6) = "VAT_Percentage"
+        StrColCap(7) = "ApplicableForAll"
+
+        StrColWidth(0) = 0
+        StrColWidth(1) = 150
+        StrColWidth(2) = 300
+        StrColWidth(3) = 100
+        StrColWidth(4) = 0
+        StrColWidth(5) = 0
+        StrColWidth(6) = 0
+        StrColWidth(7) = 0
+
+        HelpQry = " select Category_Id,Category_Code,Category_Description,CHSNCode,Active,Tax_Id,VAT_Percentage,ApplicableForAll " & _
+        " from ELMEVEX_PRODUCT_CATEGORY_MST as pc where 1=1 "
+
+        HelpQry = HelpQry & StrCond
+        HelpQry = HelpQry & " Order by Category_Description asc"
+        Dim type As ELMEVEX_ProductCategoryType
+        Dim FRMHLP As New frmHelp
+        If FRMHLP.PopulateControls(2, "Product Category Help", 1, Trim(StrDefText), True) = True Then
+            FRMHLP.ShowDialog()
+        End If
+        Try
+            If HelpDT.Rows.Count <> 0 Then
+                type.Ret = True
+                type.Category_Id = Val(HelpDT.Rows(0).Item(0))
+                type.Category_Code = Val(HelpDT.Rows(0).Item(1))
+                type.Category_Description = Trim(HelpDT.Rows(0).Item(2))
+                type.HsnCode = Trim(HelpDT.Rows(0).Item(3))
+                type.Active = Trim(HelpDT.Rows(0).Item("Active"))
+                type.Tax_Id = Val(HelpDT.Rows(0).Item(5))
+                type.VAT_Percentage = Val(HelpDT.Rows(0).Item(6))
+                type.ApplicableForAll = Trim(HelpDT.Rows(0).Item("ApplicableForAll"))
+            End If
+        Catch ex As System.Exception
+            MsgBox(ex.ToString)
+        End Try
+        Return type
+    End Function
+
+    Function ELMEVEX_BrandHelp(Optional ByVal StrDefText As String = "", Optional ByVal StrCond As String = "") As ELMEVEX_Brand
+
+        StrColName = New Object(2) {}
+        StrColCap = New Object(2) {}
+        StrColWidth = New Object(2) {}
+
+        StrColName(0) = "Brand_Id"
+        StrColName(1) = "Brand"
+        StrColName(2) = "Active"
+
+        StrColCap(0) = "Brand_Id"
+        StrColCap(1) = "Brand"
+        StrColCap(2) = "Active"
+
+        StrColWidth(0) = 0
+        StrColWidth(1) = 300
+        StrColWidth(2) = 0
+
+        HelpQry = " select Brand_Id,Brand,Active  from ELMEVEX_Brand_MST where 1=1 "
+
+        HelpQry = HelpQry & StrCond
+        HelpQry = HelpQry & " Order by Brand asc"
+        Dim type As ELMEVEX_Brand
+        Dim FRMHLP As New frmHelp
+        If FRMHLP.PopulateControls(1, "Brand Help", 1, Trim(StrDefText), True) = True Then
+            FRMHLP.ShowDialog()
+        End If
+        Try
+            If HelpDT.Rows.Count <> 0 Then
+                type.Ret = True
+                type.Brand_Id = Val(HelpDT.Rows(0).Item(0))
+                type.Brand = Trim(HelpDT.Rows(0).Item(1))
+                type.Active = Trim(HelpDT.Rows(0).Item("Active"))
+            End If
+        Catch ex As System.Exception
+            MsgBox(ex.ToString)
+        End Try
+        Return type
+    End Function
+    Function ELMEVEX_CurrencyHelp(Optional ByVal StrDefText As String = "", Optional ByVal StrCond As String = "") As ELMEVEX_CurrencyType
+
+        StrColName = New Object(8) {}
+        StrColCap = New Object(8) {}
+        StrColWidth = New Object(8) {}
+
+        StrColName(0) = "CurrencyId"
+        StrColName(1) = "CurrencyCode"
+        StrColName(2) = "Currency"
+        StrColName(3) = "Symbol"
+        StrColName(4) = "Active"
+        StrColName(5) = "BaseCurrency"
+        StrColName(6) = "CURRENCY_DECIMAL"
+        StrColName(7) = "EXCHANGE_RATE"
+
+        StrColCap(0) = "Currency Id"
+        StrColCap(1) = "Currency Code"
+        StrColCap(2) = "Currency"
+        StrColCap(3) = "Symbol"
+        StrColCap(4) = "Active"
+        StrColCap(5) = "BaseCurrency"
+        StrColCap(6) = "CURRENCY_DECIMAL"
+        StrColCap(7) = "EXCHANGE_RATE"
+
+        StrColWidth(0) = 0
+        StrColWidth(1) = 150
+        StrColWidth(2) = 300
+        StrColWidth(3) = 100
+        StrColWidth(4) = 0
+        StrColWidth(5) = 0
+        StrColWidth(6) = 0
+        StrColWidth(7) = 0
+
+        HelpQry = " Select CurrencyId,CurrencyCode,Currency,Symbol,Active,BaseCurrency,CURRENCY_DECIMAL,EXCHANGE_RATE " & _
+        " from CurrencyMaster where 1=1 "
+
+        HelpQry = HelpQry & StrCond
+        HelpQry = HelpQry & " Order by Currency asc"
+        Dim type As ELMEVEX_CurrencyType
+        Dim FRMHLP As New frmHelp
+        If FRMHLP.PopulateControls(2, "Currency Help", 1, Trim(StrDefText), True) = True Then
+            FRMHLP.ShowDialog()
+        End If
+        Try
+            If HelpDT.Rows.Count <> 0 Then
+                type.Ret = True
+                type.CurrencyId = Val(HelpDT.Rows(0).Item(0))
+                type.CurrencyCode = Trim(HelpDT.Rows(0).Item(1))
+                type.Currency = Trim(HelpDT.Rows(0).Item(2))
+                type.Symbol = Trim(HelpDT.Rows(0).Item(3))
+                type.Active = Trim(HelpDT.Rows(0).Item("Active"))
+                type.BaseCurrency = Trim(HelpDT.Rows(0).Item("BaseCurrency"))
+                type.CURRENCY_DECIMAL = Trim(HelpDT.Rows(0).Item("CURRENCY_DECIMAL"))
+                type.EXCHANGE_RATE = Val(HelpDT.Rows(0).Item("EXCHANGE_RATE"))
+            End If
+        Catch ex As System.Exception
+            MsgBox(ex.ToString)
+        End Try
+        Return type
+    End Function
+
+End Class
+End Namespace

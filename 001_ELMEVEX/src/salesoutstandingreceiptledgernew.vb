@@ -1,0 +1,4 @@
+Namespace ELMEVEX
+Partial Class salesoutstandingreceiptledgernew
+End Class
+End Namespace
