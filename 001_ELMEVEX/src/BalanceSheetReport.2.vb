@@ -126,10 +126,10 @@ Partial Public Class BalanceSheetReport
                                 ' drill-down before the grid is resized.
                                 GridLedgerStock.MaxRows = 0
                                 GridLedgerStock.MaxRows = rsBal.Tables(0).Rows.Count + Row
-                                GridLedgerStock.ColWidth(1) = 53
-                                GridLedgerStock.ColWidth(2) = 22
-                                GridLedgerStock.ColWidth(3) = 22
-                                GridLedgerStock.ColWidth(4) = 22
+                                GridLedgerStock.set_ColWidth(1, 53)
+                                GridLedgerStock.set_ColWidth(2, 22)
+                                GridLedgerStock.set_ColWidth(3, 22)
+                                GridLedgerStock.set_ColWidth(4, 22)
 
                                 GridLedgerStock.Row = 1
                                 GridLedgerStock.Col = 1

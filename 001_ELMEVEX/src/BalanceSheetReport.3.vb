@@ -344,9 +344,9 @@ Outcode2:
     ''' </summary>
     Private Sub BalanceSheetReport_SizeChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.SizeChanged
         If Me.WindowState = FormWindowState.Minimized Then
-            Me.FormBorderStyle = Windows.Forms.FormBorderStyle.SizableToolWindow
+            Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.SizableToolWindow
         ElseIf Me.WindowState = FormWindowState.Normal Then
-            Me.FormBorderStyle = Windows.Forms.FormBorderStyle.Sizable
+            Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.Sizable
         End If
     End Sub
 

@@ -9,7 +9,7 @@ Imports System.Text
 
 Imports System.Resources
 
-Imports Interop
+Imports Microsoft.Office.Interop
 Imports System.Data.SqlClient
 Imports System.Data.OleDb
 

@@ -1,7 +1,7 @@
 Imports System.Data.SqlClient
 Imports System.IO
 Imports System.Net
-Imports Excel
+Imports Microsoft.Office.Interop.Excel
 Imports System.Web.UI
 Imports System.Web.UI.WebControls
 Imports System.Web

@@ -1,10 +1,10 @@
 Imports Microsoft.Office.Interop
-Imports Microsoft.Office.Interop.Excel.XlBorderWeight
-Imports Microsoft.Office.Interop.Excel.XlColorIndex
+Imports XlBorderWeight = Microsoft.Office.Interop.Excel.XlBorderWeight
+Imports XlColorIndex = Microsoft.Office.Interop.Excel.XlColorIndex
 Imports Microsoft.Office.Interop.Excel.XlPivotFieldDataType
 Imports Microsoft.Office.Interop.Excel.XlConsolidationFunction
 Imports Microsoft.Office.Interop.Excel.XlPivotTableVersionList
-Imports Microsoft.Office.Interop.Excel.XlHAlign
+Imports XlHAlign = Microsoft.Office.Interop.Excel.XlHAlign
 Imports System.Data.SqlClient
 Imports ELMEVEX.WovenServ
 Namespace ELMEVEX
