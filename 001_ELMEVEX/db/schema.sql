@@ -1,0 +1,218 @@
+-- Tables of the start path (splash, login, main window, log-off), spelled as the client spells
+-- them; unquoted, so PostgreSQL folds them to lower case. Text is citext (compares like SQL
+-- Server's case-insensitive collation). Loaded on every setup.sh run: each statement is idempotent.
+create extension if not exists citext;
+
+-- Companies (LoginRet; company and branch helps).
+create table if not exists ELMEVEX_COMPANY_MST (
+    Company_Id bigint primary key,
+    Company_Code citext,
+    Company_Name citext,
+    Contact_Person citext,
+    Address1 citext,
+    Address2 citext,
+    City citext,
+    Zip_Code citext,
+    State citext,
+    StateCode citext,
+    Country citext,
+    EmailId citext,
+    SMTPServer citext,
+    SMTPPort integer,
+    SSLRequired citext,
+    TNGST citext,
+    Bank_Id bigint,
+    Banner citext,
+    Active citext,
+    Defult citext
+);
+
+-- Banks: LoginRet reads the name of the company's bank.
+create table if not exists ELMEVEX_BANK_MST (
+    Bank_Id bigint primary key,
+    Bank_Name citext
+);
+
+-- Company branches (LoginRet; clsGblSearch.ELMEVEX_CompanyBranchTypeHelp).
+create table if not exists ELMEVEX_COMPANY_BRANCH (
+    Branch_Id bigint primary key,
+    Branch_Name citext,
+    Head_Office citext,
+    Company_Id bigint,
+    Contact_Person citext,
+    Address1 citext,
+    Address2 citext,
+    Area_Code citext,
+    City citext,
+    Zip_Code citext,
+    State citext,
+    Country citext,
+    Phone citext,
+    Fax citext,
+    EmailId citext,
+    VAT_No citext,
+    Active citext,
+    banner citext,
+    website citext,
+    prefix citext,
+    remark citext,
+    mobileno citext,
+    rfax citext,
+    issuedate timestamp,
+    expirydate timestamp,
+    StateCode citext,
+    StateId bigint
+);
+
+-- Users (LoginRet, modCommon.RetUser, GetAdminUser, the user helps). Password holds the text
+-- encoded by userpasswlogin.SimpleEnryptandDecrypt.
+create table if not exists ELMEVEX_User_Mst (
+    User_Id bigint primary key,
+    User_Code citext,
+    User_Name citext,
+    Password citext,
+    Department citext,
+    Designation citext,
+    EmailId citext,
+    PhoneNo citext,
+    MobileNo citext,
+    User_Active citext,
+    Special_User citext,
+    SalesMan citext,
+    Customer_Log citext,
+    Branch_Log citext,
+    AdminUser citext,
+    Auth_User citext,
+    Trans_Alert_Reqd citext,
+    SalesInvAlert citext,
+    PaymentFollowUpAlert citext,
+    Credit_Access citext,
+    Credit_Password citext,
+    Created_By bigint,
+    Modify_By bigint
+);
+
+-- Log-off: Update tblUserMst Set Logged = 0 Where UserID = ...
+create table if not exists tblUserMst (
+    UserID bigint primary key,
+    UserCode citext,
+    UserName citext,
+    Dept citext,
+    Logged integer default 0
+);
+
+-- Login history (LoginHistory save; LogId is the id the host hands out).
+create table if not exists TblLoginOut (
+    LogId bigint primary key,
+    CompanyId bigint,
+    BranchId bigint,
+    UserId bigint,
+    LoginTime timestamp,
+    LogOutTime timestamp
+);
+
+-- Menu rights (sGetUserRights; column order is read by position). No key: the rights screen may
+-- send one menu name more than once.
+create table if not exists tblUserRights (
+    UserId bigint,
+    MenuName citext,
+    Enable citext,
+    Visible citext,
+    New citext,
+    Edit citext,
+    Del citext,
+    Search citext,
+    Cancel citext,
+    SlNo integer,
+    Print citext,
+    Save citext,
+    Product citext,
+    DisplayName citext,
+    ModifyId bigint
+);
+
+-- Shortcuts (sGetUserShortcuts, FrmDisplayShortcuts).
+create table if not exists tblUserShortcuts (
+    UserId bigint,
+    MenuName citext,
+    Enable citext,
+    Visible citext,
+    New citext,
+    Edit citext,
+    Del citext,
+    Search citext,
+    Cancel citext,
+    SlNo integer,
+    Print citext,
+    Save citext,
+    Product citext,
+    DisplayName citext,
+    Parent citext,
+    ModifyId bigint
+);
+
+-- Parameters per company and branch; Branch_ID 0 is the company row that gblParameterValue
+-- falls back to. FinYear is the first year of the fiscal year (2026 = 2026-2027).
+create table if not exists ELMEVEX_PARAMETERS_MST (
+    Company_Id bigint not null,
+    Branch_ID bigint not null,
+    FinYear integer,
+    helptype citext,
+    IncPDC citext,
+    With_Inventory citext,
+    ProductCodeRequired citext,
+    ChkOnlinePo citext,
+    CRMReqd citext,
+    BranchAddressRequiredforPrint citext,
+    ALERTCRM citext,
+    alertPDC citext,
+    WithODC citext,
+    ThreedigitsReqinSales citext,
+    SingleProductHlp citext,
+    Signature_Required citext,
+    SalesBillBasedStockUpdate citext,
+    Report_Right_Header citext,
+    Report_Left_Header citext,
+    Report_Center_Header citext,
+    PrintFormat citext,
+    Prefix citext,
+    PI_No_Required citext,
+    OtherDescRequiredForPrint citext,
+    NegativeDelaydaysreq citext,
+    IsStockApplicable citext,
+    Invoice_Signature_Required citext,
+    Invoice_No_Of_Copies integer,
+    InvoiceNewFormat_Required citext,
+    Exceed_Days integer,
+    Etype citext,
+    DirectPrintSales citext,
+    Dateandtimereq_Print citext,
+    DCPendingForPIRequired citext,
+    Contact_Not_Req_SI citext,
+    Chkimgseal citext,
+    ChkCompanylogo citext,
+    BannerImg citext,
+    BankQrReq citext,
+    AddressReq citext,
+    primary key (Company_Id, Branch_ID)
+);
+
+-- User parameters (modCommon.RetUserParameter reads them whole).
+create table if not exists ELMEVEX_USER_PARAMETERS_MST (
+    Company_Id bigint,
+    Branch_ID bigint,
+    User_Id bigint
+);
+
+-- Date of the last HSN import (MdiMain.GetHSNUpdatedDate).
+create table if not exists HSN_validate (
+    Id bigint primary key,
+    createdDate timestamp
+);
+
+-- Values answered by GET_DecimalParameters, one row per Str it is asked for: 'Decimal' = digits
+-- amounts are rounded to, 'Update' = 1 to save without asking (Update_Visible), else 0.
+create table if not exists ELMEVEX_DECIMAL_PARAMETERS (
+    Str citext primary key,
+    Value integer not null
+);
