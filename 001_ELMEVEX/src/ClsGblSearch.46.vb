@@ -4,52 +4,6 @@ Namespace ELMEVEX
 Partial Public Class clsGblSearch
 
     ''' <summary>
-    ''' Holds the receipt picked in the help dialog. Ret tells whether the other fields were filled;
-    ''' otherwise every field keeps its default (Ret False, numbers 0, strings Nothing).
-    ''' </summary>
-    Public Structure ELMEVEX_POReceiptType
-
-        Dim PO_Receipt_Id As Long
-        Dim PO_Receipt_No As Long
-        Dim PO_Receipt_Date As String
-        Dim DC_No As String
-        Dim DC_Date As String
-        Dim Branch_Id As Long
-        Dim Branch_Name As String
-        Dim LandingCost As Double
-        Dim Ret As Boolean
-        Dim Supplier_Id As Long
-        Dim Supplier_Code As Long
-        Dim Supplier_Name As String
-        Dim Remarks As String
-        Dim Total_Amount As Double
-        Dim Net_Amount As Double
-        Dim Update_Bill_Amount As Double
-        Dim Update_Debit_Note_Amount As Double
-
-        Dim PurBill_Raised As String
-        Dim Currency As String
-        Dim GRNType As String
-        Dim CURRENCY_ID As Long
-        Dim Total_Amount_AED As Double
-        Dim Discount_Amount_AED As Double
-        Dim VAT_Amount_AED As Double
-        Dim Net_Amount_AED As Double
-        Dim EXCHANGE_RATE As Double
-        Dim Wrehouse_Id As Long
-        Dim Warehouse_Name As String
-        Dim WarehouseID As Long
-        Dim WarehouseName As String
-        Dim POType As String
-        Dim ExciseAmt As String
-        Dim RoundAmt As Double
-        Dim Roundoff As String
-        Dim Registertype As String
-        Dim Roundoffstatus As String
-
-    End Structure
-
-    ''' <summary>
     ''' StrDefText is trimmed and passed to the dialog as its starting text. StrCond narrows the
     ''' list of receipts.
     ''' </summary>

@@ -56,6 +56,7 @@ Partial Class FormContra
     Friend WithEvents LabelDate As System.Windows.Forms.Label
     Friend WithEvents DateTimePickerDate As System.Windows.Forms.DateTimePicker
     Friend WithEvents LabelModeOfPayment As System.Windows.Forms.Label
+    Friend WithEvents GrdDtls As AxFPUSpreadADO.AxfpSpread
     Friend WithEvents TextBoxRemarks As System.Windows.Forms.TextBox
     Friend WithEvents LabelRemarks As System.Windows.Forms.Label
     Friend WithEvents panelFooter As System.Windows.Forms.Panel

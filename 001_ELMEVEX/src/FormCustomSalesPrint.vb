@@ -38,6 +38,10 @@ Partial Public Class FormCustomSalesPrint
     Friend WithEvents DateTimePickerToDate As System.Windows.Forms.DateTimePicker
     Friend WithEvents DateTimePickerFromDate As System.Windows.Forms.DateTimePicker
     Friend WithEvents LabelDate As System.Windows.Forms.Label
+    Friend WithEvents AxfpSpread5 As AxFPSpreadADO.AxfpSpread
+    Friend WithEvents AxfpSpread2 As AxFPSpreadADO.AxfpSpread
+    Friend WithEvents GridDetails As AxFPSpreadADO.AxfpSpread
+    Friend WithEvents AxfpSpread1 As AxFPSpreadADO.AxfpSpread
     Friend WithEvents Panel1 As System.Windows.Forms.Panel
     Friend WithEvents Panel2 As System.Windows.Forms.Panel
     Friend WithEvents ButtonEmail As System.Windows.Forms.Button
@@ -82,6 +86,7 @@ Partial Public Class FormCustomSalesPrint
     Friend WithEvents textBoxFrom As System.Windows.Forms.TextBox
     Friend WithEvents Label12 As System.Windows.Forms.Label
     Friend WithEvents lblFrom As System.Windows.Forms.Label
+    Friend WithEvents GrdDetails As AxFPSpreadADO.AxfpSpread
     Friend WithEvents Label13 As System.Windows.Forms.Label
     Friend WithEvents CmbPrintFormat As System.Windows.Forms.ComboBox
 

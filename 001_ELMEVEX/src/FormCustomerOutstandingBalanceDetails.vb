@@ -54,6 +54,7 @@ Partial Public Class FormCustomerOutstandingBalanceDetails
     Friend WithEvents Label4 As System.Windows.Forms.Label
     Friend WithEvents TextBoxBal As System.Windows.Forms.TextBox
     Friend WithEvents TextBoxPaidAmt As System.Windows.Forms.TextBox
+    Friend WithEvents GridDetails As AxFPSpreadADO.AxfpSpread
     Friend WithEvents TextBoxtotal As System.Windows.Forms.TextBox
     Friend WithEvents lblBranchName As System.Windows.Forms.Label
     Friend WithEvents txtBranchName As System.Windows.Forms.TextBox

@@ -59,6 +59,7 @@ Partial Public Class FormEInvoiceLogDetail
     Friend WithEvents chkboxbillwise As System.Windows.Forms.CheckBox
     Friend WithEvents Cmbpaymentmode As System.Windows.Forms.ComboBox
     Friend WithEvents Label11 As System.Windows.Forms.Label
+    Friend WithEvents GridDetails As AxFPSpreadADO.AxfpSpread
     Friend WithEvents LabelBillNo As System.Windows.Forms.Label
     Friend WithEvents ComboBox1 As System.Windows.Forms.ComboBox
     Friend WithEvents Label3 As System.Windows.Forms.Label

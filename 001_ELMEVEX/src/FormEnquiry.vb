@@ -87,6 +87,7 @@ Partial Public Class FormEnquiry
     Friend WithEvents Rbnew As RadioButton
     Friend WithEvents LbCutomerType As Label
     Friend WithEvents lblFileType As Label
+    Friend WithEvents griddetails As AxFPUSpreadADO.AxfpSpread
     Friend WithEvents btnDownload As Button
     Friend WithEvents btnUpload As Button
     Friend WithEvents cbFileType As ComboBox

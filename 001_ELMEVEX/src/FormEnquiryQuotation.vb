@@ -66,6 +66,7 @@ Partial Public Class FormEnquiryQuotation
     Friend WithEvents Label11 As System.Windows.Forms.Label
     Friend WithEvents TextTerms As System.Windows.Forms.TextBox
     Friend WithEvents Label10 As System.Windows.Forms.Label
+    Friend WithEvents griddetails As AxFPUSpreadADO.AxfpSpread
     Friend WithEvents TextNetAmt As System.Windows.Forms.TextBox
     Friend WithEvents Label16 As System.Windows.Forms.Label
     Friend WithEvents TextGSTAmt As System.Windows.Forms.TextBox

@@ -44,10 +44,12 @@ Partial Public Class FormItemWiselastsales
     Friend WithEvents txtsalesman As System.Windows.Forms.TextBox
     Friend WithEvents lblSalesMan As System.Windows.Forms.Label
     Friend WithEvents PnlSalesRegister As System.Windows.Forms.Panel
+    Friend WithEvents GridSalesRegister As AxFPUSpreadADO.AxfpSpread
     Friend WithEvents TabControl As System.Windows.Forms.TabControl
     Friend WithEvents TabSalesRegister As System.Windows.Forms.TabPage
     Friend WithEvents TabDN As System.Windows.Forms.TabPage
     Friend WithEvents PnlDeliveryNote As System.Windows.Forms.Panel
+    Friend WithEvents GridDN As AxFPSpreadADO.AxfpSpread
     Friend WithEvents TabStamtAccntCus As System.Windows.Forms.TabPage
     Friend WithEvents PnlCusSOA As System.Windows.Forms.Panel
     Friend WithEvents Label2 As System.Windows.Forms.Label
@@ -63,6 +65,7 @@ Partial Public Class FormItemWiselastsales
     Friend WithEvents txtTAmt As System.Windows.Forms.TextBox
     Friend WithEvents TabCusItemD As System.Windows.Forms.TabPage
     Friend WithEvents Panel1 As Panel
+    Friend WithEvents GridCusDtls As AxFPSpreadADO.AxfpSpread
     Friend WithEvents Label4 As Label
     Friend WithEvents txtCusTotal As TextBox
     Friend WithEvents lblBranchName As Label

@@ -68,6 +68,7 @@ Partial Public Class FormJournal
     Friend WithEvents GroupBoxAddDelete As System.Windows.Forms.GroupBox
     Friend WithEvents ButtonRowAdd As System.Windows.Forms.Button
     Friend WithEvents ButtonRowDelete As System.Windows.Forms.Button
+    Friend WithEvents GridDetails As AxFPUSpreadADO.AxfpSpread
     Friend WithEvents LabelMinus As System.Windows.Forms.Label
     Friend WithEvents LabelPlus As System.Windows.Forms.Label
     Friend WithEvents LabelEqual As System.Windows.Forms.Label

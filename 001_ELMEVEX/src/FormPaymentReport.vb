@@ -78,7 +78,9 @@ Partial Public Class FormPaymentReport
     Friend WithEvents LabelCB As System.Windows.Forms.Label
     Friend WithEvents TabControlReport As System.Windows.Forms.TabControl
     Friend WithEvents TabPagePayment As System.Windows.Forms.TabPage
+    Friend WithEvents GridDetails As AxFPSpreadADO.AxfpSpread
     Friend WithEvents TabPageReceipt As System.Windows.Forms.TabPage
+    Friend WithEvents GrdDtl As AxFPSpreadADO.AxfpSpread
     Friend WithEvents LabelChqueNo As System.Windows.Forms.Label
     Friend WithEvents tbChequeno As System.Windows.Forms.TextBox
     Friend WithEvents LabelCustError As System.Windows.Forms.Label

@@ -90,6 +90,7 @@ Partial Public Class FormPayment_Acc
     Friend WithEvents txtChequeBank As System.Windows.Forms.TextBox
     Friend WithEvents DTPChequeNo As System.Windows.Forms.DateTimePicker
     Friend WithEvents lblChequeNo As System.Windows.Forms.Label
+    Friend WithEvents GridDetails As AxFPUSpreadADO.AxfpSpread
     Friend WithEvents Button2 As System.Windows.Forms.Button
     Friend WithEvents Button3 As System.Windows.Forms.Button
     Friend WithEvents lblLedgerBal As System.Windows.Forms.Label

@@ -93,8 +93,11 @@ Partial Class FormPurchaseBill
     Friend WithEvents ChkGeneral As CheckBox
     Friend WithEvents TabGeneral As TabControl
     Friend WithEvents tbGenBill As TabPage
+    Friend WithEvents GrdGeneral As AxFPSpreadADO.AxfpSpread
     Friend WithEvents tbRegBill As TabPage
+    Friend WithEvents GridDetails As AxFPUSpreadADO.AxfpSpread
     Friend WithEvents tbOtherCharges As TabPage
+    Friend WithEvents GrdOtherCharges As AxFPSpreadADO.AxfpSpread
     Friend WithEvents TxtOtherCharge As TextBox
     Friend WithEvents LabelPayMode As Label
     Friend WithEvents ComboBoxPayMode As ComboBox

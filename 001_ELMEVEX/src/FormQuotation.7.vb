@@ -7,6 +7,8 @@ Partial Public Class FormQuotation
     Private WithEvents TextboxQuotationNo As System.Windows.Forms.TextBox
     Private WithEvents TextBoxCustomerCode As System.Windows.Forms.TextBox
     Friend WithEvents GridDetails As AxFPUSpreadADO.AxfpSpread
+    Friend WithEvents GrdPurDtls As AxFPSpreadADO.AxfpSpread
+    Friend WithEvents GridOtherCharges As AxFPSpreadADO.AxfpSpread
     Private WithEvents TextBoxCustomerName As System.Windows.Forms.TextBox
     Private WithEvents TextBoxSalesMan As System.Windows.Forms.TextBox
 

@@ -907,7 +907,7 @@ Public Class FrmDisplayShortcuts
                 FLedgerReport.Show()
 
             Case "MenuItemTrialBalanceReport"
-                Dim FTrialBalance As New TrialBalance
+                Dim FTrialBalance As New TrailBalanceOLd
                 FTrialBalance.Tag = "TrailBalance"
                 ReportType = "TrailBalance"
                 FTrialBalance.MdiParent = Me.MdiParent
@@ -1185,7 +1185,7 @@ Public Class FrmDisplayShortcuts
                 fCRMCalendarReminder.Show()
 
             Case "MenuItemScheduleReminder"
-                Dim FormCRMSchRemainder As New FormCRMSchRemainder
+                Dim FormCRMSchRemainder As New FormCRMReminderold
                 FormCRMSchRemainder.MdiParent = Me.MdiParent
                 FormCRMSchRemainder.Show()
 

@@ -9,7 +9,7 @@ Imports CrystalDecisions.CrystalReports.Engine
 Imports CrystalDecisions.Shared
 Imports Excel = Microsoft.Office.Interop.Excel
 Imports Microsoft.VisualBasic.ApplicationServices
-Imports Microsoft.VisualBasic.CallType
+Imports CallType = Microsoft.VisualBasic.CallType
 Imports Microsoft.VisualBasic.Compatibility
 Imports Microsoft.VisualBasic.Constants
 Imports Microsoft.VisualBasic.ControlChars

@@ -51,5 +51,17 @@ Partial Class FrmExcelExportGSTR1
     Friend WithEvents TabPage11 As System.Windows.Forms.TabPage
     Friend WithEvents GridExemp As AxFPUSpreadADO.AxfpSpread
     Friend WithEvents AxfpSpread4 As AxFPUSpreadADO.AxfpSpread
+    Friend WithEvents AxfpSpread5 As AxFPUSpreadADO.AxfpSpread
+    Friend WithEvents GridAxfpSpread4 As AxFPUSpreadADO.AxfpSpread
+    Friend WithEvents AxfpSpread6 As AxFPUSpreadADO.AxfpSpread
+    Friend WithEvents AxfpSpread7 As AxFPUSpreadADO.AxfpSpread
+    Friend WithEvents AxfpSpread8 As AxFPUSpreadADO.AxfpSpread
+    Friend WithEvents AxfpSpread9 As AxFPUSpreadADO.AxfpSpread
+    Friend WithEvents AxfpSpread10 As AxFPUSpreadADO.AxfpSpread
+    Friend WithEvents AxfpSpread11 As AxFPUSpreadADO.AxfpSpread
+    Friend WithEvents AxfpSpread12 As AxFPUSpreadADO.AxfpSpread
+    Friend WithEvents AxfpSpread13 As AxFPUSpreadADO.AxfpSpread
+    Friend WithEvents AxfpSpread14 As AxFPUSpreadADO.AxfpSpread
+    Friend WithEvents AxfpSpread15 As AxFPUSpreadADO.AxfpSpread
 End Class
 End Namespace

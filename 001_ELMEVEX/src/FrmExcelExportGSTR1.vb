@@ -8,7 +8,9 @@ Partial Public Class FrmExcelExportGSTR1
 
     Friend WithEvents ButtonGSTR1Show As System.Windows.Forms.Button
     Friend WithEvents TabPage12 As System.Windows.Forms.TabPage
+    Friend WithEvents GridInvDtl As AxFPUSpreadADO.AxfpSpread
     Friend WithEvents TabPage13 As System.Windows.Forms.TabPage
+    Friend WithEvents GridExmpInvDtl As AxFPUSpreadADO.AxfpSpread
     Friend WithEvents WovenService1 As ELMEVEX.WovenServ.WovenService
     Friend WithEvents TextBoxHSNCode As System.Windows.Forms.TextBox
     Friend WithEvents LabelHSNCode As System.Windows.Forms.Label

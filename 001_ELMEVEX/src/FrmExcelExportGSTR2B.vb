@@ -38,10 +38,30 @@ Partial Public Class FrmExcelExportGSTR2B
     Friend WithEvents Panel4 As System.Windows.Forms.Panel
     Friend WithEvents TabGSTR1 As System.Windows.Forms.TabControl
     Friend WithEvents TabPage1 As System.Windows.Forms.TabPage
+    Friend WithEvents GridVoucherCLFC As AxFPUSpreadADO.AxfpSpread
+    Friend WithEvents GridVoucherDTL As AxFPUSpreadADO.AxfpSpread
     Friend WithEvents TabPage2 As System.Windows.Forms.TabPage
+    Friend WithEvents GridB2BSEZ As AxFPUSpreadADO.AxfpSpread
     Friend WithEvents TabPage5 As System.Windows.Forms.TabPage
+    Friend WithEvents GridCdnr As AxFPUSpreadADO.AxfpSpread
     Friend WithEvents ButtonGSTR1Show As System.Windows.Forms.Button
     Friend WithEvents FileSelect As System.Windows.Forms.OpenFileDialog
+    Friend WithEvents AxfpSpread1 As AxFPUSpreadADO.AxfpSpread
+    Friend WithEvents AxfpSpread2 As AxFPUSpreadADO.AxfpSpread
+    Friend WithEvents AxfpSpread3 As AxFPUSpreadADO.AxfpSpread
+    Friend WithEvents AxfpSpread4 As AxFPUSpreadADO.AxfpSpread
+    Friend WithEvents AxfpSpread5 As AxFPUSpreadADO.AxfpSpread
+    Friend WithEvents GridAxfpSpread4 As AxFPUSpreadADO.AxfpSpread
+    Friend WithEvents AxfpSpread6 As AxFPUSpreadADO.AxfpSpread
+    Friend WithEvents AxfpSpread7 As AxFPUSpreadADO.AxfpSpread
+    Friend WithEvents AxfpSpread8 As AxFPUSpreadADO.AxfpSpread
+    Friend WithEvents AxfpSpread9 As AxFPUSpreadADO.AxfpSpread
+    Friend WithEvents AxfpSpread10 As AxFPUSpreadADO.AxfpSpread
+    Friend WithEvents AxfpSpread11 As AxFPUSpreadADO.AxfpSpread
+    Friend WithEvents AxfpSpread12 As AxFPUSpreadADO.AxfpSpread
+    Friend WithEvents AxfpSpread13 As AxFPUSpreadADO.AxfpSpread
+    Friend WithEvents AxfpSpread14 As AxFPUSpreadADO.AxfpSpread
+    Friend WithEvents AxfpSpread15 As AxFPUSpreadADO.AxfpSpread
     Friend WithEvents imgIcon As System.Windows.Forms.ImageList
     Friend WithEvents Panel1 As System.Windows.Forms.Panel
     Friend WithEvents Panel2 As System.Windows.Forms.Panel

@@ -264,7 +264,7 @@ Partial Public Class MdiMain
                 Dim CRMReq As String = UCase(gblParameterValue("ALERTCRM", gblCompDet.CompanyId, gblBranchDet.Branch_Id))
                 Dim alert1 As Boolean = False
                 If CRMReq = "Y" Then
-                    Dim objFormCRMSchRemainderRpt As New FormCRMSchRemainder
+                    Dim objFormCRMSchRemainderRpt As New FormCRMReminderold
                     objFormCRMSchRemainderRpt.Tag = "CRMSchRemainder"
                     objFormCRMSchRemainderRpt.Text = "CRMSchRemainder"
                     objFormCRMSchRemainderRpt.MdiParent = Me

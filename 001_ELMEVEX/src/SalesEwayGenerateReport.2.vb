@@ -10,6 +10,7 @@ Partial Public Class SalesEwayGenerateReport
     Inherits System.Windows.Forms.Form
 
     Friend WithEvents GridDetails As AxFPSpreadADO.AxfpSpread
+    Friend WithEvents AxfpSpread1 As AxFPSpreadADO.AxfpSpread
     Friend WithEvents AxfpSpread3 As AxFPSpreadADO.AxfpSpread
     Friend WithEvents AxfpSpread4 As AxFPSpreadADO.AxfpSpread
     Friend WithEvents AxfpSpread5 As AxFPSpreadADO.AxfpSpread

@@ -23,6 +23,7 @@ Partial Class SalesEwayGenerateReport
     Friend WithEvents LabelCaption As System.Windows.Forms.Label
     Friend WithEvents PanelBody As System.Windows.Forms.Panel
     Friend WithEvents ButtonShowReport As System.Windows.Forms.Button
+    Friend WithEvents AxfpSpread2 As AxFPSpreadADO.AxfpSpread
     Friend WithEvents TextBoxCustomerPORef As System.Windows.Forms.TextBox
     Friend WithEvents LabelCustomerName As System.Windows.Forms.Label
     Friend WithEvents ButtonCancel As System.Windows.Forms.Button

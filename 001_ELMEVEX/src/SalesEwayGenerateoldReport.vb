@@ -17,6 +17,9 @@ Partial Public Class SalesEwayGenerateoldReport
     Friend WithEvents LabelCaption As System.Windows.Forms.Label
     Friend WithEvents PanelBody As System.Windows.Forms.Panel
     Friend WithEvents ButtonShowReport As System.Windows.Forms.Button
+    Friend WithEvents AxfpSpread2 As AxFPSpreadADO.AxfpSpread
+    Friend WithEvents GridDetails As AxFPSpreadADO.AxfpSpread
+    Friend WithEvents AxfpSpread1 As AxFPSpreadADO.AxfpSpread
     Friend WithEvents TextBoxCustomerPORef As System.Windows.Forms.TextBox
     Friend WithEvents LabelCustomerName As System.Windows.Forms.Label
     Friend WithEvents ButtonCancel As System.Windows.Forms.Button
@@ -33,6 +36,7 @@ Partial Public Class SalesEwayGenerateoldReport
     Friend WithEvents BtnExportExcel As System.Windows.Forms.Button
     Friend WithEvents PnlItemDetail As System.Windows.Forms.Panel
     Friend WithEvents Button1 As System.Windows.Forms.Button
+    Friend WithEvents AxfpSpread3 As AxFPSpreadADO.AxfpSpread
     Friend WithEvents PictureBox1 As System.Windows.Forms.PictureBox
     Friend WithEvents Label2 As System.Windows.Forms.Label
     Friend WithEvents PanelInvoiceStatus As System.Windows.Forms.Panel
@@ -45,6 +49,7 @@ Partial Public Class SalesEwayGenerateoldReport
     Friend WithEvents CMBDCStatus As System.Windows.Forms.ComboBox
     Friend WithEvents Label6 As System.Windows.Forms.Label
     Friend WithEvents Label7 As System.Windows.Forms.Label
+    Friend WithEvents AxfpSpread5 As AxFPSpreadADO.AxfpSpread
     Friend WithEvents TxtDCCutPO As System.Windows.Forms.TextBox
     Friend WithEvents Label9 As System.Windows.Forms.Label
     Friend WithEvents Label8 As System.Windows.Forms.Label

@@ -116,7 +116,7 @@ Partial Public Class clsGblSearch
                 TemplateHelp.Ret = True
                 TemplateHelp.TemplateId = Val(HelpDT.Rows(0)("Terms_Template_Id"))
                 TemplateHelp.TemplateName = Trim(HelpDT.Rows(0)("Terms_TemplateName"))
-                TemplateHelp.ag = Trim(HelpDT.Rows(0)("TemplateType"))
+                TemplateHelp.TemplateType = Trim(HelpDT.Rows(0)("TemplateType"))
 
             End If
         Catch ex As Exception

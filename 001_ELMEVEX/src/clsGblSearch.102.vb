@@ -37,63 +37,6 @@ Partial Public Class clsGblSearch
 
 #Region "Structure Admin.DC_Products"
 
-    ''' <summary>
-    ''' Filled by ELMEVEX_CompanylogHelp. When no row is picked, Ret stays False and every field
-    ''' keeps its default, 0 or Nothing.
-    ''' </summary>
-    Public Structure ELMEVEX_CompanyType
-        Dim Ret As Boolean
-        Dim Company_Id As Long
-        Dim Company_Name As String
-        Dim Company_Code As Long
-        Dim Contact_Person As String
-        Dim Address1 As String
-        Dim Address2 As String
-        Dim Area_Code As String
-        Dim City As String
-        Dim Zip_Code As String
-        Dim State As String
-        Dim Country As String
-        Dim Phone As String
-        Dim Fax As String
-        Dim EmailId As String
-        Dim TNGST As String
-        Dim CST As String
-        Dim TIN_No As String
-        Dim WebSit As String
-        Dim Remarks As String
-        Dim Banner As String
-        Dim Active As String
-
-        Dim mailpassword As String
-        Dim SMTPServer As String
-        Dim SMTPPort As String
-        Dim SSLRequired As String
-        Dim CCRequired As String
-        Dim CCEmailId As String
-
-        Dim Bank As String
-        Dim IFSC As String
-        Dim AccNo As String
-        Dim IssueDate As String
-        Dim ExpiryDate As String
-        Dim Bank_ID As Long
-        Dim Bank_Name As String
-        Dim SwiftCode As String
-        Dim MICRCode As String
-
-        Dim StateCode As String
-        Dim StateId As Long
-        Dim Prefix As String
-        Dim DrugLicense As String
-        Dim PanNo As String
-
-        Dim E_invoice_username As String
-        Dim E_invoice_password As String
-
-        Dim UdhayamRegNo As String
-        Dim Suffix As String
-    End Structure
 #End Region
 
 

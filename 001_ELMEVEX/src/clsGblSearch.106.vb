@@ -7,30 +7,6 @@ Namespace ELMEVEX
 Partial Public Class clsGblSearch
 
     ''' <summary>
-    ''' Result of the order lookup. Ret is True only once a row has been read, and the date fields
-    ''' hold dd/mm/yyyy text.
-    ''' </summary>
-    Public Structure ELMEVEX_OrderType
-        Dim Ret As Boolean
-        Dim Order_Id As Int64
-        Dim Order_No As String
-        Dim Order_Date As String
-        Dim Customer_Id As Int64
-        Dim Customer_Name As String
-        Dim Customer_Code As String
-        Dim Remarks As String
-        Dim Total_Amount As Double
-        Dim Discount_Amount As Double
-        Dim VAT_Amount As Double
-        Dim CST_Amount As Double
-        Dim Net_Amount As Double
-        Dim Delivery_At As String
-        Dim Delivery_Date As String
-        Dim Cust_PO_Ref As String
-        Dim Cust_PO_Ref_dt As String
-    End Structure
-
-    ''' <summary>
     ''' Shows the order help dialog and returns the first row of HelpDT. StrDefText is trimmed and
     ''' passed as starting text, and StrCond extends the WHERE clause.
     ''' </summary>
@@ -155,15 +131,6 @@ Partial Public Class clsGblSearch
         End Try
     End Function
 
-    Public Structure ELMEVEX_TemplateType
-        Dim Ret As Boolean
-        Dim TemplateId As Int64
-        Dim CompanyId As Int64
-        Dim TemplateName As String
-        Dim Content As String
-        Dim ZeroSales As Boolean
-    End Structure
-
     ''' <summary>
     ''' Template lookup. Rows are sorted by TemplateName, descending.
     ''' </summary>
@@ -218,27 +185,6 @@ Partial Public Class clsGblSearch
             MsgBox(ex.ToString())
         End Try
     End Function
-
-    Public Structure ELMEVEX_SalesManComm
-        Dim Ret As Boolean
-        Dim Customer_Id As Int64
-        Dim Customer_Name As String
-        Dim Type As String
-
-        Dim COMMISSION_ID As Int64
-        Dim SALES_MAN_ID As Int64
-        Dim YEAR As String
-        Dim COMMISSION_BY As String
-        Dim COMMISSION_PERCENTAGE As Int64
-        Dim COMMISSION_AMOUNT As Int64
-        Dim QUARTERLY_TARGET_ONE As Int64
-        Dim QUARTERLY_TARGET_TWO As Int64
-        Dim QUARTERLY_TARGET_THREE As Int64
-        Dim QUARTERLY_TARGET_FOUR As Int64
-        Dim HALF_TARGET_ONE As Int64
-        Dim HALF_TARGET_TWO As Int64
-        Dim YEARLY_TARGET As Int64
-    End Structure
 
     ''' <summary>
     ''' Dealer commission lookup. The columns come from both the customer and the commission tables,

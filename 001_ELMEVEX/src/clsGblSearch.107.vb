@@ -5,66 +5,6 @@ Imports System.Data.SqlClient
 Namespace ELMEVEX
 Partial Public Class clsGblSearch
     #Region "Sales Man Commission Help"
-    Public Structure ELMEVEX_SalesManComm
-        Dim Ret As Boolean
-
-        Dim User_Id As Long
-
-        Dim User_Name As String
-
-        Dim COMMISSION_ID As Long
-
-        Dim SALES_MAN_ID As Long
-
-        Dim YEAR As String
-
-        Dim COMMISSION_BY As String
-
-        Dim COMMISSION_PERCENTAGE As Long
-
-        Dim COMMISSION_AMOUNT As Long
-
-        Dim MONTHLY_TARGET_JAN As Long
-
-        Dim MONTHLY_TARGET_FEB As Long
-
-        Dim MONTHLY_TARGET_MAR As Long
-
-        Dim MONTHLY_TARGET_APR As Long
-
-        Dim MONTHLY_TARGET_MAY As Long
-
-        Dim MONTHLY_TARGET_JUN As Long
-
-        Dim MONTHLY_TARGET_JUL As Long
-
-        Dim MONTHLY_TARGET_AUG As Long
-
-        Dim MONTHLY_TARGET_SEP As Long
-
-        Dim MONTHLY_TARGET_OCT As Long
-
-        Dim MONTHLY_TARGET_NOV As Long
-
-        Dim MONTHLY_TARGET_DEC As Long
-
-        Dim QUARTERLY_TARGET_ONE As Long
-
-        Dim QUARTERLY_TARGET_TWO As Long
-
-        Dim QUARTERLY_TARGET_THREE As Long
-
-        Dim QUARTERLY_TARGET_FOUR As Long
-
-        Dim HALF_TARGET_ONE As Long
-
-        Dim HALF_TARGET_TWO As Long
-
-        Dim YEARLY_TARGET As Long
-
-        Dim User_Code As String
-
-    End Structure
 
     Public Function ELMEVEX_SalesManCommHelp(Optional ByVal StrDefText As String = "", Optional ByVal StrCond As String = "") As ELMEVEX_SalesManComm
         Dim ELMEVEX As ELMEVEX_SalesManComm
@@ -209,13 +149,6 @@ Partial Public Class clsGblSearch
     End Function
     #End Region
     #Region "Category Help"
-    Public Structure ELMEVEX_CategoryHel
-        Dim Ret As Boolean
-
-        Dim Category_Id As Long
-        Dim Category_Description As String
-        Dim Active As String
-    End Structure
     Public Function ELMEVEX_CategoryHelHelp(Optional ByVal StrDefText As String = "", Optional ByVal StrCond As String = "") As ELMEVEX_CategoryHel
         Dim ELMEVEX As ELMEVEX_CategoryHel
 
@@ -260,18 +193,6 @@ Partial Public Class clsGblSearch
     #End Region
     #Region "Product Help"
 
-    Public Structure ELMEVEX_ProductHelMulti
-        Dim Ret As Boolean
-        Dim Product_Details_Id() As Long
-        Dim Product_Details_Description() As String
-        Dim Active() As String
-    End Structure
-    Public Structure ELMEVEX_ProductHel
-        Dim Ret As Boolean
-        Dim Product_Details_Id As Long
-        Dim Product_Details_Description As String
-        Dim Active As String
-    End Structure
     Public Function ELMEVEX_ProductHelHelpMulti(Optional ByVal StrDefText As String = "", Optional ByVal StrCond As String = "") As ELMEVEX_ProductHelMulti
         Dim ELMEVEX As ELMEVEX_ProductHelMulti
         StrColName = New Object(3) {}
@@ -358,12 +279,6 @@ Partial Public Class clsGblSearch
     #End Region
     #Region "Vat Help"
 
-    Public Structure VatType
-        Dim Ret As Boolean
-        Dim Tax_Id As Long
-        Dim Tax_Percentage As String
-    End Structure
-
     Public Function VatTypeHelp(Optional ByVal StrDefText As String = "", Optional ByVal StrCond As String = "") As VatType
 
         Dim State As VatType
@@ -402,12 +317,6 @@ Partial Public Class clsGblSearch
 
     #Region "Gst Help"
 
-    Public Structure GstType
-        Dim Ret As Boolean
-        Dim Tax_Id As Long
-        Dim Tax_Percentage As String
-    End Structure
-
     Public Function GstTypeHelp(Optional ByVal StrDefText As String = "", Optional ByVal StrCond As String = "") As GstType
 
         Dim State As GstType
@@ -444,17 +353,6 @@ Partial Public Class clsGblSearch
 
     #End Region
     #Region "serial_multi Help"
-
-    Public Structure ELMEVEX_serial_multitype
-        Dim Ret As Boolean
-        Dim SerialId() As Long
-        Dim ProductId() As Long
-        Dim SerialNo() As String
-        Dim BranchId() As Long
-        Dim [Type]() As String
-        Dim SlDate() As String
-        Dim ExpDate() As String
-    End Structure
 
     Public Function ELMEVEX_serial_multi(Optional ByVal StrDefText As String = "", Optional ByVal StrCond As String = "") As ELMEVEX_serial_multitype
         Dim ELMEVEX As ELMEVEX_serial_multitype

@@ -166,13 +166,6 @@ Partial Public Class clsGblSearch
         Dim Ret As String
     End Structure
 
-    Public Structure ColorCode
-        Dim Ret As Boolean
-        Dim ColorId As Integer
-        Dim aj As String
-        Dim ColorDesc As String
-    End Structure
-
     Public Structure ColorType
         Dim ColorCode As String
         Dim ColorId As Integer

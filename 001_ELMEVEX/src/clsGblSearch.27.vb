@@ -4,54 +4,6 @@ Partial Public Class clsGblSearch
 
 #Region "Proforma Invoice Help Member"
 
-    Public Structure ELMEVEX_PIType
-        Dim Ret As Boolean
-        Dim Quotation_Id As Long
-        Dim Quotation_No As Long
-        Dim Quotation_Date As String
-        Dim Customer_Id As Long
-        Dim Customer_Code As String
-        Dim Customer_Name As String
-        Dim Branch_Id As Long
-        Dim RefNo As String
-        Dim Remarks As String
-        Dim Payment As String
-        Dim Delivery As String
-        Dim Tax As String
-        Dim TotalAmount As String
-        Dim VatAmount As String
-        Dim NetAmount As String
-        Dim CurrencyId As Long
-        Dim Currency As String
-        Dim Branch_Name As String
-        Dim User_Name As String
-        Dim User_Id As Long
-        Dim EXCHANGE_RATE As Double
-        Dim Approve As Char
-        Dim ApproveDate As String
-        Dim Approve_By As Long
-        Dim BankID As Long
-        Dim BankName As String
-        Dim ExciseAmt As Long
-        Dim OtherChargers As Long
-        Dim OtherChargersAed As Long
-        Dim Dis_Amt As Long
-        Dim QuoType As String
-        Dim Lpono As String
-        Dim LpoDate As String
-        Dim CusBranchid As Long
-        Dim CusBranch As String
-        Dim department As String
-        Dim RoundOff As String
-        Dim RoundoffAmt As Double
-        Dim PayMode As String
-        Dim Paydetails As String
-        Dim Warehouse_id As Long
-        Dim Warehouse_Name As String
-        Dim igstapplicable As String
-        Dim RegisterType As String
-    End Structure
-
     '------------------------- Proforma Invoice Help ---------------------
 
     Public Function ELMEVEX_PIHelp(Optional ByVal StrDefText As String = "", Optional ByVal StrCond As String = "") As ELMEVEX_PIType
@@ -175,16 +127,6 @@ Partial Public Class clsGblSearch
 #End Region
 
 #Region "Proforma Invoice Help base on header only Member"
-
-    Public Structure ELMEVEX_PIheaderType
-        Dim Ret As Boolean
-        Dim Quotation_Id As Long
-        Dim Quotation_No As Long
-        Dim Quotation_Date As String
-        Dim Customer_Id As Long
-        Dim Customer_Code As String
-        Dim Customer_Name As String
-    End Structure
 
     '------------------------- Proforma Invoice Help ---------------------
 

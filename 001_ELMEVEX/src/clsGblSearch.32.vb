@@ -6,29 +6,6 @@ Namespace ELMEVEX
 Partial Public Class clsGblSearch
 
 #Region "ELMEVEX_DISPATCH_HELP"
-    ''' <summary>
-    ''' Parallel arrays, one slot per selected row. Index i in every array describes the same row,
-    ''' and all arrays have the same length when Ret is True.
-    ''' </summary>
-    Public Structure ELMEVEX_DISpatch_NO1_Help
-        Dim Ret As Boolean
-        Dim Invno() As String
-        Dim DPNoid() As Long
-        Dim DPNo() As Long
-        Dim DCNo() As Long
-        Dim DCid() As Long
-        Dim CUSId() As Long
-        Dim CUS_Name() As String
-        Dim BillDate() As String
-        Dim Driver_Name() As String
-        Dim PLACE() As String
-        Dim UserId() As Long
-        Dim Qty() As Double
-        Dim Driver_Contact_Number() As String
-        Dim remarks() As String
-        Dim DPDetailid() As Long
-
-    End Structure
     Public Function ELMEVEX_DISPATCH_HelpNew(Optional ByVal StrDeftext As String = "", Optional ByVal StrCond As String = "", Optional ByVal ProductType As String = "") As ELMEVEX_DISpatch_NO1_Help
         StrColName = New Object(16) {}
         StrColCap = New Object(16) {}
@@ -165,21 +142,6 @@ Partial Public Class clsGblSearch
 
 #End Region
 #Region "ELMEVEX_DISPATCH_HELP"
-    Public Structure ELMEVEX_DISpatch_NO_Help
-        Dim Ret As Boolean
-        Dim Dispatch_Id As Long
-        Dim Dispatch_No As Long
-        Dim BillDate As String
-        Dim UserId As Long
-        Dim Driver_Name As String
-        Dim Vechile As String
-        Dim Qty As Double
-        Dim Driver_Contact_No As String
-        Dim remarks As String
-        Dim [Type] As String
-        Dim Transport_Id As Long
-        Dim Transportname As String
-    End Structure
     Public Function ELMEVEX_DISPATCH_Help(Optional ByVal StrDeftext As String = "", Optional ByVal StrCond As String = "") As ELMEVEX_DISpatch_NO_Help
         StrColName = New Object(11) {}
         StrColCap = New Object(10) {}
@@ -260,24 +222,6 @@ Partial Public Class clsGblSearch
 
 #End Region
 #Region "ELMEVEX_Sales_NO_Help_Multi_NEW"
-    ''' <summary>
-    ''' DCNoid and DCNo here carry the sales bill id and bill number, parallel by selected row.
-    ''' </summary>
-    Public Structure ELMEVEX_Sales_NO_Help_Multi_New
-        Dim Ret As Boolean
-        Dim DCNoid() As Long
-        Dim DCNo() As Long
-        Dim CompanyId() As Long
-        Dim CustomerId() As Long
-        Dim Customer_name() As String
-        Dim Placeofsupply() As String
-        Dim BillDate() As String
-        Dim Qty() As Double
-        Dim phone() As String
-        Dim Net_Amount() As Long
-
-
-    End Structure
     Public Function ELMEVEX_Sales_NO_Help_Multi_New1(Optional ByVal StrDefText As String = "", Optional ByVal StrCond As String = "", Optional ByVal ProductType As String = "") As ELMEVEX_Sales_NO_Help_Multi_New
         StrColName = New Object(10) {}
         StrColCap = New Object(10) {}
@@ -369,22 +313,6 @@ Partial Public Class clsGblSearch
 
 #End Region
 #Region "ELMEVEX_DC_NO_HELP_Multi_NEW"
-    ''' <summary>
-    ''' DCNoid and DCNo carry the challan id and number, and BillDate holds the challan date.
-    ''' </summary>
-    Public Structure ELMEVEX_DC_NO_Help_Multi_New
-        Dim Ret As Boolean
-        Dim DCNoid() As Long
-        Dim DCNo() As Long
-        Dim CustomerId() As Long
-        Dim Customer_name() As String
-        Dim Placeofsupply() As String
-
-        Dim BillDate() As String
-        Dim Qty() As Double
-        Dim phone() As String
-
-    End Structure
     Public Function ELMEVEX_DC_NO_Help_Multi_New1(Optional ByVal StrDefText As String = "", Optional ByVal StrCond As String = "", Optional ByVal ProductType As String = "") As ELMEVEX_DC_NO_Help_Multi_New
         StrColName = New Object(10) {}
         StrColCap = New Object(10) {}

@@ -3,21 +3,6 @@ Option Explicit On
 Imports VB = Microsoft.VisualBasic
 Namespace ELMEVEX
 Partial Public Class clsGblSearch
-    ''' <summary>
-    ''' Ret = False means nothing was chosen, and the other fields are then 0 or Nothing.
-    ''' </summary>
-    Public Structure ELMEVEXTallyBillHeaderType
-        Dim Ret As Boolean
-        Dim Bill_Id As Long
-        Dim Bill_No As Long
-        Dim BIll_Date As String
-        Dim Customer_Name As String
-        Dim Vtype As String
-        Dim Customer_Id As Long
-        Dim Comp_Id As Long
-        Dim Updatedintally As String
-        Dim Net_Amount As Double
-    End Structure
     Public Function TallyInvoiceHelp(Optional ByVal StrDefText As String = "", Optional ByVal StrCond As String = "", Optional ByVal Orderby_Decending As Boolean = True) As ELMEVEXTallyBillHeaderType
         StrColName = New Object(69) {} : StrColCap = New Object(69) {} : StrColWidth = New Object(69) {}
         ' These names must match the columns in the SELECT below.
@@ -64,16 +49,6 @@ Partial Public Class clsGblSearch
         End Try
         Return RtnBillDet
     End Function
-    Public Structure TBSEInvoice_Log_INVNo_helpType
-        Dim Ret As Boolean
-        Dim INVID As Long
-        Dim INVNO As Long
-        Dim INVDATE As String
-        Dim Company_id As Long
-        Dim Customer_Id As Long
-        Dim Customer_Name As String
-        Dim RequestBy As String
-    End Structure
     Public Function EInvoice_Log_INVNo_help(Optional ByVal StrDefText As String = "", Optional ByVal StrCond As String = "", Optional ByVal Orderby_Decending As Boolean = True) As TBSEInvoice_Log_INVNo_helpType
         StrColName = New Object(69) {} : StrColCap = New Object(69) {} : StrColWidth = New Object(69) {}
         StrColName(0) = "INVID" : StrColName(1) = "INVNO" : StrColName(2) = "INVDATE" : StrColName(3) = "Company_id" : StrColName(4) = "Customer_Id" : StrColName(5) = "Customer_Name" : StrColName(6) = "RequestBy"

@@ -94,6 +94,7 @@ Partial Public Class clsGblSearch
     ''' Lets the user pick several sales bills and returns parallel arrays, one slot per picked row.
     ''' </summary>
     Public Function ELMEVEX_SalesBillHelpMulti(Optional ByVal StrDefText As String = "", Optional ByVal StrCond As String = "", Optional ByVal Orderby_Decending As Boolean = True) As ELMEVEX_SalesBillTypeMulti
+        Dim ELMEVEX_SalesBillTypeMulti As ELMEVEX_SalesBillTypeMulti
 
 
         ' StrColName, StrColCap and StrColWidth are matched by index, so a column added or moved
@@ -378,7 +379,7 @@ Partial Public Class clsGblSearch
             ' Shows the full exception text and returns whatever was filled so far.
             MsgBox(ex.ToString)
         End Try
-
+        Return ELMEVEX_SalesBillTypeMulti
     End Function
 End Class
 End Namespace

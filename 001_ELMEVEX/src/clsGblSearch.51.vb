@@ -25,7 +25,7 @@ Partial Public Class clsGblSearch
         Dim ObjHelp As New frmHelpmulti
         ' The selection is read from HelpDT after the dialog closes; the dialog is shown only when
         ' PopulateControls returns True.
-        If ObjHelp.PopulateControls(POReceiptHelp, " PO Receipt Help", VB1, Trim(StrDefText)) = True Then
+        If ObjHelp.PopulateControls(1, " PO Receipt Help", 1, Trim(StrDefText)) = True Then
             ObjHelp.ShowDialog()
         End If
 
@@ -81,7 +81,7 @@ Partial Public Class clsGblSearch
         ' StrCond goes before this Order by, so it must not carry its own ordering clause.
         HelpQry = HelpQry & " Order by PO_ID Asc"
         Dim ObjHelp As New frmHelp
-        If ObjHelp.PopulateControls(POReceiptHelp, " PO Receipt Help", VB1, Trim(StrDefText), True) = True Then
+        If ObjHelp.PopulateControls(1, " PO Receipt Help", 1, Trim(StrDefText), True) = True Then
             ObjHelp.ShowDialog()
         End If
         Try
@@ -131,7 +131,7 @@ Partial Public Class clsGblSearch
         ' Newest PO first, unlike the single-PO help, which sorts ascending.
         HelpQry = HelpQry & " Order by PH.PO_ID Desc"
         Dim ObjHelp As New frmHelpmulti
-        If ObjHelp.PopulateControls(PO, "PO Help", VB1, Trim(StrDefText)) = True Then
+        If ObjHelp.PopulateControls(0, "PO Help", 1, Trim(StrDefText)) = True Then
             ObjHelp.ShowDialog()
         End If
         Try

@@ -458,7 +458,7 @@ Partial Public Class clsGblSearch
                 With ItemTypeMaster
                     .Ret = True
                     .TypeId = Val(HelpDT.Rows(0)(0))
-                    .ItemType = Trim(HelpDT.Rows(0)(1))
+                    .ah = Trim(HelpDT.Rows(0)(1))
                     .Type = Trim(HelpDT.Rows(0)(2))
                 End With
             End If
@@ -514,7 +514,7 @@ Partial Public Class clsGblSearch
                 With UOMMaster
                     .Ret = True
                     .UOMId = Val(HelpDT.Rows(0)(0))
-                    .UOMCode = Trim(HelpDT.Rows(0)(1))
+                    .Code = Trim(HelpDT.Rows(0)(1))
                     .UOMDesc = Trim(HelpDT.Rows(0)(2))
                 End With
             End If

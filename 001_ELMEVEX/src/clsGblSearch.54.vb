@@ -27,7 +27,7 @@ Partial Public Class clsGblSearch
                                 " Where M.TrimId = S.TrimId And O.OrderId = S.OrderId And  T.TypeId = M.TypeId and M.Active='" & Trim(strActive) & "'" & StrCond & " Order By T.ItemType "
 
         Dim FRMHLP As New frmHelp
-        If FRMHLP.PopulateControls(1, StrDispCol, SearchType.OrderType, Trim(strDefText), True) = True Then FRMHLP.ShowDialog()
+        If FRMHLP.PopulateControls(1, StrDispCol, 1, Trim(strDefText), True) = True Then FRMHLP.ShowDialog()
         Try
             If HelpDT.Rows.Count <> 0 Then
                 OrderItemType.Ret = True
@@ -60,7 +60,7 @@ Partial Public Class clsGblSearch
         End If
         HelpQry = " Select ContentId, Content From  tblContentMst  " & StrCond & " Order by ContentId Desc "
         Dim FRMHLP As New frmHelp
-        If FRMHLP.PopulateControls(1, "Composition", SearchType.OrderType, Trim(StrDefText), True) = True Then FRMHLP.ShowDialog()
+        If FRMHLP.PopulateControls(1, "Composition", 1, Trim(StrDefText), True) = True Then FRMHLP.ShowDialog()
         Try
             If HelpDT.Rows.Count <> 0 Then
                 ContentMaster.Ret = True
@@ -90,7 +90,7 @@ Partial Public Class clsGblSearch
         StrCond = StrCond & StrSerCond
         HelpQry = " Select ProcessId, Process From  tblProcessMst  " & StrCond & " Order by ProcessID "
         Dim FRMHLP As New frmHelp
-        If FRMHLP.PopulateControls(1, "Process Help", SearchType.OrderType, Trim(StrDefText), True) = True Then FRMHLP.ShowDialog()
+        If FRMHLP.PopulateControls(1, "Process Help", 1, Trim(StrDefText), True) = True Then FRMHLP.ShowDialog()
         Try
             If HelpDT.Rows.Count <> 0 Then
                 ProcessHelp.Ret = True
@@ -135,7 +135,7 @@ Partial Public Class clsGblSearch
         HelpQry = " Select GarmentId, Garment,T.Type, T.TypeName,Gender,Division,G.divID  From  tblGarmentMst G, GarmentTypeView T,tblDivMst D " & _
                          "Where  T.Type = G.Type And d.DivID=G.DivID " & StrCond & " Order by GarmentId Desc "
         Dim FRMHLP As New frmHelp
-        If FRMHLP.PopulateControls(1, "Garment Master", SearchType.OrderType, Trim(strDefText), True) = True Then FRMHLP.ShowDialog()
+        If FRMHLP.PopulateControls(1, "Garment Master", 1, Trim(strDefText), True) = True Then FRMHLP.ShowDialog()
         Try
             If HelpDT.Rows.Count <> 0 Then
                 GarmentMaster.Ret = True
@@ -200,7 +200,7 @@ Partial Public Class clsGblSearch
                    "Where M.TypeID =F.TypeID And C.ContentID = F.ContentID And F.CountId = CT.CountID" & strCond
 
         Dim FRMHLP As New frmHelp
-        If FRMHLP.PopulateControls(0, "Yarn Master", SearchType.OrderType, Trim(strDefText), True) = True Then FRMHLP.ShowDialog()
+        If FRMHLP.PopulateControls(0, "Yarn Master", 1, Trim(strDefText), True) = True Then FRMHLP.ShowDialog()
         Try
             If HelpDT.Rows.Count <> 0 Then
                 YarnITemCode.Ret = True
@@ -318,7 +318,7 @@ Partial Public Class clsGblSearch
                        " From  FabricMst  Where 1=1 And Active='" & Trim(strActive) & "'" & strCond
         End If
         Dim FRMHLP As New frmHelp
-        If FRMHLP.PopulateControls(SearchBy, "Fabric Master", SearchType.OrderType, Trim(strDefText), True) = True Then FRMHLP.ShowDialog()
+        If FRMHLP.PopulateControls(SearchBy, "Fabric Master", 1, Trim(strDefText), True) = True Then FRMHLP.ShowDialog()
         Try
             If HelpDT.Rows.Count <> 0 Then
                 FabITemCode.Ret = True

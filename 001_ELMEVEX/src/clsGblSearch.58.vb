@@ -1,44 +1,5 @@
 Namespace ELMEVEX
 Partial Public Class clsGblSearch
-    Public Structure ELMEVEX_ItemReturnCust
-        Dim Ret As Boolean
-        Dim Return_id As Long
-        Dim Return_no As Long
-        Dim Return_date As String
-        Dim Sales_id As Long
-        Dim Sales_Bill_No As Long
-        Dim Sales_Bill_Date As String
-        Dim company_id As Long
-        Dim Branch_id As Long
-        Dim Branch_Name As String
-        Dim Customer_id As Long
-        Dim Customer_Name As String
-        Dim Warehouse_id As Long
-        Dim Warehouse_Name As String
-        Dim CurrencyId As Long
-        Dim Currency As String
-        Dim EXCHANGE_RATE As Double
-        Dim VAT_Amount As Double
-        Dim Total_Amount As Double
-        Dim Discount_Amount As Double
-        Dim Net_Amount As Double
-        Dim Remarks As String
-        Dim DutyAmt As Long
-        Dim StateCode As String
-        Dim RoundOff As String
-        Dim RoundOffAmt As Double
-        Dim RoundOffId As Long
-        Dim CN_Einvoice_Staus As String
-        Dim Updated_In_Tally As String
-        Dim Cancellation As String
-        Dim Round_off_status As String
-        Dim CNType As String
-        Dim IGSTApplicable As String
-        Dim RegisterType As String
-        Dim OnAccount As Long
-        Dim Return_DiscAmt As Double
-        Dim Return_Discid As Long
-    End Structure
     Public Function ItemReturnCustomer(Optional ByVal StrDefText As String = "", Optional ByVal StrCond As String = "") As ELMEVEX_ItemReturnCust
         ' All three arrays hold 36 entries (0 to 35) and must stay index-aligned with each other
         ' and with the select list. A width of 0 hides a column, but its value still comes back in
@@ -223,33 +184,6 @@ Partial Public Class clsGblSearch
             MsgBox(ex.ToString)
         End Try
     End Function
-    Public Structure IPOsOnly
-        Dim Ret As Boolean
-        Dim IPONO As Integer
-        Dim JWPNo As String
-        Dim OurRefNo As String
-        Dim IPODate As DateTime
-        Dim StyleNo As String
-        Dim Fabric As String
-        Dim Buyer As String
-        Dim BuyerId As Integer
-        Dim Company As String
-        Dim CompanyID As Integer
-        Dim TotalQty As Long
-        Dim GarmentID As Integer
-        Dim Garment As String
-        Dim SeasonID As Integer
-        Dim Season As String
-        Dim SampleNo As Integer
-        Dim SamplesNo As Integer
-        Dim CostSno As Integer
-        Dim CostNo As Integer
-        Dim OrderNos As String
-        Dim OrderType As String
-        Dim FOBAmt As Double
-        Dim DeptId As Integer
-        Dim Department As String
-    End Structure
     Public Function IPONOHelpOnly(ByVal strDefText As String, Optional ByVal strCond As String = "", Optional ByVal blnChkBuyerLog As Boolean = False, Optional ByVal blnWithCancel As Boolean = False, Optional ByVal blnWithClose As Boolean = False) As IPOsOnly
         ReDim StrColName(23), StrColCap(23), StrColWidth(23)
         ' The select list keeps this same column order. Reads by position (0, 1, 2, 9, 10, 16 to

@@ -11,41 +11,6 @@ Partial Public Class clsGblSearch
 #Region "IPO MULTIpleS"
 
 
-    Public Structure IPONOMulti
-        Dim Ret As Boolean
-        Dim OrderNo() As String
-        Dim Ipono() As Integer
-        Dim Style() As String
-        Dim Article() As String
-        Dim Garment() As String
-        Dim Season() As String
-        Dim Qty() As Double
-        Dim Buyer() As String
-        Dim Company() As String
-        Dim Orderid() As Integer
-        Dim SeasonID() As Integer
-        Dim BuyerID() As Integer
-        Dim CompanyID() As Integer
-        Dim GarmentId() As Integer
-        Dim country() As String
-        Dim CountryID() As Integer
-        Dim OrderDt() As String
-        Dim WoQty() As Double
-        Dim FabSpec() As String
-        Dim TrimSpec() As String
-        Dim GarmentType() As String
-        Dim FLockdt() As String
-        Dim TLockDt() As String
-        Dim IPODt() As String
-        Dim ShipDt() As String
-        Dim PropSpec() As String
-        Dim ExRate() As Double
-        Dim Curr() As String
-        Dim CostNo() As Double
-        Dim Jwpno() As String
-        Dim OurRefNo() As String
-    End Structure
-
     Public Function IPOHelpMulti(Optional ByVal StrDeftext As String = "", Optional ByVal StrCond As String = "", Optional ByVal blnChkBuyerLog As Boolean = False, Optional ByVal blnWithCancel As Boolean = False, Optional ByVal blnWithClose As Boolean = False) As IPONOMulti
 
         ReDim StrColName(30)
@@ -276,11 +241,6 @@ Partial Public Class clsGblSearch
 #End Region
 
 #Region "TASK MULTIPLES"
-    Public Structure TrackMulti
-        Dim Ret As Boolean
-        Dim TrackName() As String
-        Dim TrackId() As Integer
-    End Structure
 
     Public Function TrackHelpMulti(Optional ByVal StrDeftext As String = "", Optional ByVal StrCond As String = "", Optional ByVal blnChkBuyerLog As Boolean = False, Optional ByVal blnWithCancel As Boolean = False, Optional ByVal blnWithClose As Boolean = False, Optional ByVal lngColIndex As Integer = 1, Optional ByVal StrType As String = "", Optional ByVal StrGroup As String = "") As TrackMulti
 

@@ -226,7 +226,7 @@ Partial Public Class clsGblSearch
 
     End Function
 
-    Public Function BranchUserHelp(Optional ByVal strDefText As String = "", _
+    Public Function UsersHelp(Optional ByVal strDefText As String = "", _
                                    Optional ByVal DefaultIndex As Integer = 1, _
                                    Optional ByVal cbinausr As String = "Y", _
                                    Optional ByVal HelpName As String = "Users Help") As UsersType
@@ -277,17 +277,17 @@ Partial Public Class clsGblSearch
 
             If HelpDT.Rows.Count <> 0 Then
 
-                BranchUserHelp.Ret = True
-                BranchUserHelp.userid = HelpDT.Rows(0).Item("User_Id")
-                BranchUserHelp.UserCode = HelpDT.Rows(0).Item("User_Code")
-                BranchUserHelp.UserName = HelpDT.Rows(0).Item("User_Name")
-                BranchUserHelp.Dept = HelpDT.Rows(0).Item("Department")
-                BranchUserHelp.Designation = HelpDT.Rows(0).Item("Designation")
-                BranchUserHelp.MailId = HelpDT.Rows(0).Item("Emailid")
-                BranchUserHelp.Sup1 = HelpDT.Rows(0).Item("Created_By")
+                UsersHelp.Ret = True
+                UsersHelp.userid = HelpDT.Rows(0).Item("User_Id")
+                UsersHelp.UserCode = HelpDT.Rows(0).Item("User_Code")
+                UsersHelp.UserName = HelpDT.Rows(0).Item("User_Name")
+                UsersHelp.Dept = HelpDT.Rows(0).Item("Department")
+                UsersHelp.Designation = HelpDT.Rows(0).Item("Designation")
+                UsersHelp.MailId = HelpDT.Rows(0).Item("Emailid")
+                UsersHelp.Sup1 = HelpDT.Rows(0).Item("Created_By")
                 ' The query wraps Modify_By in isnull, so Sup2 receives 0 instead of DBNull when
                 ' no value is stored.
-                BranchUserHelp.Sup2 = HelpDT.Rows(0).Item("Modify_By")
+                UsersHelp.Sup2 = HelpDT.Rows(0).Item("Modify_By")
 
             End If
 

@@ -3,24 +3,6 @@ Imports System.Drawing.Printing
 
 Namespace ELMEVEX
 Partial Public Class clsGblSearch
-    Structure TrimQcType
-        Dim Ret As Boolean
-        Dim QcSNo As Integer
-        Dim QcNo As Integer
-        Dim QcDt As String
-        Dim DcDt As String
-        Dim RecDt As String
-        Dim Vendor As String
-        Dim VendorId As String
-        Dim Remarks As String
-        Dim PONO As String
-        Dim RecsNo As Integer
-        Dim RecNo As Integer
-        Dim PoType As String
-        Dim PurNo As String
-        Dim Tounit As Integer
-        Dim Company As String
-    End Structure
     Function TrimQcHelp(ByVal DefText As String, ByVal StrCond As String, Optional ByVal type As String = "") As TrimQcType
         ReDim StrColName(18), StrColCap(18), StrColWidth(18)
         StrColName(0) = "Qcsno"
@@ -101,27 +83,6 @@ Partial Public Class clsGblSearch
         End Try
         Return mTrimQcInterface
     End Function
-    Structure FabGrType
-        Dim ret As Boolean
-        Dim SRecNo As String
-        Dim Finyear As Integer
-        Dim RecNo As Integer
-        Dim PurNo As String
-        Dim PONo As String
-        Dim PoDt As String
-        Dim DelDt As String
-        Dim DcDt As String
-        Dim RecDt As String
-        Dim Vendor As String
-        Dim VendorId As Integer
-        Dim Curr As String
-        Dim PurType As String
-        Dim PoType As String
-        Dim DcNo As String
-        Dim Remarks As String
-        Dim ToUnit As Integer
-        Dim Company As String
-    End Structure
     Function GreyRecHelp(ByVal DefText As String, ByVal StrCond As String) As FabGrType
         ReDim StrColName(17), StrColCap(17), StrColWidth(17)
         StrColName(0) = "RecsNo"
@@ -207,19 +168,6 @@ Partial Public Class clsGblSearch
     End Function
 
 
-    Structure TrimReturntoSubcontractorType
-        Dim Ret As Boolean
-        Dim Trim_ReturnReceipt_Id As Long
-        Dim Trim_ReturnReceipt_No As Long
-        Dim Trim_ReturnReceipt_Date As Date
-        Dim Trim_ReturnReceipt_Dc_No As String
-        Dim Trim_ReturnReceipt_Dc_Date As Date
-        Dim WoNo As Integer
-        Dim WoDt As Date
-        Dim AccId As Integer
-        Dim AccName As String
-
-    End Structure
     Function TrimReturntoSubcontractorHelp(Optional ByVal StrDefText As String = "", Optional ByVal StrDefHelpName As String = "", Optional ByVal StrCond As String = "") As TrimReturntoSubcontractorType
         ReDim StrColName(8), StrColCap(8), StrColWidth(8)
         StrColName(0) = "Trim_ReturnReceipt_Id"

@@ -435,5 +435,164 @@ Partial Public Class clsGblSearch
         Return type
     End Function
 
+    ''' <summary>
+    ''' Department and designation lookups return their id, code and description in the UOM fields.
+    ''' </summary>
+    Function ELMEVEX_DEPARTMENTHelp(Optional ByVal StrDefText As String = "", Optional ByVal StrCond As String = "") As ELMEVEX_UOMType
+        ReDim StrColName(2), StrColCap(2), StrColWidth(2)
+        StrColName(0) = "DEPARTMENT_Id" : StrColCap(0) = "Department Id" : StrColWidth(0) = 0
+        StrColName(1) = "DEPARTMENT_Code" : StrColCap(1) = "Department Code" : StrColWidth(1) = 100
+        StrColName(2) = "DEPARTMENT_Description" : StrColCap(2) = "Department" : StrColWidth(2) = 300
+        HelpQry = " select DEPARTMENT_Id,DEPARTMENT_Code,DEPARTMENT_Description from ELMEVEX_DEPARTMENT_MST where 1=1 " & StrCond & " Order by DEPARTMENT_Description"
+        Dim type As ELMEVEX_UOMType
+        Dim FRMHLP As New frmHelp
+        If FRMHLP.PopulateControls(2, "Department Help", 1, Trim(StrDefText), True) = True Then FRMHLP.ShowDialog()
+        Try
+            If HelpDT.Rows.Count <> 0 Then
+                type.Ret = True
+                type.UOM_Id = Val(HelpDT.Rows(0).Item(0))
+                type.UOM_Code = Val(HelpDT.Rows(0).Item(1))
+                type.UOM_Description = Trim(HelpDT.Rows(0).Item(2))
+            End If
+        Catch ex As System.Exception
+            MsgBox(ex.ToString)
+        End Try
+        Return type
+    End Function
+
+    Function ELMEVEX_DesignationHelp(Optional ByVal StrDefText As String = "", Optional ByVal StrCond As String = "") As ELMEVEX_UOMType
+        ReDim StrColName(2), StrColCap(2), StrColWidth(2)
+        StrColName(0) = "Designation_Id" : StrColCap(0) = "Designation Id" : StrColWidth(0) = 0
+        StrColName(1) = "Designation_Code" : StrColCap(1) = "Designation Code" : StrColWidth(1) = 100
+        StrColName(2) = "Designation_Description" : StrColCap(2) = "Designation" : StrColWidth(2) = 300
+        HelpQry = " select Designation_Id,Designation_Code,Designation_Description from ELMEVEX_Designation_MST where 1=1 " & StrCond & " Order by Designation_Description"
+        Dim type As ELMEVEX_UOMType
+        Dim FRMHLP As New frmHelp
+        If FRMHLP.PopulateControls(2, "Designation Help", 1, Trim(StrDefText), True) = True Then FRMHLP.ShowDialog()
+        Try
+            If HelpDT.Rows.Count <> 0 Then
+                type.Ret = True
+                type.UOM_Id = Val(HelpDT.Rows(0).Item(0))
+                type.UOM_Code = Val(HelpDT.Rows(0).Item(1))
+                type.UOM_Description = Trim(HelpDT.Rows(0).Item(2))
+            End If
+        Catch ex As System.Exception
+            MsgBox(ex.ToString)
+        End Try
+        Return type
+    End Function
+
+    Function ELMEVEX_DriverHelp(Optional ByVal StrDefText As String = "", Optional ByVal StrCond As String = "") As ELMEVEX_DriverType
+        ReDim StrColName(4), StrColCap(4), StrColWidth(4)
+        StrColName(0) = "Driver_ID" : StrColCap(0) = "Driver Id" : StrColWidth(0) = 0
+        StrColName(1) = "Driver_code" : StrColCap(1) = "Driver Code" : StrColWidth(1) = 100
+        StrColName(2) = "Driver_Name" : StrColCap(2) = "Driver Name" : StrColWidth(2) = 250
+        StrColName(3) = "Driver_Contact_Number" : StrColCap(3) = "Contact Number" : StrColWidth(3) = 150
+        StrColName(4) = "Active" : StrColCap(4) = "Active" : StrColWidth(4) = 0
+        HelpQry = " select Driver_ID,Driver_code,Driver_Name,isnull(Driver_Contact_Number,'') as Driver_Contact_Number,isnull(Active,'') as Active" & _
+                  " from ELMEVEX_Driver_Mst where 1=1 " & StrCond & " Order by Driver_Name"
+        Dim type As ELMEVEX_DriverType
+        Dim FRMHLP As New frmHelp
+        If FRMHLP.PopulateControls(2, "Driver Help", 1, Trim(StrDefText), True) = True Then FRMHLP.ShowDialog()
+        Try
+            If HelpDT.Rows.Count <> 0 Then
+                type.Ret = True
+                type.Driver_ID = Val(HelpDT.Rows(0).Item(0))
+                type.Driver_code = Val(HelpDT.Rows(0).Item(1))
+                type.Driver_Name = Trim(HelpDT.Rows(0).Item(2))
+                type.Driver_Contact_Number = Trim(HelpDT.Rows(0).Item(3))
+                type.Active = Trim(HelpDT.Rows(0).Item(4))
+            End If
+        Catch ex As System.Exception
+            MsgBox(ex.ToString)
+        End Try
+        Return type
+    End Function
+
+    Function ELMEVEX_BankHelp(Optional ByVal StrDefText As String = "", Optional ByVal StrCond As String = "") As ELMEVEX_BankType
+        ReDim StrColName(12), StrColCap(12), StrColWidth(12)
+        StrColName(0) = "Bank_Id" : StrColCap(0) = "Bank Id" : StrColWidth(0) = 0
+        StrColName(1) = "Bank_Code" : StrColCap(1) = "Bank Code" : StrColWidth(1) = 100
+        StrColName(2) = "Bank_Name" : StrColCap(2) = "Bank Name" : StrColWidth(2) = 250
+        StrColName(3) = "City" : StrColCap(3) = "City" : StrColWidth(3) = 150
+        StrColName(4) = "Opening_Balance" : StrColCap(4) = "Opening Balance" : StrColWidth(4) = 0
+        StrColName(5) = "Address1" : StrColCap(5) = "Address1" : StrColWidth(5) = 0
+        StrColName(6) = "Address2" : StrColCap(6) = "Address2" : StrColWidth(6) = 0
+        StrColName(7) = "Zip_Code" : StrColCap(7) = "Zip Code" : StrColWidth(7) = 0
+        StrColName(8) = "State" : StrColCap(8) = "State" : StrColWidth(8) = 0
+        StrColName(9) = "Country" : StrColCap(9) = "Country" : StrColWidth(9) = 0
+        StrColName(10) = "Phone" : StrColCap(10) = "Phone" : StrColWidth(10) = 0
+        StrColName(11) = "Fax" : StrColCap(11) = "Fax" : StrColWidth(11) = 0
+        StrColName(12) = "EmailId" : StrColCap(12) = "EmailId" : StrColWidth(12) = 0
+        HelpQry = " select Bank_Id,Bank_Code,Bank_Name,isnull(City,'') as City,isnull(Opening_Balance,0) as Opening_Balance," & _
+                  "isnull(Address1,'') as Address1,isnull(Address2,'') as Address2,isnull(Zip_Code,'') as Zip_Code,isnull(State,'') as State," & _
+                  "isnull(Country,'') as Country,isnull(Phone,'') as Phone,isnull(Fax,'') as Fax,isnull(EmailId,'') as EmailId" & _
+                  " from ELMEVEX_BANK_MST where 1=1 " & StrCond & " Order by Bank_Name"
+        Dim type As ELMEVEX_BankType
+        Dim FRMHLP As New frmHelp
+        If FRMHLP.PopulateControls(2, "Bank Help", 1, Trim(StrDefText), True) = True Then FRMHLP.ShowDialog()
+        Try
+            If HelpDT.Rows.Count <> 0 Then
+                type.Ret = True
+                type.Bank_Id = Val(HelpDT.Rows(0).Item("Bank_Id"))
+                type.Bank_Code = Val(HelpDT.Rows(0).Item("Bank_Code"))
+                type.Bank_Name = Trim(HelpDT.Rows(0).Item("Bank_Name"))
+                type.City = Trim(HelpDT.Rows(0).Item("City"))
+                type.Opening_Balance = Val(HelpDT.Rows(0).Item("Opening_Balance"))
+                type.Address1 = Trim(HelpDT.Rows(0).Item("Address1"))
+                type.Address2 = Trim(HelpDT.Rows(0).Item("Address2"))
+                type.Zip_Code = Trim(HelpDT.Rows(0).Item("Zip_Code"))
+                type.State = Trim(HelpDT.Rows(0).Item("State"))
+                type.Country = Trim(HelpDT.Rows(0).Item("Country"))
+                type.Phone = Trim(HelpDT.Rows(0).Item("Phone"))
+                type.Fax = Trim(HelpDT.Rows(0).Item("Fax"))
+                type.EmailId = Trim(HelpDT.Rows(0).Item("EmailId"))
+            End If
+        Catch ex As System.Exception
+            MsgBox(ex.ToString)
+        End Try
+        Return type
+    End Function
+
+    ''' <summary>
+    ''' Customer branches (ELMEVEX_BRANCH_MST as TBM); callers filter with " And TBM.Customer_Id=...".
+    ''' Read by position, since the column names carry the table aliases.
+    ''' </summary>
+    Function ELMEVEX_BranchHelp(Optional ByVal StrDefText As String = "", Optional ByVal StrCond As String = "") As ELMEVEX_BranchType
+        ReDim StrColName(8), StrColCap(8), StrColWidth(8)
+        StrColName(0) = "TBM.Branch_Id" : StrColCap(0) = "Branch Id" : StrColWidth(0) = 0
+        StrColName(1) = "TBM.Branch_Name" : StrColCap(1) = "Branch Name" : StrColWidth(1) = 200
+        StrColName(2) = "TCM.Customer_Name" : StrColCap(2) = "Customer Name" : StrColWidth(2) = 200
+        StrColName(3) = "TBM.Contact_Person" : StrColCap(3) = "Contact Person" : StrColWidth(3) = 150
+        StrColName(4) = "TBM.City" : StrColCap(4) = "City" : StrColWidth(4) = 100
+        StrColName(5) = "TBM.Phone" : StrColCap(5) = "Phone" : StrColWidth(5) = 100
+        StrColName(6) = "TBM.Customer_Id" : StrColCap(6) = "Customer Id" : StrColWidth(6) = 0
+        StrColName(7) = "TBM.StateCode" : StrColCap(7) = "State Code" : StrColWidth(7) = 0
+        StrColName(8) = "TBM.Distance" : StrColCap(8) = "Distance" : StrColWidth(8) = 0
+        HelpQry = " select TBM.Branch_Id,TBM.Branch_Name,isnull(TCM.Customer_Name,'') as Customer_Name,isnull(TBM.Contact_Person,'') as Contact_Person," & _
+                  "isnull(TBM.City,'') as City,isnull(TBM.Phone,'') as Phone,TBM.Customer_Id,isnull(TBM.StateCode,'') as StateCode,isnull(TBM.Distance,0) as Distance" & _
+                  " from ELMEVEX_BRANCH_MST as TBM left outer join ELMEVEX_CUSTOMER_MST as TCM on TCM.Customer_Id = TBM.Customer_Id where 1=1 " & StrCond & " Order by TBM.Branch_Name"
+        Dim type As ELMEVEX_BranchType
+        Dim FRMHLP As New frmHelp
+        If FRMHLP.PopulateControls(1, "Customer Branch Help", 1, Trim(StrDefText), True) = True Then FRMHLP.ShowDialog()
+        Try
+            If HelpDT.Rows.Count <> 0 Then
+                type.Ret = True
+                type.Branch_Id = Val(HelpDT.Rows(0).Item(0))
+                type.Branch_Name = Trim(HelpDT.Rows(0).Item(1))
+                type.Customer_Name = Trim(HelpDT.Rows(0).Item(2))
+                type.Contact_Person = Trim(HelpDT.Rows(0).Item(3))
+                type.City = Trim(HelpDT.Rows(0).Item(4))
+                type.Phone = Trim(HelpDT.Rows(0).Item(5))
+                type.Customer_Id = Val(HelpDT.Rows(0).Item(6))
+                type.StateCode = Trim(HelpDT.Rows(0).Item(7))
+                type.Distance = Val(HelpDT.Rows(0).Item(8))
+            End If
+        Catch ex As System.Exception
+            MsgBox(ex.ToString)
+        End Try
+        Return type
+    End Function
+
 End Class
 End Namespace

@@ -1,33 +1,5 @@
 Namespace ELMEVEX
 Partial Public Class clsGblSearch
-    Structure ProcBillType
-        Dim ret As Boolean
-        Dim sBillNo As Int64
-        Dim BillNo As Int64
-        Dim BillDt As String
-        Dim PINO As String
-        Dim PIDt As String
-        Dim Vendor As String
-        Dim VendorID As Int64
-        Dim PIAmt As Double
-        Dim PaymentTerms As String
-        Dim BillAmt As Double
-        Dim AmtDiff As Double
-        Dim EnteredBy As String
-        Dim UserId As Int64
-        Dim PassedBy As String
-        Dim CheckedBy As String
-        Dim Remarks As String
-        Dim Company As String
-        Dim CompanyID As Int64
-        Dim Type As String
-        Dim Process As String
-        Dim ProcessId As Int64
-        Dim Unit As String
-        Dim UnitId As Int64
-        Dim UnitType As String
-
-    End Structure
     Function ProcBillHelp(ByVal DefText As String, ByVal Type As Int64, ByVal StrCond As String) As ProcBillType
         StrColName = New Object(23) {}
         StrColCap = New Object(23) {}
@@ -133,25 +105,6 @@ Partial Public Class clsGblSearch
         End Try
         Return tempBillType
     End Function
-    Structure JobFabGrType
-        Dim ret As Boolean
-        Dim RecSno As Int32
-        Dim RecPlanSno As Int32
-        Dim RecNo As Int32
-        Dim RecDt As String
-        Dim DcDt As String
-        Dim DcNo As String
-        Dim Remarks As String
-        Dim IpoNo As String
-        Dim OrderId As String
-        Dim OrderNo As String
-        Dim Buyer As String
-        Dim BuyerId As Int32
-        Dim Company As String
-        Dim CompanyId As Int32
-        Dim RecType As String
-        Dim GateNo As String
-    End Structure
     Function JobFabReceiptHelp(ByVal DefText As String, ByVal StrCond As String) As JobFabGrType
         StrColName = New Object(14) {}
         StrColCap = New Object(14) {}
@@ -194,15 +147,6 @@ Partial Public Class clsGblSearch
         End Try
         Return tempJobFabGrType
     End Function
-    Structure ELMEVEX_City
-        Dim Ret As Boolean
-        Dim City_Id As Int64
-        Dim City_Code As Int64
-        Dim City_Name As String
-        Dim Active As String
-        Dim IsSecondary As String
-
-    End Structure
     Function ELMEVEX_City_Help(Optional ByVal StrDefText As String = "", Optional ByVal StrCond As String = "") As ELMEVEX_City
         StrColName = New Object(5) {}
         StrColCap = New Object(5) {}

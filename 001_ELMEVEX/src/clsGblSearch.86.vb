@@ -7,28 +7,6 @@ Imports ADODB
 
 Namespace ELMEVEX
 Partial Public Class clsGblSearch
-    Public Structure TrimCodeType
-        Dim Ret As Boolean
-        Dim TrimID As Long
-        Dim TrimDesc As String
-        Dim TrimSize As String
-        Dim TrimColor As String
-        Dim TrimStyle As String
-        Dim ItemCode As String
-        Dim UOM As String
-        Dim UOMID As Integer
-        Dim Cons As Double
-        Dim RateUOMID As Integer
-        Dim RateUOM As String
-        Dim Rate As Double
-        Dim Allow As Double
-        Dim Source As String
-        Dim Remarks As String
-        Dim Stock As Double
-        Dim Active As String
-        Dim Itemtype As String
-
-    End Structure
 
     ''' <summary>
     ''' Only trims whose Active flag is 'Y' are listed when blnActive is True, and only 'N' trims
@@ -166,20 +144,6 @@ Partial Public Class clsGblSearch
     End Function
     '-----------------------------------------------------------------------------------------------------------------------
 
-    Public Structure YarnLotMaster_Type
-
-        Dim Lot_Id As Long
-        Dim Lot_No As String
-        Dim Lot_Type As String
-        Dim Lot_In_Qty As Double
-        Dim Ret As Boolean
-        Dim Lot_Available_Qty As Double
-        Dim Lot_Out_Qty As Double
-        Dim COMPANY_ID As Long
-        Dim COMPANY_NAME As String
-
-
-    End Structure
     ''' <summary>
     ''' Lists every yarn lot with no company join. Available quantity is In minus Out, so a lot with
     ''' 500 in and 120 out shows 380.
@@ -321,27 +285,6 @@ Partial Public Class clsGblSearch
         Return M
 
     End Function
-
-    ''' <summary>
-    ''' Ret is True only when a fabric row was picked. Otherwise every field is left at its default.
-    ''' </summary>
-    Public Structure ItemCodeType
-        Dim Ret As Boolean
-        Dim FabId As Integer
-        Dim Fabric As String
-        Dim TypeId As Integer
-        Dim Contentid As Integer
-        Dim Composition As String
-        Dim ItemCode As String
-        Dim GSM As Double
-        Dim Rate As Double
-        Dim OpStock As Double
-        Dim RateUOMId As Integer
-        Dim RateUOMCode As String
-        Dim UOMID As Integer
-        Dim UOMCode As String
-
-    End Structure
 
     ''' <summary>
     ''' SearchBy is passed to PopulateControls where the other lookups pass their default column.

@@ -5,22 +5,6 @@ Namespace ELMEVEX
 Partial Public Class clsGblSearch
 #Region "Trim Purchase Return  HELP"
     ''' <summary>
-    ''' Result of TrimPurchaseReturnHelp. Ret is True only when a row came back from the help
-    ''' dialog; the other fields are meaningful only then.
-    ''' </summary>
-    Public Structure TrimPurchaseReturnType
-        Dim Trim_Return_Id As Long
-        Dim Trim_Return_No As Long
-        Dim Trim_Return_Date As Date
-        Dim Trim_Gr_Id As Long
-        Dim Trim_Dc_No As String
-        Dim Trim_Gr_No As Long
-        Dim Trim_Gr_Date As Date
-        Dim AccId As Integer
-        Dim AccName As String
-        Dim Ret As Boolean
-    End Structure
-    ''' <summary>
     ''' Shows the trim purchase return list and returns the first row the dialog leaves in HelpDT.
     ''' StrCond is pasted into the WHERE clause as is.
     ''' </summary>
@@ -107,16 +91,6 @@ Partial Public Class clsGblSearch
     End Function
 #End Region
 #Region "QC No"
-    Public Structure QCPassType
-        Dim FinFabric_QC_Id As Long
-        Dim FinFabric_QC_No As Long
-        Dim FinFabric_Gr_Id As Long
-        Dim FinFabric_Gr_No As Long
-        Dim FinFabric_Gr_Date As Date
-        Dim FinFabric_Dc_No As String
-        Dim FinFabric_Dc_Date As Date
-        Dim Ret As Boolean
-    End Structure
     ''' <summary>
     ''' Shows finished fabric QC passes joined to their receipt header, newest QC id first.
     ''' </summary>
@@ -186,18 +160,6 @@ Partial Public Class clsGblSearch
 
 #End Region
 #Region "Trim QC No"
-    Public Structure TrimQCPassType
-        Dim Trim_QC_Id As Long
-        Dim Trim_QC_No As Long
-        Dim Trim_Gr_Id As Long
-        Dim Trim_Gr_No As Long
-        Dim Trim_Gr_Date As Date
-        Dim Trim_Dc_No As String
-        Dim Trim_Dc_Date As Date
-        Dim AccId As Long
-        Dim AccName As String
-        Dim Ret As Boolean
-    End Structure
     ''' <summary>
     ''' Shows trim QC passes with the vendor from the linked trim purchase order, highest QC number
     ''' first.

@@ -9,27 +9,6 @@ Imports System.Data.SqlClient
 Namespace ELMEVEX
 Partial Public Class clsGblSearch
 
-    Public Structure YarnReturnReceipt_Type
-        Dim Ret As Boolean
-        Dim Yarn_ReturnReceipt_Id As Long
-        Dim Yarn_ReturnReceipt_No As Long
-        Dim Yarn_ReturnReceipt_Date As Date
-        Dim AccId As Integer
-        Dim AccName As String
-        Dim KP_WorkOrder_Id As Long
-        Dim KP_WorkOrder_No As Long
-        Dim KP_WorkOrder_Date As Date
-        Dim KP_WorkOrder_DelDate As Date
-        Dim IpoNo As Integer
-        Dim IpoDt As Date
-        Dim StyleNo As String
-        Dim JWPNo As String
-        Dim ReturnType As String
-        Dim Yarn_ReturnReceipt_Dc_No As String
-        Dim Yarn_ReturnReceipt_Dc_Date As Date
-        Dim Gate_Pass_No As String
-    End Structure
-
     Public Function YarnReturnReceipt_Help(Optional ByVal StrDefText As String = "", Optional ByVal StrDefHelpName As String = "",
                                         Optional ByVal StrCond As String = "") As YarnReturnReceipt_Type
         ReDim StrColName(17), StrColCap(17), StrColWidth(17)
@@ -135,17 +114,6 @@ Partial Public Class clsGblSearch
 
     End Function
 
-    Public Structure YarnStockTransfer_Type
-        Dim Ret As Boolean
-        Dim Yarn_Stock_Transfer_Id As Long
-        Dim Yarn_Stock_TransferNo As Long
-        Dim Yarn_Stock_TransferDate As Date
-        Dim Yarn_Stock_Request_Id As Long
-        Dim Yarn_Stock_RequestNo As Long
-        Dim Yarn_Stock_RequestDate As Date
-        Dim Yarn_Stock_RequiredDate As Date
-    End Structure
-
     Public Function YarnStockTransfer_Help(Optional ByVal StrDefText As String = "", Optional ByVal StrDefHelpName As String = "",
                                         Optional ByVal StrCond As String = "") As YarnStockTransfer_Type
         ReDim StrColName(7), StrColCap(7), StrColWidth(7)
@@ -191,20 +159,6 @@ Partial Public Class clsGblSearch
         End Try
 
     End Function
-    Public Structure QCNO_TYPE
-        Dim Ret As Boolean
-        Dim KP_QC_Id As Long
-        Dim KP_QC_No As Long
-        Dim KP_QC_Date As Date
-        Dim KP_Receipt_Id As Long
-        Dim KP_Receipt_No As Long
-        Dim KP_WorkOrder_Id As Long
-        Dim KP_WorkOrder_No As Long
-        Dim KP_Receipt_Dc_No As String
-        Dim KP_Receipt_Dc_Date As Date
-        Dim Supplier_Id As Long
-        Dim AccName As String
-    End Structure
 
     Public Function QCNO_HELP(Optional ByVal StrDefText As String = "", Optional ByVal StrDefHelpName As String = "",
                              Optional ByVal StrCond As String = "") As QCNO_TYPE

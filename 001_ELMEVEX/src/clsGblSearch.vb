@@ -4,15 +4,6 @@ Namespace ELMEVEX
 Partial Public Class clsGblSearch
     Dim CheckSingleProduct, CheckProductCodeRequired
 #Region "SampleType"
-    ''' <summary>
-    ''' Result of a sample type lookup. Ret is False when no row came back. The struct starts
-    ''' zeroed, so STypeId is 0 and SampleType is Nothing in that case.
-    ''' </summary>
-    Public Structure SType
-        Dim Ret As Boolean
-        Dim STypeId As Long
-        Dim SampleType As String
-    End Structure
     Function SampleTypeMaster(Optional ByVal strDefText As String = "") As SType
         ' ReDim takes the upper bound, so (1) gives indices 0 and 1, one slot for each column in
         ' HelpQry.
@@ -78,12 +69,6 @@ Partial Public Class clsGblSearch
         Return SType1
     End Function
     'APIPASSWORD
-    Structure ELMEVEX_Company_ApiConfigHelpType
-        Dim Ret As Boolean
-        Dim CompanyID As Long
-        Dim USERName As String
-        Dim Password As String
-    End Structure
     Function ELMEVEX_Company_ApiConfigHelp(Optional ByVal StrDefText As String = "", _
                             Optional ByVal StrCond As String = "", Optional ByVal orderby As String = "") As ELMEVEX_Company_ApiConfigHelpType
         ReDim StrColName(13), StrColCap(13), StrColWidth(13)
@@ -111,25 +96,6 @@ Partial Public Class clsGblSearch
         End Try
         Return ELMEVEX_Company_ApiConfigHelpType1
     End Function
-    ''' <summary>
-    ''' One API configuration row joined with its company and branch names.
-    ''' </summary>
-    Structure ELMEVEX_ApiConfigType
-        Dim Ret As Boolean
-        Dim AId As Long
-        Dim CompanyID As Long
-        Dim BranchID As Long
-        Dim USERName As String
-        Dim BillType As String
-        Dim Productiontype As String
-        Dim URL As String
-        Dim CustomerCode As String
-        Dim APIId As String
-        Dim APISecret As String
-        Dim Company_Name As String
-        Dim Branch_Name As String
-        Dim Password As String
-    End Structure
     Function ELMEVEX_ApiConfigHelp(Optional ByVal StrDefText As String = "", _
                             Optional ByVal StrCond As String = "", Optional ByVal orderby As String = "") As ELMEVEX_ApiConfigType
         ReDim StrColName(13), StrColCap(13), StrColWidth(13)
@@ -189,17 +155,6 @@ Partial Public Class clsGblSearch
         Return ELMEVEX_ApiConfigType1
     End Function
    
-    ''' <summary>
-    ''' Customer contact lookup result shared by both contact helpers.
-    ''' </summary>
-    Structure ELMEVEX_CustomerType
-        Dim Ret As Boolean
-        Dim Customer_Id As Long
-        Dim Customer_Name As String
-        Dim Contact_Person As String
-        Dim Area_Code As String
-
-    End Structure
     Function ELMEVEX_SBH_Contact(Optional ByVal StrDefText As String = "", _
                         Optional ByVal StrCond As String = "", Optional ByVal Orderby_Decending As Boolean = True) As ELMEVEX_CustomerType
         ReDim StrColName(69), StrColCap(69), StrColWidth(69)
@@ -278,14 +233,6 @@ Partial Public Class clsGblSearch
     End Function
 #End Region
 #Region "YARN TYPE"
-    ''' <summary>
-    ''' Yarn type lookup result. Ret is False when nothing was chosen.
-    ''' </summary>
-    Structure YarnTypeMst_Type
-        Dim Ret As Boolean
-        Dim YARN_TYPE_ID As Long
-        Dim YARN_TYPE As String
-    End Structure
     Function YarnTypeMst_Help(Optional ByVal StrDefText As String = "", _
                                      Optional ByVal StrDefHelpName As String = "") As YarnTypeMst_Type
         ReDim StrColName(2), StrColCap(2), StrColWidth(2)
@@ -315,14 +262,6 @@ Partial Public Class clsGblSearch
 #End Region
 
 #Region "YARN COUNT"
-    ''' <summary>
-    ''' Yarn count lookup result. Ret is False when nothing was chosen.
-    ''' </summary>
-    Structure YarnCount_Type
-        Dim Ret As Boolean
-        Dim YARN_COUNT_ID As Long
-        Dim YARN_COUNT_DESCRIPTION As String
-    End Structure
     Function YarnCount_Help(Optional ByVal StrDefText As String = "", _
                                     Optional ByVal StrDefHelpName As String = "", Optional ByVal StrCond As String = "") As YarnCount_Type
         ReDim StrColName(2), StrColCap(2), StrColWidth(2)

@@ -1107,6 +1107,7 @@ Partial Public Class clsGblSearch
     Public Structure TemplateType
         Dim TemplateId As Long
         Dim TemplateName As String
+        Dim TemplateType As String
         Dim TemplateText As String
         Dim Ret As Boolean
     End Structure

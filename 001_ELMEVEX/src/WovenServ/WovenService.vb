@@ -9,7 +9,7 @@ Namespace ELMEVEX.WovenServ
      System.Diagnostics.DebuggerStepThroughAttribute(),  _
      System.ComponentModel.DesignerCategoryAttribute("code"),  _
      System.Web.Services.WebServiceBindingAttribute(Name:="WovenServiceSoap", [Namespace]:="http://tempuri.org/"),  _
-     System.Xml.Serialization.XmlIncludeAttribute(GetType(System.MarshalByRefObject))>  _
+     System.Xml.Serialization.XmlIncludeAttribute(GetType(MarshalByRefObject))>  _
     Partial Public Class WovenService
         Inherits System.Web.Services.Protocols.SoapHttpClientProtocol
         

@@ -1,0 +1,7 @@
+' Not yet written: stands as a bare form until its area's issue writes the screen.
+Namespace ELMEVEX
+Public Class FormDebitNote
+    Inherits System.Windows.Forms.Form
+    Friend WithEvents tbrGeneral As New System.Windows.Forms.ToolBar
+End Class
+End Namespace
