@@ -14,7 +14,9 @@ p=$(sed -nE 's/.*Passed: *([0-9]+).*/\1/p' <<<"$line"); f=$(sed -nE 's/.*Failed:
 [ "$rc" -ne 0 ] && [ "${f:-0}" -eq 0 ] && f=1
 passed=$((passed + p)); failed=$((failed + f))
 
-# Visual Basic part: the client (001_ELMEVEX/src/App.vbproj) and its NUnit tests, run under Mono.
+# Visual Basic part: the client (001_ELMEVEX/src/App.vbproj) and its NUnit tests, run under Mono against
+# the web-service stand-in and a freshly loaded database.
+host=$(bash stubs/WovenService/up.sh --fresh) || { echo "the database or the host did not start"; failed=$((failed + 1)); }
 if dotnet build 001_ELMEVEX/test/AppTest.vbproj > TestResults/app-build.log 2>&1; then
   runner="$(dotnet nuget locals global-packages -l | sed 's/^global-packages: //; s:/*$::')/nunit.consolerunner/3.16.3/tools/nunit3-console.exe"
   rm -f TestResults/nunit.xml
@@ -29,6 +31,7 @@ else
   echo "build of the client failed"; p=0; f=1
 fi
 passed=$((passed + p)); failed=$((failed + f))
+[ -n "$host" ] && kill "$host"
 
 echo "$passed passed, $failed failed"
 [ "$failed" -eq 0 ]
