@@ -210,6 +210,24 @@ Partial Public Class Authentication
         Next
     End Sub
 
+    Private Sub MenuItemsToTree()
+        Dim X As TreeNode
+        ' For a user who is not an admin, the menus the admin user has hidden are left out of the tree.
+        If gblAdminUser = "N" Then AdmDS = LoadUserDetails(GetAdminUser)
+        For Each R As MenuItem In CurrentForm.Menu.GetMainMenu.MenuItems
+            If R.Checked = False AndAlso R.GetType Is GetType(IsstControls.IsstMenu) Then
+                X = New TreeNode
+                X.Text = R.Text
+                X.Checked = R.Enabled
+                X.Tag = CType(R, IsstControls.IsstMenu).Tag
+                X.ImageIndex = IIf(R.Visible, 1, 0)
+                X.SelectedImageIndex = X.ImageIndex
+                TreeToLoad.Nodes.Add(X)
+                SubitemsToTree(R, X)
+            End If
+        Next
+    End Sub
+
     Private Sub SubitemsToTree(ByVal M As MenuItem, ByVal N As TreeNode)
         Dim R As MenuItem
         Dim X As TreeNode

@@ -419,5 +419,62 @@ Outcode2:
 
 #End Region
 
+
+    ''' <summary>
+    ''' Drills from the balance sheet grid: the group in the active Liabilities or Assets cell
+    ''' becomes DrillAccParent and its ledgers are listed at level 1.
+    ''' </summary>
+    Private Sub Main_DblClick_New()
+        If GridDetails.ActiveCol = COLLiabilities Or GridDetails.ActiveCol = COLAssets Then
+            GridDetails.Row = GridDetails.ActiveRow
+            GridDetails.Col = GridDetails.ActiveCol
+            If Trim(GridDetails.Text) <> "" Then
+                DrillAccParent = Trim(GridDetails.Text)
+                DrillDownlevel = 1
+                MainGroupdetail(DrillAccParent)
+            End If
+        End If
+    End Sub
+
+    ''' <summary>
+    ''' Lists in GrdSub the ledgers of group GrdTxt and of the groups directly under it (the
+    ''' GetSubLedgers_Debit lookup), debit balances in column 2 and credit balances in column 3,
+    ''' and shows the detail panel. When the group has no ledgers the grid is left as it is. The
+    ''' "Y" tag in column 2 lets Callsubgroupdrilldown go one level deeper.
+    ''' </summary>
+    Private Sub MainGroupdetail(ByVal GrdTxt As String)
+        Dim ds As DataSet = GetSubLedgers_Debit(GrdTxt)
+        Dim Amt, TotDr, TotCr As Double
+        If ds.Tables.Count = 0 Then Exit Sub
+        If ds.Tables(0).Rows.Count = 0 Then Exit Sub
+        GrdSub.MaxRows = 0
+        GrdSub.MaxRows = ds.Tables(0).Rows.Count
+        For idx As Integer = 0 To ds.Tables(0).Rows.Count - 1
+            Amt = Val(ds.Tables(0).Rows(idx).Item("Amount"))
+            GrdSub.Row = idx + 1
+            GrdSub.Col = COLLedger
+            GrdSub.Text = ds.Tables(0).Rows(idx).Item("Ledger").ToString
+            GrdSub.Col = COLDebit
+            GrdSub.CellTag = "Y"
+            If Amt >= 0 Then GrdSub.Text = Amt.ToString("0.00") : TotDr += Amt
+            GrdSub.Col = COLCredit
+            If Amt < 0 Then GrdSub.Text = (-Amt).ToString("0.00") : TotCr -= Amt
+        Next
+        TxtDebitGroup.Text = TotDr.ToString("0.00")
+        TxtCreditGroup.Text = TotCr.ToString("0.00")
+        PnlDtl.Visible = True
+        PnlDtl.BringToFront()
+        GrdSub.SetActiveCell(1, 1)
+        GrdSub.Focus()
+    End Sub
+
+    ''' <summary>
+    ''' Level 2: lists the ledgers under the GrdSub row picked, in the same grid.
+    ''' </summary>
+    Private Sub SubGroup_DblClick()
+        GrdSub.Row = GrdSub.ActiveRow
+        GrdSub.Col = COLLedger
+        MainGroupdetail(Trim(GrdSub.Text))
+    End Sub
 End Class
 End Namespace

@@ -52,7 +52,7 @@ Module Common
         If Len(inputDate) > 10 Then
             inputDate = Left(inputDate, 10)
         End If
-        ReturnDate = CStr(Year(inputDate)) & "/" & IIf(Month(inputDate) < 10, "0" & CStr(Month(inputDate)), Month(inputDate)) & "/" & IIf(Day(inputDate) < 10, "0" & CStr(Day(inputDate)), Day(inputDate))
+        ReturnDate = CStr(Year(inputDate)) & "/" & IIf(Month(inputDate) < 10, "0" & CStr(Month(inputDate)), Month(inputDate)) & "/" & IIf(DateAndTime.Day(inputDate) < 10, "0" & CStr(DateAndTime.Day(inputDate)), DateAndTime.Day(inputDate))
 
     End Function
 

@@ -613,5 +613,30 @@ Partial Public Class FormCustomSalesPrint
         End Try
     End Function
 
+    ''' <summary>
+    ''' Exports the report to pdf_Directory as the bill number with ".pdf", replacing an earlier
+    ''' export of the same bill.
+    ''' </summary>
+    Private Function CreatePDF(ByVal cryRpt As ReportDocument, ByVal SalesBillNo As String)
+        Dim FileName As String = pdf_Directory & "\" & Trim(SalesBillNo) & ".pdf"
+        If File.Exists(FileName) Then
+            File.Delete(FileName)
+        End If
+        Try
+            CheckFolder_Pdf()
+            Dim CrDiskFileDestinationOptions As New CrystalDecisions.Shared.DiskFileDestinationOptions()
+            CrDiskFileDestinationOptions.DiskFileName = FileName
+            With cryRpt.ExportOptions
+                .ExportDestinationType = CrystalDecisions.Shared.ExportDestinationType.DiskFile
+                .ExportFormatType = CrystalDecisions.Shared.ExportFormatType.PortableDocFormat
+                .DestinationOptions = CrDiskFileDestinationOptions
+                .FormatOptions = New CrystalDecisions.Shared.PdfRtfWordFormatOptions()
+            End With
+            cryRpt.Export()
+        Catch ex As Exception
+            MsgBox(ex.ToString)
+        End Try
+    End Function
+
 End Class
 End Namespace

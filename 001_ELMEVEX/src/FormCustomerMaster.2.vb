@@ -450,6 +450,102 @@ Partial Public Class FormCustomerMaster
     End Sub
 
 
+    Private Sub Init()
+        Call ClearText()
+        TextboxName.Enabled = True
+        TextboxName.Focus()
+    End Sub
+
+    ''' <summary>
+    ''' Empties every field that Save reads and sets each list back to its first item, so Save
+    ''' always finds a selection; the opening invoice list is emptied with its total.
+    ''' </summary>
+    Private Sub ClearText()
+        OpType = ""
+        For Each T As TextBox In New TextBox() {TextboxName, TextBoxCode, TextBoxContactPerson, TextBoxAddress1, TextBoxAddress2, _
+                txtAreaCode, txtPinCode, txtStateCode, txtPhone, TextBoxFax, txtEmailId, TextBoxAccountsEmail, TextBoxPurchaseEmail, _
+                TextBoxBank, TextBoxPEPwd, TextBoxTINNO, TextBoxexceedamount, TextBoxCompany, TextBoxCreditLimit, txtUnderGrp, _
+                txtOpeningBal, txtClosingBal, txtPanNo, txtSTNo, txtGSTNo, txtBranch, txtAccNo, txtIFSC, txtMICR, txtSwiftCode, _
+                TextBoxGPAYNO, TextBoxDistance, txtTaxPer, txtCRMId, txtTransTax, txtsubTotal}
+            T.Text = ""
+            T.Tag = ""
+        Next
+        For Each C As ComboBox In New ComboBox() {ComboBoxType, CmbOpenBalType, CmbClosingBalType, CmbTaxPerType, CmbTaxType, _
+                CmbRegType, CmbNatureofTrans, CmbPoAprvalreq}
+            C.SelectedIndex = 0
+        Next
+        For Each K As CheckBox In New CheckBox() {CheckBoxCompany, Chk0sales, Chkpromotional, ChkBxWalkin, Chckhldmail, _
+                ChkAprovalIndened, ChckboxIgstApplicable, CheckBoxCustomerHO, CheckBoxWportal, CheckBoxCreditLmt}
+            K.Checked = False
+        Next
+        ' New records default to active, as in the supplier master.
+        CheckBoxActive.Checked = True
+        DtpOpenDate.Value = Today
+        DTPRegDate.Value = Today
+        DTPExpiryDate.Value = Today
+        DtpClosingBalDate.Value = Today
+        GridDetails.MaxRows = 0
+        TotalAmt = 0
+        pnlRef.Visible = False
+        Call ToolbarWhenLoad(tbrGeneral)
+    End Sub
+
+    ''' <summary>
+    ''' Exit Function returns the Boolean default, False, so a blank name blocks the save.
+    ''' </summary>
+    Private Function Validate_ToSave() As Boolean
+        If Trim(TextboxName.Text) = "" Then
+            MsgBox("Please Enter the Customer Name ", MsgBoxStyle.Critical, Me.Text)
+            If TextboxName.Enabled = True Then TextboxName.Focus()
+            Exit Function
+        End If
+        Return True
+    End Function
+
+    ''' <summary>
+    ''' Totals the Amount of the opening invoice rows that Save sends (a nonzero first column).
+    ''' </summary>
+    Private Sub GridCalculation()
+        Dim r As Long
+        TotalAmt = 0
+        With GridDetails
+            For r = 1 To .MaxRows
+                .Row = r
+                .Col = ColSel
+                If Val(.Text) <> 0 Then
+                    .Col = ColAmount
+                    TotalAmt = TotalAmt + Val(.Text)
+                End If
+            Next
+        End With
+        txtsubTotal.Text = Format(TotalAmt, "0.00")
+    End Sub
+
+    ''' <summary>
+    ''' Checks the opening invoice rows from intRow on (0 for all) for the bill date that Save reads,
+    ''' then puts their total into the opening balance. False, with the cell active, on a bad date.
+    ''' </summary>
+    Private Function SetValueToOpenBal(ByVal intRow As Long) As Boolean
+        Dim r As Long
+        With GridDetails
+            For r = IIf(intRow > 0, intRow, 1) To .MaxRows
+                .Row = r
+                .Col = ColSel
+                If Val(.Text) <> 0 Then
+                    .Col = ColBillDate
+                    If Not IsDate(.Text) Then
+                        MsgBox("Please Enter the Bill Date", MsgBoxStyle.Information, Me.Text)
+                        .SetActiveCell(ColBillDate, r)
+                        Return False
+                    End If
+                End If
+            Next
+        End With
+        GridCalculation()
+        If TotalAmt <> 0 Then txtOpeningBal.Text = Format(TotalAmt, "0.00")
+        Return True
+    End Function
+
 End Class
 
 End Namespace

@@ -94,5 +94,24 @@ Partial Public Class FormCustomerOutstandingBalanceDetails
     Private Sub Label4_Click(sender As System.Object, e As System.EventArgs)
 
     End Sub
+
+    Private Sub Branch_Help()
+        Dim crit As String = ""
+        Dim TBSearch As New clsGblSearch
+        Dim ClsHvr As New clsGblSearch.ELMEVEX_CompanyBranchType
+        Try
+            'To Added the Search Condition in Statin withname
+            crit = crit & " And TCM.Company_Id= " & Val(gblCompId)
+            'Added the Branch Name in Help
+            ClsHvr = TBSearch.ELMEVEX_CompanyBranchTypeHelp(Trim(txtBranchName.Text), crit)
+            'Set the Values in the Text Box 
+            If ClsHvr.Ret = True Then
+                txtBranchName.Text = Trim(ClsHvr.Branch_Name)
+                txtBranchName.Tag = Val(ClsHvr.Branch_Id)
+            End If
+        Catch ex As Exception
+            MessageBox.Show(ex.Message, Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+        End Try
+    End Sub
 End Class
 End Namespace

@@ -550,5 +550,107 @@ Partial Public Class FormDCReport
         End Select
     End Sub
 
+
+    ''' <summary>
+    ''' Resets the filters and puts back the logged-in company and branch.
+    ''' </summary>
+    Private Sub Init()
+        StrCond = ""
+        DateTimePickerFromDate.Value = gDate
+        DateTimePickerToDate.Value = gDate
+        TextBoxCustomer.Text = ""
+        TextBoxCustomer.Tag = ""
+        Txtcustomerbranch.Text = ""
+        Txtcustomerbranch.Tag = ""
+        txtsalesman.Text = ""
+        txtsalesman.Tag = ""
+        ComboBoxDateType.SelectedIndex = 0
+        ComboBoxPayMode.SelectedIndex = 3
+        txtBranchName.Text = Trim(gblBranchDet.Branch_Name)
+        txtBranchName.Tag = Val(gblBranchDet.Branch_Id)
+        TextBoxCustomer.Focus()
+        TextBoxCompany.Text = Trim(gblCompDet.Company)
+        TextBoxCompany.Tag = Val(gblCompDet.CompanyId)
+    End Sub
+
+    ''' <summary>
+    ''' Builds the filter text the report procedures append to their WHERE. Every clause starts
+    ''' with " and"; a zero Tag adds no filter for that field.
+    ''' </summary>
+    Private Function Condition(ByVal RptName As String) As String
+        StrCond = ""
+        Select Case RptName
+            Case "All", "PendingDC"
+                If Val(TextBoxCustomer.Tag) <> 0 Then StrCond = " and DCH.Customer_Id = " & Val(TextBoxCustomer.Tag)
+                If Val(txtBranchName.Tag) <> 0 Then StrCond = StrCond & " and DCH.CBranch_Id = " & Val(txtBranchName.Tag)
+                StrCond = StrCond & " and DCH.Type = '" & Trim(ReportType) & "'"
+                If ComboBoxDateType.SelectedIndex = 1 Then
+                    StrCond = StrCond & " and  Delivery_Chellan_Date = '" & DtToYMD(DateTimePickerFromDate.Value) & "'"
+                Else
+                    StrCond = StrCond & " and  Delivery_Chellan_Date between '" & DtToYMD(DateTimePickerFromDate.Value) & "' and '" & DtToYMD(DateTimePickerToDate.Value) & "'"
+                End If
+                If RptName = "PendingDC" Then StrCond = StrCond & " and DCH.Delivery_Chellan_Id in (select Delivery_Chellan_Id from ELMEVEX_Delivery_Chellan_Detail where Invoice_Raised = 'N')"
+            Case "CustomerOutstandingSummary"
+                ' Ledger transactions (alias T), as in the ledger report's condition.
+                If Val(TextBoxCustomer.Tag) <> 0 Then StrCond = " and T.LedgerId = " & Val(TextBoxCustomer.Tag)
+                If Val(TextBoxCompany.Tag) <> 0 Then StrCond = StrCond & " and T.CompanyId = " & Val(TextBoxCompany.Tag)
+                If Val(txtBranchName.Tag) <> 0 Then StrCond = StrCond & " and T.BranchId = " & Val(txtBranchName.Tag)
+                StrCond = StrCond & " and  convert(varchar(10),T.Trans_Date,112) between '" & DtToYMD(DateTimePickerFromDate.Value) & "' and '" & DtToYMD(DateTimePickerToDate.Value) & "'"
+            Case "CustomerItemDetails", "CustomerWiseBillDetails"
+                If Val(TextBoxCustomer.Tag) <> 0 Then StrCond = " and SBH.Customer_Id = " & Val(TextBoxCustomer.Tag)
+                If Val(TextBoxCompany.Tag) <> 0 Then StrCond = StrCond & " and SBH.Company_Id = " & Val(TextBoxCompany.Tag)
+                If Val(txtBranchName.Tag) <> 0 Then StrCond = StrCond & " and SBH.CBranch_Id = " & Val(txtBranchName.Tag)
+                If Val(Txtcustomerbranch.Tag) <> 0 Then StrCond = StrCond & " and SBH.Branch_Id = " & Val(Txtcustomerbranch.Tag)
+                If ComboBoxDateType.SelectedIndex = 1 Then
+                    StrCond = StrCond & " and  Sales_Bill_Date = '" & DtToYMD(DateTimePickerFromDate.Value) & "'"
+                Else
+                    StrCond = StrCond & " and  Sales_Bill_Date between '" & DtToYMD(DateTimePickerFromDate.Value) & "' and '" & DtToYMD(DateTimePickerToDate.Value) & "'"
+                End If
+            Case "SalesRegister"
+                If Val(TextBoxCustomer.Tag) <> 0 Then StrCond = " and SBH.Customer_Id = " & Val(TextBoxCustomer.Tag)
+                If Val(txtBranchName.Tag) <> 0 Then StrCond = StrCond & " and SBH.CBranch_Id = " & Val(txtBranchName.Tag)
+                If Val(txtsalesman.Tag) <> 0 Then StrCond = StrCond & " and SBH.SalesManId = " & Val(txtsalesman.Tag)
+                StrCond = StrCond & " and SBH.Type = '" & Trim(ReportType) & "'"
+                If ComboBoxDateType.SelectedIndex = 1 Then
+                    StrCond = StrCond & " and  Sales_Bill_Date = '" & DtToYMD(DateTimePickerFromDate.Value) & "'"
+                Else
+                    StrCond = StrCond & " and  Sales_Bill_Date between '" & DtToYMD(DateTimePickerFromDate.Value) & "' and '" & DtToYMD(DateTimePickerToDate.Value) & "'"
+                End If
+                ' Credit, Cash and Card filter on the pay mode; "All" (index 3) does not.
+                Select Case ComboBoxPayMode.SelectedIndex
+                    Case 0, 1, 2
+                        StrCond = StrCond & " and  SBH.PayMode = '" & Trim(ComboBoxPayMode.SelectedItem) & "'"
+                End Select
+        End Select
+        Return StrCond
+    End Function
+
+    ''' <summary>
+    ''' Each clear empties its grid (back to blank rows) and the totals that belong to it.
+    ''' </summary>
+    Private Sub clearItemsDN()
+        GridDN.MaxRows = 0
+        GridDN.MaxRows = COLTaxableAmt
+    End Sub
+
+    Private Sub clearItemsSR()
+        GridSalesRegister.MaxRows = 0
+        GridSalesRegister.MaxRows = COLTaxableAmt
+    End Sub
+
+    Private Sub clearItemCusItemDetails()
+        GridCusDtls.MaxRows = 0
+        GridCusDtls.MaxRows = COLTaxableAmt
+        txtCusTotal.Text = ""
+        ToTtl = 0
+    End Sub
+
+    Private Sub clearCustomerWisebilldtls()
+        GrdCusWiseBilldtls.MaxRows = 0
+        GrdCusWiseBilldtls.MaxRows = COLTaxableAmt
+        TextBoxGrossAmount.Text = ""
+        TextBoxTaxAmount.Text = ""
+        TextBoxNetAmount.Text = ""
+    End Sub
 End Class
 End Namespace

@@ -781,5 +781,193 @@ Partial Public Class FormDCReportBillWise
 
 
     End Sub
+
+    ''' <summary>
+    ''' This builds the outstanding ledger. With a customer selected it uses the ledger procedure
+    ''' and RDLC; otherwise it uses the all-customer total procedure and summary RDLC.
+    ''' </summary>
+    Private Function CustomerOutstanding_Report()
+        Try
+
+            Dim StrAns, Cond As String
+            Dim XmlDoc As New System.Xml.XmlDocument
+            Dim objData As New WovenServ.WovenService
+            Dim Param() As WovenServ.SqlParameter
+            Dim Das As New DataSet
+            Dim P_StrgSelect As New WovenServ.SqlParameter
+            Dim P_StrgCompanyId As New WovenServ.SqlParameter
+            Dim P_StrgSelectLedger As New WovenServ.SqlParameter
+
+
+            Dim Customer As String
+
+            Dim Ds As New DataSet
+            Dim D1 As New System.Data.DataSet
+            Dim q_Strgsalesoutstandingnegative As New WovenServ.SqlParameter
+
+
+            P_StrgCompanyId.ParameterName = "@Company_Id"
+            P_StrgCompanyId.DbType = WovenServ.DbType.Int64
+            P_StrgCompanyId.Value = Val(TextBoxCompany.Tag)
+            Param = New WovenServ.SqlParameter() {P_StrgCompanyId}
+            StrAns = objData.FillDatasetFromProcedure("USP_COMPANY_Header_RdlcPrint", Param).OuterXml
+            Ds = GetDataSet(StrAns, "")
+            If Ds Is Nothing Then
+                MsgBox("Records Not Found")
+                Exit Function
+            Else
+                If Ds.Tables.Count = 0 Then
+                    MsgBox("Records Not Found")
+                    Exit Function
+                Else
+                    If Ds.Tables(0).Rows.Count = 0 Then
+                        MsgBox("Records Not Found")
+                        Exit Function
+                    End If
+                End If
+            End If
+            ' Unlike the other two reports, this address also appends the GSTIN from the TNGST
+            ' column.
+            companyAddress = Trim(Ds.Tables(0).Rows(0).Item("Address1")) & "," & Trim(Ds.Tables(0).Rows(0).Item("Address2")) & "," & Trim(Ds.Tables(0).Rows(0).Item("City")) & " - " & Trim(Ds.Tables(0).Rows(0).Item("Zip_Code")) & ", GSTIN : " & Trim(Ds.Tables(0).Rows(0).Item("TNGST"))
+
+            P_StrgSelect.ParameterName = "@StrCond"
+            P_StrgSelect.DbType = WovenServ.DbType.String
+            P_StrgSelect.Value = Condition("CustomerOutstandingReceipts")
+
+            ' The ledger procedures take two condition parameters, @StrCond and @StrCon. Both are
+            ' always sent, and their names must match the procedure declarations.
+            P_StrgSelectLedger.ParameterName = "@StrCon"
+            P_StrgSelectLedger.DbType = WovenServ.DbType.String
+            P_StrgSelectLedger.Value = Condition("CustomerOutstandingReceiptsLEDGER")
+
+            ' Both branches send the same three parameters; only the procedure differs.
+            If Val(TextBoxCustomer.Tag) <> 0 Then
+                Param = New WovenServ.SqlParameter() {P_StrgSelect, P_StrgSelectLedger, P_StrgCompanyId}
+                StrAns = objData.FillDatasetFromProcedure("USP_Sales_Outstanding_Receipt_Report_LEDGER_new_print ", Param).OuterXml
+            Else
+                Param = New WovenServ.SqlParameter() {P_StrgSelect, P_StrgSelectLedger, P_StrgCompanyId}
+                StrAns = objData.FillDatasetFromProcedure("USP_Sales_Outstanding_Receipt_Report_total ", Param).OuterXml
+            End If
+            Das = GetDataSet(StrAns, "")
+
+            If Das Is Nothing Then
+                MsgBox("Records Not Found")
+                Exit Function
+            Else
+                If Das.Tables.Count = 0 Then
+                    MsgBox("Records Not Found")
+                    Exit Function
+                Else
+                    If Das.Tables(0).Rows.Count = 0 Then
+                        MsgBox("Records Not Found")
+                        Exit Function
+
+
+                    End If
+                End If
+            End If
+
+            Dim frmrdl As New frmRDLCReportViewer
+            ' Of the three reports, only this one shows the mail icon and fills the mail fields.
+            frmrdl.picMail.Visible = True
+            Dim RdlcPath As String
+            ' The RDLC choice, the procedure choice above and the data source choice below all
+            ' test the same Tag and must stay in step. The ledger RDLC expects the three data
+            ' sources and the summary RDLC expects one.
+            If Val(TextBoxCustomer.Tag) <> 0 Then
+                RdlcPath = Application.StartupPath & "\RDLC\SalesOutstandingReceiptsReportLedger.rdlc"
+            Else
+                RdlcPath = Application.StartupPath & "\RDLC\SalesOutstandingReceiptsReportLedgersummary.rdlc"
+            End If
+
+            frmrdl.ReportViewer1.LocalReport.ReportPath = RdlcPath
+
+
+            Dim ReportParameterCompanyName As New Microsoft.Reporting.WinForms.ReportParameter()
+            ReportParameterCompanyName.Name = "CompanyName"
+            ReportParameterCompanyName.Values.Add(Trim(TextBoxCompany.Text))
+
+            Dim ReportParameterCompanyAddress As New Microsoft.Reporting.WinForms.ReportParameter()
+            ReportParameterCompanyAddress.Name = "CompanyAddress"
+            ReportParameterCompanyAddress.Values.Add(Trim(companyAddress))
+
+
+            Dim ReportParameterTitle As New Microsoft.Reporting.WinForms.ReportParameter()
+            ReportParameterTitle.Name = "ReportHeading"
+            ReportParameterTitle.Values.Add("Outstanding Receipts Between  " & Trim(DateTimePickerFromDate.Text) & "  and  " & IIf(ComboBoxDateType.SelectedIndex = 1, Trim(DateTimePickerFromDate.Text), Trim(DateTimePickerToDate.Text)))
+
+            Dim ReportParameterCustomeror As New Microsoft.Reporting.WinForms.ReportParameter()
+            ReportParameterCustomeror.Name = "CustomerName"
+            If Val(TextBoxCustomer.Tag) = 0 Then
+                ReportParameterCustomeror.Values.Add(" ")
+
+            Else
+                ReportParameterCustomeror.Values.Add(" For the Customer :" & Trim(TextBoxCustomer.Text))
+            End If
+
+            Dim ReportParameternegativedelaydaysreq As New Microsoft.Reporting.WinForms.ReportParameter()
+            ReportParameternegativedelaydaysreq.Name = "NegativeDelaydaysreq"
+            ReportParameternegativedelaydaysreq.Values.Add(NegativeDelaydaysreq)
+
+            q_Strgsalesoutstandingnegative.ParameterName = "@LedgerId"
+            q_Strgsalesoutstandingnegative.DbType = WovenServ.DbType.Int64
+            ' The ledger lookup for the recipient address uses the selected customer's id.
+            q_Strgsalesoutstandingnegative.Value = Val(TextBoxCustomer.Tag)
+
+            '---------------Mail part
+            frmrdl.MailSubject = "Outstanding for the Customer :" & TextBoxCustomer.Text & "  Date Between  " & Trim(DateTimePickerFromDate.Text) & "  and  " & Trim(DateTimePickerToDate.Text)
+            frmrdl.FileType = "Customer"
+            frmrdl.BodyContent = "Dear Sir/Madam                                                                                                                      Please find the below attachment                                                                                      Thank You"
+            Param = New WovenServ.SqlParameter() {q_Strgsalesoutstandingnegative}
+            StrAns = objData.FillDatasetFromProcedure("Usp_GetLedgerDetails", Param).OuterXml
+            D1 = GetDataSet(StrAns, "")
+            ' Only the table count is checked. A table with no rows raises an error here, the
+            ' Catch shows it, and no report window opens. With no customer selected, the lookup is
+            ' sent ledger id 0.
+            If D1.Tables.Count <> 0 Then
+                frmrdl.Tomail = D1.Tables(0).Rows(0).Item("EmailId")
+            End If
+            Dim reportParameters As New List(Of ReportParameter)()
+            reportParameters.Add(ReportParameterCompanyName)
+            reportParameters.Add(ReportParameterCompanyAddress)
+            reportParameters.Add(ReportParameterTitle)
+            reportParameters.Add(ReportParameterCustomeror)
+            reportParameters.Add(ReportParameternegativedelaydaysreq)
+            If Val(TextBoxCustomer.Tag) <> 0 Then
+                ' This branch reads Tables(0) and Tables(2), so the ledger procedure must return
+                ' at least three tables.
+                Dim D4 As Microsoft.Reporting.WinForms.ReportDataSource
+                D4 = New Microsoft.Reporting.WinForms.ReportDataSource("salesoutstandingreceiptledgerssssss_USP_Sales_Outstanding_Receipt_Report_LEDGER_new_print", Das.Tables(0))
+                frmrdl.ReportViewer1.LocalReport.DataSources.Add(D4)
+
+                Dim D6 As Microsoft.Reporting.WinForms.ReportDataSource
+                D6 = New Microsoft.Reporting.WinForms.ReportDataSource("salesoutregreportnews_USP_Sales_Outstanding_Receipt_Report_LEDGER_new_print", Das.Tables(2))
+                frmrdl.ReportViewer1.LocalReport.DataSources.Add(D6)
+
+                If Das.Tables.Count > 2 Then
+                    Dim D5 As Microsoft.Reporting.WinForms.ReportDataSource
+                    D5 = New Microsoft.Reporting.WinForms.ReportDataSource("DataSet1_USP_Sales_Outstanding_Receipt_Report_LEDGER_new_print", Das.Tables(1))
+                    frmrdl.ReportViewer1.LocalReport.DataSources.Add(D5)
+                End If
+            Else
+                Dim D7 As Microsoft.Reporting.WinForms.ReportDataSource
+                D7 = New Microsoft.Reporting.WinForms.ReportDataSource("salesOutstandingSummarytotal_Usp_sales_outstanding_receipt_report_total", Das.Tables(0))
+                frmrdl.ReportViewer1.LocalReport.DataSources.Add(D7)
+            End If
+
+            frmrdl.ReportViewer1.LocalReport.SetParameters(reportParameters)
+
+
+            frmrdl.ShowInTaskbar = True
+            frmrdl.ReportViewer1.SetDisplayMode(Microsoft.Reporting.WinForms.DisplayMode.PrintLayout)
+            ' Under PageWidth the ZoomPercent below has no effect.
+            frmrdl.ReportViewer1.ZoomMode = Microsoft.Reporting.WinForms.ZoomMode.PageWidth
+            frmrdl.ReportViewer1.ZoomPercent = 100
+            frmrdl.ReportViewer1.RefreshReport()
+            frmrdl.Show()
+        Catch ex As Exception
+            MsgBox(ex.Message)
+        End Try
+    End Function
 End Class
 End Namespace

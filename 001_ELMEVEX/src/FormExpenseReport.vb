@@ -729,7 +729,7 @@ Public Class FormExpenseReport
             Dim Branch As New WovenServ.SqlParameter
             Dim paramno As New WovenServ.SqlParameter
             Dim DSETCheck As New DataSet
-            Dim frmBarChart As New FormBarChart_Expense
+            Dim frmBarChart As New FormBarChart
 
             resultstring.ParameterName = "@Wherecond"
             resultstring.DbType = WovenServ.DbType.String

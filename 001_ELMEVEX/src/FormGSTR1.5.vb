@@ -11,6 +11,25 @@ Partial Public Class FormGSTR1
 
 #Region "Print"
 
+    ''' <summary>
+    ''' Filter text for the named log report (ALL, FAILED, SUCCESSFUL): customer and LogbyDate on
+    ''' the chosen date or range. Any other name gives "", no filter.
+    ''' </summary>
+    Private Function Condition(ByVal RptName As String) As String
+        StrCond = ""
+        Select Case RptName
+            Case "ALL", "FAILED", "SUCCESSFUL"
+                If Val(txtCustomer.Tag) <> 0 Then StrCond = " and CustomerId = " & Val(txtCustomer.Tag)
+                If RptName = "FAILED" Then StrCond = StrCond & " and Status <> 'Mail Sent Sucessfully'"
+                If RptName = "SUCCESSFUL" Then StrCond = StrCond & " and Status = 'Mail Sent Sucessfully'"
+                If ComboBoxDateType.SelectedIndex = 1 Then
+                    StrCond = StrCond & " and  convert(varchar,LogbyDate,112) = '" & DtToYMD(DateTimePickerFromDate.Value) & "'"
+                Else
+                    StrCond = StrCond & " and  convert(varchar,LogbyDate,112)  between '" & DtToYMD(DateTimePickerFromDate.Value) & "' and '" & DtToYMD(DateTimePickerToDate.Value) & "'"
+                End If
+        End Select
+        Condition = StrCond
+    End Function
 
     ''' <summary>
     ''' This builds a sales register sheet from the company header and the sales rows, asks where to

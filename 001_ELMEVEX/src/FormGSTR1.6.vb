@@ -25,6 +25,42 @@ Partial Public Class FormGSTR1
     End Sub
 
     'CUSTOMER HELP
+    Private Sub Customer_Help()
+        Dim SqlStr As String = ""
+        Dim ClsSearch As New clsGblSearch
+        Dim PurRe As New clsGblSearch.ELMEVEX_CustomerType
+        If UCase(ReportType) = "O" Then
+            SqlStr = SqlStr & " And G.Type<>'A' "
+        Else
+            SqlStr = SqlStr & " And G.Type<>'B' "
+        End If
+        SqlStr = SqlStr & " and TC.Active = 'Y'"
+        SqlStr = SqlStr & " and (Company_Id =" & Val(txtCompany.Tag) & " or Common=1) "
+        Try
+            PurRe = ClsSearch.ELMEVEX_CustomerHelp(Trim(txtCustomer.Text), SqlStr, "")
+            If PurRe.Ret Then
+                txtCustomer.Text = Trim(PurRe.Customer_Name)
+                txtCustomer.Tag = Val(PurRe.Customer_Id)
+            End If
+        Catch ex As Exception
+            MessageBox.Show(ex.Message, Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+        End Try
+    End Sub
+
+    Private Sub Company_Help()
+        Dim ClsSearch As New clsGblSearch
+        Dim PurRe As New clsGblSearch.ELMEVEX_CompanyType
+        Try
+            PurRe = ClsSearch.ELMEVEX_CompanyHelp(Trim(txtCompany.Text), " and Active = 'Y'")
+            If PurRe.Ret Then
+                txtCompany.Text = Trim(PurRe.Company_Name)
+                txtCompany.Tag = Val(PurRe.Company_Id)
+            End If
+        Catch ex As Exception
+            MessageBox.Show(ex.Message, Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+        End Try
+    End Sub
+
     Private Sub LabelCustomerName_Click(sender As Object, e As EventArgs) Handles LabelCustomerName.Click
         ' A fake F2 press reuses the key handler, so clicking the label opens the same help.
         Dim k As New System.Windows.Forms.KeyEventArgs(Keys.F2)

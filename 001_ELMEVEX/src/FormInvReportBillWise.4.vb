@@ -350,7 +350,7 @@ Partial Public Class FormInvReportBillWise
 
 
             PFar.ParameterName = "@StrCond"
-            PFar.DbType = DbType.Int64
+            PFar.DbType = DbType.String
             PFar.Value = Condition("BillWise")
             param = {PFar}
             xmldata = objService.FillDatasetFromProcedure("USP_INV_Wise_Sales_Report", param).OuterXml

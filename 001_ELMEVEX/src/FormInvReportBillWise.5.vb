@@ -643,5 +643,119 @@ Partial Public Class FormInvReportBillWise
             TextBoxbranch.Tag = 0
         End If
     End Sub
+
+    ''' <summary>
+    ''' Resets the filters and the grid and puts back the logged-in company and branch.
+    ''' </summary>
+    Private Sub Init()
+        StrCond = ""
+        DateTimePickerFromDate.Value = gDate
+        DateTimePickerToDate.Value = gDate
+        TextBoxCustomer.Text = ""
+        TextBoxCustomer.Tag = ""
+        TextBoxbranch.Text = ""
+        TextBoxbranch.Tag = 0
+        txtsalesman.Text = ""
+        txtsalesman.Tag = ""
+        TextBoxdelaydays.Text = ""
+        ComboBoxDateType.SelectedIndex = 0
+        ComboBoxPayMode.SelectedIndex = 2
+        txtBranchName.Text = Trim(gblBranchDet.Branch_Name)
+        txtBranchName.Tag = Val(gblBranchDet.Branch_Id)
+        clearGrid()
+        TextBoxCustomer.Focus()
+        TextBoxCompany.Text = Trim(gblCompDet.Company)
+        TextBoxCompany.Tag = Val(gblCompDet.CompanyId)
+    End Sub
+
+    Private Sub Customer_Help()
+        Dim strFindQuery As String = ""
+        Dim HelpCust As New clsGblSearch
+        Dim RetCust As New clsGblSearch.ELMEVEX_CustomerType
+        Try
+            If Trim(gblUserDet.Customer_Log) = "N" Then
+                If UCase(CommonMessages.ReportType) = "R" Then
+                    strFindQuery = strFindQuery & " And tc.Type<>'B' "
+                Else
+                    strFindQuery = strFindQuery & " And tc.Type<>'A' "
+                End If
+                strFindQuery = strFindQuery & " and tc.Active = 'Y'"
+                strFindQuery = strFindQuery & " and (Company_Id =" & Val(TextBoxCompany.Tag) & " or Common=1) "
+                strFindQuery = strFindQuery & " and GroupName = 'Sundry Debtors'"
+                RetCust = HelpCust.ELMEVEX_CustomerHelp(Trim(TextBoxCustomer.Text), strFindQuery, "")
+                If RetCust.Ret = True Then
+                    TextBoxCustomer.Text = Trim(RetCust.Customer_Name)
+                    TextBoxCustomer.Tag = Val(RetCust.Customer_Id)
+                End If
+            ElseIf Trim(gblUserDet.Customer_Log) = "Y" Then
+                strFindQuery = " Customer_Log = 'Y' "
+                strFindQuery = strFindQuery & " and userID = " & Val(gblUserId)
+                RetCust = HelpCust.ELMEVEX_CustomerandLogHelp(Trim(TextBoxCustomer.Text), strFindQuery)
+                TextBoxCustomer.Text = Trim(RetCust.Customer_Name)
+                TextBoxCustomer.Tag = Val(RetCust.Customer_Id)
+            End If
+        Catch ex As Exception
+            MessageBox.Show(ex.Message, Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+        End Try
+    End Sub
+
+    Private Sub Company_Help()
+        Dim strFindQuery As String = ""
+        Dim HelpCompany As New clsGblSearch
+        Dim RetCompany As New clsGblSearch.ELMEVEX_CompanyType
+        Try
+            strFindQuery = strFindQuery & " and Active = 'Y'"
+            RetCompany = HelpCompany.ELMEVEX_CompanyHelp(Trim(TextBoxCompany.Text), strFindQuery)
+            If RetCompany.Ret = True Then
+                TextBoxCompany.Text = Trim(RetCompany.Company_Name)
+                TextBoxCompany.Tag = Val(RetCompany.Company_Id)
+            End If
+        Catch ex As Exception
+            MessageBox.Show(ex.Message, Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' Builds the filter text the report procedures append to their WHERE. Every clause starts
+    ''' with " and"; a zero Tag adds no filter for that field.
+    ''' </summary>
+    Private Function Condition(ByVal RptName As String) As String
+        StrCond = ""
+        Select Case RptName
+            Case "CustomerOutstandingSummary", "CustomerOutstandingReceipts", "CustomerItemDetails", "SalesRegister", "BillWise"
+                If Val(TextBoxCustomer.Tag) <> 0 Then StrCond = " and SBH.Customer_Id = " & Val(TextBoxCustomer.Tag)
+                If Val(txtBranchName.Tag) <> 0 Then StrCond = StrCond & " and SBH.CBranch_Id = " & Val(txtBranchName.Tag)
+                If Val(TextBoxbranch.Tag) <> 0 Then StrCond = StrCond & " and SBH.Branch_Id = " & Val(TextBoxbranch.Tag)
+                ' These two procedures take no company parameter, so the company goes here.
+                If (RptName = "BillWise" Or RptName = "CustomerItemDetails") And Val(TextBoxCompany.Tag) <> 0 Then StrCond = StrCond & " and SBH.Company_Id = " & Val(TextBoxCompany.Tag)
+                If RptName = "SalesRegister" And Val(txtsalesman.Tag) <> 0 Then StrCond = StrCond & " and SBH.SalesManId = " & Val(txtsalesman.Tag)
+                StrCond = StrCond & " and SBH.Type = '" & Trim(ReportType) & "'"
+                If RptName = "CustomerOutstandingReceipts" And Val(TextBoxdelaydays.Text) <> 0 Then
+                    StrCond = StrCond & " And  DATEDIFF(day, SBH.Sales_Bill_Date, getdate()) <= " & Val(TextBoxdelaydays.Text)
+                ElseIf ComboBoxDateType.SelectedIndex = 1 Then
+                    StrCond = StrCond & " and  Sales_Bill_Date = '" & DtToYMD(DateTimePickerFromDate.Value) & "'"
+                Else
+                    StrCond = StrCond & " and  Sales_Bill_Date between '" & DtToYMD(DateTimePickerFromDate.Value) & "' and '" & DtToYMD(DateTimePickerToDate.Value) & "'"
+                End If
+                ' Credit or Cash filter on the pay mode; "Both" (index 2) does not.
+                If RptName = "SalesRegister" And (ComboBoxPayMode.SelectedIndex = 0 Or ComboBoxPayMode.SelectedIndex = 1) Then
+                    StrCond = StrCond & " and  SBH.PayMode = '" & Trim(ComboBoxPayMode.SelectedItem) & "'"
+                End If
+                If RptName = "CustomerOutstandingReceipts" Then StrCond = StrCond & " order by CM.Customer_Name,SBH.Sales_Bill_No "
+            Case "CustomerOutstandingReceiptsLEDGER"
+                ' The customer's ledger entries (alias T) over the same dates.
+                If Val(TextBoxCustomer.Tag) <> 0 Then StrCond = " and T.LedgerId = " & Val(TextBoxCustomer.Tag)
+                StrCond = StrCond & " and  convert(varchar(10),T.Trans_Date,112) between '" & DtToYMD(DateTimePickerFromDate.Value) & "' and '" & DtToYMD(DateTimePickerToDate.Value) & "'"
+            Case "PaymentReceiptDetails"
+                If Val(TextBoxCustomer.Tag) <> 0 Then StrCond = " and PRH.Customer_Id = " & Val(TextBoxCustomer.Tag)
+                StrCond = StrCond & " and PRH.Type = '" & Trim(ReportType) & "'"
+                If ComboBoxDateType.SelectedIndex = 1 Then
+                    StrCond = StrCond & " and  PRH.Payment_Receipt_Date = '" & DtToYMD(DateTimePickerFromDate.Value) & "'"
+                Else
+                    StrCond = StrCond & " and  PRH.Payment_Receipt_Date between '" & DtToYMD(DateTimePickerFromDate.Value) & "' and '" & DtToYMD(DateTimePickerToDate.Value) & "'"
+                End If
+        End Select
+        Return StrCond
+    End Function
 End Class
 End Namespace

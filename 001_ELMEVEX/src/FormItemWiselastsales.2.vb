@@ -492,5 +492,41 @@ Partial Public Class FormItemWiselastsales
             MsgBox(ex.Message)
         End Try
     End Function
+
+    ''' <summary>
+    ''' Builds the filter text the report procedures append to their WHERE. Every clause starts
+    ''' with " and"; a zero Tag adds no filter for that field.
+    ''' </summary>
+    Private Function Condition(ByVal RptName As String) As String
+        StrCond = ""
+        Select Case RptName
+            Case "CustomerOutstandingSummary"
+                ' Ledger transactions (alias T), as in the ledger report's condition.
+                If Val(TextBoxCustomer.Tag) <> 0 Then StrCond = " and T.LedgerId = " & Val(TextBoxCustomer.Tag)
+                If Val(TextBoxCompany.Tag) <> 0 Then StrCond = StrCond & " and T.CompanyId = " & Val(TextBoxCompany.Tag)
+                If Val(txtBranchName.Tag) <> 0 Then StrCond = StrCond & " and T.BranchId = " & Val(txtBranchName.Tag)
+                StrCond = StrCond & " and  convert(varchar(10),T.Trans_Date,112) between '" & DtToYMD(DateTimePickerFromDate.Value) & "' and '" & DtToYMD(DateTimePickerToDate.Value) & "'"
+            Case "CustomerOutstandingReceipts"
+                If Val(TextBoxCustomer.Tag) <> 0 Then StrCond = " and SBH.Customer_Id = " & Val(TextBoxCustomer.Tag)
+                StrCond = StrCond & " and SBH.Type = '" & Trim(ReportType) & "'"
+                If Val(TextBoxdelaydays.Text) <> 0 Then
+                    StrCond = StrCond & " And  DATEDIFF(day, SBH.Sales_Bill_Date, getdate()) <= " & Val(TextBoxdelaydays.Text)
+                ElseIf ComboBoxDateType.SelectedIndex = 1 Then
+                    StrCond = StrCond & " and  Sales_Bill_Date = '" & DtToYMD(DateTimePickerFromDate.Value) & "'"
+                Else
+                    StrCond = StrCond & " and  Sales_Bill_Date between '" & DtToYMD(DateTimePickerFromDate.Value) & "' and '" & DtToYMD(DateTimePickerToDate.Value) & "'"
+                End If
+                StrCond = StrCond & " order by CM.Customer_Name,SBH.Sales_Bill_No "
+            Case "PaymentReceiptDetails"
+                If Val(TextBoxCustomer.Tag) <> 0 Then StrCond = " and PRH.Customer_Id = " & Val(TextBoxCustomer.Tag)
+                StrCond = StrCond & " and PRH.Type = '" & Trim(ReportType) & "'"
+                If ComboBoxDateType.SelectedIndex = 1 Then
+                    StrCond = StrCond & " and  PRH.Payment_Receipt_Date = '" & DtToYMD(DateTimePickerFromDate.Value) & "'"
+                Else
+                    StrCond = StrCond & " and  PRH.Payment_Receipt_Date between '" & DtToYMD(DateTimePickerFromDate.Value) & "' and '" & DtToYMD(DateTimePickerToDate.Value) & "'"
+                End If
+        End Select
+        Return StrCond
+    End Function
 End Class
 End Namespace

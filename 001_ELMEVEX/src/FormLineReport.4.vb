@@ -534,5 +534,71 @@ Partial Public Class FormLineReport
         End Try
     End Function
 
+
+    ''' <summary>
+    ''' Resets the filters and puts back the logged-in company.
+    ''' </summary>
+    Private Sub Init()
+        StrCond = ""
+        DateTimePickerFromDate.Value = gDate
+        DateTimePickerToDate.Value = gDate
+        TextBoxCustomer.Text = ""
+        TextBoxCustomer.Tag = ""
+        ComboBoxDateType.SelectedIndex = 0
+        TextBoxCustomer.Focus()
+        TextBoxCompany.Text = Trim(gblCompDet.Company)
+        TextBoxCompany.Tag = Val(gblCompDet.CompanyId)
+    End Sub
+
+    ''' <summary>
+    ''' Empties the grid (back to ten blank rows) and the opening, total and closing boxes.
+    ''' </summary>
+    Private Sub Clears()
+        GrdDtls.MaxRows = 0
+        GrdDtls.MaxRows = 10
+        txtClosingCredit.Text = ""
+        txtClosingDebit.Text = ""
+        txtCreditOpngBal.Text = ""
+        txtDebitOpngBal.Text = ""
+        TxttotalCredit.Text = ""
+        TxtTotalDebit.Text = ""
+    End Sub
+
+    ''' <summary>
+    ''' Fills GrdDtls with the ledger's vouchers (table 0, laid out as the USP_Customer_Accounts
+    ''' table of CustomerAccountsDS) and a running balance that starts from the OpeningBal of
+    ''' table 1 (its USP_Customer_Accounts_Summary table); then writes the opening, total and
+    ''' closing boxes. A balance below zero is a credit. For example, opening 500 Dr, a 200 debit
+    ''' and a 900 credit give 700.00 Dr, then 200.00 Cr.
+    ''' </summary>
+    Private Sub GridLoad(ByVal DsGrdDtls As DataSet)
+        Dim TotDebit As Double = 0
+        Dim TotCredit As Double = 0
+        Dim Bal As Double = 0
+        If DsGrdDtls.Tables(1).Rows.Count <> 0 Then Bal = Val(DsGrdDtls.Tables(1).Rows(0)("OpeningBal"))
+        OpenDebit = IIf(Bal > 0, Bal, 0)
+        OpenCredit = IIf(Bal < 0, -Bal, 0)
+        Clears()
+        If Bal < 0 Then txtCreditOpngBal.Text = Format(-Bal, "#,##0.00") Else txtDebitOpngBal.Text = Format(Bal, "#,##0.00")
+        With GrdDtls
+            .MaxRows = DsGrdDtls.Tables(0).Rows.Count
+            For i As Integer = 0 To DsGrdDtls.Tables(0).Rows.Count - 1
+                .Row = i + 1
+                .Col = COLVoucherNo : .Text = Trim(DsGrdDtls.Tables(0).Rows(i)("VoucherNo"))
+                .Col = COLVoucherDate : .Text = Trim(DsGrdDtls.Tables(0).Rows(i)("VoucherDate"))
+                .Col = COLNarration : .Text = Trim(DsGrdDtls.Tables(0).Rows(i)("Remarks"))
+                .Col = COLVoucherType : .Text = Trim(DsGrdDtls.Tables(0).Rows(i)("VType"))
+                .Col = COLDebit : .Text = Format(Val(DsGrdDtls.Tables(0).Rows(i)("Debit")), "#0.00")
+                .Col = COLCredit : .Text = Format(Val(DsGrdDtls.Tables(0).Rows(i)("Credit")), "#0.00")
+                TotDebit += Val(DsGrdDtls.Tables(0).Rows(i)("Debit"))
+                TotCredit += Val(DsGrdDtls.Tables(0).Rows(i)("Credit"))
+                Bal = OpenDebit - OpenCredit + TotDebit - TotCredit
+                .Col = COLBalance : .Text = Format(Math.Abs(Bal), "#0.00") & IIf(Bal < 0, " Cr", " Dr")
+            Next
+        End With
+        TxtTotalDebit.Text = Format(TotDebit, "#,##0.00")
+        TxttotalCredit.Text = Format(TotCredit, "#,##0.00")
+        If Bal < 0 Then txtClosingCredit.Text = Format(-Bal, "#,##0.00") Else txtClosingDebit.Text = Format(Bal, "#,##0.00")
+    End Sub
 End Class
 End Namespace

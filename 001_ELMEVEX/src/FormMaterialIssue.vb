@@ -180,7 +180,7 @@ Public Class FormMaterialIssue
             apr_Param(0).Value = strcon.ToString
 
             xmlStr = service.FillDatasetFromProcedure("USPMaterialIssueReport", apr_Param).OuterXml
-            ds = GetDataSet(StrXML:=xmlStr)
+            ds = GetDataSet(XmlString:=xmlStr)
 
             ' A missing dataset, no table and no rows all end the same way: a message, and the
             ' grid reset to ten blank rows.
@@ -281,7 +281,7 @@ Public Class FormMaterialIssue
 
             apr_Param1(0) = New ELMEVEX.WovenServ.SqlParameter
             xmlStr = service.FillDatasetFromProcedure("USP_COMPANY_Header_RdlcPrint", apm_Param1).OuterXml
-            dsCompany = GetDataSet(StrXML:=xmlStr)
+            dsCompany = GetDataSet(XmlString:=xmlStr)
 
 
             If dsCompany Is Nothing Then
@@ -330,7 +330,7 @@ Public Class FormMaterialIssue
 
             apr_Param1(0) = New ELMEVEX.WovenServ.SqlParameter
             xmlStr = service.FillDatasetFromProcedure("USP_COMPANY_Header_RdlcPrint", apm_Param1).OuterXml
-            dsCompany = GetDataSet(StrXML:=xmlStr)
+            dsCompany = GetDataSet(XmlString:=xmlStr)
 
 
             If dsCompany Is Nothing Then
@@ -356,7 +356,7 @@ Public Class FormMaterialIssue
 
             apr_Param(0) = New ELMEVEX.WovenServ.SqlParameter
             xmlStr = service.FillDatasetFromProcedure("USP_Stock_Details_For_AllItemsMaster_Report", apm_Param).OuterXml
-            ds = GetDataSet(StrXML:=xmlStr)
+            ds = GetDataSet(XmlString:=xmlStr)
 
             If ds Is Nothing Then
                 MsgBox("Records Not Found")

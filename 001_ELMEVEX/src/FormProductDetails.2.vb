@@ -193,5 +193,38 @@ Partial Public Class FormProductDetails
         End If
     End Sub
 
+
+    Private Sub ButtonLoadImage_Click(sender As Object, e As EventArgs) Handles ButtonLoadImage.Click
+        OpenFile()
+    End Sub
+
+    ''' <summary>
+    ''' Lists under the HSN box the HSN codes of the product master that start with the typed text.
+    ''' The code list is read once and kept in dataSet.
+    ''' </summary>
+    Private Sub read1()
+        Dim ws As New WovenServ.WovenService
+        Try
+            If dataSet.Tables.Count = 0 Then
+                dataSet = GetDataSet(ws.ExecuteQuery("select Distinct PHSNCode from ELMEVEX_Product_Details_MST where isnull(PHSNCode,'') <> '' order by PHSNCode").OuterXml, "")
+            End If
+            ListBoxSuggestions.Items.Clear()
+            For Each dr As DataRow In dataSet.Tables(0).Select("PHSNCode like '" & Replace(Trim(TextBoxHsnCode.Text), "'", "''") & "%'")
+                ListBoxSuggestions.Items.Add(Trim(dr("PHSNCode")))
+            Next
+            ListBoxSuggestions.Visible = (ListBoxSuggestions.Items.Count > 0)
+        Catch ex As Exception
+            MsgBox(ex.Message, vbCritical, Me.Text)
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' Takes the picked suggestion into the HSN box and closes the list.
+    ''' </summary>
+    Private Sub GEtdataHSNLIST()
+        If ListBoxSuggestions.SelectedIndex < 0 Then Exit Sub
+        TextBoxHsnCode.Text = ListBoxSuggestions.SelectedItem.ToString
+        ListBoxSuggestions.Visible = False
+    End Sub
 End Class
 End Namespace

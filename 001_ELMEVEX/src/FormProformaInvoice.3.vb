@@ -31,7 +31,7 @@ Partial Public Class FormProformaInvoice
 
         With GridDetails
             Select Case lngActCol
-                Case COLPRODCODE
+                Case COLItemCode
 
                     ' Product help needs a customer first. The customer text box keeps the
                     ' customer id in its Tag, and 0 or empty means none has been picked.
@@ -52,7 +52,7 @@ Partial Public Class FormProformaInvoice
                     If DupProduct = "N" Then
                         For J = 1 To .MaxRows
                             .Row = J
-                            .Col = COLDESCRIPTION
+                            .Col = COLProduct
                             If Val(.CellTag) <> 0 Then
                                 msCriteria1 = msCriteria1 & Val(.CellTag) & ","
                             End If
@@ -69,7 +69,7 @@ Partial Public Class FormProformaInvoice
                     .Row = lngActRow
                     strwhereCondition = strwhereCondition & "and V.Active = 'Y'"
 
-                    .Col = COLPRODCODE
+                    .Col = COLItemCode
 
                     ' Quotation picks are limited to this customer's quotations for the chosen
                     ' state, the export or local type set by the radio buttons, and the signed-in
@@ -146,7 +146,7 @@ Partial Public Class FormProformaInvoice
                             .Row = lngActiveRw
                             .Col = 1
                             .Text = Val(1)
-                            .Col = COLPRODCODE
+                            .Col = COLItemCode
                             ' ProductCodeRequired "Y" shows the product code; any other value
                             ' shows the item code.
                             If ProductCodeRequired = "Y" Then
@@ -159,7 +159,7 @@ Partial Public Class FormProformaInvoice
                             ' lookup on this row. Unit help later changes it to "S" when the
                             ' secondary unit is chosen.
                             .CellTag = "P"
-                            .Col = COLDESCRIPTION
+                            .Col = COLProduct
                             .Text = Trim(typProducts.Product_Details_Description(I).ToString)
                             ' The product id kept here is what the duplicate filter and the unit
                             ' help read back.
@@ -541,16 +541,16 @@ Partial Public Class FormProformaInvoice
                     ' call are not passed to GridCalculationRows here.
                     GridCalculationRows(GridDetails.ActiveRow)
 
-                Case COLDESCRIPTION
+                Case COLProduct
 
                     .Row = .ActiveRow
-                    .Col = COLPONO
+                    .Col = COLDCNo
                     ' A non-zero challan tag means the row came from a delivery challan. Only rows
                     ' whose challan tag is 0 get product help here; other rows reach only the
                     ' recalculation after this block.
                     Select Case Val(.CellTag)
                         Case "0"
-                            .Col = COLDESCRIPTION
+                            .Col = COLProduct
                             ' An empty description tag means the row has no product yet, so this
                             ' is a fresh multi-pick. A row that already holds a product goes to
                             ' the re-pick branch further down.
@@ -558,7 +558,7 @@ Partial Public Class FormProformaInvoice
                                 If DupProduct = "N" Then
                                     For I As Integer = 1 To .MaxRows
                                         .Row = I
-                                        .Col = COLDESCRIPTION
+                                        .Col = COLProduct
                                         If Val(.CellTag) <> 0 Then
                                             strSupplierIds = strSupplierIds & Val(.CellTag) & ","
 
@@ -598,7 +598,7 @@ Partial Public Class FormProformaInvoice
                                         End If
                                     End If
                                 Else
-                                    .Col = COLDESCRIPTION
+                                    .Col = COLProduct
                                     If Val(.CellTag) = 0 Then
                                         typProducts = clsSearch.ELMEVEX_ProductDetailsMutliHelp(Trim(.Text), strwhereCondition, "COLProduct")
                                     End If
@@ -628,7 +628,7 @@ Partial Public Class FormProformaInvoice
                                         .Col = 2
                                         .Text = Trim(typProducts.Category_Description(I).ToString)
                                         .CellTag = Val(typProducts.Category_Id(I).ToString)
-                                        .Col = COLPRODCODE
+                                        .Col = COLItemCode
                                         If ProductCodeRequired = "Y" Then
                                             .Text = Trim(typProducts.Product_Details_Code(I).ToString)
 
@@ -636,7 +636,7 @@ Partial Public Class FormProformaInvoice
                                             .Text = Trim(typProducts.ItemCode(I).ToString)
                                         End If
                                         .CellTag = "P"
-                                        .Col = COLDESCRIPTION
+                                        .Col = COLProduct
                                         .Text = Trim(typProducts.Product_Details_Description(I).ToString)
                                         .CellTag = Val(typProducts.Product_Details_Id(I).ToString)
                                         .Col = COLBRAND
@@ -960,17 +960,17 @@ Partial Public Class FormProformaInvoice
                                 typProducts = Nothing
                             Else
                                 .Row = .ActiveRow
-                                .Col = COLPONO
+                                .Col = COLDCNo
                                 Select Case Val(.CellTag)
                                     Case "0"
                                         .Row = .ActiveRow
-                                        .Col = COLDESCRIPTION
+                                        .Col = COLProduct
                                         ' strSINo keeps the product id already on the active row,
                                         ' so the re-pick can recognise it among the picks.
                                         strSINo = Val(.CellTag)
 
                                         .Row = .ActiveRow
-                                        .Col = COLDESCRIPTION
+                                        .Col = COLProduct
                                         ' The ledger names are cleared so the GST ledgers for the
                                         ' new choice are looked up afresh.
                                         .Col = COLCGSTDesc
@@ -981,7 +981,7 @@ Partial Public Class FormProformaInvoice
                                         .Text = ""
 
                                         If DupProduct = "N" Then
-                                            .Col = COLDESCRIPTION
+                                            .Col = COLProduct
                                             .Row = .ActiveRow
                                             ' Products on other rows are barred, but the active
                                             ' row's own product stays on offer. It can then be
@@ -990,7 +990,7 @@ Partial Public Class FormProformaInvoice
 
                                             For I As Integer = 1 To .MaxRows
                                                 .Row = I
-                                                .Col = COLDESCRIPTION
+                                                .Col = COLProduct
                                                 If Val(.CellTag) <> 0 And Val(.CellTag) <> strFullReceivedId Then
                                                     strSupplierIds = strSupplierIds & Val(.CellTag) & ","
 
@@ -1030,7 +1030,7 @@ Partial Public Class FormProformaInvoice
                                                 End If
                                             End If
                                         Else
-                                            .Col = COLDESCRIPTION
+                                            .Col = COLProduct
                                             ' Unlike the empty-row path, the help here opens even
                                             ' though the row already has a product.
                                             typProducts = clsSearch.ELMEVEX_ProductDetailsMutliHelp(Trim(.Text), strwhereCondition, "COLProduct")
@@ -1075,7 +1075,7 @@ Partial Public Class FormProformaInvoice
                                                 ' used for it.
                                                 If typProducts.Product_Details_Id(I) = Val(strSINo) Then
                                                     .Row = .ActiveRow
-                                                    .Col = COLDESCRIPTION
+                                                    .Col = COLProduct
                                                     .Text = Trim(typProducts.Product_Details_Description(I).ToString)
                                                 Else
 
@@ -1099,7 +1099,7 @@ Partial Public Class FormProformaInvoice
                                                     .Col = 2
                                                     .Text = Trim(typProducts.Category_Description(I).ToString)
                                                     .CellTag = Val(typProducts.Category_Id(I).ToString)
-                                                    .Col = COLPRODCODE
+                                                    .Col = COLItemCode
                                                     If ProductCodeRequired = "Y" Then
                                                         .Text = Trim(typProducts.Product_Details_Code(I).ToString)
 
@@ -1107,7 +1107,7 @@ Partial Public Class FormProformaInvoice
                                                         .Text = Trim(typProducts.ItemCode(I).ToString)
                                                     End If
                                                     .CellTag = "P"
-                                                    .Col = COLDESCRIPTION
+                                                    .Col = COLProduct
                                                     .Text = Trim(typProducts.Product_Details_Description(I).ToString)
                                                     .CellTag = Val(typProducts.Product_Details_Id(I).ToString)
 
@@ -1572,7 +1572,7 @@ Partial Public Class FormProformaInvoice
                     .Col = COLRate
                     Dim CelRate As Short = .CellTag
                     .Row = .ActiveRow
-                    .Col = COLDESCRIPTION
+                    .Col = COLProduct
                     ' The units offered are limited to those Get_Product_UOM returns for the row's
                     ' product. With no product, or an empty answer, there is no limit.
                     If Val(.CellTag) <> 0 Then strUOM = Get_Product_UOM(Val(.CellTag))
@@ -1601,13 +1601,13 @@ Partial Public Class FormProformaInvoice
                     ' with unit 4 chosen gives "S". If the help returns nothing, the unit already
                     ' in the cell is compared instead.
                     If CelAmt = .CellTag Then
-                        .Col = COLPRODCODE
+                        .Col = COLItemCode
                         .CellTag = "S"
                     Else
-                        .Col = COLPRODCODE
+                        .Col = COLItemCode
                         .CellTag = "P"
                     End If
-                Case COLPONO
+                Case COLDCNo
                     'Based upon the customer id the pending delivery challans are listed for selection
 
                     strwhereCondition = strwhereCondition & " and DCH.Warehouse_Id= " & Val(TxtWarehouse.Tag)
@@ -1626,7 +1626,7 @@ Partial Public Class FormProformaInvoice
                     ' are collected to keep those lines out of the help.
                     For I As Integer = 1 To .MaxRows
                         .Row = I
-                        .Col = COLPONO
+                        .Col = COLDCNo
                         If Val(.CellTag) <> 0 Then
                             strSupplierIds = strSupplierIds & Val(.CellTag) & ","
 
@@ -1682,7 +1682,7 @@ Partial Public Class FormProformaInvoice
 
 
                     .Row = lngActRow
-                    .Col = COLPONO
+                    .Col = COLDCNo
                     ' A non-zero challan number typed in the cell seeds the search. Otherwise the
                     ' help opens with an empty search.
                     tblChallen = ClsGeneral.ELMEVEX_SalesBillMultipleDeliveryChellanHelp(IIf(Val(.Text) <> 0, Val(.Text), ""), strwhereCondition)

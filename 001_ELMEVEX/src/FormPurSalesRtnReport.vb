@@ -367,5 +367,33 @@ Partial Public Class FormPurSalesRtnReport
 #End Region
 #End Region
 
+
+    ''' <summary>
+    ''' Builds the filter text the report procedures append to their WHERE. Every clause starts
+    ''' with " and"; the customer is the one picked in TextBoxSupplier.
+    ''' </summary>
+    Private Function Condition(ByVal RptName As String) As String
+        StrCond = ""
+        Select Case RptName
+            Case "CustomerOutstandingReceipts"
+                If Val(TextBoxSupplier.Tag) <> 0 Then StrCond = " and SBH.Customer_Id = " & Val(TextBoxSupplier.Tag)
+                StrCond = StrCond & " and SBH.Type = '" & Trim(ReportType) & "'"
+                If ComboBoxDateType.SelectedIndex = 1 Then
+                    StrCond = StrCond & " and  Sales_Bill_Date = '" & DtToYMD(DateTimePickerFromDate.Value) & "'"
+                Else
+                    StrCond = StrCond & " and  Sales_Bill_Date between '" & DtToYMD(DateTimePickerFromDate.Value) & "' and '" & DtToYMD(DateTimePickerToDate.Value) & "'"
+                End If
+                StrCond = StrCond & " order by CM.Customer_Name,SBH.Sales_Bill_No "
+            Case "PaymentReceiptDetails"
+                If Val(TextBoxSupplier.Tag) <> 0 Then StrCond = " and PRH.Customer_Id = " & Val(TextBoxSupplier.Tag)
+                StrCond = StrCond & " and PRH.Type = '" & Trim(ReportType) & "'"
+                If ComboBoxDateType.SelectedIndex = 1 Then
+                    StrCond = StrCond & " and  PRH.Payment_Receipt_Date = '" & DtToYMD(DateTimePickerFromDate.Value) & "'"
+                Else
+                    StrCond = StrCond & " and  PRH.Payment_Receipt_Date between '" & DtToYMD(DateTimePickerFromDate.Value) & "' and '" & DtToYMD(DateTimePickerToDate.Value) & "'"
+                End If
+        End Select
+        Return StrCond
+    End Function
 End Class
 End Namespace

@@ -66,7 +66,7 @@ Partial Public Class FormPurchaseOrder
 
 
                         If Len(Trim(strFilterId)) > 0 Then
-                            strFilterId = (Left(strFilterId, strFilterId.Length - 1))
+                            strFilterId = (Strings.Left(strFilterId, strFilterId.Length - 1))
                             strMasHelp = strMasHelp & " And Product_Details_Id Not in (" & strFilterId & ")"
 
                         End If
@@ -306,7 +306,7 @@ Partial Public Class FormPurchaseOrder
                             Next
 
                             If Len(Trim(strFilterId)) > 0 Then
-                                strFilterId = (Left(strFilterId, strFilterId.Length - 1))
+                                strFilterId = (Strings.Left(strFilterId, strFilterId.Length - 1))
                                 strMasHelp = strMasHelp & " And Product_Details_Id Not in (" & strFilterId & ")"
 
                             End If
@@ -506,7 +506,7 @@ Partial Public Class FormPurchaseOrder
                             Next
 
                             If Len(Trim(strFilterId)) > 0 Then
-                                strFilterId = (Left(strFilterId, strFilterId.Length - 1))
+                                strFilterId = (Strings.Left(strFilterId, strFilterId.Length - 1))
                                 strMasHelp = strMasHelp & " And V.Product_Details_Id Not in (" & strFilterId & ")"
 
                             End If

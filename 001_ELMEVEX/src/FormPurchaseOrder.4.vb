@@ -480,5 +480,319 @@ Partial Public Class FormPurchaseOrder
 
     End Sub
 
+    ''' <summary>
+    ''' Recomputes one line: amount = quantity x rate (a zero amount leaves the cell blank), the
+    ''' rate in base currency at the exchange rate (its tag keeps the line value in base currency)
+    ''' and the discount amount from the discount %.
+    ''' </summary>
+    Private Sub GridCalculationRows(ByVal IntActRow As Integer)
+        Dim dblRate, dblAmt As Double
+        With GridDetails
+            .Row = IntActRow : .Col = 1
+            If Val(.Text) = 0 Then Exit Sub
+            .Col = COLRate : dblRate = Val(.Text)
+            .Col = COLQuantity : dblAmt = Format(Val(.Text) * dblRate, Gen_Roundoff_Format)
+            .Col = COLAmount
+            If dblAmt = 0 Then .Text = "" Else .Text = Format(dblAmt, Gen_Roundoff_Format)
+            .Col = COLRateInAED
+            .Text = Format(dblRate * Val(txtExRate.Text), Gen_Roundoff_Format)
+            .CellTag = dblAmt * Val(txtExRate.Text)
+            .Col = COLDiscountPer : dblAmt = dblAmt * Val(.Text) / 100
+            .Col = COLDiscAmt : .Text = Format(dblAmt, Gen_Roundoff_Format)
+        End With
+    End Sub
+
+    ''' <summary>
+    ''' Recomputes every line and the footer: gross, discount, excise on lines with an excise
+    ''' ledger, GST on lines with a tax ledger for a local supplier that is neither SEZ nor
+    ''' Composition (CGST and SGST within the company's state, IGST outside it), the round-off while
+    ''' a new or edited order is open, the net amount and the value in base currency.
+    ''' </summary>
+    Private Sub GridCalculation(ByVal IntActRow As Integer)
+        Dim dblAmt, dblTaxable, dblGross, dblDis, dblExc, dblCGST, dblSGST, dblIGST, dblAED, dblNet As Double
+        Dim blnGST As Boolean = RbtLocal.Checked And Trim(txtRegType.Text) <> "SEZ" And Trim(txtRegType.Text) <> "Composition"
+        Dim blnIntra As Boolean = gblCompDet.StateCode = Trim(txtStateCode.Text)
+        With GridDetails
+            For IntRow As Integer = 1 To .MaxRows
+                GridCalculationRows(IntRow)
+                .Row = IntRow : .Col = 1
+                If Val(.Text) = 0 Then Continue For
+                .Col = COLAmount : dblAmt = Val(.Text)
+                .Col = COLRateInAED : dblAED += Val(.CellTag)
+                .Col = COLDiscAmt : dblTaxable = dblAmt - Val(.Text)
+                dblGross += dblAmt : dblDis += Val(.Text)
+                .Col = COLExciseLedger
+                If Val(.CellTag) <> 0 Then .Col = COLExcisePer : dblExc += dblTaxable * Val(.Text) / 100
+                If blnGST And blnIntra Then
+                    .Col = COLCGSTLedger
+                    If Val(.CellTag) <> 0 Then .Col = COLCGSTPer : dblCGST += dblTaxable * Val(.Text) / 100
+                    .Col = COLSGSTLedger
+                    If Val(.CellTag) <> 0 Then .Col = COLSGSTPer : dblSGST += dblTaxable * Val(.Text) / 100
+                ElseIf blnGST Then
+                    .Col = COLIGSTLedger
+                    If Val(.CellTag) <> 0 Then .Col = COLIGSTPer : dblIGST += dblTaxable * Val(.Text) / 100
+                End If
+            Next
+        End With
+        dblExc = Format(dblExc, Gen_Roundoff_Format) : dblCGST = Format(dblCGST, Gen_Roundoff_Format)
+        dblSGST = Format(dblSGST, Gen_Roundoff_Format) : dblIGST = Format(dblIGST, Gen_Roundoff_Format)
+        dblNet = dblGross - dblDis + dblExc + dblCGST + dblSGST + dblIGST
+        If Optype = "New" Or Optype = "Edit" Then
+            If CheckBoxRoundoff.Checked Then
+                ' Rounds to a whole amount, halves up: 1234.50 gives 0.50 to add (index 0), 1234.40
+                ' gives 0.40 to take off (index 1).
+                Dim dblRounded As Double = Math.Round(dblNet, MidpointRounding.AwayFromZero)
+                txtRoundAmt.Text = Format(Math.Abs(dblRounded - dblNet), Gen_Roundoff_Format)
+                CmbRoundoff.SelectedIndex = If(dblRounded < dblNet, 1, 0)
+            End If
+        End If
+        If CmbRoundoff.SelectedIndex = 0 Then dblNet += Val(txtRoundAmt.Text) Else dblNet -= Val(txtRoundAmt.Text)
+        TextBoxTotalAmount.Text = Format(dblGross, Gen_Roundoff_Format)
+        TextBoxDiscount.Text = Format(dblDis, Gen_Roundoff_Format)
+        txtExcise.Text = Format(dblExc, Gen_Roundoff_Format)
+        txtCGSTAmt.Text = Format(dblCGST, Gen_Roundoff_Format)
+        txtSGSTAmt.Text = Format(dblSGST, Gen_Roundoff_Format)
+        txtIGSTAmt.Text = Format(dblIGST, Gen_Roundoff_Format)
+        TextBoxCstAmount.Text = Format(0, Gen_Roundoff_Format)
+        TextBoxNetAmount.Text = Format(dblNet, Gen_Roundoff_Format)
+        txtAmountAED.Text = Format(dblAED, Gen_Roundoff_Format)
+    End Sub
+
+    ''' <summary>An order is saved only with a supplier picked.</summary>
+    Private Function Validate_ToSave() As Boolean
+        If Val(TextBoxSupplierCode.Tag) = 0 Then
+            MessageBox.Show(Global_SelectSupplier_Message, Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Information)
+            If TextBoxSupplierName.Enabled Then TextBoxSupplierName.Focus()
+        Else
+            Validate_ToSave = True
+        End If
+    End Function
+
+    ''' <summary>
+    ''' At least one line must be ticked, and every ticked line needs a product, a unit and a
+    ''' quantity; the first line that fails is named and made active.
+    ''' </summary>
+    Private Function GridValidation() As Boolean
+        Dim strMsg As String = ""
+        With GridDetails
+            For IntRow As Integer = 1 To .MaxRows
+                .Row = IntRow : .Col = 1
+                If Val(.Value) = 0 Then Continue For
+                GridValidation = True
+                .Col = COLProduct : If Val(.CellTag) = 0 Then strMsg = "Please Select the Product"
+                .Col = COLUnit : If strMsg = "" And Val(.CellTag) = 0 Then strMsg = "Please Select the Unit"
+                .Col = COLQuantity : If strMsg = "" And Val(.Text) <= 0 Then strMsg = "Please Enter the Quantity"
+                If strMsg <> "" Then
+                    MessageBox.Show(strMsg & " in Row " & IntRow, Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Information)
+                    .SetActiveCell(COLProduct, IntRow)
+                    Return False
+                End If
+            Next
+        End With
+        If Not GridValidation Then MessageBox.Show("Please Enter the Products", Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Information)
+    End Function
+
+    ''' <summary>
+    ''' Shows the order whose id is in TextboxPoNo.Tag as Save stored it: header, round-off and
+    ''' lines, with the supplier, product, unit and ledger names looked up, then the totals.
+    ''' </summary>
+    Private Sub DispPO()
+        Dim prm() As WovenServ.SqlParameter = {New WovenServ.SqlParameter With {.ParameterName = "@PO_Id", .DbType = WovenServ.DbType.Int64, .Value = Val(TextboxPoNo.Tag)}}
+        Dim dsHead, dsDtl As DataSet
+        Dim Dmy As String = "dd/MM/yyyy", Inv As Globalization.CultureInfo = Globalization.CultureInfo.InvariantCulture
+        Try
+            dsHead = ModMain.FillDatasetFromQuery("select H.PO_No,convert(varchar(10),H.PO_Date,103) as PO_Date,convert(varchar(10),H.DeliveryDate,103) as DeliveryDate," &
+                "H.Supplier_Id,C.Customer_Code,C.Customer_Name,H.Remarks,H.Remarks2,H.Remarks3,H.Remarks4,H.PaymentTerms,H.CurrencyId,CU.Currency,CU.EXCHANGE_RATE," &
+                "H.ShipTo,H.POType,H.StateId,H.StateCode,H.RoundOff,H.RoundOffAmt,H.Round_off_status,H.APPROVED,convert(varchar(10),H.ApprovedDate,103) as ApprovedDate" &
+                " from ELMEVEX_PO_Header as H left outer join ELMEVEX_CUSTOMER_MST as C on H.Supplier_Id=C.Customer_Id" &
+                " left outer join CurrencyMaster as CU on H.CurrencyId=CU.CurrencyId where H.PO_Id=@PO_Id", prm)
+            If dsHead Is Nothing OrElse dsHead.Tables.Count = 0 OrElse dsHead.Tables(0).Rows.Count = 0 Then Exit Sub
+            dsDtl = ModMain.FillDatasetFromQuery("select D.Product_Details_Id,V.Category_Description,V.Product_Details_Code,V.ItemCode,V.Product_Details_Description," &
+                "V.Brand,V.PHSNCode,D.OtherDesc,D.UOM_Id,U.UOM_Description,D.UOMtype,P.UOM_Id as Pri_UOM_Id,P.Snd_UOM,D.Order_Quantity,D.Rate,D.CST_Percentage," &
+                "D.Discount_Percentage,D.ExciseId,E.Customer_Name as ExciseLedger,D.ExcisePer,D.GSTPer,D.TaxId,T.Customer_Name as TaxLedger,D.VAT_Percentage," &
+                "D.SGSTId,S.Customer_Name as SGSTLedger,D.SGSTPer,D.IGSTId,I.Customer_Name as IGSTLedger,D.IGSTPer" &
+                " from ELMEVEX_PO_Detail as D inner join ELMEVEX_View_Product_Details_ForAllTrans as V on D.Product_Details_Id=V.Product_Details_Id" &
+                " inner join ELMEVEX_Product_Details_MST as P on D.Product_Details_Id=P.Product_Details_Id left outer join ELMEVEX_UOM_MST as U on D.UOM_Id=U.UOM_Id" &
+                " left outer join ELMEVEX_CUSTOMER_MST as E on D.ExciseId=E.Customer_Id left outer join ELMEVEX_CUSTOMER_MST as T on D.TaxId=T.Customer_Id" &
+                " left outer join ELMEVEX_CUSTOMER_MST as S on D.SGSTId=S.Customer_Id left outer join ELMEVEX_CUSTOMER_MST as I on D.IGSTId=I.Customer_Id" &
+                " where D.PO_Id=@PO_Id order by D.PO_Detail_Id", prm)
+            With dsHead.Tables(0).Rows(0)
+                TextboxPoNo.Text = Trim(.Item("PO_No"))
+                DateTimePickerPoDate.Value = Date.ParseExact(Trim(.Item("PO_Date")), Dmy, Inv)
+                If Trim(.Item("DeliveryDate")) <> "" Then DTPDelivery.Value = Date.ParseExact(Trim(.Item("DeliveryDate")), Dmy, Inv)
+                TextBoxSupplierCode.Text = Trim(.Item("Customer_Code")) : TextBoxSupplierCode.Tag = Val(.Item("Supplier_Id"))
+                TextBoxSupplierName.Text = Trim(.Item("Customer_Name")) : TextBoxSupplierName.Tag = Val(.Item("Supplier_Id"))
+                TextBoxRemark.Text = Trim(.Item("Remarks")) : txtRemarks2.Text = Trim(.Item("Remarks2"))
+                txtRemarks3.Text = Trim(.Item("Remarks3")) : txtRemarks4.Text = Trim(.Item("Remarks4"))
+                cbPaymentTerms.Text = Trim(.Item("PaymentTerms"))
+                txtCurrency.Text = Trim(.Item("Currency")) : txtCurrency.Tag = Val(.Item("CurrencyId"))
+                txtExRate.Text = Trim(.Item("EXCHANGE_RATE"))
+                txtShipTo.Tag = Val(.Item("ShipTo"))
+                If Trim(.Item("POType")) = "Import" Then RbtImport.Checked = True Else RbtLocal.Checked = True
+                CmbState.SelectedValue = Val(.Item("StateId")) : txtStateCode.Text = Trim(.Item("StateCode"))
+                CmbRoundoff.Text = Trim(.Item("RoundOff")) : txtRoundAmt.Text = Trim(.Item("RoundOffAmt"))
+                CheckBoxRoundoff.Checked = Trim(.Item("Round_off_status")) = "Y"
+                ChckApproval.Checked = Trim(.Item("APPROVED")) = "Y"
+                If ChckApproval.Checked Then ApprovedDate.Value = Date.ParseExact(Trim(.Item("ApprovedDate")), Dmy, Inv)
+            End With
+            With GridDetails
+                .MaxRows = 0
+                .MaxRows = dsDtl.Tables(0).Rows.Count
+                For i As Integer = 0 To dsDtl.Tables(0).Rows.Count - 1
+                    Dim r As DataRow = dsDtl.Tables(0).Rows(i)
+                    .Row = i + 1
+                    .Col = COLSel : .Text = 1
+                    .Col = COLCategory : .Text = Trim(r("Category_Description"))
+                    .Col = COLItemCode : .Text = Trim(r(If(ProductCodeRequired = "Y", "Product_Details_Code", "ItemCode"))) : .CellTag = Trim(r("UOMtype"))
+                    .Col = COLProduct : .Text = Trim(r("Product_Details_Description")) : .CellTag = Val(r("Product_Details_Id"))
+                    .Col = COLBrand : .Text = Trim(r("Brand"))
+                    .Col = COLHSNCode : .Text = Trim(r("PHSNCode"))
+                    .Col = COLOtherDesc : .Text = Trim(r("OtherDesc"))
+                    .Col = COLUnit : .Text = Trim(r("UOM_Description")) : .CellTag = Val(r("UOM_Id"))
+                    .Col = COLQuantity : .Text = Val(r("Order_Quantity"))
+                    .Col = COLRate : .Text = Val(r("Rate")) : .CellTag = Val(r("Pri_UOM_Id"))
+                    .Col = COLCSTPer : .Text = Val(r("CST_Percentage"))
+                    .Col = COLDiscountPer : .Text = Val(r("Discount_Percentage"))
+                    .Col = COLExciseLedger : .Text = Trim(r("ExciseLedger")) : .CellTag = Val(r("ExciseId"))
+                    .Col = COLGSTPer : .Text = Val(r("GSTPer"))
+                    .Col = COLExcisePer : .Text = Val(r("ExcisePer"))
+                    .Col = COLCGSTLedger : .Text = Trim(r("TaxLedger")) : .CellTag = Val(r("TaxId"))
+                    .Col = COLCGSTPer : .Text = Val(r("VAT_Percentage"))
+                    .Col = COLSGSTLedger : .Text = Trim(r("SGSTLedger")) : .CellTag = Val(r("SGSTId"))
+                    .Col = COLSGSTPer : .Text = Val(r("SGSTPer"))
+                    .Col = COLIGSTLedger : .Text = Trim(r("IGSTLedger")) : .CellTag = Val(r("IGSTId"))
+                    .Col = COLIGSTPer : .Text = Val(r("IGSTPer"))
+                    .Col = COLAmount : .CellTag = Val(r("Snd_UOM"))
+                Next
+            End With
+            GridCalculation(1)
+        Catch ex As Exception
+            MessageBox.Show(ex.Message, Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' Resets the screen for the next order: header, lines and totals cleared, the payment terms
+    ''' list reloaded and the toolbar as on load.
+    ''' </summary>
+    Private Sub Init()
+        Optype = ""
+        POId = 0
+        TextboxPoNo.Text = "" : TextboxPoNo.Tag = ""
+        DateTimePickerPoDate.Value = Today : DTPDelivery.Value = Today
+        TextBoxSupplierCode.Text = "" : TextBoxSupplierCode.Tag = ""
+        TextBoxSupplierName.Text = "" : TextBoxSupplierName.Tag = ""
+        TextBoxRemark.Text = "" : txtRemarks2.Text = "" : txtRemarks3.Text = "" : txtRemarks4.Text = ""
+        txtShipTo.Text = "" : txtShipTo.Tag = ""
+        txtRegType.Text = "" : txtStateCode.Text = ""
+        RbtLocal.Checked = True
+        ChckApproval.Checked = False
+        CheckBoxRoundoff.Checked = AutoRoundOff_Reqd = "Y"
+        CmbRoundoff.SelectedIndex = 0 : txtRoundAmt.Text = ""
+        TextBoxTotalAmount.Text = "" : TextBoxDiscount.Text = "" : txtExcise.Text = "" : txtCGSTAmt.Text = ""
+        txtSGSTAmt.Text = "" : txtIGSTAmt.Text = "" : TextBoxCstAmount.Text = "" : TextBoxNetAmount.Text = "" : txtAmountAED.Text = ""
+        GridDetails.MaxRows = 0
+        GridDetails.MaxRows = 1
+        LoadPaymentTerms()
+        ToolbarWhenLoad(tbrGeneral)
+    End Sub
+
+    ''' <summary>
+    ''' The toolbar: New opens an empty order in the base currency, Edit opens the order shown,
+    ''' Delete removes it, Save stores it, Cancel resets the screen, Search picks an order to show,
+    ''' Print prints the order shown and Exit closes the form.
+    ''' </summary>
+    Private Sub tbrGeneral_ButtonClick(ByVal sender As Object, ByVal e As System.Windows.Forms.ToolBarButtonClickEventArgs) Handles tbrGeneral.ButtonClick
+        Select Case e.Button.Tag
+            Case "Add"
+                Init()
+                Optype = "New"
+                ToolbarWhenAdd(tbrGeneral)
+                Get_Currecy()
+                TextBoxSupplierName.Focus()
+            Case "Edit"
+                If Val(TextboxPoNo.Tag) = 0 Then Exit Sub
+                Optype = "Edit"
+                ToolbarWhenAdd(tbrGeneral)
+            Case "Delete"
+                If MsgBox(Global_StrDeleteMessage, MsgBoxStyle.YesNo, Me.Text) = MsgBoxResult.No Then Exit Sub
+                Dim Message As String
+                Try
+                    Message = New WovenServ.WovenService().PODelete(Val(TextboxPoNo.Tag))
+                Catch ex As Exception
+                    Message = ex.Message
+                End Try
+                If Message = "" Then
+                    MsgBox("Record Deleted", MsgBoxStyle.Information, Me.Text)
+                    Init()
+                Else
+                    MsgBox(Message, MsgBoxStyle.Critical, Me.Text)
+                End If
+            Case "Save"
+                Save()
+            Case "Mode"
+                If MsgBox(Global_StrCancelMessage, MsgBoxStyle.YesNo, Me.Text) = MsgBoxResult.No Then Exit Sub
+                Init()
+            Case "Help"
+                Dim PO As clsGblSearch.ELMEVEX_POType = New clsGblSearch().ELMEVEX_POHelp()
+                If Not PO.Ret Then Exit Sub
+                Init()
+                POId = PO.PO_Id
+                TextboxPoNo.Tag = PO.PO_Id
+                DispPO()
+                ToolbarWhenEditOrDelete(tbrGeneral)
+            Case "Print"
+                If MsgBox(Global_StrPrintMessage, MsgBoxStyle.YesNo, Me.Text) = MsgBoxResult.No Then Exit Sub
+                FormName = "PurchaseOrder"
+                Crystal_Print(CLng(Val(TextboxPoNo.Tag)))
+            Case "Exit"
+                If MsgBox(Global_StrCloseMessage, MsgBoxStyle.YesNo, Me.Text) = MsgBoxResult.Yes Then Me.Close()
+        End Select
+    End Sub
+
+    ''' <summary>
+    ''' Shows the purchase order report for POId in the report window, with mailing, and keeps the
+    ''' PDF copy (PurchaseOrder.pdf) that the mail attaches.
+    ''' </summary>
+    Private Sub Crystal_Print(ByVal POId As Long)
+        If POId = 0 Then Exit Sub
+        Try
+            Dim frm1 As New frmCryReport
+            Dim rpt As New ReportDocument
+            Dim Logon As New ConnectionInfo
+            Dim Conn As New System.Data.Common.DbConnectionStringBuilder()
+            rpt.Load(CryFilePath & "\PO_Print_Fmt.rpt")
+            ' The report reads its tables from the service's database, as the other prints do.
+            Conn.ConnectionString = New WovenServ.WovenService().Get_Con_Uname_Pwd("")
+            Logon.ServerName = TryCast(Conn("Data Source"), String)
+            Logon.DatabaseName = TryCast(Conn("Initial Catalog"), String)
+            Logon.UserID = TryCast(Conn("User ID"), String)
+            Logon.Password = TryCast(Conn("Password"), String)
+            For Each Tbl As CrystalDecisions.CrystalReports.Engine.Table In rpt.Database.Tables
+                Dim Info As TableLogOnInfo = Tbl.LogOnInfo
+                Info.ConnectionInfo = Logon
+                Tbl.ApplyLogOnInfo(Info)
+            Next
+            rpt.SetParameterValue("@PO_Id", POId)
+            rpt.SetParameterValue("CompanyName", "For " & gblCompDet.Company)
+            rpt.SetParameterValue("CurrCode", Trim(txtCurrency.Text))
+            frm1.Subjectmail = "RE : Purchase Order"
+            frm1.LedgerId = Val(TextBoxSupplierCode.Tag)
+            frm1.crv.ReportSource = rpt
+            frm1.picMail.Visible = True
+            frm1.Show()
+            CheckFolder_Pdf()
+            With rpt.ExportOptions
+                .ExportDestinationType = ExportDestinationType.DiskFile
+                .ExportFormatType = ExportFormatType.PortableDocFormat
+                .DestinationOptions = New DiskFileDestinationOptions With {.DiskFileName = pdf_Directory & "\PurchaseOrder.pdf"}
+                .FormatOptions = New PdfRtfWordFormatOptions
+            End With
+            rpt.Export()
+        Catch ex As Exception
+            MsgBox(ex.Message)
+        End Try
+    End Sub
+
 End Class
 End Namespace

@@ -235,5 +235,164 @@ Partial Public Class FormPurchaseOrder1
         End If
     End Function
 
+    ''' <summary>
+    ''' Recomputes one line after an edit: the primary/secondary split of the edited cell, then the
+    ''' line amount as actual quantity times actual rate (a zero amount leaves the cell blank).
+    ''' </summary>
+    Private Sub GridCalculationRows(ByVal IntActRow As Integer)
+        Dim dblAmt As Double
+        Calc_Rate_Qty(IntActRow)
+        With GridDetails
+            .Row = IntActRow : .Col = 1
+            If Val(.Text) = 0 Then Exit Sub
+            .Col = COLAct_Qty : dblAmt = Val(.Text)
+            .Col = COLAct_Rate : dblAmt = Format(dblAmt * Val(.Text), Gen_Roundoff_Format)
+            .Col = COLAmount
+            If dblAmt = 0 Then .Text = "" Else .Text = Format(dblAmt, Gen_Roundoff_Format)
+        End With
+    End Sub
+
+    ''' <summary>
+    ''' Totals every line in use into the footer: discount amounts from the discount %, excise on
+    ''' lines with an excise ledger, GST on lines with a tax ledger (CGST and SGST within the
+    ''' company's state, IGST outside it or for SEZ with IGST ticked), less the bill discount, with
+    ''' the round-off worked out while a new or edited order is open.
+    ''' </summary>
+    Private Sub TotalCallAmt(ByVal IntActRow As Integer)
+        Dim dblAmt, dblDis, dblTaxable, dblQty, dblTotAmt, dblTotDis, dblExc, dblCGST, dblSGST, dblIGST As Double
+        Dim blnGST As Boolean = RbtLocal.Checked And Trim(txtRegType.Text) <> "SEZ" And Trim(txtRegType.Text) <> "Composition"
+        Dim blnIntra As Boolean = blnGST And gblCompDet.StateCode = Trim(txtStateCode.Text)
+        Dim blnIGST As Boolean = (blnGST And Not blnIntra) Or (ChckboxIgstapplicable.Checked And Trim(txtRegType.Text) = "SEZ")
+        With GridDetails
+            For IntRow As Integer = 1 To .MaxRows
+                .Row = IntRow : .Col = 1
+                If Val(.Text) = 0 Then Continue For
+                .Col = COLAct_Qty : dblQty += Val(.Text)
+                .Col = COLAmount : dblAmt = Val(.Text)
+                If dblAmt = 0 Then Continue For
+                dblTotAmt += dblAmt
+                .Col = COLDiscountPer : dblDis = dblAmt * Val(.Text) / 100
+                .Col = COLDiscAmt : .Text = Format(dblDis, Gen_Roundoff_Format)
+                dblTotDis += dblDis
+                dblTaxable = dblAmt - dblDis
+                .Col = COLExciseLedger
+                If Val(.CellTag) <> 0 Then .Col = COLExcisePer : dblExc += dblTaxable * Val(.Text) / 100
+                If blnIntra Then
+                    .Col = COLCGSTDesc
+                    If Val(.CellTag) <> 0 Then .Col = COLCGSTPer : dblCGST += dblTaxable * Val(.Text) / 100
+                    .Col = COLSGSTDesc
+                    If Val(.CellTag) <> 0 Then .Col = COLSGSTPer : dblSGST += dblTaxable * Val(.Text) / 100
+                ElseIf blnIGST Then
+                    .Col = COLIGSTDesc
+                    If Val(.CellTag) <> 0 Then .Col = COLIGSTPer : dblIGST += dblTaxable * Val(.Text) / 100
+                End If
+            Next
+        End With
+        dblCGST = Format(dblCGST, Gen_Roundoff_Format) : dblSGST = Format(dblSGST, Gen_Roundoff_Format)
+        dblIGST = Format(dblIGST, Gen_Roundoff_Format) : dblExc = Format(dblExc, Gen_Roundoff_Format)
+        Dim dblNet As Double = dblTotAmt - dblTotDis - Val(txtBillDisc.Text) + dblExc + dblCGST + dblSGST + dblIGST
+        If Optype = "New" Or Optype = "Edit" Then
+            If CheckBoxRoundoff.Checked Then
+                ' Rounds to a whole amount, halves up: 1234.56 gives 0.44 to add (index 0), 1234.40
+                ' gives 0.40 to take off (index 1).
+                Dim dblRounded As Double = Math.Round(dblNet, MidpointRounding.AwayFromZero)
+                txtRoundOff.Text = Format(Math.Abs(dblRounded - dblNet), Gen_Roundoff_Format)
+                cmbRoundOff.SelectedIndex = If(dblRounded < dblNet, 1, 0)
+            Else
+                txtRoundOff.Text = 0
+            End If
+        End If
+        If cmbRoundOff.SelectedIndex = 0 Then dblNet += Val(txtRoundOff.Text) Else dblNet -= Val(txtRoundOff.Text)
+        TextBoxTotalAmount.Text = Format(dblTotAmt, Gen_Roundoff_Format)
+        TextBoxDiscount.Text = Format(dblTotDis, Gen_Roundoff_Format)
+        txtDutyAmt.Text = Format(dblExc, Gen_Roundoff_Format)
+        txtCGSTAmt.Text = Format(dblCGST, Gen_Roundoff_Format)
+        txtSGSTAmt.Text = Format(dblSGST, Gen_Roundoff_Format)
+        txtIGSTAmt.Text = Format(dblIGST, Gen_Roundoff_Format)
+        TextBoxNetAmount.Text = Format(dblNet, Gen_Roundoff_Format)
+        txtTotalQty.Text = Format(dblQty, "")
+    End Sub
+
+    ''' <summary>
+    ''' The latest quotation line of this customer for each product in the comma-separated id list:
+    ''' units, conversion, rate, quantity, discount, excise, MRP and other description.
+    ''' </summary>
+    Private Function Get_Quotation_Rate_UOM(ByVal ProductId As String) As DataSet
+        Dim Ids As New List(Of String)
+        Dim Params As New List(Of WovenServ.SqlParameter)
+        Params.Add(New WovenServ.SqlParameter With {.ParameterName = "@Customer_Id", .DbType = WovenServ.DbType.Int64, .Value = Val(TextBoxSupplierName.Tag)})
+        For Each Id As String In ProductId.Split(","c)
+            Ids.Add("@P" & Ids.Count)
+            Params.Add(New WovenServ.SqlParameter With {.ParameterName = Ids(Ids.Count - 1), .DbType = WovenServ.DbType.Int64, .Value = Val(Id)})
+        Next
+        Try
+            Return ModMain.FillDatasetFromQuery(" select distinct V.Product_Details_Id,QD.UOM_Id as PriUOM_Id,UOM_Description as PriUOM_Description,Snd_UOM as UOM_Id," &
+                "SUOM_Description as UOM_Description,ConQty,Tax_Percentage,QD.Rate,QD.Quantity,QD.ExcisePer,QD.DisPer,QD.ExciseId,V.MRP_Rate,isnull(QD.OtherDesc,'') as OtherDesc " &
+                " from ELMEVEX_Quotation_Detail as QD,ELMEVEX_View_Product_Details_ForAllTrans as V where QD.Product_Details_Id=V.Product_Details_Id and QD.Quotation_Detail_Id in " &
+                " (select max(QD.Quotation_Detail_Id) from ELMEVEX_Quotation_Header as QH,ELMEVEX_Quotation_Detail as QD where QH.Quotation_Id=QD.Quotation_Id" &
+                " and QH.Customer_Id=@Customer_Id and QD.Product_Details_Id in (" & String.Join(",", Ids) & ") group by QD.Product_Details_Id)", Params.ToArray)
+        Catch ex As Exception
+            MessageBox.Show(ex.Message, Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Warning)
+            Return Nothing
+        End Try
+    End Function
+
+    ''' <summary>
+    ''' Picks the excise (cess) ledger of the active line; a percentage already in the line seeds
+    ''' the search.
+    ''' </summary>
+    Private Sub Excise_Help()
+        Dim strHelpCondition As String = " and tc.Company_Id =" & Val(gblCompId) & " and tc.TaxCat in ('Excise')"
+        Dim objHelp As New clsGblSearch
+        Dim GetId As clsGblSearch.ELMEVEX_CustomerType
+        Try
+            With GridDetails
+                .Row = .ActiveRow
+                .Col = COLExcisePer
+                If Val(.Text) <> 0 Then
+                    GetId = objHelp.ELMEVEX_CustomerHelp_Cess(Val(.Text), strHelpCondition, "")
+                Else
+                    GetId = objHelp.ELMEVEX_CustomerHelp_Cess("", strHelpCondition, "")
+                End If
+                If GetId.Ret Then
+                    .Row = .ActiveRow
+                    .Col = COLExciseLedger
+                    .Text = Trim(GetId.Customer_Name)
+                    .CellTag = Val(GetId.Customer_Id)
+                    .Col = COLExcisePer
+                    .Text = Trim(GetId.TaxPer)
+                End If
+            End With
+        Catch ex As Exception
+            MessageBox.Show(ex.Message, Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' Shows the last four sales bills of this customer for the product (bill number, date and
+    ''' rate) in the previous-price panels; panels without a bill are hidden.
+    ''' </summary>
+    Private Sub Get_Previous_InvoiceDtl(ByVal ProductId As Integer)
+        Dim Panels() As Panel = {PanelInvoice1, PanelInvoice2, PanelInvoice3, PanelInvoice4}
+        Dim Bills() As Label = {Labelinvoice11, Labelinvoice21, Labelinvoice31, Labelinvoice41}
+        Dim Rates() As Label = {Labelinvoice13, Labelinvoice23, Labelinvoice33, Labelinvoice43}
+        Dim ds As DataSet
+        Try
+            ds = ModMain.FillDatasetFromQuery("select top 4 H.Sales_Bill_No,convert(varchar(10),H.Sales_Bill_Date,103) as Sales_Bill_Date,D.Act_Rate" &
+                " from ELMEVEX_Sales_Bill_Header as H,ELMEVEX_Sales_Bill_Detail as D where H.Sales_Bill_Id=D.Sales_Bill_Id" &
+                " and H.Customer_Id=@Customer_Id and D.Product_Details_Id=@Product_Details_Id order by H.Sales_Bill_Id desc", {
+                New WovenServ.SqlParameter With {.ParameterName = "@Customer_Id", .DbType = WovenServ.DbType.Int64, .Value = Val(TextBoxSupplierName.Tag)},
+                New WovenServ.SqlParameter With {.ParameterName = "@Product_Details_Id", .DbType = WovenServ.DbType.Int64, .Value = ProductId}})
+            For i As Integer = 0 To 3
+                Dim Found As Boolean = ds IsNot Nothing AndAlso ds.Tables.Count > 0 AndAlso ds.Tables(0).Rows.Count > i
+                Bills(i).Text = If(Found, Trim(ds.Tables(0).Rows(i).Item("Sales_Bill_No")) & " / " & Trim(ds.Tables(0).Rows(i).Item("Sales_Bill_Date")), "")
+                Rates(i).Text = If(Found, Format(Val(ds.Tables(0).Rows(i).Item("Act_Rate")), "#0.00"), "")
+                Panels(i).Visible = Found
+            Next
+        Catch ex As Exception
+            MessageBox.Show(ex.Message, Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+        End Try
+    End Sub
+
 End Class
 End Namespace

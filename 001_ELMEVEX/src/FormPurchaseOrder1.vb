@@ -242,12 +242,12 @@ Partial Public Class FormPurchaseOrder1
     Const COLProduct As Integer = 5
     Const COLBrand As Integer = 6
     Const COLHSNCode As Integer = 7
-    Const COLOtherDesc As Integer = 8
+    Const GRDColDescription As Integer = 8
     ''' <summary>
     ''' The three units sit at 9, 11 and 12, with MRP between them at 10. Their quantities follow at
     ''' 13 to 15 and their rates at 16 to 18, always in the order Act, Pri, Sec.
     ''' </summary>
-    Const COLAct_Unit As Integer = 9
+    Const GRDColUOM As Integer = 9
     Const COLMRP As Integer = 10
     Const COLPri_Unit As Integer = 11
     Const COLSec_Unit As Integer = 12

@@ -133,7 +133,7 @@ Partial Public Class FormQuotation
 
                             For i = 0 To strMultiData.Product_Details_Id.Length - 1
                                 .Row = lngIndex
-                                .Col = COLSLNO
+                                .Col = COLSel
                                 .Text = 1
 
                                 If (QuotationQtyNeeded = "Y") Then
@@ -177,18 +177,18 @@ Partial Public Class FormQuotation
                                 ' The HSN cell's tag holds this product's ConQty.
                                 .CellTag = Val(strMultiData.ConQty(i).ToString)
 
-                                .Col = COLMRP_Rate
+                                .Col = COLMRP
                                 .Text = Format(Val(strMultiData.mRP_Rate(i).ToString), "#0.00") 'mrp rate
 
                                 ' With UomHelpReq "Y" the UOM text is left blank for the user to
                                 ' choose through UOM help, and the tag takes Snd_UOM. Otherwise
                                 ' the product's own UOM and its id are shown.
                                 If (UomHelpReq = "Y") Then
-                                    .Col = COLUOM
+                                    .Col = COLUnit
                                     .Text = ""
                                     .CellTag = Val(strMultiData.Snd_UOM(i).ToString)
                                 Else
-                                    .Col = COLUOM
+                                    .Col = COLUnit
                                     .Text = Trim(strMultiData.UOM_Description(i).ToString)
                                     .CellTag = Val(strMultiData.UOM_Id(i).ToString)
                                 End If
@@ -277,7 +277,7 @@ Partial Public Class FormQuotation
                                                         .CellType = FPUSpreadADO.CellTypeConstants.CellTypeNumber
                                                     End If
 
-                                                    .Col = COLMRP_Rate
+                                                    .Col = COLMRP
                                                     .Text = Format(Val(filterRows(0).Item("MRP_Rate")), "#0.00") 'mrp rate
 
                                                     If (QuotationQtyNeeded = "Y") Then
@@ -382,7 +382,7 @@ Partial Public Class FormQuotation
                                 ' shows a quotation or table rate.
                                 .Text = Val(strMultiData.Sales_Rate(i).ToString)
 
-                                .Col = COLTaxPer
+                                .Col = COLGSTPer
                                 .Text = Format(Val(strMultiData.Tax_Percentage(i).ToString), Gen_Roundoff_Format)
                                 .CellType = FPUSpreadADO.CellTypeConstants.CellTypeStaticText
                                 .TypeHAlign = 1
@@ -436,7 +436,7 @@ Partial Public Class FormQuotation
 
                                 .Col = COLIGSTPer
                                 ' IGST is filled from Tax_Percentage, the same total shown in
-                                ' COLTaxPer, not from a separate IGST value.
+                                ' COLGSTPer, not from a separate IGST value.
                                 .Text = Format(Val(strMultiData.Tax_Percentage(i).ToString), Gen_Roundoff_Format)
                                 Dim singleigstPer As Single = Format(Val(strMultiData.Tax_Percentage(i).ToString), Gen_Roundoff_Format)
                                 .CellType = FPUSpreadADO.CellTypeConstants.CellTypeStaticText
@@ -557,7 +557,7 @@ Partial Public Class FormQuotation
 
                                 For i = 0 To strMultiData.Product_Details_Id.Length - 1
                                     .Row = lngIndex
-                                    .Col = COLSLNO
+                                    .Col = COLSel
                                     .Text = 1
 
                                     ' Unlike the item-code path, this path also fills the category
@@ -604,15 +604,15 @@ Partial Public Class FormQuotation
 
                                     .CellTag = Val(strMultiData.ConQty(i).ToString)
 
-                                    .Col = COLMRP_Rate
+                                    .Col = COLMRP
                                     .Text = Format(Val(strMultiData.mRP_Rate(i).ToString), "#0.00") 'mrp rate
                                     Dim UOMHelpStr As String
                                     If (UomHelpReq = "Y") Then
-                                        .Col = COLUOM
+                                        .Col = COLUnit
                                         .Text = ""
                                         .CellTag = Val(strMultiData.Snd_UOM(i).ToString)
                                     Else
-                                        .Col = COLUOM
+                                        .Col = COLUnit
                                         .Text = Trim(strMultiData.UOM_Description(i).ToString)
                                         .CellTag = Val(strMultiData.UOM_Id(i).ToString)
                                     End If
@@ -689,7 +689,7 @@ Partial Public Class FormQuotation
                                                             .CellType = FPUSpreadADO.CellTypeConstants.CellTypeNumber
                                                         End If
 
-                                                        .Col = COLMRP_Rate
+                                                        .Col = COLMRP
                                                         .Text = Format(Val(filterRows(0).Item("MRP_Rate")), "#0.00") 'mrp rate
 
                                                         If (QuotationQtyNeeded = "Y") Then
@@ -784,7 +784,7 @@ Partial Public Class FormQuotation
                                     .Col = ColProductSalesRate
                                     .Text = Val(strMultiData.Sales_Rate(i).ToString)
 
-                                    .Col = COLTaxPer
+                                    .Col = COLGSTPer
                                     .Text = Format(Val(strMultiData.Tax_Percentage(i).ToString), Gen_Roundoff_Format)
                                     .CellType = FPUSpreadADO.CellTypeConstants.CellTypeStaticText
                                     .TypeHAlign = 1
@@ -831,7 +831,7 @@ Partial Public Class FormQuotation
                                     End If
 
                                     .Col = COLIGSTPer
-                                    ' IGST uses Tax_Percentage, the same figure as COLTaxPer.
+                                    ' IGST uses Tax_Percentage, the same figure as COLGSTPer.
                                     .Text = Format(Val(strMultiData.Tax_Percentage(i).ToString), Gen_Roundoff_Format)
                                     Dim singleigstPer As Single = Format(Val(strMultiData.Tax_Percentage(i).ToString), Gen_Roundoff_Format)
                                     .CellType = FPUSpreadADO.CellTypeConstants.CellTypeStaticText
@@ -988,7 +988,7 @@ Partial Public Class FormQuotation
                                         End If
 
                                         .Row = lngIndex
-                                        .Col = COLSLNO
+                                        .Col = COLSel
                                         .Text = 1
 
                                         .Col = COLCATEGORY
@@ -1062,7 +1062,7 @@ Partial Public Class FormQuotation
                                             End If
                                         End If
 
-                                        .Col = COLMRP_Rate
+                                        .Col = COLMRP
                                         If strOldProductcode <> strProductCode Then
                                             .Text = Format(Val(strMultiData.mRP_Rate(i).ToString), "#0.00") 'mrp rate
                                         Else
@@ -1152,11 +1152,11 @@ Partial Public Class FormQuotation
                                         End If
 
                                         If (UomHelpReq = "Y") Then
-                                            .Col = COLUOM
+                                            .Col = COLUnit
                                             .Text = ""
                                             .CellTag = Val(strMultiData.Snd_UOM(i).ToString)
                                         Else
-                                            .Col = COLUOM
+                                            .Col = COLUnit
                                             .Text = Trim(strMultiData.UOM_Description(i).ToString)
                                             .CellTag = Val(strMultiData.UOM_Id(i).ToString)
                                         End If
@@ -1433,7 +1433,7 @@ Partial Public Class FormQuotation
                                         ' rate COLRate shows.
                                         .Text = Val(strMultiData.Sales_Rate(i).ToString)
 
-                                        .Col = COLTaxPer
+                                        .Col = COLGSTPer
                                         .Text = Format(Val(strMultiData.Tax_Percentage(i).ToString), Gen_Roundoff_Format)
                                         .CellType = FPUSpreadADO.CellTypeConstants.CellTypeStaticText
                                         .TypeHAlign = 1
@@ -1480,7 +1480,7 @@ Partial Public Class FormQuotation
                                         .Col = COLIGSTPer
                                         .Text = Format(Val(strMultiData.Tax_Percentage(i).ToString), Gen_Roundoff_Format)
                                         ' IGST is taken from Tax_Percentage, the same total as
-                                        ' COLTaxPer.
+                                        ' COLGSTPer.
                                         Dim singleigstPer As Single = Format(Val(strMultiData.Tax_Percentage(i).ToString), Gen_Roundoff_Format)
                                         .CellType = FPUSpreadADO.CellTypeConstants.CellTypeStaticText
 
@@ -1511,13 +1511,13 @@ Partial Public Class FormQuotation
 
                 ' Only F2 opens the excise ledger help; other keys do nothing in this column.
                 ' GridCalculation runs on the active row after Excise_Help returns.
-                Case COLEXCISELEDGER
+                Case COLDutyLedger
                     If UOM = "F2" Then
                         .Row = .ActiveRow
                         Excise_Help()
                         GridCalculation(GridDetails.ActiveRow)
                     End If
-                Case COLUOM
+                Case COLUnit
                     ' Uom help
                     Dim objclsGblSearch As New clsGblSearch
 

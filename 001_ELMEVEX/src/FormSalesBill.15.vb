@@ -2,7 +2,6 @@ Imports System.Drawing.Printing
 Imports System.Drawing
 Imports System.Data.SqlClient
 Imports System.Data
-Imports System.String
 Imports Microsoft.VisualBasic
 Imports ELMEVEX.SQLCommon
 Imports System.Math

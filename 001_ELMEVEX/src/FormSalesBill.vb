@@ -246,13 +246,13 @@ Partial Public Class FormSalesBill
     ''' means raising every later constant by one. Two constants with the same number would read and
     ''' write the same cell.
     ''' </summary>
-    Private Const COLSel As Integer = 1
-    Private Const ColPI As Integer = 2
-    Private Const COLSONo As Integer = 3
-    Private Const COLDCNo As Integer = 4
+    Private Const COLSno As Integer = 1
+    Private Const COLPINo As Integer = 2
+    Private Const COLOrderNo As Integer = 3
+    Private Const COLCustDCNo As Integer = 4
     Private Const COLCategory As Integer = 5
     Private Const COLItemCode As Integer = 6
-    Private Const COLProduct As Integer = 7
+    Private Const COLDesc As Integer = 7
     Private Const COLBrand As Integer = 8
     Private Const COLHSNCode As Integer = 9
     Private Const COLOtherDesc As Integer = 10
@@ -264,7 +264,7 @@ Partial Public Class FormSalesBill
 
     Private Const COLMRP As Integer = 14
     Private Const COLAct_PurchaseRate As Integer = 15
-    Private Const COLPri_PurchaseRate As Integer = 16
+    Private Const COLPurRate As Integer = 16
     Private Const COLSec_PurchaseRate As Integer = 17
     Private Const COLOrderedQty As Integer = 18
     Private Const COLAlreadyBilledQty As Integer = 19
@@ -315,7 +315,7 @@ Partial Public Class FormSalesBill
     Private Const ColSel_S As Integer = 1
     ''' <summary>
     ''' The serial split constants index their own grid. They reuse numbers from the main grid:
-    ''' ColSel_S and COLSel are both 1. A constant from one set used on the other grid reaches a
+    ''' ColSel_S and COLSno are both 1. A constant from one set used on the other grid reaches a
     ''' different column.
     ''' </summary>
     Private Const ColSLNo_S As Integer = 2

@@ -897,7 +897,7 @@ Public Class FormSalesBillPrint
             P26.Name = "RightHeader"
             P26.Values.Add(Trim(RightHeader))
             P27.Name = "Amount_InWords"
-            Dim RupeeInWords As String = RupeeInWord(DsineHeader.Tables(0).Rows(0).Item("Net_Amount"))
+            Dim RupeeInWords As String = RupeeInWord(DsineHeader.Tables(0).Rows(0).Item("Net_Amount"), "")
             P27.Values.Add(Trim(RupeeInWords))
             P28.Name = "Branch"
             If Trim(DsineHeader.Tables(0).Rows(0).Item("Branch_Name")) = "" Then
@@ -1330,7 +1330,7 @@ Public Class FormSalesBillPrint
             P26.Name = "RightHeader"
             P26.Values.Add(Trim(RightHeader))
             P27.Name = "Amount_InWords"
-            Dim RupeeInWords As String = RupeeInWord(DsineHeader.Tables(0).Rows(0).Item("Net_Amount"))
+            Dim RupeeInWords As String = RupeeInWord(DsineHeader.Tables(0).Rows(0).Item("Net_Amount"), "")
             P27.Values.Add(Trim(RupeeInWords))
             P28.Name = "Branch"
             P28.Values.Add(Trim(" - "))

@@ -285,7 +285,7 @@ Public Class FormUserMaster
         If CheckboxActiveuser.Checked = True Then ObjDr("User_Active") = "Y" Else ObjDr("User_Active") = "N"
 
         serverDate = Year(Today) & IIf(Month(Today) < 10, "0" & Month(Today), Month(Today)) & _
-            IIf(Day(Today) < 10, "0" & Day(Today), Day(Today))
+            IIf(DateAndTime.Day(Today) < 10, "0" & DateAndTime.Day(Today), DateAndTime.Day(Today))
 
 
         ObjDr("Created_By") = gblUserId

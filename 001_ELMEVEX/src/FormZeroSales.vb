@@ -28,10 +28,10 @@ Public Class FormZeroSales
     ''' </summary>
     Private Sub ClearText()
         StrCond = ""
-        ComboBoxMonth.SelectedIndex = DatePart(DateInterval.Month, gDate)
+        ComboBoxMonth.SelectedIndex = DatePart(DateInterval.Month, CDate(gDate))
         ' ComboBoxYear is editable, so a year outside the listed 2011 to 2040 can still be typed.
         ' Condition reads it through Val.
-        ComboBoxYear.Text = DatePart(DateInterval.Year, gDate)
+        ComboBoxYear.Text = DatePart(DateInterval.Year, CDate(gDate))
         TextBoxCustomer.Text = ""
         TextBoxCustomer.Tag = ""
         ComboBoxDateType.SelectedIndex = 0

@@ -410,6 +410,110 @@ Partial Public Class FrmExcelExport
 
     End Sub
 
+    ''' <summary>
+    ''' Writes the B2B, B2CL, B2CS, CDNR, CDNUR, HSN and exempted sections each on its own sheet of
+    ''' a new workbook, drops the workbook's blank "Sheet" sheets and leaves Excel open on it.
+    ''' </summary>
+    Private Sub Export_To_Excel()
+        Try
+            Dim excelApplication As New Excel.Application()
+            Dim excelWorkBook As Excel.Workbook = excelApplication.Workbooks.Add(System.Reflection.Missing.Value)
+            For i As Integer = 1 To 7
+                ws = CType(excelWorkBook.Sheets.Add(After:=excelWorkBook.Sheets(excelWorkBook.Sheets.Count)), Excel.Worksheet)
+                Select Case i
+                    Case 1
+                        ws.Name = "b2b,sez,de"
+                        Exportb2b(ws)
+                    Case 2
+                        ws.Name = "b2cl"
+                        Exportb2cl(ws)
+                    Case 3
+                        ws.Name = "b2cs"
+                        Exportb2cs(ws)
+                    Case 4
+                        ws.Name = "cdnr"
+                        Exportcdnr(ws)
+                    Case 5
+                        ws.Name = "cdnur"
+                        ExportCDNUR(ws)
+                    Case 6
+                        ws.Name = "hsn"
+                        ExporttoHSN(ws)
+                    Case 7
+                        ws.Name = "Exempted"
+                        ExportToexamp()
+                End Select
+            Next
+            For count1 As Integer = excelWorkBook.Sheets.Count To 1 Step -1
+                If excelWorkBook.Sheets(count1).Name Like "Sheet*" Then excelWorkBook.Sheets(count1).Delete()
+            Next
+            excelApplication.Visible = True
+        Catch ex As Exception
+            MsgBox(ex.Message)
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' Builds the B2B part of the GSTR-1 JSON from the ExportToB2B invoice rows of the chosen
+    ''' company and dates: one entry per recipient GSTIN, one invoice per bill, one item per row
+    ''' (tax rate). The tax is split into CGST and SGST when the place of supply is the company's
+    ''' state, else it is IGST. The JSON is saved where the user chooses.
+    ''' </summary>
+    Private Sub jSON_B2B()
+        Dim Strcond As String = ""
+        Try
+            Dim wsServ As New WovenService
+            Dim prm1 As New WovenServ.SqlParameter
+            If Not Val(TextBoxCompany.Tag) = 0 Then Strcond = Strcond + " and  Sbh.Company_Id=" + Val(TextBoxCompany.Tag).ToString
+            Strcond += " and  convert(varchar(10),sbh.Sales_Bill_Date,112) between '" & DtToYMD(DateTimePickerFromDate.Value) & "' and '" & DtToYMD(DateTimePickerToDate.Value) & "'"
+            prm1.ParameterName = "@Strcond"
+            prm1.DbType = WovenServ.DbType.String
+            prm1.Value = Strcond
+            Dim Ds As DataSet = GetDataSet(wsServ.FillDatasetFromProcedure("ExportToB2B", New WovenServ.SqlParameter() {prm1}).OuterXml, "")
+            If Ds.Tables.Count < 2 Then
+                MessageBox.Show("Record Not Found")
+                Exit Sub
+            End If
+            Dim Data As New GSTData
+            Data.gstin = Trim(gblCompDet.tngst)
+            Data.fp = Format(DateTimePickerToDate.Value, "MMyyyy")
+            Data.b2b = New List(Of B2BData)
+            For Each row As DataRow In Ds.Tables(1).Rows
+                Dim ctin As String = Trim(row("GSTNo").ToString)
+                Dim inum As String = Trim(row("Invoice_No").ToString)
+                Dim Party As B2BData = Data.b2b.Find(Function(x) x.ctin = ctin)
+                If Party Is Nothing Then
+                    Party = New B2BData With {.ctin = ctin, .inv = New List(Of InvoiceData)}
+                    Data.b2b.Add(Party)
+                End If
+                Dim invoice As InvoiceData = Party.inv.Find(Function(x) x.inum = inum)
+                If invoice Is Nothing Then
+                    invoice = New InvoiceData With {.inum = inum, .idt = Format(CDate(row("Sales_Bill_Date")), "dd-MM-yyyy"), .val = Val(row("Net_Amount")),
+                        .pos = Strings.Left(Trim(row("PlaceofSupply").ToString), 2), .rchrg = Trim(row("ReverseCharge").ToString), .inv_typ = Trim(row("Invoice_Type").ToString), .itms = New List(Of ItemData)}
+                    Party.inv.Add(invoice)
+                End If
+                Dim det As New ItemDetailsData With {.txval = Val(row("TaxableValue")), .rt = Val(row("GSTPer")), .csamt = Val(row("ExciseAmt"))}
+                Dim Tax As Double = Math.Round(det.txval * Val(row("GSTPer")) / 100, 2)
+                If invoice.pos = Trim(gblCompDet.StateCode) Then
+                    det.camt = Math.Round(Tax / 2, 2)
+                    det.samt = Math.Round(Tax / 2, 2)
+                Else
+                    det.iamt = Tax
+                End If
+                invoice.itms.Add(New ItemData With {.num = invoice.itms.Count + 1, .itm_det = det})
+            Next
+            Dim save As New SaveFileDialog()
+            save.Filter = "JSON|*.json"
+            save.FileName = "B2B_" & Data.fp & ".json"
+            If save.ShowDialog() = DialogResult.OK Then
+                System.IO.File.WriteAllText(save.FileName, JsonConvert.SerializeObject(Data))
+                MessageBox.Show("JSON Exported Successfully", Me.Text, MessageBoxButtons.OK)
+            End If
+        Catch ex As Exception
+            MsgBox(ex.Message)
+        End Try
+    End Sub
+
     Private Sub CheckBox2_CheckedChanged(sender As Object, e As EventArgs) Handles CheckBox2.CheckedChanged
 
     End Sub

@@ -204,5 +204,25 @@ Partial Public Class FrmExcelExportGSTR1
         End Try
     End Sub
 
+    ''' <summary>
+    ''' One row per object of the array, one text column per property of its first object.
+    ''' </summary>
+    Private Function JArrayToDataTable(jArray As JArray) As DataTable
+        Dim dt As New DataTable
+        If jArray.Count > 0 Then
+            For Each prop As JProperty In jArray(0).Children(Of JProperty)()
+                dt.Columns.Add(prop.Name)
+            Next
+            For Each obj As JObject In jArray
+                Dim row As DataRow = dt.NewRow()
+                For Each prop As JProperty In obj.Children(Of JProperty)()
+                    row(prop.Name) = prop.Value.ToString()
+                Next
+                dt.Rows.Add(row)
+            Next
+        End If
+        Return dt
+    End Function
+
 End Class
 End Namespace

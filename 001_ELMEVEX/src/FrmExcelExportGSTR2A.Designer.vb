@@ -51,5 +51,94 @@ Partial Class FrmExcelExportGSTR2A
     Friend WithEvents AxfpSpread5 As AxFPUSpreadADO.AxfpSpread
     Friend WithEvents GridAxfpSpread4 As AxFPUSpreadADO.AxfpSpread
     Friend WithEvents AxfpSpread6 As AxFPUSpreadADO.AxfpSpread
+
+    'NOTE: The following procedure is required by the Windows Form Designer
+    <System.Diagnostics.DebuggerStepThrough()> _
+    Private Sub InitializeComponent()
+        Me.TextBoxCompany = New System.Windows.Forms.TextBox()
+        Me.Label1 = New System.Windows.Forms.Label()
+        Me.LabelDate = New System.Windows.Forms.Label()
+        Me.DateTimePickerFromDate = New System.Windows.Forms.DateTimePicker()
+        Me.LabelTo = New System.Windows.Forms.Label()
+        Me.DateTimePickerToDate = New System.Windows.Forms.DateTimePicker()
+        Me.SuspendLayout()
+        '
+        'Label1
+        '
+        Me.Label1.AutoSize = True
+        Me.Label1.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.Label1.Location = New System.Drawing.Point(32, 10)
+        Me.Label1.Name = "Label1"
+        Me.Label1.Size = New System.Drawing.Size(96, 15)
+        Me.Label1.TabIndex = 0
+        Me.Label1.Text = "Company Name"
+        '
+        'TextBoxCompany
+        '
+        Me.TextBoxCompany.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.TextBoxCompany.Location = New System.Drawing.Point(150, 7)
+        Me.TextBoxCompany.Name = "TextBoxCompany"
+        Me.TextBoxCompany.Size = New System.Drawing.Size(242, 21)
+        Me.TextBoxCompany.TabIndex = 1
+        '
+        'LabelDate
+        '
+        Me.LabelDate.AutoSize = True
+        Me.LabelDate.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.LabelDate.Location = New System.Drawing.Point(398, 10)
+        Me.LabelDate.Name = "LabelDate"
+        Me.LabelDate.Size = New System.Drawing.Size(65, 15)
+        Me.LabelDate.TabIndex = 2
+        Me.LabelDate.Text = "From Date"
+        '
+        'DateTimePickerFromDate
+        '
+        Me.DateTimePickerFromDate.CustomFormat = "dd/MM/yyyy"
+        Me.DateTimePickerFromDate.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.DateTimePickerFromDate.Format = System.Windows.Forms.DateTimePickerFormat.Custom
+        Me.DateTimePickerFromDate.Location = New System.Drawing.Point(469, 7)
+        Me.DateTimePickerFromDate.Name = "DateTimePickerFromDate"
+        Me.DateTimePickerFromDate.Size = New System.Drawing.Size(91, 21)
+        Me.DateTimePickerFromDate.TabIndex = 3
+        '
+        'LabelTo
+        '
+        Me.LabelTo.AutoSize = True
+        Me.LabelTo.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.LabelTo.Location = New System.Drawing.Point(566, 10)
+        Me.LabelTo.Name = "LabelTo"
+        Me.LabelTo.Size = New System.Drawing.Size(50, 15)
+        Me.LabelTo.TabIndex = 4
+        Me.LabelTo.Text = "To Date"
+        '
+        'DateTimePickerToDate
+        '
+        Me.DateTimePickerToDate.CustomFormat = "dd/MM/yyyy"
+        Me.DateTimePickerToDate.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.DateTimePickerToDate.Format = System.Windows.Forms.DateTimePickerFormat.Custom
+        Me.DateTimePickerToDate.Location = New System.Drawing.Point(622, 7)
+        Me.DateTimePickerToDate.Name = "DateTimePickerToDate"
+        Me.DateTimePickerToDate.Size = New System.Drawing.Size(90, 21)
+        Me.DateTimePickerToDate.TabIndex = 5
+        '
+        'FrmExcelExportGSTR2A
+        '
+        Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
+        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
+        Me.BackColor = System.Drawing.Color.White
+        Me.ClientSize = New System.Drawing.Size(740, 40)
+        Me.Controls.Add(Me.Label1)
+        Me.Controls.Add(Me.TextBoxCompany)
+        Me.Controls.Add(Me.LabelDate)
+        Me.Controls.Add(Me.DateTimePickerFromDate)
+        Me.Controls.Add(Me.LabelTo)
+        Me.Controls.Add(Me.DateTimePickerToDate)
+        Me.KeyPreview = True
+        Me.Name = "FrmExcelExportGSTR2A"
+        Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterScreen
+        Me.Text = "Excel to Export"
+        Me.ResumeLayout(False)
+        Me.PerformLayout()
+    End Sub
 End Class
 End Namespace

@@ -486,5 +486,119 @@ Partial Public Class FormPurchaseReceipt
     End Sub
 
 
+    ''' <summary>
+    ''' Keeps the primary and secondary pairs of one line in step. Editing the primary rate or
+    ''' received quantity rewrites the secondary pair, and editing a secondary cell rewrites the
+    ''' primary pair; column 16's tag holds the factor between the units (as in
+    ''' CalculationPrimarySec).
+    ''' </summary>
+    Private Sub Calc_Rate_Qty(ByVal introw As Integer)
+        Dim dblConv, dblRate, dblQty As Double
+        With GridDetails
+            .Row = introw
+            .Col = 16 : dblConv = Val(.CellTag)
+            If .ActiveCol = COLRate Or .ActiveCol = COLReceivedQunatity Then
+                .Col = COLRate : dblRate = Val(.Text)
+                .Col = COLReceivedQunatity : dblQty = Val(.Text)
+                .Col = 16 : .Text = Val(Format(dblRate / dblConv, Gen_Roundoff_Format))
+                .Col = COLS_ReceivedQunatity : .Text = Val(Format(dblQty * dblConv, Gen_Roundoff_Format))
+            ElseIf .ActiveCol = 16 Or .ActiveCol = COLS_ReceivedQunatity Then
+                .Col = 16 : dblRate = Val(.Text)
+                .Col = COLS_ReceivedQunatity : dblQty = Val(.Text)
+                .Col = COLRate : .Text = Val(Format(dblRate * dblConv, Gen_Roundoff_Format))
+                .Col = COLReceivedQunatity : .Text = Val(Format(dblQty / dblConv, Gen_Roundoff_Format))
+            End If
+        End With
+    End Sub
+
+    ''' <summary>Sum of column LCol over the lines in use (column 1 non-zero).</summary>
+    Private Function Cal_Cost(ByVal Grddetails As AxFPUSpreadADO.AxfpSpread, ByVal LCol As Long) As Double
+        With Grddetails
+            For I As Integer = 1 To .MaxRows
+                .Row = I : .Col = 1
+                If Val(.Text) <> 0 Then .Col = LCol : Cal_Cost += Val(.Text)
+            Next
+        End With
+    End Function
+
+    ''' <summary>Sum of the tags of column LCol, where GridCalculation keeps each line's value in the
+    ''' exchange currency.</summary>
+    Private Function Cal_AmountinAED(ByVal Grddetails As AxFPUSpreadADO.AxfpSpread, ByVal LCol As Long) As Double
+        With Grddetails
+            For I As Integer = 1 To .MaxRows
+                .Row = I : .Col = 1
+                If Val(.Text) <> 0 Then .Col = LCol : Cal_AmountinAED += Val(.CellTag)
+            Next
+        End With
+    End Function
+
+    ''' <summary>Writes each line's discount (amount x discount %) into column LCol and returns the
+    ''' total.</summary>
+    Private Function Cal_DiscPercentage(ByVal Grddetails As AxFPUSpreadADO.AxfpSpread, ByVal LCol As Long, ByVal AmountCol As Long) As Double
+        Dim Amount As Double
+        With Grddetails
+            For I As Integer = 1 To .MaxRows
+                .Row = I : .Col = 1
+                If Val(.Text) <> 0 Then
+                    .Col = AmountCol : Amount = Val(.Text)
+                    .Col = COLDiscountPer : Amount = Amount * Val(.Text) / 100
+                    .Col = LCol : .Text = Format(Amount, Gen_Roundoff_Format)
+                    Cal_DiscPercentage += Amount
+                End If
+            Next
+        End With
+    End Function
+
+    ''' <summary>Excise (cess) at the % of column LCol on the discounted amount of the lines that
+    ''' carry an excise ledger.</summary>
+    Private Function Cal_ExcisePercentage(ByVal Grddetails As AxFPUSpreadADO.AxfpSpread, ByVal LCol As Long, ByVal AmountCol As Long, ByVal DisAmountCol As Long) As Double
+        Dim Amount As Double
+        With Grddetails
+            For I As Integer = 1 To .MaxRows
+                .Row = I : .Col = 1
+                If Val(.Text) = 0 Then Continue For
+                .Col = COLExciseLedger
+                If Val(.CellTag) = 0 Then Continue For
+                .Col = AmountCol : Amount = Val(.Text)
+                .Col = DisAmountCol : Amount -= Val(.Text)
+                .Col = LCol : Cal_ExcisePercentage += Amount * Val(.Text) / 100
+            Next
+        End With
+    End Function
+
+    ''' <summary>GST at the % of column LCol on the discounted amount of the lines whose ledger, in
+    ''' the column before LCol, is set. The excise (cess) is not part of the GST base.</summary>
+    Private Function Cal_CSTVATPercentage(ByVal Grddetails As AxFPUSpreadADO.AxfpSpread, ByVal LCol As Long, ByVal AmountCol As Long, ByVal DisAmountCol As Long, ByVal ExciseAmountCol As Long) As Double
+        Dim Amount As Double
+        With Grddetails
+            For I As Integer = 1 To .MaxRows
+                .Row = I : .Col = 1
+                If Val(.Text) = 0 Then Continue For
+                .Col = LCol - 1
+                If Val(.CellTag) = 0 Then Continue For
+                .Col = AmountCol : Amount = Val(.Text)
+                .Col = DisAmountCol : Amount -= Val(.Text)
+                .Col = LCol : Cal_CSTVATPercentage += Amount * Val(.Text) / 100
+            Next
+        End With
+    End Function
+
+    ''' <summary>Switches the receipt's entry controls on or off together.</summary>
+    Private Sub Enable_Disable_Controls(ByVal Enable As Boolean)
+        TextboxGRNo.Enabled = Enable
+        DTGRDate.Enabled = Enable
+        TextBoxsupplierName.Enabled = Enable
+        TextBoxDCNo.Enabled = Enable
+        DTDCDate.Enabled = Enable
+        TextBoxRemark.Enabled = Enable
+        CmbType.Enabled = Enable
+        TxtWarehouse.Enabled = Enable
+        GrpInvoiceType.Enabled = Enable
+        GridDetails.Enabled = Enable
+        CmbRoundoff.Enabled = Enable
+        txtRoundAmt.Enabled = Enable
+        CheckBoxRoundoff.Enabled = Enable
+    End Sub
+
 End Class
 End Namespace

@@ -205,7 +205,7 @@ Partial Public Class MdiMain
         End If
     End Sub
 
-    Private Sub MdiMain_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub MdiMain_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles Me.KeyPress
         If Frm_Re Then
             ' Key code 0 is not reported; any other key shows its code when Frm_Re is set.
             If Asc(e.KeyChar) <> 0 Then
@@ -214,7 +214,7 @@ Partial Public Class MdiMain
         End If
     End Sub
 
-    Private Sub MdiMain_Load(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub MdiMain_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Dim strSalesInvAlert As String = ""
         ' Parameter values are upper-cased so that "y" and "Y" both switch a feature on.
         CRMReq = UCase(gblParameterValue("CRMReqd", gblCompDet.CompanyId, gblBranchId))
@@ -390,7 +390,7 @@ Partial Public Class MdiMain
     Private Sub CategoryToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CategoryToolStripMenuItem.Click
         Dim objForm As New FormCategoryMaster
         Dim frm As New Form
-        frm = FindForm(objForm.Name, Me)
+        frm = modCommon.FindForm(objForm.Name, Me)
         If IsNothing(frm) = True Then
             objForm.MdiParent = Me
             ' Each child toolbar uses the main window's image list.
@@ -404,7 +404,7 @@ Partial Public Class MdiMain
     Private Sub ProductToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ProductToolStripMenuItem.Click
         Dim objForm As New FormProductDetails
         Dim frm As New Form
-        frm = FindForm(objForm.Name, Me)
+        frm = modCommon.FindForm(objForm.Name, Me)
         If IsNothing(frm) = True Then
             objForm.MdiParent = Me
             objForm.tbrGeneral.ImageList = imgIcon
@@ -417,7 +417,7 @@ Partial Public Class MdiMain
     Private Sub CustomerToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CustomerToolStripMenuItem.Click
         Dim objForm As New FormCustomerMaster
         Dim frm As New Form
-        frm = FindForm(objForm.Name, Me)
+        frm = modCommon.FindForm(objForm.Name, Me)
         If IsNothing(frm) = True Then
             objForm.MdiParent = Me
             objForm.tbrGeneral.ImageList = imgIcon
@@ -430,7 +430,7 @@ Partial Public Class MdiMain
     Private Sub CustomerBranchToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CustomerBranchToolStripMenuItem.Click
         Dim objForm As New FormBranchMaster
         Dim frm As New Form
-        frm = FindForm(objForm.Name, Me)
+        frm = modCommon.FindForm(objForm.Name, Me)
         If IsNothing(frm) = True Then
             objForm.MdiParent = Me
             objForm.tbrGeneral.ImageList = imgIcon
@@ -443,7 +443,7 @@ Partial Public Class MdiMain
     Private Sub VendorToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles VendorToolStripMenuItem.Click
         Dim objForm As New FormSupplierMaster
         Dim frm As New Form
-        frm = FindForm(objForm.Name, Me)
+        frm = modCommon.FindForm(objForm.Name, Me)
         If IsNothing(frm) = True Then
             objForm.MdiParent = Me
             objForm.tbrGeneral.ImageList = imgIcon
@@ -456,7 +456,7 @@ Partial Public Class MdiMain
     Private Sub UOMToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles UOMToolStripMenuItem.Click
         Dim objForm As New FormUOMMaster
         Dim frm As New Form
-        frm = FindForm(objForm.Name, Me)
+        frm = modCommon.FindForm(objForm.Name, Me)
         If IsNothing(frm) = True Then
             objForm.MdiParent = Me
             objForm.tbrGeneral.ImageList = imgIcon
@@ -469,7 +469,7 @@ Partial Public Class MdiMain
     Private Sub CompanyToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CompanyToolStripMenuItem.Click
         Dim objForm As New FormCompanyMaster
         Dim frm As New Form
-        frm = FindForm(objForm.Name, Me)
+        frm = modCommon.FindForm(objForm.Name, Me)
         If IsNothing(frm) = True Then
             objForm.MdiParent = Me
             objForm.tbrGeneral.ImageList = imgIcon
@@ -482,7 +482,7 @@ Partial Public Class MdiMain
     Private Sub BankToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BankToolStripMenuItem.Click
         Dim objForm As New FormBankMaster
         Dim frm As New Form
-        frm = FindForm(objForm.Name, Me)
+        frm = modCommon.FindForm(objForm.Name, Me)
         If IsNothing(frm) = True Then
             objForm.MdiParent = Me
             objForm.tbrGeneral.ImageList = imgIcon
@@ -495,7 +495,7 @@ Partial Public Class MdiMain
     Private Sub TaxToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TaxToolStripMenuItem.Click
         Dim objForm As New FormTaxMaster
         Dim frm As New Form
-        frm = FindForm(objForm.Name, Me)
+        frm = modCommon.FindForm(objForm.Name, Me)
         If IsNothing(frm) = True Then
             objForm.MdiParent = Me
             objForm.tbrGeneral.ImageList = imgIcon
@@ -587,7 +587,7 @@ Partial Public Class MdiMain
     ''' Choosing No cancels the close. Choosing Yes records the logout through Save and then ends
     ''' the process.
     ''' </summary>
-    Private Sub MdiMain_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs)
+    Private Sub MdiMain_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         CRMReq = UCase(gblParameterValue("CRMReqd", gblCompDet.CompanyId, gblBranchId))
         If MessageBox.Show("Do you want to close the application ?.", Me.Text, MessageBoxButtons.YesNo, MessageBoxIcon.Information) = Windows.Forms.DialogResult.No Then
             e.Cancel = True
@@ -680,7 +680,7 @@ Partial Public Class MdiMain
         objTermsAndConditionMaster.Show()
     End Sub
 
-    Private Sub MdiMain_MouseClick(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+    Private Sub MdiMain_MouseClick(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles Me.MouseClick
     End Sub
 
     Private Sub ControlCenterToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ControlCenterToolStripMenuItem.Click

@@ -183,7 +183,7 @@ Partial Public Class MdiMain
         tFrm = New Form
         ' FindForm looks for an open child with the same Name. If one exists, it is restored, and
         ' the new FrmSales instance is never shown.
-        tFrm = FindForm(FrmSales.Name, Me)
+        tFrm = modCommon.FindForm(FrmSales.Name, Me)
         If IsNothing(tFrm) Then
             FrmSales.MdiParent = Me
             ' Assigning the shared image list before Show means the toolbar already has its icons
@@ -600,7 +600,7 @@ Partial Public Class MdiMain
         TFrm = New Form
         ' Same single-instance pattern as the contract master: an existing window is restored
         ' rather than a second one opened.
-        TFrm = FindForm(FrmSales.Name, Me)
+        TFrm = modCommon.FindForm(FrmSales.Name, Me)
         If IsNothing(TFrm) Then
             FrmSales.MdiParent = Me
             FrmSales.tbrGeneral.ImageList = imgIcon

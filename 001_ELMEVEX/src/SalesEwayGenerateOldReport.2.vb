@@ -18,7 +18,7 @@ Partial Public Class SalesEwayGenerateoldReport
     Inherits System.Windows.Forms.Form
 
     ''' <summary>
-    ''' Handles button clicks in the bills grid. A click in the COL_GSTINEINV column makes an
+    ''' Handles button clicks in the bills grid. A click in the ColEinv column makes an
     ''' e-invoice for every ticked row. A click in the COL_EWBGEN column makes an e-way bill for
     ''' every ticked row. Each row runs inside its own Try, so a failed row shows a message and the
     ''' loop goes on to the next row.
@@ -35,7 +35,7 @@ Partial Public Class SalesEwayGenerateoldReport
             Col = .ActiveCol
             Row = .ActiveRow
             Select Case Col
-                Case COL_GSTINEINV
+                Case ColEinv
                     For I = 1 To AxfpSpread4.MaxRows
                         Try
                             ' SecurityProtocol is process-wide and is read when a request is

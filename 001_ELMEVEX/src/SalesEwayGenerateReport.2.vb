@@ -233,5 +233,155 @@ Partial Public Class SalesEwayGenerateReport
 
     End Sub
 
+    ''' <summary>
+    ''' Puts the screen back to its start: filters cleared, both dates on gDate, the bills grid
+    ''' emptied.
+    ''' </summary>
+    Private Sub Init()
+        StrCond = ""
+        DateTimePickerFromDate.Value = gDate
+        DateTimePickerToDate.Value = gDate
+        TextBoxCompany.Text = ""
+        TextBoxCompany.Tag = ""
+        TextBoxCustomerPORef.Text = ""
+        TextBoxCustomerPORef.Tag = ""
+        TextboxBillNo.Text = ""
+        TextboxBillNo.Tag = ""
+        chkboxselectall.Checked = False
+        AxfpSpread4.MaxRows = 0
+        TextBoxCompany.Focus()
+    End Sub
+
+    ''' <summary>
+    ''' Customer lookup into TextBoxCompany (name in Text, id in Tag).
+    ''' </summary>
+    Private Sub Customer_Help()
+        Dim StrCond As String = ""
+        Dim gblSearch As New clsGblSearch
+        Dim tblObj As New clsGblSearch.ELMEVEX_CustomerType
+        Try
+            If Trim(gblUserDet.Customer_Log) = "N" Then
+                StrCond = " and tc.Active = 'Y'"
+                StrCond = StrCond & " and GroupName = 'Sundry Debtors'"
+                StrCond = StrCond & " and (Company_Id =" & Val(gblCompId) & " or Common=1) "
+                tblObj = gblSearch.ELMEVEX_CustomerHelp(Trim(TextBoxCompany.Text), StrCond, "")
+                If tblObj.Ret = True Then
+                    TextBoxCompany.Text = Trim(tblObj.Customer_Name)
+                    TextBoxCompany.Tag = Val(tblObj.Customer_Id)
+                End If
+            ElseIf Trim(gblUserDet.Customer_Log) = "Y" Then
+                StrCond = " Customer_Log = 'Y' "
+                StrCond = StrCond & " and userID = " & Val(gblUserId)
+                tblObj = gblSearch.ELMEVEX_CustomerandLogHelp(Trim(TextBoxCompany.Text), StrCond)
+                TextBoxCompany.Text = Trim(tblObj.Customer_Name)
+                TextBoxCompany.Tag = Val(tblObj.Customer_Id)
+            End If
+        Catch ex As Exception
+            MessageBox.Show(ex.Message, Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Warning)
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' Order lookup by customer PO reference; a pick also fills the customer.
+    ''' </summary>
+    Private Sub PO_Help()
+        Dim StrCond As String = ""
+        Dim gblSearch As New clsGblSearch
+        Dim tblObj As New clsGblSearch.ELMEVEX_OrderType
+        Try
+            StrCond = StrCond & " And PH.Company_Id =" & Val(gblCompDet.CompanyId)
+            If Val(Me.TextBoxCompany.Tag) > 0 Then StrCond = StrCond & " and PH.Customer_Id = " & Val(Me.TextBoxCompany.Tag).ToString
+            StrCond = StrCond & " and PH.Type = 'R'"
+            StrCond = StrCond & " and Active = 'Y'"
+            tblObj = gblSearch.ELMEVEX_Order_NoHelp_New(Trim(TextBoxCustomerPORef.Text), StrCond)
+            If tblObj.Ret = True Then
+                TextBoxCustomerPORef.Text = Trim(tblObj.Cust_PO_Ref)
+                TextBoxCustomerPORef.Tag = Val(tblObj.Order_Id)
+                TextBoxCompany.Text = Trim(tblObj.Customer_Name)
+                TextBoxCompany.Tag = Val(tblObj.Customer_Id)
+            End If
+        Catch ex As Exception
+            MessageBox.Show(ex.Message, Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Warning)
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' Adds the title, the filters and the date range above the grid rows that ExportExcel wrote
+    ''' from row 7 on, borders the table and saves the workbook in place.
+    ''' </summary>
+    Private Sub ManipulateExcel(ByVal FileName As String)
+        Dim oExcel As Excel.Application
+        Dim oBook As Excel.Workbook
+        Dim oSheet As Excel.Worksheet
+        Dim oMissing As Object = System.Reflection.Missing.Value
+
+        oExcel = New Excel.ApplicationClass
+        oExcel.Visible = True
+        oExcel.DisplayAlerts = False
+        oBook = oExcel.Workbooks.Open(FileName, 0, False, 5, "", "", False, Excel.XlPlatform.xlWindows, "", True, False, 0, True)
+        oSheet = CType(oBook.Worksheets.Item("Sheet1"), Excel.Worksheet)
+
+        oSheet.Range("B1", "H1").Merge(True)
+        oSheet.Range("B1", "Q1").Font.Size = "15"
+        oSheet.Range("B1", "Q1").Font.Bold = True
+        oSheet.Range("B1", "Q1").RowHeight = "20"
+        oSheet.Range("B1", "Q1").HorizontalAlignment = Excel.XlHAlign.xlHAlignCenter
+        oSheet.Cells(1, 2) = " " & Trim(Me.Text)
+        oSheet.Cells(2, 2) = " Customer Name"
+        oSheet.Cells(2, 3) = Trim(TextBoxCompany.Text)
+        oSheet.Cells(2, 6) = " Customer PO Ref"
+        oSheet.Cells(2, 7) = Trim(TextBoxCustomerPORef.Text)
+        oSheet.Cells(3, 2) = " Category "
+        oSheet.Cells(3, 3) = Trim(TextBoxCategory.Text)
+        oSheet.Cells(3, 6) = " Item "
+        oSheet.Cells(3, 7) = Trim(TextBoxItem.Text)
+        oSheet.Cells(1, 1) = gDate
+        oSheet.Range("B2", "Q2").Font.Bold = True
+        oSheet.Range("B3", "Q3").Font.Bold = True
+        oSheet.Range("A3", "B3").Font.Bold = True
+        oSheet.Range("A4", "E4").Font.Bold = True
+        oSheet.Range("A6", "V6").Font.Bold = True
+        oSheet.Cells(4, 2) = "Date Between :" & DateTimePickerFromDate.Text & " - " & DateTimePickerToDate.Text & ""
+
+        ' Column captions in row 6; a caption followed by blank captions is merged over them.
+        Dim Pos1 As Integer = 0
+        Dim Pos2 As Integer = 2
+        For i As Integer = 1 To GridDetails.MaxCols
+            GridDetails.Row = 0
+            GridDetails.Col = i
+            oSheet.Cells(6, i) = GridDetails.Text
+            Pos1 = Pos2
+            If GridDetails.Text <> "" And i >= 2 Then
+                Pos2 = i
+                If Pos1 < Pos2 Then oSheet.Range(GetColumnName(Pos1) & 6, GetColumnName(Pos2 - 1) & 6).Merge(True)
+            End If
+        Next
+
+        Dim l As Integer = 6 + GridDetails.MaxRows
+        oSheet.Range("A6", "U" & l).Borders.LineStyle = Excel.XlLineStyle.xlContinuous
+
+        oBook.SaveAs(FileName, Excel.XlFileFormat.xlWorkbookNormal, _
+                      "", "", False, False, Excel.XlSaveAsAccessMode.xlShared, _
+                      5, False, 0, False)
+        oBook.Close(oMissing, oMissing, oMissing)
+        oSheet = Nothing
+        oBook = Nothing
+        oExcel.Quit()
+        System.GC.WaitForPendingFinalizers()
+        System.GC.Collect()
+    End Sub
+
+    ''' <summary>
+    ''' 1-based column number to Excel column letters: 1 gives "A", 28 gives "AB".
+    ''' </summary>
+    Function GetColumnName(ByVal columnNumber As Integer) As String
+        Dim columnLetter As String = ""
+        While columnNumber > 0
+            columnLetter = "ABCDEFGHIJKLMNOPQRSTUVWXYZ"((columnNumber - 1) Mod 26) & columnLetter
+            columnNumber = (columnNumber - 1) \ 26
+        End While
+        Return columnLetter
+    End Function
+
 End Class
 End Namespace

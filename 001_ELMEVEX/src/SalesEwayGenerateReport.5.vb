@@ -448,6 +448,42 @@ Partial Public Class SalesEwayGenerateReport
         w.Close()
         fs.Close()
     End Function
+    ''' <summary>
+    ''' Returns the HTML heading placed above the grid in the Excel export: the screen's title,
+    ''' the time of export, the company and the date range.
+    ''' </summary>
+    Function Rep() As Object
+        Dim BWRepTxt As New StringBuilder
+        Dim strReportName As String
+        If Me.Tag = "EDebitNote" Then
+            strReportName = "Debit Note E-Invoice Bill Generation"
+        ElseIf Me.Tag = "ECreditNote" Then
+            strReportName = "Credit Note E-Invoice Bill Generation"
+        Else
+            strReportName = "E-Invoice Bill Generation"
+        End If
+        BWRepTxt.Append("<Table width=1000 border=0 CellSpacing  = 0 CellPadding=0 bordercolordark=White  bordercolorlight=Gray>")
+        BWRepTxt.Append("<br>")
+        BWRepTxt.Append("<TR bordercolordark=White  bordercolorlight=Gray>")
+        BWRepTxt.Append("<td Colspan=12 Align=Center><B><Font Face=Verdana size=0.25 color=DodgerBlue>&nbsp; " & strReportName & " &nbsp;</FONT></td>")
+        BWRepTxt.Append("</tr>")
+        BWRepTxt.Append("<TR bordercolordark=White  bordercolorlight=Gray>")
+        BWRepTxt.Append("<td Colspan=12 Align=Center><B><Font Face=Verdana size=0.25>&nbsp; Date :" & Format(Now, "dd/MM/yyyy HH:mm") & "  &nbsp;</FONT></td>")
+        BWRepTxt.Append("</tr>")
+        BWRepTxt.Append("<TR bordercolordark=White  bordercolorlight=Gray>")
+        BWRepTxt.Append("<td  Colspan=5 Align=Right><B><Font Face=Verdana size=0.25>Company:</Font></td>")
+        BWRepTxt.Append("<td Colspan=5>&nbsp;" & Trim(gblCompDet.Company) & "</td>")
+        BWRepTxt.Append("</tr>")
+        BWRepTxt.Append("</table>")
+        BWRepTxt.Append("<Table width=1000 border=1 CellSpacing  = 0>")
+        BWRepTxt.Append("<TR bordercolordark=White  bordercolorlight=Gray>")
+        BWRepTxt.Append("<td Colspan=2><B><Font Face=Verdana size=1>Year</Font></td>")
+        BWRepTxt.Append("<td >&nbsp;" & DateTimePickerFromDate.Value.Year & "</td>")
+        BWRepTxt.Append("<td Colspan=4><B><Font Face=Verdana size=1>Date From : </Font></b>" & Trim(DateTimePickerFromDate.Value.Date) & "<b><Font Face=Verdana size=1>&nbsp;&nbsp;To</font></B> : " & Trim(DateTimePickerToDate.Value.Date) & " </td>")
+        BWRepTxt.Append("</tr>")
+        BWRepTxt.Append("</table>")
+        Return BWRepTxt.ToString
+    End Function
     Private Sub Export_To_Excel()
         Try
             Dim style As String

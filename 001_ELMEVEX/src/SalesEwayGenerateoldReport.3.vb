@@ -31,6 +31,25 @@ Partial Public Class SalesEwayGenerateoldReport
 
     End Sub
 
+    ''' <summary>
+    ''' Puts the screen back to its start: filters cleared, both dates on gDate, the bills grid
+    ''' emptied.
+    ''' </summary>
+    Private Sub Init()
+        StrCond = ""
+        DateTimePickerFromDate.Value = gDate
+        DateTimePickerToDate.Value = gDate
+        TextBoxCompany.Text = ""
+        TextBoxCompany.Tag = ""
+        TextBoxCustomerPORef.Text = ""
+        TextBoxCustomerPORef.Tag = ""
+        TextboxBillNo.Text = ""
+        TextboxBillNo.Tag = ""
+        chkboxselectall.Checked = False
+        AxfpSpread4.MaxRows = 0
+        TextBoxCompany.Focus()
+    End Sub
+
     'Save Log
     Private Sub Log_Save(ByVal ReqId As Long, ByVal RequestUrl As String, ByVal JsonReq As String, ByVal JsonRes As String, ByVal Etype As String, ByVal status_code As String, ByVal ErrorMessage As String, ByVal SuccessMessage As String, ByVal eOptype As String, ByVal TRType As String, ByVal TransId As String)
         Dim ds As New DataSet

@@ -1364,7 +1364,7 @@ Public Module modCommon
         ' Gives the year followed by a two-digit month and a two-digit day with no separators;
         ' month 3 and day 5 end the string with 0305.
         DtToYMD = Year(dtDate) & IIf(Month(dtDate) < 10, "0" & Month(dtDate), Month(dtDate)) & _
-        IIf(Day(dtDate) < 10, "0" & Day(dtDate), Day(dtDate))
+        IIf(DateAndTime.Day(dtDate) < 10, "0" & DateAndTime.Day(dtDate), DateAndTime.Day(dtDate))
     End Function
 
     Public Sub GenrForTblr(ByVal Evt As ToolBarButtonClickEventArgs, ByVal tbl As ToolBar, ByVal frm As Form)
@@ -2184,7 +2184,7 @@ Err_Handler:
         If IsDate(Dt) <> True Then Exit Function
         Dim strDt As String
         strDt = Year(Dt) & IIf(Month(Dt) < 10, "0" & Month(Dt), Month(Dt)) & _
-                        IIf(Day(Dt) < 10, "0" & Day(Dt), Day(Dt))
+                        IIf(DateAndTime.Day(Dt) < 10, "0" & DateAndTime.Day(Dt), DateAndTime.Day(Dt))
         SQlDtFormat = strDt
     End Function
 
@@ -2210,7 +2210,7 @@ Err_Handler:
         ' text must be a date that culture can read. The result is wrapped in single quotes for
         ' direct use in SQL text.
         GetDtString = "'" & Year(DtpDt.Text) & IIf(Month(DtpDt.Text) < 10, "0" & Month(DtpDt.Text), Month(DtpDt.Text)) & _
-                            IIf(Day(DtpDt.Text) < 10, "0" & Day(DtpDt.Text), Day(DtpDt.Text)) & "'"
+                            IIf(DateAndTime.Day(DtpDt.Text) < 10, "0" & DateAndTime.Day(DtpDt.Text), DateAndTime.Day(DtpDt.Text)) & "'"
     End Function
 
     '*****************************************************************
@@ -2572,6 +2572,22 @@ Err_Handler:
         End Select
 
     End Function
+
+    ''' <summary>
+    ''' Prints a local report without preview: renders it as PDF into a temporary file and hands
+    ''' that file to the system print command (lp), Copies copies.
+    ''' </summary>
+    Public Sub RDLC_Direct_Print(ByVal Report As Microsoft.Reporting.WinForms.LocalReport, ByVal Copies As Integer)
+        Dim warnings As Microsoft.Reporting.WinForms.Warning() = Nothing
+        Dim streamids As String() = Nothing
+        Dim mimeType As String = Nothing, encoding As String = Nothing, extension As String = Nothing
+        Dim bytes As Byte() = Report.Render("PDF", Nothing, mimeType, encoding, extension, streamids, warnings)
+        Dim FileName As String = System.IO.Path.Combine(System.IO.Path.GetTempPath(), "RDLC_Print_" & Format(Now, "yyyyMMddHHmmssfff") & ".pdf")
+        System.IO.File.WriteAllBytes(FileName, bytes)
+        Using p As System.Diagnostics.Process = System.Diagnostics.Process.Start("lp", "-n " & Math.Max(1, Copies) & " """ & FileName & """")
+            p.WaitForExit()
+        End Using
+    End Sub
 
     Public Sub ToolbarWhenAddandPrint(ByVal tolbar As ToolBar)
 
