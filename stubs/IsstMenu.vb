@@ -72,7 +72,7 @@ Namespace UltimateMenus
             Else
                 Dim sz = e.Graphics.MeasureString(Text.Replace("&", "") & "  " & ShortcutText(), ItemFont(False))
                 e.ItemWidth = CInt(sz.Width) + If(TopLevel, 8, 40)
-                e.ItemHeight = CInt(sz.Height) + 6
+                e.ItemHeight = If(TopLevel, SystemInformation.MenuHeight, CInt(sz.Height) + 6)
             End If
             MyBase.OnMeasureItem(e)
         End Sub
@@ -87,7 +87,7 @@ Namespace UltimateMenus
             Else
                 Dim fore = If(Not Enabled, SystemColors.GrayText, If(sel, If(HighLightForeColor.IsEmpty, SystemColors.HighlightText, HighLightForeColor), SystemColors.MenuText))
                 Dim tr = New RectangleF(r.Left + If(TopLevel, 4, 22), r.Top, r.Width - If(TopLevel, 4, 30), r.Height)
-                Using sf As New StringFormat With {.LineAlignment = StringAlignment.Center, .HotkeyPrefix = Drawing.Text.HotkeyPrefix.Show}, b As New SolidBrush(fore)
+                Using sf As New StringFormat With {.LineAlignment = StringAlignment.Center, .HotkeyPrefix = Drawing.Text.HotkeyPrefix.Show, .FormatFlags = StringFormatFlags.NoWrap}, b As New SolidBrush(fore)
                     g.DrawString(Text, ItemFont(sel), b, tr, sf)
                     If Checked Then g.DrawString(ChrW(&H2713), ItemFont(sel), b, New RectangleF(r.Left + 4, r.Top, 18, r.Height), sf)
                     sf.Alignment = StringAlignment.Far

@@ -164,7 +164,7 @@ Public Class FrmDisplayShortcuts
                     ChildFrom.WindowState = FormWindowState.Normal
                 End If
 
-            Case "MenuItemVOM"
+            Case "MenuItemUOM"
                 Dim Obj As New FormUOMMaster
                 Dim ChildFrom As New Form
                 ChildFrom = FindForm(Obj.Name, Me)

@@ -219,7 +219,8 @@ Partial Class MdiMain
         Me.LblBlink.TabIndex = 11
         Me.LblBlink.Text = "New Purchase Order "
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Inherit
-        Me.AutoSize = True
+        ' AutoSize stays off: under Mono an auto-sized MDI form shrinks its MDI client area to nothing.
+        Me.AutoSize = False
         Me.BackgroundImage = CType(resources.GetObject("$this.BackgroundImage"), System.Drawing.Image)
         Me.BackgroundImageLayout = System.Windows.Forms.ImageLayout.Stretch
         Me.ClientSize = New System.Drawing.Size(1028, 0)

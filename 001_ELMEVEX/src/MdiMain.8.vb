@@ -240,6 +240,10 @@ Partial Public Class MdiMain
         Dim FrmShortCut As New FrmDisplayShortcuts
         FrmShortCut.MdiParent = Me
         FrmShortCut.Show()
+        ' Each menu item opens the screen that FrmDisplayShortcuts.DisplayData names for its MenuName.
+        Dim MenuShortCut As New FrmDisplayShortcuts
+        MenuShortCut.MdiParent = Me
+        JoinMenuItems(Me.Menu.MenuItems, MenuShortCut)
         Dim SpecialUser As String
         SpecialUser = gblUserDet.Special_User
 
@@ -678,6 +682,34 @@ Partial Public Class MdiMain
         objTermsAndConditionMaster.MdiParent = Me
         objTermsAndConditionMaster.tbrGeneral.ImageList = imgIcon
         objTermsAndConditionMaster.Show()
+    End Sub
+
+    Private Sub JoinMenuItems(ByVal Items As Menu.MenuItemCollection, ByVal ShortCut As FrmDisplayShortcuts)
+        For Each Item As MenuItem In Items
+            If Item.MenuItems.Count > 0 Then
+                JoinMenuItems(Item.MenuItems, ShortCut)
+            ElseIf TypeOf Item Is IsstControls.IsstMenu Then
+                AddHandler Item.Click, Sub(s As Object, ev As EventArgs) ShortCut.DisplayData(CType(s, IsstControls.IsstMenu).MenuName)
+            End If
+        Next
+    End Sub
+
+    ''' <summary>
+    ''' Checks the licence again while the program runs, as the start does (SplashScreen.DIS); a
+    ''' machine whose licence no longer validates is sent to the registration screen.
+    ''' </summary>
+    Private Sub TimerLicChk_Tick(ByVal sender As Object, ByVal e As System.EventArgs) Handles TimerLicChk.Tick
+        If My.Settings.lic.ToString() = "N" OrElse Not SplashScreen.Chk_License_Reqd() Then Exit Sub
+        Dim Webservice As New ELMEVEX.WovenServ.WovenService
+        Dim Valid As Boolean
+        If Webservice.Check_InternetConn Then Valid = SplashScreen.Validate_MAC_AWS(gblMACAddr) Else Valid = SplashScreen.Validate_MAC_MST(gblMACAddr)
+        If Not Valid Then
+            TimerLicChk.Enabled = False
+            Me.Hide()
+            Dim objNew As New FrmNewRegistration
+            objNew.Tag = "New"
+            objNew.Show()
+        End If
     End Sub
 
     Private Sub MdiMain_MouseClick(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles Me.MouseClick

@@ -153,7 +153,7 @@ Partial Public Class SplashScreen
         End Try
 
     End Function
-    Private Function Validate_MAC_MST(ByVal MAC As String) As Boolean
+    Friend Function Validate_MAC_MST(ByVal MAC As String) As Boolean
         Dss = New DataSet
         Dim ObjW As New WovenServ.WovenService
         Dim Auth As String
@@ -216,7 +216,7 @@ Partial Public Class SplashScreen
             End If
         End If
     End Function
-    Private Function Validate_MAC_AWS(ByVal MAC As String) As Boolean
+    Friend Function Validate_MAC_AWS(ByVal MAC As String) As Boolean
         Dss = New DataSet
         Dim ObjW As New WovenServ.WovenService
         Dim Auth As String

@@ -1,8 +1,10 @@
 #!/usr/bin/env bash
 # Stand-in for the web service and its database server: loads the database (001_ELMEVEX/db/setup.sh),
 # builds this host and starts it in the background unless it already listens on port 1133.
-# Usage: up.sh [--fresh]   (prints the host's process id when it started one)
+# Usage: up.sh [--fresh]   (prints the host's process id when it started one; --fresh reloads the
+# database and so restarts a running host, whose connections would hold the old database's types)
 cd "$(dirname "$0")/../.." || exit 1
+[ "$1" = "--fresh" ] && pkill -f 'WovenService/bin/.*/WovenService.dll' && sleep 0.5
 bash 001_ELMEVEX/db/setup.sh "$@" >&2 || exit 1
 listening() { (</dev/tcp/127.0.0.1/1133) 2>/dev/null; }
 listening && exit 0
