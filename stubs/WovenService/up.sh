@@ -6,6 +6,7 @@
 cd "$(dirname "$0")/../.." || exit 1
 [ "$1" = "--fresh" ] && pkill -f 'WovenService/bin/.*/WovenService.dll' && sleep 0.5
 bash 001_ELMEVEX/db/setup.sh "$@" >&2 || exit 1
+mkdir -p /tmp/elmevex-mail   # the mail pickup folder of the client's config
 listening() { (</dev/tcp/127.0.0.1/1133) 2>/dev/null; }
 listening && exit 0
 dotnet build stubs/WovenService/WovenService.vbproj -v q -nologo > /tmp/elmevex-host-build.log 2>&1 \
