@@ -817,7 +817,7 @@ Namespace AxFPSpreadADO
         ' KeyDownEvent first (keyCode set to 0 by the handler cancels the key), then the grid's own action:
         ' Enter ends editing, Escape undoes it, arrows move the active cell (Advance past the edge), Space presses.
         Private Sub KeyDownCore(ByVal e As KeyEventArgs)
-            Dim a As New _DSpreadEvents_KeyDownEvent With {.keyCode = CShort(e.KeyValue), .shift = ShiftBits(e.Modifiers)}
+            Dim a As New _DSpreadEvents_KeyDownEvent With {.keyCode = CShort(e.KeyCode And Keys.KeyCode And &HFF), .shift = ShiftBits(e.Modifiers)}
             RaiseEvent KeyDownEvent(Me, a)
             If a.keyCode = 0 Then e.Handled = True : e.SuppressKeyPress = True : Return
             Dim s = Shown()
@@ -857,7 +857,7 @@ Namespace AxFPSpreadADO
             End If
         End Sub
         Private Sub KeyUpCore(ByVal e As KeyEventArgs)
-            Dim a As New _DSpreadEvents_KeyUpEvent With {.keyCode = CShort(e.KeyValue), .shift = ShiftBits(e.Modifiers)}
+            Dim a As New _DSpreadEvents_KeyUpEvent With {.keyCode = CShort(e.KeyCode And Keys.KeyCode And &HFF), .shift = ShiftBits(e.Modifiers)}
             RaiseEvent KeyUpEvent(Me, a)
             If a.keyCode = 0 Then e.Handled = True
         End Sub
