@@ -216,3 +216,103 @@ create table if not exists ELMEVEX_DECIMAL_PARAMETERS (
     Str citext primary key,
     Value integer not null
 );
+
+-- Units of measure (FormUOMMaster through UOMSave; clsGblSearch.ELMEVEX_UOMHelp; the product and
+-- transaction screens join it by UOM_Id for UOM_Description).
+create table if not exists ELMEVEX_UOM_MST (
+    UOM_Id bigint primary key,
+    UOM_Code bigint,
+    UOM_Description citext,
+    Created_By bigint,
+    Created_Date timestamp,
+    Modify_By bigint,
+    Modify_Date timestamp,
+    formalName citext,
+    UQC citext,
+    Active citext
+);
+
+-- A new unit is sent with UOM_Code 0 (the form shows the code only after saving, via RetriveCode):
+-- the server numbers it with its UOM_Id.
+create or replace function ELMEVEX_UOM_MST_Code() returns trigger language plpgsql as $$
+begin
+    if coalesce(new.UOM_Code, 0) = 0 then new.UOM_Code := new.UOM_Id; end if;
+    return new;
+end $$;
+drop trigger if exists ELMEVEX_UOM_MST_Code on ELMEVEX_UOM_MST;
+create trigger ELMEVEX_UOM_MST_Code before insert on ELMEVEX_UOM_MST
+    for each row execute function ELMEVEX_UOM_MST_Code();
+
+-- Departments (FormDepartmentMaster: DepartmentSave; clsGblSearch.ELMEVEX_DEPARTMENTHelp; RetriveCode).
+create table if not exists ELMEVEX_Department_MST (
+    DEPARTMENT_Id bigint primary key,
+    DEPARTMENT_Code bigint,
+    DEPARTMENT_Description citext,
+    Created_By bigint,
+    Created_Date timestamp,
+    Modify_By bigint,
+    Modify_Date timestamp
+);
+
+-- Designations (FormDesignationMaster: DesignationSave; clsGblSearch.ELMEVEX_DesignationHelp; its code lookup).
+create table if not exists ELMEVEX_Designation_MST (
+    Designation_Id bigint primary key,
+    Designation_Code bigint,
+    Designation_Description citext,
+    Created_By bigint,
+    Created_Date timestamp,
+    Modify_By bigint,
+    Modify_Date timestamp
+);
+
+-- A new department or designation is sent with code 0; the server gives it the next code, which the form reads back.
+create or replace function ELMEVEX_Department_MST_Code() returns trigger language plpgsql as $$
+begin
+    if coalesce(new.DEPARTMENT_Code, 0) = 0 then
+        new.DEPARTMENT_Code := (select coalesce(max(DEPARTMENT_Code), 0) + 1 from ELMEVEX_Department_MST);
+    end if;
+    return new;
+end $$;
+create or replace trigger ELMEVEX_Department_MST_Code before insert on ELMEVEX_Department_MST
+    for each row execute function ELMEVEX_Department_MST_Code();
+
+create or replace function ELMEVEX_Designation_MST_Code() returns trigger language plpgsql as $$
+begin
+    if coalesce(new.Designation_Code, 0) = 0 then
+        new.Designation_Code := (select coalesce(max(Designation_Code), 0) + 1 from ELMEVEX_Designation_MST);
+    end if;
+    return new;
+end $$;
+create or replace trigger ELMEVEX_Designation_MST_Code before insert on ELMEVEX_Designation_MST
+    for each row execute function ELMEVEX_Designation_MST_Code();
+
+-- Currencies (FormCurrencyMaster: CurrencySave; ELMEVEX_CurrencyHelp; the bills' currency lookups).
+-- Active is a number: the client compares it both as Active=1 and as Active='1'.
+create table if not exists CurrencyMaster (
+    CurrencyId bigint primary key,
+    CurrencyCode citext,
+    Currency citext,
+    Symbol citext,
+    Created_By bigint,
+    Created_Date timestamp,
+    Modify_By bigint,
+    Modify_Date timestamp,
+    Active integer,
+    BaseCurrency citext,
+    CURRENCY_DECIMAL citext,
+    EXCHANGE_RATE numeric(19,6)
+);
+
+-- Cities (City Master, FormcityMaster: CityMasterSave stores them; clsGblSearch.ELMEVEX_City_Help reads them;
+-- the customer master reads City_Id as its CityId).
+create table if not exists ELMEVEX_CITY_MST (
+    City_Id bigint primary key,
+    City_Code bigint,
+    City_Name citext,
+    Created_By bigint,
+    Created_Date timestamp,
+    Modify_By bigint,
+    Modify_Date timestamp,
+    Active citext,
+    IsSecondary citext
+);

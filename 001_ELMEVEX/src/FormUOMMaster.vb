@@ -284,7 +284,7 @@ Public Class FormUOMMaster
         If OpType = "New" Or OpType = "Edit" Then
             If Val(StrMessage) <> 0 Then
                 ' For a new record a numeric reply is taken as the new id.
-                If OpType = "New" Then TextboxCode.Tag = Val(StrMessage)
+                If OpType = "New" Then TextBoxSymbol.Tag = Val(StrMessage)
                 Me.Cursor = Cursors.Default
                 RetriveCode()
                 MsgBox("Record Saved", MsgBoxStyle.Information, Me.Text)

@@ -70,17 +70,19 @@ Public Class LoginTest
     End Sub
 
     Private Shared Sub LoginJob()
+        ' A main window opened by an earlier login stays the same until this login succeeds.
+        Dim Before As MdiMain = frmLogin.FMain
         Dim Login As frmLogin = OpenLogin()
         Assert.That(Login.cboCompany.Text, [Is].EqualTo("Demo Trading Company"))
 
         Assert.That(ClickLogin(Login, "admin", "wrong"), [Is].Not.Empty, "a wrong password shows a message")
-        Assert.That(frmLogin.FMain, [Is].Null)
+        Assert.That(frmLogin.FMain, [Is].SameAs(Before))
         Assert.That(Login.txtPassword.Text, [Is].Empty)
         Assert.That(ClickLogin(Login, "nobody", "admin"), [Is].Not.Empty, "an unknown user code shows a message")
-        Assert.That(frmLogin.FMain, [Is].Null)
+        Assert.That(frmLogin.FMain, [Is].SameAs(Before))
 
         Assert.That(ClickLogin(Login, "ADMIN", "admin"), [Is].Empty)
-        Assert.That(frmLogin.FMain, [Is].Not.Null)
+        Assert.That(frmLogin.FMain, [Is].Not.Null.And.Not.SameAs(Before))
         Assert.That(frmLogin.FMain.Visible, [Is].True)
         Assert.That(gblUserId, [Is].EqualTo(1))
         Assert.That(gblCompDet.Company, [Is].EqualTo("Demo Trading Company"))

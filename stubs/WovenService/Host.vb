@@ -26,7 +26,12 @@ Module Host
         "sGetUserRights            op                  xml",
         "sGetUserShortcuts         op                  xml",
         "GET_DecimalParameters     op                  obj",
-        "LoginHistory              save:xmlDoc         str"}
+        "LoginHistory              save:xmlDoc         str",
+        "UOMSave                   save:xmlDoc         str",
+        "DepartmentSave            save:xmlDoc         str",
+        "DesignationSave           save:xmlDoc         str",
+        "CurrencySave              save:xmlDoc         str",
+        "CityMasterSave            save:xmlDoc         str"}
 
     Private Const SoapNs = "http://schemas.xmlsoap.org/soap/envelope/", Tns = "http://tempuri.org/"
     Private Const XsiNs = "http://www.w3.org/2001/XMLSchema-instance", XsdNs = "http://www.w3.org/2001/XMLSchema"
