@@ -7,15 +7,6 @@ Namespace ELMEVEX
 <TestFixture, Apartment(ApartmentState.STA)>
 Public Class CityMasterTest
 
-    <OneTimeSetUp>
-    Public Sub UseTheClientConfig()
-        Dim Config As New Xml.XmlDocument
-        Config.Load(IO.Path.Combine(TestContext.CurrentContext.TestDirectory, "ELMEVEX.exe.config"))
-        For Each Setting As Xml.XmlElement In Config.SelectNodes("//My.MySettings/setting")
-            My.MySettings.Default(Setting.GetAttribute("name")) = Setting.SelectSingleNode("value").InnerText
-        Next
-    End Sub
-
     ''' <summary>Clicks the toolbar button with this Tag; returns the texts of the message boxes it showed,
     ''' answering Yes where a box asks.</summary>
     Private Shared Function Click(ByVal City As FormcityMaster, ByVal Tag As String) As String
@@ -43,20 +34,7 @@ Public Class CityMasterTest
 
     <Test>
     Public Sub SaveFindDuplicateEditDelete()
-        Dim Failure As Runtime.ExceptionServices.ExceptionDispatchInfo = Nothing
-        Dim Starter As New System.Windows.Forms.Timer With {.Interval = 100}
-        AddHandler Starter.Tick, Sub()
-                                     Starter.Stop()
-                                     Try
-                                         CityJob()
-                                     Catch ex As Exception
-                                         Failure = Runtime.ExceptionServices.ExceptionDispatchInfo.Capture(ex)
-                                     End Try
-                                     Application.ExitThread()
-                                 End Sub
-        Starter.Start()
-        Application.Run()
-        If Failure IsNot Nothing Then Failure.Throw()
+        ClientSession.InMessageLoop(AddressOf CityJob)
     End Sub
 
     Private Shared Sub CityJob()

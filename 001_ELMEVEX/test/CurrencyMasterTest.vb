@@ -8,16 +8,6 @@ Namespace ELMEVEX
 <TestFixture, Apartment(ApartmentState.STA)>
 Public Class CurrencyMasterTest
 
-    ''' <summary>The client's settings (the hosts it calls), as LoginTest applies them.</summary>
-    <OneTimeSetUp>
-    Public Sub UseTheClientConfig()
-        Dim Config As New Xml.XmlDocument
-        Config.Load(IO.Path.Combine(TestContext.CurrentContext.TestDirectory, "ELMEVEX.exe.config"))
-        For Each Setting As Xml.XmlElement In Config.SelectNodes("//My.MySettings/setting")
-            My.MySettings.Default(Setting.GetAttribute("name")) = Setting.SelectSingleNode("value").InnerText
-        Next
-    End Sub
-
     ''' <summary>Texts of the message boxes shown while Body ran; each is answered Yes (or OK). A help
     ''' window shown meanwhile gets Pick typed into its search box and Enter.</summary>
     Private Shared Function Run(ByVal Body As Action, Optional ByVal Pick As String = "") As String
@@ -52,27 +42,9 @@ Public Class CurrencyMasterTest
         Return Screen.Controls.Find(Name, True)(0)
     End Function
 
-    ''' <summary>Runs Body inside a message loop, as the program's screens run, and rethrows what it threw.</summary>
-    Private Shared Sub InMessageLoop(ByVal Body As Action)
-        Dim Failure As Runtime.ExceptionServices.ExceptionDispatchInfo = Nothing
-        Dim Starter As New System.Windows.Forms.Timer With {.Interval = 100}
-        AddHandler Starter.Tick, Sub()
-                                     Starter.Stop()
-                                     Try
-                                         Body()
-                                     Catch ex As Exception
-                                         Failure = Runtime.ExceptionServices.ExceptionDispatchInfo.Capture(ex)
-                                     End Try
-                                     Application.ExitThread()
-                                 End Sub
-        Starter.Start()
-        Application.Run()
-        If Failure IsNot Nothing Then Failure.Throw()
-    End Sub
-
     <Test>
     Public Sub CurrencyIsSavedFoundRefusedWhenDuplicateEditedAndDeleted()
-        InMessageLoop(AddressOf CurrencyJob)
+        ClientSession.InMessageLoop(AddressOf CurrencyJob)
     End Sub
 
     Private Shared Sub CurrencyJob()

@@ -8,16 +8,6 @@ Namespace ELMEVEX
 <TestFixture, Apartment(ApartmentState.STA)>
 Public Class DepartmentTest
 
-    ''' <summary>The client's settings, applied from ELMEVEX.exe.config as LoginTest does.</summary>
-    <OneTimeSetUp>
-    Public Sub UseTheClientConfig()
-        Dim Config As New Xml.XmlDocument
-        Config.Load(IO.Path.Combine(TestContext.CurrentContext.TestDirectory, "ELMEVEX.exe.config"))
-        For Each Setting As Xml.XmlElement In Config.SelectNodes("//My.MySettings/setting")
-            My.MySettings.Default(Setting.GetAttribute("name")) = Setting.SelectSingleNode("value").InnerText
-        Next
-    End Sub
-
     Private Shared Messages As String
 
     ''' <summary>Runs Act while a timer answers the message boxes it shows: their text is kept, Yes is pressed
@@ -59,31 +49,14 @@ Public Class DepartmentTest
         Return String.Join(";", Ds.Tables(0).Rows.Cast(Of DataRow).Select(Function(r) r(0) & "," & r(1)))
     End Function
 
-    Private Shared Sub InMessageLoop(ByVal Body As Action)
-        Dim Failure As Runtime.ExceptionServices.ExceptionDispatchInfo = Nothing
-        Dim Starter As New System.Windows.Forms.Timer With {.Interval = 100}
-        AddHandler Starter.Tick, Sub()
-                                     Starter.Stop()
-                                     Try
-                                         Body()
-                                     Catch ex As Exception
-                                         Failure = Runtime.ExceptionServices.ExceptionDispatchInfo.Capture(ex)
-                                     End Try
-                                     Application.ExitThread()
-                                 End Sub
-        Starter.Start()
-        Application.Run()
-        If Failure IsNot Nothing Then Failure.Throw()
-    End Sub
-
     <Test>
     Public Sub DepartmentNewFindEditDuplicateDelete()
-        InMessageLoop(Sub() MasterJob(Function(Main) Main.MenuItemDepartment, GetType(FormDepartmentMaster), "Department"))
+        ClientSession.InMessageLoop(Sub() MasterJob(Function(Main) Main.MenuItemDepartment, GetType(FormDepartmentMaster), "Department"))
     End Sub
 
     <Test>
     Public Sub DesignationNewFindEditDuplicateDelete()
-        InMessageLoop(Sub() MasterJob(Function(Main) Main.MenuItemDesignation, GetType(FormDesignationMaster), "Designation"))
+        ClientSession.InMessageLoop(Sub() MasterJob(Function(Main) Main.MenuItemDesignation, GetType(FormDesignationMaster), "Designation"))
     End Sub
 
     ''' <summary>Logs in, opens the screen from its menu item and runs New, a refused duplicate, Search, Edit and Delete.</summary>

@@ -6,19 +6,6 @@ Namespace ELMEVEX
 <TestFixture, Apartment(ApartmentState.STA)>
 Public Class LoginTest
 
-    ''' <summary>
-    ''' The test runner's process reads its own config, not the client's: the client's settings
-    ''' (the other hosts it calls, pointed at this machine) are applied from ELMEVEX.exe.config.
-    ''' </summary>
-    <OneTimeSetUp>
-    Public Sub UseTheClientConfig()
-        Dim Config As New Xml.XmlDocument
-        Config.Load(IO.Path.Combine(TestContext.CurrentContext.TestDirectory, "ELMEVEX.exe.config"))
-        For Each Setting As Xml.XmlElement In Config.SelectNodes("//My.MySettings/setting")
-            My.MySettings.Default(Setting.GetAttribute("name")) = Setting.SelectSingleNode("value").InnerText
-        Next
-    End Sub
-
     ''' <summary>The login screen as the splash screen opens it, with the LoginRet data set.</summary>
     Private Shared Function OpenLogin() As frmLogin
         Dim domDoc As New Xml.XmlDocument
@@ -46,27 +33,9 @@ Public Class LoginTest
         Return Shown
     End Function
 
-    ''' <summary>Runs Body inside a message loop, as the program's screens run, and rethrows what it threw.</summary>
-    Private Shared Sub InMessageLoop(ByVal Body As Action)
-        Dim Failure As Runtime.ExceptionServices.ExceptionDispatchInfo = Nothing
-        Dim Starter As New System.Windows.Forms.Timer With {.Interval = 100}
-        AddHandler Starter.Tick, Sub()
-                                     Starter.Stop()
-                                     Try
-                                         Body()
-                                     Catch ex As Exception
-                                         Failure = Runtime.ExceptionServices.ExceptionDispatchInfo.Capture(ex)
-                                     End Try
-                                     Application.ExitThread()
-                                 End Sub
-        Starter.Start()
-        Application.Run()
-        If Failure IsNot Nothing Then Failure.Throw()
-    End Sub
-
     <Test>
     Public Sub WrongPasswordIsRefusedAndRightOneOpensTheMainWindow()
-        InMessageLoop(AddressOf LoginJob)
+        ClientSession.InMessageLoop(AddressOf LoginJob)
     End Sub
 
     Private Shared Sub LoginJob()

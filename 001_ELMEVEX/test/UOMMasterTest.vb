@@ -6,16 +6,6 @@ Namespace ELMEVEX
 <TestFixture, Apartment(ApartmentState.STA)>
 Public Class UOMMasterTest
 
-    ''' <summary>The client's settings (ELMEVEX.exe.config) applied to the test runner's process.</summary>
-    <OneTimeSetUp>
-    Public Sub UseTheClientConfig()
-        Dim Config As New Xml.XmlDocument
-        Config.Load(IO.Path.Combine(TestContext.CurrentContext.TestDirectory, "ELMEVEX.exe.config"))
-        For Each Setting As Xml.XmlElement In Config.SelectNodes("//My.MySettings/setting")
-            My.MySettings.Default(Setting.GetAttribute("name")) = Setting.SelectSingleNode("value").InnerText
-        Next
-    End Sub
-
     ''' <summary>
     ''' Runs Action while a timer answers the message boxes it shows (Yes/OK); returns their texts,
     ''' each followed by ";". Code holds the form's code box as each box was shown.
@@ -58,27 +48,9 @@ Public Class UOMMasterTest
         Return If(Ds Is Nothing OrElse Ds.Tables.Count = 0, New DataTable, Ds.Tables(0))
     End Function
 
-    ''' <summary>Runs Body inside a message loop, as the program's screens run, and rethrows what it threw.</summary>
-    Private Shared Sub InMessageLoop(ByVal Body As Action)
-        Dim Failure As Runtime.ExceptionServices.ExceptionDispatchInfo = Nothing
-        Dim Starter As New System.Windows.Forms.Timer With {.Interval = 100}
-        AddHandler Starter.Tick, Sub()
-                                     Starter.Stop()
-                                     Try
-                                         Body()
-                                     Catch ex As Exception
-                                         Failure = Runtime.ExceptionServices.ExceptionDispatchInfo.Capture(ex)
-                                     End Try
-                                     Application.ExitThread()
-                                 End Sub
-        Starter.Start()
-        Application.Run()
-        If Failure IsNot Nothing Then Failure.Throw()
-    End Sub
-
     <Test>
     Public Sub UnitIsAddedFoundRefusedTwiceEditedAndDeleted()
-        InMessageLoop(AddressOf UOMJob)
+        ClientSession.InMessageLoop(AddressOf UOMJob)
     End Sub
 
     Private Shared Sub UOMJob()
