@@ -316,3 +316,98 @@ create table if not exists ELMEVEX_CITY_MST (
     Active citext,
     IsSecondary citext
 );
+
+-- Banks (FormBankMaster: BankSave; clsGblSearch.ELMEVEX_BankHelp; RetriveCode reads Bank_Code).
+alter table ELMEVEX_BANK_MST add column if not exists Bank_Code bigint;
+alter table ELMEVEX_BANK_MST add column if not exists Opening_Balance numeric(18,4);
+alter table ELMEVEX_BANK_MST add column if not exists Address1 citext;
+alter table ELMEVEX_BANK_MST add column if not exists Address2 citext;
+alter table ELMEVEX_BANK_MST add column if not exists City citext;
+alter table ELMEVEX_BANK_MST add column if not exists Zip_Code citext;
+alter table ELMEVEX_BANK_MST add column if not exists State citext;
+alter table ELMEVEX_BANK_MST add column if not exists Country citext;
+alter table ELMEVEX_BANK_MST add column if not exists Phone citext;
+alter table ELMEVEX_BANK_MST add column if not exists Fax citext;
+alter table ELMEVEX_BANK_MST add column if not exists EmailId citext;
+alter table ELMEVEX_BANK_MST add column if not exists Created_By bigint;
+alter table ELMEVEX_BANK_MST add column if not exists Created_Date timestamp;
+alter table ELMEVEX_BANK_MST add column if not exists Modify_By bigint;
+alter table ELMEVEX_BANK_MST add column if not exists Modify_Date timestamp;
+-- A new bank is sent with Bank_Code 0; the server gives it the next code (the form reads it back by RetriveCode).
+create or replace function ELMEVEX_BANK_MST_Code() returns trigger language plpgsql as $$
+begin
+    if coalesce(new.Bank_Code, 0) = 0 then
+        new.Bank_Code := (select coalesce(max(Bank_Code), 0) + 1 from ELMEVEX_BANK_MST);
+    end if;
+    return new;
+end $$;
+create or replace trigger ELMEVEX_BANK_MST_Code before insert on ELMEVEX_BANK_MST
+    for each row execute function ELMEVEX_BANK_MST_Code();
+
+-- Mail templates (FormTemplateMaster: TemplateSave; clsGblSearch.ELMEVEX_TemplateHelp).
+create table if not exists TblTemplateMst (
+    TemplateId bigint primary key,
+    CompanyId bigint,
+    TemplateName citext,
+    Content citext,
+    ZeroSales integer,
+    Createdby bigint,
+    CreatedDate timestamp,
+    Modifyby bigint,
+    ModifyDate timestamp
+);
+
+-- Drivers (FormDriverMaster: DriverSave; clsGblSearch.ELMEVEX_DriverHelp; RetriveCode).
+create table if not exists ELMEVEX_Driver_Mst (
+    Driver_ID bigint primary key,
+    Driver_code bigint,
+    Driver_Name citext,
+    Driver_Contact_Number citext,
+    Active citext
+);
+-- The form sends Driver_code 0 for a new driver and reads the code back (RetriveCode): the next code.
+create or replace function ELMEVEX_Driver_Mst_Code() returns trigger language plpgsql as $$
+begin
+    if coalesce(new.Driver_code, 0) = 0 then
+        new.Driver_code := (select coalesce(max(Driver_code), 0) + 1 from ELMEVEX_Driver_Mst);
+    end if;
+    return new;
+end $$;
+create or replace trigger ELMEVEX_Driver_Mst_Code before insert on ELMEVEX_Driver_Mst
+    for each row execute function ELMEVEX_Driver_Mst_Code();
+
+-- Suppliers (FormSupplierMaster: SupplierSave; clsGblSearch.ELMEVEX_SupplierHelp; RetriveCode).
+create table if not exists ELMEVEX_SUPPLIER_MST (
+    Supplier_Id bigint primary key,
+    Supplier_Name citext,
+    Supplier_Code bigint,
+    Contact_Person citext,
+    Address1 citext,
+    Address2 citext,
+    Area_Code citext,
+    City citext,
+    Zip_Code citext,
+    State citext,
+    Country citext,
+    Phone citext,
+    Fax citext,
+    EmailId citext,
+    TIN_No citext,
+    Created_By bigint,
+    Created_Date timestamp,
+    Modify_By bigint,
+    Modify_Date timestamp,
+    Active citext,
+    Company_Id bigint
+);
+
+-- A new supplier is sent with code 0; the server gives it the next code, which the form reads back (RetriveCode).
+create or replace function ELMEVEX_SUPPLIER_MST_Code() returns trigger language plpgsql as $$
+begin
+    if coalesce(new.Supplier_Code, 0) = 0 then
+        new.Supplier_Code := (select coalesce(max(Supplier_Code), 0) + 1 from ELMEVEX_SUPPLIER_MST);
+    end if;
+    return new;
+end $$;
+create or replace trigger ELMEVEX_SUPPLIER_MST_Code before insert on ELMEVEX_SUPPLIER_MST
+    for each row execute function ELMEVEX_SUPPLIER_MST_Code();

@@ -19,7 +19,7 @@ Public Class FormDriverMaster
     End Sub
     Private Sub ClearText()
         OpType = ""
-        TextboxDriverName.Text = ""
+        TextboxDriverName.Text = "" : TextboxDriverName.Tag = ""
         TextBoxContactNumber.Text = ""
         TextBoxGstIN.Text = ""
         TextBoxDriverCode.Text = ""

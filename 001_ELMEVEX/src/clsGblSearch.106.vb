@@ -165,7 +165,7 @@ Partial Public Class clsGblSearch
         HelpQry = HelpQry + " Order by TemplateName desc"
 
         Dim objHelp As New frmHelp
-        If objHelp.PopulateControls(1, "Template Help", 1, Trim(StrDefText), True) Then objHelp.ShowDialog()
+        If objHelp.PopulateControls(2, "Template Help", 1, Trim(StrDefText), True) Then objHelp.ShowDialog()
 
         Try
             If HelpDT.Rows.Count = 0 Then

@@ -31,7 +31,11 @@ Module Host
         "DepartmentSave            save:xmlDoc         str",
         "DesignationSave           save:xmlDoc         str",
         "CurrencySave              save:xmlDoc         str",
-        "CityMasterSave            save:xmlDoc         str"}
+        "CityMasterSave            save:xmlDoc         str",
+        "BankSave                  save:xmlDoc         str",
+        "TemplateSave              save:xmlDoc         str",
+        "DriverSave                save:xmlDoc         str",
+        "SupplierSave              save:xmlDoc         str"}
 
     Private Const SoapNs = "http://schemas.xmlsoap.org/soap/envelope/", Tns = "http://tempuri.org/"
     Private Const XsiNs = "http://www.w3.org/2001/XMLSchema-instance", XsdNs = "http://www.w3.org/2001/XMLSchema"
