@@ -3,7 +3,7 @@
 -- Loaded on every setup.sh run: rows are added only where missing, so later edits stay.
 
 insert into ELMEVEX_COMPANY_MST (Company_Id, Company_Code, Company_Name, Contact_Person, Address1, Address2, City,
-    Zip_Code, State, StateCode, Country, EmailId, SMTPServer, SMTPPort, SSLRequired, TNGST, Bank_Id, Banner, Active, Defult)
+    Zip_Code, State, StateCode, Country, EmailId, SMTPServer, SMTPPort, SSLRequired, TNGST, Bank_Id, Banner, Active, Default_Company)
 values (1, 'DTC', 'Demo Trading Company', 'Administrator', '12 Main Road', 'Industrial Estate', 'Chennai',
     '600032', 'Tamil Nadu', '33', 'India', 'accounts@example.com', 'localhost', 25, 'N', '33AAAAA0000A1Z5', 0, '', 'Y', 'Y')
 on conflict do nothing;

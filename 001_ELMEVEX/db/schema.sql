@@ -24,7 +24,7 @@ create table if not exists ELMEVEX_COMPANY_MST (
     Bank_Id bigint,
     Banner citext,
     Active citext,
-    Defult citext
+    Default_Company citext
 );
 
 -- Banks: LoginRet reads the name of the company's bank.
@@ -411,3 +411,93 @@ begin
 end $$;
 create or replace trigger ELMEVEX_SUPPLIER_MST_Code before insert on ELMEVEX_SUPPLIER_MST
     for each row execute function ELMEVEX_SUPPLIER_MST_Code();
+
+-- Brand master (FormBrandMaster, BrandSave; read by clsGblSearch.ELMEVEX_BrandHelp and the product helps).
+create table if not exists ELMEVEX_Brand_MST (
+    Brand_Id bigint primary key,
+    Brand citext,
+    Active citext
+);
+
+-- Product categories (FormCategoryMaster: ProductCategorySave, RetriveCode; clsGblSearch.ELMEVEX_ProductCategoryHelp;
+-- the product screens join it by Category_Id for Category_Description).
+create table if not exists ELMEVEX_PRODUCT_CATEGORY_MST (
+    Category_Id bigint primary key,
+    Category_Code bigint,
+    Category_Description citext,
+    CHSNCode citext,
+    Active citext,
+    Tax_Id bigint default 0,
+    VAT_Percentage numeric(18,4) default 0,
+    ApplicableForAll citext default 'N',
+    Created_By bigint,
+    Created_Date timestamp,
+    Modify_By bigint,
+    Modify_Date timestamp
+);
+
+-- A new category is sent with code 0; the server gives it the next code, which the form reads back.
+create or replace function ELMEVEX_PRODUCT_CATEGORY_MST_Code() returns trigger language plpgsql as $$
+begin
+    if coalesce(new.Category_Code, 0) = 0 then
+        new.Category_Code := (select coalesce(max(Category_Code), 0) + 1 from ELMEVEX_PRODUCT_CATEGORY_MST);
+    end if;
+    return new;
+end $$;
+drop trigger if exists ELMEVEX_PRODUCT_CATEGORY_MST_Code on ELMEVEX_PRODUCT_CATEGORY_MST;
+create trigger ELMEVEX_PRODUCT_CATEGORY_MST_Code before insert on ELMEVEX_PRODUCT_CATEGORY_MST
+    for each row execute function ELMEVEX_PRODUCT_CATEGORY_MST_Code();
+
+-- Warehouses (FormWarehouseMaster: WarehouseSave; clsGblSearch.ELMEVEX_WarehouseHelp joins ELMEVEX_COMPANY_MST).
+create table if not exists ELMEVEX_COMPANY_WAREHOUSE (
+    Warehouse_Id bigint primary key,
+    Warehouse_Name citext,
+    Head_Office citext,
+    Company_Id bigint,
+    Contact_Person citext,
+    Address1 citext,
+    Address2 citext,
+    Area_Code citext,
+    City citext,
+    Zip_Code citext,
+    State citext,
+    Country citext,
+    Phone citext,
+    Fax citext,
+    EmailId citext,
+    VAT_No citext,
+    Active citext,
+    banner citext,
+    website citext,
+    prefix citext,
+    remark citext,
+    mobileno citext,
+    rfax citext,
+    issuedate timestamp,
+    expirydate timestamp,
+    Defult citext,
+    StateCode citext,
+    StateId bigint,
+    Created_By bigint,
+    Created_Date timestamp,
+    Modify_By bigint,
+    Modify_Date timestamp
+);
+
+-- Taxes (FormTaxMaster: TaxSave; clsGblSearch.ELMEVEX_TaxHelp; the GST report and sales/purchase screens read
+-- Tax_Percentage by Active, Fiscal_Year, Tax_Type and LedgerId).
+create table if not exists ELMEVEX_TAX_MST (
+    Tax_Id bigint primary key,
+    Tax_Code citext,
+    Tax_Description citext,
+    Tax_Percentage numeric(18,4),
+    Tax_Type citext,
+    LedgerId bigint,
+    Fiscal_Year citext,
+    Comp_Id bigint,
+    Active citext,
+    Created_By bigint,
+    Created_Date timestamp,
+    Modify_By bigint,
+    Modify_Date timestamp
+);

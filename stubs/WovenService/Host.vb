@@ -35,7 +35,11 @@ Module Host
         "BankSave                  save:xmlDoc         str",
         "TemplateSave              save:xmlDoc         str",
         "DriverSave                save:xmlDoc         str",
-        "SupplierSave              save:xmlDoc         str"}
+        "SupplierSave              save:xmlDoc         str",
+        "BrandSave                 save:xmlDoc         str",
+        "ProductCategorySave       save:xmlDoc         str",
+        "WarehouseSave             save:xmlDoc         str",
+        "TaxSave                   save:xmlDoc         str"}
 
     Private Const SoapNs = "http://schemas.xmlsoap.org/soap/envelope/", Tns = "http://tempuri.org/"
     Private Const XsiNs = "http://www.w3.org/2001/XMLSchema-instance", XsdNs = "http://www.w3.org/2001/XMLSchema"

@@ -11,7 +11,7 @@ select C.Company_Id as CompanyId, C.Company_Name as Company, coalesce(C.Address1
     coalesce(C.SMTPPort, 0) as SMTPPort, coalesce(C.SSLRequired, 'N') as SSLRequired
 from ELMEVEX_COMPANY_MST as C left outer join ELMEVEX_BANK_MST as B on B.Bank_Id = C.Bank_Id
 where coalesce(C.Active, 'Y') <> 'N'
-order by coalesce(C.Defult, 'N') desc, C.Company_Name;
+order by coalesce(C.Default_Company, 'N') desc, C.Company_Name;
 select 'Branch' as TableName;
 select Branch_Id as Branch_Id, Branch_Name as Branch_Name, Company_Id as Company_Id
 from ELMEVEX_COMPANY_BRANCH

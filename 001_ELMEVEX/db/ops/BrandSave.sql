@@ -1,0 +1,5 @@
+-- BrandSave hook (FormBrandMaster): a brand name may be used once. The form takes an answer whose Val
+-- is not 0 as the saved id, so the refusal starts with a word; it shows any answer holding 50001.
+select 'Error 50001: Same Brand Already Exists'
+where lower(@OpType::text) <> 'delete'
+  and exists (select 1 from ELMEVEX_Brand_MST where Brand = @Brand::citext and Brand_Id <> @Brand_Id::bigint);
