@@ -501,3 +501,45 @@ create table if not exists ELMEVEX_TAX_MST (
     Modify_By bigint,
     Modify_Date timestamp
 );
+
+-- Transporters (FormTransporterMaster: TransporterSave; clsGblSearch.ELMEVEX_TransporterType; dispatch help joins Trans_Id).
+create table if not exists ELMEVEX_Transporter_Mst (
+    Trans_Id bigint primary key,
+    Trans_code bigint,
+    Transport_Name citext,
+    GSTIN citext,
+    Vehicle_Number citext
+);
+-- The form sends Trans_code 0 for a new transporter and reads the code back: the next code.
+create or replace function ELMEVEX_Transporter_Mst_Code() returns trigger language plpgsql as $$
+begin
+    if coalesce(new.Trans_code, 0) = 0 then
+        new.Trans_code := (select coalesce(max(Trans_code), 0) + 1 from ELMEVEX_Transporter_Mst);
+    end if;
+    return new;
+end $$;
+create or replace trigger ELMEVEX_Transporter_Mst_Code before insert on ELMEVEX_Transporter_Mst
+    for each row execute function ELMEVEX_Transporter_Mst_Code();
+
+-- Accounts groups (FormGroupMaster: AccGroupSave into ELMEVEX_ACCGROUP_MST; read through V_AccGrpMst by
+-- clsGblSearch.ELMEVEX_AccGroupHelp, the customer/ledger helps and FormSalesBill).
+create table if not exists ELMEVEX_ACCGROUP_MST (
+    Group_Id bigint primary key,
+    GroupName citext,
+    Under_Group_Id bigint default 0,
+    Nature_Of_Group citext default '',
+    Group_Behave citext default '',
+    Nett_Debit citext default '',
+    Used_Calculation citext default '',
+    Method_Allocate citext default '',
+    Active citext,
+    Type citext default '',
+    DefaultGrp citext default 'N'
+);
+create or replace view V_AccGrpMst as
+select G.Group_Id, G.GroupName, G.Under_Group_Id, coalesce(U.GroupName, '')::citext as Under_GrpName,
+       G.Nature_Of_Group, G.Group_Behave, G.Nett_Debit, G.Used_Calculation, G.Method_Allocate, G.Active, G.Type,
+       coalesce(UU.GroupName, '')::citext as UU_GrpName, G.DefaultGrp
+from ELMEVEX_ACCGROUP_MST G
+left join ELMEVEX_ACCGROUP_MST U on U.Group_Id = G.Under_Group_Id
+left join ELMEVEX_ACCGROUP_MST UU on UU.Group_Id = U.Under_Group_Id;

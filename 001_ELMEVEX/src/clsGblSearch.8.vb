@@ -509,6 +509,33 @@ Partial Public Class clsGblSearch
         Return type
     End Function
 
+    Function ELMEVEX_TransporterHelp(Optional ByVal StrDefText As String = "", Optional ByVal StrCond As String = "") As ELMEVEX_TransporterType
+        ReDim StrColName(4), StrColCap(4), StrColWidth(4)
+        StrColName(0) = "Trans_Id" : StrColCap(0) = "Trans Id" : StrColWidth(0) = 0
+        StrColName(1) = "Trans_code" : StrColCap(1) = "Code" : StrColWidth(1) = 80
+        StrColName(2) = "Transport_Name" : StrColCap(2) = "Transporter Name" : StrColWidth(2) = 250
+        StrColName(3) = "GSTIN" : StrColCap(3) = "GSTIN" : StrColWidth(3) = 150
+        StrColName(4) = "Vehicle_Number" : StrColCap(4) = "Vehicle Number" : StrColWidth(4) = 120
+        HelpQry = " select Trans_Id,Trans_code,Transport_Name,isnull(GSTIN,'') as GSTIN,isnull(Vehicle_Number,'') as Vehicle_Number" & _
+                  " from ELMEVEX_Transporter_Mst where 1=1 " & StrCond & " Order by Transport_Name"
+        Dim type As ELMEVEX_TransporterType
+        Dim FRMHLP As New frmHelp
+        If FRMHLP.PopulateControls(2, "Transporter Help", 1, Trim(StrDefText), True) = True Then FRMHLP.ShowDialog()
+        Try
+            If HelpDT.Rows.Count <> 0 Then
+                type.Ret = True
+                type.Trans_Id = Val(HelpDT.Rows(0).Item(0))
+                type.Trans_code = Val(HelpDT.Rows(0).Item(1))
+                type.Transport_Name = Trim(HelpDT.Rows(0).Item(2))
+                type.GSTIN = Trim(HelpDT.Rows(0).Item(3))
+                type.Vehicle_Number = Trim(HelpDT.Rows(0).Item(4))
+            End If
+        Catch ex As System.Exception
+            MsgBox(ex.ToString)
+        End Try
+        Return type
+    End Function
+
     Function ELMEVEX_BankHelp(Optional ByVal StrDefText As String = "", Optional ByVal StrCond As String = "") As ELMEVEX_BankType
         ReDim StrColName(12), StrColCap(12), StrColWidth(12)
         StrColName(0) = "Bank_Id" : StrColCap(0) = "Bank Id" : StrColWidth(0) = 0

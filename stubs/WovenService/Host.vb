@@ -39,7 +39,9 @@ Module Host
         "BrandSave                 save:xmlDoc         str",
         "ProductCategorySave       save:xmlDoc         str",
         "WarehouseSave             save:xmlDoc         str",
-        "TaxSave                   save:xmlDoc         str"}
+        "TaxSave                   save:xmlDoc         str",
+        "TransporterSave           save:xmlDoc         str",
+        "AccGroupSave              save:xmlDoc         str"}
 
     Private Const SoapNs = "http://schemas.xmlsoap.org/soap/envelope/", Tns = "http://tempuri.org/"
     Private Const XsiNs = "http://www.w3.org/2001/XMLSchema-instance", XsdNs = "http://www.w3.org/2001/XMLSchema"
