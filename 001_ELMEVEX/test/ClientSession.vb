@@ -35,5 +35,55 @@ Public Class ClientSession
         If Failure IsNot Nothing Then Failure.Throw()
     End Sub
 
+    ''' <summary>The texts of the message boxes that Answering saw, each followed by ";".</summary>
+    Public Shared Messages As String
+
+    ''' <summary>Runs Act while a timer answers the message boxes it shows: their text is kept, Yes is pressed where offered.</summary>
+    Public Shared Sub Answering(ByVal Act As Action)
+        Messages = ""
+        Dim Closer As New System.Windows.Forms.Timer With {.Interval = 300}
+        AddHandler Closer.Tick, Sub()
+                                    For Each f As Form In Application.OpenForms.Cast(Of Form).ToArray()
+                                        If f.GetType().Name = "MessageBoxForm" Then
+                                            Dim Text = f.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+                                            Messages &= If(Text Is Nothing, f.Text, CStr(Text.GetValue(f))) & ";"
+                                            Dim Yes = f.Controls.OfType(Of Button).FirstOrDefault(Function(b) b.Text.Replace("&", "") = "Yes")
+                                            If Yes IsNot Nothing Then Yes.PerformClick() Else f.Close()
+                                        End If
+                                    Next
+                                End Sub
+        Closer.Start()
+        Act()
+        Closer.Stop()
+    End Sub
+
+    ''' <summary>A click on the toolbar button with this Tag, as the ToolBar raises it, with its message boxes answered.</summary>
+    Public Shared Sub ClickToolbar(ByVal Form As Form, ByVal Tag As String)
+        Dim Bar = CType(Form.Controls.Find("tbrGeneral", True).First(), ToolBar)
+        Dim Button = Bar.Buttons.Cast(Of ToolBarButton).First(Function(b) CStr(b.Tag) = Tag)
+        Answering(Sub() GetType(ToolBar).GetMethod("OnButtonClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Bar, {New ToolBarButtonClickEventArgs(Button)}))
+    End Sub
+
+    ''' <summary>Logs in as admin through the login screen, as the program starts; returns the main window.</summary>
+    Public Shared Function LogIn() As MdiMain
+        Dim domDoc As New Xml.XmlDocument
+        domDoc.LoadXml(New WovenServ.WovenService().LoginRet.OuterXml)
+        gblCompanyDS = cnvtToDs(domDoc)
+        Dim Screen As New frmLogin(cnvtToDs(domDoc))
+        Screen.Show()
+        Screen.txtUserCode.Text = "admin"
+        Screen.txtPassword.Text = "admin"
+        Answering(Sub() Screen.BtnLogin.PerformClick())
+        Assert.That(frmLogin.FMain, [Is].Not.Null, "logged in")
+        Return frmLogin.FMain
+    End Function
+
+    ''' <summary>The rows that this query gives, through the web service: the cells of each joined by ",", rows by ";".</summary>
+    Public Shared Function Rows(ByVal Sql As String) As String
+        Dim Result = GetDataSet(New WovenServ.WovenService().ExecuteQuery(Sql).OuterXml, "")
+        If Result Is Nothing OrElse Result.Tables.Count = 0 Then Return ""
+        Return String.Join(";", Result.Tables(0).Rows.Cast(Of DataRow).Select(Function(r) String.Join(",", r.ItemArray)))
+    End Function
+
 End Class
 End Namespace

@@ -8,34 +8,6 @@ Namespace ELMEVEX
 <TestFixture, Apartment(ApartmentState.STA)>
 Public Class SupplierMasterTest
 
-    Private Shared Messages As String
-
-    ''' <summary>Runs Act while a timer answers the message boxes it shows: their text is kept, Yes is pressed where offered.</summary>
-    Private Shared Sub Answering(ByVal Act As Action)
-        Messages = ""
-        Dim Closer As New System.Windows.Forms.Timer With {.Interval = 300}
-        AddHandler Closer.Tick, Sub()
-                                    For Each f As Form In Application.OpenForms.Cast(Of Form).ToArray()
-                                        If f.GetType().Name = "MessageBoxForm" Then
-                                            Dim Text = f.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance)
-                                            Messages &= If(Text Is Nothing, f.Text, CStr(Text.GetValue(f))) & ";"
-                                            Dim Yes = f.Controls.OfType(Of Button).FirstOrDefault(Function(b) b.Text.Replace("&", "") = "Yes")
-                                            If Yes IsNot Nothing Then Yes.PerformClick() Else f.Close()
-                                        End If
-                                    Next
-                                End Sub
-        Closer.Start()
-        Act()
-        Closer.Stop()
-    End Sub
-
-    ''' <summary>A click on the toolbar button with this Tag, as the ToolBar raises it.</summary>
-    Private Shared Sub Click(ByVal Form As Form, ByVal Tag As String)
-        Dim Bar = CType(Form.Controls.Find("tbrGeneral", True).First(), ToolBar)
-        Dim Button = Bar.Buttons.Cast(Of ToolBarButton).First(Function(b) CStr(b.Tag) = Tag)
-        Answering(Sub() GetType(ToolBar).GetMethod("OnButtonClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(Bar, {New ToolBarButtonClickEventArgs(Button)}))
-    End Sub
-
     Private Shared Function Box(ByVal Form As Form, ByVal Name As String) As TextBox
         Return CType(Form.Controls.Find(Name, True).First(), TextBox)
     End Function
@@ -53,54 +25,46 @@ Public Class SupplierMasterTest
     End Sub
 
     Private Shared Sub SupplierJob()
-        Dim domDoc As New Xml.XmlDocument
-        domDoc.LoadXml(New WovenServ.WovenService().LoginRet.OuterXml)
-        gblCompanyDS = cnvtToDs(domDoc)
-        Dim Login As New frmLogin(cnvtToDs(domDoc))
-        Login.Show()
-        Login.txtUserCode.Text = "admin"
-        Login.txtPassword.Text = "admin"
-        Answering(Sub() Login.BtnLogin.PerformClick())
-        Assert.That(frmLogin.FMain, [Is].Not.Null, "logged in")
+        LogIn()
 
         frmLogin.FMain.VendorToolStripMenuItem.PerformClick()
         Dim Form As Form = frmLogin.FMain.MdiChildren.OfType(Of FormSupplierMaster).Single()
         Dim Name = "Supplier " & Now.Ticks
-        Click(Form, "Add")
+        ClickToolbar(Form, "Add")
         Box(Form, "TextboxName").Text = Name
         Box(Form, "TextBoxContactPerson").Text = "Ravi"
         Box(Form, "TextBoxCity").Text = "Chennai"
         Box(Form, "TextBoxEmailId").Text = "ravi@example.com"
-        Click(Form, "Save")
+        ClickToolbar(Form, "Save")
         Assert.That(Messages, [Is].EqualTo("Record Saved;"))
         Dim Row = Stored(Name)
         Assert.That(Row, Does.Match("^\d+,[1-9]\d*,Chennai,Y," & gblCompId & "$"), "one row, with an id and a code given by the server")
         Dim IdCode = String.Join(",", Row.Split(","c).Take(2))
 
-        Click(Form, "Add")
+        ClickToolbar(Form, "Add")
         Box(Form, "TextboxName").Text = Name.ToUpper()
-        Click(Form, "Save")
+        ClickToolbar(Form, "Save")
         Assert.That(Messages, [Is].EqualTo("Same Name Already Exists;"))
         Assert.That(Stored(Name), [Is].EqualTo(Row))
-        Click(Form, "Mode")
+        ClickToolbar(Form, "Mode")
         Assert.That(Messages, [Is].EqualTo(Global_StrCancelMessage & ";"))
         Form.Dispose()
 
         frmLogin.FMain.MdiChildren.OfType(Of FrmDisplayShortcuts).First().DisplayData("MenuItemSupplier")
         Form = frmLogin.FMain.MdiChildren.OfType(Of FormSupplierMaster).Single()
         Box(Form, "TextboxName").Text = Name
-        Click(Form, "Help")
+        ClickToolbar(Form, "Help")
         Assert.That(Box(Form, "TextBoxCode").Tag & "," & Box(Form, "TextBoxCode").Text & "," & Box(Form, "TextBoxCity").Text & "," & Box(Form, "TextBoxContactPerson").Text,
                     [Is].EqualTo(IdCode & ",Chennai,Ravi"), "found again by the search")
-        Click(Form, "Edit")
+        ClickToolbar(Form, "Edit")
         Box(Form, "TextBoxCity").Text = "Madurai"
-        Click(Form, "Save")
+        ClickToolbar(Form, "Save")
         Assert.That(Messages, [Is].EqualTo("Record Saved;"))
         Assert.That(Stored(Name), [Is].EqualTo(IdCode & ",Madurai,Y," & gblCompId))
 
         Box(Form, "TextboxName").Text = Name
-        Click(Form, "Help")
-        Click(Form, "Delete")
+        ClickToolbar(Form, "Help")
+        ClickToolbar(Form, "Delete")
         Assert.That(Messages, [Is].EqualTo(Global_StrDeleteMessage & ";Record Deleted;"))
         Assert.That(Stored(Name), [Is].Empty)
         Form.Dispose()
