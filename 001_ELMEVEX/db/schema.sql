@@ -243,6 +243,18 @@ drop trigger if exists ELMEVEX_UOM_MST_Code on ELMEVEX_UOM_MST;
 create trigger ELMEVEX_UOM_MST_Code before insert on ELMEVEX_UOM_MST
     for each row execute function ELMEVEX_UOM_MST_Code();
 
+-- A new record is sent with its code 0 (the forms read the code back after saving): the server gives it the next
+-- code of the column that the trigger names.
+create or replace function next_code() returns trigger language plpgsql as $$
+declare Code text := lower(TG_ARGV[0]); Next numeric;
+begin
+    if coalesce((to_jsonb(new) ->> Code)::numeric, 0) = 0 then
+        execute format('select coalesce(max(%I), 0) + 1 from %I', Code, TG_TABLE_NAME) into Next;
+        new := jsonb_populate_record(new, jsonb_build_object(Code, Next));
+    end if;
+    return new;
+end $$;
+
 -- Departments (FormDepartmentMaster: DepartmentSave; clsGblSearch.ELMEVEX_DEPARTMENTHelp; RetriveCode).
 create table if not exists ELMEVEX_Department_MST (
     DEPARTMENT_Id bigint primary key,
@@ -265,26 +277,11 @@ create table if not exists ELMEVEX_Designation_MST (
     Modify_Date timestamp
 );
 
--- A new department or designation is sent with code 0; the server gives it the next code, which the form reads back.
-create or replace function ELMEVEX_Department_MST_Code() returns trigger language plpgsql as $$
-begin
-    if coalesce(new.DEPARTMENT_Code, 0) = 0 then
-        new.DEPARTMENT_Code := (select coalesce(max(DEPARTMENT_Code), 0) + 1 from ELMEVEX_Department_MST);
-    end if;
-    return new;
-end $$;
 create or replace trigger ELMEVEX_Department_MST_Code before insert on ELMEVEX_Department_MST
-    for each row execute function ELMEVEX_Department_MST_Code();
+    for each row execute function next_code('DEPARTMENT_Code');
 
-create or replace function ELMEVEX_Designation_MST_Code() returns trigger language plpgsql as $$
-begin
-    if coalesce(new.Designation_Code, 0) = 0 then
-        new.Designation_Code := (select coalesce(max(Designation_Code), 0) + 1 from ELMEVEX_Designation_MST);
-    end if;
-    return new;
-end $$;
 create or replace trigger ELMEVEX_Designation_MST_Code before insert on ELMEVEX_Designation_MST
-    for each row execute function ELMEVEX_Designation_MST_Code();
+    for each row execute function next_code('Designation_Code');
 
 -- Currencies (FormCurrencyMaster: CurrencySave; ELMEVEX_CurrencyHelp; the bills' currency lookups).
 -- Active is a number: the client compares it both as Active=1 and as Active='1'.
@@ -333,16 +330,8 @@ alter table ELMEVEX_BANK_MST add column if not exists Created_By bigint;
 alter table ELMEVEX_BANK_MST add column if not exists Created_Date timestamp;
 alter table ELMEVEX_BANK_MST add column if not exists Modify_By bigint;
 alter table ELMEVEX_BANK_MST add column if not exists Modify_Date timestamp;
--- A new bank is sent with Bank_Code 0; the server gives it the next code (the form reads it back by RetriveCode).
-create or replace function ELMEVEX_BANK_MST_Code() returns trigger language plpgsql as $$
-begin
-    if coalesce(new.Bank_Code, 0) = 0 then
-        new.Bank_Code := (select coalesce(max(Bank_Code), 0) + 1 from ELMEVEX_BANK_MST);
-    end if;
-    return new;
-end $$;
 create or replace trigger ELMEVEX_BANK_MST_Code before insert on ELMEVEX_BANK_MST
-    for each row execute function ELMEVEX_BANK_MST_Code();
+    for each row execute function next_code('Bank_Code');
 
 -- Mail templates (FormTemplateMaster: TemplateSave; clsGblSearch.ELMEVEX_TemplateHelp).
 create table if not exists TblTemplateMst (
@@ -365,16 +354,8 @@ create table if not exists ELMEVEX_Driver_Mst (
     Driver_Contact_Number citext,
     Active citext
 );
--- The form sends Driver_code 0 for a new driver and reads the code back (RetriveCode): the next code.
-create or replace function ELMEVEX_Driver_Mst_Code() returns trigger language plpgsql as $$
-begin
-    if coalesce(new.Driver_code, 0) = 0 then
-        new.Driver_code := (select coalesce(max(Driver_code), 0) + 1 from ELMEVEX_Driver_Mst);
-    end if;
-    return new;
-end $$;
 create or replace trigger ELMEVEX_Driver_Mst_Code before insert on ELMEVEX_Driver_Mst
-    for each row execute function ELMEVEX_Driver_Mst_Code();
+    for each row execute function next_code('Driver_code');
 
 -- Suppliers (FormSupplierMaster: SupplierSave; clsGblSearch.ELMEVEX_SupplierHelp; RetriveCode).
 create table if not exists ELMEVEX_SUPPLIER_MST (
@@ -401,16 +382,8 @@ create table if not exists ELMEVEX_SUPPLIER_MST (
     Company_Id bigint
 );
 
--- A new supplier is sent with code 0; the server gives it the next code, which the form reads back (RetriveCode).
-create or replace function ELMEVEX_SUPPLIER_MST_Code() returns trigger language plpgsql as $$
-begin
-    if coalesce(new.Supplier_Code, 0) = 0 then
-        new.Supplier_Code := (select coalesce(max(Supplier_Code), 0) + 1 from ELMEVEX_SUPPLIER_MST);
-    end if;
-    return new;
-end $$;
 create or replace trigger ELMEVEX_SUPPLIER_MST_Code before insert on ELMEVEX_SUPPLIER_MST
-    for each row execute function ELMEVEX_SUPPLIER_MST_Code();
+    for each row execute function next_code('Supplier_Code');
 
 -- Brand master (FormBrandMaster, BrandSave; read by clsGblSearch.ELMEVEX_BrandHelp and the product helps).
 create table if not exists ELMEVEX_Brand_MST (
@@ -436,17 +409,8 @@ create table if not exists ELMEVEX_PRODUCT_CATEGORY_MST (
     Modify_Date timestamp
 );
 
--- A new category is sent with code 0; the server gives it the next code, which the form reads back.
-create or replace function ELMEVEX_PRODUCT_CATEGORY_MST_Code() returns trigger language plpgsql as $$
-begin
-    if coalesce(new.Category_Code, 0) = 0 then
-        new.Category_Code := (select coalesce(max(Category_Code), 0) + 1 from ELMEVEX_PRODUCT_CATEGORY_MST);
-    end if;
-    return new;
-end $$;
-drop trigger if exists ELMEVEX_PRODUCT_CATEGORY_MST_Code on ELMEVEX_PRODUCT_CATEGORY_MST;
-create trigger ELMEVEX_PRODUCT_CATEGORY_MST_Code before insert on ELMEVEX_PRODUCT_CATEGORY_MST
-    for each row execute function ELMEVEX_PRODUCT_CATEGORY_MST_Code();
+create or replace trigger ELMEVEX_PRODUCT_CATEGORY_MST_Code before insert on ELMEVEX_PRODUCT_CATEGORY_MST
+    for each row execute function next_code('Category_Code');
 
 -- Warehouses (FormWarehouseMaster: WarehouseSave; clsGblSearch.ELMEVEX_WarehouseHelp joins ELMEVEX_COMPANY_MST).
 create table if not exists ELMEVEX_COMPANY_WAREHOUSE (
@@ -510,16 +474,8 @@ create table if not exists ELMEVEX_Transporter_Mst (
     GSTIN citext,
     Vehicle_Number citext
 );
--- The form sends Trans_code 0 for a new transporter and reads the code back: the next code.
-create or replace function ELMEVEX_Transporter_Mst_Code() returns trigger language plpgsql as $$
-begin
-    if coalesce(new.Trans_code, 0) = 0 then
-        new.Trans_code := (select coalesce(max(Trans_code), 0) + 1 from ELMEVEX_Transporter_Mst);
-    end if;
-    return new;
-end $$;
 create or replace trigger ELMEVEX_Transporter_Mst_Code before insert on ELMEVEX_Transporter_Mst
-    for each row execute function ELMEVEX_Transporter_Mst_Code();
+    for each row execute function next_code('Trans_code');
 
 -- Accounts groups (FormGroupMaster: AccGroupSave into ELMEVEX_ACCGROUP_MST; read through V_AccGrpMst by
 -- clsGblSearch.ELMEVEX_AccGroupHelp, the customer/ledger helps and FormSalesBill).
