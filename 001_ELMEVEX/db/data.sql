@@ -5,7 +5,7 @@
 insert into ELMEVEX_COMPANY_MST (Company_Id, Company_Code, Company_Name, Contact_Person, Address1, Address2, City,
     Zip_Code, State, StateCode, Country, EmailId, SMTPServer, SMTPPort, SSLRequired, TNGST, Bank_Id, Banner, Active, Default_Company)
 values (1, 'DTC', 'Demo Trading Company', 'Administrator', '12 Main Road', 'Industrial Estate', 'Chennai',
-    '600032', 'Tamil Nadu', '33', 'India', 'accounts@example.com', 'localhost', 25, 'N', '33AAAAA0000A1Z5', 0, '', 'Y', 'Y')
+    '600032', 'Tamil Nadu', '33', 'India', 'accounts@example.com', 'localhost', 25, 'false', '33AAAAA0000A1Z5', 0, '', 'Y', 'Y')
 on conflict do nothing;
 
 insert into ELMEVEX_COMPANY_BRANCH (Branch_Id, Branch_Name, Head_Office, Company_Id, Contact_Person, Address1, Address2,
@@ -218,3 +218,15 @@ from (values
     (243, 'MenuUpdateEInvoiceResponse', 'Update E Invoice Response')
 ) as m(SlNo, MenuName, DisplayName)
 where not exists (select 1 from tblUserRights as r where r.UserId = 1 and r.Product = 'T' and r.MenuName = m.MenuName);
+
+-- States and countries for the ledgers, and the groups customers and suppliers are saved under.
+insert into tblCountryMst (CountryId, Country, Curr, Symbol, Exchange, IntegerPart, RealPart)
+    select 1, 'India', 'INR', 'Rs', 1, 'Rupees', 'Paise' where not exists (select 1 from tblCountryMst);
+insert into StateMst (StateId, StateName, StateCode)
+    select * from (values (1, 'Delhi', '07'), (2, 'Maharashtra', '27'), (3, 'Karnataka', '29'), (4, 'Kerala', '32'),
+                          (5, 'Tamil Nadu', '33')) v(a, b, c) where not exists (select 1 from StateMst);
+-- The groups the customer and supplier modes save their ledgers under (the helps filter on these names).
+insert into ELMEVEX_ACCGROUP_MST (Group_Id, GroupName, Under_Group_Id, Active)
+    select (select coalesce(max(Group_Id), 0) from ELMEVEX_ACCGROUP_MST) + row_number() over (), g, 0, 'Y'
+    from (values ('Sundry Debtors'), ('Sundry Creditors')) v(g)
+    where not exists (select 1 from ELMEVEX_ACCGROUP_MST where GroupName = v.g);

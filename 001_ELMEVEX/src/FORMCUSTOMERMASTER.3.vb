@@ -98,14 +98,14 @@ Partial Public Class FormCustomerMaster
 
     End Sub
 
-    Private Sub btnSubclose_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnSubclose_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSubclose.Click, Button1.Click
         Dim pResult As Boolean
         pResult = SetValueToOpenBal(0)
         If pResult = True Then
             Me.pnlRef.Visible = False
         End If
     End Sub
-    Private Sub ButtonRowDelete_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ButtonRowDelete_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonRowDelete.Click
         Dim vRecordType As String
         If Not (GridDetails.Enabled) Then Exit Sub
         If GridDetails.MaxRows = 0 Then Exit Sub
@@ -121,7 +121,7 @@ Partial Public Class FormCustomerMaster
         Call GridCalculation()
         GridDetails.Focus()
     End Sub
-    Private Sub ButtonRowAdd_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ButtonRowAdd_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonRowAdd.Click
         If Not (GridDetails.Enabled) Then Exit Sub
         GridDetails.Row = GridDetails.ActiveRow
         GridDetails.Col = 1

@@ -46,6 +46,8 @@ Public Class FormBrandMaster
                 Init()
             Case "Help"
                 OpType = "" : Brand_Help()
+            Case "Print"
+                Print()
         End Select
     End Sub
 
@@ -60,8 +62,8 @@ Public Class FormBrandMaster
             Exit Sub
         End If
         Talt = 1
-        ' Alt shortcuts reach the toolbar buttons by position: 0 New, 1 Edit, 2 Delete, 4 Save, 5 Cancel, 7 Exit, 8 Search.
-        Dim Index As Integer = Array.IndexOf(New Keys() {Keys.N, Keys.E, Keys.D, Keys.F1, Keys.S, Keys.C, Keys.F1, Keys.X, Keys.H}, e.KeyCode)
+        ' Alt shortcuts reach the toolbar buttons by position: 0 New, 1 Edit, 2 Delete, 4 Save, 5 Cancel, 7 Exit, 8 Search, 9 Print.
+        Dim Index As Integer = Array.IndexOf(New Keys() {Keys.N, Keys.E, Keys.D, Keys.F1, Keys.S, Keys.C, Keys.F1, Keys.X, Keys.H, Keys.P}, e.KeyCode)
         If Index >= 0 AndAlso Index <> 3 AndAlso Index <> 6 AndAlso tbrGeneral.Buttons(Index).Visible Then
             tbrGeneral_ButtonClick(sender, New ToolBarButtonClickEventArgs(tbrGeneral.Buttons(Index)))
         End If
@@ -128,6 +130,35 @@ Public Class FormBrandMaster
         End If
     End Function
 
+    Private Function Print()
+        If MsgBox(Global_StrPrintMessage, MsgBoxStyle.YesNo, Me.Text) = MsgBoxResult.No Then Exit Function
+        Dim Param As New WovenServ.SqlParameter
+        Param.ParameterName = "@STRCOND"
+        Param.DbType = WovenServ.DbType.String
+        ' With no record loaded the condition is empty and every row is printed.
+        Param.Value = IIf(Val(TextBoxDescription.Tag) <> 0, " and Brand_Id = " & Val(TextBoxDescription.Tag), "")
+        Dim DS As DataSet = GetDataSet(New WovenServ.WovenService().FillDatasetFromProcedure("USP_Brand_MASTER_RDLCPRINT", New WovenServ.SqlParameter() {Param}).OuterXml, "")
+        If DS.Tables.Count = 0 Then
+            MsgBox("No Record Found")
+            Exit Function
+        End If
+        Dim CompanyName As New Microsoft.Reporting.WinForms.ReportParameter
+        CompanyName.Name = "CompanyName"
+        CompanyName.Values.Add(gblCompDet.Company)
+        Dim CompanyAddress As New Microsoft.Reporting.WinForms.ReportParameter
+        CompanyAddress.Name = "CompanyAddress"
+        CompanyAddress.Values.Add(gblCompDet.Addr1 & "," & gblCompDet.Addr2 & "," & gblCompDet.Addr3)
+        Dim Viewer As New frmRDLCReportViewer
+        Viewer.ReportViewer1.LocalReport.ReportPath = Application.StartupPath & "\RDLC\Brandmaster.rdlc"
+        Viewer.ReportViewer1.LocalReport.DataSources.Add(New Microsoft.Reporting.WinForms.ReportDataSource("Brandmaster_USP_Brand_MASTER_RDLCPRINT", DS.Tables(0)))
+        Viewer.ReportViewer1.LocalReport.SetParameters(New List(Of Microsoft.Reporting.WinForms.ReportParameter) From {CompanyName, CompanyAddress})
+        Viewer.ShowInTaskbar = True
+        Viewer.ReportViewer1.SetDisplayMode(Microsoft.Reporting.WinForms.DisplayMode.PrintLayout)
+        Viewer.ReportViewer1.ZoomMode = Microsoft.Reporting.WinForms.ZoomMode.Percent
+        Viewer.ReportViewer1.ZoomPercent = 100
+        Viewer.ReportViewer1.RefreshReport()
+        Viewer.Show()
+    End Function
     Private Sub Brand_Help()
         ' While adding or editing, Enter and F2 must not replace the typed text with a search result.
         If OpType = "New" Or OpType = "Edit" Then Exit Sub
@@ -141,7 +172,6 @@ Public Class FormBrandMaster
                 TextBoxDescription.Text = Trim(Ret.Brand)
                 CheckBoxActive.Checked = (Ret.Active = "Y")
                 ToolbarWhenEditOrDelete(tbrGeneral)
-                tbrGeneral.Buttons(9).Visible = False
                 Enable_Disable_Controls(False)
                 OpType = ""
             End If

@@ -47,6 +47,8 @@ Public Class FormCategoryMaster
                 Init()
             Case "Help"
                 OpType = "" : Category_Help()
+            Case "Print"
+                Print()
         End Select
     End Sub
     Private Sub FormCategoryMaster_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
@@ -125,6 +127,35 @@ Public Class FormCategoryMaster
             MsgBox(exp.Message, MsgBoxStyle.Critical, Me.Text)
         End Try
     End Sub
+    Private Function Print()
+        If MsgBox(Global_StrPrintMessage, MsgBoxStyle.YesNo, Me.Text) = MsgBoxResult.No Then Exit Function
+        Dim Param As New WovenServ.SqlParameter
+        Param.ParameterName = "@STRCOND"
+        Param.DbType = WovenServ.DbType.String
+        ' With no record loaded the condition is empty and every row is printed.
+        Param.Value = IIf(Val(TextBoxDescription.Tag) <> 0, " and Category_Id = " & Val(TextBoxDescription.Tag), "")
+        Dim DS As DataSet = GetDataSet(New WovenServ.WovenService().FillDatasetFromProcedure("USP_CATEGORY_MASTER_RDLCPRINT", New WovenServ.SqlParameter() {Param}).OuterXml, "")
+        If DS.Tables.Count = 0 Then
+            MsgBox("No Record Found")
+            Exit Function
+        End If
+        Dim CompanyName As New Microsoft.Reporting.WinForms.ReportParameter
+        CompanyName.Name = "CompanyName"
+        CompanyName.Values.Add(gblCompDet.Company)
+        Dim CompanyAddress As New Microsoft.Reporting.WinForms.ReportParameter
+        CompanyAddress.Name = "CompanyAddress"
+        CompanyAddress.Values.Add(gblCompDet.Addr1 & "," & gblCompDet.Addr2 & "," & gblCompDet.Addr3)
+        Dim Viewer As New frmRDLCReportViewer
+        Viewer.ReportViewer1.LocalReport.ReportPath = Application.StartupPath & "\RDLC\ProductCategoryMstPrint.rdlc"
+        Viewer.ReportViewer1.LocalReport.DataSources.Add(New Microsoft.Reporting.WinForms.ReportDataSource("ProductCategoryMasterPrint_USP_CATEGORY_MASTER_RDLCPRINT", DS.Tables(0)))
+        Viewer.ReportViewer1.LocalReport.SetParameters(New List(Of Microsoft.Reporting.WinForms.ReportParameter) From {CompanyName, CompanyAddress})
+        Viewer.ShowInTaskbar = True
+        Viewer.ReportViewer1.SetDisplayMode(Microsoft.Reporting.WinForms.DisplayMode.PrintLayout)
+        Viewer.ReportViewer1.ZoomMode = Microsoft.Reporting.WinForms.ZoomMode.Percent
+        Viewer.ReportViewer1.ZoomPercent = 100
+        Viewer.ReportViewer1.RefreshReport()
+        Viewer.Show()
+    End Function
     Private Sub Category_Help()
         If OpType = "New" Or OpType = "Edit" Then Exit Sub
         Dim Ret As clsGblSearch.ELMEVEX_ProductCategoryType = New clsGblSearch().ELMEVEX_ProductCategoryHelp(Trim(TextBoxDescription.Text), " And Active ='" & IIf(CheckBoxActive.Checked, "Y", "N") & "'")

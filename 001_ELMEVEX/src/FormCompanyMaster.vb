@@ -161,5 +161,186 @@ Partial Public Class FormCompanyMaster
     ''' database changes later.
     ''' </summary>
     Dim StateDS As DataSet
+
+    Private Sub Init()
+        ClearText()
+        ' The name box stays enabled so a search text can be typed before Enter or F2.
+        TextboxName.Enabled = True
+        TextboxName.Focus()
+    End Sub
+    Private Sub ClearText()
+        OpType = ""
+        For Each Box In TextBoxes()
+            Box.Text = ""
+        Next
+        TextboxName.Tag = "" : txtBank.Tag = ""
+        CmbCity.Text = "" : CmbState.Text = "" : CmbCountry.Text = ""
+        CheckBoxActive.Checked = True : chkSSLRequired.Checked = False : chkCCRequired.Checked = False
+        DTPIssueDate.Value = Today : DTPExpiryDate.Value = Today
+        ToolbarWhenLoad(tbrGeneral)
+        Enable_Disable_Controls(False)
+    End Sub
+    ' The boxes of the screen; the bank and IFSC boxes only show the bank ledger found with the company.
+    Private Function TextBoxes() As TextBox()
+        Return New TextBox() {TextboxName, TextBoxCode, TextBoxContactPerson, TextBoxAddress1, TextBoxAddress2, TextBoxAreaCode, TextBoxZipCode, txtStateCode, TextBoxPhone, TextBoxFax, TextBoxEmailid, TextBoxWebSit, txtGSTIN, txtIECode, txtCINNo, TextBoxRemarks, Textboxbanner, txtPrefix, txtSuffix, txtboxdrugno, txtboxUdhayamRegNo, txtPanNo, txtAccNo, txtSMTPServer, txtMailPassword, txtCCEmailId, TextBoxAPIusername, TextBoxAPIpassword, txtBank, txtIFSC, txtSMTPPort}
+    End Function
+    Private Sub Enable_Disable_Controls(ByVal Enable As Boolean)
+        For Each Ctl As Control In PanelBody.Controls
+            Ctl.Enabled = Enable
+        Next
+        txtBank.ReadOnly = True : txtIFSC.ReadOnly = True
+    End Sub
+    Private Sub tbrGeneral_ButtonClick(ByVal sender As Object, ByVal e As System.Windows.Forms.ToolBarButtonClickEventArgs) Handles tbrGeneral.ButtonClick
+        Select Case e.Button.Tag
+            Case "Add"
+                ClearText()
+                Enable_Disable_Controls(True)
+                OpType = "New"
+                ToolbarWhenAdd(tbrGeneral)
+                TextboxName.Focus()
+            Case "Edit"
+                OpType = "Edit"
+                Enable_Disable_Controls(True)
+                ToolbarWhenAdd(tbrGeneral)
+                TextboxName.Focus()
+            Case "Delete"
+                If MsgBox(Global_StrDeleteMessage, MsgBoxStyle.YesNo, Me.Text) = vbNo Then Exit Sub
+                OpType = "Delete"
+                Save()
+            Case "Exit"
+                Me.Close()
+            Case "Save"
+                Save()
+            Case "Mode"
+                If MsgBox(Global_StrCancelMessage, MsgBoxStyle.YesNo, Me.Text) = vbNo Then Exit Sub
+                Init()
+            Case "Help"
+                OpType = "" : Company_Help()
+        End Select
+    End Sub
+    Private Sub FormCompanyMaster_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+        Init()
+    End Sub
+    Private Sub FormCompanyMaster_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
+        If e.KeyCode = Keys.Escape Then Me.Close()
+        If e.Alt = False Then
+            Talt = 0
+            If e.KeyCode = Keys.Enter Then SendKeys.Send("{TAB}")
+            Exit Sub
+        End If
+        Talt = 1
+        ' Alt shortcuts reach the toolbar buttons by position: 0 New, 1 Edit, 2 Delete, 4 Save, 5 Cancel, 7 Exit, 8 Search.
+        Dim Index As Integer = Array.IndexOf(New Keys() {Keys.N, Keys.E, Keys.D, Keys.F1, Keys.S, Keys.C, Keys.F1, Keys.X, Keys.H}, e.KeyCode)
+        If Index >= 0 AndAlso Index <> 3 AndAlso Index <> 6 AndAlso tbrGeneral.Buttons(Index).Visible Then
+            tbrGeneral_ButtonClick(sender, New ToolBarButtonClickEventArgs(tbrGeneral.Buttons(Index)))
+        End If
+    End Sub
+    Private Sub TextboxName_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles TextboxName.KeyDown
+        If e.KeyCode = Keys.F2 Or e.KeyCode = Keys.Enter Then Company_Help()
+    End Sub
+    Private Function Validate_ToSave() As Boolean
+        If Trim(TextboxName.Text) = "" Then
+            MsgBox("Please Enter the Company Name", MsgBoxStyle.Information, Me.Text)
+            If TextboxName.Enabled Then TextboxName.Focus()
+            Exit Function
+        End If
+        Return True
+    End Function
+    Private Function Save()
+        If Validate_ToSave() = False Then Exit Function
+        Dim ds As New DataSet("ELMEVEX_COMPANY_MST")
+        Dim dt As New DataTable("ELMEVEX_COMPANY_MST")
+        Cursor = Cursors.AppStarting
+        With dt
+            .Columns.Add("Company_Id", Type.GetType("System.Int64"))
+            .Columns.Add("Bank_Id", Type.GetType("System.Int64"))
+            .Columns.Add("StateId", Type.GetType("System.Int64"))
+            .Columns.Add("SMTPPort", Type.GetType("System.Int32"))
+            .Columns.Add("SSLRequired", Type.GetType("System.Boolean"))
+            .Columns.Add("CCRequired", Type.GetType("System.Boolean"))
+            For Each Col As String In Split("Company_Code,Company_Name,Contact_Person,Address1,Address2,Area_Code,City,Zip_Code,State,StateCode,Country,Phone,Fax,EmailId,WebSit,TNGST,CST,TIN_No,Remarks,Banner,Prefix,Suffix,DrugLicense,UdhayamRegNo,PanNo,AccNo,SMTPServer,mailpassword,CCEmailId,E_invoice_username,E_invoice_password,Active,IssueDate,ExpiryDate,OpType", ",")
+                .Columns.Add(Col, Type.GetType("System.String"))
+            Next
+        End With
+        Dim dr As DataRow = dt.NewRow
+        ' The id is the search result's, kept in the name box Tag; a new company goes out with 0.
+        dr("Company_Id") = Val(TextboxName.Tag)
+        ' The text columns in the order of TextBoxes() (all but the bank, IFSC and port boxes).
+        Dim Cols() As String = Split("Company_Name,Company_Code,Contact_Person,Address1,Address2,Area_Code,Zip_Code,StateCode,Phone,Fax,EmailId,WebSit,TNGST,CST,TIN_No,Remarks,Banner,Prefix,Suffix,DrugLicense,UdhayamRegNo,PanNo,AccNo,SMTPServer,mailpassword,CCEmailId,E_invoice_username,E_invoice_password", ",")
+        For i As Integer = 0 To Cols.Length - 1
+            dr(Cols(i)) = Trim(TextBoxes()(i).Text)
+        Next
+        dr("SMTPPort") = Val(txtSMTPPort.Text)
+        dr("City") = Trim(CmbCity.Text) : dr("State") = Trim(CmbState.Text) : dr("Country") = Trim(CmbCountry.Text)
+        dr("Bank_Id") = Val(txtBank.Tag) : dr("StateId") = Val(txtStateCode.Text)
+        dr("SSLRequired") = chkSSLRequired.Checked : dr("CCRequired") = chkCCRequired.Checked
+        dr("IssueDate") = DtToYMD(DTPIssueDate.Value) : dr("ExpiryDate") = DtToYMD(DTPExpiryDate.Value)
+        dr("Active") = IIf(CheckBoxActive.Checked, "Y", "N")
+        dr("OpType") = OpType
+        dt.Rows.Add(dr)
+        ds.Tables.Add(dt)
+
+        Dim StrRes As String
+        Dim wCode As New WovenServ.WovenService
+        Try
+            ' The logo and banner images are not loaded by this screen: none is sent.
+            StrRes = wCode.CompanySave(GetXMLDoc(ds), Nothing, Nothing)
+            If Trim(StrRes) = "" Then StrRes = 1
+        Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.Critical, Me.Text)
+            Cursor = Cursors.Default
+            Exit Function
+        End Try
+        Cursor = Cursors.Default
+        If OpType = "New" Or OpType = "Edit" Then
+            If Val(StrRes) <> 0 Then
+                MsgBox("Record Saved", MsgBoxStyle.Information, Me.Text)
+                Init()
+            ElseIf InStr(StrRes, "50001", CompareMethod.Text) > 0 Then
+                MsgBox("Same Company Already Exists", MsgBoxStyle.Information, Me.Text)
+            Else
+                MsgBox(StrRes, MsgBoxStyle.Critical, Me.Text)
+            End If
+        ElseIf Val(StrRes) > 0 Then
+            MsgBox("Record Deleted", MsgBoxStyle.Information, Me.Text)
+            Init()
+        Else
+            MsgBox(Global_Delete_Transaction_Found_Message, MsgBoxStyle.Information, Me.Text)
+        End If
+    End Function
+    Private Sub Company_Help()
+        ' While adding or editing, Enter and F2 must not replace the typed text with a search result.
+        If OpType = "New" Or OpType = "Edit" Then Exit Sub
+        Dim clsSearch As New clsGblSearch
+        Dim Ret As clsGblSearch.ELMEVEX_CompanyType
+        Try
+            Ret = clsSearch.ELMEVEX_CompanylogHelp(Trim(TextboxName.Text), IIf(CheckBoxActive.Checked, " And CM.Active ='Y'", " And CM.Active ='N'"))
+            If Ret.Ret = True Then
+                Dim Values() As String = {Ret.Company_Name, IIf(Ret.Company_Code = 0, "", Ret.Company_Code), Ret.Contact_Person, Ret.Address1, Ret.Address2, Ret.Area_Code, Ret.Zip_Code, Ret.StateCode, Ret.Phone, Ret.Fax, Ret.EmailId, Ret.WebSit, Ret.TNGST, Ret.CST, Ret.TIN_No, Ret.Remarks, Ret.Banner, Ret.Prefix, Ret.Suffix, Ret.DrugLicense, Ret.UdhayamRegNo, Ret.PanNo, Ret.AccNo, Ret.SMTPServer, Ret.mailpassword, Ret.CCEmailId, Ret.E_invoice_username, Ret.E_invoice_password, Ret.Bank_Name, Ret.IFSC, Ret.SMTPPort}
+                For i As Integer = 0 To Values.Length - 1
+                    TextBoxes()(i).Text = Trim(Values(i))
+                Next
+                TextboxName.Tag = Ret.Company_Id : txtBank.Tag = Ret.Bank_ID
+                CmbCity.Text = Ret.City : CmbState.Text = Ret.State : CmbCountry.Text = Ret.Country
+                CheckBoxActive.Checked = (Ret.Active = "Y")
+                chkSSLRequired.Checked = (Val(Ret.SSLRequired) = 1) : chkCCRequired.Checked = (Val(Ret.CCRequired) = 1)
+                DTPIssueDate.Value = DMYToDate(Ret.IssueDate) : DTPExpiryDate.Value = DMYToDate(Ret.ExpiryDate)
+                ToolbarWhenEditOrDelete(tbrGeneral)
+                Enable_Disable_Controls(False)
+                OpType = ""
+            End If
+        Catch ex As Exception
+            MessageBox.Show(ex.Message, Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+        End Try
+    End Sub
+    ' The help gives the dates as dd/mm/yyyy text.
+    Private Function DMYToDate(ByVal Text As String) As Date
+        Dim Value As Date
+        If Date.TryParseExact(Trim(Text), "dd/MM/yyyy", Nothing, Globalization.DateTimeStyles.None, Value) Then Return Value
+        Return Today
+    End Function
+    Private Sub FormCompanyMaster_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
+        Esc_FormClosing(e, Me, Me.Text)
+    End Sub
 End Class
 End Namespace

@@ -298,7 +298,7 @@ Public Class FormCurrencyMaster
 
         resString = objWovenService.FillDatasetFromProcedure("USP_CATEGORY_MASTER_RDLCPRINT", sqlparam).OuterXml
         ModMain.DS = GetDataSet(resString, "")
-        If ModMain.DS.Tables.Count < 0 Then
+        If ModMain.DS.Tables.Count = 0 Then
             MsgBox("No Record Found")
             Exit Function
         End If

@@ -546,6 +546,160 @@ Partial Public Class FormCustomerMaster
         Return True
     End Function
 
+    Private Sub tbrGeneral_ButtonClick(ByVal sender As Object, ByVal e As System.Windows.Forms.ToolBarButtonClickEventArgs) Handles tbrGeneral.ButtonClick
+        Select Case e.Button.Tag
+            Case "Add"
+                ClearText()
+                OpType = "New"
+                SetModeGroup()
+                ToolbarWhenAdd(tbrGeneral)
+                TextboxName.Focus()
+            Case "Edit"
+                OpType = "Edit"
+                ToolbarWhenAdd(tbrGeneral)
+                TextboxName.Focus()
+            Case "Delete"
+                If MsgBox(Global_StrDeleteMessage, MsgBoxStyle.YesNo, Me.Text) = vbNo Then Exit Sub
+                OpType = "Delete"
+                Save()
+            Case "Exit"
+                Me.Close()
+            Case "Save"
+                Save()
+            Case "Mode"
+                If MsgBox(Global_StrCancelMessage, MsgBoxStyle.YesNo, Me.Text) = vbNo Then Exit Sub
+                Init()
+            Case "Help"
+                OpType = "" : Customer_Help()
+        End Select
+    End Sub
+
+    ''' <summary>
+    ''' The menu item's Tag picks the mode: CusLedger (customers, under Sundry Debtors), SuppLedger (suppliers, under
+    ''' Sundry Creditors) or GnlLedger (any ledger, its group picked with F2 in Under Group).
+    ''' </summary>
+    Private Sub FormCustomerMaster_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+        If Me.Tag = "CusLedger" Then LabelCaption.Text = "Customer Master"
+        If Me.Tag = "SuppLedger" Then LabelCaption.Text = "Supplier Master"
+        Me.Text = LabelCaption.Text
+        LabelType.Visible = (Me.Tag = "CusLedger") : ComboBoxType.Visible = LabelType.Visible
+        CountryDS = FillCombo(CmbCountry, "Select CountryId,Country from tblCountryMst order by Country", "CountryId", "Country")
+        StateDS = FillCombo(CmbState, "Select StateId,StateName,StateCode from StateMst order by StateName asc", "StateId", "StateName")
+        CmbCountry_SelectedIndexChanged(CmbCountry, EventArgs.Empty)
+        CmbCity.Enabled = FillCombo(CmbCity, "Select City_Id,City_Name from ELMEVEX_CITY_MST where Active='Y' order by City_Name", "City_Id", "City_Name").Tables(0).Rows.Count > 0
+        FillCombo(ComboBoxCustomerHo_id, "Select 0 as Customer_Id,'---select---' as Customer_Name union all Select Customer_Id,Customer_Name from ELMEVEX_CUSTOMER_MST where CustomerHO='Y'", "Customer_Id", "Customer_Name")
+        Init()
+    End Sub
+
+    ''' <summary>Binds a list to the rows of a query (an empty table when it gives none) and returns them.</summary>
+    Private Function FillCombo(ByVal Cmb As ComboBox, ByVal Sql As String, ByVal ValueMember As String, ByVal DisplayMember As String) As DataSet
+        Dim Ds As DataSet = GetDataSet(New WovenServ.WovenService().ExecuteQuery(Sql).OuterXml, "")
+        If Ds Is Nothing OrElse Ds.Tables.Count = 0 Then Ds = New DataSet : Ds.Tables.Add().Columns.AddRange({New DataColumn(ValueMember), New DataColumn(DisplayMember)})
+        Cmb.DataSource = Ds.Tables(0)
+        Cmb.ValueMember = ValueMember
+        Cmb.DisplayMember = DisplayMember
+        Return Ds
+    End Function
+
+    ''' <summary>A new customer or supplier goes under its mode's group, a general ledger under the one picked.</summary>
+    Private Sub SetModeGroup()
+        If Me.Tag <> "CusLedger" And Me.Tag <> "SuppLedger" Then Exit Sub
+        txtUnderGrp.Text = IIf(Me.Tag = "CusLedger", "Sundry Debtors", "Sundry Creditors")
+        Dim Ds As DataSet = GetDataSet(New WovenServ.WovenService().ExecuteQuery("Select Group_Id from V_AccGrpMst where GroupName='" & txtUnderGrp.Text & "'").OuterXml, "")
+        If Ds IsNot Nothing AndAlso Ds.Tables.Count > 0 AndAlso Ds.Tables(0).Rows.Count > 0 Then txtUnderGrp.Tag = Val(Ds.Tables(0).Rows(0).Item("Group_Id"))
+    End Sub
+
+    Private Sub FormCustomerMaster_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
+        If e.Alt = False Then
+            Talt = 0
+            If e.KeyCode = Keys.Enter Then SendKeys.Send("{TAB}")
+            Exit Sub
+        End If
+        Talt = 1
+        ' Alt shortcuts reach the toolbar buttons by position: 0 New, 1 Edit, 2 Delete, 4 Save, 5 Cancel, 7 Exit, 8 Search.
+        Dim Index As Integer = Array.IndexOf(New Keys() {Keys.N, Keys.E, Keys.D, Keys.F1, Keys.S, Keys.C, Keys.F1, Keys.X, Keys.H}, e.KeyCode)
+        If Index >= 0 AndAlso Index <> 3 AndAlso Index <> 6 AndAlso tbrGeneral.Buttons(Index).Visible Then
+            tbrGeneral_ButtonClick(sender, New ToolBarButtonClickEventArgs(tbrGeneral.Buttons(Index)))
+        End If
+    End Sub
+
+    Private Sub TextboxName_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles TextboxName.KeyDown
+        If e.KeyCode = Keys.F2 Then Customer_Help()
+    End Sub
+
+    Private Sub txtUnderGrp_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtUnderGrp.KeyDown
+        If e.KeyCode <> Keys.F2 Or Me.Tag = "CusLedger" Or Me.Tag = "SuppLedger" Then Exit Sub
+        Dim Grp As clsGblSearch.ELMEVEX_AccGroupType = New clsGblSearch().ELMEVEX_AccGroupHelp(Trim(txtUnderGrp.Text), " And Active ='Y'")
+        If Grp.Ret Then txtUnderGrp.Text = Grp.Group : txtUnderGrp.Tag = Grp.Group_Id
+    End Sub
+
+    ''' <summary>
+    ''' Finds a ledger (of this mode's group for customers and suppliers) and shows all that Save sends, until Edit
+    ''' or Delete; refused while a record is being entered.
+    ''' </summary>
+    Private Sub Customer_Help()
+        If OpType = "New" Or OpType = "Edit" Then Exit Sub
+        Dim StrCond As String = ""
+        If Me.Tag = "CusLedger" Then StrCond = " and GroupName = 'Sundry Debtors'"
+        If Me.Tag = "SuppLedger" Then StrCond = " and GroupName = 'Sundry Creditors'"
+        Dim C As clsGblSearch.ELMEVEX_CustomerType = New clsGblSearch().ELMEVEX_CustomerHelp(Trim(TextboxName.Text), StrCond, "")
+        If C.Ret = False Then Exit Sub
+        ClearText()
+        TextboxName.Text = C.Customer_Name : TextboxName.Tag = C.Customer_Id : TextBoxCode.Text = C.Customer_Code
+        TextBoxContactPerson.Text = C.Contact_Person : ComboBoxType.SelectedIndex = Math.Max(0, ComboBoxType.FindStringExact(C.Type))
+        TextBoxAddress1.Text = C.Address1 : TextBoxAddress2.Text = C.Address2 : txtAreaCode.Text = C.Area_Code
+        CmbCountry.SelectedValue = CStr(C.CountryId) : CmbState.SelectedValue = CStr(C.StateId) : txtStateCode.Text = C.StateCode
+        If CmbCity.Enabled Then CmbCity.SelectedIndex = CmbCity.FindStringExact(C.City)
+        txtPinCode.Text = C.Zip_Code : txtPhone.Text = C.Phone : TextBoxFax.Text = C.Fax : txtEmailId.Text = C.EmailId
+        TextBoxAccountsEmail.Text = C.AccountsEmailId : TextBoxPurchaseEmail.Text = C.PurchaseEmailId : TextBoxPEPwd.Text = C.PurchaseMail_Pwd
+        TextBoxTINNO.Text = C.TIN_No : TextBoxexceedamount.Text = C.Exceed_Days : TextBoxCompany.Tag = C.Company_Id
+        CheckBoxCompany.Checked = (C.Common = "1") : CheckBoxActive.Checked = (C.Active = "Y") : Chk0sales.Checked = (C.ZeroSales = 1)
+        TextBoxCreditLimit.Text = C.CreditLimit : CheckBoxCreditLmt.Checked = (C.Credit_Limit_Flg = "Y")
+        txtUnderGrp.Text = C.GroupName : txtUnderGrp.Tag = C.Group_Id : txtUUGrp.Text = C.Under_GrpName
+        txtOpeningBal.Text = C.OpeningBal : CmbOpenBalType.SelectedIndex = Math.Max(0, CmbOpenBalType.FindStringExact(C.OpenBalType))
+        txtClosingBal.Text = C.ClosingBal : CmbClosingBalType.SelectedIndex = Math.Max(0, CmbClosingBalType.FindStringExact(C.ClosingBalType))
+        txtPanNo.Text = C.PANNo : txtSTNo.Text = C.STNo : txtGSTNo.Text = C.GSTNo : TextBoxBank.Text = C.Bank
+        CmbRegType.SelectedIndex = Math.Max(0, CmbRegType.FindStringExact(C.RegType))
+        If C.IssueDate <> "" Then DTPRegDate.Value = Date.ParseExact(C.IssueDate, "dd/MM/yyyy", Nothing)
+        If C.OpeningDate <> "" Then DtpOpenDate.Value = Date.ParseExact(C.OpeningDate, "dd/MM/yyyy", Nothing)
+        txtAccNo.Text = C.AccNo : txtBranch.Text = C.AccBranch : txtIFSC.Text = C.IFSCCode : txtMICR.Text = C.MICRCode : txtSwiftCode.Text = C.SwiftCode
+        TextBoxGPAYNO.Text = C.GPAY_NO : TextBoxDistance.Text = C.Distance : Chkpromotional.Checked = (C.Promotional = "1")
+        txtTaxPer.Text = C.TaxPer : CmbTaxPerType.SelectedIndex = Math.Max(0, CmbTaxPerType.FindStringExact(C.TaxType))
+        CmbTaxType.SelectedIndex = Math.Max(0, CmbTaxType.FindStringExact(IIf(C.TaxCat = "Excise", "Cess", C.TaxCat)))
+        cmbprefix.SelectedIndex = cmbprefix.FindStringExact(C.Prefix) : ChkBxWalkin.Checked = (C.WalkIN = "Y")
+        Chckhldmail.Checked = (C.hldmailstatus = "Y") : txtCRMId.Text = C.Cold_Call_Id
+        CmbNatureofTrans.SelectedIndex = Math.Max(0, CmbNatureofTrans.FindStringExact(C.NatureOfTrans)) : txtTransTax.Text = C.TransPer
+        ChkAprovalIndened.Checked = (C.indendreq = "Y") : CmbPoAprvalreq.SelectedIndex = Math.Max(0, C.apprvllevel)
+        ChckboxIgstApplicable.Checked = (C.IGSTApplicable = "Y") : CheckBoxWportal.Checked = (C.Webportal = "Y")
+        CheckBoxCustomerHO.Checked = (C.CustomerHO = "Y") : ComboBoxCustomerHo_id.SelectedValue = CStr(C.CustomerHo_id)
+        ToolbarWhenEditOrDelete(tbrGeneral)
+    End Sub
+
+    ''' <summary>Outside India a ledger has no state: Save then sends none.</summary>
+    Private Sub CmbCountry_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CmbCountry.SelectedIndexChanged
+        CmbState.Enabled = (CmbCountry.Text = "India" Or CmbCountry.SelectedIndex < 0)
+    End Sub
+
+    ''' <summary>The state's GST code goes with it (txtStateCode, saved as StateCode).</summary>
+    Private Sub CmbState_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CmbState.SelectedIndexChanged
+        If TypeOf CmbState.SelectedItem Is DataRowView Then txtStateCode.Text = Trim(CType(CmbState.SelectedItem, DataRowView).Item("StateCode") & "")
+    End Sub
+
+    ''' <summary>An unregistered ledger has no GSTIN and no registration date.</summary>
+    Private Sub CmbRegType_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CmbRegType.SelectedIndexChanged
+        txtGSTNo.Enabled = (CmbRegType.SelectedIndex <> 1) : DTPRegDate.Enabled = txtGSTNo.Enabled
+        If Not txtGSTNo.Enabled Then txtGSTNo.Text = ""
+    End Sub
+
+    Private Sub Number_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles TextBoxCreditLimit.KeyPress, txtTaxPer.KeyPress
+        e.Handled = New clsGblSearch().CheckNumber(sender.Text, 2, e)
+    End Sub
+
+    ''' <summary>Opens the opening invoices panel (its OK and close buttons put their total into the opening balance).</summary>
+    Private Sub btnAddRef_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnAddRef.Click
+        pnlRef.Visible = True : pnlRef.BringToFront()
+    End Sub
+
 End Class
 
 End Namespace

@@ -101,10 +101,9 @@ Partial Public Class FormDealerCommission
                 If .Ret = True Then
                     txtSalesMan.Text = Trim(.Customer_Name)
                     txtSalesMan.Tag = Val(.Customer_Id)
-                    ' Leaves the fields locked and the toolbar in edit/delete state until Edit or
-                    ' New is chosen.
-                    ToolbarWhenEditOrDelete(tbrGeneral)
-                    Enable_Disable_Controls(False)
+                    ' Picked outside New and Edit, it leaves the fields locked and the toolbar in
+                    ' edit/delete state; while adding or editing the fields stay open.
+                    If OpType = "" Then ToolbarWhenEditOrDelete(tbrGeneral) : Enable_Disable_Controls(False)
                 End If
             End With
 
@@ -179,7 +178,9 @@ Partial Public Class FormDealerCommission
         ' Function returns its default value. Deletes go through the same checks, so a delete
         ' needs a dealer, a year, a period and a commission value.
         If Validate_ToSave() = False Then Exit Function
+        ' Validation puts the year back to Select when the dealer has a record for it.
         Validation()
+        If Yearly.SelectedIndex = 0 Then Exit Function
         Dim ds As New DataSet("ELMEVEX_SalesManComm_MST")
         Cursor = Cursors.AppStarting
         Dim dt As New DataTable("ELMEVEX_SalesManComm_MST")
@@ -348,9 +349,9 @@ Partial Public Class FormDealerCommission
                 Init()
             Case "Help"
                 ' Clearing OpType first keeps common() and Validation() from emptying boxes or
-                ' querying while a found record is loaded.
+                ' querying while a found record is loaded. Dealer_Help finds a saved commission.
                 OpType = ""
-                Customer_Help()
+                Dealer_Help()
                 txtCode.Enabled = False
             Case "Print"
         End Select
@@ -503,9 +504,10 @@ Partial Public Class FormDealerCommission
         If OpType = "Delete" Then Exit Sub
         Dim strQuery, strXmlDoc As String
         Dim myws As New ELMEVEX.WovenServ.WovenService
-        ' Nothing is queried until a record id is present in lblSalesMan.Tag and a real year is
-        ' chosen. Index 0 is the Select placeholder.
-        If Val(lblSalesMan.Tag) = 0 Or Yearly.SelectedIndex = 0 Then Exit Sub
+        ' Nothing is queried until a dealer (txtSalesMan.Tag) and a real year are chosen; a record
+        ' already saved (its id in lblSalesMan.Tag) is not checked against itself. Index 0 is the
+        ' Select placeholder.
+        If Val(lblSalesMan.Tag) <> 0 Or Val(txtSalesMan.Tag) = 0 Or Yearly.SelectedIndex = 0 Then Exit Sub
         strQuery = "Select SALES_MAN_ID From ELMEVEX_Dealer_COMMISSION Where SALES_MAN_ID =" & Val(txtSalesMan.Tag).ToString & " And [Year] ='" & Yearly.SelectedItem & "'"
         strXmlDoc = myws.ExecuteQuery(strQuery).OuterXml
         Dim TempDs As DataSet = GetDataSet(strXmlDoc, "")

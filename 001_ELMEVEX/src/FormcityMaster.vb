@@ -311,7 +311,7 @@ Public Class FormcityMaster
         ' GetDataSet may return Nothing or no tables; the next line reads Tables.Count before
         ' Tables(0) is used.
         DS = GetDataSet(sSql, "")
-        If DS.Tables.Count < 0 Then
+        If DS.Tables.Count = 0 Then
             MsgBox("No Record Found")
         Else
             CompanyName = (gblCompDet.Company)

@@ -1055,6 +1055,17 @@ Public Class FrmDisplayShortcuts
                     ChildFrom.WindowState = FormWindowState.Normal
                 End If
 
+            Case "MenuItemUpdateCustomerMaster"
+                Dim fUpdateCustomerMaster As New UpdateCustomerMaster
+                Dim ChildFrom As New Form
+                ChildFrom = FindForm(fUpdateCustomerMaster.Name, Me)
+                If IsNothing(ChildFrom) Then
+                    fUpdateCustomerMaster.MdiParent = Me.MdiParent
+                    fUpdateCustomerMaster.tbrGeneral.ImageList = imgIcon
+                    fUpdateCustomerMaster.Show()
+                Else
+                    ChildFrom.WindowState = FormWindowState.Normal
+                End If
             Case "MenuItemImportMasters"
 
                 Dim fImportMasters As New Form1

@@ -153,7 +153,7 @@ Partial Public Class UpdateCustomerMaster
             DR.Item("CityId") = Val(0)
         Else
             DR.Item("City") = Trim(CmbCity.Text)
-            DR.Item("CityId") = Trim(CmbCity.SelectedValue)
+            DR.Item("CityId") = Val(CmbCity.SelectedValue)
         End If
         DR.Item("Zip_Code") = Trim(txtPinCode.Text)
         ' A disabled state list also sends 0 as the state code instead of the state code box text.
@@ -456,6 +456,155 @@ Partial Public Class UpdateCustomerMaster
             Exit Function
         End If
         Return True
+    End Function
+
+    Private Sub UpdateCustomerMaster_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+        Try
+            CountryDS = FillList(CmbCountry, "Select CountryId,Country from tblCountryMst order by Country asc", "CountryId", "Country")
+            StateDS = FillList(CmbState, "Select StateId,StateName,StateCode from StateMst order by StateName asc", "StateId", "StateName")
+            FillList(CmbCity, "Select City_Id,City_Name from ELMEVEX_CITY_MST order by City_Name asc", "City_Id", "City_Name")
+            FillList(ComboBoxCustomerHo_id, "Select 0 as Customer_Id,'---select---' as Customer_Name union all Select Customer_Id,Customer_Name from ELMEVEX_CUSTOMER_MST where CustomerHO='Y'", "Customer_Id", "Customer_Name")
+        Catch ex As Exception
+            MessageBox.Show(ex.Message, Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Warning)
+        End Try
+        Me.Init()
+    End Sub
+
+    ''' <summary>
+    ''' Binds a list to the rows of a query (value and display columns); a query with no rows leaves it empty.
+    ''' </summary>
+    Private Function FillList(ByVal Cmb As ComboBox, ByVal Sql As String, ByVal ValueCol As String, ByVal TextCol As String) As DataSet
+        Dim Ds As DataSet = GetDataSet(New WovenServ.WovenService().ExecuteQuery(Sql).OuterXml, "")
+        If Ds Is Nothing OrElse Ds.Tables.Count = 0 Then Return Ds
+        Cmb.DisplayMember = TextCol
+        Cmb.ValueMember = ValueCol
+        Cmb.DataSource = Ds.Tables(0)
+        Return Ds
+    End Function
+
+    Private Sub CmbState_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CmbState.SelectedIndexChanged
+        ' The GST state code follows the chosen state.
+        If TypeOf CmbState.SelectedItem Is DataRowView Then txtStateCode.Text = Trim(CType(CmbState.SelectedItem, DataRowView)("StateCode"))
+    End Sub
+
+    Private Sub tbrGeneral_ButtonClick(ByVal sender As Object, ByVal e As System.Windows.Forms.ToolBarButtonClickEventArgs) Handles tbrGeneral.ButtonClick
+        Select Case e.Button.Tag
+            Case "Save"
+                ' Only a ledger found by Search is updated; this screen adds none.
+                If OpType = "Edit" Then Call Save()
+            Case "Mode"
+                If (MsgBox(Global_StrCancelMessage, MsgBoxStyle.YesNo, Me.Text) = MsgBoxResult.No) Then
+                    Exit Sub
+                End If
+                Call Init()
+            Case "Help"
+                Call Customer_Help()
+        End Select
+    End Sub
+
+    Private Sub UpdateCustomerMaster_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
+        ' Alt+S, Alt+C and Alt+H press the toolbar's Save, Cancel and Search buttons, as their tips say.
+        If e.Alt = False Then Exit Sub
+        For Each B As ToolBarButton In tbrGeneral.Buttons
+            If B.Visible And ((e.KeyCode = Keys.S And B.Tag = "Save") Or (e.KeyCode = Keys.C And B.Tag = "Mode") Or (e.KeyCode = Keys.H And B.Tag = "Help")) Then
+                Call tbrGeneral_ButtonClick(sender, New ToolBarButtonClickEventArgs(B))
+            End If
+        Next
+    End Sub
+
+    Private Sub TextboxName_KeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles TextboxName.KeyDown
+        If (e.KeyCode = Keys.F2 Or e.KeyCode = Keys.Enter) And OpType <> "Edit" Then Customer_Help()
+    End Sub
+
+    ''' <summary>
+    ''' Finds a ledger of the company (or a common one) by name and shows all that Save sends, so a
+    ''' save changes only what was edited; the found ledger is then open for Save (OpType "Edit").
+    ''' </summary>
+    Private Sub Customer_Help()
+        Dim gblSearch As New clsGblSearch
+        Dim Cus As clsGblSearch.ELMEVEX_CustomerType
+        Try
+            Cus = gblSearch.ELMEVEX_CustomerHelp(Trim(TextboxName.Text), " and (tc.Company_Id =" & Val(gblCompId) & " or tc.Common='1') ", "")
+            If Cus.Ret = False Then Exit Sub
+            Call ClearText()
+            TextboxName.Text = Cus.Customer_Name
+            TextboxName.Tag = Cus.Customer_Id
+            TextBoxCode.Text = Cus.Customer_Code
+            TextBoxContactPerson.Text = Cus.Contact_Person
+            ComboBoxType.SelectedIndex = Math.Max(ComboBoxType.FindStringExact(Cus.Type), 0)
+            TextBoxAddress1.Text = Cus.Address1
+            TextBoxAddress2.Text = Cus.Address2
+            txtAreaCode.Text = Cus.Area_Code
+            CmbCity.SelectedIndex = CmbCity.FindStringExact(Cus.City)
+            txtPinCode.Text = Cus.Zip_Code
+            CmbCountry.SelectedValue = CStr(Cus.CountryId)
+            CmbState.SelectedValue = CStr(Cus.StateId)
+            txtStateCode.Text = Cus.StateCode
+            txtPhone.Text = Cus.Phone
+            TextBoxFax.Text = Cus.Fax
+            txtEmailId.Text = Cus.EmailId
+            TextBoxAccountsEmail.Text = Cus.AccountsEmailId
+            TextBoxPurchaseEmail.Text = Cus.PurchaseEmailId
+            TextBoxTINNO.Text = Cus.TIN_No
+            TextBoxexceedamount.Text = Cus.Exceed_Days
+            TextBoxCompany.Tag = Cus.Company_Id
+            CheckBoxCompany.Checked = (Val(Cus.Common) = 1)
+            CheckBoxActive.Checked = (Cus.Active = "Y")
+            ChkAprovalIndened.Checked = (Cus.indendreq = "Y")
+            CmbPoAprvalreq.SelectedIndex = Math.Min(Math.Max(Cus.apprvllevel, 0), CmbPoAprvalreq.Items.Count - 1)
+            TextBoxCreditLimit.Text = Cus.CreditLimit
+            Chk0sales.Checked = (Cus.ZeroSales = 1)
+            txtUnderGrp.Tag = Cus.Group_Id
+            txtUnderGrp.Text = Cus.GroupName
+            txtOpeningBal.Text = Cus.OpeningBal
+            txtPanNo.Text = Cus.PANNo
+            txtSTNo.Text = Cus.STNo
+            txtGSTNo.Text = Cus.GSTNo
+            DtpOpenDate.Value = ToDate(Cus.OpeningDate)
+            DTPRegDate.Value = ToDate(Cus.IssueDate)
+            txtAccNo.Text = Cus.AccNo
+            txtBranch.Text = Cus.AccBranch
+            txtIFSC.Text = Cus.IFSCCode
+            txtMICR.Text = Cus.MICRCode
+            txtSwiftCode.Text = Cus.SwiftCode
+            Chkpromotional.Checked = (Val(Cus.Promotional) = 1)
+            TextBoxBank.Text = Cus.Bank
+            CmbOpenBalType.SelectedIndex = Math.Max(CmbOpenBalType.FindStringExact(Cus.OpenBalType), 0)
+            CmbTaxPerType.SelectedIndex = Math.Max(CmbTaxPerType.FindStringExact(Cus.TaxType), 0)
+            txtTaxPer.Text = Cus.TaxPer
+            CmbTaxType.SelectedIndex = Math.Max(CmbTaxType.FindStringExact(IIf(Cus.TaxCat = "Excise", "Cess", Cus.TaxCat)), 0)
+            cmbprefix.SelectedIndex = cmbprefix.FindStringExact(Cus.Prefix)
+            ChkBxWalkin.Checked = (Cus.WalkIN = "Y")
+            CmbRegType.SelectedIndex = Math.Max(CmbRegType.FindStringExact(Cus.RegType), 0)
+            Chckhldmail.Checked = (Cus.hldmailstatus = "Y")
+            txtCRMId.Text = Cus.Cold_Call_Id
+            CmbNatureofTrans.SelectedIndex = Math.Max(CmbNatureofTrans.FindStringExact(Cus.NatureOfTrans), 0)
+            txtTransTax.Text = Cus.TransPer
+            ChckboxIgstApplicable.Checked = (Cus.IGSTApplicable = "Y")
+            TextBoxGpayNo.Text = Cus.GPAY_NO
+            TextBoxDistance.Text = Cus.Distance
+            CheckBoxCustomerHO.Checked = (Cus.CustomerHO = "Y")
+            ComboBoxCustomerHo_id.SelectedValue = CStr(Cus.CustomerHo_id)
+            TextBoxPEPwd.Text = Cus.PurchaseMail_Pwd
+            CheckBoxWportal.Checked = (Cus.Webportal = "Y")
+            CheckBoxCreditLmt.Checked = (Cus.Credit_Limit_Flg = "Y")
+            txtClosingBal.Text = Cus.ClosingBal
+            CmbClosingBalType.SelectedIndex = Math.Max(CmbClosingBalType.FindStringExact(Cus.ClosingBalType), 0)
+            DtpClosingBalDate.Value = ToDate(Cus.ClosingDate)
+            OpType = "Edit"
+        Catch ex As Exception
+            MessageBox.Show(ex.Message, Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Warning)
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' A date as the help gives it (dd/MM/yyyy, or the stored timestamp); an empty one is today.
+    ''' </summary>
+    Private Function ToDate(ByVal Text As String) As Date
+        Dim D As Date
+        If Date.TryParseExact(Trim(Text), "dd/MM/yyyy", Nothing, Globalization.DateTimeStyles.None, D) Then Return D
+        If Date.TryParse(Trim(Text), Globalization.CultureInfo.InvariantCulture, Globalization.DateTimeStyles.None, D) Then Return D
+        Return Today
     End Function
 
 End Class

@@ -41,7 +41,22 @@ Module Host
         "WarehouseSave             save:xmlDoc         str",
         "TaxSave                   save:xmlDoc         str",
         "TransporterSave           save:xmlDoc         str",
-        "AccGroupSave              save:xmlDoc         str"}
+        "AccGroupSave              save:xmlDoc         str",
+        "CompanySave               save:xmlDoc         str",
+        "CompanyBranchSave         save:xmlDoc         str",
+        "ProductDetailsSave        save:xmlDoc         str",
+        "ProductDetailsUpdate      save:xmlDoc         str",
+        "CustomerSave              save:xmlDoc         str",
+        "CustomerDetailsUpdate     save:xmlDoc         str",
+        "SalesManSaveCom           save:xmlDoc         str",
+        "DealerSaveCom             save:xmlDoc         str",
+        "AgingSlabSave             save:xmlDoc         str",
+        "AgeingSlabDelete          op                  str",
+        "MOQSave                   save:xmlDoc         str",
+        "BundleMstSave             save:xmlDoc         str",
+        "BundleMstDelete           op                  str",
+        "BranchSave                save:xmlDoc         str",
+        "EventSave                 save:xmlDoc         str"}
 
     Private Const SoapNs = "http://schemas.xmlsoap.org/soap/envelope/", Tns = "http://tempuri.org/"
     Private Const XsiNs = "http://www.w3.org/2001/XMLSchema-instance", XsdNs = "http://www.w3.org/2001/XMLSchema"

@@ -8,7 +8,7 @@ select C.Company_Id as CompanyId, C.Company_Name as Company, coalesce(C.Address1
     coalesce(C.Country, '') as Country, coalesce(C.TNGST, '') as tngst, coalesce(B.Bank_Name, '') as Bank,
     coalesce(C.Bank_Id, 0) as BankId, coalesce(C.Company_Code, '') as ShCode, coalesce(C.Contact_Person, '') as Contactperson,
     coalesce(C.Banner, '') as Banner, coalesce(C.EmailId, '') as EmailId, coalesce(C.SMTPServer, '') as SMTPServer,
-    coalesce(C.SMTPPort, 0) as SMTPPort, coalesce(C.SSLRequired, 'N') as SSLRequired
+    coalesce(C.SMTPPort, 0) as SMTPPort, coalesce(C.SSLRequired, 'false') as SSLRequired
 from ELMEVEX_COMPANY_MST as C left outer join ELMEVEX_BANK_MST as B on B.Bank_Id = C.Bank_Id
 where coalesce(C.Active, 'Y') <> 'N'
 order by coalesce(C.Default_Company, 'N') desc, C.Company_Name;

@@ -1,0 +1,117 @@
+' The ledger jobs: Masters > Customer Master / Supplier Master / General Ledger open FormCustomerMaster (Tag CusLedger,
+' SuppLedger, GnlLedger), which saves through CustomerSave into ELMEVEX_CUSTOMER_MST and finds its records again
+' through ELMEVEX_CustomerHelp (frmHelp).
+Imports System.Threading
+
+Namespace ELMEVEX
+<TestFixture, Apartment(ApartmentState.STA)>
+Public Class CustomerMasterTest
+
+    Private Shared Function Ctl(Of T As Control)(ByVal Form As Form, ByVal Name As String) As T
+        Return CType(Form.Controls.Find(Name, True).First(), T)
+    End Function
+
+    ''' <summary>The stored rows of this ledger: "id,code,group,state,state code,active,opening balance" each.</summary>
+    Private Shared Function Stored(ByVal Name As String) As String
+        Return Rows("select C.Customer_Id,C.Customer_Code,G.GroupName,C.State,C.StateCode,C.Active,C.OpeningBal from ELMEVEX_CUSTOMER_MST C " &
+                    "left join V_AccGrpMst G on G.Group_Id=C.Group_Id where C.Customer_Name='" & Name & "'")
+    End Function
+
+    Private Shared Function Open(ByVal Item As IsstControls.IsstMenu) As FormCustomerMaster
+        Item.PerformClick()
+        Return frmLogin.FMain.MdiChildren.OfType(Of FormCustomerMaster).Single()
+    End Function
+
+    <Test>
+    Public Sub CustomerNewRefusedFoundEditedDeleted()
+        ClientSession.InMessageLoop(AddressOf CustomerJob)
+    End Sub
+
+    Private Shared Sub CustomerJob()
+        LogIn()
+        Dim Form = Open(frmLogin.FMain.MnuCusMaster), Name = "Customer " & Now.Ticks
+        Assert.That(Form.Text, [Is].EqualTo("Customer Master"))
+        ClickToolbar(Form, "Add")
+        ClickToolbar(Form, "Save")
+        Assert.That(Messages, [Is].EqualTo("Please Enter the Customer Name ;"), "a blank name is refused")
+        Ctl(Of TextBox)(Form, "TextboxName").Text = Name
+        Ctl(Of TextBox)(Form, "TextBoxContactPerson").Text = "Anand"
+        Dim State = Ctl(Of ComboBox)(Form, "CmbState")
+        State.SelectedIndex = State.FindStringExact("Tamil Nadu")
+        Ctl(Of TextBox)(Form, "txtOpeningBal").Text = "1500.50"
+        ClickToolbar(Form, "Save")
+        Assert.That(Messages, [Is].EqualTo("Record Saved;"))
+        Dim Row = Stored(Name)
+        Assert.That(Row, Does.Match("^\d+,[1-9]\d*,Sundry Debtors,Tamil Nadu,33,Y,1500\.5"), "one row under the customers' group, id and code from the server")
+        Dim IdCode = String.Join(",", Row.Split(","c).Take(2))
+
+        ClickToolbar(Form, "Add")
+        Ctl(Of TextBox)(Form, "TextboxName").Text = Name.ToUpper()
+        ClickToolbar(Form, "Save")
+        Assert.That(Messages, [Is].EqualTo("Same Name Already Exists;"))
+        Assert.That(Stored(Name), [Is].EqualTo(Row))
+        ClickToolbar(Form, "Mode")
+        Form.Dispose()
+
+        Form = Open(frmLogin.FMain.MnuCusMaster)
+        Ctl(Of TextBox)(Form, "TextboxName").Text = Name
+        ClickToolbar(Form, "Help")
+        Assert.That(Ctl(Of TextBox)(Form, "TextboxName").Tag & "," & Ctl(Of TextBox)(Form, "TextBoxCode").Text & "," & Ctl(Of TextBox)(Form, "TextBoxContactPerson").Text &
+                    "," & Ctl(Of ComboBox)(Form, "CmbState").Text, [Is].EqualTo(IdCode & ",Anand,Tamil Nadu"), "found again by the search")
+        ClickToolbar(Form, "Edit")
+        Ctl(Of TextBox)(Form, "TextBoxContactPerson").Text = "Bala"
+        ClickToolbar(Form, "Save")
+        Assert.That(Messages, [Is].EqualTo("Record Saved;"))
+        Assert.That(Rows("select Customer_Id,Customer_Code,Contact_Person from ELMEVEX_CUSTOMER_MST where Customer_Name='" & Name & "'"), [Is].EqualTo(IdCode & ",Bala"))
+
+        Ctl(Of TextBox)(Form, "TextboxName").Text = Name
+        ClickToolbar(Form, "Help")
+        ClickToolbar(Form, "Delete")
+        Assert.That(Messages, [Is].EqualTo(Global_StrDeleteMessage & ";Record Deleted;"))
+        Assert.That(Stored(Name), [Is].Empty)
+        Form.Dispose()
+        frmLogin.FMain.Dispose()
+    End Sub
+
+    ''' <summary>The supplier mode files its ledgers under Sundry Creditors, which the customer search does not list.</summary>
+    <Test>
+    Public Sub SupplierModeSavesUnderCreditors()
+        ClientSession.InMessageLoop(AddressOf SupplierJob)
+    End Sub
+
+    Private Shared Sub SupplierJob()
+        LogIn()
+        Dim Form = Open(frmLogin.FMain.MnuSuppMaster), Name = "Supplier Ledger " & Now.Ticks
+        Assert.That(Form.Text, [Is].EqualTo("Supplier Master"))
+        ClickToolbar(Form, "Add")
+        Ctl(Of TextBox)(Form, "TextboxName").Text = Name
+        ClickToolbar(Form, "Save")
+        Assert.That(Messages, [Is].EqualTo("Record Saved;"))
+        Assert.That(Stored(Name), Does.Match("^\d+,[1-9]\d*,Sundry Creditors,"))
+        Form.Dispose()
+
+        Form = Open(frmLogin.FMain.MenuItemCustomer)
+        Assert.That(Form.Text, [Is].EqualTo("Accounts Ledger"))
+        ClickToolbar(Form, "Add")
+        Assert.That(Ctl(Of TextBox)(Form, "txtUnderGrp").Text, [Is].Empty, "a general ledger's group is picked, not preset")
+        ClickToolbar(Form, "Mode")
+        Form.Dispose()
+
+        Form = Open(frmLogin.FMain.MnuCusMaster)
+        Ctl(Of TextBox)(Form, "TextboxName").Text = Name
+        ClickToolbar(Form, "Help")
+        Assert.That(Messages, [Is].EqualTo("Records Not Found;"), "the customer search does not list suppliers")
+        Form.Dispose()
+
+        Form = Open(frmLogin.FMain.MnuSuppMaster)
+        Ctl(Of TextBox)(Form, "TextboxName").Text = Name
+        ClickToolbar(Form, "Help")
+        ClickToolbar(Form, "Delete")
+        Assert.That(Messages, [Is].EqualTo(Global_StrDeleteMessage & ";Record Deleted;"))
+        Assert.That(Stored(Name), [Is].Empty)
+        Form.Dispose()
+        frmLogin.FMain.Dispose()
+    End Sub
+
+End Class
+End Namespace

@@ -1,0 +1,63 @@
+' The dealer commission job: Masters > Dealer Commission opens FormDealerCommission, which saves a dealer's
+' commission and targets for a year through DealerSaveCom into ELMEVEX_SalesManComm_MST and finds them again
+' through ELMEVEX_DealerHelp (ELMEVEX_Dealer_COMMISSION, the same rows); the dealer is a customer of Type Dealer,
+' picked by ELMEVEX_CustomerHelp. The dealer help lists only Type Walkin customers (its SQL stays as given), so a
+' saved commission is not found again by it.
+Imports System.Reflection
+Imports System.Threading
+
+Namespace ELMEVEX
+<TestFixture, Apartment(ApartmentState.STA)>
+Public Class DealerCommissionTest
+
+    <Test>
+    Public Sub CommissionNewAndDuplicateRefused()
+        ClientSession.InMessageLoop(AddressOf CommissionJob)
+    End Sub
+
+    Private Shared Sub CommissionJob()
+        LogIn()
+        Dim Name = "Dealer " & Now.Ticks
+        Dim DealerId = Rows("insert into ELMEVEX_CUSTOMER_MST (Customer_Id,Customer_Name,Type,Active,Common) select coalesce(max(Customer_Id),0)+1,'" & Name & "','Dealer','Y','1' from ELMEVEX_CUSTOMER_MST returning Customer_Id")
+        Dim Stored As Func(Of String) = Function() Rows("select COMMISSION_ID,YEAR,COMMISSION_BY,COMMISSION_PERCENTAGE,COMMISSION_AMOUNT,QUARTERLY_TARGET_ONE,QUARTERLY_TARGET_FOUR,YEARLY_TARGET from ELMEVEX_SalesManComm_MST where SALES_MAN_ID=" & DealerId)
+
+        frmLogin.FMain.MenuItemDealerCommission.PerformClick()
+        Dim Form = frmLogin.FMain.MdiChildren.OfType(Of FormDealerCommission).Single()
+        Dim Find As Func(Of String, Control) = Function(n) Form.Controls.Find(n, True).First()
+        Dim F2 As Action = Sub() Answering(Sub() GetType(Control).GetMethod("OnKeyDown", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(Find("txtSalesMan"), {New KeyEventArgs(Keys.F2)}))
+        Dim Quarters As Action(Of String) = Sub(v)
+                                                 For Each n In {"QuartFirst", "QuartSecond", "QuartThird", "QuartFourth"} : Find(n).Text = v : Next
+                                             End Sub
+
+        ClickToolbar(Form, "Add")
+        Find("txtSalesMan").Text = Name
+        F2()
+        Assert.That(Find("txtSalesMan").Tag, [Is].EqualTo(Val(DealerId)), "the dealer picked by the customer help")
+        CType(Find("Yearly"), ComboBox).SelectedItem = "2026"
+        CType(Find("RadiobuttonQuarterly"), RadioButton).Checked = True
+        Quarters("250000") : Find("CommAmt").Text = "1500"
+        ClickToolbar(Form, "Save")
+        Assert.That(Messages, [Is].EqualTo("Record Saved;"))
+        Dim Row = Stored()
+        Assert.That(Row, Does.Match("^\d+,2026,Quarterly,0(\.0+)?,1500(\.0+)?,250000,250000,0$"), "one row, with an id given by the server")
+
+        ClickToolbar(Form, "Add")
+        Find("txtSalesMan").Text = Name
+        F2()
+        Answering(Sub() CType(Find("Yearly"), ComboBox).SelectedItem = "2026")
+        Assert.That(Messages, [Is].EqualTo("Record is found for the salesman for the year;"), "one commission per dealer and year")
+        CType(Find("RadioButtonYearly"), RadioButton).Checked = True
+        Find("YearlyTarget").Text = "900000" : Find("CommPercent").Text = "2"
+        ClickToolbar(Form, "Save")
+        Assert.That(Messages, [Is].EqualTo("Please Select Year ;"))
+        Assert.That(Stored(), [Is].EqualTo(Row))
+        ClickToolbar(Form, "Mode")
+
+        Rows("delete from ELMEVEX_SalesManComm_MST where SALES_MAN_ID=" & DealerId)
+        Rows("delete from ELMEVEX_CUSTOMER_MST where Customer_Id=" & DealerId)
+        Form.Dispose()
+        frmLogin.FMain.Dispose()
+    End Sub
+
+End Class
+End Namespace

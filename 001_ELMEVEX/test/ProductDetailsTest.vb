@@ -1,0 +1,91 @@
+' The product job: Masters > Product Detail opens FormProductDetails, which saves through ProductDetailsSave into
+' ELMEVEX_Product_Details_MST and finds the product again through clsGblSearch.ELMEVEX_ProductDetailsHelp (frmHelp).
+Imports System.Threading
+
+Namespace ELMEVEX
+<TestFixture, Apartment(ApartmentState.STA)>
+Public Class ProductDetailsTest
+
+    Private Shared Function Box(ByVal Form As Form, ByVal Name As String) As Control
+        Return Form.Controls.Find(Name, True).First()
+    End Function
+
+    ''' <summary>Types the text into the box and presses F2 there, as the user calls its help.</summary>
+    Private Shared Sub F2(ByVal Form As Form, ByVal Name As String, ByVal Text As String)
+        Box(Form, Name).Text = Text
+        Answering(Sub() GetType(Control).GetMethod("OnKeyDown", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Box(Form, Name), {New KeyEventArgs(Keys.F2)}))
+    End Sub
+
+    Private Shared Function Opened() As FormProductDetails
+        frmLogin.FMain.MenuItemProductDetail.PerformClick()
+        Return frmLogin.FMain.MdiChildren.OfType(Of FormProductDetails).Single()
+    End Function
+
+    ''' <summary>Enters a product: description, item code, category (by its help), unit and sales rate.</summary>
+    Private Shared Sub Fill(ByVal Form As Form, ByVal Name As String, ByVal Uom As String)
+        Box(Form, "TextboxDescription").Text = Name
+        Box(Form, "txtItemCode").Text = "IC" & Name.GetHashCode()
+        F2(Form, "TextBoxCategory", Name & " Category")
+        CType(Box(Form, "ComboBoxUOM"), ComboBox).SelectedValue = CLng(Uom)
+        Box(Form, "TextBoxSalesRate").Text = "120.50"
+    End Sub
+
+    <Test>
+    Public Sub ProductNewFindDuplicateEditDelete()
+        ClientSession.InMessageLoop(AddressOf ProductJob)
+    End Sub
+
+    Private Shared Sub ProductJob()
+        LogIn()
+        Dim Name = "Product " & Now.Ticks
+        Dim Cat = Rows("insert into ELMEVEX_PRODUCT_CATEGORY_MST (Category_Id,Category_Description,CHSNCode,Active) select coalesce(max(Category_Id),0)+1,'" & Name & " Category','8544','Y' from ELMEVEX_PRODUCT_CATEGORY_MST returning Category_Id")
+        Dim Uom = Rows("insert into ELMEVEX_UOM_MST (UOM_Id,UOM_Description,Active) select coalesce(max(UOM_Id),0)+1,'U" & Now.Ticks Mod 100000 & "','Y' from ELMEVEX_UOM_MST returning UOM_Id")
+        Dim Stored = Function() Rows("select Product_Details_Id,Category_Id,UOM_Id,PHSNCode,Sales_Rate from ELMEVEX_Product_Details_MST where Product_Details_Description like '" & Name & "%'")
+
+        Dim Form = Opened()
+        ClickToolbar(Form, "Add")
+        ClickToolbar(Form, "Save")
+        Assert.That(Messages, [Is].EqualTo("Please Enter the Product Description;"), "an empty description refused")
+        Fill(Form, Name, Uom)
+        ClickToolbar(Form, "Save")
+        Assert.That(Messages, [Is].EqualTo("Record Saved;"))
+        Dim Row = Stored()
+        Assert.That(Row, Does.Match("^\d+," & Cat & "," & Uom & ",8544,120\.50*$"), "stored with the category's HSN code")
+        Dim Id = Row.Split(","c)(0)
+
+        ClickToolbar(Form, "Add")
+        Fill(Form, Name.ToUpper(), Uom)
+        ClickToolbar(Form, "Save")
+        Assert.That(Messages, [Is].EqualTo("Same Product Already Exists;"))
+        Assert.That(Stored(), [Is].EqualTo(Row))
+        ClickToolbar(Form, "Mode")
+
+        Form.Dispose()
+        Form = Opened()
+        F2(Form, "TextboxDescription", Name)
+        Assert.That(Box(Form, "TextboxDescription").Tag & "," & Box(Form, "TextBoxCategory").Text & "," & Box(Form, "TextBoxSalesRate").Text,
+                    [Is].EqualTo(Id & "," & Name & " Category,120.50"), "found again by the help")
+        ClickToolbar(Form, "Print")
+        Dim Viewer = Application.OpenForms.OfType(Of frmRDLCReportViewer).Single()
+        Dim Printed = Viewer.ReportViewer1.LocalReport.DataSources.Single().Value.Rows.Cast(Of DataRow).Select(Function(r) r("Product_Details_Id") & "," & r("Category_Description") & "," & Val(r("Sales_Rate")))
+        Assert.That(String.Join(";", Printed), [Is].EqualTo(Id & "," & Name & " Category,120.5"), "the loaded product printed")
+        Viewer.Dispose()
+        ClickToolbar(Form, "Edit")
+        Box(Form, "TextboxDescription").Text = Name & " Edited"
+        Box(Form, "TextBoxSalesRate").Text = "99"
+        ClickToolbar(Form, "Save")
+        Assert.That(Messages, [Is].EqualTo("Record Saved;"))
+        Assert.That(Stored(), Does.Match("^" & Id & "," & Cat & "," & Uom & ",8544,99(\.0*)?$"))
+
+        F2(Form, "TextboxDescription", Name & " Edited")
+        ClickToolbar(Form, "Delete")
+        Assert.That(Messages, [Is].EqualTo(Global_StrDeleteMessage & ";Record Deleted;"))
+        Assert.That(Stored(), [Is].Empty)
+        Rows("delete from ELMEVEX_PRODUCT_CATEGORY_MST where Category_Id=" & Cat)
+        Rows("delete from ELMEVEX_UOM_MST where UOM_Id=" & Uom)
+        Form.Dispose()
+        frmLogin.FMain.Dispose()
+    End Sub
+
+End Class
+End Namespace
