@@ -100,3 +100,12 @@ begin
         create operator + (rightarg = citext, function = tsql_plus);
     end if;
 end $$;
+
+-- The helps filter their first column with LIKE '<typed>%' (modHelp.QueryValidator), as SQL Server compares a
+-- number with text; the quotation help's first column is the number.
+create or replace function tsql_like(bigint, text) returns boolean language sql immutable as 'select $1::text like $2';
+do $$ begin
+    if not exists (select 1 from pg_operator where oprname = '~~' and oprleft = 'bigint'::regtype and oprright = 'text'::regtype) then
+        create operator ~~ (leftarg = bigint, rightarg = text, function = tsql_like);
+    end if;
+end $$;

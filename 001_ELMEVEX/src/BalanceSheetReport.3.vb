@@ -476,5 +476,56 @@ Outcode2:
         GrdSub.Col = COLLedger
         MainGroupdetail(Trim(GrdSub.Text))
     End Sub
+
+    Private Sub BalanceSheetReport_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
+        txtCompany.Text = Trim(gblCompDet.Company)
+        txtCompany.Tag = Val(gblCompId)
+        DTPTo.Value = gDate
+    End Sub
+
+    ''' <summary>
+    ''' Lists the groups of USP_BalanceSheet_Report in GridDetails: credit balances under Liabilities, debit
+    ''' balances under Assets, each side from row 1, with the side totals below the grid.
+    ''' </summary>
+    Private Sub BtnView_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnView.Click
+        If DTPFrom.Value > DTPTo.Value Then
+            MessageBox.Show("From Date Should not be greater than To Date", Me.Text, MessageBoxButtons.OK)
+            DTPFrom.Focus()
+            Exit Sub
+        End If
+        Dim Ws As New WovenServ.WovenService
+        Dim Param(2) As WovenServ.SqlParameter
+        Dim Names() As String = {"@Company_Id", "@FromDate", "@ToDate"}
+        Dim Values() As Object = {gblCompId, DtToYMD(DTPFrom.Value), DtToYMD(DTPTo.Value)}
+        For i As Integer = 0 To 2
+            Param(i) = New WovenServ.SqlParameter
+            Param(i).ParameterName = Names(i)
+            Param(i).DbType = IIf(i = 0, WovenServ.DbType.Int32, WovenServ.DbType.String)
+            Param(i).Value = Values(i)
+        Next
+        Dim ds As DataSet = GetDataSet(Ws.FillDatasetFromProcedure("USP_BalanceSheet_Report", Param).OuterXml, "")
+        Dim LiaRow, AssRow As Integer
+        Dim TotLia, TotAss As Double
+        GridDetails.MaxRows = 0
+        GridDetails.MaxCols = COLAsset_Amt
+        If ds.Tables.Count <> 0 Then
+            For Each Dr As DataRow In ds.Tables(0).Rows
+                If Val(Dr("Credit")) <> 0 Then
+                    LiaRow += 1 : TotLia += Val(Dr("Credit"))
+                    If GridDetails.MaxRows < LiaRow Then GridDetails.MaxRows = LiaRow
+                    GridDetails.SetText(COLLiabilities, LiaRow, Dr("Ledger").ToString)
+                    GridDetails.SetText(COLLia_Amt, LiaRow, Dr("Credit").ToString)
+                End If
+                If Val(Dr("Debit")) <> 0 Then
+                    AssRow += 1 : TotAss += Val(Dr("Debit"))
+                    If GridDetails.MaxRows < AssRow Then GridDetails.MaxRows = AssRow
+                    GridDetails.SetText(COLAssets, AssRow, Dr("Ledger").ToString)
+                    GridDetails.SetText(COLAsset_Amt, AssRow, Dr("Debit").ToString)
+                End If
+            Next
+        End If
+        TxtLiaAmt.Text = TotLia.ToString("0.00")
+        txtAssetAmt.Text = TotAss.ToString("0.00")
+    End Sub
 End Class
 End Namespace

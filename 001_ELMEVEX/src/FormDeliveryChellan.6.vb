@@ -16,9 +16,10 @@ Partial Public Class FormDeliveryChellan
             Params.Add(New WovenServ.SqlParameter With {.ParameterName = Ids(Ids.Count - 1), .DbType = WovenServ.DbType.Int64, .Value = Val(Id)})
         Next
         Try
-            Return ModMain.FillDatasetFromQuery("select Product_Details_Id,isnull(sum(Stock),0) as Qty_On_Hand,isnull(sum(Stock),0)*isnull(max(ConQty),1) as SQty_On_Hand" &
-                " from ELMEVEX_View_Product_Details_ForAllTrans where CompanyId=@Company_Id and Branch_Id=@Branch_Id" &
-                " and Product_Details_Id in (" & String.Join(",", Ids) & ") group by Product_Details_Id", Params.ToArray)
+            ' Not through ModMain.FillDatasetFromQuery: that sets the module's DS, which Retrive_Edit is still reading.
+            Return GetDataSet(New WovenServ.WovenService().FillDatasetFromQuery("select S.Product_Details_Id,isnull(sum(S.Stock),0) as Qty_On_Hand,isnull(sum(S.Stock),0)*isnull(max(P.ConQty),1) as SQty_On_Hand" &
+                " from ELMEVEX_Stock_Warehouse as S inner join ELMEVEX_Product_Details_MST as P on P.Product_Details_Id=S.Product_Details_Id where S.CompanyId=@Company_Id and S.BranchId=@Branch_Id" &
+                " and S.Product_Details_Id in (" & String.Join(",", Ids) & ") group by S.Product_Details_Id", Params.ToArray).OuterXml, "")
         Catch ex As Exception
             MessageBox.Show(ex.Message, Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Warning)
             Return Nothing

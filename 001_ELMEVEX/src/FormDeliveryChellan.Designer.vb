@@ -16,6 +16,8 @@ Partial Class FormDeliveryChellan
         Me.ToolBarButton8 = New System.Windows.Forms.ToolBarButton()
         Me.ToolBarButton9 = New System.Windows.Forms.ToolBarButton()
         Me.ToolBarButton10 = New System.Windows.Forms.ToolBarButton()
+        Me.TextboxDCNo = New System.Windows.Forms.TextBox()
+        Me.DateTimePickerDCDate = New System.Windows.Forms.DateTimePicker()
         Me.TextBoxCustomerCode = New System.Windows.Forms.TextBox()
         Me.TextBoxName = New System.Windows.Forms.TextBox()
         Me.TextBoxBranch = New System.Windows.Forms.TextBox()
@@ -109,6 +111,17 @@ Partial Class FormDeliveryChellan
         Me.ToolBarButton10.Name = "ToolBarButton10"
         Me.ToolBarButton10.Tag = "Print"
         Me.ToolBarButton10.Text = "Print"
+        'TextboxDCNo
+        Me.TextboxDCNo.Location = New System.Drawing.Point(898, 50)
+        Me.TextboxDCNo.Name = "TextboxDCNo"
+        Me.TextboxDCNo.Size = New System.Drawing.Size(90, 21)
+        Me.TextboxDCNo.TabIndex = 33
+        'DateTimePickerDCDate
+        Me.DateTimePickerDCDate.Location = New System.Drawing.Point(898, 77)
+        Me.DateTimePickerDCDate.Name = "DateTimePickerDCDate"
+        Me.DateTimePickerDCDate.Size = New System.Drawing.Size(90, 21)
+        Me.DateTimePickerDCDate.TabIndex = 34
+        Me.DateTimePickerDCDate.Format = System.Windows.Forms.DateTimePickerFormat.[Short]
         'TextBoxCustomerCode
         Me.TextBoxCustomerCode.Location = New System.Drawing.Point(12, 50)
         Me.TextBoxCustomerCode.Name = "TextBoxCustomerCode"
@@ -304,6 +317,8 @@ Partial Class FormDeliveryChellan
         'FormDeliveryChellan
         Me.ClientSize = New System.Drawing.Size(1000, 520)
         Me.Controls.Add(Me.tbrGeneral)
+        Me.Controls.Add(Me.TextboxDCNo)
+        Me.Controls.Add(Me.DateTimePickerDCDate)
         Me.Controls.Add(Me.TextBoxCustomerCode)
         Me.Controls.Add(Me.TextBoxName)
         Me.Controls.Add(Me.TextBoxBranch)

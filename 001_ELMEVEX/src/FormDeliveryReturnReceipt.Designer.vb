@@ -2,6 +2,8 @@ Namespace ELMEVEX
 Partial Class FormDeliveryReturnReceipt
     Inherits System.Windows.Forms.Form
 
+    Friend WithEvents grdMain As AxFPUSpreadADO.AxfpSpread
+
     'Required by the Windows Form Designer; plain layout of the controls the code uses.
     <System.Diagnostics.DebuggerStepThrough()> _
     Private Sub InitializeComponent()
@@ -16,6 +18,25 @@ Partial Class FormDeliveryReturnReceipt
         Me.ToolBarButton8 = New System.Windows.Forms.ToolBarButton()
         Me.ToolBarButton9 = New System.Windows.Forms.ToolBarButton()
         Me.ToolBarButton10 = New System.Windows.Forms.ToolBarButton()
+        Me.LabelTRNo = New System.Windows.Forms.Label()
+        Me.TextBoxDRRNo = New System.Windows.Forms.TextBox()
+        Me.lblDRRDate = New System.Windows.Forms.Label()
+        Me.DateTimePickerDRRDate = New System.Windows.Forms.DateTimePicker()
+        Me.LabelBranch = New System.Windows.Forms.Label()
+        Me.TextBoxBranchName = New System.Windows.Forms.TextBox()
+        Me.LabelDcNo = New System.Windows.Forms.Label()
+        Me.TextBoxDCNo = New System.Windows.Forms.TextBox()
+        Me.Label3 = New System.Windows.Forms.Label()
+        Me.DateTimePickerDcDate = New System.Windows.Forms.DateTimePicker()
+        Me.LabelName = New System.Windows.Forms.Label()
+        Me.TextBoxCustomerName = New System.Windows.Forms.TextBox()
+        Me.LblWarehouse = New System.Windows.Forms.Label()
+        Me.TxtWarehouse = New System.Windows.Forms.TextBox()
+        Me.Label1 = New System.Windows.Forms.Label()
+        Me.TextBoxRemarks = New System.Windows.Forms.TextBox()
+        Me.LabelPaymentCaption = New System.Windows.Forms.Label()
+        Me.grdMain = New AxFPUSpreadADO.AxfpSpread()
+        CType(Me.grdMain, System.ComponentModel.ISupportInitialize).BeginInit()
         Me.SuspendLayout()
         'tbrGeneral
         Me.tbrGeneral.Appearance = System.Windows.Forms.ToolBarAppearance.Flat
@@ -72,12 +93,97 @@ Partial Class FormDeliveryReturnReceipt
         Me.ToolBarButton10.Name = "ToolBarButton10"
         Me.ToolBarButton10.Tag = "Print"
         Me.ToolBarButton10.Text = "Print"
+        'Header: return number and date, branch; the delivery note returned against, its customer and warehouse
+        Me.LabelTRNo.Location = New System.Drawing.Point(12, 50)
+        Me.LabelTRNo.Name = "LabelTRNo"
+        Me.LabelTRNo.Size = New System.Drawing.Size(90, 18)
+        Me.LabelTRNo.Text = "DRR No"
+        Me.TextBoxDRRNo.Location = New System.Drawing.Point(108, 48)
+        Me.TextBoxDRRNo.Name = "TextBoxDRRNo"
+        Me.TextBoxDRRNo.Size = New System.Drawing.Size(100, 21)
+        Me.TextBoxDRRNo.TabIndex = 0
+        Me.lblDRRDate.Location = New System.Drawing.Point(220, 50)
+        Me.lblDRRDate.Name = "lblDRRDate"
+        Me.lblDRRDate.Size = New System.Drawing.Size(60, 18)
+        Me.lblDRRDate.Text = "DRR Date"
+        Me.DateTimePickerDRRDate.Location = New System.Drawing.Point(286, 48)
+        Me.DateTimePickerDRRDate.Name = "DateTimePickerDRRDate"
+        Me.DateTimePickerDRRDate.Size = New System.Drawing.Size(110, 21)
+        Me.DateTimePickerDRRDate.TabIndex = 1
+        Me.DateTimePickerDRRDate.Format = System.Windows.Forms.DateTimePickerFormat.[Short]
+        Me.LabelBranch.Location = New System.Drawing.Point(410, 50)
+        Me.LabelBranch.Name = "LabelBranch"
+        Me.LabelBranch.Size = New System.Drawing.Size(60, 18)
+        Me.LabelBranch.Text = "Branch"
+        Me.TextBoxBranchName.Location = New System.Drawing.Point(476, 48)
+        Me.TextBoxBranchName.Name = "TextBoxBranchName"
+        Me.TextBoxBranchName.Size = New System.Drawing.Size(200, 21)
+        Me.TextBoxBranchName.TabIndex = 2
+        Me.TextBoxBranchName.ReadOnly = True
+        Me.LabelDcNo.Location = New System.Drawing.Point(12, 78)
+        Me.LabelDcNo.Name = "LabelDcNo"
+        Me.LabelDcNo.Size = New System.Drawing.Size(90, 18)
+        Me.LabelDcNo.Text = "DN No"
+        Me.TextBoxDCNo.Location = New System.Drawing.Point(108, 76)
+        Me.TextBoxDCNo.Name = "TextBoxDCNo"
+        Me.TextBoxDCNo.Size = New System.Drawing.Size(100, 21)
+        Me.TextBoxDCNo.TabIndex = 3
+        Me.Label3.Location = New System.Drawing.Point(220, 78)
+        Me.Label3.Name = "Label3"
+        Me.Label3.Size = New System.Drawing.Size(60, 18)
+        Me.Label3.Text = "DN Date"
+        Me.DateTimePickerDcDate.Location = New System.Drawing.Point(286, 76)
+        Me.DateTimePickerDcDate.Name = "DateTimePickerDcDate"
+        Me.DateTimePickerDcDate.Size = New System.Drawing.Size(110, 21)
+        Me.DateTimePickerDcDate.TabIndex = 4
+        Me.DateTimePickerDcDate.Format = System.Windows.Forms.DateTimePickerFormat.[Short]
+        Me.LabelName.Location = New System.Drawing.Point(12, 106)
+        Me.LabelName.Name = "LabelName"
+        Me.LabelName.Size = New System.Drawing.Size(90, 18)
+        Me.LabelName.Text = "Customer"
+        Me.TextBoxCustomerName.Location = New System.Drawing.Point(108, 104)
+        Me.TextBoxCustomerName.Name = "TextBoxCustomerName"
+        Me.TextBoxCustomerName.Size = New System.Drawing.Size(200, 21)
+        Me.TextBoxCustomerName.TabIndex = 5
+        Me.TextBoxCustomerName.ReadOnly = True
+        Me.LblWarehouse.Location = New System.Drawing.Point(320, 106)
+        Me.LblWarehouse.Name = "LblWarehouse"
+        Me.LblWarehouse.Size = New System.Drawing.Size(80, 18)
+        Me.LblWarehouse.Text = "Warehouse"
+        Me.TxtWarehouse.Location = New System.Drawing.Point(406, 104)
+        Me.TxtWarehouse.Name = "TxtWarehouse"
+        Me.TxtWarehouse.Size = New System.Drawing.Size(200, 21)
+        Me.TxtWarehouse.TabIndex = 6
+        Me.TxtWarehouse.ReadOnly = True
+        Me.Label1.Location = New System.Drawing.Point(12, 134)
+        Me.Label1.Name = "Label1"
+        Me.Label1.Size = New System.Drawing.Size(90, 18)
+        Me.Label1.Text = "Remarks"
+        Me.TextBoxRemarks.Location = New System.Drawing.Point(108, 132)
+        Me.TextBoxRemarks.Name = "TextBoxRemarks"
+        Me.TextBoxRemarks.Size = New System.Drawing.Size(498, 21)
+        Me.TextBoxRemarks.TabIndex = 7
+        Me.LabelPaymentCaption.ForeColor = System.Drawing.Color.Red
+        Me.LabelPaymentCaption.Location = New System.Drawing.Point(620, 134)
+        Me.LabelPaymentCaption.Name = "LabelPaymentCaption"
+        Me.LabelPaymentCaption.Size = New System.Drawing.Size(270, 18)
+        Me.LabelPaymentCaption.Visible = False
+        'grdMain: the delivery note's lines (columns COLSel .. COLSerial)
+        Me.grdMain.Location = New System.Drawing.Point(12, 160)
+        Me.grdMain.MaxCols = 11
+        Me.grdMain.MaxRows = 1
+        Me.grdMain.Name = "grdMain"
+        Me.grdMain.Size = New System.Drawing.Size(876, 320)
+        Me.grdMain.TabIndex = 8
         'FormDeliveryReturnReceipt
         Me.ClientSize = New System.Drawing.Size(900, 500)
         Me.Controls.Add(Me.tbrGeneral)
+        Me.Controls.AddRange(New System.Windows.Forms.Control() {Me.LabelTRNo, Me.TextBoxDRRNo, Me.lblDRRDate, Me.DateTimePickerDRRDate, Me.LabelBranch, Me.TextBoxBranchName, Me.LabelDcNo, Me.TextBoxDCNo, Me.Label3, Me.DateTimePickerDcDate, Me.LabelName, Me.TextBoxCustomerName, Me.LblWarehouse, Me.TxtWarehouse, Me.Label1, Me.TextBoxRemarks, Me.LabelPaymentCaption, Me.grdMain})
+        Me.KeyPreview = True
         Me.Name = "FormDeliveryReturnReceipt"
         Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterScreen
         Me.Text = "Delivery Return Receipt"
+        CType(Me.grdMain, System.ComponentModel.ISupportInitialize).EndInit()
         Me.ResumeLayout(False)
         Me.PerformLayout()
 

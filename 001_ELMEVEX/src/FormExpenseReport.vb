@@ -106,7 +106,7 @@ Public Class FormExpenseReport
                 ' A Tag of "" or 0 means nothing was picked. Val turns both into 0, so that filter
                 ' is left out.
                 If Val(TextBoxCustomer.Tag) <> 0 Then
-                    StrCond = " and H.Supplier_Id = " & Val(TextBoxCustomer.Tag)
+                    StrCond = StrCond & " and H.Supplier_Id = " & Val(TextBoxCustomer.Tag)
                 End If
                 If Val(TextBoxCompany.Tag) <> 0 Then
                     StrCond = StrCond & " and H.Company_Id = " & Val(TextBoxCompany.Tag)

@@ -340,11 +340,11 @@ Partial Public Class FormLineReport
     End Sub
 
 
-    Private Sub ButtonExit_Click(sender As Object, e As EventArgs)
+    Private Sub ButtonExit_Click(sender As Object, e As EventArgs) Handles ButtonExit.Click
         Me.Close()
     End Sub
 
-    Private Sub ButtonShowReport_Click(sender As Object, e As EventArgs)
+    Private Sub ButtonShowReport_Click(sender As Object, e As EventArgs) Handles ButtonShowReport.Click
 
         If Trim(Me.TextBoxCompany.Text) = "" Then
             MsgBox("Please Enter the Company Name", MsgBoxStyle.Information, Me.Text)
@@ -374,6 +374,13 @@ Partial Public Class FormLineReport
 
     End Sub
 
+
+    Private Sub TextBoxCustomer_KeyDown(sender As Object, e As KeyEventArgs) Handles TextBoxCustomer.KeyDown
+        If (e.KeyCode = Keys.F2) Or (e.KeyCode = Keys.Enter) Then
+            Dim Help As clsGblSearch.ELMEVEX_CustomerType = New clsGblSearch().LedgerHelp(Trim(TextBoxCustomer.Text), " and tc.Active = 'Y'")
+            If Help.Ret = True Then TextBoxCustomer.Text = Trim(Help.Customer_Name) : TextBoxCustomer.Tag = Val(Help.Customer_Id)
+        End If
+    End Sub
 
     ''' <summary>
     ''' RptName is not read; the condition depends only on the selected ledger, the global company

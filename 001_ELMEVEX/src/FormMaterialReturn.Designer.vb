@@ -20,6 +20,9 @@ Partial Class FormMaterialReturn
         Me.LabelNameError = New System.Windows.Forms.Label()
         Me.ComboBoxBillType = New System.Windows.Forms.ComboBox()
         Me.TxtPurNo = New System.Windows.Forms.TextBox()
+        Me.TextBoxMRNo = New System.Windows.Forms.TextBox()
+        Me.DateTimePickerMRNoDt = New System.Windows.Forms.DateTimePicker()
+        Me.TextBoxRemarks = New System.Windows.Forms.TextBox()
         Me.TxtPurchaseBillNo = New System.Windows.Forms.TextBox()
         Me.TxtWarehouse = New System.Windows.Forms.TextBox()
         Me.txtCurrency = New System.Windows.Forms.TextBox()
@@ -140,6 +143,19 @@ Partial Class FormMaterialReturn
         Me.TxtPurNo.Name = "TxtPurNo"
         Me.TxtPurNo.Size = New System.Drawing.Size(100, 21)
         Me.TxtPurNo.TabIndex = 2
+        'TextBoxMRNo
+        Me.TextBoxMRNo.Location = New System.Drawing.Point(657, 50)
+        Me.TextBoxMRNo.Name = "TextBoxMRNo"
+        Me.TextBoxMRNo.Size = New System.Drawing.Size(90, 21)
+        'DateTimePickerMRNoDt
+        Me.DateTimePickerMRNoDt.Format = System.Windows.Forms.DateTimePickerFormat.[Short]
+        Me.DateTimePickerMRNoDt.Location = New System.Drawing.Point(753, 50)
+        Me.DateTimePickerMRNoDt.Name = "DateTimePickerMRNoDt"
+        Me.DateTimePickerMRNoDt.Size = New System.Drawing.Size(100, 21)
+        'TextBoxRemarks
+        Me.TextBoxRemarks.Location = New System.Drawing.Point(657, 90)
+        Me.TextBoxRemarks.Name = "TextBoxRemarks"
+        Me.TextBoxRemarks.Size = New System.Drawing.Size(300, 21)
         'TxtPurchaseBillNo
         Me.TxtPurchaseBillNo.Location = New System.Drawing.Point(551, 50)
         Me.TxtPurchaseBillNo.Name = "TxtPurchaseBillNo"
@@ -347,6 +363,9 @@ Partial Class FormMaterialReturn
         Me.Controls.Add(Me.LabelNameError)
         Me.Controls.Add(Me.ComboBoxBillType)
         Me.Controls.Add(Me.TxtPurNo)
+        Me.Controls.Add(Me.TextBoxMRNo)
+        Me.Controls.Add(Me.DateTimePickerMRNoDt)
+        Me.Controls.Add(Me.TextBoxRemarks)
         Me.Controls.Add(Me.TxtPurchaseBillNo)
         Me.Controls.Add(Me.TxtWarehouse)
         Me.Controls.Add(Me.txtCurrency)

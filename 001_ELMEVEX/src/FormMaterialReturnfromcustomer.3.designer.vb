@@ -26,6 +26,8 @@ Partial Class FormMaterialReturnfromcustomer
         Me.ComboBoxBillType = New System.Windows.Forms.ComboBox()
         Me.TextboxGRNNo = New System.Windows.Forms.TextBox()
         Me.TxtSalesBillNo = New System.Windows.Forms.TextBox()
+        Me.DateTimePickerMRNoDt = New System.Windows.Forms.DateTimePicker()
+        Me.TextBoxRemarks = New System.Windows.Forms.TextBox()
         Me.TxtWarehouse = New System.Windows.Forms.TextBox()
         Me.txtCurrency = New System.Windows.Forms.TextBox()
         Me.txtExRate = New System.Windows.Forms.TextBox()
@@ -170,6 +172,15 @@ Partial Class FormMaterialReturnfromcustomer
         Me.TxtSalesBillNo.Name = "TxtSalesBillNo"
         Me.TxtSalesBillNo.Size = New System.Drawing.Size(100, 21)
         Me.TxtSalesBillNo.TabIndex = 5
+        'DateTimePickerMRNoDt
+        Me.DateTimePickerMRNoDt.Format = System.Windows.Forms.DateTimePickerFormat.[Short]
+        Me.DateTimePickerMRNoDt.Location = New System.Drawing.Point(733, 52)
+        Me.DateTimePickerMRNoDt.Name = "DateTimePickerMRNoDt"
+        Me.DateTimePickerMRNoDt.Size = New System.Drawing.Size(100, 21)
+        'TextBoxRemarks
+        Me.TextBoxRemarks.Location = New System.Drawing.Point(640, 90)
+        Me.TextBoxRemarks.Name = "TextBoxRemarks"
+        Me.TextBoxRemarks.Size = New System.Drawing.Size(300, 21)
         'TxtWarehouse
         Me.TxtWarehouse.Location = New System.Drawing.Point(733, 52)
         Me.TxtWarehouse.Name = "TxtWarehouse"
@@ -403,6 +414,8 @@ Partial Class FormMaterialReturnfromcustomer
         Me.Controls.Add(Me.ComboBoxBillType)
         Me.Controls.Add(Me.TextboxGRNNo)
         Me.Controls.Add(Me.TxtSalesBillNo)
+        Me.Controls.Add(Me.DateTimePickerMRNoDt)
+        Me.Controls.Add(Me.TextBoxRemarks)
         Me.Controls.Add(Me.TxtWarehouse)
         Me.Controls.Add(Me.txtCurrency)
         Me.Controls.Add(Me.txtExRate)

@@ -3,6 +3,8 @@ Partial Class FormMaterialTransfer
     Inherits System.Windows.Forms.Form
 
     'Required by the Windows Form Designer; plain layout of the controls the code uses.
+    Friend WithEvents GridDetails As AxFPUSpreadADO.AxfpSpread
+
     <System.Diagnostics.DebuggerStepThrough()> _
     Private Sub InitializeComponent()
         Me.tbrGeneral = New System.Windows.Forms.ToolBar()
@@ -16,6 +18,23 @@ Partial Class FormMaterialTransfer
         Me.ToolBarButton8 = New System.Windows.Forms.ToolBarButton()
         Me.ToolBarButton9 = New System.Windows.Forms.ToolBarButton()
         Me.ToolBarButton10 = New System.Windows.Forms.ToolBarButton()
+        Me.LabelMTRNo = New System.Windows.Forms.Label()
+        Me.TextBoxMTRNo = New System.Windows.Forms.TextBox()
+        Me.Label1 = New System.Windows.Forms.Label()
+        Me.DateTimePickerMtrDate = New System.Windows.Forms.DateTimePicker()
+        Me.LabelBranch = New System.Windows.Forms.Label()
+        Me.TextBoxBranchName = New System.Windows.Forms.TextBox()
+        Me.LblWarehouse = New System.Windows.Forms.Label()
+        Me.TxtWarehouse = New System.Windows.Forms.TextBox()
+        Me.LabelName = New System.Windows.Forms.Label()
+        Me.TextBoxName = New System.Windows.Forms.TextBox()
+        Me.Label2 = New System.Windows.Forms.Label()
+        Me.TextBoxRemarks = New System.Windows.Forms.TextBox()
+        Me.LabelPaymentCaption = New System.Windows.Forms.Label()
+        Me.GridDetails = New AxFPUSpreadADO.AxfpSpread()
+        Me.ButtonRowAdd = New System.Windows.Forms.Button()
+        Me.ButtonRowDelete = New System.Windows.Forms.Button()
+        CType(Me.GridDetails, System.ComponentModel.ISupportInitialize).BeginInit()
         Me.SuspendLayout()
         'tbrGeneral
         Me.tbrGeneral.Appearance = System.Windows.Forms.ToolBarAppearance.Flat
@@ -72,12 +91,88 @@ Partial Class FormMaterialTransfer
         Me.ToolBarButton10.Name = "ToolBarButton10"
         Me.ToolBarButton10.Tag = "Print"
         Me.ToolBarButton10.Text = "Print"
+        'Header: number, date, branch, the warehouse the goods leave and the one they go to, remarks
+        Me.LabelMTRNo.Location = New System.Drawing.Point(12, 50)
+        Me.LabelMTRNo.Name = "LabelMTRNo"
+        Me.LabelMTRNo.Size = New System.Drawing.Size(90, 18)
+        Me.LabelMTRNo.Text = "IT No"
+        Me.TextBoxMTRNo.Location = New System.Drawing.Point(108, 48)
+        Me.TextBoxMTRNo.Name = "TextBoxMTRNo"
+        Me.TextBoxMTRNo.Size = New System.Drawing.Size(100, 21)
+        Me.TextBoxMTRNo.TabIndex = 0
+        Me.Label1.Location = New System.Drawing.Point(220, 50)
+        Me.Label1.Name = "Label1"
+        Me.Label1.Size = New System.Drawing.Size(60, 18)
+        Me.Label1.Text = "IT Date"
+        Me.DateTimePickerMtrDate.Format = System.Windows.Forms.DateTimePickerFormat.[Short]
+        Me.DateTimePickerMtrDate.Location = New System.Drawing.Point(286, 48)
+        Me.DateTimePickerMtrDate.Name = "DateTimePickerMtrDate"
+        Me.DateTimePickerMtrDate.Size = New System.Drawing.Size(110, 21)
+        Me.DateTimePickerMtrDate.TabIndex = 1
+        Me.LabelBranch.Location = New System.Drawing.Point(410, 50)
+        Me.LabelBranch.Name = "LabelBranch"
+        Me.LabelBranch.Size = New System.Drawing.Size(60, 18)
+        Me.LabelBranch.Text = "Branch"
+        Me.TextBoxBranchName.Location = New System.Drawing.Point(476, 48)
+        Me.TextBoxBranchName.Name = "TextBoxBranchName"
+        Me.TextBoxBranchName.ReadOnly = True
+        Me.TextBoxBranchName.Size = New System.Drawing.Size(200, 21)
+        Me.TextBoxBranchName.TabStop = False
+        Me.LblWarehouse.Location = New System.Drawing.Point(12, 78)
+        Me.LblWarehouse.Name = "LblWarehouse"
+        Me.LblWarehouse.Size = New System.Drawing.Size(90, 18)
+        Me.LblWarehouse.Text = "From Warehouse"
+        Me.TxtWarehouse.Location = New System.Drawing.Point(108, 76)
+        Me.TxtWarehouse.Name = "TxtWarehouse"
+        Me.TxtWarehouse.Size = New System.Drawing.Size(200, 21)
+        Me.TxtWarehouse.TabIndex = 2
+        Me.LabelName.Location = New System.Drawing.Point(320, 78)
+        Me.LabelName.Name = "LabelName"
+        Me.LabelName.Size = New System.Drawing.Size(80, 18)
+        Me.LabelName.Text = "To Warehouse"
+        Me.TextBoxName.Location = New System.Drawing.Point(406, 76)
+        Me.TextBoxName.Name = "TextBoxName"
+        Me.TextBoxName.Size = New System.Drawing.Size(200, 21)
+        Me.TextBoxName.TabIndex = 3
+        Me.Label2.Location = New System.Drawing.Point(12, 106)
+        Me.Label2.Name = "Label2"
+        Me.Label2.Size = New System.Drawing.Size(90, 18)
+        Me.Label2.Text = "Remarks"
+        Me.TextBoxRemarks.Location = New System.Drawing.Point(108, 104)
+        Me.TextBoxRemarks.Name = "TextBoxRemarks"
+        Me.TextBoxRemarks.Size = New System.Drawing.Size(498, 21)
+        Me.TextBoxRemarks.TabIndex = 4
+        Me.LabelPaymentCaption.ForeColor = System.Drawing.Color.Red
+        Me.LabelPaymentCaption.Location = New System.Drawing.Point(620, 106)
+        Me.LabelPaymentCaption.Name = "LabelPaymentCaption"
+        Me.LabelPaymentCaption.Size = New System.Drawing.Size(270, 18)
+        Me.LabelPaymentCaption.Visible = False
+        'GridDetails: the lines (columns COLSel .. COLAddTrans)
+        Me.GridDetails.Location = New System.Drawing.Point(12, 132)
+        Me.GridDetails.MaxCols = 16
+        Me.GridDetails.MaxRows = 1
+        Me.GridDetails.Name = "GridDetails"
+        Me.GridDetails.Size = New System.Drawing.Size(876, 320)
+        Me.GridDetails.TabIndex = 5
+        Me.ButtonRowAdd.Location = New System.Drawing.Point(12, 458)
+        Me.ButtonRowAdd.Name = "ButtonRowAdd"
+        Me.ButtonRowAdd.Size = New System.Drawing.Size(90, 26)
+        Me.ButtonRowAdd.TabIndex = 6
+        Me.ButtonRowAdd.Text = "Add Row"
+        Me.ButtonRowDelete.Location = New System.Drawing.Point(108, 458)
+        Me.ButtonRowDelete.Name = "ButtonRowDelete"
+        Me.ButtonRowDelete.Size = New System.Drawing.Size(90, 26)
+        Me.ButtonRowDelete.TabIndex = 7
+        Me.ButtonRowDelete.Text = "Delete Row"
         'FormMaterialTransfer
-        Me.ClientSize = New System.Drawing.Size(900, 500)
+        Me.ClientSize = New System.Drawing.Size(900, 492)
         Me.Controls.Add(Me.tbrGeneral)
+        Me.Controls.AddRange(New System.Windows.Forms.Control() {Me.LabelMTRNo, Me.TextBoxMTRNo, Me.Label1, Me.DateTimePickerMtrDate, Me.LabelBranch, Me.TextBoxBranchName, Me.LblWarehouse, Me.TxtWarehouse, Me.LabelName, Me.TextBoxName, Me.Label2, Me.TextBoxRemarks, Me.LabelPaymentCaption, Me.GridDetails, Me.ButtonRowAdd, Me.ButtonRowDelete})
+        Me.KeyPreview = True
         Me.Name = "FormMaterialTransfer"
         Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterScreen
-        Me.Text = "Material Transfer"
+        Me.Text = "Item Transfer To Warehouse"
+        CType(Me.GridDetails, System.ComponentModel.ISupportInitialize).EndInit()
         Me.ResumeLayout(False)
         Me.PerformLayout()
 

@@ -16,6 +16,25 @@ Partial Class FormMaterialTransferReceipt
         Me.ToolBarButton8 = New System.Windows.Forms.ToolBarButton()
         Me.ToolBarButton9 = New System.Windows.Forms.ToolBarButton()
         Me.ToolBarButton10 = New System.Windows.Forms.ToolBarButton()
+        Me.LabelTRNo = New System.Windows.Forms.Label()
+        Me.TextBoxTRNo = New System.Windows.Forms.TextBox()
+        Me.Label1 = New System.Windows.Forms.Label()
+        Me.DateTimePickerTrDate = New System.Windows.Forms.DateTimePicker()
+        Me.LabelBranch = New System.Windows.Forms.Label()
+        Me.TextBoxBranchName = New System.Windows.Forms.TextBox()
+        Me.LabelMrtNo = New System.Windows.Forms.Label()
+        Me.TextBoxMtrNo = New System.Windows.Forms.TextBox()
+        Me.Label3 = New System.Windows.Forms.Label()
+        Me.DateTimePickerMtrDate = New System.Windows.Forms.DateTimePicker()
+        Me.LabelName = New System.Windows.Forms.Label()
+        Me.TextBoxName = New System.Windows.Forms.TextBox()
+        Me.LblWarehouse = New System.Windows.Forms.Label()
+        Me.TxtWarehouse = New System.Windows.Forms.TextBox()
+        Me.Label2 = New System.Windows.Forms.Label()
+        Me.TextBoxRemarks = New System.Windows.Forms.TextBox()
+        Me.LabelPaymentCaption = New System.Windows.Forms.Label()
+        Me.GridDetails = New AxFPUSpreadADO.AxfpSpread()
+        CType(Me.GridDetails, System.ComponentModel.ISupportInitialize).BeginInit()
         Me.SuspendLayout()
         'tbrGeneral
         Me.tbrGeneral.Appearance = System.Windows.Forms.ToolBarAppearance.Flat
@@ -72,12 +91,97 @@ Partial Class FormMaterialTransferReceipt
         Me.ToolBarButton10.Name = "ToolBarButton10"
         Me.ToolBarButton10.Tag = "Print"
         Me.ToolBarButton10.Text = "Print"
+        'Header: receipt number and date, branch; the transfer received, the warehouse it left and the one it comes into
+        Me.LabelTRNo.Location = New System.Drawing.Point(12, 50)
+        Me.LabelTRNo.Name = "LabelTRNo"
+        Me.LabelTRNo.Size = New System.Drawing.Size(90, 18)
+        Me.LabelTRNo.Text = "TR No"
+        Me.TextBoxTRNo.Location = New System.Drawing.Point(108, 48)
+        Me.TextBoxTRNo.Name = "TextBoxTRNo"
+        Me.TextBoxTRNo.Size = New System.Drawing.Size(100, 21)
+        Me.TextBoxTRNo.TabIndex = 0
+        Me.Label1.Location = New System.Drawing.Point(220, 50)
+        Me.Label1.Name = "Label1"
+        Me.Label1.Size = New System.Drawing.Size(60, 18)
+        Me.Label1.Text = "TR Date"
+        Me.DateTimePickerTrDate.Location = New System.Drawing.Point(286, 48)
+        Me.DateTimePickerTrDate.Name = "DateTimePickerTrDate"
+        Me.DateTimePickerTrDate.Size = New System.Drawing.Size(110, 21)
+        Me.DateTimePickerTrDate.TabIndex = 1
+        Me.DateTimePickerTrDate.Format = System.Windows.Forms.DateTimePickerFormat.[Short]
+        Me.LabelBranch.Location = New System.Drawing.Point(410, 50)
+        Me.LabelBranch.Name = "LabelBranch"
+        Me.LabelBranch.Size = New System.Drawing.Size(60, 18)
+        Me.LabelBranch.Text = "Branch"
+        Me.TextBoxBranchName.Location = New System.Drawing.Point(476, 48)
+        Me.TextBoxBranchName.Name = "TextBoxBranchName"
+        Me.TextBoxBranchName.Size = New System.Drawing.Size(200, 21)
+        Me.TextBoxBranchName.TabIndex = 2
+        Me.TextBoxBranchName.ReadOnly = True
+        Me.LabelMrtNo.Location = New System.Drawing.Point(12, 78)
+        Me.LabelMrtNo.Name = "LabelMrtNo"
+        Me.LabelMrtNo.Size = New System.Drawing.Size(90, 18)
+        Me.LabelMrtNo.Text = "IT No"
+        Me.TextBoxMtrNo.Location = New System.Drawing.Point(108, 76)
+        Me.TextBoxMtrNo.Name = "TextBoxMtrNo"
+        Me.TextBoxMtrNo.Size = New System.Drawing.Size(100, 21)
+        Me.TextBoxMtrNo.TabIndex = 3
+        Me.Label3.Location = New System.Drawing.Point(220, 78)
+        Me.Label3.Name = "Label3"
+        Me.Label3.Size = New System.Drawing.Size(60, 18)
+        Me.Label3.Text = "IT Date"
+        Me.DateTimePickerMtrDate.Location = New System.Drawing.Point(286, 76)
+        Me.DateTimePickerMtrDate.Name = "DateTimePickerMtrDate"
+        Me.DateTimePickerMtrDate.Size = New System.Drawing.Size(110, 21)
+        Me.DateTimePickerMtrDate.TabIndex = 4
+        Me.DateTimePickerMtrDate.Format = System.Windows.Forms.DateTimePickerFormat.[Short]
+        Me.LabelName.Location = New System.Drawing.Point(12, 106)
+        Me.LabelName.Name = "LabelName"
+        Me.LabelName.Size = New System.Drawing.Size(90, 18)
+        Me.LabelName.Text = "From Warehouse"
+        Me.TextBoxName.Location = New System.Drawing.Point(108, 104)
+        Me.TextBoxName.Name = "TextBoxName"
+        Me.TextBoxName.Size = New System.Drawing.Size(200, 21)
+        Me.TextBoxName.TabIndex = 5
+        Me.TextBoxName.ReadOnly = True
+        Me.LblWarehouse.Location = New System.Drawing.Point(320, 106)
+        Me.LblWarehouse.Name = "LblWarehouse"
+        Me.LblWarehouse.Size = New System.Drawing.Size(80, 18)
+        Me.LblWarehouse.Text = "To Warehouse"
+        Me.TxtWarehouse.Location = New System.Drawing.Point(406, 104)
+        Me.TxtWarehouse.Name = "TxtWarehouse"
+        Me.TxtWarehouse.Size = New System.Drawing.Size(200, 21)
+        Me.TxtWarehouse.TabIndex = 6
+        Me.TxtWarehouse.ReadOnly = True
+        Me.Label2.Location = New System.Drawing.Point(12, 134)
+        Me.Label2.Name = "Label2"
+        Me.Label2.Size = New System.Drawing.Size(90, 18)
+        Me.Label2.Text = "Remarks"
+        Me.TextBoxRemarks.Location = New System.Drawing.Point(108, 132)
+        Me.TextBoxRemarks.Name = "TextBoxRemarks"
+        Me.TextBoxRemarks.Size = New System.Drawing.Size(498, 21)
+        Me.TextBoxRemarks.TabIndex = 7
+        Me.LabelPaymentCaption.ForeColor = System.Drawing.Color.Red
+        Me.LabelPaymentCaption.Location = New System.Drawing.Point(620, 134)
+        Me.LabelPaymentCaption.Name = "LabelPaymentCaption"
+        Me.LabelPaymentCaption.Size = New System.Drawing.Size(270, 18)
+        Me.LabelPaymentCaption.Visible = False
+        'GridDetails: the lines (columns COLSel .. COLSerial)
+        Me.GridDetails.Location = New System.Drawing.Point(12, 160)
+        Me.GridDetails.MaxCols = 19
+        Me.GridDetails.MaxRows = 1
+        Me.GridDetails.Name = "GridDetails"
+        Me.GridDetails.Size = New System.Drawing.Size(876, 320)
+        Me.GridDetails.TabIndex = 8
         'FormMaterialTransferReceipt
         Me.ClientSize = New System.Drawing.Size(900, 500)
         Me.Controls.Add(Me.tbrGeneral)
+        Me.Controls.AddRange(New System.Windows.Forms.Control() {Me.LabelTRNo, Me.TextBoxTRNo, Me.Label1, Me.DateTimePickerTrDate, Me.LabelBranch, Me.TextBoxBranchName, Me.LabelMrtNo, Me.TextBoxMtrNo, Me.Label3, Me.DateTimePickerMtrDate, Me.LabelName, Me.TextBoxName, Me.LblWarehouse, Me.TxtWarehouse, Me.Label2, Me.TextBoxRemarks, Me.LabelPaymentCaption, Me.GridDetails})
+        Me.KeyPreview = True
         Me.Name = "FormMaterialTransferReceipt"
         Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterScreen
-        Me.Text = "Material Transfer Receipt"
+        Me.Text = "Item Transfer Receipt"
+        CType(Me.GridDetails, System.ComponentModel.ISupportInitialize).EndInit()
         Me.ResumeLayout(False)
         Me.PerformLayout()
 

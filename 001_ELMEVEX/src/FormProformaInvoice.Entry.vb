@@ -225,6 +225,73 @@ Partial Public Class FormProformaInvoice
 
 #End Region
 
+#Region "Events"
+
+    ''' <summary>
+    ''' The company's settings this screen reads, the states for the place of supply, then the
+    ''' idle screen.
+    ''' </summary>
+    Private Sub FormProformaInvoice_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+        WriteTaxLedgers()
+        ProductCodeRequired = Trim(gblParameterValue("ProductCodeRequired", gblCompDet.CompanyId, gblBranchId))
+        ThreedigitsReqinSales = UCase(gblParameterValue("ThreedigitsReqinSales", gblCompDet.CompanyId, gblBranchId))
+        DCPendingForPIRequired = Trim(gblParameterValue("DCPendingForPIRequired", gblCompDet.CompanyId, gblBranchId))
+        StateDS = ModMain.FillDatasetFromQuery("select StateId,StateName,StateCode from StateMst order by StateName", {})
+        If StateDS IsNot Nothing AndAlso StateDS.Tables.Count > 0 Then
+            CmbState.DisplayMember = "StateName" : CmbState.ValueMember = "StateId" : CmbState.DataSource = StateDS.Tables(0)
+        End If
+        Init()
+    End Sub
+
+    ''' <summary>
+    ''' Picks the customer of a new or edited invoice: its ids, GST registration and place of
+    ''' supply.
+    ''' </summary>
+    Private Sub Customer_Help()
+        If Optype <> "New" And Optype <> "Edit" Then Exit Sub
+        Dim objHelp As New clsGblSearch
+        Dim GetId As clsGblSearch.ELMEVEX_CustomerType
+        Try
+            GetId = objHelp.ELMEVEX_CustomerHelp(Trim(TextBoxCustomerName.Text), " and (tc.Company_Id =" & Val(gblCompId) & " or tc.Common='1')", "")
+            If Not GetId.Ret Then Exit Sub
+            TextBoxCustomerName.Text = Trim(GetId.Customer_Name)
+            TextBoxCustomerName.Tag = Val(GetId.Customer_Id)
+            TextBoxCustomerCode.Text = Trim(GetId.Customer_Code)
+            TextBoxCustomerCode.Tag = Val(GetId.Customer_Id)
+            txtRegType.Text = Trim(GetId.RegType)
+            txtStateCode.Text = Trim(GetId.StateCode)
+            If CmbState.Items.Count > 0 Then CmbState.SelectedValue = Val(GetId.StateId)
+            GridCalculation(1)
+        Catch ex As Exception
+            MessageBox.Show(ex.Message, Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+        End Try
+    End Sub
+
+    Private Sub TextBoxCustomerName_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles TextBoxCustomerName.KeyDown
+        If e.KeyCode = Keys.F2 Or e.KeyCode = Keys.Return Then Customer_Help()
+    End Sub
+
+    ''' <summary>
+    ''' Enter or F2 opens the help of the active column (product, unit, challan); the amounts follow
+    ''' each key.
+    ''' </summary>
+    Private Sub GridDetails_KeyDownEvent(ByVal sender As Object, ByVal e As AxFPUSpreadADO._DSpreadEvents_KeyDownEvent) Handles GridDetails.KeyDownEvent
+        If e.keyCode = Keys.Return Or e.keyCode = Keys.F2 Then
+            Try
+                GridHelp(GridDetails.ActiveCol, GridDetails.ActiveRow, "", IIf(e.keyCode = Keys.F2, "F2", ""))
+            Catch ex As Exception
+                MessageBox.Show(ex.Message, Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+            End Try
+        End If
+        GridCalculation(GridDetails.ActiveRow)
+    End Sub
+
+    Private Sub GridDetails_EditChange(ByVal sender As Object, ByVal e As AxFPUSpreadADO._DSpreadEvents_EditChangeEvent) Handles GridDetails.EditChange
+        GridCalculation(e.row)
+    End Sub
+
+#End Region
+
 #Region "Grid"
 
     ''' <summary>

@@ -95,14 +95,12 @@ Partial Public Class FormPurchaseBillNew
         txtBillDisc.Text = ""
         txtIGSTAmt.Text = ""
         txtSGSTAmt.Text = ""
-        ' The state list is loaded before an index is chosen in it. If the list has fewer than 32
-        ' entries, the index below throws ArgumentOutOfRangeException.
+        ' The state list is loaded with the company's state chosen in it.
         LoadState()
         ' Zero means no saved bill is attached to the screen.
         Me.PIId = 0
         Change_Decimal(0)
         txtStateCode.Text = ""
-        CmbState.SelectedIndex = COLSGSTLedger
         txtRegType.Text = ""
         CmbRoundoff.SelectedIndex = 0
         txtRoundAmt.Text = ""

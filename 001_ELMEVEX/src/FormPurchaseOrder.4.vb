@@ -608,10 +608,10 @@ Partial Public Class FormPurchaseOrder
                 " left outer join CurrencyMaster as CU on H.CurrencyId=CU.CurrencyId where H.PO_Id=@PO_Id", prm)
             If dsHead Is Nothing OrElse dsHead.Tables.Count = 0 OrElse dsHead.Tables(0).Rows.Count = 0 Then Exit Sub
             dsDtl = ModMain.FillDatasetFromQuery("select D.Product_Details_Id,V.Category_Description,V.Product_Details_Code,V.ItemCode,V.Product_Details_Description," &
-                "V.Brand,V.PHSNCode,D.OtherDesc,D.UOM_Id,U.UOM_Description,D.UOMtype,P.UOM_Id as Pri_UOM_Id,P.Snd_UOM,D.Order_Quantity,D.Rate,D.CST_Percentage," &
+                "B.Brand,V.PHSNCode,D.OtherDesc,D.UOM_Id,U.UOM_Description,D.UOMtype,P.UOM_Id as Pri_UOM_Id,P.Snd_UOM,D.Order_Quantity,D.Rate,D.CST_Percentage," &
                 "D.Discount_Percentage,D.ExciseId,E.Customer_Name as ExciseLedger,D.ExcisePer,D.GSTPer,D.TaxId,T.Customer_Name as TaxLedger,D.VAT_Percentage," &
                 "D.SGSTId,S.Customer_Name as SGSTLedger,D.SGSTPer,D.IGSTId,I.Customer_Name as IGSTLedger,D.IGSTPer" &
-                " from ELMEVEX_PO_Detail as D inner join ELMEVEX_View_Product_Details_ForAllTrans as V on D.Product_Details_Id=V.Product_Details_Id" &
+                " from ELMEVEX_PO_Detail as D inner join ELMEVEX_View_Product_Details_Master as V on D.Product_Details_Id=V.Product_Details_Id left outer join ELMEVEX_Brand_MST as B on V.Brand_Id=B.Brand_Id" &
                 " inner join ELMEVEX_Product_Details_MST as P on D.Product_Details_Id=P.Product_Details_Id left outer join ELMEVEX_UOM_MST as U on D.UOM_Id=U.UOM_Id" &
                 " left outer join ELMEVEX_CUSTOMER_MST as E on D.ExciseId=E.Customer_Id left outer join ELMEVEX_CUSTOMER_MST as T on D.TaxId=T.Customer_Id" &
                 " left outer join ELMEVEX_CUSTOMER_MST as S on D.SGSTId=S.Customer_Id left outer join ELMEVEX_CUSTOMER_MST as I on D.IGSTId=I.Customer_Id" &
@@ -734,7 +734,7 @@ Partial Public Class FormPurchaseOrder
                 If MsgBox(Global_StrCancelMessage, MsgBoxStyle.YesNo, Me.Text) = MsgBoxResult.No Then Exit Sub
                 Init()
             Case "Help"
-                Dim PO As clsGblSearch.ELMEVEX_POType = New clsGblSearch().ELMEVEX_POHelp()
+                Dim PO As clsGblSearch.ELMEVEX_POType = New clsGblSearch().ELMEVEX_POHelp(Trim(TextboxPoNo.Text), " and PH.Company_Id=" & Val(gblCompId))
                 If Not PO.Ret Then Exit Sub
                 Init()
                 POId = PO.PO_Id
@@ -752,7 +752,8 @@ Partial Public Class FormPurchaseOrder
 
     ''' <summary>
     ''' Shows the purchase order report for POId in the report window, with mailing, and keeps the
-    ''' PDF copy (PurchaseOrder.pdf) that the mail attaches.
+    ''' PDF copy (PurchaseOrder.pdf) that the mail attaches; its lines (USP_PO_Detail_RdlcPrint) are
+    ''' kept for the report in PurchaseOrderPrint.xml.
     ''' </summary>
     Private Sub Crystal_Print(ByVal POId As Long)
         If POId = 0 Then Exit Sub
@@ -761,6 +762,12 @@ Partial Public Class FormPurchaseOrder
             Dim rpt As New ReportDocument
             Dim Logon As New ConnectionInfo
             Dim Conn As New System.Data.Common.DbConnectionStringBuilder()
+            Dim DS As DataSet = GetDataSet(New WovenServ.WovenService().FillDatasetFromProcedure("USP_PO_Detail_RdlcPrint", {New WovenServ.SqlParameter With {.ParameterName = "@PO_Id", .DbType = WovenServ.DbType.Int64, .Value = POId}}).OuterXml, "")
+            If DS.Tables.Count < 1 OrElse DS.Tables(0).Rows.Count = 0 Then
+                MsgBox("Records Not Found") : Exit Sub
+            End If
+            CreateDirectory()
+            DS.WriteXml(CryXmlPath & "\PurchaseOrderPrint.xml")
             rpt.Load(CryFilePath & "\PO_Print_Fmt.rpt")
             ' The report reads its tables from the service's database, as the other prints do.
             Conn.ConnectionString = New WovenServ.WovenService().Get_Con_Uname_Pwd("")

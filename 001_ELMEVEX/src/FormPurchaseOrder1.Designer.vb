@@ -4,6 +4,26 @@ Partial Class FormPurchaseOrder1
 
     <System.Diagnostics.DebuggerStepThrough()> _
     Private Sub InitializeComponent()
+        Me.tbrGeneral = New System.Windows.Forms.ToolBar()
+        Me.ToolBarButton1 = New System.Windows.Forms.ToolBarButton()
+        Me.ToolBarButton2 = New System.Windows.Forms.ToolBarButton()
+        Me.ToolBarButton3 = New System.Windows.Forms.ToolBarButton()
+        Me.ToolBarButton4 = New System.Windows.Forms.ToolBarButton()
+        Me.ToolBarButton5 = New System.Windows.Forms.ToolBarButton()
+        Me.ToolBarButton6 = New System.Windows.Forms.ToolBarButton()
+        Me.ToolBarButton7 = New System.Windows.Forms.ToolBarButton()
+        Me.ToolBarButton8 = New System.Windows.Forms.ToolBarButton()
+        Me.ToolBarButton9 = New System.Windows.Forms.ToolBarButton()
+        Me.ToolBarButton10 = New System.Windows.Forms.ToolBarButton()
+        Me.DateTimePickerPoDate = New System.Windows.Forms.DateTimePicker()
+        Me.DateTimePickerDeliveryDate = New System.Windows.Forms.DateTimePicker()
+        Me.TextBoxcustporef = New System.Windows.Forms.TextBox()
+        Me.Datecustporef = New System.Windows.Forms.DateTimePicker()
+        Me.TextBoxSalesMan = New System.Windows.Forms.TextBox()
+        Me.TextBoxCBranch = New System.Windows.Forms.TextBox()
+        Me.CheckBoxApporve = New System.Windows.Forms.CheckBox()
+        Me.DateTimePickerApproveDate = New System.Windows.Forms.DateTimePicker()
+        Me.TextBoxRemark = New System.Windows.Forms.TextBox()
         Me.txtSalesOrderNo = New System.Windows.Forms.TextBox()
         Me.TextBoxSupplierCode = New System.Windows.Forms.TextBox()
         Me.TextBoxSupplierName = New System.Windows.Forms.TextBox()
@@ -53,69 +73,168 @@ Partial Class FormPurchaseOrder1
         Me.PanelInvoice4.SuspendLayout()
         CType(Me.GridDetails, System.ComponentModel.ISupportInitialize).BeginInit()
         Me.SuspendLayout()
+        'tbrGeneral
+        Me.tbrGeneral.Appearance = System.Windows.Forms.ToolBarAppearance.Flat
+        Me.tbrGeneral.AutoSize = False
+        Me.tbrGeneral.Buttons.AddRange(New System.Windows.Forms.ToolBarButton() {Me.ToolBarButton1, Me.ToolBarButton2, Me.ToolBarButton3, Me.ToolBarButton4, Me.ToolBarButton5, Me.ToolBarButton6, Me.ToolBarButton7, Me.ToolBarButton8, Me.ToolBarButton9, Me.ToolBarButton10})
+        Me.tbrGeneral.ButtonSize = New System.Drawing.Size(54, 37)
+        Me.tbrGeneral.Divider = False
+        Me.tbrGeneral.Location = New System.Drawing.Point(0, 0)
+        Me.tbrGeneral.Name = "tbrGeneral"
+        Me.tbrGeneral.ShowToolTips = True
+        Me.tbrGeneral.Size = New System.Drawing.Size(1000, 41)
+        Me.tbrGeneral.Wrappable = False
+        Me.ToolBarButton1.Name = "ToolBarButton1"
+        Me.ToolBarButton1.ImageIndex = 0
+        Me.ToolBarButton1.Tag = "Add"
+        Me.ToolBarButton1.Text = "&New"
+        Me.ToolBarButton2.Name = "ToolBarButton2"
+        Me.ToolBarButton2.ImageIndex = 1
+        Me.ToolBarButton2.Tag = "Edit"
+        Me.ToolBarButton2.Text = "&Edit"
+        Me.ToolBarButton3.Name = "ToolBarButton3"
+        Me.ToolBarButton3.ImageIndex = 2
+        Me.ToolBarButton3.Tag = "Delete"
+        Me.ToolBarButton3.Text = "&Delete"
+        Me.ToolBarButton4.Name = "ToolBarButton4"
+        Me.ToolBarButton4.Style = System.Windows.Forms.ToolBarButtonStyle.Separator
+        Me.ToolBarButton4.Visible = False
+        Me.ToolBarButton5.Name = "ToolBarButton5"
+        Me.ToolBarButton5.ImageIndex = 3
+        Me.ToolBarButton5.Tag = "Save"
+        Me.ToolBarButton5.Text = "&Save"
+        Me.ToolBarButton6.Name = "ToolBarButton6"
+        Me.ToolBarButton6.ImageIndex = 4
+        Me.ToolBarButton6.Tag = "Mode"
+        Me.ToolBarButton6.Text = "&Cancel"
+        Me.ToolBarButton7.Name = "ToolBarButton7"
+        Me.ToolBarButton7.Style = System.Windows.Forms.ToolBarButtonStyle.Separator
+        Me.ToolBarButton7.Visible = False
+        Me.ToolBarButton8.Name = "ToolBarButton8"
+        Me.ToolBarButton8.ImageIndex = 5
+        Me.ToolBarButton8.Tag = "Exit"
+        Me.ToolBarButton8.Text = "E&xit"
+        Me.ToolBarButton9.Name = "ToolBarButton9"
+        Me.ToolBarButton9.ImageIndex = 6
+        Me.ToolBarButton9.Tag = "Help"
+        Me.ToolBarButton9.Text = "Searc&h"
+        Me.ToolBarButton10.Name = "ToolBarButton10"
+        Me.ToolBarButton10.ImageIndex = 9
+        Me.ToolBarButton10.Tag = "Print"
+        Me.ToolBarButton10.Text = "Print"
+        'DateTimePickerPoDate
+        Me.DateTimePickerPoDate.Location = New System.Drawing.Point(12, 47)
+        Me.DateTimePickerPoDate.Name = "DateTimePickerPoDate"
+        Me.DateTimePickerPoDate.Size = New System.Drawing.Size(110, 21)
+        Me.DateTimePickerPoDate.TabIndex = 40
+        Me.DateTimePickerPoDate.Format = System.Windows.Forms.DateTimePickerFormat.[Short]
+        'DateTimePickerDeliveryDate
+        Me.DateTimePickerDeliveryDate.Location = New System.Drawing.Point(128, 47)
+        Me.DateTimePickerDeliveryDate.Name = "DateTimePickerDeliveryDate"
+        Me.DateTimePickerDeliveryDate.Size = New System.Drawing.Size(110, 21)
+        Me.DateTimePickerDeliveryDate.TabIndex = 41
+        Me.DateTimePickerDeliveryDate.Format = System.Windows.Forms.DateTimePickerFormat.[Short]
+        'TextBoxcustporef
+        Me.TextBoxcustporef.Location = New System.Drawing.Point(244, 47)
+        Me.TextBoxcustporef.Name = "TextBoxcustporef"
+        Me.TextBoxcustporef.Size = New System.Drawing.Size(100, 21)
+        Me.TextBoxcustporef.TabIndex = 42
+        'Datecustporef
+        Me.Datecustporef.Location = New System.Drawing.Point(350, 47)
+        Me.Datecustporef.Name = "Datecustporef"
+        Me.Datecustporef.Size = New System.Drawing.Size(110, 21)
+        Me.Datecustporef.TabIndex = 43
+        Me.Datecustporef.Format = System.Windows.Forms.DateTimePickerFormat.[Short]
+        'TextBoxSalesMan
+        Me.TextBoxSalesMan.Location = New System.Drawing.Point(466, 47)
+        Me.TextBoxSalesMan.Name = "TextBoxSalesMan"
+        Me.TextBoxSalesMan.Size = New System.Drawing.Size(120, 21)
+        Me.TextBoxSalesMan.TabIndex = 44
+        'TextBoxCBranch
+        Me.TextBoxCBranch.Location = New System.Drawing.Point(592, 47)
+        Me.TextBoxCBranch.Name = "TextBoxCBranch"
+        Me.TextBoxCBranch.Size = New System.Drawing.Size(120, 21)
+        Me.TextBoxCBranch.TabIndex = 45
+        'CheckBoxApporve
+        Me.CheckBoxApporve.Location = New System.Drawing.Point(718, 47)
+        Me.CheckBoxApporve.Name = "CheckBoxApporve"
+        Me.CheckBoxApporve.Size = New System.Drawing.Size(80, 21)
+        Me.CheckBoxApporve.TabIndex = 46
+        Me.CheckBoxApporve.Text = "Approve"
+        'DateTimePickerApproveDate
+        Me.DateTimePickerApproveDate.Location = New System.Drawing.Point(804, 47)
+        Me.DateTimePickerApproveDate.Name = "DateTimePickerApproveDate"
+        Me.DateTimePickerApproveDate.Size = New System.Drawing.Size(110, 21)
+        Me.DateTimePickerApproveDate.TabIndex = 47
+        Me.DateTimePickerApproveDate.Format = System.Windows.Forms.DateTimePickerFormat.[Short]
+        'TextBoxRemark
+        Me.TextBoxRemark.Location = New System.Drawing.Point(220, 493)
+        Me.TextBoxRemark.Name = "TextBoxRemark"
+        Me.TextBoxRemark.Size = New System.Drawing.Size(270, 21)
+        Me.TextBoxRemark.TabIndex = 48
         'txtSalesOrderNo
-        Me.txtSalesOrderNo.Location = New System.Drawing.Point(12, 12)
+        Me.txtSalesOrderNo.Location = New System.Drawing.Point(12, 87)
         Me.txtSalesOrderNo.Name = "txtSalesOrderNo"
         Me.txtSalesOrderNo.Size = New System.Drawing.Size(90, 21)
         Me.txtSalesOrderNo.TabIndex = 0
         'TextBoxSupplierCode
-        Me.TextBoxSupplierCode.Location = New System.Drawing.Point(108, 12)
+        Me.TextBoxSupplierCode.Location = New System.Drawing.Point(108, 87)
         Me.TextBoxSupplierCode.Name = "TextBoxSupplierCode"
         Me.TextBoxSupplierCode.Size = New System.Drawing.Size(80, 21)
         Me.TextBoxSupplierCode.TabIndex = 1
         'TextBoxSupplierName
-        Me.TextBoxSupplierName.Location = New System.Drawing.Point(194, 12)
+        Me.TextBoxSupplierName.Location = New System.Drawing.Point(194, 87)
         Me.TextBoxSupplierName.Name = "TextBoxSupplierName"
         Me.TextBoxSupplierName.Size = New System.Drawing.Size(260, 21)
         Me.TextBoxSupplierName.TabIndex = 2
         'CmbState
-        Me.CmbState.Location = New System.Drawing.Point(460, 12)
+        Me.CmbState.Location = New System.Drawing.Point(460, 87)
         Me.CmbState.Name = "CmbState"
         Me.CmbState.Size = New System.Drawing.Size(150, 21)
         Me.CmbState.TabIndex = 3
         Me.CmbState.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
         'txtStateCode
-        Me.txtStateCode.Location = New System.Drawing.Point(616, 12)
+        Me.txtStateCode.Location = New System.Drawing.Point(616, 87)
         Me.txtStateCode.Name = "txtStateCode"
         Me.txtStateCode.Size = New System.Drawing.Size(40, 21)
         Me.txtStateCode.TabIndex = 4
         Me.txtStateCode.ReadOnly = True
         'txtRegType
-        Me.txtRegType.Location = New System.Drawing.Point(662, 12)
+        Me.txtRegType.Location = New System.Drawing.Point(662, 87)
         Me.txtRegType.Name = "txtRegType"
         Me.txtRegType.Size = New System.Drawing.Size(100, 21)
         Me.txtRegType.TabIndex = 5
         Me.txtRegType.ReadOnly = True
         'txtCurrency
-        Me.txtCurrency.Location = New System.Drawing.Point(768, 12)
+        Me.txtCurrency.Location = New System.Drawing.Point(768, 87)
         Me.txtCurrency.Name = "txtCurrency"
         Me.txtCurrency.Size = New System.Drawing.Size(60, 21)
         Me.txtCurrency.TabIndex = 6
         Me.txtCurrency.ReadOnly = True
         'txtExRate
-        Me.txtExRate.Location = New System.Drawing.Point(834, 12)
+        Me.txtExRate.Location = New System.Drawing.Point(834, 87)
         Me.txtExRate.Name = "txtExRate"
         Me.txtExRate.Size = New System.Drawing.Size(60, 21)
         Me.txtExRate.TabIndex = 7
         'txtOrderNo
-        Me.txtOrderNo.Location = New System.Drawing.Point(12, 40)
+        Me.txtOrderNo.Location = New System.Drawing.Point(12, 115)
         Me.txtOrderNo.Name = "txtOrderNo"
         Me.txtOrderNo.Size = New System.Drawing.Size(90, 21)
         Me.txtOrderNo.TabIndex = 8
         'DateTimePickerRefDate
-        Me.DateTimePickerRefDate.Location = New System.Drawing.Point(108, 40)
+        Me.DateTimePickerRefDate.Location = New System.Drawing.Point(108, 115)
         Me.DateTimePickerRefDate.Name = "DateTimePickerRefDate"
         Me.DateTimePickerRefDate.Size = New System.Drawing.Size(110, 21)
         Me.DateTimePickerRefDate.TabIndex = 9
         Me.DateTimePickerRefDate.Format = System.Windows.Forms.DateTimePickerFormat.[Short]
         'ChkItemFromQuotation
-        Me.ChkItemFromQuotation.Location = New System.Drawing.Point(226, 40)
+        Me.ChkItemFromQuotation.Location = New System.Drawing.Point(226, 115)
         Me.ChkItemFromQuotation.Name = "ChkItemFromQuotation"
         Me.ChkItemFromQuotation.Size = New System.Drawing.Size(190, 21)
         Me.ChkItemFromQuotation.TabIndex = 10
         Me.ChkItemFromQuotation.Text = "Get Products from Quotation"
         'ChckboxIgstapplicable
-        Me.ChckboxIgstapplicable.Location = New System.Drawing.Point(420, 40)
+        Me.ChckboxIgstapplicable.Location = New System.Drawing.Point(420, 115)
         Me.ChckboxIgstapplicable.Name = "ChckboxIgstapplicable"
         Me.ChckboxIgstapplicable.Size = New System.Drawing.Size(120, 21)
         Me.ChckboxIgstapplicable.TabIndex = 11
@@ -123,7 +242,7 @@ Partial Class FormPurchaseOrder1
         'GrpSOType
         Me.GrpSOType.Controls.Add(Me.RbtLocal)
         Me.GrpSOType.Controls.Add(Me.RbtExport)
-        Me.GrpSOType.Location = New System.Drawing.Point(546, 34)
+        Me.GrpSOType.Location = New System.Drawing.Point(546, 109)
         Me.GrpSOType.Name = "GrpSOType"
         Me.GrpSOType.Size = New System.Drawing.Size(160, 40)
         Me.GrpSOType.TabIndex = 12
@@ -141,79 +260,79 @@ Partial Class FormPurchaseOrder1
         Me.RbtExport.TabIndex = 1
         Me.RbtExport.Text = "Export"
         'GridDetails
-        Me.GridDetails.Location = New System.Drawing.Point(12, 80)
+        Me.GridDetails.Location = New System.Drawing.Point(12, 155)
         Me.GridDetails.Name = "GridDetails"
         Me.GridDetails.Size = New System.Drawing.Size(976, 300)
         Me.GridDetails.TabIndex = 13
         Me.GridDetails.MaxCols = 31
         Me.GridDetails.MaxRows = 1
         'TextBoxTotalAmount
-        Me.TextBoxTotalAmount.Location = New System.Drawing.Point(12, 390)
+        Me.TextBoxTotalAmount.Location = New System.Drawing.Point(12, 465)
         Me.TextBoxTotalAmount.Name = "TextBoxTotalAmount"
         Me.TextBoxTotalAmount.Size = New System.Drawing.Size(100, 21)
         Me.TextBoxTotalAmount.TabIndex = 14
         Me.TextBoxTotalAmount.ReadOnly = True
         'TextBoxDiscount
-        Me.TextBoxDiscount.Location = New System.Drawing.Point(118, 390)
+        Me.TextBoxDiscount.Location = New System.Drawing.Point(118, 465)
         Me.TextBoxDiscount.Name = "TextBoxDiscount"
         Me.TextBoxDiscount.Size = New System.Drawing.Size(90, 21)
         Me.TextBoxDiscount.TabIndex = 15
         Me.TextBoxDiscount.ReadOnly = True
         'txtBillDisc
-        Me.txtBillDisc.Location = New System.Drawing.Point(214, 390)
+        Me.txtBillDisc.Location = New System.Drawing.Point(214, 465)
         Me.txtBillDisc.Name = "txtBillDisc"
         Me.txtBillDisc.Size = New System.Drawing.Size(90, 21)
         Me.txtBillDisc.TabIndex = 16
         'txtDutyAmt
-        Me.txtDutyAmt.Location = New System.Drawing.Point(310, 390)
+        Me.txtDutyAmt.Location = New System.Drawing.Point(310, 465)
         Me.txtDutyAmt.Name = "txtDutyAmt"
         Me.txtDutyAmt.Size = New System.Drawing.Size(90, 21)
         Me.txtDutyAmt.TabIndex = 17
         Me.txtDutyAmt.ReadOnly = True
         'txtCGSTAmt
-        Me.txtCGSTAmt.Location = New System.Drawing.Point(406, 390)
+        Me.txtCGSTAmt.Location = New System.Drawing.Point(406, 465)
         Me.txtCGSTAmt.Name = "txtCGSTAmt"
         Me.txtCGSTAmt.Size = New System.Drawing.Size(90, 21)
         Me.txtCGSTAmt.TabIndex = 18
         Me.txtCGSTAmt.ReadOnly = True
         'txtSGSTAmt
-        Me.txtSGSTAmt.Location = New System.Drawing.Point(502, 390)
+        Me.txtSGSTAmt.Location = New System.Drawing.Point(502, 465)
         Me.txtSGSTAmt.Name = "txtSGSTAmt"
         Me.txtSGSTAmt.Size = New System.Drawing.Size(90, 21)
         Me.txtSGSTAmt.TabIndex = 19
         Me.txtSGSTAmt.ReadOnly = True
         'txtIGSTAmt
-        Me.txtIGSTAmt.Location = New System.Drawing.Point(598, 390)
+        Me.txtIGSTAmt.Location = New System.Drawing.Point(598, 465)
         Me.txtIGSTAmt.Name = "txtIGSTAmt"
         Me.txtIGSTAmt.Size = New System.Drawing.Size(90, 21)
         Me.txtIGSTAmt.TabIndex = 20
         Me.txtIGSTAmt.ReadOnly = True
         'CheckBoxRoundoff
-        Me.CheckBoxRoundoff.Location = New System.Drawing.Point(12, 418)
+        Me.CheckBoxRoundoff.Location = New System.Drawing.Point(12, 493)
         Me.CheckBoxRoundoff.Name = "CheckBoxRoundoff"
         Me.CheckBoxRoundoff.Size = New System.Drawing.Size(90, 21)
         Me.CheckBoxRoundoff.TabIndex = 21
         Me.CheckBoxRoundoff.Text = "Round Off"
         'cmbRoundOff
-        Me.cmbRoundOff.Location = New System.Drawing.Point(108, 418)
+        Me.cmbRoundOff.Location = New System.Drawing.Point(108, 493)
         Me.cmbRoundOff.Name = "cmbRoundOff"
         Me.cmbRoundOff.Size = New System.Drawing.Size(40, 21)
         Me.cmbRoundOff.TabIndex = 22
         Me.cmbRoundOff.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
         Me.cmbRoundOff.Items.AddRange(New Object() {"+", "-"})
         'txtRoundOff
-        Me.txtRoundOff.Location = New System.Drawing.Point(154, 418)
+        Me.txtRoundOff.Location = New System.Drawing.Point(154, 493)
         Me.txtRoundOff.Name = "txtRoundOff"
         Me.txtRoundOff.Size = New System.Drawing.Size(60, 21)
         Me.txtRoundOff.TabIndex = 23
         'TextBoxNetAmount
-        Me.TextBoxNetAmount.Location = New System.Drawing.Point(598, 418)
+        Me.TextBoxNetAmount.Location = New System.Drawing.Point(598, 493)
         Me.TextBoxNetAmount.Name = "TextBoxNetAmount"
         Me.TextBoxNetAmount.Size = New System.Drawing.Size(90, 21)
         Me.TextBoxNetAmount.TabIndex = 24
         Me.TextBoxNetAmount.ReadOnly = True
         'txtTotalQty
-        Me.txtTotalQty.Location = New System.Drawing.Point(502, 418)
+        Me.txtTotalQty.Location = New System.Drawing.Point(502, 493)
         Me.txtTotalQty.Name = "txtTotalQty"
         Me.txtTotalQty.Size = New System.Drawing.Size(90, 21)
         Me.txtTotalQty.TabIndex = 25
@@ -223,7 +342,7 @@ Partial Class FormPurchaseOrder1
         Me.PanelinvoiceRate.Controls.Add(Me.PanelInvoice2)
         Me.PanelinvoiceRate.Controls.Add(Me.PanelInvoice3)
         Me.PanelinvoiceRate.Controls.Add(Me.PanelInvoice4)
-        Me.PanelinvoiceRate.Location = New System.Drawing.Point(700, 390)
+        Me.PanelinvoiceRate.Location = New System.Drawing.Point(700, 465)
         Me.PanelinvoiceRate.Name = "PanelinvoiceRate"
         Me.PanelinvoiceRate.Size = New System.Drawing.Size(288, 101)
         Me.PanelinvoiceRate.TabIndex = 26
@@ -305,7 +424,7 @@ Partial Class FormPurchaseOrder1
         Me.Labelinvoice43.TabIndex = 1
         Me.Labelinvoice43.TextAlign = System.Drawing.ContentAlignment.MiddleRight
         'FormPurchaseOrder1
-        Me.ClientSize = New System.Drawing.Size(1000, 500)
+        Me.ClientSize = New System.Drawing.Size(1000, 580)
         Me.Controls.Add(Me.txtSalesOrderNo)
         Me.Controls.Add(Me.TextBoxSupplierCode)
         Me.Controls.Add(Me.TextBoxSupplierName)
@@ -333,6 +452,16 @@ Partial Class FormPurchaseOrder1
         Me.Controls.Add(Me.TextBoxNetAmount)
         Me.Controls.Add(Me.txtTotalQty)
         Me.Controls.Add(Me.PanelinvoiceRate)
+        Me.Controls.Add(Me.DateTimePickerPoDate)
+        Me.Controls.Add(Me.DateTimePickerDeliveryDate)
+        Me.Controls.Add(Me.TextBoxcustporef)
+        Me.Controls.Add(Me.Datecustporef)
+        Me.Controls.Add(Me.TextBoxSalesMan)
+        Me.Controls.Add(Me.TextBoxCBranch)
+        Me.Controls.Add(Me.CheckBoxApporve)
+        Me.Controls.Add(Me.DateTimePickerApproveDate)
+        Me.Controls.Add(Me.TextBoxRemark)
+        Me.Controls.Add(Me.tbrGeneral)
         Me.KeyPreview = True
         Me.Name = "FormPurchaseOrder1"
         Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterScreen

@@ -331,6 +331,80 @@ Partial Public Class FormQuotation
 
 #End Region
 
+#Region "Events"
+
+    ''' <summary>
+    ''' The company's settings this screen reads, the states for the place of supply, then the
+    ''' idle screen.
+    ''' </summary>
+    Private Sub FormQuotation_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+        WriteTaxLedgers()
+        ProductCodeRequired = Trim(gblParameterValue("ProductCodeRequired", gblCompDet.CompanyId, gblBranchId))
+        ThreedigitsReqinSales = UCase(gblParameterValue("ThreedigitsReqinSales", gblCompDet.CompanyId, gblBranchId))
+        OtherDescRequiredForPrint = Trim(gblParameterValue("OtherDescRequiredForPrint", gblCompDet.CompanyId, gblBranchId))
+        AddressReq = Trim(gblParameterValue("AddressReq", gblCompDet.CompanyId, gblBranchId))
+        StateDS = ModMain.FillDatasetFromQuery("select StateId,StateName,StateCode from StateMst order by StateName", {})
+        If StateDS IsNot Nothing AndAlso StateDS.Tables.Count > 0 Then
+            CmbState.DisplayMember = "StateName" : CmbState.ValueMember = "StateId" : CmbState.DataSource = StateDS.Tables(0)
+        End If
+        Init()
+    End Sub
+
+    ''' <summary>
+    ''' Picks the customer of a new or edited quotation: its ids, GST registration and place of
+    ''' supply.
+    ''' </summary>
+    Private Sub Customer_Help()
+        If Optype <> "New" And Optype <> "Edit" Then Exit Sub
+        Dim objHelp As New clsGblSearch
+        Dim GetId As clsGblSearch.ELMEVEX_CustomerType
+        Try
+            GetId = objHelp.ELMEVEX_CustomerHelp(Trim(TextBoxCustomerName.Text), " and (tc.Company_Id =" & Val(gblCompId) & " or tc.Common='1')", "")
+            If Not GetId.Ret Then Exit Sub
+            TextBoxCustomerName.Text = Trim(GetId.Customer_Name)
+            TextBoxCustomerName.Tag = Val(GetId.Customer_Id)
+            TextBoxCustomerCode.Text = Trim(GetId.Customer_Code)
+            TextBoxCustomerCode.Tag = Val(GetId.Customer_Id)
+            txtRegType.Text = Trim(GetId.RegType)
+            txtStateCode.Text = Trim(GetId.StateCode)
+            If CmbState.Items.Count > 0 Then CmbState.SelectedValue = Val(GetId.StateId)
+            GridCalculation(1)
+        Catch ex As Exception
+            MessageBox.Show(ex.Message, Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+        End Try
+    End Sub
+
+    Private Sub TextBoxCustomerName_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles TextBoxCustomerName.KeyDown
+        If e.KeyCode = Keys.F2 Or e.KeyCode = Keys.Return Then Customer_Help()
+    End Sub
+
+    ''' <summary>
+    ''' Enter on the item code, product or unit column opens its help (F1: every unit; F2 also
+    ''' the duty ledger's); the amounts follow each key.
+    ''' </summary>
+    Private Sub GridDetails_KeyDownEvent(ByVal sender As Object, ByVal e As AxFPUSpreadADO._DSpreadEvents_KeyDownEvent) Handles GridDetails.KeyDownEvent
+        Dim Col As Integer = GridDetails.ActiveCol
+        If (e.keyCode = Keys.Return Or e.keyCode = Keys.F1 Or e.keyCode = Keys.F2) And (Col = COLItemCode Or Col = COLProduct Or Col = COLUnit Or Col = COLDutyLedger) Then
+            Try
+                GridHelp(Col, GridDetails.ActiveRow, IIf(e.keyCode = Keys.Return, "", CType(e.keyCode, Keys).ToString))
+            Catch ex As Exception
+                MessageBox.Show(ex.Message, Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+            End Try
+        End If
+        GridCalculation(GridDetails.ActiveRow)
+    End Sub
+
+    Private Sub GridDetails_EditChange(ByVal sender As Object, ByVal e As AxFPUSpreadADO._DSpreadEvents_EditChangeEvent) Handles GridDetails.EditChange
+        GridCalculation(e.row)
+    End Sub
+
+    ''' <summary>The bill discount and the round-off change the totals.</summary>
+    Private Sub Totals_Changed(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtBillDisc.TextChanged, txtRoundOff.TextChanged, CheckBoxRoundoff.CheckedChanged, cmbRoundOff.SelectedIndexChanged
+        GridCalculation(1)
+    End Sub
+
+#End Region
+
 #Region "Save, Delete, Help"
 
     ''' <summary>

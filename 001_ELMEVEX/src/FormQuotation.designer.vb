@@ -1188,6 +1188,7 @@ Partial Class FormQuotation
         Me.PnlGridDetails.Controls.Add(Me.LblMessage)
         Me.PnlGridDetails.Controls.Add(Me.PanelImage)
         Me.PnlGridDetails.Controls.Add(Me.PnlPurchaseRate)
+        Me.PnlGridDetails.Controls.Add(Me.GridDetails)
         Me.PnlGridDetails.Location = New System.Drawing.Point(3, 2)
         Me.PnlGridDetails.Name = "PnlGridDetails"
         Me.PnlGridDetails.Size = New System.Drawing.Size(1231, 221)

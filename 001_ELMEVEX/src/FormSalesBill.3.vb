@@ -58,7 +58,7 @@ Partial Public Class FormSalesBill
         PanelInvoice3.Visible = True
         PanelInvoice4.Visible = True
         LoadState()
-        DataGridPreviousrate.DataSource = ""
+        DataGridPreviousrate.DataSource = Nothing
         ' This overrides the value taken from Signature above; Invoice_Signature_Required decides
         ' the final state of the checkbox.
         If Invoice_Signature_Required = "Y" Then
@@ -284,7 +284,8 @@ Partial Public Class FormSalesBill
         txtSGSTAmt.Text = ""
         txtIGSTAmt.Text = ""
         txtStateCode.Text = ""
-        CmbState.SelectedIndex = COLCSTPer
+        ' Index 31 exists only in a full state list; a shorter one keeps the company's state set by LoadState.
+        If CmbState.Items.Count > COLCSTPer Then CmbState.SelectedIndex = COLCSTPer
         ExceedDays = 0
         cmbRoundOff.SelectedIndex = 0
         txtRoundOff.Text = ""
@@ -484,7 +485,7 @@ Partial Public Class FormSalesBill
         Labelinvoice33.Text = ""
         Labelinvoice41.Text = ""
         Labelinvoice43.Text = ""
-        DataGridPreviousrate.DataSource = ""
+        DataGridPreviousrate.DataSource = Nothing
         PanelInvoice1.Visible = False
         PanelInvoice2.Visible = False
         PanelInvoice3.Visible = False

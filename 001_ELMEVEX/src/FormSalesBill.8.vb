@@ -68,7 +68,8 @@ Partial Public Class FormSalesBill
             If ds.Tables.Count = 0 Then Exit Sub
             If ds.Tables(0).Rows.Count = 0 Then Exit Sub
             If ds.Tables(0).Columns.Count = 0 Then Exit Sub
-            LastBillno = Trim(ds.Tables(0).Rows(0).Item("Sales_Bill_No"))
+            ' No bill yet in this type, year and company: max gives NULL, the last number is 0.
+            LastBillno = Val(ds.Tables(0).Rows(0).Item("Sales_Bill_No").ToString)
         Catch excep As Exception
             MessageBox.Show(excep.Message, Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Warning)
         End Try

@@ -420,6 +420,12 @@ Public Class FrmDisplayShortcuts
                 Obj.Show()
 
 
+            Case "MenuItemStockReceonciliation"
+                Dim Obj As New FormItemDetails
+                ReportType = "R"
+                Obj.Tag = "D_StockDetails"
+                Obj.MdiParent = Me.MdiParent
+                Obj.Show()
             Case "MenuItemPaymentReceiptDetail"
                 Dim Obj As New FormDCReport
                 Obj.Tag = "PaymentReceiptDetails"
@@ -477,7 +483,7 @@ Public Class FrmDisplayShortcuts
                 Obj.MdiParent = Me.MdiParent
                 Obj.Show()
 
-            Case "MenuItemPayementCollection"
+            Case "MenuItemPayementCollection", "MenuItemCollectionSlip"
                 Dim Obj As New FormPaymentCollection
                 Obj.MdiParent = Me.MdiParent
                 Obj.Tag = "R"
@@ -601,6 +607,20 @@ Public Class FrmDisplayShortcuts
                 fProfitLoss.MdiParent = Me.MdiParent
                 fProfitLoss.Show()
 
+            Case "MenuItemCashFlowReport"
+                Dim fCashFlow As New ProFitNLoss
+                fCashFlow.Tag = "Cash Flow Report"
+                ReportType = "R"
+                fCashFlow.MdiParent = Me.MdiParent
+                fCashFlow.Show()
+
+            Case "MenuItemFundFlowReport"
+                Dim fFundFlow As New ProFitNLoss
+                fFundFlow.Tag = "Fund Flow Report"
+                ReportType = "R"
+                fFundFlow.MdiParent = Me.MdiParent
+                fFundFlow.Show()
+
             Case "MnuContra"
                 Dim fContra As New FormContra
                 fContra.Tag = "R"
@@ -708,6 +728,12 @@ Public Class FrmDisplayShortcuts
                 fSalesOrderApproval.MdiParent = Me.MdiParent
                 fSalesOrderApproval.Show()
 
+            Case "MnuCusAprv"
+                Dim fCusPOAcceptance As New FormSalesOrderApproval
+                fCusPOAcceptance.Tag = "O"
+                ReportType = "R"
+                fCusPOAcceptance.MdiParent = Me.MdiParent
+                fCusPOAcceptance.Show()
             Case "MenuItemPaymentReqApproval"
                 Dim fPaymentApproval As New FormPaymentApproval
                 fPaymentApproval.Tag = "R"
@@ -808,6 +834,18 @@ Public Class FrmDisplayShortcuts
                 FMaterialTransferReceipt.MdiParent = Me.MdiParent
                 FMaterialTransferReceipt.tbrGeneral.ImageList = imgIcon
                 FMaterialTransferReceipt.Show()
+
+            Case "MnuDispatch"
+                Dim FDispatchAdvice As New FormDispatchAdvice
+                FDispatchAdvice.MdiParent = Me.MdiParent
+                FDispatchAdvice.tbrGeneral.ImageList = imgIcon
+                FDispatchAdvice.Show()
+
+            Case "MnuDelivaryNfy"
+                Dim FDeliveryNotification As New FormDeliveryNotification
+                FDeliveryNotification.MdiParent = Me.MdiParent
+                FDeliveryNotification.tbrGeneral.ImageList = imgIcon
+                FDeliveryNotification.Show()
 
             Case "MenuItemDCReturn"
                 Dim FDeliveryReturnReceipt As New FormDeliveryReturnReceipt
@@ -1306,7 +1344,7 @@ Public Class FrmDisplayShortcuts
                 fPurSalesRtnReport.MdiParent = Me.MdiParent
                 fPurSalesRtnReport.Show()
 
-            Case "MenuItemLedgerGrp"
+            Case "MenuItemLedgerGrp", "MnuLedgerGroupwiseReport"
                 Dim fLedgerGroupReport As New LedgerGroupReport
                 fLedgerGroupReport.Tag = "LedgerGroupReport"
                 ReportType = "LedgerGroupReport"
@@ -1325,7 +1363,7 @@ Public Class FrmDisplayShortcuts
                 fGSTRB2B.MdiParent = Me.MdiParent
                 fGSTRB2B.Show()
 
-            Case " MnuPurOrderApproval"
+            Case "MnuPurOrderApproval"
                 Dim fPurchaseOrderApproval As New FormPurchaseOrderApproval
                 fPurchaseOrderApproval.Tag = "R"
                 ReportType = "R"

@@ -221,6 +221,8 @@ Partial Public Class MdiMain
         ChkOnlinePo = UCase(gblParameterValue("ChkOnlinePo", gblCompDet.CompanyId, gblBranchId))
         strSalesInvAlert = UCase(gblParameterValue("ALERTCRM", gblCompDet.CompanyId, gblBranchId))
 
+        ' The folder the prints write their report data into (CryXmlPath).
+        CreateDirectory()
         ToolStripStatusLabelLoginUser.Text = Trim(gblUserName)
         ' The fiscal year is appended to the title on each load; for "2023-24" the title ends with
         ' " (2023-24)".

@@ -50,6 +50,21 @@ Module ModMain
         DS = cnvtToDs(MyDoc)
         Return DS
     End Function
+    ''' <summary>
+    ''' Writes the company's tax ledgers (CGST, SGST, IGST, cess ...) with their rates to Taxledgetdetails.Xml in
+    ''' the startup folder, where the transaction screens' product helps and Retrive_Edit look them up by TaxPer
+    ''' and TaxCat. Each of those screens writes it on Load, so a ledger added in the ledger master counts at once.
+    ''' </summary>
+    Public Sub WriteTaxLedgers()
+        Dim ds As DataSet = FillDatasetFromQuery("select Customer_Id,Customer_Name,TaxCat,convert(float,TaxPer) as TaxPer from ELMEVEX_CUSTOMER_MST" &
+            " where isnull(TaxCat,'')<>'' and (Company_Id=@Company_Id or Common='1')", {
+            New WovenServ.SqlParameter With {.ParameterName = "@Company_Id", .DbType = WovenServ.DbType.Int64, .Value = Val(gblCompDet.CompanyId)}})
+        If ds Is Nothing OrElse ds.Tables.Count = 0 Then
+            ds = New DataSet
+            ds.Tables.Add("Table").Columns.AddRange({New DataColumn("Customer_Id"), New DataColumn("Customer_Name"), New DataColumn("TaxCat"), New DataColumn("TaxPer")})
+        End If
+        ds.WriteXml(System.Windows.Forms.Application.StartupPath & "\Taxledgetdetails.Xml", XmlWriteMode.WriteSchema)
+    End Sub
     Public Function IsExists_Query(ByVal Query As String) As Boolean
 
         Dim ReturnVal As String

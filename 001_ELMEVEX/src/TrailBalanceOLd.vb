@@ -165,7 +165,7 @@ Public Class TrailBalanceOLd
         If Val(TextBoxCustomer.Tag) <> 0 Then
             StrCond = " and LedgerId = " & Val(TextBoxCustomer.Tag)
         End If
-        StrCond = " and Company_Id= " & Val(gblCompId)
+        StrCond += " and Company_Id= " & Val(gblCompId)
         ' Index 1 is "On", a single day. Custom, Month to Date and Year to Date all use the
         ' From..To range.
         If ComboBoxDateType.SelectedIndex = 1 Then

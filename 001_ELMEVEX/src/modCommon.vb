@@ -340,10 +340,11 @@ Public Module modCommon
     Public Function CreateDirectory() As Boolean
         Try
             ' Returns True when the folder exists or was created. On failure it shows the message
-            ' and returns False.
-            If Directory.Exists(CryXmlPath) = True Then
+            ' and returns False. The folder is made with the platform's separator: under Mono a
+            ' folder named with a backslash would stand in the way of the files written into it.
+            If Directory.Exists(CryXmlPath.Replace("\"c, Path.DirectorySeparatorChar)) = True Then
             Else
-                System.IO.Directory.CreateDirectory(CryXmlPath)
+                System.IO.Directory.CreateDirectory(CryXmlPath.Replace("\"c, Path.DirectorySeparatorChar))
             End If
             Return True
         Catch er As Exception

@@ -56,7 +56,58 @@ Module Host
         "BundleMstSave             save:xmlDoc         str",
         "BundleMstDelete           op                  str",
         "BranchSave                save:xmlDoc         str",
-        "EventSave                 save:xmlDoc         str"}
+        "EventSave                 save:xmlDoc         str",
+        "QuotationSave             save:xmlDoc         str",
+        "QuotationDelete           op                  str",
+        "ExecuteQuery_DS           sql:StrQry          ds",
+        "Get_Con_Uname_Pwd         op                  str",
+        "CompanyLogoRetrieve       op                  ds",
+        "ProformaInvoiceSave       save:xmlDoc         str",
+        "ProformaDelete            op                  str",
+        "POSave                    save:xmlDoc         str",
+        "PODelete                  op                  str",
+        "SalesFollowUpSave         save:xmlDoc         str",
+        "SalesBillCancellation     op                  str",
+        "SalesUpdateInPortal       save:xmlDoc         str",
+        "POReceiptSave              save:xmlDoc         str",
+        "POReceiptDelete            op                  str",
+        "BranchTransferSave         save:xmlDoc         str",
+        "MaterialTransferReceiptSave save:xmlDoc         str",
+        "USP_MaterialTransRec_Delete op                  str",
+        "DeliveryChellanSave        save:xmlDoc         str",
+        "DeliveryChellanDelete      op                  str",
+        "DeliveryChellanCancellation op                  str",
+        "DCReturnSave               save:xmlDoc         str",
+        "DCReturnDelete             op                  str",
+        "DispatchSave               save:xmlDoc         str",
+        "Delivary_Notify_Save       save:xmlDoc         str",
+        "PurchaseBillSave           save:xmlDoc         str",
+        "PurchaseBillDelete         op                  str",
+        "SalesOrderSave             save:xmlDoc         str",
+        "SalesOrderDelete           op                  str",
+        "SalesOrderCancellation     op                  str",
+        "BranchWiswOpeningBalanceSave save:xmlDoc         str",
+        "OpeningSlNoSAVE            save:xmlDoc         str",
+        "OpeningSlNoDELETE          save:xmlDoc         str",
+        "PaymentReqSave             save:xmlDoc         str",
+        "PaymentReceiptSave         save:xmlDoc         str",
+        "PaymentReceiptDelete       op                  str",
+        "BillPaymentSave            save:xmlDoc         str",
+        "BillPaymentDelete          op                  str",
+        "ItemReturnFromCust         save:xmlDoc         str",
+        "SuppilerReturnSave         save:xmlDoc         str",
+        "SuppilerReturnDelete       op                  str",
+        "CreditNoteSave             save:xmlDoc         str",
+        "CreditNoteDelete           op                  str",
+        "DebitNoteSave              save:xmlDoc         str",
+        "DebitNoteDelete            op                  str",
+        "BankReconcliationUpdate    save:xmlDoc         str",
+        "PDCUpdate                  save:xmlDoc         str",
+        "PaymentCollectionSave      save:xmlDoc         str",
+        "JournalSave                save:xmlDoc         str",
+        "ContraSave                 save:xmlDoc         str",
+        "SalesBillSave              save:xmlDoc         str",
+        "SalesBillDelete            op                  str"}
 
     Private Const SoapNs = "http://schemas.xmlsoap.org/soap/envelope/", Tns = "http://tempuri.org/"
     Private Const XsiNs = "http://www.w3.org/2001/XMLSchema-instance", XsdNs = "http://www.w3.org/2001/XMLSchema"
@@ -147,7 +198,20 @@ Module Host
             If words Is Nothing Then Throw New InvalidOperationException("Server did not recognize the operation " & op & ".")
             Dim run = words(1).Split(":"c), given = If(run.Length > 1, arg(run(1)), Nothing)
             Select Case run(0)
-                Case "sql" : result = Db.Run(given.InnerText, values, True)
+                Case "sql"
+                    ' "Exec <procedure> a, b" (or "USP_<name> a, b"): the file db/procs/<procedure>.sql, its @names given the values in the order they first appear.
+                    Dim exec = RegularExpressions.Regex.Match(given.InnerText, "^\s*(?:exec(?:ute)?\s+(?=\w)|(?=usp_))(\w+)\s*(.*?)[\s;]*$", RegularExpressions.RegexOptions.IgnoreCase Or RegularExpressions.RegexOptions.Singleline)
+                    If exec.Success Then
+                        Dim sql = Db.SqlFile("procs", exec.Groups(1).Value, "Could not find stored procedure '{0}'.")
+                        Dim names = RegularExpressions.Regex.Matches(sql, "(?<![@\w])@(\w+)").Cast(Of RegularExpressions.Match)().Select(Function(m) m.Groups(1).Value).Distinct(StringComparer.OrdinalIgnoreCase).ToList()
+                        Dim passed = RegularExpressions.Regex.Matches(exec.Groups(2).Value, "'(?:[^']|'')*'|[^,]+").Cast(Of RegularExpressions.Match)().Select(Function(m) m.Value).ToArray()
+                        For i = 0 To Math.Min(names.Count, passed.Length) - 1
+                            values(names(i)) = passed(i).Trim().Trim("'"c)
+                        Next
+                        result = Db.Run(sql, values, False)
+                    Else
+                        result = Db.Run(given.InnerText, values, True)
+                    End If
                 Case "proc" : result = Db.Run(Db.SqlFile("procs", given.InnerText, "Could not find stored procedure '{0}'."), values, False)
                 Case "op" : result = Db.Run(Db.SqlFile("ops", op, "Operation {0} has no db/ops file."), values, False)
                 Case "save" : result = Db.Save(op, Elements(given).FirstOrDefault())

@@ -28,6 +28,7 @@ Module Shim
         Dim s = code.ToString()
         s = Regex.Replace(s, "\[([^\]\u0001]*)\]", Function(m) If(Regex.IsMatch(m.Groups(1).Value, "^\w+$"), m.Groups(1).Value, """" & m.Groups(1).Value & """"))
         s = Regex.Replace(s, "(?i)\bdbo\.", "")
+        s = Regex.Replace(s, "(?i)\bif\s+exists\s*\(\s*select\s+(?:name|\*)\s+from\s+sysobjects\s+where\s+name\s*(?:=|like)\s*\u0001\d+\u0002(?:\s+and\s+type\s*=\s*\u0001\d+\u0002)?\s*\)\s*begin\s+drop\s+table\s+(\w+)\s+end\b", "drop table if exists $1;")
         s = Regex.Replace(s, "(?<!\w)[Nn](?=\u0001)", "")
         s = Regex.Replace(s, "(?i)\s*(with\s*)?\(\s*nolock\s*\)", "")
         s = Regex.Replace(s, "(?<![\w.\u0001])(\d+(?:\.\d+)?)(?=[A-Za-z_])", "$1 ")

@@ -1,0 +1,300 @@
+Namespace ELMEVEX
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
+Partial Class FormDebitNote
+    Inherits System.Windows.Forms.Form
+
+    'Form overrides dispose to clean up the component list.
+    <System.Diagnostics.DebuggerNonUserCode()> _
+    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+        Try
+            If disposing AndAlso components IsNot Nothing Then
+                components.Dispose()
+            End If
+        Finally
+            MyBase.Dispose(disposing)
+        End Try
+    End Sub
+
+    'Required by the Windows Form Designer
+    Private components As System.ComponentModel.IContainer
+
+    'NOTE: The following procedure is required by the Windows Form Designer
+    <System.Diagnostics.DebuggerStepThrough()> _
+    Private Sub InitializeComponent()
+        Me.PanelHeader = New System.Windows.Forms.Panel()
+        Me.LabelCaption = New System.Windows.Forms.Label()
+        Me.tbrGeneral = New System.Windows.Forms.ToolBar()
+        Me.ToolBarButton1 = New System.Windows.Forms.ToolBarButton()
+        Me.ToolBarButton2 = New System.Windows.Forms.ToolBarButton()
+        Me.ToolBarButton3 = New System.Windows.Forms.ToolBarButton()
+        Me.ToolBarButton4 = New System.Windows.Forms.ToolBarButton()
+        Me.ToolBarButton5 = New System.Windows.Forms.ToolBarButton()
+        Me.ToolBarButton6 = New System.Windows.Forms.ToolBarButton()
+        Me.ToolBarButton7 = New System.Windows.Forms.ToolBarButton()
+        Me.ToolBarButton8 = New System.Windows.Forms.ToolBarButton()
+        Me.ToolBarButton9 = New System.Windows.Forms.ToolBarButton()
+        Me.ToolBarButton10 = New System.Windows.Forms.ToolBarButton()
+        Me.PanelBody = New System.Windows.Forms.Panel()
+        Me.LabelNoteNo = New System.Windows.Forms.Label()
+        Me.TextBoxNoteNo = New System.Windows.Forms.TextBox()
+        Me.LabelNoteDate = New System.Windows.Forms.Label()
+        Me.DateTimePickerNoteDate = New System.Windows.Forms.DateTimePicker()
+        Me.LabelLedger = New System.Windows.Forms.Label()
+        Me.TextBoxLedger = New System.Windows.Forms.TextBox()
+        Me.ButtonBills = New System.Windows.Forms.Button()
+        Me.LabelRemarks = New System.Windows.Forms.Label()
+        Me.TextBoxRemarks = New System.Windows.Forms.TextBox()
+        Me.GrdDetails = New AxFPSpreadADO.AxfpSpread()
+        Me.PanelHeader.SuspendLayout()
+        Me.PanelBody.SuspendLayout()
+        CType(Me.GrdDetails, System.ComponentModel.ISupportInitialize).BeginInit()
+        Me.SuspendLayout()
+        '
+        'PanelHeader
+        '
+        Me.PanelHeader.BackColor = System.Drawing.Color.LightBlue
+        Me.PanelHeader.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
+        Me.PanelHeader.Controls.Add(Me.LabelCaption)
+        Me.PanelHeader.Controls.Add(Me.tbrGeneral)
+        Me.PanelHeader.Dock = System.Windows.Forms.DockStyle.Top
+        Me.PanelHeader.Name = "PanelHeader"
+        Me.PanelHeader.Size = New System.Drawing.Size(700, 45)
+        '
+        'LabelCaption
+        '
+        Me.LabelCaption.AutoSize = True
+        Me.LabelCaption.Font = New System.Drawing.Font("Microsoft Sans Serif", 14.25!)
+        Me.LabelCaption.Location = New System.Drawing.Point(520, 10)
+        Me.LabelCaption.Name = "LabelCaption"
+        Me.LabelCaption.Text = "Debit Note"
+        '
+        'tbrGeneral
+        '
+        Me.tbrGeneral.Appearance = System.Windows.Forms.ToolBarAppearance.Flat
+        Me.tbrGeneral.AutoSize = False
+        Me.tbrGeneral.Buttons.AddRange(New System.Windows.Forms.ToolBarButton() {Me.ToolBarButton1, Me.ToolBarButton2, Me.ToolBarButton3, Me.ToolBarButton4, Me.ToolBarButton5, Me.ToolBarButton6, Me.ToolBarButton7, Me.ToolBarButton8, Me.ToolBarButton9, Me.ToolBarButton10})
+        Me.tbrGeneral.ButtonSize = New System.Drawing.Size(54, 37)
+        Me.tbrGeneral.Divider = False
+        Me.tbrGeneral.DropDownArrows = True
+        Me.tbrGeneral.Location = New System.Drawing.Point(0, 0)
+        Me.tbrGeneral.Name = "tbrGeneral"
+        Me.tbrGeneral.ShowToolTips = True
+        Me.tbrGeneral.Size = New System.Drawing.Size(508, 41)
+        Me.tbrGeneral.TabStop = True
+        Me.tbrGeneral.Wrappable = False
+        '
+        'ToolBarButton1
+        '
+        Me.ToolBarButton1.ImageIndex = 0
+        Me.ToolBarButton1.Name = "ToolBarButton1"
+        Me.ToolBarButton1.Tag = "Add"
+        Me.ToolBarButton1.Text = "&New"
+        Me.ToolBarButton1.ToolTipText = "Insert a  New Record(Alt+N)"
+        '
+        'ToolBarButton2
+        '
+        Me.ToolBarButton2.ImageIndex = 1
+        Me.ToolBarButton2.Name = "ToolBarButton2"
+        Me.ToolBarButton2.Tag = "Edit"
+        Me.ToolBarButton2.Text = "&Edit"
+        Me.ToolBarButton2.ToolTipText = "Edit An Existing Record(Alt+E)"
+        '
+        'ToolBarButton3
+        '
+        Me.ToolBarButton3.ImageIndex = 2
+        Me.ToolBarButton3.Name = "ToolBarButton3"
+        Me.ToolBarButton3.Tag = "Delete"
+        Me.ToolBarButton3.Text = "&Delete"
+        Me.ToolBarButton3.ToolTipText = "Delete An Existing Record(Alt+D)"
+        '
+        'ToolBarButton4
+        '
+        Me.ToolBarButton4.Name = "ToolBarButton4"
+        Me.ToolBarButton4.Style = System.Windows.Forms.ToolBarButtonStyle.Separator
+        Me.ToolBarButton4.Visible = False
+        '
+        'ToolBarButton5
+        '
+        Me.ToolBarButton5.ImageIndex = 3
+        Me.ToolBarButton5.Name = "ToolBarButton5"
+        Me.ToolBarButton5.Tag = "Save"
+        Me.ToolBarButton5.Text = "&Save"
+        Me.ToolBarButton5.ToolTipText = "Save Record(Alt+S)"
+        '
+        'ToolBarButton6
+        '
+        Me.ToolBarButton6.ImageIndex = 4
+        Me.ToolBarButton6.Name = "ToolBarButton6"
+        Me.ToolBarButton6.Tag = "Mode"
+        Me.ToolBarButton6.Text = "&Cancel"
+        Me.ToolBarButton6.ToolTipText = "Cancel The Current Action(Alt+C)"
+        '
+        'ToolBarButton7
+        '
+        Me.ToolBarButton7.Name = "ToolBarButton7"
+        Me.ToolBarButton7.Style = System.Windows.Forms.ToolBarButtonStyle.Separator
+        Me.ToolBarButton7.Visible = False
+        '
+        'ToolBarButton8
+        '
+        Me.ToolBarButton8.ImageIndex = 5
+        Me.ToolBarButton8.Name = "ToolBarButton8"
+        Me.ToolBarButton8.Tag = "Exit"
+        Me.ToolBarButton8.Text = "E&xit"
+        Me.ToolBarButton8.ToolTipText = "Close Current Working Form(Alt+X)"
+        '
+        'ToolBarButton9
+        '
+        Me.ToolBarButton9.ImageIndex = 6
+        Me.ToolBarButton9.Name = "ToolBarButton9"
+        Me.ToolBarButton9.Tag = "Help"
+        Me.ToolBarButton9.Text = "Searc&h"
+        Me.ToolBarButton9.ToolTipText = "Search A Record(Alt+H)"
+        '
+        'ToolBarButton10
+        '
+        Me.ToolBarButton10.ImageIndex = 9
+        Me.ToolBarButton10.Name = "ToolBarButton10"
+        Me.ToolBarButton10.Tag = "Print"
+        Me.ToolBarButton10.Text = "Print"
+        Me.ToolBarButton10.ToolTipText = "Print Preview (Alt+P)"
+        Me.ToolBarButton10.Visible = False
+        '
+        'PanelBody
+        '
+        Me.PanelBody.BackColor = System.Drawing.Color.White
+        Me.PanelBody.Controls.Add(Me.LabelNoteNo)
+        Me.PanelBody.Controls.Add(Me.TextBoxNoteNo)
+        Me.PanelBody.Controls.Add(Me.LabelNoteDate)
+        Me.PanelBody.Controls.Add(Me.DateTimePickerNoteDate)
+        Me.PanelBody.Controls.Add(Me.LabelLedger)
+        Me.PanelBody.Controls.Add(Me.TextBoxLedger)
+        Me.PanelBody.Controls.Add(Me.ButtonBills)
+        Me.PanelBody.Controls.Add(Me.LabelRemarks)
+        Me.PanelBody.Controls.Add(Me.TextBoxRemarks)
+        Me.PanelBody.Controls.Add(Me.GrdDetails)
+        Me.PanelBody.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.PanelBody.Name = "PanelBody"
+        '
+        'LabelNoteNo
+        '
+        Me.LabelNoteNo.AutoSize = True
+        Me.LabelNoteNo.Location = New System.Drawing.Point(8, 12)
+        Me.LabelNoteNo.Name = "LabelNoteNo"
+        Me.LabelNoteNo.Text = "Debit Note No"
+        '
+        'TextBoxNoteNo
+        '
+        Me.TextBoxNoteNo.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
+        Me.TextBoxNoteNo.Location = New System.Drawing.Point(90, 8)
+        Me.TextBoxNoteNo.Name = "TextBoxNoteNo"
+        Me.TextBoxNoteNo.Size = New System.Drawing.Size(100, 21)
+        Me.TextBoxNoteNo.TabIndex = 0
+        '
+        'LabelNoteDate
+        '
+        Me.LabelNoteDate.AutoSize = True
+        Me.LabelNoteDate.Location = New System.Drawing.Point(420, 12)
+        Me.LabelNoteDate.Name = "LabelNoteDate"
+        Me.LabelNoteDate.Text = "Date"
+        '
+        'DateTimePickerNoteDate
+        '
+        Me.DateTimePickerNoteDate.CustomFormat = "dd/MM/yyyy"
+        Me.DateTimePickerNoteDate.Format = System.Windows.Forms.DateTimePickerFormat.Custom
+        Me.DateTimePickerNoteDate.Location = New System.Drawing.Point(470, 8)
+        Me.DateTimePickerNoteDate.Name = "DateTimePickerNoteDate"
+        Me.DateTimePickerNoteDate.Size = New System.Drawing.Size(110, 21)
+        Me.DateTimePickerNoteDate.TabIndex = 1
+        '
+        'LabelLedger
+        '
+        Me.LabelLedger.AutoSize = True
+        Me.LabelLedger.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.0!, System.Drawing.FontStyle.Underline)
+        Me.LabelLedger.Location = New System.Drawing.Point(8, 40)
+        Me.LabelLedger.Name = "LabelLedger"
+        Me.LabelLedger.Text = "Supplier"
+        '
+        'TextBoxLedger
+        '
+        Me.TextBoxLedger.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
+        Me.TextBoxLedger.Location = New System.Drawing.Point(90, 36)
+        Me.TextBoxLedger.Name = "TextBoxLedger"
+        Me.TextBoxLedger.Size = New System.Drawing.Size(320, 21)
+        Me.TextBoxLedger.TabIndex = 2
+        '
+        'ButtonBills
+        '
+        Me.ButtonBills.Location = New System.Drawing.Point(420, 34)
+        Me.ButtonBills.Name = "ButtonBills"
+        Me.ButtonBills.Size = New System.Drawing.Size(80, 25)
+        Me.ButtonBills.TabIndex = 3
+        Me.ButtonBills.Text = "&Bills"
+        '
+        'LabelRemarks
+        '
+        Me.LabelRemarks.AutoSize = True
+        Me.LabelRemarks.Location = New System.Drawing.Point(8, 68)
+        Me.LabelRemarks.Name = "LabelRemarks"
+        Me.LabelRemarks.Text = "Remarks"
+        '
+        'TextBoxRemarks
+        '
+        Me.TextBoxRemarks.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
+        Me.TextBoxRemarks.Location = New System.Drawing.Point(90, 64)
+        Me.TextBoxRemarks.MaxLength = 200
+        Me.TextBoxRemarks.Name = "TextBoxRemarks"
+        Me.TextBoxRemarks.Size = New System.Drawing.Size(490, 21)
+        Me.TextBoxRemarks.TabIndex = 4
+        '
+        'GrdDetails
+        '
+        Me.GrdDetails.Location = New System.Drawing.Point(8, 94)
+        Me.GrdDetails.Name = "GrdDetails"
+        Me.GrdDetails.Size = New System.Drawing.Size(680, 260)
+        Me.GrdDetails.TabIndex = 5
+        '
+        'FormDebitNote
+        '
+        Me.BackColor = System.Drawing.Color.LightBlue
+        Me.ClientSize = New System.Drawing.Size(700, 410)
+        Me.Controls.Add(Me.PanelBody)
+        Me.Controls.Add(Me.PanelHeader)
+        Me.KeyPreview = True
+        Me.Name = "FormDebitNote"
+        Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterScreen
+        Me.Text = "Debit Note"
+        Me.PanelHeader.ResumeLayout(False)
+        Me.PanelHeader.PerformLayout()
+        Me.PanelBody.ResumeLayout(False)
+        Me.PanelBody.PerformLayout()
+        CType(Me.GrdDetails, System.ComponentModel.ISupportInitialize).EndInit()
+        Me.ResumeLayout(False)
+    End Sub
+
+    Friend WithEvents PanelHeader As System.Windows.Forms.Panel
+    Friend WithEvents LabelCaption As System.Windows.Forms.Label
+    Friend WithEvents tbrGeneral As System.Windows.Forms.ToolBar
+    Friend WithEvents ToolBarButton1 As System.Windows.Forms.ToolBarButton
+    Friend WithEvents ToolBarButton2 As System.Windows.Forms.ToolBarButton
+    Friend WithEvents ToolBarButton3 As System.Windows.Forms.ToolBarButton
+    Friend WithEvents ToolBarButton4 As System.Windows.Forms.ToolBarButton
+    Friend WithEvents ToolBarButton5 As System.Windows.Forms.ToolBarButton
+    Friend WithEvents ToolBarButton6 As System.Windows.Forms.ToolBarButton
+    Friend WithEvents ToolBarButton7 As System.Windows.Forms.ToolBarButton
+    Friend WithEvents ToolBarButton8 As System.Windows.Forms.ToolBarButton
+    Friend WithEvents ToolBarButton9 As System.Windows.Forms.ToolBarButton
+    Friend WithEvents ToolBarButton10 As System.Windows.Forms.ToolBarButton
+    Friend WithEvents PanelBody As System.Windows.Forms.Panel
+    Friend WithEvents LabelNoteNo As System.Windows.Forms.Label
+    Friend WithEvents TextBoxNoteNo As System.Windows.Forms.TextBox
+    Friend WithEvents LabelNoteDate As System.Windows.Forms.Label
+    Friend WithEvents DateTimePickerNoteDate As System.Windows.Forms.DateTimePicker
+    Friend WithEvents LabelLedger As System.Windows.Forms.Label
+    Friend WithEvents TextBoxLedger As System.Windows.Forms.TextBox
+    Friend WithEvents ButtonBills As System.Windows.Forms.Button
+    Friend WithEvents LabelRemarks As System.Windows.Forms.Label
+    Friend WithEvents TextBoxRemarks As System.Windows.Forms.TextBox
+    Friend WithEvents GrdDetails As AxFPSpreadADO.AxfpSpread
+End Class
+End Namespace

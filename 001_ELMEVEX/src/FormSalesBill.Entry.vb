@@ -1,0 +1,255 @@
+Imports System.Globalization
+
+Namespace ELMEVEX
+Partial Public Class FormSalesBill
+    Inherits System.Windows.Forms.Form
+
+#Region "Load"
+
+    ''' <summary>
+    ''' Reads the company and branch parameters the screen works by, writes the tax ledger file that
+    ''' the product help and Retrive_Edit read (Taxledgetdetails.Xml), and shows the idle screen.
+    ''' </summary>
+    Private Sub FormSalesBill_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+        Dim Param As DataRow = Nothing
+        Dim ds As DataSet = ModMain.FillDatasetFromQuery("Select * From ELMEVEX_PARAMETERS_MST Where Company_Id=@Company_Id And Branch_ID In (@Branch_ID,0) Order By Branch_ID Desc", {
+            New WovenServ.SqlParameter With {.ParameterName = "@Company_Id", .DbType = WovenServ.DbType.Int64, .Value = Val(gblCompDet.CompanyId)},
+            New WovenServ.SqlParameter With {.ParameterName = "@Branch_ID", .DbType = WovenServ.DbType.Int64, .Value = Val(gblBranchId)}})
+        If ds IsNot Nothing AndAlso ds.Tables.Count > 0 AndAlso ds.Tables(0).Rows.Count > 0 Then Param = ds.Tables(0).Rows(0)
+        ' A parameter the table does not hold reads as "".
+        Dim P = Function(Name As String) As String
+                    If Param Is Nothing OrElse Not Param.Table.Columns.Contains(Name) Then Return ""
+                    Return Trim(Param(Name).ToString)
+                End Function
+        InvoiceType = Trim(CStr(Me.Tag))
+        Prefix = P("Prefix")
+        WithInv = UCase(P("With_Inventory"))
+        Stock_Applicable = UCase(P("IsStockApplicable"))
+        SalesBillBasedStockUpdate = UCase(P("SalesBillBasedStockUpdate"))
+        ProductCodeRequired = P("ProductCodeRequired")
+        ThreedigitsReqinSales = UCase(P("ThreedigitsReqinSales"))
+        WithODC = P("WithODC")
+        PI_No_Required = P("PI_No_Required")
+        OtherDescRequiredForPrint = P("OtherDescRequiredForPrint")
+        DCPendingForPIRequired = P("DCPendingForPIRequired")
+        Contact_Not_Req_SI = P("Contact_Not_Req_SI")
+        BranchAddressRequiredforPrint = P("BranchAddressRequiredforPrint")
+        Dateandtimereq_Print = P("Dateandtimereq_Print")
+        Invoice_Signature_Required = P("Invoice_Signature_Required")
+        Signature = P("Signature_Required")
+        DirectPrint = P("DirectPrintSales")
+        NoOfCopies = Val(P("Invoice_No_Of_Copies"))
+        NewFormatPrint = P("InvoiceNewFormat_Required")
+        FormatPrint = P("PrintFormat")
+        BannerImg = P("BannerImg")
+        BankQrReq = P("BankQrReq")
+        AddressReq = P("AddressReq")
+        LeftHeader = P("Report_Left_Header")
+        CenterHeader = P("Report_Center_Header")
+        RightHeader = P("Report_Right_Header")
+        AutoRoundOff_Reqd = P("AutoRoundOff_Reqd")
+        RoundOffId = Val(P("RoundOffId"))
+        Sales_Disc_Id = Val(P("Sales_Disc_Id"))
+        SalesAccLedgerId = Val(P("SalesAccLedgerId"))
+        INV_TYPE = Val(P("INV_TYPE"))
+        SplUser = gblUserDet.Special_User
+        WriteTaxLedgers()
+        serialdt = New DataTable
+        serialdeletedt = New DataTable("TblSerialNoHdr")
+        Init()
+    End Sub
+
+    ''' <summary>The base currency (BaseCurrency 'Y') and its exchange rate.</summary>
+    Private Sub CurrencyInitial()
+        Dim ds As DataSet = GetDataSet(New WovenServ.WovenService().ExecuteQuery("Select CurrencyId,Currency,EXCHANGE_RATE from CurrencyMaster where BaseCurrency='Y' and Active='1'").OuterXml, "")
+        If HasRows(ds) Then
+            txtCurrency.Text = Trim(ds.Tables(0).Rows(0).Item("Currency"))
+            txtCurrency.Tag = Trim(ds.Tables(0).Rows(0).Item("CurrencyId"))
+            txtExRate.Text = Format(Val(ds.Tables(0).Rows(0).Item("EXCHANGE_RATE")), "0.00")
+        End If
+    End Sub
+
+#End Region
+
+#Region "ToolBar"
+
+    Private Sub tbrGeneral_ButtonClick(ByVal sender As Object, ByVal e As System.Windows.Forms.ToolBarButtonClickEventArgs) Handles tbrGeneral.ButtonClick
+        Select Case e.Button.Tag
+            Case "Add"
+                ClearText()
+                Optype = "New"
+                Header_WithOut_ReadOnly()
+                ToolbarWhenAdd(tbrGeneral)
+                TxtCmpyBranch.Text = gblBranchDet.Branch_Name
+                TxtCmpyBranch.Tag = gblBranchId
+                CurrencyInitial()
+                ' The number the bill will take: the last of its type, fiscal year and company, plus one.
+                Get_LastBillNo()
+                If Trim(SINo_Manual_Required) <> "Y" Then TextboxBillNo.Text = LastBillno + 1
+                TextBoxCustomerName.Focus()
+
+            Case "Edit"
+                Optype = "Edit"
+                Header_WithOut_ReadOnly()
+                ToolbarWhenAdd(tbrGeneral)
+
+            Case "Delete"
+                If MsgBox(Global_StrDeleteMessage, MsgBoxStyle.YesNo, Me.Text) = MsgBoxResult.No Then Exit Sub
+                Optype = "Delete"
+                Delete()
+
+            Case "Save"
+                Save()
+
+            Case "Mode"
+                If MsgBox(Global_StrCancelMessage, MsgBoxStyle.YesNo, Me.Text) = MsgBoxResult.No Then Exit Sub
+                Init()
+
+            Case "Exit"
+                Me.Close()
+
+            Case "Help"
+                SalesBill_Help()
+
+            Case "Print"
+                If Val(TextboxBillNo.Tag) = 0 Then Exit Sub
+                If MsgBox(Global_StrPrintMessage, MsgBoxStyle.YesNo, Me.Text) = MsgBoxResult.No Then Exit Sub
+                RDLC_CSTPrint(Val(TextboxBillNo.Tag))
+
+            Case "Excel"
+                If MsgBox(Global_eXPORT_Message, MsgBoxStyle.YesNo, Me.Text) = MsgBoxResult.Yes Then Exportb2b()
+        End Select
+    End Sub
+
+#End Region
+
+#Region "Helps"
+
+    ''' <summary>
+    ''' Picks the customer of a new or edited bill: its ids, address, GST registration and place of
+    ''' supply; the amounts are worked out again for its state.
+    ''' </summary>
+    Private Sub Customer_Help()
+        If Optype <> "New" And Optype <> "Edit" Then Exit Sub
+        Dim GetId As clsGblSearch.ELMEVEX_CustomerType
+        Try
+            GetId = New clsGblSearch().ELMEVEX_CustomerHelp(Trim(TextBoxCustomerName.Text), " and (tc.Company_Id =" & Val(gblCompId) & " or tc.Common=1)", "")
+            If Not GetId.Ret Then Exit Sub
+            TextBoxCustomerName.Text = Trim(GetId.Customer_Name)
+            TextBoxCustomerName.Tag = Val(GetId.Customer_Id)
+            TextBoxCustomerCode.Text = Trim(GetId.Customer_Code)
+            TextBoxCustomerCode.Tag = Val(GetId.Customer_Id)
+            TextBoxAddress.Text = Trim(GetId.Address1) & "," & Trim(GetId.Address2)
+            txtRegType.Text = Trim(GetId.RegType)
+            txtStateCode.Text = Trim(GetId.StateCode)
+            ExceedDays = Val(GetId.Exceed_Days)
+            If CmbState.Items.Count > 0 Then CmbState.SelectedValue = Val(GetId.StateId)
+            GridCalculation(1)
+        Catch ex As Exception
+            MessageBox.Show(ex.Message, Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+        End Try
+    End Sub
+
+    Private Sub TextBoxCustomerName_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles TextBoxCustomerName.KeyDown
+        If e.KeyCode = Keys.F2 Or e.KeyCode = Keys.Return Then Customer_Help()
+    End Sub
+
+    Private Sub TxtWarehouse_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles TxtWarehouse.KeyDown
+        If e.KeyCode <> Keys.F2 And e.KeyCode <> Keys.Return Then Exit Sub
+        Dim GetId As clsGblSearch.ELMEVEX_WarehouseType = New clsGblSearch().ELMEVEX_WarehouseHelp(Trim(TxtWarehouse.Text), " and TBM.Company_Id=" & Val(gblCompId))
+        If Not GetId.Ret Then Exit Sub
+        TxtWarehouse.Text = Trim(GetId.Warehouse_Name)
+        TxtWarehouse.Tag = Val(GetId.Warehouse_Id)
+    End Sub
+
+    Private Sub txtSalesLedger_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtSalesLedger.KeyDown
+        If e.KeyCode <> Keys.F2 And e.KeyCode <> Keys.Return Then Exit Sub
+        Dim GetId As clsGblSearch.ELMEVEX_CustomerType = New clsGblSearch().ELMEVEX_CustomerHelp(Trim(txtSalesLedger.Text), " and (tc.Company_Id =" & Val(gblCompId) & " or tc.Common=1)", "")
+        If Not GetId.Ret Then Exit Sub
+        txtSalesLedger.Text = Trim(GetId.Customer_Name)
+        txtSalesLedger.Tag = Val(GetId.Customer_Id)
+    End Sub
+
+    ''' <summary>
+    ''' Enter or F2 opens the help of the active column (product, unit, tax ledgers); the amounts
+    ''' follow each key.
+    ''' </summary>
+    Private Sub GridDetails_KeyDownEvent(ByVal sender As Object, ByVal e As AxFPUSpreadADO._DSpreadEvents_KeyDownEvent) Handles GridDetails.KeyDownEvent
+        If e.keyCode = Keys.Return Or e.keyCode = Keys.F2 Then
+            Try
+                GridHelp(GridDetails.ActiveCol, GridDetails.ActiveRow, IIf(e.keyCode = Keys.F2, "F2", ""))
+            Catch ex As Exception
+                MessageBox.Show(ex.Message, Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+            End Try
+        End If
+        GridCalculation(GridDetails.ActiveRow)
+    End Sub
+
+    Private Sub GridDetails_EditChange(ByVal sender As Object, ByVal e As AxFPUSpreadADO._DSpreadEvents_EditChangeEvent) Handles GridDetails.EditChange
+        GridCalculation(e.row)
+    End Sub
+
+    ''' <summary>
+    ''' Looks up a saved bill of this company, branch and invoice type and shows it: the header
+    ''' from the help, the lines from Retrive_Edit, the totals as saved.
+    ''' </summary>
+    Private Sub SalesBill_Help()
+        Dim Getid As clsGblSearch.ELMEVEX_SalesBillType
+        Dim StrCond As String = " and SBH.Company_Id=" & Val(gblCompDet.CompanyId) & " and SBH.CBranch_Id=" & Val(gblBranchId) & " and SBH.Type='" & Replace(InvoiceType, "'", "''") & "'"
+        Try
+            Getid = New clsGblSearch().ELMEVEX_SalesBillHelp(Trim(TextboxBillNo.Text), StrCond, True)
+            If Not Getid.Ret Then Exit Sub
+            ClearText()
+            TextboxBillNo.Text = Getid.Sales_Bill_No
+            TextboxBillNo.Tag = Getid.Sales_Bill_Id
+            DateTimePickerBillDate.Value = Date.ParseExact(Trim(Getid.Sales_Bill_Date), "dd/MM/yyyy", CultureInfo.InvariantCulture)
+            TextBoxDepart.Text = Getid.Department
+            TextBoxRemarks.Text = Getid.Remarks
+            txtCurrency.Text = Getid.Currency
+            txtCurrency.Tag = Getid.CurrencyId
+            txtExRate.Text = Format(Getid.EXCHANGE_RATE, "0.00")
+            TxtCmpyBranch.Text = Getid.CBranch_Name
+            TxtCmpyBranch.Tag = Getid.CBranch_Id
+            TxtWarehouse.Text = Getid.WarehouseName
+            TxtWarehouse.Tag = Getid.WarehouseID
+            txtSalesMan.Text = Getid.User_Name
+            txtSalesMan.Tag = Getid.SalesManId
+            txtCommission.Text = Getid.Commission
+            TxtBank.Text = Getid.BankName
+            TxtBank.Tag = Getid.BankID
+            TextBoxPaymentTerms.Text = Getid.paymentTerms
+            txtBillDisc.Text = Getid.BillDisc
+            cmbRoundOff.SelectedIndex = IIf(Trim(Getid.RoundOff) = "-", 1, 0)
+            txtRoundOff.Text = Getid.roundOffamt
+            ComboBoxPayMode.Text = Getid.PayMode
+            TxtPaymentDetails.Text = Getid.Paydetail
+            txtContactPerson.Text = Getid.SCPerson
+            txtContactNo.Text = Getid.SCContactNo
+            txtOrderedBy.Text = Getid.OrderedBy
+            txtDispatchedBy.Text = Getid.DispatchedBy
+            ChckApproval.Checked = (Getid.APPROVED = "Y")
+            txtSalesLedger.Text = Getid.SalesAccLedger
+            txtSalesLedger.Tag = Getid.AccLedgerId
+            txtRegType.Text = Getid.RegisterType
+            ChckboxIgstapplicable.Checked = (Getid.igstapplicable = "Y")
+            Retrive_Edit()
+            TextBoxTotalAmount.Text = Format(Getid.Total_Amount, Gen_Roundoff_Format)
+            TextBoxDiscount.Text = Format(Getid.Discount_Amount, Gen_Roundoff_Format)
+            txtCGSTAmt.Text = Format(Getid.VAT_Amount, Gen_Roundoff_Format)
+            TextBoxCSTAmount.Text = Format(Getid.CST_Amount, Gen_Roundoff_Format)
+            TextBoxNetAmount.Text = Format(Getid.Net_Amount, Gen_Roundoff_Format)
+            Header_WithReadOnly()
+            ToolbarWhenDisplay(tbrGeneral)
+        Catch ex As Exception
+            MessageBox.Show(ex.Message, Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Warning)
+        End Try
+    End Sub
+
+    Private Sub TextboxBillNo_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles TextboxBillNo.KeyDown
+        If Optype = "" And (e.KeyCode = Keys.F2 Or e.KeyCode = Keys.Return) Then SalesBill_Help()
+    End Sub
+
+#End Region
+
+End Class
+End Namespace

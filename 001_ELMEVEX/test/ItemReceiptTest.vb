@@ -1,0 +1,126 @@
+' The item receipt job: Purchase > Item Receipt opens FormPurchaseReceipt, which saves a general receipt through
+' POReceiptSave into ELMEVEX_PURCHASE_RECEIPT_HEADER/_DETAIL (the goods come into the receipt's warehouse: stock in),
+' finds it again through ELMEVEX_POReceiptHelp and deletes it (the stock goes with it); a receipt without supplier or
+' lines is refused.
+Imports System.Threading
+
+Namespace ELMEVEX
+<TestFixture, Apartment(ApartmentState.STA)>
+Public Class ItemReceiptTest
+
+    ''' <summary>A key pressed in a control (text box or grid), its message boxes answered.</summary>
+    Friend Shared Sub Press(ByVal Target As Control, ByVal Key As Keys)
+        Answering(Sub() GetType(Control).GetMethod("OnKeyDown", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Target, {New KeyEventArgs(Key)}))
+    End Sub
+
+    ''' <summary>A warehouse and a product of this company, named after Name; returns "warehouse id,product id".</summary>
+    Friend Shared Function NewStoreAndItem(ByVal Name As String) As String
+        Return Rows("insert into ELMEVEX_COMPANY_WAREHOUSE (Warehouse_Id,Warehouse_Name,Company_Id,Active) select coalesce(max(Warehouse_Id),0)+1,'" & Name & " store'," & gblCompId &
+                    ",'Y' from ELMEVEX_COMPANY_WAREHOUSE returning Warehouse_Id") & "," &
+               Rows("insert into ELMEVEX_Product_Details_MST (Product_Details_Id,Product_Details_Description,ItemCode,Category_Id,UOM_Id,Purchase_Rate,Active)" &
+                    " select coalesce(max(Product_Details_Id),0)+1,'" & Name & " item','R" & Now.Ticks Mod 100000 & "',(select min(Category_Id) from ELMEVEX_PRODUCT_CATEGORY_MST)," &
+                    "(select min(UOM_Id) from ELMEVEX_UOM_MST),40,'Y' from ELMEVEX_Product_Details_MST returning Product_Details_Id")
+    End Function
+
+    Friend Shared Function Stock(ByVal Product As String, ByVal Warehouse As String) As String
+        Return Rows("select coalesce(sum(Stock),0) from ELMEVEX_Stock_Warehouse where Product_Details_Id=" & Product & " and WarehouseId=" & Warehouse)
+    End Function
+
+    <Test>
+    Public Sub ItemReceiptSaveFindDeleteRefuse()
+        ClientSession.InMessageLoop(AddressOf ItemReceiptJob)
+    End Sub
+
+    Private Shared Sub ItemReceiptJob()
+        LogIn()
+        Dim Name = "IR " & Now.Ticks
+        Dim Supplier = Rows("update ELMEVEX_CUSTOMER_MST set Group_Id=2 where Customer_Id=" & SalesOrderTest.NewCustomer(Name) & " returning Customer_Id")
+        Dim Ids = NewStoreAndItem(Name).Split(","c), Store = Ids(0), Prod = Ids(1)
+
+        frmLogin.FMain.MenuItemMaterialReceipt.PerformClick()
+        Dim Form = frmLogin.FMain.MdiChildren.OfType(Of FormPurchaseReceipt).Single()
+        Dim Find = Function(Named As String) Form.Controls.Find(Named, True).First()
+        Dim SupplierBox = Find("TextBoxsupplierName"), StoreBox = Find("TxtWarehouse"), Number = Find("TextboxGRNo")
+        Dim Grid As Object = Find("GridDetails")
+
+        ClickToolbar(Form, "Add")
+        ClickToolbar(Form, "Save")
+        Assert.That(Messages, [Is].EqualTo("Please Select Supplier;"), "no supplier: refused")
+        SupplierBox.Text = Name : Press(SupplierBox, Keys.Return)
+        StoreBox.Text = Name & " store" : Press(StoreBox, Keys.Return)
+        Assert.That(SupplierBox.Tag & "," & StoreBox.Tag, [Is].EqualTo(Supplier & "," & Store), "supplier and warehouse picked by their helps")
+        ClickToolbar(Form, "Save")
+        Assert.That(Messages, [Is].EqualTo("Please Enter the Product Details;"), "no line: refused")
+
+        ' One line: the product picked by its help in the product column, then 5 received at its purchase rate 40.
+        Grid.SetActiveCell(6, 1) : Grid.Row = 1 : Grid.Col = 6 : Grid.Text = Name & " item"
+        Press(Grid, Keys.Return)
+        Grid.Row = 1 : Grid.Col = 13 : Grid.Text = "5"
+        ClickToolbar(Form, "Save")
+        Assert.That(Messages, [Is].EqualTo("Record Saved;"))
+        Dim Stored = Rows("select H.PO_Receipt_Id,H.PO_Receipt_No,H.Warehouse_Id,H.Total_Amount,D.Product_Details_Id,D.Received_Quantity,D.Purchase_Rate,D.Amount" &
+                          " from ELMEVEX_PURCHASE_RECEIPT_HEADER as H inner join ELMEVEX_PURCHASE_RECEIPT_DETAIL as D on D.PO_Receipt_Id=H.PO_Receipt_Id where H.Supplier_Id=" & Supplier).Split(","c)
+        Assert.That(String.Join(",", Stored.Skip(2)), [Is].EqualTo(Store & ",200.0000," & Prod & ",5.0000,40.0000,200.0000"), "header and its line")
+        Assert.That(Stock(Prod, Store), [Is].EqualTo("5.0000"), "stock in")
+
+        ClickToolbar(Form, "Mode")
+        Number.Text = Stored(1)
+        ClickToolbar(Form, "Help")
+        Grid.Row = 1 : Grid.Col = 6
+        Assert.That(Number.Tag & "," & SupplierBox.Text & "," & StoreBox.Text & "," & Grid.Text & "," & Find("TextBoxNetAmount").Text,
+                    [Is].EqualTo(Stored(0) & "," & Name & "," & Name & " store," & Name & " item,200.00"), "found again by the help, with its line")
+
+        ClickToolbar(Form, "Delete")
+        Assert.That(Messages, [Is].EqualTo(Global_StrDeleteMessage & ";Record Deleted;"))
+        Assert.That(Rows("select count(*) from ELMEVEX_PURCHASE_RECEIPT_DETAIL where PO_Receipt_Id=" & Stored(0)) & "," & Stock(Prod, Store), [Is].EqualTo("0,0"), "gone with its stock")
+        Form.Dispose()
+        frmLogin.FMain.Dispose()
+    End Sub
+
+    <Test>
+    Public Sub ReceiptAgainstPOTakesWhatIsOpen()
+        ClientSession.InMessageLoop(AddressOf POReceiptJob)
+    End Sub
+
+    ''' <summary>A PO of 10 at 30 for the supplier: the receipt lists it, refuses 12, takes 6, which the PO line counts.</summary>
+    Private Shared Sub POReceiptJob()
+        LogIn()
+        Dim Name = "IRPO " & Now.Ticks
+        Dim Supplier = Rows("update ELMEVEX_CUSTOMER_MST set Group_Id=2 where Customer_Id=" & SalesOrderTest.NewCustomer(Name) & " returning Customer_Id")
+        Dim Ids = NewStoreAndItem(Name).Split(","c), Store = Ids(0), Prod = Ids(1)
+        Dim PO = Rows("insert into ELMEVEX_PO_Header (PO_Id,PO_No,PO_Date,Company_Id,Supplier_Id,Branch_Id,Net_Amount) select coalesce(max(PO_Id),0)+1,0,current_date," & gblCompId & "," & Supplier & "," &
+                      gblBranchId & ",300 from ELMEVEX_PO_Header returning PO_Id")
+        Dim POLine = Rows("insert into ELMEVEX_PO_Detail (PO_Detail_Id,PO_Id,Product_Details_Id,UOM_Id,Order_Quantity,Rate) select coalesce(max(PO_Detail_Id),0)+1," & PO & "," & Prod &
+                          ",(select min(UOM_Id) from ELMEVEX_UOM_MST),10,30 from ELMEVEX_PO_Detail returning PO_Detail_Id")
+
+        frmLogin.FMain.MenuItemMaterialReceipt.PerformClick()
+        Dim Form = frmLogin.FMain.MdiChildren.OfType(Of FormPurchaseReceipt).Single()
+        Dim Find = Function(Named As String) Form.Controls.Find(Named, True).First()
+        Dim Grid As Object = Find("GridDetails")
+        ClickToolbar(Form, "Add")
+        Find("TextBoxsupplierName").Text = Name : Press(Find("TextBoxsupplierName"), Keys.Return)
+        Find("TxtWarehouse").Text = Name & " store" : Press(Find("TxtWarehouse"), Keys.Return)
+        CType(Find("CmbType"), ComboBox).SelectedIndex = 0
+        Grid.SetActiveCell(3, 1)
+        Press(Grid, Keys.Return)
+        Grid.Row = 1 : Grid.Col = 6
+        Dim Listed = Grid.Text
+        Grid.Col = 13
+        Assert.That(Listed & "," & Grid.Text, [Is].EqualTo(Name & " item,10.00"), "the PO's open line, all of it to come")
+        Grid.Text = "12"
+        ClickToolbar(Form, "Save")
+        Assert.That(Messages, [Is].EqualTo("Received Qty Exceeds PO Balance Qty;"), "more than ordered: refused")
+        Grid.Row = 1 : Grid.Col = 13 : Grid.Text = "6"
+        ClickToolbar(Form, "Save")
+        Assert.That(Messages, [Is].EqualTo("Record Saved;"))
+        Assert.That(Rows("select D.PO_Detail_Id,D.Received_Quantity,D.Purchase_Rate,H.GRNType from ELMEVEX_PURCHASE_RECEIPT_DETAIL as D inner join ELMEVEX_PURCHASE_RECEIPT_HEADER as H" &
+                         " on H.PO_Receipt_Id=D.PO_Receipt_Id where H.Supplier_Id=" & Supplier), [Is].EqualTo(POLine & ",6.0000,30.0000,Receipt Against PO"))
+        Assert.That(Rows("select Update_Receipt_Quantity from ELMEVEX_PO_Detail where PO_Detail_Id=" & POLine) & "," & Stock(Prod, Store), [Is].EqualTo("6.0000,6.0000"), "counted on the PO line, stock in")
+        Grid.Row = 1 : Grid.Col = 37
+        Assert.That(Grid.Text, [Is].EqualTo("4.00"), "shown again with 4 still to come")
+        Form.Dispose()
+        frmLogin.FMain.Dispose()
+    End Sub
+
+End Class
+End Namespace

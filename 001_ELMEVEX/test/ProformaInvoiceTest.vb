@@ -1,0 +1,80 @@
+' The proforma invoice job: Sales > Proforma Invoice opens FormProformaInvoice, which refuses an invoice without
+' lines, saves header and lines through ProformaInvoiceSave, prints from USP_ProfomaInvoice_Print, finds the invoice
+' again through ELMEVEX_PIHelp (frmHelp), edits it and deletes it through ProformaDelete.
+Imports System.Reflection
+Imports System.Threading
+
+Namespace ELMEVEX
+<TestFixture, Apartment(ApartmentState.STA)>
+Public Class ProformaInvoiceTest
+
+    <Test>
+    Public Sub ProformaInvoiceRefuseSavePrintFindDelete()
+        ClientSession.InMessageLoop(AddressOf Job)
+    End Sub
+
+    Private Shared Sub Job()
+        LogIn()
+        Dim Name = "PI Ledger " & Now.Ticks
+        Dim CustomerId = UpdateCustomerMasterTest.NewLedger(Name, "")
+        Dim ProductId = Rows("insert into ELMEVEX_Product_Details_MST (Product_Details_Id,Product_Details_Description,UOM_Id,Snd_UOM,Active) select coalesce(max(Product_Details_Id),0)+1,'" &
+                             Name & " Item',1,1,'Y' from ELMEVEX_Product_Details_MST returning Product_Details_Id")
+        ' The base currency and a default warehouse of the company, which a new invoice takes.
+        Rows("update CurrencyMaster set BaseCurrency='Y',Active=1 where CurrencyId=(select min(CurrencyId) from CurrencyMaster) and not exists (select 1 from CurrencyMaster where BaseCurrency='Y' and Active=1) returning CurrencyId")
+        Rows("insert into ELMEVEX_COMPANY_WAREHOUSE (Warehouse_Id,Warehouse_Name,Company_Id,Active,Defult) select coalesce(max(Warehouse_Id),0)+1,'PI Store',1,'Y','Y' from ELMEVEX_COMPANY_WAREHOUSE" &
+             " having not exists (select 1 from ELMEVEX_COMPANY_WAREHOUSE where Active='Y' and Defult='Y' and Company_Id=" & gblCompId & ") returning Warehouse_Id")
+
+        Update_Visible = True ' the user's setting that saves without asking first
+        frmLogin.FMain.MnuPI.PerformClick()
+        Dim Form = frmLogin.FMain.MdiChildren.OfType(Of FormProformaInvoice).Single()
+        Dim Box As Func(Of String, TextBox) = Function(n) CType(Form.Controls.Find(n, True).First(), TextBox)
+        Dim Grid = CType(Form.Controls.Find("GridDetails", True).First(), AxFPUSpreadADO.AxfpSpread)
+
+        ClickToolbar(Form, "Add")
+        Box("TextBoxCustomerName").Text = Name
+        Answering(Sub() GetType(Control).GetMethod("OnKeyDown", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(Box("TextBoxCustomerName"), {New KeyEventArgs(Keys.F2)}))
+        Assert.That(Messages, [Is].Empty)
+        Assert.That(Box("TextBoxCustomerCode").Tag, [Is].EqualTo(Val(CustomerId)), "the customer picked by its help")
+        ClickToolbar(Form, "Save")
+        Assert.That(Messages, [Is].EqualTo("Please Enter the Product Details;"), "an invoice needs a line")
+
+        ' One line, as the product help leaves it: in use (column 1), product, unit, quantity and rate.
+        Grid.Row = 1
+        Grid.Col = 1 : Grid.Text = "1"
+        Grid.Col = 5 : Grid.Text = Name & " Item" : Grid.CellTag = ProductId
+        Grid.Col = 9 : Grid.CellTag = "1"
+        Grid.Col = 11 : Grid.Text = "2"
+        Grid.Col = 12 : Grid.Text = "50"
+        ClickToolbar(Form, "Save")
+        Assert.That(Messages, [Is].EqualTo("Record Saved;" & Global_StrPrintMessage & ";"), "saved, and printed when asked")
+        Assert.That(Application.OpenForms.OfType(Of frmCryReport).Count, [Is].EqualTo(1), "the print shown")
+        Dim Stored = Rows("select H.Quotation_Id,H.Quotation_No,H.NetAmount,D.Product_Details_Id,D.Quantity,D.Amount from ELMEVEX_ProformaInvoice_Header as H" &
+                          " join ELMEVEX_ProformaInvoice_Detail as D on D.Quotation_Id=H.Quotation_Id where H.Customer_Id=" & CustomerId)
+        Assert.That(Stored, Does.Match("^\d+,\d+,100\.0*," & ProductId & ",2\.0*,100\.0*$"), "header and line, with an id and number given by the server")
+        Dim Number = Stored.Split(","c)(1)
+
+        Box("TextboxQuotationNo").Text = Number
+        ClickToolbar(Form, "Help")
+        Assert.That(Messages, [Is].Empty)
+        Assert.That(Box("TextboxQuotationNo").Text & "," & Box("TextBoxCustomerName").Text & "," & Box("TextBoxNetAmount").Text, [Is].EqualTo(Number & "," & Name & ",100.00"), "found again")
+        Grid.Row = 1 : Grid.Col = 5
+        Assert.That(Grid.CellTag, [Is].EqualTo(ProductId), "with its line")
+
+        ClickToolbar(Form, "Edit")
+        Grid.Row = 1 : Grid.Col = 11 : Grid.Text = "3"
+        ClickToolbar(Form, "Save")
+        Assert.That(Messages, Does.StartWith("Record Saved;"))
+        Assert.That(Rows("select H.Quotation_No,H.NetAmount,D.Quantity from ELMEVEX_ProformaInvoice_Header as H join ELMEVEX_ProformaInvoice_Detail as D on D.Quotation_Id=H.Quotation_Id" &
+                         " where H.Customer_Id=" & CustomerId), Does.Match("^" & Number & ",150\.0*,3\.0*$"), "edited: the same invoice, its line stored again")
+        Box("TextboxQuotationNo").Text = Number
+        ClickToolbar(Form, "Help")
+        ClickToolbar(Form, "Delete")
+        Assert.That(Messages, [Is].EqualTo(Global_StrDeleteMessage & ";Record Deleted;"))
+        Assert.That(Rows("select Quotation_Id from ELMEVEX_ProformaInvoice_Header where Customer_Id=" & CustomerId), [Is].Empty)
+        Rows("delete from ELMEVEX_Product_Details_MST where Product_Details_Id=" & ProductId)
+        Rows("delete from ELMEVEX_CUSTOMER_MST where Customer_Id=" & CustomerId)
+        frmLogin.FMain.Dispose()
+    End Sub
+
+End Class
+End Namespace

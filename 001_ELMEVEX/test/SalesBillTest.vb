@@ -1,0 +1,138 @@
+' The sales invoice job: Sales > Sales Invoice opens FormSalesBill, which saves a bill through SalesBillSave into
+' ELMEVEX_Sales_Bill_Header / _Detail and finds it again through clsGblSearch.ELMEVEX_SalesBillHelp.
+Imports System.Threading
+
+Namespace ELMEVEX
+<TestFixture, Apartment(ApartmentState.STA)>
+Public Class SalesBillTest
+
+    ''' <summary>A key pressed on a control, as the user presses it (its KeyDown handlers run, their message boxes answered).</summary>
+    Private Shared Sub Press(ByVal Target As Control, ByVal Key As Keys)
+        Answering(Sub() GetType(Control).GetMethod("OnKeyDown", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Target, {New KeyEventArgs(Key)}))
+    End Sub
+
+    ''' <summary>Text typed into a grid cell: the cell is made active, each character is keyed in, Enter ends it.</summary>
+    Private Shared Sub TypeInto(ByVal Grid As Object, ByVal Col As Integer, ByVal Row As Integer, ByVal Text As String)
+        Grid.SetActiveCell(Col, Row)
+        For Each ch As Char In Text
+            GetType(Control).GetMethod("OnKeyPress", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Grid, {New KeyPressEventArgs(ch)})
+        Next
+        Press(Grid, Keys.Enter)
+    End Sub
+
+    Private Shared Function Cell(ByVal Grid As Object, ByVal Col As Integer, ByVal Row As Integer) As String
+        Grid.Col = Col : Grid.Row = Row
+        Return Grid.Text
+    End Function
+
+    ''' <summary>The masters a bill needs, under names of this run: a customer in the company's state, CGST and SGST 9%
+    ''' ledgers, a sales ledger, a warehouse, a product at 100 with 18% tax and 50 in stock there; the base currency if none.</summary>
+    Private Shared Sub Masters(ByVal N As String)
+        Dim NextId = Function(Table As String, Key As String) "(select isnull(max(" & Key & "),0)+1 from " & Table & ")"
+        Dim Ledger = Sub(Name As String, Cols As String, Vals As String) Rows("insert into ELMEVEX_CUSTOMER_MST (Customer_Id,Customer_Name,Company_Id,Active,Common" & Cols & ") values (" &
+                                                                             NextId("ELMEVEX_CUSTOMER_MST", "Customer_Id") & ",'" & Name & "',1,'Y','0'" & Vals & ") returning Customer_Id")
+        Ledger("SB Customer " & N, ",Customer_Code,Group_Id,StateCode,StateId,RegisterType,Address1,Address2,CreditLimit", ",'SBC" & N & "',1,'33',5,'Regular','1 Main Road','Chennai',0")
+        Ledger("CGST 9% " & N, ",Group_Id,TaxCat,TaxPer", ",2,'CGST',9")
+        Ledger("SGST 9% " & N, ",Group_Id,TaxCat,TaxPer", ",2,'SGST',9")
+        Ledger("SB Sales " & N, ",Group_Id", ",2")
+        Rows("insert into ELMEVEX_COMPANY_WAREHOUSE (Warehouse_Id,Warehouse_Name,Company_Id,Active) values (" & NextId("ELMEVEX_COMPANY_WAREHOUSE", "Warehouse_Id") & ",'SB Store " & N & "',1,'Y') returning Warehouse_Id")
+        Rows("insert into ELMEVEX_UOM_MST (UOM_Id,UOM_Description) values (" & NextId("ELMEVEX_UOM_MST", "UOM_Id") & ",'Nos" & N & "') returning UOM_Id")
+        Rows("insert into ELMEVEX_TAX_MST (Tax_Id,Tax_Description,Tax_Percentage) values (" & NextId("ELMEVEX_TAX_MST", "Tax_Id") & ",'GST 18 " & N & "',18) returning Tax_Id")
+        Rows("insert into ELMEVEX_Product_Details_Mst (Product_Details_Id,ItemCode,Product_Details_Description,UOM_Id,Snd_UOM,ConQty,Tax_Id,CGSTPer,SGSTPer,Sales_Rate,Purchase_Rate,MRP_Rate,Qty_On_Hand,Active,ServiceType,CheckBoxSerialNo)" &
+             " select " & NextId("ELMEVEX_Product_Details_Mst", "Product_Details_Id") & ",'SBI" & N & "','SB Item " & N & "',U.UOM_Id,U.UOM_Id,1,T.Tax_Id,9,9,100,80,120,0,'Y','N','N'" &
+             " from ELMEVEX_UOM_MST U,ELMEVEX_TAX_MST T where U.UOM_Description='Nos" & N & "' and T.Tax_Description='GST 18 " & N & "' returning Product_Details_Id")
+        ' 50 in stock in the store (an opening of the company's head office).
+        Rows("insert into ELMEVEX_Branch_Wise_Opening_Balance (OpeningBal_Id,Company_id,Branch_id,WareHouseId,Product_Details_Id,Quantity)" &
+             " select (select isnull(max(OpeningBal_Id),0)+1 from ELMEVEX_Branch_Wise_Opening_Balance),1,1,W.Warehouse_Id,P.Product_Details_Id,50" &
+             " from ELMEVEX_COMPANY_WAREHOUSE W,ELMEVEX_Product_Details_Mst P where W.Warehouse_Name='SB Store " & N & "' and P.ItemCode='SBI" & N & "' returning OpeningBal_Id")
+        ' Blank text, zero numbers and 1900-01-01 in the columns left empty, as the master screens save them.
+        For Each Table As String In {"ELMEVEX_CUSTOMER_MST", "ELMEVEX_COMPANY_WAREHOUSE"}
+            Rows("do $$ begin execute (select 'update " & Table & " set ' || string_agg(column_name || '=coalesce(' || column_name || ',' ||" &
+                 " case when udt_name='citext' then '''''' when udt_name like 'timestamp%' then '''19000101''' else '0' end || ')', ',') ||" &
+                 " ' where " & If(Table = "ELMEVEX_CUSTOMER_MST", "Customer_Name", "Warehouse_Name") & " like ''%" & N & "''' from information_schema.columns" &
+                 " where table_name=lower('" & Table & "') and udt_name in ('citext','int4','int8','numeric','timestamp')); end $$")
+        Next
+        Rows("insert into CurrencyMaster (CurrencyId,CurrencyCode,Currency,Active,BaseCurrency,EXCHANGE_RATE) select isnull(max(CurrencyId),0)+1,'INR','Rupee',1,'Y',1 from CurrencyMaster" &
+             " having not exists (select 1 from CurrencyMaster where BaseCurrency='Y' and Active=1) returning CurrencyId")
+    End Sub
+
+    <Test>
+    Public Sub BillWithOneItemSavedAndFoundAgain()
+        ClientSession.InMessageLoop(AddressOf BillJob)
+    End Sub
+
+    Private Shared Sub BillJob()
+        Dim N = CStr(Now.Ticks)
+        Masters(N)
+        LogIn()
+        Update_Visible = True ' the user's setting that saves without asking first
+
+        Answering(AddressOf frmLogin.FMain.MenuItemSalesBill.PerformClick)
+        Assert.That(Messages, [Is].Empty, "the screen opens without an error")
+        Dim Form = frmLogin.FMain.MdiChildren.OfType(Of FormSalesBill).Single()
+        Dim Find = Function(Name As String) Form.Controls.Find(Name, True).First()
+        Dim Grid As Object = Find("GridDetails")
+
+        ClickToolbar(Form, "Add")
+        ClickToolbar(Form, "Save")
+        Assert.That(Messages, [Is].EqualTo("Please Enter the Ledger ;"), "a bill without a customer is refused")
+
+        Find("TextBoxCustomerName").Text = "SB Customer " & N
+        Press(Find("TextBoxCustomerName"), Keys.Enter)
+        Find("TxtWarehouse").Text = "SB Store " & N
+        Press(Find("TxtWarehouse"), Keys.Enter)
+        Find("txtSalesLedger").Text = "SB Sales " & N
+        Press(Find("txtSalesLedger"), Keys.Enter)
+        Grid.Col = 6 : Grid.Row = 1 : Grid.Text = "SBI" & N
+        Grid.SetActiveCell(6, 1)
+        Press(Grid, Keys.Enter)
+        Assert.That(Cell(Grid, 7, 1), [Is].EqualTo("SB Item " & N), "the product help filled the line")
+        TypeInto(Grid, 21, 1, "2")
+        Assert.That(Find("TextBoxNetAmount").Text, [Is].EqualTo("236.00"), "2 x 100, CGST 9% and SGST 9%")
+        Dim BillNo = Find("TextboxBillNo").Text
+
+        ClickToolbar(Form, "Save")
+        Assert.That(Messages, [Is].EqualTo("Record Saved;" & Global_StrPrintMessage & ";"), "saved, and printed on Yes")
+        Dim Viewer = Application.OpenForms.OfType(Of frmRDLCReportViewer).Single()
+        Dim Printed = Viewer.ReportViewer1.LocalReport.DataSources.Single().Value
+        Assert.That(Printed.Rows.Count & "," & Printed.Rows(0)("Product_Details_Description") & "," & Val(Printed.Rows(0)("Amount")), [Is].EqualTo("1,SB Item " & N & ",200"), "the printed line")
+        Viewer.Dispose()
+        Assert.That(Rows("select H.Sales_Bill_No,H.Total_Amount,H.VAT_Amount,H.SGSTAmt,H.Net_Amount,D.Act_Qty,D.Act_Rate from ELMEVEX_Sales_Bill_Header H,ELMEVEX_Sales_Bill_Detail D,ELMEVEX_CUSTOMER_MST C" &
+                         " where D.Sales_Bill_Id=H.Sales_Bill_Id and C.Customer_Id=H.Customer_Id and C.Customer_Name='SB Customer " & N & "'"),
+                    [Is].EqualTo(BillNo & ",200.0000,18.0000,18.0000,236.0000,2.0000,100.0000"), "one bill with one line, numbered as shown")
+
+        Form.Dispose()
+        frmLogin.FMain.MenuItemSalesBill.PerformClick()
+        Form = frmLogin.FMain.MdiChildren.OfType(Of FormSalesBill).Single()
+        Grid = Find("GridDetails")
+        Find("TextboxBillNo").Text = BillNo
+        ClickToolbar(Form, "Help")
+        Assert.That(Find("TextBoxCustomerName").Text, [Is].EqualTo("SB Customer " & N), "found again")
+        Assert.That(Cell(Grid, 7, 1) & "," & Val(Cell(Grid, 21, 1)) & "," & Val(Cell(Grid, 43, 1)), [Is].EqualTo("SB Item " & N & ",2,200"))
+        Assert.That(Find("TextBoxNetAmount").Text, [Is].EqualTo("236.00"))
+        Assert.That(Rows("select sum(S.Stock) from ELMEVEX_Stock_Warehouse S,ELMEVEX_Product_Details_Mst P where S.Product_Details_Id=P.Product_Details_Id and P.ItemCode='SBI" & N & "'"),
+                    [Is].EqualTo("48.0000"), "the bill took 2 out of stock")
+
+        ClickToolbar(Form, "Edit")
+        TypeInto(Grid, 21, 1, "3")
+        Assert.That(Find("TextBoxNetAmount").Text, [Is].EqualTo("354.00"), "3 x 100 with GST")
+        ClickToolbar(Form, "Save")
+        Assert.That(Messages, [Is].EqualTo("Record Saved;" & Global_StrPrintMessage & ";"))
+        Application.OpenForms.OfType(Of frmRDLCReportViewer).Single().Dispose()
+        Dim Bill = "select H.Sales_Bill_No,H.Net_Amount,D.Act_Qty from ELMEVEX_Sales_Bill_Header H,ELMEVEX_Sales_Bill_Detail D,ELMEVEX_CUSTOMER_MST C" &
+                   " where D.Sales_Bill_Id=H.Sales_Bill_Id and C.Customer_Id=H.Customer_Id and C.Customer_Name='SB Customer " & N & "'"
+        Assert.That(Rows(Bill), [Is].EqualTo(BillNo & ",354.0000,3.0000"), "the edit replaced the line")
+
+        Find("TextboxBillNo").Text = BillNo
+        ClickToolbar(Form, "Help")
+        ClickToolbar(Form, "Delete")
+        Assert.That(Messages, [Is].EqualTo(Global_StrDeleteMessage & ";Record Deleted;"))
+        Assert.That(Rows(Bill), [Is].Empty)
+        Assert.That(Rows("select sum(S.Stock) from ELMEVEX_Stock_Warehouse S,ELMEVEX_Product_Details_Mst P where S.Product_Details_Id=P.Product_Details_Id and P.ItemCode='SBI" & N & "'"),
+                    [Is].EqualTo("50.0000"), "the deleted bill's stock is back")
+        Form.Dispose()
+        frmLogin.FMain.Dispose()
+    End Sub
+
+End Class
+End Namespace

@@ -1,0 +1,38 @@
+' The right-click twins of the sales menu items: each opens the screen its main-menu item opens; and Approval >
+' Customer PO Acceptance opens the sales order approval screen (customer orders by their PO reference) in its mode "O".
+Imports System.Threading
+
+Namespace ELMEVEX
+<TestFixture, Apartment(ApartmentState.STA)>
+Public Class SalesTwinsTest
+
+    <Test>
+    Public Sub TwinsOpenTheirScreens()
+        ClientSession.InMessageLoop(
+            Sub()
+                LogIn()
+                Dim Main = frmLogin.FMain
+                Answering(Sub() Main.Other_SalesOrder_ToolStripMenuItem.PerformClick())
+                Answering(Sub() Main.Other_SalesBill_ToolStripMenuItem.PerformClick())
+                Answering(Sub() Main.Other_SalesBillPrint_ToolStripMenuItem.PerformClick())
+                Assert.That(Main.MdiChildren.OfType(Of FormPurchaseOrder1).Count, [Is].EqualTo(1), "Sales Order")
+                Assert.That(Main.MdiChildren.OfType(Of FormSalesBill).Count, [Is].EqualTo(1), "Sales Bill")
+                Assert.That(Main.MdiChildren.OfType(Of FormSalesBillPrint).Count, [Is].EqualTo(1), "Sales Bill Print")
+                Main.Dispose()
+            End Sub)
+    End Sub
+
+    <Test>
+    Public Sub CustomerPOAcceptanceOpensTheOrderApproval()
+        ClientSession.InMessageLoop(
+            Sub()
+                LogIn()
+                Answering(Sub() frmLogin.FMain.MnuCusAprv.PerformClick())
+                Assert.That(Messages, [Is].Empty)
+                Assert.That(frmLogin.FMain.MdiChildren.OfType(Of FormSalesOrderApproval).Single().Tag, [Is].EqualTo("O"))
+                frmLogin.FMain.Dispose()
+            End Sub)
+    End Sub
+
+End Class
+End Namespace
