@@ -91,8 +91,8 @@ Public Class DeliveryChallanTest
         Dim Order = Rows("insert into ELMEVEX_SalesOrder_Hdr (Order_Id,Order_Date,Company_Id,CBranch_Id,Customer_Id,Net_Amount,Approve) select coalesce(max(Order_Id),0)+1,current_date," &
                          gblCompId & "," & gblBranchId & "," & Customer & ",240,'Y' from ELMEVEX_SalesOrder_Hdr returning Order_Id")
         Dim Line = Rows("insert into ELMEVEX_SalesOrder_Dtl (Order_Dtl_ID,Order_Id,Product_Id,UOM_Id,Act_UOM,Pri_UOM,Order_Qty,Act_Qty,Rate,Act_Rate)" &
-                        " select coalesce(max(Order_Dtl_ID),0)+1," & Order & "," & Prod & ",U,U,U,4,4,60,60 from ELMEVEX_SalesOrder_Dtl," &
-                        " (select UOM_Id as U from ELMEVEX_Product_Details_MST where Product_Details_Id=" & Prod & ") as P group by U returning Order_Dtl_ID")
+                        " select (select coalesce(max(Order_Dtl_ID),0)+1 from ELMEVEX_SalesOrder_Dtl)," & Order & "," & Prod & ",UOM_Id,UOM_Id,UOM_Id,4,4,60,60" &
+                        " from ELMEVEX_Product_Details_MST where Product_Details_Id=" & Prod & " returning Order_Dtl_ID")
 
         frmLogin.FMain.MenuItemDeliveryChallan.PerformClick()
         Dim Form = frmLogin.FMain.MdiChildren.OfType(Of FormDeliveryChellan).Single()
