@@ -185,6 +185,11 @@ Partial Public Class FormSalesBill
         GridCalculation(GridDetails.ActiveRow)
     End Sub
 
+    ''' <summary>Ticking round-off rounds the net amount of a bill being entered to a whole number (TotalCallAmt).</summary>
+    Private Sub CheckBoxRoundoff_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles CheckBoxRoundoff.CheckedChanged
+        If Optype = "New" Or Optype = "Edit" Then GridCalculation(1)
+    End Sub
+
     Private Sub GridDetails_EditChange(ByVal sender As Object, ByVal e As AxFPUSpreadADO._DSpreadEvents_EditChangeEvent) Handles GridDetails.EditChange
         GridCalculation(e.row)
     End Sub
@@ -221,6 +226,8 @@ Partial Public Class FormSalesBill
             txtBillDisc.Text = Getid.BillDisc
             cmbRoundOff.SelectedIndex = IIf(Trim(Getid.RoundOff) = "-", 1, 0)
             txtRoundOff.Text = Getid.roundOffamt
+            ' The help gives no Round_off_status: a stored round-off keeps the box ticked for an edit.
+            If Val(Getid.roundOffamt) <> 0 Then CheckBoxRoundoff.Checked = True
             ComboBoxPayMode.Text = Getid.PayMode
             TxtPaymentDetails.Text = Getid.Paydetail
             txtContactPerson.Text = Getid.SCPerson
@@ -233,6 +240,7 @@ Partial Public Class FormSalesBill
             txtRegType.Text = Getid.RegisterType
             ChckboxIgstapplicable.Checked = (Getid.igstapplicable = "Y")
             Retrive_Edit()
+            OtherCharges_Show()
             TextBoxTotalAmount.Text = Format(Getid.Total_Amount, Gen_Roundoff_Format)
             TextBoxDiscount.Text = Format(Getid.Discount_Amount, Gen_Roundoff_Format)
             txtCGSTAmt.Text = Format(Getid.VAT_Amount, Gen_Roundoff_Format)
@@ -247,6 +255,48 @@ Partial Public Class FormSalesBill
 
     Private Sub TextboxBillNo_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles TextboxBillNo.KeyDown
         If Optype = "" And (e.KeyCode = Keys.F2 Or e.KeyCode = Keys.Return) Then SalesBill_Help()
+    End Sub
+
+#End Region
+
+#Region "Other charges"
+
+    ''' <summary>Enter or F2 in the ledger column picks the charge's ledger and ticks its row; the totals follow each key.</summary>
+    Private Sub GrdOtherCharges_KeyDownEvent(ByVal sender As Object, ByVal e As AxFPSpreadADO._DSpreadEvents_KeyDownEvent) Handles GrdOtherCharges.KeyDownEvent
+        If Optype <> "New" And Optype <> "Edit" Then Exit Sub
+        With GrdOtherCharges
+            If (e.keyCode = Keys.Return Or e.keyCode = Keys.F2) And .ActiveCol = COLLedger Then
+                .Row = .ActiveRow : .Col = COLLedger
+                Dim GetId As clsGblSearch.ELMEVEX_CustomerType = New clsGblSearch().ELMEVEX_CustomerHelp(Trim(.Text), " and (tc.Company_Id =" & Val(gblCompId) & " or tc.Common=1)", "")
+                If GetId.Ret Then
+                    .Text = Trim(GetId.Customer_Name) : .CellTag = Val(GetId.Customer_Id)
+                    .Col = COLOSel : .Text = 1
+                End If
+            End If
+        End With
+        OtherCharges_Changed()
+    End Sub
+
+    Private Sub OtherCharges_Changed() Handles GrdOtherCharges.EditChange, GrdOtherCharges.ButtonClicked
+        GridCalc_Other()
+        GridCalculation(1)
+    End Sub
+
+    ''' <summary>The other charges of the bill shown, ticked in their grid, and their total.</summary>
+    Private Sub OtherCharges_Show()
+        Dim ds As DataSet = ModMain.FillDatasetFromQuery("Select C.Customer_Name,O.LedgerId,O.Amount From ELMEVEX_Sales_Bill_OtherCharges O,ELMEVEX_CUSTOMER_MST C Where C.Customer_Id=O.LedgerId And O.Sales_Bill_Id=@Sales_Bill_Id Order By O.OtherCharges_Id", {
+            New WovenServ.SqlParameter With {.ParameterName = "@Sales_Bill_Id", .DbType = WovenServ.DbType.Int64, .Value = Val(TextboxBillNo.Tag)}})
+        If Not HasRows(ds) Then Exit Sub
+        With GrdOtherCharges
+            .MaxRows = Math.Max(4, ds.Tables(0).Rows.Count)
+            For IntRow As Integer = 1 To ds.Tables(0).Rows.Count
+                .Row = IntRow
+                .Col = COLOSel : .Text = 1
+                .Col = COLLedger : .Text = Trim(ds.Tables(0).Rows(IntRow - 1)("Customer_Name")) : .CellTag = Val(ds.Tables(0).Rows(IntRow - 1)("LedgerId"))
+                .Col = COLOAmount : .Text = Format(Val(ds.Tables(0).Rows(IntRow - 1)("Amount")), Gen_Roundoff_Format)
+            Next
+        End With
+        GridCalc_Other()
     End Sub
 
 #End Region

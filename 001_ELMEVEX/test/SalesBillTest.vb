@@ -134,5 +134,87 @@ Public Class SalesBillTest
         frmLogin.FMain.Dispose()
     End Sub
 
+    ''' <summary>The screen opened from its menu with a new bill entered as BillJob enters it: the masters of N, Qty of the item.</summary>
+    Private Shared Function NewBill(ByVal N As String, ByVal Qty As String) As FormSalesBill
+        LogIn()
+        Update_Visible = True
+        Answering(AddressOf frmLogin.FMain.MenuItemSalesBill.PerformClick)
+        Dim Form = frmLogin.FMain.MdiChildren.OfType(Of FormSalesBill).Single()
+        Dim Find = Function(Name As String) Form.Controls.Find(Name, True).First()
+        Dim Grid As Object = Find("GridDetails")
+        ClickToolbar(Form, "Add")
+        For Each Box In {"TextBoxCustomerName=SB Customer ", "TxtWarehouse=SB Store ", "txtSalesLedger=SB Sales "}
+            Find(Box.Split("="c)(0)).Text = Box.Split("="c)(1) & N
+            Press(Find(Box.Split("="c)(0)), Keys.Enter)
+        Next
+        Grid.Col = 6 : Grid.Row = 1 : Grid.Text = "SBI" & N
+        Grid.SetActiveCell(6, 1)
+        Press(Grid, Keys.Enter)
+        TypeInto(Grid, 21, 1, Qty)
+        Return Form
+    End Function
+
+    <Test>
+    Public Sub RoundOffRoundsAndIsStored()
+        ClientSession.InMessageLoop(AddressOf RoundOffJob)
+    End Sub
+
+    ''' <summary>One item at 100.30 with 18% GST nets 118.36; ticking round-off makes it 118.00 with 0.36 taken off, saved and shown again.</summary>
+    Private Shared Sub RoundOffJob()
+        Dim N = CStr(Now.Ticks)
+        Masters(N)
+        Rows("update ELMEVEX_Product_Details_Mst set Sales_Rate=100.30 where ItemCode='SBI" & N & "' returning Product_Details_Id")
+        Dim Form = NewBill(N, "1")
+        Dim Find = Function(Name As String) Form.Controls.Find(Name, True).First()
+        CType(Find("CheckBoxRoundoff"), CheckBox).Checked = False
+        Assert.That(Find("TextBoxNetAmount").Text, [Is].EqualTo("118.36"), "100.30 + 9.03 + 9.03")
+        CType(Find("CheckBoxRoundoff"), CheckBox).Checked = True
+        Assert.That(Find("TextBoxNetAmount").Text & "," & Find("cmbRoundOff").Text & Find("txtRoundOff").Text, [Is].EqualTo("118.00,-0.36"), "rounded down")
+        Dim BillNo = Find("TextboxBillNo").Text
+        ClickToolbar(Form, "Save")
+        Assert.That(Messages, [Is].EqualTo("Record Saved;" & Global_StrPrintMessage & ";"))
+        Application.OpenForms.OfType(Of frmRDLCReportViewer).Single().Dispose()
+        Assert.That(Rows("select H.Net_Amount,H.RoundOff,H.RoundOffAmt,H.Round_off_status from ELMEVEX_Sales_Bill_Header H,ELMEVEX_CUSTOMER_MST C where C.Customer_Id=H.Customer_Id and C.Customer_Name='SB Customer " & N & "'"),
+                    [Is].EqualTo("118.0000,-,0.3600,Y"))
+        Find("TextboxBillNo").Text = BillNo
+        ClickToolbar(Form, "Help")
+        Assert.That(Find("TextBoxNetAmount").Text & "," & Find("cmbRoundOff").Text & Val(Find("txtRoundOff").Text), [Is].EqualTo("118.00,-0.36"), "found again")
+        Form.Dispose()
+        frmLogin.FMain.Dispose()
+    End Sub
+
+    <Test>
+    Public Sub FreightChargeAddedStoredAndFoundAgain()
+        ClientSession.InMessageLoop(AddressOf FreightJob)
+    End Sub
+
+    ''' <summary>A freight ledger picked in the other-charges grid with 50 on a bill of 236: the net is 286, the charge stored and shown again.</summary>
+    Private Shared Sub FreightJob()
+        Dim N = CStr(Now.Ticks)
+        Rows("insert into ELMEVEX_CUSTOMER_MST (Customer_Id,Customer_Name,Company_Id,Active,Common,Group_Id) select isnull(max(Customer_Id),0)+1,'Freight " & N & "',1,'Y','0',2 from ELMEVEX_CUSTOMER_MST returning Customer_Id")
+        Masters(N)
+        Dim Form = NewBill(N, "2")
+        Dim Find = Function(Name As String) Form.Controls.Find(Name, True).First()
+        CType(Find("TabBill"), TabControl).SelectedTab = Find("tbOtherCharges")
+        Dim Charges As Object = Find("GrdOtherCharges")
+        Charges.Col = 2 : Charges.Row = 1 : Charges.Text = "Freight " & N
+        Charges.SetActiveCell(2, 1)
+        Press(Charges, Keys.Enter)
+        TypeInto(Charges, 3, 1, "50")
+        Assert.That(Cell(Charges, 1, 1) & "," & Find("TextBoxNetAmount").Text, [Is].EqualTo("1,286.00"), "236 and the freight")
+        Dim BillNo = Find("TextboxBillNo").Text
+        ClickToolbar(Form, "Save")
+        Assert.That(Messages, [Is].EqualTo("Record Saved;" & Global_StrPrintMessage & ";"))
+        Application.OpenForms.OfType(Of frmRDLCReportViewer).Single().Dispose()
+        Assert.That(Rows("select L.Customer_Name,O.Amount,H.Net_Amount from ELMEVEX_Sales_Bill_Header H,ELMEVEX_Sales_Bill_OtherCharges O,ELMEVEX_CUSTOMER_MST C,ELMEVEX_CUSTOMER_MST L" &
+                         " where O.Sales_Bill_Id=H.Sales_Bill_Id and L.Customer_Id=O.LedgerId and C.Customer_Id=H.Customer_Id and C.Customer_Name='SB Customer " & N & "'"),
+                    [Is].EqualTo("Freight " & N & ",50.0000,286.0000"))
+        Find("TextboxBillNo").Text = BillNo
+        ClickToolbar(Form, "Help")
+        Assert.That(Cell(Charges, 2, 1) & "," & Cell(Charges, 3, 1) & "," & Find("TextBoxNetAmount").Text, [Is].EqualTo("Freight " & N & ",50.00,286.00"), "found again")
+        Form.Dispose()
+        frmLogin.FMain.Dispose()
+    End Sub
+
 End Class
 End Namespace
