@@ -244,12 +244,18 @@ create trigger ELMEVEX_UOM_MST_Code before insert on ELMEVEX_UOM_MST
     for each row execute function ELMEVEX_UOM_MST_Code();
 
 -- A new record is sent with its code 0 (the forms read the code back after saving): the server gives it the next
--- code of the column that the trigger names.
+-- code of the column that the trigger names; where the trigger names a second column (the company), the next code
+-- among the rows of the same value.
 create or replace function next_code() returns trigger language plpgsql as $$
-declare Code text := lower(TG_ARGV[0]); Next numeric;
+declare Code text := lower(TG_ARGV[0]); Per text := lower(TG_ARGV[1]); Next numeric;
 begin
     if coalesce((to_jsonb(new) ->> Code)::numeric, 0) = 0 then
-        execute format('select coalesce(max(%I), 0) + 1 from %I', Code, TG_TABLE_NAME) into Next;
+        if Per is null then
+            execute format('select coalesce(max(%I), 0) + 1 from %I', Code, TG_TABLE_NAME) into Next;
+        else
+            execute format('select coalesce(max(%I), 0) + 1 from %I where %I is not distinct from $1', Code, TG_TABLE_NAME, Per)
+                into Next using (to_jsonb(new) ->> Per)::bigint;
+        end if;
         new := jsonb_populate_record(new, jsonb_build_object(Code, Next));
     end if;
     return new;
@@ -1524,27 +1530,9 @@ create table if not exists ELMEVEX_MaterialTransfer_Detail (
 );
 
 -- A new document (number 0) takes the next number of its company.
-create or replace function p8move_next_no() returns trigger language plpgsql as $$
-begin
-    if tg_table_name = 'elmevex_purchase_receipt_header' then
-        if coalesce(new.PO_Receipt_No, 0) = 0 then
-            new.PO_Receipt_No := (select coalesce(max(PO_Receipt_No), 0) + 1 from ELMEVEX_PURCHASE_RECEIPT_HEADER where Company_Id is not distinct from new.Company_Id);
-        end if;
-    elsif tg_table_name = 'elmevex_brachreturn_header' then
-        if coalesce(new.Mtr_No, 0) = 0 then
-            new.Mtr_No := (select coalesce(max(Mtr_No), 0) + 1 from ELMEVEX_BrachReturn_Header where Company_Id is not distinct from new.Company_Id);
-        end if;
-    elsif coalesce(new.Tr_No, 0) = 0 then
-        new.Tr_No := (select coalesce(max(Tr_No), 0) + 1 from ELMEVEX_MaterialTransfer_Header where Company_Id is not distinct from new.Company_Id);
-    end if;
-    return new;
-end $$;
-drop trigger if exists p8move_no on ELMEVEX_PURCHASE_RECEIPT_HEADER;
-create trigger p8move_no before insert on ELMEVEX_PURCHASE_RECEIPT_HEADER for each row execute function p8move_next_no();
-drop trigger if exists p8move_no on ELMEVEX_BrachReturn_Header;
-create trigger p8move_no before insert on ELMEVEX_BrachReturn_Header for each row execute function p8move_next_no();
-drop trigger if exists p8move_no on ELMEVEX_MaterialTransfer_Header;
-create trigger p8move_no before insert on ELMEVEX_MaterialTransfer_Header for each row execute function p8move_next_no();
+create or replace trigger p8move_no before insert on ELMEVEX_PURCHASE_RECEIPT_HEADER for each row execute function next_code('PO_Receipt_No', 'Company_Id');
+create or replace trigger p8move_no before insert on ELMEVEX_BrachReturn_Header for each row execute function next_code('Mtr_No', 'Company_Id');
+create or replace trigger p8move_no before insert on ELMEVEX_MaterialTransfer_Header for each row execute function next_code('Tr_No', 'Company_Id');
 
 -- Stock moves (/tmp/p6/p8stock.NOTE.md): each stored line writes its move into ELMEVEX_Inventory in the product's
 -- primary unit (1 item receipt: Inward into the receipt's warehouse, and a PO line's Update_Receipt_Quantity
@@ -1801,27 +1789,9 @@ create table if not exists ELMEVEX_DELIVERY_NFY_DETAIL (
 );
 
 -- A new document (number 0) takes the next number of its company.
-create or replace function p8disp_next_no() returns trigger language plpgsql as $$
-begin
-    if tg_table_name = 'elmevex_dcreturn_header' then
-        if coalesce(new.DRR_No, 0) = 0 then
-            new.DRR_No := (select coalesce(max(DRR_No), 0) + 1 from ELMEVEX_DCReturn_Header where Company_Id is not distinct from new.Company_Id);
-        end if;
-    elsif tg_table_name = 'elmevex_dispatch_adc_hdr' then
-        if coalesce(new.Dispatch_No, 0) = 0 then
-            new.Dispatch_No := (select coalesce(max(Dispatch_No), 0) + 1 from ELMEVEX_DISPATCH_ADC_HDR where Company_Id is not distinct from new.Company_Id);
-        end if;
-    elsif coalesce(new.Dc_Nfy_No, 0) = 0 then
-        new.Dc_Nfy_No := (select coalesce(max(Dc_Nfy_No), 0) + 1 from ELMEVEX_DELIVERY_NFY_HEADER where Company_Id is not distinct from new.Company_Id);
-    end if;
-    return new;
-end $$;
-drop trigger if exists p8disp_no on ELMEVEX_DCReturn_Header;
-create trigger p8disp_no before insert on ELMEVEX_DCReturn_Header for each row execute function p8disp_next_no();
-drop trigger if exists p8disp_no on ELMEVEX_DISPATCH_ADC_HDR;
-create trigger p8disp_no before insert on ELMEVEX_DISPATCH_ADC_HDR for each row execute function p8disp_next_no();
-drop trigger if exists p8disp_no on ELMEVEX_DELIVERY_NFY_HEADER;
-create trigger p8disp_no before insert on ELMEVEX_DELIVERY_NFY_HEADER for each row execute function p8disp_next_no();
+create or replace trigger p8disp_no before insert on ELMEVEX_DCReturn_Header for each row execute function next_code('DRR_No', 'Company_Id');
+create or replace trigger p8disp_no before insert on ELMEVEX_DISPATCH_ADC_HDR for each row execute function next_code('Dispatch_No', 'Company_Id');
+create or replace trigger p8disp_no before insert on ELMEVEX_DELIVERY_NFY_HEADER for each row execute function next_code('Dc_Nfy_No', 'Company_Id');
 
 -- A stored return line brings its goods back (7 DC return: Inward into the note's warehouse; the note's quantities,
 -- and so the return's, are in the product's primary unit) and counts as returned on the note's line (ReturnQty); a removed line takes both back.
@@ -2128,19 +2098,8 @@ create index if not exists ELMEVEX_MaterialReturn_Detail_Return_Id on ELMEVEX_Ma
 alter table Elmevex_PurchaseBill_Dtl add column if not exists ReturnQty numeric(18,4) default 0;
 
 -- Numbers: 0 from the form -> next of the company.
-create or replace function a9notes_next_no() returns trigger language plpgsql as $$
-begin
-    if tg_table_name = 'tbl_item_return_customer_header' then
-        if coalesce(new.Return_no, 0) = 0 then
-            new.Return_no := (select coalesce(max(Return_no), 0) + 1 from tbl_Item_return_customer_header where company_id is not distinct from new.company_id);
-        end if;
-    elsif coalesce(new.Mr_No, 0) = 0 then
-        new.Mr_No := (select coalesce(max(Mr_No), 0) + 1 from ELMEVEX_MaterialReturn_Header where Company_Id is not distinct from new.Company_Id);
-    end if;
-    return new;
-end $$;
-create or replace trigger a9notes_no before insert on tbl_Item_return_customer_header for each row execute function a9notes_next_no();
-create or replace trigger a9notes_no before insert on ELMEVEX_MaterialReturn_Header for each row execute function a9notes_next_no();
+create or replace trigger a9notes_no before insert on tbl_Item_return_customer_header for each row execute function next_code('Return_no', 'company_id');
+create or replace trigger a9notes_no before insert on ELMEVEX_MaterialReturn_Header for each row execute function next_code('Mr_No', 'Company_Id');
 
 -- The bill's party is credited / debited by the note: the sales bill's Update_Credit_Note_Amount and the purchase bill's
 -- Update_Debit_Note_Amount (what the receipts, payments, outstanding and the credit check read) follow the note's net amount.
