@@ -148,7 +148,10 @@ Module Host
     Private Sub Answer(ctx As HttpListenerContext)
         Dim status = 200, type = "text/xml; charset=utf-8", body As Byte()
         Try
-            If ctx.Request.HttpMethod = "POST" Then
+            If Portal.Serves(ctx.Request) Then
+                type = "application/json"
+                body = Encoding.UTF8.GetBytes(Portal.Answer(ctx.Request))
+            ElseIf ctx.Request.HttpMethod = "POST" Then
                 Dim req As New XmlDocument()
                 req.Load(ctx.Request.InputStream)
                 body = Soap(req, status)
