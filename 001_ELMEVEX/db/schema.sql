@@ -773,7 +773,7 @@ create table if not exists ELMEVEX_Sales_Bill_OtherCharges (
 -- Serial numbers of the lines (serialdt, USP_Sales_Bill_Retrive_Edit's third table).
 create table if not exists TblSerialNoHdr (
     SerialId bigint primary key, ProductId bigint, SerialNo citext, BranchId bigint, Type citext,
-    SerialDate timestamp, ExpiryDate timestamp, BillId bigint);
+    SerialDate timestamp, ExpiryDate timestamp, Sales_Bill_Id bigint);
 
 -- E-invoice / e-way state of a bill (the sales bill helps join it by SalesBillId).
 create table if not exists TBL_SALES_E_Invoice_E_WAY (
@@ -1212,14 +1212,14 @@ create or replace view ELMEVEX_View_Product_Details as select * from ELMEVEX_Vie
 
 -- Serial numbers (OpeningSerialNo: OpeningSlNoSAVE / OpeningSlNoDELETE store TblSerialNoHdr rows of Type 'OP' with the
 -- company and warehouse; clsGblSearch.ELMEVEX_SerialNo_Help / ELMEVEX_serial_multi join TblSerialNoDtl by SerialId).
--- TblSerialNoHdr is the sales bill's table (s7bill); a serial that is not a bill's (BillId empty) gets its
--- TblSerialNoDtl row (product, branch, type) with it, and loses it with it.
+-- TblSerialNoHdr is the sales bill's table (s7bill); a serial that is not a bill's (Sales_Bill_Id empty) is in stock:
+-- it gets its TblSerialNoDtl row (product, branch, type) with it, and loses it when a bill sells it or it is deleted.
 alter table TblSerialNoHdr add column if not exists CompanyId bigint default 0, add column if not exists WareHouseId bigint default 0;
 create table if not exists TblSerialNoDtl (SerialId bigint primary key, ProductId bigint, BranchId bigint, Type citext);
 create or replace function TblSerialNoHdr_Dtl() returns trigger language plpgsql as $$
 begin
     if tg_op <> 'INSERT' then delete from TblSerialNoDtl where SerialId = old.SerialId; end if;
-    if tg_op <> 'DELETE' and coalesce(new.BillId, 0) = 0 then
+    if tg_op <> 'DELETE' and coalesce(new.Sales_Bill_Id, 0) = 0 then
         insert into TblSerialNoDtl (SerialId, ProductId, BranchId, Type) values (new.SerialId, new.ProductId, new.BranchId, new.Type);
     end if;
     return null;

@@ -42,11 +42,11 @@ Partial Public Class FormSalesBill
 
     ''' <summary>
     ''' Gives serialdt the columns of TblSerialNoHdr, the serial-number table that
-    ''' USP_Sales_Bill_Retrive_Edit returns third and Save sends back.
+    ''' USP_Sales_Bill_Retrive_Edit returns third and Save sends back (OpType Edit: a serial of the stock is linked to the bill).
     ''' </summary>
     Private Sub Create_serial_Datatable()
         serialdt.TableName = "TblSerialNoHdr"
-        For Each ColName As String In {"SerialId", "ProductId", "SerialNo", "BranchId", "Type", "SerialDate", "ExpiryDate"}
+        For Each ColName As String In {"SerialId", "ProductId", "SerialNo", "BranchId", "Type", "SerialDate", "ExpiryDate", "Sales_Bill_Id", "OpType"}
             serialdt.Columns.Add(ColName)
         Next
     End Sub

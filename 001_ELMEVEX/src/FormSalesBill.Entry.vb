@@ -301,5 +301,130 @@ Partial Public Class FormSalesBill
 
 #End Region
 
+#Region "Serial numbers"
+
+    ''' <summary>
+    ''' A double click on the serial cell of a line whose product keeps serials (its tag is not "N") opens the serial
+    ''' panel for that product and quantity, with the serials given to it so far and an empty row to key one in.
+    ''' </summary>
+    Private Sub GridDetails_DblClick(ByVal sender As Object, ByVal e As AxFPUSpreadADO._DSpreadEvents_DblClickEvent) Handles GridDetails.DblClick
+        If e.col <> COLSerial Or e.row < 1 Or Not (Optype = "New" Or Optype = "Edit") Then Exit Sub
+        With GridDetails
+            .Row = e.row : .Col = COLSerial
+            If Trim(.CellTag) = "N" Then Exit Sub
+            .Col = COLDesc
+            If Val(.CellTag) = 0 Then Exit Sub
+            TxtProduct.Text = .Text : TxtProduct.Tag = Val(.CellTag)
+            .Col = COLSec_Qty : TxtQty.Text = .Text
+        End With
+        With Gridserial
+            .MaxRows = 0
+            For Each Serial As DataRow In serialdt.Select("ProductId = '" & Val(TxtProduct.Tag) & "'")
+                .MaxRows += 1
+                Serial_ToRow(.MaxRows, Serial("SerialId"), Serial("SerialNo"), Serial("Type"), YMDToDMY(Serial("SerialDate")), YMDToDMY(Serial("ExpiryDate")))
+            Next
+            .MaxRows += 1
+        End With
+        PanelSpread.Visible = True
+        PanelSpread.BringToFront()
+    End Sub
+
+    ''' <summary>A serial in a row of the serial grid, ticked; its id and type kept in the cell tags.</summary>
+    Private Sub Serial_ToRow(ByVal Row As Integer, ByVal SerialId As Object, ByVal SerialNo As Object, ByVal SerialType As Object, ByVal SerialDate As String, ByVal ExpiryDate As String)
+        With Gridserial
+            .Row = Row
+            .Col = ColSel_S : .CellType = FPSpreadADO.CellTypeConstants.CellTypeCheckBox : .Text = 1
+            .Col = ColSLNo_S : .Text = Trim(SerialNo.ToString) : .CellTag = Val(SerialId.ToString)
+            .Col = ColSLDt_S : .Text = SerialDate : .CellTag = Trim(SerialType.ToString)
+            .Col = ColExpDt_S : .Text = ExpiryDate
+        End With
+    End Sub
+
+    ''' <summary>A date as the serial table keeps it (yyyy-MM-dd) shown as dd/MM/yyyy, and back; blank stays blank.</summary>
+    Private Function YMDToDMY(ByVal Value As Object) As String
+        If IsDBNull(Value) OrElse Trim(Value.ToString) = "" Then Return ""
+        Return Date.ParseExact(Trim(Value.ToString).Substring(0, 10), "yyyy-MM-dd", CultureInfo.InvariantCulture).ToString("dd/MM/yyyy")
+    End Function
+
+    Private Function DMYToYMD(ByVal Value As String) As String
+        If Trim(Value) = "" Then Return ""
+        Return Date.ParseExact(Trim(Value), "dd/MM/yyyy", CultureInfo.InvariantCulture).ToString("yyyy-MM-dd")
+    End Function
+
+    ''' <summary>F2 lists the serials of the product in stock (ELMEVEX_serial_multi); those ticked are added to the grid.</summary>
+    Private Sub Gridserial_KeyDownEvent(ByVal sender As Object, ByVal e As AxFPSpreadADO._DSpreadEvents_KeyDownEvent) Handles Gridserial.KeyDownEvent
+        If e.keyCode <> Keys.F2 Then Exit Sub
+        Dim Getid As clsGblSearch.ELMEVEX_serial_multitype = New clsGblSearch().ELMEVEX_serial_multi("", " and D.ProductId=" & Val(TxtProduct.Tag) & " and H.CompanyId=" & Val(gblCompDet.CompanyId))
+        If Not Getid.Ret Then Exit Sub
+        With Gridserial
+            For i As Integer = 0 To UBound(Getid.SerialId)
+                Dim Row As Integer = 0
+                For r As Integer = 1 To .MaxRows
+                    .Row = r : .Col = ColSLNo_S
+                    If Val(.CellTag) = Getid.SerialId(i) Then Row = -1 : Exit For
+                    If Row = 0 And Trim(.Text) = "" Then Row = r
+                Next
+                If Row = -1 Then Continue For
+                If Row = 0 Then .MaxRows += 1 : Row = .MaxRows
+                Serial_ToRow(Row, Getid.SerialId(i), Getid.SerialNo(i), Getid.Type(i), Getid.SlDate(i), Getid.ExpDate(i))
+            Next
+            .MaxRows += 1
+        End With
+    End Sub
+
+    ''' <summary>Enter past the last row gives a new row to key a serial in.</summary>
+    Private Sub Gridserial_Advance(ByVal sender As Object, ByVal e As AxFPSpreadADO._DSpreadEvents_AdvanceEvent) Handles Gridserial.Advance
+        If e.advanceNext And Gridserial.ActiveRow = Gridserial.MaxRows Then Gridserial.MaxRows += 1
+    End Sub
+
+    ''' <summary>
+    ''' Keeps the ticked serials of the grid as the serials of the product (serialdt, saved with the bill: a serial of
+    ''' the stock is linked to the bill, a new one is added with it) and shows them in the line.
+    ''' </summary>
+    Private Sub Buttonupdate_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Buttonupdate.Click
+        For Each Old As DataRow In serialdt.Select("ProductId = '" & Val(TxtProduct.Tag) & "'")
+            serialdt.Rows.Remove(Old)
+        Next
+        Dim SerialNos As New List(Of String)
+        With Gridserial
+            For r As Integer = 1 To .MaxRows
+                .Row = r : .Col = ColSLNo_S
+                Dim SerialNo As String = Trim(.Text)
+                If SerialNo = "" Then Continue For
+                .Col = ColSel_S
+                If .CellType = FPSpreadADO.CellTypeConstants.CellTypeCheckBox And Val(.Text) = 0 Then Continue For
+                Dim Serial As DataRow = serialdt.NewRow
+                .Col = ColSLNo_S : Serial("SerialId") = Val(.CellTag)
+                Serial("ProductId") = Val(TxtProduct.Tag)
+                Serial("SerialNo") = SerialNo
+                Serial("BranchId") = Val(gblBranchId)
+                .Col = ColSLDt_S : Serial("Type") = IIf(Trim(.CellTag) = "", "SB", Trim(.CellTag)) : Serial("SerialDate") = DMYToYMD(.Text)
+                .Col = ColExpDt_S : Serial("ExpiryDate") = DMYToYMD(.Text)
+                Serial("Sales_Bill_Id") = Val(TextboxBillNo.Tag)
+                Serial("OpType") = "Edit"
+                serialdt.Rows.Add(Serial)
+                SerialNos.Add(SerialNo)
+            Next
+        End With
+        With GridDetails
+            For r As Integer = 1 To .MaxRows
+                .Row = r : .Col = COLDesc
+                If Val(.CellTag) = Val(TxtProduct.Tag) Then .Col = COLSerial : .Text = String.Join(",", SerialNos)
+            Next
+        End With
+        PanelSpread.Visible = False
+    End Sub
+
+    Private Sub Btnclear_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Btnclear.Click
+        Gridserial.MaxRows = 0
+        Gridserial.MaxRows = 1
+    End Sub
+
+    Private Sub Buttonexit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Buttonexit.Click
+        PanelSpread.Visible = False
+    End Sub
+
+#End Region
+
 End Class
 End Namespace

@@ -216,5 +216,68 @@ Public Class SalesBillTest
         frmLogin.FMain.Dispose()
     End Sub
 
+    <Test>
+    Public Sub SerialsOfTheStockSoldWithTheBillAndBackOnDelete()
+        ClientSession.InMessageLoop(AddressOf SerialJob)
+    End Sub
+
+    ''' <summary>
+    ''' Two serials of the item in stock: a double click on the line's serial cell opens the serial panel, F2 lists
+    ''' them, both are picked and kept for the line; the saved bill holds them and they leave the stock; deleting
+    ''' the bill puts them back.
+    ''' </summary>
+    Private Shared Sub SerialJob()
+        Dim N = CStr(Now.Ticks)
+        Masters(N)
+        Rows("update ELMEVEX_Product_Details_Mst set CheckBoxSerialNo='Y' where ItemCode='SBI" & N & "' returning Product_Details_Id")
+        For Each SerialNo In {"SA" & N, "SB" & N}
+            Rows("insert into TblSerialNoHdr (SerialId,ProductId,SerialNo,BranchId,Type,SerialDate,CompanyId,WareHouseId,Sales_Bill_Id)" &
+                 " select (select isnull(max(SerialId),0)+1 from TblSerialNoHdr),Product_Details_Id,'" & SerialNo & "',1,'OP','20260401',1,0,0" &
+                 " from ELMEVEX_Product_Details_Mst where ItemCode='SBI" & N & "' returning SerialId")
+        Next
+        Dim InStock = "select count(*) from TblSerialNoDtl D,ELMEVEX_Product_Details_Mst P where P.Product_Details_Id=D.ProductId and P.ItemCode='SBI" & N & "'"
+        Dim Form = NewBill(N, "2")
+        Dim Find = Function(Name As String) Form.Controls.Find(Name, True).First()
+        Dim Grid As Object = Find("GridDetails"), Serials As Object = Find("Gridserial")
+        Dim DblClick = CType(GetType(AxFPSpreadADO.AxfpSpread).GetField("DblClickEvent", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(Grid), [Delegate])
+        DblClick.DynamicInvoke(Grid, New AxFPSpreadADO._DSpreadEvents_DblClickEvent With {.col = 45, .row = 1})
+        Assert.That(Find("PanelSpread").Visible And Find("TxtProduct").Text = "SB Item " & N And Val(Find("TxtQty").Text) = 2, [Is].True, "the serial panel of the line")
+
+        Dim Picker As New System.Windows.Forms.Timer With {.Interval = 300}
+        AddHandler Picker.Tick, Sub()
+                                    For Each Help In Application.OpenForms.OfType(Of frmHelpmulti).ToArray()
+                                        Picker.Stop()
+                                        CType(Help.Controls.Find("ChkSelectAll", True).First(), CheckBox).Checked = True
+                                        GetType(Control).GetMethod("OnKeyDown", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Help.Controls.Find("lstView", True).First(), {New KeyEventArgs(Keys.Enter)})
+                                    Next
+                                End Sub
+        Picker.Start()
+        Press(Serials, Keys.F2)
+        Assert.That(Cell(Serials, 2, 1) & "," & Cell(Serials, 2, 2) & "," & Cell(Serials, 3, 1), [Is].EqualTo("SA" & N & ",SB" & N & ",01/04/2026"), "the serials in stock, picked")
+        CType(Find("Buttonupdate"), Button).PerformClick()
+        Assert.That(Find("PanelSpread").Visible, [Is].False)
+        Assert.That(Cell(Grid, 45, 1), [Is].EqualTo("SA" & N & ",SB" & N), "kept for the line")
+
+        Dim BillNo = Find("TextboxBillNo").Text
+        ClickToolbar(Form, "Save")
+        Application.OpenForms.OfType(Of frmRDLCReportViewer).Single().Dispose()
+        Dim Sold = "select S.SerialNo,S.Type,to_char(S.SerialDate,'YYYYMMDD') from TblSerialNoHdr S,ELMEVEX_Sales_Bill_Header H where H.Sales_Bill_Id=S.Sales_Bill_Id and H.Sales_Bill_No='" & BillNo & "' order by S.SerialNo"
+        Assert.That(Rows(Sold), [Is].EqualTo("SA" & N & ",OP,20260401;SB" & N & ",OP,20260401"), "the bill holds the serials")
+        Assert.That(Rows(InStock), [Is].EqualTo("0"), "sold serials leave the stock")
+
+        Find("TextboxBillNo").Text = BillNo
+        ClickToolbar(Form, "Help")
+        ClickToolbar(Form, "Edit")
+        ClickToolbar(Form, "Save")
+        Application.OpenForms.OfType(Of frmRDLCReportViewer).Single().Dispose()
+        Assert.That(Rows(Sold), [Is].EqualTo("SA" & N & ",OP,20260401;SB" & N & ",OP,20260401"), "saved again, the bill keeps them")
+        Find("TextboxBillNo").Text = BillNo
+        ClickToolbar(Form, "Help")
+        ClickToolbar(Form, "Delete")
+        Assert.That(Rows(InStock), [Is].EqualTo("2"), "a deleted bill's serials are back in stock")
+        Form.Dispose()
+        frmLogin.FMain.Dispose()
+    End Sub
+
 End Class
 End Namespace

@@ -45,5 +45,7 @@ left join ELMEVEX_CUSTOMER_MST as EX on EX.Customer_Id = D.SalesExciseId
 where D.Sales_Bill_Id = @Sales_Bill_Id::bigint
 order by D.Sales_Bill_Detail_Id;
 
-select SerialId, ProductId, SerialNo, BranchId, Type, SerialDate, ExpiryDate from TblSerialNoHdr
-where BillId = @Sales_Bill_Id::bigint
+-- The serials go back unchanged when the bill is saved again (OpType Edit keeps them linked to it).
+select SerialId, ProductId, SerialNo, BranchId, Type, to_char(SerialDate, 'YYYY-MM-DD') as SerialDate,
+       to_char(ExpiryDate, 'YYYY-MM-DD') as ExpiryDate, Sales_Bill_Id, 'Edit' as OpType from TblSerialNoHdr
+where Sales_Bill_Id = @Sales_Bill_Id::bigint order by SerialId
