@@ -1886,6 +1886,7 @@ create index if not exists ELMEVEX_Acc_Posting_V on ELMEVEX_Acc_Posting (Voucher
 -- Every posting, computed from the saved documents: the books (day book, ledger, trial balance, balance sheet ...)
 -- read this. VoucherType: OPN opening balance, JV journal, CON contra, SB sales bill, PB purchase bill, + the table.
 -- Type/Amount: 'Dr'/'Cr' and the amount of that side (the trial balance's typed DataSet reads LedgerId, Type, Amount).
+-- Branch_Id: the company branch the document belongs to (a sales bill's CBranch_Id).
 create or replace view View_Acc_Ledger as
 with sb as (
     select H.*, coalesce(H.Net_Amount, 0) as Net,
@@ -1934,17 +1935,17 @@ p (VoucherType, VoucherId, VoucherNo, VoucherDate, LedgerId, Debit, Credit, Part
            coalesce(nullif(D.Particulars, ''), H.Narration), H.CompanyId, null
       from tbl_Contra_Hdr H join tbl_Contra_Dtl D on D.ContraId = H.ContraId
     union all
-    select 'SB', Sales_Bill_Id, coalesce(Prefix, '') || Sales_Bill_No::text, Sales_Bill_Date, Customer_Id, Net, 0, Remarks, Company_Id, Branch_Id from sbt
+    select 'SB', Sales_Bill_Id, coalesce(Prefix, '') || Sales_Bill_No::text, Sales_Bill_Date, Customer_Id, Net, 0, Remarks, Company_Id, CBranch_Id from sbt
     union all
     select 'SB', S.Sales_Bill_Id, coalesce(S.Prefix, '') || S.Sales_Bill_No::text, S.Sales_Bill_Date, O.LedgerId, 0, coalesce(O.Amount, 0),
-           S.Remarks, S.Company_Id, S.Branch_Id
+           S.Remarks, S.Company_Id, S.CBranch_Id
       from sbt S join ELMEVEX_Sales_Bill_OtherCharges O on O.Sales_Bill_Id = S.Sales_Bill_Id
     union all
-    select 'SB', Sales_Bill_Id, coalesce(Prefix, '') || Sales_Bill_No::text, Sales_Bill_Date, X.L, 0, X.A, Remarks, Company_Id, Branch_Id
+    select 'SB', Sales_Bill_Id, coalesce(Prefix, '') || Sales_Bill_No::text, Sales_Bill_Date, X.L, 0, X.A, Remarks, Company_Id, CBranch_Id
       from sbt, lateral (values (L1, T1), (L2, T2), (L3, T3)) X(L, A) where X.L is not null and X.A <> 0
     union all
     select 'SB', Sales_Bill_Id, coalesce(Prefix, '') || Sales_Bill_No::text, Sales_Bill_Date, coalesce(AccLedgerId, 0), 0,
-           Net - coalesce(OC, 0) - T1 - T2 - T3, Remarks, Company_Id, Branch_Id from sbt
+           Net - coalesce(OC, 0) - T1 - T2 - T3, Remarks, Company_Id, CBranch_Id from sbt
     union all
     select 'PB', PurId, PurNo, PurDate, Supplier_Id, 0, Net, Remarks, Company_Id, Branch_Id from pbt
     union all

@@ -343,7 +343,7 @@ Partial Public Class FormDCReport
             ComboBoxDateType.SelectedIndex = 0
             prmFromDate.ParameterName = "@FromDate"
             prmFromDate.DbType = WovenServ.DbType.String
-            prmFromDate.Value = DtToYMD(DateTimePickerFromDate.Text).ToString()
+            prmFromDate.Value = DtToYMD(DateTimePickerFromDate.Value).ToString()
 
             prmLedgerId.ParameterName = "@LedgerId"
             prmLedgerId.DbType = WovenServ.DbType.Int64
@@ -375,7 +375,7 @@ Partial Public Class FormDCReport
             prmOpenBal.Value = " and floor(((OpeningBal+ convert(numeric(18,2),sum(Debit))) - convert(numeric(18,2),sum(Credit)))) <> 0 "
             prmToDate.ParameterName = "@ToDate"
             prmToDate.DbType = WovenServ.DbType.String
-            prmToDate.Value = DtToYMD(DateTimePickerToDate.Text).ToString()
+            prmToDate.Value = DtToYMD(DateTimePickerToDate.Value).ToString()
 
             prmST = New ELMEVEX.WovenServ.SqlParameter() {prmCompanyId, prmLedgerId}
 
