@@ -1134,6 +1134,18 @@ Public Class FrmDisplayShortcuts
                     ChildFrom.WindowState = FormWindowState.Normal
                 End If
 
+            Case "MenuHSNSum", "mnuHSNSACsummaryReport"
+                Dim fHSNSummary As New FormHSNImportReport
+                fHSNSummary.Tag = "R"
+                ReportType = "R"
+                fHSNSummary.MdiParent = Me.MdiParent
+                fHSNSummary.Show()
+
+            Case "Menupayroll"
+                Dim fGSTUpload As New FrmExcelExportGSTR1
+                fGSTUpload.MdiParent = Me.MdiParent
+                fGSTUpload.Show()
+
             Case "MnuVAT_SR"
                 Dim fVATPurchaseRegister As New FormVATSalesReport
                 fVATPurchaseRegister.Tag = "VATPurchaseRegister"
@@ -1362,6 +1374,24 @@ Public Class FrmDisplayShortcuts
                 fGSTRB2B.Tag = "GSTRB2B Summary"
                 fGSTRB2B.MdiParent = Me.MdiParent
                 fGSTRB2B.Show()
+
+            Case "MenuItemB2CSummary"
+                Dim fGSTRB2C As New FormGSTRB2C
+                fGSTRB2C.Tag = "GSTRB2C Summary"
+                fGSTRB2C.MdiParent = Me.MdiParent
+                fGSTRB2C.Show()
+
+            Case "MenuItemGSTRBuyerReport"
+                Dim fGSTRBuyer As New FormGSTRBuyerReport
+                fGSTRBuyer.Tag = "GSTR Buyer Report"
+                fGSTRBuyer.MdiParent = Me.MdiParent
+                fGSTRBuyer.Show()
+
+            Case "MenuItemGSTRSellerReport"
+                Dim fGSTRSeller As New FormGSTRSellerReport
+                fGSTRSeller.Tag = "GSTR Seller Report"
+                fGSTRSeller.MdiParent = Me.MdiParent
+                fGSTRSeller.Show()
 
             Case "MnuPurOrderApproval"
                 Dim fPurchaseOrderApproval As New FormPurchaseOrderApproval
