@@ -2379,3 +2379,71 @@ select C.Customer_Id as LedgerId, C.Customer_Name, C.Group_Id, G0.GroupName, T.G
 -- and print read it by GroupName / Under_GrpName through V_AccGrpMst).
 create table if not exists TempBalanceFinal (
     Ledger citext, Customer_Id bigint, Group_Id bigint, Debit numeric(18,4) default 0, Credit numeric(18,4) default 0);
+
+-- GSTR 1 export (FrmExcelExportGSTR1, through the GST export API stand-in db/procs/GetExport*.sql): the sales bills and
+-- customer credit notes as GSTR 1 reads them. The client's conditions name the bill header SBH / Sbh (Sales_Bill_Date,
+-- Company_id), the note header CN (Return_date, Company_id), and the HSN detail's own columns (PHSNCode, VoucherDate ...).
+
+-- One row per sales bill and tax rate (CGST % + SGST % + IGST % of its lines), not cancelled: the recipient's GSTIN,
+-- place of supply (state code-name of the bill, else of the customer), inter-state (IGST), the taxable value of those
+-- lines (amount less discount), the bill's value and cess (SalesExciseAmt).
+create or replace view GSTR1_Sales as
+select H.Sales_Bill_Id, H.Company_Id, H.Sales_Bill_Date, coalesce(H.Prefix, '') || H.Sales_Bill_No::text as Invoice_No,
+       coalesce(C.GSTNo, '') as GSTNo, C.Customer_Name as Receiver_Name, coalesce(H.InvoiceType, 'L') as InvoiceType,
+       coalesce(H.IGSTApplicable, 'N') = 'Y' or coalesce(H.IGSTAmt, 0) <> 0 as InterState,
+       coalesce(H.Net_Amount, 0) as Net_Amount, coalesce(H.SalesExciseAmt, 0) as ExciseAmt,
+       coalesce(S.StateCode || '-' || S.StateName, '') as PlaceofSupply,
+       coalesce(D.VAT_Percentage, 0) + coalesce(D.SGSTPer, 0) + coalesce(D.IGSTPer, 0) as GSTPer,
+       sum(coalesce(D.Amount, 0) - coalesce(D.SalesDiscAmt, 0)) as TaxableValue
+  from ELMEVEX_Sales_Bill_Header H
+  join ELMEVEX_CUSTOMER_MST C on C.Customer_Id = H.Customer_Id
+  join ELMEVEX_Sales_Bill_Detail D on D.Sales_Bill_Id = H.Sales_Bill_Id
+  left join StateMst S on S.StateId = coalesce(nullif(H.StateId, 0), C.StateId)
+ where coalesce(H.Cancellation, 'N') <> 'Y'
+ group by H.Sales_Bill_Id, C.Customer_Id, S.StateId, 12;
+
+-- One row per customer credit note and tax rate, not cancelled: as above, for the goods a customer returned.
+create or replace view GSTR1_Notes as
+select H.Return_id, H.Return_no, H.company_id as Company_Id, H.Return_date, coalesce(C.GSTNo, '') as GSTNo, C.Customer_Name,
+       coalesce(H.IGSTApplicable, 'N') = 'Y' or coalesce(H.IGSTAmt, 0) <> 0 as InterState,
+       coalesce(H.Net_Amount, 0) as Net_Amount, coalesce(S.StateCode || '-' || S.StateName, '') as PlaceofSupply,
+       coalesce(nullif(D.GSTPer, 0), coalesce(D.CGSTPer, 0) + coalesce(D.SGSTPer, 0) + coalesce(D.IGSTPer, 0)) as GSTPer,
+       sum(coalesce(D.Amount, 0) - coalesce(D.DiscAmt, 0)) as TaxableValue
+  from tbl_Item_return_customer_header H
+  join ELMEVEX_CUSTOMER_MST C on C.Customer_Id = H.Customer_id
+  join tbl_Item_return_customer_detail D on D.Return_id = H.Return_id
+  left join StateMst S on S.StateId = C.StateId
+ where coalesce(H.Cancellation, 'N') <> 'Y'
+ group by H.Return_id, C.Customer_Id, S.StateId, 10;
+
+-- One row per sales bill line (VoucherType 'Sales') and credit note line ('Credit Note', quantity and amounts
+-- negative), with the product's HSN code and the unit (UQC); Sales_Bill_Date / Return_date is the voucher's date.
+create or replace view GSTR1_HSN as
+select H.Sales_Bill_Id, coalesce(H.Prefix, '') || H.Sales_Bill_No::text as VoucherNo, H.Sales_Bill_Date as VoucherDate,
+       H.Sales_Bill_Date, null::timestamp as Return_date, H.Company_Id, C.Customer_Name, coalesce(C.GSTNo, '') as GSTNo,
+       'Sales'::text as VoucherType, coalesce(P.PHSNCode, '') as PHSNCode, P.Product_Details_Description as Description,
+       coalesce(U.UOM_Description, '') as UQC, coalesce(D.VAT_Percentage, 0) + coalesce(D.SGSTPer, 0) + coalesce(D.IGSTPer, 0) as GSTPer,
+       coalesce(nullif(D.Act_Qty, 0), D.Quantity, 0) as Qty, coalesce(D.Amount, 0) - coalesce(D.SalesDiscAmt, 0) as TaxableValue,
+       round((coalesce(D.Amount, 0) - coalesce(D.SalesDiscAmt, 0)) * coalesce(D.IGSTPer, 0) / 100, 2) as IGST,
+       round((coalesce(D.Amount, 0) - coalesce(D.SalesDiscAmt, 0)) * coalesce(D.VAT_Percentage, 0) / 100, 2) as CGST,
+       round((coalesce(D.Amount, 0) - coalesce(D.SalesDiscAmt, 0)) * coalesce(D.SGSTPer, 0) / 100, 2) as SGST
+  from ELMEVEX_Sales_Bill_Header H
+  join ELMEVEX_CUSTOMER_MST C on C.Customer_Id = H.Customer_Id
+  join ELMEVEX_Sales_Bill_Detail D on D.Sales_Bill_Id = H.Sales_Bill_Id
+  join ELMEVEX_Product_Details_Mst P on P.Product_Details_Id = D.Product_Details_Id
+  left join ELMEVEX_UOM_MST U on U.UOM_Id = coalesce(nullif(D.Act_UOM, 0), D.UOM_Id)
+ where coalesce(H.Cancellation, 'N') <> 'Y'
+union all
+select H.Return_id, H.Return_no::text, H.Return_date, null::timestamp, H.Return_date, H.company_id, C.Customer_Name,
+       coalesce(C.GSTNo, ''), 'Credit Note', coalesce(P.PHSNCode, ''), P.Product_Details_Description, coalesce(U.UOM_Description, ''),
+       coalesce(nullif(D.GSTPer, 0), coalesce(D.CGSTPer, 0) + coalesce(D.SGSTPer, 0) + coalesce(D.IGSTPer, 0)),
+       -coalesce(D.Return_Qty, 0), -(coalesce(D.Amount, 0) - coalesce(D.DiscAmt, 0)),
+       -round((coalesce(D.Amount, 0) - coalesce(D.DiscAmt, 0)) * coalesce(D.IGSTPer, 0) / 100, 2),
+       -round((coalesce(D.Amount, 0) - coalesce(D.DiscAmt, 0)) * coalesce(D.CGSTPer, 0) / 100, 2),
+       -round((coalesce(D.Amount, 0) - coalesce(D.DiscAmt, 0)) * coalesce(D.SGSTPer, 0) / 100, 2)
+  from tbl_Item_return_customer_header H
+  join ELMEVEX_CUSTOMER_MST C on C.Customer_Id = H.Customer_id
+  join tbl_Item_return_customer_detail D on D.Return_id = H.Return_id
+  join ELMEVEX_Product_Details_Mst P on P.Product_Details_Id = D.Product_Details_Id
+  left join ELMEVEX_UOM_MST U on U.UOM_Id = coalesce(nullif(D.Act_UOM, 0), D.UOM_Id)
+ where coalesce(H.Cancellation, 'N') <> 'Y';

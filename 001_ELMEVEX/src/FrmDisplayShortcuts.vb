@@ -1335,6 +1335,11 @@ Public Class FrmDisplayShortcuts
                 GSTR1.MdiParent = Me.MdiParent
                 GSTR1.Show()
 
+            Case "MnuExportExcel"
+                Dim fExcelExportGSTR1 As New FrmExcelExportGSTR1
+                fExcelExportGSTR1.MdiParent = Me.MdiParent
+                fExcelExportGSTR1.Show()
+
             Case "MnuSRR"
                 Dim fPurSalesRtnReport As New FormPurSalesRtnReport
                 fPurSalesRtnReport.Tag = "FormPurSalesRtnReport"

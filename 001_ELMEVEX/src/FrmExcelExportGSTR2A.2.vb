@@ -143,6 +143,16 @@ Partial Public Class FrmExcelExportGSTR2A
         Return dt
     End Function
 
+    ' The export is for the company logged in to (the API calls send gblCompId).
+    Private Sub FrmExcelExportGSTR2A_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+        TextBoxCompany.Text = Trim(gblCompDet.Company)
+        TextBoxCompany.Tag = gblCompId
+    End Sub
+
+    Private Sub BtnExcel_Click(sender As Object, e As EventArgs) Handles BtnExcel.Click
+        Export_To_Excel()
+    End Sub
+
     Private Sub Export_To_Excel()
         Try
             Dim excelApplication As Excel.Application

@@ -61,6 +61,7 @@ Partial Class FrmExcelExportGSTR2A
         Me.DateTimePickerFromDate = New System.Windows.Forms.DateTimePicker()
         Me.LabelTo = New System.Windows.Forms.Label()
         Me.DateTimePickerToDate = New System.Windows.Forms.DateTimePicker()
+        Me.BtnExcel = New System.Windows.Forms.Button()
         Me.SuspendLayout()
         '
         'Label1
@@ -78,6 +79,7 @@ Partial Class FrmExcelExportGSTR2A
         Me.TextBoxCompany.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.TextBoxCompany.Location = New System.Drawing.Point(150, 7)
         Me.TextBoxCompany.Name = "TextBoxCompany"
+        Me.TextBoxCompany.ReadOnly = True
         Me.TextBoxCompany.Size = New System.Drawing.Size(242, 21)
         Me.TextBoxCompany.TabIndex = 1
         '
@@ -121,18 +123,28 @@ Partial Class FrmExcelExportGSTR2A
         Me.DateTimePickerToDate.Size = New System.Drawing.Size(90, 21)
         Me.DateTimePickerToDate.TabIndex = 5
         '
+        'BtnExcel
+        '
+        Me.BtnExcel.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.BtnExcel.Location = New System.Drawing.Point(722, 5)
+        Me.BtnExcel.Name = "BtnExcel"
+        Me.BtnExcel.Size = New System.Drawing.Size(110, 25)
+        Me.BtnExcel.TabIndex = 6
+        Me.BtnExcel.Text = "Export to Excel"
+        '
         'FrmExcelExportGSTR2A
         '
         Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
         Me.BackColor = System.Drawing.Color.White
-        Me.ClientSize = New System.Drawing.Size(740, 40)
+        Me.ClientSize = New System.Drawing.Size(845, 40)
         Me.Controls.Add(Me.Label1)
         Me.Controls.Add(Me.TextBoxCompany)
         Me.Controls.Add(Me.LabelDate)
         Me.Controls.Add(Me.DateTimePickerFromDate)
         Me.Controls.Add(Me.LabelTo)
         Me.Controls.Add(Me.DateTimePickerToDate)
+        Me.Controls.Add(Me.BtnExcel)
         Me.KeyPreview = True
         Me.Name = "FrmExcelExportGSTR2A"
         Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterScreen

@@ -33,6 +33,7 @@ Partial Class FrmExcelExportGSTR2B
         Me.ButtonGSTR1Show = New System.Windows.Forms.Button()
         Me.SplitContainer1 = New System.Windows.Forms.SplitContainer()
         Me.ButtonDownload = New System.Windows.Forms.Button()
+        Me.BtnExcel = New System.Windows.Forms.Button()
         Me.BtnImport = New System.Windows.Forms.Button()
         Me.LabelPayMode = New System.Windows.Forms.Label()
         Me.ComboBoxType = New System.Windows.Forms.ComboBox()
@@ -321,6 +322,7 @@ Partial Class FrmExcelExportGSTR2B
         Me.SplitContainer1.Panel1.Controls.Add(Me.DateTimePickerFromDate)
         Me.SplitContainer1.Panel1.Controls.Add(Me.LabelTo)
         Me.SplitContainer1.Panel1.Controls.Add(Me.LabelDate)
+        Me.SplitContainer1.Panel1.Controls.Add(Me.BtnExcel)
         'SplitContainer1.Panel2
         Me.SplitContainer1.Panel2.Controls.Add(Me.ButtonDownload)
         Me.SplitContainer1.Panel2.Controls.Add(Me.BtnImport)
@@ -332,6 +334,13 @@ Partial Class FrmExcelExportGSTR2B
         Me.SplitContainer1.Size = New System.Drawing.Size(1180, 62)
         Me.SplitContainer1.SplitterDistance = 566
         Me.SplitContainer1.TabIndex = 11
+        'BtnExcel
+        Me.BtnExcel.Font = New System.Drawing.Font("Segoe UI", 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.BtnExcel.Location = New System.Drawing.Point(484, 28)
+        Me.BtnExcel.Name = "BtnExcel"
+        Me.BtnExcel.Size = New System.Drawing.Size(75, 26)
+        Me.BtnExcel.TabIndex = 1
+        Me.BtnExcel.Text = "Excel"
         'ButtonDownload
         Me.ButtonDownload.BackColor = System.Drawing.Color.Green
         Me.ButtonDownload.Cursor = System.Windows.Forms.Cursors.Hand

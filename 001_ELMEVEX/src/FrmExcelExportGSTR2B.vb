@@ -73,6 +73,7 @@ Partial Public Class FrmExcelExportGSTR2B
     Friend WithEvents BtnSelectFile As System.Windows.Forms.Button
     Friend WithEvents lblFile As System.Windows.Forms.Label
     Friend WithEvents ButtonDownload As System.Windows.Forms.Button
+    Friend WithEvents BtnExcel As System.Windows.Forms.Button
 
     ''' <summary>
     ''' A single form-level worksheet reference, so only one sheet can be held through it at a time.
@@ -242,6 +243,47 @@ Partial Public Class FrmExcelExportGSTR2B
             ' Placed in Finally so the base form is still disposed if releasing the components
             ' throws.
             MyBase.Dispose(disposing)
+        End Try
+    End Sub
+
+    ' The export is for the company logged in to (TextBoxCompany is read-only).
+    Private Sub FrmExcelExportGSTR2B_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+        TextBoxCompany.Text = Trim(gblCompDet.Company)
+        TextBoxCompany.Tag = gblCompId
+    End Sub
+
+    Private Sub BtnExcel_Click(sender As Object, e As EventArgs) Handles BtnExcel.Click
+        Export_To_Excel()
+    End Sub
+
+    ''' <summary>
+    ''' Writes the B2B, B2CL, B2CS, CDNR, CDNUR, HSN and exempted sections each on its own sheet of
+    ''' a new workbook (through ws), drops the workbook's blank "Sheet" sheets and leaves Excel open on it.
+    ''' </summary>
+    Private Sub Export_To_Excel()
+        Try
+            Dim excelApplication As New Excel.Application()
+            Dim excelWorkBook As Excel.Workbook = excelApplication.Workbooks.Add(System.Reflection.Missing.Value)
+            Dim Sections As String() = {"b2b,sez,de", "b2cl", "b2cs", "cdnr", "cdnur", "hsn", "Exempted"}
+            For i As Integer = 0 To Sections.Length - 1
+                ws = CType(excelWorkBook.Sheets.Add(After:=excelWorkBook.Sheets(excelWorkBook.Sheets.Count)), Excel.Worksheet)
+                ws.Name = Sections(i)
+                Select Case i
+                    Case 0 : Exportb2b()
+                    Case 1 : Exportb2cl()
+                    Case 2 : Exportb2cs()
+                    Case 3 : Exportcdnr()
+                    Case 4 : ExportCDNUR()
+                    Case 5 : ExporttoHSN()
+                    Case 6 : ExportToexamp()
+                End Select
+            Next
+            For count1 As Integer = excelWorkBook.Sheets.Count To 1 Step -1
+                If excelWorkBook.Sheets(count1).Name Like "Sheet*" Then excelWorkBook.Sheets(count1).Delete()
+            Next
+            excelApplication.Visible = True
+        Catch ex As Exception
+            MsgBox(ex.Message)
         End Try
     End Sub
 
