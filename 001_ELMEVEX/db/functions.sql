@@ -109,3 +109,24 @@ do $$ begin
         create operator ~~ (leftarg = bigint, rightarg = text, function = tsql_like);
     end if;
 end $$;
+
+-- A number text compared with a number as SQL Server compares it, the text converted to a number
+-- (convert(varchar(10),month(PurDate),112) between 1 and 3 / = 3, FormPurchaseRegisterMonthWise): for db/functions.sql.
+create or replace function tsql_num_ge(citext, integer) returns boolean language sql immutable strict as 'select $1::text::numeric >= $2';
+create or replace function tsql_num_le(citext, integer) returns boolean language sql immutable strict as 'select $1::text::numeric <= $2';
+create or replace function tsql_num_eq(citext, integer) returns boolean language sql immutable strict as 'select $1::text::numeric = $2';
+do $$ begin
+    if not exists (select 1 from pg_operator where oprname = '>=' and oprleft = 'citext'::regtype and oprright = 'integer'::regtype) then
+        create operator >= (leftarg = citext, rightarg = integer, function = tsql_num_ge);
+        create operator <= (leftarg = citext, rightarg = integer, function = tsql_num_le);
+        create operator = (leftarg = citext, rightarg = integer, function = tsql_num_eq);
+    end if;
+end $$;
+-- isnull(bm.STATECODE,0) <> 0 (FormUdateBEwayBillDetails' e-way helps): '' counts as 0.
+create or replace function tsql_num_ne(citext, integer) returns boolean language sql immutable strict as
+    $$select coalesce(nullif(trim($1::text), ''), '0')::numeric <> $2$$;
+do $$ begin
+    if not exists (select 1 from pg_operator where oprname = '<>' and oprleft = 'citext'::regtype and oprright = 'integer'::regtype) then
+        create operator <> (leftarg = citext, rightarg = integer, function = tsql_num_ne);
+    end if;
+end $$;

@@ -918,6 +918,20 @@ Public Class FrmDisplayShortcuts
                 FPOStatusReport.MdiParent = Me.MdiParent
                 FPOStatusReport.Show()
 
+            Case "MenuItemPurchaseOrderReport"
+                Dim FPOReport As New FormPOStatusReport
+                FPOReport.Tag = "POStatus"
+                ReportType = "R"
+                FPOReport.MdiParent = Me.MdiParent
+                FPOReport.Show()
+
+            Case "MenuItemSupplierwiseItemPurchase"
+                Dim FSupplierItemPurchase As New FormPurchaseReport
+                FSupplierItemPurchase.Tag = "SupplierWiseItemPurchase"
+                ReportType = "R"
+                FSupplierItemPurchase.MdiParent = Me.MdiParent
+                FSupplierItemPurchase.Show()
+
             Case "MenuItemMaterialIssueReport"
                 Dim fMaterialIssue As New FormMaterialIssue
                 fMaterialIssue.Tag = "MaterialIssue"
