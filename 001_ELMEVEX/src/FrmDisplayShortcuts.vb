@@ -593,7 +593,7 @@ Public Class FrmDisplayShortcuts
                 fProfitLossReportBillWise.MdiParent = Me.MdiParent
                 fProfitLossReportBillWise.Show()
 
-            Case "MnuMonthwiseProfitLoss"
+            Case "MnuMonthwiseProfitLoss", "MnuCustPrLs"
                 Dim fProfitLossMonthWise As New FormProfitLossMonthWise
                 fProfitLossMonthWise.Tag = "Profit Loss MonthWise Report"
                 ReportType = "R"

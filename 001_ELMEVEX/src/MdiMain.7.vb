@@ -109,7 +109,7 @@ Partial Public Class MdiMain
         MenuItemReport.MenuName = "MenuItemReport"
         MenuItemSalesRegister.MenuName = "MenuItemSalesRegister"
         MenuItemMonthWiseSalesRegister.MenuName = "MenuItemMonthWiseSalesRegister"
-        MenuItemMonthWiseSalesRegister.MenuName = "MenuItemMonthWiseSalesRegisterWithoutReceipt"
+        MenuItemMonthWiseSalesRegisterWithoutReceipt.MenuName = "MenuItemMonthWiseSalesRegisterWithoutReceipt"
         MenuItemOutstandingPayments.MenuName = "MenuItemOutstandingPayments"
         MenuItemOutstandingReceipts.MenuName = "MenuItemOutstandingReceipts"
         MenuItemStatementOfAccounts.MenuName = "MenuItemStatementOfAccounts"
