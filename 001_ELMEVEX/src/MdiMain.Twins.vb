@@ -26,5 +26,58 @@ Partial Public Class MdiMain
         MenuItemItemReturnfromcus.PerformClick()
     End Sub
 
+    ' The report items of the right-click menu and of the toolbar's Report button open what their main-menu items open.
+    Private Sub ReportDCAll_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles AllToolStripMenuItem.Click, ToolStripMenuItemDCAll.Click
+        MenuItemDOAll.PerformClick()
+    End Sub
+
+    Private Sub ReportPendingDC_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PendingDcToolStripMenuItem1.Click, PendingDCToolStripMenuItem.Click
+        MenuItemPendingDO.PerformClick()
+    End Sub
+
+    Private Sub ReportSalesRegister_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SalesRegisterToolStripMenuItem1.Click, SalesRegisterToolStripMenuItem.Click
+        MenuItemSalesRegister.PerformClick()
+    End Sub
+
+    Private Sub ReportOutstandingReceipts_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles OutstandingReceiptsToolStripMenuItem1.Click, OutstandingReceiptsToolStripMenuItem.Click
+        MenuItemOutstandingReceipts.PerformClick()
+    End Sub
+
+    Private Sub ReportCustomerSummary_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles OutstandingSummaryToolStripMenuItem1.Click, CustomerSummaryToolStripMenuItem.Click
+        MenuItemOutCustomer.PerformClick()
+    End Sub
+
+    Private Sub ReportSupplierSummary_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SupplierSummaryToolStripMenuItem.Click
+        MenuItemOutSupplier.PerformClick()
+    End Sub
+
+    Private Sub ReportCustomerStatement_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles StatementOfAccountForCustomerToolStripMenuItem1.Click, CustomerToolStripMenuItem1.Click
+        MenuItemAccCustomer.PerformClick()
+    End Sub
+
+    Private Sub ReportSupplierStatement_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles S.Click
+        MenuItemAccSupplier.PerformClick()
+    End Sub
+
+    Private Sub ReportPurchase_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PurchaseToolStripMenuItem.Click
+        MnuPurchaseRegister.PerformClick()
+    End Sub
+
+    Private Sub ReportOutstandingPayments_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles OutstandingPaymentsToolStripMenuItem.Click
+        MenuItemOutstandingPayments.PerformClick()
+    End Sub
+
+    Private Sub ReportSalesItemDetail_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SalesItemDetialToolStripMenuItem.Click
+        MenuItemFastMovingItem.PerformClick()
+    End Sub
+
+    Private Sub ReportCustomerItemDetail_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CustomerItemDetialToolStripMenuItem.Click
+        MenuItemCustomerItemDetail.PerformClick()
+    End Sub
+
+    Private Sub ReportStockDetail_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles StockDetailToolStripMenuItem.Click
+        MenuItemStockDetail.PerformClick()
+    End Sub
+
 End Class
 End Namespace
