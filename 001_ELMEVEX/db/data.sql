@@ -230,3 +230,15 @@ insert into ELMEVEX_ACCGROUP_MST (Group_Id, GroupName, Under_Group_Id, Active)
     select (select coalesce(max(Group_Id), 0) from ELMEVEX_ACCGROUP_MST) + row_number() over (), g, 0, 'Y'
     from (values ('Sundry Debtors'), ('Sundry Creditors')) v(g)
     where not exists (select 1 from ELMEVEX_ACCGROUP_MST where GroupName = v.g);
+
+-- g10join (issue 10): the e-invoice and e-way bill portals (host stand-ins PortalEInvoice.vb, PortalEway.vb) for
+-- company 1, branch 1, environment SANDBOX (the Etype parameter). Replaces g10einv and g10eway's data.
+update ELMEVEX_PARAMETERS_MST set Etype = 'SANDBOX' where coalesce(Etype, '') = '';
+insert into TblApiConfig (AId, CompanyID, BranchID, USERName, Password, BillType, Productiontype, URL, CustomerCode, APIId, APISecret)
+select (select coalesce(max(AId), 0) from TblApiConfig) + row_number() over (), 1, 1, 'demo', 'demo', B, 'SANDBOX',
+       'http://localhost:1133/portal/' || P, 'C001', 'demo-api', 'demo-secret'
+  from (values ('Einvoice', 'einvoice/generate'), ('ECancel', 'einvoice/cancel'), ('Ewaybill', 'ewaybill/generate'),
+               ('Ewaycancel', 'ewaybill/cancel'), ('IRNEway', 'ewaybill/irn'), ('IRNEwayCancel', 'ewaybill/irncancel'),
+               ('UpEwaybill', 'ewaybill/vehicle')) as v (B, P)
+ where not exists (select 1 from TblApiConfig where BillType = v.B and CompanyID = 1 and BranchID = 1 and Productiontype = 'SANDBOX');
+update ELMEVEX_COMPANY_MST set E_invoice_username = 'demo', E_invoice_password = 'demo' where Company_Id = 1 and coalesce(E_invoice_username, '') = '';

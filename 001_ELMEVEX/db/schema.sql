@@ -744,8 +744,7 @@ create table if not exists ELMEVEX_Sales_Bill_Header (
     PayMode citext, Paydetails citext, SCPerson citext, SCContactNo citext, OrderedBy citext, DispatchedBy citext,
     APPROVED citext, ApprovedDate timestamp, ApprovedBy bigint, AccLedgerId bigint, IGSTApplicable citext,
     StateId bigint, StateCode citext, ContainerNo citext, SealNo citext, Weight citext, CountryOfOrigin citext,
-    TransId citext, TransName citext, TransMode citext, Distance numeric(18,4), TransDocNo citext,
-    TransDocDt timestamp, VehNo citext, VehType citext, Cancellation citext default 'N',
+    Distance numeric(18,4), Cancellation citext default 'N',
     Created_By bigint, Created_On timestamp, Modified_By bigint, Modified_On timestamp,
     -- filled by receipts, credit notes and other screens; read by the helps and the credit check
     Update_Received_Amount numeric(18,4) not null default 0, Update_Credit_Note_Amount numeric(18,4) not null default 0,
@@ -775,9 +774,9 @@ create table if not exists TblSerialNoHdr (
     SerialId bigint primary key, ProductId bigint, SerialNo citext, BranchId bigint, Type citext,
     SerialDate timestamp, ExpiryDate timestamp, Sales_Bill_Id bigint);
 
--- E-invoice / e-way state of a bill (the sales bill helps join it by SalesBillId).
+-- E-invoice / e-way answers of a bill (the sales bill helps join it by SalesBillId).
 create table if not exists TBL_SALES_E_Invoice_E_WAY (
-    SalesBillId bigint primary key, E_InvoiceStatus citext default 'N', E_WaybillStatus citext default 'N');
+    SalesBillId bigint primary key);
 
 -- Users' customer log (the sales bill helps join it by Customer_Id).
 create table if not exists tbl_CustomerLog_dtl (Customer_Id bigint, userID bigint);
@@ -2447,3 +2446,129 @@ select H.Return_id, H.Return_no::text, H.Return_date, null::timestamp, H.Return_
   join ELMEVEX_Product_Details_Mst P on P.Product_Details_Id = D.Product_Details_Id
   left join ELMEVEX_UOM_MST U on U.UOM_Id = coalesce(nullif(D.Act_UOM, 0), D.UOM_Id)
  where coalesce(H.Cancellation, 'N') <> 'Y';
+
+-- g10join (issue 10): e-invoice / e-credit note generate and cancel (SalesEwayGenerateReport), API response log
+-- (FormEInvoiceLogDetail), update e-invoice response (FormUpdateEInvoiceResponse), e-way bill generate / cancel
+-- (SalesEwayGenerateoldReport), part-B / vehicle update (FormUdateBEwayBillDetails), update e-way bill details
+-- (FormEwayBillDetails) and response (FormUpdateEwaybillResponse), GST limitation for e-way bill
+-- (FormGstLimitationForEwayBill). Replaces g10einv, g10eway and g10ewb's DDL.
+
+-- Outside GST service settings per company/branch (BillType Einvoice, ECancel, Ewaybill ...; Productiontype = the Etype parameter).
+create table if not exists TblApiConfig (
+    AId bigint primary key, CompanyID bigint, BranchID bigint, USERName citext default '', Password citext default '',
+    BillType citext, Productiontype citext, URL citext, CustomerCode citext default '', APIId citext default '',
+    APISecret citext default '');
+-- The portal environment the e-invoice / e-way screens pick their TblApiConfig rows by (gblParameterValue("Etype")), and
+-- the bill values from which an e-way bill is needed, per company/branch row: within the state (GST), between states
+-- (IGST); set by FormGstLimitationForEwayBill, read by execGSTAmountIGSTAmount.
+alter table ELMEVEX_PARAMETERS_MST add column if not exists Etype citext,
+    add column if not exists EwayGSTAmount numeric(18,4) default 50000,
+    add column if not exists EwayIGSTAmount numeric(18,4) default 50000;
+
+-- Every request to the portal and its answer (Log_Save: EInvoiceLogSave); read by FormEInvoiceLogDetail.
+create table if not exists tbl_Log_EInv_Eway (
+    LogId bigint primary key, ReqId bigint, RequestUrl citext, JsonReq citext, JsonRes citext, Etype citext,
+    status_code citext, ErrorMessage citext, SuccessMessage citext, Company_Id bigint, RequestBy bigint,
+    RequestDate timestamp, TR_Type citext, Trans_Id bigint, Optype citext, Logged_On timestamp default now());
+
+-- A document's e-invoice / e-way state lives on its header (the helps read SBH.E_InvoiceStatus, DCH.E_WaybillStatus;
+-- an e-way bill's cancel sets the header's E_WaybillDate and E_WaybillStatus 'N').
+alter table ELMEVEX_Sales_Bill_Header add column if not exists E_InvoiceStatus citext default 'N',
+    add column if not exists E_WaybillStatus citext default 'N', add column if not exists E_WaybillDate timestamp;
+alter table ELMEVEX_Delivery_Chellan_Header add column if not exists E_WaybillStatus citext default 'N';
+
+-- The portal's answers per document (SalesEinvoicesave, UpdateEInvoiceResponse, UpdateEwayBillResponse, the e-way
+-- screens); InvType INV (sales bill), CRN (credit note), DC (delivery challan): SalesBillId is the document's id within
+-- its type.
+alter table TBL_SALES_E_Invoice_E_WAY drop constraint if exists tbl_sales_e_invoice_e_way_pkey;
+alter table TBL_SALES_E_Invoice_E_WAY add column if not exists InvType citext default 'INV',
+    add column if not exists AckNo citext, add column if not exists AckDt timestamp, add column if not exists Irn citext,
+    add column if not exists Qrcode citext, add column if not exists Status citext, add column if not exists SignedInv citext,
+    add column if not exists JwtIssuer citext, add column if not exists EwbNo citext, add column if not exists EwbDt citext,
+    add column if not exists EwbValidTill citext, add column if not exists Company_Id bigint,
+    add column if not exists CreatedBy bigint, add column if not exists CreatedDate timestamp default now(),
+    add column if not exists Ewaybilltype citext, add column if not exists Optype citext,
+    add column if not exists CancelStatus citext default 'N', add column if not exists CancelDate timestamp,
+    add column if not exists CancelBy bigint, add column if not exists EwayCancelStatus citext default 'N',
+    add column if not exists EwayCancelDate timestamp, add column if not exists EwbCancelBy bigint,
+    add column if not exists Remarks citext, add column if not exists EwbCreatedBy bigint,
+    add column if not exists EwayCreateDate timestamp;
+create unique index if not exists TBL_SALES_E_Invoice_E_WAY_Doc on TBL_SALES_E_Invoice_E_WAY (SalesBillId, InvType);
+
+-- Transport details of a bill's / challan's e-way bill (the sales bill's Save writes EwbDtls, the e-way helps join them,
+-- the e-invoice / e-way requests read them, Part-B and Update Ewaybill Details update them); the helps read them as text.
+create table if not exists EwbDtls (
+    Sales_Bill_Id bigint primary key, TransId citext default '', TransName citext default '', TransMode citext default '',
+    Distance numeric(18,4) default 0, TransDocNo citext default '', TransDocDt timestamp, VehNo citext default '',
+    VehType citext default '');
+create table if not exists DCEwbDtls (
+    Delivery_Chellan_Id bigint primary key, TransId citext default '', TransName citext default '', TransMode citext default '',
+    Distance numeric(18,4) default 0, TransDocNo citext default '', TransDocDt timestamp, VehNo citext default '',
+    VehType citext default '');
+
+-- A second answer for the same document (the e-way bill after the e-invoice) completes its row; an e-way bill
+-- number marks a challan's header e-way billed.
+create or replace function g10eway_merge() returns trigger language plpgsql as $$
+begin
+    new.InvType := coalesce(nullif(new.InvType, ''), 'INV');
+    if coalesce(new.EwbNo, '') <> '' and new.InvType = 'DC' then
+        update ELMEVEX_Delivery_Chellan_Header set E_WaybillStatus = 'Y', EwayBillDate = convert_datetime(new.EwbDt, 112), EwayCancelStatus = 'N'
+         where Delivery_Chellan_Id = new.SalesBillId;
+    end if;
+    if not exists (select 1 from TBL_SALES_E_Invoice_E_WAY where SalesBillId = new.SalesBillId and InvType = new.InvType) then return new; end if;
+    update TBL_SALES_E_Invoice_E_WAY set AckNo = coalesce(new.AckNo, AckNo), AckDt = coalesce(new.AckDt, AckDt), Irn = coalesce(new.Irn, Irn),
+        Qrcode = coalesce(new.Qrcode, Qrcode), Status = coalesce(new.Status, Status), SignedInv = coalesce(new.SignedInv, SignedInv),
+        JwtIssuer = coalesce(new.JwtIssuer, JwtIssuer), EwbNo = coalesce(new.EwbNo, EwbNo), EwbDt = coalesce(new.EwbDt, EwbDt),
+        EwbValidTill = coalesce(new.EwbValidTill, EwbValidTill), Company_Id = coalesce(new.Company_Id, Company_Id),
+        Remarks = coalesce(new.Remarks, Remarks), EwbCreatedBy = coalesce(new.EwbCreatedBy, EwbCreatedBy),
+        EwayCreateDate = coalesce(new.EwayCreateDate, EwayCreateDate), Ewaybilltype = coalesce(new.Ewaybilltype, Ewaybilltype),
+        Optype = coalesce(new.Optype, Optype),
+        EwayCancelStatus = case when coalesce(new.EwbNo, '') <> '' then 'N' else EwayCancelStatus end
+     where SalesBillId = new.SalesBillId and InvType = new.InvType;
+    return null;
+end $$;
+create or replace trigger TBL_SALES_E_Invoice_E_WAY_Merge before insert on TBL_SALES_E_Invoice_E_WAY
+    for each row execute function g10eway_merge();
+
+-- The helps read AckNo, Irn, EwbNo, EwbDt and EwbValidTill as text: a document's new row holds '' for those not given
+-- (this trigger runs after the merge trigger, so only for rows that are really inserted).
+create or replace function g10ewb_text() returns trigger language plpgsql as $$
+begin
+    new.AckNo := coalesce(new.AckNo, ''); new.Irn := coalesce(new.Irn, ''); new.EwbNo := coalesce(new.EwbNo, '');
+    new.EwbDt := coalesce(new.EwbDt, ''); new.EwbValidTill := coalesce(new.EwbValidTill, '');
+    return new;
+end $$;
+create or replace trigger TBL_SALES_E_Invoice_E_WAY_Text before insert on TBL_SALES_E_Invoice_E_WAY
+    for each row execute function g10ewb_text();
+
+-- A sales bill's answer, once it brings an IRN (a successful one), marks the bill e-invoiced; once it brings an e-way bill
+-- number, e-way billed.
+create or replace function TBL_SALES_E_Invoice_E_WAY_Status() returns trigger language plpgsql as $$
+begin
+    if new.InvType = 'INV' and coalesce(new.Irn, '') <> '' and coalesce(new.Optype, 'Success') = 'Success'
+       and (tg_op = 'INSERT' or new.Irn is distinct from old.Irn) then
+        update ELMEVEX_Sales_Bill_Header set E_InvoiceStatus = 'Y' where Sales_Bill_Id = new.SalesBillId;
+    end if;
+    if new.InvType = 'INV' and coalesce(new.EwbNo, '') <> '' and (tg_op = 'INSERT' or new.EwbNo is distinct from old.EwbNo) then
+        update ELMEVEX_Sales_Bill_Header set E_WaybillStatus = 'Y' where Sales_Bill_Id = new.SalesBillId;
+    end if;
+    return null;
+end $$;
+create or replace trigger TBL_SALES_E_Invoice_E_WAY_Status after insert or update on TBL_SALES_E_Invoice_E_WAY
+    for each row execute function TBL_SALES_E_Invoice_E_WAY_Status();
+
+-- A new sales bill gets its (empty) answers row: the e-way helps join it (inner join), the bill helps read its CancelStatus.
+create or replace function g10einv_bill_state() returns trigger language plpgsql as $$
+begin
+    insert into TBL_SALES_E_Invoice_E_WAY (SalesBillId, InvType) select new.Sales_Bill_Id, 'INV'
+        where not exists (select 1 from TBL_SALES_E_Invoice_E_WAY where SalesBillId = new.Sales_Bill_Id and InvType = 'INV');
+    return new;
+end $$;
+create or replace trigger ELMEVEX_Sales_Bill_Header_EInv after insert on ELMEVEX_Sales_Bill_Header
+    for each row execute function g10einv_bill_state();
+
+-- The e-way bill limits execGSTAmountIGSTAmount leaves for the e-way helps: the company's state code, the bill
+-- value from which an e-way bill is needed within the state (GST) and between states (IGST).
+create table if not exists TempStatecodeID (StateCode citext);
+create table if not exists ETempGSTAmountValue (Amount numeric(18,4));
+create table if not exists ETempIGSTAmountValue (Amount numeric(18,4));

@@ -14,7 +14,7 @@ Partial Public Class FormEInvoiceLogDetail
     ''' Only indices 0 to 3 clear the bill number. Index -1 (nothing selected) or any higher index
     ''' leaves Text and Tag unchanged.
     ''' </summary>
-    Private Sub Cmbpaymentmode_SelectedIndexChanged(sender As Object, e As EventArgs)
+    Private Sub Cmbpaymentmode_SelectedIndexChanged(sender As Object, e As EventArgs) Handles Cmbpaymentmode.SelectedIndexChanged
         If Cmbpaymentmode.SelectedIndex = 0 Then
 
             ' Tag is reset along with Text so no earlier bill value is kept.

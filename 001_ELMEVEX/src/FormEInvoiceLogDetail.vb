@@ -96,6 +96,80 @@ Partial Public Class FormEInvoiceLogDetail
         InitializeComponent()
     End Sub
 
+    Private Sub FormEInvoiceLogDetail_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
+        With GridDetails
+            .MaxCols = ColRequestBy
+            .MaxRows = 0
+            Dim Caps() As String = {"Req Id", "Voucher No", "Voucher Date", "Voucher Type", "Request Date", "Request Url", "Json Request", "Json Response", "E Type", "Error Message", "Success Message", "Status Code", "Request By"}
+            For i As Integer = 1 To ColRequestBy
+                .SetText(i, 0, Caps(i - 1))
+            Next
+        End With
+        Cmbpaymentmode.SelectedIndex = 0
+        DateTimePickerFromDate.Value = gDate
+        DateTimePickerToDate.Value = gDate
+    End Sub
+
+    Private Sub FormEInvoiceLogDetail_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
+        Esc_FormClosing(e, Me, Me.Text)
+    End Sub
+
+    Private Sub FormEInvoiceLogDetail_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
+        If e.KeyCode = Keys.Escape Then Me.Close()
+    End Sub
+
+    Private Sub ButtonExit_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles ButtonExit.Click
+        Me.Close()
+    End Sub
+
+    Private Sub ButtonCancel_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles ButtonCancel.Click
+        Cmbpaymentmode.SelectedIndex = 0
+        TextboxBillNo.Text = ""
+        GridDetails.MaxRows = 0
+    End Sub
+
+    ''' <summary>
+    ''' Load: the portal requests of the company logged between the dates, of the voucher type picked (SALES INV,
+    ''' DELIVERY CHALLAN DC, CREDIT NOTE CRN) and the voucher number typed, each with its voucher, request, answer and user.
+    ''' </summary>
+    Private Sub ButtonShowReport_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles ButtonShowReport.Click
+        Dim Sql As String = "select L.LogId, isnull(cast(coalesce(SB.Sales_Bill_No, CN.Return_no, DC.Delivery_Chellan_No) as varchar(30)),'') as VoucherNo," & _
+            " isnull(convert(varchar(10),coalesce(SB.Sales_Bill_Date, CN.Return_date, DC.Delivery_Chellan_Date),103),'') as VoucherDate, isnull(L.TR_Type,'') as VoucherType," & _
+            " convert(varchar(10),L.RequestDate,103) as RequestDate, isnull(L.RequestUrl,'') as RequestUrl, isnull(L.JsonReq,'') as JsonReq, isnull(L.JsonRes,'') as JsonRes, isnull(L.Etype,'') as Etype," & _
+            " isnull(L.ErrorMessage,'') as ErrorMessage, isnull(L.SuccessMessage,'') as SuccessMessage, isnull(L.status_code,'') as status_code, isnull(U.User_Name,'') as RequestBy" & _
+            " from tbl_Log_EInv_Eway as L left outer join ELMEVEX_User_Mst as U on U.User_Id = L.RequestBy" & _
+            " left outer join ELMEVEX_Sales_Bill_Header as SB on L.TR_Type = 'INV' and SB.Sales_Bill_Id = L.Trans_Id" & _
+            " left outer join tbl_Item_return_customer_header as CN on L.TR_Type = 'CRN' and CN.Return_id = L.Trans_Id" & _
+            " left outer join ELMEVEX_Delivery_Chellan_Header as DC on L.TR_Type = 'DC' and DC.Delivery_Chellan_Id = L.Trans_Id" & _
+            " where L.Company_Id = @Company_Id and L.RequestDate >= @FromDate and L.RequestDate < @ToDate"
+        Dim Types() As String = {"", "INV", "DC", "CRN"}
+        If Cmbpaymentmode.SelectedIndex > 0 Then Sql &= " and L.TR_Type = @TR_Type"
+        If Trim(TextboxBillNo.Text) <> "" Then Sql &= " and cast(coalesce(SB.Sales_Bill_No, CN.Return_no, DC.Delivery_Chellan_No) as varchar(30)) = @VoucherNo"
+        Sql &= " order by L.LogId"
+        Dim Params() As WovenServ.SqlParameter = {New WovenServ.SqlParameter With {.ParameterName = "@Company_Id", .DbType = WovenServ.DbType.Int64, .Value = Val(gblCompId)},
+            New WovenServ.SqlParameter With {.ParameterName = "@FromDate", .DbType = WovenServ.DbType.String, .Value = DtToYMD(DateTimePickerFromDate.Value)},
+            New WovenServ.SqlParameter With {.ParameterName = "@ToDate", .DbType = WovenServ.DbType.String, .Value = DtToYMD(DateTimePickerToDate.Value.AddDays(1))},
+            New WovenServ.SqlParameter With {.ParameterName = "@TR_Type", .DbType = WovenServ.DbType.String, .Value = Types(Math.Max(0, Cmbpaymentmode.SelectedIndex))},
+            New WovenServ.SqlParameter With {.ParameterName = "@VoucherNo", .DbType = WovenServ.DbType.String, .Value = Trim(TextboxBillNo.Text)}}
+        Try
+            Dim Ds As DataSet = GetDataSet(New WovenServ.WovenService().FillDatasetFromQuery(Sql, Params).OuterXml, "")
+            If Ds.Tables.Contains("Error") Then Throw New Exception(Ds.Tables("Error").Rows(0)("Message").ToString)
+            GridDetails.MaxRows = 0
+            If Ds.Tables.Count = 0 OrElse Ds.Tables(0).Rows.Count = 0 Then
+                MessageBox.Show("No Record Found", Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Information)
+                Exit Sub
+            End If
+            GridDetails.MaxRows = Ds.Tables(0).Rows.Count
+            For i As Integer = 0 To Ds.Tables(0).Rows.Count - 1
+                For c As Integer = ColReqId To ColRequestBy
+                    GridDetails.SetText(c, i + 1, Ds.Tables(0).Rows(i)(c - 1).ToString)
+                Next
+            Next
+        Catch ex As Exception
+            MessageBox.Show(ex.Message, Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Warning)
+        End Try
+    End Sub
+
     <System.Diagnostics.DebuggerNonUserCode()> _
     Protected Overrides Sub Dispose(ByVal disposing As Boolean)
         ' The Finally block makes MyBase.Dispose run even if disposing the components throws, so

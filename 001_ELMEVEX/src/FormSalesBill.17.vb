@@ -546,6 +546,21 @@ Partial Public Class FormSalesBill
         row("OpType") = Trim(Optype)
         Dt.Rows.Add(row)
 
+        ' The bill's e-way transport details (one row, its id filled from the header's for a new bill; Edit updates or adds it).
+        Dt = NewTable("EwbDtls", "Sales_Bill_Id,TransId,TransName,TransMode,Distance,TransDocNo,TransDocDt,VehNo,VehType,OpType")
+        row = Dt.NewRow
+        row("Sales_Bill_Id") = BillId
+        row("TransId") = Trim(txtboxtransid.Text)
+        row("TransName") = Trim(txtboxtransname.Text)
+        row("TransMode") = Trim(txtboxtransmode.Text)
+        row("Distance") = Val(txtboxdistance.Text)
+        row("TransDocNo") = Trim(txtboxdocno.Text)
+        row("TransDocDt") = DtToYMD(Dtptrans.Value)
+        row("VehNo") = Trim(txtboxvehicleno.Text)
+        row("VehType") = Trim(txtboxvehicletype.Text)
+        row("OpType") = "Edit"
+        Dt.Rows.Add(row)
+
         ' GST as TotalCallAmt counts it: CGST and SGST within the company's state, IGST outside it or
         ' for SEZ with IGST ticked, none for SEZ, Composition or a sales ledger percentage.
         Dim blnGST As Boolean = RbtLocal.Checked And Trim(txtRegType.Text) <> "SEZ" And Trim(txtRegType.Text) <> "Composition" And Val(txtSalesLedgerPer.Text) = 0

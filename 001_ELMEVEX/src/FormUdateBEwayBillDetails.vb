@@ -561,10 +561,10 @@ Public Class FormUdateBEwayBillDetails
                     UpdServiceObj.ExecuteQuery(strsqlgst)
                     Dim strsqlgsts As String
                     If RBSales.Checked = True Then
-                        strsqlgsts = "Update ewbdtls Set VehNo='" & Replace(txtboxvehicleno.Text, "'", "''") & "',VehType='" & VehType & "',TransMode='" & TransMode & "',TransDocNo='" & Replace(txtboxdocno.Text, "'", "''") & "', TransDocDt='" & DtToYMD(Dtptrans.Text) & "'  Where Sales_Bill_Id = " & Val(Salesbillid) & ""
+                        strsqlgsts = "Update ewbdtls Set VehNo='" & Replace(txtboxvehicleno.Text, "'", "''") & "',VehType='" & VehType & "',TransMode='" & TransMode & "',TransDocNo='" & Replace(txtboxdocno.Text, "'", "''") & "', TransDocDt='" & DtToYMD(Dtptrans.Value) & "'  Where Sales_Bill_Id = " & Val(Salesbillid) & ""
                         UpdServiceObj.ExecuteQuery(strsqlgsts)
                     Else
-                        strsqlgsts = "Update DCewbdtls Set VehNo='" & Replace(txtboxvehicleno.Text, "'", "''") & "',VehType='" & VehType & "',TransMode='" & TransMode & "',TransDocNo='" & Replace(txtboxdocno.Text, "'", "''") & "', TransDocDt='" & DtToYMD(Dtptrans.Text) & "'  Where Delivery_Chellan_Id = " & Val(Salesbillid) & ""
+                        strsqlgsts = "Update DCewbdtls Set VehNo='" & Replace(txtboxvehicleno.Text, "'", "''") & "',VehType='" & VehType & "',TransMode='" & TransMode & "',TransDocNo='" & Replace(txtboxdocno.Text, "'", "''") & "', TransDocDt='" & DtToYMD(Dtptrans.Value) & "'  Where Delivery_Chellan_Id = " & Val(Salesbillid) & ""
                         UpdServiceObj.ExecuteQuery(strsqlgsts)
                     End If
                     MsgBox("Vehicle Details Successfully Updated  ")

@@ -67,7 +67,7 @@ Partial Public Class SalesEwayGenerateReport
         TextBoxCompany_KeyDown(sender, pass)
     End Sub
 
-    Private Sub TextBoxCompany_KeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub TextBoxCompany_KeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles TextBoxCompany.KeyDown
         ' Either F2 or Enter opens the lookup.
         If (e.KeyCode = Keys.F2 Or e.KeyCode = Keys.Return) Then
             Call Customer_Help()

@@ -21,7 +21,7 @@ Partial Public Class SalesEwayGenerateReport
     Private Sub CheckEwb_CheckedChanged(sender As Object, e As EventArgs)
 
     End Sub
-    Private Sub ChkboxEinvoice_CheckedChanged(sender As Object, e As EventArgs)
+    Private Sub ChkboxEinvoice_CheckedChanged(sender As Object, e As EventArgs) Handles ChkboxEinvoice.CheckedChanged
         If ChkboxEinvoice.Checked = True Then
 
             ' The spread applies ColHidden to whichever column was last selected through Col, so

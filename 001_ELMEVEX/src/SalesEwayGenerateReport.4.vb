@@ -16,7 +16,7 @@ Partial Public Class SalesEwayGenerateReport
     ''' Try, so a failed row is logged and the loop moves on, except when saving the result fails
     ''' (see below).
     ''' </summary>
-    Private Sub Button5_Click(sender As Object, e As EventArgs)
+    Private Sub Button5_Click(sender As Object, e As EventArgs) Handles Button5.Click
         If MsgBox("Do You Want to Generate E-Invoice ?", MsgBoxStyle.OkCancel) = MsgBoxResult.Cancel Then Exit Sub
         Dim vColm As Long
         Dim vRowm As Long

@@ -24,7 +24,7 @@ Partial Public Class SalesEwayGenerateReport
     ''' This writes "1" or "0" into the selection column of every row, which is the value the cancel
     ''' loop checks.
     ''' </summary>
-    Private Sub chkboxselectall_CheckedChanged(sender As Object, e As EventArgs)
+    Private Sub chkboxselectall_CheckedChanged(sender As Object, e As EventArgs) Handles chkboxselectall.CheckedChanged
         With AxfpSpread4
             If chkboxselectall.Checked = True Then
                 For i As Integer = 1 To AxfpSpread4.MaxRows
@@ -43,7 +43,7 @@ Partial Public Class SalesEwayGenerateReport
     End Sub
 
 
-    Private Sub ButtonInvoiceCancel_Click(sender As Object, e As EventArgs)
+    Private Sub ButtonInvoiceCancel_Click(sender As Object, e As EventArgs) Handles ButtonInvoiceCancel.Click
 
         If MsgBox("Do You Want to Cancel E-Invoice ?", MsgBoxStyle.OkCancel) = MsgBoxResult.Cancel Then Exit Sub
 
@@ -62,9 +62,8 @@ Partial Public Class SalesEwayGenerateReport
                 ' This is a process-wide setting. It has to be in place before the first
                 ' HttpWebRequest is created.
                 System.Net.ServicePointManager.SecurityProtocol = SecurityProtocolType.Tls12
-                ' Typ always comes from the first row of DS, so every cancelled bill in the batch
-                ' is logged with the same type.
-                Dim typ As String = Trim(DS.Tables(0).Rows(0).Item("Typ"))
+                ' The document type of the screen (as @InvType below) goes into the log entries.
+                Dim typ As String = If(Me.Tag = "EInvoiceBill", "INV", "CRN")
                 Dim Salesbillid As Integer
                 AxfpSpread4.Row = i
                 AxfpSpread4.Col = COLSEL
@@ -74,6 +73,8 @@ Partial Public Class SalesEwayGenerateReport
                 If AxfpSpread4.Text = "1" Then
 
                     AxfpSpread4.Row = i
+                    AxfpSpread4.Col = 1
+                    Salesbillid = Val(AxfpSpread4.CellTag)
                     AxfpSpread4.Col = ColEinv
 
                     Dim BillNoStr As String
@@ -219,7 +220,7 @@ Partial Public Class SalesEwayGenerateReport
                                 Dim ParaObj2 As New WovenServ.SqlParameter
 
 
-                                AxfpSpread4.Row = AxfpSpread4.ActiveRow
+                                AxfpSpread4.Row = i
                                 AxfpSpread4.Col = 1
                                 Salesbillidnew = Val(AxfpSpread4.CellTag)
 
@@ -281,7 +282,7 @@ Partial Public Class SalesEwayGenerateReport
             Catch ex As Exception
 
                 Dim ErrMesg As String = ex.ToString
-                Dim typ As String = Trim(DS.Tables(0).Rows(0).Item("Typ"))
+                Dim typ As String = If(Me.Tag = "EInvoiceBill", "INV", "CRN")
                 Try
                     Log_Save(0, "", "", "", "Einvoice", "0", ErrMesg, "", "Edit", typ, Salesbillid)
                     ' The response body is read only when the exception is a WebException that
@@ -308,7 +309,7 @@ Partial Public Class SalesEwayGenerateReport
     ''' <summary>
     ''' Clicking the label behaves like pressing F2 in the bill number box.
     ''' </summary>
-    Private Sub LabelBillNo_Click(sender As Object, e As EventArgs)
+    Private Sub LabelBillNo_Click(sender As Object, e As EventArgs) Handles LabelBillNo.Click
         Dim EArg As New KeyEventArgs(Keys.F2)
         TextboxBillNo_KeyDown(sender, EArg)
     End Sub
@@ -320,7 +321,7 @@ Partial Public Class SalesEwayGenerateReport
     ''' <summary>
     ''' Enter or F2 opens the lookup that matches the form's Tag. EDebitNote currently does nothing.
     ''' </summary>
-    Private Sub TextboxBillNo_KeyDown(sender As Object, e As KeyEventArgs)
+    Private Sub TextboxBillNo_KeyDown(sender As Object, e As KeyEventArgs) Handles TextboxBillNo.KeyDown
         If e.KeyCode = Keys.Enter Or e.KeyCode = Keys.F2 Then
             If Me.Tag = "EInvoiceBill" Then
                 SalesBill_Help()
@@ -409,18 +410,18 @@ Partial Public Class SalesEwayGenerateReport
     ''' <summary>
     ''' Clearing the text also clears the Tag, so an earlier bill id is not kept with an empty box.
     ''' </summary>
-    Private Sub TextboxBillNo_KeyUp(sender As Object, e As KeyEventArgs)
+    Private Sub TextboxBillNo_KeyUp(sender As Object, e As KeyEventArgs) Handles TextboxBillNo.KeyUp
         If Trim(TextboxBillNo.Text) = "" Then
             TextboxBillNo.Text = ""
             TextboxBillNo.Tag = ""
         End If
     End Sub
 
-    Private Sub TextboxBillNo_KeyPress(sender As Object, e As KeyPressEventArgs)
+    Private Sub TextboxBillNo_KeyPress(sender As Object, e As KeyPressEventArgs) Handles TextboxBillNo.KeyPress
         Dim ClsGblSearch As New clsGblSearch
         e.Handled = ClsGblSearch.CheckNumber(TextboxBillNo.Text, 2, e)
     End Sub
-    Private Sub Chkboxdate_CheckedChanged(sender As Object, e As EventArgs)
+    Private Sub Chkboxdate_CheckedChanged(sender As Object, e As EventArgs) Handles Chkboxdate.CheckedChanged
         If Chkboxdate.Checked = True Then
             DateTimePickerFromDate.Enabled = True
             DateTimePickerToDate.Enabled = True
@@ -429,7 +430,7 @@ Partial Public Class SalesEwayGenerateReport
             DateTimePickerToDate.Enabled = False
         End If
     End Sub
-    Private Sub btnExcel_Click(sender As Object, e As EventArgs)
+    Private Sub btnExcel_Click(sender As Object, e As EventArgs) Handles btnExcel.Click
         Try
             Export_To_Excel()
         Catch ex As Exception

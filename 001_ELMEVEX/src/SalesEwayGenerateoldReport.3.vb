@@ -103,7 +103,7 @@ Partial Public Class SalesEwayGenerateoldReport
         End Try
     End Sub
 
-    Private Sub ChkboxEinvoice_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub ChkboxEinvoice_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles ChkboxEinvoice.CheckedChanged
         If ChkboxEinvoice.Checked Then
             ' The spread applies ColHidden to the current Col, so Col must be set before each
             ' ColHidden.

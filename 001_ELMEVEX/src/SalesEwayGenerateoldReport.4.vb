@@ -27,7 +27,7 @@ Partial Public Class SalesEwayGenerateoldReport
     ''' full header-plus-items body from SALES_EWAY_BILL_WITH_DC_API and uses the 'Ewaybill' config.
     ''' A failure in one row is caught inside the loop, so later rows are still attempted.
     ''' </summary>
-    Private Sub Button5_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Button5_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button5.Click
         Dim CheckIrnTicked As Boolean = CheckIrn.Checked
         If CheckIrnTicked Then
             If MsgBox("Do You Want to Generate E-Way Bill Generate ?", MsgBoxStyle.OkCancel) = MsgBoxResult.Cancel Then

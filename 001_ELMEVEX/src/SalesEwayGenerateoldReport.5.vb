@@ -32,7 +32,7 @@ Partial Public Class SalesEwayGenerateoldReport
     ''' use the 'Ewaycancel' config and read status/data. Each row is handled in its own Try, so one
     ''' failure never stops the rest.
     ''' </summary>
-    Private Sub ButtonInvoiceCancel_Click(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub ButtonInvoiceCancel_Click(ByVal sender As Object, ByVal e As EventArgs) Handles ButtonInvoiceCancel.Click
 
         Dim onErrorActiveCol As Long
         Dim onErrorActiveRow As Long

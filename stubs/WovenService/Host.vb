@@ -107,7 +107,12 @@ Module Host
         "JournalSave                save:xmlDoc         str",
         "ContraSave                 save:xmlDoc         str",
         "SalesBillSave              save:xmlDoc         str",
-        "SalesBillDelete            op                  str"}
+        "SalesBillDelete            op                  str",
+        "EInvoiceLogSave            save:xmlDoc         str",
+        "SalesEinvoicesave          save:xmlDoc         str",
+        "UpdateEInvoiceResponse     save:xmlDoc         str",
+        "SalesEwaysavve             save:xmlDoc         str",
+        "UpdateEwayBillResponse     save:xmlDoc         str"}
 
     Private Const SoapNs = "http://schemas.xmlsoap.org/soap/envelope/", Tns = "http://tempuri.org/"
     Private Const XsiNs = "http://www.w3.org/2001/XMLSchema-instance", XsdNs = "http://www.w3.org/2001/XMLSchema"
@@ -207,7 +212,7 @@ Module Host
                     If exec.Success Then
                         Dim sql = Db.SqlFile("procs", exec.Groups(1).Value, "Could not find stored procedure '{0}'.")
                         Dim names = RegularExpressions.Regex.Matches(sql, "(?<![@\w])@(\w+)").Cast(Of RegularExpressions.Match)().Select(Function(m) m.Groups(1).Value).Distinct(StringComparer.OrdinalIgnoreCase).ToList()
-                        Dim passed = RegularExpressions.Regex.Matches(exec.Groups(2).Value, "'(?:[^']|'')*'|[^,]+").Cast(Of RegularExpressions.Match)().Select(Function(m) m.Value).ToArray()
+                        Dim passed = RegularExpressions.Regex.Matches(exec.Groups(2).Value, "'(?:[^']|'')*'|[^,]+").Cast(Of RegularExpressions.Match)().Select(Function(m) m.Value).Where(Function(v) v.Trim() <> "").ToArray()
                         For i = 0 To Math.Min(names.Count, passed.Length) - 1
                             values(names(i)) = passed(i).Trim().Trim("'"c)
                         Next

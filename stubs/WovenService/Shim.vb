@@ -33,6 +33,7 @@ Module Shim
         s = Regex.Replace(s, "(?i)\s*(with\s*)?\(\s*nolock\s*\)", "")
         s = Regex.Replace(s, "(?<![\w.\u0001])(\d+(?:\.\d+)?)(?=[A-Za-z_])", "$1 ")
         s = Regex.Replace(s, "(?i)\bdatediff\s*\(\s*(\w+)\s*,", "datediff('$1',")
+        s = Regex.Replace(s, "([<>!])\s+=", "$1=")
         Dim top = Regex.Match(s, "(?i)^\s*select\s+(distinct\s+)?top\s*\(?\s*(\d+)\s*\)?")
         If top.Success Then s = "select " & top.Groups(1).Value & s.Substring(top.Length) & " limit " & top.Groups(2).Value
         s = Converts(s)

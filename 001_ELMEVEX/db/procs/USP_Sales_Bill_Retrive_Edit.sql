@@ -1,5 +1,6 @@
--- A saved sales bill for FormSalesBill.Retrive_Edit (@Sales_Bill_Id): the header with its customer and customer
--- branch, its lines with product, units, ledgers and what returns or credit notes took back, and its serial numbers.
+-- A saved sales bill for FormSalesBill.Retrive_Edit (@Sales_Bill_Id): the header with its customer, customer
+-- branch and e-way transport details (EwbDtls), its lines with product, units, ledgers and what returns or credit
+-- notes took back, and its serial numbers.
 select H.Sales_Bill_Id, C.Customer_Name, H.Customer_Id as Customer_ID, isnull(C.Customer_Code, '') as Customer_Code,
        isnull(C.Address1, '') as Address1, isnull(C.Address2, '') as Address2, isnull(B.Branch_Name, '') as Branch_Name,
        isnull(H.Branch_Id, 0) as Branch_Id, isnull(H.SalesInvoice, '') as SalesInvoice, isnull(H.InvoiceType, 'L') as InvoiceType,
@@ -8,10 +9,15 @@ select H.Sales_Bill_Id, C.Customer_Name, H.Customer_Id as Customer_ID, isnull(C.
        isnull(H.Order_Reference_No, '') as Order_Reference_No,
        to_char(coalesce(H.Order_Reference_Date, H.Sales_Bill_Date), 'YYYY-MM-DD') as Order_Reference_Date,
        isnull(H.Order_Id, 0) as Order_Id, isnull(H.SGSTAmt, 0) as SGSTAmt, isnull(H.IGSTAmt, 0) as IGSTAmt,
-       isnull(H.StateCode, '') as StateCode, isnull(H.StateId, 0) as StateId
+       isnull(H.StateCode, '') as StateCode, isnull(H.StateId, 0) as StateId,
+       isnull(W.TransId, '') as TransId, isnull(W.TransName, '') as TransName, isnull(W.TransMode, '') as TransMode,
+       isnull(W.Distance, H.Distance) as Distance, isnull(W.TransDocNo, '') as TransDocNo,
+       to_char(coalesce(W.TransDocDt, H.Sales_Bill_Date), 'YYYY-MM-DD') as TransDocDt, isnull(W.VehNo, '') as VehNo,
+       isnull(W.VehType, '') as VehType
 from ELMEVEX_Sales_Bill_Header as H
 join ELMEVEX_CUSTOMER_MST as C on C.Customer_Id = H.Customer_Id
 left join ELMEVEX_BRANCH_MST as B on B.Branch_Id = H.Branch_Id
+left join EwbDtls as W on W.Sales_Bill_Id = H.Sales_Bill_Id
 where H.Sales_Bill_Id = @Sales_Bill_Id::bigint;
 
 select D.Sales_Bill_Detail_Id, D.Product_Details_Id, isnull(V.ItemCode, '') as ItemCode, V.Product_Details_Code,
