@@ -241,6 +241,7 @@ Partial Public Class FormSalesBill
             ChckboxIgstapplicable.Checked = (Getid.igstapplicable = "Y")
             Retrive_Edit()
             OtherCharges_Show()
+            Transport_Show()
             TextBoxTotalAmount.Text = Format(Getid.Total_Amount, Gen_Roundoff_Format)
             TextBoxDiscount.Text = Format(Getid.Discount_Amount, Gen_Roundoff_Format)
             txtCGSTAmt.Text = Format(Getid.VAT_Amount, Gen_Roundoff_Format)
@@ -251,6 +252,20 @@ Partial Public Class FormSalesBill
         Catch ex As Exception
             MessageBox.Show(ex.Message, Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Warning)
         End Try
+    End Sub
+
+    ''' <summary>The bill's e-way transport details (EwbDtls), shown again so that a save keeps them.</summary>
+    Private Sub Transport_Show()
+        Dim ds As DataSet = ModMain.FillDatasetFromQuery("Select TransId,TransName,TransMode,Distance,TransDocNo,convert(varchar(8),TransDocDt,112) as TransDocDt,VehNo,VehType From EwbDtls Where Sales_Bill_Id=@Sales_Bill_Id", {
+            New WovenServ.SqlParameter With {.ParameterName = "@Sales_Bill_Id", .DbType = WovenServ.DbType.Int64, .Value = Val(TextboxBillNo.Tag)}})
+        If Not HasRows(ds) Then Exit Sub
+        With ds.Tables(0).Rows(0)
+            txtboxtransid.Text = Trim(.Item("TransId").ToString) : txtboxtransname.Text = Trim(.Item("TransName").ToString)
+            txtboxtransmode.Text = Trim(.Item("TransMode").ToString) : txtboxdistance.Text = Val(.Item("Distance").ToString)
+            txtboxdocno.Text = Trim(.Item("TransDocNo").ToString)
+            txtboxvehicleno.Text = Trim(.Item("VehNo").ToString) : txtboxvehicletype.Text = Trim(.Item("VehType").ToString)
+            If Trim(.Item("TransDocDt").ToString) <> "" Then Dtptrans.Value = Date.ParseExact(Trim(.Item("TransDocDt").ToString), "yyyyMMdd", CultureInfo.InvariantCulture)
+        End With
     End Sub
 
     Private Sub TextboxBillNo_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles TextboxBillNo.KeyDown

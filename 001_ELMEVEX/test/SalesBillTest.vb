@@ -89,6 +89,7 @@ Public Class SalesBillTest
         Assert.That(Cell(Grid, 7, 1), [Is].EqualTo("SB Item " & N), "the product help filled the line")
         TypeInto(Grid, 21, 1, "2")
         Assert.That(Find("TextBoxNetAmount").Text, [Is].EqualTo("236.00"), "2 x 100, CGST 9% and SGST 9%")
+        Find("txtboxvehicleno").Text = "TN09AB1234"
         Dim BillNo = Find("TextboxBillNo").Text
 
         ClickToolbar(Form, "Save")
@@ -109,7 +110,7 @@ Public Class SalesBillTest
         ClickToolbar(Form, "Help")
         Assert.That(Find("TextBoxCustomerName").Text, [Is].EqualTo("SB Customer " & N), "found again")
         Assert.That(Cell(Grid, 7, 1) & "," & Val(Cell(Grid, 21, 1)) & "," & Val(Cell(Grid, 43, 1)), [Is].EqualTo("SB Item " & N & ",2,200"))
-        Assert.That(Find("TextBoxNetAmount").Text, [Is].EqualTo("236.00"))
+        Assert.That(Find("TextBoxNetAmount").Text & "," & Find("txtboxvehicleno").Text, [Is].EqualTo("236.00,TN09AB1234"), "the transport details come back too")
         Assert.That(Rows("select sum(S.Stock) from ELMEVEX_Stock_Warehouse S,ELMEVEX_Product_Details_Mst P where S.Product_Details_Id=P.Product_Details_Id and P.ItemCode='SBI" & N & "'"),
                     [Is].EqualTo("48.0000"), "the bill took 2 out of stock")
 
@@ -122,6 +123,8 @@ Public Class SalesBillTest
         Dim Bill = "select H.Sales_Bill_No,H.Net_Amount,D.Act_Qty from ELMEVEX_Sales_Bill_Header H,ELMEVEX_Sales_Bill_Detail D,ELMEVEX_CUSTOMER_MST C" &
                    " where D.Sales_Bill_Id=H.Sales_Bill_Id and C.Customer_Id=H.Customer_Id and C.Customer_Name='SB Customer " & N & "'"
         Assert.That(Rows(Bill), [Is].EqualTo(BillNo & ",354.0000,3.0000"), "the edit replaced the line")
+        Assert.That(Rows("select E.VehNo from EwbDtls E,ELMEVEX_Sales_Bill_Header H,ELMEVEX_CUSTOMER_MST C where E.Sales_Bill_Id=H.Sales_Bill_Id and C.Customer_Id=H.Customer_Id and C.Customer_Name='SB Customer " & N & "'"),
+                    [Is].EqualTo("TN09AB1234"), "the edit kept the transport details")
 
         Find("TextboxBillNo").Text = BillNo
         ClickToolbar(Form, "Help")
