@@ -704,7 +704,12 @@ EndHere:
     End Sub
 
     Private Sub ButtonShowReport_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonShowReport.Click
-
+        If Trim(txtCompany.Text) = "" Then
+            MsgBox("Please Enter the Company Name", MsgBoxStyle.Information, Me.Text)
+            txtCompany.Focus()
+            Exit Sub
+        End If
+        If chkExcel.Checked = True Then Excel_GSTR1_Report() Else GSTR1_Report()
     End Sub
 
     ''' <summary>

@@ -24,8 +24,8 @@ Public Class FormVATReturn
         txtCompany.Text = gblCompDet.Company
         txtCompany.Tag = gblCompId
         ' The From date defaults to the first day of the current month.
-        DTPFrom.Text = "01/" & Date.Now.Month.ToString & "/" & Date.Now.Year.ToString
-        DTPTo.Text = gDate
+        DTPFrom.Value = DateSerial(Date.Now.Year, Date.Now.Month, 1)
+        DTPTo.Value = gDate
     End Sub
 
     Private Sub Company_Help()

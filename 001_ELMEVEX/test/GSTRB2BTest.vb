@@ -1,0 +1,198 @@
+' The GSTR sales and purchase summaries (Accounts menu): GSTR B2B Summary opens FormGSTRB2B, GSTR B2C Summary
+' FormGSTRB2C (both USP_GSTR1_Report: one row per bill and tax rate; the viewer or an Excel book), GSTR Buyer Report
+' FormGSTRBuyerReport (Usp_GSTRBuyer_Report: sales bill lines per HSN code) and GSTR Seller Report FormGSTRSellerReport
+' (Usp_GSTRSeller_Report: purchase bill lines per HSN code).
+Imports System.Reflection
+Imports System.Threading
+
+Namespace ELMEVEX
+<TestFixture, Apartment(ApartmentState.STA)>
+Public Class GSTRB2BTest
+
+    Private Shared N, Buyer, Seller, Hsn1, Hsn2, SalesBill, SalesBillNo, PurBill As String
+
+    ''' <summary>A buyer (Sundry Debtors; GSTIN, Karnataka) and a seller (Sundry Creditors), two products (HSN codes Hsn1, Hsn2), and a sales bill and a
+    ''' purchase bill of today, each with 2 x 500 of the first at CGST 9 + SGST 9 and 1 x 200 of the second at 2.5 + 2.5.</summary>
+    Private Shared Sub Documents()
+        N = CStr(Now.Ticks)
+        Buyer = ReceiptTest.NewLedger("GB " & N) : Seller = ReceiptTest.NewLedger("GS " & N)
+        Rows("update ELMEVEX_CUSTOMER_MST set GSTNo='29GB" & Right(N, 6) & "', StateId=3, Group_Id=(select Group_Id from ELMEVEX_AccGroup_Mst where GroupName='Sundry Debtors') where Customer_Id=" & Buyer & " returning Customer_Id")
+        Rows("update ELMEVEX_CUSTOMER_MST set GSTNo='07GS" & Right(N, 6) & "', Group_Id=(select Group_Id from ELMEVEX_AccGroup_Mst where GroupName='Sundry Creditors') where Customer_Id=" & Seller & " returning Customer_Id")
+        Hsn1 = "84" & Right(N, 6) : Hsn2 = "85" & Right(N, 6)
+        Dim Product = Function(Hsn As String) Rows("insert into ELMEVEX_Product_Details_MST (Product_Details_Id,ItemCode,Product_Details_Description,PHSNCode,Active)" &
+                                                   " select coalesce(max(Product_Details_Id),0)+1,'G" & Hsn & "','GST item " & Hsn & "','" & Hsn & "','Y' from ELMEVEX_Product_Details_MST returning Product_Details_Id")
+        Dim P1 = Product(Hsn1), P2 = Product(Hsn2)
+        SalesBill = Rows("insert into ELMEVEX_Sales_Bill_Header (Sales_Bill_Id,Sales_Bill_No,Sales_Bill_Date,Type,Company_Id,Customer_Id,StateId,Total_Amount,Net_Amount,Cancellation)" &
+                         " select coalesce(max(Sales_Bill_Id),0)+1,0,current_date,'R'," & gblCompId & "," & Buyer & ",3,1200,1390,'N' from ELMEVEX_Sales_Bill_Header returning Sales_Bill_Id")
+        SalesBillNo = Rows("select Sales_Bill_No from ELMEVEX_Sales_Bill_Header where Sales_Bill_Id=" & SalesBill)
+        PurBill = Rows("insert into Elmevex_PurchaseBill_Hdr (PurId,PurDate,PurInvNo,PurInvDate,Supplier_Id,Company_Id,Total_Amount,Net_Amount,NetAmt)" &
+                       " select coalesce(max(PurId),0)+1,current_date,'SI" & N & "',current_date," & Seller & "," & gblCompId & ",1200,1390,1390 from Elmevex_PurchaseBill_Hdr returning PurId")
+        For Each L In {P1 & ",2,1000,9,9", P2 & ",1,200,2.5,2.5"}
+            Rows("insert into ELMEVEX_Sales_Bill_Detail (Sales_Bill_Detail_Id,Sales_Bill_Id,Product_Details_Id,Act_Qty,Amount,VAT_Percentage,SGSTPer)" &
+                 " select coalesce(max(Sales_Bill_Detail_Id),0)+1," & SalesBill & "," & L & " from ELMEVEX_Sales_Bill_Detail returning Sales_Bill_Detail_Id")
+            Rows("insert into Elmevex_PurchaseBill_Dtl (PurDtlId,PurId,Product_Details_Id,Act_Qty,Amount,VAT_Percentage,SGSTPer)" &
+                 " select coalesce(max(PurDtlId),0)+1," & PurBill & "," & L & " from Elmevex_PurchaseBill_Dtl returning PurDtlId")
+        Next
+    End Sub
+
+    Private Shared Sub Remove()
+        Rows("delete from ELMEVEX_Sales_Bill_Detail where Sales_Bill_Id=" & SalesBill & " returning Sales_Bill_Id")
+        Rows("delete from ELMEVEX_Sales_Bill_Header where Sales_Bill_Id=" & SalesBill & " returning Sales_Bill_Id")
+        Rows("delete from Elmevex_PurchaseBill_Dtl where PurId=" & PurBill & " returning PurId")
+        Rows("delete from Elmevex_PurchaseBill_Hdr where PurId=" & PurBill & " returning PurId")
+        Rows("delete from ELMEVEX_Product_Details_MST where PHSNCode in ('" & Hsn1 & "','" & Hsn2 & "') returning Product_Details_Id")
+        Rows("delete from ELMEVEX_CUSTOMER_MST where Customer_Id in (" & Buyer & "," & Seller & ") returning Customer_Id")
+        frmLogin.FMain.Dispose()
+    End Sub
+
+    ''' <summary>Opens the screen from its menu item (no message) and checks its Tag; the date range is today.</summary>
+    Private Shared Function Open(Of T As Form)(ByVal Item As MenuItem, ByVal Tag As String) As T
+        Answering(AddressOf Item.PerformClick)
+        Assert.That(Messages, [Is].Empty, "the screen opens without an error")
+        Dim Form = frmLogin.FMain.MdiChildren.OfType(Of T).Single()
+        Assert.That(Form.Tag, [Is].EqualTo(Tag))
+        For Each Picker In {"DateTimePickerFromDate", "DateTimePickerToDate"}
+            CType(Form.Controls.Find(Picker, True).First(), DateTimePicker).Value = Today
+        Next
+        Return Form
+    End Function
+
+    ''' <summary>Show pressed: no message; the report viewer it opened, its parameters and the Columns of its rows
+    ''' (cells joined by ",", rows by ";", only the rows where Key is Value when Key is given).</summary>
+    Private Shared Function Shown(ByVal Form As Form, ByVal Columns As String, Optional ByVal Key As String = "", Optional ByVal Value As String = "") As String
+        Answering(AddressOf CType(Form.Controls.Find("ButtonShowReport", True).First(), Button).PerformClick)
+        Assert.That(Messages, [Is].Empty)
+        Dim Viewer = Application.OpenForms.OfType(Of frmRDLCReportViewer).Single()
+        Dim Report = Viewer.ReportViewer1.LocalReport
+        Dim Params = CType(Report.GetType().GetProperty("Parameters", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(Report), IEnumerable(Of KeyValuePair(Of String, String)))
+        Dim Table = Report.DataSources.Single().Value
+        Dim Text = String.Join(",", Params.Select(Function(p) p.Key & "=" & p.Value)) & "|" &
+                   String.Join(";", Table.Rows.Cast(Of DataRow).Where(Function(r) Key = "" OrElse CStr(r(Key)) = Value).Select(Function(r) String.Join(",", Columns.Split(","c).Select(Function(c) CStr(r(c))))))
+        Viewer.Dispose()
+        Return Text
+    End Function
+
+    ''' <summary>Runs Act while a timer answers the save dialog it opens (the file dialog's name box and its Save button) with Path.</summary>
+    Private Shared Sub SavingAs(ByVal Path As String, ByVal Act As Action)
+        Dim Saver As New System.Windows.Forms.Timer With {.Interval = 300}
+        AddHandler Saver.Tick, Sub()
+                                   For Each f As Form In Application.OpenForms.Cast(Of Form).ToArray()
+                                       Dim Owner = f.GetType().GetField("owner", BindingFlags.NonPublic Or BindingFlags.Instance)
+                                       Dim Dialog = If(Owner Is Nothing, Nothing, TryCast(Owner.GetValue(f), FileDialog))
+                                       If Dialog Is Nothing Then Continue For
+                                       Dim Part = Function(Name As String) GetType(FileDialog).GetField(Name, BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(Dialog)
+                                       CType(Part("fileNameComboBox"), ComboBox).Text = Path
+                                       CType(Part("openSaveButton"), Button).PerformClick()
+                                   Next
+                               End Sub
+        Saver.Start()
+        Act()
+        Saver.Stop()
+    End Sub
+
+    <Test>
+    Public Sub B2BSummaryShownAndExported()
+        ClientSession.InMessageLoop(AddressOf B2BJob)
+    End Sub
+
+    Private Shared Sub B2BJob()
+        LogIn()
+        Documents()
+        Dim Form = Open(Of FormGSTRB2B)(frmLogin.FMain.MenuItemGSTRB2BSummary, "GSTRB2B Summary")
+        ReceiptTest.EnterLedger(Form.txtCustomer, "GB " & N)
+        Assert.That(Shown(Form, "GSTNo,Customer_Name,Sales_Bill_No,PlaceofSupply,Rate,TaxableValue,Net_Amount"), [Is].EqualTo(
+                    "NoofInv=1,TotalAmt=1390,NoofCus=1,CessAmt=0|" &
+                    "29GB" & Right(N, 6) & ",GB " & N & "," & SalesBillNo & ",29-Karnataka,5.0000,200.0000,1390.0000;" &
+                    "29GB" & Right(N, 6) & ",GB " & N & "," & SalesBillNo & ",29-Karnataka,18.0000,1000.0000,1390.0000"))
+
+        Form.chkExcel.Checked = True
+        Dim Book = IO.Path.Combine(IO.Path.GetTempPath(), "b2b" & N)
+        SavingAs(Book, Sub() Answering(AddressOf Form.ButtonShowReport.PerformClick))
+        Assert.That(Messages, [Is].Empty)
+        Using Wb As New ClosedXML.Excel.XLWorkbook(Book & ".xlsx")
+            Dim Sheet = Wb.Worksheets.First()
+            Dim Cells = Function(Row As Integer, Cols As Integer()) String.Join(",", Cols.Select(Function(c) Sheet.Cell(Row, c).GetFormattedString()))
+            Assert.That(Cells(4, {1, 3, 5}) & ";" & Cells(6, {1, 2, 3, 7, 8}) & ";" & Cells(7, {3, 7, 8}), [Is].EqualTo(
+                        "1,1,1,390.00;29GB" & Right(N, 6) & ",GB " & N & "," & SalesBillNo & ",5.00,200.00;" & SalesBillNo & ",18.00,1,000.00"), "the summary and its rows")
+        End Using
+        IO.File.Delete(Book & ".xlsx")
+
+        ' Nothing to show: an empty company is refused; a day without this buyer's bills has no rows.
+        Form.chkExcel.Checked = False
+        Form.txtCompany.Text = ""
+        Answering(AddressOf Form.ButtonShowReport.PerformClick)
+        Assert.That(Messages, [Is].EqualTo("Please Enter the Company Name;"))
+        Form.ButtonCancel.PerformClick()
+        ReceiptTest.EnterLedger(Form.txtCustomer, "GB " & N)
+        Form.DateTimePickerFromDate.Value = Today.AddDays(-1) : Form.DateTimePickerToDate.Value = Today.AddDays(-1)
+        Answering(AddressOf Form.ButtonShowReport.PerformClick)
+        Assert.That(Messages, [Is].EqualTo("Records Not Found;"))
+        Remove()
+    End Sub
+
+    <Test>
+    Public Sub B2CSummaryShown()
+        ClientSession.InMessageLoop(AddressOf B2CJob)
+    End Sub
+
+    Private Shared Sub B2CJob()
+        LogIn()
+        Documents()
+        Dim Form = Open(Of FormGSTRB2C)(frmLogin.FMain.MenuItemB2CSummary, "GSTRB2C Summary")
+        Assert.That(Shown(Form, "Customer_Name,Sales_Bill_No,Rate,TaxableValue", "Sales_Bill_Id", SalesBill).Split("|"c)(1), [Is].EqualTo(
+                    "GB " & N & "," & SalesBillNo & ",5.0000,200.0000;GB " & N & "," & SalesBillNo & ",18.0000,1000.0000"))
+
+        Form.chkExcel.Checked = True
+        Dim Book = IO.Path.Combine(IO.Path.GetTempPath(), "b2c" & N)
+        SavingAs(Book, Sub() Answering(AddressOf Form.ButtonShowReport.PerformClick))
+        Assert.That(Messages, [Is].Empty)
+        Using Wb As New ClosedXML.Excel.XLWorkbook(Book & ".xlsx")
+            Dim Sheet = Wb.Worksheets.First()
+            Assert.That(String.Join(";", Sheet.RowsUsed().Where(Function(r) r.Cell(2).GetString() = "GB " & N).Select(Function(r) r.Cell(3).GetString() & "," & r.Cell(7).GetFormattedString() & "," & r.Cell(8).GetFormattedString())),
+                        [Is].EqualTo(SalesBillNo & ",5.00,200.00;" & SalesBillNo & ",18.00,1,000.00"), "the bill's rows in the book")
+        End Using
+        IO.File.Delete(Book & ".xlsx")
+        Remove()
+    End Sub
+
+    <Test>
+    Public Sub BuyerReportByHsnCode()
+        ClientSession.InMessageLoop(AddressOf BuyerJob)
+    End Sub
+
+    Private Shared Sub BuyerJob()
+        LogIn()
+        Documents()
+        Dim Form = Open(Of FormGSTRBuyerReport)(frmLogin.FMain.MenuItemGSTRBuyerReport, "GSTR Buyer Report")
+        ReceiptTest.EnterLedger(Form.txtBuyerName, "GB " & N)
+        Dim Columns = "Customer_Name,GSTNo,Sales_Bill_No,PHSNCode,Rate,Quantity,TaxableValue,CGSTAmt,SGSTAmt,IGSTAmt,TotalAmount"
+        Assert.That(Shown(Form, Columns), [Is].EqualTo("|GB " & N & ",29GB" & Right(N, 6) & "," & SalesBillNo & "," & Hsn1 & ",18.0000,2.0000,1000.0000,90.00,90.00,0.00,1180.0000;" &
+                                                       "GB " & N & ",29GB" & Right(N, 6) & "," & SalesBillNo & "," & Hsn2 & ",5.0000,1.0000,200.0000,5.00,5.00,0.00,210.0000"))
+        Form.TextBoxHsnCode.Text = Hsn2
+        Assert.That(Shown(Form, "PHSNCode,TotalAmount"), [Is].EqualTo("|" & Hsn2 & ",210.0000"), "only that HSN code")
+        Form.TextBoxHsnCode.Text = "0" & Hsn2
+        Answering(AddressOf Form.ButtonShowReport.PerformClick)
+        Assert.That(Messages, [Is].EqualTo("Records Not Found;"), "an HSN code this buyer was not billed")
+        Remove()
+    End Sub
+
+    <Test>
+    Public Sub SellerReportByHsnCode()
+        ClientSession.InMessageLoop(AddressOf SellerJob)
+    End Sub
+
+    Private Shared Sub SellerJob()
+        LogIn()
+        Documents()
+        Dim Form = Open(Of FormGSTRSellerReport)(frmLogin.FMain.MenuItemGSTRSellerReport, "GSTR Seller Report")
+        ReceiptTest.EnterLedger(Form.txtSeller, "GS " & N)
+        Assert.That(Shown(Form, "Supplier_Name,GSTNo,PurInvNo,PHSNCode,Rate,Quantity,TaxableValue,CGSTAmt,SGSTAmt,TotalAmount"), [Is].EqualTo(
+                    "|GS " & N & ",07GS" & Right(N, 6) & ",SI" & N & "," & Hsn1 & ",18.0000,2.0000,1000.0000,90.00,90.00,1180.0000;" &
+                    "GS " & N & ",07GS" & Right(N, 6) & ",SI" & N & "," & Hsn2 & ",5.0000,1.0000,200.0000,5.00,5.00,210.0000"))
+        Form.TextBoxHsnCode.Text = Hsn1
+        Assert.That(Shown(Form, "PHSNCode,TotalAmount"), [Is].EqualTo("|" & Hsn1 & ",1180.0000"), "only that HSN code")
+        Remove()
+    End Sub
+
+End Class
+End Namespace
