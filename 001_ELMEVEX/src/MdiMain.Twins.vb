@@ -75,6 +75,10 @@ Partial Public Class MdiMain
         MenuItemCustomerItemDetail.PerformClick()
     End Sub
 
+    Private Sub ReportSalesOrderTracking_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SORToolStripMenuItem.Click
+        MenuItemSalesOrderReport.PerformClick()
+    End Sub
+
     Private Sub ReportStockDetail_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles StockDetailToolStripMenuItem.Click
         MenuItemStockDetail.PerformClick()
     End Sub
