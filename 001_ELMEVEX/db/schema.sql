@@ -2572,3 +2572,14 @@ create or replace trigger ELMEVEX_Sales_Bill_Header_EInv after insert on ELMEVEX
 create table if not exists TempStatecodeID (StateCode citext);
 create table if not exists ETempGSTAmountValue (Amount numeric(18,4));
 create table if not exists ETempIGSTAmountValue (Amount numeric(18,4));
+
+-- Contract details of customers (clsGblSearch.ELMEVEX_ContractDetailsType; saved by customerContractdetailsave),
+-- read by the Contract Details Report (USP_Contract_Details_Report).
+create table if not exists ELMEVEX_ContractDetails (
+    contract_ID bigint primary key, Customer_id bigint, Contract_No bigint, Contract_date timestamp,
+    Contract_Detail_No citext, Contract_from_date timestamp, Contract_To_date timestamp,
+    Contract_Value numeric(18,4) default 0, Active citext default 'Y', company_id bigint,
+    Created_By bigint, Created_Date timestamp, Modify_By bigint, Modify_Date timestamp
+);
+-- The company's banner and bank (QR) pictures that the sales bill prints read (BannerLogoRetrieve, BankImgRetrieve).
+alter table ELMEVEX_COMPANY_MST add column if not exists BannerLogo bytea, add column if not exists bankimg bytea;

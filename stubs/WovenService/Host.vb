@@ -62,6 +62,8 @@ Module Host
         "ExecuteQuery_DS           sql:StrQry          ds",
         "Get_Con_Uname_Pwd         op                  str",
         "CompanyLogoRetrieve       op                  ds",
+        "BannerLogoRetrieve        op                  ds",
+        "BankImgRetrieve           op                  ds",
         "ProformaInvoiceSave       save:xmlDoc         str",
         "ProformaDelete            op                  str",
         "POSave                    save:xmlDoc         str",
