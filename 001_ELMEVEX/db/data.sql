@@ -109,7 +109,7 @@ from (values
     (61, 'MenuItemOutCustomer', 'Receivable'), (62, 'MenuItemOutSupplier', 'Payable'),
     (63, 'MenuItemCreditDebitReport', 'Credit  Debit Report'),
     (64, 'MenuItemLoginHistory', 'Log In  Log Out History'),
-    (65, 'MenuItemExit', 'Trade License Expiry Status'), (66, 'MnuTrackProduct', 'Track Product'),
+    (65, 'mnuTLES', 'Trade License Expiry Status'), (66, 'MnuTrackProduct', 'Track Product'),
     (67, 'Menudis', 'Dispatch Status'), (68, 'MenuPriceList', 'Price List'),
     (69, 'MenuUpdateEWayBillResponse', 'Update E Way Bill Response'),
     (70, 'MenuUpdateEwayDetailsPortal', 'Update Part-B / Vehicle'), (71, 'MenuItemutil', 'Utility'),
@@ -215,7 +215,7 @@ from (values
     (238, 'MenuItemExportExcelGSTR2B', 'Export to Excel GSTR 2B'),
     (239, 'MnuExportExcel', 'Export to Excel GSTR 1'), (240, 'MnuPromotional', 'Promotional to Customer'),
     (241, 'MnuCRMDashboard', 'CRM Dashboard'), (242, 'MnuEinvitems', 'Gst Process'),
-    (243, 'MenuUpdateEInvoiceResponse', 'Update E Invoice Response')
+    (243, 'MenuUpdateEInvoiceResponse', 'Update E Invoice Response'), (244, 'MenuItemExit', 'Exit')
 ) as m(SlNo, MenuName, DisplayName)
 where not exists (select 1 from tblUserRights as r where r.UserId = 1 and r.Product = 'T' and r.MenuName = m.MenuName);
 

@@ -905,6 +905,13 @@ Public Class FrmDisplayShortcuts
                 fTradeLicenseExpiry.MdiParent = Me.MdiParent
                 fTradeLicenseExpiry.Show()
 
+            Case "Menudis"
+                Dim fDispatchStatus As New FormDispatchStatus
+                fDispatchStatus.Tag = "R"
+                ReportType = "R"
+                fDispatchStatus.MdiParent = Me.MdiParent
+                fDispatchStatus.Show()
+
             Case "MenuItemFastMovingItem"
                 Dim fItemDetails As New FormItemDetails
                 fItemDetails.Tag = "DailyStockStatement"

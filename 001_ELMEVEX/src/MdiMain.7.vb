@@ -51,6 +51,7 @@ Partial Public Class MdiMain
         MenuItemPurchaseMIS.MenuName = "MenuItemPurchaseMIS"
         MenuItemInvoiceAgeSlab.MenuName = "MenuItemInvoiceAgeSlab"
         Menudis.MenuName = "Menudis"
+        mnuTLES.MenuName = "mnuTLES"
         MnuInvdetails.MenuName = "MnuInvdetails"
         MenuItemBranch.MenuName = "MenuItemBranch"
         MenuItemBranchLog.MenuName = "MenuItemBranchLog"
