@@ -1,7 +1,15 @@
-' Not yet written: stands as a bare form until its area's issue writes the screen.
 Namespace ELMEVEX
+''' <summary>
+''' CRM > Event Master: the event titles (tblTrackMst) that the CRM screens pick, kept by the same screen as
+''' Masters > Event Master (FormSalesEventTitleMaster: EventSave, TrackMaster help); its own name lets each
+''' menu find its own open window.
+''' </summary>
 Public Class FormEventTitleMaster
-    Inherits System.Windows.Forms.Form
-    Friend WithEvents tbrGeneral As New System.Windows.Forms.ToolBar
+    Inherits FormSalesEventTitleMaster
+
+    Public Sub New()
+        MyBase.New()
+        Me.Name = "FormEventTitleMaster"
+    End Sub
 End Class
 End Namespace

@@ -659,7 +659,7 @@ Public Class FrmDisplayShortcuts
                 fTemplateMaster.tbrGeneral.ImageList = imgIcon
                 fTemplateMaster.Show()
 
-            Case "MenuItemPromotional"
+            Case "MenuItemPromotional", "MnuPromotional"
                 Dim fPromotionalMail As New FormPromotionalMail
                 fPromotionalMail.Tag = "R"
                 fPromotionalMail.MdiParent = Me.MdiParent
