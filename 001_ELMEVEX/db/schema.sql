@@ -2583,3 +2583,17 @@ create table if not exists ELMEVEX_ContractDetails (
 );
 -- The company's banner and bank (QR) pictures that the sales bill prints read (BannerLogoRetrieve, BankImgRetrieve).
 alter table ELMEVEX_COMPANY_MST add column if not exists BannerLogo bytea, add column if not exists bankimg bytea;
+
+-- a14b (issue 14): the device id and IMEI numbers of a user (FormTomsConnect: UserDeviceIdUpdate; ELMEVEX_UserHelp_Device reads them).
+alter table ELMEVEX_User_Mst add column if not exists Deviceid citext, add column if not exists IMEINO1 citext,
+    add column if not exists IMEINO2 citext;
+-- Execute Query (FrmExecuteQry): a statement the administrator typed, run as it is; answers the rows it touched (ExecuteNonQuery).
+create or replace function ELMEVEX_ExecuteNonQuery(q text) returns integer language plpgsql as $$
+declare n integer;
+begin
+    execute q;
+    get diagnostics n = row_count;
+    return n;
+end $$;
+-- User Control Center (FormUserControlCenter): Active Y = the user works in that company's branch (UserPARAMETERSSave).
+alter table ELMEVEX_USER_PARAMETERS_MST add column if not exists Active citext default 'Y';

@@ -96,6 +96,11 @@ Public Class FrmDisplayShortcuts
                 End If
 
 
+            Case "MnuExecuteQry"
+                Dim ExecuteQry As New FrmExecuteQry
+                ExecuteQry.MdiParent = Me.MdiParent
+                ExecuteQry.Show()
+
             Case "MenuItemTermsAndCondition"
                 Dim Obj As New FormTermsAndConditionMaster
                 Obj.MdiParent = Me.MdiParent
@@ -1114,7 +1119,7 @@ Public Class FrmDisplayShortcuts
                     ChildFrom.WindowState = FormWindowState.Normal
                 End If
 
-            Case "MenuItemUpdateCustomerMaster"
+            Case "MenuItemUpdateCustomerMaster", "MenuItemUpdateCustomerStatus"
                 Dim fUpdateCustomerMaster As New UpdateCustomerMaster
                 Dim ChildFrom As New Form
                 ChildFrom = FindForm(fUpdateCustomerMaster.Name, Me)

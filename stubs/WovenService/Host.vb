@@ -114,7 +114,14 @@ Module Host
         "SalesEinvoicesave          save:xmlDoc         str",
         "UpdateEInvoiceResponse     save:xmlDoc         str",
         "SalesEwaysavve             save:xmlDoc         str",
-        "UpdateEwayBillResponse     save:xmlDoc         str"}
+        "UpdateEwayBillResponse     save:xmlDoc         str",
+        "UserDeviceIdUpdate         op                  str",
+        "ExecuteNonQuery            op                  str",
+        "SaveDeleteHistory          op                  str",
+        "customerContractdetailsave save:xmlDoc         str",
+        "ApiConfig_Save             save:xmlDoc         str",
+        "UserPARAMETERSSave         save:xmlDoc         str",
+        "RetUserParameters          op                  xml"}
 
     Private Const SoapNs = "http://schemas.xmlsoap.org/soap/envelope/", Tns = "http://tempuri.org/"
     Private Const XsiNs = "http://www.w3.org/2001/XMLSchema-instance", XsdNs = "http://www.w3.org/2001/XMLSchema"

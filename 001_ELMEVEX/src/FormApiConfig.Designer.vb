@@ -1,0 +1,381 @@
+Namespace ELMEVEX
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
+Partial Class FormApiConfig
+    Inherits System.Windows.Forms.Form
+
+    'Form overrides dispose to clean up the component list.
+    <System.Diagnostics.DebuggerNonUserCode()> _
+    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+        Try
+            If disposing AndAlso components IsNot Nothing Then
+                components.Dispose()
+            End If
+        Finally
+            MyBase.Dispose(disposing)
+        End Try
+    End Sub
+
+    'Required by the Windows Form Designer
+    Private components As System.ComponentModel.IContainer
+
+    'NOTE: The following procedure is required by the Windows Form Designer
+    <System.Diagnostics.DebuggerStepThrough()> _
+    Private Sub InitializeComponent()
+        Me.PanelHeader = New System.Windows.Forms.Panel()
+        Me.LabelCaption = New System.Windows.Forms.Label()
+        Me.tbrGeneral = New System.Windows.Forms.ToolBar()
+        Me.ToolBarButton1 = New System.Windows.Forms.ToolBarButton()
+        Me.ToolBarButton2 = New System.Windows.Forms.ToolBarButton()
+        Me.ToolBarButton3 = New System.Windows.Forms.ToolBarButton()
+        Me.ToolBarButton4 = New System.Windows.Forms.ToolBarButton()
+        Me.ToolBarButton5 = New System.Windows.Forms.ToolBarButton()
+        Me.ToolBarButton6 = New System.Windows.Forms.ToolBarButton()
+        Me.ToolBarButton7 = New System.Windows.Forms.ToolBarButton()
+        Me.ToolBarButton8 = New System.Windows.Forms.ToolBarButton()
+        Me.ToolBarButton9 = New System.Windows.Forms.ToolBarButton()
+        Me.ToolBarButton10 = New System.Windows.Forms.ToolBarButton()
+        Me.PanelBody = New System.Windows.Forms.Panel()
+        Me.LabelCompany = New System.Windows.Forms.Label()
+        Me.TextBoxCompany = New System.Windows.Forms.TextBox()
+        Me.LabelBranch = New System.Windows.Forms.Label()
+        Me.ComboBoxBranch = New System.Windows.Forms.ComboBox()
+        Me.LabelBillType = New System.Windows.Forms.Label()
+        Me.ComboBoxBillType = New System.Windows.Forms.ComboBox()
+        Me.LabelProductiontype = New System.Windows.Forms.Label()
+        Me.ComboBoxProductiontype = New System.Windows.Forms.ComboBox()
+        Me.LabelURL = New System.Windows.Forms.Label()
+        Me.TextBoxURL = New System.Windows.Forms.TextBox()
+        Me.LabelCustomerCode = New System.Windows.Forms.Label()
+        Me.TextBoxCustomerCode = New System.Windows.Forms.TextBox()
+        Me.LabelAPIId = New System.Windows.Forms.Label()
+        Me.TextBoxAPIId = New System.Windows.Forms.TextBox()
+        Me.LabelAPISecret = New System.Windows.Forms.Label()
+        Me.TextBoxAPISecret = New System.Windows.Forms.TextBox()
+        Me.LabelUserName = New System.Windows.Forms.Label()
+        Me.TextBoxUserName = New System.Windows.Forms.TextBox()
+        Me.LabelPassword = New System.Windows.Forms.Label()
+        Me.TextBoxPassword = New System.Windows.Forms.TextBox()
+        Me.PanelHeader.SuspendLayout()
+        Me.PanelBody.SuspendLayout()
+        Me.SuspendLayout()
+        '
+        'PanelHeader
+        '
+        Me.PanelHeader.BackColor = System.Drawing.Color.LightBlue
+        Me.PanelHeader.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
+        Me.PanelHeader.Controls.Add(Me.tbrGeneral)
+        Me.PanelHeader.Controls.Add(Me.LabelCaption)
+        Me.PanelHeader.Location = New System.Drawing.Point(0, 0)
+        Me.PanelHeader.Name = "PanelHeader"
+        Me.PanelHeader.Size = New System.Drawing.Size(560, 45)
+        Me.PanelHeader.TabIndex = 0
+        '
+        'LabelCaption
+        '
+        Me.LabelCaption.AutoSize = True
+        Me.LabelCaption.Font = New System.Drawing.Font("Microsoft Sans Serif", 14.25!)
+        Me.LabelCaption.Location = New System.Drawing.Point(300, 10)
+        Me.LabelCaption.Name = "LabelCaption"
+        Me.LabelCaption.TabIndex = 0
+        Me.LabelCaption.Text = "API Config"
+        '
+        'tbrGeneral
+        '
+        Me.tbrGeneral.Appearance = System.Windows.Forms.ToolBarAppearance.Flat
+        Me.tbrGeneral.AutoSize = False
+        Me.tbrGeneral.Buttons.AddRange(New System.Windows.Forms.ToolBarButton() {Me.ToolBarButton1, Me.ToolBarButton2, Me.ToolBarButton3, Me.ToolBarButton4, Me.ToolBarButton5, Me.ToolBarButton6, Me.ToolBarButton7, Me.ToolBarButton8, Me.ToolBarButton9, Me.ToolBarButton10})
+        Me.tbrGeneral.ButtonSize = New System.Drawing.Size(54, 37)
+        Me.tbrGeneral.Divider = False
+        Me.tbrGeneral.Dock = System.Windows.Forms.DockStyle.None
+        Me.tbrGeneral.Location = New System.Drawing.Point(0, 0)
+        Me.tbrGeneral.Name = "tbrGeneral"
+        Me.tbrGeneral.ShowToolTips = True
+        Me.tbrGeneral.Size = New System.Drawing.Size(290, 41)
+        Me.tbrGeneral.TabIndex = 1
+        Me.tbrGeneral.Wrappable = False
+        Me.ToolBarButton1.Name = "ToolBarButton1"
+        Me.ToolBarButton1.ImageIndex = 0
+        Me.ToolBarButton1.Tag = "Add"
+        Me.ToolBarButton1.Text = "&New"
+        Me.ToolBarButton1.ToolTipText = "Insert a  New Record(Alt+N)"
+        Me.ToolBarButton2.Name = "ToolBarButton2"
+        Me.ToolBarButton2.ImageIndex = 1
+        Me.ToolBarButton2.Tag = "Edit"
+        Me.ToolBarButton2.Text = "&Edit"
+        Me.ToolBarButton2.ToolTipText = "Edit An Existing Record(Alt+E)"
+        Me.ToolBarButton3.Name = "ToolBarButton3"
+        Me.ToolBarButton3.ImageIndex = 2
+        Me.ToolBarButton3.Tag = "Delete"
+        Me.ToolBarButton3.Text = "&Delete"
+        Me.ToolBarButton3.ToolTipText = "Delete An Existing Record(Alt+D)"
+        Me.ToolBarButton4.Name = "ToolBarButton4"
+        Me.ToolBarButton4.Style = System.Windows.Forms.ToolBarButtonStyle.Separator
+        Me.ToolBarButton4.Visible = False
+        Me.ToolBarButton5.Name = "ToolBarButton5"
+        Me.ToolBarButton5.ImageIndex = 3
+        Me.ToolBarButton5.Tag = "Save"
+        Me.ToolBarButton5.Text = "&Save"
+        Me.ToolBarButton5.ToolTipText = "Save Record(Alt+S)"
+        Me.ToolBarButton6.Name = "ToolBarButton6"
+        Me.ToolBarButton6.ImageIndex = 4
+        Me.ToolBarButton6.Tag = "Mode"
+        Me.ToolBarButton6.Text = "&Cancel"
+        Me.ToolBarButton6.ToolTipText = "Cancel The Current Action(Alt+C)"
+        Me.ToolBarButton7.Name = "ToolBarButton7"
+        Me.ToolBarButton7.Style = System.Windows.Forms.ToolBarButtonStyle.Separator
+        Me.ToolBarButton7.Visible = False
+        Me.ToolBarButton8.Name = "ToolBarButton8"
+        Me.ToolBarButton8.ImageIndex = 5
+        Me.ToolBarButton8.Tag = "Exit"
+        Me.ToolBarButton8.Text = "E&xit"
+        Me.ToolBarButton8.ToolTipText = "Close Current Working Form(Alt+X)"
+        Me.ToolBarButton9.Name = "ToolBarButton9"
+        Me.ToolBarButton9.ImageIndex = 6
+        Me.ToolBarButton9.Tag = "Help"
+        Me.ToolBarButton9.Text = "Searc&h"
+        Me.ToolBarButton9.ToolTipText = "Search A Record(Alt+H)"
+        Me.ToolBarButton10.Name = "ToolBarButton10"
+        Me.ToolBarButton10.ImageIndex = 9
+        Me.ToolBarButton10.Tag = "Print"
+        Me.ToolBarButton10.Text = "Print"
+        Me.ToolBarButton10.ToolTipText = "Print Preview (Alt+P)"
+        '
+        'PanelBody
+        '
+        Me.PanelBody.BackColor = System.Drawing.Color.White
+        Me.PanelBody.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
+        Me.PanelBody.Controls.Add(Me.LabelCompany)
+        Me.PanelBody.Controls.Add(Me.TextBoxCompany)
+        Me.PanelBody.Controls.Add(Me.LabelBranch)
+        Me.PanelBody.Controls.Add(Me.ComboBoxBranch)
+        Me.PanelBody.Controls.Add(Me.LabelBillType)
+        Me.PanelBody.Controls.Add(Me.ComboBoxBillType)
+        Me.PanelBody.Controls.Add(Me.LabelProductiontype)
+        Me.PanelBody.Controls.Add(Me.ComboBoxProductiontype)
+        Me.PanelBody.Controls.Add(Me.LabelURL)
+        Me.PanelBody.Controls.Add(Me.TextBoxURL)
+        Me.PanelBody.Controls.Add(Me.LabelCustomerCode)
+        Me.PanelBody.Controls.Add(Me.TextBoxCustomerCode)
+        Me.PanelBody.Controls.Add(Me.LabelAPIId)
+        Me.PanelBody.Controls.Add(Me.TextBoxAPIId)
+        Me.PanelBody.Controls.Add(Me.LabelAPISecret)
+        Me.PanelBody.Controls.Add(Me.TextBoxAPISecret)
+        Me.PanelBody.Controls.Add(Me.LabelUserName)
+        Me.PanelBody.Controls.Add(Me.TextBoxUserName)
+        Me.PanelBody.Controls.Add(Me.LabelPassword)
+        Me.PanelBody.Controls.Add(Me.TextBoxPassword)
+        Me.PanelBody.Location = New System.Drawing.Point(0, 46)
+        Me.PanelBody.Name = "PanelBody"
+        Me.PanelBody.Size = New System.Drawing.Size(560, 334)
+        Me.PanelBody.TabIndex = 1
+        '
+        'LabelCompany
+        '
+        Me.LabelCompany.Location = New System.Drawing.Point(20, 20)
+        Me.LabelCompany.Name = "LabelCompany"
+        Me.LabelCompany.Size = New System.Drawing.Size(110, 18)
+        Me.LabelCompany.TabIndex = 0
+        Me.LabelCompany.Text = "Company"
+        '
+        'TextBoxCompany
+        '
+        Me.TextBoxCompany.Location = New System.Drawing.Point(140, 18)
+        Me.TextBoxCompany.Name = "TextBoxCompany"
+        Me.TextBoxCompany.Size = New System.Drawing.Size(300, 20)
+        Me.TextBoxCompany.TabIndex = 1
+        '
+        'LabelBranch
+        '
+        Me.LabelBranch.Location = New System.Drawing.Point(20, 50)
+        Me.LabelBranch.Name = "LabelBranch"
+        Me.LabelBranch.Size = New System.Drawing.Size(110, 18)
+        Me.LabelBranch.TabIndex = 2
+        Me.LabelBranch.Text = "Branch"
+        '
+        'ComboBoxBranch
+        '
+        Me.ComboBoxBranch.Location = New System.Drawing.Point(140, 48)
+        Me.ComboBoxBranch.Name = "ComboBoxBranch"
+        Me.ComboBoxBranch.Size = New System.Drawing.Size(300, 21)
+        Me.ComboBoxBranch.TabIndex = 3
+        Me.ComboBoxBranch.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
+        '
+        'LabelBillType
+        '
+        Me.LabelBillType.Location = New System.Drawing.Point(20, 80)
+        Me.LabelBillType.Name = "LabelBillType"
+        Me.LabelBillType.Size = New System.Drawing.Size(110, 18)
+        Me.LabelBillType.TabIndex = 4
+        Me.LabelBillType.Text = "Bill Type"
+        '
+        'ComboBoxBillType
+        '
+        Me.ComboBoxBillType.Location = New System.Drawing.Point(140, 78)
+        Me.ComboBoxBillType.Name = "ComboBoxBillType"
+        Me.ComboBoxBillType.Size = New System.Drawing.Size(180, 21)
+        Me.ComboBoxBillType.TabIndex = 5
+        Me.ComboBoxBillType.Items.AddRange(New Object() {"Einvoice", "ECancel", "Ewaybill", "Ewaycancel", "IRNEway", "IRNEwayCancel", "UpEwaybill"})
+        '
+        'LabelProductiontype
+        '
+        Me.LabelProductiontype.Location = New System.Drawing.Point(20, 110)
+        Me.LabelProductiontype.Name = "LabelProductiontype"
+        Me.LabelProductiontype.Size = New System.Drawing.Size(110, 18)
+        Me.LabelProductiontype.TabIndex = 6
+        Me.LabelProductiontype.Text = "Production Type"
+        '
+        'ComboBoxProductiontype
+        '
+        Me.ComboBoxProductiontype.Location = New System.Drawing.Point(140, 108)
+        Me.ComboBoxProductiontype.Name = "ComboBoxProductiontype"
+        Me.ComboBoxProductiontype.Size = New System.Drawing.Size(180, 21)
+        Me.ComboBoxProductiontype.TabIndex = 7
+        Me.ComboBoxProductiontype.Items.AddRange(New Object() {"SANDBOX", "PRODUCTION"})
+        '
+        'LabelURL
+        '
+        Me.LabelURL.Location = New System.Drawing.Point(20, 140)
+        Me.LabelURL.Name = "LabelURL"
+        Me.LabelURL.Size = New System.Drawing.Size(110, 18)
+        Me.LabelURL.TabIndex = 8
+        Me.LabelURL.Text = "URL"
+        '
+        'TextBoxURL
+        '
+        Me.TextBoxURL.Location = New System.Drawing.Point(140, 138)
+        Me.TextBoxURL.Name = "TextBoxURL"
+        Me.TextBoxURL.Size = New System.Drawing.Size(380, 20)
+        Me.TextBoxURL.TabIndex = 9
+        '
+        'LabelCustomerCode
+        '
+        Me.LabelCustomerCode.Location = New System.Drawing.Point(20, 170)
+        Me.LabelCustomerCode.Name = "LabelCustomerCode"
+        Me.LabelCustomerCode.Size = New System.Drawing.Size(110, 18)
+        Me.LabelCustomerCode.TabIndex = 10
+        Me.LabelCustomerCode.Text = "Customer Code"
+        '
+        'TextBoxCustomerCode
+        '
+        Me.TextBoxCustomerCode.Location = New System.Drawing.Point(140, 168)
+        Me.TextBoxCustomerCode.Name = "TextBoxCustomerCode"
+        Me.TextBoxCustomerCode.Size = New System.Drawing.Size(180, 20)
+        Me.TextBoxCustomerCode.TabIndex = 11
+        '
+        'LabelAPIId
+        '
+        Me.LabelAPIId.Location = New System.Drawing.Point(20, 200)
+        Me.LabelAPIId.Name = "LabelAPIId"
+        Me.LabelAPIId.Size = New System.Drawing.Size(110, 18)
+        Me.LabelAPIId.TabIndex = 12
+        Me.LabelAPIId.Text = "API Id"
+        '
+        'TextBoxAPIId
+        '
+        Me.TextBoxAPIId.Location = New System.Drawing.Point(140, 198)
+        Me.TextBoxAPIId.Name = "TextBoxAPIId"
+        Me.TextBoxAPIId.Size = New System.Drawing.Size(180, 20)
+        Me.TextBoxAPIId.TabIndex = 13
+        '
+        'LabelAPISecret
+        '
+        Me.LabelAPISecret.Location = New System.Drawing.Point(20, 230)
+        Me.LabelAPISecret.Name = "LabelAPISecret"
+        Me.LabelAPISecret.Size = New System.Drawing.Size(110, 18)
+        Me.LabelAPISecret.TabIndex = 14
+        Me.LabelAPISecret.Text = "API Secret"
+        '
+        'TextBoxAPISecret
+        '
+        Me.TextBoxAPISecret.Location = New System.Drawing.Point(140, 228)
+        Me.TextBoxAPISecret.Name = "TextBoxAPISecret"
+        Me.TextBoxAPISecret.Size = New System.Drawing.Size(180, 20)
+        Me.TextBoxAPISecret.TabIndex = 15
+        '
+        'LabelUserName
+        '
+        Me.LabelUserName.Location = New System.Drawing.Point(20, 260)
+        Me.LabelUserName.Name = "LabelUserName"
+        Me.LabelUserName.Size = New System.Drawing.Size(110, 18)
+        Me.LabelUserName.TabIndex = 16
+        Me.LabelUserName.Text = "User Name"
+        '
+        'TextBoxUserName
+        '
+        Me.TextBoxUserName.Location = New System.Drawing.Point(140, 258)
+        Me.TextBoxUserName.Name = "TextBoxUserName"
+        Me.TextBoxUserName.Size = New System.Drawing.Size(180, 20)
+        Me.TextBoxUserName.TabIndex = 17
+        '
+        'LabelPassword
+        '
+        Me.LabelPassword.Location = New System.Drawing.Point(20, 290)
+        Me.LabelPassword.Name = "LabelPassword"
+        Me.LabelPassword.Size = New System.Drawing.Size(110, 18)
+        Me.LabelPassword.TabIndex = 18
+        Me.LabelPassword.Text = "Password"
+        '
+        'TextBoxPassword
+        '
+        Me.TextBoxPassword.Location = New System.Drawing.Point(140, 288)
+        Me.TextBoxPassword.Name = "TextBoxPassword"
+        Me.TextBoxPassword.Size = New System.Drawing.Size(180, 20)
+        Me.TextBoxPassword.TabIndex = 19
+        Me.TextBoxPassword.PasswordChar = Global.Microsoft.VisualBasic.ChrW(42)
+        '
+        'FormApiConfig
+        '
+        Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
+        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
+        Me.BackColor = System.Drawing.Color.White
+        Me.ClientSize = New System.Drawing.Size(560, 380)
+        Me.Controls.Add(Me.PanelBody)
+        Me.Controls.Add(Me.PanelHeader)
+        Me.KeyPreview = True
+        Me.MaximizeBox = False
+        Me.Name = "FormApiConfig"
+        Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterScreen
+        Me.Text = "API Config"
+        Me.PanelHeader.ResumeLayout(False)
+        Me.PanelHeader.PerformLayout()
+        Me.PanelBody.ResumeLayout(False)
+        Me.PanelBody.PerformLayout()
+        Me.ResumeLayout(False)
+
+    End Sub
+    Friend WithEvents PanelHeader As System.Windows.Forms.Panel
+    Friend WithEvents LabelCaption As System.Windows.Forms.Label
+    Friend WithEvents tbrGeneral As System.Windows.Forms.ToolBar
+    Friend WithEvents ToolBarButton1 As System.Windows.Forms.ToolBarButton
+    Friend WithEvents ToolBarButton2 As System.Windows.Forms.ToolBarButton
+    Friend WithEvents ToolBarButton3 As System.Windows.Forms.ToolBarButton
+    Friend WithEvents ToolBarButton4 As System.Windows.Forms.ToolBarButton
+    Friend WithEvents ToolBarButton5 As System.Windows.Forms.ToolBarButton
+    Friend WithEvents ToolBarButton6 As System.Windows.Forms.ToolBarButton
+    Friend WithEvents ToolBarButton7 As System.Windows.Forms.ToolBarButton
+    Friend WithEvents ToolBarButton8 As System.Windows.Forms.ToolBarButton
+    Friend WithEvents ToolBarButton9 As System.Windows.Forms.ToolBarButton
+    Friend WithEvents ToolBarButton10 As System.Windows.Forms.ToolBarButton
+    Friend WithEvents PanelBody As System.Windows.Forms.Panel
+    Friend WithEvents LabelCompany As System.Windows.Forms.Label
+    Friend WithEvents TextBoxCompany As System.Windows.Forms.TextBox
+    Friend WithEvents LabelBranch As System.Windows.Forms.Label
+    Friend WithEvents ComboBoxBranch As System.Windows.Forms.ComboBox
+    Friend WithEvents LabelBillType As System.Windows.Forms.Label
+    Friend WithEvents ComboBoxBillType As System.Windows.Forms.ComboBox
+    Friend WithEvents LabelProductiontype As System.Windows.Forms.Label
+    Friend WithEvents ComboBoxProductiontype As System.Windows.Forms.ComboBox
+    Friend WithEvents LabelURL As System.Windows.Forms.Label
+    Friend WithEvents TextBoxURL As System.Windows.Forms.TextBox
+    Friend WithEvents LabelCustomerCode As System.Windows.Forms.Label
+    Friend WithEvents TextBoxCustomerCode As System.Windows.Forms.TextBox
+    Friend WithEvents LabelAPIId As System.Windows.Forms.Label
+    Friend WithEvents TextBoxAPIId As System.Windows.Forms.TextBox
+    Friend WithEvents LabelAPISecret As System.Windows.Forms.Label
+    Friend WithEvents TextBoxAPISecret As System.Windows.Forms.TextBox
+    Friend WithEvents LabelUserName As System.Windows.Forms.Label
+    Friend WithEvents TextBoxUserName As System.Windows.Forms.TextBox
+    Friend WithEvents LabelPassword As System.Windows.Forms.Label
+    Friend WithEvents TextBoxPassword As System.Windows.Forms.TextBox
+End Class
+End Namespace
