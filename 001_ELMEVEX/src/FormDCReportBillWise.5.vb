@@ -8,6 +8,12 @@ Partial Public Class FormDCReportBillWise
         Me.Close()
     End Sub
 
+    ''' <summary>The screen opens with the filters of a fresh screen (the logged-in company and branch).</summary>
+    Private Sub FormDCReportBillWise_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+        NegativeDelaydaysreq = UCase(gblParameterValue("NegativeDelaydaysreq", gblCompDet.CompanyId, gblBranchId))
+        Init()
+    End Sub
+
     Private Sub ButtonShowReport_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonShowReport.Click
         Oustanding_new_format()
     End Sub

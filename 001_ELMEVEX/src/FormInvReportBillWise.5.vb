@@ -99,11 +99,11 @@ Partial Public Class FormInvReportBillWise
 
     End Sub
 
-    Private Sub ButtonExit_Click(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub ButtonExit_Click(ByVal sender As Object, ByVal e As EventArgs) Handles ButtonExit.Click
         Close()
     End Sub
 
-    Private Sub ButtonShowReport_Click(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub ButtonShowReport_Click(ByVal sender As Object, ByVal e As EventArgs) Handles ButtonShowReport.Click
         Invoice_wise_format()
 
     End Sub
@@ -116,20 +116,20 @@ Partial Public Class FormInvReportBillWise
         TextBoxPaidAmt.Text = ""
         TextBoxBal.Text = ""
     End Function
-    Private Sub ButtonCancel_Click(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub ButtonCancel_Click(ByVal sender As Object, ByVal e As EventArgs) Handles ButtonCancel.Click
         Init()
     End Sub
 
     ''' <summary>
     ''' The label click fakes an F2 press, so clicking and typing share one lookup path.
     ''' </summary>
-    Private Sub LabelCustomerName_Click(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub LabelCustomerName_Click(ByVal sender As Object, ByVal e As EventArgs) Handles LabelCustomerName.Click
         Dim eventArgs As KeyEventArgs
         eventArgs = New KeyEventArgs(Keys.F2)
         TextBoxCustomer_KeyDown(sender, eventArgs)
     End Sub
 
-    Private Sub TextBoxCustomer_KeyDown(ByVal sender As Object, ByVal e As KeyEventArgs)
+    Private Sub TextBoxCustomer_KeyDown(ByVal sender As Object, ByVal e As KeyEventArgs) Handles TextBoxCustomer.KeyDown
         If e.KeyCode = Keys.F2 Or e.KeyCode = Keys.Enter Then
             Customer_Help()
             ' The bill-wise option is cleared on every F2 or Enter, even when the lookup is
@@ -139,7 +139,7 @@ Partial Public Class FormInvReportBillWise
 
 
     End Sub
-    Private Sub TextBoxCustomer_KeyUp(ByVal sender As Object, ByVal e As KeyEventArgs)
+    Private Sub TextBoxCustomer_KeyUp(ByVal sender As Object, ByVal e As KeyEventArgs) Handles TextBoxCustomer.KeyUp
         ' Emptying the text also clears the stored customer id in Tag and resets the grid. The
         ' total, paid and balance boxes are left as they are.
         If Len(TextBoxCustomer.Text) = 0 Then
@@ -155,7 +155,7 @@ Partial Public Class FormInvReportBillWise
     ''' To is locked. Index 2 is month to date and index 3 is year to date; both lock From and set
     ''' it to the first of the month or of January.
     ''' </summary>
-    Private Sub ComboBoxDateType_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ComboBoxDateType_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ComboBoxDateType.SelectedIndexChanged
 
         If ComboBoxDateType.SelectedIndex = 0 Then
             DateTimePickerFromDate.Enabled = True
@@ -189,13 +189,13 @@ Partial Public Class FormInvReportBillWise
         eventArgs = New KeyEventArgs(Keys.F2)
         TextBoxCompany_KeyDown(sender, eventArgs)
     End Sub
-    Private Sub TextBoxCompany_KeyDown(ByVal sender As Object, ByVal e As KeyEventArgs)
+    Private Sub TextBoxCompany_KeyDown(ByVal sender As Object, ByVal e As KeyEventArgs) Handles TextBoxCompany.KeyDown
         If e.KeyCode = Keys.F2 Or e.KeyCode = Keys.Enter Then
             Company_Help()
         End If
 
     End Sub
-    Private Sub TextBoxCompany_KeyUp(ByVal sender As Object, ByVal e As KeyEventArgs)
+    Private Sub TextBoxCompany_KeyUp(ByVal sender As Object, ByVal e As KeyEventArgs) Handles TextBoxCompany.KeyUp
         If Trim(TextBoxCompany.Text) = "" Then
             TextBoxCompany.Text = ""
             TextBoxCompany.Tag = ""
@@ -359,7 +359,7 @@ Partial Public Class FormInvReportBillWise
         End Try
 
     End Sub
-    Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
         Try
             InvoiceWishSalesReportPrint()
         Catch ex As Exception
@@ -565,13 +565,13 @@ Partial Public Class FormInvReportBillWise
             MessageBox.Show(ex.Message, Text, MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
         End Try
     End Sub
-    Private Sub txtBranchName_KeyDown(ByVal sender As Object, ByVal e As KeyEventArgs)
+    Private Sub txtBranchName_KeyDown(ByVal sender As Object, ByVal e As KeyEventArgs) Handles txtBranchName.KeyDown
         If e.KeyCode = Keys.F2 Or e.KeyCode = Keys.Enter Then
             Branch_Help()
         End If
     End Sub
 
-    Private Sub txtBranchName_KeyUp(ByVal sender As Object, ByVal e As KeyEventArgs)
+    Private Sub txtBranchName_KeyUp(ByVal sender As Object, ByVal e As KeyEventArgs) Handles txtBranchName.KeyUp
         ' The Tag is reset to the number 0 here, but the customer box resets to "". Val of either
         ' gives 0.
         If Len(txtBranchName.Text) = 0 Then

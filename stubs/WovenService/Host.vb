@@ -229,7 +229,7 @@ Module Host
                     Else
                         result = Db.Run(given.InnerText, values, True)
                     End If
-                Case "proc" : result = Db.Run(Db.SqlFile("procs", given.InnerText, "Could not find stored procedure '{0}'."), values, False)
+                Case "proc" : result = Db.Run(Db.SqlFile("procs", given.InnerText.Trim(), "Could not find stored procedure '{0}'."), values, False)
                 Case "op" : result = Db.Run(Db.SqlFile("ops", op, "Operation {0} has no db/ops file."), values, False)
                 Case "save" : result = Db.Save(op, Elements(given).FirstOrDefault())
             End Select

@@ -1,0 +1,43 @@
+' Sales Bill Print (Reports > Sales, MnuItemSalesPrint) opens FormSalesBillPrint: Print sends each bill from the From
+' bill to the To bill through its Crystal print (UspSalesBillPrintNewPELLELIA; the layout's data in SalesBillPrint.xml)
+' to the printer; bills and copies are required.
+Imports System.Threading
+
+Namespace ELMEVEX
+<TestFixture, Apartment(ApartmentState.STA)>
+Public Class SalesBillPrintTest
+
+    <Test>
+    Public Sub BillsOfTheRangePrinted()
+        ClientSession.InMessageLoop(
+            Sub()
+                Dim N = CStr(Now.Ticks)
+                Dim Id = DCReportBillWiseTest.Bill(N, 0)
+                Rows("insert into CurrencyMaster (CurrencyId,CurrencyCode,Currency,Active,BaseCurrency,EXCHANGE_RATE,CURRENCY_DECIMAL) select isnull(max(CurrencyId),0)+1,'INR','Rupee',1,'Y',1,'Paise' from CurrencyMaster" &
+                     " having not exists (select 1 from CurrencyMaster where BaseCurrency='Y' and Active=1) returning CurrencyId")
+                LogIn()
+                Answering(AddressOf frmLogin.FMain.MnuItemSalesPrint.PerformClick)
+                Assert.That(Messages, [Is].Empty, "opens without an error")
+                Dim Form = frmLogin.FMain.MdiChildren.OfType(Of FormSalesBillPrint).Single()
+                Dim Copies = Form.Controls.Find("TextBoxNoOfCopies", True).First()
+                Copies.Text = ""
+                DCReportBillWiseTest.Press(Form, "ButtonShowReport")
+                Assert.That(Messages, Does.EndWith("Please Select the From Bill No ;"), "no bill picked")
+                For Each Box In {"TextBoxFromBillNo", "TextBoxToBillNo"}
+                    Form.Controls.Find(Box, True).First().Tag = Id
+                Next
+                DCReportBillWiseTest.Press(Form, "ButtonShowReport")
+                Assert.That(Messages, Does.EndWith("Please Enter the No of Copies ;"), "no copies")
+                Copies.Text = "1"
+                IO.File.Delete(CryXmlPath & "\SalesBillPrint.xml")
+                DCReportBillWiseTest.Press(Form, "ButtonShowReport")
+                Assert.That(Messages.Replace("No printers are installed.;", ""), [Is].EqualTo(Global_StrPrintMessage & ";"), "sent to the printer (this machine has none)")
+                Assert.That(IO.File.ReadAllText(CryXmlPath & "\SalesBillPrint.xml"), Does.Contain("OB Item " & N).And.Contain("<taxableamt>200.0000<"), "the bill's data")
+                IO.File.Delete(CryXmlPath & "\SalesBillPrint.xml")
+                Form.Dispose()
+                frmLogin.FMain.Dispose()
+            End Sub)
+    End Sub
+
+End Class
+End Namespace
