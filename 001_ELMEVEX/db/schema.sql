@@ -2597,3 +2597,43 @@ begin
 end $$;
 -- User Control Center (FormUserControlCenter): Active Y = the user works in that company's branch (UserPARAMETERSSave).
 alter table ELMEVEX_USER_PARAMETERS_MST add column if not exists Active citext default 'Y';
+
+-- r11cat (issue 11): the item ledger (FormItemDetails, Item Wise Ledger Report: USP_ItemLedger_Report): one row per
+-- document line that moves an item, with the party (ledger), the company branch (Branch_Id), the customer's branch
+-- name, the document (InvoiceId, InvoiceNo, InvoiceDate) and the quantity in (Inward) or out (Outward) in the line's
+-- unit: the branch opening stock ('Opening'), purchase bills ('Purchase'), sales bills ('Sales', cancelled ones left
+-- out), credit notes ('Credit', goods back from a customer) and debit notes ('Debit', goods back to a supplier).
+create or replace view ELMEVEX_View_Item_Ledger as
+select 'Opening'::citext as Type, 0::bigint as LedgerId, ''::citext as Ledger, coalesce(O.Branch_id, 0) as Branch_Id, ''::citext as Branch_Name,
+       O.OpeningBal_Id as InvoiceId, ''::citext as InvoiceNo, coalesce(O.Opening_date, '19000101'::timestamp) as InvoiceDate,
+       O.Product_Details_Id, O.Company_id as Company_Id, coalesce(O.Quantity, 0) as Qty, coalesce(O.Quantity, 0) as Inward,
+       0::numeric as Outward, coalesce(nullif(O.UOM_Id, 0), P.UOM_Id) as UOM_Id, coalesce(O.Rate, 0) as Rate, coalesce(O.Amount, 0) as Amount
+  from ELMEVEX_Branch_Wise_Opening_Balance as O inner join ELMEVEX_Product_Details_MST as P on P.Product_Details_Id = O.Product_Details_Id
+union all
+select 'Purchase', H.Supplier_Id, C.Customer_Name, coalesce(H.Branch_Id, 0), '', H.PurId, coalesce(H.PurNo, ''), H.PurDate,
+       D.Product_Details_Id, H.Company_Id, coalesce(nullif(D.Act_Qty, 0), D.Quantity, 0), coalesce(nullif(D.Act_Qty, 0), D.Quantity, 0), 0,
+       coalesce(nullif(D.Act_UOM, 0), D.UOM_Id), coalesce(nullif(D.Act_Rate, 0), D.Purchase_Rate, 0), coalesce(D.Amount, 0)
+  from Elmevex_PurchaseBill_Hdr as H inner join Elmevex_PurchaseBill_Dtl as D on D.PurId = H.PurId
+       left outer join ELMEVEX_CUSTOMER_MST as C on C.Customer_Id = H.Supplier_Id
+union all
+select 'Sales', H.Customer_Id, C.Customer_Name, coalesce(H.CBranch_Id, 0), coalesce(B.Branch_Name, ''), H.Sales_Bill_Id,
+       concat(H.Prefix, H.Sales_Bill_No)::citext, H.Sales_Bill_Date, D.Product_Details_Id, H.Company_Id,
+       coalesce(nullif(D.Act_Qty, 0), D.Quantity, 0), 0, coalesce(nullif(D.Act_Qty, 0), D.Quantity, 0),
+       coalesce(nullif(D.Act_UOM, 0), D.UOM_Id), coalesce(nullif(D.Act_Rate, 0), D.Rate, 0), coalesce(D.Amount, 0)
+  from ELMEVEX_Sales_Bill_Header as H inner join ELMEVEX_Sales_Bill_Detail as D on D.Sales_Bill_Id = H.Sales_Bill_Id
+       left outer join ELMEVEX_CUSTOMER_MST as C on C.Customer_Id = H.Customer_Id
+       left outer join ELMEVEX_BRANCH_MST as B on B.Branch_Id = H.Branch_Id
+ where coalesce(H.Cancellation, 'N') <> 'Y'
+union all
+select 'Credit', H.Customer_id, C.Customer_Name, coalesce(H.Branch_id, 0), '', H.Return_id, coalesce(H.Return_no, 0)::citext, H.Return_date,
+       D.Product_Details_Id, H.company_id, abs(coalesce(D.Return_Qty, 0)), abs(coalesce(D.Return_Qty, 0)), 0,
+       coalesce(nullif(D.Act_UOM, 0), D.UOM_Id), coalesce(D.Rate, 0), coalesce(D.Amount, 0)
+  from tbl_Item_return_customer_header as H inner join tbl_Item_return_customer_detail as D on D.Return_id = H.Return_id
+       left outer join ELMEVEX_CUSTOMER_MST as C on C.Customer_Id = H.Customer_id
+ where coalesce(H.Cancellation, 'N') <> 'Y'
+union all
+select 'Debit', H.Supp_Id, C.Customer_Name, coalesce(H.Branch_Id, 0), '', H.Return_Id, coalesce(H.Mr_No, 0)::citext, H.Mr_Date,
+       D.Product_Details_Id, H.Company_Id, abs(coalesce(D.Return_Qty, 0)), 0, abs(coalesce(D.Return_Qty, 0)),
+       coalesce(nullif(D.Act_UOM, 0), D.UOM_Id), coalesce(D.Rate, 0), coalesce(D.Amount, 0)
+  from ELMEVEX_MaterialReturn_Header as H inner join ELMEVEX_MaterialReturn_Detail as D on D.Return_Id = H.Return_Id
+       left outer join ELMEVEX_CUSTOMER_MST as C on C.Customer_Id = H.Supp_Id;

@@ -417,7 +417,7 @@ Public Class FrmDisplayShortcuts
                 Obj.Show()
 
 
-            Case "MenuItemStockDetail"
+            Case "MenuItemStockDetail", "MenuItemItemwiseStock", "MenuItemItemStockValue"
                 Dim Obj As New FormItemDetails
                 ReportType = "R"
                 Obj.Tag = "StockDetails"
@@ -956,6 +956,12 @@ Public Class FrmDisplayShortcuts
                 fWarehouseStock.MdiParent = Me.MdiParent
                 fWarehouseStock.Show()
 
+            Case "MenuItemMaterialTransferReport", "MenuItemMaterialTransferRecReport"
+                Dim fTransferReport As New FormMaterialTransferReport
+                fTransferReport.Tag = IIf(MenuName = "MenuItemMaterialTransferRecReport", "TransferReceipt", "Transfer")
+                fTransferReport.MdiParent = Me.MdiParent
+                fTransferReport.Show()
+
             Case "MnuTrackProduct"
                 Dim FLedgerPrint As New LedgerPrint
                 FLedgerPrint.Tag = "LedgerPrint"
@@ -1013,7 +1019,7 @@ Public Class FrmDisplayShortcuts
                 fChequeOut.MdiParent = Me.MdiParent
                 fChequeOut.Show()
 
-            Case "MenuItemItemWiseLedgerReport"
+            Case "MenuItemItemWiseLedgerReport", "MenuItemItemLedger"
                 Dim fItemDetails As New FormItemDetails
                 fItemDetails.Tag = "ItemLedger"
                 fItemDetails.MdiParent = Me.MdiParent
@@ -1373,7 +1379,7 @@ Public Class FrmDisplayShortcuts
                 fPurSalesRtnReport.MdiParent = Me.MdiParent
                 fPurSalesRtnReport.Show()
 
-            Case "MnuPRR"
+            Case "MnuPRR", "MenuItemMaterialReturnReport"
                 Dim fPurSalesRtnReport As New FormPurSalesRtnReport
                 fPurSalesRtnReport.Tag = "PurchaseRR"
                 ReportType = "R"
