@@ -2637,3 +2637,69 @@ select 'Debit', H.Supp_Id, C.Customer_Name, coalesce(H.Branch_Id, 0), '', H.Retu
        coalesce(nullif(D.Act_UOM, 0), D.UOM_Id), coalesce(D.Rate, 0), coalesce(D.Amount, 0)
   from ELMEVEX_MaterialReturn_Header as H inner join ELMEVEX_MaterialReturn_Detail as D on D.Return_Id = H.Return_Id
        left outer join ELMEVEX_CUSTOMER_MST as C on C.Customer_Id = H.Supp_Id;
+
+-- a14a (issue 14: control center, users, rights, password, terms and conditions).
+-- The users a company is open to (clsGblSearch.ELMEVEX_CompanyHelp joins it by Company_Id and UserId; the Company Log
+-- screen keeps it).
+create table if not exists TBl_Companylog_Dtl (
+    Company_Id bigint,
+    UserId bigint
+);
+insert into TBl_Companylog_Dtl (Company_Id, UserId)
+select c.Company_Id, u.User_Id from ELMEVEX_COMPANY_MST c, ELMEVEX_User_Mst u
+ where not exists (select 1 from TBl_Companylog_Dtl d where d.Company_Id = c.Company_Id and d.UserId = u.User_Id);
+
+-- The terms screen (FormTermsAndConditionMaster) sends each line of an edited set with OpType Edit; the generic save
+-- updates by the first column (the set's id), so a line keeps only its own row: an update that would overwrite
+-- another line (another Slno) is skipped, and the save then inserts the line.
+create or replace function ELMEVEX_TermsAndCondition_Line() returns trigger language plpgsql as $$
+begin
+    if old.Slno is distinct from new.Slno then return null; end if;
+    return new;
+end $$;
+drop trigger if exists ELMEVEX_TermsAndCondition_Line on ELMEVEX_TermsAndCondition_Detail_MST;
+create trigger ELMEVEX_TermsAndCondition_Line before update on ELMEVEX_TermsAndCondition_Detail_MST
+    for each row execute function ELMEVEX_TermsAndCondition_Line();
+-- The terms help reads Inv_Type with Trim, which NULL fails; the screen sends none.
+alter table ELMEVEX_TermsAndCondition_Header_MST alter column Inv_Type set default '';
+-- The control center's values (FormParameter): voucher numbers against the company (C) or the branch (B), the cold
+-- call customers' automatic status update and its days, and the default ledgers of a branch.
+alter table ELMEVEX_PARAMETERS_MST add column if not exists VoucherNo_Against citext,
+    add column if not exists ColdCallCusAutoStatusUpdate citext, add column if not exists ColdCallCusAutoStatusUpdateDays integer,
+    add column if not exists Sales_Ledger_Id bigint, add column if not exists Purchase_Ledger_Id bigint,
+    add column if not exists RoundOff_Ledger_Id bigint, add column if not exists Purchase_Discount_Ledger_Id bigint,
+    add column if not exists Sales_Discount_Ledger_Id bigint;
+-- Customer users (FormCustomerUserMaster through CustomerUserSave; clsGblSearch.ELMEVEX_Customer_UserHelp reads every
+-- column below with Trim or Val, so those the screen does not fill have defaults). Customer_Log is the customer,
+-- Branch_Log its branch (ELMEVEX_BRANCH_MST); Password holds the text encoded as the login reads it.
+create table if not exists ELMEVEX_Customer_USER_MST (
+    User_Id bigint primary key,
+    User_Code citext,
+    User_Name citext,
+    Password citext,
+    Department citext default '',
+    Designation citext default '',
+    Emailid citext default '',
+    User_Active citext default 'Y',
+    Special_User citext default 'N',
+    ApprovalReq citext default 'N',
+    Customer_Log bigint,
+    Branch_Log bigint,
+    AdminUser citext default 'N',
+    Auth_User citext default 'N',
+    Trans_Alert_Reqd citext default 'N',
+    SalesInvAlert citext default 'N',
+    PhoneNo citext default '',
+    MobileNo citext default '',
+    mailpassword citext default '',
+    SMTPServer citext default '',
+    SMTPPort integer default 0,
+    SSLRequired integer default 0,
+    Approval2 citext default '',
+    Approval3 citext default '',
+    Indend citext default '',
+    ccmailid citext default '',
+    CustomerHo_Name citext default '',
+    CustomerHo_Id bigint default 0,
+    Created_By bigint
+);

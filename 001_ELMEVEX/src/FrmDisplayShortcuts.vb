@@ -76,6 +76,12 @@ Public Class FrmDisplayShortcuts
                 Obj.tbrGeneral.ImageList = imgIcon
                 Obj.Show()
 
+            Case "MenuCustomerReg"
+                Dim Obj As New FormCustomerUserMaster
+                Obj.MdiParent = Me.MdiParent
+                Obj.tbrGeneral.ImageList = imgIcon
+                Obj.Show()
+
             Case "MenuItemControlCenter"
                 Dim Obj As New FormParameter
                 Obj.MdiParent = Me.MdiParent
@@ -90,7 +96,7 @@ Public Class FrmDisplayShortcuts
                     SplashScreen.log.txtPassword.Focus()
                     Call Save()
                     SplashScreen.LoadUsers()
-                    Me.Hide()
+                    Me.MdiParent.Hide()
                     SplashScreen.log.Hide()
                     SplashScreen.DIS()
                 End If

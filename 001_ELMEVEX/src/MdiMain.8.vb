@@ -587,6 +587,7 @@ Partial Public Class MdiMain
     End Sub
 
     Private Sub NewUserToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles NewUserToolStripMenuItem.Click
+        MenuItemNewUser.PerformClick()
     End Sub
 
     ''' <summary>

@@ -1,6 +1,11 @@
 Namespace ELMEVEX
 Partial Public Class MdiMain
 
+    ' The Administrator toolbar's User Rights opens what its main-menu item opens.
+    Private Sub UserRightsToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles UserRightsToolStripMenuItem.Click
+        MenuItemUserRights.PerformClick()
+    End Sub
+
     ' The right-click menu's items open what their main-menu items open.
     Private Sub Other_SalesOrder_ToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Other_SalesOrder_ToolStripMenuItem.Click
         MenuItemSalesOrder.PerformClick()
