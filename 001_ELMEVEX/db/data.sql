@@ -242,3 +242,8 @@ select (select coalesce(max(AId), 0) from TblApiConfig) + row_number() over (), 
                ('UpEwaybill', 'ewaybill/vehicle')) as v (B, P)
  where not exists (select 1 from TblApiConfig where BillType = v.B and CompanyID = 1 and BranchID = 1 and Productiontype = 'SANDBOX');
 update ELMEVEX_COMPANY_MST set E_invoice_username = 'demo', E_invoice_password = 'demo' where Company_Id = 1 and coalesce(E_invoice_username, '') = '';
+
+-- The users each company is open to (the company helps join TBl_Companylog_Dtl; the Company Log screen keeps it).
+insert into TBl_Companylog_Dtl (Company_Id, UserId)
+select c.Company_Id, u.User_Id from ELMEVEX_COMPANY_MST c, ELMEVEX_User_Mst u
+ where not exists (select 1 from TBl_Companylog_Dtl d where d.Company_Id = c.Company_Id and d.UserId = u.User_Id);

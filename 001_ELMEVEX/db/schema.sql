@@ -2645,9 +2645,6 @@ create table if not exists TBl_Companylog_Dtl (
     Company_Id bigint,
     UserId bigint
 );
-insert into TBl_Companylog_Dtl (Company_Id, UserId)
-select c.Company_Id, u.User_Id from ELMEVEX_COMPANY_MST c, ELMEVEX_User_Mst u
- where not exists (select 1 from TBl_Companylog_Dtl d where d.Company_Id = c.Company_Id and d.UserId = u.User_Id);
 
 -- The terms screen (FormTermsAndConditionMaster) sends each line of an edited set with OpType Edit; the generic save
 -- updates by the first column (the set's id), so a line keeps only its own row: an update that would overwrite
@@ -2703,3 +2700,22 @@ create table if not exists ELMEVEX_Customer_USER_MST (
     CustomerHo_Id bigint default 0,
     Created_By bigint
 );
+
+-- a14c (issue 14: company, branch and customer logs, login history).
+-- Company log (FormCompanyLoginNew through CompanyLogsave; the company help of the reports joins it by UserId).
+-- Saved_At tells the rows of the running save (now() is the transaction's time) from the user's earlier list.
+create table if not exists TBl_Companylog_Dtl (Company_Id bigint, UserId bigint);
+alter table TBl_Companylog_Dtl add column if not exists Saved_At timestamp default now();
+-- Branch log (FormBranchLog through BranchLogsave / BranchLogDelete, which delete by the first column, the user).
+create table if not exists TBl_Branchlog_Dtl (UserId bigint, Branch_Id bigint, Saved_At timestamp default now());
+-- Menu shortcuts (frmUserShortcuts.SaveUserDetails) come as table tblUserRights through sSaveUserShortcuts: its hook
+-- (db/ops/sSaveUserShortcuts.sql) stores each row in tblUserShortcuts and marks the transaction, and this trigger then
+-- keeps the row out of the rights.
+create or replace function ELMEVEX_UserRights_Shortcuts() returns trigger language plpgsql as $$
+begin
+    if current_setting('elmevex.save_to', true) = 'shortcuts' then return null; end if;
+    return new;
+end $$;
+drop trigger if exists ELMEVEX_UserRights_Shortcuts on tblUserRights;
+create trigger ELMEVEX_UserRights_Shortcuts before insert or update on tblUserRights
+    for each row execute function ELMEVEX_UserRights_Shortcuts();
