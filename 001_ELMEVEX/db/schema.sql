@@ -2719,3 +2719,152 @@ end $$;
 drop trigger if exists ELMEVEX_UserRights_Shortcuts on tblUserRights;
 create trigger ELMEVEX_UserRights_Shortcuts before insert or update on tblUserRights
     for each row execute function ELMEVEX_UserRights_Shortcuts();
+
+-- CRM cold calls and enquiries (issue 13, c13b): FormColdCall saves through ColdCallSave, FormEnquiry through EnquirySave.
+create table if not exists ELMEVEX_CRM_COLD_CALL (
+    CALL_ID bigint primary key,
+    CALL_DATE timestamp,
+    COMPANY_ID bigint,
+    BRANCH_ID bigint,
+    CUSTOMER_NAME citext,
+    CONTACT_PERSON citext,
+    ADDRESS1 citext,
+    ADDRESS2 citext,
+    PINCODE citext,
+    CITY citext,
+    STATE_ID bigint,
+    STATE_CODE citext,
+    STATE_NAME citext,
+    COUNTRY citext,
+    EMAIL_ID citext,
+    CUSTOMER_STATUS citext,
+    CALL_DESC citext,
+    GSTIN citext,
+    PHONE citext,
+    MOBILE citext,
+    FAX citext,
+    RegisterType citext,
+    Created_By bigint
+);
+-- The cold calls an enquiry can be made for (the enquiry's cold call help).
+create or replace view View_GET_Cold_Customer as
+    select * from ELMEVEX_CRM_COLD_CALL where CUSTOMER_STATUS is distinct from 'InActive';
+create table if not exists ELMEVEX_CRM_ENQUIRY_HEADER (
+    ENQUIRY_ID bigint primary key,
+    ENQUIRY_NO bigint,
+    ENQUIRY_DATE timestamp,
+    COMPANY_ID bigint,
+    BRANCH_ID bigint,
+    CUSTOMER_NAME citext,
+    CONTACT_PERSON citext,
+    ADDRESS1 citext,
+    ADDRESS2 citext,
+    PINCODE citext,
+    CITY citext,
+    STATE_ID bigint,
+    STATE_CODE citext,
+    STATE_NAME citext,
+    COUNTRY citext,
+    EMAIL_ID citext,
+    REMARKS citext,
+    FISCAL_YEAR citext,
+    TOTAL_AMOUNT numeric(18,4) default 0,
+    PHONE citext,
+    MOBILE citext,
+    ENQUIRY_STATUS citext,
+    CustomerType citext,
+    CustomerId bigint default 0,
+    FileType citext,
+    FileName citext,
+    CALL_ID bigint default 0,
+    REPEAT_ENQUIRY_NO citext,
+    Created_By bigint
+);
+create table if not exists ELMEVEX_CRM_ENQUIRY_DETAIL (
+    ENQUIRY_DETAIL_ID bigint primary key,
+    ENQUIRY_ID bigint,
+    SLNO integer,
+    PRODUCT_ID bigint,
+    ITEM_CODE citext,
+    PRODUCT_NAME citext,
+    HSN_CODE citext,
+    QUANTITY numeric(18,4),
+    UNIT citext,
+    RATE numeric(18,4),
+    AMOUNT numeric(18,4)
+);
+-- A new enquiry's number is the next of its company and fiscal year.
+create or replace function ELMEVEX_CRM_Enquiry_No() returns trigger language plpgsql as $$
+begin
+    if coalesce(new.ENQUIRY_NO, 0) = 0 then
+        select coalesce(max(ENQUIRY_NO), 0) + 1 into new.ENQUIRY_NO from ELMEVEX_CRM_ENQUIRY_HEADER
+         where COMPANY_ID = new.COMPANY_ID and FISCAL_YEAR is not distinct from new.FISCAL_YEAR;
+    end if;
+    return new;
+end $$;
+drop trigger if exists ELMEVEX_CRM_Enquiry_No on ELMEVEX_CRM_ENQUIRY_HEADER;
+create trigger ELMEVEX_CRM_Enquiry_No before insert on ELMEVEX_CRM_ENQUIRY_HEADER for each row execute function ELMEVEX_CRM_Enquiry_No();
+-- CRM quotations (FormEnquiryQuotation, EnqQuotationSave): the header's other columns and its product rows.
+alter table ELMEVEX_CRM_QUOTATION_HEADER add column if not exists STATE_CODE citext, add column if not exists STATE_NAME citext,
+    add column if not exists COUNTRY citext, add column if not exists EMAIL_ID citext, add column if not exists REMARKS citext,
+    add column if not exists DELIVERY_TERMS citext, add column if not exists PAYMENT_TERMS citext, add column if not exists PHONE citext,
+    add column if not exists MOBILE citext, add column if not exists GROSS_AMOUNT numeric(18,4) default 0,
+    add column if not exists DISC_AMOUNT numeric(18,4) default 0, add column if not exists GST_AMOUNT numeric(18,4) default 0,
+    add column if not exists CESS_AMOUNT numeric(18,4) default 0, add column if not exists NET_AMOUNT numeric(18,4) default 0,
+    add column if not exists FileType citext, add column if not exists FileName citext, add column if not exists Subjects citext,
+    add column if not exists FISCAL_YEAR citext, add column if not exists Created_By bigint;
+create table if not exists ELMEVEX_CRM_QUOTATION_DETAIL (
+    QUOTATION_DETAIL_ID bigint primary key,
+    QUOTATION_ID bigint,
+    SLNO integer,
+    PRODUCT_ID bigint,
+    ITEM_CODE citext,
+    PRODUCT_NAME citext,
+    HSN_CODE citext,
+    QUANTITY numeric(18,4),
+    UNIT citext,
+    RATE numeric(18,4),
+    DISC_PER numeric(18,4) default 0,
+    GST_PER numeric(18,4) default 0,
+    CESS_PER numeric(18,4) default 0,
+    AMOUNT numeric(18,4)
+);
+-- A new quotation's number is the next of its company and fiscal year.
+create or replace function ELMEVEX_CRM_Quotation_No() returns trigger language plpgsql as $$
+begin
+    if coalesce(new.QUOTATION_NO, 0) = 0 then
+        select coalesce(max(QUOTATION_NO), 0) + 1 into new.QUOTATION_NO from ELMEVEX_CRM_QUOTATION_HEADER
+         where Company_Id = new.Company_Id and FISCAL_YEAR is not distinct from new.FISCAL_YEAR;
+    end if;
+    return new;
+end $$;
+drop trigger if exists ELMEVEX_CRM_Quotation_No on ELMEVEX_CRM_QUOTATION_HEADER;
+create trigger ELMEVEX_CRM_Quotation_No before insert on ELMEVEX_CRM_QUOTATION_HEADER for each row execute function ELMEVEX_CRM_Quotation_No();
+-- Follow-ups of the CRM quotations (FormFollowUp: QutotationFollowUpSave, QUOTATIONFollowUpDelete).
+create table if not exists ELMEVEX_CRM_QUOTATION_FOLLOWUP (
+    FOLLOWUP_ID bigint primary key,
+    QUOTATION_ID bigint,
+    COMPANY_ID bigint,
+    FOLLOWUP_DATE timestamp,
+    NEXT_FOLLOWUP_DATE timestamp,
+    REMARKS citext,
+    QUOTATION_STATUS citext,
+    Created_By bigint
+);
+
+-- CRM schedules (issue 13, c13c): CRM > Calendar Schedule (FormCRMCalendarReminder) stores a customer's call-back
+-- (USP_CRM_CALENDAR_SAVE); CRM > Schedule Reminder (FormCRMReminderold) lists the day's ones (USP_CRM_REMINDER_ALERT);
+-- CRM > CRM Dashboard (CRMDashboard) counts them with the cold calls, enquiries and quotations (USP_CRM_DASHBOARD).
+create table if not exists ELMEVEX_CRM_SCHEDULE (
+    SCHEDULE_ID bigint primary key,
+    COMPANY_ID bigint,
+    BRANCH_ID bigint,
+    CUSTOMER_NAME citext,
+    CONTACT_PERSON citext,
+    PHONE citext,
+    MOBILE citext,
+    REMARKS citext,
+    REMINDER_DATE timestamp,
+    REMINDER_TIME citext,
+    CREATED_BY bigint
+);
