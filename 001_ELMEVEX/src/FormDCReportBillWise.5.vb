@@ -12,10 +12,11 @@ Partial Public Class FormDCReportBillWise
     Private Sub FormDCReportBillWise_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         NegativeDelaydaysreq = UCase(gblParameterValue("NegativeDelaydaysreq", gblCompDet.CompanyId, gblBranchId))
         Init()
+        If Me.Tag = "PaymentReceiptDetails" Then LabelCaption.Text = "Payment Receipt Details" : Text = LabelCaption.Text
     End Sub
 
     Private Sub ButtonShowReport_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonShowReport.Click
-        Oustanding_new_format()
+        If Me.Tag = "PaymentReceiptDetails" Then PaymentReceiptDetails_Report() Else Oustanding_new_format()
     End Sub
 
     Private Function clearGrid()
@@ -180,7 +181,7 @@ Partial Public Class FormDCReportBillWise
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
         Try
 
-            Call CustomerOutstanding_Report()
+            If Me.Tag = "PaymentReceiptDetails" Then PaymentReceiptDetails_Report() Else Call CustomerOutstanding_Report()
 
         Catch ex As Exception
             System.Diagnostics.Process.Start(HtmlFilePath_For_Write_FileName)

@@ -438,7 +438,7 @@ Public Class FrmDisplayShortcuts
                 Obj.MdiParent = Me.MdiParent
                 Obj.Show()
             Case "MenuItemPaymentReceiptDetail"
-                Dim Obj As New FormDCReport
+                Dim Obj As New FormDCReportBillWise
                 Obj.Tag = "PaymentReceiptDetails"
                 ReportType = "R"
                 Obj.MdiParent = Me.MdiParent

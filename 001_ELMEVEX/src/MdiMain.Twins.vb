@@ -88,5 +88,18 @@ Partial Public Class MdiMain
         MenuItemStockDetail.PerformClick()
     End Sub
 
+    ' Payment Receipt Details has no main-menu item: both open what DisplayData's MenuItemPaymentReceiptDetail opens.
+    Private Sub ReportPaymentReceiptDetails_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PaymentReceiptDetailsToolStripMenuItem1.Click, PaymentReceiptDetailsToolStripMenuItem.Click
+        Dim ShortCut As New FrmDisplayShortcuts
+        ShortCut.MdiParent = Me
+        ShortCut.DisplayData("MenuItemPaymentReceiptDetail")
+        ShortCut.Dispose()
+    End Sub
+
+    ' A bank statement is the ledger book of a bank ledger.
+    Private Sub ReportBankStatement_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BankStatementToolStripMenuItem.Click
+        MenuItemAccLedgerReport.PerformClick()
+    End Sub
+
 End Class
 End Namespace

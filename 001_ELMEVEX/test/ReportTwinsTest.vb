@@ -32,7 +32,7 @@ Public Class ReportTwinsTest
                     Tuple.Create(Main.OutstandingPaymentsToolStripMenuItem, CType(Main.MenuItemOutstandingPayments, MenuItem)),
                     Tuple.Create(Main.SalesItemDetialToolStripMenuItem, CType(Main.MenuItemFastMovingItem, MenuItem)),
                     Tuple.Create(Main.CustomerItemDetialToolStripMenuItem, CType(Main.MenuItemCustomerItemDetail, MenuItem)),
-                    Tuple.Create(Main.StockDetailToolStripMenuItem, CType(Main.MenuItemStockDetail, MenuItem)),
+                    Tuple.Create(Main.StockDetailToolStripMenuItem, CType(Main.MenuItemStockDetail, MenuItem)), Tuple.Create(Main.BankStatementToolStripMenuItem, CType(Main.MenuItemAccLedgerReport, MenuItem)),
                     Tuple.Create(Main.SORToolStripMenuItem, CType(Main.MenuItemSalesOrderReport, MenuItem))}
                 For Each Pair In Pairs
                     Dim Expected = Opened(AddressOf Pair.Item2.PerformClick)
