@@ -2868,3 +2868,17 @@ create table if not exists ELMEVEX_CRM_SCHEDULE (
     REMINDER_TIME citext,
     CREATED_BY bigint
 );
+
+-- g10dn (issue 10): e-debit note generate (SalesEwayGenerateReport, Tag EDebitNote; InvType DBN in TBL_SALES_E_Invoice_E_WAY).
+-- The debit note's own e-invoice mark (as the credit note's CN_Einvoice_Staus) and its cancellation.
+alter table ELMEVEX_DEBIT_NOTE_HEADER add column if not exists DN_Einvoice_Staus citext default 'N',
+    add column if not exists Cancellation citext default 'N';
+-- A debit note's answer that brings an IRN (a successful one) marks the debit note e-invoiced.
+create or replace function g10dn_status() returns trigger language plpgsql as $$
+begin
+    update ELMEVEX_DEBIT_NOTE_HEADER set DN_Einvoice_Staus = 'Y' where Debit_Note_Id = new.SalesBillId;
+    return null;
+end $$;
+create or replace trigger TBL_SALES_E_Invoice_E_WAY_DN after insert or update on TBL_SALES_E_Invoice_E_WAY for each row
+    when (new.InvType = 'DBN' and coalesce(new.Irn, '') <> '' and coalesce(new.Optype, 'Success') = 'Success')
+    execute function g10dn_status();

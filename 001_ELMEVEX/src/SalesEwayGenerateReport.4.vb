@@ -61,7 +61,7 @@ Partial Public Class SalesEwayGenerateReport
                         Application.DoEvents()
                         Dim result As String
                         ' The form's Tag picks the procedure: "EInvoiceBill" for sales invoices,
-                        ' "ECreditNote" for credit notes. Both procedures must return the same
+                        ' "ECreditNote" for credit notes, "EDebitNote" for debit notes. All must return the same
                         ' table layout, because the code below reads tables 0 to 8 by position.
                         If Me.Tag = "EInvoiceBill" Then
                             result = x.FillDatasetFromProcedure("SALES_E_INVOICE_DETAILS", pas).OuterXml
@@ -69,6 +69,8 @@ Partial Public Class SalesEwayGenerateReport
                         ElseIf Me.Tag = "ECreditNote" Then
                             result = x.FillDatasetFromProcedure("CN_SALES_E_INVOICE_DETAILS", pas).OuterXml
                             ModMain.DS = GetDataSet(result, "")
+                        ElseIf Me.Tag = "EDebitNote" Then
+                            ModMain.DS = GetDataSet(x.FillDatasetFromProcedure("DN_SALES_E_INVOICE_DETAILS", pas).OuterXml, "")
                         End If
                         ' Typ is read from the first row of table 1 and goes into the log entries.
                         ' An empty table 1 throws here and the row is skipped.
@@ -572,9 +574,11 @@ Partial Public Class SalesEwayGenerateReport
                                     dr("EwbDt") = Trim(EwbDt.ToString())
                                     dr("EwbValidTill") = Trim(EwbValidTill.ToString())
                                     ' InvType follows the same Tag as the procedure choice. It is
-                                    ' "CRN" only for "ECreditNote" and "INV" otherwise.
+                                    ' "CRN" for "ECreditNote", "DBN" for "EDebitNote" and "INV" otherwise.
                                     If Me.Tag = "ECreditNote" Then
                                         dr("InvType") = "CRN"
+                                    ElseIf Me.Tag = "EDebitNote" Then
+                                        dr("InvType") = "DBN"
                                     Else
                                         dr("InvType") = "INV"
                                     End If

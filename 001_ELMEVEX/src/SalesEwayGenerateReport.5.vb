@@ -63,7 +63,7 @@ Partial Public Class SalesEwayGenerateReport
                 ' HttpWebRequest is created.
                 System.Net.ServicePointManager.SecurityProtocol = SecurityProtocolType.Tls12
                 ' The document type of the screen (as @InvType below) goes into the log entries.
-                Dim typ As String = If(Me.Tag = "EInvoiceBill", "INV", "CRN")
+                Dim typ As String = If(Me.Tag = "EInvoiceBill", "INV", If(Me.Tag = "EDebitNote", "DBN", "CRN"))
                 Dim Salesbillid As Integer
                 AxfpSpread4.Row = i
                 AxfpSpread4.Col = COLSEL
@@ -235,10 +235,11 @@ Partial Public Class SalesEwayGenerateReport
                                 ParaObj2.ParameterName = "@InvType"
                                 ParaObj2.DbType = WovenServ.DbType.String
 
-                                ' Only the tag "EInvoiceBill" maps to INV. Every other form tag,
-                                ' including ECreditNote, is cancelled as CRN.
+                                ' The tag "EInvoiceBill" maps to INV, "EDebitNote" to DBN; ECreditNote is cancelled as CRN.
                                 If Me.Tag = "EInvoiceBill" Then
                                     ParaObj2.Value = "INV"
+                                ElseIf Me.Tag = "EDebitNote" Then
+                                    ParaObj2.Value = "DBN"
                                 Else
                                     ParaObj2.Value = "CRN"
                                 End If
@@ -282,7 +283,7 @@ Partial Public Class SalesEwayGenerateReport
             Catch ex As Exception
 
                 Dim ErrMesg As String = ex.ToString
-                Dim typ As String = If(Me.Tag = "EInvoiceBill", "INV", "CRN")
+                Dim typ As String = If(Me.Tag = "EInvoiceBill", "INV", If(Me.Tag = "EDebitNote", "DBN", "CRN"))
                 Try
                     Log_Save(0, "", "", "", "Einvoice", "0", ErrMesg, "", "Edit", typ, Salesbillid)
                     ' The response body is read only when the exception is a WebException that
@@ -319,7 +320,7 @@ Partial Public Class SalesEwayGenerateReport
     End Sub
 
     ''' <summary>
-    ''' Enter or F2 opens the lookup that matches the form's Tag. EDebitNote currently does nothing.
+    ''' Enter or F2 opens the lookup that matches the form's Tag.
     ''' </summary>
     Private Sub TextboxBillNo_KeyDown(sender As Object, e As KeyEventArgs) Handles TextboxBillNo.KeyDown
         If e.KeyCode = Keys.Enter Or e.KeyCode = Keys.F2 Then
@@ -328,7 +329,9 @@ Partial Public Class SalesEwayGenerateReport
             ElseIf Me.Tag = "ECreditNote" Then
                 CreditNote_Help()
             ElseIf Me.Tag = "EDebitNote" Then
-
+                Dim Ret = New clsGblSearch().ELMEVEX_DebitNoteHelp(Trim(TextboxBillNo.Text), " and DNH.Company_Id = " & Val(gblCompDet.CompanyId) &
+                    If(Val(TextBoxCompany.Tag) = 0, "", " and DNH.Supplier_Id = " & Val(TextBoxCompany.Tag)) & " and DNH.DN_Einvoice_Staus = '" & If(ChkboxEinvoice.Checked, "Y", "N") & "'")
+                If Ret.Ret Then TextboxBillNo.Text = Ret.Debit_Note_No : TextboxBillNo.Tag = Ret.Debit_Note_Id
             End If
         End If
     End Sub

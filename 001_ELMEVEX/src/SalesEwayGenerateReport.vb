@@ -119,8 +119,17 @@ Partial Public Class SalesEwayGenerateReport
             If Val(TextBoxCompany.Tag) > 0 Then Sql &= " and SB.Customer_Id = @Customer_Id"
             If Val(TextboxBillNo.Tag) > 0 Then Sql &= " and SB.Sales_Bill_Id = @Id"
             Sql &= " and isnull(SB.E_InvoiceStatus,'N') = @Status"
+        ElseIf Me.Tag = "EDebitNote" Then
+            Sql = "select DN.Debit_Note_Id as Id, DN.Debit_Note_No as DocNo, convert(varchar(10),DN.Debit_Note_Date,103) as DocDate, CM.Customer_Name, '' as PORef, '' as PODate," & _
+                  " A.Amt as Total_Amount, 0 as Discount_Amount, 0 as VAT_Amount, 0 as SGSTAmt, 0 as IGSTAmt, 0 as Cess, A.Amt as Net_Amount, isnull(E.Irn,'') as Irn, isnull(E.EwbNo,'') as EwbNo, E.CancelDate, E.CreatedDate, isnull(UC.User_Name,'') as CancelledBy, isnull(UG.User_Name,'') as GeneratedBy" & _
+                  " from ELMEVEX_DEBIT_NOTE_HEADER as DN left outer join ELMEVEX_CUSTOMER_MST as CM on CM.Customer_Id = DN.Supplier_Id left outer join (select Debit_Note_Id, sum(Debit_Note_Amount) as Amt from ELMEVEX_DEBIT_NOTE_DETAIL group by Debit_Note_Id) as A on A.Debit_Note_Id = DN.Debit_Note_Id" & _
+                  " left outer join TBL_SALES_E_Invoice_E_WAY as E on E.SalesBillId = DN.Debit_Note_Id and E.InvType = 'DBN' left outer join ELMEVEX_User_Mst as UC on UC.User_Id = E.CancelBy left outer join ELMEVEX_User_Mst as UG on UG.User_Id = E.CreatedBy" & _
+                  " where DN.Company_Id = @Company_Id and (DN.Cancellation = 'N' or @Cancelled = 'Y')"
+            If Chkboxdate.Checked Then Sql &= " and DN.Debit_Note_Date >= @FromDate and DN.Debit_Note_Date < @ToDate"
+            If Val(TextBoxCompany.Tag) > 0 Then Sql &= " and DN.Supplier_Id = @Customer_Id"
+            If Val(TextboxBillNo.Tag) > 0 Then Sql &= " and DN.Debit_Note_Id = @Id"
+            Sql &= " and isnull(DN.DN_Einvoice_Staus,'N') = @Status"
         Else
-            ' No e-invoice details are kept for debit notes: nothing to list.
             AxfpSpread4.MaxRows = 0
             Exit Sub
         End If

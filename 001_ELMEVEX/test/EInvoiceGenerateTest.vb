@@ -123,7 +123,7 @@ Public Class EInvoiceGenerateTest
     End Sub
 
     <Test>
-    Public Sub CreditNoteGeneratedDebitNoteOpens()
+    Public Sub CreditNoteGenerated()
         ClientSession.InMessageLoop(AddressOf CreditNoteJob)
     End Sub
 
@@ -143,10 +143,37 @@ Public Class EInvoiceGenerateTest
                     [Is].EqualTo(Irn("CRN", Rows("select Return_no from tbl_Item_return_customer_header where Return_id=" & Id)) & ",Y"), "the credit note's IRN stored")
         Assert.That(RowOf(Listed(Nothing, True, Form), Id), [Is].GreaterThan(0), "listed as e-invoiced")
         Form.Dispose()
+        frmLogin.FMain.Dispose()
+    End Sub
 
-        Dim Debit = Listed(frmLogin.FMain.MnuDebitNote, False)
-        Assert.That(Messages & CType(Debit.Controls.Find("LabelCaption", True).First(), Label).Text, [Is].EqualTo("E-Debit Note Generate"), "opens, no debit notes to list")
-        Debit.Dispose()
+    <Test>
+    Public Sub DebitNoteGeneratedAndCancelled()
+        ClientSession.InMessageLoop(AddressOf DebitNoteJob)
+    End Sub
+
+    Private Shared Sub DebitNoteJob()
+        IO.Directory.CreateDirectory(Environment.GetFolderPath(Environment.SpecialFolder.DesktopDirectory, Environment.SpecialFolderOption.DoNotVerify))
+        LogIn()
+        ' A debit note of 500 (no goods, no tax) to a party with a GSTIN, numbered by the server.
+        Dim Party = Rows("insert into ELMEVEX_CUSTOMER_MST (Customer_Id,Customer_Name,Company_Id,Active,Common,GSTNo,StateCode,Address1,City,Zip_Code)" &
+            " select isnull(max(Customer_Id),0)+1,'DN Party " & N & "',1,'Y',0,'29DDDDD" & N.PadLeft(4, "0"c).Substring(0, 4) & "D1Z3','29','2 Hill Road','Bengaluru','560001' from ELMEVEX_CUSTOMER_MST returning Customer_Id")
+        Dim Id = Rows("insert into ELMEVEX_DEBIT_NOTE_HEADER (Debit_Note_Id,Debit_Note_No,Debit_Note_Date,Supplier_Id,Company_Id,Branch_Id,Remarks)" &
+            " select isnull(max(Debit_Note_Id),0)+1,0,'" & Day.ToString("yyyyMMdd") & "'," & Party & ",1,1,'Rate difference' from ELMEVEX_DEBIT_NOTE_HEADER returning Debit_Note_Id")
+        Rows("insert into ELMEVEX_DEBIT_NOTE_DETAIL (Debit_Note_Detail_Id,Debit_Note_Id,PurId,Narration,Debit_Note_Amount)" &
+            " select isnull(max(Debit_Note_Detail_Id),0)+1," & Id & ",0,'Rate difference',500 from ELMEVEX_DEBIT_NOTE_DETAIL returning Debit_Note_Detail_Id")
+        Dim Form = Listed(frmLogin.FMain.MnuDebitNote, False)
+        Assert.That(Messages & CType(Form.Controls.Find("LabelCaption", True).First(), Label).Text, [Is].EqualTo("E-Debit Note Generate"))
+        TickAndClick(Form, Id, "Button5")
+        Assert.That(Messages, [Is].EqualTo("E-Invoice Generated Successfully. ;"))
+        Assert.That(Rows("select E.Irn,D.DN_Einvoice_Staus from TBL_SALES_E_Invoice_E_WAY E,ELMEVEX_DEBIT_NOTE_HEADER D where D.Debit_Note_Id=E.SalesBillId and E.InvType='DBN' and D.Debit_Note_Id=" & Id),
+                    [Is].EqualTo(Irn("DBN", Rows("select Debit_Note_No from ELMEVEX_DEBIT_NOTE_HEADER where Debit_Note_Id=" & Id)) & ",Y"), "the debit note's IRN stored")
+        Assert.That(RowOf(Listed(Nothing, False, Form), Id), [Is].EqualTo(0), "no longer pending")
+        Assert.That(RowOf(Listed(Nothing, True, Form), Id), [Is].GreaterThan(0), "listed as e-invoiced")
+        TickAndClick(Form, Id, "ButtonInvoiceCancel")
+        Assert.That(Messages, [Is].EqualTo("E-Invoice Cancelled Successfully;"))
+        Assert.That(Rows("select E.CancelStatus,D.Cancellation from TBL_SALES_E_Invoice_E_WAY E,ELMEVEX_DEBIT_NOTE_HEADER D where D.Debit_Note_Id=E.SalesBillId and E.InvType='DBN' and D.Debit_Note_Id=" & Id),
+                    [Is].EqualTo("Y,Y"), "IRN and debit note cancelled")
+        Form.Dispose()
         frmLogin.FMain.Dispose()
     End Sub
 
