@@ -473,7 +473,8 @@ Partial Public Class FormLineReport
                     End If
                     With GrdDtls
                         ' Row 1 is the brought-forward line. Columns 5 and 6 start at zero and are
-                        ' overwritten by the opening balance if one is found.
+                        ' overwritten by the opening balance if one is found. Rows left from Show Report go first.
+                        .MaxRows = 0 : .MaxRows = 1
                         .Row = 1
                         .Col = 1
                         .Text = "Brought Forward"

@@ -374,6 +374,10 @@ Partial Public Class FormLineReport
 
     End Sub
 
+    Private Sub ButtonPrint_Click(sender As Object, e As EventArgs) Handles ButtonPrint.Click
+        Call CustomerStatementAccount()
+    End Sub
+
 
     Private Sub TextBoxCustomer_KeyDown(sender As Object, e As KeyEventArgs) Handles TextBoxCustomer.KeyDown
         If (e.KeyCode = Keys.F2) Or (e.KeyCode = Keys.Enter) Then
