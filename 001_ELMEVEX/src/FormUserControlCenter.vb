@@ -26,7 +26,7 @@ Public Class FormUserControlCenter
             Dim Held As DataSet = GetDataSet(New WovenServ.WovenService().RetUserParameters(Val(TextBoxCompany.Tag), Val(ComboBoxBranch.SelectedValue)).OuterXml, "")
             If Users Is Nothing OrElse Users.Tables.Count = 0 Then Exit Sub
             For Each R As DataRow In Users.Tables(0).Rows
-                Dim Ticked As Boolean = Held.Tables.Count > 0 AndAlso Held.Tables(0).Select("User_Id = " & Val(R("User_Id")) & " and Active = 'Y'").Length > 0
+                Dim Ticked As Boolean = Held.Tables.Count > 0 AndAlso Held.Tables(0).Rows.Cast(Of DataRow).Any(Function(H) Val(H("User_Id")) = Val(R("User_Id")) AndAlso Trim(H("Active") & "") = "Y")
                 GridUsers.Rows.Add(Val(R("User_Id")), Trim(R("User_Code") & ""), Trim(R("User_Name") & ""), Ticked)
             Next
         Catch ex As Exception

@@ -51,9 +51,6 @@ Public Class PaymentReceiptDetailsTest
         Assert.That(Messages, [Is].EqualTo("Records Not Found;"))
         Assert.That(Application.OpenForms.OfType(Of frmRDLCReportViewer).Count(), [Is].EqualTo(0))
         Form.Dispose()
-        Rows("delete from ELMEVEX_PAYMENT_RECEIPT_HEADER where Payment_Receipt_Id=" & R & " returning Payment_Receipt_Id")
-        Rows("delete from ELMEVEX_Sales_Bill_Header where Sales_Bill_Id in (" & B1 & "," & B2 & ") returning Sales_Bill_Id")
-        Rows("delete from ELMEVEX_CUSTOMER_MST where Customer_Id in (" & Cust & "," & BankId & ") returning Customer_Id")
         Main.Dispose()
     End Sub
 
