@@ -2882,3 +2882,7 @@ end $$;
 create or replace trigger TBL_SALES_E_Invoice_E_WAY_DN after insert or update on TBL_SALES_E_Invoice_E_WAY for each row
     when (new.InvType = 'DBN' and coalesce(new.Irn, '') <> '' and coalesce(new.Optype, 'Success') = 'Success')
     execute function g10dn_status();
+
+-- a14d: Report Scheduler schedules (frmReportScheduler, ReportSchedularSave).
+create table if not exists ELMEVEX_Report_Schedular (Schedule_Id bigint primary key, Report_Name citext, Frequency citext,
+    Schedule_Time citext, Email_Id citext, Company_Id bigint);

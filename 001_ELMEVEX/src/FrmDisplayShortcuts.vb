@@ -1294,6 +1294,12 @@ Public Class FrmDisplayShortcuts
                 fCRMDashboard.MdiParent = Me.MdiParent
                 fCRMDashboard.Show()
 
+            Case "MenuItemUserGuide"
+                Dim fUserGuide As New FormContactHelp
+                fUserGuide.Tag = "UserGuide"
+                fUserGuide.MdiParent = Me.MdiParent
+                fUserGuide.Show()
+
             Case "MenuItemReportScheduler"
                 Dim lobjReportSchedulers As New frmReportScheduler
                 Dim ChildFrom As New Form

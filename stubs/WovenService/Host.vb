@@ -33,6 +33,9 @@ Module Host
         "CustomerLogsave           save:xmlDoc         str",
         "DB_BackUp                 op                  str",
         "sSaveUserShortcuts        save:xmlDOC         str",
+        "ReportSchedularSave       save:xmlDoc         str",
+        "Import_Customer_From_Access save:Ds           str",
+        "Import_Category_From_Access save:Ds           str",
         "UOMSave                   save:xmlDoc         str",
         "DepartmentSave            save:xmlDoc         str",
         "DesignationSave           save:xmlDoc         str",
@@ -250,7 +253,11 @@ Module Host
                     End If
                 Case "proc" : result = Db.Run(Db.SqlFile("procs", given.InnerText.Trim(), "Could not find stored procedure '{0}'."), values, False)
                 Case "op" : result = Db.Run(Db.SqlFile("ops", op, "Operation {0} has no db/ops file."), values, False)
-                Case "save" : result = Db.Save(op, Elements(given).FirstOrDefault())
+                Case "save"
+                    ' A DataSet parameter comes as its inline schema and diffgram: its rows are under the diffgram's data element.
+                    Dim root = Elements(given).FirstOrDefault(Function(e) e.LocalName <> "schema")
+                    If root IsNot Nothing AndAlso root.LocalName = "diffgram" Then root = Elements(root).FirstOrDefault()
+                    result = Db.Save(op, root)
             End Select
         Catch ex As Exception
             Console.Error.WriteLine(op & ": " & Db.Message(ex))
