@@ -462,7 +462,7 @@ Partial Public Class FormSalesBill
             "Order_Reference_No,Order_Reference_Date,Order_Id,SalesInvoice,InvoiceType,Total_Amount,Discount_Amount,VAT_Amount,SGSTAmt,IGSTAmt,CST_Amount,SalesExciseAmt,Net_Amount," &
             "Remarks,Consignee_Id,CurrencyId,EXCHANGE_RATE,SalesManId,Commission,Warehouse_Id,Bank_Id,paymentTerms,DiscId,BillDisc,Address1,Address2,PoBox,City,Country,Phone,Email,WalkIN," &
             "RoundOffId,RoundOff,RoundOffAmt,Round_off_status,PayMode,Paydetails,SCPerson,SCContactNo,OrderedBy,DispatchedBy,APPROVED,ApprovedDate,ApprovedBy,AccLedgerId,IGSTApplicable," &
-            "StateId,StateCode,ContainerNo,SealNo,Weight,CountryOfOrigin,TransId,TransName,TransMode,Distance,TransDocNo,TransDocDt,VehNo,VehType,Cancellation," &
+            "StateId,StateCode,ContainerNo,SealNo,Weight,CountryOfOrigin,Distance,Cancellation," &
             "Created_By,Created_On,Modified_By,Modified_On,OpType")
         row = Dt.NewRow
         row("Sales_Bill_Id") = BillId
@@ -530,14 +530,7 @@ Partial Public Class FormSalesBill
         row("SealNo") = Trim(tbSealNo.Text)
         row("Weight") = Trim(tbWeight.Text)
         row("CountryOfOrigin") = Trim(tbCountryOfOrigin.Text)
-        row("TransId") = Trim(txtboxtransid.Text)
-        row("TransName") = Trim(txtboxtransname.Text)
-        row("TransMode") = Trim(txtboxtransmode.Text)
         row("Distance") = Val(txtboxdistance.Text)
-        row("TransDocNo") = Trim(txtboxdocno.Text)
-        row("TransDocDt") = DtToYMD(Dtptrans.Value)
-        row("VehNo") = Trim(txtboxvehicleno.Text)
-        row("VehType") = Trim(txtboxvehicletype.Text)
         row("Cancellation") = "N"
         row("Created_By") = gblUserId
         row("Created_On") = DtToYMD(Today)
