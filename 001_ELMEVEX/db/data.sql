@@ -51,7 +51,12 @@ on conflict do nothing;
 insert into ELMEVEX_USER_PARAMETERS_MST (Company_Id, Branch_ID, User_Id)
 select 1, 1, 1 where not exists (select 1 from ELMEVEX_USER_PARAMETERS_MST);
 
-insert into HSN_validate (Id, createdDate) values (1, current_date) on conflict do nothing;
+-- The HSN service's list (its stand-in's table): none imported yet, so the first start offers them.
+insert into HSN_Service_List (HSNCode, Description, createdDate) values
+    ('8471', 'Automatic data processing machines and units thereof', '2024-04-01'),
+    ('8517', 'Telephone sets and other apparatus for the transmission or reception of voice, images or data', '2024-04-01'),
+    ('998314', 'Information technology design and development services', '2024-07-15')
+on conflict do nothing;
 
 insert into ELMEVEX_DECIMAL_PARAMETERS (Str, Value) values ('Decimal', 2), ('Update', 0) on conflict do nothing;
 

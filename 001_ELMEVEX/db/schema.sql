@@ -204,9 +204,18 @@ create table if not exists ELMEVEX_USER_PARAMETERS_MST (
     User_Id bigint
 );
 
--- Date of the last HSN import (MdiMain.GetHSNUpdatedDate).
+-- The HSN codes imported from the HSN service (FormImport, through ImportHSNDetails), each with the service's
+-- createdDate; MdiMain.GetHSNUpdatedDate asks the service for rows newer than the last one's.
 create table if not exists HSN_validate (
     Id bigint primary key,
+    createdDate timestamp
+);
+alter table HSN_validate add column if not exists HSNCode citext, add column if not exists Description citext;
+
+-- The HSN service stand-in's own list (stubs/WovenService/PortalHsn.vb answers getHSNVAL and GetHSNdata from it).
+create table if not exists HSN_Service_List (
+    HSNCode citext primary key,
+    Description citext,
     createdDate timestamp
 );
 

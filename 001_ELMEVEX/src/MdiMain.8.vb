@@ -254,7 +254,7 @@ Partial Public Class MdiMain
         Dim alertOK As Boolean = False
         ' The PDC report opens at start-up for every user when alertPDC is "Y".
         If pdc = "Y" Then
-            Dim objPDCReportRpt As New PDCReportNew
+            Dim objPDCReportRpt As New PDCReport
             objPDCReportRpt.Tag = "PDCReport"
             objPDCReportRpt.Text = "PDCReport"
             objPDCReportRpt.MdiParent = Me

@@ -2,7 +2,8 @@ Namespace ELMEVEX
 ''' <summary>
 ''' PDC status: the post-dated cheques of this company's receipts (ELMEVEX_PAYMENT_RECEIPT_HEADER, Pdc = 'Y') and payments
 ''' (ELMEVEX_Bill_Payment_Header, PDC = 'Y') due within the dates, with their status (PDC_Status: Pending, Cleared or
-''' Bounced); a status changed on a row is stored through PDCUpdate.
+''' Bounced); a status changed on a row is stored through PDCUpdate. Opened from its menu item (Tag R) and as the login
+''' alert (Tag PDCReport, which lists the cheques at once).
 ''' </summary>
 Public Class PDCReport
     Inherits System.Windows.Forms.Form
@@ -26,6 +27,7 @@ Public Class PDCReport
         DateTimePickerFromDate.Value = Today.AddDays(1 - Today.Day)
         DateTimePickerToDate.Value = Today.AddMonths(1)
         GrdDetails.MaxRows = 0
+        If Me.Tag = "PDCReport" Then GetCheques()
     End Sub
 
     ''' <summary>The post-dated cheques due (PdcDate) within the dates, by due date.</summary>

@@ -15,6 +15,9 @@ Public Class ClientSession
         For Each Setting As Xml.XmlElement In Config.SelectNodes("//My.MySettings/setting")
             My.MySettings.Default(Setting.GetAttribute("name")) = Setting.SelectSingleNode("value").InnerText
         Next
+        ' The HSN update offered at each login until it is imported is StartupAlertsTest's job; the other tests log in
+        ' as a site that does not check the HSN service.
+        My.MySettings.Default.IsNeedHSN = "N"
     End Sub
 
     ''' <summary>Runs Body inside a message loop and rethrows what it threw.</summary>
@@ -38,8 +41,8 @@ Public Class ClientSession
     ''' <summary>The texts of the message boxes that Answering saw, each followed by ";".</summary>
     Public Shared Messages As String
 
-    ''' <summary>Runs Act while a timer answers the message boxes it shows: their text is kept, Yes is pressed where offered.</summary>
-    Public Shared Sub Answering(ByVal Act As Action)
+    ''' <summary>Runs Act while a timer answers the message boxes it shows: their text is kept, Yes (or Press) is pressed where offered.</summary>
+    Public Shared Sub Answering(ByVal Act As Action, Optional ByVal Press As String = "Yes")
         Messages = ""
         Dim Closer As New System.Windows.Forms.Timer With {.Interval = 300}
         AddHandler Closer.Tick, Sub()
@@ -47,7 +50,7 @@ Public Class ClientSession
                                         If f.GetType().Name = "MessageBoxForm" Then
                                             Dim Text = f.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
                                             Messages &= If(Text Is Nothing, f.Text, CStr(Text.GetValue(f))) & ";"
-                                            Dim Yes = f.Controls.OfType(Of Button).FirstOrDefault(Function(b) b.Text.Replace("&", "") = "Yes")
+                                            Dim Yes = f.Controls.OfType(Of Button).FirstOrDefault(Function(b) b.Text.Replace("&", "") = Press)
                                             If Yes IsNot Nothing Then Yes.PerformClick() Else f.Close()
                                         End If
                                     Next
@@ -65,7 +68,7 @@ Public Class ClientSession
     End Sub
 
     ''' <summary>Logs in as admin through the login screen, as the program starts; returns the main window.</summary>
-    Public Shared Function LogIn() As MdiMain
+    Public Shared Function LogIn(Optional ByVal Press As String = "Yes") As MdiMain
         Dim domDoc As New Xml.XmlDocument
         domDoc.LoadXml(New WovenServ.WovenService().LoginRet.OuterXml)
         gblCompanyDS = cnvtToDs(domDoc)
@@ -73,7 +76,7 @@ Public Class ClientSession
         Screen.Show()
         Screen.txtUserCode.Text = "admin"
         Screen.txtPassword.Text = "admin"
-        Answering(Sub() Screen.BtnLogin.PerformClick())
+        Answering(Sub() Screen.BtnLogin.PerformClick(), Press)
         Assert.That(frmLogin.FMain, [Is].Not.Null, "logged in")
         Return frmLogin.FMain
     End Function

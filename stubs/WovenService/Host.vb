@@ -36,6 +36,7 @@ Module Host
         "ReportSchedularSave       save:xmlDoc         str",
         "Import_Customer_From_Access save:Ds           str",
         "Import_Category_From_Access save:Ds           str",
+        "ImportHSNDetails          save:xmlDoc         str",
         "UOMSave                   save:xmlDoc         str",
         "DepartmentSave            save:xmlDoc         str",
         "DesignationSave           save:xmlDoc         str",
@@ -191,10 +192,6 @@ Module Host
                 Dim req As New XmlDocument()
                 req.Load(ctx.Request.InputStream)
                 body = Soap(req, status)
-            ElseIf ctx.Request.Url.AbsolutePath.EndsWith("/getHSNVAL", StringComparison.OrdinalIgnoreCase) Then
-                ' The HSN cloud check at MdiMain load: this host keeps no newer HSN list than the client's.
-                type = "application/json"
-                body = Encoding.UTF8.GetBytes("{""StatusCode"":204,""Message"":""No HSN update after " & ctx.Request.QueryString("FromDate") & """}")
             Else
                 type = "text/plain"
                 body = Encoding.UTF8.GetBytes("WovenService stand-in")
