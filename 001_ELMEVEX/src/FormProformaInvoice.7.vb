@@ -95,10 +95,10 @@ Partial Public Class FormProformaInvoice
         End If
     End Sub
 
-    Private Sub Label23_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Label23_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Label23.Click
         Warehouse_Help()
     End Sub
-    Private Sub TxtWarehouse_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub TxtWarehouse_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles TxtWarehouse.KeyDown
         If e.KeyCode = Keys.F2 Or e.KeyCode = Keys.Enter Then
             Warehouse_Help()
             ComboBoxInvoice.Focus()

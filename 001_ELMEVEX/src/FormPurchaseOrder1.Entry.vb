@@ -205,6 +205,14 @@ Partial Public Class FormPurchaseOrder1
         If e.KeyCode = Keys.F2 Or e.KeyCode = Keys.Return Then Customer_Help()
     End Sub
 
+    ''' <summary>
+    ''' Ticked, the product help of the lines lists this customer's quotation lines (GridHelp reads
+    ''' GetFromQuatation) and each line keeps its quotation.
+    ''' </summary>
+    Private Sub ChkItemFromQuotation_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles ChkItemFromQuotation.CheckedChanged
+        GetFromQuatation = IIf(ChkItemFromQuotation.Checked, "Y", "N")
+    End Sub
+
     Private Sub txtSalesOrderNo_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtSalesOrderNo.KeyDown
         If (e.KeyCode = Keys.F2 Or e.KeyCode = Keys.Return) And Optype = "" Then SO_Help()
     End Sub
