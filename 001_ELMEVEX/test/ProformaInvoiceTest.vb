@@ -76,5 +76,43 @@ Public Class ProformaInvoiceTest
         frmLogin.FMain.Dispose()
     End Sub
 
+    <Test>
+    Public Sub WarehousePickedByEnterIsSaved()
+        ClientSession.InMessageLoop(AddressOf WarehouseJob)
+    End Sub
+
+    ''' <summary>A store that is not the default, typed in the warehouse box and picked by Enter, is the saved invoice's warehouse.</summary>
+    Private Shared Sub WarehouseJob()
+        Dim N = CStr(Now.Ticks)
+        SalesBillTest.Masters(N)
+        LogIn()
+        Dim Store = Rows("select Warehouse_Id from ELMEVEX_COMPANY_WAREHOUSE where Warehouse_Name='SB Store " & N & "'")
+        Update_Visible = True
+        frmLogin.FMain.MnuPI.PerformClick()
+        Dim Form = frmLogin.FMain.MdiChildren.OfType(Of FormProformaInvoice).Single()
+        Dim Box As Func(Of String, TextBox) = Function(Named) CType(Form.Controls.Find(Named, True).First(), TextBox)
+        Dim Grid As Object = Form.Controls.Find("GridDetails", True).First()
+        ClickToolbar(Form, "Add")
+        Box("TextBoxCustomerName").Text = "SB Customer " & N
+        SalesBillTest.Press(Box("TextBoxCustomerName"), Keys.F2)
+        Box("TxtWarehouse").Text = "SB Store " & N
+        SalesBillTest.Press(Box("TxtWarehouse"), Keys.Enter)
+        Assert.That(CStr(Box("TxtWarehouse").Tag), [Is].EqualTo(Store), "the store picked by its help")
+        ' One line, as the product help leaves it: in use, product, unit, quantity and rate.
+        Grid.Row = 1
+        Grid.Col = 1 : Grid.Text = "1"
+        Grid.Col = 5 : Grid.Text = "SB Item " & N : Grid.CellTag = Rows("select Product_Details_Id from ELMEVEX_Product_Details_Mst where ItemCode='SBI" & N & "'")
+        Grid.Col = 9 : Grid.CellTag = Rows("select UOM_Id from ELMEVEX_UOM_MST where UOM_Description='Nos" & N & "'")
+        Grid.Col = 11 : Grid.Text = "2"
+        Grid.Col = 12 : Grid.Text = "50"
+        ClickToolbar(Form, "Save")
+        Assert.That(Messages, [Is].EqualTo("Record Saved;" & Global_StrPrintMessage & ";"))
+        For Each Shown In Application.OpenForms.OfType(Of frmCryReport).ToArray() : Shown.Dispose() : Next
+        Assert.That(Rows("select H.Warehouse_id,H.NetAmount from ELMEVEX_ProformaInvoice_Header H,ELMEVEX_CUSTOMER_MST C where C.Customer_Id=H.Customer_Id and C.Customer_Name='SB Customer " & N & "'"),
+                    Does.Match("^" & Store & ",100\.0*$"), "saved with that store: 2 x 50")
+        Form.Dispose()
+        frmLogin.FMain.Dispose()
+    End Sub
+
 End Class
 End Namespace

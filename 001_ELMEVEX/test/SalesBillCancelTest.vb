@@ -50,5 +50,33 @@ Public Class SalesBillCancelTest
         frmLogin.FMain.Dispose()
     End Sub
 
+    <Test>
+    Public Sub CancelledBillsGoodsBackInStock()
+        ClientSession.InMessageLoop(AddressOf StockJob)
+    End Sub
+
+    ''' <summary>A bill of 2 of the item (50 in stock) saved on the sales invoice screen leaves 48; cancelled here, the 50 are back.</summary>
+    Private Shared Sub StockJob()
+        Dim N = CStr(Now.Ticks)
+        SalesBillTest.Masters(N)
+        Dim Bill = SalesBillTest.NewBill(N, "2")
+        ClickToolbar(Bill, "Save")
+        Assert.That(Messages, [Is].EqualTo("Record Saved;" & Global_StrPrintMessage & ";"))
+        Application.OpenForms.OfType(Of frmRDLCReportViewer).Single().Dispose()
+        Bill.Dispose()
+        Dim Stock = "select sum(S.Stock) from ELMEVEX_Stock_Warehouse S,ELMEVEX_Product_Details_Mst P where S.Product_Details_Id=P.Product_Details_Id and P.ItemCode='SBI" & N & "'"
+        Assert.That(Rows(Stock), [Is].EqualTo("48.0000"), "the bill took 2 out of stock")
+        Dim Id = Rows("select H.Sales_Bill_Id from ELMEVEX_Sales_Bill_Header H,ELMEVEX_CUSTOMER_MST C where C.Customer_Id=H.Customer_Id and C.Customer_Name='SB Customer " & N & "'")
+
+        Dim Form = Listed(Of FormSalesBillCancellation)(frmLogin.FMain.MenuItemInvoiceCancellation, Today)
+        ClickToolbar(Form, "Help")
+        BillRow(Form, Id).Cells("Select").Value = True
+        ClickToolbar(Form, "Save")
+        Assert.That(Messages, [Is].EqualTo("Do you want to cancel the selected Invoice(s) ?;Record Cancelled;"))
+        Assert.That(Rows("select Cancellation from ELMEVEX_Sales_Bill_Header where Sales_Bill_Id=" & Id) & "," & Rows(Stock), [Is].EqualTo("Y,50.0000"), "cancelled, its 2 back in stock")
+        Form.Dispose()
+        frmLogin.FMain.Dispose()
+    End Sub
+
 End Class
 End Namespace

@@ -7,7 +7,7 @@ Namespace ELMEVEX
 Public Class SalesBillTest
 
     ''' <summary>A key pressed on a control, as the user presses it (its KeyDown handlers run, their message boxes answered).</summary>
-    Private Shared Sub Press(ByVal Target As Control, ByVal Key As Keys)
+    Friend Shared Sub Press(ByVal Target As Control, ByVal Key As Keys)
         Answering(Sub() GetType(Control).GetMethod("OnKeyDown", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Target, {New KeyEventArgs(Key)}))
     End Sub
 
@@ -20,14 +20,30 @@ Public Class SalesBillTest
         Press(Grid, Keys.Enter)
     End Sub
 
-    Private Shared Function Cell(ByVal Grid As Object, ByVal Col As Integer, ByVal Row As Integer) As String
+    ''' <summary>Runs Act while a timer answers the multi-select help it opens: Pick ticks rows of its list, Enter takes them.</summary>
+    Friend Shared Sub Picking(ByVal Pick As Action(Of ListView), ByVal Act As Action)
+        Dim Picker As New System.Windows.Forms.Timer With {.Interval = 300}
+        AddHandler Picker.Tick, Sub()
+                                    For Each Help In Application.OpenForms.OfType(Of frmHelpmulti).ToArray()
+                                        Picker.Stop()
+                                        Dim List = CType(Help.Controls.Find("lstView", True).First(), ListView)
+                                        Pick(List)
+                                        GetType(Control).GetMethod("OnKeyDown", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(List, {New KeyEventArgs(Keys.Enter)})
+                                    Next
+                                End Sub
+        Picker.Start()
+        Act()
+        Picker.Stop()
+    End Sub
+
+    Friend Shared Function Cell(ByVal Grid As Object, ByVal Col As Integer, ByVal Row As Integer) As String
         Grid.Col = Col : Grid.Row = Row
         Return Grid.Text
     End Function
 
     ''' <summary>The masters a bill needs, under names of this run: a customer in the company's state, CGST and SGST 9%
     ''' ledgers, a sales ledger, a warehouse, a product at 100 with 18% tax and 50 in stock there; the base currency if none.</summary>
-    Private Shared Sub Masters(ByVal N As String)
+    Friend Shared Sub Masters(ByVal N As String)
         Dim NextId = Function(Table As String, Key As String) "(select isnull(max(" & Key & "),0)+1 from " & Table & ")"
         Dim Ledger = Sub(Name As String, Cols As String, Vals As String) Rows("insert into ELMEVEX_CUSTOMER_MST (Customer_Id,Customer_Name,Company_Id,Active,Common" & Cols & ") values (" &
                                                                              NextId("ELMEVEX_CUSTOMER_MST", "Customer_Id") & ",'" & Name & "',1,'Y','0'" & Vals & ") returning Customer_Id")
@@ -138,7 +154,7 @@ Public Class SalesBillTest
     End Sub
 
     ''' <summary>The screen opened from its menu with a new bill entered as BillJob enters it: the masters of N, Qty of the item.</summary>
-    Private Shared Function NewBill(ByVal N As String, ByVal Qty As String) As FormSalesBill
+    Friend Shared Function NewBill(ByVal N As String, ByVal Qty As String) As FormSalesBill
         LogIn()
         Update_Visible = True
         Answering(AddressOf frmLogin.FMain.MenuItemSalesBill.PerformClick)
@@ -278,6 +294,66 @@ Public Class SalesBillTest
         ClickToolbar(Form, "Help")
         ClickToolbar(Form, "Delete")
         Assert.That(Rows(InStock), [Is].EqualTo("2"), "a deleted bill's serials are back in stock")
+        Form.Dispose()
+        frmLogin.FMain.Dispose()
+    End Sub
+
+    <Test>
+    Public Sub BillFromAnApprovedSalesOrder()
+        ClientSession.InMessageLoop(AddressOf OrderJob)
+    End Sub
+
+    ''' <summary>
+    ''' An order of 4 of the item at 100 entered on the sales order screen (its product help) and approved through Sales Order
+    ''' Approval; a new bill "From Sales Order" lists it in the order cell's help and takes its line (USP_salesbillorder_Help):
+    ''' 4 x 100 + CGST 9% + SGST 9% = 472. The saved line keeps the order's line and takes the 4 out of stock (50 - 4).
+    ''' </summary>
+    Private Shared Sub OrderJob()
+        Dim N = CStr(Now.Ticks)
+        Masters(N)
+        LogIn()
+        Update_Visible = True
+        frmLogin.FMain.MenuItemSalesOrder.PerformClick()
+        Dim Order = frmLogin.FMain.MdiChildren.OfType(Of FormPurchaseOrder1).Single()
+        Dim OFind = Function(Name As String) Order.Controls.Find(Name, True).First()
+        Dim OGrid As Object = OFind("GridDetails")
+        ClickToolbar(Order, "Add")
+        OFind("TextBoxSupplierName").Text = "SB Customer " & N
+        Press(OFind("TextBoxSupplierName"), Keys.Enter)
+        OGrid.Col = 5 : OGrid.Row = 1 : OGrid.Text = "SB Item " & N
+        OGrid.SetActiveCell(5, 1)
+        Picking(Sub(List) List.Items(0).Checked = True, Sub() Press(OGrid, Keys.Enter))
+        OGrid.Col = 13 : OGrid.Row = 1 : OGrid.Text = "4"
+        ClickToolbar(Order, "Save")
+        Assert.That(Messages, [Is].EqualTo("Record Saved;"))
+        Dim OrderLine = Rows("select H.Order_Id,H.prefix_order_no,D.Order_Dtl_ID,D.Order_Qty,D.Act_Rate,H.Net_Amount from ELMEVEX_SalesOrder_Hdr H,ELMEVEX_SalesOrder_Dtl D,ELMEVEX_CUSTOMER_MST C" &
+                             " where D.Order_Id=H.Order_Id and C.Customer_Id=H.Customer_Id and C.Customer_Name='SB Customer " & N & "'").Split(","c)
+        Assert.That(String.Join(",", OrderLine.Skip(3)), [Is].EqualTo("4.0000,100.0000,472.0000"), "the order: 4 at 100 with GST")
+        Order.Dispose()
+        SalesOrderApprovalTest.ApproveFromList(OrderLine(0))
+
+        Answering(AddressOf frmLogin.FMain.MenuItemSalesBill.PerformClick)
+        Dim Form = frmLogin.FMain.MdiChildren.OfType(Of FormSalesBill).Single()
+        Dim Find = Function(Name As String) Form.Controls.Find(Name, True).First()
+        Dim Grid As Object = Find("GridDetails")
+        ClickToolbar(Form, "Add")
+        For Each Box In {"TextBoxCustomerName=SB Customer ", "TxtWarehouse=SB Store ", "txtSalesLedger=SB Sales "}
+            Find(Box.Split("="c)(0)).Text = Box.Split("="c)(1) & N
+            Press(Find(Box.Split("="c)(0)), Keys.Enter)
+        Next
+        CType(Find("ComboBoxInvoice"), ComboBox).SelectedIndex = 1
+        Grid.SetActiveCell(3, 1)
+        Picking(Sub(List) List.Items(0).Checked = True, Sub() Press(Grid, Keys.Enter))
+        Assert.That(Cell(Grid, 3, 1) & "," & Cell(Grid, 7, 1) & "," & Val(Cell(Grid, 21, 1)) & "," & Val(Cell(Grid, 25, 1)), [Is].EqualTo(OrderLine(1) & ",SB Item " & N & ",4,100"), "the order's line came in")
+        Assert.That(Find("TextBoxNetAmount").Text, [Is].EqualTo("472.00"), "4 x 100, CGST 9% and SGST 9%")
+        ClickToolbar(Form, "Save")
+        Assert.That(Messages, [Is].EqualTo("Record Saved;" & Global_StrPrintMessage & ";"))
+        Application.OpenForms.OfType(Of frmRDLCReportViewer).Single().Dispose()
+        Assert.That(Rows("select D.Order_Id,D.Order_Dtl_ID,D.Act_Qty,H.Net_Amount from ELMEVEX_Sales_Bill_Header H,ELMEVEX_Sales_Bill_Detail D,ELMEVEX_CUSTOMER_MST C" &
+                         " where D.Sales_Bill_Id=H.Sales_Bill_Id and C.Customer_Id=H.Customer_Id and C.Customer_Name='SB Customer " & N & "'"),
+                    [Is].EqualTo(OrderLine(0) & "," & OrderLine(2) & ",4.0000,472.0000"), "the bill's line keeps the order's line")
+        Assert.That(Rows("select sum(S.Stock) from ELMEVEX_Stock_Warehouse S,ELMEVEX_Product_Details_Mst P where S.Product_Details_Id=P.Product_Details_Id and P.ItemCode='SBI" & N & "'"),
+                    [Is].EqualTo("46.0000"), "the bill took 4 out of stock")
         Form.Dispose()
         frmLogin.FMain.Dispose()
     End Sub

@@ -7,6 +7,29 @@ Namespace ELMEVEX
 <TestFixture, Apartment(ApartmentState.STA)>
 Public Class SalesOrderApprovalTest
 
+    ''' <summary>Approves this order as a user does: its row in the pending list double-clicked, Approve ticked on the order, saved.</summary>
+    Friend Shared Sub ApproveFromList(ByVal OrderId As String)
+        frmLogin.FMain.MenuItemSalesOrderApproval.PerformClick()
+        Dim Form = frmLogin.FMain.MdiChildren.OfType(Of FormSalesOrderApproval).Single()
+        Form.RadioButtonPending.Checked = True
+        Answering(Sub() Form.ButtonShowReport.PerformClick())
+        Dim Grid = Form.GrdDetails
+        Dim Row = Enumerable.Range(1, Grid.MaxRows).First(Function(r)
+                                                               Grid.Row = r : Grid.Col = 1
+                                                               Return Val(Grid.CellTag) = Val(OrderId)
+                                                           End Function)
+        Grid.SetActiveCell(1, Row)
+        Dim DblClick = CType(Grid.GetType().GetField("DblClickEvent", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(Grid), [Delegate])
+        Answering(Sub() DblClick.DynamicInvoke(Grid, New AxFPSpreadADO._DSpreadEvents_DblClickEvent With {.col = 1, .row = Row}))
+        Dim Order1 = Application.OpenForms.OfType(Of FormPurchaseOrder1).Single()
+        ClickToolbar(Order1, "Edit")
+        CType(Order1.Controls.Find("CheckBoxApporve", True).First(), CheckBox).Checked = True
+        ClickToolbar(Order1, "Save")
+        Assert.That(Messages, [Is].EqualTo("Record Saved;"), "approved")
+        Order1.Dispose()
+        Form.Dispose()
+    End Sub
+
     <Test>
     Public Sub PendingOrderListedApprovedAndStored()
         ClientSession.InMessageLoop(AddressOf ApprovalJob)

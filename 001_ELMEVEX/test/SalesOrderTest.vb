@@ -97,5 +97,61 @@ Public Class SalesOrderTest
         frmLogin.FMain.Dispose()
     End Sub
 
+    <Test>
+    Public Sub OrderLinesFromTheCustomersQuotation()
+        ClientSession.InMessageLoop(AddressOf FromQuotationJob)
+    End Sub
+
+    ''' <summary>
+    ''' A quotation of 3 of the item at 120 saved on the quotation screen; a new order with "Get Products from Quotation"
+    ''' ticked lists that quotation's lines in the product help, takes the line with its quantity and rate (3 x 120 = 360)
+    ''' and saves it with the quotation and its line.
+    ''' </summary>
+    Private Shared Sub FromQuotationJob()
+        Dim N = CStr(Now.Ticks)
+        SalesBillTest.Masters(N)
+        LogIn()
+        Update_Visible = True
+        Dim Prod = Rows("select Product_Details_Id from ELMEVEX_Product_Details_Mst where ItemCode='SBI" & N & "'")
+        frmLogin.FMain.MenuItemQuotation.PerformClick()
+        Dim Quotation = frmLogin.FMain.MdiChildren.OfType(Of FormQuotation).Single()
+        Dim QGrid As Object = Quotation.Controls.Find("GridDetails", True).First()
+        ClickToolbar(Quotation, "Add")
+        Quotation.Controls.Find("TextBoxCustomerName", True).First().Text = "SB Customer " & N
+        SalesBillTest.Press(Quotation.Controls.Find("TextBoxCustomerName", True).First(), Keys.Return)
+        ' The line as the product help leaves it (product, its unit), then quantity and rate.
+        QGrid.Row = 1 : QGrid.Col = 1 : QGrid.Text = "1"
+        QGrid.Col = 3 : QGrid.CellTag = Prod
+        QGrid.Col = 4 : QGrid.Text = "SB Item " & N : QGrid.CellTag = Prod
+        QGrid.Col = 8 : QGrid.Text = "Nos" & N : QGrid.CellTag = Rows("select UOM_Id from ELMEVEX_UOM_MST where UOM_Description='Nos" & N & "'")
+        QGrid.Col = 10 : QGrid.Text = "3"
+        QGrid.Col = 11 : QGrid.Text = "120.00"
+        ClickToolbar(Quotation, "Save")
+        Assert.That(Messages, Does.StartWith("Record Saved;"))
+        Dim Quoted = Rows("select H.Quotation_Id,H.Quotation_No,D.Quotation_Detail_Id from ELMEVEX_Quotation_Header H,ELMEVEX_Quotation_Detail D,ELMEVEX_CUSTOMER_MST C" &
+                          " where D.Quotation_Id=H.Quotation_Id and C.Customer_Id=H.Customer_Id and C.Customer_Name='SB Customer " & N & "'").Split(","c)
+        Quotation.Dispose()
+
+        frmLogin.FMain.MenuItemSalesOrder.PerformClick()
+        Dim Form = frmLogin.FMain.MdiChildren.OfType(Of FormPurchaseOrder1).Single()
+        Dim Find = Function(Named As String) Form.Controls.Find(Named, True).First()
+        Dim Grid As Object = Find("GridDetails")
+        ClickToolbar(Form, "Add")
+        CType(Find("ChkItemFromQuotation"), CheckBox).Checked = True
+        Find("TextBoxSupplierName").Text = "SB Customer " & N
+        SalesBillTest.Press(Find("TextBoxSupplierName"), Keys.Return)
+        Grid.Col = 5 : Grid.Row = 1 : Grid.Text = "SB Item " & N
+        Grid.SetActiveCell(5, 1)
+        SalesBillTest.Picking(Sub(List) List.Items(0).Checked = True, Sub() SalesBillTest.Press(Grid, Keys.Return))
+        Assert.That(SalesBillTest.Cell(Grid, 5, 1) & "," & SalesBillTest.Cell(Grid, 13, 1) & "," & SalesBillTest.Cell(Grid, 16, 1), [Is].EqualTo("SB Item " & N & ",3,120.00"), "its line came in")
+        ClickToolbar(Form, "Save")
+        Assert.That(Messages, [Is].EqualTo("Record Saved;"))
+        Assert.That(Rows("select D.Quotation_Id,D.QuotationDtlId,D.Product_Id,D.Order_Qty,D.Rate,D.Amount from ELMEVEX_SalesOrder_Hdr H,ELMEVEX_SalesOrder_Dtl D,ELMEVEX_CUSTOMER_MST C" &
+                         " where D.Order_Id=H.Order_Id and C.Customer_Id=H.Customer_Id and C.Customer_Name='SB Customer " & N & "'"),
+                    [Is].EqualTo(Quoted(0) & "," & Quoted(2) & "," & Prod & ",3.0000,120.0000,360.0000"), "the line keeps its quotation")
+        Form.Dispose()
+        frmLogin.FMain.Dispose()
+    End Sub
+
 End Class
 End Namespace
