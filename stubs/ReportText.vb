@@ -1,7 +1,8 @@
 ' Shared part of the report stand-ins (Crystal Reports and RDLC, see CrystalDecisions.vb and
 ' ReportViewer.vb): lays a report out as plain text lines (its name, its parameters, its data tables),
 ' writes those lines as a simple PDF (hand-written PDF syntax, standard Helvetica font, A4 pages),
-' prints them with System.Drawing.Printing and shows parameters and tables in a viewer control.
+' prints them with System.Drawing.Printing (where no printer is installed, each copy is written as that PDF
+' into the folder PrintFolder, /tmp/elmevex-print) and shows parameters and tables in a viewer control.
 Imports System.Drawing.Printing
 Imports System.IO
 Imports System.Linq
@@ -10,6 +11,9 @@ Imports System.Text
 Namespace Stubs
     Friend Module ReportText
         Private Const LinesPerPage As Integer = 76, MaxChars As Integer = 125
+        ''' <summary>Where the print goes on a machine with no printer: one PDF file per copy.</summary>
+        Friend ReadOnly PrintFolder As String = Path.Combine(Path.GetTempPath(), "elmevex-print")
+        Private printed As Integer
 
         ''' <summary>The report as text lines: the name, "name = value" per parameter, then each table.</summary>
         Friend Function Lines(name As String, params As IEnumerable(Of KeyValuePair(Of String, String)), tables As IEnumerable(Of DataTable)) As List(Of String)
@@ -71,8 +75,17 @@ Namespace Stubs
             Return ms.ToArray()
         End Function
 
-        ''' <summary>Prints the lines on the default printer, LinesPerPage lines to a page.</summary>
+        ''' <summary>Prints the lines on the default printer, LinesPerPage lines to a page; with no printer
+        ''' installed, writes each copy as a PDF file into PrintFolder.</summary>
         Friend Sub Print(text As List(Of String), copies As Integer, collate As Boolean)
+            If PrinterSettings.InstalledPrinters.Count = 0 Then
+                Directory.CreateDirectory(PrintFolder)
+                For c = 1 To Math.Max(1, copies)
+                    printed += 1
+                    File.WriteAllBytes(Path.Combine(PrintFolder, "print-" & Now.ToString("yyyyMMdd-HHmmss-fff") & "-" & printed & ".pdf"), Pdf(text))
+                Next
+                Return
+            End If
             Dim n = 0
             Using doc As New PrintDocument, f As New Font("Arial", 8)
                 doc.PrinterSettings.Copies = CShort(Math.Max(1, copies))

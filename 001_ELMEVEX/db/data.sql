@@ -228,8 +228,20 @@ insert into StateMst (StateId, StateName, StateCode)
 -- The groups the customer and supplier modes save their ledgers under (the helps filter on these names).
 insert into ELMEVEX_ACCGROUP_MST (Group_Id, GroupName, Under_Group_Id, Active)
     select (select coalesce(max(Group_Id), 0) from ELMEVEX_ACCGROUP_MST) + row_number() over (), g, 0, 'Y'
-    from (values ('Sundry Debtors'), ('Sundry Creditors')) v(g)
+    from (values ('Sundry Debtors'), ('Sundry Creditors'), ('Purchase Accounts')) v(g)
     where not exists (select 1 from ELMEVEX_ACCGROUP_MST where GroupName = v.g);
+-- The ledger the purchase bill and debit note postings take (View_Acc_Ledger, a9notes_post, a9misc_post: the first
+-- ledger of group 'Purchase Accounts'), for every company, as the General Ledger screen saves one (texts '', numbers 0).
+insert into ELMEVEX_CUSTOMER_MST
+select (jsonb_populate_record(null::ELMEVEX_CUSTOMER_MST, (select jsonb_object_agg(column_name, case when data_type like 'timestamp%'
+        then to_jsonb(current_date) when data_type in ('USER-DEFINED', 'text') then '""'::jsonb else '0'::jsonb end)
+          from information_schema.columns where table_name = 'elmevex_customer_mst')
+     || jsonb_build_object('customer_id', (select coalesce(max(Customer_Id), 0) + 1 from ELMEVEX_CUSTOMER_MST),
+        'customer_name', 'Purchase Accounts', 'company_id', 1, 'common', 1, 'active', 'Y', 'openbaltype', 'Dr',
+        'group_id', G.Group_Id))).*
+  from ELMEVEX_ACCGROUP_MST G
+ where G.GroupName = 'Purchase Accounts'
+   and not exists (select 1 from ELMEVEX_CUSTOMER_MST C where C.Group_Id = G.Group_Id);
 
 -- g10join (issue 10): the e-invoice and e-way bill portals (host stand-ins PortalEInvoice.vb, PortalEway.vb) for
 -- company 1, branch 1, environment SANDBOX (the Etype parameter). Replaces g10einv and g10eway's data.

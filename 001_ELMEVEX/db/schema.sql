@@ -650,6 +650,9 @@ left outer join ELMEVEX_TAX_MST as T on T.Tax_Id = P.Tax_Id;
 
 create or replace view ELMEVEX_View_Product_Details_General as
 select * from ELMEVEX_View_Product_Details_Master;
+-- The item reports (FormItemDetails: the picked items' categories, Category_Id and Category_Description) read the same rows.
+create or replace view ELMEVEX_View_Product_Details_Quotation as
+select * from ELMEVEX_View_Product_Details_Master;
 
 -- Sales man commission (FormSalesManComm): SalesManSaveCom stores ELMEVEX_SALES_MAN_COMMISSION, the table its
 -- help (ELMEVEX_SalesManCommHelp, joined to ELMEVEX_USER_MST) reads; the monthly targets are read by the help only

@@ -54,9 +54,10 @@ Public Class DebitNoteTest
         Assert.That(Before - Val(ItemReceiptTest.Stock(Prod, Store)), [Is].EqualTo(2), "2 out")
         Assert.That(Rows(Bills), [Is].EqualTo("160.0000,2.0000"), "the bill debited with 2 x 80, 2 counted as returned")
         Dim Id = Val(Find("TextBoxMRNo").Tag)
-        Dim Posted = "select max(case when P.LedgerId=H.Supp_Id then P.Debit end)||','||sum(P.Debit-P.Credit) from ELMEVEX_Acc_Posting P join ELMEVEX_MaterialReturn_Header H on H.Return_Id=P.VoucherId" &
+        Dim Posted = "select max(case when P.LedgerId=H.Supp_Id then P.Debit end)||','||sum(P.Debit-P.Credit)||','||string_agg(case when P.Credit<>0 then coalesce(C.Customer_Name,'ledger 0') end,',')" &
+                     " from ELMEVEX_Acc_Posting P join ELMEVEX_MaterialReturn_Header H on H.Return_Id=P.VoucherId left join ELMEVEX_CUSTOMER_MST C on C.Customer_Id=P.LedgerId" &
                      " where P.VoucherType='DN' and P.VoucherId=" & Id
-        Assert.That(Rows(Posted), [Is].EqualTo("160.0000,0.0000"), "posted: the supplier Dr 160, balanced")
+        Assert.That(Rows(Posted), [Is].EqualTo("160.0000,0.0000,Purchase Accounts"), "posted: the supplier Dr 160, the first-start Purchase Accounts ledger Cr, balanced")
 
         Dim Note = Find("TextBoxMRNo").Text
         ClickToolbar(Form, "Mode")

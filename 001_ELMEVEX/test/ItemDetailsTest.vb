@@ -50,11 +50,24 @@ Public Class ItemDetailsTest
         Assert.That(Val(Box.Tag), [Is].GreaterThan(0), Text & " picked " & Messages)
     End Sub
 
-    ''' <summary>The item as its multi-pick help leaves it: its description, its id in Tag.</summary>
+    ''' <summary>The item typed and picked through its multi-pick help (Enter; the one match ticked and taken): its
+    ''' id in Tag, its category shown.</summary>
     Private Shared Sub PickItem(ByVal Form As Form, ByVal N As String)
         Dim Box As Control = Find(Form, "TextBoxItem")
         Box.Text = "CW Item " & N
-        Box.Tag = Rows("select Product_Details_Id from ELMEVEX_Product_Details_Mst where ItemCode='CWI" & N & "'")
+        Dim Picker As New System.Windows.Forms.Timer With {.Interval = 300}
+        AddHandler Picker.Tick, Sub()
+                                    For Each Help In Application.OpenForms.OfType(Of frmHelpmulti).ToArray()
+                                        Picker.Stop()
+                                        CType(Help.Controls.Find("ChkSelectAll", True).First(), CheckBox).Checked = True
+                                        GetType(Control).GetMethod("OnKeyDown", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Help.Controls.Find("lstView", True).First(), {New KeyEventArgs(Keys.Enter)})
+                                    Next
+                                End Sub
+        Picker.Start()
+        Answering(Sub() GetType(Control).GetMethod("OnKeyDown", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Box, {New KeyEventArgs(Keys.Enter)}))
+        Picker.Stop()
+        Assert.That(Messages & Box.Tag & "," & Find(Form, "TextBoxCategory").Text,
+                    [Is].EqualTo(Rows("select Product_Details_Id from ELMEVEX_Product_Details_Mst where ItemCode='CWI" & N & "'") & ",CW Cat " & N), "the item picked, its category shown")
     End Sub
 
     Private Shared Sub Press(ByVal Form As Form, ByVal Button As String)

@@ -90,6 +90,9 @@ Public Class PurchaseBillTest
                          " join ELMEVEX_CUSTOMER_MST C on C.Customer_Id=H.Supplier_Id left join ELMEVEX_Inventory I on I.TransType=11 and I.TransDetailId=D.PurDtlId" &
                          " where C.Customer_Name='PB Supplier " & N & "' and H.PurNo='" & BillNo & "'"),
                     [Is].EqualTo("INV" & N & ",160.0000,14.4000,14.4000,188.8000,2.0000,80.0000,2.0000"), "one bill with one line, numbered as shown, its goods in stock")
+        Assert.That(Rows("select string_agg(coalesce(C.Customer_Name,'ledger 0')||' '||P.Debit||'/'||P.Credit, ';' order by P.Debit, P.Credit) from View_Acc_Ledger P join Elmevex_PurchaseBill_Hdr H on H.PurId=P.VoucherId" &
+                         " left join ELMEVEX_CUSTOMER_MST C on C.Customer_Id=P.LedgerId where P.VoucherType='PB' and H.PurNo='" & BillNo & "' and H.PurInvNo='INV" & N & "'"),
+                    [Is].EqualTo("PB Supplier " & N & " 0/188.8000;Purchase Accounts 188.8000/0"), "posted: the supplier Cr 188.80, the first-start Purchase Accounts ledger Dr the rest (no tax ledger on the tax); balanced")
 
         Form.Dispose()
         frmLogin.FMain.MenuItemPurchaseBill.PerformClick()

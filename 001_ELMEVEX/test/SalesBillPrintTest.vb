@@ -1,6 +1,6 @@
 ' Sales Bill Print (Reports > Sales, MnuItemSalesPrint) opens FormSalesBillPrint: Print sends each bill from the From
 ' bill to the To bill through its Crystal print (UspSalesBillPrintNewPELLELIA; the layout's data in SalesBillPrint.xml)
-' to the printer; bills and copies are required.
+' to the printer (here none: the print folder of the report stand-in); bills and copies are required.
 Imports System.Threading
 
 Namespace ELMEVEX
@@ -30,9 +30,14 @@ Public Class SalesBillPrintTest
                 Assert.That(Messages, Does.EndWith("Please Enter the No of Copies ;"), "no copies")
                 Copies.Text = "1"
                 IO.File.Delete(CryXmlPath & "\SalesBillPrint.xml")
+                Dim Folder = IO.Path.Combine(IO.Path.GetTempPath(), "elmevex-print")
+                Dim Before = If(IO.Directory.Exists(Folder), IO.Directory.GetFiles(Folder), New String() {})
                 DCReportBillWiseTest.Press(Form, "ButtonShowReport")
-                Assert.That(Messages.Replace("No printers are installed.;", ""), [Is].EqualTo(Global_StrPrintMessage & ";"), "sent to the printer (this machine has none)")
+                Assert.That(Messages, [Is].EqualTo(Global_StrPrintMessage & ";"), "printed")
                 Assert.That(IO.File.ReadAllText(CryXmlPath & "\SalesBillPrint.xml"), Does.Contain("OB Item " & N).And.Contain("<taxableamt>200.0000<"), "the bill's data")
+                ' This machine has no printer: the printed copy is in the print folder.
+                Dim Printed = IO.Directory.GetFiles(Folder).Except(Before).Select(Function(f) IO.File.ReadAllText(f)).ToArray()
+                Assert.That(Printed.Length & String.Join("", Printed), Does.StartWith("1%PDF").And.Contain("pono = PO" & N & " /").And.Contain("taxableamt = 200.00)").And.Contain("RsInWords = Two Hundred Thirty Six "), "one copy of the bill: 200 taxable, 236 net")
                 IO.File.Delete(CryXmlPath & "\SalesBillPrint.xml")
                 Form.Dispose()
                 frmLogin.FMain.Dispose()
