@@ -1,6 +1,7 @@
 ' Accounts > Cash Flow / Fund Flow open ProFitNLoss (Tags "Cash Flow Report" / "Fund Flow Report"): OK lists, from
 ' USP_CashFlow, the money in and out of the cash/bank ledgers by the other ledger, between the opening (with the
-' ledgers' opening balances, here dated on the range's first day) and closing balances; from USP_FundFlow, each account group's change as a source or an application of funds; both sides equal.
+' ledgers' opening balances, here dated on the range's first day) and closing balances; from USP_FundFlow, each
+' account group's change as a source or an application of funds; both sides equal.
 Imports System.Threading
 
 Namespace ELMEVEX
