@@ -1361,6 +1361,16 @@ end $$;
 create or replace trigger Elmevex_PurchaseBill_Hdr_No before insert on Elmevex_PurchaseBill_Hdr
     for each row execute function Elmevex_PurchaseBill_Hdr_No();
 
+-- What the payments paid on a bill (Update_Paid_Amt, written by BillPaymentSave) is read as Update_Bill_Amount by the
+-- payment request, the dashboard and the reports: the two stay one value.
+create or replace function Elmevex_PurchaseBill_Hdr_Paid() returns trigger language plpgsql as $$
+begin
+    new.Update_Bill_Amount := new.Update_Paid_Amt;
+    return new;
+end $$;
+create or replace trigger Elmevex_PurchaseBill_Hdr_Paid before insert or update on Elmevex_PurchaseBill_Hdr
+    for each row execute function Elmevex_PurchaseBill_Hdr_Paid();
+
 -- Stock (p8stock's ELMEVEX_Inventory, TransType 11 purchase bill): a line that brings the goods itself (not billed
 -- from an item receipt, which wrote them already) comes in, in the primary unit, into the bill's warehouse; its
 -- move goes with the line (an edited bill's lines are replaced, a deleted bill's removed).

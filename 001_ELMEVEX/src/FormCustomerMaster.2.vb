@@ -551,6 +551,7 @@ Partial Public Class FormCustomerMaster
             Case "Add"
                 ClearText()
                 OpType = "New"
+                TextBoxCompany.Tag = gblCompId
                 SetModeGroup()
                 ToolbarWhenAdd(tbrGeneral)
                 TextboxName.Focus()

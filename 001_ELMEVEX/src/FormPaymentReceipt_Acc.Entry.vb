@@ -177,7 +177,7 @@ Partial Public Class FormPaymentReceipt_Acc
         Next
         Hdr.Rows.Add(Val(txtReceiptNo.Tag), Val(txtReceiptNo.Text), "", Format(DateTimePickerReceiptDate.Value, "yyyy-MM-dd"), gblCompId, gblBranchId, gblFiscalYear,
                      Cmbpaymentmode.Text, Val(TextBoxPayNow.Text), Trim(txtChequeNo.Text), Format(DTPChequeNo.Value, "yyyy-MM-dd"), Trim(txtChequeBank.Text),
-                     Val(TextBoxBank.Tag), Trim(TextBoxRemarks.Text), "R", "Y", IIf(CheckBoxPdc.Checked, "Y", "N"), Format(DateTimePickerPdcDate.Value, "yyyy-MM-dd"),
+                     Val(TextBoxBank.Tag), Trim(TextBoxRemarks.Text), "R", 1, IIf(CheckBoxPdc.Checked, "Y", "N"), Format(DateTimePickerPdcDate.Value, "yyyy-MM-dd"),
                      Cmbpaymentmode.Text, "N", gblUserId, Optype)
         Dim Dtl As DataTable = Ds.Tables.Add("ELMEVEX_Payment_Receipt_Detail")
         For Each C As String In New String() {"Payment_Receipt_Id", "LedgerId", "BillType", "Sales_Bill_Id", "Sales_Bill_No", "Sales_Bill_Date", "Bill_Amount", "Already_Paid_Amount", "Pay_Now", "Bill_Amount_Paid", "Balance_Amount", "OpType"}

@@ -171,7 +171,7 @@ Partial Public Class FormPayment_Acc
         Next
         Hdr.Rows.Add(Val(txtPaymentNo.Tag), Val(txtPaymentNo.Text), Format(DateTimePickerVoucherDate.Value, "yyyy-MM-dd"), Val(txtLedger.Tag), gblCompId, gblBranchId, gblFiscalYear,
                      Cmbpaymentmode.Text, Val(txtNetAmt.Text), Trim(txtChequeNo.Text), Format(DTPChequeNo.Value, "yyyy-MM-dd"), Trim(txtChequeBank.Text),
-                     Val(TextBoxBank.Tag), Trim(TextBoxRemarks.Text), "Y", 0, IIf(CheckBoxPdc.Checked, "Y", "N"), Format(DateTimePickerPdcDate.Value, "yyyy-MM-dd"),
+                     Val(TextBoxBank.Tag), Trim(TextBoxRemarks.Text), 1, 0, IIf(CheckBoxPdc.Checked, "Y", "N"), Format(DateTimePickerPdcDate.Value, "yyyy-MM-dd"),
                      Cmbpaymentmode.Text, "N", gblUserId, Optype)
         Dim Dtl As DataTable = Ds.Tables.Add("ELMEVEX_Bill_Payment_Detail")
         For Each C As String In New String() {"Bill_Payment_Id", "PO_Receipt_Id", "PO_Receipt_No", "BillType", "PO_Receipt_Date", "Amount", "Already_Paid_Amount", "Pay_Now", "Balance_Amount", "OpType"}

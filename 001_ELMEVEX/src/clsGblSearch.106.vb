@@ -252,12 +252,12 @@ Partial Public Class clsGblSearch
         StrColWidth(15) = 0
 
 
-        ' Only customers of Type 'Walkin' whose Customer_Id matches a commission's SALES_MAN_ID
+        ' Only customers of Type 'Dealer' whose Customer_Id matches a commission's SALES_MAN_ID
         ' are listed. The brackets quote YEAR as an identifier.
         HelpQry = "select distinct CM.Customer_Id,CM.Customer_Name,CM.Type,SMC.COMMISSION_ID,SMC.SALES_MAN_ID,SMC.[YEAR],SMC.COMMISSION_BY,SMC.COMMISSION_PERCENTAGE,SMC.COMMISSION_AMOUNT,SMC.QUARTERLY_TARGET_ONE,SMC.QUARTERLY_TARGET_TWO,SMC.QUARTERLY_TARGET_THREE,SMC.QUARTERLY_TARGET_FOUR,SMC.HALF_TARGET_ONE,SMC.HALF_TARGET_TWO,SMC.YEARLY_TARGET from ELMEVEX_CUSTOMER_MST as CM,ELMEVEX_Dealer_COMMISSION as SMC" &
-                  "  where  SMC.SALES_MAN_ID=CM.Customer_Id and CM.Type='Walkin'"
+                  "  where  SMC.SALES_MAN_ID=CM.Customer_Id and CM.Type='Dealer'"
 
-        ' StrCond follows the Walkin filter, so it must also begin with " AND ".
+        ' StrCond follows the Dealer filter, so it must also begin with " AND ".
         HelpQry = HelpQry + StrCond
         HelpQry = HelpQry + " Order by SMC.SALES_MAN_ID Desc"
 

@@ -73,6 +73,31 @@ Public Class CustomerMasterTest
         frmLogin.FMain.Dispose()
     End Sub
 
+    ''' <summary>A new ledger belongs to the signed-in company: the sales invoice's customer help (this company's ledgers) finds it.</summary>
+    <Test>
+    Public Sub NewCustomerFoundBySalesBillHelp()
+        ClientSession.InMessageLoop(AddressOf CompanyJob)
+    End Sub
+
+    Private Shared Sub CompanyJob()
+        LogIn()
+        Dim Form As Form = Open(frmLogin.FMain.MnuCusMaster), Name = "Customer " & Now.Ticks
+        ClickToolbar(Form, "Add")
+        Ctl(Of TextBox)(Form, "TextboxName").Text = Name
+        ClickToolbar(Form, "Save")
+        Assert.That(Messages, [Is].EqualTo("Record Saved;"))
+        Form.Dispose()
+
+        Answering(AddressOf frmLogin.FMain.MenuItemSalesBill.PerformClick)
+        Form = frmLogin.FMain.MdiChildren.OfType(Of FormSalesBill).Single()
+        ClickToolbar(Form, "Add")
+        ReceiptTest.EnterLedger(Ctl(Of TextBox)(Form, "TextBoxCustomerName"), Name)
+        Assert.That(Ctl(Of TextBox)(Form, "TextBoxCustomerName").Tag, [Is].EqualTo(Val(Stored(Name).Split(","c)(0))), "the sales bill's customer help finds it")
+        Form.Dispose()
+        Rows("delete from ELMEVEX_CUSTOMER_MST where Customer_Name='" & Name & "' returning Customer_Id")
+        frmLogin.FMain.Dispose()
+    End Sub
+
     ''' <summary>The supplier mode files its ledgers under Sundry Creditors, which the customer search does not list.</summary>
     <Test>
     Public Sub SupplierModeSavesUnderCreditors()

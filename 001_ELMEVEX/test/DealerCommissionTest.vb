@@ -1,8 +1,7 @@
 ' The dealer commission job: Masters > Dealer Commission opens FormDealerCommission, which saves a dealer's
 ' commission and targets for a year through DealerSaveCom into ELMEVEX_SalesManComm_MST and finds them again
-' through ELMEVEX_DealerHelp (ELMEVEX_Dealer_COMMISSION, the same rows); the dealer is a customer of Type Dealer,
-' picked by ELMEVEX_CustomerHelp. The dealer help lists only Type Walkin customers (its SQL stays as given), so a
-' saved commission is not found again by it.
+' through ELMEVEX_DealerHelp (ELMEVEX_Dealer_COMMISSION, the same rows) on Search; the dealer is a customer of Type
+' Dealer, picked by ELMEVEX_CustomerHelp.
 Imports System.Reflection
 Imports System.Threading
 
@@ -11,7 +10,7 @@ Namespace ELMEVEX
 Public Class DealerCommissionTest
 
     <Test>
-    Public Sub CommissionNewAndDuplicateRefused()
+    Public Sub CommissionNewFoundAgainAndDuplicateRefused()
         ClientSession.InMessageLoop(AddressOf CommissionJob)
     End Sub
 
@@ -40,6 +39,10 @@ Public Class DealerCommissionTest
         Assert.That(Messages, [Is].EqualTo("Record Saved;"))
         Dim Row = Stored()
         Assert.That(Row, Does.Match("^\d+,2026,Quarterly,0(\.0+)?,1500(\.0+)?,250000,250000,0$"), "one row, with an id given by the server")
+        Find("txtSalesMan").Text = Name
+        ClickToolbar(Form, "Help")
+        Assert.That(Messages & Find("txtSalesMan").Tag & "," & Find("Yearly").Text & "," & Find("QuartFourth").Text & "," & Find("CommAmt").Text,
+                    [Is].EqualTo(DealerId & ",2026,250000,1500"), "found again by Search")
 
         ClickToolbar(Form, "Add")
         Find("txtSalesMan").Text = Name

@@ -66,5 +66,47 @@ Public Class PaymentRequestTest
         frmLogin.FMain.Dispose()
     End Sub
 
+    ''' <summary>A bill partly paid through Accounts > Payment is listed with what is left of it, and no more is requested.</summary>
+    <Test>
+    Public Sub PaidBillListedWithItsBalance()
+        ClientSession.InMessageLoop(AddressOf PaidJob)
+    End Sub
+
+    Private Shared Sub PaidJob()
+        LogIn()
+        Dim N = CStr(Now.Ticks), Name = "PB Supplier " & N, Bank = "PRB " & N
+        Dim PurId = PurchaseBillTest.SavedBill(N, "10"), BankId = ReceiptTest.NewLedger(Bank)
+        Answering(Sub() frmLogin.FMain.MenuItemAccPayment.PerformClick())
+        Dim Pay = frmLogin.FMain.MdiChildren.OfType(Of FormPayment_Acc).Single()
+        ClickToolbar(Pay, "Add")
+        ReceiptTest.EnterLedger(Pay.txtLedger, Name)
+        ReceiptTest.EnterLedger(Pay.TextBoxBank, Bank)
+        Pay.GridDetails.SetText(10, 1, "400")
+        ClickToolbar(Pay, "Save")
+        Assert.That(Messages, [Is].EqualTo("Record Saved;"))
+        Pay.Dispose()
+
+        frmLogin.FMain.MenuItemPaymentRequest.PerformClick()
+        Dim Form = frmLogin.FMain.MdiChildren.OfType(Of FormPaymentRequest).Single()
+        Dim Find As Func(Of String, Control) = Function(c) Form.Controls.Find(c, True).First()
+        Dim Ledger = CType(Find("TextBoxLedger"), TextBox), Grid = CType(Find("GrdDetails"), AxFPSpreadADO.AxfpSpread)
+        ClickToolbar(Form, "Add")
+        Ledger.Text = Name
+        Answering(Sub() GetType(Control).GetMethod("OnKeyDown", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Ledger, {New KeyEventArgs(Keys.F2)}))
+        Answering(Sub() CType(Find("ButtonBills"), Button).PerformClick())
+        Grid.Row = 1 : Grid.Col = 5
+        Assert.That(Grid.MaxRows & "," & Val(Grid.Text), [Is].EqualTo("1,544"), "10 x 80 with 18% tax is 944, less 400 paid")
+        Grid.Col = 6 : Grid.Text = "600"
+        ClickToolbar(Form, "Save")
+        Assert.That(Messages, [Is].EqualTo("Amount should not exceed the Balance;"))
+        Form.Dispose()
+
+        Rows("delete from ELMEVEX_Bill_Payment_Header where Bill_Payment_Id in (select Bill_Payment_Id from ELMEVEX_Bill_Payment_Detail where PO_Receipt_Id=" & PurId & ") returning Bill_Payment_Id")
+        Rows("delete from ELMEVEX_Bill_Payment_Detail where PO_Receipt_Id=" & PurId & " returning Bill_Payment_Id")
+        Rows("delete from Elmevex_PurchaseBill_Dtl where PurId=" & PurId & " returning PurId")
+        Rows("delete from Elmevex_PurchaseBill_Hdr where PurId=" & PurId & " returning PurId")
+        frmLogin.FMain.Dispose()
+    End Sub
+
 End Class
 End Namespace

@@ -41,6 +41,7 @@ Public Class PaymentTest
         Form = frmLogin.FMain.MdiChildren.OfType(Of FormPayment_Acc).Single()
         Form.txtPaymentNo.Text = No
         ClickToolbar(Form, "Help")
+        Assert.That(Messages, [Is].Empty, "found again without an error box")
         Assert.That(Form.txtLedger.Text & "," & Form.TextBoxBank.Text & "," & Form.txtNetAmt.Text, [Is].EqualTo(Name & "," & Bank & ",1000.00"), "found again")
         ClickToolbar(Form, "Print")
         Dim Viewer = Application.OpenForms.OfType(Of frmRDLCReportViewer).Single()

@@ -50,6 +50,30 @@ Public Class PurchaseBillTest
              " having not exists (select 1 from CurrencyMaster where BaseCurrency='Y' and Active=1) returning CurrencyId")
     End Sub
 
+    ''' <summary>A bill of Qty x PB Item N (at 80, 18% tax) from PB Supplier N, the masters made first, saved through the
+    ''' purchase invoice screen; returns its PurId.</summary>
+    Friend Shared Function SavedBill(ByVal N As String, ByVal Qty As String) As String
+        Masters(N)
+        frmLogin.FMain.MenuItemPurchaseBill.PerformClick()
+        Dim Form = frmLogin.FMain.MdiChildren.OfType(Of FormPurchaseBillNew).Single()
+        Dim Find = Function(Name As String) Form.Controls.Find(Name, True).First()
+        Dim Grid As Object = Find("GridDetails")
+        ClickToolbar(Form, "Add")
+        Find("txtLedgerName").Text = "PB Supplier " & N
+        Answering(Sub() Press(Find("txtLedgerName"), Keys.Enter))
+        Find("txtPINo").Text = "INV" & N
+        Find("TxtWarehouse").Text = "PB Store " & N
+        Answering(Sub() Press(Find("TxtWarehouse"), Keys.Enter))
+        Grid.Col = 6 : Grid.Row = 1 : Grid.Text = "PB Item " & N
+        Grid.SetActiveCell(6, 1)
+        Answering(Sub() Press(Grid, Keys.Enter))
+        Answering(Sub() TypeInto(Grid, 13, 1, Qty))
+        ClickToolbar(Form, "Save")
+        Assert.That(Messages, Does.StartWith("Record Saved"))
+        Form.Dispose()
+        Return Rows("select H.PurId from Elmevex_PurchaseBill_Hdr H join ELMEVEX_CUSTOMER_MST C on C.Customer_Id=H.Supplier_Id where C.Customer_Name='PB Supplier " & N & "'")
+    End Function
+
     <Test>
     Public Sub BillWithOneItemSavedFoundEditedPrintedAndDeleted()
         ClientSession.InMessageLoop(AddressOf BillJob)

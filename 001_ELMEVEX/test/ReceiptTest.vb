@@ -58,6 +58,7 @@ Public Class ReceiptTest
         Form = frmLogin.FMain.MdiChildren.OfType(Of FormPaymentReceipt_Acc).Single()
         Form.txtReceiptNo.Text = No
         ClickToolbar(Form, "Help")
+        Assert.That(Messages, [Is].Empty, "found again without an error box")
         Assert.That(Form.txtLedger.Text & "," & Form.TextBoxBank.Text & "," & Form.TextBoxPayNow.Text, [Is].EqualTo(Name & "," & Bank & ",400.00"), "found again")
         ClickToolbar(Form, "Print")
         Dim Viewer = Application.OpenForms.OfType(Of frmRDLCReportViewer).Single()
