@@ -568,9 +568,9 @@ create table if not exists tblCountryMst (CountryId bigint primary key, Country 
 -- FormCompanyBranchMaster: CompanyBranchSave, clsGblSearch.ELMEVEX_CompanyBranchTypeHelp).
 -- The company help (ELMEVEX_CompanylogHelp) takes each of these with Trim, Val or "= True", which a NULL fails:
 -- the columns get defaults, so the first-start company row (data.sql) is found by the help too.
-alter table ELMEVEX_COMPANY_MST add column if not exists Area_Code citext, add column if not exists Phone citext,
-    add column if not exists Fax citext, add column if not exists CST citext, add column if not exists TIN_No citext,
-    add column if not exists WebSit citext, add column if not exists Remarks citext,
+alter table ELMEVEX_COMPANY_MST add column if not exists Area_Code citext default '', add column if not exists Phone citext default '',
+    add column if not exists Fax citext default '', add column if not exists CST citext default '', add column if not exists TIN_No citext default '',
+    add column if not exists WebSit citext default '', add column if not exists Remarks citext default '',
     add column if not exists mailpassword citext default '', add column if not exists CCRequired citext default 'false',
     add column if not exists CCEmailId citext default '', add column if not exists AccNo citext default '',
     add column if not exists PanNo citext default '', add column if not exists IssueDate timestamp default current_date,
@@ -703,7 +703,7 @@ create table if not exists Tbl_Bundle_Hdr (
     Total_Amount numeric(18,4),
     Discount_Amount numeric(18,4),
     Net_Amount numeric(18,4),
-    AmountinAED numeric(18,4),
+    AmountinAED numeric(18,4) default 0,
     Branch_Id bigint
 );
 create table if not exists Tbl_Bundle_Dtl (
@@ -2774,8 +2774,8 @@ create table if not exists ELMEVEX_CRM_ENQUIRY_HEADER (
     ENQUIRY_STATUS citext,
     CustomerType citext,
     CustomerId bigint default 0,
-    FileType citext,
-    FileName citext,
+    FileType citext default '',
+    FileName citext default '',
     CALL_ID bigint default 0,
     REPEAT_ENQUIRY_NO citext,
     Created_By bigint
@@ -2811,7 +2811,7 @@ alter table ELMEVEX_CRM_QUOTATION_HEADER add column if not exists STATE_CODE cit
     add column if not exists MOBILE citext, add column if not exists GROSS_AMOUNT numeric(18,4) default 0,
     add column if not exists DISC_AMOUNT numeric(18,4) default 0, add column if not exists GST_AMOUNT numeric(18,4) default 0,
     add column if not exists CESS_AMOUNT numeric(18,4) default 0, add column if not exists NET_AMOUNT numeric(18,4) default 0,
-    add column if not exists FileType citext, add column if not exists FileName citext, add column if not exists Subjects citext,
+    add column if not exists FileType citext default '', add column if not exists FileName citext default '', add column if not exists Subjects citext,
     add column if not exists FISCAL_YEAR citext, add column if not exists Created_By bigint;
 create table if not exists ELMEVEX_CRM_QUOTATION_DETAIL (
     QUOTATION_DETAIL_ID bigint primary key,

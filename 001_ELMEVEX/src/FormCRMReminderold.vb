@@ -204,8 +204,79 @@ Public Class FormCRMReminderold
 
     End Sub
 
-    Private Sub Button1_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub Button1_Click(sender As System.Object, e As System.EventArgs) Handles Button1.Click
+        ExportExcel()
+    End Sub
 
+    ''' <summary>
+    ''' Writes the listed reminders to the workbook the user names, as the program's other grid exports do: the
+    ''' grid goes out below six free rows, which ManipulateExcel fills with the title, the day and the column
+    ''' headings; the file is then opened.
+    ''' </summary>
+    Private Sub ExportExcel()
+        If GrdProduct.MaxRows = 0 Then
+            MessageBox.Show("No Record Found To Print", Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Stop)
+            Exit Sub
+        End If
+        Dim fileSaveDialog1 As New SaveFileDialog
+        fileSaveDialog1.Filter = "Excel|*.xls"
+        fileSaveDialog1.Title = "Save an Excel File"
+        fileSaveDialog1.FileName = "CRMReminder-" & DtToYMD(Today)
+        fileSaveDialog1.ShowDialog()
+        If fileSaveDialog1.FileName <> "" AndAlso fileSaveDialog1.FileName.Contains("xls") Then
+            Try
+                GrdProduct.PrintColHeaders = True
+                GrdProduct.MaxRows = GrdProduct.MaxRows + 7
+                GrdProduct.MaxCols = GrdProduct.MaxCols + 1
+                GrdProduct.InsertRows(1, 6)
+                GrdProduct.ExportExcelBook(fileSaveDialog1.FileName, "")
+                GrdProduct.DeleteRows(1, 6)
+                GrdProduct.MaxCols = GrdProduct.MaxCols - 1
+                GrdProduct.MaxRows = GrdProduct.MaxRows - 7
+                ManipulateExcel(fileSaveDialog1.FileName)
+                System.Diagnostics.Process.Start(fileSaveDialog1.FileName)
+            Catch ex As Exception
+                MessageBox.Show(ex.Message, Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+            End Try
+        End If
+    End Sub
+
+    ''' <summary>
+    ''' Opens the exported book and writes its head: the date in A1, the title in B1, the day in B4 and the
+    ''' grid's column headings in row 6, with borders round the headings and the rows below them.
+    ''' </summary>
+    Private Sub ManipulateExcel(ByVal FileName As String)
+        Dim oExcel As Excel.Application
+        Dim oBook As Excel.Workbook
+        Dim oSheet As Excel.Worksheet
+        Dim oMissing As Object = System.Reflection.Missing.Value
+
+        oExcel = New Excel.ApplicationClass
+        oExcel.DisplayAlerts = False
+        oBook = oExcel.Workbooks.Open(FileName, 0, False, 5, "", "", False, Excel.XlPlatform.xlWindows, "", True, False, 0, True)
+        oSheet = CType(oBook.Worksheets.Item("Sheet1"), Excel.Worksheet)
+
+        oSheet.Range("B1", "G1").Merge(True)
+        oSheet.Range("B1", "G1").Font.Size = "15"
+        oSheet.Range("B1", "G1").Font.Bold = True
+        oSheet.Cells(1, 1) = gDate
+        oSheet.Cells(1, 2) = " CRM Schedule Reminder"
+        oSheet.Cells(4, 2) = "Reminders On :" & Format(Today, "dd/MM/yyyy")
+        oSheet.Range("A6", GetColumnName(GrdProduct.MaxCols) & 6).Font.Bold = True
+        For i As Integer = 1 To GrdProduct.MaxCols
+            GrdProduct.Row = 0
+            GrdProduct.Col = i
+            oSheet.Cells(6, i) = GrdProduct.Text
+        Next
+        oSheet.Range("A6", GetColumnName(GrdProduct.MaxCols) & (6 + GrdProduct.MaxRows)).Borders.LineStyle = Excel.XlLineStyle.xlContinuous
+
+        oBook.SaveAs(FileName, Excel.XlFileFormat.xlWorkbookNormal, _
+                      "", "", False, False, Excel.XlSaveAsAccessMode.xlShared, _
+                      5, False, 0, False)
+        oBook.Close(oMissing, oMissing, oMissing)
+        oSheet = Nothing
+        oBook = Nothing
+        oExcel.Quit()
     End Sub
 
     Private Sub CallItemDetail(ByVal Id As Integer, ByVal Type As String)

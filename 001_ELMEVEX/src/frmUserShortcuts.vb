@@ -385,12 +385,11 @@ Public Class frmUserShortcuts
                 tbuserCode.Tag = Ret.userid
             End If
 
-            ' If the service returns no tables, the tree is loaded without applying the user's
-            ' saved settings.
+            ' A user with no shortcuts yet gets an empty list: every menu still gets its tag, and
+            ' starts hidden.
             Dim Ds As DataSet = LoadUserDetails(Ret.userid)
-            If Ds.Tables.Count > 0 Then
-                Auth.Filter(mdi, Ds, VisibleIndex, 0)
-            End If
+            If Ds.Tables.Count = 0 Then Ds.Tables.Add()
+            Auth.Filter(mdi, Ds, VisibleIndex, 0)
             Auth.LoadMenuItemsToTree(mdi, tv1)
             tv1.ExpandAll()
             cup = True

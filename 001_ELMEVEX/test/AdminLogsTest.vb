@@ -289,37 +289,63 @@ Public Class AdminLogsTest
     End Sub
 
     Private Shared Sub ShortcutsJob()
-        Dim User = "Short User " & Now.Ticks, UserId = NewUser(User)
-        Dim Code = Rows("update ELMEVEX_User_Mst set Department = '', Designation = '', EmailId = '', Created_By = 1 where User_Id = " & UserId & " returning User_Code")
-        ' A user with a shortcut saved before (the screen reads the menus' rights from the user's saved rows).
-        Rows("insert into tblUserShortcuts (UserId,MenuName,Enable,Visible,New,Edit,Del,Search,Cancel,SlNo,Print,Save,Product,DisplayName,Parent,ModifyId)" &
-             " values (" & UserId & ",'MenuItemBank','Y','Y','Y','Y','Y','Y','Y',1,'Y','Y','T','Bank','N',1) returning UserId")
-        Dim Rights = "select count(*) from tblUserRights"
-        IO.Directory.CreateDirectory("C:/XmlData") ' the folder the screen writes its copy of the shortcuts to (C:\XmlData, relative here)
         LogIn()
+        ' A first user, made on User Registration and given the administrator's rights on User Privileges: no shortcuts yet.
+        UserAdminTest.NewUser("S").Dispose()
+        Dim Code = Rows("select User_Code from ELMEVEX_User_Mst where User_Id = (select max(User_Id) from ELMEVEX_User_Mst)")
+        Dim UserId = Rows("select User_Id from ELMEVEX_User_Mst where User_Code = '" & Code & "'")
+        IO.Directory.CreateDirectory("C:/XmlData") ' the folder the screens write their copy of what they send to (C:\XmlData, relative here)
+        frmLogin.FMain.MenuItemUserRights.PerformClick()
+        Dim Privileges = Opened(GetType(frmUserRights))
+        CType(Privileges.Controls.Find("tbuserCode", True).First(), TextBox).Text = Code
+        OpeningStockTest.F2(Privileges, "tbuserCode")
+        AdminScreensTest.Picking("admin", Sub() CType(Privileges.Controls.Find("BtnRepeat", True).First(), Button).PerformClick())
+        Answering(Sub() CType(Privileges.Controls.Find("btnSave", True).First(), Button).PerformClick())
+        Privileges.Dispose()
+        Dim Rights = "select count(*) from tblUserRights"
         Dim RightsBefore = Rows(Rights)
+
         frmLogin.FMain.MnuShortcuts.PerformClick()
-        Dim Form = Opened(GetType(frmUserShortcuts))
-        Dim Save = Sub() Answering(Sub() CType(Form.Controls.Find("btnSave", True).First(), Button).PerformClick())
+        Dim Form = CType(Opened(GetType(frmUserShortcuts)), frmUserShortcuts)
+        Dim Save = Sub() Answering(Sub() Form.btnSave.PerformClick())
         Save()
         Assert.That(Messages, [Is].EqualTo("Pls Select the UserCode;"))
-        CType(Form.Controls.Find("tbuserCode", True).First(), TextBox).Text = Code
+        Form.tbuserCode.Text = Code
         OpeningStockTest.F2(Form, "tbuserCode")
-        Dim Tree = CType(Form.Controls.Find("tv1", True).First(), TreeView)
-        Assert.That(Tree.Nodes.Count, [Is].GreaterThan(0), "the menus of the main window")
+        Dim City = Form.tv1.Nodes.Cast(Of TreeNode).SelectMany(Function(t) t.Nodes.Cast(Of TreeNode)).Single(Function(n) n.Text = "City Master")
+        Assert.That(City.ImageIndex, [Is].EqualTo(0), "not shown yet")
+        Form.tv1.SelectedNode = City
+        GetType(Control).GetMethod("OnDoubleClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Form.tv1, {EventArgs.Empty})
         Save()
         Assert.That(Messages, [Is].EqualTo("Saved !;Do You Want to Close ?;"), "saved, and closed as the shortcut list is open")
-        Assert.That(Rows("select count(*), min(SlNo), count(distinct Parent) from tblUserShortcuts where UserId = " & UserId & " and Product = 'T'"),
-                    Does.Match("^[1-9]\d*,1,2$"), "one row per menu, top menus and items")
+        Assert.That(Rows("select MenuName, DisplayName, Parent from tblUserShortcuts where UserId = " & UserId & " and Product = 'T' and Visible = 'Y'"),
+                    [Is].EqualTo("MnuCity,City Master,N"), "the one menu marked shown")
+        Assert.That(Rows("select min(SlNo), count(distinct Parent) from tblUserShortcuts where UserId = " & UserId), [Is].EqualTo("1,2"), "one row per menu, top menus and items")
         Assert.That(Rows(Rights), [Is].EqualTo(RightsBefore), "the rights stay as they were")
         Dim Saved = Rows("select count(*) from tblUserShortcuts where UserId = " & UserId)
         frmLogin.FMain.MnuShortcuts.PerformClick()
-        Form = Opened(GetType(frmUserShortcuts))
-        CType(Form.Controls.Find("tbuserCode", True).First(), TextBox).Text = Code
+        Form = CType(Opened(GetType(frmUserShortcuts)), frmUserShortcuts)
+        Form.tbuserCode.Text = Code
         OpeningStockTest.F2(Form, "tbuserCode")
         Save()
         Assert.That(Rows("select count(*) from tblUserShortcuts where UserId = " & UserId), [Is].EqualTo(Saved), "saved again, replaced")
         IO.Directory.Delete("C:/XmlData", True)
+        frmLogin.FMain.Dispose()
+
+        ' The user's next login: the shortcut pane lists it, and a double click opens its screen.
+        Dim Doc As New Xml.XmlDocument
+        Doc.LoadXml(New WovenServ.WovenService().LoginRet.OuterXml)
+        Dim Screen As New frmLogin(cnvtToDs(Doc))
+        Screen.Show()
+        Screen.txtUserCode.Text = Code : Screen.txtPassword.Text = "pw" & Code.Substring(1)
+        Answering(Sub() Screen.BtnLogin.PerformClick())
+        Assert.That(Messages & gblUserId, [Is].EqualTo(UserId), "signed in as the user")
+        Dim Pane = frmLogin.FMain.MdiChildren.OfType(Of FrmDisplayShortcuts).Single(Function(f) f.Created)
+        Assert.That(String.Join(";", Pane.LstDisplay.Items.Cast(Of ListViewItem).Select(Function(i) i.Text & "," & i.SubItems(1).Text)), [Is].EqualTo("City Master,MnuCity"))
+        Pane.LstDisplay.Items(0).Selected = True
+        Answering(Sub() GetType(Control).GetMethod("OnDoubleClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Pane.LstDisplay, {EventArgs.Empty}))
+        Assert.That(Messages & frmLogin.FMain.MdiChildren.OfType(Of FormcityMaster).Count, [Is].EqualTo("1"), "its screen opened")
+        Screen.Dispose()
         frmLogin.FMain.Dispose()
     End Sub
 End Class

@@ -160,5 +160,24 @@ Public Class AdminScreensTest
         frmLogin.FMain.Dispose()
     End Sub
 
+    <Test>
+    Public Sub TermsCompanyHelpFindsTheFirstCompany()
+        ClientSession.InMessageLoop(AddressOf FirstCompanyJob)
+    End Sub
+
+    ''' <summary>The company of the first start (data.sql), as it is, found by the company help of a new set of terms from its name.</summary>
+    Private Shared Sub FirstCompanyJob()
+        LogIn()
+        frmLogin.FMain.MenuItemTermsAndCondition.PerformClick()
+        Dim Form = Opened(GetType(FormTermsAndConditionMaster))
+        Dim Name = CType(Form.Controls.Find("TextboxCompanyName", True).First(), TextBox)
+        ClickToolbar(Form, "Add")
+        Name.Text = gblCompDet.Company
+        OpeningStockTest.F2(Form, "TextboxCompanyName")
+        Assert.That(Name.Text & "," & Name.Tag, [Is].EqualTo(gblCompDet.Company & "," & gblCompDet.CompanyId), "taken from the help")
+        Form.Dispose()
+        frmLogin.FMain.Dispose()
+    End Sub
+
 End Class
 End Namespace

@@ -63,7 +63,7 @@ Public Class BundleMasterTest
         Form = Opened()
         Box(Form, "TextBoxBundleName").Text = Name
         ClickToolbar(Form, "Help")
-        Assert.That(Box(Form, "TextBoxBundleNo").Tag & "," & Box(Form, "TextBoxNet").Text & "," & CType(Form.Controls.Find("DataGridViewProducts", True).First(), DataGridView).Rows.Count, [Is].EqualTo(Id & ",20.00,1"), "found again by the help")
+        Assert.That(Messages & Box(Form, "TextBoxBundleNo").Tag & "," & Box(Form, "TextBoxNet").Text & "," & CType(Form.Controls.Find("DataGridViewProducts", True).First(), DataGridView).Rows.Count, [Is].EqualTo(Id & ",20.00,1"), "found again by the help, without an error")
         ClickToolbar(Form, "Edit")
         Box(Form, "TextBoxDiscount").Text = "0"
         ClickToolbar(Form, "Save")

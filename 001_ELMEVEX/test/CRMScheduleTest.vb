@@ -81,6 +81,16 @@ Public Class CRMScheduleTest
         Dim Listed = Grid(Reminder, "GrdProduct", 1, 2, 3, 4, 5, 6, 7)
         Assert.That(Listed.Split(";"c), Has.Member("CRM Prospect " & N & ",Ravi,,9876543210,Call about the demo," & Format(Today, "dd/MM/yyyy") & ",11:30"), "today's schedule reminded")
         Assert.That(Listed, Does.Not.Contain("CRM Customer " & N), "tomorrow's is not")
+        ' Export Excel writes the listed reminders to the workbook named in the save dialog: headings in row 6, rows below.
+        Dim Book = IO.Path.Combine(IO.Path.GetTempPath(), "reminders" & N & ".xls")
+        GSTR1ReportTest.SavingAs(Book, Sub() Press(Reminder, "Button1"))
+        Using Content = IO.File.OpenRead(Book), Wb As New ClosedXML.Excel.XLWorkbook(Content)
+            Dim Sheet = Wb.Worksheet("Sheet1")
+            Dim Exported = String.Join(";", Enumerable.Range(7, Sheet.LastRowUsed().RowNumber() - 6).Select(Function(r) String.Join(",", Enumerable.Range(1, 7).Select(Function(c) Sheet.Cell(r, c).GetFormattedString()))))
+            Assert.That(Exported, [Is].EqualTo(Listed), "the workbook holds the listed rows")
+            Assert.That(Sheet.Cell(1, 2).GetString(), Does.Contain("Reminder"), "under its title")
+        End Using
+        IO.File.Delete(Book)
         Reminder.Dispose()
         frmLogin.FMain.Dispose()
     End Sub

@@ -42,7 +42,10 @@ Public Class EnquiryQuotationTest
         Dim Prod = Rows("insert into ELMEVEX_Product_Details_MST (Product_Details_Id,Product_Details_Description,ItemCode,PHSNCode,Sales_Rate,Active) select coalesce(max(Product_Details_Id),0)+1,'" &
                         Name & " item','Q" & Now.Ticks Mod 100000 & "','8471',250,'Y' from ELMEVEX_Product_Details_MST returning Product_Details_Id")
         Dim EnqId = Rows("select coalesce(max(ENQUIRY_ID),0)+1 from ELMEVEX_CRM_ENQUIRY_HEADER")
-        Insert("ELMEVEX_CRM_ENQUIRY_HEADER", "'enquiry_id'," & EnqId & ",'company_id'," & gblCompDet.CompanyId & ",'fiscal_year','" & gblFiscalYear & "','customer_name','" & Name & "','contact_person','Arun','mobile','9000000002'")
+        ' The enquiry as the enquiry screen saves it (EnquirySave): the columns it sends, its empty boxes as "".
+        Rows("insert into ELMEVEX_CRM_ENQUIRY_HEADER (ENQUIRY_ID,ENQUIRY_NO,COMPANY_ID,BRANCH_ID,STATE_ID,CustomerId,Created_By,ENQUIRY_DATE,TOTAL_AMOUNT,CUSTOMER_NAME,CONTACT_PERSON," &
+             "ADDRESS1,ADDRESS2,PINCODE,CITY,STATE_CODE,STATE_NAME,COUNTRY,EMAIL_ID,REMARKS,FISCAL_YEAR,PHONE,MOBILE,ENQUIRY_STATUS,CustomerType,REPEAT_ENQUIRY_NO) values (" & EnqId & ",0," &
+             gblCompDet.CompanyId & "," & gblBranchId & ",0,0," & gblUserId & ",current_date,750,'" & Name & "','Arun','','','','','','','','','','" & gblFiscalYear & "','','9000000002','Open','New','') returning 1")
         Dim EnqNo = Rows("select ENQUIRY_NO from ELMEVEX_CRM_ENQUIRY_HEADER where ENQUIRY_ID=" & EnqId)
         Insert("ELMEVEX_CRM_ENQUIRY_DETAIL", "'enquiry_detail_id',(select coalesce(max(ENQUIRY_DETAIL_ID),0)+1 from ELMEVEX_CRM_ENQUIRY_DETAIL),'enquiry_id'," & EnqId &
                ",'slno',1,'product_id'," & Prod & ",'product_name','" & Name & " item','quantity',3,'rate',250")
@@ -61,7 +64,7 @@ Public Class EnquiryQuotationTest
         Enquiry.Text = EnqNo
         Press(Enquiry, Keys.Return, EnqNo)
         Grid.Row = 1 : Grid.Col = 3
-        Assert.That(Find("txtCustomerName").Text & "," & Find("TextConectPerson").Text & "," & Grid.Text & "," & Find("TextGrossAmt").Text,
+        Assert.That(Messages & Find("txtCustomerName").Text & "," & Find("TextConectPerson").Text & "," & Grid.Text & "," & Find("TextGrossAmt").Text,
                     [Is].EqualTo(Name & ",Arun," & Name & " item,750.00"), "the enquiry's customer and rows")
         ' The place of supply (the quotation help reads its state code as a number).
         CType(Find("CmbState"), ComboBox).SelectedValue = State
@@ -79,7 +82,7 @@ Public Class EnquiryQuotationTest
         Number = CType(Find("TextQuotationNo"), TextBox) : Grid = Find("griddetails")
         Number.Text = Row(1)
         Press(Number, Keys.Return, Row(1))
-        Assert.That(Number.Tag & "," & Find("TextEnqNo").Text & "," & Find("TextNetAmt").Text, [Is].EqualTo(Row(0) & "," & EnqNo & ",796.50"), "found again with its rows")
+        Assert.That(Messages & Number.Tag & "," & Find("TextEnqNo").Text & "," & Find("TextNetAmt").Text, [Is].EqualTo(Row(0) & "," & EnqNo & ",796.50"), "found again with its rows, without an error")
         ClickToolbar(Form, "Edit")
         CType(Find("RadioButtonConfirm"), RadioButton).Checked = True
         ClickToolbar(Form, "Save")

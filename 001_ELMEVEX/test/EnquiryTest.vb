@@ -77,7 +77,7 @@ Public Class EnquiryTest
         Number.Text = Row(1)
         Press(Number, Keys.Return, Row(1))
         Grid.Row = 1 : Grid.Col = 8
-        Assert.That(Number.Tag & "," & Customer.Text & "," & Grid.Text & "," & Find("txtTotAmount").Text, [Is].EqualTo(Row(0) & "," & Name & ",750.00,750.00"), "found again with its line")
+        Assert.That(Messages & Number.Tag & "," & Customer.Text & "," & Grid.Text & "," & Find("txtTotAmount").Text, [Is].EqualTo(Row(0) & "," & Name & ",750.00,750.00"), "found again with its line, without an error")
         ClickToolbar(Form, "Edit")
         Grid.SetText(5, 1, "4")
         ClickToolbar(Form, "Save")
