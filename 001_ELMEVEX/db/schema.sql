@@ -566,7 +566,7 @@ create table if not exists tblCountryMst (CountryId bigint primary key, Country 
 
 -- Company and company branch masters (FormCompanyMaster: CompanySave, clsGblSearch.ELMEVEX_CompanylogHelp;
 -- FormCompanyBranchMaster: CompanyBranchSave, clsGblSearch.ELMEVEX_CompanyBranchTypeHelp).
--- The company help (ELMEVEX_CompanylogHelp) takes each of these with Trim, Val or "= True", which a NULL fails:
+-- The company helps (ELMEVEX_CompanylogHelp, ELMEVEX_CompanyHelp) take each of these with Trim, Val or "= True", which a NULL fails:
 -- the columns get defaults, so the first-start company row (data.sql) is found by the help too.
 alter table ELMEVEX_COMPANY_MST add column if not exists Area_Code citext default '', add column if not exists Phone citext default '',
     add column if not exists Fax citext default '', add column if not exists CST citext default '', add column if not exists TIN_No citext default '',
