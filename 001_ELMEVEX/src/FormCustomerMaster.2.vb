@@ -569,6 +569,8 @@ Partial Public Class FormCustomerMaster
             Case "Mode"
                 If MsgBox(Global_StrCancelMessage, MsgBoxStyle.YesNo, Me.Text) = vbNo Then Exit Sub
                 Init()
+            Case "Print"
+                Print()
             Case "Help"
                 OpType = "" : Customer_Help()
         End Select
@@ -698,6 +700,26 @@ Partial Public Class FormCustomerMaster
     ''' <summary>Opens the opening invoices panel (its OK and close buttons put their total into the opening balance).</summary>
     Private Sub btnAddRef_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnAddRef.Click
         pnlRef.Visible = True : pnlRef.BringToFront()
+    End Sub
+
+    ' Print: as the supplier master prints, the loaded ledger (else every ledger of the company) through
+    ' USP_CUSTOMER_MASTER_RDLCPRINT (typed DataSet CustomerMasterPrint), to the report viewer.
+    Private Sub Print()
+        If MsgBox(Global_StrPrintMessage, MsgBoxStyle.YesNo, Me.Text) = MsgBoxResult.No Then Exit Sub
+        Dim strCond As String = IIf(Val(TextboxName.Tag) <> 0, " and Customer_Id = " & Val(TextboxName.Tag), "") & "And Company_Id = " & gblCompId
+        Dim sqlParam As New WovenServ.SqlParameter With {.ParameterName = "@STRCOND", .DbType = WovenServ.DbType.String, .Value = strCond}
+        Dim Ds As DataSet = GetDataSet(New WovenServ.WovenService().FillDatasetFromProcedure("USP_CUSTOMER_MASTER_RDLCPRINT", New WovenServ.SqlParameter() {sqlParam}).OuterXml, "")
+        If Ds Is Nothing OrElse Ds.Tables.Count = 0 Then MsgBox("No Record Found") : Exit Sub
+        Dim ViewerRDLC As New frmRDLCReportViewer
+        ViewerRDLC.ReportViewer1.LocalReport.ReportPath = Application.StartupPath & "\RDLC\CustomerMasterPrint.rdlc"
+        ViewerRDLC.ReportViewer1.LocalReport.DataSources.Add(New Microsoft.Reporting.WinForms.ReportDataSource("CustomerMasterPrint_USP_CUSTOMER_MASTER_RDLCPRINT", Ds.Tables(0)))
+        Dim rparamComp As New Microsoft.Reporting.WinForms.ReportParameter With {.Name = "CompanyName"}
+        rparamComp.Values.Add(gblCompDet.Company)
+        Dim rparamadd As New Microsoft.Reporting.WinForms.ReportParameter With {.Name = "CompanyAddress"}
+        rparamadd.Values.Add(gblCompDet.Addr1 & "," & gblCompDet.Addr2 & "," & gblCompDet.Addr3)
+        ViewerRDLC.ReportViewer1.LocalReport.SetParameters(New List(Of Microsoft.Reporting.WinForms.ReportParameter) From {rparamComp, rparamadd})
+        ViewerRDLC.ReportViewer1.RefreshReport()
+        ViewerRDLC.Show()
     End Sub
 
 End Class

@@ -167,7 +167,7 @@ Partial Public Class FormLineReport
             MsgBox(ex.Message)
         End Try
     End Function
-    Private Function CustomerOutstanding_Summary_Report()
+    Friend Function CustomerOutstanding_Summary_Report()
         Try
             Dim doc As New System.Xml.XmlDocument
             Dim ws As New WovenServ.WovenService

@@ -218,7 +218,7 @@ Partial Public Class FormLineReport
     ''' Shows the outstanding receipts report. It follows the same header-then-data flow as the
     ''' payment receipt report, without the bill-number step.
     ''' </summary>
-    Private Function CustomerOutstanding_Report()
+    Friend Function CustomerOutstanding_Report()
 
 
         Try
