@@ -64,6 +64,16 @@ Public Class ClientSession
         Answering(Sub() GetType(ToolBar).GetMethod("OnButtonClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Bar, {New ToolBarButtonClickEventArgs(Button)}))
     End Sub
 
+    ''' <summary>Presses the toolbar's Print: the rows the viewer was handed under this data source name, these columns of
+    ''' each joined by ",", rows by ";"; the viewer is closed.</summary>
+    Public Shared Function PrintedRows(ByVal Form As Form, ByVal Source As String, ByVal ParamArray Columns As String()) As String
+        ClickToolbar(Form, "Print")
+        Dim Viewer = Application.OpenForms.OfType(Of frmRDLCReportViewer).Single()
+        Dim Table As DataTable = Viewer.ReportViewer1.LocalReport.DataSources.Single(Function(d) d.Name = Source).Value
+        Viewer.Dispose()
+        Return String.Join(";", Table.Rows.Cast(Of DataRow).Select(Function(r) String.Join(",", Columns.Select(Function(c) CStr(r(c))))))
+    End Function
+
     ''' <summary>Logs in as admin through the login screen, as the program starts; returns the main window.</summary>
     Public Shared Function LogIn() As MdiMain
         Dim domDoc As New Xml.XmlDocument

@@ -35,6 +35,7 @@ Public Class CollectionSlipTest
         Form.TextBoxSlipNo.Text = Stored.Split(","c)(1)
         ClickToolbar(Form, "Help")
         Assert.That(Form.TextBoxCustomer.Text & "," & Form.TextBoxBranch.Text & "," & Form.TextBoxRemarks.Text, [Is].EqualTo(Name & "," & BranchName & ",collect March dues"), "found again")
+        Assert.That(PrintedRows(Form, "PaymentCollection_Print_USP_PaymentCollection_RdlcPrint", "Customer_Name", "Branch_Name", "Remarks"), [Is].EqualTo(Name & "," & BranchName & ",collect March dues"), "printed")
         ClickToolbar(Form, "Edit")
         Form.TextBoxRemarks.Text = "collect April dues"
         ClickToolbar(Form, "Save")

@@ -39,6 +39,7 @@ Public Class ContraTest
         ClickToolbar(Form, "Help")
         Form.GrdDtls.Row = 1 : Form.GrdDtls.Col = 2
         Assert.That(Form.txtBank.Text & "," & Form.GrdDtls.Text & "," & Form.txtNetAmt.Text, [Is].EqualTo(Cash & "," & Bank & ",750.00"), "found again")
+        Assert.That(PrintedRows(Form, "Contra_Print_USP_Contra_Detail_RdlcPrint", "Ledger", "Amount"), [Is].EqualTo(Bank & ",750.0000"), "printed")
         ClickToolbar(Form, "Delete")
         Assert.That(Messages, [Is].EqualTo(Global_StrDeleteMessage & ";Record Deleted;"))
         Assert.That(Posted(), [Is].Empty, "the postings gone with the voucher")

@@ -47,6 +47,7 @@ Public Class CreditNoteATest
         Form.TextBoxNoteNo.Text = Stored.Split(","c)(1)
         ClickToolbar(Form, "Help")
         Assert.That(Form.TextBoxLedger.Text & "," & Cell(Form.GrdDetails, 4, 1), [Is].EqualTo(Name & ",300.00"), "found again")
+        Assert.That(PrintedRows(Form, "CreditNotePrint_USP_CreditNote_Detail_RdlcPrint", "Sales_Bill_Id", "Credit_Note_Amount"), [Is].EqualTo(Bill & ",300.0000"), "printed")
         ClickToolbar(Form, "Delete")
         Assert.That(Messages, [Is].EqualTo(Global_StrDeleteMessage & ";Record Deleted;"))
         Assert.That(Val(Rows("select Update_Credit_Note_Amount from ELMEVEX_Sales_Bill_Header where Sales_Bill_Id=" & Bill)), [Is].EqualTo(0))

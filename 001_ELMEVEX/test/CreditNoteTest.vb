@@ -64,6 +64,7 @@ Public Class CreditNoteTest
         ClickToolbar(Form, "Help")
         Grid.Row = 1 : Grid.Col = 13
         Assert.That(Find("TxtSalesBillNo").Text & "," & Grid.Text & "," & Find("TextBoxNetAmount").Text, [Is].EqualTo(No & ",2.00,200.00"), "the note found again")
+        Assert.That(PrintedRows(Form, "ItemReturnCustomer_Print_USP_ItemReturnCustomer_Detail_RdlcPrint", "Product_Details_Description", "Return_Qty", "Amount"), [Is].EqualTo("CN " & No & " item,2.0000,200.0000"), "printed")
         ClickToolbar(Form, "Delete")
         Assert.That(Messages, [Is].EqualTo(Global_StrDeleteMessage & ";Record Deleted;"))
         Assert.That(Val(ItemReceiptTest.Stock(Prod, Store)) - Before & "," & Rows("select Update_Credit_Note_Amount from ELMEVEX_Sales_Bill_Header where Sales_Bill_Id=" & Bill),

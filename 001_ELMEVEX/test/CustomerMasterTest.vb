@@ -58,6 +58,7 @@ Public Class CustomerMasterTest
         ClickToolbar(Form, "Help")
         Assert.That(Ctl(Of TextBox)(Form, "TextboxName").Tag & "," & Ctl(Of TextBox)(Form, "TextBoxCode").Text & "," & Ctl(Of TextBox)(Form, "TextBoxContactPerson").Text &
                     "," & Ctl(Of ComboBox)(Form, "CmbState").Text, [Is].EqualTo(IdCode & ",Anand,Tamil Nadu"), "found again by the search")
+        Assert.That(PrintedRows(Form, "CustomerMasterPrint_USP_CUSTOMER_MASTER_RDLCPRINT", "Customer_Id", "Customer_Code", "Contact_Person"), [Is].EqualTo(IdCode & ",Anand"), "printed")
         ClickToolbar(Form, "Edit")
         Ctl(Of TextBox)(Form, "TextBoxContactPerson").Text = "Bala"
         ClickToolbar(Form, "Save")

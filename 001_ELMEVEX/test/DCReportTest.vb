@@ -144,5 +144,27 @@ Public Class DCReportTest
         frmLogin.FMain.Dispose()
     End Sub
 
+    <Test>
+    Public Sub OutstandingAndBillDetailsPrinted()
+        ClientSession.InMessageLoop(AddressOf PrintJob)
+    End Sub
+
+    ''' <summary>Print on Receivable (summary), Customer Outstanding and Customer Wise Bill Details: the bill of 236 (200 + tax) owed.</summary>
+    Private Shared Sub PrintJob()
+        Dim N = CStr(Now.Ticks)
+        Documents(N)
+        LogIn()
+        For Each Item In {frmLogin.FMain.MenuItemOutCustomer, frmLogin.FMain.MenuItemOutstandingReceipts, frmLogin.FMain.MnuCustomerWiseBillDetails}
+            Dim Form = Open(Item, N)
+            Press(Form, "ButtonShowReport")
+            Assert.That(Messages, [Is].Empty, Item.Text)
+            Dim Expected = If(Item Is frmLogin.FMain.MenuItemOutCustomer, "CustomerName,Debit,Credit=236.0000,0.0000",
+                           If(Item Is frmLogin.FMain.MenuItemOutstandingReceipts, "Customer_Name,Net_Amount,Balance=236.0000,236.0000", "Customer_Name,Net_Amount,Total_Amount=236.0000,200.0000")).Split("="c)
+            Assert.That(Printed(Expected(0).Split(","c)), [Is].EqualTo("DR Customer " & N & "," & Expected(1)), Item.Text)
+            Form.Dispose()
+        Next
+        frmLogin.FMain.Dispose()
+    End Sub
+
 End Class
 End Namespace

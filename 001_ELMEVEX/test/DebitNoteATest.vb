@@ -42,6 +42,7 @@ Public Class DebitNoteATest
         Form.TextBoxNoteNo.Text = Stored.Split(","c)(1)
         ClickToolbar(Form, "Help")
         Assert.That(Form.TextBoxLedger.Text & "," & CreditNoteATest.Cell(Form.GrdDetails, 4, 1), [Is].EqualTo(Name & ",300.00"), "found again")
+        Assert.That(PrintedRows(Form, "DebitNote_Print_USP_DebitNote_Detail_RdlcPrint", "PurId", "Debit_Note_Amount"), [Is].EqualTo(Bill & ",300.0000"), "printed")
         ClickToolbar(Form, "Delete")
         Assert.That(Messages, [Is].EqualTo(Global_StrDeleteMessage & ";Record Deleted;"))
         Assert.That(Val(Rows("select Update_Debit_Note_Amount from Elmevex_PurchaseBill_Hdr where PurId=" & Bill)), [Is].EqualTo(0))

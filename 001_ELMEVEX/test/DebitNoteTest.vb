@@ -64,6 +64,7 @@ Public Class DebitNoteTest
         ClickToolbar(Form, "Help")
         Grid.Row = 1 : Grid.Col = 14
         Assert.That(Find("TxtPurchaseBillNo").Text & "," & Grid.Text & "," & Find("TextBoxNetAmount").Text, [Is].EqualTo(No & ",2.00,160.00"), "the note found again")
+        Assert.That(PrintedRows(Form, "MaterialReturn_Print_USP_MaterialReturn_Detail_RdlcPrint", "Product_Details_Description", "Return_Qty", "Amount"), [Is].EqualTo("DN " & No & " item,2.0000,160.0000"), "printed")
         ClickToolbar(Form, "Delete")
         Assert.That(Messages, [Is].EqualTo(Global_StrDeleteMessage & ";Record Deleted;"))
         Assert.That(Val(ItemReceiptTest.Stock(Prod, Store)) - Before & "," & Rows(Bills), [Is].EqualTo("0,0.0000,0.0000"), "deleted: all back")

@@ -51,6 +51,7 @@ Public Class JournalTest
         ClickToolbar(Form, "Help")
         Form.GridDetails.Row = 2 : Form.GridDetails.Col = 3
         Assert.That(Form.GridDetails.MaxRows & "," & Form.GridDetails.Text & "," & Form.txtDebitAmt.Text & "," & Form.txtCreditAmt.Text, [Is].EqualTo("2," & B & ",500.00,500.00"), "found again")
+        Assert.That(PrintedRows(Form, "Journal_Print_USP_Journal_Detail_RdlcPrint", "Ledger", "DebitAmount", "CreditAmount"), [Is].EqualTo(A & ",500.0000,0.0000;" & B & ",0.0000,500.0000"), "printed")
         ClickToolbar(Form, "Edit")
         Form.GridDetails.SetText(7, 1, "600") : Form.GridDetails.SetText(8, 2, "600")
         ClickToolbar(Form, "Save")

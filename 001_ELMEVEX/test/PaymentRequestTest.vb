@@ -47,6 +47,7 @@ Public Class PaymentRequestTest
         Assert.That(CType(Find("TextBoxReqNo"), TextBox).Text, [Is].EqualTo(Stored.Split(","c)(1)), "found again")
         Grid.Row = 1 : Grid.Col = 6
         Assert.That(Val(Grid.Text), [Is].EqualTo(400))
+        Assert.That(PrintedRows(Form, "PaymentReq_Print_USP_PaymentReq_Detail_RdlcPrint", "Req_Amount"), [Is].EqualTo("400.0000"), "printed")
 
         ClickToolbar(Form, "Edit")
         Grid.Row = 1 : Grid.Col = 6 : Grid.Text = "300"
