@@ -702,11 +702,11 @@ Partial Public Class FormCustomerMaster
         pnlRef.Visible = True : pnlRef.BringToFront()
     End Sub
 
-    ' Print: as the supplier master prints, the loaded ledger (else every ledger of the company) through
-    ' USP_CUSTOMER_MASTER_RDLCPRINT (typed DataSet CustomerMasterPrint), to the report viewer.
+    ' Print: as the supplier master prints, the loaded ledger (whatever company it was saved under), else every ledger of
+    ' the company, through USP_CUSTOMER_MASTER_RDLCPRINT (typed DataSet CustomerMasterPrint), to the report viewer.
     Private Sub Print()
         If MsgBox(Global_StrPrintMessage, MsgBoxStyle.YesNo, Me.Text) = MsgBoxResult.No Then Exit Sub
-        Dim strCond As String = IIf(Val(TextboxName.Tag) <> 0, " and Customer_Id = " & Val(TextboxName.Tag), "") & "And Company_Id = " & gblCompId
+        Dim strCond As String = IIf(Val(TextboxName.Tag) <> 0, " and Customer_Id = " & Val(TextboxName.Tag), "And Company_Id = " & gblCompId)
         Dim sqlParam As New WovenServ.SqlParameter With {.ParameterName = "@STRCOND", .DbType = WovenServ.DbType.String, .Value = strCond}
         Dim Ds As DataSet = GetDataSet(New WovenServ.WovenService().FillDatasetFromProcedure("USP_CUSTOMER_MASTER_RDLCPRINT", New WovenServ.SqlParameter() {sqlParam}).OuterXml, "")
         If Ds Is Nothing OrElse Ds.Tables.Count = 0 Then MsgBox("No Record Found") : Exit Sub
