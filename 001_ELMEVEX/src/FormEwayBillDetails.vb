@@ -37,7 +37,7 @@ Public Class FormEwayBillDetails
             TextBoxCustomer.Text = RH.Customer_Name
             txtboxtransid.Text = RH.TransId
             txtboxtransname.Text = RH.TransName
-            txtboxtransmode.SelectedIndex = Math.Max(0, txtboxtransmode.FindStringExact(RH.TransMode))
+            txtboxtransmode.SelectedIndex = Val(RH.TransMode)
             txtboxdistance.Text = IIf(Val(RH.Distance) = 0, "", Val(RH.Distance))
             txtboxdocno.Text = RH.TransDocNo
             Dtptrans.Value = IIf(IsDate(RH.TransDocDt), RH.TransDocDt, Today)
@@ -111,7 +111,7 @@ Public Class FormEwayBillDetails
         Dim Param As New List(Of WovenServ.SqlParameter)
         Dim DS As DataSet
         For Each Item As Object() In {New Object() {"@Sales_Bill_Id", Val(TextBoxBillNo.Tag)}, New Object() {"@TransId", Trim(txtboxtransid.Text)},
-                                      New Object() {"@TransName", Trim(txtboxtransname.Text)}, New Object() {"@TransMode", Trim(txtboxtransmode.Text)},
+                                      New Object() {"@TransName", Trim(txtboxtransname.Text)}, New Object() {"@TransMode", CStr(txtboxtransmode.SelectedIndex)},
                                       New Object() {"@Distance", Val(txtboxdistance.Text)}, New Object() {"@TransDocNo", Trim(txtboxdocno.Text)},
                                       New Object() {"@TransDocDt", DtToYMD(Dtptrans.Value)}, New Object() {"@VehNo", Trim(txtboxvehicleno.Text)},
                                       New Object() {"@VehType", Trim(txtboxvehicletype.Text)}}

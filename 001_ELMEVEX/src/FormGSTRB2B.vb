@@ -266,7 +266,7 @@ Public Class FormGSTRB2B
 
             ' The company comes from gblCompDet, not from the company box, so the report covers
             ' the logged-in company.
-            sSql = sSql & " and SBH.Company_Id =" & Val(gblCompDet.CompanyId).ToString
+            sSql = sSql & " and SBH.Company_Id =" & Val(gblCompDet.CompanyId).ToString & " and isnull(C.GSTNo,'') <> ''"
             If Val(txtCustomer.Tag) <> 0 Then
                 sSql = sSql & " and SBH.Customer_Id=" & Val(txtCustomer.Tag).ToString
             End If
@@ -471,7 +471,7 @@ Public Class FormGSTRB2B
 
             sSql = ""
 
-            sSql = sSql & " and SBH.Company_Id =" & Val(gblCompDet.CompanyId).ToString
+            sSql = sSql & " and SBH.Company_Id =" & Val(gblCompDet.CompanyId).ToString & " and isnull(C.GSTNo,'') <> ''"
             If Val(txtCustomer.Tag) <> 0 Then
                 sSql = sSql & " and SBH.Customer_Id=" & Val(txtCustomer.Tag).ToString
             End If

@@ -221,7 +221,7 @@ Public Class FormGSTRB2C
             ' The whole condition goes to the procedure as text in @Strcon. Every clause starts
             ' with " and ", so it can only follow an existing predicate. Company is always
             ' filtered. Customer and invoice are filtered only when their Tag holds a nonzero id.
-            StrCondition = " and SBH.Company_Id =" & Val(gblCompDet.CompanyId).ToString
+            StrCondition = " and SBH.Company_Id =" & Val(gblCompDet.CompanyId).ToString & " and isnull(C.GSTNo,'') = ''"
             If Val(txtCustomer.Tag) <> 0 Then StrCondition = StrCondition & " and SBH.Customer_Id=" & Val(txtCustomer.Tag).ToString
             If Val(txtInvoiceNo.Tag) <> 0 Then StrCondition = StrCondition & " and SBH.Sales_Bill_Id=" & Val(txtInvoiceNo.Tag).ToString
             ' Dates are filtered only while ChkFromDate is ticked; unticked means all dates. Style
@@ -393,7 +393,7 @@ Public Class FormGSTRB2C
             Dim renameFile As String
 
             StrCondition = ""
-            StrCondition = " and SBH.Company_Id =" & Val(gblCompDet.CompanyId).ToString
+            StrCondition = " and SBH.Company_Id =" & Val(gblCompDet.CompanyId).ToString & " and isnull(C.GSTNo,'') = ''"
             If Val(txtCustomer.Tag) <> 0 Then StrCondition = StrCondition & " and SBH.Customer_Id=" & Val(txtCustomer.Tag).ToString
             If Val(txtInvoiceNo.Tag) <> 0 Then StrCondition = StrCondition & " and SBH.Sales_Bill_Id=" & Val(txtInvoiceNo.Tag).ToString
             ' Here Sales_Bill_Date is compared with the yyyymmdd literals directly, not through

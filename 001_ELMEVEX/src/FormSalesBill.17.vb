@@ -545,7 +545,7 @@ Partial Public Class FormSalesBill
         row("Sales_Bill_Id") = BillId
         row("TransId") = Trim(txtboxtransid.Text)
         row("TransName") = Trim(txtboxtransname.Text)
-        row("TransMode") = Trim(txtboxtransmode.Text)
+        row("TransMode") = txtboxtransmode.SelectedIndex
         row("Distance") = Val(txtboxdistance.Text)
         row("TransDocNo") = Trim(txtboxdocno.Text)
         row("TransDocDt") = DtToYMD(Dtptrans.Value)

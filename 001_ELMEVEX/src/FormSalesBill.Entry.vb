@@ -261,7 +261,7 @@ Partial Public Class FormSalesBill
         If Not HasRows(ds) Then Exit Sub
         With ds.Tables(0).Rows(0)
             txtboxtransid.Text = Trim(.Item("TransId").ToString) : txtboxtransname.Text = Trim(.Item("TransName").ToString)
-            txtboxtransmode.Text = Trim(.Item("TransMode").ToString) : txtboxdistance.Text = Val(.Item("Distance").ToString)
+            txtboxtransmode.SelectedIndex = Val(.Item("TransMode").ToString) : txtboxdistance.Text = Val(.Item("Distance").ToString)
             txtboxdocno.Text = Trim(.Item("TransDocNo").ToString)
             txtboxvehicleno.Text = Trim(.Item("VehNo").ToString) : txtboxvehicletype.Text = Trim(.Item("VehType").ToString)
             If Trim(.Item("TransDocDt").ToString) <> "" Then Dtptrans.Value = Date.ParseExact(Trim(.Item("TransDocDt").ToString), "yyyyMMdd", CultureInfo.InvariantCulture)

@@ -117,7 +117,7 @@ Partial Public Class FrmExcelExportGSTR2B
 
                     .Cells(2, 9) = "Total Note Value"
                     .Cells(2, 9).BorderAround(, Excel.XlBorderWeight.xlThin, 48, RGB(156, 156, 156))
-                    .Cells(3, 9).Value = Trim(objDs.Tables(0).Rows(0).Item("TotalCdrinvoice"))
+                    .Cells(3, 9).Value = Format(Val(objDs.Tables(0).Rows(0).Item("TotalValue")), "#0.00")
                     .Cells(3, 9).HorizontalAlignment = Excel.XlHAlign.xlHAlignCenter
 
                     .Cells(2, 13) = "Total Cess"
@@ -223,7 +223,7 @@ Partial Public Class FrmExcelExportGSTR2B
 
                 .Cells(2, 9) = "Total Note Value"
                 .Cells(2, 9).BorderAround(, Excel.XlBorderWeight.xlThin, 48, RGB(156, 156, 156))
-                .Cells(3, 9).Value = Trim(objDs.Tables(0).Rows(0).Item("Totalinvoice"))
+                .Cells(3, 9).Value = Format(Val(objDs.Tables(0).Rows(0).Item("TotalValue")), "#0.00")
                 .Cells(3, 9).HorizontalAlignment = Excel.XlHAlign.xlHAlignCenter
 
                 .Cells(2, 13) = "Total Cess"

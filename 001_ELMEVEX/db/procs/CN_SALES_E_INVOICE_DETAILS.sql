@@ -34,12 +34,12 @@ select row_number() over (order by D.Return_Dtl_Id)::text as SlNo, coalesce(P.It
        coalesce(nullif(U.UQC, ''), 'NOS') as Unit, round(coalesce(D.Rate, 0), 2) as UnitPrice,
        round(coalesce(D.Amount, 0) + coalesce(D.DiscAmt, 0), 2) as TotAmt, round(coalesce(D.DiscAmt, 0), 2) as Discount,
        0 as PreTaxVal, round(coalesce(D.Amount, 0), 2) as AssAmt,
-       coalesce(D.GSTPer, 0) + coalesce(D.SGSTPer, 0) + coalesce(D.IGSTPer, 0) as GstRt,
+       coalesce(D.CGSTPer, 0) + coalesce(D.SGSTPer, 0) + coalesce(D.IGSTPer, 0) as GstRt,
        round(coalesce(D.Amount, 0) * coalesce(D.IGSTPer, 0) / 100, 2) as IgstAmt,
-       round(coalesce(D.Amount, 0) * coalesce(D.GSTPer, 0) / 100, 2) as CgstAmt,
+       round(coalesce(D.Amount, 0) * coalesce(D.CGSTPer, 0) / 100, 2) as CgstAmt,
        round(coalesce(D.Amount, 0) * coalesce(D.SGSTPer, 0) / 100, 2) as SgstAmt,
        0 as CesRt, 0 as CesAmt, 0 as CesNonAdvlAmt, 0 as StateCesRt, 0 as StateCesAmt, 0 as StateCesNonAdvlAmt, 0 as OthChrg,
-       round(coalesce(D.Amount, 0) * (100 + coalesce(D.GSTPer, 0) + coalesce(D.SGSTPer, 0) + coalesce(D.IGSTPer, 0)) / 100, 2) as TotItemVal
+       round(coalesce(D.Amount, 0) * (100 + coalesce(D.CGSTPer, 0) + coalesce(D.SGSTPer, 0) + coalesce(D.IGSTPer, 0)) / 100, 2) as TotItemVal
   from tbl_Item_return_customer_detail D
   left join ELMEVEX_Product_Details_MST P on P.Product_Details_Id = D.Product_Details_Id
   left join ELMEVEX_UOM_MST U on U.UOM_Id = coalesce(nullif(D.Act_UOM, 0), D.UOM_Id)

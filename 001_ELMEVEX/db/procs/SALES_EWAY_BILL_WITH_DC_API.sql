@@ -32,7 +32,7 @@ select coalesce(D.TransMode, '0') as TransMode, coalesce(D.Distance, 0) as trans
 select P.Product_Details_Description as productName, coalesce(L.OtherDesc, P.Product_Details_Description) as productDesc,
        coalesce(P.PHSNCode, '0') as HsnCode, L.Quantity, coalesce(U.UOM_Description, '') as UOM_Description,
        L.cgstRate, L.sgstRate, L.igstRate, 0 as CessRate, 0 as cessNonAdvol, L.taxableAmount
-  from (select Product_Details_Id, UOM_Id, OtherDesc, Quantity, coalesce(GSTPer, 0) as cgstRate, coalesce(SGSTPer, 0) as sgstRate,
+  from (select Product_Details_Id, UOM_Id, OtherDesc, Quantity, coalesce(VAT_Percentage, 0) as cgstRate, coalesce(SGSTPer, 0) as sgstRate,
                coalesce(IGSTPer, 0) as igstRate, coalesce(Amount, 0) as taxableAmount, Sales_Bill_Detail_Id as LineId
           from ELMEVEX_Sales_Bill_Detail where @Type::text <> 'DC' and Sales_Bill_Id = @Sales_Bill_Id::bigint
         union all

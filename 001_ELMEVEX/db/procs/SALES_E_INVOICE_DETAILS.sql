@@ -2,7 +2,7 @@
 -- request's sections, one result set each, in the order the screen reads them: 0 TranDtls, 1 DocDtls, 2 SellerDtls,
 -- 3 BuyerDtls, 4 DispDtls, 5 ShipDtls (TrdNm '' = none), 6 EwbDtls (the bill's transport details, table EwbDtls;
 -- Amount 'N' = no e-way bill: no distance),
--- 7 ItemList, 8 ValDtls. Line taxes: CGST GSTPer, SGST SGSTPer, IGST IGSTPer of the line's Amount (its taxable value).
+-- 7 ItemList, 8 ValDtls. Line taxes: CGST VAT_Percentage, SGST SGSTPer, IGST IGSTPer of the line's Amount (its taxable value).
 select 'GST'::text as TaxSch, 'B2B'::text as SupTyp, 'N'::text as RegRev
   from ELMEVEX_Sales_Bill_Header where Sales_Bill_Id = @Sales_Bill_Id::bigint;
 select 'INV'::text as Typ, coalesce(H.Prefix, '') || H.Sales_Bill_No as No, to_char(H.Sales_Bill_Date, 'DD/MM/YYYY') as Dt
@@ -42,12 +42,12 @@ select row_number() over (order by D.Sales_Bill_Detail_Id)::text as SlNo, coales
        coalesce(nullif(U.UQC, ''), 'NOS') as Unit, round(coalesce(D.Act_Rate, D.Rate, 0), 2) as UnitPrice,
        round(coalesce(D.Amount, 0) + coalesce(D.SalesDiscAmt, 0), 2) as TotAmt, round(coalesce(D.SalesDiscAmt, 0), 2) as Discount,
        0 as PreTaxVal, round(coalesce(D.Amount, 0), 2) as AssAmt,
-       coalesce(D.GSTPer, 0) + coalesce(D.SGSTPer, 0) + coalesce(D.IGSTPer, 0) as GstRt,
+       coalesce(D.VAT_Percentage, 0) + coalesce(D.SGSTPer, 0) + coalesce(D.IGSTPer, 0) as GstRt,
        round(coalesce(D.Amount, 0) * coalesce(D.IGSTPer, 0) / 100, 2) as IgstAmt,
-       round(coalesce(D.Amount, 0) * coalesce(D.GSTPer, 0) / 100, 2) as CgstAmt,
+       round(coalesce(D.Amount, 0) * coalesce(D.VAT_Percentage, 0) / 100, 2) as CgstAmt,
        round(coalesce(D.Amount, 0) * coalesce(D.SGSTPer, 0) / 100, 2) as SgstAmt,
        0 as CesRt, 0 as CesAmt, 0 as CesNonAdvlAmt, 0 as StateCesRt, 0 as StateCesAmt, 0 as StateCesNonAdvlAmt, 0 as OthChrg,
-       round(coalesce(D.Amount, 0) * (100 + coalesce(D.GSTPer, 0) + coalesce(D.SGSTPer, 0) + coalesce(D.IGSTPer, 0)) / 100, 2) as TotItemVal
+       round(coalesce(D.Amount, 0) * (100 + coalesce(D.VAT_Percentage, 0) + coalesce(D.SGSTPer, 0) + coalesce(D.IGSTPer, 0)) / 100, 2) as TotItemVal
   from ELMEVEX_Sales_Bill_Detail D
   left join ELMEVEX_Product_Details_MST P on P.Product_Details_Id = D.Product_Details_Id
   left join ELMEVEX_UOM_MST U on U.UOM_Id = coalesce(nullif(D.Act_UOM, 0), D.UOM_Id)
