@@ -11,7 +11,8 @@ Public Class EInvoiceGenerateTest
     Private Shared ReadOnly N As String = (Now.Ticks \ 10000000 Mod 100000000).ToString
     Private Shared ReadOnly Day As New Date(2025, 5, 6)
 
-    ''' <summary>A customer with this GSTIN and a bill to it of 2 x 100 (HSN 8471) with CGST and SGST 9%, dated Day; returns its id.</summary>
+    ''' <summary>A customer with this GSTIN and a bill to it of 2 x 100 (HSN 8471) with CGST and SGST 9%, dated Day (GSTPer the whole rate, as the
+    ''' sales bill screen saves it); returns its id.</summary>
     Public Shared Function NewBill(ByVal Gstin As String) As String
         Dim Cust = Rows("insert into ELMEVEX_CUSTOMER_MST (Customer_Id,Customer_Name,Company_Id,Active,Common,GSTNo,StateCode,Address1,City,Zip_Code)" &
             " select isnull(max(Customer_Id),0)+1,'EI Customer " & N & Gstin & "',1,'Y',0,'" & Gstin & "','33','1 Main Road','Chennai','600001' from ELMEVEX_CUSTOMER_MST returning Customer_Id")
@@ -19,19 +20,19 @@ Public Class EInvoiceGenerateTest
             " select isnull(max(Product_Details_Id),0)+1,'EI" & N & "','EI Item " & N & "','8471','Y' from ELMEVEX_Product_Details_Mst returning Product_Details_Id")
         Dim Bill = Rows("insert into ELMEVEX_Sales_Bill_Header (Sales_Bill_Id,Sales_Bill_No,Type,Fiscal_Year,Sales_Bill_Date,Company_Id,Customer_Id,Total_Amount,VAT_Amount,SGSTAmt,IGSTAmt,Net_Amount,Cancellation,Distance)" &
             " select isnull(max(Sales_Bill_Id),0)+1,0,'R','" & gblFiscalYear & "','" & Day.ToString("yyyyMMdd") & "',1," & Cust & ",200,18,18,0,236,'N',0 from ELMEVEX_Sales_Bill_Header returning Sales_Bill_Id")
-        Rows("insert into ELMEVEX_Sales_Bill_Detail (Sales_Bill_Detail_Id,Sales_Bill_Id,Product_Details_Id,Quantity,Act_Qty,Rate,Act_Rate,Amount,GSTPer,SGSTPer,IGSTPer)" &
-            " select isnull(max(Sales_Bill_Detail_Id),0)+1," & Bill & "," & Prod & ",2,2,100,100,200,9,9,0 from ELMEVEX_Sales_Bill_Detail returning Sales_Bill_Detail_Id")
+        Rows("insert into ELMEVEX_Sales_Bill_Detail (Sales_Bill_Detail_Id,Sales_Bill_Id,Product_Details_Id,Quantity,Act_Qty,Rate,Act_Rate,Amount,GSTPer,VAT_Percentage,SGSTPer,IGSTPer)" &
+            " select isnull(max(Sales_Bill_Detail_Id),0)+1," & Bill & "," & Prod & ",2,2,100,100,200,18,9,9,0 from ELMEVEX_Sales_Bill_Detail returning Sales_Bill_Detail_Id")
         Return Bill
     End Function
 
-    ''' <summary>Opens the screen from its menu item and lists the documents of Day (E-Invoice ticked: the e-invoiced ones).</summary>
-    Public Shared Function Listed(ByVal Item As MenuItem, ByVal Generated As Boolean, Optional ByVal Form As Form = Nothing) As Form
+    ''' <summary>Opens the screen from its menu item and lists the documents of Day, or of Dated (E-Invoice ticked: the e-invoiced ones).</summary>
+    Public Shared Function Listed(ByVal Item As MenuItem, ByVal Generated As Boolean, Optional ByVal Form As Form = Nothing, Optional ByVal Dated As Date = Nothing) As Form
         If Form Is Nothing Then
             Item.PerformClick()
             Form = frmLogin.FMain.MdiChildren.OfType(Of SalesEwayGenerateReport).Last()
         End If
-        CType(Form.Controls.Find("DateTimePickerFromDate", True).First(), DateTimePicker).Value = Day
-        CType(Form.Controls.Find("DateTimePickerToDate", True).First(), DateTimePicker).Value = Day
+        CType(Form.Controls.Find("DateTimePickerFromDate", True).First(), DateTimePicker).Value = If(Dated = Nothing, Day, Dated)
+        CType(Form.Controls.Find("DateTimePickerToDate", True).First(), DateTimePicker).Value = If(Dated = Nothing, Day, Dated)
         CType(Form.Controls.Find("ChkboxEinvoice", True).First(), CheckBox).Checked = Generated
         Answering(Sub() CType(Form.Controls.Find("Button4", True).First(), Button).PerformClick())
         Return Form
@@ -134,11 +135,15 @@ Public Class EInvoiceGenerateTest
         Dim Id = Rows("insert into tbl_Item_return_customer_header (Return_id,Return_no,Return_date,CNType,Sales_id,company_id,Branch_id,Customer_id,Total_Amount,VAT_Amount,SGSTAmt,Net_Amount,Fiscal_Year)" &
             " select R.Id,R.Id,'" & Day.ToString("yyyyMMdd") & "','AgstRef'," & Bill & ",1,1,H.Customer_Id,100,9,9,118,'" & gblFiscalYear & "'" &
             " from ELMEVEX_Sales_Bill_Header H,(select isnull(max(Return_id),0)+1 as Id from tbl_Item_return_customer_header) R where H.Sales_Bill_Id=" & Bill & " returning Return_id")
-        Rows("insert into tbl_Item_return_customer_detail (Return_Dtl_Id,Return_id,Product_Details_Id,Return_Qty,Rate,Amount,GSTPer,SGSTPer)" &
-            " select isnull(max(Return_Dtl_Id),0)+1," & Id & ",(select Product_Details_Id from ELMEVEX_Sales_Bill_Detail where Sales_Bill_Id=" & Bill & "),1,100,100,9,9 from tbl_Item_return_customer_detail returning Return_Dtl_Id")
+        ' The line as the credit note screen saves it from the bill's line: GSTPer the whole rate, CGSTPer and SGSTPer its halves.
+        Rows("insert into tbl_Item_return_customer_detail (Return_Dtl_Id,Return_id,Product_Details_Id,Return_Qty,Rate,Amount,GSTPer,CGSTPer,SGSTPer,IGSTPer)" &
+            " select isnull(max(Return_Dtl_Id),0)+1," & Id & ",(select Product_Details_Id from ELMEVEX_Sales_Bill_Detail where Sales_Bill_Id=" & Bill & "),1,100,100,18,9,9,0 from tbl_Item_return_customer_detail returning Return_Dtl_Id")
         Dim Form = Listed(frmLogin.FMain.MnuCrNote, False)
+        Dim Sent = IO.Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.DesktopDirectory), "jsobData1.json")
+        IO.File.Delete(Sent)
         TickAndClick(Form, Id, "Button5")
         Assert.That(Messages, [Is].EqualTo("E-Invoice Generated Successfully. ;"))
+        Assert.That(IO.File.ReadAllText(Sent), Does.Contain("""GstRt"":18.0,").And.Contain("""CgstAmt"":9.0,").And.Contain("""SgstAmt"":9.0,"), "the note's line sent at 18%: CGST 9 and SGST 9")
         Assert.That(Rows("select E.Irn,R.CN_Einvoice_Staus from TBL_SALES_E_Invoice_E_WAY E,tbl_Item_return_customer_header R where R.Return_id=E.SalesBillId and E.InvType='CRN' and R.Return_id=" & Id),
                     [Is].EqualTo(Irn("CRN", Rows("select Return_no from tbl_Item_return_customer_header where Return_id=" & Id)) & ",Y"), "the credit note's IRN stored")
         Assert.That(RowOf(Listed(Nothing, True, Form), Id), [Is].GreaterThan(0), "listed as e-invoiced")
@@ -182,17 +187,22 @@ Public Class EInvoiceGenerateTest
         ClientSession.InMessageLoop(AddressOf EwayJob)
     End Sub
 
+    ''' <summary>A bill at 12% saved through the sales bill screen with road transport over 85 km on its Eway Bill Details tab:
+    ''' E invoice Generate sends its line at 12% (CGST 6 + SGST 6 of 200) and its transport, and stores the e-way bill the
+    ''' portal gives with the IRN.</summary>
     Private Shared Sub EwayJob()
         IO.Directory.CreateDirectory(Environment.GetFolderPath(Environment.SpecialFolder.DesktopDirectory, Environment.SpecialFolderOption.DoNotVerify))
-        LogIn()
-        Dim Id = NewBill("29FFFFF" & N.PadLeft(4, "0"c).Substring(0, 4) & "F1Z3")
-        Rows("insert into EwbDtls (Sales_Bill_Id,TransId,TransName,TransMode,Distance,TransDocNo,TransDocDt,VehNo,VehType) values (" & Id & ",'','','1',250,'','" & Day.ToString("yyyyMMdd") & "','TN01AB1234','R')" &
-             " on conflict (Sales_Bill_Id) do update set TransMode='1',Distance=250,TransDocDt=excluded.TransDocDt,VehNo='TN01AB1234',VehType='R' returning Sales_Bill_Id")
-        Dim Form = Listed(frmLogin.FMain.Mnueinvoice, False)
+        Dim Bill = SalesBillTest.SavedBill("EI" & Now.Ticks, 12, "29FFFFF" & N.PadLeft(4, "0"c).Substring(0, 4) & "F1Z3").Split(","c), Id = Bill(0)
+        Dim Sent = IO.Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.DesktopDirectory), "jsobData1.json")
+        IO.File.Delete(Sent)
+        Dim Form = Listed(frmLogin.FMain.Mnueinvoice, False, Nothing, Today)
         TickAndClick(Form, Id, "Button5")
         Assert.That(Messages, [Is].EqualTo("E-Invoice/EWay bill Generated Successfully ;"))
-        Assert.That(Rows("select length(EwbNo),Ewaybilltype,E_WaybillStatus,E_InvoiceStatus from TBL_SALES_E_Invoice_E_WAY join ELMEVEX_Sales_Bill_Header on Sales_Bill_Id=SalesBillId where InvType='INV' and SalesBillId=" & Id),
-                    [Is].EqualTo("12,IRN,Y,Y"), "the e-way bill given with the IRN stored")
+        Assert.That(Rows("select length(EwbNo),Ewaybilltype,E_WaybillStatus,E_InvoiceStatus,length(Irn) from TBL_SALES_E_Invoice_E_WAY join ELMEVEX_Sales_Bill_Header on Sales_Bill_Id=SalesBillId where InvType='INV' and SalesBillId=" & Id),
+                    [Is].EqualTo("12,IRN,Y,Y,64"), "the e-way bill given with the IRN stored")
+        Dim Request = IO.File.ReadAllText(Sent)
+        Assert.That(Request, Does.Contain("""No"":""" & Bill(1) & """").And.Contain("""GstRt"":12.0,").And.Contain("""CgstAmt"":12.0,").And.Contain("""SgstAmt"":12.0,"), "the line sent at 12%")
+        Assert.That(Request, Does.Contain("""TransMode"":""1""").And.Contain("""Distance"":""85""").And.Contain("""VehNo"":""TN09AB1234"""), "sent by road over 85 km")
         Form.Dispose()
         frmLogin.FMain.Dispose()
     End Sub

@@ -36,16 +36,17 @@ Public Class EwayBillTest
         Return Customer & "," & Item
     End Function
 
-    ''' <summary>A sales bill of Day worth 59000 with one line, sent by road over Km (its e-way details); returns "id,number".</summary>
+    ''' <summary>A sales bill of Day worth 59000 with one line at IGST 18%, sent by road over Km (its e-way details, as the sales bill
+    ''' screen saves them: mode 1, vehicle type Regular); returns "id,number".</summary>
     Private Shared Function NewBill(ByVal Day As Date, ByVal Km As Integer) As String
         Dim Ids = NewCustomerAndItem("Eway " & Now.Ticks).Split(","c)
         Dim Bill = Rows("insert into ELMEVEX_Sales_Bill_Header (Sales_Bill_Id,Sales_Bill_No,Prefix,Type,Fiscal_Year,Sales_Bill_Date,Company_Id,Customer_Id,Total_Amount,Discount_Amount,IGSTAmt,Net_Amount,Cancellation)" &
             " select coalesce(max(Sales_Bill_Id),0)+1,0,'EW','R','T7','" & Day.ToString("yyyyMMdd") & "'," & gblCompId & "," & Ids(0) & ",50000,0,9000,59000,'N'" &
             " from ELMEVEX_Sales_Bill_Header returning Sales_Bill_Id||',EW'||Sales_Bill_No").Split(","c)
-        Rows("insert into EwbDtls (Sales_Bill_Id,TransMode,Distance,VehNo,VehType,TransDocDt) values (" & Bill(0) & ",'1'," & Km & ",'KA01AB1234','R','" & Day.ToString("yyyyMMdd") & "')" &
+        Rows("insert into EwbDtls (Sales_Bill_Id,TransMode,Distance,VehNo,VehType,TransDocDt) values (" & Bill(0) & ",'1'," & Km & ",'KA01AB1234','Regular','" & Day.ToString("yyyyMMdd") & "')" &
              " on conflict (Sales_Bill_Id) do update set TransMode=excluded.TransMode,Distance=excluded.Distance,VehNo=excluded.VehNo,VehType=excluded.VehType,TransDocDt=excluded.TransDocDt returning Sales_Bill_Id")
-        Rows("insert into ELMEVEX_Sales_Bill_Detail (Sales_Bill_Detail_Id,Sales_Bill_Id,Product_Details_Id,UOM_Id,Quantity,Rate,IGSTPer,Amount) select coalesce(max(Sales_Bill_Detail_Id),0)+1," &
-             Bill(0) & "," & Ids(1) & ",(select min(UOM_Id) from ELMEVEX_UOM_MST),2,25000,18,50000 from ELMEVEX_Sales_Bill_Detail returning Sales_Bill_Detail_Id")
+        Rows("insert into ELMEVEX_Sales_Bill_Detail (Sales_Bill_Detail_Id,Sales_Bill_Id,Product_Details_Id,UOM_Id,Quantity,Rate,GSTPer,IGSTPer,Amount) select coalesce(max(Sales_Bill_Detail_Id),0)+1," &
+             Bill(0) & "," & Ids(1) & ",(select min(UOM_Id) from ELMEVEX_UOM_MST),2,25000,18,18,50000 from ELMEVEX_Sales_Bill_Detail returning Sales_Bill_Detail_Id")
         Return String.Join(",", Bill)
     End Function
 
@@ -111,6 +112,28 @@ Public Class EwayBillTest
         Assert.That(IO.File.ReadAllText(IO.Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.Desktop), "jsobData.json")), Does.Contain("""docNo"":""" & Bill(1) & """"), "the request kept")
         Listed(Nothing, Day, True)
         Assert.That(Tick(Form, Bill(0)), [Is].EqualTo(EwbNo("INV", Bill(1), Day)), "listed as generated with its number")
+        Form.Dispose()
+        frmLogin.FMain.Dispose()
+    End Sub
+
+    <Test>
+    Public Sub ScreenBillAt12PercentSentByRoad()
+        ClientSession.InMessageLoop(AddressOf ScreenBillJob)
+    End Sub
+
+    ''' <summary>A bill at 12% saved through the sales bill screen, road and 85 km typed on its Eway Bill Details tab: Eway Bill
+    ''' Generate sends its mode, distance and the line's CGST 6 / SGST 6, and stores the e-way bill the portal gives.</summary>
+    Private Shared Sub ScreenBillJob()
+        Dim Bill = SalesBillTest.SavedBill("EW" & Now.Ticks, 12, "33ABCDE1234F1Z5").Split(","c)
+        Dim Sent = IO.Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.Desktop, Environment.SpecialFolderOption.DoNotVerify), "jsobData.json")
+        If IO.File.Exists(Sent) Then IO.File.Delete(Sent)
+        Dim Form = Listed(frmLogin.FMain.MnuEway, Today, False)
+        Tick(Form, Bill(0))
+        AnsweringOk(Sub() Form.Button5.PerformClick())
+        Assert.That(Messages, [Is].EqualTo("Do You Want to Generate E-Way Bill Generate ?;E-Way Bill Generated Successfully;"))
+        Assert.That(Rows("select EwbNo,EwbValidTill,E_WaybillStatus from TBL_SALES_E_Invoice_E_WAY join ELMEVEX_Sales_Bill_Header on Sales_Bill_Id=SalesBillId where InvType='INV' and SalesBillId=" & Bill(0)),
+                    [Is].EqualTo(EwbNo("INV", Bill(1), Today) & "," & DtToYMD(Today.AddDays(1)) & ",Y"), "85 km: valid to the end of tomorrow")
+        Assert.That(IO.File.ReadAllText(Sent), Does.Contain("""TransMode"":""1""").And.Contain("""TransDistance"":""85""").And.Contain("""CgstRate"":6.0,").And.Contain("""SgstRate"":6.0,"))
         Form.Dispose()
         frmLogin.FMain.Dispose()
     End Sub

@@ -17,8 +17,8 @@ Public Class ExcelExportGSTR2BTest
                                               No & ",'" & Format(Day, "yyyy-MM-dd") & "','R'," & gblCompId & "," & Customer & "," & Total & "," & Tax(1) & "," & Tax(2) & "," & Tax(3) & ",0," &
                                               (Total + Tax(1) + Tax(2) + Tax(3)) & ",'" & Cancelled & "'")
         For Each x In L
-            ExcelExportGSTR2ATest.NewRow("ELMEVEX_Sales_Bill_Detail", "Sales_Bill_Detail_Id,Sales_Bill_Id,Product_Details_Id,UOM_Id,Quantity,Rate,Amount,SalesDiscAmt,VAT_Percentage,SGSTPer,IGSTPer",
-                                         Id & "," & Product & ",(select UOM_Id from ELMEVEX_Product_Details_MST where Product_Details_Id=" & Product & "),1," & x(0) & "," & x(0) & ",0," & x(1) & "," & x(2) & "," & x(3))
+            ExcelExportGSTR2ATest.NewRow("ELMEVEX_Sales_Bill_Detail", "Sales_Bill_Detail_Id,Sales_Bill_Id,Product_Details_Id,UOM_Id,Quantity,Rate,Amount,SalesDiscAmt,GSTPer,VAT_Percentage,SGSTPer,IGSTPer",
+                                         Id & "," & Product & ",(select UOM_Id from ELMEVEX_Product_Details_MST where Product_Details_Id=" & Product & "),1," & x(0) & "," & x(0) & ",0," & x(1) + x(2) + x(3) & "," & x(1) & "," & x(2) & "," & x(3))
         Next
         Return Id
     End Function
@@ -40,10 +40,10 @@ Public Class ExcelExportGSTR2BTest
                      NewSale(Walkin, N + 2, Day, "N", Product, "200/6/6/0"), NewSale(Registered, N + 3, Day, "Y", Product, "700/9/9/0")}
         Dim Note = ExcelExportGSTR2ATest.NewRow("tbl_Item_return_customer_header", "Return_id,Return_no,Return_date,Sales_id,company_id,Customer_id,VAT_Amount,SGSTAmt,Net_Amount",
                                                  N + 5 & ",'" & Format(Day, "yyyy-MM-dd") & "'," & Bills(0) & "," & gblCompId & "," & Registered & ",9,9,118")
-        ExcelExportGSTR2ATest.NewRow("tbl_Item_return_customer_detail", "Return_Dtl_Id,Return_id,Product_Details_Id,UOM_Id,Return_Qty,Amount,DiscAmt,CGSTPer,SGSTPer,IGSTPer", Note & "," & Product & "," & Uom & ",1,100,0,9,9,0")
+        ExcelExportGSTR2ATest.NewRow("tbl_Item_return_customer_detail", "Return_Dtl_Id,Return_id,Product_Details_Id,UOM_Id,Return_Qty,Amount,DiscAmt,GSTPer,CGSTPer,SGSTPer,IGSTPer", Note & "," & Product & "," & Uom & ",1,100,0,18,9,9,0")
         Dim UrNote = ExcelExportGSTR2ATest.NewRow("tbl_Item_return_customer_header", "Return_id,Return_no,Return_date,Sales_id,company_id,Customer_id,IGSTAmt,Net_Amount",
                                                    N + 6 & ",'" & Format(Day, "yyyy-MM-dd") & "'," & Bills(1) & "," & gblCompId & "," & Walkin & ",9,59")
-        ExcelExportGSTR2ATest.NewRow("tbl_Item_return_customer_detail", "Return_Dtl_Id,Return_id,Product_Details_Id,UOM_Id,Return_Qty,Amount,DiscAmt,CGSTPer,SGSTPer,IGSTPer", UrNote & "," & Product & "," & Uom & ",1,50,0,0,0,18")
+        ExcelExportGSTR2ATest.NewRow("tbl_Item_return_customer_detail", "Return_Dtl_Id,Return_id,Product_Details_Id,UOM_Id,Return_Qty,Amount,DiscAmt,GSTPer,CGSTPer,SGSTPer,IGSTPer", UrNote & "," & Product & "," & Uom & ",1,50,0,18,0,0,18")
 
         frmLogin.FMain.MenuItemExportExcelGSTR2B.PerformClick()
         Dim Form = frmLogin.FMain.MdiChildren.OfType(Of FrmExcelExportGSTR2B).Single()
@@ -59,7 +59,7 @@ Public Class ExcelExportGSTR2BTest
                                                    Buyer & ",=TEXT(""" & N & """, 0)," & Shown & ",1705.00,33-Tamil Nadu,N,,Regular,,18.00,1000.00,0.00"), "B2B: a row per bill and rate, the cancelled bill left out")
         Assert.That(Book("b2cl"), [Is].EqualTo("1,,354000.00,,,,300000.00,0.00;" & N + 1 & "," & Shown & ",354000.00,27-Maharashtra,,18.00,300000,0.00"), "B2CL: no GSTIN, inter-state, over 2.5 lakh")
         Assert.That(Book("b2cs"), [Is].EqualTo(",,,,200.00,0.00,,,,1;OE,27-Maharashtra,,12.00,200.00"), "B2CS: per place and rate")
-        Assert.That(Book("cdnr"), [Is].EqualTo("1,,1,,,,,,1,,,100.00,0;" & Buyer & ",=TEXT(""" & N + 5 & """, 0)," & Shown & ",C,33-Tamil Nadu,N,Regular,118.00,,18.00,100.00,0.00"), "the credit note")
+        Assert.That(Book("cdnr"), [Is].EqualTo("1,,1,,,,,,118.00,,,100.00,0;" & Buyer & ",=TEXT(""" & N + 5 & """, 0)," & Shown & ",C,33-Tamil Nadu,N,Regular,118.00,,18.00,100.00,0.00"), "the credit note: one note of 118 in all")
         Assert.That(Book("cdnur"), [Is].EqualTo(",1,,,,59,,,50.00,0;B2CS,=TEXT(""" & N + 6 & """, 0)," & Shown & ",C,27-Maharashtra,59.00,,18.00,50.00,0.00"), "the credit note of the unregistered buyer")
         Assert.That(Book("hsn"), [Is].EqualTo("1,,,,355752.00,,301550.00,53991.00,105.50,105.50,0.00;" & String.Join(";", {"1.00,525.00,5.00,500.00,0.00,12.50,12.50", "1.00,224.00,12.00,200.00,0.00,12.00,12.00",
                                               "0.00,355003.00,18.00,300850.00,53991.00,81.00,81.00"}.Select(Function(x) "85" & N Mod 1000000 & ",2B Item " & N & ",NOS," & x & ",0.00"))),

@@ -1,5 +1,6 @@
 ' The GSTR sales and purchase summaries (Accounts menu): GSTR B2B Summary opens FormGSTRB2B, GSTR B2C Summary
-' FormGSTRB2C (both USP_GSTR1_Report: one row per bill and tax rate; the viewer or an Excel book), GSTR Buyer Report
+' FormGSTRB2C (both USP_GSTR1_Report: one row per bill and tax rate, B2B of the buyers with a GSTIN, B2C of those
+' without; the viewer or an Excel book), GSTR Buyer Report
 ' FormGSTRBuyerReport (Usp_GSTRBuyer_Report: sales bill lines per HSN code) and GSTR Seller Report FormGSTRSellerReport
 ' (Usp_GSTRSeller_Report: purchase bill lines per HSN code).
 Imports System.Reflection
@@ -96,7 +97,9 @@ Public Class GSTRB2BTest
     End Sub
 
     Private Shared Sub B2BJob()
-        LogIn()
+        ' A bill at 12% to a buyer without a GSTIN, saved through the sales bill screen (which logs in).
+        Dim W = CStr(Now.Ticks)
+        SalesBillTest.SavedBill(W, 12, "")
         Documents()
         Dim Form = Open(Of FormGSTRB2B)(frmLogin.FMain.MenuItemGSTRB2BSummary, "GSTRB2B Summary")
         ReceiptTest.EnterLedger(Form.txtCustomer, "GB " & N)
@@ -117,6 +120,13 @@ Public Class GSTRB2BTest
         End Using
         IO.File.Delete(Book & ".xlsx")
 
+        ' A buyer without a GSTIN is no B2B buyer: its bill of today is not listed.
+        Form.chkExcel.Checked = False
+        ReceiptTest.EnterLedger(Form.txtCustomer, "SB Customer " & W)
+        Answering(AddressOf Form.ButtonShowReport.PerformClick)
+        Assert.That(Messages, [Is].EqualTo("Records Not Found;"), "no B2B rows for a buyer without a GSTIN")
+        ReceiptTest.EnterLedger(Form.txtCustomer, "GB " & N)
+
         ' Nothing to show: an empty company is refused; a day without this buyer's bills has no rows.
         Form.chkExcel.Checked = False
         Form.txtCompany.Text = ""
@@ -136,11 +146,15 @@ Public Class GSTRB2BTest
     End Sub
 
     Private Shared Sub B2CJob()
-        LogIn()
+        ' A bill at 12% (2 x 100) to a buyer without a GSTIN, saved through the sales bill screen (which logs in).
+        Dim W = CStr(Now.Ticks)
+        Dim Walkin = SalesBillTest.SavedBill(W, 12, "").Split(","c)(0)
+        Dim WalkinNo = Rows("select Sales_Bill_No from ELMEVEX_Sales_Bill_Header where Sales_Bill_Id=" & Walkin)
         Documents()
         Dim Form = Open(Of FormGSTRB2C)(frmLogin.FMain.MenuItemB2CSummary, "GSTRB2C Summary")
-        Assert.That(Shown(Form, "Customer_Name,Sales_Bill_No,Rate,TaxableValue", "Sales_Bill_Id", SalesBill).Split("|"c)(1), [Is].EqualTo(
-                    "GB " & N & "," & SalesBillNo & ",5.0000,200.0000;GB " & N & "," & SalesBillNo & ",18.0000,1000.0000"))
+        Assert.That(Shown(Form, "Customer_Name,Sales_Bill_No,Rate,TaxableValue", "Sales_Bill_Id", Walkin).Split("|"c)(1), [Is].EqualTo(
+                    "SB Customer " & W & "," & WalkinNo & ",12.0000,200.0000"), "the bill to the buyer without a GSTIN")
+        Assert.That(Shown(Form, "Customer_Name", "Sales_Bill_Id", SalesBill).Split("|"c)(1), [Is].Empty, "the bill to the buyer with a GSTIN is B2B")
 
         Form.chkExcel.Checked = True
         Dim Book = IO.Path.Combine(IO.Path.GetTempPath(), "b2c" & N)
@@ -148,8 +162,8 @@ Public Class GSTRB2BTest
         Assert.That(Messages, [Is].Empty)
         Using Wb As New ClosedXML.Excel.XLWorkbook(Book & ".xlsx")
             Dim Sheet = Wb.Worksheets.First()
-            Assert.That(String.Join(";", Sheet.RowsUsed().Where(Function(r) r.Cell(2).GetString() = "GB " & N).Select(Function(r) r.Cell(3).GetString() & "," & r.Cell(7).GetFormattedString() & "," & r.Cell(8).GetFormattedString())),
-                        [Is].EqualTo(SalesBillNo & ",5.00,200.00;" & SalesBillNo & ",18.00,1,000.00"), "the bill's rows in the book")
+            Dim RowsOf = Function(Name As String) String.Join(";", Sheet.RowsUsed().Where(Function(r) r.Cell(2).GetString() = Name).Select(Function(r) r.Cell(3).GetString() & "," & r.Cell(7).GetFormattedString() & "," & r.Cell(8).GetFormattedString()))
+            Assert.That(RowsOf("SB Customer " & W) & "|" & RowsOf("GB " & N), [Is].EqualTo(WalkinNo & ",12.00,200.00|"), "the B2C bill's row in the book, not the B2B one")
         End Using
         IO.File.Delete(Book & ".xlsx")
         Remove()

@@ -157,6 +157,31 @@ Public Class SalesBillTest
         Return Form
     End Function
 
+    ''' <summary>A bill saved through the screen (logged in, opened from its menu) as BillJob saves it: 2 of the item at 100 with
+    ''' Rate% GST within the company's state (CGST and SGST ledgers of half the rate), to the customer with this GSTIN, sent by
+    ''' road over 85 km as typed on its Eway Bill Details tab; returns "id,number".</summary>
+    Public Shared Function SavedBill(ByVal N As String, ByVal Rate As Integer, ByVal Gstin As String) As String
+        Masters(N)
+        For Each Cat In If(Rate = 18, {}, {"CGST", "SGST"})
+            Rows("insert into ELMEVEX_CUSTOMER_MST (Customer_Id,Customer_Name,Company_Id,Active,Common,Group_Id,TaxCat,TaxPer) select isnull(max(Customer_Id),0)+1,'" & Cat & " " & Rate / 2 & "% " & N & "',1,'Y','0',2,'" &
+                 Cat & "'," & Rate / 2 & " from ELMEVEX_CUSTOMER_MST returning Customer_Id")
+        Next
+        Rows("update ELMEVEX_TAX_MST set Tax_Percentage=" & Rate & " where Tax_Description='GST 18 " & N & "' returning Tax_Id")
+        Rows("update ELMEVEX_Product_Details_Mst set CGSTPer=" & Rate / 2 & ",SGSTPer=" & Rate / 2 & ",PHSNCode='8471' where ItemCode='SBI" & N & "' returning Product_Details_Id")
+        Rows("update ELMEVEX_CUSTOMER_MST set GSTNo='" & Gstin & "',City='Chennai',Zip_Code='600001' where Customer_Name='SB Customer " & N & "' returning Customer_Id")
+        Dim Form = NewBill(N, "2")
+        Dim Find = Function(Name As String) Form.Controls.Find(Name, True).First()
+        CType(Find("txtboxtransmode"), ComboBox).Text = "Road"
+        Find("txtboxdistance").Text = "85"
+        Find("txtboxvehicleno").Text = "TN09AB1234"
+        CType(Find("txtboxvehicletype"), ComboBox).Text = "Regular"
+        ClickToolbar(Form, "Save")
+        Assert.That(Messages, [Is].EqualTo("Record Saved;" & Global_StrPrintMessage & ";"))
+        Application.OpenForms.OfType(Of frmRDLCReportViewer).Single().Dispose()
+        Form.Dispose()
+        Return Rows("select H.Sales_Bill_Id,coalesce(H.Prefix,'')||H.Sales_Bill_No from ELMEVEX_Sales_Bill_Header H,ELMEVEX_CUSTOMER_MST C where C.Customer_Id=H.Customer_Id and C.Customer_Name='SB Customer " & N & "'")
+    End Function
+
     <Test>
     Public Sub RoundOffRoundsAndIsStored()
         ClientSession.InMessageLoop(AddressOf RoundOffJob)
