@@ -263,7 +263,7 @@ Partial Public Class FormSalesBill
             txtboxtransid.Text = Trim(.Item("TransId").ToString) : txtboxtransname.Text = Trim(.Item("TransName").ToString)
             txtboxtransmode.SelectedIndex = Val(.Item("TransMode").ToString) : txtboxdistance.Text = Val(.Item("Distance").ToString)
             txtboxdocno.Text = Trim(.Item("TransDocNo").ToString)
-            txtboxvehicleno.Text = Trim(.Item("VehNo").ToString) : txtboxvehicletype.Text = Trim(.Item("VehType").ToString)
+            txtboxvehicleno.Text = Trim(.Item("VehNo").ToString) : txtboxvehicletype.SelectedIndex = Math.Max(0, txtboxvehicletype.FindString(Trim(.Item("VehType").ToString)))
             If Trim(.Item("TransDocDt").ToString) <> "" Then Dtptrans.Value = Date.ParseExact(Trim(.Item("TransDocDt").ToString), "yyyyMMdd", CultureInfo.InvariantCulture)
         End With
     End Sub

@@ -202,7 +202,7 @@ Public Class EInvoiceGenerateTest
                     [Is].EqualTo("12,IRN,Y,Y,64"), "the e-way bill given with the IRN stored")
         Dim Request = IO.File.ReadAllText(Sent)
         Assert.That(Request, Does.Contain("""No"":""" & Bill(1) & """").And.Contain("""GstRt"":12.0,").And.Contain("""CgstAmt"":12.0,").And.Contain("""SgstAmt"":12.0,"), "the line sent at 12%")
-        Assert.That(Request, Does.Contain("""TransMode"":""1""").And.Contain("""Distance"":""85""").And.Contain("""VehNo"":""TN09AB1234"""), "sent by road over 85 km")
+        Assert.That(Request, Does.Contain("""TransMode"":""1""").And.Contain("""Distance"":""85""").And.Contain("""VehNo"":""TN09AB1234""").And.Contain("""VehType"":""R"""), "sent by road over 85 km")
         Form.Dispose()
         frmLogin.FMain.Dispose()
     End Sub

@@ -68,7 +68,7 @@ Public Class EwayBillDetailsTest
         Find(Of DateTimePicker)(Form, "Dtptrans").Value = Today
         ClickSave(Form)
         Assert.That(Messages, [Is].EqualTo("Record Saved;"))
-        Dim Stored = "1,120.0000,TN01AB1234,Regular," & Today.ToString("yyyyMMdd")
+        Dim Stored = "1,120.0000,TN01AB1234,R," & Today.ToString("yyyyMMdd")
         Assert.That(Rows("select TransMode,Distance,VehNo,VehType,convert(varchar(8),TransDocDt,112) from EwbDtls where Sales_Bill_Id=" & Bill(0)), [Is].EqualTo(Stored))
         Assert.That(Find(Of TextBox)(Form, "TextBoxBillNo").Text, [Is].Empty, "cleared for the next bill")
         Form.Dispose()

@@ -37,13 +37,13 @@ Public Class EwayBillTest
     End Function
 
     ''' <summary>A sales bill of Day worth 59000 with one line at IGST 18%, sent by road over Km (its e-way details, as the sales bill
-    ''' screen saves them: mode 1, vehicle type Regular); returns "id,number".</summary>
+    ''' screen saves them: mode 1 Road, vehicle type R Regular); returns "id,number".</summary>
     Private Shared Function NewBill(ByVal Day As Date, ByVal Km As Integer) As String
         Dim Ids = NewCustomerAndItem("Eway " & Now.Ticks).Split(","c)
         Dim Bill = Rows("insert into ELMEVEX_Sales_Bill_Header (Sales_Bill_Id,Sales_Bill_No,Prefix,Type,Fiscal_Year,Sales_Bill_Date,Company_Id,Customer_Id,Total_Amount,Discount_Amount,IGSTAmt,Net_Amount,Cancellation)" &
             " select coalesce(max(Sales_Bill_Id),0)+1,0,'EW','R','T7','" & Day.ToString("yyyyMMdd") & "'," & gblCompId & "," & Ids(0) & ",50000,0,9000,59000,'N'" &
             " from ELMEVEX_Sales_Bill_Header returning Sales_Bill_Id||',EW'||Sales_Bill_No").Split(","c)
-        Rows("insert into EwbDtls (Sales_Bill_Id,TransMode,Distance,VehNo,VehType,TransDocDt) values (" & Bill(0) & ",'1'," & Km & ",'KA01AB1234','Regular','" & Day.ToString("yyyyMMdd") & "')" &
+        Rows("insert into EwbDtls (Sales_Bill_Id,TransMode,Distance,VehNo,VehType,TransDocDt) values (" & Bill(0) & ",'1'," & Km & ",'KA01AB1234','R','" & Day.ToString("yyyyMMdd") & "')" &
              " on conflict (Sales_Bill_Id) do update set TransMode=excluded.TransMode,Distance=excluded.Distance,VehNo=excluded.VehNo,VehType=excluded.VehType,TransDocDt=excluded.TransDocDt returning Sales_Bill_Id")
         Rows("insert into ELMEVEX_Sales_Bill_Detail (Sales_Bill_Detail_Id,Sales_Bill_Id,Product_Details_Id,UOM_Id,Quantity,Rate,GSTPer,IGSTPer,Amount) select coalesce(max(Sales_Bill_Detail_Id),0)+1," &
              Bill(0) & "," & Ids(1) & ",(select min(UOM_Id) from ELMEVEX_UOM_MST),2,25000,18,18,50000 from ELMEVEX_Sales_Bill_Detail returning Sales_Bill_Detail_Id")

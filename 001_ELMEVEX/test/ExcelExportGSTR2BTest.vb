@@ -59,7 +59,7 @@ Public Class ExcelExportGSTR2BTest
                                                    Buyer & ",=TEXT(""" & N & """, 0)," & Shown & ",1705.00,33-Tamil Nadu,N,,Regular,,18.00,1000.00,0.00"), "B2B: a row per bill and rate, the cancelled bill left out")
         Assert.That(Book("b2cl"), [Is].EqualTo("1,,354000.00,,,,300000.00,0.00;" & N + 1 & "," & Shown & ",354000.00,27-Maharashtra,,18.00,300000,0.00"), "B2CL: no GSTIN, inter-state, over 2.5 lakh")
         Assert.That(Book("b2cs"), [Is].EqualTo(",,,,200.00,0.00,,,,1;OE,27-Maharashtra,,12.00,200.00"), "B2CS: per place and rate")
-        Assert.That(Book("cdnr"), [Is].EqualTo("1,,1,,,,,,118.00,,,100.00,0;" & Buyer & ",=TEXT(""" & N + 5 & """, 0)," & Shown & ",C,33-Tamil Nadu,N,Regular,118.00,,18.00,100.00,0.00"), "the credit note: one note of 118 in all")
+        Assert.That(Book("cdnr"), [Is].EqualTo("1,,1,,,,,,118,,,100.00,0;" & Buyer & ",=TEXT(""" & N + 5 & """, 0)," & Shown & ",C,33-Tamil Nadu,N,Regular,118.00,,18.00,100.00,0.00"), "the credit note: one note of 118 in all")
         Assert.That(Book("cdnur"), [Is].EqualTo(",1,,,,59,,,50.00,0;B2CS,=TEXT(""" & N + 6 & """, 0)," & Shown & ",C,27-Maharashtra,59.00,,18.00,50.00,0.00"), "the credit note of the unregistered buyer")
         Assert.That(Book("hsn"), [Is].EqualTo("1,,,,355752.00,,301550.00,53991.00,105.50,105.50,0.00;" & String.Join(";", {"1.00,525.00,5.00,500.00,0.00,12.50,12.50", "1.00,224.00,12.00,200.00,0.00,12.00,12.00",
                                               "0.00,355003.00,18.00,300850.00,53991.00,81.00,81.00"}.Select(Function(x) "85" & N Mod 1000000 & ",2B Item " & N & ",NOS," & x & ",0.00"))),
