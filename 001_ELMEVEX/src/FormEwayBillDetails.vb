@@ -114,7 +114,7 @@ Public Class FormEwayBillDetails
                                       New Object() {"@TransName", Trim(txtboxtransname.Text)}, New Object() {"@TransMode", CStr(txtboxtransmode.SelectedIndex)},
                                       New Object() {"@Distance", Val(txtboxdistance.Text)}, New Object() {"@TransDocNo", Trim(txtboxdocno.Text)},
                                       New Object() {"@TransDocDt", DtToYMD(Dtptrans.Value)}, New Object() {"@VehNo", Trim(txtboxvehicleno.Text)},
-                                      New Object() {"@VehType", IIf(txtboxvehicletype.SelectedIndex > 0, Left(txtboxvehicletype.Text, 1), "")}}
+                                      New Object() {"@VehType", IIf(txtboxvehicletype.SelectedIndex > 0, Strings.Left(txtboxvehicletype.Text, 1), "")}}
             Dim P As New WovenServ.SqlParameter
             P.ParameterName = Item(0)
             P.DbType = IIf(TypeOf Item(1) Is String, WovenServ.DbType.String, WovenServ.DbType.Double)

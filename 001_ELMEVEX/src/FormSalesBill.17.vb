@@ -550,7 +550,7 @@ Partial Public Class FormSalesBill
         row("TransDocNo") = Trim(txtboxdocno.Text)
         row("TransDocDt") = DtToYMD(Dtptrans.Value)
         row("VehNo") = Trim(txtboxvehicleno.Text)
-        row("VehType") = IIf(txtboxvehicletype.SelectedIndex > 0, Left(txtboxvehicletype.Text, 1), "")
+        row("VehType") = IIf(txtboxvehicletype.SelectedIndex > 0, Strings.Left(txtboxvehicletype.Text, 1), "")
         row("OpType") = "Edit"
         Dt.Rows.Add(row)
 
