@@ -545,12 +545,12 @@ Partial Public Class FormSalesBill
         row("Sales_Bill_Id") = BillId
         row("TransId") = Trim(txtboxtransid.Text)
         row("TransName") = Trim(txtboxtransname.Text)
-        row("TransMode") = Trim(txtboxtransmode.Text)
+        row("TransMode") = txtboxtransmode.SelectedIndex
         row("Distance") = Val(txtboxdistance.Text)
         row("TransDocNo") = Trim(txtboxdocno.Text)
         row("TransDocDt") = DtToYMD(Dtptrans.Value)
         row("VehNo") = Trim(txtboxvehicleno.Text)
-        row("VehType") = Trim(txtboxvehicletype.Text)
+        row("VehType") = IIf(txtboxvehicletype.SelectedIndex > 0, Strings.Left(txtboxvehicletype.Text, 1), "")
         row("OpType") = "Edit"
         Dt.Rows.Add(row)
 
