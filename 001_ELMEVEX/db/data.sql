@@ -37,14 +37,14 @@ insert into ELMEVEX_PARAMETERS_MST (Company_Id, Branch_ID, FinYear, helptype, In
     Report_Center_Header, PrintFormat, Prefix, PI_No_Required, OtherDescRequiredForPrint, NegativeDelaydaysreq,
     IsStockApplicable, Invoice_Signature_Required, Invoice_No_Of_Copies, InvoiceNewFormat_Required, Exceed_Days, Etype,
     DirectPrintSales, Dateandtimereq_Print, DCPendingForPIRequired, Contact_Not_Req_SI, Chkimgseal, ChkCompanylogo,
-    BannerImg, BankQrReq, AddressReq)
+    BannerImg, BankQrReq, AddressReq, VatLedAuto)
 select 1, b.Branch_ID, extract(year from current_date - interval '3 months')::integer, 'S', 'N', 'Y', 'N',
     'N', 'N', 'N', 'N', 'N', 'N', 'N',
     'N', 'N', 'Y', '', '',
     '', 'One', '', 'N', 'N', 'N',
     'Y', 'N', 1, 'N', 30, '',
     'N', 'N', 'N', 'N', 'N', 'N',
-    'N', 'N', 'Y'
+    'N', 'N', 'Y', 'Y'
 from (values (0), (1)) as b(Branch_ID)
 on conflict do nothing;
 

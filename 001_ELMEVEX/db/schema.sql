@@ -2660,8 +2660,9 @@ create trigger ELMEVEX_TermsAndCondition_Line before update on ELMEVEX_TermsAndC
 -- The terms help reads Inv_Type with Trim, which NULL fails; the screen sends none.
 alter table ELMEVEX_TermsAndCondition_Header_MST alter column Inv_Type set default '';
 -- The control center's values (FormParameter): voucher numbers against the company (C) or the branch (B), the cold
--- call customers' automatic status update and its days, and the default ledgers of a branch.
-alter table ELMEVEX_PARAMETERS_MST add column if not exists VoucherNo_Against citext,
+-- call customers' automatic status update and its days, the default ledgers of a branch, and whether the lines of
+-- quotations, proformas, orders and bills keep their tax ledgers and % (VatLedAuto, "Y").
+alter table ELMEVEX_PARAMETERS_MST add column if not exists VoucherNo_Against citext, add column if not exists VatLedAuto citext,
     add column if not exists ColdCallCusAutoStatusUpdate citext, add column if not exists ColdCallCusAutoStatusUpdateDays integer,
     add column if not exists Sales_Ledger_Id bigint, add column if not exists Purchase_Ledger_Id bigint,
     add column if not exists RoundOff_Ledger_Id bigint, add column if not exists Purchase_Discount_Ledger_Id bigint,

@@ -44,6 +44,7 @@ Partial Public Class FormParameter
         rbVouchNoBranch.Checked = (P("VoucherNo_Against") = "B")
         ChkCusUpdate.Checked = (P("ColdCallCusAutoStatusUpdate") = "Y")
         txtColdCallCusAutoStatusUpdateDays.Text = P("ColdCallCusAutoStatusUpdateDays")
+        CkVatLedgerReq.Checked = (P("VatLedAuto") = "Y")
         For Each Ledger In LedgerBoxes()
             Ledger.Key.Tag = Val(P(Ledger.Value))
             Ledger.Key.Text = P(Ledger.Value.Replace("_Id", ""))
@@ -70,6 +71,7 @@ Partial Public Class FormParameter
         SetValue("VoucherNo_Against", IIf(rbVouchNoComp.Checked, "C", "B"))
         SetValue("ColdCallCusAutoStatusUpdate", IIf(ChkCusUpdate.Checked, "Y", "N"))
         SetValue("ColdCallCusAutoStatusUpdateDays", Val(txtColdCallCusAutoStatusUpdateDays.Text))
+        SetValue("VatLedAuto", IIf(CkVatLedgerReq.Checked, "Y", "N"))
         For Each Ledger In LedgerBoxes()
             SetValue(Ledger.Value, Val(Ledger.Key.Tag))
         Next

@@ -236,6 +236,7 @@ Partial Public Class FormProformaInvoice
         ProductCodeRequired = Trim(gblParameterValue("ProductCodeRequired", gblCompDet.CompanyId, gblBranchId))
         ThreedigitsReqinSales = UCase(gblParameterValue("ThreedigitsReqinSales", gblCompDet.CompanyId, gblBranchId))
         DCPendingForPIRequired = Trim(gblParameterValue("DCPendingForPIRequired", gblCompDet.CompanyId, gblBranchId))
+        VatLedAuto = UCase(Trim(gblParameterValue("VatLedAuto", gblCompDet.CompanyId, gblBranchId)))
         StateDS = ModMain.FillDatasetFromQuery("select StateId,StateName,StateCode from StateMst order by StateName", {})
         If StateDS IsNot Nothing AndAlso StateDS.Tables.Count > 0 Then
             CmbState.DisplayMember = "StateName" : CmbState.ValueMember = "StateId" : CmbState.DataSource = StateDS.Tables(0)

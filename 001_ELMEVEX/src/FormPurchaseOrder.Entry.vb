@@ -13,6 +13,7 @@ Partial Public Class FormPurchaseOrder
         threedigit_req_in_PI_rate = UCase(Trim(gblParameterValue("threedigit_req_in_PI_rate", gblCompDet.CompanyId, gblBranchId)))
         DefaultNewmode = UCase(Trim(gblParameterValue("DefaultNewmode", gblCompDet.CompanyId, gblBranchId)))
         DupProduct = IIf(UCase(Trim(gblParameterValue("DupProduct", gblCompDet.CompanyId, gblBranchId))) = "Y", "Y", "N")
+        VatLedAuto = UCase(Trim(gblParameterValue("VatLedAuto", gblCompDet.CompanyId, gblBranchId)))
         StateDS = ModMain.FillDatasetFromQuery("select StateId,StateName,StateCode from StateMst order by StateName", {})
         If StateDS IsNot Nothing AndAlso StateDS.Tables.Count > 0 Then
             CmbState.DisplayMember = "StateName" : CmbState.ValueMember = "StateId" : CmbState.DataSource = StateDS.Tables(0)

@@ -343,6 +343,7 @@ Partial Public Class FormQuotation
         ThreedigitsReqinSales = UCase(gblParameterValue("ThreedigitsReqinSales", gblCompDet.CompanyId, gblBranchId))
         OtherDescRequiredForPrint = Trim(gblParameterValue("OtherDescRequiredForPrint", gblCompDet.CompanyId, gblBranchId))
         AddressReq = Trim(gblParameterValue("AddressReq", gblCompDet.CompanyId, gblBranchId))
+        VatLedAuto = UCase(Trim(gblParameterValue("VatLedAuto", gblCompDet.CompanyId, gblBranchId)))
         StateDS = ModMain.FillDatasetFromQuery("select StateId,StateName,StateCode from StateMst order by StateName", {})
         If StateDS IsNot Nothing AndAlso StateDS.Tables.Count > 0 Then
             CmbState.DisplayMember = "StateName" : CmbState.ValueMember = "StateId" : CmbState.DataSource = StateDS.Tables(0)

@@ -52,6 +52,7 @@ Partial Public Class FormSalesBill
         Sales_Disc_Id = Val(P("Sales_Disc_Id"))
         SalesAccLedgerId = Val(P("SalesAccLedgerId"))
         INV_TYPE = Val(P("INV_TYPE"))
+        VatLedAuto = UCase(P("VatLedAuto"))
         SplUser = gblUserDet.Special_User
         WriteTaxLedgers()
         serialdt = New DataTable

@@ -17,6 +17,9 @@ Public Class ProformaInvoiceTest
         LogIn()
         Dim Name = "PI Ledger " & Now.Ticks
         Dim CustomerId = UpdateCustomerMasterTest.NewLedger(Name, "")
+        ' An IGST 18% ledger, for the customer outside the company's state.
+        Dim IgstId = UpdateCustomerMasterTest.NewLedger("IGST 18% " & Name, "")
+        Rows("update ELMEVEX_CUSTOMER_MST set TaxCat='IGST',TaxPer=18 where Customer_Id=" & IgstId & " returning Customer_Id")
         Dim ProductId = Rows("insert into ELMEVEX_Product_Details_MST (Product_Details_Id,Product_Details_Description,UOM_Id,Snd_UOM,Active) select coalesce(max(Product_Details_Id),0)+1,'" &
                              Name & " Item',1,1,'Y' from ELMEVEX_Product_Details_MST returning Product_Details_Id")
         ' The base currency and a default warehouse of the company, which a new invoice takes.
@@ -38,25 +41,27 @@ Public Class ProformaInvoiceTest
         ClickToolbar(Form, "Save")
         Assert.That(Messages, [Is].EqualTo("Please Enter the Product Details;"), "an invoice needs a line")
 
-        ' One line, as the product help leaves it: in use (column 1), product, unit, quantity and rate.
+        ' One line, as the product help leaves it: in use (column 1), product, unit, quantity, rate and its IGST ledger and %.
         Grid.Row = 1
         Grid.Col = 1 : Grid.Text = "1"
         Grid.Col = 5 : Grid.Text = Name & " Item" : Grid.CellTag = ProductId
         Grid.Col = 9 : Grid.CellTag = "1"
         Grid.Col = 11 : Grid.Text = "2"
         Grid.Col = 12 : Grid.Text = "50"
+        Grid.Col = 23 : Grid.Text = "IGST 18% " & Name : Grid.CellTag = IgstId
+        Grid.Col = 24 : Grid.Text = "18.00"
         ClickToolbar(Form, "Save")
         Assert.That(Messages, [Is].EqualTo("Record Saved;" & Global_StrPrintMessage & ";"), "saved, and printed when asked")
         Assert.That(Application.OpenForms.OfType(Of frmCryReport).Count, [Is].EqualTo(1), "the print shown")
-        Dim Stored = Rows("select H.Quotation_Id,H.Quotation_No,H.NetAmount,D.Product_Details_Id,D.Quantity,D.Amount from ELMEVEX_ProformaInvoice_Header as H" &
+        Dim Stored = Rows("select H.Quotation_Id,H.Quotation_No,H.NetAmount,D.Product_Details_Id,D.Quantity,D.Amount,D.IGSTId,D.IGSTPer from ELMEVEX_ProformaInvoice_Header as H" &
                           " join ELMEVEX_ProformaInvoice_Detail as D on D.Quotation_Id=H.Quotation_Id where H.Customer_Id=" & CustomerId)
-        Assert.That(Stored, Does.Match("^\d+,\d+,100\.0*," & ProductId & ",2\.0*,100\.0*$"), "header and line, with an id and number given by the server")
+        Assert.That(Stored, Does.Match("^\d+,\d+,118\.0*," & ProductId & ",2\.0*,100\.0*," & IgstId & ",18\.0*$"), "header and line with its tax, with an id and number given by the server")
         Dim Number = Stored.Split(","c)(1)
 
         Box("TextboxQuotationNo").Text = Number
         ClickToolbar(Form, "Help")
         Assert.That(Messages, [Is].Empty)
-        Assert.That(Box("TextboxQuotationNo").Text & "," & Box("TextBoxCustomerName").Text & "," & Box("TextBoxNetAmount").Text, [Is].EqualTo(Number & "," & Name & ",100.00"), "found again")
+        Assert.That(Box("TextboxQuotationNo").Text & "," & Box("TextBoxCustomerName").Text & "," & Box("TextBoxNetAmount").Text, [Is].EqualTo(Number & "," & Name & ",118.00"), "found again")
         Grid.Row = 1 : Grid.Col = 5
         Assert.That(Grid.CellTag, [Is].EqualTo(ProductId), "with its line")
 
@@ -65,7 +70,7 @@ Public Class ProformaInvoiceTest
         ClickToolbar(Form, "Save")
         Assert.That(Messages, Does.StartWith("Record Saved;"))
         Assert.That(Rows("select H.Quotation_No,H.NetAmount,D.Quantity from ELMEVEX_ProformaInvoice_Header as H join ELMEVEX_ProformaInvoice_Detail as D on D.Quotation_Id=H.Quotation_Id" &
-                         " where H.Customer_Id=" & CustomerId), Does.Match("^" & Number & ",150\.0*,3\.0*$"), "edited: the same invoice, its line stored again")
+                         " where H.Customer_Id=" & CustomerId), Does.Match("^" & Number & ",177\.0*,3\.0*$"), "edited: the same invoice, its line stored again with its tax")
         Box("TextboxQuotationNo").Text = Number
         ClickToolbar(Form, "Help")
         ClickToolbar(Form, "Delete")

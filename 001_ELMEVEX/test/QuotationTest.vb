@@ -86,5 +86,74 @@ Public Class QuotationTest
         frmLogin.FMain.Dispose()
     End Sub
 
+    <Test>
+    Public Sub LinesKeepTheirTaxFoundAndEditedAgain()
+        ClientSession.InMessageLoop(AddressOf TaxJob)
+    End Sub
+
+    ''' <summary>
+    ''' Two lines within the state from the product help, 2 x 250 at 12% and 1 x 300 at 18%: 800 + CGST 57 + SGST 57 = 914
+    ''' (the Control Center's VatLedAuto is "Y" for the demo company). The lines are saved with their CGST and SGST
+    ''' ledgers and %, found again with the same totals, and Edit + Save keeps the net.
+    ''' </summary>
+    Private Shared Sub TaxJob()
+        LogIn()
+        Dim N = CStr(Now.Ticks)
+        Dim CustomerId = UpdateCustomerMasterTest.NewLedger("QT Customer " & N, "")
+        Rows("update ELMEVEX_CUSTOMER_MST set StateCode='33',RegisterType='Regular' where Customer_Id=" & CustomerId & " returning Customer_Id")
+        For Each Tax In {"CGST 6", "SGST 6", "IGST 12", "CGST 9", "SGST 9", "IGST 18"}
+            Rows("update ELMEVEX_CUSTOMER_MST set TaxCat='" & Tax.Split(" "c)(0) & "',TaxPer=" & Tax.Split(" "c)(1) & " where Customer_Id=" &
+                 UpdateCustomerMasterTest.NewLedger(Tax & "% " & N, "") & " returning Customer_Id")
+        Next
+        Rows("insert into CurrencyMaster (CurrencyId,Currency,BaseCurrency,Active,EXCHANGE_RATE) select coalesce(max(CurrencyId),0)+1,'INR','Y',1,1 from CurrencyMaster" &
+             " having not exists (select 1 from CurrencyMaster where BaseCurrency='Y' and Active=1)")
+        For Each Item In {"12,250", "18,300"}
+            Dim Rate = Item.Split(","c)
+            Rows("insert into ELMEVEX_TAX_MST (Tax_Id,Tax_Description,Tax_Percentage) select coalesce(max(Tax_Id),0)+1,'GST " & Rate(0) & " " & N & "'," & Rate(0) & " from ELMEVEX_TAX_MST returning Tax_Id")
+            Rows("insert into ELMEVEX_Product_Details_MST (Product_Details_Id,ItemCode,Product_Details_Description,UOM_Id,Snd_UOM,ConQty,Tax_Id,CGSTPer,SGSTPer,Sales_Rate,Active)" &
+                 " select (select coalesce(max(Product_Details_Id),0)+1 from ELMEVEX_Product_Details_MST),'QT" & Rate(0) & "-" & N & "','QT item " & Rate(0) & " " & N & "',1,1,1,Tax_Id," &
+                 Val(Rate(0)) / 2 & "," & Val(Rate(0)) / 2 & "," & Rate(1) & ",'Y' from ELMEVEX_TAX_MST where Tax_Description='GST " & Rate(0) & " " & N & "' returning Product_Details_Id")
+        Next
+
+        Update_Visible = True
+        frmLogin.FMain.MenuItemQuotation.PerformClick()
+        Dim Form = frmLogin.FMain.MdiChildren.OfType(Of FormQuotation).Single()
+        Dim Find = Function(Named As String) Form.Controls.Find(Named, True).First()
+        Dim Grid As Object = Find("GridDetails")
+        Dim Totals = Function() Find("TextBoxTotalAmount").Text & "," & Find("txtCGSTAmt").Text & "," & Find("txtSGSTAmt").Text & "," & Find("TextBoxNetAmount").Text
+        ClickToolbar(Form, "Add")
+        Find("TextBoxCustomerName").Text = "QT Customer " & N
+        SalesBillTest.Press(Find("TextBoxCustomerName"), Keys.Return)
+        For Each Line In {"1,12,2", "2,18,1"}
+            Dim L = Line.Split(","c)
+            Grid.Row = CInt(L(0)) : Grid.Col = 3 : Grid.Text = "QT" & L(1) & "-" & N
+            Grid.SetActiveCell(3, CInt(L(0)))
+            SalesBillTest.Press(Grid, Keys.Return)
+            SalesBillTest.TypeInto(Grid, 10, CInt(L(0)), L(2))
+        Next
+        Assert.That(Totals(), [Is].EqualTo("800.00,57.00,57.00,914.00"), "500 + CGST 30 + SGST 30, 300 + CGST 27 + SGST 27")
+        Dim No = Find("TextboxQuotationNo").Text
+        ClickToolbar(Form, "Save")
+        Assert.That(Messages, Does.StartWith("Record Saved;"))
+        Dim Stored = Function() Rows("select H.NetAmount,D.Amount,C.TaxCat,C.TaxPer,D.Vat_Percentage,S.TaxCat,S.TaxPer,D.SGSTPer from ELMEVEX_Quotation_Header H join ELMEVEX_Quotation_Detail D on D.Quotation_Id=H.Quotation_Id" &
+                                     " left join ELMEVEX_CUSTOMER_MST C on C.Customer_Id=D.TaxId left join ELMEVEX_CUSTOMER_MST S on S.Customer_Id=D.SGSTId where H.Customer_Id=" & CustomerId & " order by D.Amount")
+        Assert.That(Stored(), [Is].EqualTo("914.0000,300.0000,CGST,9.0000,9.0000,SGST,9.0000,9.0000;914.0000,500.0000,CGST,6.0000,6.0000,SGST,6.0000,6.0000"), "each line with its tax ledgers and %")
+
+        Form.Dispose()
+        frmLogin.FMain.MenuItemQuotation.PerformClick()
+        Form = frmLogin.FMain.MdiChildren.OfType(Of FormQuotation).Single()
+        Grid = Find("GridDetails")
+        Find("TextboxQuotationNo").Text = No
+        ClickToolbar(Form, "Help")
+        Assert.That(Find("TextBoxCustomerName").Text & "," & Totals(), [Is].EqualTo("QT Customer " & N & ",800.00,57.00,57.00,914.00"), "found again with its tax")
+        Assert.That(SalesBillTest.Cell(Grid, 19, 1) & "," & SalesBillTest.Cell(Grid, 21, 2), [Is].EqualTo("6.00,9.00"), "the lines' CGST and SGST %")
+        ClickToolbar(Form, "Edit")
+        ClickToolbar(Form, "Save")
+        Assert.That(Messages, Does.StartWith("Record Saved;"))
+        Assert.That(Stored(), Does.StartWith("914.0000,300.0000,CGST,9.0000"), "Edit + Save keeps the net and the tax")
+        Form.Dispose()
+        frmLogin.FMain.Dispose()
+    End Sub
+
 End Class
 End Namespace

@@ -7,12 +7,12 @@ Namespace ELMEVEX
 Public Class SalesBillTest
 
     ''' <summary>A key pressed on a control, as the user presses it (its KeyDown handlers run, their message boxes answered).</summary>
-    Private Shared Sub Press(ByVal Target As Control, ByVal Key As Keys)
+    Friend Shared Sub Press(ByVal Target As Control, ByVal Key As Keys)
         Answering(Sub() GetType(Control).GetMethod("OnKeyDown", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Target, {New KeyEventArgs(Key)}))
     End Sub
 
     ''' <summary>Text typed into a grid cell: the cell is made active, each character is keyed in, Enter ends it.</summary>
-    Private Shared Sub TypeInto(ByVal Grid As Object, ByVal Col As Integer, ByVal Row As Integer, ByVal Text As String)
+    Friend Shared Sub TypeInto(ByVal Grid As Object, ByVal Col As Integer, ByVal Row As Integer, ByVal Text As String)
         Grid.SetActiveCell(Col, Row)
         For Each ch As Char In Text
             GetType(Control).GetMethod("OnKeyPress", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Grid, {New KeyPressEventArgs(ch)})
@@ -20,7 +20,7 @@ Public Class SalesBillTest
         Press(Grid, Keys.Enter)
     End Sub
 
-    Private Shared Function Cell(ByVal Grid As Object, ByVal Col As Integer, ByVal Row As Integer) As String
+    Friend Shared Function Cell(ByVal Grid As Object, ByVal Col As Integer, ByVal Row As Integer) As String
         Grid.Col = Col : Grid.Row = Row
         Return Grid.Text
     End Function
