@@ -40,6 +40,7 @@ Partial Public Class FormParameter
         Me.ChkCusUpdate = New System.Windows.Forms.CheckBox()
         Me.txtColdCallCusAutoStatusUpdateDays = New System.Windows.Forms.TextBox()
         Me.CkVatLedgerReq = New System.Windows.Forms.CheckBox()
+        Me.ChckPDCAlert = New System.Windows.Forms.CheckBox()
         Me.GroupBox16 = New System.Windows.Forms.GroupBox()
         Me.rbVouchNoComp = New System.Windows.Forms.RadioButton()
         Me.rbVouchNoBranch = New System.Windows.Forms.RadioButton()
@@ -92,12 +93,14 @@ Partial Public Class FormParameter
         Me.TabPage1.Controls.Add(Me.ChkCusUpdate)
         Me.TabPage1.Controls.Add(Me.txtColdCallCusAutoStatusUpdateDays)
         Me.TabPage1.Controls.Add(Me.CkVatLedgerReq)
+        Me.TabPage1.Controls.Add(Me.ChckPDCAlert)
         Me.TabPage1.Name = "TabPage1" : Me.TabPage1.Text = "General"
         Me.lblinvoicenoofcopies.Location = New System.Drawing.Point(10, 15) : Me.lblinvoicenoofcopies.Name = "lblinvoicenoofcopies" : Me.lblinvoicenoofcopies.Size = New System.Drawing.Size(150, 18) : Me.lblinvoicenoofcopies.Text = "Invoice No. of Copies"
         Me.TextBoxinvoicecopies.Location = New System.Drawing.Point(165, 13) : Me.TextBoxinvoicecopies.Name = "TextBoxinvoicecopies" : Me.TextBoxinvoicecopies.Size = New System.Drawing.Size(50, 20) : Me.TextBoxinvoicecopies.TabIndex = 0
         Me.ChkCusUpdate.Location = New System.Drawing.Point(10, 45) : Me.ChkCusUpdate.Name = "ChkCusUpdate" : Me.ChkCusUpdate.Size = New System.Drawing.Size(300, 20) : Me.ChkCusUpdate.TabIndex = 1 : Me.ChkCusUpdate.Text = "Cold Call Customer's Auto Status Update Days"
         Me.txtColdCallCusAutoStatusUpdateDays.Location = New System.Drawing.Point(315, 45) : Me.txtColdCallCusAutoStatusUpdateDays.Name = "txtColdCallCusAutoStatusUpdateDays" : Me.txtColdCallCusAutoStatusUpdateDays.Size = New System.Drawing.Size(50, 20) : Me.txtColdCallCusAutoStatusUpdateDays.TabIndex = 2
         Me.CkVatLedgerReq.Location = New System.Drawing.Point(10, 75) : Me.CkVatLedgerReq.Name = "CkVatLedgerReq" : Me.CkVatLedgerReq.Size = New System.Drawing.Size(300, 20) : Me.CkVatLedgerReq.TabIndex = 3 : Me.CkVatLedgerReq.Text = "Tax Ledgers on the Lines (CGST/SGST/IGST)"
+        Me.ChckPDCAlert.Location = New System.Drawing.Point(10, 105) : Me.ChckPDCAlert.Name = "ChckPDCAlert" : Me.ChckPDCAlert.Size = New System.Drawing.Size(300, 20) : Me.ChckPDCAlert.TabIndex = 4 : Me.ChckPDCAlert.Text = "PDC Alert at Login"
         'TabPage2, GroupBox16
         Me.TabPage2.Controls.Add(Me.GroupBox16)
         Me.TabPage2.Name = "TabPage2" : Me.TabPage2.Text = "Voucher No"

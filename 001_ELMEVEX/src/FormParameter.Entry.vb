@@ -45,6 +45,7 @@ Partial Public Class FormParameter
         ChkCusUpdate.Checked = (P("ColdCallCusAutoStatusUpdate") = "Y")
         txtColdCallCusAutoStatusUpdateDays.Text = P("ColdCallCusAutoStatusUpdateDays")
         CkVatLedgerReq.Checked = (P("VatLedAuto") = "Y")
+        ChckPDCAlert.Checked = (P("alertPDC") = "Y")
         For Each Ledger In LedgerBoxes()
             Ledger.Key.Tag = Val(P(Ledger.Value))
             Ledger.Key.Text = P(Ledger.Value.Replace("_Id", ""))
@@ -72,6 +73,7 @@ Partial Public Class FormParameter
         SetValue("ColdCallCusAutoStatusUpdate", IIf(ChkCusUpdate.Checked, "Y", "N"))
         SetValue("ColdCallCusAutoStatusUpdateDays", Val(txtColdCallCusAutoStatusUpdateDays.Text))
         SetValue("VatLedAuto", IIf(CkVatLedgerReq.Checked, "Y", "N"))
+        SetValue("alertPDC", IIf(ChckPDCAlert.Checked, "Y", "N"))
         For Each Ledger In LedgerBoxes()
             SetValue(Ledger.Value, Val(Ledger.Key.Tag))
         Next

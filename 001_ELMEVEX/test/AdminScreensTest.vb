@@ -71,10 +71,11 @@ Public Class AdminScreensTest
         Assert.That(Messages, [Is].EqualTo("Please Enter Cold Call Customer's Auto Status Update Days;"))
         Box("txtColdCallCusAutoStatusUpdateDays").Text = "15"
         CType(Form.Controls.Find("CkVatLedgerReq", True).First(), CheckBox).Checked = True
+        CType(Form.Controls.Find("ChckPDCAlert", True).First(), CheckBox).Checked = True
         ClickToolbar(Form, "Save")
         Assert.That(Messages, [Is].EqualTo("Record Saved;"))
-        Assert.That(Rows("select Invoice_No_Of_Copies, VoucherNo_Against, ColdCallCusAutoStatusUpdate, ColdCallCusAutoStatusUpdateDays, VatLedAuto from ELMEVEX_PARAMETERS_MST where Company_Id = " & CompanyId & " and Branch_ID = 0"),
-                    [Is].EqualTo("3,B,Y,15,Y"))
+        Assert.That(Rows("select Invoice_No_Of_Copies, VoucherNo_Against, ColdCallCusAutoStatusUpdate, ColdCallCusAutoStatusUpdateDays, VatLedAuto, alertPDC from ELMEVEX_PARAMETERS_MST where Company_Id = " & CompanyId & " and Branch_ID = 0"),
+                    [Is].EqualTo("3,B,Y,15,Y,Y"))
 
         ' A branch starts from the company's values and needs its ledgers.
         Box("TextBoxbranch").Text = "Br " & Company
@@ -96,8 +97,8 @@ Public Class AdminScreensTest
         Form = Opened(GetType(FormParameter))
         Box("TextboxCompanyName").Text = Company
         OpeningStockTest.F2(Form, "TextboxCompanyName")
-        Assert.That(Box("TextBoxinvoicecopies").Text & "," & CType(Form.Controls.Find("rbVouchNoBranch", True).First(), RadioButton).Checked & "," & Box("txtColdCallCusAutoStatusUpdateDays").Text & "," & CType(Form.Controls.Find("CkVatLedgerReq", True).First(), CheckBox).Checked,
-                    [Is].EqualTo("3,True,15,True"), "found again")
+        Assert.That(Box("TextBoxinvoicecopies").Text & "," & CType(Form.Controls.Find("rbVouchNoBranch", True).First(), RadioButton).Checked & "," & Box("txtColdCallCusAutoStatusUpdateDays").Text & "," & CType(Form.Controls.Find("CkVatLedgerReq", True).First(), CheckBox).Checked & "," & CType(Form.Controls.Find("ChckPDCAlert", True).First(), CheckBox).Checked,
+                    [Is].EqualTo("3,True,15,True,True"), "found again")
         Form.Dispose()
         frmLogin.FMain.Dispose()
     End Sub

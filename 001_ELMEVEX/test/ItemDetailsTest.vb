@@ -55,17 +55,9 @@ Public Class ItemDetailsTest
     Private Shared Sub PickItem(ByVal Form As Form, ByVal N As String)
         Dim Box As Control = Find(Form, "TextBoxItem")
         Box.Text = "CW Item " & N
-        Dim Picker As New System.Windows.Forms.Timer With {.Interval = 300}
-        AddHandler Picker.Tick, Sub()
-                                    For Each Help In Application.OpenForms.OfType(Of frmHelpmulti).ToArray()
-                                        Picker.Stop()
-                                        CType(Help.Controls.Find("ChkSelectAll", True).First(), CheckBox).Checked = True
-                                        GetType(Control).GetMethod("OnKeyDown", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Help.Controls.Find("lstView", True).First(), {New KeyEventArgs(Keys.Enter)})
-                                    Next
-                                End Sub
-        Picker.Start()
-        Answering(Sub() GetType(Control).GetMethod("OnKeyDown", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Box, {New KeyEventArgs(Keys.Enter)}))
-        Picker.Stop()
+        ' The help lists the item once per warehouse that holds it: the first row is ticked.
+        SalesBillTest.Picking(Sub(List) List.Items(0).Checked = True,
+                              Sub() Answering(Sub() GetType(Control).GetMethod("OnKeyDown", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Box, {New KeyEventArgs(Keys.Enter)})))
         Assert.That(Messages & Box.Tag & "," & Find(Form, "TextBoxCategory").Text,
                     [Is].EqualTo(Rows("select Product_Details_Id from ELMEVEX_Product_Details_Mst where ItemCode='CWI" & N & "'") & ",CW Cat " & N), "the item picked, its category shown")
     End Sub
