@@ -1,23 +1,23 @@
 -- GST register (FormVATCSTReport, FormVATPurchaseReport, FormVATSalesReport; VATCSTRegisterReportDS): one row per
 -- document of company @Company_Id dated @FromDate..@ToDate. @ReportType: 'VAT / CST Register' the purchase and sales
 -- bills, 'Purchase' or 'Sales' one side, 'JV_VATExpenseReport' the journal vouchers debiting a tax ledger
--- (ELMEVEX_TAX_MST.LedgerId). A line's rate is GSTPer+SGSTPer+IGSTPer (a journal line: its tax ledger's rate) and its
+-- (ELMEVEX_TAX_MST.LedgerId). A line's rate is GSTPer (a sale's: VAT_Percentage+SGSTPer+IGSTPer; a journal line: its tax ledger's rate) and its
 -- tax Amount*rate/100 (a journal line: the debit itself). Per document: Vat1 = the lowest rate, VatAmount1 = the tax
 -- at it; Vat2 = the highest rate above it, VatAmount2 = the tax above the lowest rate; NonTaxAmount = the untaxed
 -- value; Total_VatAmount = all tax; TotalAmount = the net amount (a journal: its total debit). Cancelled bills are left out.
 with l as (
     select 'P'::text as Side, H.PurId as Id, H.PurNo::text as No, H.PurDate as Dt, H.Supplier_Id as Party,
            coalesce(H.CST_Amount, 0) as CST, coalesce(H.Net_Amount, 0) as Net,
-           coalesce(D.GSTPer, 0) + coalesce(D.SGSTPer, 0) + coalesce(D.IGSTPer, 0) as Rate, coalesce(D.Amount, 0) as Amt,
-           coalesce(D.Amount, 0) * (coalesce(D.GSTPer, 0) + coalesce(D.SGSTPer, 0) + coalesce(D.IGSTPer, 0)) / 100 as Tax
+           coalesce(D.GSTPer, 0) as Rate, coalesce(D.Amount, 0) as Amt,
+           coalesce(D.Amount, 0) * coalesce(D.GSTPer, 0) / 100 as Tax
       from Elmevex_PurchaseBill_Hdr H join Elmevex_PurchaseBill_Dtl D on D.PurId = H.PurId
      where @ReportType in ('VAT / CST Register', 'Purchase') and H.Company_Id = @Company_Id
        and H.PurDate::date between @FromDate and @ToDate
     union all
     select 'S', H.Sales_Bill_Id, coalesce(H.Prefix, '') || H.Sales_Bill_No::text, H.Sales_Bill_Date, H.Customer_Id,
            coalesce(H.CST_Amount, 0), coalesce(H.Net_Amount, 0),
-           coalesce(D.GSTPer, 0) + coalesce(D.SGSTPer, 0) + coalesce(D.IGSTPer, 0), coalesce(D.Amount, 0),
-           coalesce(D.Amount, 0) * (coalesce(D.GSTPer, 0) + coalesce(D.SGSTPer, 0) + coalesce(D.IGSTPer, 0)) / 100
+           coalesce(D.VAT_Percentage, 0) + coalesce(D.SGSTPer, 0) + coalesce(D.IGSTPer, 0), coalesce(D.Amount, 0),
+           coalesce(D.Amount, 0) * (coalesce(D.VAT_Percentage, 0) + coalesce(D.SGSTPer, 0) + coalesce(D.IGSTPer, 0)) / 100
       from ELMEVEX_Sales_Bill_Header H join ELMEVEX_Sales_Bill_Detail D on D.Sales_Bill_Id = H.Sales_Bill_Id
      where @ReportType in ('VAT / CST Register', 'Sales') and H.Company_Id = @Company_Id and coalesce(H.Cancellation, 'N') <> 'Y'
        and H.Sales_Bill_Date::date between @FromDate and @ToDate
