@@ -155,13 +155,13 @@ Public Class FormUdateBEwayBillDetails
 
 
         If Val(txtboxtransmode.SelectedIndex) = 0 Then
-            mode = "0"
-        ElseIf Val(txtboxtransmode.SelectedIndex) = 1 Then
             mode = "1"
-        ElseIf Val(txtboxtransmode.SelectedIndex) = 2 Then
+        ElseIf Val(txtboxtransmode.SelectedIndex) = 1 Then
             mode = "2"
-        ElseIf Val(txtboxtransmode.SelectedIndex) = 3 Then
+        ElseIf Val(txtboxtransmode.SelectedIndex) = 2 Then
             mode = "3"
+        ElseIf Val(txtboxtransmode.SelectedIndex) = 3 Then
+            mode = "4"
         ElseIf Val(txtboxtransmode.SelectedIndex) = 4 Then
             mode = "4"
         End If
@@ -421,17 +421,17 @@ Public Class FormUdateBEwayBillDetails
         UpdateEway.TransDocDate = Dtptrans.Text
 
         If Val(txtboxtransmode.SelectedIndex) = 0 Then
-            UpdateEway.TransMode = "0"
-            TransMode = "0"
-        ElseIf Val(txtboxtransmode.SelectedIndex) = 1 Then
             UpdateEway.TransMode = "1"
             TransMode = "1"
-        ElseIf Val(txtboxtransmode.SelectedIndex) = 2 Then
+        ElseIf Val(txtboxtransmode.SelectedIndex) = 1 Then
             UpdateEway.TransMode = "2"
             TransMode = "2"
-        ElseIf Val(txtboxtransmode.SelectedIndex) = 3 Then
+        ElseIf Val(txtboxtransmode.SelectedIndex) = 2 Then
             UpdateEway.TransMode = "3"
             TransMode = "3"
+        ElseIf Val(txtboxtransmode.SelectedIndex) = 3 Then
+            UpdateEway.TransMode = "4"
+            TransMode = "4"
         ElseIf Val(txtboxtransmode.SelectedIndex) = 4 Then
             UpdateEway.TransMode = "4"
             TransMode = "4"

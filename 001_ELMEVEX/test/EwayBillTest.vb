@@ -245,7 +245,7 @@ Public Class EwayBillTest
         EwayBillDetailsTest.Find(Of ComboBox)(Form, "ComboBoxReason").SelectedIndex = 1
         AnsweringOk(Sub() Change.PerformClick())
         Assert.That(Messages, [Is].EqualTo("Do You Want to Update  E-Way Bill Vehicle No ?;Vehicle Details Successfully Updated  ;"))
-        Assert.That(Rows("select VehNo,VehType from EwbDtls where Sales_Bill_Id=" & Bill(0)), [Is].EqualTo("TN10XY9876,R"))
+        Assert.That(Rows("select VehNo,VehType,TransMode from EwbDtls where Sales_Bill_Id=" & Bill(0)), [Is].EqualTo("TN10XY9876,R,1"), "the bill's mode Road kept as its code")
         Assert.That(Rows("select EwbNo,EwbDt,EwbValidTill from TBL_SALES_E_Invoice_E_WAY where InvType='INV' and SalesBillId=" & Bill(0)),
                     [Is].EqualTo(Ewb & "," & DtToYMD(Today) & "," & DtToYMD(Today.AddDays(1))), "the portal's new validity stored")
         Form.Dispose()
