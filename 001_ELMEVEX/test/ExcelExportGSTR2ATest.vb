@@ -15,17 +15,19 @@ Public Class ExcelExportGSTR2ATest
         Return Rows("insert into " & Table & " (" & Columns & ") select coalesce(max(" & Key & "),0)+1," & Values & " from " & Table & " returning " & Key)
     End Function
 
-    ''' <summary>A purchase bill of Day from Supplier with lines "amount/CGST%/SGST%/IGST%" of Product; returns its id.</summary>
+    ''' <summary>A purchase bill of Day from Supplier with lines "amount/GST%" of Product as the purchase bill screen saves
+    ''' them (GSTPer the rate, VAT_Percentage and SGSTPer half of it each, IGSTPer all of it; the bill the supplier's state
+    ''' code, its CGST and SGST when that is the company's, else its IGST); returns its id.</summary>
     Friend Shared Function NewPurchase(ByVal Supplier As String, ByVal InvNo As String, ByVal Day As Date, ByVal Product As String, ByVal ParamArray Lines() As String) As String
         Dim L = Lines.Select(Function(s) s.Split("/"c).Select(Function(v) Val(v)).ToArray()).ToArray()
-        Dim Tax = Function(i As Integer) L.Sum(Function(x) x(0) * x(i) / 100)
-        Dim Total = L.Sum(Function(x) x(0))
-        Dim Id = NewRow("Elmevex_PurchaseBill_Hdr", "PurId,PurInvNo,PurInvDate,PurDate,Supplier_Id,Company_Id,Total_Amount,VAT_Amount,SGSTAmt,IGSTAmt,ExciseAmt,Net_Amount",
-                        "'" & InvNo & "','" & Format(Day, "yyyy-MM-dd") & "','" & Format(Day, "yyyy-MM-dd") & "'," & Supplier & "," & gblCompId & "," & Total & "," &
-                        Tax(1) & "," & Tax(2) & "," & Tax(3) & ",0," & (Total + Tax(1) + Tax(2) + Tax(3)))
+        Dim Tax = L.Sum(Function(x) x(0) * x(1) / 100), Total = L.Sum(Function(x) x(0))
+        Dim Intra = Rows("select count(*) from ELMEVEX_CUSTOMER_MST C join ELMEVEX_COMPANY_MST M on M.StateCode=C.StateCode where C.Customer_Id=" & Supplier & " and M.Company_Id=" & gblCompId) = "1"
+        Dim Id = NewRow("Elmevex_PurchaseBill_Hdr", "PurId,PurInvNo,PurInvDate,PurDate,Supplier_Id,Company_Id,StateCode,Total_Amount,VAT_Amount,SGSTAmt,IGSTAmt,ExciseAmt,Net_Amount",
+                        "'" & InvNo & "','" & Format(Day, "yyyy-MM-dd") & "','" & Format(Day, "yyyy-MM-dd") & "'," & Supplier & "," & gblCompId & ",(select StateCode from ELMEVEX_CUSTOMER_MST where Customer_Id=" & Supplier & ")," &
+                        Total & "," & If(Intra, Tax / 2, 0) & "," & If(Intra, Tax / 2, 0) & "," & If(Intra, 0, Tax) & ",0," & (Total + Tax))
         For Each x In L
-            NewRow("Elmevex_PurchaseBill_Dtl", "PurDtlId,PurId,Product_Details_Id,UOM_Id,Quantity,Amount,Discount_Amount,VAT_Percentage,SGSTPer,IGSTPer",
-                   Id & "," & Product & ",(select UOM_Id from ELMEVEX_Product_Details_MST where Product_Details_Id=" & Product & "),1," & x(0) & ",0," & x(1) & "," & x(2) & "," & x(3))
+            NewRow("Elmevex_PurchaseBill_Dtl", "PurDtlId,PurId,Product_Details_Id,UOM_Id,Quantity,Amount,Discount_Amount,GSTPer,VAT_Percentage,SGSTPer,IGSTPer",
+                   Id & "," & Product & ",(select UOM_Id from ELMEVEX_Product_Details_MST where Product_Details_Id=" & Product & "),1," & x(0) & ",0," & x(1) & "," & x(1) / 2 & "," & x(1) / 2 & "," & x(1))
         Next
         Return Id
     End Function
@@ -53,12 +55,12 @@ Public Class ExcelExportGSTR2ATest
     Private Shared Sub ExportJob()
         LogIn()
         Dim N = Now.Ticks Mod 100000000, Day = #1/1/1990#.AddDays(N Mod 9000)
-        Dim Registered = NewRow("ELMEVEX_CUSTOMER_MST", "Customer_Id,Customer_Name,Company_Id,Active,Common,Group_Id,GSTNo,StateId", "'2A Supplier " & N & "'," & gblCompId & ",'Y',0,2,'33BBBBB1111B1Z5',5")
-        Dim Unregistered = NewRow("ELMEVEX_CUSTOMER_MST", "Customer_Id,Customer_Name,Company_Id,Active,Common,Group_Id,GSTNo,StateId", "'2A Trader " & N & "'," & gblCompId & ",'Y',0,2,'',2")
+        Dim Registered = NewRow("ELMEVEX_CUSTOMER_MST", "Customer_Id,Customer_Name,Company_Id,Active,Common,Group_Id,GSTNo,StateId,StateCode", "'2A Supplier " & N & "'," & gblCompId & ",'Y',0,2,'33BBBBB1111B1Z5',5,'33'")
+        Dim Unregistered = NewRow("ELMEVEX_CUSTOMER_MST", "Customer_Id,Customer_Name,Company_Id,Active,Common,Group_Id,GSTNo,StateId,StateCode", "'2A Trader " & N & "'," & gblCompId & ",'Y',0,2,'',2,'27'")
         Dim Uom = NewRow("ELMEVEX_UOM_MST", "UOM_Id,UOM_Description,UQC", "'Nos " & N & "','NOS'")
         Dim Product = NewRow("ELMEVEX_Product_Details_MST", "Product_Details_Id,Product_Details_Description,PHSNCode,UOM_Id", "'2A Item " & N & "','84" & N Mod 1000000 & "'," & Uom)
-        Dim Bills = {NewPurchase(Registered, "R" & N, Day, Product, "1000/9/9/0", "500/2.5/2.5/0"), NewPurchase(Unregistered, "L" & N, Day, Product, "300000/0/0/18"),
-                     NewPurchase(Unregistered, "S" & N, Day, Product, "200/0/0/0"), NewPurchase(Registered, "X" & N, Day.AddDays(1), Product, "700/9/9/0")}
+        Dim Bills = {NewPurchase(Registered, "R" & N, Day, Product, "1000/18", "500/5"), NewPurchase(Unregistered, "L" & N, Day, Product, "300000/18"),
+                     NewPurchase(Unregistered, "S" & N, Day, Product, "200/0"), NewPurchase(Registered, "X" & N, Day.AddDays(1), Product, "700/18")}
         Dim Note = NewRow("ELMEVEX_MaterialReturn_Header", "Return_Id,Mr_Date,PurId,Supp_Id,Company_Id,VAT_Amount,SGSTAmt,Net_Amount", "'" & Format(Day, "yyyy-MM-dd") & "'," & Bills(0) & "," & Registered & "," & gblCompId & ",9,9,118")
         NewRow("ELMEVEX_MaterialReturn_Detail", "Return_Dtl_Id,Return_Id,Product_Details_Id,UOM_Id,Return_Qty,Amount,DiscAmt,CGSTPer,SGSTPer,IGSTPer", Note & "," & Product & "," & Uom & ",1,100,0,9,9,0")
         Dim UrNote = NewRow("ELMEVEX_MaterialReturn_Header", "Return_Id,Mr_Date,PurId,Supp_Id,Company_Id,IGSTAmt,Net_Amount", "'" & Format(Day, "yyyy-MM-dd") & "'," & Bills(1) & "," & Unregistered & "," & gblCompId & ",9,59")

@@ -9,20 +9,23 @@ Namespace ELMEVEX
 Public Class GSTR2ReportTest
 
     ''' <summary>A purchase bill of Day from Supplier (invoice Inv) of the item Item ("warehouse,product"), cess Cess, lines
-    ''' "amount/CGST%/SGST%/IGST%"; returns its id.</summary>
+    ''' "amount/GST%" as the purchase bill screen saves them (GSTPer the rate, VAT_Percentage and SGSTPer half of it each,
+    ''' IGSTPer all of it; the bill the supplier's state code, its CGST and SGST when that is the company's, else its IGST); returns its id.</summary>
     Friend Shared Function NewPurchase(ByVal Supplier As String, ByVal Item As String, ByVal Inv As String, ByVal Day As Date, ByVal Cess As Integer, ByVal ParamArray Lines() As String) As String
         Dim L = Lines.Select(Function(s) s.Split("/"c).Select(Function(v) Val(v)).ToArray()).ToArray()
-        Dim Net = L.Sum(Function(x) x(0) * (100 + x(1) + x(2) + x(3)) / 100) + Cess
+        Dim Tax = L.Sum(Function(x) x(0) * x(1) / 100), Net = L.Sum(Function(x) x(0)) + Tax + Cess
+        Dim Intra = Rows("select count(*) from ELMEVEX_CUSTOMER_MST C join ELMEVEX_COMPANY_MST M on M.StateCode=C.StateCode where C.Customer_Id=" & Supplier & " and M.Company_Id=" & gblCompId) = "1"
         ' The header as the purchase bill screen leaves it: every column filled ("" / 0 / now), then this bill's values.
         Dim Id = Rows("insert into Elmevex_PurchaseBill_Hdr select (jsonb_populate_record(null::Elmevex_PurchaseBill_Hdr, (select jsonb_object_agg(column_name, case when data_type like 'timestamp%' then to_jsonb(now())" &
                       " when data_type in ('USER-DEFINED','text') then '""""'::jsonb else '0'::jsonb end) from information_schema.columns where table_name='elmevex_purchasebill_hdr') || jsonb_build_object('purid'," &
                       "(select coalesce(max(PurId),0)+1 from Elmevex_PurchaseBill_Hdr),'purdate','" & Format(Day, "yyyy-MM-dd") & "','purinvno','" & Inv & "','purinvdate','" & Format(Day, "yyyy-MM-dd") &
                       "','supplier_id'," & Supplier & ",'warehouse_id'," & Item.Split(","c)(0) & ",'company_id'," & gblCompId & ",'branch_id'," & gblBranchId &
                       ",'currency_id',(select min(CurrencyId) from CurrencyMaster where BaseCurrency='Y'),'exchange_rate',1,'total_amount'," & L.Sum(Function(x) x(0)) & ",'exciseamt'," & Cess &
-                      ",'net_amount'," & Net & ",'finyear','" & gblFiscalYear & "'))).* returning PurId")
+                      ",'net_amount'," & Net & ",'netamt'," & Net & ",'finyear','" & gblFiscalYear & "','statecode',(select StateCode from ELMEVEX_CUSTOMER_MST where Customer_Id=" & Supplier &
+                      "),'vat_amount'," & If(Intra, Tax / 2, 0) & ",'vatamt'," & If(Intra, Tax / 2, 0) & ",'sgstamt'," & If(Intra, Tax / 2, 0) & ",'igstamt'," & If(Intra, 0, Tax) & "))).* returning PurId")
         For Each x In L
-            Rows("insert into Elmevex_PurchaseBill_Dtl (PurDtlId,PurId,Product_Details_Id,Act_Qty,Act_Rate,Amount,Discount_Amount,VAT_Percentage,SGSTPer,IGSTPer) select coalesce(max(PurDtlId),0)+1," &
-                 Id & "," & Item.Split(","c)(1) & ",1," & x(0) & "," & x(0) & ",0," & x(1) & "," & x(2) & "," & x(3) & " from Elmevex_PurchaseBill_Dtl returning PurDtlId")
+            Rows("insert into Elmevex_PurchaseBill_Dtl (PurDtlId,PurId,Product_Details_Id,Act_Qty,Act_Rate,Amount,Discount_Amount,GSTPer,VAT_Percentage,SGSTPer,IGSTPer) select coalesce(max(PurDtlId),0)+1," &
+                 Id & "," & Item.Split(","c)(1) & ",1," & x(0) & "," & x(0) & ",0," & x(1) & "," & x(1) / 2 & "," & x(1) / 2 & "," & x(1) & " from Elmevex_PurchaseBill_Dtl returning PurDtlId")
         Next
         Return Id
     End Function
@@ -41,8 +44,8 @@ Public Class GSTR2ReportTest
         ' The supplier help lists the ledgers of account group 23 only.
         Rows("insert into ELMEVEX_ACCGROUP_MST (Group_Id,GroupName,Under_Group_Id,Active) select 23,'Group 23',0,'Y' where not exists (select 1 from ELMEVEX_ACCGROUP_MST where Group_Id=23) returning Group_Id")
         Dim Party = GSTR1ReportTest.NewParty(Name, 23), Item = ItemReceiptTest.NewStoreAndItem(Name)
-        NewPurchase(Party, Item, "A" & No, Today, 10, "1000/9/9/0", "400/6/6/0")
-        NewPurchase(Party, Item, "B" & No, Today.AddDays(-1), 0, "300/0/0/5")
+        NewPurchase(Party, Item, "A" & No, Today, 10, "1000/18", "400/12")
+        NewPurchase(Party, Item, "B" & No, Today.AddDays(-1), 0, "300/5")
         frmLogin.FMain.MnuGSTRReport.PerformClick()
         Dim Form = frmLogin.FMain.MdiChildren.OfType(Of FormGSTR).Single()
         Assert.That(Form.Tag & "," & Form.txtCompany.Text, [Is].EqualTo("GSTR Report," & Trim(gblCompDet.Company)))
@@ -94,7 +97,7 @@ Public Class GSTR2ReportTest
         Dim No = Now.Ticks Mod 100000000, Name = "G2X " & No
         Rows("insert into ELMEVEX_ACCGROUP_MST (Group_Id,GroupName,Under_Group_Id,Active) select 23,'Group 23',0,'Y' where not exists (select 1 from ELMEVEX_ACCGROUP_MST where Group_Id=23) returning Group_Id")
         Dim Party = GSTR1ReportTest.NewParty(Name, 23), Item = ItemReceiptTest.NewStoreAndItem(Name)
-        NewPurchase(Party, Item, "A" & No, Today, 10, "1000/9/9/0", "400/6/6/0")
+        NewPurchase(Party, Item, "A" & No, Today, 10, "1000/18", "400/12")
         frmLogin.FMain.MnuGSTRReport.PerformClick()
         Dim Form = frmLogin.FMain.MdiChildren.OfType(Of FormGSTR).Single()
         Form.DateTimePickerFromDate.Value = Today : Form.DateTimePickerToDate.Value = Today

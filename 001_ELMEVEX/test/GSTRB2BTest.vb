@@ -2,7 +2,7 @@
 ' FormGSTRB2C (both USP_GSTR1_Report: one row per bill and tax rate, B2B of the buyers with a GSTIN, B2C of those
 ' without; the viewer or an Excel book), GSTR Buyer Report
 ' FormGSTRBuyerReport (Usp_GSTRBuyer_Report: sales bill lines per HSN code) and GSTR Seller Report FormGSTRSellerReport
-' (Usp_GSTRSeller_Report: purchase bill lines per HSN code).
+' (Usp_GSTRSeller_Report: purchase bill lines per HSN code, a bill saved through the purchase invoice screen).
 Imports System.Reflection
 Imports System.Threading
 
@@ -10,15 +10,14 @@ Namespace ELMEVEX
 <TestFixture, Apartment(ApartmentState.STA)>
 Public Class GSTRB2BTest
 
-    Private Shared N, Buyer, Seller, Hsn1, Hsn2, SalesBill, SalesBillNo, PurBill As String
+    Private Shared N, Buyer, Hsn1, Hsn2, SalesBill, SalesBillNo As String
 
-    ''' <summary>A buyer (Sundry Debtors; GSTIN, Karnataka) and a seller (Sundry Creditors), two products (HSN codes Hsn1, Hsn2), and a sales bill and a
-    ''' purchase bill of today, each with 2 x 500 of the first at CGST 9 + SGST 9 and 1 x 200 of the second at 2.5 + 2.5.</summary>
+    ''' <summary>A buyer (Sundry Debtors; GSTIN, Karnataka), two products (HSN codes Hsn1, Hsn2), and a sales bill
+    ''' of today with 2 x 500 of the first at CGST 9 + SGST 9 and 1 x 200 of the second at 2.5 + 2.5.</summary>
     Private Shared Sub Documents()
         N = CStr(Now.Ticks)
-        Buyer = ReceiptTest.NewLedger("GB " & N) : Seller = ReceiptTest.NewLedger("GS " & N)
+        Buyer = ReceiptTest.NewLedger("GB " & N)
         Rows("update ELMEVEX_CUSTOMER_MST set GSTNo='29GB" & Right(N, 6) & "', StateId=3, Group_Id=(select Group_Id from ELMEVEX_AccGroup_Mst where GroupName='Sundry Debtors') where Customer_Id=" & Buyer & " returning Customer_Id")
-        Rows("update ELMEVEX_CUSTOMER_MST set GSTNo='07GS" & Right(N, 6) & "', Group_Id=(select Group_Id from ELMEVEX_AccGroup_Mst where GroupName='Sundry Creditors') where Customer_Id=" & Seller & " returning Customer_Id")
         Hsn1 = "84" & Right(N, 6) : Hsn2 = "85" & Right(N, 6)
         Dim Product = Function(Hsn As String) Rows("insert into ELMEVEX_Product_Details_MST (Product_Details_Id,ItemCode,Product_Details_Description,PHSNCode,Active)" &
                                                    " select coalesce(max(Product_Details_Id),0)+1,'G" & Hsn & "','GST item " & Hsn & "','" & Hsn & "','Y' from ELMEVEX_Product_Details_MST returning Product_Details_Id")
@@ -26,23 +25,17 @@ Public Class GSTRB2BTest
         SalesBill = Rows("insert into ELMEVEX_Sales_Bill_Header (Sales_Bill_Id,Sales_Bill_No,Sales_Bill_Date,Type,Company_Id,Customer_Id,StateId,Total_Amount,Net_Amount,Cancellation)" &
                          " select coalesce(max(Sales_Bill_Id),0)+1,0,current_date,'R'," & gblCompId & "," & Buyer & ",3,1200,1390,'N' from ELMEVEX_Sales_Bill_Header returning Sales_Bill_Id")
         SalesBillNo = Rows("select Sales_Bill_No from ELMEVEX_Sales_Bill_Header where Sales_Bill_Id=" & SalesBill)
-        PurBill = Rows("insert into Elmevex_PurchaseBill_Hdr (PurId,PurDate,PurInvNo,PurInvDate,Supplier_Id,Company_Id,Total_Amount,Net_Amount,NetAmt)" &
-                       " select coalesce(max(PurId),0)+1,current_date,'SI" & N & "',current_date," & Seller & "," & gblCompId & ",1200,1390,1390 from Elmevex_PurchaseBill_Hdr returning PurId")
         For Each L In {P1 & ",2,1000,9,9", P2 & ",1,200,2.5,2.5"}
             Rows("insert into ELMEVEX_Sales_Bill_Detail (Sales_Bill_Detail_Id,Sales_Bill_Id,Product_Details_Id,Act_Qty,Amount,VAT_Percentage,SGSTPer)" &
                  " select coalesce(max(Sales_Bill_Detail_Id),0)+1," & SalesBill & "," & L & " from ELMEVEX_Sales_Bill_Detail returning Sales_Bill_Detail_Id")
-            Rows("insert into Elmevex_PurchaseBill_Dtl (PurDtlId,PurId,Product_Details_Id,Act_Qty,Amount,VAT_Percentage,SGSTPer)" &
-                 " select coalesce(max(PurDtlId),0)+1," & PurBill & "," & L & " from Elmevex_PurchaseBill_Dtl returning PurDtlId")
         Next
     End Sub
 
     Private Shared Sub Remove()
         Rows("delete from ELMEVEX_Sales_Bill_Detail where Sales_Bill_Id=" & SalesBill & " returning Sales_Bill_Id")
         Rows("delete from ELMEVEX_Sales_Bill_Header where Sales_Bill_Id=" & SalesBill & " returning Sales_Bill_Id")
-        Rows("delete from Elmevex_PurchaseBill_Dtl where PurId=" & PurBill & " returning PurId")
-        Rows("delete from Elmevex_PurchaseBill_Hdr where PurId=" & PurBill & " returning PurId")
         Rows("delete from ELMEVEX_Product_Details_MST where PHSNCode in ('" & Hsn1 & "','" & Hsn2 & "') returning Product_Details_Id")
-        Rows("delete from ELMEVEX_CUSTOMER_MST where Customer_Id in (" & Buyer & "," & Seller & ") returning Customer_Id")
+        Rows("delete from ELMEVEX_CUSTOMER_MST where Customer_Id=" & Buyer & " returning Customer_Id")
         frmLogin.FMain.Dispose()
     End Sub
 
@@ -196,16 +189,20 @@ Public Class GSTRB2BTest
     End Sub
 
     Private Shared Sub SellerJob()
+        ' 2 x 80 at 18% from a supplier in the company's state, saved through the purchase invoice screen; its item under an HSN code.
         LogIn()
-        Documents()
+        N = CStr(Now.Ticks) : Hsn1 = "84" & Right(N, 6)
+        PurchaseBillTest.SavedBill(N, "2")
+        Rows("update ELMEVEX_Product_Details_MST set PHSNCode='" & Hsn1 & "' where ItemCode='PBI" & N & "' returning Product_Details_Id")
         Dim Form = Open(Of FormGSTRSellerReport)(frmLogin.FMain.MenuItemGSTRSellerReport, "GSTR Seller Report")
-        ReceiptTest.EnterLedger(Form.txtSeller, "GS " & N)
-        Assert.That(Shown(Form, "Supplier_Name,GSTNo,PurInvNo,PHSNCode,Rate,Quantity,TaxableValue,CGSTAmt,SGSTAmt,TotalAmount"), [Is].EqualTo(
-                    "|GS " & N & ",07GS" & Right(N, 6) & ",SI" & N & "," & Hsn1 & ",18.0000,2.0000,1000.0000,90.00,90.00,1180.0000;" &
-                    "GS " & N & ",07GS" & Right(N, 6) & ",SI" & N & "," & Hsn2 & ",5.0000,1.0000,200.0000,5.00,5.00,210.0000"))
-        Form.TextBoxHsnCode.Text = Hsn1
-        Assert.That(Shown(Form, "PHSNCode,TotalAmount"), [Is].EqualTo("|" & Hsn1 & ",1180.0000"), "only that HSN code")
-        Remove()
+        ReceiptTest.EnterLedger(Form.txtSeller, "PB Supplier " & N)
+        Assert.That(Shown(Form, "Supplier_Name,PurInvNo,PHSNCode,Rate,Quantity,TaxableValue,CGSTAmt,SGSTAmt,IGSTAmt,TotalAmount"), [Is].EqualTo(
+                    "|PB Supplier " & N & ",INV" & N & "," & Hsn1 & ",18.0000,2.0000,160.0000,14.40,14.40,0.00,188.8000"), "160 at 18% within the state: CGST and SGST 14.40 each, no IGST")
+        Form.TextBoxHsnCode.Text = "0" & Hsn1
+        Answering(AddressOf Form.ButtonShowReport.PerformClick)
+        Assert.That(Messages, [Is].EqualTo("Records Not Found;"), "an HSN code not bought from this seller")
+        Form.Dispose()
+        frmLogin.FMain.Dispose()
     End Sub
 
 End Class

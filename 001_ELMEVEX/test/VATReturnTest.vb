@@ -20,8 +20,8 @@ Public Class VATReturnTest
         Dim Party = GSTR1ReportTest.NewParty(Name), Item = ItemReceiptTest.NewStoreAndItem(Name)
         GSTR1ReportTest.NewBill(Party, No, Day, "N", "1000/9/9/0", "500/0/0/12")
         GSTR1ReportTest.NewBill(Party, No + 1, Day, "Y", "200/9/9/0")
-        GSTR2ReportTest.NewPurchase(Party, Item, "V" & No, Day, 0, "400/2.5/2.5/0")
-        GSTR2ReportTest.NewPurchase(Party, Item, "W" & No, Day.AddDays(1), 0, "700/9/9/0")
+        GSTR2ReportTest.NewPurchase(Party, Item, "V" & No, Day, 0, "400/5")
+        GSTR2ReportTest.NewPurchase(Party, Item, "W" & No, Day.AddDays(1), 0, "700/18")
         Dim Tax = Rows("insert into ELMEVEX_CUSTOMER_MST (Customer_Id,Customer_Name,Company_Id,Active,Common,Group_Id,TaxCat,TaxPer) select coalesce(max(Customer_Id),0)+1,'CGST " & Name & "'," &
                        gblCompId & ",'Y',0,2,'CGST',9 from ELMEVEX_CUSTOMER_MST returning Customer_Id")
         Dim Jv = Rows("insert into tbl_Journal_Hdr (JournalId,JournalNo,JournalDate,CompanyId) select coalesce(max(JournalId),0)+1,'VR" & No & "','" & Format(Day, "yyyy-MM-dd") & "'," & gblCompId &

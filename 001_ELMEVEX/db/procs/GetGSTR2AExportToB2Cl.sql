@@ -5,7 +5,7 @@ create temp table P2 as
 select PBH.PurId, C.Customer_Id, coalesce(C.GSTNo, '') as GSTNo, C.Customer_Name, coalesce(nullif(PBH.PurInvNo, ''), PBH.PurNo) as Invoice_No,
        to_char(PBH.PurInvDate, 'DD-Mon-YYYY') as PurInvDate, coalesce(PBH.Net_Amount, 0) as Net_Amount,
        coalesce(nullif(PBH.PlaceofSupply, ''), S.StateCode || '-' || S.StateName, '') as PlaceofSupply,
-       coalesce(D.VAT_Percentage, 0) + coalesce(D.SGSTPer, 0) + coalesce(D.IGSTPer, 0) as GSTPer,
+       coalesce(D.GSTPer, 0) as GSTPer,
        sum(coalesce(D.Amount, 0) - coalesce(D.Discount_Amount, 0)) as TaxableValue, coalesce(PBH.ExciseAmt, 0) as ExciseAmt,
        case when coalesce(C.GSTNo, '') <> '' then 'B2B' when coalesce(PBH.IGSTAmt, 0) > 0 and PBH.Net_Amount > 250000 then 'B2CL' else 'B2CS' end as B,
        row_number() over (partition by PBH.PurId) = 1 as IsFirst

@@ -1,4 +1,5 @@
--- FormVATReturn (VAT Return): the tax of the period, per rate (CGST + SGST + IGST % of the lines), with a total row
+-- FormVATReturn (VAT Return): the tax of the period, per rate (a sale line's CGST + SGST + IGST %, a purchase line's
+-- GSTPer: its CGST and SGST when the bill's state code is the company's, else its IGST), with a total row
 -- (Rate null) that is there even when nothing is found. Sales: the bills {@Salescond} picks (H: company, bill date
 -- range), cancelled bills left out; purchases: the bills {@Purcond} picks (H: company, bill date). Taxable value =
 -- line amount less discount; tax = taxable value x rate. Table 2 holds the totals the report's parameters take:
@@ -17,15 +18,15 @@ select 'Sales' as Type, X.Rate, sum(X.Taxable) as TotalAmt, round(sum(X.Taxable 
 select 'Purchase' as Type, X.Rate, sum(X.Taxable) as TotalAmt, round(sum(X.Taxable * X.CGST / 100), 2) as CGSTAmt,
        round(sum(X.Taxable * X.SGST / 100), 2) as SGSTAmt, round(sum(X.Taxable * X.IGST / 100), 2) as IGSTAmt,
        round(sum(X.Taxable * X.Rate / 100), 2) as VATAmt
-  from (select coalesce(D.Amount, 0) - coalesce(D.Discount_Amount, 0) as Taxable, coalesce(D.VAT_Percentage, 0) as CGST,
-               coalesce(D.SGSTPer, 0) as SGST, coalesce(D.IGSTPer, 0) as IGST,
-               coalesce(D.VAT_Percentage, 0) + coalesce(D.SGSTPer, 0) + coalesce(D.IGSTPer, 0) as Rate
-          from Elmevex_PurchaseBill_Hdr H join Elmevex_PurchaseBill_Dtl D on D.PurId = H.PurId
+  from (select coalesce(D.Amount, 0) - coalesce(D.Discount_Amount, 0) as Taxable, coalesce(case when H.StateCode = M.StateCode then D.VAT_Percentage end, 0) as CGST,
+               coalesce(case when H.StateCode = M.StateCode then D.SGSTPer end, 0) as SGST, coalesce(case when H.StateCode = M.StateCode then 0 else D.IGSTPer end, 0) as IGST,
+               coalesce(D.GSTPer, 0) as Rate
+          from Elmevex_PurchaseBill_Hdr H join Elmevex_PurchaseBill_Dtl D on D.PurId = H.PurId join ELMEVEX_COMPANY_MST M on M.Company_Id = H.Company_Id
          where 1 = 1 {@Purcond}) X
  group by rollup (X.Rate) order by X.Rate nulls last;
 select 1 as RowNo, coalesce(sum(coalesce(D.Amount, 0) - coalesce(D.Discount_Amount, 0)), 0) as TotalAmt,
        coalesce(round(sum((coalesce(D.Amount, 0) - coalesce(D.Discount_Amount, 0))
-             * (coalesce(D.VAT_Percentage, 0) + coalesce(D.SGSTPer, 0) + coalesce(D.IGSTPer, 0)) / 100), 2), 0) as VATAmt
+             * coalesce(D.GSTPer, 0) / 100), 2), 0) as VATAmt
   from Elmevex_PurchaseBill_Hdr H join Elmevex_PurchaseBill_Dtl D on D.PurId = H.PurId
  where 1 = 1 {@Purcond}
 union all
