@@ -1717,12 +1717,32 @@ create trigger p8dc_stock after insert or delete on ELMEVEX_Delivery_Chellan_Det
 
 -- The delivery challan's sales order help (ELMEVEX_DC_Order_NoHelp_Multi, FormDeliveryChellan.OrderNo_Help_Grid) filters
 -- the orders by PH.Closed, PH.APPROVED, PriOrder_Quantity > Update_DC_Qty and update_sales_bill_qty = 0: the names it
--- reads for s7so's closing flag, approval, the line's primary quantity and what sales bills took (kept by s7so's columns).
+-- reads for s7so's closing flag, approval, the line's primary quantity and what sales bills took (kept by p8sb_orderqty).
 alter table ELMEVEX_SalesOrder_Hdr add column if not exists Closed citext generated always as (coalesce(SOCancellation, 'N')) stored;
 alter table ELMEVEX_SalesOrder_Hdr add column if not exists APPROVED citext generated always as (coalesce(Approve, 'N')) stored;
 alter table ELMEVEX_SalesOrder_Dtl add column if not exists PriOrder_Quantity numeric(18,4)
     generated always as (case when coalesce(Pri_Qty, 0) <> 0 then Pri_Qty else coalesce(Order_Qty, 0) end) stored;
 alter table ELMEVEX_SalesOrder_Dtl add column if not exists update_sales_bill_qty numeric(18,4) generated always as (Update_Inv_Qty) stored;
+
+-- What sales bills took of an order line (Update_Inv_Qty): each line of a bill that is not cancelled made from the order
+-- line (FormSalesBill "From Sales Order" saves its id in Order_Dtl_ID and SO_Dtl_Id, as Usp_SOOrderStatusReport counts
+-- them) adds its primary quantity; a deleted line (SalesBillDelete, an edit's old lines) takes it back, as
+-- SalesBillCancellation does for a cancelled bill.
+create or replace function p8sb_orderqty() returns trigger language plpgsql as $$
+begin
+    if tg_op = 'DELETE' then
+        update ELMEVEX_SalesOrder_Dtl set Update_Inv_Qty = Update_Inv_Qty - coalesce(old.Pri_Qty, 0)
+        where Order_Dtl_ID in (old.Order_Dtl_ID, old.SO_Dtl_Id)
+          and not exists (select 1 from ELMEVEX_Sales_Bill_Header where Sales_Bill_Id = old.Sales_Bill_Id and Cancellation = 'Y');
+        return old;
+    end if;
+    update ELMEVEX_SalesOrder_Dtl set Update_Inv_Qty = Update_Inv_Qty + coalesce(new.Pri_Qty, 0)
+    where Order_Dtl_ID in (new.Order_Dtl_ID, new.SO_Dtl_Id)
+      and not exists (select 1 from ELMEVEX_Sales_Bill_Header where Sales_Bill_Id = new.Sales_Bill_Id and Cancellation = 'Y');
+    return new;
+end $$;
+drop trigger if exists p8sb_orderqty on ELMEVEX_Sales_Bill_Detail;
+create trigger p8sb_orderqty after insert or delete on ELMEVEX_Sales_Bill_Detail for each row execute function p8sb_orderqty();
 
 -- p8disp: Delivery Note Return Receipt (FormDeliveryReturnReceipt: DCReturnSave, DCReturnDelete,
 -- ELMEVEX_DCReturnDisplayHelp / ELMEVEX_DCReturnDisplaySearchHelp), Dispatch Advice (FormDispatchAdvice: DispatchSave,

@@ -331,7 +331,8 @@ Public Class SalesBillTest
     ''' <summary>
     ''' An order of 4 of the item at 100 entered on the sales order screen (its product help) and approved through Sales Order
     ''' Approval; a new bill "From Sales Order" lists it in the order cell's help and takes its line (USP_salesbillorder_Help):
-    ''' 4 x 100 + CGST 9% + SGST 9% = 472. The saved line keeps the order's line and takes the 4 out of stock (50 - 4).
+    ''' 4 x 100 + CGST 9% + SGST 9% = 472. The saved line keeps the order's line and takes the 4 out of stock (50 - 4); the order
+    ''' line counts the 4 as billed and is no longer offered, and the bill's delete gives them back.
     ''' </summary>
     Private Shared Sub OrderJob()
         Dim N = CStr(Now.Ticks)
@@ -379,6 +380,23 @@ Public Class SalesBillTest
                     [Is].EqualTo(OrderLine(0) & "," & OrderLine(2) & ",4.0000,472.0000"), "the bill's line keeps the order's line")
         Assert.That(Rows("select sum(S.Stock) from ELMEVEX_Stock_Warehouse S,ELMEVEX_Product_Details_Mst P where S.Product_Details_Id=P.Product_Details_Id and P.ItemCode='SBI" & N & "'"),
                     [Is].EqualTo("46.0000"), "the bill took 4 out of stock")
+        Dim Billed = "select Update_Inv_Qty from ELMEVEX_SalesOrder_Dtl where Order_Dtl_ID=" & OrderLine(2)
+        Assert.That(Rows(Billed), [Is].EqualTo("4.0000"), "the order line is billed in full")
+        ClickToolbar(Form, "Add")
+        For Each Box In {"TextBoxCustomerName=SB Customer ", "TxtWarehouse=SB Store "}
+            Find(Box.Split("="c)(0)).Text = Box.Split("="c)(1) & N
+            Press(Find(Box.Split("="c)(0)), Keys.Enter)
+        Next
+        CType(Find("ComboBoxInvoice"), ComboBox).SelectedIndex = 1
+        Grid.SetActiveCell(3, 1)
+        Press(Grid, Keys.Enter)
+        Assert.That(Messages, [Is].EqualTo("Records Not Found;"), "the order is no longer offered")
+        ClickToolbar(Form, "Mode")
+        Find("TextboxBillNo").Text = Rows("select H.Sales_Bill_No from ELMEVEX_Sales_Bill_Header H,ELMEVEX_CUSTOMER_MST C where C.Customer_Id=H.Customer_Id and C.Customer_Name='SB Customer " & N & "'")
+        ClickToolbar(Form, "Help")
+        ClickToolbar(Form, "Delete")
+        Assert.That(Messages, [Is].EqualTo(Global_StrDeleteMessage & ";Record Deleted;"))
+        Assert.That(Rows(Billed), [Is].EqualTo("0.0000"), "the deleted bill's quantity is back on the order")
         Form.Dispose()
         frmLogin.FMain.Dispose()
     End Sub
