@@ -237,22 +237,8 @@ Partial Public Class FormContra
 
     ' Print: the contra's lines (USP_Contra_Detail_RdlcPrint) and its header as parameters, to the report viewer.
     Private Sub Print()
-        If Val(txtVoucherNo.Tag) = 0 OrElse MsgBox(Global_StrPrintMessage, MsgBoxStyle.YesNo, Me.Text) = MsgBoxResult.No Then Exit Sub
-        Dim Param As New WovenServ.SqlParameter With {.ParameterName = "@ContraId", .DbType = WovenServ.DbType.Int64, .Value = Val(txtVoucherNo.Tag)}
-        Dim Ds As DataSet = GetDataSet(New WovenServ.WovenService().FillDatasetFromProcedure("USP_Contra_Detail_RdlcPrint", New WovenServ.SqlParameter() {Param}).OuterXml, "")
-        If Ds Is Nothing OrElse Ds.Tables.Count = 0 Then MsgBox("No Record Found", MsgBoxStyle.Information, Me.Text) : Exit Sub
-        Dim Viewer As New frmRDLCReportViewer
-        Viewer.ReportViewer1.LocalReport.ReportPath = Application.StartupPath & "\RDLC\Contra_Print.rdlc"
-        Viewer.ReportViewer1.LocalReport.DataSources.Add(New Microsoft.Reporting.WinForms.ReportDataSource("Contra_Print_USP_Contra_Detail_RdlcPrint", Ds.Tables(0)))
-        Dim Params As New List(Of Microsoft.Reporting.WinForms.ReportParameter)
-        For Each P As String() In New String()() {New String() {"CompanyName", gblCompDet.Company}, New String() {"VoucherNo", txtVoucherNo.Text}, New String() {"VoucherDate", Format(DateTimePickerReceiptDate.Value, "dd/MM/yyyy")},
-                                                   New String() {"CashBank", txtBank.Text}, New String() {"Amount", txtNetAmt.Text}, New String() {"Narration", TextBoxRemarks.Text}}
-            Dim R As New Microsoft.Reporting.WinForms.ReportParameter With {.Name = P(0)}
-            R.Values.Add(P(1)) : Params.Add(R)
-        Next
-        Viewer.ReportViewer1.LocalReport.SetParameters(Params)
-        Viewer.ReportViewer1.RefreshReport()
-        Viewer.Show()
+        VoucherPrint(Me, Val(txtVoucherNo.Tag), "@ContraId", "USP_Contra_Detail_RdlcPrint", "Contra_Print",
+                     "VoucherNo", txtVoucherNo.Text, "VoucherDate", Format(DateTimePickerReceiptDate.Value, "dd/MM/yyyy"), "CashBank", txtBank.Text, "Amount", txtNetAmt.Text, "Narration", TextBoxRemarks.Text)
     End Sub
 
 End Class

@@ -228,22 +228,8 @@ Partial Public Class FormJournal
 
     ' Print: the journal's lines (USP_Journal_Detail_RdlcPrint) and its header as parameters, to the report viewer.
     Private Sub Print()
-        If Val(txtVoucherNo.Tag) = 0 OrElse MsgBox(Global_StrPrintMessage, MsgBoxStyle.YesNo, Me.Text) = MsgBoxResult.No Then Exit Sub
-        Dim Param As New WovenServ.SqlParameter With {.ParameterName = "@JournalId", .DbType = WovenServ.DbType.Int64, .Value = Val(txtVoucherNo.Tag)}
-        Dim Ds As DataSet = GetDataSet(New WovenServ.WovenService().FillDatasetFromProcedure("USP_Journal_Detail_RdlcPrint", New WovenServ.SqlParameter() {Param}).OuterXml, "")
-        If Ds Is Nothing OrElse Ds.Tables.Count = 0 Then MsgBox("No Record Found", MsgBoxStyle.Information, Me.Text) : Exit Sub
-        Dim Viewer As New frmRDLCReportViewer
-        Viewer.ReportViewer1.LocalReport.ReportPath = Application.StartupPath & "\RDLC\Journal_Print.rdlc"
-        Viewer.ReportViewer1.LocalReport.DataSources.Add(New Microsoft.Reporting.WinForms.ReportDataSource("Journal_Print_USP_Journal_Detail_RdlcPrint", Ds.Tables(0)))
-        Dim Params As New List(Of Microsoft.Reporting.WinForms.ReportParameter)
-        For Each P As String() In New String()() {New String() {"CompanyName", gblCompDet.Company}, New String() {"VoucherNo", txtVoucherNo.Text}, New String() {"VoucherDate", Format(DateTimePickerVoucherDate.Value, "dd/MM/yyyy")},
-                                                   New String() {"Amount", txtDebitAmt.Text}, New String() {"Narration", TextBoxRemarks.Text}}
-            Dim R As New Microsoft.Reporting.WinForms.ReportParameter With {.Name = P(0)}
-            R.Values.Add(P(1)) : Params.Add(R)
-        Next
-        Viewer.ReportViewer1.LocalReport.SetParameters(Params)
-        Viewer.ReportViewer1.RefreshReport()
-        Viewer.Show()
+        VoucherPrint(Me, Val(txtVoucherNo.Tag), "@JournalId", "USP_Journal_Detail_RdlcPrint", "Journal_Print",
+                     "VoucherNo", txtVoucherNo.Text, "VoucherDate", Format(DateTimePickerVoucherDate.Value, "dd/MM/yyyy"), "Amount", txtDebitAmt.Text, "Narration", TextBoxRemarks.Text)
     End Sub
 
 End Class

@@ -279,22 +279,8 @@ Partial Public Class FormMaterialReturn
 
     ' Print: the debit note's item lines (USP_MaterialReturn_Detail_RdlcPrint) and its header as parameters, to the report viewer.
     Private Sub Print()
-        If Val(TextBoxMRNo.Tag) = 0 OrElse MsgBox(Global_StrPrintMessage, MsgBoxStyle.YesNo, Me.Text) = MsgBoxResult.No Then Exit Sub
-        Dim Param As New WovenServ.SqlParameter With {.ParameterName = "@Return_Id", .DbType = WovenServ.DbType.Int64, .Value = Val(TextBoxMRNo.Tag)}
-        Dim Ds As DataSet = GetDataSet(New WovenServ.WovenService().FillDatasetFromProcedure("USP_MaterialReturn_Detail_RdlcPrint", New WovenServ.SqlParameter() {Param}).OuterXml, "")
-        If Ds Is Nothing OrElse Ds.Tables.Count = 0 Then MsgBox("No Record Found", MsgBoxStyle.Information, Me.Text) : Exit Sub
-        Dim Viewer As New frmRDLCReportViewer
-        Viewer.ReportViewer1.LocalReport.ReportPath = Application.StartupPath & "\RDLC\MaterialReturn_Print.rdlc"
-        Viewer.ReportViewer1.LocalReport.DataSources.Add(New Microsoft.Reporting.WinForms.ReportDataSource("MaterialReturn_Print_USP_MaterialReturn_Detail_RdlcPrint", Ds.Tables(0)))
-        Dim Params As New List(Of Microsoft.Reporting.WinForms.ReportParameter)
-        For Each P As String() In New String()() {New String() {"CompanyName", gblCompDet.Company}, New String() {"VoucherNo", TextBoxMRNo.Text}, New String() {"VoucherDate", Format(DateTimePickerMRNoDt.Value, "dd/MM/yyyy")},
-                                                   New String() {"Ledger", TextBoxName.Text}, New String() {"Amount", TextBoxNetAmount.Text}, New String() {"Narration", TextBoxRemarks.Text}}
-            Dim R As New Microsoft.Reporting.WinForms.ReportParameter With {.Name = P(0)}
-            R.Values.Add(P(1)) : Params.Add(R)
-        Next
-        Viewer.ReportViewer1.LocalReport.SetParameters(Params)
-        Viewer.ReportViewer1.RefreshReport()
-        Viewer.Show()
+        VoucherPrint(Me, Val(TextBoxMRNo.Tag), "@Return_Id", "USP_MaterialReturn_Detail_RdlcPrint", "MaterialReturn_Print",
+                     "VoucherNo", TextBoxMRNo.Text, "VoucherDate", Format(DateTimePickerMRNoDt.Value, "dd/MM/yyyy"), "Ledger", TextBoxName.Text, "Amount", TextBoxNetAmount.Text, "Narration", TextBoxRemarks.Text)
     End Sub
 
 End Class

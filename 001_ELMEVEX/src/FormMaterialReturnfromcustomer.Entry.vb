@@ -290,22 +290,8 @@ Partial Public Class FormMaterialReturnfromcustomer
 
     ' Print: the credit note's item lines (USP_ItemReturnCustomer_Detail_RdlcPrint) and its header as parameters, to the report viewer.
     Private Sub Print()
-        If Val(TextBoxMRNo.Tag) = 0 OrElse MsgBox(Global_StrPrintMessage, MsgBoxStyle.YesNo, Me.Text) = MsgBoxResult.No Then Exit Sub
-        Dim Param As New WovenServ.SqlParameter With {.ParameterName = "@Return_id", .DbType = WovenServ.DbType.Int64, .Value = Val(TextBoxMRNo.Tag)}
-        Dim Ds As DataSet = GetDataSet(New WovenServ.WovenService().FillDatasetFromProcedure("USP_ItemReturnCustomer_Detail_RdlcPrint", New WovenServ.SqlParameter() {Param}).OuterXml, "")
-        If Ds Is Nothing OrElse Ds.Tables.Count = 0 Then MsgBox("No Record Found", MsgBoxStyle.Information, Me.Text) : Exit Sub
-        Dim Viewer As New frmRDLCReportViewer
-        Viewer.ReportViewer1.LocalReport.ReportPath = Application.StartupPath & "\RDLC\ItemReturnCustomer_Print.rdlc"
-        Viewer.ReportViewer1.LocalReport.DataSources.Add(New Microsoft.Reporting.WinForms.ReportDataSource("ItemReturnCustomer_Print_USP_ItemReturnCustomer_Detail_RdlcPrint", Ds.Tables(0)))
-        Dim Params As New List(Of Microsoft.Reporting.WinForms.ReportParameter)
-        For Each P As String() In New String()() {New String() {"CompanyName", gblCompDet.Company}, New String() {"VoucherNo", TextBoxMRNo.Text}, New String() {"VoucherDate", Format(DateTimePickerMRNoDt.Value, "dd/MM/yyyy")},
-                                                   New String() {"Ledger", TextBoxName.Text}, New String() {"Amount", TextBoxNetAmount.Text}, New String() {"Narration", TextBoxRemarks.Text}}
-            Dim R As New Microsoft.Reporting.WinForms.ReportParameter With {.Name = P(0)}
-            R.Values.Add(P(1)) : Params.Add(R)
-        Next
-        Viewer.ReportViewer1.LocalReport.SetParameters(Params)
-        Viewer.ReportViewer1.RefreshReport()
-        Viewer.Show()
+        VoucherPrint(Me, Val(TextBoxMRNo.Tag), "@Return_id", "USP_ItemReturnCustomer_Detail_RdlcPrint", "ItemReturnCustomer_Print",
+                     "VoucherNo", TextBoxMRNo.Text, "VoucherDate", Format(DateTimePickerMRNoDt.Value, "dd/MM/yyyy"), "Ledger", TextBoxName.Text, "Amount", TextBoxNetAmount.Text, "Narration", TextBoxRemarks.Text)
     End Sub
 
 End Class

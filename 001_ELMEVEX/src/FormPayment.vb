@@ -251,22 +251,8 @@ Public Class FormPayment
 
     ' Print: the note's bill lines (USP_CreditNote_Detail_RdlcPrint) and its header as parameters, to the report viewer.
     Private Sub Print()
-        If Val(TextBoxNoteNo.Tag) = 0 OrElse MsgBox(Global_StrPrintMessage, MsgBoxStyle.YesNo, Me.Text) = MsgBoxResult.No Then Exit Sub
-        Dim Param As New WovenServ.SqlParameter With {.ParameterName = "@Credit_Note_Id", .DbType = WovenServ.DbType.Int64, .Value = Val(TextBoxNoteNo.Tag)}
-        Dim Ds As DataSet = GetDataSet(New WovenServ.WovenService().FillDatasetFromProcedure("USP_CreditNote_Detail_RdlcPrint", New WovenServ.SqlParameter() {Param}).OuterXml, "")
-        If Ds Is Nothing OrElse Ds.Tables.Count = 0 Then MsgBox("No Record Found", MsgBoxStyle.Information, Me.Text) : Exit Sub
-        Dim Viewer As New frmRDLCReportViewer
-        Viewer.ReportViewer1.LocalReport.ReportPath = Application.StartupPath & "\RDLC\CreditNotePrint.rdlc"
-        Viewer.ReportViewer1.LocalReport.DataSources.Add(New Microsoft.Reporting.WinForms.ReportDataSource("CreditNotePrint_USP_CreditNote_Detail_RdlcPrint", Ds.Tables(0)))
-        Dim Params As New List(Of Microsoft.Reporting.WinForms.ReportParameter)
-        For Each P As String() In New String()() {New String() {"CompanyName", gblCompDet.Company}, New String() {"VoucherNo", TextBoxNoteNo.Text}, New String() {"VoucherDate", Format(DateTimePickerNoteDate.Value, "dd/MM/yyyy")},
-                                                   New String() {"Ledger", TextBoxLedger.Text}, New String() {"Narration", TextBoxRemarks.Text}}
-            Dim R As New Microsoft.Reporting.WinForms.ReportParameter With {.Name = P(0)}
-            R.Values.Add(P(1)) : Params.Add(R)
-        Next
-        Viewer.ReportViewer1.LocalReport.SetParameters(Params)
-        Viewer.ReportViewer1.RefreshReport()
-        Viewer.Show()
+        VoucherPrint(Me, Val(TextBoxNoteNo.Tag), "@Credit_Note_Id", "USP_CreditNote_Detail_RdlcPrint", "CreditNotePrint",
+                     "VoucherNo", TextBoxNoteNo.Text, "VoucherDate", Format(DateTimePickerNoteDate.Value, "dd/MM/yyyy"), "Ledger", TextBoxLedger.Text, "Narration", TextBoxRemarks.Text)
     End Sub
 
 End Class

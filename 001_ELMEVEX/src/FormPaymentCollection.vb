@@ -174,22 +174,8 @@ Public Class FormPaymentCollection
 
     ' Print: the slip (USP_PaymentCollection_RdlcPrint) and its header as parameters, to the report viewer.
     Private Sub Print()
-        If Val(TextBoxSlipNo.Tag) = 0 OrElse MsgBox(Global_StrPrintMessage, MsgBoxStyle.YesNo, Me.Text) = MsgBoxResult.No Then Exit Sub
-        Dim Param As New WovenServ.SqlParameter With {.ParameterName = "@PCSId", .DbType = WovenServ.DbType.Int64, .Value = Val(TextBoxSlipNo.Tag)}
-        Dim Ds As DataSet = GetDataSet(New WovenServ.WovenService().FillDatasetFromProcedure("USP_PaymentCollection_RdlcPrint", New WovenServ.SqlParameter() {Param}).OuterXml, "")
-        If Ds Is Nothing OrElse Ds.Tables.Count = 0 Then MsgBox("No Record Found", MsgBoxStyle.Information, Me.Text) : Exit Sub
-        Dim Viewer As New frmRDLCReportViewer
-        Viewer.ReportViewer1.LocalReport.ReportPath = Application.StartupPath & "\RDLC\PaymentCollection_Print.rdlc"
-        Viewer.ReportViewer1.LocalReport.DataSources.Add(New Microsoft.Reporting.WinForms.ReportDataSource("PaymentCollection_Print_USP_PaymentCollection_RdlcPrint", Ds.Tables(0)))
-        Dim Params As New List(Of Microsoft.Reporting.WinForms.ReportParameter)
-        For Each P As String() In New String()() {New String() {"CompanyName", gblCompDet.Company}, New String() {"VoucherNo", TextBoxSlipNo.Text}, New String() {"VoucherDate", Format(DateTimePickerSlipDate.Value, "dd/MM/yyyy")},
-                                                   New String() {"Ledger", TextBoxCustomer.Text}, New String() {"Narration", TextBoxRemarks.Text}}
-            Dim R As New Microsoft.Reporting.WinForms.ReportParameter With {.Name = P(0)}
-            R.Values.Add(P(1)) : Params.Add(R)
-        Next
-        Viewer.ReportViewer1.LocalReport.SetParameters(Params)
-        Viewer.ReportViewer1.RefreshReport()
-        Viewer.Show()
+        VoucherPrint(Me, Val(TextBoxSlipNo.Tag), "@PCSId", "USP_PaymentCollection_RdlcPrint", "PaymentCollection_Print",
+                     "VoucherNo", TextBoxSlipNo.Text, "VoucherDate", Format(DateTimePickerSlipDate.Value, "dd/MM/yyyy"), "Ledger", TextBoxCustomer.Text, "Narration", TextBoxRemarks.Text)
     End Sub
 
 End Class

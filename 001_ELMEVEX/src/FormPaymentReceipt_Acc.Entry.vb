@@ -230,23 +230,8 @@ Partial Public Class FormPaymentReceipt_Acc
 
     ' Print: the voucher's bill rows (USP_PaymentReceipt_Detail_RdlcPrint) and its header as parameters, to the report viewer.
     Private Sub Print()
-        If Val(txtReceiptNo.Tag) = 0 OrElse MsgBox(Global_StrPrintMessage, MsgBoxStyle.YesNo, Me.Text) = MsgBoxResult.No Then Exit Sub
-        Dim Param As New WovenServ.SqlParameter With {.ParameterName = "@Payment_Receipt_Id", .DbType = WovenServ.DbType.Int64, .Value = Val(txtReceiptNo.Tag)}
-        Dim Ds As DataSet = GetDataSet(New WovenServ.WovenService().FillDatasetFromProcedure("USP_PaymentReceipt_Detail_RdlcPrint", New WovenServ.SqlParameter() {Param}).OuterXml, "")
-        If Ds Is Nothing OrElse Ds.Tables.Count = 0 Then MsgBox("No Record Found", MsgBoxStyle.Information, Me.Text) : Exit Sub
-        Dim Viewer As New frmRDLCReportViewer
-        Viewer.ReportViewer1.LocalReport.ReportPath = Application.StartupPath & "\RDLC\PaymentReceipt_Print.rdlc"
-        Viewer.ReportViewer1.LocalReport.DataSources.Add(New Microsoft.Reporting.WinForms.ReportDataSource("PaymentReceipt_Print_USP_PaymentReceipt_Detail_RdlcPrint", Ds.Tables(0)))
-        Dim Params As New List(Of Microsoft.Reporting.WinForms.ReportParameter)
-        For Each P As String() In New String()() {New String() {"CompanyName", gblCompDet.Company}, New String() {"VoucherNo", txtReceiptNo.Text}, New String() {"VoucherDate", Format(DateTimePickerReceiptDate.Value, "dd/MM/yyyy")},
-                                                   New String() {"Ledger", txtLedger.Text}, New String() {"CashBank", TextBoxBank.Text}, New String() {"Amount", TextBoxPayNow.Text},
-                                                   New String() {"ChequeNo", txtChequeNo.Text}, New String() {"Narration", TextBoxRemarks.Text}}
-            Dim R As New Microsoft.Reporting.WinForms.ReportParameter With {.Name = P(0)}
-            R.Values.Add(P(1)) : Params.Add(R)
-        Next
-        Viewer.ReportViewer1.LocalReport.SetParameters(Params)
-        Viewer.ReportViewer1.RefreshReport()
-        Viewer.Show()
+        VoucherPrint(Me, Val(txtReceiptNo.Tag), "@Payment_Receipt_Id", "USP_PaymentReceipt_Detail_RdlcPrint", "PaymentReceipt_Print",
+                     "VoucherNo", txtReceiptNo.Text, "VoucherDate", Format(DateTimePickerReceiptDate.Value, "dd/MM/yyyy"), "Ledger", txtLedger.Text, "CashBank", TextBoxBank.Text, "Amount", TextBoxPayNow.Text, "ChequeNo", txtChequeNo.Text, "Narration", TextBoxRemarks.Text)
     End Sub
 
 End Class

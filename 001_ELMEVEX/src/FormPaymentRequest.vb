@@ -256,22 +256,8 @@ Public Class FormPaymentRequest
 
     ' Print: the request's bill lines (USP_PaymentReq_Detail_RdlcPrint) and its header as parameters, to the report viewer.
     Private Sub Print()
-        If Val(TextBoxReqNo.Tag) = 0 OrElse MsgBox(Global_StrPrintMessage, MsgBoxStyle.YesNo, Me.Text) = MsgBoxResult.No Then Exit Sub
-        Dim Param As New WovenServ.SqlParameter With {.ParameterName = "@PaymentReq_Id", .DbType = WovenServ.DbType.Int64, .Value = Val(TextBoxReqNo.Tag)}
-        Dim Ds As DataSet = GetDataSet(New WovenServ.WovenService().FillDatasetFromProcedure("USP_PaymentReq_Detail_RdlcPrint", New WovenServ.SqlParameter() {Param}).OuterXml, "")
-        If Ds Is Nothing OrElse Ds.Tables.Count = 0 Then MsgBox("No Record Found", MsgBoxStyle.Information, Me.Text) : Exit Sub
-        Dim Viewer As New frmRDLCReportViewer
-        Viewer.ReportViewer1.LocalReport.ReportPath = Application.StartupPath & "\RDLC\PaymentReq_Print.rdlc"
-        Viewer.ReportViewer1.LocalReport.DataSources.Add(New Microsoft.Reporting.WinForms.ReportDataSource("PaymentReq_Print_USP_PaymentReq_Detail_RdlcPrint", Ds.Tables(0)))
-        Dim Params As New List(Of Microsoft.Reporting.WinForms.ReportParameter)
-        For Each P As String() In New String()() {New String() {"CompanyName", gblCompDet.Company}, New String() {"VoucherNo", TextBoxReqNo.Text}, New String() {"VoucherDate", Format(DateTimePickerReqDate.Value, "dd/MM/yyyy")},
-                                                   New String() {"Narration", TextBoxRemarks.Text}}
-            Dim R As New Microsoft.Reporting.WinForms.ReportParameter With {.Name = P(0)}
-            R.Values.Add(P(1)) : Params.Add(R)
-        Next
-        Viewer.ReportViewer1.LocalReport.SetParameters(Params)
-        Viewer.ReportViewer1.RefreshReport()
-        Viewer.Show()
+        VoucherPrint(Me, Val(TextBoxReqNo.Tag), "@PaymentReq_Id", "USP_PaymentReq_Detail_RdlcPrint", "PaymentReq_Print",
+                     "VoucherNo", TextBoxReqNo.Text, "VoucherDate", Format(DateTimePickerReqDate.Value, "dd/MM/yyyy"), "Narration", TextBoxRemarks.Text)
     End Sub
 
 End Class

@@ -2590,6 +2590,31 @@ Err_Handler:
         End Using
     End Sub
 
+    ''' <summary>
+    ''' A found voucher's print (the voucher screens' toolbar Print): after the print question, the procedure's rows
+    ''' for the voucher (its Id as IdParam) go to the report viewer as Report (RDLC\Report.rdlc, data source
+    ''' Report_Procedure), with the company and the voucher's values (name, value, name, value ...) as its parameters.
+    ''' </summary>
+    Public Sub VoucherPrint(ByVal Owner As Form, ByVal Id As Long, ByVal IdParam As String, ByVal Procedure As String, ByVal Report As String, ByVal ParamArray Values As String())
+        If Id = 0 OrElse MsgBox(Global_StrPrintMessage, MsgBoxStyle.YesNo, Owner.Text) = MsgBoxResult.No Then Exit Sub
+        Dim Param As New WovenServ.SqlParameter With {.ParameterName = IdParam, .DbType = WovenServ.DbType.Int64, .Value = Id}
+        Dim Ds As DataSet = GetDataSet(New WovenServ.WovenService().FillDatasetFromProcedure(Procedure, New WovenServ.SqlParameter() {Param}).OuterXml, "")
+        If Ds Is Nothing OrElse Ds.Tables.Count = 0 Then MsgBox("No Record Found", MsgBoxStyle.Information, Owner.Text) : Exit Sub
+        Dim Viewer As New frmRDLCReportViewer
+        Viewer.ReportViewer1.LocalReport.ReportPath = Application.StartupPath & "\RDLC\" & Report & ".rdlc"
+        Viewer.ReportViewer1.LocalReport.DataSources.Add(New Microsoft.Reporting.WinForms.ReportDataSource(Report & "_" & Procedure, Ds.Tables(0)))
+        Dim Params As New List(Of Microsoft.Reporting.WinForms.ReportParameter)
+        Dim Company As New Microsoft.Reporting.WinForms.ReportParameter With {.Name = "CompanyName"}
+        Company.Values.Add(gblCompDet.Company) : Params.Add(Company)
+        For i As Integer = 0 To Values.Length - 2 Step 2
+            Dim R As New Microsoft.Reporting.WinForms.ReportParameter With {.Name = Values(i)}
+            R.Values.Add(Values(i + 1)) : Params.Add(R)
+        Next
+        Viewer.ReportViewer1.LocalReport.SetParameters(Params)
+        Viewer.ReportViewer1.RefreshReport()
+        Viewer.Show()
+    End Sub
+
     Public Sub ToolbarWhenAddandPrint(ByVal tolbar As ToolBar)
 
         ' Leaves buttons 0, 5, 6, 7, 8 and 9 visible. Button 10 is never touched, so it keeps its
