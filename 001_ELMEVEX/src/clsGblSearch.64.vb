@@ -146,12 +146,12 @@ Partial Public Class clsGblSearch
                 ELMEVEX_Update_EInvoice_Response_Help.Sales_Bill_No = Val(HelpDT.Rows(0)("Sales_Bill_No"))
                 ELMEVEX_Update_EInvoice_Response_Help.Customer_Name = Trim(HelpDT.Rows(0)("Customer_Name"))
                 ELMEVEX_Update_EInvoice_Response_Help.Customer_Id = Val(HelpDT.Rows(0)("Customer_Id"))
-                ELMEVEX_Update_EInvoice_Response_Help.Irn = Trim(HelpDT.Rows(0)("Irn"))
+                ELMEVEX_Update_EInvoice_Response_Help.Irn = Trim(HelpDT.Rows(0)("Irn") & "")
                 ' Val returns a Double, which is exact for whole numbers only up to 2^53
                 ' (9,007,199,254,740,992). An AckNo with more digits than that loses its low
                 ' digits.
-                ELMEVEX_Update_EInvoice_Response_Help.AckNo = Val(HelpDT.Rows(0)("AckNo"))
-                ELMEVEX_Update_EInvoice_Response_Help.AckDt = Trim(HelpDT.Rows(0)("AckDt"))
+                ELMEVEX_Update_EInvoice_Response_Help.AckNo = Val(HelpDT.Rows(0)("AckNo") & "")
+                ELMEVEX_Update_EInvoice_Response_Help.AckDt = Trim(HelpDT.Rows(0)("AckDt") & "")
 
             End If
 

@@ -15,16 +15,24 @@ Public Class EInvoiceResponseTest
         ClientSession.InMessageLoop(AddressOf ResponseJob)
     End Sub
 
+    ''' <summary>Picks the bill through the screen's help: its number typed into the bill number box, F2.</summary>
+    Private Shared Sub Pick(ByVal Form As Form, ByVal Id As String)
+        Find(Form, "TextBoxBillNo").Text = Rows("select Sales_Bill_No from ELMEVEX_Sales_Bill_Header where Sales_Bill_Id=" & Id)
+        OpeningStockTest.F2(Form, "TextBoxBillNo")
+    End Sub
+
     Private Shared Sub ResponseJob()
-        LogIn()
-        Dim Id = EInvoiceGenerateTest.NewBill("29DDDDD1234D1Z3")
+        Dim N = CStr(Now.Ticks)
+        Dim Id = SalesBillTest.SavedBill(N, 12, "29DDDDD1234D1Z3").Split(","c)(0)
+        Dim Other = SalesBillTest.SavedBill(N & "B", 12, "29DDDDD1234D1Z3").Split(","c)(0)
         frmLogin.FMain.MenuUpdateEInvoiceResponse.PerformClick()
         Dim Form = frmLogin.FMain.MdiChildren.OfType(Of FormUpdateEInvoiceResponse).Single()
         ClickToolbar(Form, "Save")
         Assert.That(Messages, [Is].EqualTo("Please Select the Bill No;"))
-        ' The bill as its help gives it (Search picks it).
-        Find(Form, "TextBoxBillNo").Tag = Id
-        Find(Form, "TextBoxBillNo").Text = Rows("select Sales_Bill_No from ELMEVEX_Sales_Bill_Header where Sales_Bill_Id=" & Id)
+        ' A bill with no response yet (its AckDt is NULL), as its help gives it.
+        Pick(Form, Id)
+        Assert.That(Find(Form, "TextBoxBillNo").Tag & "," & Find(Form, "TextBoxCustomer").Text & "," & Find(Form, "TextBoxIrn").Text & Find(Form, "TextBoxAckNo").Text,
+                    [Is].EqualTo(Id & ",SB Customer " & N & ","), "the bill picked loads")
         Find(Form, "TextBoxIrn").Text = "12AB"
         ClickToolbar(Form, "Save")
         Assert.That(Messages, [Is].EqualTo("Please Enter the 64 character IRN;"))
@@ -37,8 +45,7 @@ Public Class EInvoiceResponseTest
         Assert.That(Rows("select Irn,AckNo,convert(varchar(10),AckDt,103),E_InvoiceStatus from TBL_SALES_E_Invoice_E_WAY join ELMEVEX_Sales_Bill_Header on Sales_Bill_Id=SalesBillId where InvType='INV' and SalesBillId=" & Id),
                     [Is].EqualTo(Irn & ",112510012345678,07/05/2025,Y"))
 
-        Dim Other = EInvoiceGenerateTest.NewBill("29DDDDD1234D1Z3")
-        Find(Form, "TextBoxBillNo").Tag = Other
+        Pick(Form, Other)
         Find(Form, "TextBoxIrn").Text = Irn
         Find(Form, "TextBoxAckNo").Text = "112510012345679"
         ClickToolbar(Form, "Save")
