@@ -492,7 +492,8 @@ Public Class frmUserRights
                 tbuserCode.Tag = tmpid.userid
             End If
             Dim ds As DataSet = LoadUserDetails(tmpid.userid)
-            If ds.Tables.Count > 0 Then Auth.Filter(Form, ds, 1, 0)
+            If ds.Tables.Count = 0 Then ds.Tables.Add()
+            Auth.Filter(Form, ds, 1, 0)
             Auth.LoadMenuItemsToTree(Form, tv1)
 
             tv1.ExpandAll()

@@ -231,7 +231,7 @@ Public Class UserAdminTest
     End Sub
 
     <Test>
-    Public Sub UserRightsCopiedSavedAndReplaced()
+    Public Sub UserRightsSavedReplacedAndApplied()
         ClientSession.InMessageLoop(AddressOf RightsJob)
     End Sub
 
@@ -248,34 +248,48 @@ Public Class UserAdminTest
         Answering(Sub() Save.PerformClick())
         Assert.That(Messages, [Is].EqualTo("Pls Select the UserCode;"), "no user picked")
 
-        ' A new user has no rights yet: they are copied (Repeat) from the administrator's and saved as the new user's.
+        ' A new user has no rights yet: its menus made visible, City Master and Brand unticked, saved as its first rights.
         Box(Form, "tbuserCode").Text = Code
         OpeningStockTest.F2(Form, "tbuserCode")
-        AdminScreensTest.Picking("admin", Sub() CType(Form.Controls.Find("BtnRepeat", True).First(), Button).PerformClick())
-        Assert.That(Box(Form, "tbuserCode").Text, [Is].EqualTo(Code))
+        Dim Tree = CType(Form.Controls.Find("tv1", True).First(), TreeView)
+        Dim Node = Function(Text As String) Tree.Nodes.Cast(Of TreeNode).SelectMany(Function(t) t.Nodes.Cast(Of TreeNode)).Single(Function(n) n.Text = Text)
+        CType(Form.Controls.Find("cbVisAll", True).First(), CheckBox).Checked = True
+        Node("City Master").Checked = False
+        Node("Brand").Checked = False
         Answering(Sub() Save.PerformClick())
         Assert.That(Messages, [Is].EqualTo("Saved !;"))
         Dim Count = Rows("select count(*) from tblUserRights where UserId = " & Id)
-        Assert.That(Val(Count), [Is].GreaterThan(0))
+        Dim Shown = "select MenuName, Enable, Visible from tblUserRights where UserId = " & Id & " and MenuName in ('MnuCity','MenuItemBrand','MenuItemUOM') order by MenuName"
+        Assert.That(Rows(Shown), [Is].EqualTo("MenuItemBrand,N,Y;MenuItemUOM,Y,Y;MnuCity,N,Y"))
         Form.Dispose()
 
+        ' Picked again, the saved rights come back on the tree and are saved again in place of the first.
         frmLogin.FMain.MenuItemUserRights.PerformClick()
         Form = Opened(GetType(frmUserRights))
         Save = CType(Form.Controls.Find("btnSave", True).First(), Button)
         Box(Form, "tbuserCode").Text = Code
         OpeningStockTest.F2(Form, "tbuserCode")
-        Dim Tree = CType(Form.Controls.Find("tv1", True).First(), TreeView)
-        Dim Leaf = Tree.Nodes(0)
-        While Leaf.Nodes.Count > 0 : Leaf = Leaf.Nodes(0) : End While
-        Dim Shown = "select Enable from tblUserRights where UserId = " & Id & " and DisplayName = '" & Leaf.Text.Replace("&", "").Replace("'", "''") & "'"
-        Assert.That(Rows(Shown), [Is].EqualTo("Y"))
-        Leaf.Checked = False
+        Tree = CType(Form.Controls.Find("tv1", True).First(), TreeView)
+        Assert.That(Node("City Master").Checked Or Node("Brand").Checked Or Not Node("UOM").Checked, [Is].False, "shown as saved")
         Answering(Sub() Save.PerformClick())
         Assert.That(Messages, [Is].EqualTo("Saved !;"))
         Assert.That(Rows("select count(*) from tblUserRights where UserId = " & Id), [Is].EqualTo(Count), "the rights replaced, not added")
-        Assert.That(Rows(Shown), [Is].EqualTo("N"))
+        Assert.That(Rows(Shown), [Is].EqualTo("MenuItemBrand,N,Y;MenuItemUOM,Y,Y;MnuCity,N,Y"))
         Form.Dispose()
         frmLogin.FMain.Dispose()
+
+        ' The user's next login: the two unticked items are disabled in the main window, the others not.
+        Dim Doc As New Xml.XmlDocument
+        Doc.LoadXml(New WovenServ.WovenService().LoginRet.OuterXml)
+        Dim Screen As New frmLogin(cnvtToDs(Doc))
+        Screen.Show()
+        Screen.txtUserCode.Text = Code : Screen.txtPassword.Text = "pw" & Code.Substring(1)
+        Answering(Sub() Screen.BtnLogin.PerformClick())
+        Assert.That(Messages & gblUserId, [Is].EqualTo(Id), "signed in as the user")
+        Dim Main = frmLogin.FMain
+        Assert.That({Main.MnuCity.Enabled, Main.MenuItemBrand.Enabled, Main.MenuItemUOM.Enabled, Main.MenuItemUOM.Visible}, [Is].EqualTo({False, False, True, True}))
+        Screen.Dispose()
+        Main.Dispose()
     End Sub
 
 End Class
