@@ -194,7 +194,7 @@ Partial Public Class FormPurchaseBillNew
                 ' Both tags hold the customer id. Code and name are display text only.
                 Me.TextBoxSupplierCode.Tag = Val(SupplierCode.Customer_Id)
                 txtRegType.Text = SupplierCode.RegType.ToString
-                CmbState.SelectedValue = SupplierCode.StateId
+                CmbState.SelectedValue = CStr(SupplierCode.StateId)
                 txtStateCode.Text = SupplierCode.StateCode
                 ' Any country other than "India", including a blank one, marks the bill as an
                 ' import.

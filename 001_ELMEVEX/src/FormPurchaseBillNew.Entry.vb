@@ -145,7 +145,7 @@ Partial Public Class FormPurchaseBillNew
             RbtImport.Checked = (Getid.PBType = "Import")
             RbtLocal.Checked = (Getid.PBType <> "Import")
             txtBillDisc.Text = Format(Getid.BillDisc, Gen_Roundoff_Format)
-            If CmbState.Items.Count > 0 Then CmbState.SelectedValue = Getid.StateId
+            If CmbState.Items.Count > 0 Then CmbState.SelectedValue = CStr(Getid.StateId)
             txtStateCode.Text = Getid.StateCode
             txtRegType.Text = Getid.RegisterType
             CmbRoundoff.SelectedIndex = IIf(Trim(Getid.Roundoff) = "-", 1, 0)

@@ -105,7 +105,7 @@ Partial Public Class FormSalesBill
             txtSGSTAmt.Text = Format(Val(DS.Tables(0).Rows(0).Item("SGSTAmt")), Gen_Roundoff_Format)
             txtIGSTAmt.Text = Format(Val(DS.Tables(0).Rows(0).Item("IGSTAmt")), Gen_Roundoff_Format)
             txtStateCode.Text = Trim(DS.Tables(0).Rows(0).Item("StateCode"))
-            CmbState.SelectedValue = Val(DS.Tables(0).Rows(0).Item("StateId"))
+            CmbState.SelectedValue = CStr(Val(DS.Tables(0).Rows(0).Item("StateId")))
             If TBSMODCommon.Get_Special_User = "N" Then ChangeStatic()
             Dim Xmlfilepath As String = System.Windows.Forms.Application.StartupPath & "\Taxledgetdetails.Xml"
             Dim ds1 As New DataSet

@@ -144,7 +144,7 @@ Partial Public Class FormSalesBill
             txtRegType.Text = Trim(GetId.RegType)
             txtStateCode.Text = Trim(GetId.StateCode)
             ExceedDays = Val(GetId.Exceed_Days)
-            If CmbState.Items.Count > 0 Then CmbState.SelectedValue = Val(GetId.StateId)
+            If CmbState.Items.Count > 0 Then CmbState.SelectedValue = CStr(GetId.StateId)
             GridCalculation(1)
         Catch ex As Exception
             MessageBox.Show(ex.Message, Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Exclamation)

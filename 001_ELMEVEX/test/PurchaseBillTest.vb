@@ -152,5 +152,56 @@ Public Class PurchaseBillTest
         frmLogin.FMain.Dispose()
     End Sub
 
+    <Test>
+    Public Sub PlaceOfSupplyIsTheSuppliersState()
+        ClientSession.InMessageLoop(AddressOf PlaceJob)
+    End Sub
+
+    ''' <summary>A supplier in Tamil Nadu saved through Supplier Master and picked on a bill: its state is the bill's place of
+    ''' supply, on the screen, saved (StateId, name and code) and shown again when the bill is found.</summary>
+    Private Shared Sub PlaceJob()
+        Dim N = CStr(Now.Ticks)
+        Masters(N)
+        LogIn()
+        frmLogin.FMain.MnuSuppMaster.PerformClick()
+        Dim Master = frmLogin.FMain.MdiChildren.OfType(Of FormCustomerMaster).Single()
+        ClickToolbar(Master, "Add")
+        Master.Controls.Find("TextboxName", True).First().Text = "PB Tamil Nadu " & N
+        Dim State = CType(Master.Controls.Find("CmbState", True).First(), ComboBox)
+        State.SelectedIndex = State.FindStringExact("Tamil Nadu")
+        ClickToolbar(Master, "Save")
+        Assert.That(Messages, [Is].EqualTo("Record Saved;"))
+        Master.Dispose()
+
+        frmLogin.FMain.MenuItemPurchaseBill.PerformClick()
+        Dim Form = frmLogin.FMain.MdiChildren.OfType(Of FormPurchaseBillNew).Single()
+        Dim Find = Function(Name As String) Form.Controls.Find(Name, True).First()
+        Dim Grid As Object = Find("GridDetails")
+        ClickToolbar(Form, "Add")
+        Find("txtLedgerName").Text = "PB Tamil Nadu " & N
+        Answering(Sub() Press(Find("txtLedgerName"), Keys.Enter))
+        Assert.That(Find("CmbState").Text & "," & Find("txtStateCode").Text, [Is].EqualTo("Tamil Nadu,33"), "the supplier's state is the place of supply")
+        Find("txtPINo").Text = "INV" & N
+        Find("TxtWarehouse").Text = "PB Store " & N
+        Answering(Sub() Press(Find("TxtWarehouse"), Keys.Enter))
+        Grid.Col = 6 : Grid.Row = 1 : Grid.Text = "PB Item " & N
+        Grid.SetActiveCell(6, 1)
+        Answering(Sub() Press(Grid, Keys.Enter))
+        Answering(Sub() TypeInto(Grid, 13, 1, "2"))
+        ClickToolbar(Form, "Save")
+        Dim BillNo = Find("txtPurNo").Text
+        Assert.That(Messages, [Is].EqualTo("Record Saved : Bill No " & BillNo & ";"))
+        Assert.That(Rows("select S.StateName,H.PlaceofSupply,H.StateCode from Elmevex_PurchaseBill_Hdr H join StateMst S on S.StateId=H.StateId where H.PurNo='" & BillNo & "' and H.PurInvNo='INV" & N & "'"),
+                    [Is].EqualTo("Tamil Nadu,Tamil Nadu,33"), "saved")
+        Form.Dispose()
+        frmLogin.FMain.MenuItemPurchaseBill.PerformClick()
+        Form = frmLogin.FMain.MdiChildren.OfType(Of FormPurchaseBillNew).Single()
+        Find("txtPurNo").Text = BillNo
+        ClickToolbar(Form, "Help")
+        Assert.That(Find("txtPINo").Text & "," & Find("CmbState").Text, [Is].EqualTo("INV" & N & ",Tamil Nadu"), "found again")
+        Form.Dispose()
+        frmLogin.FMain.Dispose()
+    End Sub
+
 End Class
 End Namespace

@@ -199,6 +199,44 @@ Public Class SalesBillTest
     End Function
 
     <Test>
+    Public Sub PlaceOfSupplyIsTheCustomersState()
+        ClientSession.InMessageLoop(AddressOf PlaceJob)
+    End Sub
+
+    ''' <summary>A customer in Karnataka saved through Customer Master and picked on a bill: its state is the bill's place of
+    ''' supply, on the screen, saved (StateId and code) and shown again when the bill is found.</summary>
+    Private Shared Sub PlaceJob()
+        Dim N = CStr(Now.Ticks)
+        Masters(N)
+        Dim Form = NewBill(N, "2")
+        Dim Find = Function(Name As String) Form.Controls.Find(Name, True).First()
+        frmLogin.FMain.MnuCusMaster.PerformClick()
+        Dim Master = frmLogin.FMain.MdiChildren.OfType(Of FormCustomerMaster).Single()
+        ClickToolbar(Master, "Add")
+        Master.Controls.Find("TextboxName", True).First().Text = "SB Karnataka " & N
+        Dim State = CType(Master.Controls.Find("CmbState", True).First(), ComboBox)
+        State.SelectedIndex = State.FindStringExact("Karnataka")
+        ClickToolbar(Master, "Save")
+        Assert.That(Messages, [Is].EqualTo("Record Saved;"))
+        Master.Dispose()
+        ReceiptTest.EnterLedger(Find("TextBoxCustomerName"), "SB Karnataka " & N)
+        Assert.That(Find("CmbState").Text & "," & Find("txtStateCode").Text, [Is].EqualTo("Karnataka,29"), "the customer's state is the place of supply")
+        Dim BillNo = Find("TextboxBillNo").Text
+        ClickToolbar(Form, "Save")
+        Application.OpenForms.OfType(Of frmRDLCReportViewer).Single().Dispose()
+        Assert.That(Rows("select S.StateName,H.StateCode from ELMEVEX_Sales_Bill_Header H join StateMst S on S.StateId=H.StateId where H.Sales_Bill_No='" & BillNo & "'"),
+                    [Is].EqualTo("Karnataka,29"), "saved")
+        Form.Dispose()
+        frmLogin.FMain.MenuItemSalesBill.PerformClick()
+        Form = frmLogin.FMain.MdiChildren.OfType(Of FormSalesBill).Single()
+        Find("TextboxBillNo").Text = BillNo
+        ClickToolbar(Form, "Help")
+        Assert.That(Find("TextBoxCustomerName").Text & "," & Find("CmbState").Text, [Is].EqualTo("SB Karnataka " & N & ",Karnataka"), "found again")
+        Form.Dispose()
+        frmLogin.FMain.Dispose()
+    End Sub
+
+    <Test>
     Public Sub RoundOffRoundsAndIsStored()
         ClientSession.InMessageLoop(AddressOf RoundOffJob)
     End Sub
