@@ -147,6 +147,25 @@ Public Class QuotationTest
         ClickToolbar(Form, "Help")
         Assert.That(Find("TextBoxCustomerName").Text & "," & Totals(), [Is].EqualTo("QT Customer " & N & ",800.00,57.00,57.00,914.00"), "found again with its tax")
         Assert.That(SalesBillTest.Cell(Grid, 19, 1) & "," & SalesBillTest.Cell(Grid, 21, 2), [Is].EqualTo("6.00,9.00"), "the lines' CGST and SGST %")
+
+        ' Excel: the sheet holds both lines (description, GST %, amount), then the totals with the tax.
+        Dim Before = Now
+        ClickToolbar(Form, "Excel")
+        Assert.That(Messages, [Is].EqualTo(Global_eXPORT_Message & ";Export Completed ;"))
+        Dim Book = New IO.DirectoryInfo(IO.Path.GetTempPath()).GetFiles("Book*.xlsx").Where(Function(f) f.LastWriteTime >= Before.AddSeconds(-1)).OrderBy(Function(f) f.LastWriteTime).Last()
+        Using Wb As New ClosedXML.Excel.XLWorkbook(Book.FullName)
+            Dim Sheet = Wb.Worksheet("Quotation-" & Find("TextboxQuotationNo").Text)
+            Assert.That(String.Join(";", Enumerable.Range(8, 9).Select(Function(R) Sheet.Cell(R, 2).GetString() & "," & Sheet.Cell(R, 8).GetString() & "," & Sheet.Cell(R, 9).GetString())),
+                        [Is].EqualTo("QT item 12 " & N & ",12,500;QT item 18 " & N & ",18,300;,Gross Amount,800;,Discount Amount,0;,CGST Amount,57;,SGST Amount,57;" &
+                                     ",Cess Amount,0;,Round Off(+),0;,Net Amount(INR),914"))
+        End Using
+        ' The print's taxable amount: the lines that carry tax, 500 + 300.
+        For Each Shown In Application.OpenForms.OfType(Of frmCryReport).ToArray() : Shown.Dispose() : Next
+        ClickToolbar(Form, "Print")
+        Dim Printed = Application.OpenForms.OfType(Of frmCryReport).Single()
+        Assert.That(Printed.crv.Controls.OfType(Of TabControl).Single().TabPages(0).Controls(0).Text, Does.Contain("TaxAmt = 800.00"))
+        Printed.Dispose()
+
         ClickToolbar(Form, "Edit")
         ClickToolbar(Form, "Save")
         Assert.That(Messages, Does.StartWith("Record Saved;"))

@@ -1,5 +1,7 @@
 -- USP_Quotation_Print_Img(@Quotation_Id): the quotation as FormQuotation prints, mails and exports it, one row per line:
--- the header with its customer, company, branch and currency, and the line's product, unit and amounts.
+-- the header with its customer, company, branch and currency, and the line's product, unit and amounts; then its lines
+-- as the Excel export lists them (GST % the line's CGST + SGST + IGST), and the taxable amount that the print shows
+-- (the lines that carry tax, less their discount, as text with two decimals).
 select QH.Quotation_Id, QH.Quotation_No, convert_varchar(QH.Quotation_Date, 103, 10) as Quotation_Date, QH.Customer_Id,
        coalesce(CM.Customer_Name, '') as Customer_Name, coalesce(CM.Address1, '') as Address1, coalesce(CM.Address2, '') as Address2,
        coalesce(CM.City, '') as City, coalesce(CM.Zip_Code, '') as Zip_Code, coalesce(CM.State, '') as State,
@@ -21,4 +23,15 @@ left outer join ELMEVEX_COMPANY_MST as CO on CO.Company_Id = QH.Company_Id
 left outer join ELMEVEX_COMPANY_BRANCH as BR on BR.Branch_Id = QH.Branch_Id
 left outer join CurrencyMaster as CU on CU.CurrencyId = QH.CurrencyId
 where QH.Quotation_Id = @Quotation_Id::bigint
-order by QD.Quotation_Detail_Id
+order by QD.Quotation_Detail_Id;
+select coalesce(P.Product_Details_Description, '') as Product_Details_Description, coalesce(P.PHSNCode, '') as PHSNCode,
+       coalesce(UM.UOM_Description, '') as UOM_Description, QD.Quantity, QD.Rate, QD.DisPer,
+       QD.Vat_Percentage + QD.SGSTPer + QD.IGSTPer as Vat_Percentage, QD.Amount
+from ELMEVEX_Quotation_Detail as QD
+left outer join ELMEVEX_Product_Details_MST as P on P.Product_Details_Id = QD.Product_Details_Id
+left outer join ELMEVEX_UOM_MST as UM on UM.UOM_Id = QD.UOM_Id
+where QD.Quotation_Id = @Quotation_Id::bigint
+order by QD.Quotation_Detail_Id;
+select round(coalesce(sum(QD.Amount - QD.DisAmt), 0), 2)::varchar as taxableamt
+from ELMEVEX_Quotation_Detail as QD
+where QD.Quotation_Id = @Quotation_Id::bigint and QD.Vat_Percentage + QD.SGSTPer + QD.IGSTPer > 0
