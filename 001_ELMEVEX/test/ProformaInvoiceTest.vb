@@ -82,6 +82,77 @@ Public Class ProformaInvoiceTest
     End Sub
 
     <Test>
+    Public Sub ExcelHoldsTheLinesTaxAndTotals()
+        ClientSession.InMessageLoop(AddressOf ExcelJob)
+    End Sub
+
+    ''' <summary>
+    ''' An invoice within the state saved with two lines as the product help leaves them, 2 x 250 at 12% and 1 x 300 at
+    ''' 18% (CGST and SGST ledgers at half the rate): 800 + CGST 57 + SGST 57 = 914; toolbar Excel writes both lines and
+    ''' the totals with the tax.
+    ''' </summary>
+    Private Shared Sub ExcelJob()
+        LogIn()
+        Dim N = CStr(Now.Ticks)
+        Dim CustomerId = UpdateCustomerMasterTest.NewLedger("PX Customer " & N, "")
+        Rows("update ELMEVEX_CUSTOMER_MST set StateCode='33',RegisterType='Regular' where Customer_Id=" & CustomerId & " returning Customer_Id")
+        Dim Ledgers As New Dictionary(Of String, String)
+        For Each Tax In {"CGST 6", "SGST 6", "CGST 9", "SGST 9"}
+            Ledgers(Tax) = UpdateCustomerMasterTest.NewLedger(Tax & "% " & N, "")
+            Rows("update ELMEVEX_CUSTOMER_MST set TaxCat='" & Tax.Split(" "c)(0) & "',TaxPer=" & Tax.Split(" "c)(1) & " where Customer_Id=" & Ledgers(Tax) & " returning Customer_Id")
+        Next
+        Rows("insert into CurrencyMaster (CurrencyId,Currency,BaseCurrency,Active,EXCHANGE_RATE) select coalesce(max(CurrencyId),0)+1,'INR','Y',1,1 from CurrencyMaster" &
+             " having not exists (select 1 from CurrencyMaster where BaseCurrency='Y' and Active=1)")
+        Rows("insert into ELMEVEX_COMPANY_WAREHOUSE (Warehouse_Id,Warehouse_Name,Company_Id,Active,Defult) select coalesce(max(Warehouse_Id),0)+1,'PI Store',1,'Y','Y' from ELMEVEX_COMPANY_WAREHOUSE" &
+             " having not exists (select 1 from ELMEVEX_COMPANY_WAREHOUSE where Active='Y' and Defult='Y' and Company_Id=" & gblCompId & ") returning Warehouse_Id")
+
+        Update_Visible = True
+        frmLogin.FMain.MnuPI.PerformClick()
+        Dim Form = frmLogin.FMain.MdiChildren.OfType(Of FormProformaInvoice).Single()
+        Dim Box As Func(Of String, TextBox) = Function(Named) CType(Form.Controls.Find(Named, True).First(), TextBox)
+        Dim Grid As Object = Form.Controls.Find("GridDetails", True).First()
+        ClickToolbar(Form, "Add")
+        Box("TextBoxCustomerName").Text = "PX Customer " & N
+        SalesBillTest.Press(Box("TextBoxCustomerName"), Keys.F2)
+        Grid.MaxRows = 3 ' the product help adds a row for each product it gives
+        For Each Line In {"1,12,2,250,6", "2,18,1,300,9"}
+            Dim L = Line.Split(","c)
+            Dim Prod = Rows("insert into ELMEVEX_Product_Details_MST (Product_Details_Id,Product_Details_Description,UOM_Id,Snd_UOM,Active) select coalesce(max(Product_Details_Id),0)+1,'PX item " &
+                            L(1) & " " & N & "',1,1,'Y' from ELMEVEX_Product_Details_MST returning Product_Details_Id")
+            Grid.Row = CInt(L(0))
+            Grid.Col = 1 : Grid.Text = "1"
+            Grid.Col = 5 : Grid.Text = "PX item " & L(1) & " " & N : Grid.CellTag = Prod
+            Grid.Col = 9 : Grid.CellTag = "1"
+            Grid.Col = 11 : Grid.Text = L(2)
+            Grid.Col = 12 : Grid.Text = L(3)
+            Grid.Col = 19 : Grid.Text = "CGST " & L(4) & "% " & N : Grid.CellTag = Ledgers("CGST " & L(4))
+            Grid.Col = 20 : Grid.Text = L(4)
+            Grid.Col = 21 : Grid.Text = "SGST " & L(4) & "% " & N : Grid.CellTag = Ledgers("SGST " & L(4))
+            Grid.Col = 22 : Grid.Text = L(4)
+        Next
+        ClickToolbar(Form, "Save")
+        Assert.That(Messages, [Is].EqualTo("Record Saved;" & Global_StrPrintMessage & ";"))
+        For Each Shown In Application.OpenForms.OfType(Of frmCryReport).ToArray() : Shown.Dispose() : Next
+        Dim Stored = Rows("select H.Quotation_No,H.TotalAmount,H.VatAmount,H.SGSTAmt,H.NetAmount from ELMEVEX_ProformaInvoice_Header H where H.Customer_Id=" & CustomerId)
+        Assert.That(Stored, Does.Match(",800\.0*,57\.0*,57\.0*,914\.0*$"), "saved with its tax")
+        Box("TextboxQuotationNo").Text = Stored.Split(","c)(0)
+        ClickToolbar(Form, "Help")
+
+        Dim Before = Now
+        ClickToolbar(Form, "Excel")
+        Assert.That(Messages, [Is].EqualTo(Global_eXPORT_Message & ";Export Completed ;"))
+        Dim Book = New IO.DirectoryInfo(IO.Path.GetTempPath()).GetFiles("Book*.xlsx").Where(Function(f) f.LastWriteTime >= Before.AddSeconds(-1)).OrderBy(Function(f) f.LastWriteTime).Last()
+        Using Wb As New ClosedXML.Excel.XLWorkbook(Book.FullName)
+            Dim Sheet = Wb.Worksheet("PI-" & Box("TextboxQuotationNo").Text)
+            Assert.That(Sheet.Cell(2, 2).GetString() & ";" & String.Join(";", Enumerable.Range(8, 9).Select(Function(R) Sheet.Cell(R, 3).GetString() & "," & Sheet.Cell(R, 9).GetString() & "," & Sheet.Cell(R, 10).GetString())),
+                        [Is].EqualTo("PX Customer " & N & ";PX item 12 " & N & ",12,500;PX item 18 " & N & ",18,300;,Gross Amount,800;,Discount Amount,0;,CGST Amount,57;,SGST Amount,57;" &
+                                     ",Cess Amount,0;,Round Off(+),0;,Net Amount(INR),914"))
+        End Using
+        Form.Dispose()
+        frmLogin.FMain.Dispose()
+    End Sub
+
+    <Test>
     Public Sub WarehousePickedByEnterIsSaved()
         ClientSession.InMessageLoop(AddressOf WarehouseJob)
     End Sub
