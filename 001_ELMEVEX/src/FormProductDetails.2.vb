@@ -48,6 +48,8 @@ Partial Public Class FormProductDetails
                 ' Cleared once the image is loaded, so errors from scaling onward fall through to
                 ' ex.Message.
                 t = ""
+                ' The file's own bytes are what the save sends.
+                PictureBoxlogo.Tag = IO.File.ReadAllBytes(OFDImage.FileName)
                 Compress(TempImg)
                 With PictureBoxlogo
                     ' The thumbnail is already sized to the box, so it is only centred, not
@@ -112,7 +114,7 @@ Partial Public Class FormProductDetails
 
 #Region "Clear the Photo"
     Private Sub ClearPhoto()
-        PictureBoxlogo.Image = Nothing
+        PictureBoxlogo.Image = Nothing : PictureBoxlogo.Tag = Nothing
         LabelFileName.Text = ""
         LabelFilePath.Text = ""
     End Sub
@@ -394,12 +396,8 @@ Partial Public Class FormProductDetails
         PsDs.Tables.Add(Dt)
         Dim StrMessage As String
         Try
-            Dim Photo() As Byte = Nothing
-            If PictureBoxlogo.Image IsNot Nothing Then
-                Dim Ms As New IO.MemoryStream
-                PictureBoxlogo.Image.Save(Ms, System.Drawing.Imaging.ImageFormat.Jpeg)
-                Photo = Ms.ToArray()
-            End If
+            ' The picture as loaded from its file or found stored (none when cleared).
+            Dim Photo() As Byte = PictureBoxlogo.Tag
             StrMessage = New WovenServ.WovenService().ProductDetailsSave(GetXMLDoc(PsDs), Photo)
             If Trim(StrMessage) = "" Then StrMessage = 1
         Catch ex As Exception
@@ -439,6 +437,14 @@ Partial Public Class FormProductDetails
         CheckBoxActive.Checked = (Ret.Active = "Y") : CheckBoxSerialNo.Checked = (Ret.CheckBoxSerialNo = "Y")
         CheckGNL.Checked = (Ret.CheckG = "Y") : Chkboxservicetype.Checked = (Ret.Servicetype = "Y")
         ListBoxSuggestions.Visible = False
+        ' The stored picture shown again, its bytes kept for the next save.
+        ClearPhoto()
+        Dim Stored As DataTable = New WovenServ.WovenService().ReturnDatasetFromQuery("select Photo from ELMEVEX_Product_Details_MST where Product_Details_Id = " & Val(Ret.Product_Details_Id)).Tables(0)
+        If Stored.Rows.Count > 0 AndAlso Not IsDBNull(Stored.Rows(0)("Photo")) Then
+            PictureBoxlogo.Tag = Stored.Rows(0)("Photo")
+            Compress(Image.FromStream(New IO.MemoryStream(CType(PictureBoxlogo.Tag, Byte()))))
+            LinkLabelNotFound.Visible = False
+        End If
         ToolbarWhenEditOrDelete(tbrGeneral)
         Enable_Disable_Controls(False)
     End Sub

@@ -30,6 +30,22 @@ Public Class ProductDetailsTest
         Box(Form, "TextBoxSalesRate").Text = "120.50"
     End Sub
 
+    ''' <summary>A small PNG made for the test, in the temporary folder: its path.</summary>
+    Friend Shared Function Picture(ByVal Name As String) As String
+        Dim Png = IO.Path.Combine(IO.Path.GetTempPath(), Name.Replace(" ", "") & ".png")
+        Using Bmp As New Drawing.Bitmap(6, 4)
+            Bmp.SetPixel(2, 1, Drawing.Color.Red)
+            Bmp.Save(Png, Drawing.Imaging.ImageFormat.Png)
+        End Using
+        Return Png
+    End Function
+
+    ''' <summary>Presses the button (or clicks the link) while the file dialog it opens is answered with Path.</summary>
+    Friend Shared Sub Loading(ByVal Path As String, ByVal Act As Action)
+        GSTR1ReportTest.SavingAs(Path, Sub() Answering(Act))
+        Assert.That(Messages, [Is].Empty, "loaded without a message")
+    End Sub
+
     <Test>
     Public Sub ProductNewFindDuplicateEditDelete()
         ClientSession.InMessageLoop(AddressOf ProductJob)
@@ -47,11 +63,16 @@ Public Class ProductDetailsTest
         ClickToolbar(Form, "Save")
         Assert.That(Messages, [Is].EqualTo("Please Enter the Product Description;"), "an empty description refused")
         Fill(Form, Name, Uom)
+        Dim Png = Picture(Name)
+        Loading(Png, AddressOf CType(Box(Form, "ButtonLoadImage"), Button).PerformClick)
+        Assert.That(Box(Form, "LabelFileName").Text, [Is].EqualTo(IO.Path.GetFileName(Png)))
         ClickToolbar(Form, "Save")
         Assert.That(Messages, [Is].EqualTo("Record Saved;"))
         Dim Row = Stored()
         Assert.That(Row, Does.Match("^\d+," & Cat & "," & Uom & ",8544,120\.50*$"), "stored with the category's HSN code")
         Dim Id = Row.Split(","c)(0)
+        Dim Photo = Function() Rows("select Photo from ELMEVEX_Product_Details_MST where Product_Details_Id=" & Id)
+        Assert.That(Photo(), [Is].EqualTo(Convert.ToBase64String(IO.File.ReadAllBytes(Png))), "the picture file's bytes stored")
 
         ClickToolbar(Form, "Add")
         Fill(Form, Name.ToUpper(), Uom)
@@ -65,6 +86,7 @@ Public Class ProductDetailsTest
         F2(Form, "TextboxDescription", Name)
         Assert.That(Box(Form, "TextboxDescription").Tag & "," & Box(Form, "TextBoxCategory").Text & "," & Box(Form, "TextBoxSalesRate").Text,
                     [Is].EqualTo(Id & "," & Name & " Category,120.50"), "found again by the help")
+        Assert.That(CType(Box(Form, "PictureBoxlogo"), PictureBox).Image, [Is].Not.Null, "its picture shown again")
         ClickToolbar(Form, "Print")
         Dim Viewer = Application.OpenForms.OfType(Of frmRDLCReportViewer).Single()
         Dim Printed = Viewer.ReportViewer1.LocalReport.DataSources.Single().Value.Rows.Cast(Of DataRow).Select(Function(r) r("Product_Details_Id") & "," & r("Category_Description") & "," & Val(r("Sales_Rate")))
@@ -76,6 +98,7 @@ Public Class ProductDetailsTest
         ClickToolbar(Form, "Save")
         Assert.That(Messages, [Is].EqualTo("Record Saved;"))
         Assert.That(Stored(), Does.Match("^" & Id & "," & Cat & "," & Uom & ",8544,99(\.0*)?$"))
+        Assert.That(Photo(), [Is].EqualTo(Convert.ToBase64String(IO.File.ReadAllBytes(Png))), "the picture kept by the edit")
 
         F2(Form, "TextboxDescription", Name & " Edited")
         ClickToolbar(Form, "Delete")

@@ -159,12 +159,15 @@ Module Db
     ' by the row's OpType: New inserts (a first column that is 0 or empty gets max+1), Edit updates by the first column
     ' (inserts when no row has it), Delete deletes by it. A key given to the first row of the first table also fills the
     ' same-named column of later tables' rows where that is 0 or empty. Answer: that first row's key ("" for Delete),
-    ' or the failure's text. db/ops/<op>.sql, if there, runs first for each row with its values and @TableName bound.
-    Function Save(op As String, root As XmlElement) As String
-        Dim hook = SqlFile("ops", op, Nothing)
+    ' or the failure's text. db/ops/<op>.sql, if there, runs first for each row with its values and @TableName bound;
+    ' db/ops/<op>.after.sql, if there, runs last with the first row's values (its key as stored) and the operation's
+    ' other parameters (Given: the pictures it is sent beside the DataSet) bound.
+    Function Save(op As String, root As XmlElement, given As Dictionary(Of String, String)) As String
+        Dim hook = SqlFile("ops", op, Nothing), after = SqlFile("ops", op & ".after", Nothing)
         Try
             Using cn = Open(), tx = cn.BeginTransaction()
                 Dim answer As String = Nothing, headTable As String = Nothing, headKey As String = Nothing, headVal As String = Nothing
+                Dim headVals As Dictionary(Of String, String) = Nothing
                 For Each row In If(root Is Nothing, {}, root.ChildNodes.OfType(Of XmlElement)())
                     Dim table = row.LocalName
                     If Not Regex.IsMatch(table, "^\w+$") Then Throw New InvalidOperationException("Invalid object name '" & table & "'.")
@@ -202,9 +205,15 @@ Module Db
                     End If
                     If answer Is Nothing Then
                         answer = If(opType = "delete", "", If(Find(vals, key), ""))
-                        headTable = table : headKey = key : headVal = Find(vals, key)
+                        headTable = table : headKey = key : headVal = Find(vals, key) : headVals = vals
                     End If
                 Next
+                If after IsNot Nothing AndAlso headVals IsNot Nothing Then
+                    For Each kv In given
+                        headVals(kv.Key) = kv.Value
+                    Next
+                    Run(after, headVals, False, cn, tx)
+                End If
                 tx.Commit()
                 Return If(answer, "")
             End Using

@@ -11,7 +11,8 @@ Module Host
     '           proc:P = the file db/procs/<value of P>.sql, with the Parameters array bound
     '           op     = the file db/ops/<Operation>.sql, with the operation's parameters bound by name
     '           save:P = the DataSet XML in parameter P stored into the tables of its element names, by OpType (Db.Save);
-    '                    db/ops/<Operation>.sql, if there, runs first for each row and any text it gives is the answer
+    '                    db/ops/<Operation>.sql, if there, runs first for each row and any text it gives is the answer;
+    '                    db/ops/<Operation>.after.sql, if there, runs last with the other parameters (pictures) bound
     '   answer  xml    = XmlNode in the layout cnvtToDs reads (Table, Table1 ...); a failure is a SOAP fault
     '           xmlerr = the same, but a failure answers the table Error(Message) that its callers test
     '           ds     = DataSet (inline schema and diffgram), str = text of the first cell (a save: the id, "" or the failure),
@@ -254,7 +255,7 @@ Module Host
                     ' A DataSet parameter comes as its inline schema and diffgram: its rows are under the diffgram's data element.
                     Dim root = Elements(given).FirstOrDefault(Function(e) e.LocalName <> "schema")
                     If root IsNot Nothing AndAlso root.LocalName = "diffgram" Then root = Elements(root).FirstOrDefault()
-                    result = Db.Save(op, root)
+                    result = Db.Save(op, root, values)
             End Select
         Catch ex As Exception
             Console.Error.WriteLine(op & ": " & Db.Message(ex))
