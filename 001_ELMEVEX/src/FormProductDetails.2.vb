@@ -104,7 +104,7 @@ Partial Public Class FormProductDetails
     End Sub
 #End Region
 
-    Private Sub ButtonClearImage_Click(sender As Object, e As EventArgs)
+    Private Sub ButtonClearImage_Click(sender As Object, e As EventArgs) Handles ButtonClearImage.Click
         Try
             ClearPhoto()
         Catch ex As Exception
@@ -117,10 +117,12 @@ Partial Public Class FormProductDetails
         PictureBoxlogo.Image = Nothing : PictureBoxlogo.Tag = Nothing
         LabelFileName.Text = ""
         LabelFilePath.Text = ""
+        ' With no picture the link offers to load one.
+        LinkLabelNotFound.Visible = True
     End Sub
 #End Region
 
-    Private Sub LinkLabelNotFound_LinkClicked(sender As Object, e As LinkLabelLinkClickedEventArgs)
+    Private Sub LinkLabelNotFound_LinkClicked(sender As Object, e As LinkLabelLinkClickedEventArgs) Handles LinkLabelNotFound.LinkClicked
         If ButtonLoadImage.Enabled Then
             Dim args As New System.EventArgs
             ' Only forwards the click while loading is allowed, so the link cannot get round a
@@ -254,7 +256,7 @@ Partial Public Class FormProductDetails
         For Each C As Control In PanelBody.Controls
             C.Enabled = Enable
         Next
-        ButtonLoadImage.Enabled = Enable
+        ButtonLoadImage.Enabled = Enable : ButtonClearImage.Enabled = Enable
     End Sub
     ''' <summary>Fills a units or taxes list from its master; the value is the id.</summary>
     Private Sub FillCombo(ByVal Combo As ComboBox, ByVal Sql As String)
