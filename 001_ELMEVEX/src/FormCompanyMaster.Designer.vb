@@ -105,6 +105,11 @@ Partial Public Class FormCompanyMaster
         Me.CheckBoxActive = New System.Windows.Forms.CheckBox
         Me.chkSSLRequired = New System.Windows.Forms.CheckBox
         Me.chkCCRequired = New System.Windows.Forms.CheckBox
+        Me.PanelImage = New System.Windows.Forms.Panel : Me.PictureBoxlogo = New System.Windows.Forms.PictureBox : Me.LinkLabelNotFound = New System.Windows.Forms.LinkLabel
+        Me.ButtonLoadImage = New System.Windows.Forms.Button : Me.ButtonClearImage = New System.Windows.Forms.Button : Me.LabelFileName = New System.Windows.Forms.Label : Me.LabelFilePath = New System.Windows.Forms.Label
+        Me.Panel1 = New System.Windows.Forms.Panel : Me.PictureBoxBannerlogo = New System.Windows.Forms.PictureBox : Me.LinkLabelBannerImg = New System.Windows.Forms.LinkLabel
+        Me.BtnBannerLoadImage = New System.Windows.Forms.Button : Me.btnBannerClearImage = New System.Windows.Forms.Button : Me.LabelBannerFileName = New System.Windows.Forms.Label : Me.LabelBannerFilePath = New System.Windows.Forms.Label
+        Me.OFDImage = New System.Windows.Forms.OpenFileDialog
         Me.PanelHeader.SuspendLayout()
         Me.PanelBody.SuspendLayout()
         Me.SuspendLayout()
@@ -189,7 +194,7 @@ Partial Public Class FormCompanyMaster
         Me.PanelBody.BackColor = System.Drawing.Color.White
         Me.PanelBody.Location = New System.Drawing.Point(0, 45)
         Me.PanelBody.Name = "PanelBody"
-        Me.PanelBody.Size = New System.Drawing.Size(1120, 370)
+        Me.PanelBody.Size = New System.Drawing.Size(1120, 530)
         Me.PanelBody.TabIndex = 2
         Field(Me.LabelName, "LabelName", "Company Name", Me.TextboxName, "TextboxName", 0, 0)
         Field(Me.Label13, "Label13", "Code", Me.TextBoxCode, "TextBoxCode", 0, 1)
@@ -236,6 +241,8 @@ Partial Public Class FormCompanyMaster
         Me.DTPIssueDate.CustomFormat = "dd/MM/yyyy"
         Me.DTPExpiryDate.Format = System.Windows.Forms.DateTimePickerFormat.Custom
         Me.DTPExpiryDate.CustomFormat = "dd/MM/yyyy"
+        Picture(Me.PanelImage, "PanelImage", 10, "Logo", Me.PictureBoxlogo, "PictureBoxlogo", Me.LinkLabelNotFound, "LinkLabelNotFound", Me.ButtonLoadImage, "ButtonLoadImage", Me.ButtonClearImage, "ButtonClearImage", Me.LabelFileName, "LabelFileName", Me.LabelFilePath, "LabelFilePath")
+        Picture(Me.Panel1, "Panel1", 570, "Banner", Me.PictureBoxBannerlogo, "PictureBoxBannerlogo", Me.LinkLabelBannerImg, "LinkLabelBannerImg", Me.BtnBannerLoadImage, "BtnBannerLoadImage", Me.btnBannerClearImage, "btnBannerClearImage", Me.LabelBannerFileName, "LabelBannerFileName", Me.LabelBannerFilePath, "LabelBannerFilePath")
         '
         'panelFooter
         '
@@ -248,7 +255,7 @@ Partial Public Class FormCompanyMaster
         '
         Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
-        Me.ClientSize = New System.Drawing.Size(1120, 435)
+        Me.ClientSize = New System.Drawing.Size(1120, 595)
         Me.Controls.Add(Me.PanelBody)
         Me.Controls.Add(Me.panelFooter)
         Me.Controls.Add(Me.PanelHeader)
@@ -282,6 +289,24 @@ Partial Public Class FormCompanyMaster
         Box.Size = New System.Drawing.Size(230, 20)
         Box.TabIndex = Col * 20 + Row
         Me.PanelBody.Controls.Add(Box)
+    End Sub
+
+    ' The logo's or the banner's panel below the fields at X: its picture box (the link over it while there is none), its
+    ' Load and Clear buttons, and the name and path of the file it was loaded from.
+    Private Sub Picture(ByVal Panel As System.Windows.Forms.Panel, ByVal PanelName As String, ByVal X As Integer, ByVal What As String, ByVal Box As System.Windows.Forms.PictureBox, ByVal BoxName As String,
+                        ByVal Link As System.Windows.Forms.LinkLabel, ByVal LinkName As String, ByVal Load As System.Windows.Forms.Button, ByVal LoadName As String, ByVal Clear As System.Windows.Forms.Button, ByVal ClearName As String,
+                        ByVal FileName As System.Windows.Forms.Label, ByVal FileNameName As String, ByVal FilePath As System.Windows.Forms.Label, ByVal FilePathName As String)
+        Panel.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
+        Panel.Location = New System.Drawing.Point(X, 350) : Panel.Name = PanelName : Panel.Size = New System.Drawing.Size(540, 172) : Panel.TabIndex = 70 + X
+        Box.BorderStyle = System.Windows.Forms.BorderStyle.Fixed3D : Box.SizeMode = System.Windows.Forms.PictureBoxSizeMode.Zoom
+        Box.Location = New System.Drawing.Point(10, 10) : Box.Name = BoxName : Box.Size = New System.Drawing.Size(200, 150) : Box.TabStop = False
+        Link.Location = New System.Drawing.Point(60, 75) : Link.Name = LinkName : Link.Size = New System.Drawing.Size(100, 18) : Link.Text = "Image not found"
+        Load.Location = New System.Drawing.Point(220, 10) : Load.Name = LoadName : Load.Size = New System.Drawing.Size(100, 25) : Load.TabIndex = 0 : Load.Text = "Load " & What
+        Clear.Location = New System.Drawing.Point(330, 10) : Clear.Name = ClearName : Clear.Size = New System.Drawing.Size(100, 25) : Clear.TabIndex = 1 : Clear.Text = "Clear " & What
+        FileName.Location = New System.Drawing.Point(220, 45) : FileName.Name = FileNameName : FileName.Size = New System.Drawing.Size(310, 18)
+        FilePath.Location = New System.Drawing.Point(220, 68) : FilePath.Name = FilePathName : FilePath.Size = New System.Drawing.Size(310, 60)
+        Panel.Controls.AddRange(New System.Windows.Forms.Control() {Link, Box, Load, Clear, FileName, FilePath})
+        Me.PanelBody.Controls.Add(Panel)
     End Sub
 End Class
 End Namespace

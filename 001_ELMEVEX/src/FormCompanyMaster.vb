@@ -177,6 +177,8 @@ Partial Public Class FormCompanyMaster
         CmbCity.Text = "" : CmbState.Text = "" : CmbCountry.Text = ""
         CheckBoxActive.Checked = True : chkSSLRequired.Checked = False : chkCCRequired.Checked = False
         DTPIssueDate.Value = Today : DTPExpiryDate.Value = Today
+        ShowPicture(PictureBoxlogo, LinkLabelNotFound, LabelFileName, LabelFilePath, Nothing)
+        ShowPicture(PictureBoxBannerlogo, LinkLabelBannerImg, LabelBannerFileName, LabelBannerFilePath, Nothing)
         ToolbarWhenLoad(tbrGeneral)
         Enable_Disable_Controls(False)
     End Sub
@@ -283,8 +285,8 @@ Partial Public Class FormCompanyMaster
         Dim StrRes As String
         Dim wCode As New WovenServ.WovenService
         Try
-            ' The logo and banner images are not loaded by this screen: none is sent.
-            StrRes = wCode.CompanySave(GetXMLDoc(ds), Nothing, Nothing)
+            ' The logo and banner as loaded from their files or found stored (none when cleared).
+            StrRes = wCode.CompanySave(GetXMLDoc(ds), PictureBoxlogo.Tag, PictureBoxBannerlogo.Tag)
             If Trim(StrRes) = "" Then StrRes = 1
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Critical, Me.Text)
@@ -325,6 +327,9 @@ Partial Public Class FormCompanyMaster
                 CheckBoxActive.Checked = (Ret.Active = "Y")
                 chkSSLRequired.Checked = (Val(Ret.SSLRequired) = 1) : chkCCRequired.Checked = (Val(Ret.CCRequired) = 1)
                 DTPIssueDate.Value = DMYToDate(Ret.IssueDate) : DTPExpiryDate.Value = DMYToDate(Ret.ExpiryDate)
+                Dim Ws As New WovenServ.WovenService
+                ShowPicture(PictureBoxlogo, LinkLabelNotFound, LabelFileName, LabelFilePath, Stored(Ws.CompanyLogoRetrieve(Val(Ret.Company_Id)), "Company_logo"))
+                ShowPicture(PictureBoxBannerlogo, LinkLabelBannerImg, LabelBannerFileName, LabelBannerFilePath, Stored(Ws.BannerLogoRetrieve(Val(Ret.Company_Id)), "BannerLogo"))
                 ToolbarWhenEditOrDelete(tbrGeneral)
                 Enable_Disable_Controls(False)
                 OpType = ""
@@ -332,6 +337,43 @@ Partial Public Class FormCompanyMaster
         Catch ex As Exception
             MessageBox.Show(ex.Message, Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
         End Try
+    End Sub
+    ' The company's picture of a retrieve (Nothing when it has none).
+    Private Function Stored(ByVal Ds As DataSet, ByVal Column As String) As Object
+        If Ds Is Nothing OrElse Ds.Tables.Count = 0 OrElse Ds.Tables(0).Rows.Count = 0 Then Return Nothing
+        Return Ds.Tables(0).Rows(0)(Column)
+    End Function
+    ' Shows a picture (none: Nothing) in its box, whose Tag keeps the bytes that the save sends; the link offers a load
+    ' while there is none; File: the file it was loaded from, named under the box.
+    Private Sub ShowPicture(ByVal Box As PictureBox, ByVal Link As LinkLabel, ByVal FileName As Label, ByVal FilePath As Label, ByVal Bytes As Object, Optional ByVal File As String = "")
+        If IsDBNull(Bytes) Then Bytes = Nothing
+        Box.Image = If(Bytes Is Nothing, Nothing, Image.FromStream(New IO.MemoryStream(CType(Bytes, Byte()))))
+        Box.Tag = Bytes : Link.Visible = (Bytes Is Nothing)
+        FileName.Text = IO.Path.GetFileName(File) : FilePath.Text = File
+    End Sub
+    ' Load (or the link while there is no picture): a picture file picked through the dialog, shown with its own bytes.
+    Private Sub LoadPicture(ByVal Box As PictureBox, ByVal Link As LinkLabel, ByVal FileName As Label, ByVal FilePath As Label)
+        If IO.Directory.Exists(InitialDir) Then OFDImage.InitialDirectory = InitialDir
+        OFDImage.Filter = "Images|*.jpg;*.jpeg;*.png;*.bmp;*.gif"
+        If OFDImage.ShowDialog <> DialogResult.OK Then Exit Sub
+        Try
+            ShowPicture(Box, Link, FileName, FilePath, IO.File.ReadAllBytes(OFDImage.FileName), OFDImage.FileName)
+            InitialDir = IO.Path.GetDirectoryName(OFDImage.FileName)
+        Catch ex As Exception
+            MsgBox("Unable to read the file from the specified location", MsgBoxStyle.Critical, Me.Text)
+        End Try
+    End Sub
+    Private Sub ButtonLoadImage_Click(ByVal sender As Object, ByVal e As EventArgs) Handles ButtonLoadImage.Click, LinkLabelNotFound.LinkClicked
+        LoadPicture(PictureBoxlogo, LinkLabelNotFound, LabelFileName, LabelFilePath)
+    End Sub
+    Private Sub ButtonClearImage_Click(ByVal sender As Object, ByVal e As EventArgs) Handles ButtonClearImage.Click
+        ShowPicture(PictureBoxlogo, LinkLabelNotFound, LabelFileName, LabelFilePath, Nothing)
+    End Sub
+    Private Sub BtnBannerLoadImage_Click(ByVal sender As Object, ByVal e As EventArgs) Handles BtnBannerLoadImage.Click, LinkLabelBannerImg.LinkClicked
+        LoadPicture(PictureBoxBannerlogo, LinkLabelBannerImg, LabelBannerFileName, LabelBannerFilePath)
+    End Sub
+    Private Sub btnBannerClearImage_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btnBannerClearImage.Click
+        ShowPicture(PictureBoxBannerlogo, LinkLabelBannerImg, LabelBannerFileName, LabelBannerFilePath, Nothing)
     End Sub
     ' The help gives the dates as dd/mm/yyyy text.
     Private Function DMYToDate(ByVal Text As String) As Date

@@ -449,7 +449,11 @@ Public Class FormSalesBillPrint
             ds_Bankimg = ws.BankImgRetrieve(Val(gblCompId))
             ' An error anywhere in this block is swallowed without a message. Every parameter
             ' after the failing step in this block then stays unset.
+            ' The logo and banner are written into the "Dont Delete" folder, made when missing, by a path with the
+            ' platform's separators (the imaging library takes the name as it is given).
+            Dim PicFolder As String = (Application.StartupPath & "\Dont Delete\").Replace("\"c, Path.DirectorySeparatorChar)
             Try
+                Directory.CreateDirectory(PicFolder)
                 If ds_Logo.Tables.Count > 0 Then
                     ' complogo is only trimmed on Load, so only an upper-case "Y" enables the
                     ' logo.
@@ -463,10 +467,9 @@ Public Class FormSalesBillPrint
                             Dim ms As New MemoryStream(imgbyte)
                             ' The report receives a file path, not the bytes. The image is written
                             ' to a fixed file in the "Dont Delete" folder under the start-up path
-                            ' and overwritten for each bill. That folder must already exist; a
-                            ' failed save lands in the silent Catch below.
+                            ' and overwritten for each bill; a failed save lands in the silent Catch below.
                             TempImg = Drawing.Image.FromStream(ms)
-                            TempImg.Save(Application.StartupPath & "\Dont Delete\TempPhoto.jpeg")
+                            TempImg.Save(PicFolder & "TempPhoto.jpeg")
                             Print1 = Application.StartupPath & "\Dont Delete\TempPhoto.jpeg"
                             TempPath = Print1
                             If System.IO.File.Exists(TempPath) = True Then
@@ -522,7 +525,7 @@ Public Class FormSalesBillPrint
                         Dim imgbyteban() As Byte = ds_Bannerlogo.Tables(0).Rows(0).Item("BannerLogo")
                         Dim ms1 As New MemoryStream(imgbyteban)
                         TempBanImg = Drawing.Image.FromStream(ms1)
-                        TempBanImg.Save(Application.StartupPath & "\Dont Delete\TempBanPhoto.jpeg")
+                        TempBanImg.Save(PicFolder & "TempBanPhoto.jpeg")
                         Print2 = Application.StartupPath & "\Dont Delete\TempBanPhoto.jpeg"
                         TempPath = Print2
                         If System.IO.File.Exists(Print2) = True Then

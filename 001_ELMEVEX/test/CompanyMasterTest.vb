@@ -65,5 +65,82 @@ Public Class CompanyMasterTest
             End Sub)
     End Sub
 
+    ''' <summary>The logged-in company found on its screen, edited: its logo and banner loaded from PNG files (the banner
+    ''' through its Image not found link) and saved; found again they are shown; a sales bill's print carries the logo;
+    ''' cleared and saved, none is stored.</summary>
+    <Test>
+    Public Sub LogoAndBannerSavedFoundAndPrinted()
+        ClientSession.InMessageLoop(
+            Sub()
+                Dim N = CStr(Now.Ticks)
+                Dim Logo = ProductDetailsTest.Picture("logo" & N), Banner = ProductDetailsTest.Picture("banner" & N, 12)
+                Dim Bytes = Function(File As String) Convert.ToBase64String(IO.File.ReadAllBytes(File))
+                Dim Bill = DCReportBillWiseTest.Bill(N, 0)
+                LogIn()
+                Dim Was = Rows("select Company_Code,StateId from ELMEVEX_COMPANY_MST where Company_Id=" & gblCompId).Split(","c)
+                frmLogin.FMain.MenuItemCompany.PerformClick()
+                Dim Form = frmLogin.FMain.MdiChildren.OfType(Of FormCompanyMaster).Single()
+                Dim Found = Sub()
+                                Box(Form, "TextboxName").Text = gblCompDet.Company
+                                ClickToolbar(Form, "Help")
+                                Assert.That(Box(Form, "TextboxName").Tag, [Is].EqualTo(gblCompId))
+                            End Sub
+                Dim Stored = Function() Rows("select Company_logo,BannerLogo from ELMEVEX_COMPANY_MST where Company_Id=" & gblCompId)
+                Found()
+                ClickToolbar(Form, "Edit")
+                ProductDetailsTest.Loading(Logo, AddressOf CType(Box(Form, "ButtonLoadImage"), Button).PerformClick)
+                Dim Link = CType(Box(Form, "LinkLabelBannerImg"), LinkLabel)
+                ProductDetailsTest.Loading(Banner, Sub() GetType(LinkLabel).GetMethod("OnLinkClicked", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Link, {New LinkLabelLinkClickedEventArgs(Link.Links(0))}))
+                Assert.That(Box(Form, "LabelFileName").Text & "," & Box(Form, "LabelBannerFileName").Text & "," & Link.Visible, [Is].EqualTo(IO.Path.GetFileName(Logo) & "," & IO.Path.GetFileName(Banner) & ",False"))
+                ClickToolbar(Form, "Save")
+                Assert.That(Messages, [Is].EqualTo("Record Saved;"))
+                Assert.That(Stored(), [Is].EqualTo(Bytes(Logo) & "," & Bytes(Banner)), "the files' bytes stored")
+
+                Form.Dispose()
+                frmLogin.FMain.MenuItemCompany.PerformClick()
+                Form = frmLogin.FMain.MdiChildren.OfType(Of FormCompanyMaster).Single()
+                Found()
+                Dim Shown = Function(Name As String) CType(Box(Form, Name), PictureBox)
+                Assert.That(Convert.ToBase64String(Shown("PictureBoxlogo").Tag) & "," & Convert.ToBase64String(Shown("PictureBoxBannerlogo").Tag), [Is].EqualTo(Stored()), "shown again when found")
+                Link = CType(Box(Form, "LinkLabelNotFound"), LinkLabel)
+                Assert.That(Shown("PictureBoxlogo").Image.Size.ToString() & "," & Link.Visible, [Is].EqualTo(New Drawing.Size(6, 4).ToString() & ",False"))
+
+                Rows("update ELMEVEX_PARAMETERS_MST set ChkCompanylogo='Y' where Company_Id=" & gblCompId & " returning Company_Id")
+                Answering(AddressOf frmLogin.FMain.MnuItemSalesPrint.PerformClick)
+                Dim Print = frmLogin.FMain.MdiChildren.OfType(Of FormSalesBillPrint).Single()
+                For Each Name In {"TextBoxFromBillNo", "TextBoxToBillNo"}
+                    Print.Controls.Find(Name, True).First().Tag = Bill
+                Next
+                Print.Controls.Find("TextBoxNoOfCopies", True).First().Text = "1"
+                Dim Folder = IO.Path.Combine(IO.Path.GetTempPath(), "elmevex-print")
+                Dim Before = If(IO.Directory.Exists(Folder), IO.Directory.GetFiles(Folder), New String() {})
+                DCReportBillWiseTest.Press(Print, "ButtonShowReport")
+                Rows("update ELMEVEX_PARAMETERS_MST set ChkCompanylogo='N' where Company_Id=" & gblCompId & " returning Company_Id")
+                Assert.That(Messages, [Is].EqualTo(Global_StrPrintMessage & ";"), "printed")
+                Dim Printed = String.Join("", IO.Directory.GetFiles(Folder).Except(Before).Select(Function(f) IO.File.ReadAllText(f)))
+                ' The print's Logo and BanLogo name the files of the pictures: their size and red dot.
+                Dim Carried = Function(Name As String)
+                                  Dim Picture = Text.RegularExpressions.Regex.Match(Printed, "\(  " & Name & " = (.+?)\) '").Groups(1).Value.Replace("\\", "\")
+                                  If Picture = "" Then Return "none"
+                                  Using Img As New Drawing.Bitmap(New IO.MemoryStream(IO.File.ReadAllBytes(Picture)))
+                                      Return Img.Width & "x" & Img.Height & "," & Img.GetPixel(2, 1).Name
+                                  End Using
+                              End Function
+                Assert.That(Carried("Logo") & ";" & Carried("BanLogo"), [Is].EqualTo("6x4,ffff0000;12x4,ffff0000"), "the bill's print carries the logo and the banner")
+                Print.Dispose()
+
+                ClickToolbar(Form, "Edit")
+                Answering(AddressOf CType(Box(Form, "ButtonClearImage"), Button).PerformClick)
+                Answering(AddressOf CType(Box(Form, "btnBannerClearImage"), Button).PerformClick)
+                Assert.That(Shown("PictureBoxlogo").Image Is Nothing And Link.Visible, [Is].True, "cleared")
+                ClickToolbar(Form, "Save")
+                Assert.That(Messages & Stored(), [Is].EqualTo("Record Saved;,"), "none stored once cleared")
+                ' The screen keeps only a numeric code and sends the state code as StateId: the seeded company's are put back.
+                Rows("update ELMEVEX_COMPANY_MST set Company_Code='" & Was(0) & "',StateId=" & Was(1) & " where Company_Id=" & gblCompId & " returning Company_Id")
+                Form.Dispose()
+                frmLogin.FMain.Dispose()
+            End Sub)
+    End Sub
+
 End Class
 End Namespace

@@ -30,10 +30,10 @@ Public Class ProductDetailsTest
         Box(Form, "TextBoxSalesRate").Text = "120.50"
     End Sub
 
-    ''' <summary>A small PNG made for the test, in the temporary folder: its path.</summary>
-    Friend Shared Function Picture(ByVal Name As String) As String
+    ''' <summary>A small PNG made for the test (Width by 4), in the temporary folder: its path.</summary>
+    Friend Shared Function Picture(ByVal Name As String, Optional ByVal Width As Integer = 6) As String
         Dim Png = IO.Path.Combine(IO.Path.GetTempPath(), Name.Replace(" ", "") & ".png")
-        Using Bmp As New Drawing.Bitmap(6, 4)
+        Using Bmp As New Drawing.Bitmap(Width, 4)
             Bmp.SetPixel(2, 1, Drawing.Color.Red)
             Bmp.Save(Png, Drawing.Imaging.ImageFormat.Png)
         End Using
