@@ -48,6 +48,8 @@ Partial Public Class FormProductDetails
                 ' Cleared once the image is loaded, so errors from scaling onward fall through to
                 ' ex.Message.
                 t = ""
+                ' The file's own bytes are what the save sends.
+                PictureBoxlogo.Tag = IO.File.ReadAllBytes(OFDImage.FileName)
                 Compress(TempImg)
                 With PictureBoxlogo
                     ' The thumbnail is already sized to the box, so it is only centred, not
@@ -102,7 +104,7 @@ Partial Public Class FormProductDetails
     End Sub
 #End Region
 
-    Private Sub ButtonClearImage_Click(sender As Object, e As EventArgs)
+    Private Sub ButtonClearImage_Click(sender As Object, e As EventArgs) Handles ButtonClearImage.Click
         Try
             ClearPhoto()
         Catch ex As Exception
@@ -112,13 +114,15 @@ Partial Public Class FormProductDetails
 
 #Region "Clear the Photo"
     Private Sub ClearPhoto()
-        PictureBoxlogo.Image = Nothing
+        PictureBoxlogo.Image = Nothing : PictureBoxlogo.Tag = Nothing
         LabelFileName.Text = ""
         LabelFilePath.Text = ""
+        ' With no picture the link offers to load one.
+        LinkLabelNotFound.Visible = True
     End Sub
 #End Region
 
-    Private Sub LinkLabelNotFound_LinkClicked(sender As Object, e As LinkLabelLinkClickedEventArgs)
+    Private Sub LinkLabelNotFound_LinkClicked(sender As Object, e As LinkLabelLinkClickedEventArgs) Handles LinkLabelNotFound.LinkClicked
         If ButtonLoadImage.Enabled Then
             Dim args As New System.EventArgs
             ' Only forwards the click while loading is allowed, so the link cannot get round a
@@ -252,7 +256,7 @@ Partial Public Class FormProductDetails
         For Each C As Control In PanelBody.Controls
             C.Enabled = Enable
         Next
-        ButtonLoadImage.Enabled = Enable
+        ButtonLoadImage.Enabled = Enable : ButtonClearImage.Enabled = Enable
     End Sub
     ''' <summary>Fills a units or taxes list from its master; the value is the id.</summary>
     Private Sub FillCombo(ByVal Combo As ComboBox, ByVal Sql As String)
@@ -394,12 +398,8 @@ Partial Public Class FormProductDetails
         PsDs.Tables.Add(Dt)
         Dim StrMessage As String
         Try
-            Dim Photo() As Byte = Nothing
-            If PictureBoxlogo.Image IsNot Nothing Then
-                Dim Ms As New IO.MemoryStream
-                PictureBoxlogo.Image.Save(Ms, System.Drawing.Imaging.ImageFormat.Jpeg)
-                Photo = Ms.ToArray()
-            End If
+            ' The picture as loaded from its file or found stored (none when cleared).
+            Dim Photo() As Byte = PictureBoxlogo.Tag
             StrMessage = New WovenServ.WovenService().ProductDetailsSave(GetXMLDoc(PsDs), Photo)
             If Trim(StrMessage) = "" Then StrMessage = 1
         Catch ex As Exception
@@ -439,6 +439,14 @@ Partial Public Class FormProductDetails
         CheckBoxActive.Checked = (Ret.Active = "Y") : CheckBoxSerialNo.Checked = (Ret.CheckBoxSerialNo = "Y")
         CheckGNL.Checked = (Ret.CheckG = "Y") : Chkboxservicetype.Checked = (Ret.Servicetype = "Y")
         ListBoxSuggestions.Visible = False
+        ' The stored picture shown again, its bytes kept for the next save.
+        ClearPhoto()
+        Dim Stored As DataTable = New WovenServ.WovenService().ReturnDatasetFromQuery("select Photo from ELMEVEX_Product_Details_MST where Product_Details_Id = " & Val(Ret.Product_Details_Id)).Tables(0)
+        If Stored.Rows.Count > 0 AndAlso Not IsDBNull(Stored.Rows(0)("Photo")) Then
+            PictureBoxlogo.Tag = Stored.Rows(0)("Photo")
+            Compress(Image.FromStream(New IO.MemoryStream(CType(PictureBoxlogo.Tag, Byte()))))
+            LinkLabelNotFound.Visible = False
+        End If
         ToolbarWhenEditOrDelete(tbrGeneral)
         Enable_Disable_Controls(False)
     End Sub
