@@ -230,10 +230,14 @@ insert into tblCountryMst (CountryId, Country, Curr, Symbol, Exchange, IntegerPa
 insert into StateMst (StateId, StateName, StateCode)
     select * from (values (1, 'Delhi', '07'), (2, 'Maharashtra', '27'), (3, 'Karnataka', '29'), (4, 'Kerala', '32'),
                           (5, 'Tamil Nadu', '33')) v(a, b, c) where not exists (select 1 from StateMst);
--- The groups the customer and supplier modes save their ledgers under (the helps filter on these names).
+-- The groups the customer and supplier modes save their ledgers under (the helps filter on these names), under the
+-- ids the code names (Sundry Debtors 27: FormDCReport, FormItemWiselastsales; Sundry Creditors 23: FormGSTR).
+insert into ELMEVEX_ACCGROUP_MST (Group_Id, GroupName, Under_Group_Id, Active)
+    select i, g, 0, 'Y' from (values (27, 'Sundry Debtors'), (23, 'Sundry Creditors')) v(i, g)
+    where not exists (select 1 from ELMEVEX_ACCGROUP_MST where GroupName = v.g or Group_Id = v.i);
 insert into ELMEVEX_ACCGROUP_MST (Group_Id, GroupName, Under_Group_Id, Active)
     select (select coalesce(max(Group_Id), 0) from ELMEVEX_ACCGROUP_MST) + row_number() over (), g, 0, 'Y'
-    from (values ('Sundry Debtors'), ('Sundry Creditors'), ('Purchase Accounts')) v(g)
+    from (values ('Purchase Accounts')) v(g)
     where not exists (select 1 from ELMEVEX_ACCGROUP_MST where GroupName = v.g);
 -- The ledger the purchase bill and debit note postings take (View_Acc_Ledger, a9notes_post, a9misc_post: the first
 -- ledger of group 'Purchase Accounts'), for every company, as the General Ledger screen saves one (texts '', numbers 0).

@@ -83,7 +83,7 @@ Public Class AdminScreensTest
         Assert.That(Box("TextBoxinvoicecopies").Text, [Is].EqualTo("3"))
         ClickToolbar(Form, "Save")
         Assert.That(Messages, [Is].EqualTo("Please Select Sales;"))
-        Dim LedgerId = Rows("insert into ELMEVEX_CUSTOMER_MST (Customer_Id,Customer_Name,Company_Id,Active,Common,Group_Id) select coalesce(max(Customer_Id),0)+1,'Ledger " & Company & "'," & CompanyId & ",'Y','0',2 from ELMEVEX_CUSTOMER_MST returning Customer_Id")
+        Dim LedgerId = Rows("insert into ELMEVEX_CUSTOMER_MST (Customer_Id,Customer_Name,Company_Id,Active,Common,Group_Id) select coalesce(max(Customer_Id),0)+1,'Ledger " & Company & "'," & CompanyId & ",'Y','0',23 from ELMEVEX_CUSTOMER_MST returning Customer_Id")
         For Each Ledger In {"txtSalesLedger", "txtPurchaseLedger", "txtRounoffLedger", "txtpurchasediscountledger", "txtsalesdiscountledger"}
             Box(Ledger).Text = "Ledger " & Company : Box(Ledger).Tag = LedgerId ' as the ledger help leaves it
         Next

@@ -43,7 +43,7 @@ Public Class CRMMailTest
     ''' <summary>A customer of the logged-in company, a sundry debtor, blank text and zero numbers in the other columns as the master saves them.</summary>
     Private Shared Function Customer(ByVal Name As String, ByVal Promotional As String, ByVal Mail As String, Optional ByVal Hold As String = "N") As String
         Dim Id = Rows("insert into ELMEVEX_CUSTOMER_MST (Customer_Id,Customer_Name,Company_Id,Active,Common,Group_Id,Promotional,EmailId,Holdmail_Status) values " &
-                      "((select isnull(max(Customer_Id),0)+1 from ELMEVEX_CUSTOMER_MST),'" & Name & "'," & gblCompDet.CompanyId & ",'Y',0,1,'" & Promotional & "','" & Mail & "','" & Hold & "') returning Customer_Id")
+                      "((select isnull(max(Customer_Id),0)+1 from ELMEVEX_CUSTOMER_MST),'" & Name & "'," & gblCompDet.CompanyId & ",'Y',0,27,'" & Promotional & "','" & Mail & "','" & Hold & "') returning Customer_Id")
         Rows("do $$ begin execute (select 'update ELMEVEX_CUSTOMER_MST set ' || string_agg(column_name || '=coalesce(' || column_name || ',' ||" &
              " case when udt_name='citext' then '''''' when udt_name like 'timestamp%' then '''19000101''' else '0' end || ')', ',') ||" &
              " ' where Customer_Id=" & Id & "' from information_schema.columns" &

@@ -16,7 +16,7 @@ Public Class ExcelExportGSTR1Test
     ''' <summary>A customer of this run: registered (a GSTIN) or not, in Tamil Nadu (the company's state, 5) or Karnataka (3).</summary>
     Private Shared Function Customer(ByVal Name As String, ByVal GSTNo As String, ByVal StateId As Integer) As String
         Return Rows("insert into ELMEVEX_CUSTOMER_MST (Customer_Id,Customer_Name,Company_Id,Active,Common,Group_Id,GSTNo,StateId) select isnull(max(Customer_Id),0)+1,'" &
-                    Name & "',1,'Y',0,1,'" & GSTNo & "'," & StateId & " from ELMEVEX_CUSTOMER_MST returning Customer_Id")
+                    Name & "',1,'Y',0,27,'" & GSTNo & "'," & StateId & " from ELMEVEX_CUSTOMER_MST returning Customer_Id")
     End Function
 
     ''' <summary>A bill of that day to that customer with lines of (product, qty, rate, CGST %, SGST %, IGST %); its number.</summary>

@@ -55,8 +55,8 @@ Public Class ExcelExportGSTR2ATest
     Private Shared Sub ExportJob()
         LogIn()
         Dim N = Now.Ticks Mod 100000000, Day = #1/1/1990#.AddDays(N Mod 9000)
-        Dim Registered = NewRow("ELMEVEX_CUSTOMER_MST", "Customer_Id,Customer_Name,Company_Id,Active,Common,Group_Id,GSTNo,StateId,StateCode", "'2A Supplier " & N & "'," & gblCompId & ",'Y',0,2,'33BBBBB1111B1Z5',5,'33'")
-        Dim Unregistered = NewRow("ELMEVEX_CUSTOMER_MST", "Customer_Id,Customer_Name,Company_Id,Active,Common,Group_Id,GSTNo,StateId,StateCode", "'2A Trader " & N & "'," & gblCompId & ",'Y',0,2,'',2,'27'")
+        Dim Registered = NewRow("ELMEVEX_CUSTOMER_MST", "Customer_Id,Customer_Name,Company_Id,Active,Common,Group_Id,GSTNo,StateId,StateCode", "'2A Supplier " & N & "'," & gblCompId & ",'Y',0,23,'33BBBBB1111B1Z5',5,'33'")
+        Dim Unregistered = NewRow("ELMEVEX_CUSTOMER_MST", "Customer_Id,Customer_Name,Company_Id,Active,Common,Group_Id,GSTNo,StateId,StateCode", "'2A Trader " & N & "'," & gblCompId & ",'Y',0,23,'',2,'27'")
         Dim Uom = NewRow("ELMEVEX_UOM_MST", "UOM_Id,UOM_Description,UQC", "'Nos " & N & "','NOS'")
         Dim Product = NewRow("ELMEVEX_Product_Details_MST", "Product_Details_Id,Product_Details_Description,PHSNCode,UOM_Id", "'2A Item " & N & "','84" & N Mod 1000000 & "'," & Uom)
         Dim Bills = {NewPurchase(Registered, "R" & N, Day, Product, "1000/18", "500/5"), NewPurchase(Unregistered, "L" & N, Day, Product, "300000/18"),

@@ -32,7 +32,7 @@ Public Class ExcelExportGSTR2BTest
         LogIn()
         Dim N = Now.Ticks Mod 100000000, Day = #1/1/1990#.AddDays(N Mod 9000), Shown = Format(Day, "dd-MMM-yyyy")
         Dim Party = Function(Name As String, GSTNo As String, State As Integer) ExcelExportGSTR2ATest.NewRow("ELMEVEX_CUSTOMER_MST", "Customer_Id,Customer_Name,Company_Id,Active,Common,Group_Id,GSTNo,StateId",
-                                                                                                          "'" & Name & "'," & gblCompId & ",'Y',0,1,'" & GSTNo & "'," & State)
+                                                                                                          "'" & Name & "'," & gblCompId & ",'Y',0,27,'" & GSTNo & "'," & State)
         Dim Registered = Party("2B Buyer " & N, "33AAAAA0000A1Z5", 5), Walkin = Party("2B Walkin " & N, "", 2)
         Dim Uom = ExcelExportGSTR2ATest.NewRow("ELMEVEX_UOM_MST", "UOM_Id,UOM_Description,UQC", "'Nos " & N & "','NOS'")
         Dim Product = ExcelExportGSTR2ATest.NewRow("ELMEVEX_Product_Details_MST", "Product_Details_Id,Product_Details_Description,PHSNCode,UOM_Id", "'2B Item " & N & "','85" & N Mod 1000000 & "'," & Uom)

@@ -10,7 +10,7 @@ Namespace ELMEVEX
 Public Class GSTR1ReportTest
 
     ''' <summary>A ledger of the company under Group, with a GSTIN, in Tamil Nadu (StateMst 5); returns its id.</summary>
-    Friend Shared Function NewParty(ByVal Name As String, Optional ByVal Group As Integer = 1) As String
+    Friend Shared Function NewParty(ByVal Name As String, Optional ByVal Group As Integer = 27) As String
         Dim Id = ReceiptTest.NewLedger(Name)
         Rows("update ELMEVEX_CUSTOMER_MST set GSTNo='33AAAAA0000A1Z5',StateId=5,StateCode='33',Group_Id=" & Group & " where Customer_Id=" & Id & " returning Customer_Id")
         Return Id

@@ -30,7 +30,7 @@ Public Class InvoiceAgeingReportTest
     Private Shared Sub AgeingJob()
         LogIn()
         Dim N = "AG " & Now.Ticks
-        Dim Supplier = Rows("update ELMEVEX_CUSTOMER_MST set Group_Id=2 where Customer_Id=" & ReceiptTest.NewLedger(N) & " returning Customer_Id")
+        Dim Supplier = Rows("update ELMEVEX_CUSTOMER_MST set Group_Id=23 where Customer_Id=" & ReceiptTest.NewLedger(N) & " returning Customer_Id")
         Dim Customer = ReceiptTest.NewLedger("C" & N)
         For Each Bill In {"10,100,0", "20,50,20", "45,200,0", "100,70,0"}
             Dim B = Bill.Split(","c)

@@ -34,7 +34,7 @@ Public Class ItemReceiptTest
     Private Shared Sub ItemReceiptJob()
         LogIn()
         Dim Name = "IR " & Now.Ticks
-        Dim Supplier = Rows("update ELMEVEX_CUSTOMER_MST set Group_Id=2 where Customer_Id=" & SalesOrderTest.NewCustomer(Name) & " returning Customer_Id")
+        Dim Supplier = Rows("update ELMEVEX_CUSTOMER_MST set Group_Id=23 where Customer_Id=" & SalesOrderTest.NewCustomer(Name) & " returning Customer_Id")
         Dim Ids = NewStoreAndItem(Name).Split(","c), Store = Ids(0), Prod = Ids(1)
 
         frmLogin.FMain.MenuItemMaterialReceipt.PerformClick()
@@ -86,7 +86,7 @@ Public Class ItemReceiptTest
     Private Shared Sub POReceiptJob()
         LogIn()
         Dim Name = "IRPO " & Now.Ticks
-        Dim Supplier = Rows("update ELMEVEX_CUSTOMER_MST set Group_Id=2 where Customer_Id=" & SalesOrderTest.NewCustomer(Name) & " returning Customer_Id")
+        Dim Supplier = Rows("update ELMEVEX_CUSTOMER_MST set Group_Id=23 where Customer_Id=" & SalesOrderTest.NewCustomer(Name) & " returning Customer_Id")
         Dim Ids = NewStoreAndItem(Name).Split(","c), Store = Ids(0), Prod = Ids(1)
         Dim PO = Rows("insert into ELMEVEX_PO_Header (PO_Id,PO_No,PO_Date,Company_Id,Supplier_Id,Branch_Id,Net_Amount) select coalesce(max(PO_Id),0)+1,0,current_date," & gblCompId & "," & Supplier & "," &
                       gblBranchId & ",300 from ELMEVEX_PO_Header returning PO_Id")

@@ -20,11 +20,11 @@ Public Class QuotationTest
     Private Shared Sub QuotationJob()
         LogIn()
         Dim Name = "Quotation customer " & Now.Ticks
-        ' A customer as the customer master leaves it: every text column at least "", in the first accounts group.
+        ' A customer as the customer master leaves it: every text column at least "", in Sundry Debtors (group 27).
         Rows("insert into ELMEVEX_CUSTOMER_MST select (jsonb_populate_record(null::ELMEVEX_CUSTOMER_MST, (select jsonb_object_agg(column_name, case when data_type like 'timestamp%' then to_jsonb(now())" &
              " when data_type in ('USER-DEFINED','text') then '""""'::jsonb else '0'::jsonb end) from information_schema.columns where table_name='elmevex_customer_mst') || jsonb_build_object('customer_id'," &
              "(select coalesce(max(Customer_Id),0)+1 from ELMEVEX_CUSTOMER_MST),'customer_name','" & Name & "','type','C','active','Y','common','1','company_id'," & gblCompId &
-             ",'group_id',1,'statecode','33','registertype','Regular'))).*")
+             ",'group_id',27,'statecode','33','registertype','Regular'))).*")
         Rows("insert into CurrencyMaster (CurrencyId,Currency,BaseCurrency,Active,EXCHANGE_RATE) select coalesce(max(CurrencyId),0)+1,'INR','Y',1,1 from CurrencyMaster" &
              " having not exists (select 1 from CurrencyMaster where BaseCurrency='Y' and Active=1)")
         Dim Prod = Rows("insert into ELMEVEX_Product_Details_MST (Product_Details_Id,Product_Details_Description,ItemCode,Sales_Rate,Active) select coalesce(max(Product_Details_Id),0)+1,'" &

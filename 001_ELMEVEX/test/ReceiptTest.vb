@@ -20,7 +20,7 @@ Public Class ReceiptTest
         ' The ledger as the master leaves it: every text column at least "" (the ledger help reads them all).
         Return Rows("insert into ELMEVEX_CUSTOMER_MST select (jsonb_populate_record(null::ELMEVEX_CUSTOMER_MST, (select jsonb_object_agg(column_name, case when data_type like 'timestamp%' then to_jsonb(now())" &
                     " when data_type in ('USER-DEFINED','text') then '""""'::jsonb else '0'::jsonb end) from information_schema.columns where table_name='elmevex_customer_mst') || jsonb_build_object('customer_id'," &
-                    "(select coalesce(max(Customer_Id),0)+1 from ELMEVEX_CUSTOMER_MST),'customer_code','" & Name & "','customer_name','" & Name & "','active','Y','company_id'," & gblCompId & ",'group_id',1))).* returning Customer_Id")
+                    "(select coalesce(max(Customer_Id),0)+1 from ELMEVEX_CUSTOMER_MST),'customer_code','" & Name & "','customer_name','" & Name & "','active','Y','company_id'," & gblCompId & ",'group_id',27))).* returning Customer_Id")
     End Function
 
     <Test>

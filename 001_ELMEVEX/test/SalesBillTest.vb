@@ -47,10 +47,10 @@ Public Class SalesBillTest
         Dim NextId = Function(Table As String, Key As String) "(select isnull(max(" & Key & "),0)+1 from " & Table & ")"
         Dim Ledger = Sub(Name As String, Cols As String, Vals As String) Rows("insert into ELMEVEX_CUSTOMER_MST (Customer_Id,Customer_Name,Company_Id,Active,Common" & Cols & ") values (" &
                                                                              NextId("ELMEVEX_CUSTOMER_MST", "Customer_Id") & ",'" & Name & "',1,'Y','0'" & Vals & ") returning Customer_Id")
-        Ledger("SB Customer " & N, ",Customer_Code,Group_Id,StateCode,StateId,RegisterType,Address1,Address2,CreditLimit", ",'SBC" & N & "',1,'33',5,'Regular','1 Main Road','Chennai',0")
-        Ledger("CGST 9% " & N, ",Group_Id,TaxCat,TaxPer", ",2,'CGST',9")
-        Ledger("SGST 9% " & N, ",Group_Id,TaxCat,TaxPer", ",2,'SGST',9")
-        Ledger("SB Sales " & N, ",Group_Id", ",2")
+        Ledger("SB Customer " & N, ",Customer_Code,Group_Id,StateCode,StateId,RegisterType,Address1,Address2,CreditLimit", ",'SBC" & N & "',27,'33',5,'Regular','1 Main Road','Chennai',0")
+        Ledger("CGST 9% " & N, ",Group_Id,TaxCat,TaxPer", ",23,'CGST',9")
+        Ledger("SGST 9% " & N, ",Group_Id,TaxCat,TaxPer", ",23,'SGST',9")
+        Ledger("SB Sales " & N, ",Group_Id", ",23")
         Rows("insert into ELMEVEX_COMPANY_WAREHOUSE (Warehouse_Id,Warehouse_Name,Company_Id,Active) values (" & NextId("ELMEVEX_COMPANY_WAREHOUSE", "Warehouse_Id") & ",'SB Store " & N & "',1,'Y') returning Warehouse_Id")
         Rows("insert into ELMEVEX_UOM_MST (UOM_Id,UOM_Description) values (" & NextId("ELMEVEX_UOM_MST", "UOM_Id") & ",'Nos" & N & "') returning UOM_Id")
         Rows("insert into ELMEVEX_TAX_MST (Tax_Id,Tax_Description,Tax_Percentage) values (" & NextId("ELMEVEX_TAX_MST", "Tax_Id") & ",'GST 18 " & N & "',18) returning Tax_Id")
@@ -179,7 +179,7 @@ Public Class SalesBillTest
     Public Shared Function SavedBill(ByVal N As String, ByVal Rate As Integer, ByVal Gstin As String) As String
         Masters(N)
         For Each Cat In If(Rate = 18, {}, {"CGST", "SGST"})
-            Rows("insert into ELMEVEX_CUSTOMER_MST (Customer_Id,Customer_Name,Company_Id,Active,Common,Group_Id,TaxCat,TaxPer) select isnull(max(Customer_Id),0)+1,'" & Cat & " " & Rate / 2 & "% " & N & "',1,'Y','0',2,'" &
+            Rows("insert into ELMEVEX_CUSTOMER_MST (Customer_Id,Customer_Name,Company_Id,Active,Common,Group_Id,TaxCat,TaxPer) select isnull(max(Customer_Id),0)+1,'" & Cat & " " & Rate / 2 & "% " & N & "',1,'Y','0',23,'" &
                  Cat & "'," & Rate / 2 & " from ELMEVEX_CUSTOMER_MST returning Customer_Id")
         Next
         Rows("update ELMEVEX_TAX_MST set Tax_Percentage=" & Rate & " where Tax_Description='GST 18 " & N & "' returning Tax_Id")
@@ -235,7 +235,7 @@ Public Class SalesBillTest
     ''' <summary>A freight ledger picked in the other-charges grid with 50 on a bill of 236: the net is 286, the charge stored and shown again.</summary>
     Private Shared Sub FreightJob()
         Dim N = CStr(Now.Ticks)
-        Rows("insert into ELMEVEX_CUSTOMER_MST (Customer_Id,Customer_Name,Company_Id,Active,Common,Group_Id) select isnull(max(Customer_Id),0)+1,'Freight " & N & "',1,'Y','0',2 from ELMEVEX_CUSTOMER_MST returning Customer_Id")
+        Rows("insert into ELMEVEX_CUSTOMER_MST (Customer_Id,Customer_Name,Company_Id,Active,Common,Group_Id) select isnull(max(Customer_Id),0)+1,'Freight " & N & "',1,'Y','0',23 from ELMEVEX_CUSTOMER_MST returning Customer_Id")
         Masters(N)
         Dim Form = NewBill(N, "2")
         Dim Find = Function(Name As String) Form.Controls.Find(Name, True).First()

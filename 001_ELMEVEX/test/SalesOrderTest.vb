@@ -15,7 +15,7 @@ Public Class SalesOrderTest
         Return Rows("insert into ELMEVEX_CUSTOMER_MST select (jsonb_populate_record(null::ELMEVEX_CUSTOMER_MST, (select jsonb_object_agg(column_name, case when data_type like 'timestamp%' then to_jsonb(now())" &
              " when data_type in ('USER-DEFINED','text') then '""""'::jsonb else '0'::jsonb end) from information_schema.columns where table_name='elmevex_customer_mst') || jsonb_build_object('customer_id'," &
              "(select coalesce(max(Customer_Id),0)+1 from ELMEVEX_CUSTOMER_MST),'customer_name','" & Name & "','type','C','active','Y','common','1','company_id'," & gblCompId &
-             ",'group_id',1,'statecode','33','registertype','Regular'))).* returning Customer_Id")
+             ",'group_id',27,'statecode','33','registertype','Regular'))).* returning Customer_Id")
     End Function
 
     ''' <summary>An unapproved, open order of this branch for a new customer, dated today; returns "id,number".</summary>

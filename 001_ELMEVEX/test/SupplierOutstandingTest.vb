@@ -10,7 +10,7 @@ Public Class SupplierOutstandingTest
 
     ''' <summary>A supplier (Sundry Creditors) named N with its bills and an item receipt; returns its id.</summary>
     Private Shared Function Documents(ByVal N As String) As String
-        Dim Supplier = Rows("update ELMEVEX_CUSTOMER_MST set Group_Id=2 where Customer_Id=" & ReceiptTest.NewLedger(N) & " returning Customer_Id")
+        Dim Supplier = Rows("update ELMEVEX_CUSTOMER_MST set Group_Id=23 where Customer_Id=" & ReceiptTest.NewLedger(N) & " returning Customer_Id")
         For Each Bill In {"0,1000,400", "0,500,500", "40,300,0"}
             Dim B = Bill.Split(","c)
             Rows("insert into Elmevex_PurchaseBill_Hdr (PurId,PurNo,PurDate,PurInvNo,Supplier_Id,Company_Id,NetAmt,Net_Amount,Update_Paid_Amt) select coalesce(max(PurId),0)+1,'SO" & B(0) & B(1) &

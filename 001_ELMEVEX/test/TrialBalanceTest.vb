@@ -26,7 +26,7 @@ Public Class TrialBalanceTest
     Friend Shared Sub CleanUp(ByVal Journals As String, ByVal Ledgers As String)
         Rows("delete from tbl_Journal_Dtl where JournalId in (" & Journals & ") returning JournalId")
         Rows("delete from tbl_Journal_Hdr where JournalId in (" & Journals & ") returning JournalId")
-        Rows("delete from ELMEVEX_ACCGROUP_MST where Group_Id in (select Group_Id from ELMEVEX_CUSTOMER_MST where Customer_Id in (" & Ledgers & ") and Group_Id > 2) returning Group_Id")
+        Rows("delete from ELMEVEX_ACCGROUP_MST where Group_Id in (select Group_Id from ELMEVEX_CUSTOMER_MST where Customer_Id in (" & Ledgers & ") and Group_Id not in (23, 27)) returning Group_Id")
         Rows("delete from ELMEVEX_CUSTOMER_MST where Customer_Id in (" & Ledgers & ") returning Customer_Id")
     End Sub
 
