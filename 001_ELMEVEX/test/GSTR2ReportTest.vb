@@ -41,8 +41,6 @@ Public Class GSTR2ReportTest
         ' The base currency if none (the bill help shows the bill's currency).
         Rows("insert into CurrencyMaster (CurrencyId,CurrencyCode,Currency,Active,BaseCurrency,EXCHANGE_RATE) select isnull(max(CurrencyId),0)+1,'INR','Rupee',1,'Y',1 from CurrencyMaster" &
              " having not exists (select 1 from CurrencyMaster where BaseCurrency='Y' and Active=1) returning CurrencyId")
-        ' The supplier help lists the ledgers of account group 23 only.
-        Rows("insert into ELMEVEX_ACCGROUP_MST (Group_Id,GroupName,Under_Group_Id,Active) select 23,'Group 23',0,'Y' where not exists (select 1 from ELMEVEX_ACCGROUP_MST where Group_Id=23) returning Group_Id")
         Dim Party = GSTR1ReportTest.NewParty(Name, 23), Item = ItemReceiptTest.NewStoreAndItem(Name)
         NewPurchase(Party, Item, "A" & No, Today, 10, "1000/18", "400/12")
         NewPurchase(Party, Item, "B" & No, Today.AddDays(-1), 0, "300/5")
@@ -87,6 +85,46 @@ Public Class GSTR2ReportTest
         frmLogin.FMain.Dispose()
     End Sub
 
+    ''' <summary>A supplier made through the supplier master (Sundry Creditors, the group 23 the supplier help lists) and
+    ''' its bill saved through the purchase invoice screen: the help finds the supplier, the report shows the bill.</summary>
+    <Test>
+    Public Sub SupplierAndBillFromTheirScreens()
+        ClientSession.InMessageLoop(AddressOf ScreensJob)
+    End Sub
+
+    Private Shared Sub ScreensJob()
+        LogIn()
+        Dim N = CStr(Now.Ticks), Name = "PB Supplier " & N, Gstin = "33PBSUP" & Right(N, 4) & "P1Z5"
+        frmLogin.FMain.MnuSuppMaster.PerformClick()
+        Dim Master = frmLogin.FMain.MdiChildren.OfType(Of FormCustomerMaster).Single()
+        ClickToolbar(Master, "Add")
+        Master.Controls.Find("TextboxName", True).First().Text = Name
+        Dim State = CType(Master.Controls.Find("CmbState", True).First(), ComboBox)
+        State.SelectedIndex = State.FindStringExact("Tamil Nadu")
+        Master.Controls.Find("txtGSTNo", True).First().Text = Gstin
+        ClickToolbar(Master, "Save")
+        Assert.That(Messages, [Is].EqualTo("Record Saved;"))
+        Master.Dispose()
+        Dim PurId = PurchaseBillTest.SavedBill(N, "2")
+
+        frmLogin.FMain.MnuGSTRReport.PerformClick()
+        Dim Form = frmLogin.FMain.MdiChildren.OfType(Of FormGSTR).Single()
+        Form.DateTimePickerFromDate.Value = Today : Form.DateTimePickerToDate.Value = Today
+        ReceiptTest.EnterLedger(Form.txtCustomer, Name)
+        Assert.That(Form.txtCustomer.Text & "," & Form.txtCustomer.Tag, [Is].EqualTo(Name & "," & Rows("select Supplier_Id from Elmevex_PurchaseBill_Hdr where PurId=" & PurId)),
+                    "the supplier help finds the supplier the master saved, the bill's supplier")
+        Answering(Sub() Form.ButtonShowReport.PerformClick())
+        Assert.That(Messages, [Is].Empty)
+        Assert.That(GSTR1ReportTest.Shown("PO_Receipt_No", "Supplier_Name", "GSTNo", "Rate", "TaxableValue", "Net_Amount"),
+                    [Is].EqualTo("NoofInv = 1 TotalAmt = 188.8 NoofCus = 1 CessAmt = 0|GSTR_DS_USP_GSTR_Report|INV" & N & "," & Name & "," & Gstin & ",18.0000,160.0000,188.8000"),
+                    "the bill of 2 x 80 at 18%")
+
+        Rows("delete from Elmevex_PurchaseBill_Dtl where PurId=" & PurId & " returning PurId")
+        Rows("delete from Elmevex_PurchaseBill_Hdr where PurId=" & PurId & " returning PurId")
+        Form.Dispose()
+        frmLogin.FMain.Dispose()
+    End Sub
+
     <Test>
     Public Sub ExportedToExcel()
         ClientSession.InMessageLoop(AddressOf ExcelJob)
@@ -95,7 +133,6 @@ Public Class GSTR2ReportTest
     Private Shared Sub ExcelJob()
         LogIn()
         Dim No = Now.Ticks Mod 100000000, Name = "G2X " & No
-        Rows("insert into ELMEVEX_ACCGROUP_MST (Group_Id,GroupName,Under_Group_Id,Active) select 23,'Group 23',0,'Y' where not exists (select 1 from ELMEVEX_ACCGROUP_MST where Group_Id=23) returning Group_Id")
         Dim Party = GSTR1ReportTest.NewParty(Name, 23), Item = ItemReceiptTest.NewStoreAndItem(Name)
         NewPurchase(Party, Item, "A" & No, Today, 10, "1000/18", "400/12")
         frmLogin.FMain.MnuGSTRReport.PerformClick()

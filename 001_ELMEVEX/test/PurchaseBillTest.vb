@@ -31,14 +31,14 @@ Public Class PurchaseBillTest
     ''' state, CGST and SGST 9% and IGST 18% ledgers, a warehouse, a product bought at 80 with 18% tax; the base currency if none.</summary>
     Private Shared Sub Masters(ByVal N As String)
         Dim Id = Function(Table As String, Key As String) Val(Rows("select isnull(max(" & Key & "),0)+1 from " & Table))
-        ' The supplier as the master leaves it: every text column at least "", in Sundry Creditors (group 2).
+        ' The supplier (unless the supplier master made it) as the master leaves it: every text column at least "", in Sundry Creditors (group 23).
         Rows("insert into ELMEVEX_CUSTOMER_MST select (jsonb_populate_record(null::ELMEVEX_CUSTOMER_MST, (select jsonb_object_agg(column_name, case when data_type like 'timestamp%' then to_jsonb(now())" &
              " when data_type in ('USER-DEFINED','text') then '""""'::jsonb else '0'::jsonb end) from information_schema.columns where table_name='elmevex_customer_mst') || jsonb_build_object('customer_id'," &
              "(select coalesce(max(Customer_Id),0)+1 from ELMEVEX_CUSTOMER_MST),'customer_code','PBS" & N & "','customer_name','PB Supplier " & N & "','type','S','active','Y','common','0','company_id',1," &
-             "'group_id',2,'statecode','33','stateid',5,'registertype','Regular','country','India'))).*")
+             "'group_id',23,'statecode','33','stateid',5,'registertype','Regular','country','India'))).* where not exists (select 1 from ELMEVEX_CUSTOMER_MST where Customer_Name='PB Supplier " & N & "')")
         For Each Tax As String In {"CGST 9", "SGST 9", "IGST 18"}
             Rows("insert into ELMEVEX_CUSTOMER_MST (Customer_Id,Customer_Name,Company_Id,Active,Group_Id,TaxCat,TaxPer,Common) values (" &
-                 Id("ELMEVEX_CUSTOMER_MST", "Customer_Id") & ",'" & Tax & "% " & N & "',1,'Y',2,'" & Tax.Split(" "c)(0) & "'," & Tax.Split(" "c)(1) & ",'0') returning Customer_Id")
+                 Id("ELMEVEX_CUSTOMER_MST", "Customer_Id") & ",'" & Tax & "% " & N & "',1,'Y',23,'" & Tax.Split(" "c)(0) & "'," & Tax.Split(" "c)(1) & ",'0') returning Customer_Id")
         Next
         Rows("insert into ELMEVEX_COMPANY_WAREHOUSE (Warehouse_Id,Warehouse_Name,Company_Id,Active) values (" & Id("ELMEVEX_COMPANY_WAREHOUSE", "Warehouse_Id") & ",'PB Store " & N & "',1,'Y') returning Warehouse_Id")
         Dim Uom = Id("ELMEVEX_UOM_MST", "UOM_Id"), Tax18 = Id("ELMEVEX_TAX_MST", "Tax_Id")
