@@ -450,6 +450,9 @@ Public Class frmCryReport
             smtp.Port = SMTPPort
             smtp.EnableSsl = SSLRequired
             smtp.Credentials = New System.Net.NetworkCredential(FromMail, Password)
+            ' Mono's SmtpClient takes no delivery method or pickup folder from the config's smtp settings: they are set here.
+            Dim Config = TryCast(ConfigurationManager.GetSection("system.net/mailSettings/smtp"), System.Net.Configuration.SmtpSection)
+            If Config IsNot Nothing AndAlso Config.DeliveryMethod = SmtpDeliveryMethod.SpecifiedPickupDirectory Then smtp.DeliveryMethod = Config.DeliveryMethod : smtp.PickupDirectoryLocation = Config.SpecifiedPickupDirectory.PickupDirectoryLocation
             message = New System.Net.Mail.MailMessage()
             If AttachmentAvailable = True AndAlso ServiceAttachmentPath.Length > 0 Then
                 Dim html As System.Net.Mail.AlternateView = System.Net.Mail.AlternateView.CreateAlternateViewFromString(MailBody, Nothing, System.Net.Mime.MediaTypeNames.Text.Html)

@@ -279,6 +279,9 @@ Public Class frmRDLCReportViewer
             SMTPClient.EnableSsl = SSLRequired
             SMTPClient.Credentials =
                                 New System.Net.NetworkCredential(FromMail, Password)
+            ' Mono's SmtpClient takes no delivery method or pickup folder from the config's smtp settings: they are set here.
+            Dim Config = TryCast(System.Configuration.ConfigurationManager.GetSection("system.net/mailSettings/smtp"), System.Net.Configuration.SmtpSection)
+            If Config IsNot Nothing AndAlso Config.DeliveryMethod = SmtpDeliveryMethod.SpecifiedPickupDirectory Then SMTPClient.DeliveryMethod = Config.DeliveryMethod : SMTPClient.PickupDirectoryLocation = Config.SpecifiedPickupDirectory.PickupDirectoryLocation
             Dim msg As System.Net.Mail.MailMessage = New System.Net.Mail.MailMessage
             If AttachmentAvailable = True AndAlso ServiceAttachmentPath.Length > 0 Then
                 Dim av1 As AlternateView = AlternateView.CreateAlternateViewFromString(MailBody, Nothing, System.Net.Mime.MediaTypeNames.Text.Html)

@@ -16,7 +16,7 @@ Public Class CRMMailTest
     ''' are put into the runner's smtp section, which the client's code reads when it sends; after the login, as
     ''' reading the client's settings reloads the config.
     ''' </summary>
-    Private Shared Sub UseTheClientMailSettings()
+    Friend Shared Sub UseTheClientMailSettings()
         Dim Smtp As Object = Type.GetType("System.Configuration.ConfigurationManager, System.Configuration, Version=4.0.0.0, Culture=neutral, PublicKeyToken=b03f5f7f11d50a3a").
             GetMethod("GetSection", {GetType(String)}).Invoke(Nothing, {"system.net/mailSettings/smtp"})
         Smtp.DeliveryMethod = Net.Mail.SmtpDeliveryMethod.SpecifiedPickupDirectory
@@ -36,8 +36,14 @@ Public Class CRMMailTest
     End Function
 
     ''' <summary>The texts of the mails in the pickup folder that hold Key.</summary>
-    Private Shared Function Mails(ByVal Key As String) As String()
+    Friend Shared Function Mails(ByVal Key As String) As String()
         Return IO.Directory.GetFiles(PickupFolder(), "*.eml").Select(AddressOf IO.File.ReadAllText).Where(Function(t) t.Contains(Key)).ToArray()
+    End Function
+
+    ''' <summary>The file attached to the mail under a name ending in Name, its bytes as Latin-1 text ("" when none is).</summary>
+    Friend Shared Function Attached(ByVal Mail As String, ByVal Name As String) As String
+        Dim Part = Text.RegularExpressions.Regex.Match(Mail, "name=[^\r\n]*" & Text.RegularExpressions.Regex.Escape(Name) & "[\s\S]*?\r?\n\r?\n([A-Za-z0-9+/=\s]+)")
+        Return If(Part.Success, Text.Encoding.GetEncoding(28591).GetString(Convert.FromBase64String(Part.Groups(1).Value)), "")
     End Function
 
     ''' <summary>A customer of the logged-in company, a sundry debtor, blank text and zero numbers in the other columns as the master saves them.</summary>

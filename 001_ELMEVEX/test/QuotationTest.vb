@@ -24,7 +24,7 @@ Public Class QuotationTest
         Rows("insert into ELMEVEX_CUSTOMER_MST select (jsonb_populate_record(null::ELMEVEX_CUSTOMER_MST, (select jsonb_object_agg(column_name, case when data_type like 'timestamp%' then to_jsonb(now())" &
              " when data_type in ('USER-DEFINED','text') then '""""'::jsonb else '0'::jsonb end) from information_schema.columns where table_name='elmevex_customer_mst') || jsonb_build_object('customer_id'," &
              "(select coalesce(max(Customer_Id),0)+1 from ELMEVEX_CUSTOMER_MST),'customer_name','" & Name & "','type','C','active','Y','common','1','company_id'," & gblCompId &
-             ",'group_id',1,'statecode','33','registertype','Regular'))).*")
+             ",'group_id',1,'statecode','33','registertype','Regular','emailid','" & Name.Replace(" ", "") & "@example.com'))).*")
         Rows("insert into CurrencyMaster (CurrencyId,Currency,BaseCurrency,Active,EXCHANGE_RATE) select coalesce(max(CurrencyId),0)+1,'INR','Y',1,1 from CurrencyMaster" &
              " having not exists (select 1 from CurrencyMaster where BaseCurrency='Y' and Active=1)")
         Dim Prod = Rows("insert into ELMEVEX_Product_Details_MST (Product_Details_Id,Product_Details_Description,ItemCode,Sales_Rate,Active) select coalesce(max(Product_Details_Id),0)+1,'" &
@@ -69,6 +69,18 @@ Public Class QuotationTest
         Dim Viewer = Application.OpenForms.OfType(Of frmCryReport).Single().crv
         Dim Words = Viewer.Controls.OfType(Of TabControl).Single().TabPages(0).Controls(0).Text
         Assert.That(Words, Does.Contain("One Thousand"), "printed from USP_Quotation_Print_Img: the net amount in words")
+        ' The viewer's Mail icon shows the panel with the customer's address; Send puts the mail, the print's PDF attached, in the mail folder.
+        CRMMailTest.UseTheClientMailSettings()
+        Dim MailViewer = Application.OpenForms.OfType(Of frmCryReport).Single()
+        Answering(Sub() GetType(Control).GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(MailViewer.picMail, {EventArgs.Empty}))
+        Assert.That(MailViewer.textBoxTo.Text, [Is].EqualTo(Name.Replace(" ", "") & "@example.com"))
+        Answering(AddressOf CType(MailViewer.Controls.Find("buttonSend", True).First(), Button).PerformClick)
+        Assert.That(Messages, [Is].EqualTo("Do You Want Send Mail....?;Mail Sent Successfully;"))
+        Dim Sent = CRMMailTest.Mails(Name.Replace(" ", "") & "@example.com")
+        Assert.That(Sent.Length, [Is].EqualTo(1))
+        Assert.That(Sent(0), Does.Contain("Subject: RE : Quotation"))
+        Assert.That(CRMMailTest.Attached(Sent(0), "Quotation.pdf"), Does.StartWith("%PDF").And.Contain("One Thousand"), "the quotation's amount in words")
+        MailViewer.Dispose()
 
         ClickToolbar(Form, "Edit")
         Grid.Row = 1 : Grid.Col = 10 : Grid.Text = "2"

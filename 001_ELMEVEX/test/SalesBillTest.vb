@@ -80,6 +80,7 @@ Public Class SalesBillTest
     Private Shared Sub BillJob()
         Dim N = CStr(Now.Ticks)
         Masters(N)
+        Rows("update ELMEVEX_CUSTOMER_MST set EmailId='sb" & N & "@example.com' where Customer_Name='SB Customer " & N & "' returning Customer_Id")
         LogIn()
         Update_Visible = True ' the user's setting that saves without asking first
 
@@ -113,6 +114,16 @@ Public Class SalesBillTest
         Dim Viewer = Application.OpenForms.OfType(Of frmRDLCReportViewer).Single()
         Dim Printed = Viewer.ReportViewer1.LocalReport.DataSources.Single().Value
         Assert.That(Printed.Rows.Count & "," & Printed.Rows(0)("Product_Details_Description") & "," & Val(Printed.Rows(0)("Amount")), [Is].EqualTo("1,SB Item " & N & ",200"), "the printed line")
+        ' The viewer's Mail icon shows the panel with the customer's address; Send puts the mail, the print's PDF attached, in the mail folder.
+        CRMMailTest.UseTheClientMailSettings()
+        Answering(Sub() GetType(Control).GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Viewer.picMail, {EventArgs.Empty}))
+        Assert.That(Viewer.Controls.Find("textBoxTo", True).First().Text, [Is].EqualTo("sb" & N & "@example.com"), "the customer's mail id")
+        Viewer.Controls.Find("textBoxSubject", True).First().Text = "Invoice " & BillNo
+        Answering(AddressOf CType(Viewer.Controls.Find("buttonSend", True).First(), Button).PerformClick)
+        Assert.That(Messages, [Is].EqualTo("Do You Want Send Mail....?;Mail Sent Sucessfully;"))
+        Dim Sent = CRMMailTest.Mails("sb" & N & "@example.com")
+        Assert.That(Sent.Length, [Is].EqualTo(1))
+        Assert.That(CRMMailTest.Attached(Sent(0), "File.pdf"), Does.StartWith("%PDF").And.Contain("SB Item " & N).And.Contain("TotalAmt = 236"), "the bill's line and total")
         Viewer.Dispose()
         Assert.That(Rows("select H.Sales_Bill_No,H.Total_Amount,H.VAT_Amount,H.SGSTAmt,H.Net_Amount,D.Act_Qty,D.Act_Rate from ELMEVEX_Sales_Bill_Header H,ELMEVEX_Sales_Bill_Detail D,ELMEVEX_CUSTOMER_MST C" &
                          " where D.Sales_Bill_Id=H.Sales_Bill_Id and C.Customer_Id=H.Customer_Id and C.Customer_Name='SB Customer " & N & "'"),
