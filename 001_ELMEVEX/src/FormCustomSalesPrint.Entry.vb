@@ -65,21 +65,80 @@ Partial Public Class FormCustomSalesPrint
         Next
     End Sub
 
-    ''' <summary>Exports each ticked bill through Crystal_Print as a PDF named by its number in pdf_Directory.</summary>
-    Private Sub ExportPdf()
-        Dim Count As Integer = 0
+    ''' <summary>Exports each ticked bill through Crystal_Print as a PDF named by its number in pdf_Directory; returns the files.</summary>
+    Private Function ExportTicked() As List(Of String)
+        Dim Files As New List(Of String)
         For i As Integer = 1 To GrdDetails.MaxRows
             GrdDetails.Row = i : GrdDetails.Col = ColSel
             If Val(GrdDetails.Value) = 0 Then Continue For
             GrdDetails.Col = COLBillNo
             Crystal_Print(Val(GrdDetails.CellTag), "", GrdDetails.Text)
-            Count += 1
+            Files.Add(pdf_Directory & "\" & Trim(GrdDetails.Text) & ".pdf")
         Next
-        If Count = 0 Then
-            MsgBox("Please Select the Bill", MsgBoxStyle.Information, Me.Text)
+        If Files.Count = 0 Then MsgBox("Please Select the Bill", MsgBoxStyle.Information, Me.Text)
+        Return Files
+    End Function
+
+    Private Sub ExportPdf()
+        If ExportTicked().Count > 0 Then MsgBox("PDF Exported to " & pdf_Directory, MsgBoxStyle.Information, Me.Text)
+    End Sub
+
+    ''' <summary>The ticked bills' PDFs that Send Mail exported, attached by Send.</summary>
+    Private MailFiles As New List(Of String)
+
+    ''' <summary>Send Mail, as the report viewer's Mail: exports the ticked bills, then shows the mail panel with the company's
+    ''' address as From and the bill's To, CC and subject that Crystal_Print keeps.</summary>
+    Private Sub ButtonEmail_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonEmail.Click
+        MailFiles = ExportTicked()
+        If MailFiles.Count = 0 Then Exit Sub
+        panelMail.Visible = True : panelMail.Enabled = True
+        UserMailDetails = frmCryReport.GetUserEmailDetails(0)
+        labelError.Visible = UserMailDetails.EmailPassword Is Nothing
+        If labelError.Visible Then Exit Sub
+        textBoxFrom.Text = UserMailDetails.Emailid
+        textBoxTo.Text = Tomail : textBoxCC.Text = Ccmail : textBoxSubject.Text = Subjectmail
+        textBoxBody.Text = "Dear Sir/Madam, " & vbNewLine & vbNewLine & "Hope you are doing good." & vbNewLine &
+            "Thank you for your business,Please find the attachment which can be viewed , printed and downloaded." & vbNewLine & vbNewLine & "Thanks and Regards" & vbNewLine & gblCompDet.Company
+        panelMail.BringToFront()
+    End Sub
+
+    ''' <summary>Send: the exported bills and the file picked under Ref. Attachment, through the report viewer's SendEmailAttachment_New.</summary>
+    Private Sub buttonSend_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles buttonSend.Click
+        If Trim(textBoxTo.Text) = "" Then MessageBox.Show("Please Enter To Mail Id") : textBoxTo.Focus() : Exit Sub
+        If Trim(textBoxSubject.Text) = "" Then MessageBox.Show("Please Enter Mail Subject") : textBoxSubject.Focus() : Exit Sub
+        If MsgBox("Do You Want Send Mail....?", MsgBoxStyle.YesNo, Me.Text) <> MsgBoxResult.Yes Then Exit Sub
+        panelMessage.Visible = True
+        Application.DoEvents()
+        Dim Result As String = frmCryReport.SendEmailAttachment_New(UserMailDetails.Emailid, UserMailDetails.EmailPassword, UserMailDetails.SMTPServer, UserMailDetails.SMTPPort,
+            Trim(textBoxSubject.Text), Replace(Trim(textBoxBody.Text), vbNewLine, "<br/>"), Trim(textBoxTo.Text).Split(";"c), Trim(textBoxCC.Text).Split(";"c),
+            UserMailDetails.SSLRequired, True, MailFiles.Concat({Trim(txtAttach.Text)}).ToArray())
+        panelMessage.Visible = False
+        If Result.Contains("Successfully") Then
+            MessageBox.Show("Mail Sent Successfully")
+            panelMail.Visible = False : panelMail.Enabled = False
+        ElseIf Result.Contains("This property cannot be set to an empty string") Then
+            MessageBox.Show("Please Check Mail Configuration", "Mail Alert")
         Else
-            MsgBox("PDF Exported to " & pdf_Directory, MsgBoxStyle.Information, Me.Text)
+            MessageBox.Show(Result, "Mail Alert")
         End If
+    End Sub
+
+    Private Sub pictureBox3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles pictureBox3.Click
+        panelMail.Visible = False : panelMail.Enabled = False
+    End Sub
+
+    Private Sub button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles button1.Click
+        textBoxSubject.Text = "" : textBoxTo.Text = "" : textBoxCC.Text = ""
+    End Sub
+
+    Private Sub BtnAttach_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnAttach.Click
+        Dim Dialog As New OpenFileDialog With {.Title = "Open File Dialog", .RestoreDirectory = True,
+            .Filter = "Excel 97-2003 Workbook (*.xls)|*.xls|Excel Workbook (*.xlsx)|*.xlsx|Word 97-2003 Document (*.doc)|*.doc|Word Document (*.docx)|*.docx|Jpeg (*.jpg)|*.jpg|PNG File(*.png)|*.png"}
+        If Dialog.ShowDialog() = DialogResult.OK Then txtAttach.Text = Dialog.FileName
+    End Sub
+
+    Private Sub lblAttacheCancel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles lblAttacheCancel.Click
+        txtAttach.Text = ""
     End Sub
 
     Private Sub ButtonShowReport_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonShowReport.Click

@@ -439,7 +439,7 @@ Public Class frmCryReport
         panelMessage.Visible = False
         System.Windows.Forms.Application.DoEvents()
     End Sub
-    Public Function SendEmailAttachment_New(ByVal FromMail As String, ByVal Password As String, ByVal SMTPServer As String, ByVal SMTPPort As Integer, ByVal Subject As String, ByVal MailBody As String, ByVal toAddress() As String, ByVal CCAddress() As String, ByVal SSLRequired As Boolean, ByVal AttachmentAvailable As Boolean, ByVal ServiceAttachmentPath As String()) As String
+    Public Shared Function SendEmailAttachment_New(ByVal FromMail As String, ByVal Password As String, ByVal SMTPServer As String, ByVal SMTPPort As Integer, ByVal Subject As String, ByVal MailBody As String, ByVal toAddress() As String, ByVal CCAddress() As String, ByVal SSLRequired As Boolean, ByVal AttachmentAvailable As Boolean, ByVal ServiceAttachmentPath As String()) As String
         Try
             Dim smtp As System.Net.Mail.SmtpClient = New System.Net.Mail.SmtpClient
             Dim message As System.Net.Mail.MailMessage

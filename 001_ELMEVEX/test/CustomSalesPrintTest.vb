@@ -75,5 +75,39 @@ Public Class CustomSalesPrintTest
         frmLogin.FMain.Dispose()
     End Sub
 
+    <Test>
+    Public Sub TickedBillMailedWithItsPdf()
+        ClientSession.InMessageLoop(AddressOf MailJob)
+    End Sub
+
+    ''' <summary>A bill saved through Sales > Sales Invoice (2 x 100 at 18% = 236) to a customer with a mail id, ticked on Custom Bill
+    ''' Print: Send Mail shows the mail panel with the bill's address and subject, Send puts the mail with the bill's PDF in the mail folder.</summary>
+    Private Shared Sub MailJob()
+        Dim N = CStr(Now.Ticks), Address = "cbp" & N & "@example.com"
+        Dim No = SalesBillTest.SavedBill(N, 18, "33AAAAA1111A1Z5").Split(","c)(1)
+        Rows("update ELMEVEX_CUSTOMER_MST set EmailId='" & Address & "' where Customer_Name='SB Customer " & N & "' returning Customer_Id")
+        frmLogin.FMain.MenuItemCustomBillPrint.PerformClick()
+        Dim Form = frmLogin.FMain.MdiChildren.OfType(Of FormCustomSalesPrint).Single()
+        Form.DateTimePickerFromDate.Value = Today.AddDays(-1)
+        Form.DateTimePickerToDate.Value = Today
+        ReceiptTest.EnterLedger(Form.TextBoxCustomer, "SB Customer " & N)
+        Answering(Sub() Form.ButtonShowReport.PerformClick())
+        Assert.That(Form.GrdDetails.MaxRows, [Is].EqualTo(1), "the saved bill")
+        Answering(Sub() Form.ButtonEmail.PerformClick())
+        Assert.That(Messages & Form.panelMail.Visible, [Is].EqualTo("Please Select the Bill;False"), "none ticked")
+        Form.GrdDetails.Row = 1 : Form.GrdDetails.Col = 5 : Form.GrdDetails.Value = 1
+        Answering(Sub() Form.ButtonEmail.PerformClick())
+        Assert.That(Messages & Form.panelMail.Visible & "," & Form.textBoxTo.Text & "," & Form.textBoxSubject.Text, [Is].EqualTo("True," & Address & ",RE : Sales Invoice"))
+        CRMMailTest.UseTheClientMailSettings()
+        Answering(Sub() Form.buttonSend.PerformClick())
+        Assert.That(Messages, [Is].EqualTo("Do You Want Send Mail....?;Mail Sent Successfully;"))
+        Dim Sent = CRMMailTest.Mails(Address)
+        Assert.That(Sent.Length, [Is].EqualTo(1))
+        Assert.That(Sent(0), Does.Contain("filename=" & No & ".pdf"))
+        Assert.That(CRMMailTest.Attached(Sent(0), No & ".pdf"), Does.StartWith("%PDF").And.Contain("RsInWords = Two Hundred Thirty Six  Only."), "the bill's amount in words")
+        Form.Dispose()
+        frmLogin.FMain.Dispose()
+    End Sub
+
 End Class
 End Namespace
