@@ -118,7 +118,13 @@ Partial Public Class FormSalesBill
                 RDLC_CSTPrint(Val(TextboxBillNo.Tag))
 
             Case "Excel"
-                If MsgBox(Global_eXPORT_Message, MsgBoxStyle.YesNo, Me.Text) = MsgBoxResult.Yes Then Exportb2b()
+                ' Exportb2b writes the bill into ws: a new workbook's sheet, shown when done.
+                If MsgBox(Global_eXPORT_Message, MsgBoxStyle.YesNo, Me.Text) = MsgBoxResult.No Then Exit Sub
+                Dim xlApp As New Excel.Application
+                ws = xlApp.Workbooks.Add().Worksheets(1)
+                Exportb2b()
+                MsgBox("Export Completed ", MsgBoxStyle.Information, Me.Text)
+                xlApp.Visible = True
         End Select
     End Sub
 

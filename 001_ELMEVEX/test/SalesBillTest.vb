@@ -401,5 +401,62 @@ Public Class SalesBillTest
         frmLogin.FMain.Dispose()
     End Sub
 
+    <Test>
+    Public Sub ExcelExportHoldsTheLinesTaxAndTotals()
+        ClientSession.InMessageLoop(AddressOf ExcelJob)
+    End Sub
+
+    ''' <summary>
+    ''' A bill saved through the screen with 2 x 100 at 18% and 2 x 250 at 12% within the state: 700 + CGST 48 + SGST 48 = 796.
+    ''' Toolbar Excel, answered Yes, writes it into a workbook: the customer and number, both lines, the totals and the tax by rate.
+    ''' </summary>
+    Private Shared Sub ExcelJob()
+        Dim N = CStr(Now.Ticks)
+        Masters("T" & N)
+        Rows("update ELMEVEX_TAX_MST set Tax_Percentage=12 where Tax_Description='GST 18 T" & N & "' returning Tax_Id")
+        Rows("update ELMEVEX_Product_Details_Mst set CGSTPer=6,SGSTPer=6,Sales_Rate=250,PHSNCode='8473' where ItemCode='SBIT" & N & "' returning Product_Details_Id")
+        For Each Cat In {"CGST", "SGST"}
+            Rows("insert into ELMEVEX_CUSTOMER_MST (Customer_Id,Customer_Name,Company_Id,Active,Common,Group_Id,TaxCat,TaxPer) select isnull(max(Customer_Id),0)+1,'" & Cat & " 6% " & N & "',1,'Y','0',2,'" &
+                 Cat & "',6 from ELMEVEX_CUSTOMER_MST returning Customer_Id")
+        Next
+        Masters(N)
+        Rows("update ELMEVEX_Product_Details_Mst set PHSNCode='8471' where ItemCode='SBI" & N & "' returning Product_Details_Id")
+        ' The second item's opening stock is in this bill's store.
+        Rows("update ELMEVEX_Branch_Wise_Opening_Balance set WareHouseId=(select Warehouse_Id from ELMEVEX_COMPANY_WAREHOUSE where Warehouse_Name='SB Store " & N & "')" &
+             " where Product_Details_Id=(select Product_Details_Id from ELMEVEX_Product_Details_Mst where ItemCode='SBIT" & N & "') returning OpeningBal_Id")
+        Dim Form = NewBill(N, "2")
+        Dim Find = Function(Name As String) Form.Controls.Find(Name, True).First()
+        Dim Grid As Object = Find("GridDetails")
+        Grid.Col = 6 : Grid.Row = 2 : Grid.Text = "SBIT" & N
+        Grid.SetActiveCell(6, 2)
+        Press(Grid, Keys.Enter)
+        TypeInto(Grid, 21, 2, "2")
+        Assert.That(Find("TextBoxNetAmount").Text, [Is].EqualTo("796.00"), "200 + CGST 18 + SGST 18, 500 + CGST 30 + SGST 30")
+        Dim BillNo = Find("TextboxBillNo").Text
+        ClickToolbar(Form, "Save")
+        Assert.That(Messages, [Is].EqualTo("Record Saved;" & Global_StrPrintMessage & ";"))
+        Application.OpenForms.OfType(Of frmRDLCReportViewer).Single().Dispose()
+        Find("TextboxBillNo").Text = BillNo
+        ClickToolbar(Form, "Help")
+
+        Dim Before = Now
+        ClickToolbar(Form, "Excel")
+        Assert.That(Messages, [Is].EqualTo(Global_eXPORT_Message & ";Export Completed ;"))
+        Dim Book = New IO.DirectoryInfo(IO.Path.GetTempPath()).GetFiles("Book*.xlsx").Where(Function(f) f.LastWriteTime >= Before.AddSeconds(-1)).OrderBy(Function(f) f.LastWriteTime).Last()
+        Using Wb As New ClosedXML.Excel.XLWorkbook(Book.FullName)
+            Dim Sheet = Wb.Worksheet(1)
+            Dim Cells = Function(R As Integer, Cols As String) String.Join(",", Cols.Split(","c).Select(Function(C) Sheet.Cell(R, CInt(C)).GetString()))
+            Assert.That(Cells(2, "2,8"), [Is].EqualTo("SB Customer " & N & "," & BillNo & ",DATE :" & Format(Today, "dd/MM/yyyy")), "customer, number and date")
+            Assert.That(Cells(9, "1,3,4,6,7,10,11") & ";" & Cells(10, "1,3,4,6,7,10,11"),
+                        [Is].EqualTo("1,SB Item " & N & ",8471,2,100,18,200;2,SB Item T" & N & ",8473,2,250,12,500"), "both lines: quantity, rate, GST % and amount")
+            Assert.That(String.Join(";", Enumerable.Range(11, 7).Select(Function(R) Cells(R, "10,11"))),
+                        [Is].EqualTo("Gross Amount,700;Discount Amount,0;CGST Amount,48;SGST Amount,48;Cess Amount,0;Round Off(+),0;Net Amount(INR),796"), "the totals")
+            Assert.That(String.Join(";", Enumerable.Range(19, 3).Select(Function(R) Cells(R, "4,5,6,7,8,9"))),
+                        [Is].EqualTo("12,500,6,30,6,30;18,200,9,18,9,18;Total,700,,48,,48"), "the tax by rate and its total")
+        End Using
+        Form.Dispose()
+        frmLogin.FMain.Dispose()
+    End Sub
+
 End Class
 End Namespace
