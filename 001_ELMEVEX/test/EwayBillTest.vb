@@ -3,7 +3,7 @@
 ' ticked ones to the e-way bill portal (TblApiConfig Ewaybill, body from SALES_EWAY_BILL_WITH_DC_API) and stores its
 ' answer through SalesEwaysavve, or cancels them (Ewaycancel); every call is logged through EInvoiceLogSave.
 ' Update Part-B / Vehicle (MenuUpdateEwayDetailsPortal) opens FormUdateBEwayBillDetails: a bill with a live e-way bill is found by its
-' number, its new vehicle sent to the portal (UpEwaybill) and stored (EwbDtls, the new validity in TBL_SALES_E_Invoice_E_WAY).
+' number, its new vehicle sent to the portal (UpEwaybill) and stored (EwbDtls; TBL_SALES_E_Invoice_E_WAY the validity it answers, as issued).
 Imports System.Threading
 
 Namespace ELMEVEX
@@ -217,12 +217,28 @@ Public Class EwayBillTest
         ClientSession.InMessageLoop(AddressOf PartBJob)
     End Sub
 
+    ''' <summary>A bill saved through the sales bill screen, road over 450 km, its e-way bill generated through Eway Bill Generate:
+    ''' its new vehicle sent from Update Part-B / Vehicle leaves the e-way bill valid as it was issued.</summary>
     Private Shared Sub PartBJob()
-        LogIn()
-        ' A bill of today with a live e-way bill, as the e-way job stores its answer.
-        Dim Bill = NewBill(Today, 300).Split(","c), Ewb = "3" & Bill(0).PadLeft(11, "0"c)
-        Rows("insert into TBL_SALES_E_Invoice_E_WAY (SalesBillId,InvType,EwbNo,EwbDt,EwbValidTill) values (" & Bill(0) & ",'INV','" & Ewb & "','" &
-             DtToYMD(Today) & "','" & DtToYMD(Today) & "') returning SalesBillId")
+        Dim Bill = SalesBillTest.SavedBill("PB" & Now.Ticks, 12, "33ABCDE1234F1Z5", "450").Split(","c)
+        Dim Generate = Listed(frmLogin.FMain.MnuEway, Today, False)
+        Tick(Generate, Bill(0))
+        AnsweringOk(Sub() Generate.Button5.PerformClick())
+        Generate.Dispose()
+        ' 450 km: three days of 200 km (or part) from today, to the end of the day after.
+        Dim Issued = EwbNo("INV", Bill(1), Today) & "," & DtToYMD(Today) & "," & DtToYMD(Today.AddDays(3))
+        Dim Stored = "select EwbNo,EwbDt,EwbValidTill from TBL_SALES_E_Invoice_E_WAY where InvType='INV' and SalesBillId=" & Bill(0)
+        Assert.That(Rows(Stored), [Is].EqualTo(Issued), "the e-way bill as issued")
+        ' The bill (224.00) is under the e-way bill limits of the Part-B help: lowered through Masters > GST Limitation For Eway Bill, put back after.
+        Dim Limit = Sub(Gst As String, Igst As String)
+                        frmLogin.FMain.MenuItemGSTLimitationForEwayBill.PerformClick()
+                        Dim Limits = frmLogin.FMain.MdiChildren.OfType(Of FormGstLimitationForEwayBill).Single()
+                        EwayBillDetailsTest.Find(Of TextBox)(Limits, "TextBoxGstValue").Text = Gst
+                        EwayBillDetailsTest.Find(Of TextBox)(Limits, "TextBoxIgstValue").Text = Igst
+                        Answering(Sub() EwayBillDetailsTest.Find(Of Button)(Limits, "ButtonSave").PerformClick())
+                    End Sub
+        Dim Before = Rows("select EwayGSTAmount,EwayIGSTAmount from ELMEVEX_PARAMETERS_MST where Company_Id=" & gblCompDet.CompanyId & " and Branch_ID=" & gblBranchDet.Branch_Id).Split(","c)
+        Limit("100", "100")
         Dim City = "PartB City " & Bill(0)
         Rows("insert into ELMEVEX_CITY_MST (City_Id,City_Name) select coalesce(max(City_Id),0)+1,'" & City & "' from ELMEVEX_CITY_MST returning City_Id")
         frmLogin.FMain.MenuUpdateEwayDetailsPortal.PerformClick()
@@ -232,10 +248,21 @@ Public Class EwayBillTest
         Assert.That(Messages, [Is].EqualTo("Please Enter the Vehicle No;"))
 
         Dim Code = EwayBillDetailsTest.Find(Of TextBox)(Form, "txtCode")
-        Code.Text = Bill(1).Substring(2)
+        Code.Text = Rows("select Sales_Bill_No from ELMEVEX_Sales_Bill_Header where Sales_Bill_Id=" & Bill(0))
+        ' Other bills of this number may have live e-way bills too: the help list shown then is searched by the e-way bill number.
+        Dim Picker As New System.Windows.Forms.Timer With {.Interval = 200}
+        AddHandler Picker.Tick, Sub()
+                                    For Each Help In Application.OpenForms.OfType(Of frmHelp).Where(Function(f) f.Visible).ToArray()
+                                        Help.CmbColumns.SelectedItem = "EwbNo"
+                                        Help.txtSrch.Text = Issued.Split(","c)(0)
+                                        GetType(Control).GetMethod("OnKeyDown", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Help.txtSrch, {New KeyEventArgs(Keys.Enter)})
+                                    Next
+                                End Sub
+        Picker.Start()
         AnsweringOk(Sub() EwayBillDetailsTest.PressF2(Code))
-        Assert.That(EwayBillDetailsTest.Find(Of TextBox)(Form, "TxtEwbno").Text, [Is].EqualTo(Ewb), "the bill found by its live e-way bill")
-        Assert.That(EwayBillDetailsTest.Find(Of TextBox)(Form, "txtboxvehicleno").Text, [Is].EqualTo("KA01AB1234"))
+        Picker.Stop()
+        Assert.That(EwayBillDetailsTest.Find(Of TextBox)(Form, "TxtEwbno").Text, [Is].EqualTo(Issued.Split(","c)(0)), "the bill found by its live e-way bill")
+        Assert.That(EwayBillDetailsTest.Find(Of TextBox)(Form, "txtboxvehicleno").Text, [Is].EqualTo("TN09AB1234"))
         EwayBillDetailsTest.Find(Of TextBox)(Form, "txtboxvehicleno").Text = "TN10XY9876"
         Dim Cities = EwayBillDetailsTest.Find(Of ComboBox)(Form, "CmbCity")
         Cities.SelectedIndex = Cities.FindStringExact(City)
@@ -246,8 +273,8 @@ Public Class EwayBillTest
         AnsweringOk(Sub() Change.PerformClick())
         Assert.That(Messages, [Is].EqualTo("Do You Want to Update  E-Way Bill Vehicle No ?;Vehicle Details Successfully Updated  ;"))
         Assert.That(Rows("select VehNo,VehType,TransMode from EwbDtls where Sales_Bill_Id=" & Bill(0)), [Is].EqualTo("TN10XY9876,R,1"), "the bill's mode Road kept as its code")
-        Assert.That(Rows("select EwbNo,EwbDt,EwbValidTill from TBL_SALES_E_Invoice_E_WAY where InvType='INV' and SalesBillId=" & Bill(0)),
-                    [Is].EqualTo(Ewb & "," & DtToYMD(Today) & "," & DtToYMD(Today.AddDays(1))), "the portal's new validity stored")
+        Assert.That(Rows(Stored), [Is].EqualTo(Issued), "the validity issued with the e-way bill, answered and stored")
+        Limit(Before(0), Before(1))
         Form.Dispose()
         frmLogin.FMain.Dispose()
     End Sub

@@ -175,8 +175,8 @@ Public Class SalesBillTest
 
     ''' <summary>A bill saved through the screen (logged in, opened from its menu) as BillJob saves it: 2 of the item at 100 with
     ''' Rate% GST within the company's state (CGST and SGST ledgers of half the rate), to the customer with this GSTIN, sent by
-    ''' road over 85 km as typed on its Eway Bill Details tab; returns "id,number".</summary>
-    Public Shared Function SavedBill(ByVal N As String, ByVal Rate As Integer, ByVal Gstin As String) As String
+    ''' road over Km (85 unless given) as typed on its Eway Bill Details tab; returns "id,number".</summary>
+    Public Shared Function SavedBill(ByVal N As String, ByVal Rate As Integer, ByVal Gstin As String, Optional ByVal Km As String = "85") As String
         Masters(N)
         For Each Cat In If(Rate = 18, {}, {"CGST", "SGST"})
             Rows("insert into ELMEVEX_CUSTOMER_MST (Customer_Id,Customer_Name,Company_Id,Active,Common,Group_Id,TaxCat,TaxPer) select isnull(max(Customer_Id),0)+1,'" & Cat & " " & Rate / 2 & "% " & N & "',1,'Y','0',2,'" &
@@ -188,7 +188,7 @@ Public Class SalesBillTest
         Dim Form = NewBill(N, "2")
         Dim Find = Function(Name As String) Form.Controls.Find(Name, True).First()
         CType(Find("txtboxtransmode"), ComboBox).Text = "Road"
-        Find("txtboxdistance").Text = "85"
+        Find("txtboxdistance").Text = Km
         Find("txtboxvehicleno").Text = "TN09AB1234"
         CType(Find("txtboxvehicletype"), ComboBox).Text = "Regular"
         ClickToolbar(Form, "Save")

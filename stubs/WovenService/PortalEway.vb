@@ -2,7 +2,8 @@
 ' http://localhost:1133/portal/ewaybill/<action>): generate, cancel, generate from an IRN, cancel of that, and the part-B
 ' (vehicle) update. Sign-in is plain: the Gstin, Username and Password headers must be given, the GSTIN well formed.
 ' The e-way bill number is 12 digits of the SHA-256 of the document (GSTIN + type + number + date, or the IRN); it is
-' valid to the end of the day after one day per 200 km (or part) of the distance.
+' valid to the end of the day after one day per 200 km (or part) of the distance. A part-B (vehicle) update leaves that
+' validity as issued (kept here by e-way bill number; those issued with an IRN by the e-invoice stand-in are in its Irns).
 Imports System.Net
 Imports System.Security.Cryptography
 Imports System.Text
@@ -10,6 +11,9 @@ Imports System.Text.Json.Nodes
 Imports System.Text.RegularExpressions
 
 Partial Class Portal
+    ' The e-way bills this host issued: number -> valid upto.
+    Private Shared ReadOnly EwbValidUpto As New Concurrent.ConcurrentDictionary(Of String, String)
+
     Shared Function Ewaybill(request As HttpListenerRequest, body As String) As String
         Dim action = request.Url.Segments.Last().Trim("/"c).ToLowerInvariant()
         Dim irn = action.StartsWith("irn")
@@ -45,6 +49,7 @@ Partial Class Portal
                 Dim hash = SHA256.HashData(Encoding.UTF8.GetBytes(key))
                 Dim number = (BitConverter.ToUInt64(hash, 0) Mod 900000000000UL + 100000000000UL).ToString()
                 Dim validUpto = now.Date.AddDays(Math.Ceiling(distance / 200) + 1).AddSeconds(-1)
+                EwbValidUpto(number) = Stamp(validUpto)
                 If irn Then Return New JsonObject From {{"status_cd", "1"}, {"response_data", New JsonObject From {
                     {"EwbNo", number}, {"EwbDt", Stamp(now)}, {"EwbValidTill", Stamp(validUpto)}}}}.ToJsonString()
                 Return New JsonObject From {{"status", "1"}, {"data", New JsonObject From {
@@ -56,12 +61,15 @@ Partial Class Portal
                     {"ewayBillNo", text("ewbNo")}, {"cancelDate", Stamp(now)}}}}.ToJsonString()
             Case "vehicle"
                 If Not Regex.IsMatch(text("EwbNo"), "^[0-9]{12}$") Then Return Failed(irn, action, "Invalid e-way bill number " & text("EwbNo"))
+                Dim issued As String = Nothing
+                If Not EwbValidUpto.TryGetValue(text("EwbNo"), issued) Then issued = Irns.Values.Where(Function(a) a("EwbNo")?.ToString() = text("EwbNo")).Select(Function(a) a("EwbValidTill").ToString()).FirstOrDefault()
+                If issued Is Nothing Then Return Failed(irn, action, "No e-way bill " & text("EwbNo") & " was issued")
                 If Not {"1", "2", "3", "4"}.Contains(text("reasonCode")) Then Return Failed(irn, action, "Invalid reason code")
                 If text("fromplace") = "" OrElse Val(text("fromState")) = 0 Then Return Failed(irn, action, "From place and state are required")
                 If text("vehicleNo") <> "" AndAlso Not Regex.IsMatch(text("vehicleNo"), "^[A-Z]{2}[0-9]{1,2}[A-Z]{0,3}[0-9]{4}$") Then Return Failed(irn, action, "Invalid vehicle number " & text("vehicleNo"))
                 If text("vehicleNo") = "" AndAlso text("TransDocNo") = "" Then Return Failed(irn, action, "Vehicle number or transport document number is required")
                 Return New JsonObject From {{"status", "1"}, {"data", New JsonObject From {
-                    {"vehUpdDate", Stamp(now)}, {"validUpto", Stamp(now.Date.AddDays(2).AddSeconds(-1))}}}}.ToJsonString()
+                    {"vehUpdDate", Stamp(now)}, {"validUpto", issued}}}}.ToJsonString()
         End Select
         Return Failed(irn, action, "No such action " & action)
     End Function
