@@ -333,19 +333,13 @@ Public Class AdminLogsTest
         frmLogin.FMain.Dispose()
 
         ' The user's next login: the shortcut pane lists it, and a double click opens its screen.
-        Dim Doc As New Xml.XmlDocument
-        Doc.LoadXml(New WovenServ.WovenService().LoginRet.OuterXml)
-        Dim Screen As New frmLogin(cnvtToDs(Doc))
-        Screen.Show()
-        Screen.txtUserCode.Text = Code : Screen.txtPassword.Text = "pw" & Code.Substring(1)
-        Answering(Sub() Screen.BtnLogin.PerformClick())
+        LogIn(User:=Code, Password:="pw" & Code.Substring(1))
         Assert.That(Messages & gblUserId, [Is].EqualTo(UserId), "signed in as the user")
         Dim Pane = frmLogin.FMain.MdiChildren.OfType(Of FrmDisplayShortcuts).Single(Function(f) f.Created)
         Assert.That(String.Join(";", Pane.LstDisplay.Items.Cast(Of ListViewItem).Select(Function(i) i.Text & "," & i.SubItems(1).Text)), [Is].EqualTo("City Master,MnuCity"))
         Pane.LstDisplay.Items(0).Selected = True
         Answering(Sub() GetType(Control).GetMethod("OnDoubleClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Pane.LstDisplay, {EventArgs.Empty}))
         Assert.That(Messages & frmLogin.FMain.MdiChildren.OfType(Of FormcityMaster).Count, [Is].EqualTo("1"), "its screen opened")
-        Screen.Dispose()
         frmLogin.FMain.Dispose()
     End Sub
 End Class

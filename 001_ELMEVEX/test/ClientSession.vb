@@ -77,15 +77,21 @@ Public Class ClientSession
         Return String.Join(";", Table.Rows.Cast(Of DataRow).Select(Function(r) String.Join(",", Columns.Select(Function(c) CStr(r(c))))))
     End Function
 
-    ''' <summary>Logs in as admin through the login screen, as the program starts; returns the main window.</summary>
-    Public Shared Function LogIn(Optional ByVal Press As String = "Yes") As MdiMain
+    ''' <summary>The workbook that an export wrote since Before (the Excel stand-in writes a shown book, Book*.xlsx, to the temp folder).</summary>
+    Public Shared Function WrittenBook(ByVal Before As Date) As ClosedXML.Excel.XLWorkbook
+        Dim Book = New IO.DirectoryInfo(IO.Path.GetTempPath()).GetFiles("Book*.xlsx").Where(Function(f) f.LastWriteTime >= Before.AddSeconds(-1)).OrderBy(Function(f) f.LastWriteTime).Last()
+        Return New ClosedXML.Excel.XLWorkbook(Book.FullName)
+    End Function
+
+    ''' <summary>Logs in (as admin unless another user is given) through the login screen, as the program starts; returns the main window.</summary>
+    Public Shared Function LogIn(Optional ByVal Press As String = "Yes", Optional ByVal User As String = "admin", Optional ByVal Password As String = "admin") As MdiMain
         Dim domDoc As New Xml.XmlDocument
         domDoc.LoadXml(New WovenServ.WovenService().LoginRet.OuterXml)
         gblCompanyDS = cnvtToDs(domDoc)
         Dim Screen As New frmLogin(cnvtToDs(domDoc))
         Screen.Show()
-        Screen.txtUserCode.Text = "admin"
-        Screen.txtPassword.Text = "admin"
+        Screen.txtUserCode.Text = User
+        Screen.txtPassword.Text = Password
         Answering(Sub() Screen.BtnLogin.PerformClick(), Press)
         Assert.That(frmLogin.FMain, [Is].Not.Null, "logged in")
         Return frmLogin.FMain

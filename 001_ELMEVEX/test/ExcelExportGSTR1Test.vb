@@ -58,8 +58,7 @@ Public Class ExcelExportGSTR1Test
         Dim Before = Now
         Answering(AddressOf CType(Form.Controls.Find("BtnExcel", True).First(), Button).PerformClick)
         Assert.That(Messages, [Is].Empty, "exported without an error")
-        Dim Book = New IO.DirectoryInfo(IO.Path.GetTempPath()).GetFiles("Book*.xlsx").Where(Function(f) f.LastWriteTime >= Before.AddSeconds(-1)).OrderBy(Function(f) f.LastWriteTime).Last()
-        Return New ClosedXML.Excel.XLWorkbook(Book.FullName)
+        Return WrittenBook(Before)
     End Function
 
     ''' <summary>The cells of a sheet's row from column 1 to Last, joined by ",".</summary>

@@ -35,9 +35,8 @@ Public Class ExcelExportGSTR2ATest
     ''' <summary>The workbook the Excel stand-in wrote since Before: per sheet, its rows from row 3 on but the headers
     ''' (row 4), cells (a formula as written) joined by ",", rows by ";".</summary>
     Friend Shared Function Workbook(ByVal Before As Date) As Dictionary(Of String, String)
-        Dim Book = New IO.DirectoryInfo(IO.Path.GetTempPath()).GetFiles("Book*.xlsx").Where(Function(f) f.LastWriteTime >= Before.AddSeconds(-1)).OrderBy(Function(f) f.LastWriteTime).Last()
         Dim Result As New Dictionary(Of String, String)
-        Using Wb As New ClosedXML.Excel.XLWorkbook(Book.FullName)
+        Using Wb = WrittenBook(Before)
             For Each Ws In Wb.Worksheets
                 Dim Last = Ws.LastCellUsed()
                 Result(Ws.Name) = If(Last Is Nothing, "", String.Join(";", Enumerable.Range(3, Math.Max(0, Last.Address.RowNumber - 2)).Where(Function(r) r <> 4).Select(

@@ -95,16 +95,7 @@ Public Class GSTR2ReportTest
     Private Shared Sub ScreensJob()
         LogIn()
         Dim N = CStr(Now.Ticks), Name = "PB Supplier " & N, Gstin = "33PBSUP" & Right(N, 4) & "P1Z5"
-        frmLogin.FMain.MnuSuppMaster.PerformClick()
-        Dim Master = frmLogin.FMain.MdiChildren.OfType(Of FormCustomerMaster).Single()
-        ClickToolbar(Master, "Add")
-        Master.Controls.Find("TextboxName", True).First().Text = Name
-        Dim State = CType(Master.Controls.Find("CmbState", True).First(), ComboBox)
-        State.SelectedIndex = State.FindStringExact("Tamil Nadu")
-        Master.Controls.Find("txtGSTNo", True).First().Text = Gstin
-        ClickToolbar(Master, "Save")
-        Assert.That(Messages, [Is].EqualTo("Record Saved;"))
-        Master.Dispose()
+        PurchaseBillTest.SupplierFromMaster(Name, Gstin)
         Dim PurId = PurchaseBillTest.SavedBill(N, "2")
 
         frmLogin.FMain.MnuGSTRReport.PerformClick()

@@ -141,8 +141,7 @@ Public Class ProformaInvoiceTest
         Dim Before = Now
         ClickToolbar(Form, "Excel")
         Assert.That(Messages, [Is].EqualTo(Global_eXPORT_Message & ";Export Completed ;"))
-        Dim Book = New IO.DirectoryInfo(IO.Path.GetTempPath()).GetFiles("Book*.xlsx").Where(Function(f) f.LastWriteTime >= Before.AddSeconds(-1)).OrderBy(Function(f) f.LastWriteTime).Last()
-        Using Wb As New ClosedXML.Excel.XLWorkbook(Book.FullName)
+        Using Wb = WrittenBook(Before)
             Dim Sheet = Wb.Worksheet("PI-" & Box("TextboxQuotationNo").Text)
             Assert.That(Sheet.Cell(2, 2).GetString() & ";" & String.Join(";", Enumerable.Range(8, 9).Select(Function(R) Sheet.Cell(R, 3).GetString() & "," & Sheet.Cell(R, 9).GetString() & "," & Sheet.Cell(R, 10).GetString())),
                         [Is].EqualTo("PX Customer " & N & ";PX item 12 " & N & ",12,500;PX item 18 " & N & ",18,300;,Gross Amount,800;,Discount Amount,0;,CGST Amount,57;,SGST Amount,57;" &

@@ -152,6 +152,20 @@ Public Class PurchaseBillTest
         frmLogin.FMain.Dispose()
     End Sub
 
+    ''' <summary>A supplier in Tamil Nadu saved through Masters > Supplier Master, with this GSTIN.</summary>
+    Friend Shared Sub SupplierFromMaster(ByVal Name As String, ByVal Gstin As String)
+        frmLogin.FMain.MnuSuppMaster.PerformClick()
+        Dim Master = frmLogin.FMain.MdiChildren.OfType(Of FormCustomerMaster).Single()
+        ClickToolbar(Master, "Add")
+        Master.Controls.Find("TextboxName", True).First().Text = Name
+        Dim State = CType(Master.Controls.Find("CmbState", True).First(), ComboBox)
+        State.SelectedIndex = State.FindStringExact("Tamil Nadu")
+        Master.Controls.Find("txtGSTNo", True).First().Text = Gstin
+        ClickToolbar(Master, "Save")
+        Assert.That(Messages, [Is].EqualTo("Record Saved;"))
+        Master.Dispose()
+    End Sub
+
     <Test>
     Public Sub PlaceOfSupplyIsTheSuppliersState()
         ClientSession.InMessageLoop(AddressOf PlaceJob)
@@ -163,15 +177,7 @@ Public Class PurchaseBillTest
         Dim N = CStr(Now.Ticks)
         Masters(N)
         LogIn()
-        frmLogin.FMain.MnuSuppMaster.PerformClick()
-        Dim Master = frmLogin.FMain.MdiChildren.OfType(Of FormCustomerMaster).Single()
-        ClickToolbar(Master, "Add")
-        Master.Controls.Find("TextboxName", True).First().Text = "PB Tamil Nadu " & N
-        Dim State = CType(Master.Controls.Find("CmbState", True).First(), ComboBox)
-        State.SelectedIndex = State.FindStringExact("Tamil Nadu")
-        ClickToolbar(Master, "Save")
-        Assert.That(Messages, [Is].EqualTo("Record Saved;"))
-        Master.Dispose()
+        SupplierFromMaster("PB Tamil Nadu " & N, "")
 
         frmLogin.FMain.MenuItemPurchaseBill.PerformClick()
         Dim Form = frmLogin.FMain.MdiChildren.OfType(Of FormPurchaseBillNew).Single()

@@ -491,8 +491,7 @@ Public Class SalesBillTest
         Dim Before = Now
         ClickToolbar(Form, "Excel")
         Assert.That(Messages, [Is].EqualTo(Global_eXPORT_Message & ";Export Completed ;"))
-        Dim Book = New IO.DirectoryInfo(IO.Path.GetTempPath()).GetFiles("Book*.xlsx").Where(Function(f) f.LastWriteTime >= Before.AddSeconds(-1)).OrderBy(Function(f) f.LastWriteTime).Last()
-        Using Wb As New ClosedXML.Excel.XLWorkbook(Book.FullName)
+        Using Wb = WrittenBook(Before)
             Dim Sheet = Wb.Worksheet(1)
             Dim Cells = Function(R As Integer, Cols As String) String.Join(",", Cols.Split(","c).Select(Function(C) Sheet.Cell(R, CInt(C)).GetString()))
             Assert.That(Cells(2, "2,8"), [Is].EqualTo("SB Customer " & N & "," & BillNo & ",DATE :" & Format(Today, "dd/MM/yyyy")), "customer, number and date")

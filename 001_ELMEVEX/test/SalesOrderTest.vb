@@ -77,8 +77,7 @@ Public Class SalesOrderTest
         Dim Before = Now
         ClickToolbar(Form, "Print")
         Assert.That(Messages, [Is].EqualTo(Global_StrPrintMessage & ";Export Completed ;"))
-        Dim Book = New IO.DirectoryInfo(IO.Path.GetTempPath()).GetFiles("Book*.xlsx").Where(Function(f) f.LastWriteTime >= Before.AddSeconds(-1)).OrderBy(Function(f) f.LastWriteTime).Last()
-        Using Wb As New ClosedXML.Excel.XLWorkbook(Book.FullName)
+        Using Wb = WrittenBook(Before)
             Dim Sheet = Wb.Worksheet("SO-" & Stored(1))
             Assert.That(Sheet.Cell(2, 2).GetString() & "," & Sheet.Cell(2, 8).GetString() & "," & Sheet.Cell(9, 2).GetString() & "," & Sheet.Cell(9, 9).GetString(),
                         [Is].EqualTo(Name & "," & Stored(1) & "," & Name & " item,1000"), "printed: customer, number, line")

@@ -279,16 +279,10 @@ Public Class UserAdminTest
         frmLogin.FMain.Dispose()
 
         ' The user's next login: the two unticked items are disabled in the main window, the others not.
-        Dim Doc As New Xml.XmlDocument
-        Doc.LoadXml(New WovenServ.WovenService().LoginRet.OuterXml)
-        Dim Screen As New frmLogin(cnvtToDs(Doc))
-        Screen.Show()
-        Screen.txtUserCode.Text = Code : Screen.txtPassword.Text = "pw" & Code.Substring(1)
-        Answering(Sub() Screen.BtnLogin.PerformClick())
+        LogIn(User:=Code, Password:="pw" & Code.Substring(1))
         Assert.That(Messages & gblUserId, [Is].EqualTo(Id), "signed in as the user")
         Dim Main = frmLogin.FMain
         Assert.That({Main.MnuCity.Enabled, Main.MenuItemBrand.Enabled, Main.MenuItemUOM.Enabled, Main.MenuItemUOM.Visible}, [Is].EqualTo({False, False, True, True}))
-        Screen.Dispose()
         Main.Dispose()
     End Sub
 
