@@ -335,7 +335,8 @@ Partial Public Class FormSalesBill
 
     ''' <summary>
     ''' Picks lines of this customer's proforma invoices (of the bill's local or export kind) and
-    ''' writes them from the active row on: proforma number and id, product, units, quantity and
+    ''' writes them from the active row on: proforma number and id, the proforma line (the ordered
+    ''' quantity's tag, which the save keeps as PI_Detail_Id), product, units, quantity and
     ''' rate in the line's unit, discount, excise, GST with its ledgers from the tax ledger file,
     ''' MRP, purchase rates and stock; then recalculates the bill.
     ''' </summary>
@@ -377,6 +378,7 @@ Partial Public Class FormSalesBill
                     .Col = COLPri_Unit : .Text = Trim(PIHelp.UOM_Description(n)) : .CellTag = PIHelp.UOM_Id(n)
                     .Col = COLSec_Unit : .Text = Trim(PIHelp.SUOM_Description(n)) : .CellTag = PIHelp.Snd_UOM(n)
                     .Col = COLMRP : .Text = Format(IIf(MrpFromProduct = "Y", PIHelp.ProductMRP(n), PIHelp.mrpRate(n)), "#0.00")
+                    .Col = COLOrderedQty : .CellTag = PIHelp.Quotation_Detail_Id(n)
                     .Col = COLAct_Qty : .Text = PIHelp.Quotation_Qty(n)
                     .Col = COLAct_Rate : .Text = Format(PIHelp.Quotation_Rate(n), RateFormat)
                     .Col = COLNetrate : .Text = Format(PIHelp.Quotation_Rate(n) * (100 + PIHelp.Tax_Percentage(n)) / 100, RateFormat)

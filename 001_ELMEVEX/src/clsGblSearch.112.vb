@@ -971,6 +971,7 @@ Partial Public Class clsGblSearch
         Public Amount() As Double
         Public mrpRate() As Double
         Public ProductMRP() As Double
+        Public Quotation_Detail_Id() As Long
 
     End Structure
     Public Structure ELMEVEX_PIheaderType

@@ -151,6 +151,7 @@ Partial Public Class clsGblSearch
                 ReDim ty.Amount(HelpDT.Rows.Count - 1)
                 ReDim ty.mrpRate(HelpDT.Rows.Count - 1)
                 ReDim ty.ProductMRP(HelpDT.Rows.Count - 1)
+                ReDim ty.Quotation_Detail_Id(HelpDT.Rows.Count - 1)
                 ' Trim on a NULL column raises an error and jumps to the Catch. The ISNULL columns
                 ' in the query cannot do this.
                 For J = 0 To HelpDT.Rows.Count - 1
@@ -204,6 +205,7 @@ Partial Public Class clsGblSearch
                     ty.Amount(J) = Trim(HelpDT.Rows(J).Item("Amount"))
                     ty.mrpRate(J) = Val(HelpDT.Rows(J).Item("MRP_Rate"))
                     ty.ProductMRP(J) = Val(HelpDT.Rows(J).Item("ProductMRP"))
+                    ty.Quotation_Detail_Id(J) = Val(HelpDT.Rows(J).Item("Quotation_Detail_Id"))
 
                 Next
                 ' Ret is set only after every row has been copied. If an error occurs mid-loop,

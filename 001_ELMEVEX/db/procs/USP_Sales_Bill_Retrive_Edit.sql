@@ -1,6 +1,6 @@
 -- A saved sales bill for FormSalesBill.Retrive_Edit (@Sales_Bill_Id): the header with its customer, customer
 -- branch and e-way transport details (EwbDtls), its lines with product, units, ledgers and what returns or credit
--- notes took back, and its serial numbers.
+-- notes took back (a line from a proforma with the proforma's number), and its serial numbers.
 select H.Sales_Bill_Id, C.Customer_Name, H.Customer_Id as Customer_ID, isnull(C.Customer_Code, '') as Customer_Code,
        isnull(C.Address1, '') as Address1, isnull(C.Address2, '') as Address2, isnull(B.Branch_Name, '') as Branch_Name,
        isnull(H.Branch_Id, 0) as Branch_Id, isnull(H.SalesInvoice, '') as SalesInvoice, isnull(H.InvoiceType, 'L') as InvoiceType,
@@ -37,7 +37,8 @@ select D.Sales_Bill_Detail_Id, D.Product_Details_Id, isnull(V.ItemCode, '') as I
        isnull(D.OtherDesc, '') as OtherDesc, isnull(D.Delivery_Chellan_Id, 0) as Delivery_Chellan_Id, 0 as Delivery_Chellan_No,
        isnull(D.Delivery_Chellan_Detail_Id, 0) as Delivery_Chellan_Detail_Id, isnull(D.Order_Id, 0) as Order_Id, '' as Order_No,
        isnull(D.Order_Dtl_ID, 0) as Order_Dtl_ID, isnull(D.SO_Dtl_Id, 0) as SO_Dtl_Id, 0 as Order_Qty,
-       isnull(D.PIId, 0) as PIId, isnull(D.PI_Detail_Id, 0) as PI_Detail_Id, '' as Quotation_No,
+       isnull(D.PIId, 0) as PIId, isnull(D.PI_Detail_Id, 0) as PI_Detail_Id,
+       isnull((select P.Quotation_No::text from ELMEVEX_ProformaInvoice_Header as P where P.Quotation_Id = D.PIId), '') as Quotation_No,
        0 as Update_DN_Qty, 0 as AlreadyBilledQty, 0 as BalanceQty, H.CBranch_Id as Branch_Id,
        D.Sec_SoldQty, D.Pri_ReturnedRate
 from ELMEVEX_Sales_Bill_Detail as D
