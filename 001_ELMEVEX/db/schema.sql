@@ -1598,6 +1598,30 @@ create or replace trigger p8move_stock after insert or delete on ELMEVEX_PURCHAS
 create or replace trigger p8move_stock after insert or delete on ELMEVEX_BrachReturn_Detail for each row execute function p8move_stock();
 create or replace trigger p8move_stock after insert or delete on ELMEVEX_MaterialTransfer_Detail for each row execute function p8move_stock();
 
+-- p8pb_ir: purchase invoice "Receipt Against PO" (FormPurchaseBillNew: the receipt help offers a receipt while one of
+-- its lines has Act_Qty > BilledQty; USP_PURCHASE_RECEIPT_RETRIVE_EDIT_PB offers Act_Qty - IRUpdatedQty of a line). A
+-- bill line taken from a receipt line (PO_Receipt_Detail_Id) raises what was billed of it, in the actual unit: BilledQty
+-- and IRUpdatedQty (which the item receipt screen reads as "Purchase Bill Raised": no more edit or delete); a removed
+-- bill line (an edited or deleted bill) takes it back. Its goods came with the receipt: no stock move (see
+-- Elmevex_PurchaseBill_Dtl_Stock).
+alter table ELMEVEX_PURCHASE_RECEIPT_DETAIL add column if not exists BilledQty numeric(18,4) default 0;
+create or replace function p8pb_ir_billed() returns trigger language plpgsql as $$
+begin
+    if tg_op <> 'INSERT' then
+        update ELMEVEX_PURCHASE_RECEIPT_DETAIL set BilledQty = coalesce(BilledQty, 0) - coalesce(old.Act_Qty, 0),
+               IRUpdatedQty = coalesce(IRUpdatedQty, 0) - coalesce(old.Act_Qty, 0)
+         where PO_Receipt_Detail_Id = old.PO_Receipt_Detail_Id;
+    end if;
+    if tg_op <> 'DELETE' then
+        update ELMEVEX_PURCHASE_RECEIPT_DETAIL set BilledQty = coalesce(BilledQty, 0) + coalesce(new.Act_Qty, 0),
+               IRUpdatedQty = coalesce(IRUpdatedQty, 0) + coalesce(new.Act_Qty, 0)
+         where PO_Receipt_Detail_Id = new.PO_Receipt_Detail_Id;
+    end if;
+    return null;
+end $$;
+create or replace trigger p8pb_ir_billed after insert or update or delete on Elmevex_PurchaseBill_Dtl
+    for each row execute function p8pb_ir_billed();
+
 -- p8dc: Delivery Challan (FormDeliveryChellan: DeliveryChellanSave, DeliveryChellanDelete, ELMEVEX_DeliveryChellanHelp,
 -- print USP_Delivery_Challan_Details_Report) and its cancel screen (FormDeliveryChellanCancellation:
 -- DeliveryChellanCancellation). Also read by the sales bill's "invoice from DC" help

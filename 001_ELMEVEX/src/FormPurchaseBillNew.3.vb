@@ -208,7 +208,7 @@ Partial Public Class FormPurchaseBillNew
                     ' other receipts add only their ids to the grid load.
                     If objGblType.Ret = True Then
                         txtPINo.Text = Trim(objGblType.DC_No(0))
-                        dtPIdate.Text = Trim(objGblType.DC_Date(0))
+                        dtPIdate.Value = Date.ParseExact(Trim(objGblType.DC_Date(0)), "dd/MM/yyyy", Globalization.CultureInfo.InvariantCulture)
                         TextBoxSupplierCode.Text = Val(objGblType.Supplier_Code(0))
                         txtLedgerName.Text = Trim(objGblType.Supplier_Name(0))
                         TextBoxSupplierCode.Tag = Val(objGblType.Supplier_Id(0))

@@ -35,6 +35,8 @@ Partial Public Class FormPurchaseBillNew
             Dim param1, param2 As New WovenServ.SqlParameter
             Dim sql As String
             Dim Rowpos As Long
+            ' Its own data set: the previous rates looked up for each line (Get_Previous_InvoiceDtl) refill ModMain.DS.
+            Dim DS As DataSet
 
             Dim strval As String
             strval = ""

@@ -1,6 +1,6 @@
 -- USP_PurchaseBill_Retrive_Edit (@PurId): a saved purchase bill's lines (Table: FormPurchaseBillNew.Retrive_Edit reads
 -- them into the grid; the Purchase_bill_Details_Rdlc columns among them) and its other charges (Table1).
-select D.PurDtlId, D.PurId, coalesce(PH.PO_No::text, '') as PO_No, coalesce(D.PO_Id, 0) as PO_Id, '' as PO_Receipt_No, coalesce(D.PO_Receipt_Id, 0) as PO_Receipt_Id,
+select D.PurDtlId, D.PurId, coalesce(PH.PO_No::text, '') as PO_No, coalesce(D.PO_Id, 0) as PO_Id, coalesce(RH.PO_Receipt_No::text, '') as PO_Receipt_No, coalesce(D.PO_Receipt_Id, 0) as PO_Receipt_Id,
        coalesce(D.PO_Receipt_Detail_Id, 0) as PO_Receipt_Detail_Id, coalesce(D.PO_Detail_Id, 0) as PO_Detail_Id,
        coalesce(C.Category_Description, '') as Category_Description, coalesce(D.Category_Id, 0) as Category_Id,
        P.Product_Details_Code, coalesce(P.ItemCode, '') as ItemCode, P.Product_Details_Description, D.Product_Details_Id,
@@ -21,6 +21,7 @@ select D.PurDtlId, D.PurId, coalesce(PH.PO_No::text, '') as PO_No, coalesce(D.PO
 from Elmevex_PurchaseBill_Dtl as D
 join Elmevex_PurchaseBill_Hdr as H on H.PurId = D.PurId
 left join ELMEVEX_PO_Header as PH on PH.PO_Id = D.PO_Id
+left join ELMEVEX_PURCHASE_RECEIPT_HEADER as RH on RH.PO_Receipt_Id = D.PO_Receipt_Id
 left join ELMEVEX_Product_Details_MST as P on P.Product_Details_Id = D.Product_Details_Id
 left join ELMEVEX_Product_Category_MST as C on C.Category_Id = D.Category_Id
 left join ELMEVEX_Brand_MST as B on B.Brand_Id = P.Brand_Id
