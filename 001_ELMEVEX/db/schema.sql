@@ -1320,6 +1320,34 @@ end $$;
 create or replace trigger ELMEVEX_PO_No before insert on ELMEVEX_PO_Header
     for each row execute function ELMEVEX_PO_No();
 
+-- Purchase invoice "Against PO" (FormPurchaseBillNew.GridHelp column 2: the PO help and USP_PO_Retrive_PB offer a PO line
+-- while IRBilledQty = 0 and Order_Quantity > BilledQty; Retrive_New brings Order_Quantity - BilledQty of it, in the
+-- order's unit). What the bills took of a PO line: BilledQty, the actual quantity of each bill line made against the PO
+-- (its PO_Detail_Id, no item receipt); IRBilledQty, that of each bill line made from an item receipt of the PO line
+-- (PO_Receipt_Detail_Id; its PO line from the receipt line where the bill line lacks it). A line removed (an edited
+-- bill's old lines, a deleted bill: db/ops/PurchaseBillSave, PurchaseBillDelete) takes its quantity back. The stock of
+-- a bill against a PO comes in with the bill (Elmevex_PurchaseBill_Dtl_Stock), of one made from a receipt with the receipt.
+-- The trigger p8pb_po_billedqty follows the table (after Elmevex_PurchaseBill_Dtl_Stock).
+alter table ELMEVEX_PO_Detail add column if not exists BilledQty numeric(18,4) default 0;
+alter table ELMEVEX_PO_Detail add column if not exists IRBilledQty numeric(18,4) default 0;
+create or replace function p8pb_po_billedqty() returns trigger language plpgsql as $$
+begin
+    if tg_op = 'DELETE' then
+        update ELMEVEX_PO_Detail set BilledQty = coalesce(BilledQty, 0) - coalesce(old.Act_Qty, 0)
+         where coalesce(old.PO_Receipt_Detail_Id, 0) = 0 and PO_Detail_Id = old.PO_Detail_Id;
+        update ELMEVEX_PO_Detail set IRBilledQty = coalesce(IRBilledQty, 0) - coalesce(old.Act_Qty, 0)
+         where coalesce(old.PO_Receipt_Detail_Id, 0) <> 0 and PO_Detail_Id = coalesce(nullif(old.PO_Detail_Id, 0),
+               (select PO_Detail_Id from ELMEVEX_PURCHASE_RECEIPT_DETAIL where PO_Receipt_Detail_Id = old.PO_Receipt_Detail_Id));
+        return old;
+    end if;
+    update ELMEVEX_PO_Detail set BilledQty = coalesce(BilledQty, 0) + coalesce(new.Act_Qty, 0)
+     where coalesce(new.PO_Receipt_Detail_Id, 0) = 0 and PO_Detail_Id = new.PO_Detail_Id;
+    update ELMEVEX_PO_Detail set IRBilledQty = coalesce(IRBilledQty, 0) + coalesce(new.Act_Qty, 0)
+     where coalesce(new.PO_Receipt_Detail_Id, 0) <> 0 and PO_Detail_Id = coalesce(nullif(new.PO_Detail_Id, 0),
+           (select PO_Detail_Id from ELMEVEX_PURCHASE_RECEIPT_DETAIL where PO_Receipt_Detail_Id = new.PO_Receipt_Detail_Id));
+    return new;
+end $$;
+
 -- Purchase invoice (FormPurchaseBillNew, issue 8): the header and lines that PurchaseBillSave stores, the
 -- purchase bill helps (clsGblSearch ELMEVEX_PurchaseBillNewHelp ...), the previous-rate panels and the
 -- payment/ledger helps and reports read. Both spellings the readers use are kept (NetAmt and Net_Amount,
@@ -1401,6 +1429,9 @@ begin
 end $$;
 create or replace trigger Elmevex_PurchaseBill_Dtl_Stock after insert or update or delete on Elmevex_PurchaseBill_Dtl
     for each row execute function Elmevex_PurchaseBill_Dtl_Stock();
+-- What a bill line took of its PO line (p8pb_po_billedqty, with ELMEVEX_PO_Detail's BilledQty and IRBilledQty above).
+create or replace trigger p8pb_po_billedqty after insert or delete on Elmevex_PurchaseBill_Dtl
+    for each row execute function p8pb_po_billedqty();
 
 -- p8move: Item Receipt (FormPurchaseReceipt: POReceiptSave, ELMEVEX_POReceiptHelp, USP_PURCHASE_RECEIPT_RETRIVE_EDIT),
 -- Item Transfer To Warehouse (FormMaterialTransfer: BranchTransferSave, ELMEVEX_BranchTransferHelp) and

@@ -29,7 +29,7 @@ Public Class PurchaseBillTest
 
     ''' <summary>The masters a bill needs, under names of this run: a supplier (Sundry Creditors) in the company's
     ''' state, CGST and SGST 9% and IGST 18% ledgers, a warehouse, a product bought at 80 with 18% tax; the base currency if none.</summary>
-    Private Shared Sub Masters(ByVal N As String)
+    Friend Shared Sub Masters(ByVal N As String)
         Dim Id = Function(Table As String, Key As String) Val(Rows("select isnull(max(" & Key & "),0)+1 from " & Table))
         ' The supplier (unless the supplier master made it) as the master leaves it: every text column at least "", in Sundry Creditors (group 23).
         Rows("insert into ELMEVEX_CUSTOMER_MST select (jsonb_populate_record(null::ELMEVEX_CUSTOMER_MST, (select jsonb_object_agg(column_name, case when data_type like 'timestamp%' then to_jsonb(now())" &

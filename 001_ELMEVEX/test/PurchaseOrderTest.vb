@@ -13,7 +13,7 @@ Public Class PurchaseOrderTest
     End Sub
 
     ''' <summary>Act with its message boxes answered; the save's OK/Cancel question gets OK.</summary>
-    Private Shared Sub AnsweringOk(ByVal Act As Action)
+    Friend Shared Sub AnsweringOk(ByVal Act As Action)
         Dim Ok As New System.Windows.Forms.Timer With {.Interval = 100}
         AddHandler Ok.Tick, Sub()
                                 For Each f As Form In Application.OpenForms.Cast(Of Form).Where(Function(x) x.GetType().Name = "MessageBoxForm").ToArray()
