@@ -655,6 +655,13 @@ Partial Public Class FormPurchaseBillNew
         End With
     End Sub
     ''' <summary>
+    ''' A bill type chosen shows its source column (Against PO the PO number, Receipt Against PO the receipt number).
+    ''' </summary>
+    Private Sub CmbType_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles CmbType.SelectedIndexChanged
+        Hide_PO()
+    End Sub
+
+    ''' <summary>
     ''' Columns 22, 35 and 38 are hidden for every listed type. Type 1 shows column 2, type 2 shows
     ''' column 3, and type 0 hides both. Any other index, such as -1 with nothing selected, leaves
     ''' visibility unchanged.

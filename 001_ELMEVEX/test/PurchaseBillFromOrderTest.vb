@@ -66,6 +66,8 @@ Public Class PurchaseBillFromOrderTest
                           Find("TxtWarehouse").Text = "PB Store " & N
                           SalesBillTest.Press(Find("TxtWarehouse"), Keys.Enter)
                           CType(Find("CmbType"), ComboBox).SelectedIndex = 1
+                          Grid.Col = 2
+                          Assert.That(Grid.ColHidden, [Is].False, "the type shows the PO column")
                           Grid.SetActiveCell(2, 1)
                           If Offered Then SalesBillTest.Picking(Sub(List) List.Items(0).Checked = True, Sub() SalesBillTest.Press(Grid, Keys.Enter)) Else SalesBillTest.Press(Grid, Keys.Enter)
                       End Sub
