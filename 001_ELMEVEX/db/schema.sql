@@ -789,6 +789,16 @@ create table if not exists TblSerialNoHdr (
 -- E-invoice / e-way answers of a bill (the sales bill helps join it by SalesBillId).
 create table if not exists TBL_SALES_E_Invoice_E_WAY (
     SalesBillId bigint primary key);
+-- g33 (issue 33): an e-way bill's validity is kept as yyyymmdd, whichever path wrote it: the e-invoice's answer gives
+-- it as 'yyyy-mm-dd hh:mi:ss' (SalesEwayGenerateReport), the e-way paths as yyyymmdd, and the Part-B help keeps bills
+-- with convert(varchar(10),EwbValidTill,112) >= today (FormUdateBEwayBillDetails), which on text is its first 10 characters.
+create or replace function g33ewb_till() returns trigger language plpgsql as $$
+begin
+    if new.EwbValidTill ~ '^[0-9]{4}-[0-9]{2}-[0-9]{2}' then new.EwbValidTill := replace(left(new.EwbValidTill, 10), '-', ''); end if;
+    return new;
+end $$;
+create or replace trigger TBL_SALES_E_Invoice_E_WAY_Till before insert or update on TBL_SALES_E_Invoice_E_WAY
+    for each row execute function g33ewb_till();
 
 -- Users' customer log (the sales bill helps join it by Customer_Id).
 create table if not exists tbl_CustomerLog_dtl (Customer_Id bigint, userID bigint);

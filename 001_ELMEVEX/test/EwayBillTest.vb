@@ -229,6 +229,33 @@ Public Class EwayBillTest
         Dim Issued = EwbNo("INV", Bill(1), Today) & "," & DtToYMD(Today) & "," & DtToYMD(Today.AddDays(3))
         Dim Stored = "select EwbNo,EwbDt,EwbValidTill from TBL_SALES_E_Invoice_E_WAY where InvType='INV' and SalesBillId=" & Bill(0)
         Assert.That(Rows(Stored), [Is].EqualTo(Issued), "the e-way bill as issued")
+        PartB(Bill, Issued.Split(","c)(0))
+        Assert.That(Rows(Stored), [Is].EqualTo(Issued), "the validity issued with the e-way bill, answered and stored")
+    End Sub
+
+    <Test>
+    Public Sub PartBFindsTheEwayBillGivenWithTheEInvoice()
+        ClientSession.InMessageLoop(AddressOf PartBEInvoiceJob)
+    End Sub
+
+    ''' <summary>A bill saved through the sales bill screen, road over 85 km, e-invoiced through E invoice Generate, whose answer
+    ''' gives its e-way bill valid to the end of tomorrow (as yyyy-mm-dd hh:mi:ss): Update Part-B / Vehicle finds it and keeps
+    ''' that validity.</summary>
+    Private Shared Sub PartBEInvoiceJob()
+        IO.Directory.CreateDirectory(Environment.GetFolderPath(Environment.SpecialFolder.DesktopDirectory, Environment.SpecialFolderOption.DoNotVerify))
+        Dim Bill = SalesBillTest.SavedBill("PE" & Now.Ticks, 12, "33ABCDE1234F1Z5").Split(","c)
+        Dim Generate = EInvoiceGenerateTest.Listed(frmLogin.FMain.Mnueinvoice, False, Nothing, Today)
+        EInvoiceGenerateTest.TickAndClick(Generate, Bill(0), "Button5")
+        Generate.Dispose()
+        Dim Stored = "select EwbNo,EwbValidTill from TBL_SALES_E_Invoice_E_WAY where InvType='INV' and SalesBillId=" & Bill(0)
+        Dim EwbNo = Rows(Stored).Split(","c)(0)
+        PartB(Bill, EwbNo)
+        Assert.That(Rows(Stored), [Is].EqualTo(EwbNo & "," & DtToYMD(Today.AddDays(1))), "the validity given with the e-invoice, answered and stored")
+    End Sub
+
+    ''' <summary>Update Part-B / Vehicle (from its menu item) on the bill Bill ("id,number"), found through the help by its live e-way
+    ''' bill EwbNo: refused without a vehicle, then its new vehicle TN10XY9876 sent from a new city in Tamil Nadu and stored.</summary>
+    Private Shared Sub PartB(ByVal Bill() As String, ByVal EwbNo As String)
         ' The bill (224.00) is under the e-way bill limits of the Part-B help: lowered through Masters > GST Limitation For Eway Bill, put back after.
         Dim Limit = Sub(Gst As String, Igst As String)
                         frmLogin.FMain.MenuItemGSTLimitationForEwayBill.PerformClick()
@@ -254,14 +281,14 @@ Public Class EwayBillTest
         AddHandler Picker.Tick, Sub()
                                     For Each Help In Application.OpenForms.OfType(Of frmHelp).Where(Function(f) f.Visible).ToArray()
                                         Help.CmbColumns.SelectedItem = "EwbNo"
-                                        Help.txtSrch.Text = Issued.Split(","c)(0)
+                                        Help.txtSrch.Text = EwbNo
                                         GetType(Control).GetMethod("OnKeyDown", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Help.txtSrch, {New KeyEventArgs(Keys.Enter)})
                                     Next
                                 End Sub
         Picker.Start()
         AnsweringOk(Sub() EwayBillDetailsTest.PressF2(Code))
         Picker.Stop()
-        Assert.That(EwayBillDetailsTest.Find(Of TextBox)(Form, "TxtEwbno").Text, [Is].EqualTo(Issued.Split(","c)(0)), "the bill found by its live e-way bill")
+        Assert.That(EwayBillDetailsTest.Find(Of TextBox)(Form, "TxtEwbno").Text, [Is].EqualTo(EwbNo), "the bill found by its live e-way bill")
         Assert.That(EwayBillDetailsTest.Find(Of TextBox)(Form, "txtboxvehicleno").Text, [Is].EqualTo("TN09AB1234"))
         EwayBillDetailsTest.Find(Of TextBox)(Form, "txtboxvehicleno").Text = "TN10XY9876"
         Dim Cities = EwayBillDetailsTest.Find(Of ComboBox)(Form, "CmbCity")
@@ -273,7 +300,6 @@ Public Class EwayBillTest
         AnsweringOk(Sub() Change.PerformClick())
         Assert.That(Messages, [Is].EqualTo("Do You Want to Update  E-Way Bill Vehicle No ?;Vehicle Details Successfully Updated  ;"))
         Assert.That(Rows("select VehNo,VehType,TransMode from EwbDtls where Sales_Bill_Id=" & Bill(0)), [Is].EqualTo("TN10XY9876,R,1"), "the bill's mode Road kept as its code")
-        Assert.That(Rows(Stored), [Is].EqualTo(Issued), "the validity issued with the e-way bill, answered and stored")
         Limit(Before(0), Before(1))
         Form.Dispose()
         frmLogin.FMain.Dispose()
