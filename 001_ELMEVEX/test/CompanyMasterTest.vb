@@ -65,6 +65,28 @@ Public Class CompanyMasterTest
             End Sub)
     End Sub
 
+    ''' <summary>The seeded company found on its screen shows its code; saved again, it keeps it.</summary>
+    <Test>
+    Public Sub SeededCompanyKeepsItsCode()
+        ClientSession.InMessageLoop(
+            Sub()
+                LogIn()
+                Dim Was = Rows("select Company_Code,StateId from ELMEVEX_COMPANY_MST where Company_Id=1").Split(","c)
+                frmLogin.FMain.MenuItemCompany.PerformClick()
+                Dim Form = frmLogin.FMain.MdiChildren.OfType(Of FormCompanyMaster).Single()
+                Box(Form, "TextboxName").Text = "Demo Trading Company"
+                ClickToolbar(Form, "Help")
+                Assert.That(Box(Form, "TextboxName").Tag & "," & Box(Form, "TextBoxCode").Text, [Is].EqualTo("1," & Was(0)), "its code shown")
+                ClickToolbar(Form, "Edit")
+                ClickToolbar(Form, "Save")
+                Assert.That(Messages & Rows("select Company_Code from ELMEVEX_COMPANY_MST where Company_Id=1"), [Is].EqualTo("Record Saved;" & Was(0)), "its code kept")
+                ' The screen sends the state code as StateId: the seeded one is put back.
+                Rows("update ELMEVEX_COMPANY_MST set StateId=" & Was(1) & " where Company_Id=1 returning Company_Id")
+                Form.Dispose()
+                frmLogin.FMain.Dispose()
+            End Sub)
+    End Sub
+
     ''' <summary>The logged-in company found on its screen, edited: its logo and banner loaded from PNG files (the banner
     ''' through its Image not found link) and saved; found again they are shown; a sales bill's print carries the logo;
     ''' cleared and saved, none is stored.</summary>
