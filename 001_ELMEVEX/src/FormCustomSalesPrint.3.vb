@@ -341,7 +341,11 @@ Partial Public Class FormCustomSalesPrint
             ' Any exception from here to the matching Catch is absorbed with no message. The
             ' parameters that would have been set after the failing step stay unset, and execution
             ' goes on to the currency lookup.
+            ' The pictures are written into the "Dont Delete" folder, made when missing, by a path with the
+            ' platform's separators (the imaging library takes the name as it is given).
+            Dim PicFolder As String = (Application.StartupPath & "\Dont Delete\").Replace("\"c, Path.DirectorySeparatorChar)
             Try
+                Directory.CreateDirectory(PicFolder)
                 ' When the logo lookup returns no table, Logo is not set at all. Every other path
                 ' sets it, to either a path or an empty string.
                 If DsImage.Tables.Count > 0 Then
@@ -357,10 +361,10 @@ Partial Public Class FormCustomSalesPrint
                             Dim mstream As New System.IO.MemoryStream(byteLogo)
 
                             TempImg = System.Drawing.Image.FromStream(mstream)
-                            ' Images go to fixed file names under StartupPath\Dont Delete and are
+                            ' Images go to fixed file names in the Dont Delete folder and are
                             ' overwritten on each print. The report receives only the path, so the
                             ' file must still exist when CreatePDF runs.
-                            TempImg.Save(Application.StartupPath & "\Dont Delete\TempPhoto.jpeg")
+                            TempImg.Save(PicFolder & "TempPhoto.jpeg")
                             imgpath = Application.StartupPath & "\Dont Delete\TempPhoto.jpeg"
                             If System.IO.File.Exists(imgpath) Then
 
@@ -389,7 +393,7 @@ Partial Public Class FormCustomSalesPrint
                             Dim mstream As New System.IO.MemoryStream(byteLogo)
 
                             TempImg = System.Drawing.Image.FromStream(mstream)
-                            TempImg.Save(Application.StartupPath & "\Dont Delete\TempPhoto2.jpeg")
+                            TempImg.Save(PicFolder & "TempPhoto2.jpeg")
                             imagesealpath = Application.StartupPath & "\Dont Delete\TempPhoto2.jpeg"
                             If System.IO.File.Exists(imagesealpath) Then
 
@@ -419,7 +423,7 @@ Partial Public Class FormCustomSalesPrint
                         Dim mstream As New System.IO.MemoryStream(byteLogo)
 
                         TempBanImg = System.Drawing.Image.FromStream(mstream)
-                        TempBanImg.Save(Application.StartupPath & "\Dont Delete\TempBanPhoto.jpeg")
+                        TempBanImg.Save(PicFolder & "TempBanPhoto.jpeg")
                         imgbanpath = Application.StartupPath & "\Dont Delete\TempBanPhoto.jpeg"
                         If System.IO.File.Exists(imgbanpath) Then
 
@@ -449,7 +453,7 @@ Partial Public Class FormCustomSalesPrint
                                 Dim mstream As New System.IO.MemoryStream(byteLogo)
 
                                 TempBankImg = System.Drawing.Image.FromStream(mstream)
-                                TempBankImg.Save(Application.StartupPath & "\Dont Delete\TempBankPhoto.jpeg")
+                                TempBankImg.Save(PicFolder & "TempBankPhoto.jpeg")
                                 bankPath = Application.StartupPath & "\Dont Delete\TempBankPhoto.jpeg"
                                 If System.IO.File.Exists(bankPath) Then
 

@@ -65,6 +65,45 @@ Public Class CompanyMasterTest
             End Sub)
     End Sub
 
+    ''' <summary>Masters > Company with the logged-in company found on it by its help.</summary>
+    Private Shared Sub Found(ByVal Form As Form)
+        Box(Form, "TextboxName").Text = gblCompDet.Company
+        ClickToolbar(Form, "Help")
+        Assert.That(Box(Form, "TextboxName").Tag, [Is].EqualTo(gblCompId))
+    End Sub
+
+    ''' <summary>Save on the company's screen; the code and state it changes are put back (the screen keeps only a numeric
+    ''' code and sends the state code as StateId).</summary>
+    Private Shared Sub Saved(ByVal Form As Form)
+        Dim Was = Rows("select Company_Code,StateId from ELMEVEX_COMPANY_MST where Company_Id=" & gblCompId).Split(","c)
+        ClickToolbar(Form, "Save")
+        Rows("update ELMEVEX_COMPANY_MST set Company_Code='" & Was(0) & "',StateId=" & Was(1) & " where Company_Id=" & gblCompId & " returning Company_Id")
+    End Sub
+
+    ''' <summary>The logged-in company found on Masters > Company, edited: its logo loaded from the picture file Logo (and
+    ''' what Also loads) and saved. Returns the screen, still open.</summary>
+    Friend Shared Function LogoSaved(ByVal Logo As String, Optional ByVal Also As Action(Of Form) = Nothing) As Form
+        frmLogin.FMain.MenuItemCompany.PerformClick()
+        Dim Form = frmLogin.FMain.MdiChildren.OfType(Of FormCompanyMaster).Single()
+        Found(Form)
+        ClickToolbar(Form, "Edit")
+        ProductDetailsTest.Loading(Logo, AddressOf CType(Box(Form, "ButtonLoadImage"), Button).PerformClick)
+        If Also IsNot Nothing Then Also(Form)
+        Saved(Form)
+        Assert.That(Messages, [Is].EqualTo("Record Saved;"))
+        Return Form
+    End Function
+
+    ''' <summary>The picture in the file that a print's parameter Name names (Printed: the print's text or its viewer's):
+    ''' its size and the colour of its pixel (2, 1), or "none".</summary>
+    Friend Shared Function Carried(ByVal Printed As String, ByVal Name As String) As String
+        Dim Picture = Text.RegularExpressions.Regex.Match(Printed, "  " & Name & " = (.*?)(\) '|\r|\n|$)").Groups(1).Value.Replace("\\", "\")
+        If Picture = "" Then Return "none"
+        Using Img As New Drawing.Bitmap(New IO.MemoryStream(IO.File.ReadAllBytes(Picture)))
+            Return Img.Width & "x" & Img.Height & "," & Img.GetPixel(2, 1).Name
+        End Using
+    End Function
+
     ''' <summary>The logged-in company found on its screen, edited: its logo and banner loaded from PNG files (the banner
     ''' through its Image not found link) and saved; found again they are shown; a sales bill's print carries the logo;
     ''' cleared and saved, none is stored.</summary>
@@ -77,32 +116,21 @@ Public Class CompanyMasterTest
                 Dim Bytes = Function(File As String) Convert.ToBase64String(IO.File.ReadAllBytes(File))
                 Dim Bill = DCReportBillWiseTest.Bill(N, 0)
                 LogIn()
-                Dim Was = Rows("select Company_Code,StateId from ELMEVEX_COMPANY_MST where Company_Id=" & gblCompId).Split(","c)
-                frmLogin.FMain.MenuItemCompany.PerformClick()
-                Dim Form = frmLogin.FMain.MdiChildren.OfType(Of FormCompanyMaster).Single()
-                Dim Found = Sub()
-                                Box(Form, "TextboxName").Text = gblCompDet.Company
-                                ClickToolbar(Form, "Help")
-                                Assert.That(Box(Form, "TextboxName").Tag, [Is].EqualTo(gblCompId))
-                            End Sub
                 Dim Stored = Function() Rows("select Company_logo,BannerLogo from ELMEVEX_COMPANY_MST where Company_Id=" & gblCompId)
-                Found()
-                ClickToolbar(Form, "Edit")
-                ProductDetailsTest.Loading(Logo, AddressOf CType(Box(Form, "ButtonLoadImage"), Button).PerformClick)
-                Dim Link = CType(Box(Form, "LinkLabelBannerImg"), LinkLabel)
-                ProductDetailsTest.Loading(Banner, Sub() GetType(LinkLabel).GetMethod("OnLinkClicked", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Link, {New LinkLabelLinkClickedEventArgs(Link.Links(0))}))
-                Assert.That(Box(Form, "LabelFileName").Text & "," & Box(Form, "LabelBannerFileName").Text & "," & Link.Visible, [Is].EqualTo(IO.Path.GetFileName(Logo) & "," & IO.Path.GetFileName(Banner) & ",False"))
-                ClickToolbar(Form, "Save")
-                Assert.That(Messages, [Is].EqualTo("Record Saved;"))
+                Dim Form = LogoSaved(Logo, Sub(Company)
+                                               Dim BanLink = CType(Box(Company, "LinkLabelBannerImg"), LinkLabel)
+                                               ProductDetailsTest.Loading(Banner, Sub() GetType(LinkLabel).GetMethod("OnLinkClicked", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(BanLink, {New LinkLabelLinkClickedEventArgs(BanLink.Links(0))}))
+                                               Assert.That(Box(Company, "LabelFileName").Text & "," & Box(Company, "LabelBannerFileName").Text & "," & BanLink.Visible, [Is].EqualTo(IO.Path.GetFileName(Logo) & "," & IO.Path.GetFileName(Banner) & ",False"))
+                                           End Sub)
                 Assert.That(Stored(), [Is].EqualTo(Bytes(Logo) & "," & Bytes(Banner)), "the files' bytes stored")
 
                 Form.Dispose()
                 frmLogin.FMain.MenuItemCompany.PerformClick()
                 Form = frmLogin.FMain.MdiChildren.OfType(Of FormCompanyMaster).Single()
-                Found()
+                Found(Form)
                 Dim Shown = Function(Name As String) CType(Box(Form, Name), PictureBox)
                 Assert.That(Convert.ToBase64String(Shown("PictureBoxlogo").Tag) & "," & Convert.ToBase64String(Shown("PictureBoxBannerlogo").Tag), [Is].EqualTo(Stored()), "shown again when found")
-                Link = CType(Box(Form, "LinkLabelNotFound"), LinkLabel)
+                Dim Link = CType(Box(Form, "LinkLabelNotFound"), LinkLabel)
                 Assert.That(Shown("PictureBoxlogo").Image.Size.ToString() & "," & Link.Visible, [Is].EqualTo(New Drawing.Size(6, 4).ToString() & ",False"))
 
                 Rows("update ELMEVEX_PARAMETERS_MST set ChkCompanylogo='Y' where Company_Id=" & gblCompId & " returning Company_Id")
@@ -119,24 +147,15 @@ Public Class CompanyMasterTest
                 Assert.That(Messages, [Is].EqualTo(Global_StrPrintMessage & ";"), "printed")
                 Dim Printed = String.Join("", IO.Directory.GetFiles(Folder).Except(Before).Select(Function(f) IO.File.ReadAllText(f)))
                 ' The print's Logo and BanLogo name the files of the pictures: their size and red dot.
-                Dim Carried = Function(Name As String)
-                                  Dim Picture = Text.RegularExpressions.Regex.Match(Printed, "\(  " & Name & " = (.+?)\) '").Groups(1).Value.Replace("\\", "\")
-                                  If Picture = "" Then Return "none"
-                                  Using Img As New Drawing.Bitmap(New IO.MemoryStream(IO.File.ReadAllBytes(Picture)))
-                                      Return Img.Width & "x" & Img.Height & "," & Img.GetPixel(2, 1).Name
-                                  End Using
-                              End Function
-                Assert.That(Carried("Logo") & ";" & Carried("BanLogo"), [Is].EqualTo("6x4,ffff0000;12x4,ffff0000"), "the bill's print carries the logo and the banner")
+                Assert.That(Carried(Printed, "Logo") & ";" & Carried(Printed, "BanLogo"), [Is].EqualTo("6x4,ffff0000;12x4,ffff0000"), "the bill's print carries the logo and the banner")
                 Print.Dispose()
 
                 ClickToolbar(Form, "Edit")
                 Answering(AddressOf CType(Box(Form, "ButtonClearImage"), Button).PerformClick)
                 Answering(AddressOf CType(Box(Form, "btnBannerClearImage"), Button).PerformClick)
                 Assert.That(Shown("PictureBoxlogo").Image Is Nothing And Link.Visible, [Is].True, "cleared")
-                ClickToolbar(Form, "Save")
+                Saved(Form)
                 Assert.That(Messages & Stored(), [Is].EqualTo("Record Saved;,"), "none stored once cleared")
-                ' The screen keeps only a numeric code and sends the state code as StateId: the seeded company's are put back.
-                Rows("update ELMEVEX_COMPANY_MST set Company_Code='" & Was(0) & "',StateId=" & Was(1) & " where Company_Id=" & gblCompId & " returning Company_Id")
                 Form.Dispose()
                 frmLogin.FMain.Dispose()
             End Sub)

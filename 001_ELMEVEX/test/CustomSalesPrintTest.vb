@@ -32,7 +32,11 @@ Public Class CustomSalesPrintTest
              " having not exists (select 1 from CurrencyMaster where BaseCurrency='Y' and Active=1) returning CurrencyId")
         Bill(A, Product, 30, 1, 50)
         Dim One = Bill(A, Product, 5, 2, 100), Two = Bill(A, Product, 2, 3, 200)
+        ' The company's logo, 8 x 4 with a red dot, saved through Masters > Company; the screen reads its print setting, on, when it opens.
+        CompanyMasterTest.LogoSaved(ProductDetailsTest.Picture("cbplogo" & Now.Ticks, 8)).Dispose()
+        Rows("update ELMEVEX_PARAMETERS_MST set ChkCompanylogo='Y' where Company_Id=" & gblCompId & " returning Company_Id")
         frmLogin.FMain.MenuItemCustomBillPrint.PerformClick()
+        Rows("update ELMEVEX_PARAMETERS_MST set ChkCompanylogo='N' where Company_Id=" & gblCompId & " returning Company_Id")
         Dim Form = frmLogin.FMain.MdiChildren.OfType(Of FormCustomSalesPrint).Single()
         Assert.That(Form.Tag, [Is].EqualTo("R"))
         Form.DateTimePickerFromDate.Value = Today.AddDays(-10)
@@ -59,6 +63,7 @@ Public Class CustomSalesPrintTest
         Assert.That(IO.File.Exists(Pdf(Two)) And Not IO.File.Exists(Pdf(One)), [Is].True, "the ticked bill's PDF only")
         Assert.That(IO.File.ReadAllText(CryXmlPath & "\SalesBillPrint.xml"), Does.Contain(Name & " item").And.Contain("<Quantity>3.0000<").And.Contain("<taxableamt>600.0000<"), "its data")
         Assert.That(Text.Encoding.GetEncoding(28591).GetString(IO.File.ReadAllBytes(Pdf(Two))), Does.Contain("RsInWords = Seven Hundred Eight  Only."), "the amount in words")
+        Assert.That(CompanyMasterTest.Carried(Text.Encoding.GetEncoding(28591).GetString(IO.File.ReadAllBytes(Pdf(Two))), "Logo"), [Is].EqualTo("8x4,ffff0000"), "its Logo names a file with the company's logo")
         IO.File.Delete(Pdf(Two))
         IO.File.Delete(CryXmlPath & "\SalesBillPrint.xml")
         Form.DateTimePickerFromDate.Value = Today.AddDays(1)
@@ -72,6 +77,7 @@ Public Class CustomSalesPrintTest
         Rows("delete from ELMEVEX_Sales_Bill_Header where Customer_Id=" & A & " returning Sales_Bill_Id")
         Rows("delete from ELMEVEX_Product_Details_MST where Product_Details_Id=" & Product & " returning Product_Details_Id")
         Rows("delete from ELMEVEX_CUSTOMER_MST where Customer_Id=" & A & " returning Customer_Id")
+        Rows("update ELMEVEX_COMPANY_MST set Company_logo=null where Company_Id=" & gblCompId & " returning Company_Id")
         frmLogin.FMain.Dispose()
     End Sub
 

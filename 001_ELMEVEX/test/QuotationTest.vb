@@ -19,6 +19,8 @@ Public Class QuotationTest
 
     Private Shared Sub QuotationJob()
         LogIn()
+        ' The company's logo, 7 x 4 with a red dot, saved through Masters > Company for the print below.
+        CompanyMasterTest.LogoSaved(ProductDetailsTest.Picture("qlogo" & Now.Ticks, 7)).Dispose()
         Dim Name = "Quotation customer " & Now.Ticks
         ' A customer as the customer master leaves it: every text column at least "", in Sundry Debtors (group 27).
         Rows("insert into ELMEVEX_CUSTOMER_MST select (jsonb_populate_record(null::ELMEVEX_CUSTOMER_MST, (select jsonb_object_agg(column_name, case when data_type like 'timestamp%' then to_jsonb(now())" &
@@ -69,6 +71,7 @@ Public Class QuotationTest
         Dim Viewer = Application.OpenForms.OfType(Of frmCryReport).Single().crv
         Dim Words = Viewer.Controls.OfType(Of TabControl).Single().TabPages(0).Controls(0).Text
         Assert.That(Words, Does.Contain("One Thousand"), "printed from USP_Quotation_Print_Img: the net amount in words")
+        Assert.That(CompanyMasterTest.Carried(Words, "Logo"), [Is].EqualTo("7x4,ffff0000"), "its Logo names a file with the company's logo")
         ' The viewer's Mail icon shows the panel with the customer's address; Send puts the mail, the print's PDF attached, in the mail folder.
         CRMMailTest.UseTheClientMailSettings()
         Dim MailViewer = Application.OpenForms.OfType(Of frmCryReport).Single()
@@ -93,7 +96,7 @@ Public Class QuotationTest
         ClickToolbar(Form, "Delete")
         Assert.That(Messages, [Is].EqualTo(Global_StrDeleteMessage & ";Record Deleted;"))
         Assert.That(Stored() & Rows("select Quotation_Id from ELMEVEX_Quotation_Header where Quotation_Id=" & Id), [Is].Empty)
-        Rows("delete from ELMEVEX_Product_Details_MST where Product_Details_Id=" & Prod & ";delete from ELMEVEX_CUSTOMER_MST where Customer_Name='" & Name & "'")
+        Rows("delete from ELMEVEX_Product_Details_MST where Product_Details_Id=" & Prod & ";delete from ELMEVEX_CUSTOMER_MST where Customer_Name='" & Name & "';update ELMEVEX_COMPANY_MST set Company_logo=null where Company_Id=" & gblCompId)
         Form.Dispose()
         frmLogin.FMain.Dispose()
     End Sub
