@@ -1744,6 +1744,45 @@ end $$;
 drop trigger if exists p8sb_orderqty on ELMEVEX_Sales_Bill_Detail;
 create trigger p8sb_orderqty after insert or delete on ELMEVEX_Sales_Bill_Detail for each row execute function p8sb_orderqty();
 
+-- Bills and proformas made from delivery challans (invoice type "From Delivery Challan": the challan helps and
+-- USP_MultipleDeliveryChellan_Retrive_DC). What sales bills took of a challan line (SaleQty, in the primary unit): each line
+-- of a bill that is not cancelled made from it (its Delivery_Chellan_Detail_Id) adds its primary quantity, a deleted line
+-- (SalesBillDelete, an edit's old lines) or a cancelled bill (SalesBillCancellation) takes it back; Invoice_Raised is 'Y'
+-- while it is billed in full. The bill's help offers a line while Quantity > SaleQty; the proforma's reads SI_Raised (a sales
+-- bill took of it). The goods moved with the challan: ELMEVEX_Sales_Bill_Detail_Stock moves none for such lines.
+alter table ELMEVEX_Delivery_Chellan_Detail add column if not exists SI_Raised citext
+    generated always as ((case when coalesce(SaleQty, 0) > 0 then 'Y' else 'N' end)::citext) stored;
+create or replace function p8sb_dcqty() returns trigger language plpgsql as $$
+begin
+    if tg_op = 'DELETE' then
+        update ELMEVEX_Delivery_Chellan_Detail set SaleQty = coalesce(SaleQty, 0) - coalesce(old.Pri_Qty, 0),
+               Invoice_Raised = case when coalesce(SaleQty, 0) - coalesce(old.Pri_Qty, 0) >= Quantity then 'Y' else 'N' end
+        where Delivery_Chellan_Detail_Id = old.Delivery_Chellan_Detail_Id
+          and not exists (select 1 from ELMEVEX_Sales_Bill_Header where Sales_Bill_Id = old.Sales_Bill_Id and Cancellation = 'Y');
+        return old;
+    end if;
+    update ELMEVEX_Delivery_Chellan_Detail set SaleQty = coalesce(SaleQty, 0) + coalesce(new.Pri_Qty, 0),
+           Invoice_Raised = case when coalesce(SaleQty, 0) + coalesce(new.Pri_Qty, 0) >= Quantity then 'Y' else 'N' end
+    where Delivery_Chellan_Detail_Id = new.Delivery_Chellan_Detail_Id
+      and not exists (select 1 from ELMEVEX_Sales_Bill_Header where Sales_Bill_Id = new.Sales_Bill_Id and Cancellation = 'Y');
+    return new;
+end $$;
+drop trigger if exists p8sb_dcqty on ELMEVEX_Sales_Bill_Detail;
+create trigger p8sb_dcqty after insert or delete on ELMEVEX_Sales_Bill_Detail for each row execute function p8sb_dcqty();
+create or replace function p8sb_dccancel() returns trigger language plpgsql as $$
+declare Way integer := case when new.Cancellation = 'Y' then -1 else 1 end;
+begin
+    update ELMEVEX_Delivery_Chellan_Detail as DD set SaleQty = coalesce(DD.SaleQty, 0) + Way * B.Qty,
+           Invoice_Raised = case when coalesce(DD.SaleQty, 0) + Way * B.Qty >= DD.Quantity then 'Y' else 'N' end
+      from (select Delivery_Chellan_Detail_Id, sum(coalesce(Pri_Qty, 0)) as Qty from ELMEVEX_Sales_Bill_Detail
+             where Sales_Bill_Id = new.Sales_Bill_Id group by Delivery_Chellan_Detail_Id) as B
+     where DD.Delivery_Chellan_Detail_Id = B.Delivery_Chellan_Detail_Id;
+    return new;
+end $$;
+drop trigger if exists p8sb_dccancel on ELMEVEX_Sales_Bill_Header;
+create trigger p8sb_dccancel after update of Cancellation on ELMEVEX_Sales_Bill_Header for each row
+    when ((coalesce(old.Cancellation, 'N') = 'Y') <> (coalesce(new.Cancellation, 'N') = 'Y')) execute function p8sb_dccancel();
+
 -- p8disp: Delivery Note Return Receipt (FormDeliveryReturnReceipt: DCReturnSave, DCReturnDelete,
 -- ELMEVEX_DCReturnDisplayHelp / ELMEVEX_DCReturnDisplaySearchHelp), Dispatch Advice (FormDispatchAdvice: DispatchSave,
 -- ELMEVEX_DISPATCH_Help) and Delivery Notification (FormDeliveryNotification: Delivary_Notify_Save, ELMEVEX_Delivery_Help).
