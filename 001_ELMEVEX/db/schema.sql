@@ -1750,6 +1750,7 @@ create trigger p8sb_orderqty after insert or delete on ELMEVEX_Sales_Bill_Detail
 -- (SalesBillDelete, an edit's old lines) or a cancelled bill (SalesBillCancellation) takes it back; Invoice_Raised is 'Y'
 -- while it is billed in full. The bill's help offers a line while Quantity > SaleQty; the proforma's reads SI_Raised (a sales
 -- bill took of it). The goods moved with the challan: ELMEVEX_Sales_Bill_Detail_Stock moves none for such lines.
+-- PF_Inv_Raised: a proforma line keeps the challan line (ProformaInvoiceSave; its edit and ProformaDelete drop lines).
 alter table ELMEVEX_Delivery_Chellan_Detail add column if not exists SI_Raised citext
     generated always as ((case when coalesce(SaleQty, 0) > 0 then 'Y' else 'N' end)::citext) stored;
 create or replace function p8sb_dcqty() returns trigger language plpgsql as $$
@@ -1782,6 +1783,16 @@ end $$;
 drop trigger if exists p8sb_dccancel on ELMEVEX_Sales_Bill_Header;
 create trigger p8sb_dccancel after update of Cancellation on ELMEVEX_Sales_Bill_Header for each row
     when ((coalesce(old.Cancellation, 'N') = 'Y') <> (coalesce(new.Cancellation, 'N') = 'Y')) execute function p8sb_dccancel();
+create or replace function p8pi_dcraised() returns trigger language plpgsql as $$
+declare Dtl bigint := case when tg_op = 'DELETE' then old.Delivery_Chellan_Detail_Id else new.Delivery_Chellan_Detail_Id end;
+begin
+    update ELMEVEX_Delivery_Chellan_Detail
+       set PF_Inv_Raised = case when exists (select 1 from ELMEVEX_ProformaInvoice_Detail where Delivery_Chellan_Detail_Id = Dtl) then 'Y' else 'N' end
+     where Delivery_Chellan_Detail_Id = Dtl;
+    return null;
+end $$;
+drop trigger if exists p8pi_dcraised on ELMEVEX_ProformaInvoice_Detail;
+create trigger p8pi_dcraised after insert or delete on ELMEVEX_ProformaInvoice_Detail for each row execute function p8pi_dcraised();
 
 -- p8disp: Delivery Note Return Receipt (FormDeliveryReturnReceipt: DCReturnSave, DCReturnDelete,
 -- ELMEVEX_DCReturnDisplayHelp / ELMEVEX_DCReturnDisplaySearchHelp), Dispatch Advice (FormDispatchAdvice: DispatchSave,

@@ -1633,14 +1633,14 @@ Partial Public Class FormProformaInvoice
                         End If
                     Next I
                     ' Both New and Edit always require Invoice_Raised = 'N'. For a new document,
-                    ' PF_Invoice_Raised = 'N' is added only when the grid already holds challan
+                    ' PF_Inv_Raised = 'N' is added only when the grid already holds challan
                     ' lines.
                     If Optype = "New" Then
                         If Len(Trim(strSupplierIds)) > 0 Then
                             strSupplierIds = Strings.Left(strSupplierIds, Len(strSupplierIds) - 1)
                             strwhereCondition = strwhereCondition & " And DCD.Delivery_Chellan_Detail_Id Not in (" & strSupplierIds & ")"
                             strwhereCondition = strwhereCondition & "and Invoice_Raised = 'N'"
-                            strwhereCondition = strwhereCondition & "and PF_Invoice_Raised = 'N'"
+                            strwhereCondition = strwhereCondition & "and PF_Inv_Raised = 'N'"
                             ' DCPendingForPIRequired "N" also hides challans that already have a
                             ' sales invoice; "Y" lets them through.
                             If DCPendingForPIRequired = "N" Then
@@ -1727,7 +1727,7 @@ Partial Public Class FormProformaInvoice
                     ' (SalesInv_Id = 0) and have no proforma invoice raised.
                     strDCWhereCondition = strDCWhereCondition & " And DC.Customer_Id = " & Val(TextBoxCustomerCode.Tag)
                     strDCWhereCondition = strDCWhereCondition & " and DC.SalesInv_Id = 0  "
-                    strDCWhereCondition = strDCWhereCondition & " and PF_Invoice_Raised='N' "
+                    strDCWhereCondition = strDCWhereCondition & " and PF_Inv_Raised='N' "
                     ' The trailing comma was cut from strSupplierIds above only for New and Edit,
                     ' so the list is used here only in those modes.
                     If Optype = "New" Or Optype = "Edit" Then

@@ -8,7 +8,7 @@ Public Class SalesBillFromChallanTest
 
     ''' <summary>SalesBillTest.Masters(N) and a second item, SB Other N (sales rate 50, the same 18%); a challan to the customer
     ''' from the store saved through Inventory > Delivery Challan with two lines, 3 of SB Item N at 100 and 2 of SB Other N at
-    ''' 50 (the goods go out of the store with it). Logged in; returns "challan id,challan no,item id,other item id,store id".</summary>
+    ''' 50 (the goods go out of the store with it), the customer's PO "PO N", ordered by "OB N". Logged in; returns "challan id,challan no,item id,other item id,store id".</summary>
     Friend Shared Function SavedChallan(ByVal N As String) As String
         SalesBillTest.Masters(N)
         Dim Other = Rows("insert into ELMEVEX_Product_Details_Mst (Product_Details_Id,ItemCode,Product_Details_Description,UOM_Id,Snd_UOM,ConQty,Tax_Id,CGSTPer,SGSTPer,Sales_Rate," &
@@ -23,6 +23,7 @@ Public Class SalesBillFromChallanTest
         ClickToolbar(Form, "Add")
         Find("TextBoxName").Text = "SB Customer " & N : SalesBillTest.Press(Find("TextBoxName"), Keys.Return)
         Find("TxtWarehouse").Text = "SB Store " & N : SalesBillTest.Press(Find("TxtWarehouse"), Keys.Return)
+        Find("TextBoxDC_PO_No").Text = "PO " & N : Find("txtOrderedBy").Text = "OB " & N
         Grid.MaxRows = 2 ' a row for the second line
         For Each Line In {"1,SB Item ,3", "2,SB Other ,2"}
             Dim L = Line.Split(","c)
@@ -81,6 +82,7 @@ Public Class SalesBillFromChallanTest
         NewFromChallan()
         SalesBillTest.Picking(Sub(List) List.Items(0).Checked = True, Sub() SalesBillTest.Press(Grid, Keys.Enter))
         Assert.That(Shown(), [Is].EqualTo(Lines), "the challan's lines with their tax")
+        Assert.That(Find("txtOrderNo").Text & "," & Find("txtOrderedBy").Text, [Is].EqualTo("PO " & N & ",OB " & N), "the challan's PO and who ordered")
         ClickToolbar(Form, "Save")
         Assert.That(Messages, [Is].EqualTo("Record Saved;" & Global_StrPrintMessage & ";"))
         Application.OpenForms.OfType(Of frmRDLCReportViewer).Single().Dispose()
