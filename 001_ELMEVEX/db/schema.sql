@@ -796,6 +796,16 @@ create table if not exists tbl_CustomerLog_dtl (Customer_Id bigint, userID bigin
 -- Advances and on-account credits the credit check (DueAmtCalc) sums per ledger.
 create table if not exists ELMEVEX_Payment_Receipt_Detail (LedgerId bigint, BillType citext, Bill_Amount_Paid numeric(18,4));
 create table if not exists tbl_Item_return_customer_BillRef (LedgerId bigint, BillType citext, Amount numeric(18,4));
+-- Credit note bill references (issue 33): the rows of FormMaterialReturnfromcustomer's GrdBillRef (Bill Ref: a sales bill,
+-- Other: an opening bill, On account), saved with the note through ItemReturnFromCust (db/ops/ItemReturnFromCust.sql
+-- drops a note's old ones when it is edited or deleted) and shown again with it; the sales invoice's credit check sums
+-- the customer's "On account" amounts.
+alter table tbl_Item_return_customer_BillRef add column if not exists Return_id bigint;
+alter table tbl_Item_return_customer_BillRef add column if not exists BillId bigint;
+alter table tbl_Item_return_customer_BillRef add column if not exists BillNo citext;
+alter table tbl_Item_return_customer_BillRef add column if not exists BillAmount numeric(18,4);
+alter table tbl_Item_return_customer_BillRef add column if not exists SettledAmount numeric(18,4);
+create index if not exists tbl_Item_return_customer_BillRef_Return_id on tbl_Item_return_customer_BillRef (Return_id);
 -- Transactions open in another login (Duplicate_Validation).
 create table if not exists TblTransHistory (Transid bigint, TransNo citext, createdBy citext, companyid bigint, TranScreen citext);
 

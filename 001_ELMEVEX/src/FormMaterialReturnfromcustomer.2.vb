@@ -245,7 +245,7 @@ Partial Public Class FormMaterialReturnfromcustomer
 
     End Sub
 
-    Private Sub GrdBillRef_EditChange(ByVal sender As Object, ByVal e As AxFPSpreadADO._DSpreadEvents_EditChangeEvent)
+    Private Sub GrdBillRef_EditChange(ByVal sender As Object, ByVal e As AxFPSpreadADO._DSpreadEvents_EditChangeEvent) Handles GrdBillRef.EditChange
 
         ' Totals are recalculated before the check and again after it, because the check may reset
         ' column 7 to 0.
@@ -363,9 +363,9 @@ Partial Public Class FormMaterialReturnfromcustomer
     Private Sub RadioButtonOpenBill_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs)
         Call GetCNType()
     End Sub
-    Private Sub GrdBillRef_Advance(ByVal sender As Object, ByVal e As AxFPSpreadADO._DSpreadEvents_AdvanceEvent)
+    Private Sub GrdBillRef_Advance(ByVal sender As Object, ByVal e As AxFPSpreadADO._DSpreadEvents_AdvanceEvent) Handles GrdBillRef.Advance
     End Sub
-    Private Sub GrdBillRef_KeyUpEvent(ByVal sender As Object, ByVal e As AxFPSpreadADO._DSpreadEvents_KeyUpEvent)
+    Private Sub GrdBillRef_KeyUpEvent(ByVal sender As Object, ByVal e As AxFPSpreadADO._DSpreadEvents_KeyUpEvent) Handles GrdBillRef.KeyUpEvent
         Select Case e.keyCode
             ' Arrow and Enter key-ups are ignored so that moving around the grid does not clear
             ' cells.
@@ -588,7 +588,7 @@ Partial Public Class FormMaterialReturnfromcustomer
             PanelHeader.Focus()
         End If
     End Sub
-    Private Sub GrdBillRef_ComboSelChange(ByVal sender As Object, ByVal e As AxFPSpreadADO._DSpreadEvents_ComboSelChangeEvent)
+    Private Sub GrdBillRef_ComboSelChange(ByVal sender As Object, ByVal e As AxFPSpreadADO._DSpreadEvents_ComboSelChangeEvent) Handles GrdBillRef.ComboSelChange
         With GrdBillRef
             Select Case .ActiveCol
                 Case 2

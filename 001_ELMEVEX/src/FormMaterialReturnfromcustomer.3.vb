@@ -10,7 +10,7 @@ Partial Public Class FormMaterialReturnfromcustomer
     ''' Moves the cursor through the bill-reference columns 3, 4 and 7 on Enter or F2, opening the
     ''' bill lookup from column 3 first.
     ''' </summary>
-    Private Sub GrdBillRef_KeyDownEvent(ByVal eventSender As System.Object, ByVal eventArgs As AxFPSpreadADO._DSpreadEvents_KeyDownEvent)
+    Private Sub GrdBillRef_KeyDownEvent(ByVal eventSender As System.Object, ByVal eventArgs As AxFPSpreadADO._DSpreadEvents_KeyDownEvent) Handles GrdBillRef.KeyDownEvent
         Dim Lastcol As Long
         Dim LastRow As Long
 
@@ -60,7 +60,7 @@ Partial Public Class FormMaterialReturnfromcustomer
 
     End Sub
 
-    Private Sub GrdBillRef_ButtonClicked(ByVal eventSender As System.Object, ByVal eventArgs As AxFPSpreadADO._DSpreadEvents_ButtonClickedEvent)
+    Private Sub GrdBillRef_ButtonClicked(ByVal eventSender As System.Object, ByVal eventArgs As AxFPSpreadADO._DSpreadEvents_ButtonClickedEvent) Handles GrdBillRef.ButtonClicked
         GridCalc_BillRef()
     End Sub
 

@@ -178,6 +178,27 @@ Partial Public Class FormMaterialReturnfromcustomer
             " left outer join ELMEVEX_Product_Details_MST as P on P.Product_Details_Id=D.Product_Details_Id left outer join ELMEVEX_UOM_MST as U on U.UOM_Id=D.UOM_Id" &
             " where D.Return_id=@Id order by D.Return_Dtl_Id", {
             New WovenServ.SqlParameter With {.ParameterName = "@Id", .DbType = WovenServ.DbType.Int64, .Value = Val(Getid.Return_id)}}))
+        ' Its bill references as the grid showed them, a fresh "Bill Ref" row below.
+        Dim Refs As DataSet = ModMain.FillDatasetFromQuery("select BillType,isnull(BillId,0) as BillId,isnull(BillNo,'') as BillNo,isnull(BillAmount,0) as BillAmount," &
+            "isnull(SettledAmount,0) as SettledAmount,isnull(Amount,0) as Amount from tbl_Item_return_customer_BillRef where Return_id=@Id order by BillType,BillNo", {
+            New WovenServ.SqlParameter With {.ParameterName = "@Id", .DbType = WovenServ.DbType.Int64, .Value = Val(Getid.Return_id)}})
+        If Refs IsNot Nothing AndAlso Refs.Tables.Count > 0 Then
+            With GrdBillRef
+                .MaxRows = Refs.Tables(0).Rows.Count + 1
+                For i As Integer = 0 To Refs.Tables(0).Rows.Count - 1
+                    Dim r As DataRow = Refs.Tables(0).Rows(i)
+                    .Row = i + 1
+                    .Col = 1 : .Text = 1
+                    .Col = 2 : .Text = Trim(r("BillType").ToString)
+                    .Col = 3 : .Text = Trim(r("BillNo").ToString) : .CellTag = Val(r("BillId"))
+                    .Col = 5 : .Text = Format(Val(r("BillAmount")), Gen_Roundoff_Format)
+                    .Col = 6 : .Text = Format(Val(r("SettledAmount")), Gen_Roundoff_Format)
+                    .Col = 7 : .Text = Format(Val(r("Amount")), Gen_Roundoff_Format)
+                Next
+                .Row = .MaxRows : .Col = 2 : .Text = "Bill Ref"
+            End With
+            GridCalc_BillRef()
+        End If
         ToolbarWhenDisplay(tbrGeneral)
     End Sub
 
@@ -190,8 +211,8 @@ Partial Public Class FormMaterialReturnfromcustomer
 #Region "Save"
 
     ''' <summary>
-    ''' Stores the credit note (tbl_Item_return_customer_header) and its lines (tbl_Item_return_customer_detail) through
-    ''' ItemReturnFromCust, or deletes it: the goods come back into the note's warehouse and the bill is credited with
+    ''' Stores the credit note (tbl_Item_return_customer_header), its lines (tbl_Item_return_customer_detail) and its bill
+    ''' references (tbl_Item_return_customer_BillRef) through ItemReturnFromCust, or deletes it: the goods come back into the note's warehouse and the bill is credited with
     ''' the net amount. A line may not take back more than the bill line still has (the server answers "Return Qty
     ''' Exceeds Sold Qty").
     ''' </summary>
@@ -265,6 +286,30 @@ Partial Public Class FormMaterialReturnfromcustomer
                 Next
             End With
             If Dt.Rows.Count = 0 Then MsgBox("Please Enter the Return Qty", MsgBoxStyle.Information, Me.Text) : Exit Sub
+            MyDataSet.Tables.Add(Dt)
+
+            ' The bill references (GrdBillRef): each ticked row with an amount, of the customer, with its type (Bill Ref,
+            ' Other, On account), the bill or opening bill it names and the amounts shown beside it.
+            Dt = New DataTable("tbl_Item_return_customer_BillRef")
+            For Each Col As String In {"LedgerId:Int64", "BillType", "Amount:Double", "Return_id:Int64", "BillId:Int64", "BillNo", "BillAmount:Double", "SettledAmount:Double", "OpType"}
+                Dt.Columns.Add(Col.Split(":"c)(0), Type.GetType("System." & If(Col.Contains(":"), Col.Split(":"c)(1), "String")))
+            Next
+            With GrdBillRef
+                For IntRow As Integer = 1 To .MaxRows
+                    .Row = IntRow : .Col = 1
+                    If Val(.Text) = 0 Then Continue For
+                    .Col = 7
+                    If Val(.Text) = 0 Then Continue For
+                    row = Dt.NewRow
+                    row("LedgerId") = Val(TextBoxName.Tag) : row("Amount") = Val(.Text) : row("Return_id") = Val(TextBoxMRNo.Tag)
+                    .Col = 2 : row("BillType") = Trim(.Text)
+                    .Col = 3 : row("BillNo") = Trim(.Text) : row("BillId") = Val(.CellTag)
+                    .Col = 5 : row("BillAmount") = Val(.Text)
+                    .Col = 6 : row("SettledAmount") = Val(.Text)
+                    row("OpType") = "New"
+                    Dt.Rows.Add(row)
+                Next
+            End With
             MyDataSet.Tables.Add(Dt)
         End If
 
