@@ -147,9 +147,9 @@ Public Class QuotationTest
             SalesBillTest.TypeInto(Grid, 10, CInt(L(0)), L(2))
         Next
         Assert.That(Totals(), [Is].EqualTo("800.00,57.00,57.00,914.00"), "500 + CGST 30 + SGST 30, 300 + CGST 27 + SGST 27")
-        Dim No = Find("TextboxQuotationNo").Text
         ClickToolbar(Form, "Save")
         Assert.That(Messages, Does.StartWith("Record Saved;"))
+        Dim No = Rows("select Quotation_No from ELMEVEX_Quotation_Header where Customer_Id=" & CustomerId)
         Dim Stored = Function() Rows("select H.NetAmount,D.Amount,C.TaxCat,C.TaxPer,D.Vat_Percentage,S.TaxCat,S.TaxPer,D.SGSTPer from ELMEVEX_Quotation_Header H join ELMEVEX_Quotation_Detail D on D.Quotation_Id=H.Quotation_Id" &
                                      " left join ELMEVEX_CUSTOMER_MST C on C.Customer_Id=D.TaxId left join ELMEVEX_CUSTOMER_MST S on S.Customer_Id=D.SGSTId where H.Customer_Id=" & CustomerId & " order by D.Amount")
         Assert.That(Stored(), [Is].EqualTo("914.0000,300.0000,CGST,9.0000,9.0000,SGST,9.0000,9.0000;914.0000,500.0000,CGST,6.0000,6.0000,SGST,6.0000,6.0000"), "each line with its tax ledgers and %")
