@@ -108,6 +108,8 @@ Partial Public Class FormPurchaseBillNew
                     .Row = lngActRow
                     .Col = 2
                     objGblType = objGblSearch.ELMEVEX_ReceiptMultiPO_Help(Trim(.Text), SQLRead)
+                    ' Nothing picked (no open order, or the help closed): the picked arrays are unset.
+                    If Not objGblType.Ret Then Exit Sub
 
                     Dim i As Integer
                     For i = 0 To UBound(objGblType.PO_NO)
@@ -128,9 +130,6 @@ Partial Public Class FormPurchaseBillNew
                         End If
                     Next
 
-                    ' If no order was picked, the PO_NO filter and the round-off fields are left
-                    ' as they were. The load below then runs on the supplier and quantity filters
-                    ' alone.
                     If Len(Trim(POReceiptId)) > 0 Then
                         POReceiptId = Microsoft.VisualBasic.Left(POReceiptId, POReceiptId.Length - 1)
                         AddString = " And PO_NO in (" & POReceiptId & ")"

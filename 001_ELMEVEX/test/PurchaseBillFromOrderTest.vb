@@ -104,8 +104,7 @@ Public Class PurchaseBillFromOrderTest
                     "billed in full, the 2 in stock once more")
 
         NewBill("INV" & N & "X", False)
-        Assert.That(Messages, Does.StartWith("Records Not Found;"), "the billed order is no longer offered")
-        Assert.That(Cell(6, 1), [Is].Empty)
+        Assert.That(Messages & Cell(6, 1), [Is].EqualTo("Records Not Found;"), "the billed order is no longer offered")
         ClickToolbar(Form, "Mode")
         Find("txtPurNo").Text = Rows("select PurNo from Elmevex_PurchaseBill_Hdr where PurInvNo='INV" & N & "R'")
         ClickToolbar(Form, "Help")
