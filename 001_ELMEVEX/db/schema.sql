@@ -833,8 +833,8 @@ end $$;
 create or replace trigger ELMEVEX_Sales_Bill_Header_No before insert on ELMEVEX_Sales_Bill_Header
     for each row execute function ELMEVEX_Sales_Bill_Header_No();
 
--- Stock (p8stock's ELMEVEX_Inventory): each line of a bill that is not made from a delivery challan (the challan moved
--- the goods) sends its primary quantity out of the bill's warehouse (TransType 3), where the company's
+-- Stock (p8stock's ELMEVEX_Inventory): each line of a bill that is not made from a delivery challan, itself or through
+-- a proforma's line (the challan moved the goods), sends its primary quantity out of the bill's warehouse (TransType 3), where the company's
 -- SalesBillBasedStockUpdate is 'Y'. An edited or deleted bill's moves are removed first (SalesBillSave / SalesBillDelete).
 create or replace function ELMEVEX_Sales_Bill_Detail_Stock() returns trigger language plpgsql as $$
 begin
@@ -843,6 +843,8 @@ begin
            new.Product_Details_Id, coalesce(new.Pri_Qty, 0), coalesce(new.Pri_Rate, 0)
     from ELMEVEX_Sales_Bill_Header as H
     where H.Sales_Bill_Id = new.Sales_Bill_Id and coalesce(new.Delivery_Chellan_Id, 0) = 0 and coalesce(new.Pri_Qty, 0) > 0
+      and not exists (select 1 from ELMEVEX_ProformaInvoice_Detail as PD
+                      where PD.Quotation_Detail_Id = new.PI_Detail_Id and coalesce(PD.Delivery_Chellan_Id, 0) <> 0)
       and (select upper(SalesBillBasedStockUpdate) from ELMEVEX_PARAMETERS_MST as P
            where P.Company_Id = H.Company_Id and P.Branch_ID in (H.CBranch_Id, 0) order by P.Branch_ID desc limit 1) = 'Y';
     return null;

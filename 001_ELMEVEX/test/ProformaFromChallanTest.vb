@@ -16,7 +16,8 @@ Public Class ProformaFromChallanTest
     ''' The challan of SalesBillFromChallanTest.SavedChallan (3 x 100 + 2 x 50) comes into a new proforma by the DC No help:
     ''' 400 + CGST 9% 36 + SGST 9% 36 = 472. Saved, its lines keep the challan lines, which are marked taken by a proforma
     ''' (PF_Inv_Raised); the stock stays as the challan left it. Found again it shows the same; a second proforma gets no line
-    ''' of the challan, nor does the sales invoice's challan help offer it; the proforma's delete frees the lines.
+    ''' of the challan, nor does the sales invoice's challan help offer it; a bill made from the proforma moves no stock again;
+    ''' the proforma's delete frees the lines.
     ''' </summary>
     Private Shared Sub Job()
         Dim N = CStr(Now.Ticks)
@@ -68,7 +69,7 @@ Public Class ProformaFromChallanTest
         Dim Bill = frmLogin.FMain.MdiChildren.OfType(Of FormSalesBill).Single()
         Dim BillGrid As Object = Bill.Controls.Find("GridDetails", True).First()
         ClickToolbar(Bill, "Add")
-        For Each Box In {"TextBoxCustomerName=SB Customer ", "TxtWarehouse=SB Store "}
+        For Each Box In {"TextBoxCustomerName=SB Customer ", "TxtWarehouse=SB Store ", "txtSalesLedger=SB Sales "}
             Bill.Controls.Find(Box.Split("="c)(0), True).First().Text = Box.Split("="c)(1) & N
             SalesBillTest.Press(Bill.Controls.Find(Box.Split("="c)(0), True).First(), Keys.Enter)
         Next
@@ -76,6 +77,15 @@ Public Class ProformaFromChallanTest
         BillGrid.SetActiveCell(4, 1)
         SalesBillTest.Press(BillGrid, Keys.Enter)
         Assert.That(Messages, Does.StartWith("Records Not Found;"), "the sales invoice is not offered a challan its proforma took")
+        CType(Bill.Controls.Find("ComboBoxInvoice", True).First(), ComboBox).SelectedIndex = 3
+        BillGrid.SetActiveCell(2, 1)
+        SalesBillTest.Picking(Sub(List) List.Items.Cast(Of ListViewItem).ToList().ForEach(Sub(Item) Item.Checked = True), Sub() SalesBillTest.Press(BillGrid, Keys.Enter))
+        Assert.That(Bill.Controls.Find("TextBoxNetAmount", True).First().Text, [Is].EqualTo("472.00"), "the proforma's two lines")
+        ClickToolbar(Bill, "Save")
+        Assert.That(Messages, [Is].EqualTo("Record Saved;" & Global_StrPrintMessage & ";"))
+        Application.OpenForms.OfType(Of frmRDLCReportViewer).Single().Dispose()
+        Assert.That(ItemReceiptTest.Stock(Dc(2), Dc(4)) & ";" & ItemReceiptTest.Stock(Dc(3), Dc(4)), [Is].EqualTo("47.0000;-2.0000"),
+                    "the bill from the proforma moves no stock: the challan moved it")
         Bill.Dispose()
 
         ClickToolbar(Form, "Mode")
