@@ -341,11 +341,9 @@ Partial Public Class FormCustomSalesPrint
             ' Any exception from here to the matching Catch is absorbed with no message. The
             ' parameters that would have been set after the failing step stay unset, and execution
             ' goes on to the currency lookup.
-            ' The pictures are written into the "Dont Delete" folder, made when missing, by a path with the
-            ' platform's separators (the imaging library takes the name as it is given).
-            Dim PicFolder As String = (Application.StartupPath & "\Dont Delete\").Replace("\"c, Path.DirectorySeparatorChar)
+            ' The pictures are written into the "Dont Delete" folder (PictureFolder).
             Try
-                Directory.CreateDirectory(PicFolder)
+                Dim PicFolder As String = PictureFolder()
                 ' When the logo lookup returns no table, Logo is not set at all. Every other path
                 ' sets it, to either a path or an empty string.
                 If DsImage.Tables.Count > 0 Then

@@ -299,12 +299,9 @@ Partial Public Class FormQuotation
                             Dim ms As New MemoryStream(arrImage)
                             imag = Image.FromStream(ms)
                             ' The report takes a file path for the logo, not bytes. The image is
-                            ' therefore written to one fixed file in the "Dont Delete" folder, made
-                            ' when missing, by a path with the platform's separators (the imaging
-                            ' library takes the name as it is given); each print overwrites it.
-                            Dim PicFolder As String = (Application.StartupPath & "\Dont Delete\").Replace("\"c, Path.DirectorySeparatorChar)
-                            Directory.CreateDirectory(PicFolder)
-                            imag.Save(PicFolder & "TempPhoto.jpeg")
+                            ' therefore written to one fixed file in the "Dont Delete" folder
+                            ' (PictureFolder); each print overwrites it.
+                            imag.Save(PictureFolder() & "TempPhoto.jpeg")
                             logo_path = Application.StartupPath & "\Dont Delete\TempPhoto.jpeg"
                             If File.Exists(logo_path) = True Then
                                 cryRpt.SetParameterValue("Logo", logo_path)

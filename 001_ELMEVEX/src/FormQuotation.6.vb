@@ -304,11 +304,8 @@ Partial Public Class FormQuotation
             ParamLogo = objservice.CompanyLogoRetrieve(Val(gblCompId))
             ' Errors while decoding or saving the logo are caught here, and printing continues.
             ' Any parameter not yet set in this block, such as Otherreq, then stays unset.
-            ' The logo and seal are written into the "Dont Delete" folder, made when missing, by a path with the
-            ' platform's separators (the imaging library takes the name as it is given).
-            Dim PicFolder As String = (Application.StartupPath & "\Dont Delete\").Replace("\"c, IO.Path.DirectorySeparatorChar)
+            ' The logo and seal are written into the "Dont Delete" folder (PictureFolder).
             Try
-                IO.Directory.CreateDirectory(PicFolder)
                 If ParamLogo.Tables.Count > 0 Then
                     ' A blob of 10 bytes or fewer counts as no logo. The report gets a file path,
                     ' not image bytes, so the image is written to the Dont Delete folder under the
@@ -317,7 +314,7 @@ Partial Public Class FormQuotation
                         ByteLogo = ParamLogo.Tables(0).Rows(0).Item("Company_logo")
                         Dim stream As New IO.MemoryStream(ByteLogo)
                         Label = Image.FromStream(stream)
-                        Label.Save(PicFolder & "TempPhoto.jpeg")
+                        Label.Save(PictureFolder() & "TempPhoto.jpeg")
                         strLogo = Application.StartupPath & "\Dont Delete\TempPhoto.jpeg"
                         If IO.File.Exists(strLogo) = True Then
                             rpt.SetParameterValue("Logo", strLogo)
@@ -345,7 +342,7 @@ Partial Public Class FormQuotation
                             ByteLogo = ParamLogo.Tables(0).Rows(0).Item("imgseal")
                             Dim stream As New IO.MemoryStream(ByteLogo)
                             Label = Image.FromStream(stream)
-                            Label.Save(PicFolder & "TempPhoto2.jpeg")
+                            Label.Save(PictureFolder() & "TempPhoto2.jpeg")
                             strLogo1 = Application.StartupPath & "\Dont Delete\TempPhoto2.jpeg"
                             If IO.File.Exists(strLogo1) = True Then
                                 rpt.SetParameterValue("Logo1", strLogo1)

@@ -449,11 +449,9 @@ Public Class FormSalesBillPrint
             ds_Bankimg = ws.BankImgRetrieve(Val(gblCompId))
             ' An error anywhere in this block is swallowed without a message. Every parameter
             ' after the failing step in this block then stays unset.
-            ' The logo and banner are written into the "Dont Delete" folder, made when missing, by a path with the
-            ' platform's separators (the imaging library takes the name as it is given).
-            Dim PicFolder As String = (Application.StartupPath & "\Dont Delete\").Replace("\"c, Path.DirectorySeparatorChar)
+            ' The logo and banner are written into the "Dont Delete" folder (PictureFolder).
             Try
-                Directory.CreateDirectory(PicFolder)
+                Dim PicFolder As String = PictureFolder()
                 If ds_Logo.Tables.Count > 0 Then
                     ' complogo is only trimmed on Load, so only an upper-case "Y" enables the
                     ' logo.

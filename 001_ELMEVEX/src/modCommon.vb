@@ -353,6 +353,17 @@ Public Module modCommon
         End Try
     End Function
 
+    ''' <summary>
+    ''' The "Dont Delete" folder under the start-up path, where the prints write the company's pictures for their
+    ''' reports: made when missing, by a path with the platform's separators (the imaging library takes the name as
+    ''' it is given), with a separator at its end.
+    ''' </summary>
+    Public Function PictureFolder() As String
+        Dim Folder As String = (Application.StartupPath & "\Dont Delete\").Replace("\"c, Path.DirectorySeparatorChar)
+        Directory.CreateDirectory(Folder)
+        Return Folder
+    End Function
+
     '-------------------------------------------------
     'Purpose Checking PDF folder Exists or not
     '-------------------------------------------------
