@@ -1353,21 +1353,15 @@ create or replace trigger ELMEVEX_PO_No before insert on ELMEVEX_PO_Header
 alter table ELMEVEX_PO_Detail add column if not exists BilledQty numeric(18,4) default 0;
 alter table ELMEVEX_PO_Detail add column if not exists IRBilledQty numeric(18,4) default 0;
 create or replace function p8pb_po_billedqty() returns trigger language plpgsql as $$
+declare L record; Way integer := 1;
 begin
-    if tg_op = 'DELETE' then
-        update ELMEVEX_PO_Detail set BilledQty = coalesce(BilledQty, 0) - coalesce(old.Act_Qty, 0)
-         where coalesce(old.PO_Receipt_Detail_Id, 0) = 0 and PO_Detail_Id = old.PO_Detail_Id;
-        update ELMEVEX_PO_Detail set IRBilledQty = coalesce(IRBilledQty, 0) - coalesce(old.Act_Qty, 0)
-         where coalesce(old.PO_Receipt_Detail_Id, 0) <> 0 and PO_Detail_Id = coalesce(nullif(old.PO_Detail_Id, 0),
-               (select PO_Detail_Id from ELMEVEX_PURCHASE_RECEIPT_DETAIL where PO_Receipt_Detail_Id = old.PO_Receipt_Detail_Id));
-        return old;
-    end if;
-    update ELMEVEX_PO_Detail set BilledQty = coalesce(BilledQty, 0) + coalesce(new.Act_Qty, 0)
-     where coalesce(new.PO_Receipt_Detail_Id, 0) = 0 and PO_Detail_Id = new.PO_Detail_Id;
-    update ELMEVEX_PO_Detail set IRBilledQty = coalesce(IRBilledQty, 0) + coalesce(new.Act_Qty, 0)
-     where coalesce(new.PO_Receipt_Detail_Id, 0) <> 0 and PO_Detail_Id = coalesce(nullif(new.PO_Detail_Id, 0),
-           (select PO_Detail_Id from ELMEVEX_PURCHASE_RECEIPT_DETAIL where PO_Receipt_Detail_Id = new.PO_Receipt_Detail_Id));
-    return new;
+    if tg_op = 'DELETE' then L := old; Way := -1; else L := new; end if;
+    update ELMEVEX_PO_Detail set BilledQty = coalesce(BilledQty, 0) + Way * coalesce(L.Act_Qty, 0)
+     where coalesce(L.PO_Receipt_Detail_Id, 0) = 0 and PO_Detail_Id = L.PO_Detail_Id;
+    update ELMEVEX_PO_Detail set IRBilledQty = coalesce(IRBilledQty, 0) + Way * coalesce(L.Act_Qty, 0)
+     where coalesce(L.PO_Receipt_Detail_Id, 0) <> 0 and PO_Detail_Id = coalesce(nullif(L.PO_Detail_Id, 0),
+           (select PO_Detail_Id from ELMEVEX_PURCHASE_RECEIPT_DETAIL where PO_Receipt_Detail_Id = L.PO_Receipt_Detail_Id));
+    return null;
 end $$;
 
 -- Purchase invoice (FormPurchaseBillNew, issue 8): the header and lines that PurchaseBillSave stores, the
@@ -1831,19 +1825,14 @@ create trigger p8sb_orderqty after insert or delete on ELMEVEX_Sales_Bill_Detail
 alter table ELMEVEX_Delivery_Chellan_Detail add column if not exists SI_Raised citext
     generated always as ((case when coalesce(SaleQty, 0) > 0 then 'Y' else 'N' end)::citext) stored;
 create or replace function p8sb_dcqty() returns trigger language plpgsql as $$
+declare L record; Way integer := 1;
 begin
-    if tg_op = 'DELETE' then
-        update ELMEVEX_Delivery_Chellan_Detail set SaleQty = coalesce(SaleQty, 0) - coalesce(old.Pri_Qty, 0),
-               Invoice_Raised = case when coalesce(SaleQty, 0) - coalesce(old.Pri_Qty, 0) >= Quantity then 'Y' else 'N' end
-        where Delivery_Chellan_Detail_Id = old.Delivery_Chellan_Detail_Id
-          and not exists (select 1 from ELMEVEX_Sales_Bill_Header where Sales_Bill_Id = old.Sales_Bill_Id and Cancellation = 'Y');
-        return old;
-    end if;
-    update ELMEVEX_Delivery_Chellan_Detail set SaleQty = coalesce(SaleQty, 0) + coalesce(new.Pri_Qty, 0),
-           Invoice_Raised = case when coalesce(SaleQty, 0) + coalesce(new.Pri_Qty, 0) >= Quantity then 'Y' else 'N' end
-    where Delivery_Chellan_Detail_Id = new.Delivery_Chellan_Detail_Id
-      and not exists (select 1 from ELMEVEX_Sales_Bill_Header where Sales_Bill_Id = new.Sales_Bill_Id and Cancellation = 'Y');
-    return new;
+    if tg_op = 'DELETE' then L := old; Way := -1; else L := new; end if;
+    update ELMEVEX_Delivery_Chellan_Detail set SaleQty = coalesce(SaleQty, 0) + Way * coalesce(L.Pri_Qty, 0),
+           Invoice_Raised = case when coalesce(SaleQty, 0) + Way * coalesce(L.Pri_Qty, 0) >= Quantity then 'Y' else 'N' end
+    where Delivery_Chellan_Detail_Id = L.Delivery_Chellan_Detail_Id
+      and not exists (select 1 from ELMEVEX_Sales_Bill_Header where Sales_Bill_Id = L.Sales_Bill_Id and Cancellation = 'Y');
+    return null;
 end $$;
 drop trigger if exists p8sb_dcqty on ELMEVEX_Sales_Bill_Detail;
 create trigger p8sb_dcqty after insert or delete on ELMEVEX_Sales_Bill_Detail for each row execute function p8sb_dcqty();
