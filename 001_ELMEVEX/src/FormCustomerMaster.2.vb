@@ -615,7 +615,7 @@ Partial Public Class FormCustomerMaster
     Private Sub FormCustomerMaster_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
         If e.Alt = False Then
             Talt = 0
-            If e.KeyCode = Keys.Enter Then SendKeys.Send("{TAB}")
+            If e.KeyCode = Keys.Enter AndAlso Not GridDetails.ContainsFocus Then SendKeys.Send("{TAB}")
             Exit Sub
         End If
         Talt = 1
@@ -696,6 +696,35 @@ Partial Public Class FormCustomerMaster
 
     Private Sub Number_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles TextBoxCreditLimit.KeyPress, txtTaxPer.KeyPress
         e.Handled = New clsGblSearch().CheckNumber(sender.Text, 2, e)
+    End Sub
+
+    ''' <summary>GSTIN, PAN and service tax numbers take letters and digits only.</summary>
+    Private Sub TaxNo_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtGSTNo.KeyPress, txtPanNo.KeyPress, txtSTNo.KeyPress
+        e.Handled = Not (Char.IsLetterOrDigit(e.KeyChar) Or Char.IsControl(e.KeyChar))
+    End Sub
+
+    ''' <summary>The "...." buttons beside the name and code find a ledger, as F2 in the name does.</summary>
+    Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click, Button3.Click
+        Customer_Help()
+    End Sub
+
+    ''' <summary>A tax ledger's type is read by Save alone; nothing else on the screen follows it.</summary>
+    Private Sub CmbTaxType_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CmbTaxType.SelectedIndexChanged
+
+    End Sub
+
+    ''' <summary>
+    ''' A bill typed into a row of the opening invoices (its number, date, amount or type) ticks the row (column 1, which
+    ''' GridCalculation and Save count), and the total follows; OK then puts it into the opening balance.
+    ''' </summary>
+    Private Sub GridDetails_EditChange(ByVal sender As Object, ByVal e As System.EventArgs) Handles GridDetails.EditChange, GridDetails.ComboSelChange
+        If GridDetails.ActiveCol <> ColSel Then GridDetails.Row = GridDetails.ActiveRow : GridDetails.Col = ColSel : GridDetails.Text = Val("1")
+        GridCalculation()
+    End Sub
+
+    ''' <summary>A row ticked or unticked: the total counts it again.</summary>
+    Private Sub GridDetails_ButtonClicked(ByVal sender As Object, ByVal e As AxFPSpreadADO._DSpreadEvents_ButtonClickedEvent) Handles GridDetails.ButtonClicked
+        GridCalculation()
     End Sub
 
     ''' <summary>Opens the opening invoices panel (its OK and close buttons put their total into the opening balance).</summary>

@@ -99,6 +99,59 @@ Public Class CustomerMasterTest
         frmLogin.FMain.Dispose()
     End Sub
 
+    ''' <summary>
+    ''' Two opening bills typed into a new customer's opening invoice panel: OK puts their total into its opening balance,
+    ''' Save stores them with it; the sales invoice's credit check counts them against the customer's limit, and the search
+    ''' finds the customer again with that balance.
+    ''' </summary>
+    <Test>
+    Public Sub OpeningBillsTotalledSavedCountedByTheCreditCheck()
+        ClientSession.InMessageLoop(AddressOf OpeningBillsJob)
+    End Sub
+
+    Private Shared Sub OpeningBillsJob()
+        Dim N = "OB" & Now.Ticks, Name = "OB Customer " & N
+        SalesBillTest.Masters(N)
+        Dim Sales = SalesBillTest.NewBill(N, "4") ' 4 x 100 and 18% GST: 472
+        Dim Form = Open(frmLogin.FMain.MnuCusMaster)
+        ClickToolbar(Form, "Add")
+        Ctl(Of TextBox)(Form, "TextboxName").Text = Name
+        Dim State = Ctl(Of ComboBox)(Form, "CmbState")
+        State.SelectedIndex = State.FindStringExact("Tamil Nadu")
+        Ctl(Of TextBox)(Form, "TextBoxCreditLimit").Text = "1000"
+        Ctl(Of Button)(Form, "btnAddRef").PerformClick()
+        Dim Grid As Object = Form.Controls.Find("GridDetails", True).First()
+        Dim Bills = {{"7001", Today.AddDays(-40).ToShortDateString(), "500", "Dr"}, {"7002", Today.AddDays(-10).ToShortDateString(), "300", "Dr"}}
+        For B = 0 To 1
+            Ctl(Of Button)(Form, "ButtonRowAdd").PerformClick()
+            For C = 0 To 3
+                SalesBillTest.TypeInto(Grid, C + 2, B + 1, Bills(B, C)) ' bill no, date, amount, type
+            Next
+        Next
+        Assert.That(Ctl(Of TextBox)(Form, "txtsubTotal").Text, [Is].EqualTo("800.00"), "the panel's total")
+        Ctl(Of Button)(Form, "Button1").PerformClick() ' OK
+        Assert.That(Ctl(Of TextBox)(Form, "txtOpeningBal").Text, [Is].EqualTo("800.00"), "the opening balance")
+        ClickToolbar(Form, "Save")
+        Assert.That(Messages, [Is].EqualTo("Record Saved;"))
+        Assert.That(Stored(Name), Does.Match("^\d+,\d+,Sundry Debtors,Tamil Nadu,33,Y,800\.0000$"))
+        Assert.That(Rows("select BillNo,convert(varchar(10),BillDate,103),Amount,Type from ELMEVEX_Customer_Open_Dtl where CustomerId=" & Stored(Name).Split(","c)(0) & " order by BillNo"),
+                    [Is].EqualTo("7001," & Format(Today.AddDays(-40), "dd/MM/yyyy") & ",500.0000,Dr;7002," & Format(Today.AddDays(-10), "dd/MM/yyyy") & ",300.0000,Dr"), "the two bills")
+        Form.Dispose()
+
+        ReceiptTest.EnterLedger(Sales.Controls.Find("TextBoxCustomerName", True).First(), Name)
+        ClickToolbar(Sales, "Save")
+        Assert.That(Messages, Does.StartWith("Sales Bill Amount Exceeds more than the Available Limit 200.Do You want to continue ?;"), "1000 less the bills' 800")
+        Application.OpenForms.OfType(Of frmRDLCReportViewer).ToList().ForEach(Sub(Viewer) Viewer.Dispose())
+        Sales.Dispose()
+
+        Form = Open(frmLogin.FMain.MnuCusMaster)
+        Ctl(Of TextBox)(Form, "TextboxName").Text = Name
+        ClickToolbar(Form, "Help")
+        Assert.That(Ctl(Of TextBox)(Form, "txtOpeningBal").Text, [Is].EqualTo("800"), "found again with its opening balance")
+        Form.Dispose()
+        frmLogin.FMain.Dispose()
+    End Sub
+
     ''' <summary>The supplier mode files its ledgers under Sundry Creditors, which the customer search does not list.</summary>
     <Test>
     Public Sub SupplierModeSavesUnderCreditors()
