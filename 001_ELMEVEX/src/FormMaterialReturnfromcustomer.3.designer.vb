@@ -180,9 +180,9 @@ Partial Class FormMaterialReturnfromcustomer
         'TextBoxRemarks
         Me.TextBoxRemarks.Location = New System.Drawing.Point(640, 90)
         Me.TextBoxRemarks.Name = "TextBoxRemarks"
-        Me.TextBoxRemarks.Size = New System.Drawing.Size(300, 21)
+        Me.TextBoxRemarks.Size = New System.Drawing.Size(160, 21)
         'TxtWarehouse
-        Me.TxtWarehouse.Location = New System.Drawing.Point(733, 52)
+        Me.TxtWarehouse.Location = New System.Drawing.Point(806, 90)
         Me.TxtWarehouse.Name = "TxtWarehouse"
         Me.TxtWarehouse.Size = New System.Drawing.Size(130, 21)
         Me.TxtWarehouse.TabIndex = 6
@@ -442,6 +442,7 @@ Partial Class FormMaterialReturnfromcustomer
         Me.Controls.Add(Me.TxtOtherCharge)
         Me.Controls.Add(Me.TextBoxRefTotal)
         Me.Controls.Add(Me.TxtBalAmt)
+        Me.KeyPreview = True
         Me.Name = "FormMaterialReturnfromcustomer"
         Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterScreen
         Me.Text = "Sales Return"

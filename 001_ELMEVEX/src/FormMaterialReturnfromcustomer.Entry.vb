@@ -42,6 +42,45 @@ Partial Public Class FormMaterialReturnfromcustomer
         GrdBillRef.Row = 1 : GrdBillRef.Col = 2 : GrdBillRef.Text = "Bill Ref"
     End Sub
 
+    Private Sub FormMaterialReturnfromcustomer_Activated(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Activated
+
+    End Sub
+
+    Private Sub FormMaterialReturnfromcustomer_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
+        Esc_FormClosing(e, Me, Me.Text)
+    End Sub
+
+    ''' <summary>
+    ''' Escape closes; Enter moves on, but in the grids and the boxes whose Enter opens a help; the Alt keys press the
+    ''' toolbar's buttons.
+    ''' </summary>
+    Private Sub FormMaterialReturnfromcustomer_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
+        If e.KeyCode = Keys.Escape Then Me.Close()
+        If e.Alt = False Then
+            Talt = 0
+            If e.KeyCode = Keys.Enter AndAlso Not TabControlCN.ContainsFocus AndAlso Not TextBoxMRNo.Focused AndAlso Not TxtSalesBillNo.Focused AndAlso Not TxtWarehouse.Focused Then SendKeys.Send("{TAB}")
+            Exit Sub
+        End If
+        Talt = 1
+        ' Alt shortcuts reach the toolbar buttons by position: 0 New, 1 Edit, 2 Delete, 4 Save, 5 Cancel, 7 Exit, 8 Search, 9 Print.
+        Dim Index As Integer = Array.IndexOf(New Keys() {Keys.N, Keys.E, Keys.D, Keys.F1, Keys.S, Keys.C, Keys.F1, Keys.X, Keys.H, Keys.P}, e.KeyCode)
+        If Index >= 0 AndAlso Index <> 3 AndAlso Index <> 6 AndAlso tbrGeneral.Buttons(Index).Visible Then
+            tbrGeneral_ButtonClick(sender, New ToolBarButtonClickEventArgs(tbrGeneral.Buttons(Index)))
+        End If
+    End Sub
+
+    Private Sub FormMaterialReturnfromcustomer_SizeChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.SizeChanged
+        If Me.WindowState = FormWindowState.Minimized Then
+            Me.FormBorderStyle = Windows.Forms.FormBorderStyle.SizableToolWindow
+        ElseIf Me.WindowState = FormWindowState.Normal Then
+            Me.FormBorderStyle = Windows.Forms.FormBorderStyle.Sizable
+        End If
+    End Sub
+
+    Private Sub TabPage1_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles TabPage1.Click
+
+    End Sub
+
 #End Region
 
 #Region "ToolBar"
@@ -111,6 +150,30 @@ Partial Public Class FormMaterialReturnfromcustomer
         Fill_Lines(ds)
     End Sub
 
+    ''' <summary>Sales bill numbers are whole numbers.</summary>
+    Private Sub TxtSalesBillNo_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles TxtSalesBillNo.KeyPress
+        e.Handled = New clsGblSearch().CheckNumber(TxtSalesBillNo.Text, 0, e)
+    End Sub
+
+    ''' <summary>A bill number typed but not picked is dropped when the cursor leaves: only a picked bill is taken.</summary>
+    Private Sub TxtSalesBillNo_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles TxtSalesBillNo.Leave
+        If Val(TxtSalesBillNo.Tag) = 0 Then TxtSalesBillNo.Text = ""
+    End Sub
+
+    ''' <summary>The note's warehouse, where the goods come back: Enter or F2 picks one of the company's, as on the sales invoice.</summary>
+    Private Sub TxtWarehouse_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles TxtWarehouse.KeyDown
+        If Optype = "" Or (e.KeyCode <> Keys.F2 And e.KeyCode <> Keys.Return) Then Exit Sub
+        Dim GetId As clsGblSearch.ELMEVEX_WarehouseType = New clsGblSearch().ELMEVEX_WarehouseHelp(Trim(TxtWarehouse.Text), " and TBM.Company_Id=" & Val(gblCompId))
+        If Not GetId.Ret Then Exit Sub
+        TxtWarehouse.Text = Trim(GetId.Warehouse_Name)
+        TxtWarehouse.Tag = Val(GetId.Warehouse_Id)
+    End Sub
+
+    ''' <summary>The bill or warehouse box emptied drops what was picked in it (as TextBoxMRNo_KeyUp does).</summary>
+    Private Sub Picked_Emptied(ByVal sender As Object, ByVal e As System.EventArgs) Handles TxtSalesBillNo.KeyUp, TxtSalesBillNo.TextChanged, TxtWarehouse.KeyUp, TxtWarehouse.TextChanged
+        If Trim(sender.Text) = "" Then sender.Tag = ""
+    End Sub
+
     ''' <summary>Shows lines (a bill's or a stored note's): the bill line id rides on the sold quantity cell.</summary>
     Private Sub Fill_Lines(ByVal ds As DataSet)
         GridDetails.MaxRows = 0
@@ -146,6 +209,56 @@ Partial Public Class FormMaterialReturnfromcustomer
 
     Private Sub GridDetails_EditChange(ByVal sender As Object, ByVal e As AxFPSpreadADO._DSpreadEvents_EditChangeEvent) Handles GridDetails.EditChange
         GridCalculation(GridDetails.ActiveRow)
+    End Sub
+
+    ''' <summary>A line ticked or unticked: the amounts follow.</summary>
+    Private Sub GridDetails_ButtonClicked(ByVal sender As Object, ByVal e As AxFPSpreadADO._DSpreadEvents_ButtonClickedEvent) Handles GridDetails.ButtonClicked
+        GridCalculation(e.row)
+    End Sub
+
+    Private Sub GridDetails_Advance(ByVal sender As Object, ByVal e As AxFPSpreadADO._DSpreadEvents_AdvanceEvent) Handles GridDetails.Advance
+    End Sub
+
+    ''' <summary>A click back in the lines puts away the stock panel that F1 opened over them.</summary>
+    Private Sub GridDetails_ClickEvent(ByVal sender As Object, ByVal e As AxFPSpreadADO._DSpreadEvents_ClickEvent) Handles GridDetails.ClickEvent
+        PnlStockDtls.Visible = False
+    End Sub
+
+    ''' <summary>A double click on a line's category, item, product or unit opens its help, as F2 there does.</summary>
+    Private Sub GridDetails_DblClick(ByVal sender As Object, ByVal e As AxFPSpreadADO._DSpreadEvents_DblClickEvent) Handles GridDetails.DblClick
+        If Optype <> "New" And Optype <> "Edit" Then Exit Sub
+        Select Case e.col
+            Case COLCategory, COLItemCode, COLProduct, COLUnit
+                GridHelp(e.col, e.row, "F2")
+        End Select
+    End Sub
+
+    ''' <summary>
+    ''' A line's item code or product typed away drops the line (its product and tick) and the amounts follow, as an
+    ''' emptied bill number does in the bill references (GrdBillRef_KeyUpEvent); arrows and Enter change nothing.
+    ''' </summary>
+    Private Sub GridDetails_KeyUpEvent(ByVal sender As Object, ByVal e As AxFPSpreadADO._DSpreadEvents_KeyUpEvent) Handles GridDetails.KeyUpEvent
+        If e.keyCode = 38 Or e.keyCode = 40 Or e.keyCode = 13 Then Exit Sub
+        With GridDetails
+            If .ActiveCol <> COLItemCode And .ActiveCol <> COLProduct Then Exit Sub
+            .Row = .ActiveRow : .Col = .ActiveCol
+            If Len(.Text) <> 0 Then Exit Sub
+            .Col = COLItemCode : .Text = ""
+            .Col = COLProduct : .Text = "" : .CellTag = ""
+            .Col = COLSel : .Text = ""
+        End With
+        GridCalculation(GridDetails.ActiveRow)
+    End Sub
+
+    ''' <summary>Round-off ticked works it out from the net; unticked, there is none until one is typed.</summary>
+    Private Sub CheckBoxRoundoff_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles CheckBoxRoundoff.CheckedChanged
+        If CheckBoxRoundoff.Checked = False Then txtRoundOff.Text = 0
+        GridCalculation(1)
+    End Sub
+
+    ''' <summary>A round-off typed, or its sign picked: the net follows.</summary>
+    Private Sub RoundOff_Changed(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmbRoundOff.SelectedIndexChanged, txtRoundOff.TextChanged
+        GridCalculation(1)
     End Sub
 
     ''' <summary>Looks up a stored credit note of this company and shows it with its lines.</summary>

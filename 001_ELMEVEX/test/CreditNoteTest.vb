@@ -73,5 +73,50 @@ Public Class CreditNoteTest
         frmLogin.FMain.Dispose()
     End Sub
 
+    ''' <summary>
+    ''' A note taken by keys: its bill by Enter in the bill number, another warehouse by Enter in the warehouse, 3 back at
+    ''' 99.75 typed into the line (299.25); round-off ticked takes 0.25 off, unticked it is what is typed (0.75 added). Saved,
+    ''' the note holds those amounts, and the 3 come back into the warehouse picked.
+    ''' </summary>
+    <Test>
+    Public Sub NoteTakenByKeysWithRoundOff()
+        ClientSession.InMessageLoop(AddressOf KeysJob)
+    End Sub
+
+    Private Shared Sub KeysJob()
+        LogIn()
+        Dim No = 700000000 + Now.Ticks Mod 100000000
+        Dim Ids = NewBill("CK " & No, No).Split(","c), Store = Ids(0), Prod = Ids(1)
+        Dim Other = ItemReceiptTest.NewStoreAndItem("CK2 " & No).Split(","c)(0)
+        Dim Before = Val(ItemReceiptTest.Stock(Prod, Store))
+
+        frmLogin.FMain.MenuItemItemReturnfromcus.PerformClick()
+        Dim Form = frmLogin.FMain.MdiChildren.OfType(Of FormMaterialReturnfromcustomer).Single()
+        Dim Find = Function(Named As String) Form.Controls.Find(Named, True).First()
+        ClickToolbar(Form, "Add")
+        Find("TxtSalesBillNo").Text = No : Answering(Sub() ItemReceiptTest.Press(Find("TxtSalesBillNo"), Keys.Return))
+        Find("TxtWarehouse").Text = "CK2 " & No
+        AdminScreensTest.Picking("CK2 " & No & " store", Sub() ItemReceiptTest.Press(Find("TxtWarehouse"), Keys.Return))
+        Dim Grid As Object = Find("GridDetails")
+        SalesBillTest.TypeInto(Grid, 13, 1, "3")
+        SalesBillTest.TypeInto(Grid, 17, 1, "99.75")
+        Dim Shown = Function() Find("txtRoundOff").Text & "," & Find("cmbRoundOff").Text & "," & Find("TextBoxNetAmount").Text
+        CType(Find("CheckBoxRoundoff"), CheckBox).Checked = True
+        Assert.That(Shown(), [Is].EqualTo("0.25,-,299.00"), "299.25 rounded")
+        CType(Find("CheckBoxRoundoff"), CheckBox).Checked = False
+        CType(Find("cmbRoundOff"), ComboBox).SelectedIndex = 0
+        Find("txtRoundOff").Text = "0.75"
+        Assert.That(Shown(), [Is].EqualTo("0.75,+,300.00"), "299.25 and 0.75 typed")
+        ClickToolbar(Form, "Save")
+        Assert.That(Messages, [Is].EqualTo("Record Saved;"))
+        Dim Note = Val(Find("TextBoxMRNo").Tag)
+        Assert.That(Rows("select Warehouse_id,Total_Amount,RoundOff,RoundOffAmt,Round_off_status,Net_Amount from tbl_Item_return_customer_header where Return_id=" & Note),
+                    [Is].EqualTo(Other & ",299.2500,+,0.7500,N,300.0000"))
+        Assert.That(Rows("select Return_Qty,Rate,Amount from tbl_Item_return_customer_detail where Return_id=" & Note), [Is].EqualTo("3.0000,99.7500,299.2500"))
+        Assert.That(ItemReceiptTest.Stock(Prod, Other) & "," & (Val(ItemReceiptTest.Stock(Prod, Store)) - Before), [Is].EqualTo("3.0000,0"), "back into the warehouse picked")
+        Form.Dispose()
+        frmLogin.FMain.Dispose()
+    End Sub
+
 End Class
 End Namespace
