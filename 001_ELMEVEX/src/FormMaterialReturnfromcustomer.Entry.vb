@@ -234,14 +234,14 @@ Partial Public Class FormMaterialReturnfromcustomer
     End Sub
 
     ''' <summary>
-    ''' A line's item code or product typed away drops the line (its product and tick) and the amounts follow, as an
+    ''' A line's product typed away drops the line (its product, item code and tick) and the amounts follow, as an
     ''' emptied bill number does in the bill references (GrdBillRef_KeyUpEvent); arrows and Enter change nothing.
     ''' </summary>
     Private Sub GridDetails_KeyUpEvent(ByVal sender As Object, ByVal e As AxFPSpreadADO._DSpreadEvents_KeyUpEvent) Handles GridDetails.KeyUpEvent
         If e.keyCode = 38 Or e.keyCode = 40 Or e.keyCode = 13 Then Exit Sub
         With GridDetails
-            If .ActiveCol <> COLItemCode And .ActiveCol <> COLProduct Then Exit Sub
-            .Row = .ActiveRow : .Col = .ActiveCol
+            If .ActiveCol <> COLProduct Then Exit Sub
+            .Row = .ActiveRow : .Col = COLProduct
             If Len(.Text) <> 0 Then Exit Sub
             .Col = COLItemCode : .Text = ""
             .Col = COLProduct : .Text = "" : .CellTag = ""
