@@ -352,6 +352,7 @@ Partial Class FormDeliveryChellan
         Me.Controls.Add(Me.txtRoundOff)
         Me.Controls.Add(Me.txtTotalQty)
         Me.Controls.Add(Me.TextBoxTotalAmount)
+        Me.KeyPreview = True
         Me.Name = "FormDeliveryChellan"
         Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterScreen
         Me.Text = "Delivery Note"

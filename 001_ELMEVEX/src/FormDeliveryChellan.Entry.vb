@@ -90,6 +90,31 @@ Partial Public Class FormDeliveryChellan
         Call Esc_FormClosing(e, Me, Text)
     End Sub
 
+    ''' <summary>
+    ''' Alt + a letter presses the toolbar's button at its place: N New, E Edit, D Delete, S Save, C Cancel, X Exit,
+    ''' H Search, P Print; Enter moves on, except in the boxes and the grid whose help it opens.
+    ''' </summary>
+    Private Sub FormDeliveryChellan_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
+        If e.Alt = False Then
+            Talt = 0
+            If e.KeyCode = Keys.Enter AndAlso Not (TextBoxName.Focused Or TextBoxBranch.Focused Or TxtWarehouse.Focused Or GridDetails.ContainsFocus) Then SendKeys.Send("{TAB}")
+            Exit Sub
+        End If
+        Talt = 1
+        Dim Index As Integer = Array.IndexOf(New Keys() {Keys.N, Keys.E, Keys.D, Keys.F1, Keys.S, Keys.C, Keys.F1, Keys.X, Keys.H, Keys.P}, e.KeyCode)
+        If Index >= 0 AndAlso Index <> 3 AndAlso Index <> 6 AndAlso tbrGeneral.Buttons(Index).Visible Then
+            tbrGeneral_ButtonClick(sender, New ToolBarButtonClickEventArgs(tbrGeneral.Buttons(Index)))
+        End If
+    End Sub
+
+    Private Sub FormDeliveryChellan_Activated(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Activated
+        Talt = 0
+    End Sub
+
+    Private Sub FormDeliveryChellan_SizeChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.SizeChanged
+        BorderForWindowState(Me)
+    End Sub
+
 #End Region
 
 #Region "Helps"

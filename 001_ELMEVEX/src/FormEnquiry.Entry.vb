@@ -62,6 +62,14 @@ Partial Public Class FormEnquiry
         Esc_FormClosing(e, Me, Me.Text)
     End Sub
 
+    Private Sub FormEnquiry_SizeChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.SizeChanged
+        BorderForWindowState(Me)
+    End Sub
+
+    Private Sub FormEnquiry_Validated(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Validated
+
+    End Sub
+
     Private Sub tbrGeneral_ButtonClick(ByVal sender As Object, ByVal e As System.Windows.Forms.ToolBarButtonClickEventArgs) Handles tbrGeneral.ButtonClick
         Select Case e.Button.Tag
             Case "Add"

@@ -63,6 +63,10 @@ Partial Public Class FormEnquiryQuotation
         Esc_FormClosing(e, Me, Me.Text)
     End Sub
 
+    Private Sub FormEnquiryQuotation_SizeChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.SizeChanged
+        BorderForWindowState(Me)
+    End Sub
+
     Private Sub tbrGeneral_ButtonClick(ByVal sender As Object, ByVal e As System.Windows.Forms.ToolBarButtonClickEventArgs) Handles tbrGeneral.ButtonClick
         Select Case e.Button.Tag
             Case "Add"

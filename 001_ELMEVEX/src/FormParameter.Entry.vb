@@ -147,6 +147,51 @@ Partial Public Class FormParameter
         End If
     End Sub
 
+    ' A caption opens its box's help, as F2 in the box does.
+    Private Sub Caption_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles LabelCompanyName.Click, lblBranch.Click, Label7.Click, Label8.Click, LbRoundoff.Click, LbPuchaseDiscount.Click, Lbsalesdiscount.Click
+        Dim F2 As New KeyEventArgs(Keys.F2)
+        If sender Is LabelCompanyName Then
+            TextboxCompanyName_KeyDown(TextboxCompanyName, F2)
+        ElseIf sender Is lblBranch Then
+            TextBoxbranch_KeyDown(TextBoxbranch, F2)
+        Else
+            Ledger_KeyDown(New Dictionary(Of Object, TextBox) From {{Label7, txtSalesLedger}, {Label8, txtPurchaseLedger}, {LbRoundoff, txtRounoffLedger},
+                {LbPuchaseDiscount, txtpurchasediscountledger}, {Lbsalesdiscount, txtsalesdiscountledger}}(sender), F2)
+        End If
+    End Sub
+
+    ' The days are asked for only while the auto status update is ticked.
+    Private Sub ChkCusUpdate_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles ChkCusUpdate.CheckedChanged
+        txtColdCallCusAutoStatusUpdateDays.Enabled = ChkCusUpdate.Checked
+    End Sub
+
+    Private Sub Whole_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles TextBoxinvoicecopies.KeyPress, txtColdCallCusAutoStatusUpdateDays.KeyPress
+        e.Handled = New clsGblSearch().CheckNumber(CType(sender, TextBox).Text, 0, e)
+    End Sub
+
+    ' Alt + the underlined letter presses the toolbar's button (New, Save, Exit, Search); Enter moves on, except in the boxes whose help it opens.
+    Private Sub FormParameter_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
+        If e.Alt = False Then
+            If e.KeyCode = Keys.Enter AndAlso Not (TextboxCompanyName.Focused Or TextBoxbranch.Focused Or LedgerBoxes().Keys.Any(Function(Box) Box.Focused)) Then SendKeys.Send("{TAB}")
+            Exit Sub
+        End If
+        Dim Index As Integer = Array.IndexOf(New Keys() {Keys.N, Keys.S, Keys.X, Keys.H}, e.KeyCode)
+        If Index >= 0 AndAlso tbrGeneral.Buttons(Index).Visible Then tbrGeneral_ButtonClick(sender, New ToolBarButtonClickEventArgs(tbrGeneral.Buttons(Index)))
+    End Sub
+
+    ' The form sees the toolbar's keys first (KeyPreview), and gives them to the toolbar's buttons.
+    Private Sub tbrGeneral_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles tbrGeneral.KeyDown
+
+    End Sub
+
+    Private Sub TabPage_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TabPage2.Click, TabPage3.Click
+
+    End Sub
+
+    Private Sub TextBoxbranch_SizeChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles TextBoxbranch.SizeChanged
+
+    End Sub
+
     ' A box emptied by the user holds no choice any more.
     Private Sub Choice_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles TextboxCompanyName.KeyUp, TextBoxbranch.KeyUp, txtSalesLedger.KeyUp, txtPurchaseLedger.KeyUp, txtRounoffLedger.KeyUp, txtpurchasediscountledger.KeyUp, txtsalesdiscountledger.KeyUp
         If Trim(CType(sender, TextBox).Text) = "" Then CType(sender, TextBox).Tag = ""

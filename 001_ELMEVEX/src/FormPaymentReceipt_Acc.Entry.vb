@@ -91,6 +91,14 @@ Partial Public Class FormPaymentReceipt_Acc
         Esc_FormClosing(e, Me, Me.Text)
     End Sub
 
+    Private Sub FormPaymentReceipt_Acc_Activated(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Activated
+        Talt = 0
+    End Sub
+
+    Private Sub FormPaymentReceipt_Acc_SizeChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.SizeChanged
+        BorderForWindowState(Me)
+    End Sub
+
     ' Enter or F2 in a ledger box picks the ledger from the ledger help; the customer's open bills then fill the grid.
     Private Sub Ledger_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles TextBoxBank.KeyDown, txtLedger.KeyDown
         If e.KeyCode <> Keys.Enter AndAlso e.KeyCode <> Keys.F2 Then Exit Sub

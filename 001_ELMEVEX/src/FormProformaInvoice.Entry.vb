@@ -268,6 +268,35 @@ Partial Public Class FormProformaInvoice
         End Try
     End Sub
 
+    Private Sub FormProformaInvoice_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
+        Call Esc_FormClosing(e, Me, Text)
+    End Sub
+
+    ''' <summary>
+    ''' Alt + a letter presses the toolbar's button at its place: N New, E Edit, D Delete, S Save, C Cancel, X Exit,
+    ''' H Search, P Print, W Excel; Enter moves on, except in the boxes and the grid whose help it opens.
+    ''' </summary>
+    Private Sub FormProformaInvoice_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
+        If e.Alt = False Then
+            Talt = 0
+            If e.KeyCode = Keys.Enter AndAlso Not (TextBoxCustomerName.Focused Or TxtWarehouse.Focused Or GridDetails.ContainsFocus) Then SendKeys.Send("{TAB}")
+            Exit Sub
+        End If
+        Talt = 1
+        Dim Index As Integer = Array.IndexOf(New Keys() {Keys.N, Keys.E, Keys.D, Keys.F1, Keys.S, Keys.C, Keys.F1, Keys.X, Keys.H, Keys.P, Keys.W}, e.KeyCode)
+        If Index >= 0 AndAlso Index <> 3 AndAlso Index <> 6 AndAlso tbrGeneral.Buttons(Index).Visible Then
+            tbrGeneral_ButtonClick(sender, New ToolBarButtonClickEventArgs(tbrGeneral.Buttons(Index)))
+        End If
+    End Sub
+
+    Private Sub FormProformaInvoice_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Leave
+
+    End Sub
+
+    Private Sub FormProformaInvoice_SizeChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.SizeChanged
+        BorderForWindowState(Me)
+    End Sub
+
     Private Sub TextBoxCustomerName_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles TextBoxCustomerName.KeyDown
         If e.KeyCode = Keys.F2 Or e.KeyCode = Keys.Return Then Customer_Help()
     End Sub

@@ -399,6 +399,57 @@ Partial Public Class FormQuotation
         GridCalculation(e.row)
     End Sub
 
+    ''' <summary>Enter or F2 on the CRM number of a new or edited quotation picks the CRM quotation it was made from.</summary>
+    Private Sub txtCRMno_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtCRMno.KeyDown
+        If (e.KeyCode <> Keys.F2 And e.KeyCode <> Keys.Return) Or (Optype <> "New" And Optype <> "Edit") Then Exit Sub
+        Dim Ret As clsGblSearch.ELMEVEX_CRMQuotation = New clsGblSearch().ELMEVEX_CRMQuotationHelp(Trim(txtCRMno.Text), " and PH.COMPANY_ID = " & gblCompDet.CompanyId & " and PH.FISCAL_YEAR = '" & gblFiscalYear & "'")
+        If Not Ret.Ret Then Exit Sub
+        txtCRMno.Text = Ret.CRMQuotation_No : txtCRMno.Tag = Ret.CRMQuotation_Id
+    End Sub
+
+    Private Sub txtCRMno_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtCRMno.KeyUp
+        If Trim(txtCRMno.Text) = "" Then txtCRMno.Tag = ""
+    End Sub
+
+    Private Sub lblCRM_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles lblCRM.Click
+        txtCRMno_KeyDown(sender, New KeyEventArgs(Keys.F2))
+    End Sub
+
+    Private Sub Label19_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Label19.Click, Label20.Click
+
+    End Sub
+
+    ''' <summary>The caption of the "Get Product from Quotation" box ticks it, as the box's own text does on the proforma.</summary>
+    Private Sub Label28_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Label28.Click
+        If CBFromQuotation.Enabled Then CBFromQuotation.Checked = Not CBFromQuotation.Checked
+    End Sub
+
+    ''' <summary>The picture's close mark hides it with the product's name.</summary>
+    Private Sub PictureBox1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox1.Click
+        PanelImage.Visible = False
+        Lbproductname.Visible = False
+    End Sub
+
+    Private Sub Amount_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtBillDisc.KeyPress, txtRoundOff.KeyPress
+        If sender.Text = "0.00" Then sender.Text = ""
+        e.Handled = New clsGblSearch().CheckNumber(sender.Text, 2, e)
+    End Sub
+
+    ''' <summary>
+    ''' "&lt;" and "&gt;" (Alt+B and Alt+F in the screen's key list) show the saved quotation before or after the one
+    ''' shown, of those the quotation help lists; on an empty screen "&lt;" shows the last one and "&gt;" the first.
+    ''' </summary>
+    Private Sub Step_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles BtnBackward.Click, BtnForward.Click
+        If Optype = "New" Or Optype = "Edit" Then Exit Sub
+        Dim Ds As DataSet = ModMain.FillDatasetFromQuery("select isnull(" & IIf(sender Is BtnForward, "min", "max") & "(Quotation_Id),0) as Quotation_Id from ELMEVEX_Quotation_Header" &
+            " where Company_Id=@Company_Id and Branch_Id=@Branch_Id and (@Created_by=0 or Created_by=@Created_by) and (@Quotation_Id=0 or Quotation_Id" & IIf(sender Is BtnForward, ">", "<") & "@Quotation_Id)", {
+            New WovenServ.SqlParameter With {.ParameterName = "@Company_Id", .DbType = WovenServ.DbType.Int64, .Value = Val(gblCompId)},
+            New WovenServ.SqlParameter With {.ParameterName = "@Branch_Id", .DbType = WovenServ.DbType.Int64, .Value = Val(gblBranchId)},
+            New WovenServ.SqlParameter With {.ParameterName = "@Created_by", .DbType = WovenServ.DbType.Int64, .Value = IIf(gblUserDet.Auth_User = "N", Val(gblUserId), 0)},
+            New WovenServ.SqlParameter With {.ParameterName = "@Quotation_Id", .DbType = WovenServ.DbType.Int64, .Value = Val(TextboxQuotationNo.Tag)}})
+        If Val(Ds.Tables(0).Rows(0)("Quotation_Id")) <> 0 Then Quotation_Help(Val(Ds.Tables(0).Rows(0)("Quotation_Id")))
+    End Sub
+
     ''' <summary>The bill discount and the round-off change the totals.</summary>
     Private Sub Totals_Changed(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtBillDisc.TextChanged, txtRoundOff.TextChanged, CheckBoxRoundoff.CheckedChanged, cmbRoundOff.SelectedIndexChanged
         GridCalculation(1)
@@ -621,15 +672,16 @@ Partial Public Class FormQuotation
     ''' <summary>
     ''' Looks up a saved quotation of this company and branch (users whose Auth_User is "N" see
     ''' only their own) and shows it: the header from the help, the lines and other charges from
-    ''' Retrive_Edit.
+    ''' Retrive_Edit. Given a QuotationId, that quotation alone (the help takes a single row without showing).
     ''' </summary>
-    Private Sub Quotation_Help()
+    Private Sub Quotation_Help(Optional ByVal QuotationId As Long = 0)
         Dim objHelp As New clsGblSearch
         Dim Getid As clsGblSearch.ELMEVEX_QuotationType
         Dim StrCond As String = " and qh.Company_Id=" & Val(gblCompId) & " and qh.Branch_Id=" & Val(gblBranchId)
         If gblUserDet.Auth_User = "N" Then StrCond &= " and qh.Created_by=" & Val(gblUserId)
+        If QuotationId <> 0 Then StrCond &= " and qh.Quotation_Id=" & QuotationId
         Try
-            Getid = objHelp.ELMEVEX_QuotationHelp(Trim(TextboxQuotationNo.Text), StrCond)
+            Getid = objHelp.ELMEVEX_QuotationHelp(IIf(QuotationId = 0, Trim(TextboxQuotationNo.Text), ""), StrCond)
             If Not Getid.Ret Then Exit Sub
             ClearText()
             TextboxQuotationNo.Text = Getid.Quotation_No

@@ -76,6 +76,18 @@ Partial Public Class MdiMain
         Timer1.Start()
     End Sub
 
+    ''' <summary>
+    ''' The blinking "New Purchase Order" (approved customer orders not yet confirmed) opens Approval > Customer PO
+    ''' Acceptance, as its menu item does.
+    ''' </summary>
+    Private Sub LblBlink_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles LblBlink.Click
+        MnuCusAprv.PerformClick()
+    End Sub
+
+    Private Sub ContextMenuStrip1_Opening(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles ContextMenuStrip1.Opening
+
+    End Sub
+
     Private Sub MenuItem2_Click_3(ByVal sender As Object, ByVal e As System.EventArgs) Handles MnuPendingInvoice.Click
         Dim rptFrm As New FormDCReport
         rptFrm.Tag = "PendingSales"

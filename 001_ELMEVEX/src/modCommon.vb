@@ -353,6 +353,15 @@ Public Module modCommon
         End Try
     End Function
 
+    ''' <summary>A screen's SizeChanged: minimized it takes the tool-window border, back to normal the sizable one.</summary>
+    Public Sub BorderForWindowState(ByVal Frm As Form)
+        If Frm.WindowState = FormWindowState.Minimized Then
+            Frm.FormBorderStyle = FormBorderStyle.SizableToolWindow
+        ElseIf Frm.WindowState = FormWindowState.Normal Then
+            Frm.FormBorderStyle = FormBorderStyle.Sizable
+        End If
+    End Sub
+
     ''' <summary>
     ''' The "Dont Delete" folder under the start-up path, where the prints write the company's pictures for their
     ''' reports: made when missing, by a path with the platform's separators (the imaging library takes the name as

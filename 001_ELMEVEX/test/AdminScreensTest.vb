@@ -104,6 +104,45 @@ Public Class AdminScreensTest
     End Sub
 
     <Test>
+    Public Sub ControlCenterTypedInSavedByAltS()
+        ClientSession.InMessageLoop(AddressOf TypedJob)
+    End Sub
+
+    ''' <summary>
+    ''' The company picked by a click on its caption; "2x" typed into the invoice copies, the cold call update ticked
+    ''' (which opens its days box) and "1a5" typed into the days: Alt+S saves 2 copies and 15 days.
+    ''' </summary>
+    Private Shared Sub TypedJob()
+        LogIn()
+        Dim Company = NewCompany()
+        frmLogin.FMain.MenuItemControlCenter.PerformClick()
+        Dim Form = Opened(GetType(FormParameter))
+        Dim Box = Function(Name As String) CType(Form.Controls.Find(Name, True).First(), TextBox)
+        Dim Typed = Sub(Name As String, Text As String)
+                        For Each ch As Char In Text
+                            Dim e As New KeyPressEventArgs(ch)
+                            GetType(Control).GetMethod("OnKeyPress", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Box(Name), {e})
+                            If Not e.Handled Then Box(Name).Text &= ch
+                        Next
+                    End Sub
+        Box("TextboxCompanyName").Text = ""
+        Picking(Company, Sub() GetType(Control).GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Form.Controls.Find("LabelCompanyName", True).First(), {EventArgs.Empty}))
+        Assert.That(Messages & Box("TextboxCompanyName").Text, [Is].EqualTo(Company), "picked by its caption")
+        Typed("TextBoxinvoicecopies", "2x")
+        Dim CusUpdate = CType(Form.Controls.Find("ChkCusUpdate", True).First(), CheckBox)
+        Assert.That(Box("txtColdCallCusAutoStatusUpdateDays").Enabled, [Is].False, "no days without the update")
+        CusUpdate.Checked = True
+        Typed("txtColdCallCusAutoStatusUpdateDays", "1a5")
+        CType(Form.Controls.Find("rbVouchNoComp", True).First(), RadioButton).Checked = True
+        DeliveryChallanTest.Keyed(Form, Box("txtColdCallCusAutoStatusUpdateDays"), Keys.Alt Or Keys.S)
+        Assert.That(Messages, [Is].EqualTo("Record Saved;"))
+        Assert.That(Rows("select P.Invoice_No_Of_Copies, P.VoucherNo_Against, P.ColdCallCusAutoStatusUpdate, P.ColdCallCusAutoStatusUpdateDays from ELMEVEX_PARAMETERS_MST P" &
+                         " join ELMEVEX_COMPANY_MST C on C.Company_Id = P.Company_Id where C.Company_Name = '" & Company & "' and P.Branch_ID = 0"), [Is].EqualTo("2,C,Y,15"))
+        Form.Dispose()
+        frmLogin.FMain.Dispose()
+    End Sub
+
+    <Test>
     Public Sub TermsSavedFoundEditedDeleted()
         ClientSession.InMessageLoop(AddressOf TermsJob)
     End Sub

@@ -77,6 +77,57 @@ Public Class DeliveryChallanTest
         frmLogin.FMain.Dispose()
     End Sub
 
+    ''' <summary>A key pressed in a control of the form as Windows Forms hands it on: to the form's KeyDown first where the
+    ''' form previews keys, then to the control's; message boxes answered.</summary>
+    Friend Shared Sub Keyed(ByVal Form As Form, ByVal Target As Control, ByVal Key As Keys)
+        Dim OnKeyDown = GetType(Control).GetMethod("OnKeyDown", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+        Dim e As New KeyEventArgs(Key)
+        Answering(Sub()
+                      If Form.KeyPreview Then OnKeyDown.Invoke(Form, {e})
+                      If Not e.Handled Then OnKeyDown.Invoke(Target, {e})
+                  End Sub)
+    End Sub
+
+    <Test>
+    Public Sub AltKeysDriveTheToolbar()
+        ClientSession.InMessageLoop(AddressOf AltKeysJob)
+    End Sub
+
+    ''' <summary>Alt+N starts a challan, Alt+S saves it, Alt+C clears the screen, Alt+H finds it again and Alt+D deletes it, each typed in a box.</summary>
+    Private Shared Sub AltKeysJob()
+        LogIn()
+        Dim Name = "DCAlt " & Now.Ticks
+        Dim Customer = SalesOrderTest.NewCustomer(Name)
+        Dim Ids = ItemReceiptTest.NewStoreAndItem(Name).Split(","c)
+        frmLogin.FMain.MenuItemDeliveryChallan.PerformClick()
+        Dim Form = frmLogin.FMain.MdiChildren.OfType(Of FormDeliveryChellan).Single()
+        Dim Find = Function(Named As String) Form.Controls.Find(Named, True).First()
+        Dim CustomerBox = Find("TextBoxName"), StoreBox = Find("TxtWarehouse"), Number = Find("TextboxDCNo")
+        Dim Grid As Object = Find("GridDetails")
+
+        Keyed(Form, Number, Keys.Alt Or Keys.N)
+        CustomerBox.Text = Name : Keyed(Form, CustomerBox, Keys.F2)
+        StoreBox.Text = Name & " store" : Keyed(Form, StoreBox, Keys.F2)
+        Grid.SetActiveCell(6, 1) : Grid.Row = 1 : Grid.Col = 6 : Grid.Text = Name & " item"
+        ItemReceiptTest.Press(Grid, Keys.Return)
+        Grid.Row = 1 : Grid.Col = 21 : Grid.Text = "2"
+        Keyed(Form, StoreBox, Keys.Alt Or Keys.S)
+        Assert.That(Messages, [Is].EqualTo("Record Saved;"))
+        Dim Stored = Rows("select H.Delivery_Chellan_Id,H.Delivery_Chellan_No,H.Warehouse_Id,D.Product_Details_Id,D.Quantity from ELMEVEX_Delivery_Chellan_Header as H" &
+                          " inner join ELMEVEX_Delivery_Chellan_Detail as D on D.Delivery_Chellan_Id=H.Delivery_Chellan_Id where H.Customer_Id=" & Customer).Split(","c)
+        Assert.That(String.Join(",", Stored.Skip(2)), [Is].EqualTo(Ids(0) & "," & Ids(1) & ",2.0000"), "saved by Alt+S")
+
+        Keyed(Form, CustomerBox, Keys.Alt Or Keys.C)
+        Assert.That(Messages & CustomerBox.Text, [Is].EqualTo(Global_StrCancelMessage & ";"), "cleared by Alt+C")
+        Number.Text = Stored(1)
+        Keyed(Form, Number, Keys.Alt Or Keys.H)
+        Assert.That(Number.Tag & "," & CustomerBox.Text, [Is].EqualTo(Stored(0) & "," & Name), "found again by Alt+H")
+        Keyed(Form, Number, Keys.Alt Or Keys.D)
+        Assert.That(Messages & Rows("select count(*) from ELMEVEX_Delivery_Chellan_Header where Delivery_Chellan_Id=" & Stored(0)), [Is].EqualTo(Global_StrDeleteMessage & ";Record Deleted;0"), "deleted by Alt+D")
+        Form.Dispose()
+        frmLogin.FMain.Dispose()
+    End Sub
+
     <Test>
     Public Sub ChallanFromSalesOrderDeliversItsLine()
         ClientSession.InMessageLoop(AddressOf FromOrderJob)

@@ -15,7 +15,7 @@ Public Class EnquiryQuotationTest
 
     ''' <summary>A key pressed in a control, as it raises it, with its message boxes answered; a help list shown meanwhile
     ''' (several numbers start alike) gets the row of exactly Pick chosen.</summary>
-    Private Shared Sub Press(ByVal Ctl As Control, ByVal Key As Keys, Optional ByVal Pick As String = "")
+    Friend Shared Sub Press(ByVal Ctl As Control, ByVal Key As Keys, Optional ByVal Pick As String = "")
         Dim Chooser As New System.Windows.Forms.Timer With {.Interval = 200}
         AddHandler Chooser.Tick, Sub()
                                      For Each Help In Application.OpenForms.OfType(Of frmHelp).Where(Function(h) h.Visible).ToArray()
@@ -36,9 +36,10 @@ Public Class EnquiryQuotationTest
                     Table & "')) || jsonb_build_object(" & Values & "))).* returning 1")
     End Function
 
-    Private Shared Sub QuotationJob()
-        LogIn()
-        Dim Name = "Quoted party " & Now.Ticks
+    ''' <summary>An enquiry of Name for 3 x 250 of a new product (as the enquiry screen saves it), quoted on CRM > Quotation
+    ''' at 10% off with 18% GST and saved; the screen is left open. Returns the quotation's id and number, the enquiry's
+    ''' id and number and the product's id.</summary>
+    Friend Shared Function SavedQuotation(ByVal Name As String) As String()
         Dim Prod = Rows("insert into ELMEVEX_Product_Details_MST (Product_Details_Id,Product_Details_Description,ItemCode,PHSNCode,Sales_Rate,Active) select coalesce(max(Product_Details_Id),0)+1,'" &
                         Name & " item','Q" & Now.Ticks Mod 100000 & "','8471',250,'Y' from ELMEVEX_Product_Details_MST returning Product_Details_Id")
         Dim EnqId = Rows("select coalesce(max(ENQUIRY_ID),0)+1 from ELMEVEX_CRM_ENQUIRY_HEADER")
@@ -71,15 +72,27 @@ Public Class EnquiryQuotationTest
         Grid.SetText(8, 1, "10") : Grid.SetText(9, 1, "18")
         ClickToolbar(Form, "Save")
         Assert.That(Messages, [Is].EqualTo("Record Saved;"))
-        Dim Stored = Function() Rows("select H.QUOTATION_ID,H.QUOTATION_NO,H.QUOTATION_STATUS,H.GROSS_AMOUNT,H.DISC_AMOUNT,H.GST_AMOUNT,H.NET_AMOUNT,D.PRODUCT_ID,D.AMOUNT" &
-                                     " from ELMEVEX_CRM_QUOTATION_HEADER H join ELMEVEX_CRM_QUOTATION_DETAIL D on D.QUOTATION_ID=H.QUOTATION_ID where H.ENQUIRY_ID=" & EnqId)
-        Dim Row = Stored().Split(","c)
+        Dim Row = Stored(EnqId).Split(","c)
         Assert.That(String.Join(",", Row.Skip(2)), [Is].EqualTo("P,750.0000,75.0000,121.5000,796.5000," & Prod & ",675.0000"), "750 less 10%, 18% GST on 675")
+        Return {Row(0), Row(1), EnqId, EnqNo}
+    End Function
 
-        Form.Dispose()
+    ''' <summary>The saved CRM quotation of the enquiry with its line: id, number, status, gross, discount, GST, net, product, amount.</summary>
+    Private Shared Function Stored(ByVal EnqId As String) As String
+        Return Rows("select H.QUOTATION_ID,H.QUOTATION_NO,H.QUOTATION_STATUS,H.GROSS_AMOUNT,H.DISC_AMOUNT,H.GST_AMOUNT,H.NET_AMOUNT,D.PRODUCT_ID,D.AMOUNT" &
+                    " from ELMEVEX_CRM_QUOTATION_HEADER H join ELMEVEX_CRM_QUOTATION_DETAIL D on D.QUOTATION_ID=H.QUOTATION_ID where H.ENQUIRY_ID=" & EnqId)
+    End Function
+
+    Private Shared Sub QuotationJob()
+        LogIn()
+        Dim Saved = SavedQuotation("Quoted party " & Now.Ticks)
+        Dim EnqId = Saved(2), EnqNo = Saved(3)
+        Dim Row = Stored(EnqId).Split(","c)
+        frmLogin.FMain.MdiChildren.OfType(Of FormEnquiryQuotation).Single().Dispose()
         frmLogin.FMain.MenuItemEnquiryQuotation.PerformClick()
-        Form = frmLogin.FMain.MdiChildren.OfType(Of FormEnquiryQuotation).Single()
-        Number = CType(Find("TextQuotationNo"), TextBox) : Grid = Find("griddetails")
+        Dim Form = frmLogin.FMain.MdiChildren.OfType(Of FormEnquiryQuotation).Single()
+        Dim Find = Function(Named As String) Form.Controls.Find(Named, True).First()
+        Dim Number = CType(Find("TextQuotationNo"), TextBox)
         Number.Text = Row(1)
         Press(Number, Keys.Return, Row(1))
         Assert.That(Messages & Number.Tag & "," & Find("TextEnqNo").Text & "," & Find("TextNetAmt").Text, [Is].EqualTo(Row(0) & "," & EnqNo & ",796.50"), "found again with its rows, without an error")
@@ -87,7 +100,7 @@ Public Class EnquiryQuotationTest
         CType(Find("RadioButtonConfirm"), RadioButton).Checked = True
         ClickToolbar(Form, "Save")
         Assert.That(Messages, [Is].EqualTo("Record Saved;"))
-        Assert.That(Stored(), [Is].EqualTo(String.Join(",", Row).Replace(",P,", ",C,")), "confirmed")
+        Assert.That(Stored(EnqId), [Is].EqualTo(String.Join(",", Row).Replace(",P,", ",C,")), "confirmed")
 
         Rows("insert into ELMEVEX_Quotation_Header (Quotation_Id,CRMquoId) select coalesce(max(Quotation_Id),0)+1," & Row(0) & " from ELMEVEX_Quotation_Header")
         Number.Text = Row(1)
@@ -97,7 +110,7 @@ Public Class EnquiryQuotationTest
         Rows("delete from ELMEVEX_Quotation_Header where CRMquoId=" & Row(0))
         ClickToolbar(Form, "Delete")
         Assert.That(Messages, [Is].EqualTo(Global_StrDeleteMessage & ";Record Deleted;"))
-        Assert.That(Rows("select count(*) from ELMEVEX_CRM_QUOTATION_DETAIL where QUOTATION_ID=" & Row(0)) & Stored(), [Is].EqualTo("0"))
+        Assert.That(Rows("select count(*) from ELMEVEX_CRM_QUOTATION_DETAIL where QUOTATION_ID=" & Row(0)) & Stored(EnqId), [Is].EqualTo("0"))
         Form.Dispose()
         frmLogin.FMain.Dispose()
     End Sub

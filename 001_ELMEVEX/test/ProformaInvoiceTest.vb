@@ -82,6 +82,52 @@ Public Class ProformaInvoiceTest
     End Sub
 
     <Test>
+    Public Sub AltKeysDriveTheToolbar()
+        ClientSession.InMessageLoop(AddressOf AltKeysJob)
+    End Sub
+
+    ''' <summary>Alt+N starts an invoice, Alt+S saves it, Alt+H finds it again and Alt+D deletes it, each typed in a box.</summary>
+    Private Shared Sub AltKeysJob()
+        LogIn()
+        Dim Name = "PI Alt " & Now.Ticks
+        Dim CustomerId = UpdateCustomerMasterTest.NewLedger(Name, "")
+        Dim ProductId = Rows("insert into ELMEVEX_Product_Details_MST (Product_Details_Id,Product_Details_Description,UOM_Id,Snd_UOM,Active) select coalesce(max(Product_Details_Id),0)+1,'" &
+                             Name & " Item',1,1,'Y' from ELMEVEX_Product_Details_MST returning Product_Details_Id")
+        Rows("update CurrencyMaster set BaseCurrency='Y',Active=1 where CurrencyId=(select min(CurrencyId) from CurrencyMaster) and not exists (select 1 from CurrencyMaster where BaseCurrency='Y' and Active=1) returning CurrencyId")
+        Rows("insert into ELMEVEX_COMPANY_WAREHOUSE (Warehouse_Id,Warehouse_Name,Company_Id,Active,Defult) select coalesce(max(Warehouse_Id),0)+1,'PI Store',1,'Y','Y' from ELMEVEX_COMPANY_WAREHOUSE" &
+             " having not exists (select 1 from ELMEVEX_COMPANY_WAREHOUSE where Active='Y' and Defult='Y' and Company_Id=" & gblCompId & ") returning Warehouse_Id")
+        Update_Visible = True
+        frmLogin.FMain.MnuPI.PerformClick()
+        Dim Form = frmLogin.FMain.MdiChildren.OfType(Of FormProformaInvoice).Single()
+        Dim Box As Func(Of String, TextBox) = Function(n) CType(Form.Controls.Find(n, True).First(), TextBox)
+        Dim Grid As Object = Form.Controls.Find("GridDetails", True).First()
+
+        DeliveryChallanTest.Keyed(Form, Box("TextboxQuotationNo"), Keys.Alt Or Keys.N)
+        Box("TextBoxCustomerName").Text = Name
+        DeliveryChallanTest.Keyed(Form, Box("TextBoxCustomerName"), Keys.F2)
+        ' One line, as the product help leaves it: in use, product, unit, 2 at 40.
+        Grid.Row = 1
+        Grid.Col = 1 : Grid.Text = "1"
+        Grid.Col = 5 : Grid.Text = Name & " Item" : Grid.CellTag = ProductId
+        Grid.Col = 9 : Grid.CellTag = "1"
+        Grid.Col = 11 : Grid.Text = "2"
+        Grid.Col = 12 : Grid.Text = "40"
+        DeliveryChallanTest.Keyed(Form, Box("TextBoxCustomerName"), Keys.Alt Or Keys.S)
+        Assert.That(Messages, Does.StartWith("Record Saved;"))
+        For Each Shown In Application.OpenForms.OfType(Of frmCryReport).ToArray() : Shown.Dispose() : Next
+        Dim Stored = Rows("select H.Quotation_No,H.NetAmount,D.Product_Details_Id,D.Quantity from ELMEVEX_ProformaInvoice_Header as H" &
+                          " join ELMEVEX_ProformaInvoice_Detail as D on D.Quotation_Id=H.Quotation_Id where H.Customer_Id=" & CustomerId).Split(","c)
+        Assert.That(String.Join(",", Stored.Skip(1)), Does.Match("^80\.0*," & ProductId & ",2\.0*$"), "saved by Alt+S")
+
+        Box("TextboxQuotationNo").Text = Stored(0)
+        DeliveryChallanTest.Keyed(Form, Box("TextboxQuotationNo"), Keys.Alt Or Keys.H)
+        Assert.That(Messages & Box("TextBoxCustomerName").Text & "," & Box("TextBoxNetAmount").Text, [Is].EqualTo(Name & ",80.00"), "found again by Alt+H")
+        DeliveryChallanTest.Keyed(Form, Box("TextboxQuotationNo"), Keys.Alt Or Keys.D)
+        Assert.That(Messages & Rows("select count(*) from ELMEVEX_ProformaInvoice_Header where Customer_Id=" & CustomerId), [Is].EqualTo(Global_StrDeleteMessage & ";Record Deleted;0"), "deleted by Alt+D")
+        frmLogin.FMain.Dispose()
+    End Sub
+
+    <Test>
     Public Sub ExcelHoldsTheLinesTaxAndTotals()
         ClientSession.InMessageLoop(AddressOf ExcelJob)
     End Sub

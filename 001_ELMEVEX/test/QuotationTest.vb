@@ -102,6 +102,62 @@ Public Class QuotationTest
     End Sub
 
     <Test>
+    Public Sub CRMQuotationPickedThenStepped()
+        ClientSession.InMessageLoop(AddressOf CRMJob)
+    End Sub
+
+    ''' <summary>
+    ''' A CRM quotation saved on CRM > Quotation; a sales quotation whose CRM number is picked by its help (Enter) is saved
+    ''' with its id, a second one without, and from the empty screen "&lt;" shows the second, "&lt;" again the first with
+    ''' its CRM number, "&gt;" the second again.
+    ''' </summary>
+    Private Shared Sub CRMJob()
+        LogIn()
+        Dim N = CStr(Now.Ticks)
+        Dim Crm = EnquiryQuotationTest.SavedQuotation("QCRM party " & N)
+        frmLogin.FMain.MdiChildren.OfType(Of FormEnquiryQuotation).Single().Dispose()
+        Dim CustomerId = UpdateCustomerMasterTest.NewLedger("QCRM Customer " & N, "")
+        Dim Prod = Rows("select Product_Id from ELMEVEX_CRM_QUOTATION_DETAIL where QUOTATION_ID=" & Crm(0))
+        Update_Visible = True
+        frmLogin.FMain.MenuItemQuotation.PerformClick()
+        Dim Form = frmLogin.FMain.MdiChildren.OfType(Of FormQuotation).Single()
+        Dim Find = Function(Named As String) Form.Controls.Find(Named, True).First()
+        Dim CRMNo = Find("txtCRMno"), Number = Find("TextboxQuotationNo"), Grid As Object = Find("GridDetails")
+        Dim Ids As New List(Of String)
+        For Each Qty In {"3", "1"}
+            ClickToolbar(Form, "Add")
+            Find("TextBoxCustomerName").Text = "QCRM Customer " & N
+            SalesBillTest.Press(Find("TextBoxCustomerName"), Keys.Return)
+            If Qty = "3" Then
+                CRMNo.Text = Crm(1)
+                EnquiryQuotationTest.Press(CRMNo, Keys.Return, Crm(1))
+                Assert.That(Messages & CRMNo.Text & "," & CRMNo.Tag, [Is].EqualTo(Crm(1) & "," & Crm(0)), "the CRM quotation picked by its help")
+            End If
+            Grid.Row = 1 : Grid.Col = 1 : Grid.Text = "1"
+            Grid.Col = 3 : Grid.CellTag = Prod
+            Grid.Col = 4 : Grid.Text = "QCRM party " & N & " item" : Grid.CellTag = Prod
+            Grid.Col = 10 : Grid.Text = Qty
+            Grid.Col = 11 : Grid.Text = "250.00"
+            ClickToolbar(Form, "Save")
+            Assert.That(Messages, Does.StartWith("Record Saved;"))
+            For Each Shown In Application.OpenForms.OfType(Of frmCryReport).ToArray() : Shown.Dispose() : Next
+            Ids.Add(Rows("select max(Quotation_Id) from ELMEVEX_Quotation_Header where Customer_Id=" & CustomerId))
+        Next
+        Assert.That(Rows("select CRMquoId,NetAmount from ELMEVEX_Quotation_Header where Customer_Id=" & CustomerId & " order by Quotation_Id"),
+                    [Is].EqualTo(Crm(0) & ",750.0000;0,250.0000"), "the first saved with its CRM quotation's id")
+
+        Dim Showing = Function() Number.Tag & "," & CRMNo.Text & "," & Find("TextBoxNetAmount").Text
+        Answering(AddressOf CType(Find("BtnBackward"), Button).PerformClick)
+        Assert.That(Messages & Showing(), [Is].EqualTo(Ids(1) & ",,250.00"), "< on the empty screen: the last quotation")
+        Answering(AddressOf CType(Find("BtnBackward"), Button).PerformClick)
+        Assert.That(Messages & Showing(), [Is].EqualTo(Ids(0) & "," & Crm(1) & ",750.00"), "< again: the one before, found again with its CRM number")
+        Answering(AddressOf CType(Find("BtnForward"), Button).PerformClick)
+        Assert.That(Messages & Showing(), [Is].EqualTo(Ids(1) & ",,250.00"), "> : the next one")
+        Form.Dispose()
+        frmLogin.FMain.Dispose()
+    End Sub
+
+    <Test>
     Public Sub LinesKeepTheirTaxFoundAndEditedAgain()
         ClientSession.InMessageLoop(AddressOf TaxJob)
     End Sub

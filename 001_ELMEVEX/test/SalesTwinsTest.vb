@@ -1,5 +1,6 @@
 ' The right-click twins of the sales menu items: each opens the screen its main-menu item opens; and Approval >
-' Customer PO Acceptance opens the sales order approval screen (customer orders by their PO reference) in its mode "O".
+' Customer PO Acceptance opens the sales order approval screen (customer orders by their PO reference) in its mode "O",
+' as a click on the main window's blinking "New Purchase Order" does.
 Imports System.Threading
 
 Namespace ELMEVEX
@@ -30,6 +31,10 @@ Public Class SalesTwinsTest
                 Answering(Sub() frmLogin.FMain.MnuCusAprv.PerformClick())
                 Assert.That(Messages, [Is].Empty)
                 Assert.That(frmLogin.FMain.MdiChildren.OfType(Of FormSalesOrderApproval).Single().Tag, [Is].EqualTo("O"))
+                frmLogin.FMain.MdiChildren.OfType(Of FormSalesOrderApproval).Single().Dispose()
+                ' The main window's blinking "New Purchase Order" (approved customer orders not yet confirmed) opens it too.
+                Answering(Sub() GetType(Control).GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(frmLogin.FMain.LblBlink, {EventArgs.Empty}))
+                Assert.That(Messages & frmLogin.FMain.MdiChildren.OfType(Of FormSalesOrderApproval).Single().Tag, [Is].EqualTo("O"), "the blink's click")
                 frmLogin.FMain.Dispose()
             End Sub)
     End Sub
