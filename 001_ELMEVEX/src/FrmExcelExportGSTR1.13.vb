@@ -525,5 +525,33 @@ Partial Public Class FrmExcelExportGSTR1
         End Using
     End Function
 
+    ''' <summary>
+    ''' Shows on the HSN tab the HSN summary of the chosen dates that ExporttoHSN writes to its sheet (GetExportToHSN: the
+    ''' sales bill lines less the credit note lines, per HSN code, unit and rate), in the columns of the COLHSN constants:
+    ''' the headings in row 1, a row per HSN code, unit and rate from row 2, numbers to two places. ShowHSNHyperlink lists
+    ''' the vouchers of the active row's code, unit and rate.
+    ''' </summary>
+    Private Sub ShowExporttoHSN()
+        Dim Period As String = "CONVERT(VARCHAR(10),{0},112) BETWEEN '" & DtToYMD(DateTimePickerFromDate.Value) & "' and '" & DtToYMD(DateTimePickerToDate.Value) & "' And Sbh.Company_id = " & Val(gblCompDet.CompanyId)
+        Dim Heads() As String = {"HSN", "Type of Supply", "Description", "UQC", "Total Quantity", "Total Value", "Rate", "Taxable Value", "Integrated Tax Amount", "Central Tax Amount", "State/UT Tax Amount", "Cess Amount"}
+        Dim Fields() As String = {"PHSNCode", "", "Description", "UQC", "Qty", "Net_Amount", "GSTPER", "TaxableValue", "igst", "cgst", "SGST", "ExciseAmt"}
+        Dim request As HttpWebRequest = WebRequest.Create(My.Settings.Host.ToString() & "/GetExportToHSN/" & String.Format(Period, "SBH.Sales_Bill_Date") & "/" & String.Format(Period, "Return_date"))
+        Using response As WebResponse = request.GetResponse(), reader As New StreamReader(response.GetResponseStream())
+            Dim Rows As JArray = JObject.Parse(reader.ReadToEnd())("result2")
+            With GridHSN
+                .MaxRows = Rows.Count + 1
+                For c As Integer = COLHSNPHSNCode To COLHSNExciseAmt
+                    .Row = 1 : .Col = c : .Text = Heads(c - 1)
+                    .BackColor = Color.SteelBlue : .ForeColor = Color.White
+                    For r As Integer = 0 To Rows.Count - 1
+                        Dim Value As JToken = If(Fields(c - 1) = "", Nothing, Rows(r)(Fields(c - 1)))
+                        .Row = r + 2
+                        .Text = If(Value IsNot Nothing AndAlso (Value.Type = JTokenType.Float OrElse Value.Type = JTokenType.Integer), CDec(Value).ToString("0.00"), Convert.ToString(Value))
+                    Next
+                Next
+            End With
+        End Using
+    End Sub
+
 End Class
 End Namespace

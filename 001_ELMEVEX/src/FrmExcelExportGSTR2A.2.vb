@@ -153,6 +153,38 @@ Partial Public Class FrmExcelExportGSTR2A
         Export_To_Excel()
     End Sub
 
+    Private Sub Label1_Click(sender As Object, e As EventArgs) Handles Label1.Click
+        TextBoxCompany_KeyDown(sender, New KeyEventArgs(Keys.F2))
+    End Sub
+
+    ' The company help as on GSTR 1.
+    Private Sub TextBoxCompany_KeyDown(ByVal sender As Object, ByVal e As KeyEventArgs) Handles TextBoxCompany.KeyDown
+        If e.KeyCode = Keys.F2 Or e.KeyCode = Keys.Return Then FrmExcelExportGSTR1.Company_Help(TextBoxCompany)
+    End Sub
+
+    Private Sub TextBoxCompany_KeyPress(ByVal sender As Object, ByVal e As KeyPressEventArgs) Handles TextBoxCompany.KeyPress
+
+    End Sub
+
+    Private Sub TextBoxCompany_KeyUp(ByVal sender As Object, ByVal e As KeyEventArgs) Handles TextBoxCompany.KeyUp
+        If Trim(TextBoxCompany.Text) = "" Then
+            TextBoxCompany.Text = ""
+            TextBoxCompany.Tag = ""
+        End If
+    End Sub
+
+    Private Sub DateTimePicker_KeyPress(ByVal sender As Object, ByVal e As KeyPressEventArgs) Handles DateTimePickerFromDate.KeyPress, DateTimePickerToDate.KeyPress
+
+    End Sub
+
+    Private Sub FrmExcelExportGSTR2A_KeyDown(sender As Object, e As KeyEventArgs) Handles Me.KeyDown
+        If e.KeyCode = Keys.Escape Then Me.Close()
+    End Sub
+
+    Private Sub FrmExcelExportGSTR2A_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
+        Esc_FormClosing(e, Me, Me.Text)
+    End Sub
+
     Private Sub Export_To_Excel()
         Try
             Dim excelApplication As Excel.Application

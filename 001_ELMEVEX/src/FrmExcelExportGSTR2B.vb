@@ -256,6 +256,14 @@ Partial Public Class FrmExcelExportGSTR2B
         Export_To_Excel()
     End Sub
 
+    Private Sub FrmExcelExportGSTR2B_KeyDown(sender As Object, e As KeyEventArgs) Handles Me.KeyDown
+        If e.KeyCode = Keys.Escape Then Me.Close()
+    End Sub
+
+    Private Sub FrmExcelExportGSTR2B_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
+        Esc_FormClosing(e, Me, Me.Text)
+    End Sub
+
     ''' <summary>
     ''' Writes the B2B, B2CL, B2CS, CDNR, CDNUR, HSN and exempted sections each on its own sheet of
     ''' a new workbook (through ws), drops the workbook's blank "Sheet" sheets and leaves Excel open on it.

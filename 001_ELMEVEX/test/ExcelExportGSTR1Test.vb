@@ -51,6 +51,40 @@ Public Class ExcelExportGSTR1Test
         Next
         Return String.Join(",", Texts) & "/" & G.MaxRows
     End Function
+    ''' <summary>A click on a control as Windows raises it (a hidden button, a label, the tabs), its message boxes not answered.</summary>
+    Private Shared Sub Click(ByVal Target As Control)
+        GetType(Control).GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Target, {EventArgs.Empty})
+    End Sub
+
+    ''' <summary>The tab page of this name chosen and clicked, as the user shows its section: no message.</summary>
+    Private Shared Sub ShowTab(ByVal Form As FrmExcelExportGSTR1, ByVal Page As String)
+        Form.TabGSTR1.SelectedTab = Form.TabGSTR1.TabPages(Page)
+        Answering(Sub() Click(Form.TabGSTR1))
+        Assert.That(Messages, [Is].Empty, Page & " shown without an error")
+    End Sub
+
+    ''' <summary>The texts of a grid's row from column 1 to Last, joined by ",".</summary>
+    Private Shared Function Texts(ByVal Grid As Object, ByVal Row As Integer, ByVal Last As Integer) As String
+        Return String.Join(",", Enumerable.Range(1, Last).Select(Function(c) SalesBillTest.Cell(Grid, c, Row)))
+    End Function
+
+    ''' <summary>The first row of the grid whose column Col holds Id in its CellTag.</summary>
+    Private Shared Function RowOf(ByVal Grid As Object, ByVal Col As Integer, ByVal Id As String) As Integer
+        Return Enumerable.Range(1, Grid.MaxRows).First(Function(r)
+                                                           Grid.Row = r : Grid.Col = Col
+                                                           Return CStr(Grid.CellTag) = Id
+                                                       End Function)
+    End Function
+
+    ''' <summary>A double click on a grid's cell as the grid raises it (the cell made active first); returns the screen it opened.</summary>
+    Private Shared Function Opened(Of T As Form)(ByVal Grid As Object, ByVal Col As Integer, ByVal Row As Integer) As T
+        Grid.SetActiveCell(Col, Row)
+        Dim DblClick = CType(GetType(AxFPSpreadADO.AxfpSpread).GetField("DblClickEvent", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(Grid), [Delegate])
+        Answering(Sub() DblClick.DynamicInvoke(Grid, New AxFPSpreadADO._DSpreadEvents_DblClickEvent With {.col = Col, .row = Row}))
+        Assert.That(Messages, [Is].Empty)
+        Return Application.OpenForms.OfType(Of T).Single()
+    End Function
+
     ''' <summary>The workbook that the export just wrote (the Excel stand-in writes a shown book to the temp folder).</summary>
     Private Shared Function Export(ByVal Form As Form, ByVal Day As Date) As ClosedXML.Excel.XLWorkbook
         CType(Form.Controls.Find("DateTimePickerFromDate", True).First(), DateTimePicker).Value = Day
@@ -108,15 +142,131 @@ Public Class ExcelExportGSTR1Test
 
         ' The B2B and CDNUR tabs show their sections when clicked.
         Dim Form = frmLogin.FMain.MdiChildren.OfType(Of FrmExcelExportGSTR1).Single()
-        Dim Tabs = CType(Form.Controls.Find("TabGSTR1", True).First(), TabControl)
         For Each Page In {"TabPage2", "TabPage6"}
-            Tabs.SelectedTab = Tabs.TabPages(Page)
-            Answering(Sub() GetType(Control).GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Tabs, {EventArgs.Empty}))
-            Assert.That(Messages, [Is].Empty, Page & " shown without an error")
+            ShowTab(Form, Page)
         Next
         Assert.That(Grid(Form, "GridB2BSEZ", 1, 5) & ";" & Grid(Form, "GridB2BSEZ", 3, 8), [Is].EqualTo(
                     "1,,1,,236.00/3;" & Gstin & ",G1 Registered " & N & "," & B2B & "," & Shown & ",236.00,18,200.00,0.00/3"), "B2B tab: the bill")
         Assert.That(Grid(Form, "GridCdnur", 3, 9), [Is].EqualTo("B2CL," & LocalNoteNo & "," & Shown & ",C,33-Tamil Nadu,118.00,18,100.00,0.00/3"), "CDNUR tab: the local note")
+    End Sub
+
+    <Test>
+    Public Sub RowsDrillDownToTheirVouchers()
+        ClientSession.InMessageLoop(AddressOf DrillJob)
+    End Sub
+
+    ''' <summary>
+    ''' Two B2B bills (2 x 100 at 18% and at 12%, each of its own item and HSN code), a B2C bill (1 x 100 at 18% of an item of
+    ''' the first HSN code and unit) and a credit note of that bill (1 back), saved today through the sales invoice and
+    ''' credit note screens: a double click or Enter on a B2B or CDNUR row opens the voucher in its screen; Enter on an HSN
+    ''' row lists the vouchers of that code, unit and rate on the HSN Detail tab, whose rows open theirs.
+    ''' </summary>
+    Private Shared Sub DrillJob()
+        Dim T = Now.Ticks, N1 = CStr(T), N2 = CStr(T + 1), N3 = CStr(T + 2), Hsn1 = "71" & Right(N1, 6), Hsn2 = "72" & Right(N2, 6)
+        Dim Gstin1 = "33AAAAA" & Right(N1, 4) & "A1Z5", Gstin2 = "33BBBBB" & Right(N2, 4) & "B1Z5"
+        Dim A = SalesBillTest.SavedBill(N1, 18, Gstin1).Split(","c), B = SalesBillTest.SavedBill(N2, 12, Gstin2).Split(","c)
+        SalesBillTest.Masters(N3)
+        ' Product master: the HSN codes, and the B2C item sold in the first item's unit.
+        Rows("update ELMEVEX_Product_Details_Mst set PHSNCode=case when ItemCode='SBI" & N2 & "' then '" & Hsn2 & "' else '" & Hsn1 & "' end where ItemCode in ('SBI" & N1 & "','SBI" & N2 & "','SBI" & N3 & "') returning Product_Details_Id")
+        Rows("update ELMEVEX_Product_Details_Mst set UOM_Id=U.UOM_Id,Snd_UOM=U.UOM_Id from ELMEVEX_UOM_MST U where U.UOM_Description='Nos" & N1 & "' and ItemCode='SBI" & N3 & "' returning Product_Details_Id")
+        Dim Sale = SalesBillTest.NewBill(N3, "1")
+        ClickToolbar(Sale, "Save")
+        Assert.That(Messages, [Is].EqualTo("Record Saved;" & Global_StrPrintMessage & ";"))
+        Application.OpenForms.OfType(Of frmRDLCReportViewer).Single().Dispose()
+        Sale.Dispose()
+        Dim C = Rows("select H.Sales_Bill_Id,H.Sales_Bill_No from ELMEVEX_Sales_Bill_Header H join ELMEVEX_CUSTOMER_MST M on M.Customer_Id=H.Customer_Id where M.Customer_Name='SB Customer " & N3 & "'").Split(","c)
+        frmLogin.FMain.Other_CreditNote_ToolStripMenuItem1.PerformClick()
+        Dim Note = frmLogin.FMain.MdiChildren.OfType(Of FormMaterialReturnfromcustomer).Single()
+        Dim Find = Function(Name As String) Note.Controls.Find(Name, True).First()
+        ClickToolbar(Note, "Add")
+        Find("TxtSalesBillNo").Text = C(1)
+        SalesBillTest.Press(Find("TxtSalesBillNo"), Keys.Return)
+        Note.GridDetails.Row = 1 : Note.GridDetails.Col = 13 : Note.GridDetails.Text = "1"
+        ClickToolbar(Note, "Save")
+        Assert.That(Messages, [Is].EqualTo("Record Saved;"), "the credit note saved")
+        Dim NoteId = CStr(Find("TextBoxMRNo").Tag), NoteNo = Find("TextBoxMRNo").Text, Day = Format(Today, "dd-MMM-yyyy"), Dmy = Format(Today, "dd/MM/yyyy")
+        Note.Dispose()
+
+        Answering(AddressOf frmLogin.FMain.MenuItemExporttoExcelGSTR1.PerformClick)
+        Dim Form = frmLogin.FMain.MdiChildren.OfType(Of FrmExcelExportGSTR1).Single()
+        Form.DateTimePickerFromDate.Value = Today : Form.DateTimePickerToDate.Value = Today
+        ShowTab(Form, "TabPage2")
+        Dim RowA = RowOf(Form.GridB2BSEZ, 3, A(0)), RowB = RowOf(Form.GridB2BSEZ, 3, B(0))
+        Assert.That(Texts(Form.GridB2BSEZ, RowA, 8) & ";" & Texts(Form.GridB2BSEZ, RowB, 8), [Is].EqualTo(
+                    Gstin1 & ",SB Customer " & N1 & "," & A(1) & "," & Day & ",236.00,18,200.00,0.00;" & Gstin2 & ",SB Customer " & N2 & "," & B(1) & "," & Day & ",224.00,12,200.00,0.00"), "the two B2B bills")
+        Dim Bill = Opened(Of FormSalesBill)(Form.GridB2BSEZ, 3, RowA)
+        Assert.That(RSalesbillId & "," & CStr(Bill.Tag), [Is].EqualTo(A(0) & ",SalesRegister"), "a double click opens the first bill")
+        Bill.Dispose()
+        Form.GridB2BSEZ.SetActiveCell(3, RowB)
+        SalesBillTest.Press(Form.GridB2BSEZ, Keys.Enter)
+        Application.OpenForms.OfType(Of FormSalesBill).Single().Dispose()
+        Assert.That(RSalesbillId, [Is].EqualTo(Val(B(0))), "Enter opens the second")
+
+        ShowTab(Form, "TabPage6")
+        Dim RowN = RowOf(Form.GridCdnur, 2, NoteId)
+        Assert.That(Texts(Form.GridCdnur, RowN, 9), [Is].EqualTo("B2CL," & NoteNo & "," & Day & ",C,33-Tamil Nadu,118.00,18,100.00,0.00"), "the credit note")
+        Opened(Of FormMaterialReturnfromcustomer)(Form.GridCdnur, 2, RowN).Dispose()
+        Assert.That(RPurBillId, [Is].EqualTo(Val(NoteId)), "a double click opens the note")
+
+        ShowTab(Form, "TabPage7")
+        Dim Hsn = Form.GridHSN
+        Dim Code = Function(Code1 As String) Enumerable.Range(2, Hsn.MaxRows - 1).Single(Function(r) SalesBillTest.Cell(Hsn, 1, r) = Code1)
+        Assert.That(Texts(Hsn, 1, 3) & ";" & Texts(Hsn, Code(Hsn1), 12) & ";" & Texts(Hsn, Code(Hsn2), 12), [Is].EqualTo("HSN,Type of Supply,Description;" &
+                    Hsn1 & ",,SB Item " & N1 & ",Nos" & N1 & ",2.00,236.00,18.00,200.00,0.00,18.00,18.00,0.00;" &
+                    Hsn2 & ",,SB Item " & N2 & ",Nos" & N2 & ",2.00,224.00,12.00,200.00,0.00,12.00,12.00,0.00"), "sold 2 + 1 less 1 of the first code, 2 of the second")
+        Hsn.SetActiveCell(1, Code(Hsn1))
+        SalesBillTest.Press(Hsn, Keys.Enter)
+        Assert.That(Messages, [Is].Empty)
+        Dim Detail = Form.GridHSNHypl
+        Assert.That(Form.TabGSTR1.SelectedTab Is Form.TabPage8, "Enter shows the HSN Detail tab")
+        Assert.That(Detail.MaxRows & ";" & Texts(Detail, 1, 13) & ";" & Texts(Detail, 2, 13) & ";" & Texts(Detail, 3, 13), [Is].EqualTo("3;" &
+                    A(1) & "," & Dmy & ",SB Customer " & N1 & "," & Gstin1 & ",Sales,Nos" & N1 & ",2.00,236.00,200.00,0.00,18.00,18.00,0.00;" &
+                    C(1) & "," & Dmy & ",SB Customer " & N3 & ",,Sales,Nos" & N1 & ",1.00,118.00,100.00,0.00,9.00,9.00,0.00;" &
+                    NoteNo & "," & Dmy & ",SB Customer " & N3 & ",,Credit Note,Nos" & N1 & ",-1.00,-118.00,-100.00,0.00,-9.00,-9.00,0.00"), "the code's vouchers")
+        Opened(Of FormMaterialReturnfromcustomer)(Detail, 3, 3).Dispose()
+        Assert.That(RPurBillId, [Is].EqualTo(Val(NoteId)), "the note's row opens the note")
+        Opened(Of FormSalesBill)(Detail, 3, 2).Dispose()
+        Assert.That(RSalesbillId, [Is].EqualTo(Val(C(0))), "the B2C bill's row opens the bill")
+        Form.Dispose()
+        frmLogin.FMain.Dispose()
+    End Sub
+
+    <Test>
+    Public Sub CompanyCaptionOpensTheCompanyHelp()
+        ClientSession.InMessageLoop(
+            Sub()
+                LogIn()
+                Dim Company = AdminScreensTest.NewCompany()
+                Answering(AddressOf frmLogin.FMain.MenuItemExporttoExcelGSTR1.PerformClick)
+                Dim Form = frmLogin.FMain.MdiChildren.OfType(Of FrmExcelExportGSTR1).Single()
+                AdminScreensTest.Picking(Company, Sub() Click(Form.Label1))
+                Assert.That(Form.TextBoxCompany.Text & "," & CStr(Form.TextBoxCompany.Tag), [Is].EqualTo(Company & "," & Rows("select Company_Id from ELMEVEX_COMPANY_MST where Company_Name='" & Company & "'")), "the company picked")
+                Form.Dispose()
+                frmLogin.FMain.Dispose()
+            End Sub)
+    End Sub
+
+    <Test>
+    Public Sub JsonButtonSavesTheDaysB2BInvoices()
+        ClientSession.InMessageLoop(
+            Sub()
+                Dim N = CStr(Now.Ticks), Gstin = "33CCCCC" & Right(N, 4) & "C1Z5"
+                Dim Bill = SalesBillTest.SavedBill(N, 18, Gstin).Split(","c)
+                Answering(AddressOf frmLogin.FMain.MenuItemExporttoExcelGSTR1.PerformClick)
+                Dim Form = frmLogin.FMain.MdiChildren.OfType(Of FrmExcelExportGSTR1).Single()
+                Form.DateTimePickerFromDate.Value = Today : Form.DateTimePickerToDate.Value = Today
+                Dim Path = IO.Path.Combine(IO.Path.GetTempPath(), "b2b" & N & ".json")
+                ' The EXPORT TO JSON button is hidden (Visible = False): its click as Windows would raise it.
+                GSTR1ReportTest.SavingAs(Path, Sub() Answering(Sub() Click(Form.Button1)))
+                Assert.That(Messages, [Is].EqualTo("JSON Exported Successfully;"))
+                Dim Party = Newtonsoft.Json.Linq.JObject.Parse(IO.File.ReadAllText(Path))("b2b").Single(Function(p) CStr(p("ctin")) = Gstin)
+                Assert.That(Party("inv").ToString(Newtonsoft.Json.Formatting.None), [Is].EqualTo("[{""inum"":""" & Bill(1) & """,""idt"":""" & Format(Today, "dd-MM-yyyy") &
+                            """,""val"":236.0,""pos"":""33"",""rchrg"":""N"",""inv_typ"":""Regular"",""itms"":[{""num"":1,""itm_det"":{""txval"":200.0,""rt"":18,""iamt"":0.0,""camt"":18.0,""samt"":18.0,""csamt"":0.0}}]}]"),
+                            "the bill: 2 x 100, CGST and SGST 9% each within the state")
+                IO.File.Delete(Path)
+                Form.Dispose()
+                frmLogin.FMain.Dispose()
+            End Sub)
     End Sub
 
     <Test>

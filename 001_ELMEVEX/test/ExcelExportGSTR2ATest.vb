@@ -99,5 +99,21 @@ Public Class ExcelExportGSTR2ATest
         frmLogin.FMain.Dispose()
     End Sub
 
+    <Test>
+    Public Sub CompanyBoxF2OpensTheCompanyHelp()
+        ClientSession.InMessageLoop(
+            Sub()
+                LogIn()
+                Dim Company = AdminScreensTest.NewCompany()
+                frmLogin.FMain.MenuItemExportExcelGSTR2A.PerformClick()
+                Dim Form = frmLogin.FMain.MdiChildren.OfType(Of FrmExcelExportGSTR2A).Single()
+                Form.TextBoxCompany.Text = ""
+                AdminScreensTest.Picking(Company, Sub() SalesBillTest.Press(Form.TextBoxCompany, Keys.F2))
+                Assert.That(Form.TextBoxCompany.Text & "," & CStr(Form.TextBoxCompany.Tag), [Is].EqualTo(Company & "," & Rows("select Company_Id from ELMEVEX_COMPANY_MST where Company_Name='" & Company & "'")), "the company picked")
+                Form.Dispose()
+                frmLogin.FMain.Dispose()
+            End Sub)
+    End Sub
+
 End Class
 End Namespace

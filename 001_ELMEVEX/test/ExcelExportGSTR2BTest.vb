@@ -76,5 +76,18 @@ Public Class ExcelExportGSTR2BTest
         frmLogin.FMain.Dispose()
     End Sub
 
+    <Test>
+    Public Sub EscapeClosesTheScreenOnYes()
+        ClientSession.InMessageLoop(
+            Sub()
+                LogIn()
+                frmLogin.FMain.MenuItemExportExcelGSTR2B.PerformClick()
+                Dim Form = frmLogin.FMain.MdiChildren.OfType(Of FrmExcelExportGSTR2B).Single()
+                SalesBillTest.Press(Form, Keys.Escape)
+                Assert.That(Messages & Form.IsDisposed, [Is].EqualTo(Trim(Global_StrCloseMessage) & ";True"), "asked, and closed on Yes")
+                frmLogin.FMain.Dispose()
+            End Sub)
+    End Sub
+
 End Class
 End Namespace
