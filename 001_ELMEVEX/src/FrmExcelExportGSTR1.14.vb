@@ -195,23 +195,13 @@ Partial Public Class FrmExcelExportGSTR1
 
     End Sub
 
-    ''' <summary>
-    ''' Steps the progress bar by 4 a tick; at 100 the timer stops and the export runs, as on the Excel export screen
-    ''' (FrmExcelExport).
-    ''' </summary>
+    ' Nothing starts the timer on this screen, and the "EXPORT TO JSON" button (Button1) is never shown.
     Private Sub Timer1_Tick(sender As Object, e As EventArgs) Handles Timer1.Tick
-        ProgressBar1.Value = Math.Min(100, ProgressBar1.Value + 4)
-        If ProgressBar1.Value = 100 Then
-            Timer1.Enabled = False
-            Export_To_Excel()
-            ProgressBar1.Visible = False
-            lblMessage.Text = "Completed..!"
-            BtnExcel.Enabled = True
-        End If
+
     End Sub
 
     Private Sub Button1_Click(sender As Object, e As EventArgs) Handles Button1.Click
-        jSON_B2B()
+
     End Sub
 
     Private Sub Button2_Click(sender As Object, e As EventArgs) Handles Button2.Click

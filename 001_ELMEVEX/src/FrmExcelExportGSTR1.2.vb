@@ -224,58 +224,5 @@ Partial Public Class FrmExcelExportGSTR1
         Return dt
     End Function
 
-    ''' <summary>
-    ''' Builds the B2B part of the GSTR-1 JSON in FrmExcelExport's data classes from the ExportToB2B invoice rows of the
-    ''' chosen company (all without one) and dates, as that screen's jSON_B2B does: one entry per recipient GSTIN, one
-    ''' invoice per bill, one item per row (tax rate), the tax split into CGST and SGST when the place of supply is the
-    ''' company's state, else IGST. The JSON is saved where the user chooses.
-    ''' </summary>
-    Private Sub jSON_B2B()
-        Dim Strcond As String = ""
-        Try
-            If Not Val(TextBoxCompany.Tag) = 0 Then Strcond = Strcond + " and  Sbh.Company_Id=" + Val(TextBoxCompany.Tag).ToString
-            Strcond += " and  convert(varchar(10),sbh.Sales_Bill_Date,112) between '" & DtToYMD(DateTimePickerFromDate.Value) & "' and '" & DtToYMD(DateTimePickerToDate.Value) & "'"
-            Dim prm1 As New WovenServ.SqlParameter With {.ParameterName = "@Strcond", .DbType = WovenServ.DbType.String, .Value = Strcond}
-            Dim Ds As DataSet = GetDataSet(New WovenServ.WovenService().FillDatasetFromProcedure("ExportToB2B", New WovenServ.SqlParameter() {prm1}).OuterXml, "")
-            If Ds.Tables.Count < 2 Then
-                MessageBox.Show("Record Not Found")
-                Exit Sub
-            End If
-            Dim Data As New FrmExcelExport.GSTData With {.gstin = Trim(gblCompDet.tngst), .fp = Format(DateTimePickerToDate.Value, "MMyyyy"), .b2b = New List(Of FrmExcelExport.B2BData)}
-            For Each row As DataRow In Ds.Tables(1).Rows
-                Dim ctin As String = Trim(row("GSTNo").ToString), inum As String = Trim(row("Invoice_No").ToString)
-                Dim Party As FrmExcelExport.B2BData = Data.b2b.Find(Function(x) x.ctin = ctin)
-                If Party Is Nothing Then
-                    Party = New FrmExcelExport.B2BData With {.ctin = ctin, .inv = New List(Of FrmExcelExport.InvoiceData)}
-                    Data.b2b.Add(Party)
-                End If
-                Dim invoice As FrmExcelExport.InvoiceData = Party.inv.Find(Function(x) x.inum = inum)
-                If invoice Is Nothing Then
-                    invoice = New FrmExcelExport.InvoiceData With {.inum = inum, .idt = Format(CDate(row("Sales_Bill_Date")), "dd-MM-yyyy"), .val = Val(row("Net_Amount")),
-                        .pos = Strings.Left(Trim(row("PlaceofSupply").ToString), 2), .rchrg = Trim(row("ReverseCharge").ToString), .inv_typ = Trim(row("Invoice_Type").ToString), .itms = New List(Of FrmExcelExport.ItemData)}
-                    Party.inv.Add(invoice)
-                End If
-                Dim det As New FrmExcelExport.ItemDetailsData With {.txval = Val(row("TaxableValue")), .rt = Val(row("GSTPer")), .csamt = Val(row("ExciseAmt"))}
-                Dim Tax As Double = Math.Round(det.txval * Val(row("GSTPer")) / 100, 2)
-                If invoice.pos = Trim(gblCompDet.StateCode) Then
-                    det.camt = Math.Round(Tax / 2, 2)
-                    det.samt = Math.Round(Tax / 2, 2)
-                Else
-                    det.iamt = Tax
-                End If
-                invoice.itms.Add(New FrmExcelExport.ItemData With {.num = invoice.itms.Count + 1, .itm_det = det})
-            Next
-            Dim save As New SaveFileDialog()
-            save.Filter = "JSON|*.json"
-            save.FileName = "B2B_" & Data.fp & ".json"
-            If save.ShowDialog() = DialogResult.OK Then
-                System.IO.File.WriteAllText(save.FileName, JsonConvert.SerializeObject(Data))
-                MessageBox.Show("JSON Exported Successfully", Me.Text, MessageBoxButtons.OK)
-            End If
-        Catch ex As Exception
-            MsgBox(ex.Message)
-        End Try
-    End Sub
-
 End Class
 End Namespace

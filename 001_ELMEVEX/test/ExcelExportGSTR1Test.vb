@@ -247,29 +247,6 @@ Public Class ExcelExportGSTR1Test
     End Sub
 
     <Test>
-    Public Sub JsonButtonSavesTheDaysB2BInvoices()
-        ClientSession.InMessageLoop(
-            Sub()
-                Dim N = CStr(Now.Ticks), Gstin = "33CCCCC" & Right(N, 4) & "C1Z5"
-                Dim Bill = SalesBillTest.SavedBill(N, 18, Gstin).Split(","c)
-                Answering(AddressOf frmLogin.FMain.MenuItemExporttoExcelGSTR1.PerformClick)
-                Dim Form = frmLogin.FMain.MdiChildren.OfType(Of FrmExcelExportGSTR1).Single()
-                Form.DateTimePickerFromDate.Value = Today : Form.DateTimePickerToDate.Value = Today
-                Dim Path = IO.Path.Combine(IO.Path.GetTempPath(), "b2b" & N & ".json")
-                ' The EXPORT TO JSON button is hidden (Visible = False): its click as Windows would raise it.
-                GSTR1ReportTest.SavingAs(Path, Sub() Answering(Sub() Click(Form.Button1)))
-                Assert.That(Messages, [Is].EqualTo("JSON Exported Successfully;"))
-                Dim Party = Newtonsoft.Json.Linq.JObject.Parse(IO.File.ReadAllText(Path))("b2b").Single(Function(p) CStr(p("ctin")) = Gstin)
-                Assert.That(Party("inv").ToString(Newtonsoft.Json.Formatting.None), [Is].EqualTo("[{""inum"":""" & Bill(1) & """,""idt"":""" & Format(Today, "dd-MM-yyyy") &
-                            """,""val"":236.0,""pos"":""33"",""rchrg"":""N"",""inv_typ"":""Regular"",""itms"":[{""num"":1,""itm_det"":{""txval"":200.0,""rt"":18,""iamt"":0.0,""camt"":18.0,""samt"":18.0,""csamt"":0.0}}]}]"),
-                            "the bill: 2 x 100, CGST and SGST 9% each within the state")
-                IO.File.Delete(Path)
-                Form.Dispose()
-                frmLogin.FMain.Dispose()
-            End Sub)
-    End Sub
-
-    <Test>
     Public Sub DaysWithoutDocumentsGiveEmptySectionsAndTheTwinOpensTheScreen()
         ClientSession.InMessageLoop(
             Sub()
