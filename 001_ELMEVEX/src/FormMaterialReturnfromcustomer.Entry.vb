@@ -19,6 +19,8 @@ Partial Public Class FormMaterialReturnfromcustomer
             If Param.Table.Columns.Contains("DCAddRows") Then DCAddRows = Trim(Param("DCAddRows").ToString)
         End If
         Init()
+        ' Opened from a register's row (FormItemDetails, GSTR 1): the note whose id it put in RPurBillId.
+        If Trim(CStr(Me.Tag)) = "ItemCreditNote" AndAlso RPurBillId > 0 Then CN_Help(RPurBillId)
     End Sub
 
     ''' <summary>The idle screen: nothing open, the header read-only until Add or a search.</summary>
@@ -262,9 +264,9 @@ Partial Public Class FormMaterialReturnfromcustomer
     End Sub
 
     ''' <summary>Looks up a stored credit note of this company and shows it with its lines.</summary>
-    Private Sub CN_Help()
+    Private Sub CN_Help(Optional ByVal ReturnId As Long = 0)
         If Optype <> "" Then Exit Sub
-        Dim Getid As clsGblSearch.ELMEVEX_ItemReturnCust = New clsGblSearch().ItemReturnCustomer(Trim(TextBoxMRNo.Text), " and ICH.company_id=" & Val(gblCompDet.CompanyId))
+        Dim Getid As clsGblSearch.ELMEVEX_ItemReturnCust = New clsGblSearch().ItemReturnCustomer(Trim(TextBoxMRNo.Text), " and ICH.company_id=" & Val(gblCompDet.CompanyId) & IIf(ReturnId = 0, "", " and ICH.Return_id=" & ReturnId))
         If Not Getid.Ret Then Exit Sub
         ClearText()
         TextBoxMRNo.Text = Getid.Return_no
