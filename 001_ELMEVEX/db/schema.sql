@@ -1752,6 +1752,14 @@ create table if not exists TblConsigneeMaster (
     Consignee_Code citext,
     Consignee_Name citext
 );
+-- The columns of a consignee that ELMEVEX_ConsigneeHelp lists (the sales invoice's delivery-to help: its customer's
+-- consignees) and FormConsigneeMaster saves.
+alter table TblConsigneeMaster add column if not exists Customer_Id bigint, add column if not exists Contact_Person citext,
+    add column if not exists Address1 citext, add column if not exists Address2 citext, add column if not exists Area_Code citext,
+    add column if not exists City citext, add column if not exists Zip_Code citext, add column if not exists State citext,
+    add column if not exists Country citext, add column if not exists Phone citext, add column if not exists Fax citext,
+    add column if not exists EmailId citext, add column if not exists TIN_No citext, add column if not exists Company_Id bigint,
+    add column if not exists Active citext;
 
 -- A new challan (number 0) takes the next number of its company and type; Prefix shows that number.
 create or replace function p8dc_next_no() returns trigger language plpgsql as $$

@@ -266,7 +266,7 @@ Partial Public Class FormSalesBill
 
                     .CellType = FPUSpreadADO.CellTypeConstants.CellTypeStaticText
                     If Val(.Text) <> 0 Then
-                        Dim dr As DataRow() = new_ds.Tables(0).Select("TaxPer ='" & SGSTTax & "'AND TaxCat = 'CGST' ")
+                        Dim dr As DataRow() = new_ds.Tables(0).Select("TaxPer ='" & SGSTTax & "'AND TaxCat = 'SGST' ")
                         If dr.Length > 0 Then
                             .Row = a_int_tempcount + 1
                             .Col = COLSGSTDesc

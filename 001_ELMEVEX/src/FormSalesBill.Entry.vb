@@ -134,7 +134,7 @@ Partial Public Class FormSalesBill
 
     ''' <summary>
     ''' Picks the customer of a new or edited bill: its ids, address, GST registration and place of
-    ''' supply; the amounts are worked out again for its state.
+    ''' supply; the amounts are worked out again for its state, and its dues checked (DueAmtCalc).
     ''' </summary>
     Private Sub Customer_Help()
         If Optype <> "New" And Optype <> "Edit" Then Exit Sub
@@ -152,6 +152,8 @@ Partial Public Class FormSalesBill
             ExceedDays = Val(GetId.Exceed_Days)
             If CmbState.Items.Count > 0 Then CmbState.SelectedValue = CStr(GetId.StateId)
             GridCalculation(1)
+            ' The customer's outstanding against its credit limit: continuing over the limit asks for credit access.
+            DueAmtCalc()
         Catch ex As Exception
             MessageBox.Show(ex.Message, Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
         End Try

@@ -1,6 +1,6 @@
--- A saved sales bill for FormSalesBill.Retrive_Edit (@Sales_Bill_Id): the header with its customer, customer
--- branch and e-way transport details (EwbDtls), its lines with product, units, ledgers and what returns or credit
--- notes took back (a line from a proforma with the proforma's number), and its serial numbers.
+-- A saved sales bill for FormSalesBill.Retrive_Edit and Retrive_Repeat_Edit (@Sales_Bill_Id): the header with its
+-- customer, customer branch and e-way transport details (EwbDtls), its lines with product, units, ledgers and what
+-- returns or credit notes took back (a line from a proforma with the proforma's number), and its serial numbers.
 select H.Sales_Bill_Id, C.Customer_Name, H.Customer_Id as Customer_ID, isnull(C.Customer_Code, '') as Customer_Code,
        isnull(C.Address1, '') as Address1, isnull(C.Address2, '') as Address2, isnull(B.Branch_Name, '') as Branch_Name,
        isnull(H.Branch_Id, 0) as Branch_Id, isnull(H.SalesInvoice, '') as SalesInvoice, isnull(H.InvoiceType, 'L') as InvoiceType,
@@ -8,6 +8,7 @@ select H.Sales_Bill_Id, C.Customer_Name, H.Customer_Id as Customer_ID, isnull(C.
        isnull(H.CountryOfOrigin, '') as CountryOfOrigin, isnull(H.SalesExciseAmt, 0) as SalesExciseAmt,
        isnull(H.Order_Reference_No, '') as Order_Reference_No,
        to_char(coalesce(H.Order_Reference_Date, H.Sales_Bill_Date), 'YYYY-MM-DD') as Order_Reference_Date,
+       to_char(coalesce(H.Order_Reference_Date, H.Sales_Bill_Date), 'YYYY-MM-DD') as Cust_PO_Date,
        isnull(H.Order_Id, 0) as Order_Id, isnull(H.SGSTAmt, 0) as SGSTAmt, isnull(H.IGSTAmt, 0) as IGSTAmt,
        isnull(H.StateCode, '') as StateCode, isnull(H.StateId, 0) as StateId,
        isnull(W.TransId, '') as TransId, isnull(W.TransName, '') as TransName, isnull(W.TransMode, '') as TransMode,
