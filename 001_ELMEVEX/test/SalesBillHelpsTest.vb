@@ -128,6 +128,7 @@ Public Class SalesBillHelpsTest
         SalesBillTest.Press(Grid, Keys.Enter)
         SalesBillTest.TypeInto(Grid, 21, 2, "1")
         Assert.That(Find("TextBoxNetAmount").Text, [Is].EqualTo("354.00"), "200 + 100 with CGST 9% and SGST 9%")
+        ' The delivery-to box is hidden on the screen (its designer leaves it so): its Enter is pressed as its handler takes it.
         For Each Box In {"TxtBank=SB Bank " & N, "txtSalesMan=" & Salesman, "TextBoxDeliveryToName=SB Consignee " & N, "TextBoxDepart=SB Dept " & N, "txtboxtransname=SB Trans " & N}
             ReceiptTest.EnterLedger(Find(Box.Split("="c)(0)), Box.Split("="c)(1))
         Next
