@@ -117,7 +117,6 @@ Partial Class FormMaterialTransferReceipt
         Me.TextBoxBranchName.Name = "TextBoxBranchName"
         Me.TextBoxBranchName.Size = New System.Drawing.Size(200, 21)
         Me.TextBoxBranchName.TabIndex = 2
-        Me.TextBoxBranchName.ReadOnly = True
         Me.LabelMrtNo.Location = New System.Drawing.Point(12, 78)
         Me.LabelMrtNo.Name = "LabelMrtNo"
         Me.LabelMrtNo.Size = New System.Drawing.Size(90, 18)
@@ -143,7 +142,6 @@ Partial Class FormMaterialTransferReceipt
         Me.TextBoxName.Name = "TextBoxName"
         Me.TextBoxName.Size = New System.Drawing.Size(200, 21)
         Me.TextBoxName.TabIndex = 5
-        Me.TextBoxName.ReadOnly = True
         Me.LblWarehouse.Location = New System.Drawing.Point(320, 106)
         Me.LblWarehouse.Name = "LblWarehouse"
         Me.LblWarehouse.Size = New System.Drawing.Size(80, 18)
@@ -152,7 +150,6 @@ Partial Class FormMaterialTransferReceipt
         Me.TxtWarehouse.Name = "TxtWarehouse"
         Me.TxtWarehouse.Size = New System.Drawing.Size(200, 21)
         Me.TxtWarehouse.TabIndex = 6
-        Me.TxtWarehouse.ReadOnly = True
         Me.Label2.Location = New System.Drawing.Point(12, 134)
         Me.Label2.Name = "Label2"
         Me.Label2.Size = New System.Drawing.Size(90, 18)

@@ -35,6 +35,9 @@ Partial Public Class FormMaterialTransferReceipt
         TextBoxTRNo.Enabled = Enable
         DateTimePickerTrDate.Enabled = Enable
         TextBoxMtrNo.Enabled = Enable
+        TextBoxBranchName.Enabled = Enable
+        TextBoxName.Enabled = Enable
+        TxtWarehouse.Enabled = Enable
         TextBoxRemarks.Enabled = Enable
         GridDetails.Enabled = Enable
     End Sub
@@ -70,8 +73,7 @@ Partial Public Class FormMaterialTransferReceipt
                 If MsgBox(Global_StrCancelMessage, MsgBoxStyle.YesNo, Me.Text) = MsgBoxResult.No Then Exit Sub
                 ClearText()
             Case "Help"
-                Dim GetId As clsGblSearch.ELMEVEX_MaterilaTrasRecSearch = New clsGblSearch().ELMEVEX_MatTransRecSearchHelp(Trim(TextBoxTRNo.Text), " and MTH.Company_Id=" & Val(gblCompId))
-                If GetId.Ret Then Retrive_Edit(GetId.Mt_Return_Id)
+                Receipt_Help()
             Case "Exit"
                 Me.Close()
         End Select
@@ -87,6 +89,140 @@ Partial Public Class FormMaterialTransferReceipt
 
     Private Sub FormMaterialTransferReceipt_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
         If e.KeyCode = Keys.Escape Then Me.Close()
+    End Sub
+
+    Private Sub tbrGeneral_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles tbrGeneral.KeyDown
+        FormMaterialTransferReceipt_KeyDown(sender, e)
+    End Sub
+
+    Private Sub FormMaterialTransferReceipt_Activated(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Activated
+        Talt = 0
+    End Sub
+
+    Private Sub FormMaterialTransferReceipt_SizeChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.SizeChanged
+        If Me.WindowState = FormWindowState.Minimized Then
+            Me.FormBorderStyle = FormBorderStyle.SizableToolWindow
+        ElseIf Me.WindowState = FormWindowState.Normal Then
+            Me.FormBorderStyle = FormBorderStyle.Sizable
+        End If
+    End Sub
+
+    Private Sub FormMaterialTransferReceipt_DoubleClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.DoubleClick
+
+    End Sub
+
+    Private Sub FormMaterialTransferReceipt_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.GotFocus
+
+    End Sub
+
+#End Region
+
+#Region "Helps and grid"
+
+    ''' <summary>Looks a stored receipt of this company up (the toolbar's Search, or Enter / F2 in the receipt number).</summary>
+    Private Sub Receipt_Help()
+        Dim GetId As clsGblSearch.ELMEVEX_MaterilaTrasRecSearch = New clsGblSearch().ELMEVEX_MatTransRecSearchHelp(Trim(TextBoxTRNo.Text), " and MTH.Company_Id=" & Val(gblCompId))
+        If GetId.Ret Then Retrive_Edit(GetId.Mt_Return_Id)
+    End Sub
+
+    Private Sub TextBoxTRNo_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles TextBoxTRNo.KeyDown
+        If Optype = "" And (e.KeyCode = Keys.F2 Or e.KeyCode = Keys.Return) Then Receipt_Help()
+    End Sub
+
+    ''' <summary>The branch that takes the goods in (this company's), picked by the branch help.</summary>
+    Private Sub TextBoxBranchName_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles TextBoxBranchName.KeyDown
+        If (e.KeyCode <> Keys.F2 And e.KeyCode <> Keys.Return) Or (Optype <> "New" And Optype <> "Edit") Then Exit Sub
+        Dim GetId As clsGblSearch.ELMEVEX_CompanyBranchType = New clsGblSearch().ELMEVEX_CompanyBranchTransHelp(Trim(TextBoxBranchName.Text), " and TBM.Company_Id=" & Val(gblCompId))
+        If Not GetId.Ret Then Exit Sub
+        TextBoxBranchName.Text = Trim(GetId.Branch_Name)
+        TextBoxBranchName.Tag = Val(GetId.Branch_Id)
+    End Sub
+
+    ''' <summary>The warehouse the goods left (TextBoxName) or come into (TxtWarehouse), picked by the warehouse help.</summary>
+    Private Sub Warehouse_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles TxtWarehouse.KeyDown, TextBoxName.KeyDown
+        If (e.KeyCode <> Keys.F2 And e.KeyCode <> Keys.Return) Or (Optype <> "New" And Optype <> "Edit") Then Exit Sub
+        Dim Box = CType(sender, TextBox)
+        Dim GetId As clsGblSearch.ELMEVEX_WarehouseType = New clsGblSearch().ELMEVEX_WarehouseHelp(Trim(Box.Text), " and TBM.Company_Id=" & Val(gblCompId))
+        If Not GetId.Ret Then Exit Sub
+        Box.Text = Trim(GetId.Warehouse_Name)
+        Box.Tag = Val(GetId.Warehouse_Id)
+    End Sub
+
+    ''' <summary>A help box emptied by typing loses what it had picked.</summary>
+    Private Sub Help_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles TextBoxBranchName.KeyUp, TextBoxName.KeyUp, TxtWarehouse.KeyUp, TextBoxMtrNo.KeyUp
+        If Trim(CType(sender, TextBox).Text) = "" Then CType(sender, TextBox).Tag = ""
+    End Sub
+
+    Private Sub LabelTRNo_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles LabelTRNo.Click
+        TextBoxTRNo_KeyDown(TextBoxTRNo, New KeyEventArgs(Keys.F2))
+    End Sub
+
+    Private Sub LabelBranch_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles LabelBranch.Click
+        TextBoxBranchName_KeyDown(TextBoxBranchName, New KeyEventArgs(Keys.F2))
+    End Sub
+
+    ''' <summary>The transfer's number and its date (Label3) both come with the transfer help.</summary>
+    Private Sub LabelMrtNo_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles LabelMrtNo.Click, Label3.Click
+        TextBoxMtrNo_KeyDown(TextBoxMtrNo, New KeyEventArgs(Keys.F2))
+    End Sub
+
+    Private Sub LabelName_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles LabelName.Click
+        Warehouse_KeyDown(TextBoxName, New KeyEventArgs(Keys.F2))
+    End Sub
+
+    Private Sub LblWarehouse_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles LblWarehouse.Click
+        Warehouse_KeyDown(TxtWarehouse, New KeyEventArgs(Keys.F2))
+    End Sub
+
+    ''' <summary>
+    ''' Enter or F2 in the product column lists the lines of the picked transfer; the lines ticked there, of those still
+    ''' to be received (or taken in by this receipt), become the receipt's lines.
+    ''' </summary>
+    Private Sub GridDetails_KeyDownEvent(ByVal sender As Object, ByVal e As AxFPUSpreadADO._DSpreadEvents_KeyDownEvent) Handles GridDetails.KeyDownEvent
+        If (e.keyCode <> Keys.F2 And e.keyCode <> Keys.Return) Or GridDetails.ActiveCol <> COLProduct Or Val(TextBoxMtrNo.Tag) = 0 Then Exit Sub
+        If Optype <> "New" And Optype <> "Edit" Then Exit Sub
+        GridDetails.Row = GridDetails.ActiveRow : GridDetails.Col = COLProduct
+        Dim GetId As clsGblSearch.ELMEVEX_MaterialTransMulti = New clsGblSearch().ELMEVEX_ProductDetaMTHelpMulti(Trim(GridDetails.Text), " and BRH.Return_Id=" & Val(TextBoxMtrNo.Tag), 3)
+        If Not GetId.Ret Then Exit Sub
+        Dim Lines As DataTable = Lines_Of(Val(TextBoxTRNo.Tag), Val(TextBoxMtrNo.Tag))
+        For Each r As DataRow In Lines.Select()
+            If Array.IndexOf(GetId.Product_Id, CLng(Val(r("Product_Id")))) < 0 Then Lines.Rows.Remove(r)
+        Next
+        Fill_Lines(Lines)
+    End Sub
+
+    ''' <summary>A line whose product is emptied is dropped: Save takes the lines that have a product.</summary>
+    Private Sub GridDetails_KeyUpEvent(ByVal sender As Object, ByVal e As AxFPUSpreadADO._DSpreadEvents_KeyUpEvent) Handles GridDetails.KeyUpEvent
+        If GridDetails.ActiveCol <> COLProduct Then Exit Sub
+        GridDetails.Row = GridDetails.ActiveRow : GridDetails.Col = COLProduct
+        If Trim(GridDetails.Text) = "" Then GridDetails.CellTag = ""
+    End Sub
+
+    ''' <summary>The quantity received takes a number.</summary>
+    Private Sub GridDetails_KeyPressEvent(ByVal sender As Object, ByVal e As AxFPUSpreadADO._DSpreadEvents_KeyPressEvent) Handles GridDetails.KeyPressEvent
+        If GridDetails.ActiveCol <> COLPriReceiveQty Then Exit Sub
+        GridDetails.Row = GridDetails.ActiveRow : GridDetails.Col = COLPriReceiveQty
+        If New clsGblSearch().CheckNumber(GridDetails.Text, 2, New KeyPressEventArgs(ChrW(e.keyAscii))) Then e.keyAscii = 0
+    End Sub
+
+    Private Sub GridDetails_Advance(ByVal sender As Object, ByVal e As AxFPUSpreadADO._DSpreadEvents_AdvanceEvent) Handles GridDetails.Advance
+
+    End Sub
+
+    Private Sub GridDetails_ButtonClicked(ByVal sender As Object, ByVal e As AxFPUSpreadADO._DSpreadEvents_ButtonClickedEvent) Handles GridDetails.ButtonClicked
+
+    End Sub
+
+    Private Sub GridDetails_ClickEvent(ByVal sender As Object, ByVal e As AxFPUSpreadADO._DSpreadEvents_ClickEvent) Handles GridDetails.ClickEvent
+
+    End Sub
+
+    Private Sub GridDetails_DblClick(ByVal sender As Object, ByVal e As AxFPUSpreadADO._DSpreadEvents_DblClickEvent) Handles GridDetails.DblClick
+
+    End Sub
+
+    Private Sub GridDetails_EditChange(ByVal sender As Object, ByVal e As AxFPUSpreadADO._DSpreadEvents_EditChangeEvent) Handles GridDetails.EditChange
+
     End Sub
 
     ''' <summary>
@@ -167,7 +303,7 @@ Partial Public Class FormMaterialTransferReceipt
         row("FromBranch_Id") = Val(TextBoxName.Tag)
         row("WareHouse_Id") = Val(TxtWarehouse.Tag)
         row("Remarks") = Trim(TextBoxRemarks.Text)
-        row("Branch_Id") = Val(gblBranchId)
+        row("Branch_Id") = Val(TextBoxBranchName.Tag)
         row("Company_Id") = Val(gblCompId)
         row("Fiscal_Year") = gblFiscalYear
         row("Created_By") = gblUserId
@@ -213,8 +349,9 @@ Partial Public Class FormMaterialTransferReceipt
     ''' <summary>Shows a stored receipt with its lines, ready for Edit or Delete.</summary>
     Private Sub Retrive_Edit(ByVal ReceiptId As Long)
         Dim ds As DataSet = ModMain.FillDatasetFromQuery("select MTH.Mt_Return_Id,MTH.Tr_No,MTH.Tr_Date,MTH.MTR_No,BRH.Mtr_No as Transfer_No,BRH.Mtr_Date,MTH.FromBranch_Id,CMM.WareHouse_Name as FromWareHouse_Name," &
-            " MTH.WareHouse_Id,CM.WareHouse_Name,MTH.Remarks from ELMEVEX_MaterialTransfer_Header as MTH inner join ELMEVEX_BrachReturn_Header as BRH on BRH.Return_Id=MTH.MTR_No" &
-            " left outer join ELMEVEX_COMPANY_WAREHOUSE as CM on CM.WareHouse_Id=MTH.WareHouse_Id left outer join ELMEVEX_COMPANY_WAREHOUSE as CMM on CMM.WareHouse_Id=MTH.FromBranch_Id where MTH.Mt_Return_Id=@Mt_Return_Id", {
+            " MTH.WareHouse_Id,CM.WareHouse_Name,MTH.Remarks,MTH.Branch_Id,BM.Branch_Name from ELMEVEX_MaterialTransfer_Header as MTH inner join ELMEVEX_BrachReturn_Header as BRH on BRH.Return_Id=MTH.MTR_No" &
+            " left outer join ELMEVEX_COMPANY_WAREHOUSE as CM on CM.WareHouse_Id=MTH.WareHouse_Id left outer join ELMEVEX_COMPANY_WAREHOUSE as CMM on CMM.WareHouse_Id=MTH.FromBranch_Id" &
+            " left outer join ELMEVEX_COMPANY_BRANCH as BM on BM.Branch_Id=MTH.Branch_Id where MTH.Mt_Return_Id=@Mt_Return_Id", {
             New WovenServ.SqlParameter With {.ParameterName = "@Mt_Return_Id", .DbType = WovenServ.DbType.Int64, .Value = ReceiptId}})
         If ds Is Nothing OrElse ds.Tables.Count = 0 OrElse ds.Tables(0).Rows.Count = 0 Then Exit Sub
         ClearText()
@@ -226,6 +363,7 @@ Partial Public Class FormMaterialTransferReceipt
             TextBoxName.Tag = Val(.Item("FromBranch_Id")) : TextBoxName.Text = Trim(.Item("FromWareHouse_Name").ToString)
             TxtWarehouse.Tag = Val(.Item("WareHouse_Id")) : TxtWarehouse.Text = Trim(.Item("WareHouse_Name").ToString)
             TextBoxRemarks.Text = Trim(.Item("Remarks").ToString)
+            TextBoxBranchName.Tag = Val(.Item("Branch_Id")) : TextBoxBranchName.Text = Trim(.Item("Branch_Name").ToString)
         End With
         Fill_Lines(Lines_Of(ReceiptId, 0))
         ToolbarWhenEditOrDelete(tbrGeneral)
