@@ -88,6 +88,26 @@ Partial Public Class FormDeliveryReturnReceipt
         If e.KeyCode = Keys.Escape Then Me.Close()
     End Sub
 
+    Private Sub FormDeliveryReturnReceipt_Activated(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Activated
+        Talt = 0
+    End Sub
+
+    Private Sub FormDeliveryReturnReceipt_SizeChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.SizeChanged
+        If Me.WindowState = FormWindowState.Minimized Then
+            Me.FormBorderStyle = FormBorderStyle.SizableToolWindow
+        ElseIf Me.WindowState = FormWindowState.Normal Then
+            Me.FormBorderStyle = FormBorderStyle.Sizable
+        End If
+    End Sub
+
+    Private Sub FormDeliveryReturnReceipt_DoubleClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.DoubleClick
+
+    End Sub
+
+    Private Sub FormDeliveryReturnReceipt_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.GotFocus
+
+    End Sub
+
     ''' <summary>
     ''' Picks a delivery note of this company, not cancelled, and lists its lines with goods neither billed nor returned
     ''' yet, what may still come back as the quantity received.

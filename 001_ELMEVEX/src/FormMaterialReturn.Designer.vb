@@ -395,6 +395,7 @@ Partial Class FormMaterialReturn
         Me.Controls.Add(Me.TxtOtherCharge)
         Me.Controls.Add(Me.TextBoxRefTotal)
         Me.Controls.Add(Me.TxtBalAmt)
+        Me.KeyPreview = True
         Me.Name = "FormMaterialReturn"
         Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterScreen
         Me.Text = "Purchase Return"

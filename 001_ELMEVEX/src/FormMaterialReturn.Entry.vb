@@ -76,6 +76,48 @@ Partial Public Class FormMaterialReturn
         End Select
     End Sub
 
+    Private Sub FormMaterialReturn_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
+        Call Esc_FormClosing(e, Me, Text)
+    End Sub
+
+    ''' <summary>
+    ''' Escape closes; Alt with a button's letter presses it (0 New, 1 Edit, 2 Delete, 4 Save, 5 Cancel, 7 Exit, 8 Search,
+    ''' 9 Print); Enter moves on, but not in the grids or the boxes whose Enter opens a help.
+    ''' </summary>
+    Private Sub FormMaterialReturn_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
+        If e.KeyCode = Keys.Escape Then Me.Close()
+        If e.Alt = False Then
+            Talt = 0
+            If e.KeyCode = Keys.Enter And Not TabControlDN.ContainsFocus And Not TxtPurchaseBillNo.Focused And Not TextBoxMRNo.Focused Then SendKeys.Send("{TAB}")
+            Exit Sub
+        End If
+        Talt = 1
+        Dim Index As Integer = Array.IndexOf(New Keys() {Keys.N, Keys.E, Keys.D, Keys.F1, Keys.S, Keys.C, Keys.F1, Keys.X, Keys.H, Keys.P}, e.KeyCode)
+        If Index >= 0 AndAlso Index <> 3 AndAlso Index <> 6 AndAlso tbrGeneral.Buttons(Index).Visible Then
+            tbrGeneral_ButtonClick(sender, New ToolBarButtonClickEventArgs(tbrGeneral.Buttons(Index)))
+        End If
+    End Sub
+
+    Private Sub FormMaterialReturn_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles Me.KeyPress
+
+    End Sub
+
+    Private Sub FormMaterialReturn_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyUp
+
+    End Sub
+
+    Private Sub FormMaterialReturn_Activated(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Activated
+        Talt = 0
+    End Sub
+
+    Private Sub FormMaterialReturn_SizeChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.SizeChanged
+        If Me.WindowState = FormWindowState.Minimized Then
+            Me.FormBorderStyle = FormBorderStyle.SizableToolWindow
+        ElseIf Me.WindowState = FormWindowState.Normal Then
+            Me.FormBorderStyle = FormBorderStyle.Sizable
+        End If
+    End Sub
+
 #End Region
 
 #Region "Helps"

@@ -86,6 +86,26 @@ Partial Public Class FormMaterialTransfer
         If e.KeyCode = Keys.Escape Then Me.Close()
     End Sub
 
+    Private Sub FormMaterialTransfer_Activated(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Activated
+        Talt = 0
+    End Sub
+
+    Private Sub FormMaterialTransfer_SizeChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.SizeChanged
+        If Me.WindowState = FormWindowState.Minimized Then
+            Me.FormBorderStyle = FormBorderStyle.SizableToolWindow
+        ElseIf Me.WindowState = FormWindowState.Normal Then
+            Me.FormBorderStyle = FormBorderStyle.Sizable
+        End If
+    End Sub
+
+    Private Sub FormMaterialTransfer_DoubleClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.DoubleClick
+
+    End Sub
+
+    Private Sub FormMaterialTransfer_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.GotFocus
+
+    End Sub
+
     ''' <summary>The warehouse the goods leave (TxtWarehouse) or go to (TextBoxName), picked by the warehouse help.</summary>
     Private Sub Warehouse_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles TxtWarehouse.KeyDown, TextBoxName.KeyDown
         If e.KeyCode <> Keys.F2 And e.KeyCode <> Keys.Return Then Exit Sub

@@ -366,5 +366,19 @@ Partial Public Class FormPurchaseBill
             MsgBox(ex.Message)
         End Try
     End Function
+
+    ''' <summary>The idle toolbar. The screen has no toolbar handler, so the toolbar's buttons and Alt keys do nothing.</summary>
+    Private Sub FormPurchaseBill_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
+        ToolbarWhenLoad(tbrGeneral)
+    End Sub
+
+    Private Sub FormPurchaseBill_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
+        Call Esc_FormClosing(e, Me, Text)
+    End Sub
+
+    Private Sub FormPurchaseBill_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
+        If e.KeyCode = Keys.Escape Then Me.Close()
+        If e.KeyCode = Keys.Enter And e.Alt = False And Not TabGeneral.ContainsFocus Then SendKeys.Send("{TAB}")
+    End Sub
 End Class
 End Namespace

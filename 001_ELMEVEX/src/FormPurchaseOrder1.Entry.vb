@@ -178,6 +178,10 @@ Partial Public Class FormPurchaseOrder1
         End If
     End Sub
 
+    Private Sub FormPurchaseOrder1_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Leave
+
+    End Sub
+
     ''' <summary>
     ''' Picks the customer of a new or edited order: its ids, GST registration and place of supply.
     ''' </summary>

@@ -103,6 +103,18 @@ Partial Public Class FormPurchaseReceipt
         If e.KeyCode = Keys.Escape Then Me.Close()
     End Sub
 
+    Private Sub FormPurchaseReceipt_SizeChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.SizeChanged
+        If Me.WindowState = FormWindowState.Minimized Then
+            Me.FormBorderStyle = FormBorderStyle.SizableToolWindow
+        ElseIf Me.WindowState = FormWindowState.Normal Then
+            Me.FormBorderStyle = FormBorderStyle.Sizable
+        End If
+    End Sub
+
+    Private Sub FormPurchaseReceipt_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Click
+
+    End Sub
+
     ''' <summary>The supplier (a Sundry Creditors ledger of the company): its ids, GST registration and state.</summary>
     Private Sub TextBoxsupplierName_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles TextBoxsupplierName.KeyDown
         If (e.KeyCode <> Keys.F2 And e.KeyCode <> Keys.Return) Or (Optype <> "New" And Optype <> "Edit") Then Exit Sub

@@ -74,5 +74,32 @@ Public Class DebitNoteTest
         frmLogin.FMain.Dispose()
     End Sub
 
+    <Test>
+    Public Sub DebitNoteByAltKeys()
+        ClientSession.InMessageLoop(AddressOf AltKeysJob)
+    End Sub
+
+    ''' <summary>The screen's Alt keys press its toolbar: Alt+N a new note, Alt+S saves it, Alt+X closes the screen, asked first.</summary>
+    Private Shared Sub AltKeysJob()
+        LogIn()
+        Dim No = 700000000 + Now.Ticks Mod 100000000
+        Dim Ids = NewBill("DNA " & No, No).Split(","c), Store = Ids(0), Prod = Ids(1)
+        Dim Before = Val(ItemReceiptTest.Stock(Prod, Store))
+        frmLogin.FMain.MenuItemMaterialReturn.PerformClick()
+        Dim Form = frmLogin.FMain.MdiChildren.OfType(Of FormMaterialReturn).Single()
+        Dim Find = Function(Named As String) Form.Controls.Find(Named, True).First()
+        SalesBillTest.Press(Form, Keys.Alt Or Keys.N)
+        Find("TxtPurchaseBillNo").Text = No : SalesBillTest.Press(Find("TxtPurchaseBillNo"), Keys.Return)
+        Dim Grid As Object = Find("GridDetails")
+        Grid.Row = 1 : Grid.Col = 14 : Grid.Text = "2"
+        SalesBillTest.Press(Form, Keys.Alt Or Keys.S)
+        Assert.That(Messages, [Is].EqualTo("Record Saved;"))
+        Assert.That(Before - Val(ItemReceiptTest.Stock(Prod, Store)) & "," & Rows("select Return_Qty from ELMEVEX_MaterialReturn_Detail where Return_Id=" & Val(Find("TextBoxMRNo").Tag)),
+                    [Is].EqualTo("2,2.0000"), "the note saved: 2 out")
+        SalesBillTest.Press(Form, Keys.Alt Or Keys.X)
+        Assert.That(Messages & Form.IsDisposed, [Is].EqualTo(Trim(Global_StrCloseMessage) & ";True"), "closed, asked first")
+        frmLogin.FMain.Dispose()
+    End Sub
+
 End Class
 End Namespace
