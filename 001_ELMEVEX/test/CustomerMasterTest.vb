@@ -138,7 +138,10 @@ Public Class CustomerMasterTest
                     [Is].EqualTo("7001," & Format(Today.AddDays(-40), "dd/MM/yyyy") & ",500.0000,Dr;7002," & Format(Today.AddDays(-10), "dd/MM/yyyy") & ",300.0000,Dr"), "the two bills")
         Form.Dispose()
 
-        ReceiptTest.EnterLedger(Sales.Controls.Find("TextBoxCustomerName", True).First(), Name)
+        Dim Customer = Sales.Controls.Find("TextBoxCustomerName", True).First()
+        Customer.Text = Name
+        SalesBillTest.Press(Customer, Keys.Enter)
+        Assert.That(Messages, Does.StartWith("Credit Limit is 1000,OutStanding Amount is 800,Available Limit is  200 "), "the pick counts the bills")
         ClickToolbar(Sales, "Save")
         Assert.That(Messages, Does.StartWith("Sales Bill Amount Exceeds more than the Available Limit 200.Do You want to continue ?;"), "1000 less the bills' 800")
         Application.OpenForms.OfType(Of frmRDLCReportViewer).ToList().ForEach(Sub(Viewer) Viewer.Dispose())
