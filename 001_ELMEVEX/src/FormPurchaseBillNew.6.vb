@@ -302,7 +302,6 @@ Partial Public Class FormPurchaseBillNew
                 If Val(.Text) <> 0 Then Chg_CalcDisc(IntActRow, COLDiscountPer)
                 .Row = IntActRow : .Col = COLRateinAED
                 .Text = Format(dblRate * Val(txtExRate.Text), Gen_Roundoff_Format)
-                .CellTag = dblAmt * Val(txtExRate.Text)
             End If
         End With
         GridCalculation(IntActRow)
@@ -334,10 +333,10 @@ Partial Public Class FormPurchaseBillNew
     ''' ledger, GST on lines with a tax ledger (CGST and SGST within the company's state, IGST
     ''' outside it) for local bills that are neither SEZ nor Composition, other charges and landing
     ''' cost, less the bill discount, with the round-off worked out while a new or edited bill is
-    ''' open.
+    ''' open; the amounts at the exchange rate follow from these totals.
     ''' </summary>
     Private Sub GridCalculation(ByVal IntActRow As Integer)
-        Dim dblAmt, dblTaxable, dblQty, dblTotAmt, dblTotDis, dblExc, dblCGST, dblSGST, dblIGST, dblAED As Double
+        Dim dblAmt, dblTaxable, dblQty, dblTotAmt, dblTotDis, dblExc, dblCGST, dblSGST, dblIGST As Double
         Dim blnGST As Boolean = RbtLocal.Checked And Trim(txtRegType.Text) <> "SEZ" And Trim(txtRegType.Text) <> "Composition"
         Dim blnIntra As Boolean = gblCompDet.StateCode = Trim(txtStateCode.Text)
         With GridDetails
@@ -347,7 +346,6 @@ Partial Public Class FormPurchaseBillNew
                 .Col = ColActQuantity : dblQty += Val(.Text)
                 .Col = COLAmount : dblAmt = Val(.Text)
                 dblTotAmt += dblAmt
-                .Col = COLRateinAED : dblAED += Val(.CellTag)
                 .Col = COLDiscAmt : dblTaxable = dblAmt - Val(.Text)
                 dblTotDis += Val(.Text)
                 .Col = COLExciseLedger
@@ -384,7 +382,7 @@ Partial Public Class FormPurchaseBillNew
         txtIGSTAmt.Text = Format(dblIGST, Gen_Roundoff_Format)
         txtNetAmt.Text = Format(dblNet, Gen_Roundoff_Format)
         txtTotalQty.Text = Format(dblQty, Gen_Roundoff_Format)
-        txtAmtAED.Text = Format(dblAED, Gen_Roundoff_Format)
+        txtAmtAED.Text = Format(dblTotAmt * Val(txtExRate.Text), Gen_Roundoff_Format)
         txtDiscAED.Text = Format(dblTotDis * Val(txtExRate.Text), Gen_Roundoff_Format)
         txtVatAED.Text = Format((dblCGST + dblSGST + dblIGST) * Val(txtExRate.Text), Gen_Roundoff_Format)
         txtNetAED.Text = Format(dblNet * Val(txtExRate.Text), Gen_Roundoff_Format)

@@ -87,15 +87,15 @@ Public Class PurchaseBillFromReceiptTest
         FromReceipt()
         Assert.That(Messages, [Is].Empty, "the receipt picked")
         Find("txtPINo").Text = "INV" & N
-        Assert.That(Find("txtNetAmt").Text, [Is].EqualTo("849.60"), "320 + 400, CGST 9% and SGST 9%")
+        Assert.That(Find("txtNetAmt").Text & "," & Find("txtExRate").Text & "," & Find("txtAmtAED").Text, [Is].EqualTo("849.60,1,720.00"), "320 + 400, CGST 9% and SGST 9%; both lines at the rate 1")
         ClickToolbar(Form, "Save")
         Dim BillNo = Find("txtPurNo").Text
         Assert.That(Messages, [Is].EqualTo("Record Saved : Bill No " & BillNo & ";"))
         Dim Bill = Rows("select H.PurId from Elmevex_PurchaseBill_Hdr H where H.Supplier_Id=" & Supplier)
-        Assert.That(Rows("select H.BillType,H.Total_Amount,H.VatAmt,H.SGSTAmt,H.NetAmt,string_agg(concat_ws(',',R.PO_Receipt_No,D.Product_Details_Id,D.Act_Qty,D.Quantity,D.Act_Rate,D.Amount," &
+        Assert.That(Rows("select H.BillType,H.Total_Amount,H.Total_Amount_AED,H.VatAmt,H.SGSTAmt,H.NetAmt,string_agg(concat_ws(',',R.PO_Receipt_No,D.Product_Details_Id,D.Act_Qty,D.Quantity,D.Act_Rate,D.Amount," &
                          "D.VAT_Percentage,D.SGSTPer,(select T.TaxCat||'+'||S.TaxCat from ELMEVEX_CUSTOMER_MST T,ELMEVEX_CUSTOMER_MST S where T.Customer_Id=D.TaxId and S.Customer_Id=D.SGSTId)),';' order by D.Sl_No) from Elmevex_PurchaseBill_Hdr H join Elmevex_PurchaseBill_Dtl D on D.PurId=H.PurId" &
                          " join ELMEVEX_PURCHASE_RECEIPT_HEADER R on R.PO_Receipt_Id=D.PO_Receipt_Id where H.PurId=" & Bill & " group by H.PurId"),
-                    [Is].EqualTo("Receipt Against PO,720.0000,64.8000,64.8000,849.6000," & ReceiptNo & "," & Prod1 & ",4.0000,4.0000,80.0000,320.0000,9.0000,9.0000,CGST+SGST;" &
+                    [Is].EqualTo("Receipt Against PO,720.0000,720.0000,64.8000,64.8000,849.6000," & ReceiptNo & "," & Prod1 & ",4.0000,4.0000,80.0000,320.0000,9.0000,9.0000,CGST+SGST;" &
                                  ReceiptNo & "," & Prod2 & ",10.0000,10.0000,40.0000,400.0000,9.0000,9.0000,CGST+SGST"), "the receipt's lines, with their GST")
         Assert.That(Rows("select string_agg(D.BilledQty||','||D.IRUpdatedQty,';' order by D.PO_Receipt_Detail_Id) from ELMEVEX_PURCHASE_RECEIPT_DETAIL D join ELMEVEX_PURCHASE_RECEIPT_HEADER H" &
                          " on H.PO_Receipt_Id=D.PO_Receipt_Id where H.Supplier_Id=" & Supplier), [Is].EqualTo("4.0000,4.0000;10.0000,10.0000"), "the receipt lines billed in full")
