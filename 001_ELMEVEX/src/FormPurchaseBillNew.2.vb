@@ -70,9 +70,10 @@ Partial Public Class FormPurchaseBillNew
         ' row and no data left from the previous bill.
         GridDetails.MaxRows = 0
         GridDetails.MaxRows = 1
-        ' Same reset for the charges grid, which always restarts with four blank rows.
+        ' Same reset for the charges grid, which always restarts with four blank rows, and its total.
         GrdOtherCharges.MaxRows = 0
         GrdOtherCharges.MaxRows = 4
+        GridCalc_Other()
         If AutoRoundOff_Reqd = "Y" Then
             CheckBoxRoundoff.Checked = True
         Else
@@ -108,6 +109,7 @@ Partial Public Class FormPurchaseBillNew
         txtCurrency.Enabled = False
         txtExRate.Enabled = False
         TextBoxFreightCharge.Text = ""
+        txtLandingCost.Text = ""
     End Sub
 
     ''' <summary>
@@ -153,8 +155,8 @@ Partial Public Class FormPurchaseBillNew
     End Sub
 
     ''' <summary>
-    ''' Currency, exchange rate and the total fields are not part of this set and keep their own
-    ''' state.
+    ''' The entry controls of a bill, the currency and exchange rate among them; the total fields are
+    ''' not part of this set and keep their own state.
     ''' </summary>
     Private Sub Enable_Disable_Controls(ByVal Enable As Boolean)
         txtPurNo.Enabled = Enable
@@ -172,6 +174,8 @@ Partial Public Class FormPurchaseBillNew
         CmbRoundoff.Enabled = Enable
         txtRoundAmt.Enabled = Enable
         CheckBoxRoundoff.Enabled = Enable
+        txtCurrency.Enabled = Enable
+        txtExRate.Enabled = Enable
     End Sub
 
     Private Sub Supplier_Help()

@@ -422,6 +422,45 @@ Partial Public Class FormPurchaseBillNew
     End Sub
 
     ''' <summary>
+    ''' A line ticked into or out of the bill (its check box) redoes the line and the totals.
+    ''' </summary>
+    Private Sub GridDetails_ButtonClicked(ByVal sender As Object, ByVal e As AxFPUSpreadADO._DSpreadEvents_ButtonClickedEvent) Handles GridDetails.ButtonClicked
+        GridCalculationRows(e.row)
+    End Sub
+
+    ''' <summary>
+    ''' A choice made in a list cell of a line redoes the totals, as a typed change does.
+    ''' </summary>
+    Private Sub GridDetails_ComboSelChange(ByVal sender As Object, ByVal e As AxFPUSpreadADO._DSpreadEvents_ComboSelChangeEvent) Handles GridDetails.ComboSelChange
+        GridCalculation(e.row)
+    End Sub
+
+    ''' <summary>
+    ''' A click on a line shows the last bills of its product from this supplier, as moving to the
+    ''' line with the arrow keys does.
+    ''' </summary>
+    Private Sub GridDetails_ClickEvent(ByVal sender As Object, ByVal e As AxFPUSpreadADO._DSpreadEvents_ClickEvent) Handles GridDetails.ClickEvent
+        If e.row < 1 Then Exit Sub
+        With GridDetails
+            .Row = e.row : .Col = COLProduct
+            If Val(.CellTag) > 0 And Val(TextBoxSupplierCode.Tag) > 0 Then Get_Previous_InvoiceDtl(Val(.CellTag)) Else Clear_InvoiceRate()
+        End With
+    End Sub
+
+    ''' <summary>
+    ''' A double click on a cell opens its help, as F2 there does.
+    ''' </summary>
+    Private Sub GridDetails_DblClick(ByVal sender As Object, ByVal e As AxFPUSpreadADO._DSpreadEvents_DblClickEvent) Handles GridDetails.DblClick
+        If e.col < 1 Or e.row < 1 Then Exit Sub
+        GridDetails.SetActiveCell(e.col, e.row)
+        GridDetail_KeyDownEvent(sender, New AxFPUSpreadADO._DSpreadEvents_KeyDownEvent With {.keyCode = Keys.F2})
+    End Sub
+
+    Private Sub GridDetails_Advance(ByVal sender As Object, ByVal e As AxFPUSpreadADO._DSpreadEvents_AdvanceEvent) Handles GridDetails.Advance
+
+    End Sub
+
+    ''' <summary>
     ''' Picks the excise (cess) ledger of the active line; a percentage already in the line seeds
     ''' the search.
     ''' </summary>

@@ -92,6 +92,20 @@ Partial Public Class FormPurchaseBillNew
         End Select
     End Sub
 
+    ''' <summary>
+    ''' The Alt keys press the toolbar's buttons by position: N New, E Edit, D Delete, S Save, C Cancel,
+    ''' X Exit, H Search, P Print.
+    ''' </summary>
+    Private Sub tbrGeneral_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles tbrGeneral.KeyDown
+        If Not e.Alt Then Exit Sub
+        Dim Index As Integer = Array.IndexOf(New Keys() {Keys.N, Keys.E, Keys.D, Keys.None, Keys.S, Keys.C, Keys.None, Keys.X, Keys.H, Keys.P}, e.KeyCode)
+        If Index >= 0 AndAlso tbrGeneral.Buttons(Index).Visible Then tbrGeneral_ButtonClick(sender, New ToolBarButtonClickEventArgs(tbrGeneral.Buttons(Index)))
+    End Sub
+
+    Private Sub tbrGeneral_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles tbrGeneral.KeyUp
+
+    End Sub
+
 #End Region
 
 #Region "Helps"
@@ -110,6 +124,56 @@ Partial Public Class FormPurchaseBillNew
 
     Private Sub txtPurNo_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtPurNo.KeyDown
         If Optype = "" And (e.KeyCode = Keys.F2 Or e.KeyCode = Keys.Return) Then PurchaseBill_Help()
+    End Sub
+
+    ''' <summary>
+    ''' F2 or Enter in the currency box of a bill being entered lists the active currencies; the one
+    ''' picked comes with its exchange rate from the currency master, to be typed over where the bill
+    ''' has another.
+    ''' </summary>
+    Private Sub txtCurrency_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtCurrency.KeyDown
+        If (Optype <> "New" And Optype <> "Edit") Or (e.KeyCode <> Keys.F2 And e.KeyCode <> Keys.Return) Then Exit Sub
+        Dim GetId As clsGblSearch.ELMEVEX_CurrencyType = New clsGblSearch().ELMEVEX_CurrencyHelp(Trim(txtCurrency.Text), " And Active = 1")
+        If Not GetId.Ret Then Exit Sub
+        txtCurrency.Text = Trim(GetId.Currency)
+        txtCurrency.Tag = GetId.CurrencyId
+        txtExRate.Text = Format(GetId.EXCHANGE_RATE, "0.00")
+        txtExRate.Focus()
+    End Sub
+
+    ''' <summary>
+    ''' Emptying a help box drops what was picked in it: the supplier (with its code), the warehouse,
+    ''' the currency, and a bill looked up by its number while none is being entered.
+    ''' </summary>
+    Private Sub HelpBox_Emptied(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtLedgerName.KeyUp, txtLedgerName.TextChanged, TxtWarehouse.KeyUp, TxtWarehouse.TextChanged, txtCurrency.KeyUp, txtCurrency.TextChanged, txtPurNo.KeyUp
+        If Trim(sender.Text) <> "" Or (sender Is txtPurNo And Optype <> "") Then Exit Sub
+        sender.Tag = ""
+        If sender Is txtLedgerName Then TextBoxSupplierCode.Text = "" : TextBoxSupplierCode.Tag = ""
+    End Sub
+
+    ''' <summary>
+    ''' Enter in the supplier's invoice number and date and in the exchange rate moves on to the next box.
+    ''' </summary>
+    Private Sub EnterMovesOn(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtPINo.KeyDown, dtPIdate.KeyDown, txtExRate.KeyDown
+        If e.KeyCode = Keys.Return Then Me.SelectNextControl(sender, True, True, True, True)
+    End Sub
+
+    ''' <summary>
+    ''' Enter on the bill type goes to the grid's last row, in the column that the type takes its lines
+    ''' from: the item code, the PO number or the receipt number.
+    ''' </summary>
+    Private Sub CmbType_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles CmbType.KeyDown
+        If e.KeyCode <> Keys.Return Or CmbType.SelectedIndex < 0 Then Exit Sub
+        GridDetails.SetActiveCell(Choose(CmbType.SelectedIndex + 1, COLItemCode, COLPONO, COLIRNo), GridDetails.MaxRows)
+        GridDetails.Focus()
+    End Sub
+
+    Private Sub txtBranch_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtBranch.TextChanged
+
+    End Sub
+
+    Private Sub LabelPaymentCaption_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles LabelPaymentCaption.Click
+
     End Sub
 
     ''' <summary>
@@ -231,6 +295,81 @@ Partial Public Class FormPurchaseBillNew
             Next
         End With
         GridCalc_Other()
+    End Sub
+
+#End Region
+
+#Region "Totals"
+
+    ''' <summary>
+    ''' The freight, bill discount, exchange rate, landing cost and round-off boxes take a number of
+    ''' two decimals.
+    ''' </summary>
+    Private Sub Number_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles TextBoxFreightCharge.KeyPress, txtBillDisc.KeyPress, txtExRate.KeyPress, txtLandingCost.KeyPress, txtRoundAmt.KeyPress
+        e.Handled = New clsGblSearch().CheckNumber(sender.Text, 2, e)
+    End Sub
+
+    ''' <summary>
+    ''' The bill discount, landing cost, freight, round-off amount and sign and the pay mode redo the
+    ''' totals.
+    ''' </summary>
+    Private Sub Totals_Changed(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtBillDisc.TextChanged, txtLandingCost.TextChanged, TextBoxFreightCharge.KeyUp, txtRoundAmt.TextChanged, CmbRoundoff.SelectedIndexChanged, ComboBoxPayMode.SelectedIndexChanged
+        GridCalculation(1)
+    End Sub
+
+    ''' <summary>
+    ''' A new exchange rate redoes each line's rate at that rate, and the totals.
+    ''' </summary>
+    Private Sub txtExRate_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtExRate.TextChanged
+        For IntRow As Integer = 1 To GridDetails.MaxRows
+            GridCalculationRows(IntRow)
+        Next
+    End Sub
+
+    ''' <summary>
+    ''' Round-off ticked on a bill being entered rounds its net to a whole amount; unticked, the
+    ''' round-off amount is cleared.
+    ''' </summary>
+    Private Sub CheckBoxRoundoff_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles CheckBoxRoundoff.CheckedChanged
+        If Optype <> "New" And Optype <> "Edit" Then Exit Sub
+        If Not CheckBoxRoundoff.Checked Then txtRoundAmt.Text = ""
+        GridCalculation(1)
+    End Sub
+
+    ''' <summary>
+    ''' The place of supply chosen gives the state code, which decides between CGST and SGST (the
+    ''' company's state) and IGST.
+    ''' </summary>
+    Private Sub CmbState_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles CmbState.SelectedIndexChanged
+        If TypeOf CmbState.SelectedItem Is DataRowView Then txtStateCode.Text = Trim(CType(CmbState.SelectedItem, DataRowView)("StateCode") & "")
+        GridCalculation(1)
+    End Sub
+
+    ''' <summary>
+    ''' Enter or F2 in the ledger column of a bill being entered picks the charge's ledger and ticks
+    ''' its row; the totals follow each key.
+    ''' </summary>
+    Private Sub GrdOtherCharges_KeyDownEvent(ByVal sender As Object, ByVal e As AxFPSpreadADO._DSpreadEvents_KeyDownEvent) Handles GrdOtherCharges.KeyDownEvent
+        If Optype <> "New" And Optype <> "Edit" Then Exit Sub
+        With GrdOtherCharges
+            If (e.keyCode = Keys.Return Or e.keyCode = Keys.F2) And .ActiveCol = COLLedger Then
+                .Row = .ActiveRow : .Col = COLLedger
+                Dim GetId As clsGblSearch.ELMEVEX_CustomerType = New clsGblSearch().ELMEVEX_CustomerHelp(Trim(.Text), " and (tc.Company_Id =" & Val(gblCompId) & " or tc.Common=1)", "")
+                If GetId.Ret Then
+                    .Text = Trim(GetId.Customer_Name) : .CellTag = Val(GetId.Customer_Id)
+                    .Col = COLOSel : .Text = 1
+                End If
+            End If
+        End With
+        OtherCharges_Changed()
+    End Sub
+
+    ''' <summary>
+    ''' A charge typed, ticked or unticked redoes the other charges and the totals.
+    ''' </summary>
+    Private Sub OtherCharges_Changed() Handles GrdOtherCharges.EditChange, GrdOtherCharges.ButtonClicked
+        GridCalc_Other()
+        GridCalculation(1)
     End Sub
 
 #End Region

@@ -50,20 +50,26 @@ Public Class PurchaseBillTest
              " having not exists (select 1 from CurrencyMaster where BaseCurrency='Y' and Active=1) returning CurrencyId")
     End Sub
 
-    ''' <summary>A bill of Qty x PB Item N (at 80, 18% tax) from PB Supplier N, the masters made first, saved through the
-    ''' purchase invoice screen; returns its PurId.</summary>
-    Friend Shared Function SavedBill(ByVal N As String, ByVal Qty As String) As String
-        Masters(N)
+    ''' <summary>Purchase > Purchase Invoice, a new bill of PB Supplier N with invoice number INV N, into PB Store N.</summary>
+    Friend Shared Function NewBill(ByVal N As String) As FormPurchaseBillNew
         frmLogin.FMain.MenuItemPurchaseBill.PerformClick()
         Dim Form = frmLogin.FMain.MdiChildren.OfType(Of FormPurchaseBillNew).Single()
         Dim Find = Function(Name As String) Form.Controls.Find(Name, True).First()
-        Dim Grid As Object = Find("GridDetails")
         ClickToolbar(Form, "Add")
         Find("txtLedgerName").Text = "PB Supplier " & N
         Answering(Sub() Press(Find("txtLedgerName"), Keys.Enter))
         Find("txtPINo").Text = "INV" & N
         Find("TxtWarehouse").Text = "PB Store " & N
         Answering(Sub() Press(Find("TxtWarehouse"), Keys.Enter))
+        Return Form
+    End Function
+
+    ''' <summary>A bill of Qty x PB Item N (at 80, 18% tax) from PB Supplier N, the masters made first, saved through the
+    ''' purchase invoice screen; returns its PurId.</summary>
+    Friend Shared Function SavedBill(ByVal N As String, ByVal Qty As String) As String
+        Masters(N)
+        Dim Form = NewBill(N)
+        Dim Grid As Object = Form.Controls.Find("GridDetails", True).First()
         Grid.Col = 6 : Grid.Row = 1 : Grid.Text = "PB Item " & N
         Grid.SetActiveCell(6, 1)
         Answering(Sub() Press(Grid, Keys.Enter))
@@ -205,6 +211,85 @@ Public Class PurchaseBillTest
         Find("txtPurNo").Text = BillNo
         ClickToolbar(Form, "Help")
         Assert.That(Find("txtPINo").Text & "," & Find("CmbState").Text, [Is].EqualTo("INV" & N & ",Tamil Nadu"), "found again")
+        Form.Dispose()
+        frmLogin.FMain.Dispose()
+    End Sub
+
+    <Test>
+    Public Sub ForeignCurrencyBillWithChargesDiscountLandingCostAndRoundOff()
+        ClientSession.InMessageLoop(AddressOf CurrencyJob)
+    End Sub
+
+    ''' <summary>
+    ''' A currency saved through Masters > Currency at 80 is picked on a bill through the currency help and its rate typed
+    ''' over with 82.50. The lines: 4 x PB Item at 12.55 (CGST and SGST 9%: 4.518 each, 4.52) and 10 x a second item
+    ''' without tax at 3; two other charges of 6 and 4, freight 7, a bill discount of 5, landing cost 3, round-off ticked.
+    ''' Net: 50.20 + 30 - 5 + 4.52 + 4.52 + 10 + 3 = 97.24, rounded to 97.00 (0.24 off); at 82.50 the gross is 6616.50,
+    ''' the tax 745.80, the net 8002.50, the line rates 1035.38 and 247.50. The freight is kept, not counted in the net.
+    ''' A new bill after it does not take over its other charges and landing cost.
+    ''' </summary>
+    Private Shared Sub CurrencyJob()
+        Dim N = CStr(Now.Ticks)
+        Masters(N)
+        Dim Item2 = ItemReceiptTest.NewStoreAndItem("PBF " & N).Split(","c)(1)
+        For Each Charge As String In {"PB Packing ", "PB Insurance "}
+            Rows("insert into ELMEVEX_CUSTOMER_MST (Customer_Id,Customer_Name,Company_Id,Active,Common,Group_Id) select isnull(max(Customer_Id),0)+1,'" & Charge & N & "',1,'Y','0',23 from ELMEVEX_CUSTOMER_MST returning Customer_Id")
+        Next
+        LogIn()
+        frmLogin.FMain.MenuItemCurrency.PerformClick()
+        Dim Currency = frmLogin.FMain.MdiChildren.OfType(Of FormCurrencyMaster).Single()
+        ClickToolbar(Currency, "Add")
+        For Each Box In {"TextBoxCode:D" & N, "txtcurrency:PB Dollar " & N, "txtSymbol:$", "textDecimal:2", "txtExchange:80"}
+            Currency.Controls.Find(Box.Split(":"c)(0), True).First().Text = Box.Split(":"c)(1)
+        Next
+        ClickToolbar(Currency, "Save")
+        Assert.That(Messages, [Is].EqualTo("Record Saved;"), "the currency")
+        Currency.Dispose()
+
+        Dim Form = NewBill(N)
+        Dim Find = Function(Name As String) Form.Controls.Find(Name, True).First()
+        Dim Grid As Object = Find("GridDetails"), Charges As Object = Find("GrdOtherCharges")
+        Find("txtCurrency").Text = "PB Dollar " & N
+        Answering(Sub() Press(Find("txtCurrency"), Keys.F2))
+        Assert.That(Messages & Find("txtCurrency").Text & "," & Find("txtExRate").Text, [Is].EqualTo("PB Dollar " & N & ",80.00"), "the currency help gave the currency and its rate")
+        ' A help cell of a grid: its text typed, Enter picks.
+        Dim Pick = Sub(G As Object, Col As Integer, Row As Integer, Text As String)
+                       G.Col = Col : G.Row = Row : G.Text = Text
+                       G.SetActiveCell(Col, Row)
+                       Answering(Sub() Press(G, Keys.Enter))
+                   End Sub
+        Pick(Grid, 6, 1, "PB Item " & N)
+        Answering(Sub() TypeInto(Grid, 13, 1, "4"))
+        Answering(Sub() TypeInto(Grid, 15, 1, "12.55"))
+        Pick(Grid, 6, 2, "PBF " & N & " item")
+        Answering(Sub() TypeInto(Grid, 13, 2, "10"))
+        Answering(Sub() TypeInto(Grid, 15, 2, "3"))
+        CType(Find("tabBody"), TabControl).SelectedTab = Find("tpOthrDtls")
+        Pick(Charges, 2, 1, "PB Packing " & N)
+        Answering(Sub() TypeInto(Charges, 3, 1, "6"))
+        Pick(Charges, 2, 2, "PB Insurance " & N)
+        Answering(Sub() TypeInto(Charges, 3, 2, "4"))
+        Find("TextBoxFreightCharge").Text = "7"
+        Find("txtBillDisc").Text = "5"
+        Find("txtLandingCost").Text = "3"
+        CType(Find("CheckBoxRoundoff"), CheckBox).Checked = True
+        Find("txtExRate").Text = "82.50"
+        Assert.That(String.Join(",", {"txtGrossAmt", "txtCGSTAmt", "txtSGSTAmt", "TxtOtherChargeAct", "CmbRoundoff", "txtRoundAmt", "txtNetAmt", "txtAmtAED", "txtVatAED", "txtNetAED"}.Select(Function(b) Find(b).Text)) &
+                    "," & Cell(Grid, 18, 1) & "," & Cell(Grid, 18, 2), [Is].EqualTo("80.20,4.52,4.52,10.00,-,0.24,97.00,6616.50,745.80,8002.50,1035.38,247.50"), "the totals and the rates at 82.50")
+
+        ClickToolbar(Form, "Save")
+        Dim BillNo = Find("txtPurNo").Text
+        Assert.That(Messages, [Is].EqualTo("Record Saved : Bill No " & BillNo & ";"))
+        Dim Bill = "from Elmevex_PurchaseBill_Hdr H join CurrencyMaster M on M.CurrencyId=H.CURRENCY_ID where H.PurNo='" & BillNo & "' and H.PurInvNo='INV" & N & "'"
+        Assert.That(Rows("select M.Currency,H.EXCHANGE_RATE,H.Total_Amount,H.BillDisc,H.VatAmt,H.SGSTAmt,H.Othercharge,H.Total_FreightCharges,H.LandingCost,H.RoundOff,H.RoundOffAmt,H.NetAmt," &
+                         "H.Total_Amount_AED,H.VAT_Amount_AED,H.Net_Amount_AED " & Bill),
+                    [Is].EqualTo("PB Dollar " & N & ",82.5000,80.2000,5.0000,4.5200,4.5200,10.0000,7.0000,3.0000,-,0.2400,97.0000,6616.5000,745.8000,8002.5000"), "the bill as entered")
+        Assert.That(Rows("select string_agg(concat_ws(' ',D.Product_Details_Id,D.Act_Qty,D.Act_Rate,D.Amount,D.RateinAED),';' order by D.Sl_No) from Elmevex_PurchaseBill_Dtl D where D.PurId=(select H.PurId " & Bill & ")") & "|" &
+                    Rows("select string_agg(L.Customer_Name||' '||O.Amount,';' order by O.Amount desc) from Elmevex_PurchaseBill_OtherCharges O join ELMEVEX_CUSTOMER_MST L on L.Customer_Id=O.LedgerId where O.PurId=(select H.PurId " & Bill & ")"),
+                    [Is].EqualTo(Rows("select Product_Details_Id from ELMEVEX_Product_Details_Mst where ItemCode='PBI" & N & "'") & " 4.0000 12.5500 50.2000 1035.3800;" & Item2 & " 10.0000 3.0000 30.0000 247.5000|" &
+                                 "PB Packing " & N & " 6.0000;PB Insurance " & N & " 4.0000"), "its lines and other charges")
+        ClickToolbar(Form, "Add")
+        Assert.That(Find("TxtOtherChargeAct").Text & "," & Find("txtLandingCost").Text, [Is].EqualTo("0.00,"), "the next new bill starts without its charges and landing cost")
         Form.Dispose()
         frmLogin.FMain.Dispose()
     End Sub
