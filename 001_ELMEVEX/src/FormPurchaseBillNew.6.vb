@@ -302,7 +302,6 @@ Partial Public Class FormPurchaseBillNew
                 If Val(.Text) <> 0 Then Chg_CalcDisc(IntActRow, COLDiscountPer)
                 .Row = IntActRow : .Col = COLRateinAED
                 .Text = Format(dblRate * Val(txtExRate.Text), Gen_Roundoff_Format)
-                .CellTag = dblAmt * Val(txtExRate.Text)
             End If
         End With
         GridCalculation(IntActRow)
@@ -334,10 +333,10 @@ Partial Public Class FormPurchaseBillNew
     ''' ledger, GST on lines with a tax ledger (CGST and SGST within the company's state, IGST
     ''' outside it) for local bills that are neither SEZ nor Composition, other charges and landing
     ''' cost, less the bill discount, with the round-off worked out while a new or edited bill is
-    ''' open.
+    ''' open; the amounts at the exchange rate follow from these totals.
     ''' </summary>
     Private Sub GridCalculation(ByVal IntActRow As Integer)
-        Dim dblAmt, dblTaxable, dblQty, dblTotAmt, dblTotDis, dblExc, dblCGST, dblSGST, dblIGST, dblAED As Double
+        Dim dblAmt, dblTaxable, dblQty, dblTotAmt, dblTotDis, dblExc, dblCGST, dblSGST, dblIGST As Double
         Dim blnGST As Boolean = RbtLocal.Checked And Trim(txtRegType.Text) <> "SEZ" And Trim(txtRegType.Text) <> "Composition"
         Dim blnIntra As Boolean = gblCompDet.StateCode = Trim(txtStateCode.Text)
         With GridDetails
@@ -347,7 +346,6 @@ Partial Public Class FormPurchaseBillNew
                 .Col = ColActQuantity : dblQty += Val(.Text)
                 .Col = COLAmount : dblAmt = Val(.Text)
                 dblTotAmt += dblAmt
-                .Col = COLRateinAED : dblAED += Val(.CellTag)
                 .Col = COLDiscAmt : dblTaxable = dblAmt - Val(.Text)
                 dblTotDis += Val(.Text)
                 .Col = COLExciseLedger
@@ -384,7 +382,7 @@ Partial Public Class FormPurchaseBillNew
         txtIGSTAmt.Text = Format(dblIGST, Gen_Roundoff_Format)
         txtNetAmt.Text = Format(dblNet, Gen_Roundoff_Format)
         txtTotalQty.Text = Format(dblQty, Gen_Roundoff_Format)
-        txtAmtAED.Text = Format(dblAED, Gen_Roundoff_Format)
+        txtAmtAED.Text = Format(dblTotAmt * Val(txtExRate.Text), Gen_Roundoff_Format)
         txtDiscAED.Text = Format(dblTotDis * Val(txtExRate.Text), Gen_Roundoff_Format)
         txtVatAED.Text = Format((dblCGST + dblSGST + dblIGST) * Val(txtExRate.Text), Gen_Roundoff_Format)
         txtNetAED.Text = Format(dblNet * Val(txtExRate.Text), Gen_Roundoff_Format)
@@ -421,6 +419,45 @@ Partial Public Class FormPurchaseBillNew
             Case Else
                 GridCalculation(e.row)
         End Select
+    End Sub
+
+    ''' <summary>
+    ''' A line ticked into or out of the bill (its check box) redoes the line and the totals.
+    ''' </summary>
+    Private Sub GridDetails_ButtonClicked(ByVal sender As Object, ByVal e As AxFPUSpreadADO._DSpreadEvents_ButtonClickedEvent) Handles GridDetails.ButtonClicked
+        GridCalculationRows(e.row)
+    End Sub
+
+    ''' <summary>
+    ''' A choice made in a list cell of a line redoes the totals, as a typed change does.
+    ''' </summary>
+    Private Sub GridDetails_ComboSelChange(ByVal sender As Object, ByVal e As AxFPUSpreadADO._DSpreadEvents_ComboSelChangeEvent) Handles GridDetails.ComboSelChange
+        GridCalculation(e.row)
+    End Sub
+
+    ''' <summary>
+    ''' A click on a line shows the last bills of its product from this supplier, as moving to the
+    ''' line with the arrow keys does.
+    ''' </summary>
+    Private Sub GridDetails_ClickEvent(ByVal sender As Object, ByVal e As AxFPUSpreadADO._DSpreadEvents_ClickEvent) Handles GridDetails.ClickEvent
+        If e.row < 1 Then Exit Sub
+        With GridDetails
+            .Row = e.row : .Col = COLProduct
+            If Val(.CellTag) > 0 And Val(TextBoxSupplierCode.Tag) > 0 Then Get_Previous_InvoiceDtl(Val(.CellTag)) Else Clear_InvoiceRate()
+        End With
+    End Sub
+
+    ''' <summary>
+    ''' A double click on a cell opens its help, as F2 there does.
+    ''' </summary>
+    Private Sub GridDetails_DblClick(ByVal sender As Object, ByVal e As AxFPUSpreadADO._DSpreadEvents_DblClickEvent) Handles GridDetails.DblClick
+        If e.col < 1 Or e.row < 1 Then Exit Sub
+        GridDetails.SetActiveCell(e.col, e.row)
+        GridDetail_KeyDownEvent(sender, New AxFPUSpreadADO._DSpreadEvents_KeyDownEvent With {.keyCode = Keys.F2})
+    End Sub
+
+    Private Sub GridDetails_Advance(ByVal sender As Object, ByVal e As AxFPUSpreadADO._DSpreadEvents_AdvanceEvent) Handles GridDetails.Advance
+
     End Sub
 
     ''' <summary>
