@@ -18,6 +18,8 @@ Partial Public Class FormMaterialReturn
             If Param.Table.Columns.Contains("IsStockApplicable") Then Stock_Applicable = UCase(Trim(Param("IsStockApplicable").ToString))
         End If
         Init()
+        ' Opened from a register's row (FormItemDetails): the note whose id it put in RPurBillId.
+        If Trim(CStr(Me.Tag)) = "ItemDebitNote" AndAlso RPurBillId > 0 Then DN_Help(RPurBillId)
     End Sub
 
     ''' <summary>The idle screen: nothing open until Add or a search.</summary>
@@ -188,9 +190,9 @@ Partial Public Class FormMaterialReturn
     End Sub
 
     ''' <summary>Looks up a stored debit note of this company and shows it with its lines.</summary>
-    Private Sub DN_Help()
+    Private Sub DN_Help(Optional ByVal ReturnId As Long = 0)
         If Optype <> "" Then Exit Sub
-        Dim Getid As clsGblSearch.ELMEVEX_MatrialReturnGridSearch = New clsGblSearch().MartialRetSearchHead(Trim(TextBoxMRNo.Text), " and MH.Company_Id=" & Val(gblCompDet.CompanyId))
+        Dim Getid As clsGblSearch.ELMEVEX_MatrialReturnGridSearch = New clsGblSearch().MartialRetSearchHead(Trim(TextBoxMRNo.Text), " and MH.Company_Id=" & Val(gblCompDet.CompanyId) & IIf(ReturnId = 0, "", " and MH.Return_Id=" & ReturnId))
         If Not Getid.Ret Then Exit Sub
         ClearText()
         TextBoxMRNo.Text = Getid.Mr_No

@@ -39,6 +39,8 @@ Partial Public Class FormPurchaseBillNew
         If Roundoffid <> 0 Then getRoundofldgr()
         Init()
         Hide_PO()
+        ' Opened from a register's row (FormItemDetails): the bill whose id it put in RPurBillId.
+        If Trim(CStr(Me.Tag)) = "PurchaseRegister" AndAlso RPurBillId > 0 Then PurchaseBill_Help(RPurBillId)
     End Sub
 
 #End Region
@@ -180,10 +182,10 @@ Partial Public Class FormPurchaseBillNew
     ''' Looks up a saved bill of this company and branch and shows it: the header from the help,
     ''' the lines from USP_PurchaseBill_Retrive_Edit, the totals as saved.
     ''' </summary>
-    Private Sub PurchaseBill_Help()
+    Private Sub PurchaseBill_Help(Optional ByVal PurId As Long = 0)
         Dim Getid As clsGblSearch.ELMEVEX_PurchaseBillType
         Try
-            Getid = New clsGblSearch().ELMEVEX_PurchaseBillNewHelp(Trim(txtPurNo.Text), " and H.Company_Id=" & Val(gblCompDet.CompanyId) & " and H.Branch_Id=" & Val(gblBranchId))
+            Getid = New clsGblSearch().ELMEVEX_PurchaseBillNewHelp(Trim(txtPurNo.Text), " and H.Company_Id=" & Val(gblCompDet.CompanyId) & " and H.Branch_Id=" & Val(gblBranchId) & IIf(PurId = 0, "", " and H.PurId=" & PurId))
             If Not Getid.Ret Then Exit Sub
             ClearText()
             txtPurNo.Text = Getid.PurNo
