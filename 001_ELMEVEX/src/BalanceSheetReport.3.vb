@@ -350,6 +350,11 @@ Outcode2:
         End If
     End Sub
 
+    ''' <summary>The screen keeps no company address (its print reads gblCompDet), so activation has nothing to renew.</summary>
+    Private Sub BalanceSheetReport_Activated(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Activated
+
+    End Sub
+
     ''' <summary>
     ''' Falls back to today's date as dd/MM/yyyy. Style 103 gives the same day/month/year form, so
     ''' both paths match. Any error is swallowed and the fallback is returned.

@@ -172,5 +172,14 @@ Partial Public Class FormCustomSalesPrint
         If e.KeyCode = Keys.Escape Then Me.Close()
     End Sub
 
+    ''' <summary>A minimized window takes the tool-window border; restored, the sizable one.</summary>
+    Private Sub FormCustomSalesPrint_SizeChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.SizeChanged
+        If WindowState = FormWindowState.Minimized Then
+            FormBorderStyle = Windows.Forms.FormBorderStyle.SizableToolWindow
+        ElseIf WindowState = FormWindowState.Normal Then
+            FormBorderStyle = Windows.Forms.FormBorderStyle.Sizable
+        End If
+    End Sub
+
 End Class
 End Namespace

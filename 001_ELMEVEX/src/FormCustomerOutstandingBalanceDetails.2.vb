@@ -36,6 +36,11 @@ Partial Public Class FormCustomerOutstandingBalanceDetails
             End If
     End Sub
 
+    ''' <summary>As the sibling report screens: the login company's address, until a report reads the company header.</summary>
+    Private Sub FormDCReportBillWise_Activated(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Activated
+        companyAddress = Trim(gblCompDet.Addr1) & "," & Trim(gblCompDet.Addr2) & "," & Trim(gblCompDet.Addr3) & Trim(gblCompDet.Area) & "," & Trim(gblCompDet.City) & "-" & Trim(gblCompDet.Pincode)
+    End Sub
+
 
 
     Private Sub Label2_Click(sender As System.Object, e As System.EventArgs)

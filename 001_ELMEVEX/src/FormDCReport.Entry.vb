@@ -2,14 +2,14 @@ Namespace ELMEVEX
 Partial Public Class FormDCReport
     Inherits System.Windows.Forms.Form
 
-    ''' <summary>Load fills the grid of the report the Tag names; the sales register opens as a report.</summary>
+    ''' <summary>Load fills the grid of the report the Tag names.</summary>
     Private Sub Buttonload_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Buttonload.Click
         Select Case Me.Tag
             Case "All", "PendingDC", "PendingSales" : DC_Load()
             Case "CustomerOutstandingSummary", "CustomerOutstandingReceipts" : LoadCustomerOutstanding_Summary_Report()
             Case "CustomerItemDetails" : LoadCustomerItemDetail()
             Case "CustomerWiseBillDetails" : customerwisebilldetails()
-            Case "SalesRegister" : SalesRegister()
+            Case "SalesRegister" : LoadSalesRegister()
         End Select
     End Sub
 
@@ -101,6 +101,98 @@ Partial Public Class FormDCReport
         If e.KeyCode = Keys.F2 Or e.KeyCode = Keys.Enter Then
             Dim Help As clsGblSearch.ELMEVEX_UserType = New clsGblSearch().ELMEVEX_UserHelp(Trim(txtsalesman.Text), "and SalesMan = 'Y' and  User_Active='Y'")
             If Help.Ret = True Then txtsalesman.Text = Trim(Help.User_Name) : txtsalesman.Tag = Val(Help.User_Id)
+        End If
+    End Sub
+
+    ''' <summary>A double click on a register row opens its bill, as the bill-wise profit and loss register opens its rows
+    ''' (FormProfitLossReportBillWise): the bill id that LoadSalesRegister keeps on the row's first cell, in RSalesbillId.</summary>
+    Private Sub GridSalesRegister_DblClick(ByVal sender As Object, ByVal e As AxFPSpreadADO._DSpreadEvents_DblClickEvent) Handles GridSalesRegister.DblClick
+        With GridSalesRegister
+            .Row = .ActiveRow
+            .Col = COLCusName
+            RSalesbillId = Val(.CellTag)
+            If Val(.CellTag) > 0 Then
+                Dim vform = New FormSalesBill
+                vform.Tag = "SalesRegister"
+                vform.Show()
+            End If
+        End With
+    End Sub
+
+    ''' <summary>Nothing on this screen fills the statement grid; as on its twin FormPendingReceiptReport, a double click does nothing.</summary>
+    Private Sub GridCusSOA_DblClick(ByVal sender As Object, ByVal e As AxFPSpreadADO._DSpreadEvents_DblClickEvent) Handles GridCusSOA.DblClick
+
+    End Sub
+
+    ''' <summary>The profit columns follow the box at the next Load or Print (LoadSalesRegister, SalesRegister), as on FormPendingReceiptReport.</summary>
+    Private Sub ChkWithProfit_CheckedChanged(ByVal sender As Object, ByVal e As EventArgs) Handles ChkWithProfit.CheckedChanged
+
+    End Sub
+
+    ''' <summary>As on FormDCReportBillWise: Custom frees both dates; On takes the To date and locks it (Condition reads From alone);
+    ''' Month to Date and Year to Date lock From on the first of the month or of January.</summary>
+    Private Sub ComboBoxDateType_SelectedIndexChanged(ByVal sender As Object, ByVal e As EventArgs) Handles ComboBoxDateType.SelectedIndexChanged
+        Select Case ComboBoxDateType.SelectedIndex
+            Case 1 : DateTimePickerFromDate.Value = DateTimePickerToDate.Value
+            Case 2 : DateTimePickerFromDate.Value = New Date(Today.Year, Today.Month, 1)
+            Case 3 : DateTimePickerFromDate.Value = New Date(Today.Year, 1, 1)
+        End Select
+        DateTimePickerFromDate.Enabled = ComboBoxDateType.SelectedIndex <= 1
+        DateTimePickerToDate.Enabled = ComboBoxDateType.SelectedIndex <> 1
+    End Sub
+
+    Private Sub GroupBoxDateSelection_Enter(ByVal sender As Object, ByVal e As EventArgs) Handles GroupBoxDateSelection.Enter
+
+    End Sub
+
+    ''' <summary>The caption labels open their box's help, as F2 does.</summary>
+    Private Sub Label1_Click(ByVal sender As Object, ByVal e As EventArgs) Handles Label1.Click
+        TextBoxCompany_KeyDown(sender, New KeyEventArgs(Keys.F2))
+    End Sub
+
+    Private Sub LabelCustomerName_Click(ByVal sender As Object, ByVal e As EventArgs) Handles LabelCustomerName.Click
+        TextBoxCustomer_KeyDown(sender, New KeyEventArgs(Keys.F2))
+    End Sub
+
+    Private Sub lblBranchName_Click(ByVal sender As Object, ByVal e As EventArgs) Handles lblBranchName.Click
+        txtBranchName_KeyDown(sender, New KeyEventArgs(Keys.F2))
+    End Sub
+
+    Private Sub lblSalesMan_Click(ByVal sender As Object, ByVal e As EventArgs) Handles lblSalesMan.Click
+        txtsalesman_KeyDown(sender, New KeyEventArgs(Keys.Enter))
+    End Sub
+
+    Private Sub LabelNameError_Click(ByVal sender As Object, ByVal e As EventArgs) Handles LabelNameError.Click
+
+    End Sub
+
+    ''' <summary>Emptying a help box forgets what was picked.</summary>
+    Private Sub TextBoxCompany_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles TextBoxCompany.KeyUp
+        If Trim(TextBoxCompany.Text) = "" Then TextBoxCompany.Text = "" : TextBoxCompany.Tag = ""
+    End Sub
+
+    Private Sub TextBoxCompany_TextChanged(ByVal sender As Object, ByVal e As EventArgs) Handles TextBoxCompany.TextChanged
+
+    End Sub
+
+    Private Sub txtBranchName_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtBranchName.KeyUp
+        If Len(txtBranchName.Text) = 0 Then txtBranchName.Tag = 0
+    End Sub
+
+    Private Sub txtsalesman_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtsalesman.KeyUp
+        If Trim(txtsalesman.Text) = "" Then txtsalesman.Text = "" : txtsalesman.Tag = ""
+    End Sub
+
+    Private Sub TextBoxdelaydays_KeyPress(ByVal sender As Object, ByVal e As KeyPressEventArgs) Handles TextBoxdelaydays.KeyPress
+        e.Handled = New clsGblSearch().CheckNumber(TextBoxdelaydays.Text, 2, e)
+    End Sub
+
+    ''' <summary>A minimized window takes the tool-window border; restored, the sizable one.</summary>
+    Private Sub FormDCReport_SizeChanged(ByVal sender As Object, ByVal e As EventArgs) Handles Me.SizeChanged
+        If WindowState = FormWindowState.Minimized Then
+            FormBorderStyle = Windows.Forms.FormBorderStyle.SizableToolWindow
+        ElseIf WindowState = FormWindowState.Normal Then
+            FormBorderStyle = Windows.Forms.FormBorderStyle.Sizable
         End If
     End Sub
 

@@ -411,6 +411,12 @@ Partial Public Class FormDCReportBillWise
         End If
     End Sub
 
+    ''' <summary>As the sibling report screens: the login company's address until a report reads the header; Payment Receipt Details hides the delay days (FormInvReportBillWise).</summary>
+    Private Sub FormDCReportBillWise_Activated(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Activated
+        companyAddress = Trim(gblCompDet.Addr1) & "," & Trim(gblCompDet.Addr2) & "," & Trim(gblCompDet.Addr3) & Trim(gblCompDet.Area) & "," & Trim(gblCompDet.City) & "-" & Trim(gblCompDet.Pincode)
+        If Me.Tag = "PaymentReceiptDetails" Then Labeldelaydays.Visible = False : TextBoxdelaydays.Visible = False
+    End Sub
+
     Private Sub Label2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Label2.Click
         Dim KeyEvent As New KeyEventArgs(Keys.F2)
         TextBoxbranch_KeyDown(sender, KeyEvent)

@@ -212,17 +212,17 @@ Partial Public Class FormDCReport
                 ' Adds two rows after the bill rows to hold the grand totals.
                 .MaxRows = .MaxRows + 2
                 Dim col1 As Integer = .MaxRows
-                .Row = col1 + 1
+                .Row = col1
                 .Col = 1
                 .AddCellSpan(1, col1, 2, 1)
                 .Text = Trim("Grand Total")
                 .TypeHAlign = FPUSpreadADO.TypeHAlignConstants.TypeHAlignRight
                 .FontBold = True
-                .Row = col1 + 1
+                .Row = col1
                 .Col = 5
                 .Text = Format(Val(GrandTot), "#0.00")
                 .FontBold = True
-                .Row = col1 + 1
+                .Row = col1
                 .Col = 9
                 .Text = Format(Val(DisTot), "#0.00")
                 .FontBold = True

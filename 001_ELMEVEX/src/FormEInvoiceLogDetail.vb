@@ -118,6 +118,20 @@ Partial Public Class FormEInvoiceLogDetail
         If e.KeyCode = Keys.Escape Then Me.Close()
     End Sub
 
+    ''' <summary>As the sibling report screens: the login company's address, until a report reads the company header.</summary>
+    Private Sub FormEInvoiceLogDetail_Activated(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Activated
+        companyAddress = Trim(gblCompDet.Addr1) & "," & Trim(gblCompDet.Addr2) & "," & Trim(gblCompDet.Addr3) & Trim(gblCompDet.Area) & "," & Trim(gblCompDet.City) & "-" & Trim(gblCompDet.Pincode)
+    End Sub
+
+    ''' <summary>A minimized window takes the tool-window border; restored, the sizable one.</summary>
+    Private Sub FormEInvoiceLogDetail_SizeChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.SizeChanged
+        If WindowState = FormWindowState.Minimized Then
+            FormBorderStyle = Windows.Forms.FormBorderStyle.SizableToolWindow
+        ElseIf WindowState = FormWindowState.Normal Then
+            FormBorderStyle = Windows.Forms.FormBorderStyle.Sizable
+        End If
+    End Sub
+
     Private Sub ButtonExit_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles ButtonExit.Click
         Me.Close()
     End Sub

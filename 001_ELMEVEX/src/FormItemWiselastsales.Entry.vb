@@ -7,6 +7,28 @@ Partial Public Class FormItemWiselastsales
         Init()
     End Sub
 
+    ''' <summary>As the sibling report screens: the login company's address, until a report reads the company header.</summary>
+    Private Sub FormItemWiselastsales_Activated(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Activated
+        companyAddress = Trim(gblCompDet.Addr1) & "," & Trim(gblCompDet.Addr2) & "," & Trim(gblCompDet.Addr3) & Trim(gblCompDet.Area) & "," & Trim(gblCompDet.City) & "-" & Trim(gblCompDet.Pincode)
+    End Sub
+
+    Private Sub FormItemWiselastsales_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
+        Esc_FormClosing(e, Me, Me.Text)
+    End Sub
+
+    Private Sub FormItemWiselastsales_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
+        If e.KeyCode = Keys.Escape Then Me.Close()
+    End Sub
+
+    ''' <summary>A minimized window takes the tool-window border; restored, the sizable one.</summary>
+    Private Sub FormItemWiselastsales_SizeChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.SizeChanged
+        If WindowState = FormWindowState.Minimized Then
+            FormBorderStyle = Windows.Forms.FormBorderStyle.SizableToolWindow
+        ElseIf WindowState = FormWindowState.Normal Then
+            FormBorderStyle = Windows.Forms.FormBorderStyle.Sizable
+        End If
+    End Sub
+
     Private Sub Init()
         TextBoxCompany.Text = Trim(gblCompDet.Company)
         TextBoxCompany.Tag = Val(gblCompDet.CompanyId)

@@ -287,6 +287,27 @@ Partial Public Class FormLineReport
         TextBoxdelaydays.Visible = False
         PnlSD.Visible = True
     End Sub
+
+    Private Sub FormLineReport_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
+        Esc_FormClosing(e, Me, Me.Text)
+    End Sub
+
+    Private Sub FormLineReport_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
+        If e.KeyCode = Keys.Escape Then Me.Close()
+    End Sub
+
+    Private Sub FormLineReport_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Leave
+
+    End Sub
+
+    ''' <summary>A minimized window takes the tool-window border; restored, the sizable one.</summary>
+    Private Sub FormLineReport_SizeChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.SizeChanged
+        If WindowState = FormWindowState.Minimized Then
+            FormBorderStyle = Windows.Forms.FormBorderStyle.SizableToolWindow
+        ElseIf WindowState = FormWindowState.Normal Then
+            FormBorderStyle = Windows.Forms.FormBorderStyle.Sizable
+        End If
+    End Sub
     Private Sub FormDCReport_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         Init()
         ' Only "Y" ticks the PDC box; any other value leaves the checkbox as designed.

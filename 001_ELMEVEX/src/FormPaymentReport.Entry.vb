@@ -87,5 +87,23 @@ Partial Public Class FormPaymentReport
         If e.KeyCode = Keys.Escape Then Me.Close()
     End Sub
 
+    ''' <summary>As the sibling report screens: the login company's address, until a report reads the company header.</summary>
+    Private Sub FormPaymentReport_Activated(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Activated
+        companyAddress = Trim(gblCompDet.Addr1) & "," & Trim(gblCompDet.Addr2) & "," & Trim(gblCompDet.Addr3) & Trim(gblCompDet.Area) & "," & Trim(gblCompDet.City) & "-" & Trim(gblCompDet.Pincode)
+    End Sub
+
+    Private Sub FormPaymentReport_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
+        Esc_FormClosing(e, Me, Me.Text)
+    End Sub
+
+    ''' <summary>A minimized window takes the tool-window border; restored, the sizable one.</summary>
+    Private Sub FormPaymentReport_SizeChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.SizeChanged
+        If WindowState = FormWindowState.Minimized Then
+            FormBorderStyle = Windows.Forms.FormBorderStyle.SizableToolWindow
+        ElseIf WindowState = FormWindowState.Normal Then
+            FormBorderStyle = Windows.Forms.FormBorderStyle.Sizable
+        End If
+    End Sub
+
 End Class
 End Namespace

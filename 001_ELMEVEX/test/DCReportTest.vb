@@ -28,12 +28,12 @@ Public Class DCReportTest
     End Sub
 
     ''' <summary>The screen that this menu item opens, with the customer of N picked through its help.</summary>
-    Private Shared Function Open(ByVal Item As MenuItem, ByVal N As String) As FormDCReport
+    Private Shared Function Open(ByVal Item As MenuItem, ByVal N As String, Optional ByVal Prefix As String = "DR Customer ") As FormDCReport
         Answering(AddressOf Item.PerformClick)
         Assert.That(Messages, [Is].Empty, "opens without an error")
         Dim Form = frmLogin.FMain.MdiChildren.OfType(Of FormDCReport).Last()
         Dim Customer = Form.Controls.Find("TextBoxCustomer", True).First()
-        Customer.Text = "DR Customer " & N
+        Customer.Text = Prefix & N
         GetType(Control).GetMethod("OnKeyDown", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Customer, {New KeyEventArgs(Keys.Enter)})
         Assert.That(Val(Customer.Tag), [Is].GreaterThan(0), "the customer picked")
         Return Form
@@ -103,7 +103,7 @@ Public Class DCReportTest
         Documents(N)
         LogIn()
         Dim Form = Open(frmLogin.FMain.MenuItemSalesRegister, N)
-        Press(Form, "Buttonload")
+        Press(Form, "ButtonShowReport")
         Assert.That(Printed("Net_Amount", "Profit"), [Is].EqualTo("236.0000,40.0000"), "the bill in the register, 2 x (100 - 80) profit")
         Form.Dispose()
         Form = Open(frmLogin.FMain.MenuItemCustomerItemDetail, N)
@@ -163,6 +163,62 @@ Public Class DCReportTest
             Assert.That(Printed(Expected(0).Split(","c)), [Is].EqualTo("DR Customer " & N & "," & Expected(1)), Item.Text)
             Form.Dispose()
         Next
+        frmLogin.FMain.Dispose()
+    End Sub
+
+    ''' <summary>Two bills of the customer of N saved through Sales > Sales Invoice (SalesBillTest's masters: the item at 100 with 18%
+    ''' GST, bought at 80): 2 of it today and 3 on the last day of last month; their ids, the earlier first.</summary>
+    Friend Shared Function TwoBills(ByVal N As String) As String()
+        SalesBillTest.Masters(N)
+        For Each Day In {Today, New Date(Today.Year, Today.Month, 1).AddDays(-1)}
+            Dim Bill = SalesBillTest.NewBill(N, If(Day = Today, "2", "3"))
+            CType(Bill.Controls.Find("DateTimePickerBillDate", True).First(), DateTimePicker).Value = Day
+            ClickToolbar(Bill, "Save")
+            Assert.That(Messages, [Is].EqualTo("Record Saved;" & Global_StrPrintMessage & ";"))
+            Application.OpenForms.OfType(Of frmRDLCReportViewer).Single().Dispose()
+            Bill.Dispose()
+            frmLogin.FMain.Dispose()
+        Next
+        Return Rows("select H.Sales_Bill_Id from ELMEVEX_Sales_Bill_Header H,ELMEVEX_CUSTOMER_MST C where C.Customer_Id=H.Customer_Id and C.Customer_Name='SB Customer " & N & "' order by H.Sales_Bill_Date").Split(";"c)
+    End Function
+
+    <Test>
+    Public Sub SalesRegisterWithProfitByDateTypeAndABillOpened()
+        ClientSession.InMessageLoop(AddressOf RegisterJob)
+    End Sub
+
+    ''' <summary>Sales > Sales Register, Load: a row per bill (customer, amount, taxable value, tax, untaxed, value, with tax, cost; the
+    ''' profit and its percent of the cost when With Profit is ticked) and the totals row; each date type lists the bills of its
+    ''' dates; a double click on a row opens its bill.</summary>
+    Private Shared Sub RegisterJob()
+        Dim N = CStr(Now.Ticks), Ids = TwoBills(N)
+        LogIn()
+        Dim Form = Open(frmLogin.FMain.MenuItemSalesRegister, N, "SB Customer ")
+        Dim Grid As Object = Form.Controls.Find("GridSalesRegister", True).First()
+        Dim Shown = Function() String.Join(";", Enumerable.Range(1, Grid.MaxRows).Select(Function(r) String.Join(",", {1, 5, 10, 11, 12, 13, 14, 15, 16, 17}.Select(Function(c) SalesBillTest.Cell(Grid, c, r)))))
+        Dim Find = Function(Name As String) Form.Controls.Find(Name, True).First()
+        CType(Find("DateTimePickerFromDate"), DateTimePicker).Value = Today.AddMonths(-1).AddDays(-1)
+        Press(Form, "Buttonload")
+        Dim Bill = Function(Qty As Integer, Profit As String) "SB Customer " & N & "," & Qty * 100 & ".00," & Qty * 100 & ".00," & Qty * 18 & ",0.00," & Qty * 100 & ".00," & Qty * 118 & ".00," & Qty * 80 & ".00," & Profit
+        Assert.That(Shown(), [Is].EqualTo(Bill(3, ",") & ";" & Bill(2, ",") & ";,,,,,,,,,;Grand Total,500.00,500.00,90.00,,500.00,590.00,400.00,0.00,0.00"), "the two bills and their totals")
+        CType(Find("ChkWithProfit"), CheckBox).Checked = True
+        Press(Form, "Buttonload")
+        Assert.That(Shown(), [Is].EqualTo(Bill(3, "60.00,25") & ";" & Bill(2, "40.00,25") & ";,,,,,,,,,;Grand Total,500.00,500.00,90.00,,500.00,590.00,400.00,100.00,50.00"), "with profit: value less cost, over cost")
+        ' On: the To date (today) alone; Month to Date: from the first; Year to Date: from January, so last month's bill too unless in January.
+        For Each Type In {1, 2, 3}
+            CType(Find("ComboBoxDateType"), ComboBox).SelectedIndex = Type
+            Press(Form, "Buttonload")
+            Assert.That(Grid.MaxRows - 2, [Is].EqualTo(If(Type = 3 And Today.Month > 1, 2, 1)), "date type " & Type)
+        Next
+        Assert.That(CType(Find("DateTimePickerFromDate"), DateTimePicker).Value.Date, [Is].EqualTo(New Date(Today.Year, 1, 1)))
+        ' The row of today's bill (the last), double-clicked: the bill opens in the sales invoice screen.
+        Grid.SetActiveCell(3, Grid.MaxRows - 2)
+        Dim DblClick = CType(GetType(AxFPSpreadADO.AxfpSpread).GetField("DblClickEvent", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(Grid), [Delegate])
+        Answering(Sub() DblClick.DynamicInvoke(Grid, New AxFPSpreadADO._DSpreadEvents_DblClickEvent With {.col = 3, .row = Grid.MaxRows - 2}))
+        Dim Opened = Application.OpenForms.OfType(Of FormSalesBill).Single()
+        Assert.That(Opened.Tag & "," & RSalesbillId, [Is].EqualTo("SalesRegister," & Ids(1)), "today's bill")
+        Opened.Dispose()
+        Form.Dispose()
         frmLogin.FMain.Dispose()
     End Sub
 

@@ -70,5 +70,31 @@ Public Class StatementOfAccountTest
         frmLogin.FMain.Dispose()
     End Sub
 
+    <Test>
+    Public Sub CustomerStatementOfTwoSavedBillsClosedByEscape()
+        ClientSession.InMessageLoop(AddressOf BillsJob)
+    End Sub
+
+    ''' <summary>The customer of two bills saved through Sales > Sales Invoice (DCReportTest.TwoBills: 354 last month, 236 today): its
+    ''' statement lists both bills with the running balance and their total; Escape asks before the screen closes.</summary>
+    Private Shared Sub BillsJob()
+        Dim N = CStr(Now.Ticks), Ids = DCReportTest.TwoBills(N)
+        LogIn()
+        frmLogin.FMain.MenuItemAccCustomer.PerformClick()
+        Dim Form = frmLogin.FMain.MdiChildren.OfType(Of FormLineReport).Single()
+        Form.DateTimePickerFromDate.Value = Today.AddMonths(-1).AddDays(-1)
+        ReceiptTest.EnterLedger(Form.TextBoxCustomer, "SB Customer " & N)
+        Answering(Sub() Form.ButtonPrint.PerformClick())
+        Assert.That(Messages, [Is].Empty)
+        Dim Numbers = Rows("select coalesce(Prefix,'')||Sales_Bill_No from ELMEVEX_Sales_Bill_Header where Sales_Bill_Id in (" & String.Join(",", Ids) & ") order by Sales_Bill_Date").Split(";"c)
+        Assert.That(Shown(Form.GrdDtls), [Is].EqualTo("Brought Forward,0,0,;" & Numbers(0) & ",354.0000,0,354;" & Numbers(1) & ",236.0000,0,590"), "the bills, earlier first")
+        Assert.That(Form.Controls.Find("TxtTotalDebit", True).Single().Text, [Is].EqualTo("590.00"))
+        Answering(Sub() GetType(Control).GetMethod("OnKeyDown", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Form, {New KeyEventArgs(Keys.Escape)}), "No")
+        Assert.That(Messages & Form.IsDisposed, [Is].EqualTo(Trim(Global_StrCloseMessage) & ";False"), "asked; No keeps it open")
+        Answering(Sub() GetType(Control).GetMethod("OnKeyDown", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Form, {New KeyEventArgs(Keys.Escape)}))
+        Assert.That(Form.IsDisposed, [Is].True, "Yes closes it")
+        frmLogin.FMain.Dispose()
+    End Sub
+
 End Class
 End Namespace
