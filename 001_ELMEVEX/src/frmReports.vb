@@ -171,6 +171,42 @@ Public Class frmReports
 
     End Sub
 
+    ''' <summary>Export Excel, as Export Word opens the shown report in Word: Excel opens the same Report.html, as the report
+    ''' screens start Excel.exe on their HTML exports.</summary>
+    Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
+        Try
+            System.Diagnostics.Process.Start("Excel.exe", Application.CommonAppDataPath & "\Report.html")
+        Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.Information, Me.Text)
+        End Try
+    End Sub
+
+    ''' <summary>Move To: a copy of the shown report in the folder that Change Path keeps; its path and name (Fullpath,
+    ''' Filenam2) are what Mail attaches.</summary>
+    Private Sub Txt_Mtf_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Txt_Mtf.Click
+        Try
+            Regval = GetSetting("Mail", "Path", "CopyFolder", "")
+            If Regval = "" Then
+                MsgBox("Path Not Yet Set", MsgBoxStyle.Information, Me.Text)
+                Exit Sub
+            End If
+            Filenam2 = "Report.html"
+            Fullpath = Path.Combine(Regval, Filenam2)
+            File.Copy(Application.CommonAppDataPath & "\Report.html", Fullpath, True)
+            MsgBox("Report Moved to " & Regval, MsgBoxStyle.Information, Me.Text)
+        Catch ex As Exception
+            MsgBox(ex.Message)
+        End Try
+    End Sub
+
+    ''' <summary>Mail: the mail window with the report to attach, the copy Move To made (the shown report when none was
+    ''' made).</summary>
+    Private Sub Txt_Mail_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Txt_Mail.Click
+        If Fullpath = "" Then Fullpath = Application.CommonAppDataPath & "\Report.html" : Filenam2 = "Report.html"
+        Dim Mail As New FrmOutlookMail(Fullpath, Filenam2)
+        Mail.Show()
+    End Sub
+
     Private Sub WebControl_DocumentComplete(ByVal sender As Object, ByVal e As AxSHDocVw.DWebBrowserEvents2_DocumentCompleteEvent) Handles WebControl.DocumentComplete
 
     End Sub

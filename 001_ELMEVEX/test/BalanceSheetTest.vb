@@ -43,5 +43,53 @@ Public Class BalanceSheetTest
         frmLogin.FMain.Dispose()
     End Sub
 
+    <Test>
+    Public Sub PrintedBalanceSheetMovedAndMailed()
+        ClientSession.InMessageLoop(AddressOf ViewerJob)
+    End Sub
+
+    ''' <summary>The balance sheet's print shows it in the report viewer (frmReports); its Move To copies the report into the folder
+    ''' that Change Path keeps, and its Mail opens the mail window with that copy to attach: sent, the mail holds it.</summary>
+    Private Shared Sub ViewerJob()
+        LogIn()
+        CRMMailTest.UseTheClientMailSettings()
+        Dim N = CStr(Now.Ticks), CashGroup = "Cash V" & N, Folder = IO.Path.Combine(IO.Path.GetTempPath(), "moved" & N)
+        Dim Cash = TrialBalanceTest.LedgerIn("BSC " & N, CashGroup), Income = TrialBalanceTest.LedgerIn("BSI " & N, "Indirect Incomes " & N)
+        Dim Jv = TrialBalanceTest.Post("2002-06-10", Cash, Income, 500)
+        IO.Directory.CreateDirectory(Folder)
+        SaveSetting("Mail", "Path", "CopyFolder", Folder) ' the folder as Change Path keeps it
+        Dim Click = Sub(Target As Control) Answering(Sub() GetType(Control).GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Target, {EventArgs.Empty}))
+        Try
+            frmLogin.FMain.MnuBalanceSheet.PerformClick()
+            Dim Form = frmLogin.FMain.MdiChildren.OfType(Of BalanceSheetReport).Single()
+            Form.DTPFrom.Value = #6/1/2002#
+            Form.DTPTo.Value = #6/30/2002#
+            Answering(Sub() Form.Print()) ' what its Print button runs; the designer keeps the button hidden
+            Assert.That(Messages, [Is].Empty, "printed")
+            Dim Viewer = Application.OpenForms.OfType(Of frmReports).Single()
+            Click(Viewer.Txt_Mtf)
+            Assert.That(Messages, [Is].EqualTo("Report Moved to " & Folder & ";"))
+            Assert.That(IO.File.ReadAllText(IO.Path.Combine(Folder, "Report.html")), Does.Contain(CashGroup).And.Contain("500.00"), "the balance sheet moved")
+            Click(Viewer.Txt_Mail)
+            Dim Mail = Application.OpenForms.OfType(Of FrmOutlookMail).Single()
+            Assert.That(Mail.TxtAtt.Text, [Is].EqualTo("Report.html"))
+            Answering(Sub() GetType(LinkLabel).GetMethod("OnLinkClicked", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Mail.LinkLabel1, {New LinkLabelLinkClickedEventArgs(Nothing)}))
+            Mail.TxtTo.Text = "bs" & N & "@example.com"
+            Mail.TxtSub.Text = "Balance Sheet " & N
+            Answering(AddressOf Mail.Button1.PerformClick)
+            Assert.That(Messages, [Is].EqualTo("Mail Successfully Send;"))
+            Dim Sent = CRMMailTest.Mails("bs" & N & "@example.com")
+            Assert.That(Sent.Length, [Is].EqualTo(1))
+            Assert.That(CRMMailTest.Attached(Sent(0), "Report.html"), Does.Contain(CashGroup), "the moved balance sheet attached")
+            Mail.Dispose()
+            Viewer.Dispose()
+            Form.Dispose()
+        Finally
+            TrialBalanceTest.CleanUp(Jv, Cash & "," & Income)
+            DeleteSetting("Mail", "Path")
+        End Try
+        frmLogin.FMain.Dispose()
+    End Sub
+
 End Class
 End Namespace
