@@ -308,6 +308,7 @@ Partial Public Class FormLineReport
             FormBorderStyle = Windows.Forms.FormBorderStyle.Sizable
         End If
     End Sub
+
     Private Sub FormDCReport_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         Init()
         ' Only "Y" ticks the PDC box; any other value leaves the checkbox as designed.
