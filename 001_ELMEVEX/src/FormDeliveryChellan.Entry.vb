@@ -13,6 +13,11 @@ Partial Public Class FormDeliveryChellan
         MrpFromProduct = UCase(Trim(gblParameterValue("MrpFromProduct", gblCompDet.CompanyId, gblBranchId)))
         AutoRoundOff_Reqd = UCase(Trim(gblParameterValue("AutoRoundOff_Reqd", gblCompDet.CompanyId, gblBranchId)))
         ClearText()
+        ' Opened from the e-way report's row: the challan it put in DCId (CallType "DC").
+        If CallType = "DC" Then
+            CallType = ""
+            If DCId > 0 Then DC_Help(DCId)
+        End If
     End Sub
 
     ''' <summary>The idle screen: all cleared, the challan number left open to look a saved challan up.</summary>

@@ -192,7 +192,7 @@ Partial Public Class FormMaterialReturn
     ''' <summary>Looks up a stored debit note of this company and shows it with its lines.</summary>
     Private Sub DN_Help(Optional ByVal ReturnId As Long = 0)
         If Optype <> "" Then Exit Sub
-        Dim Getid As clsGblSearch.ELMEVEX_MatrialReturnGridSearch = New clsGblSearch().MartialRetSearchHead(Trim(TextBoxMRNo.Text), " and MH.Company_Id=" & Val(gblCompDet.CompanyId) & IIf(ReturnId = 0, "", " and MH.Return_Id=" & ReturnId))
+        Dim Getid As clsGblSearch.ELMEVEX_MatrialReturnGridSearch = New clsGblSearch().MartialRetSearchHead(IIf(ReturnId = 0, Trim(TextBoxMRNo.Text), ""), " and MH.Company_Id=" & Val(gblCompDet.CompanyId) & IIf(ReturnId = 0, "", " and MH.Return_Id=" & ReturnId))
         If Not Getid.Ret Then Exit Sub
         ClearText()
         TextBoxMRNo.Text = Getid.Mr_No

@@ -266,7 +266,7 @@ Partial Public Class FormMaterialReturnfromcustomer
     ''' <summary>Looks up a stored credit note of this company and shows it with its lines.</summary>
     Private Sub CN_Help(Optional ByVal ReturnId As Long = 0)
         If Optype <> "" Then Exit Sub
-        Dim Getid As clsGblSearch.ELMEVEX_ItemReturnCust = New clsGblSearch().ItemReturnCustomer(Trim(TextBoxMRNo.Text), " and ICH.company_id=" & Val(gblCompDet.CompanyId) & IIf(ReturnId = 0, "", " and ICH.Return_id=" & ReturnId))
+        Dim Getid As clsGblSearch.ELMEVEX_ItemReturnCust = New clsGblSearch().ItemReturnCustomer(IIf(ReturnId = 0, Trim(TextBoxMRNo.Text), ""), " and ICH.company_id=" & Val(gblCompDet.CompanyId) & IIf(ReturnId = 0, "", " and ICH.Return_id=" & ReturnId))
         If Not Getid.Ret Then Exit Sub
         ClearText()
         TextBoxMRNo.Text = Getid.Return_no

@@ -185,7 +185,7 @@ Partial Public Class FormPurchaseBillNew
     Private Sub PurchaseBill_Help(Optional ByVal PurId As Long = 0)
         Dim Getid As clsGblSearch.ELMEVEX_PurchaseBillType
         Try
-            Getid = New clsGblSearch().ELMEVEX_PurchaseBillNewHelp(Trim(txtPurNo.Text), " and H.Company_Id=" & Val(gblCompDet.CompanyId) & " and H.Branch_Id=" & Val(gblBranchId) & IIf(PurId = 0, "", " and H.PurId=" & PurId))
+            Getid = New clsGblSearch().ELMEVEX_PurchaseBillNewHelp(IIf(PurId = 0, Trim(txtPurNo.Text), ""), " and H.Company_Id=" & Val(gblCompDet.CompanyId) & " and H.Branch_Id=" & Val(gblBranchId) & IIf(PurId = 0, "", " and H.PurId=" & PurId))
             If Not Getid.Ret Then Exit Sub
             ClearText()
             txtPurNo.Text = Getid.PurNo

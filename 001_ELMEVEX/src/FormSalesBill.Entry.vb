@@ -58,6 +58,21 @@ Partial Public Class FormSalesBill
         serialdt = New DataTable
         serialdeletedt = New DataTable("TblSerialNoHdr")
         Init()
+        ' Opened from another screen's row, the bill it names: the registers put its id in RSalesbillId (Tag
+        ' "SalesRegister"), the bill-wise outstanding in Salesbillid, the approvals and the e-way report in SalesId with
+        ' CallType "Invoice". It is shown under its own type.
+        Dim BillId As Long = 0
+        Select Case InvoiceType
+            Case "SalesRegister" : BillId = RSalesbillId
+            Case "CustOutStadingBillwise" : BillId = Salesbillid
+            Case Else : If CallType = "Invoice" Then BillId = Val(SalesId) : CallType = ""
+        End Select
+        If BillId <= 0 Then Exit Sub
+        ds = ModMain.FillDatasetFromQuery("Select Type From ELMEVEX_Sales_Bill_Header Where Sales_Bill_Id=@Sales_Bill_Id", {
+            New WovenServ.SqlParameter With {.ParameterName = "@Sales_Bill_Id", .DbType = WovenServ.DbType.Int64, .Value = BillId}})
+        If Not HasRows(ds) Then Exit Sub
+        InvoiceType = Trim(ds.Tables(0).Rows(0)("Type").ToString)
+        SalesBill_Help(BillId)
     End Sub
 
     ''' <summary>The base currency (BaseCurrency 'Y') and its exchange rate.</summary>
@@ -207,11 +222,11 @@ Partial Public Class FormSalesBill
     ''' Looks up a saved bill of this company, branch and invoice type and shows it: the header
     ''' from the help, the lines from Retrive_Edit, the totals as saved.
     ''' </summary>
-    Private Sub SalesBill_Help()
+    Private Sub SalesBill_Help(Optional ByVal BillId As Long = 0)
         Dim Getid As clsGblSearch.ELMEVEX_SalesBillType
-        Dim StrCond As String = " and SBH.Company_Id=" & Val(gblCompDet.CompanyId) & " and SBH.CBranch_Id=" & Val(gblBranchId) & " and SBH.Type='" & Replace(InvoiceType, "'", "''") & "'"
+        Dim StrCond As String = " and SBH.Company_Id=" & Val(gblCompDet.CompanyId) & " and SBH.CBranch_Id=" & Val(gblBranchId) & " and SBH.Type='" & Replace(InvoiceType, "'", "''") & "'" & IIf(BillId = 0, "", " and SBH.Sales_Bill_Id=" & BillId)
         Try
-            Getid = New clsGblSearch().ELMEVEX_SalesBillHelp(Trim(TextboxBillNo.Text), StrCond, True)
+            Getid = New clsGblSearch().ELMEVEX_SalesBillHelp(IIf(BillId = 0, Trim(TextboxBillNo.Text), ""), StrCond, True)
             If Not Getid.Ret Then Exit Sub
             ClearText()
             TextboxBillNo.Text = Getid.Sales_Bill_No

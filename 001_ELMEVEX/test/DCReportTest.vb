@@ -216,7 +216,7 @@ Public Class DCReportTest
         Dim DblClick = CType(GetType(AxFPSpreadADO.AxfpSpread).GetField("DblClickEvent", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(Grid), [Delegate])
         Answering(Sub() DblClick.DynamicInvoke(Grid, New AxFPSpreadADO._DSpreadEvents_DblClickEvent With {.col = 3, .row = Grid.MaxRows - 2}))
         Dim Opened = Application.OpenForms.OfType(Of FormSalesBill).Single()
-        Assert.That(Opened.Tag & "," & RSalesbillId, [Is].EqualTo("SalesRegister," & Ids(1)), "today's bill")
+        Assert.That(CStr(Opened.Controls.Find("TextboxBillNo", True).First().Tag), [Is].EqualTo(Ids(1)), "today's bill shown")
         Opened.Dispose()
         Form.Dispose()
         frmLogin.FMain.Dispose()

@@ -166,6 +166,11 @@ Public Class ExcelExportGSTR1Test
         Dim Gstin1 = "33AAAAA" & Right(N1, 4) & "A1Z5", Gstin2 = "33BBBBB" & Right(N2, 4) & "B1Z5"
         Dim A = SalesBillTest.SavedBill(N1, 18, Gstin1).Split(","c), B = SalesBillTest.SavedBill(N2, 12, Gstin2).Split(","c)
         SalesBillTest.Masters(N3)
+        ' The IGST ledgers of the two rates, which a shown bill's lines look up beside their CGST and SGST ones.
+        For Each Igst In {18, 12}
+            Rows("insert into ELMEVEX_CUSTOMER_MST (Customer_Id,Customer_Name,Company_Id,Active,Common,Group_Id,TaxCat,TaxPer) select isnull(max(Customer_Id),0)+1,'IGST " & Igst & "% " & N1 &
+                 "',1,'Y','0',23,'IGST'," & Igst & " from ELMEVEX_CUSTOMER_MST returning Customer_Id")
+        Next
         ' Product master: the HSN codes, and the B2C item sold in the first item's unit.
         Rows("update ELMEVEX_Product_Details_Mst set PHSNCode=case when ItemCode='SBI" & N2 & "' then '" & Hsn2 & "' else '" & Hsn1 & "' end where ItemCode in ('SBI" & N1 & "','SBI" & N2 & "','SBI" & N3 & "') returning Product_Details_Id")
         Rows("update ELMEVEX_Product_Details_Mst set UOM_Id=U.UOM_Id,Snd_UOM=U.UOM_Id from ELMEVEX_UOM_MST U where U.UOM_Description='Nos" & N1 & "' and ItemCode='SBI" & N3 & "' returning Product_Details_Id")
@@ -195,18 +200,20 @@ Public Class ExcelExportGSTR1Test
         Assert.That(Texts(Form.GridB2BSEZ, RowA, 8) & ";" & Texts(Form.GridB2BSEZ, RowB, 8), [Is].EqualTo(
                     Gstin1 & ",SB Customer " & N1 & "," & A(1) & "," & Day & ",236.00,18,200.00,0.00;" & Gstin2 & ",SB Customer " & N2 & "," & B(1) & "," & Day & ",224.00,12,200.00,0.00"), "the two B2B bills")
         Dim Bill = Opened(Of FormSalesBill)(Form.GridB2BSEZ, 3, RowA)
-        Assert.That(RSalesbillId & "," & CStr(Bill.Tag), [Is].EqualTo(A(0) & ",SalesRegister"), "a double click opens the first bill")
+        Assert.That(Shows(Bill), [Is].EqualTo(A(1) & ",SB Customer " & N1), "a double click shows the first bill")
         Bill.Dispose()
         Form.GridB2BSEZ.SetActiveCell(3, RowB)
         SalesBillTest.Press(Form.GridB2BSEZ, Keys.Enter)
-        Application.OpenForms.OfType(Of FormSalesBill).Single().Dispose()
-        Assert.That(RSalesbillId, [Is].EqualTo(Val(B(0))), "Enter opens the second")
+        Bill = Application.OpenForms.OfType(Of FormSalesBill).Single()
+        Assert.That(Shows(Bill), [Is].EqualTo(B(1) & ",SB Customer " & N2), "Enter shows the second")
+        Bill.Dispose()
 
         ShowTab(Form, "TabPage6")
         Dim RowN = RowOf(Form.GridCdnur, 2, NoteId)
         Assert.That(Texts(Form.GridCdnur, RowN, 9), [Is].EqualTo("B2CL," & NoteNo & "," & Day & ",C,33-Tamil Nadu,118.00,18,100.00,0.00"), "the credit note")
-        Opened(Of FormMaterialReturnfromcustomer)(Form.GridCdnur, 2, RowN).Dispose()
-        Assert.That(RPurBillId, [Is].EqualTo(Val(NoteId)), "a double click opens the note")
+        Note = Opened(Of FormMaterialReturnfromcustomer)(Form.GridCdnur, 2, RowN)
+        Assert.That(Note.Controls.Find("TextBoxMRNo", True).First().Text, [Is].EqualTo(NoteNo), "a double click shows the note")
+        Note.Dispose()
 
         ShowTab(Form, "TabPage7")
         Dim Hsn = Form.GridHSN
@@ -223,13 +230,20 @@ Public Class ExcelExportGSTR1Test
                     A(1) & "," & Dmy & ",SB Customer " & N1 & "," & Gstin1 & ",Sales,Nos" & N1 & ",2.00,236.00,200.00,0.00,18.00,18.00,0.00;" &
                     C(1) & "," & Dmy & ",SB Customer " & N3 & ",,Sales,Nos" & N1 & ",1.00,118.00,100.00,0.00,9.00,9.00,0.00;" &
                     NoteNo & "," & Dmy & ",SB Customer " & N3 & ",,Credit Note,Nos" & N1 & ",-1.00,-118.00,-100.00,0.00,-9.00,-9.00,0.00"), "the code's vouchers")
-        Opened(Of FormMaterialReturnfromcustomer)(Detail, 3, 3).Dispose()
-        Assert.That(RPurBillId, [Is].EqualTo(Val(NoteId)), "the note's row opens the note")
-        Opened(Of FormSalesBill)(Detail, 3, 2).Dispose()
-        Assert.That(RSalesbillId, [Is].EqualTo(Val(C(0))), "the B2C bill's row opens the bill")
+        Note = Opened(Of FormMaterialReturnfromcustomer)(Detail, 3, 3)
+        Assert.That(Note.Controls.Find("TextBoxMRNo", True).First().Text, [Is].EqualTo(NoteNo), "the note's row shows the note")
+        Note.Dispose()
+        Bill = Opened(Of FormSalesBill)(Detail, 3, 2)
+        Assert.That(Shows(Bill), [Is].EqualTo(C(1) & ",SB Customer " & N3), "the B2C bill's row shows the bill")
+        Bill.Dispose()
         Form.Dispose()
         frmLogin.FMain.Dispose()
     End Sub
+
+    ''' <summary>The bill number and customer that the opened sales invoice screen shows.</summary>
+    Friend Shared Function Shows(ByVal Bill As Form) As String
+        Return Bill.Controls.Find("TextboxBillNo", True).First().Text & "," & Bill.Controls.Find("TextBoxCustomerName", True).First().Text
+    End Function
 
     <Test>
     Public Sub CompanyCaptionOpensTheCompanyHelp()
