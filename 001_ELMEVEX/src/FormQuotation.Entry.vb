@@ -441,13 +441,11 @@ Partial Public Class FormQuotation
     ''' </summary>
     Private Sub Step_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles BtnBackward.Click, BtnForward.Click
         If Optype = "New" Or Optype = "Edit" Then Exit Sub
-        Dim Ds As DataSet = ModMain.FillDatasetFromQuery("select isnull(" & IIf(sender Is BtnForward, "min", "max") & "(Quotation_Id),0) as Quotation_Id from ELMEVEX_Quotation_Header" &
-            " where Company_Id=@Company_Id and Branch_Id=@Branch_Id and (@Created_by=0 or Created_by=@Created_by) and (@Quotation_Id=0 or Quotation_Id" & IIf(sender Is BtnForward, ">", "<") & "@Quotation_Id)", {
+        Dim Id As Long = SteppedId("ELMEVEX_Quotation_Header", "Quotation_Id", "Company_Id=@Company_Id and Branch_Id=@Branch_Id and (@Created_by=0 or Created_by=@Created_by)", sender Is BtnForward, Val(TextboxQuotationNo.Tag),
             New WovenServ.SqlParameter With {.ParameterName = "@Company_Id", .DbType = WovenServ.DbType.Int64, .Value = Val(gblCompId)},
             New WovenServ.SqlParameter With {.ParameterName = "@Branch_Id", .DbType = WovenServ.DbType.Int64, .Value = Val(gblBranchId)},
-            New WovenServ.SqlParameter With {.ParameterName = "@Created_by", .DbType = WovenServ.DbType.Int64, .Value = IIf(gblUserDet.Auth_User = "N", Val(gblUserId), 0)},
-            New WovenServ.SqlParameter With {.ParameterName = "@Quotation_Id", .DbType = WovenServ.DbType.Int64, .Value = Val(TextboxQuotationNo.Tag)}})
-        If Val(Ds.Tables(0).Rows(0)("Quotation_Id")) <> 0 Then Quotation_Help(Val(Ds.Tables(0).Rows(0)("Quotation_Id")))
+            New WovenServ.SqlParameter With {.ParameterName = "@Created_by", .DbType = WovenServ.DbType.Int64, .Value = IIf(gblUserDet.Auth_User = "N", Val(gblUserId), 0)})
+        If Id <> 0 Then Quotation_Help(Id)
     End Sub
 
     ''' <summary>The bill discount and the round-off change the totals.</summary>

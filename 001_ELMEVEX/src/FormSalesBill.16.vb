@@ -169,8 +169,17 @@ Partial Public Class FormSalesBill
 
     End Sub
 
+    ''' <summary>
+    ''' "&lt;" and "&gt;" (Alt+B and Alt+F in the screen's key list) show the saved bill of this type before or after the one
+    ''' shown, of those the bill help lists; on an empty screen "&lt;" shows the last one and "&gt;" the first.
+    ''' </summary>
     Private Sub BtnBackward_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnBackward.Click, BtnForward.Click
-
+        If Optype = "New" Or Optype = "Edit" Then Exit Sub
+        Dim Id As Long = SteppedId("ELMEVEX_Sales_Bill_Header", "Sales_Bill_Id", "Company_Id=@Company_Id and CBranch_Id=@CBranch_Id and Type=@Type", sender Is BtnForward, Val(TextboxBillNo.Tag),
+            New WovenServ.SqlParameter With {.ParameterName = "@Company_Id", .DbType = WovenServ.DbType.Int64, .Value = Val(gblCompDet.CompanyId)},
+            New WovenServ.SqlParameter With {.ParameterName = "@CBranch_Id", .DbType = WovenServ.DbType.Int64, .Value = Val(gblBranchId)},
+            New WovenServ.SqlParameter With {.ParameterName = "@Type", .DbType = WovenServ.DbType.String, .Value = InvoiceType})
+        If Id <> 0 Then SalesBill_Help(Id)
     End Sub
 
     Private Sub TabBill_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TabBill.Click, tbOtherCharges.Click, GroupApprved.Enter, GroupBox2.Enter

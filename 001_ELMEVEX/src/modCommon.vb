@@ -353,6 +353,19 @@ Public Module modCommon
         End Try
     End Function
 
+    ''' <summary>
+    ''' What a screen's "&lt;" and "&gt;" step to: the id in IdColumn of Table, among the rows that Where (with its
+    ''' parameters) picks, just before (or, Forward, just after) Current; with no record shown (Current 0) the last (or
+    ''' the first). 0 where there is none.
+    ''' </summary>
+    Public Function SteppedId(ByVal Table As String, ByVal IdColumn As String, ByVal Where As String, ByVal Forward As Boolean, ByVal Current As Long, ByVal ParamArray Params() As WovenServ.SqlParameter) As Long
+        Dim Ds As DataSet = ModMain.FillDatasetFromQuery("select isnull(" & IIf(Forward, "min", "max") & "(" & IdColumn & "),0) as Id from " & Table & " where " & Where &
+            " and (@Current=0 or " & IdColumn & IIf(Forward, ">", "<") & "@Current)",
+            Params.Concat({New WovenServ.SqlParameter With {.ParameterName = "@Current", .DbType = WovenServ.DbType.Int64, .Value = Current}}).ToArray())
+        If Ds Is Nothing OrElse Ds.Tables.Count = 0 OrElse Ds.Tables(0).Rows.Count = 0 Then Return 0
+        Return Val(Ds.Tables(0).Rows(0)("Id"))
+    End Function
+
     ''' <summary>A screen's SizeChanged: minimized it takes the tool-window border, back to normal the sizable one.</summary>
     Public Sub BorderForWindowState(ByVal Frm As Form)
         If Frm.WindowState = FormWindowState.Minimized Then

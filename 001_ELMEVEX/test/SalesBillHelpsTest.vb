@@ -186,5 +186,27 @@ Public Class SalesBillHelpsTest
         frmLogin.FMain.Dispose()
     End Sub
 
+    <Test>
+    Public Sub BackwardAndForwardStepThroughTheSavedBills()
+        ClientSession.InMessageLoop(AddressOf StepJob)
+    End Sub
+
+    ''' <summary>Two bills saved through the screen: on the idle screen "&lt;" shows the later, "&lt;" again the earlier, "&gt;" the later again.</summary>
+    Private Shared Sub StepJob()
+        Dim T = Now.Ticks
+        Dim Earlier = SalesBillTest.SavedBill(CStr(T), 18, "33ABCDE1234F1Z5").Split(","c)(0), Later = SalesBillTest.SavedBill(CStr(T + 1), 18, "33ABCDE1234F1Z5").Split(","c)(0)
+        ' The lines' IGST ledger, which a shown bill looks up as well.
+        Rows("insert into ELMEVEX_CUSTOMER_MST (Customer_Id,Customer_Name,Company_Id,Active,Common,Group_Id,TaxCat,TaxPer) select isnull(max(Customer_Id),0)+1,'IGST 18% " & T & "',1,'Y','0',23,'IGST',18 from ELMEVEX_CUSTOMER_MST returning Customer_Id")
+        Answering(AddressOf frmLogin.FMain.MenuItemSalesBill.PerformClick)
+        Dim Form = frmLogin.FMain.MdiChildren.OfType(Of FormSalesBill).Single()
+        Dim Shown = Function(Button As String) As String
+                        Answering(AddressOf CType(Form.Controls.Find(Button, True).First(), Button).PerformClick)
+                        Return Messages & CStr(Form.Controls.Find("TextboxBillNo", True).First().Tag)
+                    End Function
+        Assert.That(Shown("BtnBackward") & ";" & Shown("BtnBackward") & ";" & Shown("BtnForward"), [Is].EqualTo(Later & ";" & Earlier & ";" & Later))
+        Form.Dispose()
+        frmLogin.FMain.Dispose()
+    End Sub
+
 End Class
 End Namespace
