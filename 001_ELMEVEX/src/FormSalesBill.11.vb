@@ -408,11 +408,8 @@ Partial Public Class FormSalesBill
 
                     End If
 
-                Else
-                    ' The direction is left unchanged here, but with a zero value it has no
-                    ' effect.
-                    txtRoundOff.Text = 0
                 End If
+                ' Unticked, the round-off typed (or brought from the challans) stands; unticking drops it.
             End If
 
             ' Index 0 adds the round-off and any other index subtracts it.

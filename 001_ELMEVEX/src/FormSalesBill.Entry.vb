@@ -192,9 +192,14 @@ Partial Public Class FormSalesBill
         GridCalculation(GridDetails.ActiveRow)
     End Sub
 
-    ''' <summary>Ticking round-off rounds the net amount of a bill being entered to a whole number (TotalCallAmt).</summary>
+    ''' <summary>
+    ''' Ticking round-off rounds the net amount of a bill being entered to a whole number (TotalCallAmt); unticking drops
+    ''' the round-off, as the proforma's box does.
+    ''' </summary>
     Private Sub CheckBoxRoundoff_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles CheckBoxRoundoff.CheckedChanged
-        If Optype = "New" Or Optype = "Edit" Then GridCalculation(1)
+        If Optype <> "New" And Optype <> "Edit" Then Exit Sub
+        If Not CheckBoxRoundoff.Checked Then txtRoundOff.Text = 0
+        GridCalculation(1)
     End Sub
 
     Private Sub GridDetails_EditChange(ByVal sender As Object, ByVal e As AxFPUSpreadADO._DSpreadEvents_EditChangeEvent) Handles GridDetails.EditChange
@@ -299,7 +304,7 @@ Partial Public Class FormSalesBill
         OtherCharges_Changed()
     End Sub
 
-    Private Sub OtherCharges_Changed() Handles GrdOtherCharges.EditChange, GrdOtherCharges.ButtonClicked
+    Private Sub OtherCharges_Changed() Handles GrdOtherCharges.EditChange, GrdOtherCharges.ButtonClicked, GrdOtherCharges.KeyUpEvent
         GridCalc_Other()
         GridCalculation(1)
     End Sub
@@ -319,6 +324,198 @@ Partial Public Class FormSalesBill
             Next
         End With
         GridCalc_Other()
+    End Sub
+
+#End Region
+
+#Region "Amounts, choices and rows"
+
+    ''' <summary>
+    ''' The bill discount, other charges, round-off or commission typed, the round-off's sign or local or export chosen:
+    ''' the bill being entered is worked out again (TotalCallAmt; an export bill carries no GST).
+    ''' </summary>
+    Private Sub Totals_Changed(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtBillDisc.TextChanged, TxtOtherCharge.TextChanged, TxtOtherChargeAct.TextChanged, _
+            txtOther2.TextChanged, txtOther3.TextChanged, txtRoundOff.TextChanged, txtCommission.TextChanged, cmbRoundOff.SelectedIndexChanged, RbtLocal.CheckedChanged, RbtExport.CheckedChanged
+        If Optype = "New" Or Optype = "Edit" Then GridCalculation(1)
+    End Sub
+
+    Private Sub Number_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtBillDisc.KeyPress, TxtOtherCharge.KeyPress, TxtOtherChargeAct.KeyPress, _
+            txtOther2.KeyPress, txtOther3.KeyPress, txtRoundOff.KeyPress, txtCommission.KeyPress, txtExRate.KeyPress
+        e.Handled = New clsGblSearch().CheckNumber(sender.Text, 2, e)
+    End Sub
+
+    Private Sub Copies_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles TextBoxNoOfCopies.KeyPress, txtDup_Copies.KeyPress
+        e.Handled = New clsGblSearch().CheckNumber(sender.Text, 0, e)
+    End Sub
+
+    ''' <summary>Enter moves on from these boxes.</summary>
+    Private Sub MoveOn_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtCommission.KeyDown, CheckBoxNetrate.KeyDown, CmbsupplyType.KeyDown
+        If e.KeyCode = Keys.Enter Then SendKeys.Send("{TAB}")
+    End Sub
+
+    Private Sub txtCommission_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtCommission.KeyUp
+
+    End Sub
+
+    ''' <summary>The place of supply chosen gives the bill its state code: a state other than the company's takes IGST.</summary>
+    Private Sub CmbState_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CmbState.SelectedIndexChanged
+        If TypeOf CmbState.SelectedItem Is DataRowView Then txtStateCode.Text = Trim(CType(CmbState.SelectedItem, DataRowView).Item("StateCode") & "")
+        If Optype = "New" Or Optype = "Edit" Then GridCalculation(1)
+    End Sub
+
+    ''' <summary>A bank transfer or a cheque asks for its reference (Pay Ref, saved while shown), as on the proforma.</summary>
+    Private Sub ComboBoxPayMode_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ComboBoxPayMode.SelectedIndexChanged
+        LblPaydetails.Visible = (ComboBoxPayMode.SelectedIndex = 1 Or ComboBoxPayMode.SelectedIndex = 2)
+        TxtPaymentDetails.Visible = LblPaydetails.Visible
+        Totals_Changed(sender, e)
+    End Sub
+
+    ''' <summary>
+    ''' Another bill type starts the lines afresh, as on the proforma; the part number is for general bills only (as
+    ''' Retrive_Edit sets it).
+    ''' </summary>
+    Private Sub ComboBoxInvoice_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ComboBoxInvoice.SelectedIndexChanged
+        GridDetails.MaxRows = 0
+        GridDetails.MaxRows = 1
+        chkwithpartno.Enabled = (ComboBoxInvoice.SelectedIndex = 0)
+        Totals_Changed(sender, e)
+    End Sub
+
+    ''' <summary>Enter goes on to the grid's last line, in the column the bill type fills it from: product, order, challan or proforma.</summary>
+    Private Sub ComboBoxInvoice_KeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles ComboBoxInvoice.KeyDown
+        If e.KeyCode <> Keys.Enter Then Exit Sub
+        GridDetails.SetActiveCell({COLItemCode, COLOrderNo, COLCustDCNo, COLPINo}(Math.Max(0, ComboBoxInvoice.SelectedIndex)), GridDetails.MaxRows)
+        GridDetails.Focus()
+    End Sub
+
+    Private Sub CmbsupplyType_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CmbsupplyType.SelectedIndexChanged
+
+    End Sub
+
+    Private Sub CheckBoxNetrate_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CheckBoxNetrate.CheckedChanged
+        HideNetrate()
+    End Sub
+
+    ''' <summary>Direct print asks for the number of copies (the company's by default), as Init sets it.</summary>
+    Private Sub CheckBoxDirectPrint_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CheckBoxDirectPrint.CheckedChanged
+        TextBoxNoOfCopies.Text = IIf(CheckBoxDirectPrint.Checked, Val(NoOfCopies), "")
+        TextBoxNoOfCopies.Enabled = CheckBoxDirectPrint.Checked
+    End Sub
+
+    Private Sub ChkDuplicate_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ChkDuplicate.CheckedChanged
+        txtDup_Copies.Enabled = ChkDuplicate.Checked
+    End Sub
+
+    Private Sub CheckBoxRetailer_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CheckBoxRetailer.CheckedChanged
+
+    End Sub
+
+    Private Sub ChckQRcode_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ChckQRcode.CheckedChanged
+
+    End Sub
+
+    Private Sub chkwithpartno_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles chkwithpartno.CheckedChanged
+
+    End Sub
+
+    ''' <summary>The add row button puts a blank line at the active one, the delete button drops the active line; the totals follow.</summary>
+    Private Sub ButtonAddRow_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonAddRow.Click
+        RowsManipulate(GridDetails.ActiveRow, True)
+    End Sub
+
+    Private Sub ButtonDeleteRow_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonDeleteRow.Click
+        RowsManipulate(GridDetails.ActiveRow, False)
+        If Optype <> "" Then GridCalculation(1)
+    End Sub
+
+    ''' <summary>Moving on past the last line gives a bill being entered a new line.</summary>
+    Private Sub GridDetails_Advance(ByVal sender As Object, ByVal e As AxFPUSpreadADO._DSpreadEvents_AdvanceEvent) Handles GridDetails.Advance
+        If (Optype = "New" Or Optype = "Edit") And e.advanceNext And GridDetails.ActiveRow = GridDetails.MaxRows Then GridDetails.MaxRows += 1
+    End Sub
+
+    ''' <summary>A ticked cell, a choice in a cell or leaving the lines: the amounts follow.</summary>
+    Private Sub GridDetails_Changed() Handles GridDetails.ButtonClicked, GridDetails.ComboSelChange, GridDetails.Leave
+        If Optype = "New" Or Optype = "Edit" Then GridCalculation(GridDetails.ActiveRow)
+    End Sub
+
+    ''' <summary>A click on a line shows the stock of its product.</summary>
+    Private Sub GridDetails_ClickEvent(ByVal sender As Object, ByVal e As AxFPUSpreadADO._DSpreadEvents_ClickEvent) Handles GridDetails.ClickEvent
+        If e.row >= 1 And e.row <= GridDetails.MaxRows Then GetStockRow(e.row)
+    End Sub
+
+    ''' <summary>The product's code or name rubbed out of a line of a bill being entered clears the line; the amounts follow.</summary>
+    Private Sub GridDetails_KeyUpEvent(ByVal sender As Object, ByVal e As AxFPUSpreadADO._DSpreadEvents_KeyUpEvent) Handles GridDetails.KeyUpEvent
+        If (Optype <> "New" And Optype <> "Edit") Or (e.keyCode <> Keys.Back And e.keyCode <> Keys.Delete) Then Exit Sub
+        With GridDetails
+            If .ActiveCol <> COLItemCode And .ActiveCol <> COLDesc Then Exit Sub
+            .Row = .ActiveRow : .Col = .ActiveCol
+            If Trim(.Text) <> "" Then Exit Sub
+            For IntCol As Integer = 1 To .MaxCols
+                .Col = IntCol : .Text = "" : .CellTag = ""
+            Next
+        End With
+        GridCalculation(GridDetails.ActiveRow)
+    End Sub
+
+    ''' <summary>
+    ''' Enter or F2 in the ledger column of the taxes grid picks a GST ledger: its tax and rate fill the row, which is
+    ''' ticked, and TotalCallAmt adds the tax; the totals follow each key.
+    ''' </summary>
+    Private Sub grdTaxes_KeyDownEvent(ByVal sender As Object, ByVal e As AxFPUSpreadADO._DSpreadEvents_KeyDownEvent) Handles grdTaxes.KeyDownEvent
+        If Optype <> "New" And Optype <> "Edit" Then Exit Sub
+        With grdTaxes
+            If (e.keyCode = Keys.Return Or e.keyCode = Keys.F2) And .ActiveCol = COLTLedger Then
+                .Row = .ActiveRow : .Col = COLTLedger
+                Dim GetId As clsGblSearch.ELMEVEX_CustomerType = New clsGblSearch().ELMEVEX_CustomerHelp(Trim(.Text), " and tc.TaxCat in ('CGST','SGST','IGST') and (tc.Company_Id =" & Val(gblCompId) & " or tc.Common=1)", "")
+                If GetId.Ret Then
+                    .Text = Trim(GetId.Customer_Name) : .CellTag = Val(GetId.Customer_Id)
+                    .Col = COLTTaxType : .Text = Trim(GetId.TaxCat)
+                    .Col = COLTTaxPer : .Text = Val(GetId.TaxPer)
+                    .Col = COLTSel : .Text = 1
+                End If
+            End If
+        End With
+        GridCalculation(1)
+    End Sub
+
+    Private Sub grdTaxes_KeyUpEvent(ByVal sender As Object, ByVal e As AxFPUSpreadADO._DSpreadEvents_KeyUpEvent) Handles grdTaxes.KeyUpEvent
+        If Optype = "New" Or Optype = "Edit" Then GridCalculation(1)
+    End Sub
+
+    Private Sub GrdPurDtls_Advance(ByVal sender As Object, ByVal e As AxFPSpreadADO._DSpreadEvents_AdvanceEvent) Handles GrdPurDtls.Advance
+
+    End Sub
+
+    ''' <summary>
+    ''' "Load All DCs": every challan of the customer from this store (this company and branch, not cancelled) with lines
+    ''' still to bill comes into a bill "From Delivery Challan" without the DC No help, its ids kept as the help keeps them.
+    ''' </summary>
+    Private Sub ButtonLoadAll_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonLoadAll.Click
+        If ComboBoxInvoice.SelectedIndex <> 2 Or Val(TextBoxCustomerName.Tag) = 0 Then Exit Sub
+        Retrive_New(" And DC.Customer_Id = " & Val(TextBoxCustomerName.Tag) & " And DC.Delivery_Chellan_Id in (select Delivery_Chellan_Id from ELMEVEX_Delivery_Chellan_Header where Warehouse_Id = " &
+                    Val(TxtWarehouse.Tag) & " and Company_Id = " & Val(gblCompDet.CompanyId) & " and CBranch_Id = " & Val(gblBranchId) & " and Cancellation = 'N')")
+        getId = ""
+        With GridDetails
+            For IntRow As Integer = 1 To .MaxRows
+                .Row = IntRow : .Col = COLCustDCNo
+                If Val(.CellTag) <> 0 And InStr("," & getId & ",", "," & Val(.CellTag) & ",") = 0 Then getId = getId & IIf(getId = "", "", ",") & Val(.CellTag)
+            Next
+        End With
+    End Sub
+
+    ''' <summary>The delete button of the serial panel drops the active serial row.</summary>
+    Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
+        If Gridserial.ActiveRow < 1 Or Gridserial.ActiveRow > Gridserial.MaxRows Then Exit Sub
+        Gridserial.DeleteRows(Gridserial.ActiveRow, 1)
+        Gridserial.MaxRows -= 1
+    End Sub
+
+    Private Sub BtnRaiseDN_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnRaiseDN.Click
+
+    End Sub
+
+    Private Sub BtnUpdate_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnUpdate.Click
+
     End Sub
 
 #End Region
