@@ -189,11 +189,7 @@ Partial Public Class FormDCReport
 
     ''' <summary>A minimized window takes the tool-window border; restored, the sizable one.</summary>
     Private Sub FormDCReport_SizeChanged(ByVal sender As Object, ByVal e As EventArgs) Handles Me.SizeChanged
-        If WindowState = FormWindowState.Minimized Then
-            FormBorderStyle = Windows.Forms.FormBorderStyle.SizableToolWindow
-        ElseIf WindowState = FormWindowState.Normal Then
-            FormBorderStyle = Windows.Forms.FormBorderStyle.Sizable
-        End If
+        BorderForWindowState(Me)
     End Sub
 
 End Class

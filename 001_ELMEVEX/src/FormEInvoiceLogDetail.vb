@@ -125,11 +125,7 @@ Partial Public Class FormEInvoiceLogDetail
 
     ''' <summary>A minimized window takes the tool-window border; restored, the sizable one.</summary>
     Private Sub FormEInvoiceLogDetail_SizeChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.SizeChanged
-        If WindowState = FormWindowState.Minimized Then
-            FormBorderStyle = Windows.Forms.FormBorderStyle.SizableToolWindow
-        ElseIf WindowState = FormWindowState.Normal Then
-            FormBorderStyle = Windows.Forms.FormBorderStyle.Sizable
-        End If
+        BorderForWindowState(Me)
     End Sub
 
     Private Sub ButtonExit_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles ButtonExit.Click

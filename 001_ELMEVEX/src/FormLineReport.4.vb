@@ -302,11 +302,7 @@ Partial Public Class FormLineReport
 
     ''' <summary>A minimized window takes the tool-window border; restored, the sizable one.</summary>
     Private Sub FormLineReport_SizeChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.SizeChanged
-        If WindowState = FormWindowState.Minimized Then
-            FormBorderStyle = Windows.Forms.FormBorderStyle.SizableToolWindow
-        ElseIf WindowState = FormWindowState.Normal Then
-            FormBorderStyle = Windows.Forms.FormBorderStyle.Sizable
-        End If
+        BorderForWindowState(Me)
     End Sub
 
     Private Sub FormDCReport_Load(sender As Object, e As EventArgs) Handles MyBase.Load

@@ -113,11 +113,7 @@ Partial Public Class FormMaterialReturn
     End Sub
 
     Private Sub FormMaterialReturn_SizeChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.SizeChanged
-        If Me.WindowState = FormWindowState.Minimized Then
-            Me.FormBorderStyle = FormBorderStyle.SizableToolWindow
-        ElseIf Me.WindowState = FormWindowState.Normal Then
-            Me.FormBorderStyle = FormBorderStyle.Sizable
-        End If
+        BorderForWindowState(Me)
     End Sub
 
 #End Region

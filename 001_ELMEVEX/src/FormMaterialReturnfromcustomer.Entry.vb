@@ -72,11 +72,7 @@ Partial Public Class FormMaterialReturnfromcustomer
     End Sub
 
     Private Sub FormMaterialReturnfromcustomer_SizeChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.SizeChanged
-        If Me.WindowState = FormWindowState.Minimized Then
-            Me.FormBorderStyle = Windows.Forms.FormBorderStyle.SizableToolWindow
-        ElseIf Me.WindowState = FormWindowState.Normal Then
-            Me.FormBorderStyle = Windows.Forms.FormBorderStyle.Sizable
-        End If
+        BorderForWindowState(Me)
     End Sub
 
     Private Sub TabPage1_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles TabPage1.Click

@@ -100,11 +100,7 @@ Partial Public Class FormMaterialTransferReceipt
     End Sub
 
     Private Sub FormMaterialTransferReceipt_SizeChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.SizeChanged
-        If Me.WindowState = FormWindowState.Minimized Then
-            Me.FormBorderStyle = FormBorderStyle.SizableToolWindow
-        ElseIf Me.WindowState = FormWindowState.Normal Then
-            Me.FormBorderStyle = FormBorderStyle.Sizable
-        End If
+        BorderForWindowState(Me)
     End Sub
 
     Private Sub FormMaterialTransferReceipt_DoubleClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.DoubleClick

@@ -353,16 +353,7 @@ Partial Public Class FormPurchaseBillNew
     ''' </summary>
     Private Sub GrdOtherCharges_KeyDownEvent(ByVal sender As Object, ByVal e As AxFPSpreadADO._DSpreadEvents_KeyDownEvent) Handles GrdOtherCharges.KeyDownEvent
         If Optype <> "New" And Optype <> "Edit" Then Exit Sub
-        With GrdOtherCharges
-            If (e.keyCode = Keys.Return Or e.keyCode = Keys.F2) And .ActiveCol = COLLedger Then
-                .Row = .ActiveRow : .Col = COLLedger
-                Dim GetId As clsGblSearch.ELMEVEX_CustomerType = New clsGblSearch().ELMEVEX_CustomerHelp(Trim(.Text), " and (tc.Company_Id =" & Val(gblCompId) & " or tc.Common=1)", "")
-                If GetId.Ret Then
-                    .Text = Trim(GetId.Customer_Name) : .CellTag = Val(GetId.Customer_Id)
-                    .Col = COLOSel : .Text = 1
-                End If
-            End If
-        End With
+        PickChargeLedger(GrdOtherCharges, e.keyCode, COLLedger, COLOSel)
         OtherCharges_Changed()
     End Sub
 

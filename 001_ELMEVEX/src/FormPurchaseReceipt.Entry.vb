@@ -104,11 +104,7 @@ Partial Public Class FormPurchaseReceipt
     End Sub
 
     Private Sub FormPurchaseReceipt_SizeChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.SizeChanged
-        If Me.WindowState = FormWindowState.Minimized Then
-            Me.FormBorderStyle = FormBorderStyle.SizableToolWindow
-        ElseIf Me.WindowState = FormWindowState.Normal Then
-            Me.FormBorderStyle = FormBorderStyle.Sizable
-        End If
+        BorderForWindowState(Me)
     End Sub
 
     Private Sub FormPurchaseReceipt_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Click

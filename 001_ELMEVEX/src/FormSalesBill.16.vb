@@ -90,12 +90,7 @@ Partial Public Class FormSalesBill
                 TextBoxSaveUserPassword.Text = ""
             Else
                 PanelSaveUserPassword.Visible = False
-                Me.Enable_Disable_Controls(True)
-                tbrGeneral.Enabled = True
-                BtnBackward.Enabled = True
-                BtnForward.Enabled = True
-                TabBill.Enabled = True
-                CheckBoxNetrate.Enabled = True
+                Unlock_Bill()
                 TextBoxSaveUserPassword.Text = ""
                 CreditPass = True
                 Call Save()
@@ -212,15 +207,20 @@ Partial Public Class FormSalesBill
             TextBoxUserPsw.Text = ""
         Else
             PanelForCreditAccess.Visible = False
-            Me.Enable_Disable_Controls(True)
-            tbrGeneral.Enabled = True
-            BtnBackward.Enabled = True
-            BtnForward.Enabled = True
-            TabBill.Enabled = True
-            CheckBoxNetrate.Enabled = True
+            Unlock_Bill()
             TextBoxUserPsw.Text = ""
             TextBoxBranch.Focus()
         End If
+    End Sub
+
+    ''' <summary>The bill unlocked again by a credit password (CreditAccess_PanelVisible locked it).</summary>
+    Private Sub Unlock_Bill()
+        Me.Enable_Disable_Controls(True)
+        tbrGeneral.Enabled = True
+        BtnBackward.Enabled = True
+        BtnForward.Enabled = True
+        TabBill.Enabled = True
+        CheckBoxNetrate.Enabled = True
     End Sub
     Private Sub TextBoxUserPsw_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles TextBoxUserPsw.KeyDown
         If e.KeyCode = 13 Or e.KeyCode = 113 Then
@@ -259,9 +259,9 @@ Partial Public Class FormSalesBill
         If Trim(CType(sender, TextBox).Text) = "" Then CType(sender, TextBox).Tag = ""
     End Sub
 
-    ''' <summary>Bill numbers and the distance take digits only; the commission amount a number.</summary>
-    Private Sub Number_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles TextboxBillNo.KeyPress, txtboxrepeat.KeyPress, txtboxdistance.KeyPress, TextBoxSalesMan.KeyPress
-        e.Handled = New clsGblSearch().CheckNumber(sender.Text, IIf(sender Is TextBoxSalesMan, 2, 0), e)
+    ''' <summary>Bill numbers and the distance take digits only.</summary>
+    Private Sub Whole_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles TextboxBillNo.KeyPress, txtboxrepeat.KeyPress, txtboxdistance.KeyPress
+        e.Handled = New clsGblSearch().CheckNumber(sender.Text, 0, e)
     End Sub
 
     ' What is typed in these boxes is read as it stands when the bill is saved.

@@ -308,16 +308,7 @@ Partial Public Class FormSalesBill
     ''' <summary>Enter or F2 in the ledger column picks the charge's ledger and ticks its row; the totals follow each key.</summary>
     Private Sub GrdOtherCharges_KeyDownEvent(ByVal sender As Object, ByVal e As AxFPSpreadADO._DSpreadEvents_KeyDownEvent) Handles GrdOtherCharges.KeyDownEvent
         If Optype <> "New" And Optype <> "Edit" Then Exit Sub
-        With GrdOtherCharges
-            If (e.keyCode = Keys.Return Or e.keyCode = Keys.F2) And .ActiveCol = COLLedger Then
-                .Row = .ActiveRow : .Col = COLLedger
-                Dim GetId As clsGblSearch.ELMEVEX_CustomerType = New clsGblSearch().ELMEVEX_CustomerHelp(Trim(.Text), " and (tc.Company_Id =" & Val(gblCompId) & " or tc.Common=1)", "")
-                If GetId.Ret Then
-                    .Text = Trim(GetId.Customer_Name) : .CellTag = Val(GetId.Customer_Id)
-                    .Col = COLOSel : .Text = 1
-                End If
-            End If
-        End With
+        PickChargeLedger(GrdOtherCharges, e.keyCode, COLLedger, COLOSel)
         OtherCharges_Changed()
     End Sub
 
@@ -357,7 +348,7 @@ Partial Public Class FormSalesBill
     End Sub
 
     Private Sub Number_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtBillDisc.KeyPress, TxtOtherCharge.KeyPress, TxtOtherChargeAct.KeyPress, _
-            txtOther2.KeyPress, txtOther3.KeyPress, txtRoundOff.KeyPress, txtCommission.KeyPress, txtExRate.KeyPress
+            txtOther2.KeyPress, txtOther3.KeyPress, txtRoundOff.KeyPress, txtCommission.KeyPress, txtExRate.KeyPress, TextBoxSalesMan.KeyPress
         e.Handled = New clsGblSearch().CheckNumber(sender.Text, 2, e)
     End Sub
 

@@ -366,6 +366,20 @@ Public Module modCommon
         Return Val(Ds.Tables(0).Rows(0)("Id"))
     End Function
 
+    ''' <summary>Enter or F2 in an other-charges grid's ledger column picks the charge's ledger (the company's or a common one) and ticks its row.</summary>
+    Public Sub PickChargeLedger(ByVal Grid As Object, ByVal KeyCode As Integer, ByVal LedgerCol As Integer, ByVal SelCol As Integer)
+        With Grid
+            If (KeyCode = Keys.Return Or KeyCode = Keys.F2) And .ActiveCol = LedgerCol Then
+                .Row = .ActiveRow : .Col = LedgerCol
+                Dim GetId As clsGblSearch.ELMEVEX_CustomerType = New clsGblSearch().ELMEVEX_CustomerHelp(Trim(.Text), " and (tc.Company_Id =" & Val(gblCompId) & " or tc.Common=1)", "")
+                If GetId.Ret Then
+                    .Text = Trim(GetId.Customer_Name) : .CellTag = Val(GetId.Customer_Id)
+                    .Col = SelCol : .Text = 1
+                End If
+            End If
+        End With
+    End Sub
+
     ''' <summary>A screen's SizeChanged: minimized it takes the tool-window border, back to normal the sizable one.</summary>
     Public Sub BorderForWindowState(ByVal Frm As Form)
         If Frm.WindowState = FormWindowState.Minimized Then
