@@ -101,9 +101,9 @@ Partial Public Class FormPurchaseBillNew
             txtSGSTAmt.Text = Format$(Val(DS.Tables(0).Rows(0).Item("SGSTAmt")), Gen_Roundoff_Format)
             txtIGSTAmt.Text = Format$(Val(DS.Tables(0).Rows(0).Item("IGSTAmt")), Gen_Roundoff_Format)
             txtStateCode.Text = Trim(DS.Tables(0).Rows(0).Item("StateCode"))
-            CmbState.SelectedValue = Val(DS.Tables(0).Rows(0).Item("StateId"))
+            CmbState.SelectedValue = CStr(Val(DS.Tables(0).Rows(0).Item("StateId")))
             txtStateCode.Text = Trim(DS.Tables(0).Rows(0).Item("StateCode"))
-            CmbState.SelectedValue = Val(DS.Tables(0).Rows(0).Item("StateId"))
+            CmbState.SelectedValue = CStr(Val(DS.Tables(0).Rows(0).Item("StateId")))
 
             CmbRoundoff.Text = Trim(DS.Tables(0).Rows(0).Item("RoundOff"))
             txtRoundAmt.Text = Format$(Val(DS.Tables(0).Rows(0).Item("RoundOffAmt")), Gen_Roundoff_Format)

@@ -82,7 +82,7 @@ Partial Public Class FormSalesBill
             txtSGSTAmt.Text = Format(Val(DS.Tables(0).Rows(0).Item("SGSTAmt")), Gen_Roundoff_Format)
             txtIGSTAmt.Text = Format(Val(DS.Tables(0).Rows(0).Item("IGSTAmt")), Gen_Roundoff_Format)
             txtStateCode.Text = Trim(DS.Tables(0).Rows(0).Item("StateCode"))
-            CmbState.SelectedValue = Val(DS.Tables(0).Rows(0).Item("StateId"))
+            CmbState.SelectedValue = CStr(Val(DS.Tables(0).Rows(0).Item("StateId")))
             ' Called only for users whose Get_Special_User flag is "N".
             If (Get_Special_User = "N") Then Call ChangeStatic()
 
