@@ -6,9 +6,9 @@ Namespace ELMEVEX
 Partial Public Class clsGblSearch
 
     Function ELMEVEX_PurchaseBillNewHelp(Optional ByVal StrDefText As String = "", Optional ByVal StrCond As String = "") As ELMEVEX_PurchaseBillType
-        ReDim StrColName(46)
-        ReDim StrColCap(46)
-        ReDim StrColWidth(46)
+        ReDim StrColName(47)
+        ReDim StrColCap(47)
+        ReDim StrColWidth(47)
 
         StrColName(0) = "PurId"
         StrColName(1) = "PurNo"
@@ -57,6 +57,7 @@ Partial Public Class clsGblSearch
         StrColName(44) = "Updated_In_Tally"
         StrColName(45) = "IGSTApplicable"
         StrColName(46) = "Total_FreightCharges"
+        StrColName(47) = "LandingCost"
 
         StrColCap(0) = "PurId"
         StrColCap(1) = "Voucher No"
@@ -105,6 +106,7 @@ Partial Public Class clsGblSearch
         StrColCap(44) = "Updated_In_Tally"
         StrColCap(45) = "IGSTApplicable"
         StrColCap(46) = "Total_FreightCharges"
+        StrColCap(47) = "LandingCost"
 
         StrColWidth(0) = 0
         StrColWidth(1) = 60
@@ -153,6 +155,7 @@ Partial Public Class clsGblSearch
         StrColWidth(44) = 0
         StrColWidth(45) = 0
         StrColWidth(46) = 0
+        StrColWidth(47) = 0
 
         HelpQry = " Select distinct h.PurId,PurNo,convert(varchar(10),PurDate,103) as PurDate,PurInvNo, " &
                   " convert(varchar(10),PurInvDate,103) as PurInvDate,Supplier_Id,C.Customer_Code,C.Customer_Name, " &
@@ -160,7 +163,7 @@ Partial Public Class clsGblSearch
                   " H.CURRENCY_ID as CurrencyId,Currency,BRL.Branch_Id,BRL.Branch_Name,Othercharge,H.EXCHANGE_RATE,H.BillType,H.PayMode, " &
                   " isnull(H.DiscId,0) as DiscId,isnull(H.BillDisc,0) as BillDisc,H.Total_Amount_AED,H.Discount_Amount_AED,H.VAT_Amount_AED, " &
                   " H.Net_Amount_AED,isnull(H.Warehouse_Id,0) as Warehouse_Id,isnull(WR.Warehouse_Name,'') as Warehouse_Name, " &
-                  " H.Total_Amount, H.ExciseAmt, H.PBType,H.Update_Bill_Amount,H.Update_Debit_Note_Amount,H.StateId,H.PlaceofSupply,H.StateCode,H.SGSTAmt,H.IGSTAmt,H.RoundOffId,H.RoundOff, H.RoundOffAmt,c.RegisterType,H.Round_off_status,Updated_In_Tally,C.IGSTApplicable,isnull(Total_FreightCharges,0) as Total_FreightCharges " &
+                  " H.Total_Amount, H.ExciseAmt, H.PBType,H.Update_Bill_Amount,H.Update_Debit_Note_Amount,H.StateId,H.PlaceofSupply,H.StateCode,H.SGSTAmt,H.IGSTAmt,H.RoundOffId,H.RoundOff, H.RoundOffAmt,c.RegisterType,H.Round_off_status,Updated_In_Tally,C.IGSTApplicable,isnull(Total_FreightCharges,0) as Total_FreightCharges,isnull(H.LandingCost,0) as LandingCost " &
                   " from Elmevex_PurchaseBill_Hdr H  " &
                   " left outer join Elmevex_PurchaseBill_Dtl as pd on pd.PurId =h.Purid  " &
                   " left outer join ELMEVEX_Customer_Mst as CMM on H.DiscId = CMM.Customer_Id " &
@@ -234,6 +237,7 @@ Partial Public Class clsGblSearch
                     .UpdatedinTally = Trim(HelpDT.Rows(0)("Updated_In_Tally"))
                     .IGSTApplicable = Trim(HelpDT.Rows(0)("IGSTApplicable"))
                     .Total_FreightCharges = Val(HelpDT.Rows(0)("Total_FreightCharges"))
+                    .LandingCost = Val(HelpDT.Rows(0)("LandingCost"))
                 End If
             Catch ex As Exception
                 MsgBox(ex.ToString)

@@ -62,6 +62,7 @@ Partial Public Class clsGblSearch
         Dim IGSTApplicable As String
         Dim RegisterType As String
         Dim Total_FreightCharges As Double
+        Dim LandingCost As Double
 
     End Structure
     ''' <summary>

@@ -294,5 +294,56 @@ Public Class PurchaseBillTest
         frmLogin.FMain.Dispose()
     End Sub
 
+    <Test>
+    Public Sub BillFoundAgainShowsAndKeepsItsLandingCostNetAndAmountsAtTheRate()
+        ClientSession.InMessageLoop(AddressOf FoundAgainJob)
+    End Sub
+
+    ''' <summary>
+    ''' 1 x PB Item at 80 (CGST and SGST 9%: 14.40), an other charge of 4.50, landing cost 1.50, round-off ticked, the
+    ''' rate typed over as 83.25: 100.40 rounded to 100.00 (0.40 off), 8325.00 at the rate. Found again through its help it
+    ''' shows these, and Edit then Save with nothing changed stores them again (without the landing cost: 99.00, 0.10 on).
+    ''' </summary>
+    Private Shared Sub FoundAgainJob()
+        Dim N = CStr(Now.Ticks)
+        Masters(N)
+        Rows("insert into ELMEVEX_CUSTOMER_MST (Customer_Id,Customer_Name,Company_Id,Active,Common,Group_Id) select isnull(max(Customer_Id),0)+1,'PB Packing " & N & "',1,'Y','0',23 from ELMEVEX_CUSTOMER_MST returning Customer_Id")
+        LogIn()
+        Dim Form = NewBill(N)
+        Dim Find = Function(Name As String) Form.Controls.Find(Name, True).First()
+        Dim Grid As Object = Find("GridDetails"), Charges As Object = Find("GrdOtherCharges")
+        Grid.Col = 6 : Grid.Row = 1 : Grid.Text = "PB Item " & N
+        Grid.SetActiveCell(6, 1)
+        Answering(Sub() Press(Grid, Keys.Enter))
+        Answering(Sub() TypeInto(Grid, 13, 1, "1"))
+        CType(Find("tabBody"), TabControl).SelectedTab = Find("tpOthrDtls")
+        Charges.Col = 2 : Charges.Row = 1 : Charges.Text = "PB Packing " & N
+        Charges.SetActiveCell(2, 1)
+        Answering(Sub() Press(Charges, Keys.Enter))
+        Answering(Sub() TypeInto(Charges, 3, 1, "4.50"))
+        Find("txtLandingCost").Text = "1.50"
+        CType(Find("CheckBoxRoundoff"), CheckBox).Checked = True
+        Find("txtExRate").Text = "83.25"
+        ClickToolbar(Form, "Save")
+        Dim BillNo = Find("txtPurNo").Text
+        Assert.That(Messages, [Is].EqualTo("Record Saved : Bill No " & BillNo & ";"))
+        Dim Saved = "select H.LandingCost,H.RoundOff,H.RoundOffAmt,H.NetAmt,H.Net_Amount,H.Net_Amount_AED from Elmevex_PurchaseBill_Hdr H where H.PurNo='" & BillNo & "' and H.PurInvNo='INV" & N & "'"
+        Assert.That(Rows(Saved), [Is].EqualTo("1.5000,-,0.4000,100.0000,100.0000,8325.0000"), "saved")
+
+        Form.Dispose()
+        frmLogin.FMain.MenuItemPurchaseBill.PerformClick()
+        Form = frmLogin.FMain.MdiChildren.OfType(Of FormPurchaseBillNew).Single()
+        Find("txtPurNo").Text = BillNo
+        Answering(Sub() Press(Find("txtPurNo"), Keys.Enter))
+        Assert.That(String.Join(",", {"txtLandingCost", "TxtOtherChargeAct", "CmbRoundoff", "txtRoundAmt", "txtNetAmt", "txtAmtAED", "txtVatAED", "txtNetAED"}.Select(Function(b) Find(b).Text)),
+                    [Is].EqualTo("1.50,4.50,-,0.40,100.00,6660.00,1198.80,8325.00"), "found again as saved")
+        ClickToolbar(Form, "Edit")
+        ClickToolbar(Form, "Save")
+        Assert.That(Messages, [Is].EqualTo("Record Saved : Bill No " & BillNo & ";"))
+        Assert.That(Rows(Saved), [Is].EqualTo("1.5000,-,0.4000,100.0000,100.0000,8325.0000"), "Edit and Save with nothing changed store the same")
+        Form.Dispose()
+        frmLogin.FMain.Dispose()
+    End Sub
+
 End Class
 End Namespace
