@@ -12,11 +12,14 @@ update ELMEVEX_COMPANY_MST set Company_Code = '1' where Company_Id = 1 and Compa
 
 insert into ELMEVEX_COMPANY_BRANCH (Branch_Id, Branch_Name, Head_Office, Company_Id, Contact_Person, Address1, Address2,
     Area_Code, City, Zip_Code, State, Country, Phone, Fax, EmailId, VAT_No, Active, banner, website, prefix, remark,
-    mobileno, rfax, StateCode, StateId)
+    mobileno, rfax, StateCode, StateId, issuedate, expirydate)
 values (1, 'Head Office', 'Y', 1, 'Administrator', '12 Main Road', 'Industrial Estate',
     '044', 'Chennai', '600032', 'Tamil Nadu', 'India', '', '', 'accounts@example.com', '', 'Y', '', '', '', '',
-    '', '', '33', 33)
+    '', '', '33', 33, current_date, current_date)
 on conflict do nothing;
+-- The branch help takes every column as text, as Masters > Company Branch saves a new branch (both dates today):
+-- a database seeded before with no dates gets today.
+update ELMEVEX_COMPANY_BRANCH set issuedate = current_date, expirydate = current_date where Branch_Id = 1 and issuedate is null and expirydate is null;
 
 -- The password is stored as userpasswlogin.SimpleEnryptandDecrypt writes it: each character code
 -- below 256 with its top bit flipped.

@@ -222,5 +222,23 @@ Public Class DCReportTest
         frmLogin.FMain.Dispose()
     End Sub
 
+    <Test>
+    Public Sub HeadOfficePickedThroughTheBranchHelp()
+        ClientSession.InMessageLoop(AddressOf BranchJob)
+    End Sub
+
+    ''' <summary>F2 in the emptied Company Branch box, Head Office picked in the help window: no message, the box holds it.</summary>
+    Private Shared Sub BranchJob()
+        LogIn()
+        Answering(AddressOf frmLogin.FMain.MenuItemSalesRegister.PerformClick)
+        Dim Branch = frmLogin.FMain.MdiChildren.OfType(Of FormDCReport).Last().Controls.Find("txtBranchName", True).First()
+        Branch.Text = "" : Branch.Tag = 0
+        AdminScreensTest.Picking("Head Office", Sub() GetType(Control).GetMethod("OnKeyDown", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Branch, {New KeyEventArgs(Keys.F2)}))
+        Assert.That(Messages, [Is].Empty, "no message")
+        Assert.That(Branch.Text & "," & Branch.Tag, [Is].EqualTo("Head Office,1"))
+        Branch.FindForm().Dispose()
+        frmLogin.FMain.Dispose()
+    End Sub
+
 End Class
 End Namespace
