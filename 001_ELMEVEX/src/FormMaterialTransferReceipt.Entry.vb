@@ -285,6 +285,8 @@ Partial Public Class FormMaterialTransferReceipt
     Private Sub Save()
         If Optype <> "New" And Optype <> "Edit" Then Exit Sub
         If Val(TextBoxMtrNo.Tag) = 0 Then MsgBox("Please Select Item Transfer No", MsgBoxStyle.Information, Me.Text) : TextBoxMtrNo.Focus() : Exit Sub
+        If Val(TxtWarehouse.Tag) = 0 Then MsgBox("Please Select To Warehouse", MsgBoxStyle.Information, Me.Text) : TxtWarehouse.Focus() : Exit Sub
+        If Val(TextBoxBranchName.Tag) = 0 Then MsgBox("Please Select the Branch", MsgBoxStyle.Information, Me.Text) : TextBoxBranchName.Focus() : Exit Sub
         Dim MyDataSet As New DataSet, Dt As DataTable, row As DataRow
         Dt = New DataTable("ELMEVEX_MaterialTransfer_Header")
         For Each Col As String In {"Mt_Return_Id:Int64", "Tr_No:Int64", "Tr_Date", "MTR_No:Int64", "FromBranch_Id:Int64", "WareHouse_Id:Int64", "Remarks",

@@ -149,5 +149,45 @@ Public Class MaterialTransferTest
         frmLogin.FMain.Dispose()
     End Sub
 
+    <Test>
+    Public Sub ReceiptRefusedWithoutWarehouseOrBranch()
+        ClientSession.InMessageLoop(AddressOf ReceiptRefusedJob)
+    End Sub
+
+    ''' <summary>
+    ''' A sent transfer picked on a new receipt; its receiving warehouse, then its branch, typed empty: Save refuses each,
+    ''' the box focused, and stores no receipt; both picked again, it saves into them.
+    ''' </summary>
+    Private Shared Sub ReceiptRefusedJob()
+        LogIn()
+        Dim Name = "ITR " & Now.Ticks
+        Dim Ids As String() = Nothing
+        Dim Form As Form = NewTransfer(Name, Ids)
+        Dim Grid As Object = Form.Controls.Find("GridDetails", True).First()
+        Grid.Row = 1 : Grid.Col = 11 : Grid.Text = "4"
+        ClickToolbar(Form, "Save")
+        Dim Transfer = Form.Controls.Find("TextBoxMTRNo", True).First().Text
+        Form.Dispose()
+
+        frmLogin.FMain.MenuItemTransferReceipt.PerformClick()
+        Form = frmLogin.FMain.MdiChildren.OfType(Of FormMaterialTransferReceipt).Single()
+        Dim Find = Function(Named As String) Form.Controls.Find(Named, True).First()
+        Dim Refused = Function(Box As String)
+                          Find(Box).Text = "" : GetType(Control).GetMethod("OnKeyUp", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Find(Box), {New KeyEventArgs(Keys.Back)})
+                          ClickToolbar(Form, "Save")
+                          Return Messages & Form.ActiveControl.Name & "," & Rows("select count(*) from ELMEVEX_MaterialTransfer_Header where MTR_No=" & Val(Find("TextBoxMtrNo").Tag))
+                      End Function
+        ClickToolbar(Form, "Add")
+        Find("TextBoxMtrNo").Text = Transfer : SalesBillTest.Press(Find("TextBoxMtrNo"), Keys.Enter)
+        Assert.That(Refused("TxtWarehouse"), [Is].EqualTo("Please Select To Warehouse;TxtWarehouse,0"), "no receiving warehouse: refused")
+        Find("TxtWarehouse").Text = Name & " to store" : SalesBillTest.Press(Find("TxtWarehouse"), Keys.Enter)
+        Assert.That(Refused("TextBoxBranchName"), [Is].EqualTo("Please Select the Branch;TextBoxBranchName,0"), "no receiving branch: refused")
+        AdminScreensTest.Picking(gblBranchDet.Branch_Name, Sub() SalesBillTest.Press(Find("TextBoxBranchName"), Keys.Enter))
+        ClickToolbar(Form, "Save")
+        Assert.That(Messages & Rows("select Branch_Id,WareHouse_Id from ELMEVEX_MaterialTransfer_Header where Mt_Return_Id=" & Val(Find("TextBoxTRNo").Tag)),
+                    [Is].EqualTo("Record Saved;" & gblBranchId & "," & Ids(1)), "picked again: saved into them")
+        frmLogin.FMain.Dispose()
+    End Sub
+
 End Class
 End Namespace
