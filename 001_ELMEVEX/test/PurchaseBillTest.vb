@@ -226,7 +226,8 @@ Public Class PurchaseBillTest
     ''' without tax at 3; two other charges of 6 and 4, freight 7, a bill discount of 5, landing cost 3, round-off ticked.
     ''' Net: 50.20 + 30 - 5 + 4.52 + 4.52 + 10 + 3 = 97.24, rounded to 97.00 (0.24 off); at 82.50 the gross is 6616.50,
     ''' the tax 745.80, the net 8002.50, the line rates 1035.38 and 247.50. The freight is kept, not counted in the net.
-    ''' A new bill after it does not take over its other charges and landing cost.
+    ''' A new bill after it does not take over its other charges and landing cost. Found again, the bill shows these amounts,
+    ''' and Edit + Save with nothing changed stores them again.
     ''' </summary>
     Private Shared Sub CurrencyJob()
         Dim N = CStr(Now.Ticks)
@@ -281,66 +282,24 @@ Public Class PurchaseBillTest
         Dim BillNo = Find("txtPurNo").Text
         Assert.That(Messages, [Is].EqualTo("Record Saved : Bill No " & BillNo & ";"))
         Dim Bill = "from Elmevex_PurchaseBill_Hdr H join CurrencyMaster M on M.CurrencyId=H.CURRENCY_ID where H.PurNo='" & BillNo & "' and H.PurInvNo='INV" & N & "'"
-        Assert.That(Rows("select M.Currency,H.EXCHANGE_RATE,H.Total_Amount,H.BillDisc,H.VatAmt,H.SGSTAmt,H.Othercharge,H.Total_FreightCharges,H.LandingCost,H.RoundOff,H.RoundOffAmt,H.NetAmt," &
-                         "H.Total_Amount_AED,H.VAT_Amount_AED,H.Net_Amount_AED " & Bill),
-                    [Is].EqualTo("PB Dollar " & N & ",82.5000,80.2000,5.0000,4.5200,4.5200,10.0000,7.0000,3.0000,-,0.2400,97.0000,6616.5000,745.8000,8002.5000"), "the bill as entered")
+        Dim Header = "select M.Currency,H.EXCHANGE_RATE,H.Total_Amount,H.BillDisc,H.VatAmt,H.SGSTAmt,H.Othercharge,H.Total_FreightCharges,H.LandingCost,H.RoundOff,H.RoundOffAmt,H.NetAmt," &
+                     "H.Total_Amount_AED,H.VAT_Amount_AED,H.Net_Amount_AED " & Bill
+        Assert.That(Rows(Header), [Is].EqualTo("PB Dollar " & N & ",82.5000,80.2000,5.0000,4.5200,4.5200,10.0000,7.0000,3.0000,-,0.2400,97.0000,6616.5000,745.8000,8002.5000"), "the bill as entered")
         Assert.That(Rows("select string_agg(concat_ws(' ',D.Product_Details_Id,D.Act_Qty,D.Act_Rate,D.Amount,D.RateinAED),';' order by D.Sl_No) from Elmevex_PurchaseBill_Dtl D where D.PurId=(select H.PurId " & Bill & ")") & "|" &
                     Rows("select string_agg(L.Customer_Name||' '||O.Amount,';' order by O.Amount desc) from Elmevex_PurchaseBill_OtherCharges O join ELMEVEX_CUSTOMER_MST L on L.Customer_Id=O.LedgerId where O.PurId=(select H.PurId " & Bill & ")"),
                     [Is].EqualTo(Rows("select Product_Details_Id from ELMEVEX_Product_Details_Mst where ItemCode='PBI" & N & "'") & " 4.0000 12.5500 50.2000 1035.3800;" & Item2 & " 10.0000 3.0000 30.0000 247.5000|" &
                                  "PB Packing " & N & " 6.0000;PB Insurance " & N & " 4.0000"), "its lines and other charges")
         ClickToolbar(Form, "Add")
         Assert.That(Find("TxtOtherChargeAct").Text & "," & Find("txtLandingCost").Text, [Is].EqualTo("0.00,"), "the next new bill starts without its charges and landing cost")
-        Form.Dispose()
-        frmLogin.FMain.Dispose()
-    End Sub
-
-    <Test>
-    Public Sub BillFoundAgainShowsAndKeepsItsLandingCostNetAndAmountsAtTheRate()
-        ClientSession.InMessageLoop(AddressOf FoundAgainJob)
-    End Sub
-
-    ''' <summary>
-    ''' 1 x PB Item at 80 (CGST and SGST 9%: 14.40), an other charge of 4.50, landing cost 1.50, round-off ticked, the
-    ''' rate typed over as 83.25: 100.40 rounded to 100.00 (0.40 off), 8325.00 at the rate. Found again through its help it
-    ''' shows these, and Edit then Save with nothing changed stores them again (without the landing cost: 99.00, 0.10 on).
-    ''' </summary>
-    Private Shared Sub FoundAgainJob()
-        Dim N = CStr(Now.Ticks)
-        Masters(N)
-        Rows("insert into ELMEVEX_CUSTOMER_MST (Customer_Id,Customer_Name,Company_Id,Active,Common,Group_Id) select isnull(max(Customer_Id),0)+1,'PB Packing " & N & "',1,'Y','0',23 from ELMEVEX_CUSTOMER_MST returning Customer_Id")
-        LogIn()
-        Dim Form = NewBill(N)
-        Dim Find = Function(Name As String) Form.Controls.Find(Name, True).First()
-        Dim Grid As Object = Find("GridDetails"), Charges As Object = Find("GrdOtherCharges")
-        Grid.Col = 6 : Grid.Row = 1 : Grid.Text = "PB Item " & N
-        Grid.SetActiveCell(6, 1)
-        Answering(Sub() Press(Grid, Keys.Enter))
-        Answering(Sub() TypeInto(Grid, 13, 1, "1"))
-        CType(Find("tabBody"), TabControl).SelectedTab = Find("tpOthrDtls")
-        Charges.Col = 2 : Charges.Row = 1 : Charges.Text = "PB Packing " & N
-        Charges.SetActiveCell(2, 1)
-        Answering(Sub() Press(Charges, Keys.Enter))
-        Answering(Sub() TypeInto(Charges, 3, 1, "4.50"))
-        Find("txtLandingCost").Text = "1.50"
-        CType(Find("CheckBoxRoundoff"), CheckBox).Checked = True
-        Find("txtExRate").Text = "83.25"
-        ClickToolbar(Form, "Save")
-        Dim BillNo = Find("txtPurNo").Text
-        Assert.That(Messages, [Is].EqualTo("Record Saved : Bill No " & BillNo & ";"))
-        Dim Saved = "select H.LandingCost,H.RoundOff,H.RoundOffAmt,H.NetAmt,H.Net_Amount,H.Net_Amount_AED from Elmevex_PurchaseBill_Hdr H where H.PurNo='" & BillNo & "' and H.PurInvNo='INV" & N & "'"
-        Assert.That(Rows(Saved), [Is].EqualTo("1.5000,-,0.4000,100.0000,100.0000,8325.0000"), "saved")
-
-        Form.Dispose()
-        frmLogin.FMain.MenuItemPurchaseBill.PerformClick()
-        Form = frmLogin.FMain.MdiChildren.OfType(Of FormPurchaseBillNew).Single()
+        ' Found again through its help it shows every amount as saved; Edit, then Save with nothing changed, stores the same.
+        ClickToolbar(Form, "Mode")
         Find("txtPurNo").Text = BillNo
         Answering(Sub() Press(Find("txtPurNo"), Keys.Enter))
         Assert.That(String.Join(",", {"txtLandingCost", "TxtOtherChargeAct", "CmbRoundoff", "txtRoundAmt", "txtNetAmt", "txtAmtAED", "txtVatAED", "txtNetAED"}.Select(Function(b) Find(b).Text)),
-                    [Is].EqualTo("1.50,4.50,-,0.40,100.00,6660.00,1198.80,8325.00"), "found again as saved")
+                    [Is].EqualTo("3.00,10.00,-,0.24,97.00,6616.50,745.80,8002.50"), "found again as saved")
         ClickToolbar(Form, "Edit")
         ClickToolbar(Form, "Save")
-        Assert.That(Messages, [Is].EqualTo("Record Saved : Bill No " & BillNo & ";"))
-        Assert.That(Rows(Saved), [Is].EqualTo("1.5000,-,0.4000,100.0000,100.0000,8325.0000"), "Edit and Save with nothing changed store the same")
+        Assert.That(Messages & Rows(Header), [Is].EqualTo("Record Saved : Bill No " & BillNo & ";PB Dollar " & N & ",82.5000,80.2000,5.0000,4.5200,4.5200,10.0000,7.0000,3.0000,-,0.2400,97.0000,6616.5000,745.8000,8002.5000"), "Edit and Save with nothing changed")
         Form.Dispose()
         frmLogin.FMain.Dispose()
     End Sub
