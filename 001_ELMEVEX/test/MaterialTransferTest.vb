@@ -1,8 +1,9 @@
 ' The transfer jobs: Inventory > Item Transfer To Warehouse opens FormMaterialTransfer, which saves a transfer through
 ' BranchTransferSave (stock out of the source warehouse); Item Transfer Receipt opens FormMaterialTransferReceipt,
 ' which takes that transfer in through MaterialTransferReceiptSave (stock into the destination). A transfer above the
-' source's stock and a receipt above what was sent are refused; a deleted receipt takes its stock back out. The receipt's
-' helps (transfer, branch, warehouses, its number) and its grid's product keys pick what it takes in.
+' source's stock, a receipt above what was sent and one into no warehouse or branch are refused; a deleted receipt takes
+' its stock back out. The receipt's helps (transfer, branch, warehouses, its number) and its grid's product keys pick
+' what it takes in.
 Imports System.Threading
 
 Namespace ELMEVEX
@@ -93,7 +94,8 @@ Public Class MaterialTransferTest
 
     ''' <summary>
     ''' 4 of 10 sent from one warehouse to the other; the receipt picks its transfer, branch and warehouses through their
-    ''' helps, drops the line by emptying its product, brings it back through the product help and takes in 3; found
+    ''' helps (with its receiving warehouse, then its branch, typed empty Save refuses it and stores no receipt), drops
+    ''' the line by emptying its product, brings it back through the product help and takes in 3; found
     ''' again by Enter in its number; Escape on the toolbar closes the screen.
     ''' </summary>
     Private Shared Sub ReceiptHelpsJob()
@@ -119,11 +121,18 @@ Public Class MaterialTransferTest
                           Find(Box).Text = "" : Raise(Find(Box), "OnKeyUp", New KeyEventArgs(Keys.Back))
                           Find(Box).Text = Text : SalesBillTest.Press(Find(Box), Keys.Enter)
                       End Sub
+        ' A box typed empty, then Save: the message, the box focused, the receipts stored of the transfer.
+        Dim Refused = Function(Box As String)
+                          Find(Box).Text = "" : Raise(Find(Box), "OnKeyUp", New KeyEventArgs(Keys.Back))
+                          ClickToolbar(Form, "Save")
+                          Return Messages & Form.ActiveControl.Name & "," & Rows("select count(*) from ELMEVEX_MaterialTransfer_Header where MTR_No=" & Val(Find("TextBoxMtrNo").Tag))
+                      End Function
         ClickToolbar(Form, "Add")
         Find("TextBoxMtrNo").Text = Transfer : SalesBillTest.Press(Find("TextBoxMtrNo"), Keys.Enter)
         Retyped("TextBoxName", Name & " store")
+        Assert.That(Refused("TxtWarehouse"), [Is].EqualTo("Please Select To Warehouse;TxtWarehouse,0"), "no receiving warehouse: refused")
         Retyped("TxtWarehouse", Name & " to store")
-        Find("TextBoxBranchName").Text = "" : Raise(Find("TextBoxBranchName"), "OnKeyUp", New KeyEventArgs(Keys.Back))
+        Assert.That(Refused("TextBoxBranchName"), [Is].EqualTo("Please Select the Branch;TextBoxBranchName,0"), "no receiving branch: refused")
         AdminScreensTest.Picking(gblBranchDet.Branch_Name, Sub() Raise(Find("LabelBranch"), "OnClick", EventArgs.Empty))
         Grid = Find("GridDetails")
         Grid.SetActiveCell(4, 1) : Grid.Row = 1 : Grid.Col = 4 : Grid.Text = ""
@@ -146,46 +155,6 @@ Public Class MaterialTransferTest
                     [Is].EqualTo(Transfer & "," & gblBranchDet.Branch_Name & "," & Name & " store," & Name & " to store,3.00"), "the receipt found again")
         SalesBillTest.Press(Find("tbrGeneral"), Keys.Escape)
         Assert.That(Messages & Form.IsDisposed, [Is].EqualTo(Trim(Global_StrCloseMessage) & ";True"), "closed, asked first")
-        frmLogin.FMain.Dispose()
-    End Sub
-
-    <Test>
-    Public Sub ReceiptRefusedWithoutWarehouseOrBranch()
-        ClientSession.InMessageLoop(AddressOf ReceiptRefusedJob)
-    End Sub
-
-    ''' <summary>
-    ''' A sent transfer picked on a new receipt; its receiving warehouse, then its branch, typed empty: Save refuses each,
-    ''' the box focused, and stores no receipt; both picked again, it saves into them.
-    ''' </summary>
-    Private Shared Sub ReceiptRefusedJob()
-        LogIn()
-        Dim Name = "ITR " & Now.Ticks
-        Dim Ids As String() = Nothing
-        Dim Form As Form = NewTransfer(Name, Ids)
-        Dim Grid As Object = Form.Controls.Find("GridDetails", True).First()
-        Grid.Row = 1 : Grid.Col = 11 : Grid.Text = "4"
-        ClickToolbar(Form, "Save")
-        Dim Transfer = Form.Controls.Find("TextBoxMTRNo", True).First().Text
-        Form.Dispose()
-
-        frmLogin.FMain.MenuItemTransferReceipt.PerformClick()
-        Form = frmLogin.FMain.MdiChildren.OfType(Of FormMaterialTransferReceipt).Single()
-        Dim Find = Function(Named As String) Form.Controls.Find(Named, True).First()
-        Dim Refused = Function(Box As String)
-                          Find(Box).Text = "" : GetType(Control).GetMethod("OnKeyUp", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Find(Box), {New KeyEventArgs(Keys.Back)})
-                          ClickToolbar(Form, "Save")
-                          Return Messages & Form.ActiveControl.Name & "," & Rows("select count(*) from ELMEVEX_MaterialTransfer_Header where MTR_No=" & Val(Find("TextBoxMtrNo").Tag))
-                      End Function
-        ClickToolbar(Form, "Add")
-        Find("TextBoxMtrNo").Text = Transfer : SalesBillTest.Press(Find("TextBoxMtrNo"), Keys.Enter)
-        Assert.That(Refused("TxtWarehouse"), [Is].EqualTo("Please Select To Warehouse;TxtWarehouse,0"), "no receiving warehouse: refused")
-        Find("TxtWarehouse").Text = Name & " to store" : SalesBillTest.Press(Find("TxtWarehouse"), Keys.Enter)
-        Assert.That(Refused("TextBoxBranchName"), [Is].EqualTo("Please Select the Branch;TextBoxBranchName,0"), "no receiving branch: refused")
-        AdminScreensTest.Picking(gblBranchDet.Branch_Name, Sub() SalesBillTest.Press(Find("TextBoxBranchName"), Keys.Enter))
-        ClickToolbar(Form, "Save")
-        Assert.That(Messages & Rows("select Branch_Id,WareHouse_Id from ELMEVEX_MaterialTransfer_Header where Mt_Return_Id=" & Val(Find("TextBoxTRNo").Tag)),
-                    [Is].EqualTo("Record Saved;" & gblBranchId & "," & Ids(1)), "picked again: saved into them")
         frmLogin.FMain.Dispose()
     End Sub
 
