@@ -3,12 +3,15 @@
 -- Loaded on every setup.sh run: rows are added only where missing, so later edits stay.
 
 insert into ELMEVEX_COMPANY_MST (Company_Id, Company_Code, Company_Name, Contact_Person, Address1, Address2, City,
-    Zip_Code, State, StateCode, Country, EmailId, SMTPServer, SMTPPort, SSLRequired, TNGST, Bank_Id, Banner, Active, Default_Company)
+    Zip_Code, State, StateCode, StateId, Country, EmailId, SMTPServer, SMTPPort, SSLRequired, TNGST, Bank_Id, Banner, Active, Default_Company)
 values (1, '1', 'Demo Trading Company', 'Administrator', '12 Main Road', 'Industrial Estate', 'Chennai',
-    '600032', 'Tamil Nadu', '33', 'India', 'accounts@example.com', 'localhost', 25, 'false', '33AAAAA0000A1Z5', 0, '', 'Y', 'Y')
+    '600032', 'Tamil Nadu', '33', 4, 'India', 'accounts@example.com', 'localhost', 25, 'false', '33AAAAA0000A1Z5', 0, '', 'Y', 'Y')
 on conflict do nothing;
 -- The screens read the company code as a number (Masters > Company): a database seeded before with the code DTC gets 1.
 update ELMEVEX_COMPANY_MST set Company_Code = '1' where Company_Id = 1 and Company_Code = 'DTC';
+-- StateId is the state's place in StateMst by name (Tamil Nadu: 4 of the five below), as Masters > Company saves it and the
+-- dispatch details select by it: a database seeded before with 0 gets 4.
+update ELMEVEX_COMPANY_MST set StateId = 4 where Company_Id = 1 and StateId = 0 and State = 'Tamil Nadu';
 
 insert into ELMEVEX_COMPANY_BRANCH (Branch_Id, Branch_Name, Head_Office, Company_Id, Contact_Person, Address1, Address2,
     Area_Code, City, Zip_Code, State, Country, Phone, Fax, EmailId, VAT_No, Active, banner, website, prefix, remark,

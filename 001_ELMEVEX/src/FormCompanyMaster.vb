@@ -274,7 +274,7 @@ Partial Public Class FormCompanyMaster
         Next
         dr("SMTPPort") = Val(txtSMTPPort.Text)
         dr("City") = Trim(CmbCity.Text) : dr("State") = Trim(CmbState.Text) : dr("Country") = Trim(CmbCountry.Text)
-        dr("Bank_Id") = Val(txtBank.Tag) : dr("StateId") = Val(txtStateCode.Text)
+        dr("Bank_Id") = Val(txtBank.Tag)
         dr("SSLRequired") = chkSSLRequired.Checked : dr("CCRequired") = chkCCRequired.Checked
         dr("IssueDate") = DtToYMD(DTPIssueDate.Value) : dr("ExpiryDate") = DtToYMD(DTPExpiryDate.Value)
         dr("Active") = IIf(CheckBoxActive.Checked, "Y", "N")
@@ -285,6 +285,9 @@ Partial Public Class FormCompanyMaster
         Dim StrRes As String
         Dim wCode As New WovenServ.WovenService
         Try
+            ' StateId: the state's place in the state list by name (-1: none), which the dispatch details select by it.
+            StateDS = GetDataSet(wCode.ExecuteQuery("Select StateId,StateName,StateCode from StateMst order by StateName asc").OuterXml, "")
+            dr("StateId") = Array.FindIndex(StateDS.Tables(0).Select(), Function(r) StrComp(r("StateName"), Trim(CmbState.Text), CompareMethod.Text) = 0)
             ' The logo and banner as loaded from their files or found stored (none when cleared).
             StrRes = wCode.CompanySave(GetXMLDoc(ds), PictureBoxlogo.Tag, PictureBoxBannerlogo.Tag)
             If Trim(StrRes) = "" Then StrRes = 1

@@ -65,23 +65,40 @@ Public Class CompanyMasterTest
             End Sub)
     End Sub
 
-    ''' <summary>The seeded company found on its screen shows its code; saved again, it keeps it.</summary>
+    ''' <summary>The seeded company found on its screen shows its code; saved again, it keeps its code and state; saved with
+    ''' another state, Update Part-B / Vehicle and a new sales invoice dispatch from that state, then from its own again.</summary>
     <Test>
     Public Sub SeededCompanyKeepsItsCode()
         ClientSession.InMessageLoop(
             Sub()
                 LogIn()
-                Dim Was = Rows("select Company_Code,StateId from ELMEVEX_COMPANY_MST where Company_Id=1").Split(","c)
+                Dim Stored = Function() Rows("select Company_Code,State,StateCode,StateId from ELMEVEX_COMPANY_MST where Company_Id=1")
+                Dim Was = Stored()
                 frmLogin.FMain.MenuItemCompany.PerformClick()
                 Dim Form = frmLogin.FMain.MdiChildren.OfType(Of FormCompanyMaster).Single()
-                Box(Form, "TextboxName").Text = "Demo Trading Company"
-                ClickToolbar(Form, "Help")
-                Assert.That(Box(Form, "TextboxName").Tag & "," & Box(Form, "TextBoxCode").Text, [Is].EqualTo("1," & Was(0)), "its code shown")
-                ClickToolbar(Form, "Edit")
-                ClickToolbar(Form, "Save")
-                Assert.That(Messages & Rows("select Company_Code from ELMEVEX_COMPANY_MST where Company_Id=1"), [Is].EqualTo("Record Saved;" & Was(0)), "its code kept")
-                ' The screen sends the state code as StateId: the seeded one is put back.
-                Rows("update ELMEVEX_COMPANY_MST set StateId=" & Was(1) & " where Company_Id=1 returning Company_Id")
+                ' Found, Edit, the state and its code typed (none: unchanged), Save; then the state and code that Part-B (from its
+                ' menu item) opens with, and the dispatch state and pincode of a new sales invoice.
+                Dim SavedWith = Function(State As String, Code As String) As String
+                                    Box(Form, "TextboxName").Text = "Demo Trading Company"
+                                    ClickToolbar(Form, "Help")
+                                    Assert.That(Box(Form, "TextboxName").Tag & "," & Box(Form, "TextBoxCode").Text, [Is].EqualTo("1," & Was.Split(","c)(0)), "its code shown")
+                                    ClickToolbar(Form, "Edit")
+                                    If State <> "" Then Box(Form, "CmbState").Text = State : Box(Form, "txtStateCode").Text = Code
+                                    ClickToolbar(Form, "Save")
+                                    Assert.That(Messages, [Is].EqualTo("Record Saved;"))
+                                    frmLogin.FMain.MenuUpdateEwayDetailsPortal.PerformClick()
+                                    Dim PartB = frmLogin.FMain.MdiChildren.OfType(Of FormUdateBEwayBillDetails).Single()
+                                    Dim Shown = Box(PartB, "CmbState").Text & "," & Box(PartB, "txtStateCode").Text
+                                    PartB.Dispose()
+                                    Answering(AddressOf frmLogin.FMain.MenuItemSalesBill.PerformClick)
+                                    Dim Bill = frmLogin.FMain.MdiChildren.OfType(Of FormSalesBill).Single()
+                                    Shown &= ";" & Box(Bill, "CmbState2").Text & "," & Box(Bill, "txtEbPincode").Text
+                                    Bill.Dispose()
+                                    Return Shown
+                                End Function
+                Assert.That(SavedWith("", "") & ";" & Stored(), [Is].EqualTo("Tamil Nadu,33;Tamil Nadu,600032;" & Was), "saved unchanged: kept")
+                Assert.That(SavedWith("Karnataka", "29"), [Is].EqualTo("Karnataka,29;Karnataka,600032"), "its new state")
+                Assert.That(SavedWith("Tamil Nadu", "33") & ";" & Stored(), [Is].EqualTo("Tamil Nadu,33;Tamil Nadu,600032;" & Was), "its own state again")
                 Form.Dispose()
                 frmLogin.FMain.Dispose()
             End Sub)
@@ -94,12 +111,11 @@ Public Class CompanyMasterTest
         Assert.That(Box(Form, "TextboxName").Tag, [Is].EqualTo(gblCompId))
     End Sub
 
-    ''' <summary>Save on the company's screen; the code and state it changes are put back (the screen keeps only a numeric
-    ''' code and sends the state code as StateId).</summary>
+    ''' <summary>Save on the company's screen; the code it changes is put back (the screen keeps only a numeric code).</summary>
     Private Shared Sub Saved(ByVal Form As Form)
-        Dim Was = Rows("select Company_Code,StateId from ELMEVEX_COMPANY_MST where Company_Id=" & gblCompId).Split(","c)
+        Dim Was = Rows("select Company_Code from ELMEVEX_COMPANY_MST where Company_Id=" & gblCompId)
         ClickToolbar(Form, "Save")
-        Rows("update ELMEVEX_COMPANY_MST set Company_Code='" & Was(0) & "',StateId=" & Was(1) & " where Company_Id=" & gblCompId & " returning Company_Id")
+        Rows("update ELMEVEX_COMPANY_MST set Company_Code='" & Was & "' where Company_Id=" & gblCompId & " returning Company_Id")
     End Sub
 
     ''' <summary>The logged-in company found on Masters > Company, edited: its logo loaded from the picture file Logo (and
