@@ -1,7 +1,8 @@
 ' Purchase > Purchase Invoice, "Against PO" (FormPurchaseBillNew): a purchase order saved through Purchase > Purchase Order
 ' is picked by the PO help of the bill's PO cell (clsGblSearch.ELMEVEX_ReceiptMultiPO_Help, its lines while IRBilledQty = 0
 ' and Order_Quantity > BilledQty), its open lines come in through USP_PO_Retrive_PB, and the saved bill raises the PO
-' lines' BilledQty (the p8pb_po triggers); the goods come into stock once, with the bill.
+' lines' BilledQty (the p8pb_po triggers); the goods come into stock once, with the bill. The billed order is then no
+' longer changed or deleted on its screen (POSave, PODelete).
 Imports System.Threading
 
 Namespace ELMEVEX
@@ -15,8 +16,8 @@ Public Class PurchaseBillFromOrderTest
 
     ''' <summary>
     ''' An order of 5 x 80 and 4 x 50 (CGST 9% + SGST 9%) entered on the purchase order screen. A bill against it takes 3 of the
-    ''' first line and the second in full: 440 + 39.60 + 39.60 = 519.20; a second bill takes the 2 left: 160 + 28.80 = 188.80;
-    ''' then the order is no longer offered. Its delete gives the 2 back.
+    ''' first line and the second in full: 440 + 39.60 + 39.60 = 519.20; the order's Edit + Save and Delete are then refused;
+    ''' a second bill takes the 2 left: 160 + 28.80 = 188.80; then the order is no longer offered. Its delete gives the 2 back.
     ''' </summary>
     Private Shared Sub Job()
         Dim N = CStr(Now.Ticks)
@@ -89,6 +90,20 @@ Public Class PurchaseBillFromOrderTest
         Assert.That(Rows(Lines), [Is].EqualTo("PBI" & N & " 5.0000@80.0000 billed 3.0000;PBJ" & N & " 4.0000@50.0000 billed 4.0000"), "the order lines count what was billed")
         Dim Stock = "select string_agg(P.ItemCode||' '||I.Inward, ';' order by P.ItemCode) from ELMEVEX_Inventory I join ELMEVEX_Product_Details_Mst P on P.Product_Details_Id=I.Product_Details_Id where P.ItemCode in ('PBI" & N & "','PBJ" & N & "')"
         Assert.That(Rows(Stock), [Is].EqualTo("PBI" & N & " 3.0000;PBJ" & N & " 4.0000"), "the goods came in once")
+
+        ' The billed order found again on its screen: Edit + Save unchanged and Delete are refused, its lines keep what was billed.
+        frmLogin.FMain.MenuItemPurchaseOrder.PerformClick()
+        Order = frmLogin.FMain.MdiChildren.OfType(Of FormPurchaseOrder).Single()
+        Order.Controls.Find("TextboxPoNo", True).First().Text = PONo
+        ClickToolbar(Order, "Help")
+        ClickToolbar(Order, "Edit")
+        PurchaseOrderTest.AnsweringOk(Sub() ClickToolbar(Order, "Save"))
+        Dim Refused = "Error 50002: Item Receipt / Purchase Bill Raised For This Purchase Order;"
+        Assert.That(Messages, [Is].EqualTo(Refused), "Edit + Save refused")
+        ClickToolbar(Order, "Delete")
+        Assert.That(Messages, [Is].EqualTo(Global_StrDeleteMessage & ";" & Refused), "Delete refused")
+        Assert.That(Rows(Lines), [Is].EqualTo("PBI" & N & " 5.0000@80.0000 billed 3.0000;PBJ" & N & " 4.0000@50.0000 billed 4.0000"), "the order keeps what was billed")
+        Order.Dispose()
 
         ClickToolbar(Form, "Mode")
         Find("txtPurNo").Text = BillNo
