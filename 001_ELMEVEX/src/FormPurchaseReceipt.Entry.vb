@@ -132,7 +132,7 @@ Partial Public Class FormPurchaseReceipt
     End Sub
 
     ''' <summary>
-    ''' Enter or F2 in the product column picks the product of a line (its category, units and purchase rate), in the
+    ''' Enter or F2 in the product column picks the product of a line (its category, units, purchase rate and GST split), in the
     ''' PO column of a receipt against PO the supplier's open orders (PO_Help); every key spreads the actual quantity
     ''' into the primary and secondary columns and totals the receipt.
     ''' </summary>
@@ -150,6 +150,8 @@ Partial Public Class FormPurchaseReceipt
                 .Col = ColActUOM : .Text = GetId.UOM_Description : .CellTag = GetId.UOM_Id
                 .Col = COLUnit : .Text = GetId.UOM_Description : .CellTag = GetId.UOM_Id
                 .Col = ColActRate : .Text = Format(Val(GetId.Purchase_Rate), Gen_Roundoff_Format)
+                .Col = COLGSTPer : .Text = Format(Val(GetId.Tax_Percentage), Gen_Roundoff_Format)
+                GST_Split(.Row)
                 .SetActiveCell(ColActQuantity, .Row)
             End If
             Spread_Quantities()
@@ -159,7 +161,7 @@ Partial Public Class FormPurchaseReceipt
 
     ''' <summary>
     ''' Lists the open lines of the supplier's orders picked in the PO help: ordered, already received, still to come
-    ''' (taken as the quantity received) and the order's rate; the PO line's id goes in the rate cell's tag.
+    ''' (taken as the quantity received), the order's rate and its GST split; the PO line's id goes in the rate cell's tag.
     ''' </summary>
     Private Sub PO_Help()
         If Val(TextBoxsupplierName.Tag) = 0 Then MsgBox("Please Select Supplier", MsgBoxStyle.Information, Me.Text) : Exit Sub
@@ -187,6 +189,7 @@ Partial Public Class FormPurchaseReceipt
                 .Col = COLRate : .Text = Format(Val(r("Rate")), Gen_Roundoff_Format) : .CellTag = Val(r("PO_Detail_Id"))
                 .Col = ColActRate : .Text = Format(Val(r("Rate")), Gen_Roundoff_Format)
                 .Col = COLGSTPer : .Text = Val(r("GSTPer"))
+                GST_Split(i + 1)
                 .Col = COLDiscountPer : .Text = Val(r("Discount_Percentage"))
                 .Col = COLOrderQunatity : .Text = Format(Val(r("Order_Quantity")), Gen_Roundoff_Format)
                 .Col = COLAlreadyReceivedQunatity : .Text = Format(Val(r("Update_Receipt_Quantity")), Gen_Roundoff_Format)

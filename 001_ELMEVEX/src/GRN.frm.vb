@@ -270,6 +270,25 @@ Partial Public Class FormPurchaseReceipt
             MessageBox.Show(ex.Message, Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
         End Try
     End Sub
+    ''' <summary>
+    ''' The GST split of a line taken in by the PO help or the product help, as Retrive_Edit shows a saved line: from
+    ''' the GST % (a whole number) CGST and SGST half each, IGST all of it, each with its ledger from Taxledgetdetails.Xml
+    ''' by TaxPer and TaxCat. GridCalculation then charges CGST + SGST or IGST by the supplier's state.
+    ''' </summary>
+    Private Sub GST_Split(ByVal IntRow As Integer)
+        Dim TaxledgerDs As New DataSet
+        TaxledgerDs.ReadXml(Application.StartupPath & "\Taxledgetdetails.Xml")
+        GridDetails.Row = IntRow : GridDetails.Col = COLGSTPer
+        Dim GSTPer1 As Integer = Format(Val(GridDetails.Text), Gen_Roundoff_Format)
+        For Each Tax In {Tuple.Create(COLCGSTPer, COLCGSTLedger, "CGST", 2), Tuple.Create(COLSGSTPer, COLSGSTLedger, "SGST", 2), Tuple.Create(COLIGSTPer, COLIGSTLedger, "IGST", 1)}
+            Dim Per As Single = Format(Val(GSTPer1 / Tax.Item4), Gen_Roundoff_Format)
+            GridDetails.Col = Tax.Item1 : GridDetails.Text = Format(Per, Gen_Roundoff_Format)
+            If Per = 0 Then Continue For
+            Dim Found() As DataRow = TaxledgerDs.Tables(0).Select(" TaxPer ='" & Per & "' AND TaxCat = '" & Tax.Item3 & "' ")
+            If Found.Length = 0 Then MsgBox("Records Not Found", MsgBoxStyle.Critical) : Continue For
+            GridDetails.Col = Tax.Item2 : GridDetails.Text = Trim(Found(0).Item("Customer_Name")) : GridDetails.CellTag = Val(Found(0).Item("Customer_Id"))
+        Next
+    End Sub
     Private Function GetActMonth(ByVal years As Integer, ByVal Months As Integer) As Integer
         ' COLS_Unit holds 12, so 2 years and 3 months return 27. When both are zero the function
         ' returns its default 0.

@@ -36,6 +36,13 @@ Public Class ItemReceiptTest
         Dim Name = "IR " & Now.Ticks
         Dim Supplier = Rows("update ELMEVEX_CUSTOMER_MST set Group_Id=23 where Customer_Id=" & SalesOrderTest.NewCustomer(Name) & " returning Customer_Id")
         Dim Ids = NewStoreAndItem(Name).Split(","c), Store = Ids(0), Prod = Ids(1)
+        ' The product's GST 18% and the company's CGST, SGST 9% and IGST 18% ledgers.
+        Rows("update ELMEVEX_Product_Details_MST set CGSTPer=9,SGSTPer=9,Tax_Id=" & Rows("insert into ELMEVEX_TAX_MST (Tax_Id,Tax_Description,Tax_Percentage) select coalesce(max(Tax_Id),0)+1,'GST 18 " &
+             Name & "',18 from ELMEVEX_TAX_MST returning Tax_Id") & " where Product_Details_Id=" & Prod & " returning Product_Details_Id")
+        For Each Tax In {"CGST 9", "SGST 9", "IGST 18"}
+            Rows("insert into ELMEVEX_CUSTOMER_MST (Customer_Id,Customer_Name,Company_Id,Active,Group_Id,TaxCat,TaxPer,Common) select coalesce(max(Customer_Id),0)+1,'" & Tax & "% " & Name & "'," &
+                 gblCompId & ",'Y',23,'" & Tax.Replace(" ", "',") & ",'0' from ELMEVEX_CUSTOMER_MST returning Customer_Id")
+        Next
 
         frmLogin.FMain.MenuItemMaterialReceipt.PerformClick()
         Dim Form = frmLogin.FMain.MdiChildren.OfType(Of FormPurchaseReceipt).Single()
@@ -52,15 +59,17 @@ Public Class ItemReceiptTest
         ClickToolbar(Form, "Save")
         Assert.That(Messages, [Is].EqualTo("Please Enter the Product Details;"), "no line: refused")
 
-        ' One line: the product picked by its help in the product column, then 5 received at its purchase rate 40.
+        ' One line: the product picked by its help in the product column, with its GST 18% split (CGST, SGST, IGST % and their
+        ' ledgers, without which no tax is charged), then 5 received at its purchase rate 40.
         Grid.SetActiveCell(6, 1) : Grid.Row = 1 : Grid.Col = 6 : Grid.Text = Name & " item"
         Press(Grid, Keys.Return)
+        Assert.That(String.Join(",", {26, 29, 31, 33}.Select(Function(c) SalesBillTest.Cell(Grid, c, 1))), [Is].EqualTo("18.00,9.00,9.00,18.00"), "the product's GST split")
         Grid.Row = 1 : Grid.Col = 13 : Grid.Text = "5"
         ClickToolbar(Form, "Save")
         Assert.That(Messages, [Is].EqualTo("Record Saved;"))
-        Dim Stored = Rows("select H.PO_Receipt_Id,H.PO_Receipt_No,H.Warehouse_Id,H.Total_Amount,D.Product_Details_Id,D.Received_Quantity,D.Purchase_Rate,D.Amount" &
+        Dim Stored = Rows("select H.PO_Receipt_Id,H.PO_Receipt_No,H.Warehouse_Id,H.Total_Amount,H.VAT_Amount,H.SGSTAmt,H.Net_Amount,D.Product_Details_Id,D.Received_Quantity,D.Purchase_Rate,D.Amount,D.VAT_Percentage,D.SGSTPer,D.IGSTPer" &
                           " from ELMEVEX_PURCHASE_RECEIPT_HEADER as H inner join ELMEVEX_PURCHASE_RECEIPT_DETAIL as D on D.PO_Receipt_Id=H.PO_Receipt_Id where H.Supplier_Id=" & Supplier).Split(","c)
-        Assert.That(String.Join(",", Stored.Skip(2)), [Is].EqualTo(Store & ",200.0000," & Prod & ",5.0000,40.0000,200.0000"), "header and its line")
+        Assert.That(String.Join(",", Stored.Skip(2)), [Is].EqualTo(Store & ",200.0000,18.0000,18.0000,236.0000," & Prod & ",5.0000,40.0000,200.0000,9.0000,9.0000,18.0000"), "header and its line, with CGST and SGST 9%")
         Assert.That(Stock(Prod, Store), [Is].EqualTo("5.0000"), "stock in")
 
         ClickToolbar(Form, "Mode")
@@ -68,7 +77,7 @@ Public Class ItemReceiptTest
         ClickToolbar(Form, "Help")
         Grid.Row = 1 : Grid.Col = 6
         Assert.That(Number.Tag & "," & SupplierBox.Text & "," & StoreBox.Text & "," & Grid.Text & "," & Find("TextBoxNetAmount").Text,
-                    [Is].EqualTo(Stored(0) & "," & Name & "," & Name & " store," & Name & " item,200.00"), "found again by the help, with its line")
+                    [Is].EqualTo(Stored(0) & "," & Name & "," & Name & " store," & Name & " item,236.00"), "found again by the help, with its line")
 
         ClickToolbar(Form, "Delete")
         Assert.That(Messages, [Is].EqualTo(Global_StrDeleteMessage & ";Record Deleted;"))
@@ -82,16 +91,47 @@ Public Class ItemReceiptTest
         ClientSession.InMessageLoop(AddressOf POReceiptJob)
     End Sub
 
-    ''' <summary>A PO of 10 at 30 for the supplier: the receipt lists it, refuses 12, takes 6, which the PO line counts.</summary>
+    ''' <summary>
+    ''' A PO entered on its screen for the supplier, 10 x 30 at 18% and 6 x 15 at 12%: the receipt lists its open lines with
+    ''' their GST split and ledgers, refuses 12 of the first, takes 4 of it and the 6: 120 + 90, CGST and SGST 10.80 + 5.40
+    ''' each, net 242.40 on its first save; the PO lines count what came.
+    ''' </summary>
     Private Shared Sub POReceiptJob()
         LogIn()
         Dim Name = "IRPO " & Now.Ticks
         Dim Supplier = Rows("update ELMEVEX_CUSTOMER_MST set Group_Id=23 where Customer_Id=" & SalesOrderTest.NewCustomer(Name) & " returning Customer_Id")
-        Dim Ids = NewStoreAndItem(Name).Split(","c), Store = Ids(0), Prod = Ids(1)
-        Dim PO = Rows("insert into ELMEVEX_PO_Header (PO_Id,PO_No,PO_Date,Company_Id,Supplier_Id,Branch_Id,Net_Amount) select coalesce(max(PO_Id),0)+1,0,current_date," & gblCompId & "," & Supplier & "," &
-                      gblBranchId & ",300 from ELMEVEX_PO_Header returning PO_Id")
-        Dim POLine = Rows("insert into ELMEVEX_PO_Detail (PO_Detail_Id,PO_Id,Product_Details_Id,UOM_Id,Order_Quantity,Rate) select coalesce(max(PO_Detail_Id),0)+1," & PO & "," & Prod &
-                          ",(select min(UOM_Id) from ELMEVEX_UOM_MST),10,30 from ELMEVEX_PO_Detail returning PO_Detail_Id")
+        Dim Ids = NewStoreAndItem(Name).Split(","c), Store = Ids(0), Prod = Ids(1), Prod2 = NewStoreAndItem(Name & " B").Split(","c)(1)
+        For Each Tax In {"CGST 9", "SGST 9", "IGST 18", "CGST 6", "SGST 6", "IGST 12"}
+            Rows("insert into ELMEVEX_CUSTOMER_MST (Customer_Id,Customer_Name,Company_Id,Active,Group_Id,TaxCat,TaxPer,Common) select coalesce(max(Customer_Id),0)+1,'" & Tax & "% " & Name & "'," &
+                 gblCompId & ",'Y',23,'" & Tax.Replace(" ", "',") & ",'0' from ELMEVEX_CUSTOMER_MST returning Customer_Id")
+        Next
+        Dim Uom = Rows("insert into ELMEVEX_UOM_MST (UOM_Id,UOM_Description) select coalesce(max(UOM_Id),0)+1,'Nos " & Name & "' from ELMEVEX_UOM_MST returning UOM_Id")
+        For Each Item In {Prod & ",18", Prod2 & ",12"}
+            Dim P = Item.Split(","c)
+            Dim TaxId = Rows("insert into ELMEVEX_TAX_MST (Tax_Id,Tax_Description,Tax_Percentage) select coalesce(max(Tax_Id),0)+1,'GST " & P(1) & " " & Name & "'," & P(1) & " from ELMEVEX_TAX_MST returning Tax_Id")
+            Rows("update ELMEVEX_Product_Details_MST set UOM_Id=" & Uom & ",Tax_Id=" & TaxId & ",CGSTPer=" & P(1) / 2 & ",SGSTPer=" & P(1) / 2 & " where Product_Details_Id=" & P(0) & " returning Product_Details_Id")
+        Next
+
+        ' The order: both products picked by its product help, 10 at 30 and 6 at 15.
+        frmLogin.FMain.MenuItemPurchaseOrder.PerformClick()
+        Dim Order = frmLogin.FMain.MdiChildren.OfType(Of FormPurchaseOrder).Single()
+        Dim OGrid As Object = Order.Controls.Find("GridDetails", True).First()
+        ClickToolbar(Order, "Add")
+        Order.Controls.Find("TextBoxSupplierName", True).First().Text = Name
+        Press(Order.Controls.Find("TextBoxSupplierName", True).First(), Keys.Return)
+        OGrid.Col = 4 : OGrid.Row = 1 : OGrid.Text = Name
+        OGrid.SetActiveCell(4, 1)
+        SalesBillTest.Picking(Sub(List) List.Items.Cast(Of ListViewItem).ToList().ForEach(Sub(i) i.Checked = True), Sub() Press(OGrid, Keys.Return))
+        For Row As Integer = 1 To 2
+            Dim B = SalesBillTest.Cell(OGrid, 4, Row).EndsWith(" B item")
+            OGrid.Col = 9 : OGrid.Text = If(B, "6", "10")
+            OGrid.Col = 10 : OGrid.Text = If(B, "15", "30")
+        Next
+        PurchaseOrderTest.AnsweringOk(Sub() ClickToolbar(Order, "Save"))
+        Assert.That(Messages, Does.StartWith("Record Saved;"), "the order")
+        For Each f In Application.OpenForms.OfType(Of frmCryReport).ToArray() : f.Dispose() : Next
+        Order.Dispose()
+        Dim POLines = Rows("select string_agg(D.PO_Detail_Id||'',',' order by D.Rate desc) from ELMEVEX_PO_Detail D join ELMEVEX_PO_Header H on H.PO_Id=D.PO_Id where H.Supplier_Id=" & Supplier).Split(","c)
 
         frmLogin.FMain.MenuItemMaterialReceipt.PerformClick()
         Dim Form = frmLogin.FMain.MdiChildren.OfType(Of FormPurchaseReceipt).Single()
@@ -103,21 +143,34 @@ Public Class ItemReceiptTest
         CType(Find("CmbType"), ComboBox).SelectedIndex = 0
         Grid.SetActiveCell(3, 1)
         Press(Grid, Keys.Return)
-        Grid.Row = 1 : Grid.Col = 6
-        Dim Listed = Grid.Text
-        Grid.Col = 13
-        Assert.That(Listed & "," & Grid.Text, [Is].EqualTo(Name & " item,10.00"), "the PO's open line, all of it to come")
-        Grid.Text = "12"
+        ' A line as the grid shows it: product, quantity to come, GST %, then CGST, SGST and IGST % each with its ledger's tax.
+        Dim Line = Function(Row As Integer)
+                       Dim Text = String.Join(",", {6, 13, 26}.Select(Function(c) SalesBillTest.Cell(Grid, c, Row)))
+                       For Each c In {29, 31, 33}
+                           Grid.Col = c - 1 : Grid.Row = Row
+                           Dim Ledger = Val(Grid.CellTag)
+                           Text &= "," & SalesBillTest.Cell(Grid, c, Row) & Rows("select ':'||TaxCat||' '||TaxPer from ELMEVEX_CUSTOMER_MST where Customer_Id=" & Ledger)
+                       Next
+                       Return Text
+                   End Function
+        Dim RowA = If(SalesBillTest.Cell(Grid, 6, 1).EndsWith(" B item"), 2, 1)
+        Assert.That(Line(RowA) & ";" & Line(3 - RowA), [Is].EqualTo(Name & " item,10.00,18,9.00:CGST 9.0000,9.00:SGST 9.0000,18.00:IGST 18.0000;" &
+                                                              Name & " B item,6.00,12,6.00:CGST 6.0000,6.00:SGST 6.0000,12.00:IGST 12.0000"), "the PO's open lines, all to come, with their GST split and ledgers")
+        Grid.Row = RowA : Grid.Col = 13 : Grid.Text = "12"
         ClickToolbar(Form, "Save")
         Assert.That(Messages, [Is].EqualTo("Received Qty Exceeds PO Balance Qty;"), "more than ordered: refused")
-        Grid.Row = 1 : Grid.Col = 13 : Grid.Text = "6"
+        Grid.Row = RowA : Grid.Col = 13 : Grid.Text = "4"
         ClickToolbar(Form, "Save")
         Assert.That(Messages, [Is].EqualTo("Record Saved;"))
-        Assert.That(Rows("select D.PO_Detail_Id,D.Received_Quantity,D.Purchase_Rate,H.GRNType from ELMEVEX_PURCHASE_RECEIPT_DETAIL as D inner join ELMEVEX_PURCHASE_RECEIPT_HEADER as H" &
-                         " on H.PO_Receipt_Id=D.PO_Receipt_Id where H.Supplier_Id=" & Supplier), [Is].EqualTo(POLine & ",6.0000,30.0000,Receipt Against PO"))
-        Assert.That(Rows("select Update_Receipt_Quantity from ELMEVEX_PO_Detail where PO_Detail_Id=" & POLine) & "," & Stock(Prod, Store), [Is].EqualTo("6.0000,6.0000"), "counted on the PO line, stock in")
-        Grid.Row = 1 : Grid.Col = 37
-        Assert.That(Grid.Text, [Is].EqualTo("4.00"), "shown again with 4 still to come")
+        Assert.That(Rows("select H.GRNType,H.Total_Amount,H.VAT_Amount,H.SGSTAmt,H.IGSTAmt,H.Net_Amount,string_agg(concat_ws(' ',D.PO_Detail_Id,D.Received_Quantity,D.Purchase_Rate,D.GSTPer,D.VAT_Percentage," &
+                         "D.SGSTPer,D.IGSTPer),';' order by D.Purchase_Rate desc) from ELMEVEX_PURCHASE_RECEIPT_DETAIL as D inner join ELMEVEX_PURCHASE_RECEIPT_HEADER as H on H.PO_Receipt_Id=D.PO_Receipt_Id" &
+                         " where H.Supplier_Id=" & Supplier & " group by H.PO_Receipt_Id"),
+                    [Is].EqualTo("Receipt Against PO,210.0000,16.2000,16.2000,0.0000,242.4000," & POLines(0) & " 4.0000 30.0000 18.0000 9.0000 9.0000 18.0000;" &
+                                 POLines(1) & " 6.0000 15.0000 12.0000 6.0000 6.0000 12.0000"), "4 x 30 + 6 x 15, CGST and SGST 16.20 each, net 242.40, on the first save")
+        Assert.That(Rows("select string_agg(Update_Receipt_Quantity||'',',' order by Rate desc) from ELMEVEX_PO_Detail where PO_Detail_Id in (" & String.Join(",", POLines) & ")") & "," & Stock(Prod, Store),
+                    [Is].EqualTo("4.0000,6.0000,4.0000"), "counted on the PO lines, stock in")
+        Grid.Row = RowA : Grid.Col = 37
+        Assert.That(Grid.Text, [Is].EqualTo("6.00"), "shown again with 6 still to come")
         Form.Dispose()
         frmLogin.FMain.Dispose()
     End Sub
