@@ -75,9 +75,11 @@ Partial Public Class FormPurchaseReceipt
                     .Row = i + 1
                     .Col = 3
                     .Text = Val(ModMain.DS.Tables(1).Rows(i).Item("PO_No"))
+                    .CellTag = Val(ModMain.DS.Tables(1).Rows(i).Item("PO_Id"))
                     .Row = i + 1
                     .Col = 4
                     .Text = Trim(ModMain.DS.Tables(1).Rows(i).Item("Category_Description"))
+                    .CellTag = Val(ModMain.DS.Tables(1).Rows(i).Item("Category_Id"))
                     .Row = i + 1
                     .Col = 6
                     .Text = Trim(ModMain.DS.Tables(1).Rows(i).Item("Product_Details_Description"))

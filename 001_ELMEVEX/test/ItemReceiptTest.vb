@@ -122,5 +122,64 @@ Public Class ItemReceiptTest
         frmLogin.FMain.Dispose()
     End Sub
 
+    <Test>
+    Public Sub ReceiptAgainstPOFoundAndSavedKeepsItsPO()
+        ClientSession.InMessageLoop(AddressOf POReceiptResavedJob)
+    End Sub
+
+    ''' <summary>A PO of 10 at 30 made on its screen, received through the PO help and saved; found by its help, Edit, Save
+    ''' unchanged: the receipt and its line stay as they were, the line still against its PO and its item's category.</summary>
+    Private Shared Sub POReceiptResavedJob()
+        LogIn()
+        Dim N = CStr(Now.Ticks), Name = "IRPS " & N
+        Dim Supplier = Rows("update ELMEVEX_CUSTOMER_MST set Group_Id=23 where Customer_Id=" & SalesOrderTest.NewCustomer(Name) & " returning Customer_Id")
+        NewStoreAndItem(Name) ' its store
+        ItemDetailsTest.Documents(N) ' the item CW Item N, of its own category and unit
+        Dim Prod = Rows("select Product_Details_Id from ELMEVEX_Product_Details_Mst where ItemCode='CWI" & N & "'")
+        frmLogin.FMain.MenuItemPurchaseOrder.PerformClick()
+        Dim Order = frmLogin.FMain.MdiChildren.OfType(Of FormPurchaseOrder).Single()
+        Dim OrderGrid As Object = Order.Controls.Find("GridDetails", True).First()
+        ClickToolbar(Order, "Add")
+        Order.Controls.Find("TextBoxSupplierName", True).First().Text = Name : Press(Order.Controls.Find("TextBoxSupplierName", True).First(), Keys.Return)
+        ' The line as the product help leaves it, then 10 at 30.
+        OrderGrid.Row = 1 : OrderGrid.Col = 1 : OrderGrid.Text = "1"
+        OrderGrid.Col = 4 : OrderGrid.Text = "CW Item " & N : OrderGrid.CellTag = Prod
+        OrderGrid.Col = 8 : OrderGrid.CellTag = Rows("select UOM_Id from ELMEVEX_Product_Details_MST where Product_Details_Id=" & Prod)
+        OrderGrid.Col = 9 : OrderGrid.Text = "10"
+        OrderGrid.Col = 10 : OrderGrid.Text = "30"
+        PurchaseOrderTest.AnsweringOk(Sub() ClickToolbar(Order, "Save"))
+        Assert.That(Messages, Does.StartWith("Record Saved;"), "the order")
+        For Each f In Application.OpenForms.OfType(Of frmCryReport).ToArray() : f.Dispose() : Next
+        Order.Dispose()
+
+        frmLogin.FMain.MenuItemMaterialReceipt.PerformClick()
+        Dim Form = frmLogin.FMain.MdiChildren.OfType(Of FormPurchaseReceipt).Single()
+        Dim Find = Function(Named As String) Form.Controls.Find(Named, True).First()
+        Dim Grid As Object = Find("GridDetails")
+        ClickToolbar(Form, "Add")
+        Find("TextBoxsupplierName").Text = Name : Press(Find("TextBoxsupplierName"), Keys.Return)
+        Find("TxtWarehouse").Text = Name & " store" : Press(Find("TxtWarehouse"), Keys.Return)
+        CType(Find("CmbType"), ComboBox).SelectedIndex = 0
+        Grid.SetActiveCell(3, 1) : Press(Grid, Keys.Return)
+        ClickToolbar(Form, "Save")
+        Assert.That(Messages, [Is].EqualTo("Record Saved;"))
+        Dim Stored = Function() Rows("select (to_jsonb(H)-'po_receipt_id')::text,string_agg((to_jsonb(D)-'po_receipt_detail_id')::text,';') from ELMEVEX_PURCHASE_RECEIPT_HEADER H" &
+                                     " join ELMEVEX_PURCHASE_RECEIPT_DETAIL D on D.PO_Receipt_Id=H.PO_Receipt_Id where H.Supplier_Id=" & Supplier & " group by H.PO_Receipt_Id")
+        Dim Saved = Stored()
+        Assert.That(Rows("select D.PO_Id||','||D.Category_Id from ELMEVEX_PURCHASE_RECEIPT_DETAIL D join ELMEVEX_PURCHASE_RECEIPT_HEADER H on H.PO_Receipt_Id=D.PO_Receipt_Id where H.Supplier_Id=" & Supplier), [Is].EqualTo(Rows("select PO_Id||','||(select Category_Id from ELMEVEX_Product_Details_MST where Product_Details_Id=" & Prod & ") from ELMEVEX_PO_Header where Supplier_Id=" & Supplier)),
+                    "received against the PO, in the item's category")
+
+        Dim No = Find("TextboxGRNo").Text
+        ClickToolbar(Form, "Mode")
+        Find("TextboxGRNo").Text = No
+        ClickToolbar(Form, "Help")
+        ClickToolbar(Form, "Edit")
+        ClickToolbar(Form, "Save")
+        Assert.That(Messages, [Is].EqualTo("Record Saved;"))
+        Assert.That(Stored(), [Is].EqualTo(Saved), "saved unchanged: the same receipt, its line still against its PO and category")
+        Form.Dispose()
+        frmLogin.FMain.Dispose()
+    End Sub
+
 End Class
 End Namespace

@@ -1,10 +1,10 @@
 -- USP_PURCHASE_RECEIPT_RETRIVE_EDIT (FormPurchaseReceipt.Retrive_Edit): the receipt @PO_Receipt_Id's totals (Table)
--- and its lines (Table1) with their product, units, PO line (ordered and already received of it) and tax ledgers.
+-- and its lines (Table1) with their PO and category, product, units, PO line (ordered and already received of it) and tax ledgers.
 select Total_Amount, Discount_Amount, VAT_Amount, CST_Amount, Net_Amount, SGSTAmt, IGSTAmt,
        coalesce(StateCode, '') as StateCode, coalesce(StateId, 0) as StateId
 from ELMEVEX_PURCHASE_RECEIPT_HEADER where PO_Receipt_Id = @PO_Receipt_Id::bigint;
-select H.PO_Receipt_No as PurNo, H.PO_Receipt_Id as PurId, coalesce(PO.PO_No, 0) as PO_No,
-       coalesce(P.Category_Description, '') as Category_Description, coalesce(P.Product_Details_Description, '') as Product_Details_Description,
+select H.PO_Receipt_No as PurNo, H.PO_Receipt_Id as PurId, coalesce(PO.PO_No, 0) as PO_No, coalesce(D.PO_Id, 0) as PO_Id,
+       coalesce(P.Category_Description, '') as Category_Description, coalesce(D.Category_Id, 0) as Category_Id, coalesce(P.Product_Details_Description, '') as Product_Details_Description,
        D.Product_Details_Id, coalesce(B.Brand, '') as Brand, coalesce(P.PHSNCode, '') as PHSNCode, coalesce(D.Billed, 'N') as Billed,
        coalesce(D.OtherDesc, '') as OtherDesc, coalesce(P.Product_Details_Code, 0) as Product_Details_Code, coalesce(P.ItemCode, '') as ItemCode,
        D.PO_Receipt_Detail_Id as pur_dtl_id, coalesce(U.UOM_Description, '') as UOM_Description, D.UOM_Id,
