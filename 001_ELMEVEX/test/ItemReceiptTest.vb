@@ -94,7 +94,8 @@ Public Class ItemReceiptTest
     ''' <summary>
     ''' A PO entered on its screen for the supplier, 10 x 30 at 18% and 6 x 15 at 12%: the receipt lists its open lines with
     ''' their GST split and ledgers, refuses 12 of the first, takes 4 of it and the 6: 120 + 90, CGST and SGST 10.80 + 5.40
-    ''' each, net 242.40 on its first save; the PO lines count what came.
+    ''' each, net 242.40 on its first save; the PO lines count what came. Found again, Edit, Save unchanged keeps every column
+    ''' (tax, PO, category); the order received against is not deleted.
     ''' </summary>
     Private Shared Sub POReceiptJob()
         LogIn()
@@ -106,10 +107,11 @@ Public Class ItemReceiptTest
                  gblCompId & ",'Y',23,'" & Tax.Replace(" ", "',") & ",'0' from ELMEVEX_CUSTOMER_MST returning Customer_Id")
         Next
         Dim Uom = Rows("insert into ELMEVEX_UOM_MST (UOM_Id,UOM_Description) select coalesce(max(UOM_Id),0)+1,'Nos " & Name & "' from ELMEVEX_UOM_MST returning UOM_Id")
+        Dim Category = Rows("insert into ELMEVEX_PRODUCT_CATEGORY_MST (Category_Id,Category_Description,Active) select coalesce(max(Category_Id),0)+1,'Cat " & Name & "','Y' from ELMEVEX_PRODUCT_CATEGORY_MST returning Category_Id")
         For Each Item In {Prod & ",18", Prod2 & ",12"}
             Dim P = Item.Split(","c)
             Dim TaxId = Rows("insert into ELMEVEX_TAX_MST (Tax_Id,Tax_Description,Tax_Percentage) select coalesce(max(Tax_Id),0)+1,'GST " & P(1) & " " & Name & "'," & P(1) & " from ELMEVEX_TAX_MST returning Tax_Id")
-            Rows("update ELMEVEX_Product_Details_MST set UOM_Id=" & Uom & ",Tax_Id=" & TaxId & ",CGSTPer=" & P(1) / 2 & ",SGSTPer=" & P(1) / 2 & " where Product_Details_Id=" & P(0) & " returning Product_Details_Id")
+            Rows("update ELMEVEX_Product_Details_MST set UOM_Id=" & Uom & ",Category_Id=" & Category & ",Tax_Id=" & TaxId & ",CGSTPer=" & P(1) / 2 & ",SGSTPer=" & P(1) / 2 & " where Product_Details_Id=" & P(0) & " returning Product_Details_Id")
         Next
 
         ' The order: both products picked by its product help, 10 at 30 and 6 at 15.
@@ -167,61 +169,18 @@ Public Class ItemReceiptTest
                          " where H.Supplier_Id=" & Supplier & " group by H.PO_Receipt_Id"),
                     [Is].EqualTo("Receipt Against PO,210.0000,16.2000,16.2000,0.0000,242.4000," & POLines(0) & " 4.0000 30.0000 18.0000 9.0000 9.0000 18.0000;" &
                                  POLines(1) & " 6.0000 15.0000 12.0000 6.0000 6.0000 12.0000"), "4 x 30 + 6 x 15, CGST and SGST 16.20 each, net 242.40, on the first save")
-        Assert.That(Rows("select string_agg(Update_Receipt_Quantity||'',',' order by Rate desc) from ELMEVEX_PO_Detail where PO_Detail_Id in (" & String.Join(",", POLines) & ")") & "," & Stock(Prod, Store),
-                    [Is].EqualTo("4.0000,6.0000,4.0000"), "counted on the PO lines, stock in")
+        Dim Counted = Function() Rows("select string_agg(Update_Receipt_Quantity||'',',' order by Rate desc) from ELMEVEX_PO_Detail where PO_Detail_Id in (" & String.Join(",", POLines) & ")") & "," & Stock(Prod, Store)
+        Assert.That(Counted(), [Is].EqualTo("4.0000,6.0000,4.0000"), "counted on the PO lines, stock in")
         Grid.Row = RowA : Grid.Col = 37
         Assert.That(Grid.Text, [Is].EqualTo("6.00"), "shown again with 6 still to come")
-        Form.Dispose()
-        frmLogin.FMain.Dispose()
-    End Sub
 
-    <Test>
-    Public Sub ReceiptAgainstPOFoundAndSavedKeepsItsPO()
-        ClientSession.InMessageLoop(AddressOf POReceiptResavedJob)
-    End Sub
-
-    ''' <summary>A PO of 10 at 30 made on its screen, received through the PO help and saved; found by its help, Edit, Save
-    ''' unchanged: the receipt and its line stay as they were, the line still against its PO and its item's category.</summary>
-    Private Shared Sub POReceiptResavedJob()
-        LogIn()
-        Dim N = CStr(Now.Ticks), Name = "IRPS " & N
-        Dim Supplier = Rows("update ELMEVEX_CUSTOMER_MST set Group_Id=23 where Customer_Id=" & SalesOrderTest.NewCustomer(Name) & " returning Customer_Id")
-        NewStoreAndItem(Name) ' its store
-        ItemDetailsTest.Documents(N) ' the item CW Item N, of its own category and unit
-        Dim Prod = Rows("select Product_Details_Id from ELMEVEX_Product_Details_Mst where ItemCode='CWI" & N & "'")
-        frmLogin.FMain.MenuItemPurchaseOrder.PerformClick()
-        Dim Order = frmLogin.FMain.MdiChildren.OfType(Of FormPurchaseOrder).Single()
-        Dim OrderGrid As Object = Order.Controls.Find("GridDetails", True).First()
-        ClickToolbar(Order, "Add")
-        Order.Controls.Find("TextBoxSupplierName", True).First().Text = Name : Press(Order.Controls.Find("TextBoxSupplierName", True).First(), Keys.Return)
-        ' The line as the product help leaves it, then 10 at 30.
-        OrderGrid.Row = 1 : OrderGrid.Col = 1 : OrderGrid.Text = "1"
-        OrderGrid.Col = 4 : OrderGrid.Text = "CW Item " & N : OrderGrid.CellTag = Prod
-        OrderGrid.Col = 8 : OrderGrid.CellTag = Rows("select UOM_Id from ELMEVEX_Product_Details_MST where Product_Details_Id=" & Prod)
-        OrderGrid.Col = 9 : OrderGrid.Text = "10"
-        OrderGrid.Col = 10 : OrderGrid.Text = "30"
-        PurchaseOrderTest.AnsweringOk(Sub() ClickToolbar(Order, "Save"))
-        Assert.That(Messages, Does.StartWith("Record Saved;"), "the order")
-        For Each f In Application.OpenForms.OfType(Of frmCryReport).ToArray() : f.Dispose() : Next
-        Order.Dispose()
-
-        frmLogin.FMain.MenuItemMaterialReceipt.PerformClick()
-        Dim Form = frmLogin.FMain.MdiChildren.OfType(Of FormPurchaseReceipt).Single()
-        Dim Find = Function(Named As String) Form.Controls.Find(Named, True).First()
-        Dim Grid As Object = Find("GridDetails")
-        ClickToolbar(Form, "Add")
-        Find("TextBoxsupplierName").Text = Name : Press(Find("TextBoxsupplierName"), Keys.Return)
-        Find("TxtWarehouse").Text = Name & " store" : Press(Find("TxtWarehouse"), Keys.Return)
-        CType(Find("CmbType"), ComboBox).SelectedIndex = 0
-        Grid.SetActiveCell(3, 1) : Press(Grid, Keys.Return)
-        ClickToolbar(Form, "Save")
-        Assert.That(Messages, [Is].EqualTo("Record Saved;"))
-        Dim Stored = Function() Rows("select (to_jsonb(H)-'po_receipt_id')::text,string_agg((to_jsonb(D)-'po_receipt_detail_id')::text,';') from ELMEVEX_PURCHASE_RECEIPT_HEADER H" &
+        ' Found again by its help, Edit, Save unchanged: every column of the receipt and its lines as before, each line still
+        ' against its PO and in its item's category, the PO lines counting the same.
+        Dim Stored = Function() Rows("select (to_jsonb(H)-'po_receipt_id')::text,string_agg((to_jsonb(D)-'po_receipt_detail_id')::text,';' order by D.Purchase_Rate desc) from ELMEVEX_PURCHASE_RECEIPT_HEADER H" &
                                      " join ELMEVEX_PURCHASE_RECEIPT_DETAIL D on D.PO_Receipt_Id=H.PO_Receipt_Id where H.Supplier_Id=" & Supplier & " group by H.PO_Receipt_Id")
-        Dim Saved = Stored()
-        Assert.That(Rows("select D.PO_Id||','||D.Category_Id from ELMEVEX_PURCHASE_RECEIPT_DETAIL D join ELMEVEX_PURCHASE_RECEIPT_HEADER H on H.PO_Receipt_Id=D.PO_Receipt_Id where H.Supplier_Id=" & Supplier), [Is].EqualTo(Rows("select PO_Id||','||(select Category_Id from ELMEVEX_Product_Details_MST where Product_Details_Id=" & Prod & ") from ELMEVEX_PO_Header where Supplier_Id=" & Supplier)),
-                    "received against the PO, in the item's category")
-
+        Dim Saved = Stored(), PO = Rows("select PO_Id||','||PO_No from ELMEVEX_PO_Header where Supplier_Id=" & Supplier).Split(","c)
+        Assert.That(Rows("select string_agg(PO_Id||' '||Category_Id,',') from ELMEVEX_PURCHASE_RECEIPT_DETAIL where PO_Detail_Id in (" & String.Join(",", POLines) & ")"),
+                    [Is].EqualTo(PO(0) & " " & Category & "," & PO(0) & " " & Category), "received against the PO, in the items' category")
         Dim No = Find("TextboxGRNo").Text
         ClickToolbar(Form, "Mode")
         Find("TextboxGRNo").Text = No
@@ -229,8 +188,19 @@ Public Class ItemReceiptTest
         ClickToolbar(Form, "Edit")
         ClickToolbar(Form, "Save")
         Assert.That(Messages, [Is].EqualTo("Record Saved;"))
-        Assert.That(Stored(), [Is].EqualTo(Saved), "saved unchanged: the same receipt, its line still against its PO and category")
+        Assert.That(Stored(), [Is].EqualTo(Saved), "saved unchanged: the same receipt, its tax, PO and categories")
+        Assert.That(Counted(), [Is].EqualTo("4.0000,6.0000,4.0000"), "counted once")
         Form.Dispose()
+
+        ' The order received against, found on its screen: its Delete is refused and it keeps what came.
+        frmLogin.FMain.MenuItemPurchaseOrder.PerformClick()
+        Order = frmLogin.FMain.MdiChildren.OfType(Of FormPurchaseOrder).Single()
+        Order.Controls.Find("TextboxPoNo", True).First().Text = PO(1)
+        ClickToolbar(Order, "Help")
+        ClickToolbar(Order, "Delete")
+        Assert.That(Messages, [Is].EqualTo(Global_StrDeleteMessage & ";Error 50002: Item Receipt / Purchase Bill Raised For This Purchase Order;"), "Delete refused")
+        Assert.That(Counted(), [Is].EqualTo("4.0000,6.0000,4.0000"), "the order keeps what came")
+        Order.Dispose()
         frmLogin.FMain.Dispose()
     End Sub
 
