@@ -22,6 +22,17 @@ Public Class ItemReceiptTest
                     "(select min(UOM_Id) from ELMEVEX_UOM_MST),40,'Y' from ELMEVEX_Product_Details_MST returning Product_Details_Id")
     End Function
 
+    ''' <summary>The product's GST at Rate (its tax row, CGST and SGST half each) and the company's CGST and SGST ledgers of
+    ''' half the rate and IGST ledger of the rate, named after Name.</summary>
+    Private Shared Sub Taxed(ByVal Name As String, ByVal Prod As String, ByVal Rate As Integer)
+        Rows("update ELMEVEX_Product_Details_MST set CGSTPer=" & Rate / 2 & ",SGSTPer=" & Rate / 2 & ",Tax_Id=" & Rows("insert into ELMEVEX_TAX_MST (Tax_Id,Tax_Description,Tax_Percentage) select coalesce(max(Tax_Id),0)+1,'GST " &
+             Rate & " " & Name & "'," & Rate & " from ELMEVEX_TAX_MST returning Tax_Id") & " where Product_Details_Id=" & Prod & " returning Product_Details_Id")
+        For Each Tax In {"CGST " & Rate / 2, "SGST " & Rate / 2, "IGST " & Rate}
+            Rows("insert into ELMEVEX_CUSTOMER_MST (Customer_Id,Customer_Name,Company_Id,Active,Group_Id,TaxCat,TaxPer,Common) select coalesce(max(Customer_Id),0)+1,'" & Tax & "% " & Name & "'," &
+                 gblCompId & ",'Y',23,'" & Tax.Replace(" ", "',") & ",'0' from ELMEVEX_CUSTOMER_MST returning Customer_Id")
+        Next
+    End Sub
+
     Friend Shared Function Stock(ByVal Product As String, ByVal Warehouse As String) As String
         Return Rows("select coalesce(sum(Stock),0) from ELMEVEX_Stock_Warehouse where Product_Details_Id=" & Product & " and WarehouseId=" & Warehouse)
     End Function
@@ -36,13 +47,7 @@ Public Class ItemReceiptTest
         Dim Name = "IR " & Now.Ticks
         Dim Supplier = Rows("update ELMEVEX_CUSTOMER_MST set Group_Id=23 where Customer_Id=" & SalesOrderTest.NewCustomer(Name) & " returning Customer_Id")
         Dim Ids = NewStoreAndItem(Name).Split(","c), Store = Ids(0), Prod = Ids(1)
-        ' The product's GST 18% and the company's CGST, SGST 9% and IGST 18% ledgers.
-        Rows("update ELMEVEX_Product_Details_MST set CGSTPer=9,SGSTPer=9,Tax_Id=" & Rows("insert into ELMEVEX_TAX_MST (Tax_Id,Tax_Description,Tax_Percentage) select coalesce(max(Tax_Id),0)+1,'GST 18 " &
-             Name & "',18 from ELMEVEX_TAX_MST returning Tax_Id") & " where Product_Details_Id=" & Prod & " returning Product_Details_Id")
-        For Each Tax In {"CGST 9", "SGST 9", "IGST 18"}
-            Rows("insert into ELMEVEX_CUSTOMER_MST (Customer_Id,Customer_Name,Company_Id,Active,Group_Id,TaxCat,TaxPer,Common) select coalesce(max(Customer_Id),0)+1,'" & Tax & "% " & Name & "'," &
-                 gblCompId & ",'Y',23,'" & Tax.Replace(" ", "',") & ",'0' from ELMEVEX_CUSTOMER_MST returning Customer_Id")
-        Next
+        Taxed(Name, Prod, 18)
 
         frmLogin.FMain.MenuItemMaterialReceipt.PerformClick()
         Dim Form = frmLogin.FMain.MdiChildren.OfType(Of FormPurchaseReceipt).Single()
@@ -102,17 +107,10 @@ Public Class ItemReceiptTest
         Dim Name = "IRPO " & Now.Ticks
         Dim Supplier = Rows("update ELMEVEX_CUSTOMER_MST set Group_Id=23 where Customer_Id=" & SalesOrderTest.NewCustomer(Name) & " returning Customer_Id")
         Dim Ids = NewStoreAndItem(Name).Split(","c), Store = Ids(0), Prod = Ids(1), Prod2 = NewStoreAndItem(Name & " B").Split(","c)(1)
-        For Each Tax In {"CGST 9", "SGST 9", "IGST 18", "CGST 6", "SGST 6", "IGST 12"}
-            Rows("insert into ELMEVEX_CUSTOMER_MST (Customer_Id,Customer_Name,Company_Id,Active,Group_Id,TaxCat,TaxPer,Common) select coalesce(max(Customer_Id),0)+1,'" & Tax & "% " & Name & "'," &
-                 gblCompId & ",'Y',23,'" & Tax.Replace(" ", "',") & ",'0' from ELMEVEX_CUSTOMER_MST returning Customer_Id")
-        Next
         Dim Uom = Rows("insert into ELMEVEX_UOM_MST (UOM_Id,UOM_Description) select coalesce(max(UOM_Id),0)+1,'Nos " & Name & "' from ELMEVEX_UOM_MST returning UOM_Id")
         Dim Category = Rows("insert into ELMEVEX_PRODUCT_CATEGORY_MST (Category_Id,Category_Description,Active) select coalesce(max(Category_Id),0)+1,'Cat " & Name & "','Y' from ELMEVEX_PRODUCT_CATEGORY_MST returning Category_Id")
-        For Each Item In {Prod & ",18", Prod2 & ",12"}
-            Dim P = Item.Split(","c)
-            Dim TaxId = Rows("insert into ELMEVEX_TAX_MST (Tax_Id,Tax_Description,Tax_Percentage) select coalesce(max(Tax_Id),0)+1,'GST " & P(1) & " " & Name & "'," & P(1) & " from ELMEVEX_TAX_MST returning Tax_Id")
-            Rows("update ELMEVEX_Product_Details_MST set UOM_Id=" & Uom & ",Category_Id=" & Category & ",Tax_Id=" & TaxId & ",CGSTPer=" & P(1) / 2 & ",SGSTPer=" & P(1) / 2 & " where Product_Details_Id=" & P(0) & " returning Product_Details_Id")
-        Next
+        Taxed(Name, Prod, 18) : Taxed(Name, Prod2, 12)
+        Rows("update ELMEVEX_Product_Details_MST set UOM_Id=" & Uom & ",Category_Id=" & Category & " where Product_Details_Id in (" & Prod & "," & Prod2 & ") returning Product_Details_Id")
 
         ' The order: both products picked by its product help, 10 at 30 and 6 at 15.
         frmLogin.FMain.MenuItemPurchaseOrder.PerformClick()
