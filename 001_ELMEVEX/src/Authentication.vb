@@ -112,8 +112,8 @@ Partial Public Class Authentication
         If M.GetType Is GetType(IsstControls.IsstMenu) Then
 
             If dsMenu Is Nothing = False Then
-                For i = 0 To dsMenu.Tables(0).Rows.Count - 1
-                    If dsMenu.Tables(0).Rows(i)(strColName) = CType(M, IsstControls.IsstMenu).MenuName Then
+                For i = 0 To dsMenu.Tables(CInt(intTableIndex)).Rows.Count - 1
+                    If dsMenu.Tables(CInt(intTableIndex)).Rows(i)(strColName) = CType(M, IsstControls.IsstMenu).MenuName Then
                         M.Visible = True
                     End If
                 Next
@@ -146,30 +146,30 @@ Partial Public Class Authentication
         If M.GetType Is GetType(IsstControls.IsstMenu) Then
 
             If dsMenu Is Nothing = False Then
-                For i = 0 To dsMenu.Tables(0).Rows.Count - 1
-                    If dsMenu.Tables(0).Rows(i)(intColIndex) = CType(M, IsstControls.IsstMenu).MenuName Then
+                For i = 0 To dsMenu.Tables(CInt(intTableIndex)).Rows.Count - 1
+                    If dsMenu.Tables(CInt(intTableIndex)).Rows(i)(intColIndex) = CType(M, IsstControls.IsstMenu).MenuName Then
                         blnFound = True
                         ' Only "Y", in any letter case, enables or shows the item. Any other value
                         ' disables or hides it.
-                        If dsMenu.Tables(0).Rows(i).Item("Enable").toupper = "Y" Then
+                        If dsMenu.Tables(CInt(intTableIndex)).Rows(i).Item("Enable").toupper = "Y" Then
                             M.Enabled = True
                         Else
                             M.Enabled = False
                         End If
-                        If dsMenu.Tables(0).Rows(i).Item("Visible").toupper = "Y" Then
+                        If dsMenu.Tables(CInt(intTableIndex)).Rows(i).Item("Visible").toupper = "Y" Then
                             M.Visible = True
                         Else
                             M.Visible = False
                         End If
 
                         'Adding Forms Name to TAG
-                        strTag = New Object(dsMenu.Tables(0).Rows(i).ItemArray.Length + 1) {}
-                        strTag = dsMenu.Tables(0).Rows(i).ItemArray
+                        strTag = New Object(dsMenu.Tables(CInt(intTableIndex)).Rows(i).ItemArray.Length + 1) {}
+                        strTag = dsMenu.Tables(CInt(intTableIndex)).Rows(i).ItemArray
                         ' The copied row grows by two slots. The menu name goes at index Length
                         ' and the last slot stays empty. A 22-column row becomes 24 items with the
                         ' name at 22, which is Length - 2 when read back.
-                        ReDim Preserve strTag(dsMenu.Tables(0).Rows(i).ItemArray.Length + 1)
-                        strTag(dsMenu.Tables(0).Rows(i).ItemArray.Length) = CType(M, IsstControls.IsstMenu).MenuName
+                        ReDim Preserve strTag(dsMenu.Tables(CInt(intTableIndex)).Rows(i).ItemArray.Length + 1)
+                        strTag(dsMenu.Tables(CInt(intTableIndex)).Rows(i).ItemArray.Length) = CType(M, IsstControls.IsstMenu).MenuName
                         CType(M, IsstControls.IsstMenu).Tag = strTag
 
                         ' The first row matching the menu name wins, and later duplicate rows are
