@@ -31,7 +31,7 @@ Partial Public Class BalanceSheetReport
         ' empty one, gives the per-party debit/credit layout.
         If IntegrateAccountswithInventry = "Y" Then
 
-            ' An exception ends the fill with no message. Anything written to the grid or totals
+            ' An exception ends the fill with a message. Anything written to the grid or totals
             ' before that point stays on screen.
             Try
 
@@ -50,13 +50,13 @@ Partial Public Class BalanceSheetReport
                 MyDs = GetDataSet(serverMessage, "")
 
                 ' If the service returns no table, nothing changes and the panel is not shown. If
-                ' it returns a table with no rows, the header and fill are skipped, but the totals
-                ' are still written as 0.00 and the panel is shown.
+                ' it returns a table with no rows, the grid is emptied and the header and fill are
+                ' skipped, but the totals are still written as 0.00 and the panel is shown.
                 If MyDs.Tables.Count <> 0 Then
+                    ' Setting MaxRows to 0 first drops rows left from an earlier run before
+                    ' the grid is resized.
+                    GridLedgerStock.MaxRows = 0
                     If MyDs.Tables(0).Rows.Count <> 0 Then
-                        ' Setting MaxRows to 0 first drops rows left from an earlier run before
-                        ' the grid is resized.
-                        GridLedgerStock.MaxRows = 0
                         Dim var As Integer = 0
                         var = 2
                         ' Two header rows sit above the data, so data starts at row 3.
@@ -130,7 +130,6 @@ Partial Public Class BalanceSheetReport
                             GridLedgerStock.Row = (var) + 1
                             GridLedgerStock.Col = 3
                             GridLedgerStock.Text = Mydr.Item("Rate").ToString
-                            Ovalue += Val(Mydr.Item("Rate").ToString)
                             GridLedgerStock.Row = (var) + 1
                             GridLedgerStock.Col = 4
                             GridLedgerStock.Text = Mydr.Item("Credit").ToString
@@ -140,6 +139,8 @@ Partial Public Class BalanceSheetReport
                         Next
 
                     End If
+                    ' The rate box holds the average rate, total value over total quantity.
+                    If Ostock <> 0 Then Ovalue = OBal / Ostock Else Ovalue = 0
                     ' "#,##0.00" groups thousands and keeps two decimals, so 12345.6 shows as
                     ' "12,345.60".
                     TxtOpeningCredit.Text = String.Format("{0:#,##0.00}", Double.Parse(Val(Ovalue)))
@@ -152,7 +153,7 @@ Partial Public Class BalanceSheetReport
 
                 End If
             Catch ex As Exception
-
+                MessageBox.Show(ex.Message, Text, MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
             End Try
 
         Else
@@ -178,11 +179,11 @@ Partial Public Class BalanceSheetReport
                 MyDs = GetDataSet(serverMessage, "")
 
                 If MyDs.Tables.Count <> 0 Then
+                    GridLedgerStock.MaxRows = 0
                     If MyDs.Tables(0).Rows.Count <> 0 Then
 
-                        ' The party layout follows the same pattern: clear, then two header rows
-                        ' and one row per party.
-                        GridLedgerStock.MaxRows = 0
+                        ' The party layout follows the same pattern: two header rows and one row
+                        ' per party.
                         Dim var As Integer = 0
                         var = 2
                         GridLedgerStock.MaxRows = (MyDs.Tables(0).Rows.Count) + var
@@ -289,7 +290,7 @@ Partial Public Class BalanceSheetReport
                 End If
 
             Catch ex As Exception
-
+                MessageBox.Show(ex.Message, Text, MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
             End Try
         End If
     End Sub
