@@ -83,7 +83,6 @@ Partial Public Class clsGblSearch
         If H.PopulateControls(19, " Purchase Order Help", 1, Trim(StrDefText), True) = True Then H.ShowDialog()
         Try
             If HelpDT.Rows.Count <> 0 Then
-                PO_Categoryhelp.Ret = True
                 PO_Categoryhelp.PO_Id = Val(HelpDT.Rows(0)("PO_ID"))
                 PO_Categoryhelp.PO_No = Val(HelpDT.Rows(0)("PO_NO"))
                 PO_Categoryhelp.PO_Date = Trim(HelpDT.Rows(0)("PO_DATE"))
@@ -104,6 +103,7 @@ Partial Public Class clsGblSearch
                 PO_Categoryhelp.EXCHANGE_RATE = Val(HelpDT.Rows(0)("EXCHANGE_RATE"))
                 PO_Categoryhelp.Category_Id = Val(HelpDT.Rows(0)("Category_Id"))
                 PO_Categoryhelp.Category_Description = Trim(HelpDT.Rows(0)("Category_Description"))
+                PO_Categoryhelp.Ret = True
 
             End If
         Catch ex As Exception
@@ -194,7 +194,6 @@ Partial Public Class clsGblSearch
         If H.PopulateControls(19, " Purchase Order Help", 1, Trim(StrDefText), True) = True Then H.ShowDialog()
         Try
             If HelpDT.Rows.Count <> 0 Then
-                ELMEVEX_POHelpcategory.Ret = True
                 ELMEVEX_POHelpcategory.PO_Id = Val(HelpDT.Rows(0)("PO_ID"))
                 ELMEVEX_POHelpcategory.PO_No = Val(HelpDT.Rows(0)("PO_NO"))
                 ELMEVEX_POHelpcategory.PO_Date = Trim(HelpDT.Rows(0)("PO_DATE"))
@@ -217,6 +216,7 @@ Partial Public Class clsGblSearch
                 ELMEVEX_POHelpcategory.Category_Description = Trim(HelpDT.Rows(0)("Category_Description"))
                 ELMEVEX_POHelpcategory.Product_Details_Id = Val(HelpDT.Rows(0)("Product_Details_Id"))
                 ELMEVEX_POHelpcategory.Product_Details_Description = Trim(HelpDT.Rows(0)("Product_Details_Description"))
+                ELMEVEX_POHelpcategory.Ret = True
             End If
         Catch ex As Exception
             MsgBox(ex.ToString)
