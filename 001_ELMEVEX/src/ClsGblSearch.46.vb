@@ -146,6 +146,7 @@ Partial Public Class clsGblSearch
         If FrmObj.PopulateControls(1, " Item Receipt Help", 1, Trim(StrDefText), True) = True Then
             FrmObj.ShowDialog()
         End If
+        FrmObj.Dispose()
 
         Try
 
@@ -201,8 +202,9 @@ Partial Public Class clsGblSearch
                 LocalELMEVEX_POReceiptType.Roundoffstatus = Trim(CStr(HelpDT.Rows(0).Item("Round_off_status")))
             End If
         Catch ex As Exception
-            ' Ret is set before the other fields, so after an exception the caller gets Ret True
-            ' with only the fields assigned up to that point.
+            ' After an exception every field goes back to its default, so the caller gets Ret
+            ' False.
+            LocalELMEVEX_POReceiptType = New ELMEVEX_POReceiptType
             MsgBox(ex.ToString)
         End Try
 
