@@ -100,6 +100,7 @@ Partial Public Class clsGblSearch
         If frm.PopulateControls(0, "Bill Help", 1, Trim(DefText), True) = True Then
             frm.ShowDialog()
         End If
+        frm.Dispose()
         Dim Bill As BillType
         Try
             If HelpDT.Rows.Count <> 0 Then
@@ -126,6 +127,7 @@ Partial Public Class clsGblSearch
             End If
         Catch ex As Exception
             MsgBox(ex.ToString)
+            Bill.ret = False
         End Try
 
         Return Bill
@@ -220,6 +222,7 @@ Partial Public Class clsGblSearch
         If frm.PopulateControls(0, "Job Work Help", 1, Trim(DefText), True) = True Then
             frm.ShowDialog()
         End If
+        frm.Dispose()
         Dim Pp As ProcPoType
         Try
             If HelpDT.Rows.Count <> 0 Then
@@ -244,6 +247,7 @@ Partial Public Class clsGblSearch
             End If
         Catch ex As Exception
             MsgBox(ex.ToString)
+            Pp.Ret = False
         End Try
 
         Return Pp
@@ -329,6 +333,7 @@ Partial Public Class clsGblSearch
         If frm.PopulateControls(1, "DCOUT Help", 1, Trim(DefText), True) = True Then
             frm.ShowDialog()
         End If
+        frm.Dispose()
         Dim DCOUT As DCOUTTYPE
         Try
             If HelpDT.Rows.Count <> 0 Then
@@ -350,6 +355,7 @@ Partial Public Class clsGblSearch
             End If
         Catch ex As Exception
             MsgBox(ex.ToString)
+            DCOUT.Ret = False
         End Try
 
         Return DCOUT
