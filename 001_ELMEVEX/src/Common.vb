@@ -84,8 +84,8 @@ Module Common
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Critical, Source)
         Finally
-            swFile.Close()
-            fsFile.Close()
+            If Not swFile Is Nothing Then swFile.Close()
+            If Not fsFile Is Nothing Then fsFile.Close()
         End Try
 
 
@@ -167,7 +167,7 @@ Module Common
             If (im.Width > w) Then
                 ' Yes. get Ratio
                 ratio = im.Width / w
-                img = New Bitmap(w, h) 'Copy new imgae into memory
+                img = New Bitmap(w, CInt(Math.Max(1, im.Height / ratio))) 'Copy new imgae into memory
                 ' Set Rectangle
                 Dim b As Rectangle = New Rectangle(0, 0, w, img.Height)
                 ' Redraw
@@ -176,6 +176,7 @@ Module Common
                 g.CompositingQuality = Drawing2D.CompositingQuality.HighQuality
                 g.InterpolationMode = Drawing2D.InterpolationMode.High
                 g.DrawImage(im, b, 0, 0, im.Width, im.Height, GraphicsUnit.Pixel)
+                g.Dispose()
 
 
             Else
@@ -258,8 +259,9 @@ Module Common
         If IsNothing(ImageData) Then
             Return False
         Else
+            Dim io_FileStream As FileStream = Nothing
             Try
-                Dim io_FileStream As New FileStream(FilePath, FileMode.OpenOrCreate, FileAccess.Write)
+                io_FileStream = New FileStream(FilePath, FileMode.Create, FileAccess.Write)
                 Dim io_BinaryWriter As New BinaryWriter(io_FileStream)
                 io_BinaryWriter.Write(ImageData)
                 io_BinaryWriter.Flush()
@@ -269,6 +271,7 @@ Module Common
                 io_FileStream.Dispose()
                 Return True
             Catch ex As Exception
+                If Not io_FileStream Is Nothing Then io_FileStream.Close()
                 Return False
             End Try
         End If
