@@ -16,7 +16,7 @@ Public Class EwayBillhdr
     Private _fromAddr2 As String
     Private _fromPlace As String
     ''' <summary>
-    ''' Pincodes and state codes are Integer, so 0 is both the unset default and a storable value
+    ''' Pincodes and the other state codes are Integer, so 0 is both the unset default and a storable value
     ''' and the two cannot be told apart. Any leading zero is dropped.
     ''' </summary>
     Private _fromPincode As Integer
@@ -25,7 +25,7 @@ Public Class EwayBillhdr
     ''' into the other, so each pair is set separately.
     ''' </summary>
     Private _actFromStateCode As Integer
-    Private _fromStateCode As Integer
+    Private _fromStateCode As String = "0"
     Private _toGstin As String
     Private _toTrdName As String
     Private _toAddr1 As String
