@@ -55,10 +55,11 @@ Partial Public Class FormCustomerMaster
             Using stream = wReq.GetRequestStream()
                 stream.Write(data, 0, data.Length)
             End Using
-            Dim response = wReq.GetResponse()
-            MessageBox.Show("Valid GSTIN")
+            Using response = wReq.GetResponse()
+                MessageBox.Show("Valid GSTIN")
+            End Using
         Catch ex As Exception
-            MessageBox.Show("Invalid GSTIN")
+            MessageBox.Show("Unable to verify GSTIN: " & ex.Message)
         End Try
     End Sub
 
@@ -197,7 +198,7 @@ Partial Public Class FormCustomerMaster
                     Exit Sub
                 End If
 
-                If ds.Tables(0).Rows.Count = 0 Then
+                If ds.Tables.Count = 0 OrElse ds.Tables(0).Rows.Count = 0 Then
                     Exit Sub
                 End If
                 If ds.Tables.Count > 0 Then
