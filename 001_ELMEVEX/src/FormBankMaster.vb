@@ -160,6 +160,8 @@ Public Class FormBankMaster
             MsgBox(ex.Message, MsgBoxStyle.Critical + MsgBoxStyle.ApplicationModal, Me.Text)
             Me.Cursor = Cursors.Default
             Exit Function
+        Finally
+            ServBank.Dispose()
         End Try
 
         ' For New and Edit any nonzero reply counts as success; for Delete only a positive reply
@@ -217,7 +219,7 @@ Public Class FormBankMaster
             xmlstr = servBank.ExecuteQuery(Trim(sqlstr)).OuterXml
             BankSet = GetDataSet(xmlstr, "")
             If BankSet Is Nothing Then Exit Sub
-            If BankSet.Tables(0).Rows.Count = 0 Then Exit Sub
+            If BankSet.Tables.Count = 0 OrElse BankSet.Tables(0).Rows.Count = 0 Then Exit Sub
             If BankSet.Tables.Count > 0 Then
                 TextboxBankCode.Text = Trim(BankSet.Tables(0).Rows(0)("Bank_Code"))
             End If
@@ -323,6 +325,7 @@ Public Class FormBankMaster
             Talt = 1
         Else
             Talt = 0
+            If e.KeyCode = Keys.Enter And Not TextboxBankName.Focused Then SendKeys.Send("{TAB}")
             Exit Sub
         End If
         'NEW
