@@ -294,7 +294,7 @@ Public Class FormCRMReminderold
             ' Lets the window process pending messages between the web call and the check that
             ' follows.
             Application.DoEvents()
-            If dsItemDet.Tables.Count < 0 Then
+            If dsItemDet.Tables.Count = 0 OrElse dsItemDet.Tables(0).Rows.Count = 0 Then
                 MsgBox("No Record Found")
                 Exit Sub
             Else
@@ -305,7 +305,7 @@ Public Class FormCRMReminderold
             dsItemDet = GetDataSet(sQuery, "")
 
             Application.DoEvents()
-            If dsItemDet.Tables.Count < 0 Then
+            If dsItemDet.Tables.Count = 0 OrElse dsItemDet.Tables(0).Rows.Count = 0 Then
                 MsgBox("No Record Found")
                 Exit Sub
             Else
