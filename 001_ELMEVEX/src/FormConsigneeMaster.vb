@@ -280,7 +280,7 @@ Public Class FormConsigneeMaster
         Dim strSql As String
         Dim res As String
         Try
-            strSql = "Select Customer_Code from ELMEVEX_CUSTOMER_MST where Customer_Id=" & Val(TextboxName.Tag)
+            strSql = "Select Consignee_Code from TblConsigneeMaster where Consignee_Id=" & Val(TextboxName.Tag)
             res = objBS.ExecuteQuery(Trim(strSql)).OuterXml
             DS = GetDataSet(res, "")
             If DS Is Nothing Then
@@ -290,7 +290,7 @@ Public Class FormConsigneeMaster
                 Exit Sub
             End If
             If DS.Tables.Count > 0 Then
-                TextBoxCode.Text = Trim(DS.Tables(0).Rows(0)("Customer_Code"))
+                TextBoxCode.Text = Trim(DS.Tables(0).Rows(0)("Consignee_Code"))
             End If
         Catch ex As Exception
 
