@@ -146,6 +146,7 @@ Public Class FormCurrencyMaster
                 resString = 1
             End If
         Catch exp As Exception
+            objService.Dispose()
             Cursor = Cursors.Default
             MsgBox(exp.Message, MsgBoxStyle.Critical, Me.Text)
             Exit Function
@@ -482,6 +483,7 @@ Public Class FormCurrencyMaster
             Talt = 1
         Else
             Talt = 0
+            If e.KeyCode = Keys.Enter And Not txtcurrency.Focused Then SendKeys.Send("{TAB}")
             Exit Sub
         End If
         ' Handles Alt+N
