@@ -338,9 +338,8 @@ Partial Public Class FormCustomSalesPrint
             Dim DsBankImage As New DataSet
 
             DsBankImage = WService.BankImgRetrieve(Val(gblCompId))
-            ' Any exception from here to the matching Catch is absorbed with no message. The
-            ' parameters that would have been set after the failing step stay unset, and execution
-            ' goes on to the currency lookup.
+            ' Any exception from here to the matching Catch is passed on to the outer Catch, which
+            ' shows the message and creates no PDF.
             ' The pictures are written into the "Dont Delete" folder (PictureFolder).
             Try
                 Dim PicFolder As String = PictureFolder()
@@ -349,9 +348,8 @@ Partial Public Class FormCustomSalesPrint
                 If DsImage.Tables.Count > 0 Then
                     If complogo = "Y" Then
                         ' Length is read late-bound on the column value. A blob of 10 bytes or
-                        ' fewer counts as no logo. A DBNull value has no Length member, so it
-                        ' raises here and lands in the Catch above.
-                        If Val(DsImage.Tables(0).Rows(0)("Company_logo").length) > 10 Then
+                        ' fewer counts as no logo, and so does an empty (DBNull) value.
+                        If Not IsDBNull(DsImage.Tables(0).Rows(0)("Company_logo")) AndAlso Val(DsImage.Tables(0).Rows(0)("Company_logo").length) > 10 Then
 
                             Dim byteLogo As Byte()
                             byteLogo = DsImage.Tables(0).Rows(0).Item("Company_logo")
@@ -383,7 +381,7 @@ Partial Public Class FormCustomSalesPrint
                 If imageSeal = "Y" Then
 
                     If DsImage.Tables.Count > 0 Then
-                        If Val(DsImage.Tables(0).Rows(0)("imgseal").length) > 10 Then
+                        If Not IsDBNull(DsImage.Tables(0).Rows(0)("imgseal")) AndAlso Val(DsImage.Tables(0).Rows(0)("imgseal").length) > 10 Then
 
                             Dim byteLogo As Byte()
                             byteLogo = DsImage.Tables(0).Rows(0).Item("imgseal")
@@ -413,7 +411,7 @@ Partial Public Class FormCustomSalesPrint
                 ' than 10 bytes.
                 If DsBanImage.Tables.Count > 0 Then
 
-                    If Val(DsBanImage.Tables(0).Rows(0)("BannerLogo").length) > 10 Then
+                    If Not IsDBNull(DsBanImage.Tables(0).Rows(0)("BannerLogo")) AndAlso Val(DsBanImage.Tables(0).Rows(0)("BannerLogo").length) > 10 Then
 
                         Dim byteLogo As Byte()
                         byteLogo = DsBanImage.Tables(0).Rows(0).Item("BannerLogo")
@@ -442,7 +440,7 @@ Partial Public Class FormCustomSalesPrint
                     If BankQrReq = "Y" Then
                         If DsBankImage.Tables.Count > 0 Then
 
-                            If Val(DsBankImage.Tables(0).Rows(0)("bankimg").length) > 10 Then
+                            If Not IsDBNull(DsBankImage.Tables(0).Rows(0)("bankimg")) AndAlso Val(DsBankImage.Tables(0).Rows(0)("bankimg").length) > 10 Then
 
 
                                 Dim byteLogo As Byte()
@@ -505,7 +503,7 @@ Partial Public Class FormCustomSalesPrint
                 End If
 
             Catch ex As Exception
-
+                Throw
             End Try
 
             Dim SQLstr12 As String
@@ -608,8 +606,8 @@ Partial Public Class FormCustomSalesPrint
             CreatePDF(oRpt, SalesBillNo)
 
         Catch ex As Exception
-            ' Any failure outside the image block ends the print here with only a message, and no
-            ' PDF is created.
+            ' Any failure, including one in the image block, ends the print here with only a
+            ' message, and no PDF is created.
             MsgBox(ex.Message)
 
         End Try
