@@ -249,10 +249,10 @@ Public Class FormCustomerLog
         strsql = " and (Company_Id =" & Val(gblCompId) & " or Common=1) "
         strsql = strsql & " And tc.Active ='Y' and G.GroupName like 'Sundry Debtors'"
         If Trim(GetCompantId) <> "" Then strsql = strsql & " and Customer_Id Not in (" & Trim(GetCompantId) & ")"
-        ' IdFilter returns "" when there are no rows or on any error, and then the list is not
-        ' narrowed by it.
-        strsql = strsql & IdFilter()
+        ' IdFilter returns "" when there are no rows, and then the list is not narrowed by it. If
+        ' it fails, the search is not opened.
         Try
+            strsql = strsql & IdFilter()
             arrHelp = obGblSearch.ELMEVEX_CustomerHelp("", strsql, "")
             If arrHelp.Ret = True Then
                 If arrHelp.Ret = True Then
@@ -318,6 +318,8 @@ Public Class FormCustomerLog
         AP(0).ParameterName = "@userID"
         AP(0).DbType = WovenServ.DbType.Int64
         AP(0).Value = Val(txtusercode.Tag)
+        AxfpSpreadCompany.MaxRows = 0
+        AxfpSpreadCompany.MaxRows = 1
         StrMsg = ObjExp.FillDatasetFromProcedure("Usp_CustomerLog_Dtl_Retrive", AP).OuterXml
         DS = GetDataSet(StrMsg, "")
         If DS.Tables.Count > 0 Then
@@ -340,7 +342,7 @@ Public Class FormCustomerLog
     ''' <summary>
     ''' Returns " and Customer_Id Not in (...)" listing customers already linked to any active user,
     ''' so the search offers each such customer to no one else. For example, ids 5 and 9 give " and
-    ''' Customer_Id Not in (5,9)". It returns "" when there are no ids or on any error.
+    ''' Customer_Id Not in (5,9)". It returns "" when there are no ids; errors go to the caller.
     ''' </summary>
     Private Function IdFilter() As String
         Dim strFilter As String = "", sqlstr As String, StrMsg As String
@@ -359,7 +361,7 @@ Public Class FormCustomerLog
             If DS.Tables.Count <> 0 Then
 
                 For j = 0 To DS.Tables(0).Rows.Count - 1
-                    strFilter = strFilter + (DS.Tables(0).Rows(j).Item("Customer_Id")) + ","
+                    strFilter = strFilter & (DS.Tables(0).Rows(j).Item("Customer_Id")) & ","
                 Next
                 If strFilter <> "" Then
                     ' Removes the trailing comma left by the loop.
@@ -369,6 +371,7 @@ Public Class FormCustomerLog
             End If
 
         Catch ex As Exception
+            Throw
         End Try
         IdFilter = strFilter
     End Function
