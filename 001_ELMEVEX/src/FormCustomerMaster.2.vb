@@ -366,6 +366,7 @@ Partial Public Class FormCustomerMaster
             ' On a service failure the form keeps everything entered, so the user can retry.
             MsgBox(ex.Message, MsgBoxStyle.Critical, Me.Text)
             Me.Cursor = Cursors.Default
+            ws.Dispose()
             Exit Function
         End Try
 
@@ -398,6 +399,7 @@ Partial Public Class FormCustomerMaster
                 End If
                 Me.Cursor = Cursors.Default
                 If TextboxName.Enabled = True Then TextboxName.Focus()
+                ws.Dispose()
                 Exit Function
             End If
         Else
@@ -407,10 +409,12 @@ Partial Public Class FormCustomerMaster
                 MsgBox("Record Deleted", MsgBoxStyle.Information, Me.Text)
                 Me.Cursor = Cursors.Default
                 ClearText()
+                ws.Dispose()
                 Exit Function
             Else
                 MsgBox(Global_Delete_Transaction_Found_Message, MsgBoxStyle.Information, Me.Text)
                 Me.Cursor = Cursors.Default
+                ws.Dispose()
                 Exit Function
             End If
         End If
@@ -445,6 +449,8 @@ Partial Public Class FormCustomerMaster
             If ds.Tables.Count > 0 Then TextBoxCode.Text = Trim(ds.Tables(0).Rows(0).Item("Customer_Code"))
         Catch ex As Exception
 
+        Finally
+            ws.Dispose()
         End Try
 
     End Sub
