@@ -401,6 +401,9 @@ Partial Public Class FormDCReport
                 End If
             End If
 
+            OSTAmount = 0
+            OSPAmount = 0
+            OSBAmount = 0
             With GridOSRecievable
                 GridOSRecievable.MaxRows = Dset.Tables(0).Rows.Count
                 For i = 0 To GridOSRecievable.MaxRows - 1
