@@ -89,6 +89,7 @@ Partial Public Class FormDCReport
                 Exit Function
             End If
 
+            ToTtl = Nothing
             With GridCusDtls
                 ' The grid is sized to the row count exactly. Spread rows are 1-based, which is
                 ' why each data row i is written to grid row i + 1.
@@ -182,7 +183,7 @@ Partial Public Class FormDCReport
             M_DataSet_ReportFormatCreation = GetDataSet(xmlstring, "")
 
             If M_DataSet_ReportFormatCreation Is Nothing Then
-                clearItemCusItemDetails()
+                clearCustomerWisebilldtls()
                 MsgBox("Records Not Found")
                 Exit Function
             ElseIf M_DataSet_ReportFormatCreation.Tables.Count = 0 Then
