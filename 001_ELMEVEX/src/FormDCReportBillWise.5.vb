@@ -205,7 +205,7 @@ Partial Public Class FormDCReportBillWise
             Dim str_From, StrImp, StrHTML As String
             Dim Footer_Value As String
             ' The branch column (column 2) is hidden for the export unless branch display is
-            ' ticked. It is shown again after the file is launched.
+            ' ticked. It is shown again at the end, whether the export succeeds or fails.
             Dim blnbranch As Boolean = ChkBranch.Checked
             str_From = Rep()
             Footer_Value = Footer()
@@ -232,11 +232,6 @@ Partial Public Class FormDCReportBillWise
             ' Excel keeps the file open. A second export under the same name then fails on the
             ' read or the rewrite, and the catch below handles that.
             System.Diagnostics.Process.Start("Excel.exe", HtmlFilePath_For_Write_FileName)
-            With GridDetails
-                .Col = 2
-                .ColHidden = False
-
-            End With
 
         Catch ex As Exception
             ' This matches the text of the file-in-use error, so that case shows a short notice
@@ -246,6 +241,11 @@ Partial Public Class FormDCReportBillWise
             Else
                 MsgBox(ex.ToString, MsgBoxStyle.Information, Me.Text)
             End If
+        Finally
+            With GridDetails
+                .Col = 2
+                .ColHidden = False
+            End With
         End Try
 
     End Sub
@@ -266,8 +266,8 @@ Partial Public Class FormDCReportBillWise
         StrHTML.Append("<td Colspan=12 Align=Center><B><Font Face=Verdana size=0.25>&nbsp; OutStanding Billwise Report &nbsp;</FONT></td>")
         StrHTML.Append("</tr>")
         StrHTML.Append("<TR bordercolordark=White  bordercolorlight=Gray>")
-        StrHTML.Append("<td &nbsp;</td>")
-        StrHTML.Append("<td &nbsp;</td>")
+        StrHTML.Append("<td>&nbsp;</td>")
+        StrHTML.Append("<td>&nbsp;</td>")
         ' This stamp is the time of export, not part of the selected range.
         StrHTML.Append("<td Colspan=10 Align=Center><B><Font Face=Verdana size=0.25>&nbsp; Date :" & Format(Now, "dd/MM/yyyy HH:mm") & "  &nbsp;</FONT></td>")
         StrHTML.Append("</tr>")
