@@ -106,14 +106,16 @@ Partial Public Class FormDeliveryChellan
                 .Col = 5
                 ConFact = Val(.CellTag)
 
-                ' The unit ids are kept in the CellTags. When the actual unit equals the secondary
-                ' unit, the rate is divided by the factor; otherwise it is multiplied.
+                ' The unit ids are kept in the CellTags. When the actual unit is the secondary unit,
+                ' the actual rate and quantity are the secondary ones; otherwise they are converted
+                ' as in the primary branch, the rate divided by the factor and the quantity multiplied.
                 If ActUnit = SecUnit Then
-                    Rate = Format(Val((PriRate / ConFact)), "#0.00")
+                    Rate = PriRate
+                    Qty = PriQty
                 Else
-                    Rate = Format(Val(PriRate * ConFact), "#0.00")
+                    Rate = Format(Val((PriRate / ConFact)), "#0.00")
+                    Qty = Format(Val(PriQty * ConFact), "#0.00")
                 End If
-                Qty = Format(Val(PriQty * ConFact), "#0.00")
                 .Row = introw
                 .Col = COLSec_Rate
                 .Text = Val(Rate)
@@ -258,7 +260,7 @@ Partial Public Class FormDeliveryChellan
                         .Row = i
                         .Col = 3
                         If Val(.CellTag) <> 0 Then
-                            If strOrderid.Contains(.CellTag) = True Then
+                            If ("," & strOrderid).Contains("," & Val(.CellTag) & ",") = True Then
 
                             Else
                                 strOrderid = strOrderid & Val(.CellTag) & ","
