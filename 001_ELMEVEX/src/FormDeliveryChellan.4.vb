@@ -238,7 +238,8 @@ Partial Public Class FormDeliveryChellan
             GridCalculation(1)
 
         Catch ex As Exception
-
+            GridCalculation(1)
+            MsgBox(ex.Message)
         End Try
     End Sub
     Private Sub GetSORefDetails(ByVal getlastSOId As Long)
@@ -260,7 +261,7 @@ Partial Public Class FormDeliveryChellan
             txtContactPerson.Text = ds.Tables(0).Rows(0)("Contact_Person")
             txtContactNo.Text = ds.Tables(0).Rows(0)("Contact_Phone")
         Catch ex As Exception
-
+            MsgBox(ex.Message)
         End Try
     End Sub
 
