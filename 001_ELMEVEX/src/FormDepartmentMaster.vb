@@ -67,8 +67,11 @@ Public Class FormDepartmentMaster
             Case "Help"
                 ' OpType is cleared first because DEPARTMENT_Help does nothing while OpType is
                 ' "New" or "Edit"; this lets the Search button work during an add or edit.
+                Dim PrevOpType As String = OpType
                 OpType = ""
                 DEPARTMENT_Help()
+                ' A cancelled search leaves the description box enabled; the mode is kept then.
+                If TextBoxDescription.Enabled Then OpType = PrevOpType
 
             Case "Print"
                 print()
@@ -150,6 +153,9 @@ Public Class FormDepartmentMaster
             Talt = 1
         Else
             Talt = 0
+            If e.KeyCode = Keys.Enter And Not TextBoxDescription.Focused Then
+                SendKeys.Send("{TAB}")
+            End If
             ' Without Alt held, none of the checks below are reached.
             Exit Sub
         End If
