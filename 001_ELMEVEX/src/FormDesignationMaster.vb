@@ -98,7 +98,10 @@ Public Class FormDesignationMaster
             Talt = 1
         Else
             Talt = 0
-            ' Every key pressed without Alt stops here, so the shortcuts below only work while Alt
+            If e.KeyCode = Keys.Enter And Not TextBoxDescription.Focused Then
+                SendKeys.Send("{TAB}")
+            End If
+            ' Every other key pressed without Alt stops here, so the shortcuts below only work while Alt
             ' is held.
             Exit Sub
         End If
