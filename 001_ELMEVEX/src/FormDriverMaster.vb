@@ -170,6 +170,7 @@ Public Class FormDriverMaster
             Talt = 1
         Else
             Talt = 0
+            If e.KeyCode = Keys.Enter And Not TextboxDriverName.Focused Then System.Windows.Forms.SendKeys.Send("{TAB}")
             Exit Sub
         End If
 
@@ -316,6 +317,7 @@ Public Class FormDriverMaster
             ' The cursor is reset before leaving because there is no Finally block.
             MsgBox(ex.Message, MsgBoxStyle.Critical, Text)
             Me.Cursor = Cursors.Default
+            oWovenServices.Dispose()
 
             Exit Function
         End Try
@@ -348,6 +350,7 @@ Public Class FormDriverMaster
                     MsgBox(ReturnCode, MsgBoxStyle.Critical, Text)
                 End If
                 Me.Cursor = Cursors.Default
+                oWovenServices.Dispose()
                 Exit Function
 
 
@@ -360,10 +363,12 @@ Public Class FormDriverMaster
                 Me.Cursor = Cursors.Default
 
                 Call Init()
+                oWovenServices.Dispose()
                 Exit Function
             Else
                 MsgBox("Transaction Found Can't Delete This Record", MsgBoxStyle.Information, Text)
                 Me.Cursor = Cursors.Default
+                oWovenServices.Dispose()
 
                 Exit Function
             End If
