@@ -140,7 +140,7 @@ Partial Public Class FormEInvoiceLogDetail
     End Function
     ''' <summary>
     ''' Returns the comma-separated sales bill numbers linked to one payment receipt. It returns
-    ''' Nothing after showing a message when the lookup is empty or throws.
+    ''' Nothing after showing a message when the lookup is empty; an exception is passed to the caller.
     ''' </summary>
     Private Function RetSalesBillNo_PaymentReceiptDetails_Report(ByVal PaymentReceiptId As Integer) As String
         Try
@@ -197,8 +197,7 @@ Partial Public Class FormEInvoiceLogDetail
             Return Str
 
         Catch Excp As Exception
-            MsgBox(Excp.Message)
-            Exit Function
+            Throw
         End Try
     End Function
     ''' <summary>
@@ -336,8 +335,8 @@ Partial Public Class FormEInvoiceLogDetail
             strDocument = WoodenServ.FillDatasetFromProcedure("Usp_GetLedgerDetails", prmArray).OuterXml
             DsPassData = GetDataSet(strDocument, "")
 
-            ' Only the first row's EmailId is used, and only when at least one table came back.
-            If DsPassData.Tables.Count <> 0 Then
+            ' Only the first row's EmailId is used, and only when at least one row came back.
+            If DsPassData IsNot Nothing AndAlso DsPassData.Tables.Count <> 0 AndAlso DsPassData.Tables(0).Rows.Count <> 0 Then
                 RptViewer.Tomail = DsPassData.Tables(0).Rows(0).Item("EmailId")
             End If
 
@@ -350,13 +349,13 @@ Partial Public Class FormEInvoiceLogDetail
 
 
             ' The names in ReportDataSource must match the dataset names declared in the RDLC
-            ' exactly, or the report cannot bind. The ledger report takes table 0 and table 2, and
-            ' also table 1 when more than two tables come back.
+            ' exactly, or the report cannot bind. The ledger report takes table 0, and also
+            ' tables 2 and 1 when more than two tables come back.
             If Val(Me.TextBoxCustomer.Tag) <> 0 Then
                 RptViewer.ReportViewer1.LocalReport.DataSources.Add(New ReportDataSource("salesoutstandingreceiptledgerssssss_USP_Sales_Outstanding_Receipt_Report_LEDGER_new_print", DsReport.Tables(0)))
-                ' This line reads Tables(2) before the count check on the next line.
-                RptViewer.ReportViewer1.LocalReport.DataSources.Add(New ReportDataSource("salesoutregreportnews_USP_Sales_Outstanding_Receipt_Report_LEDGER_new_print", DsReport.Tables(2)))
+                ' Tables(2) is read only after the count check.
                 If DsReport.Tables.Count > 2 Then
+                    RptViewer.ReportViewer1.LocalReport.DataSources.Add(New ReportDataSource("salesoutregreportnews_USP_Sales_Outstanding_Receipt_Report_LEDGER_new_print", DsReport.Tables(2)))
                     RptViewer.ReportViewer1.LocalReport.DataSources.Add(New ReportDataSource("DataSet1_USP_Sales_Outstanding_Receipt_Report_LEDGER_new_print", DsReport.Tables(1)))
                 End If
             Else
