@@ -27,6 +27,11 @@ Public Class FormFinancialyearUpdate
 
     Private Function Validate_ToSave() As Boolean
 
+        If Not IsNumeric(cboFinyear.Text) Then
+            MsgBox("Select a valid fiscal year", MsgBoxStyle.Information, Me.Text)
+            cboFinyear.Focus()
+            Return False
+        End If
         Return True
     End Function
 
@@ -37,9 +42,10 @@ Public Class FormFinancialyearUpdate
         Dim ws As New WovenService
         Dim ds As DataSet
 
+        If Not Validate_ToSave() Then Exit Sub
         ws = New WovenService
         Try
-            ' Val turns an empty selection into 0, and 0 is then written as FinYear.
+            ' Val reads the checked selection as the number written as FinYear.
             StrSql = "update ELMEVEX_PARAMETERS_MST set FinYear='" & Val(cboFinyear.Text) & "' where Company_Id=" & gblCompDet.CompanyId & " and Branch_ID= " & gblBranchDet.Branch_Id
             StrXml = ws.ExecuteQuery(StrSql).OuterXml
             ds = GetDataSet(StrXml, "")
