@@ -225,8 +225,8 @@ Public Class FormGSTR
 
             ' Every fragment starts with " and " so it can follow a condition the procedure
             ' already has. Ids pass through Val, so only numbers reach the text. The company
-            ' filter comes from gblCompDet, not from txtCompany.Tag.
-            pReportName = " and prh.Company_Id =" & Val(gblCompDet.CompanyId).ToString
+            ' filter comes from txtCompany.Tag, the company chosen on the form.
+            pReportName = " and prh.Company_Id =" & Val(txtCompany.Tag).ToString
 
             If Not (Val(txtCustomer.Tag) = 0) Then
                 pReportName += " and prh.Supplier_Id=" & Val(txtCustomer.Tag).ToString
@@ -237,11 +237,11 @@ Public Class FormGSTR
             End If
 
             ' The date filter applies only while ChkFromDate is ticked; unticked, every date is
-            ' included. ComboBoxDateType only sets the pickers. Style 112 turns PurDate into
+            ' included. With ComboBoxDateType on "On", both ends use the from date. Style 112 turns PurDate into
             ' yyyymmdd text with no time part, so DtToYMD must give the same form for BETWEEN to
             ' compare whole days. Both ends are inclusive.
             If ChkFromDate.Checked Then
-                pReportName += " and convert(varchar(10),prh.PurDate,112) Between '" & DtToYMD(DateTimePickerFromDate.Value) & "' and '" & DtToYMD(DateTimePickerToDate.Value) & "'"
+                pReportName += " and convert(varchar(10),prh.PurDate,112) Between '" & DtToYMD(DateTimePickerFromDate.Value) & "' and '" & DtToYMD(If(Me.ComboBoxDateType.SelectedIndex = 1, DateTimePickerFromDate.Value, DateTimePickerToDate.Value)) & "'"
             End If
 
             pXmlParam.ParameterName = "@Strcon"
@@ -280,8 +280,8 @@ Public Class FormGSTR
             Dim TotFinalCessAmt As Double = 0
             Dim DtRows() As DataRow
 
-            ' Any error while counting is caught here and ignored, so the report still opens with
-            ' whatever totals were reached.
+            ' Any error while counting is caught here and shown, and the report is not opened
+            ' with partial totals.
             Try
                 If pDataSet.Tables(0).Rows.Count <> 0 Then
                     ' Counts distinct supplier names by repeatedly taking the first remaining row,
@@ -324,7 +324,8 @@ Public Class FormGSTR
                     Next
                 End If
             Catch ex As Exception
-
+                MsgBox(ex.Message)
+                Exit Function
             End Try
 
             Dim f As New frmRDLCReportViewer
@@ -377,6 +378,7 @@ Public Class FormGSTR
     Private Function Excel_GSTR1_Report()
         Application.DoEvents()
         Me.Cursor = Cursors.WaitCursor
+        Dim EXL_Apps As Excel.Application = Nothing
 
         Dim pReportName As String = ""
         Dim pOutputXml As String
@@ -406,7 +408,7 @@ Public Class FormGSTR
 
             ' This is the same filter as in GSTR_Report. Change both together or the sheet and the
             ' printed report will disagree.
-            pReportName = " and prh.Company_Id =" & Val(gblCompDet.CompanyId).ToString
+            pReportName = " and prh.Company_Id =" & Val(txtCompany.Tag).ToString
 
             If Not (Val(txtCustomer.Tag) = 0) Then
                 pReportName += " and prh.Supplier_Id=" & Val(txtCustomer.Tag).ToString
@@ -417,7 +419,7 @@ Public Class FormGSTR
             End If
 
             If ChkFromDate.Checked Then
-                pReportName += " and Convert(varchar(10),prh.PurDate,112) Between '" & DtToYMD(DateTimePickerFromDate.Value) & "' and '" & DtToYMD(DateTimePickerToDate.Value) & "'"
+                pReportName += " and Convert(varchar(10),prh.PurDate,112) Between '" & DtToYMD(DateTimePickerFromDate.Value) & "' and '" & DtToYMD(If(Me.ComboBoxDateType.SelectedIndex = 1, DateTimePickerFromDate.Value, DateTimePickerToDate.Value)) & "'"
             End If
 
             pXmlParam.ParameterName = "@Strcon"
@@ -491,12 +493,14 @@ Public Class FormGSTR
                     Next
                 End If
             Catch ex As Exception
-
+                MsgBox(ex.Message)
+                Me.Cursor = Cursors.Default
+                Exit Function
             End Try
             Application.DoEvents()
 
             ''*****Excel Format Starts*****
-            Dim EXL_Apps As New Excel.Application
+            EXL_Apps = New Excel.Application
             Dim EXL_WkSht As Excel.Worksheet
 
             ' Workbooks.Add creates a new workbook, and Worksheets.Add inserts a fresh sheet into
@@ -671,10 +675,11 @@ Public Class FormGSTR
             saveOpenFile.ShowDialog()
             Dim blnFileOpen As Boolean = True
             If saveOpenFile.FileName <> "" Then
-                ' ".xlsx" is appended to whatever name the dialog returned. An empty name means
-                ' the dialog was cancelled: nothing is saved and only the COM references are
-                ' released.
-                strActualFile = saveOpenFile.FileName & ".xlsx"
+                ' ".xlsx" is appended to the name the dialog returned unless it already ends with
+                ' it. An empty name means the dialog was cancelled: nothing is saved, Excel is quit
+                ' and the COM references are released.
+                strActualFile = saveOpenFile.FileName
+                If Not strActualFile.EndsWith(".xlsx", StringComparison.OrdinalIgnoreCase) Then strActualFile &= ".xlsx"
 
                 Try
                     EXL_WkSht.SaveAs(strActualFile)
@@ -682,15 +687,27 @@ Public Class FormGSTR
                     releaseObject(EXL_Apps)
                     releaseObject(EXL_WkSht)
                     MessageBox.Show("Report Exported Successfully", Me.Text, MessageBoxButtons.OK)
-                Catch
+                Catch ex As Exception
+                    MsgBox(ex.Message)
+                    EXL_Apps.DisplayAlerts = False
+                    EXL_Apps.Quit()
+                    releaseObject(EXL_Apps)
+                    releaseObject(EXL_WkSht)
                 End Try
             Else
+                EXL_Apps.DisplayAlerts = False
+                EXL_Apps.Quit()
                 releaseObject(EXL_Apps)
                 releaseObject(EXL_WkSht)
             End If
         Catch ex As Exception
             MsgBox(ex.Message)
             Me.Cursor = Cursors.Default
+            If EXL_Apps IsNot Nothing Then
+                EXL_Apps.DisplayAlerts = False
+                EXL_Apps.Quit()
+                releaseObject(EXL_Apps)
+            End If
         End Try
     End Function
 
@@ -1097,16 +1114,14 @@ Public Class FormGSTR
 
             ' "On" copies the to date into the from date and locks the to date; Condition then
             ' uses only the from date.
-            DateTimePickerFromDate.Text = DateTimePickerToDate.Text
+            DateTimePickerFromDate.Value = DateTimePickerToDate.Value
             DateTimePickerFromDate.Enabled = True
             DateTimePickerToDate.Enabled = False
 
         ElseIf Me.ComboBoxDateType.SelectedIndex = 2 Then 'Month To Date
             DateTimePickerFromDate.Enabled = False
-            ' The text is day-first ("01/", then the month, then the year), so it lands on the
-            ' first of the month only when the current culture reads dates day-first. Example:
-            ' month 3 gives "01/3/" followed by the year.
-            DateTimePickerFromDate.Text = "01/" & Today.Month.ToString & "/" & Today.Year.ToString
+            ' The from date is set to the first day of the current month, whatever the culture.
+            DateTimePickerFromDate.Value = New Date(Today.Year, Today.Month, 1)
             DateTimePickerToDate.Enabled = True
 
         ElseIf Me.ComboBoxDateType.SelectedIndex = 3 Then 'Year to Date
@@ -1179,7 +1194,7 @@ Public Class FormGSTR
         pELMEVEX_PurchaseBillType = New clsGblSearch.ELMEVEX_PurchaseBillType
         Try
 
-            Cond = Cond & " And H.Company_Id =" & Val(gblCompDet.CompanyId)
+            Cond = Cond & " And H.Company_Id =" & Val(txtCompany.Tag)
 
             If Val(txtCustomer.Tag) > 0 Then
                 Cond = Cond & " And H.Supplier_Id = " & Val(txtCustomer.Tag)
