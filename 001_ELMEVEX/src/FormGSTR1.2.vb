@@ -22,6 +22,8 @@ Partial Public Class FormGSTR1
         Application.DoEvents()
 
         Me.Cursor = Cursors.WaitCursor
+        Dim ExcelApp As Excel.Application = Nothing
+        Dim ExcelWorkBook As Excel.Workbook = Nothing
         Try
 
             Dim StrCon As String = ""
@@ -151,15 +153,13 @@ Partial Public Class FormGSTR1
                 End If
 
             Catch ex As Exception
-
+                Throw
             End Try
 
             Application.DoEvents()
 
 Skip1:
 
-            Dim ExcelApp As Excel.Application
-            Dim ExcelWorkBook As Excel.Workbook
             Dim ExcelWorkSheet As Excel.Worksheet
 
             ExcelApp = New Excel.ApplicationClass
@@ -355,14 +355,17 @@ Skip1:
             Me.Cursor = Cursors.Default
             Dim CommFileName As String = ""
             Dim save As New System.Windows.Forms.SaveFileDialog()
-            ' Cancelling the dialog leaves FileName empty, and the Else branch then releases the
-            ' Excel objects without saving.
+            ' Cancelling the dialog leaves FileName empty, and the Else branch then closes Excel
+            ' and releases its objects without saving.
             save.ShowDialog()
             Dim [Resume] As Boolean = True
             If Not save.FileName = "" Then
-                ' ".xlsx" is always appended to the chosen name. For example, "Sales" is saved as
+                ' ".xlsx" is appended to the chosen name unless it already ends with it. For example, "Sales" is saved as
                 ' "Sales.xlsx".
-                CommFileName = save.FileName + ".xlsx"
+                CommFileName = save.FileName
+                If Not CommFileName.EndsWith(".xlsx", System.StringComparison.OrdinalIgnoreCase) Then
+                    CommFileName = CommFileName + ".xlsx"
+                End If
                 Try
                     ExcelWorkSheet.SaveAs(CommFileName)
                     ExcelApp.Quit()
@@ -371,19 +374,35 @@ Skip1:
                     MessageBox.Show("Report Exported Successfully", Me.Text, MessageBoxButtons.OK)
 
                 Catch
-
+                    Throw
                 End Try
             Else
+                QuitExcel(ExcelApp, ExcelWorkBook)
                 releaseObject(ExcelApp)
                 releaseObject(ExcelWorkSheet)
             End If
 
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.OkOnly)
+            If ExcelApp IsNot Nothing Then
+                QuitExcel(ExcelApp, ExcelWorkBook)
+                releaseObject(ExcelApp)
+            End If
             Me.Cursor = Cursors.Default
             Exit Function
         End Try
     End Function
+
+    Private Sub QuitExcel(ByVal ExcelApp As Excel.Application, ByVal ExcelWorkBook As Excel.Workbook)
+        Try
+            If ExcelWorkBook IsNot Nothing Then ExcelWorkBook.Close(False)
+        Catch
+        End Try
+        Try
+            If ExcelApp IsNot Nothing Then ExcelApp.Quit()
+        Catch
+        End Try
+    End Sub
 
 #End Region
 
