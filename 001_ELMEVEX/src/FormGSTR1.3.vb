@@ -15,6 +15,7 @@ Partial Public Class FormGSTR1
     Private Function Excel_GSTR1_Report_Summary()
         Application.DoEvents()
         Me.Cursor = Cursors.WaitCursor
+        Dim oExcel As Excel.Application = Nothing
 
         Try
 
@@ -159,18 +160,19 @@ Partial Public Class FormGSTR1
                         End If
                         If dsExcel.Tables(0).Rows.Count = 0 Then
                             ' Leaving the inner Try once the table is empty is the normal end of
-                            ' the loop. An exception here keeps the counts and totals reached so
-                            ' far, and the sheet is still built.
+                            ' the loop. An exception here is passed to the outer handler, which
+                            ' reports it, and no sheet is built.
                             Exit Try
                         End If
                     Next
                 End If
                 Application.DoEvents()
             Catch ex As Exception
+                Throw
             End Try
 
 
-            Dim oExcel As New Excel.Application
+            oExcel = New Excel.Application
             Dim oBook As Excel.Workbook
             Dim oSheet As Excel.Worksheet
 
@@ -337,7 +339,7 @@ Partial Public Class FormGSTR1
 
                     .Cells(Cnt, 4).Value = dr("Sales_Bill_No")
                     .Cells(Cnt, 4).BorderAround(, Excel.XlBorderWeight.xlThin, 48, RGB(156, 156, 156))
-                    .Cells(Cnt, 4).NumberFormat = "dd-MMM-yy"
+                    .Cells(Cnt, 4).NumberFormat = "General"
 
                     .Cells(Cnt, 5).Value = dr("Total_Amount")
                     .Cells(Cnt, 5).BorderAround(, Excel.XlBorderWeight.xlThin, 48, RGB(156, 156, 156))
@@ -375,10 +377,9 @@ Partial Public Class FormGSTR1
 
                     Application.DoEvents()
                 Next
-                ' H4 is overwritten with a live sum of the detail SGST column, replacing the
-                ' Tsgstamt value written earlier. With details in rows 6 to 20 the formula is
-                ' =SUM(H6:H20).
-                .Cells(4, 8).Formula = "=SUM(H6:H" & Cnt.ToString() & ")"
+                ' H4 holds the Tsgstamt value, which counts each bill's SGST once rather than
+                ' once per detail line.
+                .Cells(4, 8).Value = Tsgstamt
                 .Cells(4, 8).BorderAround(, Excel.XlBorderWeight.xlThin, 48, RGB(156, 156, 156))
 
             End With
@@ -393,17 +394,25 @@ Partial Public Class FormGSTR1
             ' A cancelled dialog leaves FileName empty. Nothing is saved, and the Excel objects
             ' are still released.
             If oDialog.FileName <> "" Then
-                ' ".xlsx" is always appended to the chosen name.
-                m_FileName = oDialog.FileName & ".xlsx"
+                ' ".xlsx" is appended to the chosen name unless it already ends with it.
+                m_FileName = oDialog.FileName
+                If Not m_FileName.EndsWith(".xlsx", StringComparison.OrdinalIgnoreCase) Then m_FileName &= ".xlsx"
                 Try
                     oSheet.SaveAs(m_FileName)
                     oExcel.Quit()
                     releaseObject(oExcel)
                     releaseObject(oSheet)
                     MessageBox.Show("Report Exported Successfully", Me.Text, MessageBoxButtons.OK)
-                Catch
+                Catch ex As Exception
+                    MsgBox(ex.Message)
+                    oBook.Close(False)
+                    oExcel.Quit()
+                    releaseObject(oExcel)
+                    releaseObject(oSheet)
                 End Try
             Else
+                oBook.Close(False)
+                oExcel.Quit()
                 releaseObject(oExcel)
                 releaseObject(oSheet)
             End If
@@ -412,6 +421,11 @@ Partial Public Class FormGSTR1
         Catch ex As Exception
             MsgBox(ex.Message)
             Me.Cursor = Cursors.Default
+            If oExcel IsNot Nothing Then
+                oExcel.DisplayAlerts = False
+                oExcel.Quit()
+                releaseObject(oExcel)
+            End If
         End Try
     End Function
 
