@@ -352,6 +352,8 @@ Partial Public Class FormGSTR1
         Catch ex As Exception
             MsgBox(ex.Message)
             Cursor = Cursors.Default
+        Finally
+            Cursor = Cursors.Default
         End Try
     End Function
 
