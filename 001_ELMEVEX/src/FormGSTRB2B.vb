@@ -264,9 +264,8 @@ Public Class FormGSTRB2B
 
             sSql = ""
 
-            ' The company comes from gblCompDet, not from the company box, so the report covers
-            ' the logged-in company.
-            sSql = sSql & " and SBH.Company_Id =" & Val(gblCompDet.CompanyId).ToString & " and isnull(C.GSTNo,'') <> ''"
+            ' The company comes from the company box, as in the customer lookup.
+            sSql = sSql & " and SBH.Company_Id =" & Val(txtCompany.Tag).ToString & " and isnull(C.GSTNo,'') <> ''"
             If Val(txtCustomer.Tag) <> 0 Then
                 sSql = sSql & " and SBH.Customer_Id=" & Val(txtCustomer.Tag).ToString
             End If
@@ -281,7 +280,7 @@ Public Class FormGSTRB2B
             If ChkFromDate.Checked = True Then
                 ' Converting with style 112 drops the time, so bills dated at any time on the To
                 ' date still fall inside the range.
-                sSql = sSql & " and convert(varchar(10),SBH.Sales_Bill_Date,112) Between '" & DtToYMD(DateTimePickerFromDate.Value) & "' and '" & DtToYMD(DateTimePickerToDate.Value) & "'"
+                sSql = sSql & " and convert(varchar(10),SBH.Sales_Bill_Date,112) Between '" & DtToYMD(DateTimePickerFromDate.Value) & "' and '" & DtToYMD(If(ComboBoxDateType.SelectedIndex = 1, DateTimePickerFromDate.Value, DateTimePickerToDate.Value)) & "'"
 
             End If
 
@@ -329,8 +328,8 @@ Public Class FormGSTRB2B
             Dim TotalCustomer As Long = 0
             Dim TotalCess As Long = 0
 
-            ' Any error while counting is swallowed by the empty Catch below, and the report still
-            ' opens with the totals reached so far.
+            ' Any error while counting is shown by the Catch below, and the report is not opened
+            ' with partial totals.
             Try
 
 
@@ -381,7 +380,8 @@ Public Class FormGSTRB2B
 
                 End If
             Catch ex As Exception
-
+                MsgBox(ex.Message)
+                Exit Function
             End Try
             Dim frm As New frmRDLCReportViewer()
             ' The RDLC is loaded from the RDLC folder beside the executable.
@@ -465,13 +465,14 @@ Public Class FormGSTRB2B
         Dim dsSales As New System.Data.DataSet
         Dim ds As New System.Data.DataSet
         Dim Dsmain As New System.Data.DataSet
+        Dim excelApp As Excel.Application = Nothing
 
         Try
 
 
             sSql = ""
 
-            sSql = sSql & " and SBH.Company_Id =" & Val(gblCompDet.CompanyId).ToString & " and isnull(C.GSTNo,'') <> ''"
+            sSql = sSql & " and SBH.Company_Id =" & Val(txtCompany.Tag).ToString & " and isnull(C.GSTNo,'') <> ''"
             If Val(txtCustomer.Tag) <> 0 Then
                 sSql = sSql & " and SBH.Customer_Id=" & Val(txtCustomer.Tag).ToString
             End If
@@ -482,9 +483,9 @@ Public Class FormGSTRB2B
 
 
             If ChkFromDate.Checked = True Then
-                ' Here the date column is compared directly with the yyyymmdd bounds, without the
-                ' style-112 conversion used in GSTR1_Report.
-                sSql = sSql & " and SBH.Sales_Bill_Date Between '" & DtToYMD(DateTimePickerFromDate.Value) & "' and '" & DtToYMD(DateTimePickerToDate.Value) & "'"
+                ' As in GSTR1_Report, the style-112 conversion drops the time, so bills dated at
+                ' any time on the To date still fall inside the range.
+                sSql = sSql & " and convert(varchar(10),SBH.Sales_Bill_Date,112) Between '" & DtToYMD(DateTimePickerFromDate.Value) & "' and '" & DtToYMD(If(ComboBoxDateType.SelectedIndex = 1, DateTimePickerFromDate.Value, DateTimePickerToDate.Value)) & "'"
 
             End If
 
@@ -504,16 +505,19 @@ Public Class FormGSTRB2B
             Application.DoEvents()
             If dsSales Is Nothing Then
 
+                Me.Cursor = Cursors.Default
                 MsgBox("Records Not Found")
                 Exit Function
 
             ElseIf dsSales.Tables.Count = 0 Then
 
+                Me.Cursor = Cursors.Default
                 MsgBox("Records Not Found")
                 Exit Function
 
             ElseIf dsSales.Tables(0).Rows.Count = 0 Then
 
+                Me.Cursor = Cursors.Default
                 MsgBox("Records Not Found")
                 Exit Function
 
@@ -561,14 +565,16 @@ Public Class FormGSTRB2B
                     Next
                 End If
             Catch ex As Exception
-
+                MsgBox(ex.Message)
+                Me.Cursor = Cursors.Default
+                Exit Function
             End Try
 
             Application.DoEvents()
 
-            ' Starts a separate Excel instance through Interop. Quit is called only after SaveAs
-            ' succeeds.
-            Dim excelApp As Excel.Application = New Excel.ApplicationClass()
+            ' Starts a separate Excel instance through Interop. Quit is called once the workbook
+            ' is saved or discarded.
+            excelApp = New Excel.ApplicationClass()
 
             Dim excelSheet1 As Excel.Worksheet
 
@@ -765,21 +771,29 @@ Public Class FormGSTRB2B
             Dim result As Boolean = True
 
             If sfdFileSaver.FileName <> "" Then
-                ' ".xlsx" is always appended to the chosen name, e.g. "b2b" becomes "b2b.xlsx".
-                exlinvSaveFile = sfdFileSaver.FileName & ".xlsx"
+                ' ".xlsx" is appended to the chosen name unless it already ends with it, e.g. "b2b"
+                ' becomes "b2b.xlsx".
+                exlinvSaveFile = sfdFileSaver.FileName
+                If Not exlinvSaveFile.EndsWith(".xlsx", StringComparison.OrdinalIgnoreCase) Then exlinvSaveFile &= ".xlsx"
 
-                ' A failed save shows no message, because the Catch is empty.
+                ' A failed save shows its message, and Excel is still closed.
                 Try
                     excelSheet1.SaveAs(exlinvSaveFile)
                     excelApp.Quit()
                     releaseObject(excelApp)
                     releaseObject(excelSheet1)
 
-                Catch
-
+                Catch ex As Exception
+                    MsgBox(ex.Message)
+                    excelApp.DisplayAlerts = False
+                    excelApp.Quit()
+                    releaseObject(excelApp)
+                    releaseObject(excelSheet1)
                 End Try
 
             Else
+                excelApp.DisplayAlerts = False
+                excelApp.Quit()
                 releaseObject(excelApp)
                 releaseObject(excelSheet1)
 
@@ -788,6 +802,11 @@ Public Class FormGSTRB2B
         Catch ex As Exception
             MsgBox(ex.Message)
             Me.Cursor = Cursors.Default
+            If excelApp IsNot Nothing Then
+                excelApp.DisplayAlerts = False
+                excelApp.Quit()
+                releaseObject(excelApp)
+            End If
         End Try
 
 
@@ -1224,8 +1243,7 @@ Public Class FormGSTRB2B
 
         ElseIf ComboBoxDateType.SelectedIndex = 1 Then
 
-            ' The value is copied as text through the dd/MM/yyyy custom format.
-            DateTimePickerFromDate.Text = DateTimePickerToDate.Text
+            DateTimePickerFromDate.Value = DateTimePickerToDate.Value
             DateTimePickerFromDate.Enabled = True
             DateTimePickerToDate.Enabled = False
 
@@ -1233,9 +1251,8 @@ Public Class FormGSTRB2B
 
             DateTimePickerFromDate.Enabled = False
 
-            ' The month is not zero-padded, so the text looks like "01/8/" followed by the year,
-            ' and it is assigned through the picker's Text.
-            DateTimePickerFromDate.Text = "01/" & Today.Month.ToString & "/" & Today.Year.ToString
+            ' The from date is set to the first day of the current month, whatever the culture.
+            DateTimePickerFromDate.Value = New Date(Today.Year, Today.Month, 1)
             DateTimePickerToDate.Enabled = True
 
         ElseIf ComboBoxDateType.SelectedIndex = 3 Then
@@ -1292,7 +1309,7 @@ Public Class FormGSTRB2B
         txtInvoiceNo_KeyDown(sender, pe)
     End Sub
     ''' <summary>
-    ''' Sales-bill lookup for the logged-in company and gblFiscalYear. It shows bills of Type 'R'
+    ''' Sales-bill lookup for the chosen company and gblFiscalYear. It shows bills of Type 'R'
     ''' only, narrowed to the chosen customer when one is set.
     ''' </summary>
     Private Sub SalesBill_Help()
@@ -1301,7 +1318,7 @@ Public Class FormGSTRB2B
         Dim BillObj As New clsGblSearch
         Dim Bill As New clsGblSearch.ELMEVEX_SalesBillType
         Try
-            StrSearch = " And SBH.Company_Id = " & Val(gblCompDet.CompanyId)
+            StrSearch = " And SBH.Company_Id = " & Val(txtCompany.Tag)
             If Val(txtCustomer.Tag) > 0 Then
                 StrSearch = StrSearch & " And SBH.Customer_Id = " & Val(txtCustomer.Tag)
             End If
