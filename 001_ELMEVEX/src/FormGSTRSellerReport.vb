@@ -210,9 +210,13 @@ Public Class FormGSTRSellerReport
             If ChkFromDate.Checked = True Then
                 ' Style 112 renders the date as yyyymmdd text, so BETWEEN compares strings. It
                 ' orders correctly only while DtToYMD yields the same eight-digit form, and both
-                ' ends are inclusive. With ChkFromDate cleared, no date limit applies. The date
-                ' type combo is not read here; for "On" the two pickers simply start out equal.
-                Cond &= " and convert(varchar(10),PBH.PurInvDate,112) Between '" & DtToYMD(DateTimePickerFromDate.Value) & "' and '" & DtToYMD(DateTimePickerToDate.Value) & "'"
+                ' ends are inclusive. With ChkFromDate cleared, no date limit applies. For "On"
+                ' (index 1) only the From date is compared.
+                If ComboBoxDateType.SelectedIndex = 1 Then
+                    Cond &= " and convert(varchar(10),PBH.PurInvDate,112) = '" & DtToYMD(DateTimePickerFromDate.Value) & "'"
+                Else
+                    Cond &= " and convert(varchar(10),PBH.PurInvDate,112) Between '" & DtToYMD(DateTimePickerFromDate.Value) & "' and '" & DtToYMD(DateTimePickerToDate.Value) & "'"
+                End If
             End If
 
             DbCompanyId.ParameterName = "@Strcon"
@@ -345,7 +349,7 @@ Public Class FormGSTRSellerReport
                     ' suppliers finish in 2 passes. The loop bound is only an upper limit, and
                     ' Exit For stops the loop once the table is empty.
                     For i As Integer = 0 To DSTable2.Tables(0).Rows.Count - 1
-                        Dim drr() As DataRow = DSTable2.Tables(0).Select("Supplier_Name='" & DSTable2.Tables(0).Rows(0)("Supplier_Name").ToString & "'")
+                        Dim drr() As DataRow = DSTable2.Tables(0).Select("Supplier_Name='" & DSTable2.Tables(0).Rows(0)("Supplier_Name").ToString.Replace("'", "''") & "'")
                         If drr.Length <> 0 Then
                             Supplier_EWCount += 1
                             For j As Integer = 0 To drr.Length - 1
@@ -365,8 +369,8 @@ Public Class FormGSTRSellerReport
                         Dim drr() As DataRow = DSTable1.Tables(0).Select("PO_Receipt_Id='" & DSTable1.Tables(0).Rows(0)("PO_Receipt_Id").ToString & "'")
                         If drr.Length <> 0 Then
                             Invoice_Count += 1
-                            Tot_InvoiceValue = Tot_InvoiceValue + drr(0)("Net_Amount")
-                            Tot_CessAmount = Tot_CessAmount + drr(0)("CessAmount")
+                            If Not IsDBNull(drr(0)("Net_Amount")) Then Tot_InvoiceValue = Tot_InvoiceValue + drr(0)("Net_Amount")
+                            If Not IsDBNull(drr(0)("CessAmount")) Then Tot_CessAmount = Tot_CessAmount + drr(0)("CessAmount")
                             For j As Integer = 0 To drr.Length - 1
                                 DSTable1.Tables(0).Rows.Remove(drr(j))
                             Next
@@ -385,6 +389,7 @@ Public Class FormGSTRSellerReport
             Dim ExcelApp As New Excel.ApplicationClass
             Dim ExcelSheet As Excel.Worksheet = ExcelApp.Workbooks.Add.Worksheets.Add
 
+            Try
             With ExcelSheet
 
                 .Columns(1).ColumnWidth = 20
@@ -548,6 +553,13 @@ Public Class FormGSTRSellerReport
                 .Cells(4, 8).BorderAround(, Excel.XlBorderWeight.xlThin, 48, RGB(156, 156, 156))
 
             End With
+            Catch ex As Exception
+                ExcelApp.DisplayAlerts = False
+                ExcelApp.Quit()
+                releaseObject(ExcelApp)
+                releaseObject(ExcelSheet)
+                Throw
+            End Try
 
 
             Me.Cursor = Cursors.Default
@@ -564,15 +576,22 @@ Public Class FormGSTRSellerReport
                 strExcelFileName = saveFileDialog1.FileName & ".xlsx"
                 Try
                     ' Excel is quit before the COM references are released. A failure while saving
-                    ' or quitting is swallowed with no message.
+                    ' or quitting is shown, and Excel is then closed without saving.
                     ExcelSheet.SaveAs(strExcelFileName)
                     ExcelApp.Quit()
                     releaseObject(ExcelApp)
                     releaseObject(ExcelSheet)
                     MessageBox.Show("Report Exported Successfully", Me.Text, MessageBoxButtons.OK)
                 Catch ex As Exception
+                    MessageBox.Show(ex.Message, Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+                    ExcelApp.DisplayAlerts = False
+                    ExcelApp.Quit()
+                    releaseObject(ExcelApp)
+                    releaseObject(ExcelSheet)
                 End Try
             Else
+                ExcelApp.DisplayAlerts = False
+                ExcelApp.Quit()
                 releaseObject(ExcelApp)
                 releaseObject(ExcelSheet)
             End If
@@ -625,12 +644,12 @@ Public Class FormGSTRSellerReport
             ods = GetDataSet(Pros, "")
             If ods Is Nothing Then
                 MsgBox("Records Not Found")
-
+                Me.Cursor = Cursors.Default
                 Exit Function
             Else
                 If ods.Tables.Count = 0 Then
                     MsgBox("Records Not Found")
-
+                    Me.Cursor = Cursors.Default
                     Exit Function
                 End If
             End If
@@ -638,7 +657,7 @@ Public Class FormGSTRSellerReport
 
             If ods.Tables(0).Rows.Count = 0 Then
                 MsgBox("Records Not Found")
-
+                Me.Cursor = Cursors.Default
                 Exit Function
             End If
 
@@ -680,19 +699,19 @@ Public Class FormGSTRSellerReport
             Application.DoEvents()
             If DSTable Is Nothing Then
                 MsgBox("Records Not Found")
-
+                Me.Cursor = Cursors.Default
                 Exit Function
             Else
                 If DSTable.Tables.Count = 0 Then
                     MsgBox("Records Not Found")
-
+                    Me.Cursor = Cursors.Default
                     Exit Function
                 End If
             End If
 
             If DSTable.Tables(0).Rows.Count = 0 Then
                 MsgBox("Records Not Found")
-
+                Me.Cursor = Cursors.Default
                 Exit Function
             End If
 
@@ -706,7 +725,7 @@ Public Class FormGSTRSellerReport
 
             If Val(txtSeller.Tag) = 0 Then
             Else
-                strReportPeriod = " For the Customer : " & Trim(txtSeller.Text)
+                custName = " For the Customer : " & Trim(txtSeller.Text)
             End If
 
             Application.DoEvents()
@@ -1013,20 +1032,19 @@ Public Class FormGSTRSellerReport
     ''' <summary>
     ''' Indexes follow the designer list: 0 Custom, 1 On, 2 Month to Date, 3 Year to Date. For On,
     ''' From takes the To date and To is locked. For the to-date types, From is locked at the first
-    ''' of the month or year. These strings are day-first, so the picker parses them according to
-    ''' the current culture.
+    ''' of the month or year; "01/01/" reads the same in any culture.
     ''' </summary>
     Private Sub ComboBoxDateType_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ComboBoxDateType.SelectedIndexChanged
         If ComboBoxDateType.SelectedIndex = 0 Then
             DateTimePickerFromDate.Enabled = True
             DateTimePickerToDate.Enabled = True
         ElseIf ComboBoxDateType.SelectedIndex = 1 Then
-            DateTimePickerFromDate.Text = DateTimePickerToDate.Text
+            DateTimePickerFromDate.Value = DateTimePickerToDate.Value
             DateTimePickerFromDate.Enabled = True
             DateTimePickerToDate.Enabled = False
         ElseIf ComboBoxDateType.SelectedIndex = 2 Then
             DateTimePickerFromDate.Enabled = False
-            DateTimePickerFromDate.Text = "01/" & Today.Month.ToString & "/" & Today.Year.ToString
+            DateTimePickerFromDate.Value = New Date(Today.Year, Today.Month, 1)
             DateTimePickerToDate.Enabled = True
         ElseIf ComboBoxDateType.SelectedIndex = 3 Then
             DateTimePickerFromDate.Enabled = False
