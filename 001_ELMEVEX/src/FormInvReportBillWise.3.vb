@@ -73,7 +73,7 @@ Partial Public Class FormInvReportBillWise
 
                 ' This builds one line from the header fields, e.g. "12 Mill Rd,Unit 4,Leeds -
                 ' LS1" from Address1, Address2, City and Zip_Code.
-                companyAddress = Trim(Ds.Tables(0).Rows(0).Item("Address1")) + "," + Trim(Ds.Tables(0).Rows(0).Item("Address2")) + "," + Trim(Ds.Tables(0).Rows(0).Item("City")) + " - " + Trim(Ds.Tables(0).Rows(0).Item("Zip_Code"))
+                companyAddress = Trim(Ds.Tables(0).Rows(0).Item("Address1").ToString()) + "," + Trim(Ds.Tables(0).Rows(0).Item("Address2").ToString()) + "," + Trim(Ds.Tables(0).Rows(0).Item("City").ToString()) + " - " + Trim(Ds.Tables(0).Rows(0).Item("Zip_Code").ToString())
 
             End If
             sqlcustomer_Id.ParameterName = "@Customer_Id"
@@ -204,7 +204,7 @@ Partial Public Class FormInvReportBillWise
 
             Else
 
-                companyAddress = Trim(Ds.Tables(0).Rows(0).Item("Address1")) + "," + Trim(Ds.Tables(0).Rows(0).Item("Address2")) + "," + Trim(Ds.Tables(0).Rows(0).Item("City")) + " - " + Trim(Ds.Tables(0).Rows(0).Item("Zip_Code"))
+                companyAddress = Trim(Ds.Tables(0).Rows(0).Item("Address1").ToString()) + "," + Trim(Ds.Tables(0).Rows(0).Item("Address2").ToString()) + "," + Trim(Ds.Tables(0).Rows(0).Item("City").ToString()) + " - " + Trim(Ds.Tables(0).Rows(0).Item("Zip_Code").ToString())
 
             End If
             SqlStrCond.ParameterName = "@StrCond"
