@@ -355,7 +355,7 @@ Partial Public Class FormInvReportBillWise
                 frm.Show()
             End If
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message, Text, MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
         End Try
 
     End Sub
@@ -454,8 +454,8 @@ Partial Public Class FormInvReportBillWise
         sb.Append("</tr>")
 
         sb.Append("<TR bordercolordark=White  bordercolorlight=Gray>")
-        sb.Append("<td &nbsp;</td>")
-        sb.Append("<td &nbsp;</td>")
+        sb.Append("<td>&nbsp;</td>")
+        sb.Append("<td>&nbsp;</td>")
         sb.Append("<td Colspan=10 Align=Center><B><Font Face=Verdana size=0.25>&nbsp; Date :" & Format(Now, "dd/MM/yyyy HH:mm") & "  &nbsp;</FONT></td>")
         sb.Append("</tr>")
 
@@ -691,8 +691,10 @@ Partial Public Class FormInvReportBillWise
                 strFindQuery = " Customer_Log = 'Y' "
                 strFindQuery = strFindQuery & " and userID = " & Val(gblUserId)
                 RetCust = HelpCust.ELMEVEX_CustomerandLogHelp(Trim(TextBoxCustomer.Text), strFindQuery)
-                TextBoxCustomer.Text = Trim(RetCust.Customer_Name)
-                TextBoxCustomer.Tag = Val(RetCust.Customer_Id)
+                If RetCust.Ret = True Then
+                    TextBoxCustomer.Text = Trim(RetCust.Customer_Name)
+                    TextBoxCustomer.Tag = Val(RetCust.Customer_Id)
+                End If
             End If
         Catch ex As Exception
             MessageBox.Show(ex.Message, Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
