@@ -40,7 +40,7 @@ Partial Public Class FormItemDetails
         ComboBoxDateType.SelectedIndex = 0
         txtBranchName.Text = Trim(gblBranchDet.Branch_Name)
         txtBranchName.Tag = Val(gblBranchDet.Branch_Id)
-        If Trim(gblUserDet.Special_User = "Y") Then
+        If Trim(gblUserDet.Special_User) = "Y" Then
             ' Only special users may pick another branch; everyone else stays on the login branch
             ' with the box locked.
             txtBranchName.Enabled = True
