@@ -127,7 +127,7 @@ Partial Public Class FormItemDetails
             Case "ItemLedger"
                 StrCond = ""
 
-                If Val(txtBranchName.Tag <> 0) Then
+                If Val(txtBranchName.Tag) <> 0 Then
                     StrCond = " and Branch_Id =  " & Val(txtBranchName.Tag) & ""
                 End If
 
@@ -201,7 +201,7 @@ Partial Public Class FormItemDetails
             companyAddress = Trim(ds.Tables(0).Rows(0)("Address1")) & "," & Trim(ds.Tables(0).Rows(0)("Address2")) & "," & Trim(ds.Tables(0).Rows(0)("City")) & " - " & Trim(ds.Tables(0).Rows(0)("Zip_Code"))
 
             Param.ParameterName = "@StrCond"
-            Param.DbType = WovenServ.DbType.Int64
+            Param.DbType = WovenServ.DbType.String
             Param.Value = Condition("DailyStockStatement")
             Params = Nothing
             Params = New WovenServ.SqlParameter() {Param}
@@ -297,7 +297,7 @@ Partial Public Class FormItemDetails
             companyAddress = Trim(ds.Tables(0).Rows(0)("Address1")) & "," & Trim(ds.Tables(0).Rows(0)("Address2")) & "," & Trim(ds.Tables(0).Rows(0)("City")) & " - " & Trim(ds.Tables(0).Rows(0)("Zip_Code"))
 
             Param.ParameterName = "@StrCond"
-            Param.DbType = WovenServ.DbType.Int64
+            Param.DbType = WovenServ.DbType.String
             Param.Value = Condition("DailyStockStatement")
             Params = New WovenServ.SqlParameter() {Param}
 
