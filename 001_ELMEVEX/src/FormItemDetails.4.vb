@@ -49,12 +49,12 @@ Partial Public Class FormItemDetails
 
 
             SqlPar1.ParameterName = "@StrCond"
-            SqlPar1.DbType = WovenServ.DbType.Int64
+            SqlPar1.DbType = WovenServ.DbType.String
             SqlPar1.Value = Condition("ItemLedger")
             ' strOpeningBal is a form-level field, so it is cleared here. Otherwise clauses from
             ' an earlier run would pile up.
             strOpeningBal = ""
-            If Val(txtBranchName.Tag <> 0) Then
+            If Val(txtBranchName.Tag) <> 0 Then
                 ' Every clause starts with "and", so the procedure can append the whole string
                 ' after its own WHERE condition.
                 strOpeningBal = " and Branch_Id =  " & Val(txtBranchName.Tag)
@@ -71,7 +71,7 @@ Partial Public Class FormItemDetails
             ' SqlPar2 is reused for the second call. The header call has already returned, so
             ' renaming it here does not affect that result.
             SqlPar2.ParameterName = "@StrOpeningBal"
-            SqlPar2.DbType = WovenServ.DbType.Int64
+            SqlPar2.DbType = WovenServ.DbType.String
             SqlPar2.Value = strOpeningBal
             ' Only SqlPar1 and SqlPar2 are sent. SqlPar3 stays unused in this report.
             WSParam = New WovenServ.SqlParameter() {SqlPar1, SqlPar2}
@@ -190,10 +190,10 @@ Partial Public Class FormItemDetails
             companyAddress = Trim(Ds12.Tables(0).Rows(0).Item("Address1")) & "," & Trim(Ds12.Tables(0).Rows(0).Item("Address2")) & "," & Trim(Ds12.Tables(0).Rows(0).Item("City")) & " - " & Trim(Ds12.Tables(0).Rows(0).Item("Zip_Code"))
 
             SqlPar1.ParameterName = "@StrCond"
-            SqlPar1.DbType = WovenServ.DbType.Int64
+            SqlPar1.DbType = WovenServ.DbType.String
             SqlPar1.Value = Condition("StockDetails")
             SqlPar3.ParameterName = "@StrHaving"
-            SqlPar3.DbType = WovenServ.DbType.Int64
+            SqlPar3.DbType = WovenServ.DbType.String
             If cbNegativeStock.Checked = True Then
                 ' Closing stock is inward minus outward plus opening, with missing sums taken as
                 ' 0. Example: inward 5, outward 12, opening 3 gives -4, so the item is listed.
@@ -271,10 +271,10 @@ Partial Public Class FormItemDetails
         BWRepTxt.Append("<TR bordercolordark=White  bordercolorlight=Gray>")
         BWRepTxt.Append("<td Colspan=12 Align=Center><B><Font Face=Verdana size=0.25 color=DodgerBlue>&nbsp; " & strReportName & " &nbsp;</FONT></td>")
         BWRepTxt.Append("</tr>")
-        BWRepTxt.Append("<td &nbsp;</td>")
+        BWRepTxt.Append("<td>&nbsp;</td>")
         BWRepTxt.Append("<TR bordercolordark=White  bordercolorlight=Gray>")
-        BWRepTxt.Append("<td &nbsp;</td>")
-        BWRepTxt.Append("<td &nbsp;</td>")
+        BWRepTxt.Append("<td>&nbsp;</td>")
+        BWRepTxt.Append("<td>&nbsp;</td>")
         ' The timestamp is the moment of export, formatted dd/MM/yyyy HH:mm.
         BWRepTxt.Append("<td Colspan=10 Align=Center><B><Font Face=Verdana size=0.25>&nbsp; Date :" & Format(Now, "dd/MM/yyyy HH:mm") & "  &nbsp;</FONT></td>")
         BWRepTxt.Append("</tr>")
