@@ -242,10 +242,10 @@ Partial Public Class FormItemDetails
             ' companyAddress.
             companyAddress = Trim(dsHeader.Tables(0).Rows(0).Item("Address1")) & "," & Trim(dsHeader.Tables(0).Rows(0).Item("Address2")) & "," & Trim(dsHeader.Tables(0).Rows(0).Item("City")) & " - " & Trim(dsHeader.Tables(0).Rows(0).Item("Zip_Code"))
             pStrCond.ParameterName = "@StrCond"
-            pStrCond.DbType = WovenServ.DbType.Int64
+            pStrCond.DbType = WovenServ.DbType.String
             pStrCond.Value = Condition("StockDetails")
             pStrHaving.ParameterName = "@StrHaving"
-            pStrHaving.DbType = WovenServ.DbType.Int64
+            pStrHaving.DbType = WovenServ.DbType.String
 
             If cbNegativeStock.Checked = True Then
                 ' Keeps only items whose closing stock, opening plus inward minus outward, is
