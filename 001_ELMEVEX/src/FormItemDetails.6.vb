@@ -15,9 +15,10 @@ Partial Public Class FormItemDetails
             Dim sqlPara() As WovenServ.SqlParameter
 
             ' The totals are form-level fields, so they carry over between calls unless cleared.
-            ' pAmount is not cleared here; it is cleared only after a totals row has been written.
+            ' All four totals are cleared here, and again after a totals row has been written.
             pQty = 0
             sQty = 0
+            pAmount = 0
             sAmount = 0
             Dim ds As New DataSet
             Dim sp1 As New WovenServ.SqlParameter
@@ -58,12 +59,12 @@ Partial Public Class FormItemDetails
             End If
 
             sp1.ParameterName = "@StrCond"
-            sp1.DbType = WovenServ.DbType.Int64
+            sp1.DbType = WovenServ.DbType.String
             sp1.Value = Condition("ItemLedger")
             ' This builds raw SQL filter text in which every clause starts with "and". The text is
             ' passed to the procedure as a value.
             strOpeningBal = ""
-            If Val(txtBranchName.Tag <> 0) <> 0 Then strOpeningBal = " and Branch_Id =  " & Val(txtBranchName.Tag)
+            If Val(txtBranchName.Tag) <> 0 Then strOpeningBal = " and Branch_Id =  " & Val(txtBranchName.Tag)
             If Val(TextBoxItem.Tag) <> 0 Then strOpeningBal = strOpeningBal & "and Product_Details_Id = " & Val(TextBoxItem.Tag)
             ' Style 112 renders InvoiceDate as yyyymmdd, so DtToYMD must return the same form for
             ' the string compare to order correctly. Because the compare is strict, rows dated on
@@ -74,7 +75,7 @@ Partial Public Class FormItemDetails
             strOpeningBal = strOpeningBal & " and Company_Id = " & Val(gblCompId)
 
             sp2.ParameterName = "@StrOpeningBal"
-            sp2.DbType = WovenServ.DbType.Int64
+            sp2.DbType = WovenServ.DbType.String
             sp2.Value = strOpeningBal
 
             ReDim sqlPara(1)
@@ -305,8 +306,8 @@ Partial Public Class FormItemDetails
                     .Col = COLSalesAmt
                     .Text = Format(Val(sAmount), "#0.00")
                     .FontBold = True
-                    ' The totals are cleared only after they have been written, so the next load
-                    ' starts from zero. This is the only place pAmount is reset.
+                    ' The totals are cleared after they have been written, so the next load
+                    ' starts from zero.
                     pQty = 0
                     sQty = 0
                     pAmount = 0
