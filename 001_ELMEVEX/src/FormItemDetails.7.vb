@@ -23,7 +23,7 @@ Partial Public Class FormItemDetails
     Private Sub GridLedgerIW_DblClick(ByVal sender As Object, ByVal e As AxFPSpreadADO._DSpreadEvents_DblClickEvent) Handles GridLedgerIW.DblClick
 
         Dim strType As String
-        Dim frmMdiMain As New MdiMain
+        Dim frmMdiMain As MdiMain
 
         With GridLedgerIW
             ' Spread reads Text and CellTag from the current Row and Col, so Row must point at the
@@ -69,9 +69,11 @@ Partial Public Class FormItemDetails
                     If Val(.CellTag) > 0 Then
                         Dim ObjDN As New FormMaterialReturn
                         ObjDN.Tag = "ItemDebitNote"
-                        ' The toolbar takes its images from the MdiMain instance created on every
-                        ' double-click.
+                        ' The toolbar takes its images from an MdiMain instance created for this
+                        ' debit note and disposed when the debit note closes.
+                        frmMdiMain = New MdiMain
                         ObjDN.tbrGeneral.ImageList = frmMdiMain.imgIcon
+                        AddHandler ObjDN.FormClosed, Sub(s As Object, a As FormClosedEventArgs) frmMdiMain.Dispose()
                         ObjDN.Show()
                     End If
                 ElseIf strType = "Credit" Then
@@ -258,8 +260,10 @@ Partial Public Class FormItemDetails
                 strCondition = strCondition & " and userID = " & Val(gblUserId)
                 Ret = clsCommon.ELMEVEX_CustomerandLogHelp(Trim(TextBoxCustomer.Text), strCondition)
 
-                TextBoxCustomer.Text = Trim(Ret.Customer_Name)
-                TextBoxCustomer.Tag = Val(Ret.Customer_Id)
+                If Ret.Ret = True Then
+                    TextBoxCustomer.Text = Trim(Ret.Customer_Name)
+                    TextBoxCustomer.Tag = Val(Ret.Customer_Id)
+                End If
             End If
 
 
