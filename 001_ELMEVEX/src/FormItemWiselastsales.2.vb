@@ -127,6 +127,8 @@ Partial Public Class FormItemWiselastsales
                 Exit Function
             End If
             Dim dtTotalAmt As Double
+            OSTAmount = Nothing
+            OSPAmount = Nothing
             With GridOSRecievable
                 .MaxRows = ds.Tables(0).Rows.Count
                 For i As Integer = 0 To .MaxRows - 1
