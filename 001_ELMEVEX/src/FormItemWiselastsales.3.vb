@@ -16,7 +16,8 @@ Partial Public Class FormItemWiselastsales
 
     ''' <summary>
     ''' Returns the sales bill numbers settled by one payment receipt as a comma-separated list. On
-    ''' no data or on an exception it returns Nothing, not an empty string, after showing a message.
+    ''' no data it returns Nothing, not an empty string, after showing a message. An exception is
+    ''' passed to the caller.
     ''' </summary>
     Private Function RetSalesBillNo_PaymentReceiptDetails_Report(ByVal PaymentReceiptId As Integer) As String
         Dim Strsql As String
@@ -79,7 +80,7 @@ Partial Public Class FormItemWiselastsales
             Return SalesBillNo
 
         Catch ex As Exception
-            MsgBox(ex.Message)
+            Throw
         Finally
         End Try
 
@@ -355,6 +356,10 @@ Partial Public Class FormItemWiselastsales
                 clearItemsCUSSOA()
                 Exit Function
             End If
+
+            CreditT = 0.0
+            DebitT = 0.0
+            CBT = 0.0
 
             With GridCusSOA
                 ' The grid gets one row per result row. Spread rows start at 1, so result row i
