@@ -158,7 +158,7 @@ Partial Public Class FormLineReport
     ''' <summary>
     ''' Joins with commas every SalesBillNo linked to one receipt. The procedure gets the same
     ''' report condition on every call, so the receipt id is applied only in the local Select. On an
-    ''' empty result or an exception it shows a message and returns Nothing.
+    ''' empty result it shows a message and returns Nothing. An exception is passed to the caller.
     ''' </summary>
     Private Function RetSalesBillNo_PaymentReceiptDetails_Report(ByVal PaymentReceiptId As Integer) As String
         Try
@@ -209,8 +209,7 @@ Partial Public Class FormLineReport
             End If
 
         Catch ex As Exception
-            MsgBox(ex.Message)
-            Exit Function
+            Throw
         End Try
     End Function
 
