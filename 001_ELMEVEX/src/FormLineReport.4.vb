@@ -415,7 +415,6 @@ Partial Public Class FormLineReport
         If Val(Me.TextBoxCustomer.Tag) <> 0 Then ConditionForLine = " and T.LedgerId = " & Val(Me.TextBoxCustomer.Tag)
         If Val(gblCompId) <> 0 Then ConditionForLine = ConditionForLine & " and T.CompanyId = " & Val(gblCompId)
         If Val(gblBranchId) <> 0 Then ConditionForLine = ConditionForLine & " and T.BranchId = " & Val(gblBranchId)
-        If Val(Me.TextBoxCustomer.Tag) <> 0 Then ConditionForLine = " and T.LedgerId = " & Val(Me.TextBoxCustomer.Tag)
         ' Style 112 turns Trans_Date into an eight-digit year-month-day string. BETWEEN then
         ' compares text, which gives calendar order only if DtToYMD yields the same eight-digit
         ' form.
