@@ -101,8 +101,10 @@ Public Class FormMaterialDetailReport
             ' Whether an IR number is chosen decides which lookup runs.
             If Val(txtGRN.Tag) <> 0 Then
                 Response = MyHelp1.ELMEVEX_POReceiptReportItemHelp(Trim(TextBoxProduct.Text), Cond)
-                TextBoxProduct.Text = Trim(Response.Product_Details_Description)
-                TextBoxProduct.Tag = Trim(Response.Product_Details_Id)
+                If Response.Ret = True Then
+                    TextBoxProduct.Text = Trim(Response.Product_Details_Description)
+                    TextBoxProduct.Tag = Trim(Response.Product_Details_Id)
+                End If
             Else
                 Item_Help()
             End If
@@ -221,7 +223,7 @@ Public Class FormMaterialDetailReport
             'Material Details
 
             SqlPrm.ParameterName = "@StrCon"
-            SqlPrm.DbType = WovenServ.DbType.Int64
+            SqlPrm.DbType = WovenServ.DbType.String
             ' The value is the condition text from Condition, rebuilt from the current boxes each
             ' time.
             SqlPrm.Value = Condition("MaterialReceipt")
