@@ -61,6 +61,7 @@ Public Class FormMaterialIssue
         typHlp = New clsGblSearch.ELMEVEX_ProductDetailsType
         Try
             ' Val of an empty Tag is 0, so no category clause is added when no category is picked.
+            StrCond = ""
             If Val(TextBoxCategory.Tag) <> 0 Then
                 StrCond = StrCond & " And Category_Id=" & Val(TextBoxCategory.Tag)
             End If
@@ -169,14 +170,22 @@ Public Class FormMaterialIssue
             ' Both ends of the range are inclusive. Style 112 renders VoucherDate as yyyymmdd,
             ' which sorts as text in date order, so this only holds while DtToYMD returns the same
             ' eight-digit form.
-            strcon = strcon & " and convert(varchar(10),VoucherDate,112) between '" & DtToYMD(DateTimePickerFromDate.Value) & "' and '" & DtToYMD(DateTimePickerToDate.Value) & "'"
+            If ComboBoxDateType.SelectedIndex = 1 Then
+                strcon = strcon & " and convert(varchar(10),VoucherDate,112) = '" & DtToYMD(DateTimePickerFromDate.Value) & "'"
+            Else
+                strcon = strcon & " and convert(varchar(10),VoucherDate,112) between '" & DtToYMD(DateTimePickerFromDate.Value) & "' and '" & DtToYMD(DateTimePickerToDate.Value) & "'"
+            End If
+
+            If Val(TextBoxCategory.Tag) <> 0 Then
+                strcon = strcon & " and Product_Details_Id in (select Product_Details_Id from ELMEVEX_Product_Details_MST where Category_Id=" & Val(TextBoxCategory.Tag).ToString & ")"
+            End If
 
             strcon = strcon & " and D.Company_Id=" & gblCompId.ToString
             strcon = strcon & " and BranchId=" & gblBranchId.ToString
 
             apr_Param(0) = New ELMEVEX.WovenServ.SqlParameter
             apr_Param(0).ParameterName = "@Strcon"
-            apr_Param(0).DbType = ELMEVEX.WovenServ.DbType.Int64
+            apr_Param(0).DbType = ELMEVEX.WovenServ.DbType.String
             apr_Param(0).Value = strcon.ToString
 
             xmlStr = service.FillDatasetFromProcedure("USPMaterialIssueReport", apr_Param).OuterXml
@@ -351,7 +360,7 @@ Public Class FormMaterialIssue
             apm_Param(0) = New ELMEVEX.WovenServ.SqlParameter
 
             apm_Param(0).ParameterName = "@StrCond"
-            apm_Param(0).DbType = ELMEVEX.WovenServ.DbType.Int64
+            apm_Param(0).DbType = ELMEVEX.WovenServ.DbType.String
             apm_Param(0).Value = Condition("StockDetails")
 
             apr_Param(0) = New ELMEVEX.WovenServ.SqlParameter
