@@ -183,10 +183,12 @@ Partial Public Class FormMaterialReturn
             SecOrderedQty = Val(FpSpread.CellTag)
             ' This is the reverse step: the amount divided by the ordered quantity gives the
             ' return quantity. For example, 7.50 / 2.5 gives 3.00.
-            ActAccptQty = Format(Val(ActAccptRate / SecOrderedQty), "#0.00")
-            FpSpread.Row = introw
-            FpSpread.Col = ColReturn
-            FpSpread.Text = Val(ActAccptQty)
+            If SecOrderedQty <> 0 Then
+                ActAccptQty = Format(Val(ActAccptRate / SecOrderedQty), "#0.00")
+                FpSpread.Row = introw
+                FpSpread.Col = ColReturn
+                FpSpread.Text = Val(ActAccptQty)
+            End If
         End If
         FpSpread = Nothing
     End Sub
