@@ -49,10 +49,13 @@ Partial Public Class FormMaterialReturnfromcustomer
                 Dim mintCount As Integer
                 For mintCount = 1 To .MaxRows
                     .Row = mintCount
-                    .Col = 3
-                    ' Ids are collected from every row, whatever its type, so the search leaves
-                    ' out anything already in the grid.
-                    If Val(.CellTag) <> 0 Then strStockNo = strStockNo & Val(.CellTag) & ","
+                    .Col = 2
+                    If Trim(.Text) = "Bill Ref" Then
+                        .Col = 3
+                        ' Ids are collected from "Bill Ref" rows only, so the search leaves
+                        ' out any bill already in the grid.
+                        If Val(.CellTag) <> 0 Then strStockNo = strStockNo & Val(.CellTag) & ","
+                    End If
                 Next
 
                 If Len(Trim(strStockNo)) > 0 Then
@@ -195,7 +198,7 @@ Partial Public Class FormMaterialReturnfromcustomer
 
             sqlparam1(0) = New WovenServ.SqlParameter
             sqlparam1(0).ParameterName = "@Strcond"
-            sqlparam1(0).DbType = WovenServ.DbType.Int64
+            sqlparam1(0).DbType = WovenServ.DbType.String
             sqlparam1(0).Value = Strcond
 
             Xml = wobjservice.FillDatasetFromProcedure("USP_CustomerOpenBalRetriveforReceipt", sqlparam1).OuterXml
@@ -241,6 +244,7 @@ Partial Public Class FormMaterialReturnfromcustomer
             End With
 
         Catch ex As Exception
+            MessageBox.Show(ex.Message, Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
         End Try
 
     End Sub
