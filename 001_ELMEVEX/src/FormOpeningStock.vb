@@ -503,7 +503,6 @@ EXEC_END:
     End Sub
 
     Private Sub ButtonRowAdd_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonRowAdd.Click
-        If GridDetails.MaxRows >= 6 Then Exit Sub
         RowsManipulate(GridDetails.ActiveRow)
     End Sub
 
