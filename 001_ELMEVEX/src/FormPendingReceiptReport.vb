@@ -94,8 +94,10 @@ Public Class FormPendingReceiptReport
                     Condstr = Condstr & " and userID = " & Val(gblUserId)
 
                     retsearch = [Ctype].ELMEVEX_CustomerandLogHelp(Trim(TextBoxCustomer.Text), Condstr)
-                    TextBoxCustomer.Text = Trim(retsearch.Customer_Name)
-                    TextBoxCustomer.Tag = Val(retsearch.Customer_Id)
+                    If retsearch.Ret = True Then
+                        TextBoxCustomer.Text = Trim(retsearch.Customer_Name)
+                        TextBoxCustomer.Tag = Val(retsearch.Customer_Id)
+                    End If
                 End If
             End If
         Catch ex As Exception
@@ -378,7 +380,7 @@ Public Class FormPendingReceiptReport
 
             Me.TextTotalQty.Text = TotalQty.ToString("#0.00")
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message, Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
         End Try
 
     End Sub
