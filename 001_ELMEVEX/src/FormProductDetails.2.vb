@@ -33,17 +33,22 @@ Partial Public Class FormProductDetails
                 ' from there, so TempImg holds the JPEG copy rather than the original bitmap.
                 If LCase(Trim(info.Extension)) = ".bmp" Then
                     t = "Unable to read the file from the specified location"
-                    TempImg = Bitmap.FromFile(OFDImage.FileName)
+                    Dim srcImg As Image = Bitmap.FromFile(OFDImage.FileName)
                     t = "Please make sure that " & Application.CommonAppDataPath & "is accessible"
+                    If TempImg IsNot Nothing Then TempImg.Dispose()
+                    TempImg = Nothing
                     If IO.File.Exists(Application.CommonAppDataPath & "\TempIMG.jpg") Then
                         ' Removes any earlier converted copy before the new one is written.
                         IO.File.Delete(Application.CommonAppDataPath & "\TempIMG.jpg")
                     End If
-                    TempImg.Save(Application.CommonAppDataPath & "\TempIMG.jpg", System.Drawing.Imaging.ImageFormat.Jpeg)
+                    srcImg.Save(Application.CommonAppDataPath & "\TempIMG.jpg", System.Drawing.Imaging.ImageFormat.Jpeg)
+                    srcImg.Dispose()
                     TempImg = Bitmap.FromFile(Application.CommonAppDataPath & "\TempIMG.jpg")
                 Else
                     t = "Unable to read the file from the specified location"
-                    TempImg = Bitmap.FromFile(OFDImage.FileName)
+                    Dim newImg As Image = Bitmap.FromFile(OFDImage.FileName)
+                    If TempImg IsNot Nothing Then TempImg.Dispose()
+                    TempImg = newImg
                 End If
                 ' Cleared once the image is loaded, so errors from scaling onward fall through to
                 ' ex.Message.
@@ -98,9 +103,9 @@ Partial Public Class FormProductDetails
             ratio = img.Width / img.Height
             NewWidth = CInt(Newheight * ratio)
         End If
+        Dim oldThumb As Image = PictureBoxlogo.Image
         PictureBoxlogo.Image = img.GetThumbnailImage(NewWidth, Newheight, Nothing, IntPtr.Zero)
-
-        PictureBoxlogo.Image.Save("C:\jnew.jpg")
+        If oldThumb IsNot Nothing Then oldThumb.Dispose()
     End Sub
 #End Region
 
@@ -114,7 +119,9 @@ Partial Public Class FormProductDetails
 
 #Region "Clear the Photo"
     Private Sub ClearPhoto()
+        Dim oldThumb As Image = PictureBoxlogo.Image
         PictureBoxlogo.Image = Nothing : PictureBoxlogo.Tag = Nothing
+        If oldThumb IsNot Nothing Then oldThumb.Dispose()
         LabelFileName.Text = ""
         LabelFilePath.Text = ""
         ' With no picture the link offers to load one.
