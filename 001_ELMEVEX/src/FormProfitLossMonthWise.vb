@@ -70,8 +70,10 @@ Public Class FormProfitLossMonthWise
                 str = " Customer_Log = 'Y' "
                 str = str & " and userID = " & Val(gblUserId)
                 ELMEVEX_CustomerType = clsSearch.ELMEVEX_CustomerandLogHelp(Trim(TextBoxCustomer.Text), str)
-                TextBoxCustomer.Text = Trim(ELMEVEX_CustomerType.Customer_Name)
-                TextBoxCustomer.Tag = Val(ELMEVEX_CustomerType.Customer_Id)
+                If ELMEVEX_CustomerType.Ret Then
+                    TextBoxCustomer.Text = Trim(ELMEVEX_CustomerType.Customer_Name)
+                    TextBoxCustomer.Tag = Val(ELMEVEX_CustomerType.Customer_Id)
+                End If
             End If
         Catch ex As Exception
             MessageBox.Show(ex.Message, Text, MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
