@@ -73,8 +73,10 @@ Public Class FormProfitLossReportBillWise
                 StrCondition = " Customer_Log = 'Y' "
                 StrCondition += " and userID = " & Val(gblUserId)
                 Ret = ClsObj.ELMEVEX_CustomerandLogHelp(Trim(TextBoxCustomer.Text), StrCondition)
-                TextBoxCustomer.Text = Trim(Ret.Customer_Name)
-                TextBoxCustomer.Tag = Val(Ret.Customer_Id)
+                If Ret.Ret = True Then
+                    TextBoxCustomer.Text = Trim(Ret.Customer_Name)
+                    TextBoxCustomer.Tag = Val(Ret.Customer_Id)
+                End If
             End If
         Catch ex As Exception
             MessageBox.Show(ex.Message, Text, MessageBoxButtons.OK, MessageBoxIcon.Warning)
@@ -353,6 +355,10 @@ Public Class FormProfitLossReportBillWise
             End If
             Dim LastRow As Integer
             Dim i As Integer
+            SalesAmtT = 0
+            PurAmtT = 0
+            PftAmtT = 0
+            PftPerT = 0
 
             ' Shrinking to zero first removes the rows of the previous load, so a shorter result
             ' keeps no cells from a longer one.
@@ -410,7 +416,7 @@ Public Class FormProfitLossReportBillWise
             ' LastRow is the new row count after the two rows added for the total.
             LastRow = GridBillWisePL.MaxRows
             With GridBillWisePL
-                .Row = LastRow + 1
+                .Row = LastRow
                 .Col = 1
                 ' Joins three columns starting at column 1, one row high, so the "Total" label
                 ' covers the bill number, date and customer columns.
@@ -418,15 +424,15 @@ Public Class FormProfitLossReportBillWise
                 .Text = Trim("Total")
                 .TypeHAlign = FPSpreadADO.TypeHAlignConstants.TypeHAlignRight
                 .FontBold = True
-                .Row = LastRow + 1              'TOTAL KEEPING IN FOOTER
+                .Row = LastRow              'TOTAL KEEPING IN FOOTER
                 .Col = COLSalesAmtWOT
                 .Text = Format(Val(SalesAmtT), "#0.00")
                 .FontBold = True
-                .Row = LastRow + 1              'TOTAL KEEPING IN FOOTER
+                .Row = LastRow              'TOTAL KEEPING IN FOOTER
                 .Col = COLPurAmt
                 .Text = Format(Val(PurAmtT), "#0.00")
                 .FontBold = True
-                .Row = LastRow + 1              'TOTAL KEEPING IN FOOTER
+                .Row = LastRow              'TOTAL KEEPING IN FOOTER
                 .Col = COLProfitAmt
                 .Text = Format(Val(PftAmtT), "#0.00")
                 If Val(PftAmtT) > 0.0 Then
