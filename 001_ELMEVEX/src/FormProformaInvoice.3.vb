@@ -393,6 +393,7 @@ Partial Public Class FormProformaInvoice
                                                     .Col = COLOTHERDESC
                                                     .Text = Trim(FondRows(0).Item("OtherDesc"))
                                                 End If
+                                                .Col = COLRate
                                                 .CellTag = Val(FondRows(0).Item("PriUOM_Id").ToString)
                                                 Dim CelTagValRate As Double = Val(.CellTag)
 
@@ -555,6 +556,7 @@ Partial Public Class FormProformaInvoice
                             ' is a fresh multi-pick. A row that already holds a product goes to
                             ' the re-pick branch further down.
                             If Val(.CellTag) = 0 Then
+                                strwhereCondition = " and V.Active = 'Y'"
                                 If DupProduct = "N" Then
                                     For I As Integer = 1 To .MaxRows
                                         .Row = I
@@ -838,6 +840,7 @@ Partial Public Class FormProformaInvoice
                                                                 .Text = Trim(foundRows(0).Item("OtherDesc"))
                                                             End If
 
+                                                            .Col = COLRate
                                                             .CellTag = Val(foundRows(0).Item("PRIuom_id").ToString)
                                                             Dim CelTagValRate As Double = Val(.CellTag)
 
@@ -980,6 +983,7 @@ Partial Public Class FormProformaInvoice
                                         .Col = COLIGSTDesc
                                         .Text = ""
 
+                                        strwhereCondition = strwhereCondition & " and V.Active = 'Y'"
                                         If DupProduct = "N" Then
                                             .Col = COLProduct
                                             .Row = .ActiveRow
@@ -1438,6 +1442,7 @@ Partial Public Class FormProformaInvoice
 
                                                                         End If
 
+                                                                        .Col = COLRate
                                                                         .CellTag = Val(foundRows(0).Item("PRIuom_id").ToString)
                                                                         Dim CelTagValRate As Double = Val(.CellTag)
 
@@ -1568,9 +1573,9 @@ Partial Public Class FormProformaInvoice
                     Dim strUOM As String = ""
                     .Row = lngActRow
                     .Col = COLAMOUNT
-                    Dim CelAmt As Short = .CellTag
+                    Dim CelAmt As Short = Val(.CellTag)
                     .Col = COLRate
-                    Dim CelRate As Short = .CellTag
+                    Dim CelRate As Short = Val(.CellTag)
                     .Row = .ActiveRow
                     .Col = COLProduct
                     ' The units offered are limited to those Get_Product_UOM returns for the row's
@@ -1677,6 +1682,13 @@ Partial Public Class FormProformaInvoice
                         strwhereCondition = strwhereCondition & "and DeliveryType = 'E'"
                     End If
 
+                    If InvoiceType = "R" Then
+                        strwhereCondition = strwhereCondition & " and Type = '" & InvoiceType & "'"
+                    Else
+                        If WithODC = "Y" Then
+                            strwhereCondition = strwhereCondition & " and Type = '" & InvoiceType & "'"
+                        End If
+                    End If
                     Dim ClsGeneral As New clsGblSearch
                     Dim tblChallen As New clsGblSearch.ELMEVEX_SalesBillMultiDeliveryChellanType
 
@@ -1714,13 +1726,6 @@ Partial Public Class FormProformaInvoice
                             cmbRoundOff.SelectedIndex = 0
                         Else
                             cmbRoundOff.SelectedIndex = 1
-                        End If
-                    End If
-                    If InvoiceType = "R" Then
-                        strwhereCondition = strwhereCondition & " and Type = '" & InvoiceType & "'"
-                    Else
-                        If WithODC = "Y" Then
-                            strwhereCondition = strwhereCondition & " and Type = '" & InvoiceType & "'"
                         End If
                     End If
                     ' Challan lines must belong to this customer, have no sales invoice
