@@ -13,8 +13,8 @@ Partial Public Class FormProformaInvoice
     ''' <summary>
     ''' Fills the department, LPO number and date, and customer branch from the delivery note
     ''' reference for the given id. Any failure, including an empty first table (Rows(0) throws), is
-    ''' swallowed, so fields set before the failure keep their new values and the rest keep their
-    ''' old ones.
+    ''' shown in a message; fields set before the failure keep their new values and the rest keep
+    ''' their old ones.
     ''' </summary>
     Private Sub GetDCRefDetails(ByVal getlastSOId As Long)
         Dim xmlstring As String
@@ -41,6 +41,7 @@ Partial Public Class FormProformaInvoice
                 TextCusBranch.Tag = Val(getRFDetails.Tables(0).Rows(0)("Branch_Id"))
             End If
         Catch ex As Exception
+            MessageBox.Show(ex.Message, Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
         End Try
     End Sub
     ''' <summary>
