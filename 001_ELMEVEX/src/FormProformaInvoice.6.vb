@@ -52,7 +52,7 @@ Partial Public Class FormProformaInvoice
             strXML = WovenService.FillDatasetFromProcedure("USP_ProfomaInvoice_Print", params).OuterXml 'Filling DS1 with values in DB
             DS1 = modCommon.GetDataSet(strXML, "")
 
-            If DS.Tables.Count < 0 Then
+            If DS1.Tables.Count = 0 OrElse DS1.Tables(0).Rows.Count = 0 Then
                 MsgBox("Records Not Found")
                 Exit Sub
             End If
@@ -110,7 +110,7 @@ Partial Public Class FormProformaInvoice
                     .Cells(2, 8).HorizontalAlignment = Excel.XlHAlign.xlHAlignLeft
                     .Cells(3, 7).Value = "SALES INVOICE REF/DATE:"
                     .Cells(3, 8).Value = Trim(DS1.Tables(0).Rows(0)("Sales_Bill_No")) + "-" + Trim(DS1.Tables(0).Rows(0)("Sales_Bill_Date"))
-                    .Cells(3, 2).HorizontalAlignment = Excel.XlHAlign.xlHAlignLeft
+                    .Cells(3, 8).HorizontalAlignment = Excel.XlHAlign.xlHAlignLeft
                     .Cells(4, 7).Value = "Representative Name"
                     .Cells(4, 8).Value = Trim(DS1.Tables(0).Rows(0)("RepresentativeName"))
                     .Cells(4, 8).HorizontalAlignment = Excel.XlHAlign.xlHAlignLeft
@@ -262,6 +262,7 @@ Partial Public Class FormProformaInvoice
 
 
         Catch ex As Exception
+            MsgBox(ex.Message)
         End Try
     End Sub
 
