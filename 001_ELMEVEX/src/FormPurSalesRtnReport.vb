@@ -126,7 +126,7 @@ Partial Public Class FormPurSalesRtnReport
 
     ''' <summary>
     ''' Returns the sales bill numbers settled by one payment receipt, joined by commas. It returns
-    ''' Nothing after a message box if the fetch yields no rows or throws.
+    ''' Nothing after a message box if the fetch yields no rows; an exception is passed to the caller.
     ''' </summary>
     Private Function RetSalesBillNo_PaymentReceiptDetails_Report(ByVal PaymentReceiptId As Integer) As String
         Dim XmlDoc As New System.Xml.XmlDocument
@@ -168,7 +168,7 @@ Partial Public Class FormPurSalesRtnReport
             Return RetStr
 
         Catch ex As Exception
-            MsgBox(ex.Message)
+            Throw
 
         End Try
     End Function
@@ -310,9 +310,9 @@ Partial Public Class FormPurSalesRtnReport
 
             TDt.ParameterName = "@ToDt"
             TDt.DbType = DbType.String
-            ' The to date always comes from its picker, whatever ComboBoxDateType holds. The
-            ' heading below does follow the combo.
-            TDt.Value = Trim(DtToYMD(DateTimePickerToDate.Value))
+            ' With ComboBoxDateType index 1 the to date is the from date, matching the heading
+            ' below.
+            TDt.Value = Trim(DtToYMD(If(ComboBoxDateType.SelectedIndex = 1, DateTimePickerFromDate.Value, DateTimePickerToDate.Value)))
 
             ' The company id here serves only the header query. The statement call gets the
             ' customer, the type and both dates.
@@ -332,9 +332,9 @@ Partial Public Class FormPurSalesRtnReport
 
             Dim ReportParameter1 As New ReportParameter
             ReportParameter1.Name = "CompanyName"
-            ' The company name comes from gblCompDet, while the address comes from the company in
-            ' TextBoxCompany.Tag.
-            ReportParameter1.Values.Add(Trim(gblCompDet.Company))
+            ' The company name and the address both come from the company selected in
+            ' TextBoxCompany.
+            ReportParameter1.Values.Add(Trim(TextBoxCompany.Text))
             Dim ReportParameter2 As New ReportParameter
             ReportParameter2.Name = "CompanyAddress"
             ReportParameter2.Values.Add(Trim(companyAddress))
