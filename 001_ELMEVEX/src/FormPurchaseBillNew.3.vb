@@ -25,8 +25,8 @@ Partial Public Class FormPurchaseBillNew
         ' even for columns that never use it.
         ds.ReadXml(filePath)
 
-        ' Every lookup needs a currency. The purchase order lookup also needs a nonzero exchange
-        ' rate, because prices are divided by it.
+        ' Every lookup needs a currency. The purchase order and product lookups also need a
+        ' nonzero exchange rate, because prices are divided by it.
         If Val(txtCurrency.Tag) = 0 Then
             MsgBox("Please Select Currency", MsgBoxStyle.Information, Me.Text)
             Exit Sub
@@ -219,7 +219,7 @@ Partial Public Class FormPurchaseBillNew
                         txtCurrency.Text = Trim(objGblType.Currency(0))
                         txtCurrency.Tag = Val(objGblType.CURRENCY_ID(0))
                         txtExRate.Text = Val(objGblType.EXCHANGE_RATE(0))
-                        CmbRoundoff.Text = Val(objGblType.Roundoff(0))
+                        CmbRoundoff.Text = Trim(objGblType.Roundoff(0))
                         txtRoundAmt.Text = Val(objGblType.RoundAmt(0))
                         txtAmtAED.Text = Format(Val(objGblType.Total_Amount_AED(0)), Gen_Roundoff_Format)
                         txtDiscAED.Text = Format(Val(objGblType.Discount_Amount_AED(0)), Gen_Roundoff_Format)
@@ -269,6 +269,12 @@ Partial Public Class FormPurchaseBillNew
                         Exit Sub
                     End If
 
+                    If Val(txtExRate.Text) = 0 Then
+                        MsgBox("Please Enter Exchange Rate", MsgBoxStyle.Information, Me.Text)
+                        If txtExRate.Enabled = True Then txtExRate.Focus()
+                        Exit Sub
+                    End If
+
                     ' With duplicates off, products already on any row are left out of the lookup.
                     If DupProduct = "N" Then
                         'Filter all product
@@ -304,6 +310,7 @@ Partial Public Class FormPurchaseBillNew
                     ' When the active row is the last one, this leaves one blank row at the
                     ' bottom.
                     .MaxRows = .MaxRows + objGblType.Product_Details_Id.Length
+                    If objGblType.Product_Details_Id.Length > 1 Then .InsertRows(.ActiveRow + 1, objGblType.Product_Details_Id.Length - 1)
 
                     ' Despite its name, M_ProductId holds a grid row number. Picks fill the active
                     ' row and then the rows below it, one per product.
@@ -454,7 +461,7 @@ Partial Public Class FormPurchaseBillNew
                             SGSTPer = Format(Val(objGblType.SGSTPer(IK).ToString), Gen_Roundoff_Format)
                             .CellType = FPUSpreadADO.CellTypeConstants.CellTypeStaticText
                             If Val(.Text) <> 0 Then
-                                Dim dr As DataRow() = ds.Tables(0).Select(" TaxPer ='" & CGSTPer & "' AND TaxCat = 'SGST' ")
+                                Dim dr As DataRow() = ds.Tables(0).Select(" TaxPer ='" & SGSTPer & "' AND TaxCat = 'SGST' ")
                                 If dr.Length > 0 Then
                                     .Col = COLSGSTLedger
                                     .Text = Trim(dr(0)("Customer_Name"))
@@ -530,6 +537,12 @@ Partial Public Class FormPurchaseBillNew
                 Case 6
                     If CmbType.SelectedIndex <> 0 Then Exit Sub
 
+                    If Val(txtExRate.Text) = 0 Then
+                        MsgBox("Please Enter Exchange Rate", MsgBoxStyle.Information, Me.Text)
+                        If txtExRate.Enabled = True Then txtExRate.Focus()
+                        Exit Sub
+                    End If
+
                     .Col = 6
 
                     If Val(.CellTag) = 0 Then
@@ -570,6 +583,7 @@ Partial Public Class FormPurchaseBillNew
                         objGblType = objGblSearch.ELMEVEX_ProductDetailsMutliHelp(Trim(.Text), SQLRead, "COLProduct")
                         Dim K As Integer
                         .MaxRows = .MaxRows + objGblType.Product_Details_Id.Length
+                        If objGblType.Product_Details_Id.Length > 1 Then .InsertRows(.ActiveRow + 1, objGblType.Product_Details_Id.Length - 1)
 
                         M_ProductId = .ActiveRow
                         For K = 0 To objGblType.Product_Details_Id.Length - 1
@@ -694,7 +708,7 @@ Partial Public Class FormPurchaseBillNew
                                 SGSTPer = Format(Val(objGblType.SGSTPer(K).ToString), Gen_Roundoff_Format)
                                 .CellType = FPUSpreadADO.CellTypeConstants.CellTypeStaticText
                                 If Val(.Text) <> 0 Then
-                                    Dim dr As DataRow() = ds.Tables(0).Select(" TaxPer ='" & CGSTPer & "' AND TaxCat = 'SGST' ")
+                                    Dim dr As DataRow() = ds.Tables(0).Select(" TaxPer ='" & SGSTPer & "' AND TaxCat = 'SGST' ")
                                     If dr.Length > 0 Then
                                         .Col = COLSGSTLedger
                                         .Text = Trim(dr(0)("Customer_Name"))
@@ -733,16 +747,23 @@ Partial Public Class FormPurchaseBillNew
 
                         ' Replacing the row's product clears its tax ledgers first. A new product
                         ' with a zero rate or no ledger match then leaves them blank instead of
-                        ' showing the old product's ledgers.
+                        ' showing the old product's ledgers; the row's own product, if picked
+                        ' again, gets its ledger text put back.
+                        Dim strCGSTLedger As String
+                        Dim strSGSTLedger As String
+                        Dim strIGSTLedger As String
                         With GridDetails
                             .Row = .ActiveRow
 
                             .Col = 6
                             .Col = COLCGSTLedger
+                            strCGSTLedger = .Text
                             .Text = ""
                             .Col = COLSGSTLedger
+                            strSGSTLedger = .Text
                             .Text = ""
                             .Col = COLIGSTLedger
+                            strIGSTLedger = .Text
                             .Text = ""
                         End With
 
@@ -785,6 +806,7 @@ Partial Public Class FormPurchaseBillNew
                         .Col = 6
                         objGblType = objGblSearch.ELMEVEX_ProductDetailsMutliHelp(Trim(.Text), SQLRead, "COLProduct")
                         .MaxRows = .MaxRows + objGblType.Product_Details_Id.Length
+                        If objGblType.Product_Details_Id.Length > 1 Then .InsertRows(.ActiveRow + 1, objGblType.Product_Details_Id.Length - 1)
 
                         ' Despite its name, M_ProductId holds a grid row number. It starts at the
                         ' active row and moves down one row per product written.
@@ -818,6 +840,12 @@ Partial Public Class FormPurchaseBillNew
                                     .Row = .ActiveRow
                                     .Col = 6
                                     .Text = Trim(objGblType.Product_Details_Description(K).ToString)
+                                    .Col = COLCGSTLedger
+                                    .Text = strCGSTLedger
+                                    .Col = COLSGSTLedger
+                                    .Text = strSGSTLedger
+                                    .Col = COLIGSTLedger
+                                    .Text = strIGSTLedger
                                 Else
                                     If col6cellTag = 1 Then
                                         M_ProductId = M_ProductId + 1
@@ -944,7 +972,7 @@ Partial Public Class FormPurchaseBillNew
                                     SGSTPer = Format(Val(objGblType.SGSTPer(K).ToString), Gen_Roundoff_Format)
                                     .CellType = FPUSpreadADO.CellTypeConstants.CellTypeStaticText
                                     If Val(.Text) <> 0 Then
-                                        Dim dr As DataRow() = ds.Tables(0).Select(" TaxPer ='" & CGSTPer & "' AND TaxCat = 'SGST' ")
+                                        Dim dr As DataRow() = ds.Tables(0).Select(" TaxPer ='" & SGSTPer & "' AND TaxCat = 'SGST' ")
                                         If dr.Length > 0 Then
                                             .Col = COLSGSTLedger
                                             .Text = Trim(dr(0)("Customer_Name"))
@@ -990,11 +1018,11 @@ Partial Public Class FormPurchaseBillNew
                     .Col = COLS_Unit
                     ' Unit ids are held as Int16 and must not exceed 32767.
                     Dim SUOM As Int16
-                    SUOM = .CellTag
+                    SUOM = Val(.CellTag)
 
                     .Col = COLUnit
                     Dim PUOM As Int16
-                    PUOM = .CellTag
+                    PUOM = Val(.CellTag)
 
                     SQLRead = ""
                     ' By default, the unit list is limited to the row's purchase and sales units.
@@ -1026,7 +1054,7 @@ Partial Public Class FormPurchaseBillNew
 
                     GridCalculationRows(GridDetails.ActiveRow)
                     GridDetails.SetActiveCell(5, .ActiveRow + 1)
-                    GridDetails.SetActiveCell(6, .ActiveRow + 1)
+                    GridDetails.SetActiveCell(6, .ActiveRow)
 
                 Case 19
                     Call CalculationPrimarySec(.ActiveCol, lngActRow)
