@@ -112,11 +112,12 @@ Partial Public Class FormPurchaseBillNew
 
             Dim i As Integer
             With GridDetails
-                ' The grid grows by the number of lines first. Rows are then written from
-                ' ActiveRow downward, so ActiveRow must be the first empty row or existing rows
-                ' are overwritten.
+                ' The grid grows by the number of lines first, and as many blank rows go in at
+                ' ActiveRow. Rows are then written from ActiveRow downward, so rows already
+                ' there move below the new ones instead of being overwritten.
                 .MaxRows = .MaxRows + DS.Tables(1).Rows.Count
                 Rowpos = GridDetails.ActiveRow
+                .InsertRows(Rowpos, DS.Tables(1).Rows.Count)
                 For i = 0 To DS.Tables(1).Rows.Count - 1
 
                     .Row = Rowpos
@@ -246,7 +247,7 @@ Partial Public Class FormPurchaseBillNew
 
                     .Row = Rowpos
                     .Col = COLCSTPer
-                    .SetText(COLCSTPer, i + 1, Format$(Val(DS.Tables(1).Rows(i).Item("CST_Percentage")), Gen_Roundoff_Format))
+                    .SetText(COLCSTPer, Rowpos, Format$(Val(DS.Tables(1).Rows(i).Item("CST_Percentage")), Gen_Roundoff_Format))
 
                     .Row = Rowpos
                     .Col = COLExcisePer
@@ -352,8 +353,8 @@ Partial Public Class FormPurchaseBillNew
                         .Col = COLBalanceQunatity
                         .CellType = CellTypeConstants.CellTypeNumber
                         .TypeHAlign = TypeHAlignConstants.TypeHAlignRight
-                        ' Balance equals the running cQty minus this line's IRBilledQty.
-                        Bal_Qty = Val(cQty - Val(DS.Tables(1).Rows(i).Item("IRBilledQty")))
+                        ' Balance equals this line's Act_Qty minus this line's IRBilledQty.
+                        Bal_Qty = Val(Val(DS.Tables(1).Rows(i).Item("Act_Qty")) - Val(DS.Tables(1).Rows(i).Item("IRBilledQty")))
                         .Text = Bal_Qty.ToString(Gen_Roundoff_Format)
 
                     Else
@@ -362,7 +363,7 @@ Partial Public Class FormPurchaseBillNew
                         balanceQTY = Val(0)
 
                         .Col = COLBalanceQunatity
-                        Bal_Qty = Val(cQty - Val(DS.Tables(1).Rows(i).Item("IRBilledQty")))
+                        Bal_Qty = Val(Val(DS.Tables(1).Rows(i).Item("Act_Qty")) - Val(DS.Tables(1).Rows(i).Item("IRBilledQty")))
                         .Text = Bal_Qty.ToString(Gen_Roundoff_Format)
                     End If
                     ' For CmbType index 2 the actual quantity becomes Act_Qty minus IRUpdatedQty,
@@ -472,7 +473,7 @@ Partial Public Class FormPurchaseBillNew
 
 
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message, Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
         End Try
 
 
