@@ -471,7 +471,7 @@ Partial Public Class FormPurchaseBillNew
                         .Text = ""
                         .CellTag = ""
                         .Col = 20
-                        .Text = "'"
+                        .Text = ""
                         .CellTag = ""
                         .Col = 21
                         .Text = ""
