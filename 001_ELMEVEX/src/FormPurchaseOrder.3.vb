@@ -90,9 +90,10 @@ Partial Public Class FormPurchaseOrder
                     ' code mode of the search help.
                     objSupHelp = objGblSearch.ELMEVEX_ProductDetailsMutliHelp(Trim(.Text), strMasHelp, "COLItemCode")
 
-                    ' The grid grows by one row per result before writing, so the rows below the
-                    ' active one exist when the loop moves down.
+                    ' The grid grows by one row per result before writing, and blank rows go in
+                    ' below the active one, so the rows the loop moves down to are free.
                     .MaxRows = .MaxRows + objSupHelp.Product_Details_Id.Length
+                    If objSupHelp.Product_Details_Id.Length > 1 Then .InsertRows(.ActiveRow + 1, objSupHelp.Product_Details_Id.Length - 1)
 
 
                     ' Results are written from the active row downward, one row each, and the
@@ -234,7 +235,7 @@ Partial Public Class FormPurchaseOrder
 
                             If Not Val(.Text) = 0 Then
 
-                                Dim foundRows As DataRow() = DataSet1.Tables(0).Select(" TaxPer ='" & CGSTTaxper & "' AND TaxCat = 'SGST' ")
+                                Dim foundRows As DataRow() = DataSet1.Tables(0).Select(" TaxPer ='" & SGSTTaxper & "' AND TaxCat = 'SGST' ")
 
                                 If foundRows.Length > 0 Then
                                     .Col = COLSGSTLedger
@@ -324,6 +325,7 @@ Partial Public Class FormPurchaseOrder
                         objSupHelp = objGblSearch.ELMEVEX_ProductDetailsMutliHelp(Trim(.Text), strMasHelp, "COLProduct")
 
                         .MaxRows = .MaxRows + objSupHelp.Product_Details_Id.Length
+                        If objSupHelp.Product_Details_Id.Length > 1 Then .InsertRows(.ActiveRow + 1, objSupHelp.Product_Details_Id.Length - 1)
 
                         lngCurrRow = .ActiveRow
 
@@ -469,16 +471,22 @@ Partial Public Class FormPurchaseOrder
 
                         ' The row already holds a product. Its ledger cells are cleared first
                         ' because the lookups below write a ledger only for a nonzero percentage
-                        ' with a matching entry. The row's own product, if returned, gets only its
-                        ' description refreshed.
+                        ' with a matching entry. The row's own product, if returned, gets its
+                        ' description refreshed and its ledger text put back.
+                        Dim strCGSTLedger As String
+                        Dim strSGSTLedger As String
+                        Dim strIGSTLedger As String
                         With GridDetails
                             .Row = .ActiveRow
                             .Col = 4
                             .Col = COLCGSTLedger
+                            strCGSTLedger = .Text
                             .Text = ""
                             .Col = COLSGSTLedger
+                            strSGSTLedger = .Text
                             .Text = ""
                             .Col = COLIGSTLedger
+                            strIGSTLedger = .Text
                             .Text = ""
                         End With
 
@@ -525,6 +533,7 @@ Partial Public Class FormPurchaseOrder
                         .Col = 4
                         objSupHelp = objGblSearch.ELMEVEX_ProductDetailsMutliHelp(Trim(.Text), strMasHelp, "COLProduct")
                         .MaxRows = .MaxRows + objSupHelp.Product_Details_Id.Length
+                        If objSupHelp.Product_Details_Id.Length > 1 Then .InsertRows(.ActiveRow + 1, objSupHelp.Product_Details_Id.Length - 1)
                         lngCurrRow = .ActiveRow
 
 
@@ -549,6 +558,12 @@ Partial Public Class FormPurchaseOrder
                                     .Row = .ActiveRow
                                     .Col = 4
                                     .Text = Trim(objSupHelp.Product_Details_Description(IntCnt2).ToString)
+                                    .Col = COLCGSTLedger
+                                    .Text = strCGSTLedger
+                                    .Col = COLSGSTLedger
+                                    .Text = strSGSTLedger
+                                    .Col = COLIGSTLedger
+                                    .Text = strIGSTLedger
 
 
                                 Else
@@ -629,6 +644,11 @@ Partial Public Class FormPurchaseOrder
 
                                     .Col = COLAmount
                                     .CellTag = Val(objSupHelp.Snd_UOM(IntCnt2).ToString)
+
+                                    .Col = 16
+                                    .Text = Format(Val(objSupHelp.Tax_Percentage(IntCnt2).ToString), Gen_Roundoff_Format)
+                                    .CellType = CellTypeConstants.CellTypeStaticText
+                                    .TypeHAlign = TypeHAlignConstants.TypeHAlignRight
 
                                     .Col = COLCGSTPer
                                     .Text = Format(Val(objSupHelp.CGSTPer(IntCnt2).ToString), Gen_Roundoff_Format)
