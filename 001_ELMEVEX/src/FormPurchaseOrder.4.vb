@@ -338,11 +338,13 @@ Partial Public Class FormPurchaseOrder
         End With
         dsPO.Tables.Add(dtDetail)
 
+        WovClient.Dispose()
         WovClient = New WovenServ.WovenService
         Try
             RetVal = WovClient.POSave(GetXMLDoc(dsPO))
         Catch ex As Exception
             Me.Cursor = Cursors.[Default]
+            WovClient.Dispose()
             MsgBox(ex.Message, MsgBoxStyle.Critical, Me.Text)
             Exit Function
         End Try
@@ -411,6 +413,8 @@ Partial Public Class FormPurchaseOrder
 
         Catch ex As Exception
             MessageBox.Show(ex.Message, Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+        Finally
+            WovClient.Dispose()
         End Try
 
     End Sub
@@ -440,6 +444,8 @@ Partial Public Class FormPurchaseOrder
 
         Catch ex As Exception
             MessageBox.Show(ex.Message, Text, MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+        Finally
+            WovClient.Dispose()
         End Try
 
     End Sub
