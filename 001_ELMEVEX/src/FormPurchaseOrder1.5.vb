@@ -5,7 +5,7 @@ Partial Public Class FormPurchaseOrder1
     ''' <summary>
     ''' Fills the open worksheet ws for the order whose id is in txtSalesOrderNo.Tag. Table 0 of the
     ''' result holds the order header and totals in its first row, and table 1 holds the item lines.
-    ''' Any exception ends the export at the Catch, leaving whatever was already written.
+    ''' Any exception ends the export at the Catch with a message, leaving whatever was already written.
     ''' </summary>
     Private Sub Exportb2b()
         Dim dblhgt As Double = 0
@@ -33,7 +33,7 @@ Partial Public Class FormPurchaseOrder1
             ' back into a DataSet.
             strDisRevRcd = oscon.FillDatasetFromProcedure("USP_Salesorder_CrystalNew_print", prmDis).OuterXml
             ds = GetDataSet(strDisRevRcd, "")
-            If ds.Tables.Count < 0 Then
+            If ds.Tables.Count = 0 Then
                 MsgBox("Records Not Found")
                 Exit Sub
             ElseIf ds.Tables.Count > 0 Then
@@ -250,6 +250,7 @@ Partial Public Class FormPurchaseOrder1
                 End With
             End If
         Catch ex As Exception
+            MessageBox.Show(ex.Message, Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
         End Try
     End Sub
 
