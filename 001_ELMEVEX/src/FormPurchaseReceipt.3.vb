@@ -9,8 +9,8 @@ Partial Public Class FormPurchaseReceipt
 #Region "Retrive Data"
     ''' <summary>
     ''' Reloads the receipt whose id is in TextboxGRNo.Tag into the header totals and the item grid,
-    ''' then decides between edit and amend mode. Any exception is swallowed by the empty Catch, so
-    ''' a failure part way leaves the grid only partly filled and shows no message.
+    ''' then decides between edit and amend mode. Any exception is shown in a message, and a
+    ''' failure part way leaves the grid only partly filled.
     ''' </summary>
     Private Sub Retrive_Edit()
         Dim Amount_Total, Received_Qty, Received_Qty_Value, Balance_Qty_Value As Double
@@ -220,14 +220,13 @@ Partial Public Class FormPurchaseReceipt
                     .SetText(COLGSTPer, i + 1, VB.Format(Val(ModMain.DS.Tables(1).Rows(i).Item("GSTPer")), Gen_Roundoff_Format))
                     .CellType = FPUSpreadADO.CellTypeConstants.CellTypeStaticText
                     .TypeHAlign = FPUSpreadADO.TypeHAlignConstants.TypeHAlignRight
-                    Dim GSTPer1 As Integer
-                    ' GSTPer1 is an Integer, so the formatted rate is rounded to a whole number
-                    ' before it is split. Rounding goes half to even, so 12.5 becomes 12 and the
-                    ' CGST and SGST halves become 6.
+                    Dim GSTPer1 As Double
+                    ' GSTPer1 keeps the formatted rate with its fraction before it is split, so
+                    ' 12.5 gives CGST and SGST halves of 6.25.
                     GSTPer1 = Format(Val(ModMain.DS.Tables(1).Rows(i).Item("GSTPer")), Gen_Roundoff_Format)
                     Dim gst1, gst2, gst3 As Single
                     GridDetails.Col = COLCGSTPer
-                    ' CGST and SGST each get half of the whole-number rate, while IGST gets the
+                    ' CGST and SGST each get half of the rate, while IGST gets the
                     ' full rate. For example, 18 gives 9, 9 and 18, and 5 gives 2.5, 2.5 and 5.
                     GridDetails.Text = VB.Format(Val(GSTPer1 / 2), Gen_Roundoff_Format)
                     gst1 = VB.Format(Val(GSTPer1 / 2), Gen_Roundoff_Format)
@@ -354,6 +353,7 @@ Partial Public Class FormPurchaseReceipt
                     ' A returned quantity on any line hides button 1, shows button 2 and passes
                     ' True to Enable_Disable_Controls.
                     If Val(ModMain.DS.Tables(1).Rows(i).Item("Return_Qty")) > 0 Then
+                        Return_Qty = Val(ModMain.DS.Tables(1).Rows(i).Item("Return_Qty"))
                         tbrGeneral.Buttons.Item(1).Visible = False
                         tbrGeneral.Buttons.Item(2).Visible = True
                         Enable_Disable_Controls(True)
@@ -476,8 +476,8 @@ Partial Public Class FormPurchaseReceipt
 
 
             ' Once a purchase bill has taken quantity from the receipt, the save button becomes
-            ' "Amend", delete is hidden, and Amened is set to "Y". Otherwise both buttons show,
-            ' the controls are enabled and the caption is hidden.
+            ' "Amend", delete is hidden, and Amened is set to "Y". Otherwise, unless a line has a
+            ' returned quantity, both buttons show, the controls are enabled and the caption is hidden.
             If iRUpdatedQty > 0 Then
                 tbrGeneral.Buttons.Item(1).Visible = True
                 tbrGeneral.Buttons.Item(1).Text = "Amend"
@@ -487,11 +487,13 @@ Partial Public Class FormPurchaseReceipt
                 LabelPaymentCaption.Text = "Purchase Bill Raised Can't Edit or Delete"
                 LabelPaymentCaption.Visible = True
             Else
-                tbrGeneral.Buttons.Item(1).Visible = True
-                tbrGeneral.Buttons.Item(2).Visible = True
-                Enable_Disable_Controls(False)
                 Amened = "N"
-                LabelPaymentCaption.Visible = False
+                If Return_Qty = 0 Then
+                    tbrGeneral.Buttons.Item(1).Visible = True
+                    tbrGeneral.Buttons.Item(2).Visible = True
+                    Enable_Disable_Controls(False)
+                    LabelPaymentCaption.Visible = False
+                End If
             End If
 
 
@@ -499,6 +501,7 @@ Partial Public Class FormPurchaseReceipt
             ' cells.
             txtTotalQty.Text = VB.Format(TotalQty, Gen_Roundoff_Format)
         Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.Critical)
         End Try
     End Sub
 
