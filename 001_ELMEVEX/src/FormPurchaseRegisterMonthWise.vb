@@ -1339,11 +1339,11 @@ Public Class FormPurchaseRegisterMonthWise
                     Next Row
                 End With
 
-                ' Two extra rows are added after the data, and the totals are written one row past
-                ' the new MaxRows. Example: 5 data rows make MaxRows 7, and the TOTAL row is
-                ' written at row 8.
+                ' Two extra rows are added after the data, and the totals are written on the last
+                ' row, the new MaxRows. Example: 5 data rows make MaxRows 7, and the TOTAL row is
+                ' written at row 7.
                 GridDetails.MaxRows = GridDetails.MaxRows + 2
-                Dim lngRowCnt As Integer = GridDetails.MaxRows
+                Dim lngRowCnt As Integer = GridDetails.MaxRows - 1
                 With GridDetails
                     .Row = lngRowCnt + 1
                     .Col = COLSupName : .Text = Trim("TOTAL") : .TypeHAlign = 1 : .FontBold = True
