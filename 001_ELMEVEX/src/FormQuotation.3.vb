@@ -940,6 +940,9 @@ Partial Public Class FormQuotation
                                 ' picks is added. With three picks, MaxRows rises by 2.
                                 .MaxRows = .MaxRows + strMultiData.Product_Details_Id.Length - 1
                                 lngIndex = .ActiveRow
+                                If strMultiData.Product_Details_Id.Length > 1 Then
+                                    .InsertRows(lngIndex + 1, strMultiData.Product_Details_Id.Length - 1)
+                                End If
 
                                 Dim strProductIdList As String = ""
                                 For Each StrVal As String In strMultiData.Product_Details_Id
@@ -1531,11 +1534,10 @@ Partial Public Class FormQuotation
                     .Row = lngActRow
                     .Col = COLAMOUNT
                     ' The COLAMOUNT and COLRate tags were set by the product fill. Assigning a tag
-                    ' to a Short raises an exception when the tag is empty or the id is above
-                    ' 32767.
-                    shortColActive = .CellTag
+                    ' to a Short raises an exception when the id is above 32767.
+                    shortColActive = Val(.CellTag)
                     .Col = COLRate
-                    shortColRate = .CellTag
+                    shortColRate = Val(.CellTag)
 
                     ' Column 4 and column 8 are read from the active row, while the two tags above
                     ' come from lngActRow.
