@@ -45,7 +45,7 @@ Partial Public Class FormQuotation
 
         ModMain.DS = obj.ExecuteQuery_DS("Exec USP_Quotation_Print_Img " & Val(QuoteId).ToString)
 
-        DS = GetDataSet(qry, "")
+        DS = ModMain.DS
         If DS.Tables.Count <> 0 Then
             If DS.Tables(0).Rows.Count <> 0 Then
 
