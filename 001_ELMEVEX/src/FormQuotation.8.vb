@@ -76,8 +76,8 @@ Partial Public Class FormQuotation
 
 
                     ' Every Rows(0) read needs at least one row in table 0. If it is empty, the
-                    ' exception goes to the Catch below, which does nothing, so the export stops
-                    ' silently with the sheet partly written.
+                    ' exception goes to the Catch below, which shows the error message, and the
+                    ' export stops with the sheet partly written.
                     .Cells(1, 5) = Trim(ds.Tables(0).Rows(0).Item("Company_Name"))
                     .Cells(1, 1).BorderAround(, Excel.XlBorderWeight.xlThin, 48, RGB(156, 156, 156))
                     '  first line TopColor Region 
@@ -98,7 +98,7 @@ Partial Public Class FormQuotation
                     .Range("A2:I7").Font.Name = "Times New Roman"
 
                     ' Trim converts its argument to String, so a DBNull field throws here and ends
-                    ' the export through the empty Catch.
+                    ' the export through the Catch.
                     .Cells(2, 2).Value = Trim(ds.Tables(0).Rows(0).Item("Customer_Name"))
                     .Cells(2, 2).HorizontalAlignment = Excel.XlHAlign.xlHAlignLeft
                     .Cells(3, 2).Value = Trim(ds.Tables(0).Rows(0).Item("Address1"))
@@ -120,7 +120,7 @@ Partial Public Class FormQuotation
 
                     .Cells(3, 7).Value = "Contact Person"
                     .Cells(3, 8).Value = Trim(ds.Tables(0).Rows(0).Item("QContactPerson"))
-                    .Cells(3, 2).HorizontalAlignment = Excel.XlHAlign.xlHAlignLeft
+                    .Cells(3, 8).HorizontalAlignment = Excel.XlHAlign.xlHAlignLeft
 
                     .Cells(4, 7).Value = "CONTACT NO :"
                     .Cells(4, 8).Value = Trim(ds.Tables(0).Rows(0).Item("QContactNo"))
@@ -262,6 +262,7 @@ Partial Public Class FormQuotation
 
             Exit Sub
         Catch ex As Exception
+            MsgBox(ex.Message)
 
         End Try
 
