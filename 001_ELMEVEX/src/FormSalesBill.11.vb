@@ -25,6 +25,7 @@ Partial Public Class FormSalesBill
                 .Col = COLPri_Qty : dblPriQty = Val(.Text)
                 .Row = introw
                 .Col = COLDiscountPer : dblConv = Val(.CellTag)
+                If dblConv = 0 Then Exit Sub
                 ' With a factor of 12, a primary rate of 120 and a quantity of 2 become a
                 ' secondary rate of 10 and a quantity of 24. Format rounds each value to the
                 ' display precision before it is written back.
@@ -41,6 +42,7 @@ Partial Public Class FormSalesBill
                 .Col = COLSec_Qty : dblSecQty = Val(.Text)
                 .Row = introw
                 .Col = COLDiscountPer : dblConv = Val(.CellTag)
+                If dblConv = 0 Then Exit Sub
                 ' This is the reverse conversion. A secondary rate of 10 and a quantity of 24 with
                 ' a factor of 12 give 120 and 2.
                 dblRate = Format(Val(dblSecRate * dblConv), Gen_Roundoff_Format)
@@ -236,7 +238,7 @@ Partial Public Class FormSalesBill
 
                         .Col = COLAmount : dblAmt = Val(.Text) '----item amount
 
-                        .Col = COLDiscAmt : dblDis = Val(.Text)
+                        .Col = COLDiscountPer : dblDis = Val(dblAmt) * Val(.Text) / 100
 
                         .Col = COLExciseLedger
 
@@ -244,8 +246,8 @@ Partial Public Class FormSalesBill
                         ' tag.
                         If Val(.CellTag) <> 0 Then
 
-                            ' The excise base uses the discount amount already in COLDiscAmt, read
-                            ' before this pass recomputes it below. For example, an amount of 1000
+                            ' The excise base uses the discount from the current discount
+                            ' percentage. For example, an amount of 1000
                             ' less a discount of 100 at 10% excise adds 90.
                             .Col = COLExcisePer : dblTotalExc += Val(dblAmt - dblDis) * Val(.Text) / 100
 
