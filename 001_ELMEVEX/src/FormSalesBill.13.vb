@@ -39,7 +39,7 @@ Partial Public Class FormSalesBill
             ' returns a table.
             Str = WoMas.FillDatasetFromProcedure("USP_GetEmailDtls", Param).OuterXml
             DsEmail = GetDataSet(Str, "")
-            If DsEmail.Tables.Count <> 0 Then
+            If DsEmail.Tables.Count <> 0 AndAlso DsEmail.Tables(0).Rows.Count > 0 AndAlso Not IsDBNull(DsEmail.Tables(0).Rows(0).Item("EmailId")) Then
                 f.Tomail = DsEmail.Tables(0).Rows(0).Item("EmailId")
             End If
             
@@ -128,6 +128,7 @@ Partial Public Class FormSalesBill
             ds = GetDataSet(Str, "")
             If ds.Tables.Count = 0 Then
                 MsgBox("Records Not Found")
+                f.Dispose()
                 Exit Function
             End If
             
@@ -151,6 +152,7 @@ Partial Public Class FormSalesBill
             ' The detail table is required because it is the report's only data source.
             If dsP.Tables.Count = 0 Then
                 MsgBox("Records Not Found")
+                f.Dispose()
                 Exit Function
             End If
             
@@ -441,6 +443,7 @@ Partial Public Class FormSalesBill
                         Dim ms As New System.IO.MemoryStream(thedataWO)
                         ' The stored logo is written to a fixed file because the report reads
                         ' images by path, not from memory. Each print overwrites the same file.
+                        If TempImg IsNot Nothing Then TempImg.Dispose()
                         TempImg = System.Drawing.Image.FromStream(ms)
                         TempImg.Save("C:\TempPhoto.jpeg")
 
@@ -535,7 +538,7 @@ Partial Public Class FormSalesBill
                                 TERCON4.Values.Add(Trim(TpDsds.Tables(0).Rows(3).Item("TermsAndConditions")))
                                 TERCON5.Values.Add(Trim(TpDsds.Tables(0).Rows(4).Item("TermsAndConditions")))
                                 TERCON6.Values.Add(Trim(("")))
-                            Case 6
+                            Case Is >= 6
                                 TERCON1.Values.Add(Trim(TpDsds.Tables(0).Rows(0).Item("TermsAndConditions")))
                                 TERCON2.Values.Add(Trim(TpDsds.Tables(0).Rows(1).Item("TermsAndConditions")))
                                 TERCON3.Values.Add(Trim(TpDsds.Tables(0).Rows(2).Item("TermsAndConditions")))
@@ -599,6 +602,16 @@ Partial Public Class FormSalesBill
             Str = WoMas.FillDatasetFromProcedure("USP_GetBankDtls", Param).OuterXml
 
             DsAcc = GetDataSet(Str, "")
+            BankName.Name = "BankName"
+            IFSC.Name = "IFSC"
+            AccNo.Name = "AccNo"
+            PanNo.Name = "PanNo"
+            ConID.Name = "ConId"
+            YourRef.Name = "CPONo"
+            YourRefDate.Name = "CPODt"
+            Remarks.Name = "Remarks"
+            CUName.Name = "UName"
+            CCode.Name = "CCode"
 
             ' With no bank row, the jump skips every value filled below, including ConId, which is
             ' taken from the header rather than the bank data.
@@ -751,6 +764,7 @@ L2:
                     RDLC_Direct_Print(f.ReportViewer1.LocalReport, 1)
 
                 Next i
+                f.Dispose()
             Else
                 ' Preview opens the viewer in print layout at 100% zoom and leaves it open, not
                 ' modal.
