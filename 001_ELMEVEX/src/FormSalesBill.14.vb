@@ -85,8 +85,8 @@ Partial Public Class FormSalesBill
             ' For example, a limit of 50000 with a 5000 advance and a 2000 credit gives 57000. The
             ' gross due (Valone) is compared against this total.
             CreditLimit = Valtwo + ValThree + ValFour
-            ' A zero effective limit means no limit check at all.
-            If CreditLimit <> 0 Then
+            ' A zero master credit limit means no limit check at all.
+            If Valtwo <> 0 Then
                 If CreditLimit < Valone Then
                     If SplUser <> "Y" Then
                         If Allow_SB_Credidlimit = "N" Then
