@@ -23,7 +23,7 @@ Partial Public Class FormSalesBill
     ''' Reads the current bill through the web service and writes it onto the form's ws sheet. The
     ''' header block uses rows 1 to 6, item headings row 8 and items from row 9. The totals, the tax
     ''' summary by rate and its totals row each follow directly under the last. Any exception ends
-    ''' the export with no message, leaving the sheet as far as it got.
+    ''' the export and shows its message, leaving the sheet as far as it got.
     ''' </summary>
     Private Sub Exportb2b()
         Dim MNMRNDIFF As Double = 0 '' ADDED NEWLY
@@ -465,7 +465,7 @@ Partial Public Class FormSalesBill
             End If
 
         Catch ex As Exception
-
+            MsgBox(ex.Message, MsgBoxStyle.Critical)
         End Try
 
     End Sub
