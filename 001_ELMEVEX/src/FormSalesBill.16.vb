@@ -40,6 +40,7 @@ Partial Public Class FormSalesBill
             Return CreditAccess
         Catch ex As Exception
             MessageBox.Show(ex.Message, Text, MessageBoxButtons.OK, MessageBoxIcon.Warning)
+            Return True
         End Try
     End Function
     Private Function CreditAccessSave() As Boolean
@@ -78,6 +79,7 @@ Partial Public Class FormSalesBill
             Return CreditAccessSave
         Catch ex As Exception
             MessageBox.Show(ex.Message, Text, MessageBoxButtons.OK, MessageBoxIcon.Warning)
+            Return True
         End Try
     End Function
     Private Sub ButtonPanelSaveUserPassword_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles ButtonPanelSaveUserPassword.Click
@@ -137,7 +139,7 @@ Partial Public Class FormSalesBill
     End Sub
 
     Private Sub CmbState2_SelectedIndexChanged(sender As Object, e As EventArgs) Handles CmbState2.SelectedIndexChanged
-        If CmbState.Text.ToString = "" Then Exit Sub
+        If CmbState2.Text.ToString = "" Then Exit Sub
         Dim State_Row() As DataRow = StateDS.Tables(0).Select("StateName='" & CmbState2.Text & "'")
         If State_Row.Length = 0 Then
             Exit Sub
