@@ -915,15 +915,15 @@ Partial Public Class FormSalesBill
                                         If ProcessReqd = "Y" Then
                                             If ThreedigitsReqinSales = "Y" Then
                                                 .Col = COLProcessRateinAED
-                                                .Text = Format(Val(Get_Process_Rate(Val(MultiProductHelp.Product_Details_Id(i)))), "#0.00")
-                                                .Col = COLProcessRate
-                                                .Text = Format(Val(Get_Process_Rate(Val(MultiProductHelp.Product_Details_Id(i))) / Val(txtExRate.Text)), "#0.00")
-                                            Else
-                                                .Col = COLProcessRateinAED
                                                 .Text = Format(Val(Get_Process_Rate(Val(MultiProductHelp.Product_Details_Id(i)))), "#0.000")
-                                                .CellType = CellTypeConstants.CellTypeNumber
                                                 .Col = COLProcessRate
                                                 .Text = Format(Val(Get_Process_Rate(Val(MultiProductHelp.Product_Details_Id(i))) / Val(txtExRate.Text)), "#0.000")
+                                            Else
+                                                .Col = COLProcessRateinAED
+                                                .Text = Format(Val(Get_Process_Rate(Val(MultiProductHelp.Product_Details_Id(i)))), "#0.00")
+                                                .CellType = CellTypeConstants.CellTypeNumber
+                                                .Col = COLProcessRate
+                                                .Text = Format(Val(Get_Process_Rate(Val(MultiProductHelp.Product_Details_Id(i))) / Val(txtExRate.Text)), "#0.00")
                                                 .CellType = CellTypeConstants.CellTypeNumber
                                             End If
                                         Else
@@ -1462,6 +1462,7 @@ Partial Public Class FormSalesBill
                                         ' with the active row last, three picks grow the grid by
                                         ' two and leave no blank row after them.
                                         .MaxRows = .MaxRows + MultiProductHelp.Product_Details_Id.Length - 1
+                                        If MultiProductHelp.Product_Details_Id.Length > 1 Then .InsertRows(.ActiveRow + 1, MultiProductHelp.Product_Details_Id.Length - 1)
                                         Dim ixd As Long = .ActiveRow
                                         Dim strPdt As String = ""
                                         For Each pdtdetid As String In MultiProductHelp.Product_Details_Id
@@ -1530,20 +1531,21 @@ Partial Public Class FormSalesBill
                                                 strProduct = Val(MultiProductHelp.Product_Details_Id(i))
                                                 .Col = COLBrand
                                                 .Text = Trim(MultiProductHelp.Brand(i)) + "/" + Trim(MultiProductHelp.Category_Description(i))
+                                                .Col = COLCategory : .Text = Trim(MultiProductHelp.Category_Description(i)) : .CellTag = Val(MultiProductHelp.Category_Id(i))
                                                 .Col = COLHSNCode
                                                 .Text = Trim(MultiProductHelp.P_HSNCode(i))
                                                 If ProcessReqd = "Y" Then
                                                     If ThreedigitsReqinSales = "Y" Then
                                                         .Col = COLProcessRateinAED
-                                                        .Text = Format(Val(Get_Process_Rate(Val(MultiProductHelp.Product_Details_Id(i)))), "#0.00")
-                                                        .Col = COLProcessRate
-                                                        .Text = Format(Val(Get_Process_Rate(Val(MultiProductHelp.Product_Details_Id(i))) / Val(txtExRate.Text)), "#0.00")
-                                                    Else
-                                                        .Col = COLProcessRateinAED
                                                         .Text = Format(Val(Get_Process_Rate(Val(MultiProductHelp.Product_Details_Id(i)))), "#0.000")
-                                                        .CellType = CellTypeConstants.CellTypeNumber
                                                         .Col = COLProcessRate
                                                         .Text = Format(Val(Get_Process_Rate(Val(MultiProductHelp.Product_Details_Id(i))) / Val(txtExRate.Text)), "#0.000")
+                                                    Else
+                                                        .Col = COLProcessRateinAED
+                                                        .Text = Format(Val(Get_Process_Rate(Val(MultiProductHelp.Product_Details_Id(i)))), "#0.00")
+                                                        .CellType = CellTypeConstants.CellTypeNumber
+                                                        .Col = COLProcessRate
+                                                        .Text = Format(Val(Get_Process_Rate(Val(MultiProductHelp.Product_Details_Id(i))) / Val(txtExRate.Text)), "#0.00")
                                                         .CellType = CellTypeConstants.CellTypeNumber
                                                     End If
                                                 Else
@@ -1591,8 +1593,8 @@ Partial Public Class FormSalesBill
                                                             If varFilterResult.Length <> 0 Then
                                                                 .Col = COLOtherDesc
                                                                 .Text = Trim(varFilterResult(0)("OtherDesc"))
-                                                                .CellTag = Val(varFilterResult(0)("PriUOM_id"))
-                                                                ActUOMId = Val(.CellTag)
+                                                                .CellTag = Val(0)
+                                                                ActUOMId = Val(varFilterResult(0)("PriUOM_id"))
                                                                 .Col = COLSec_Unit
                                                                 .Text = Trim(varFilterResult(0)("UOM_Description"))
                                                                 .CellTag = Val(varFilterResult(0)("UOM_Id"))
@@ -1726,7 +1728,8 @@ Partial Public Class FormSalesBill
                                                                         End If
                                                                     Else
                                                                         If OldItemcode <> strProduct Then
-                                                                            .Text = Format(Val(varFilterResult(0)("Rate")), "#0.000")
+                                                                            .Text = Format(Val(varFilterResult(0)("Rate")), "#0.00")
+                                                                            .CellType = CellTypeConstants.CellTypeNumber
                                                                         ElseIf Val(.Text) = 0 Or Trim(.Text) = "" Then
                                                                             .Text = Format(Val(varFilterResult(0)("Rate")), "#0.00")
                                                                             .CellType = CellTypeConstants.CellTypeNumber
@@ -1980,7 +1983,7 @@ Partial Public Class FormSalesBill
                                                 .TypeHAlign = TypeHAlignConstants.TypeHAlignRight
                                                 .Col = COLCGSTPer
                                                 .Text = Format(Val(MultiProductHelp.CGSTPer(i)), Gen_Roundoff_Format)
-                                                Dim TaxPer As Single = Format(Val(MultiProductHelp.SGSTPer(i)), Gen_Roundoff_Format)
+                                                Dim TaxPer As Single = Format(Val(MultiProductHelp.CGSTPer(i)), Gen_Roundoff_Format)
                                                 .CellType = CellTypeConstants.CellTypeStaticText
                                                 If Val(.Text) <> 0 Then
                                                     Dim rowTax() As DataRow = DsTaxDet.Tables(0).Select(" TaxPer ='" & TaxPer & "' AND TaxCat = 'CGST' ")
