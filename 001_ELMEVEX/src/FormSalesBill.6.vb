@@ -266,6 +266,7 @@ Partial Public Class FormSalesBill
 
             GridCalculation(1)
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
 End Class
