@@ -116,7 +116,7 @@ Partial Public Class FormSalesBill
 
         Xml = Bil.ExecuteQuery(SqlStr).OuterXml
         Dim ds As DataSet = GetDataSet(Xml)
-        If ds.Tables.Count >= 1 Then
+        If ds.Tables.Count >= 1 AndAlso ds.Tables(0).Rows.Count > 0 Then
             lblBillDisc.Text = Trim(ds.Tables(0).Rows(0).Item("Customer_NAme"))
             lblBillDisc.Tag = Val(ds.Tables(0).Rows(0).Item("Customer_Id"))
         End If
