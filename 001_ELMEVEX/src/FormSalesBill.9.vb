@@ -133,7 +133,7 @@ Partial Public Class FormSalesBill
                         ' localDeliveryID is shared by all lines and is never cleared inside the
                         ' loop, so getId takes the text built up over every line so far. For a
                         ' first line with DC 12 and order 7 and no PI, the text is "12,7,", and
-                        ' the trim below turns it into "12,7".
+                        ' the trim below gives getId "12,7".
                         localDeliveryID = localDeliveryID & Val(.CellTag) & ","
                     Else
                         .Text = ""
@@ -178,8 +178,7 @@ Partial Public Class FormSalesBill
                         ' still be empty here. The length test keeps Left from being called with a
                         ' negative count, which would throw.
                         If localDeliveryID.Length > 1 Then
-                            localDeliveryID = Strings.Left(localDeliveryID, localDeliveryID.Length - 1)
-                            getId = localDeliveryID.ToString()
+                            getId = Strings.Left(localDeliveryID, localDeliveryID.Length - 1)
                         End If
 
                         .Row = i + 1
@@ -321,11 +320,10 @@ Partial Public Class FormSalesBill
                         .Row = i + 1
                         .Col = COLGSTPer
                         .Text = Format(Val(DS.Tables(1).Rows(i)("GSTPer")), Gen_Roundoff_Format)
-                        ' F_tax is an Integer, so the formatted GST percentage becomes a whole
-                        ' number before it is split. With GSTPer 18 the line gets CGST 9, SGST 9
-                        ' and IGST 18. With GSTPer 5 it gets 2.5, 2.5 and 5. Any fraction in
-                        ' GSTPer is rounded away by this conversion.
-                        Dim F_tax As Integer = Format(Val(DS.Tables(1).Rows(i)("GSTPer")), Gen_Roundoff_Format)
+                        ' F_tax is a Single, so the formatted GST percentage keeps any fraction
+                        ' when it is split. With GSTPer 18 the line gets CGST 9, SGST 9
+                        ' and IGST 18. With GSTPer 5 it gets 2.5, 2.5 and 5.
+                        Dim F_tax As Single = Format(Val(DS.Tables(1).Rows(i)("GSTPer")), Gen_Roundoff_Format)
                         .Row = i + 1
                         .Col = COLCGSTPer
                         .Text = Format(Val(F_tax / 2.0), Gen_Roundoff_Format)
@@ -378,7 +376,7 @@ Partial Public Class FormSalesBill
                         .Text = Format(Val(F_tax), Gen_Roundoff_Format)
                         .CellType = CellTypeStaticText
                         If Val(.Text) <> 0 Then
-                            ' Here the Integer F_tax is turned into text, so an 18 percent line
+                            ' Here the Single F_tax is turned into text, so an 18 percent line
                             ' looks for TaxPer "18".
                             Dim ds_IGST() As DataRow = ds1.Tables(0).Select(" TaxPer ='" & F_tax.ToString & "' AND TaxCat = 'IGST' ")
                             If ds_IGST.Length > 0 Then
@@ -527,8 +525,7 @@ Partial Public Class FormSalesBill
                         ' Here order and PI ids are appended even when zero, so at least "0,0," is
                         ' present and the trim always has a comma to remove. For example, order 0
                         ' and PI 5 on a line with no DC give "0,5".
-                        localDeliveryID = Strings.Left(localDeliveryID, localDeliveryID.Length - 1)
-                        getId = localDeliveryID.ToString()
+                        getId = Strings.Left(localDeliveryID, localDeliveryID.Length - 1)
                         .Row = i + 1
                         .Col = 5
                         .Text = Trim(DS.Tables(1).Rows(i)("Category_Description"))
@@ -626,7 +623,7 @@ Partial Public Class FormSalesBill
                         .Row = i + 1
                         .Col = COLGSTPer
                         .Text = Format(Val(DS.Tables(1).Rows(i)("GSTPer")), Gen_Roundoff_Format)
-                        Dim F_tax As Integer = Format(Val(DS.Tables(1).Rows(i)("GSTPer")), Gen_Roundoff_Format)
+                        Dim F_tax As Single = Format(Val(DS.Tables(1).Rows(i)("GSTPer")), Gen_Roundoff_Format)
 
                         .Row = i + 1
                         .Col = COLCGSTPer
