@@ -82,16 +82,15 @@ Public Class FormSalesInvoiceAlert
                             For RowCount = 0 To dset.Tables(0).Rows.Count - 1
                                 .Row = RowCount + 1
                                 .Col = COLSalesInvoiceNo
-                                ' Trim needs a String, so a DBNull column throws here. The Catch
-                                ' then ends the load with later rows empty and the total
-                                ' unwritten.
-                                .Text = Trim(dset.Tables(0).Rows(RowCount).Item("Sales_Bill_No"))
+                                ' Text columns go through ToString so a DBNull column becomes an
+                                ' empty cell.
+                                .Text = Trim(dset.Tables(0).Rows(RowCount).Item("Sales_Bill_No").ToString())
                                 .Row = RowCount + 1
                                 .Col = COLInvoiceDate
                                 .Text = Trim(dset.Tables(0).Rows(RowCount).Item("Sales_Bill_Date"))
                                 .Row = RowCount + 1
                                 .Col = COLCustomer
-                                .Text = Trim(dset.Tables(0).Rows(RowCount).Item("Customer"))
+                                .Text = Trim(dset.Tables(0).Rows(RowCount).Item("Customer").ToString())
                                 .Row = RowCount + 1
                                 .Col = COLInvoiceAmount
                                 ' Example: Net_Amount 1234.5 becomes "1,234.50".
@@ -110,10 +109,10 @@ Public Class FormSalesInvoiceAlert
                                 .Text = Format(Val(dset.Tables(0).Rows(RowCount).Item("BalanceAmount")), "#,#0.00")
                                 .Row = RowCount + 1
                                 .Col = COLPaymentmode
-                                .Text = Trim(dset.Tables(0).Rows(RowCount).Item("PayMode"))
+                                .Text = Trim(dset.Tables(0).Rows(RowCount).Item("PayMode").ToString())
                                 ' Any trimmed PayMode other than exactly "Credit", including an
                                 ' empty one, gets shaded.
-                                If Trim(dset.Tables(0).Rows(RowCount).Item("PayMode")) = "Credit" Then
+                                If Trim(dset.Tables(0).Rows(RowCount).Item("PayMode").ToString()) = "Credit" Then
                                 Else
                                     ' These literal column numbers match the COL constants.
                                     ' Renumbering the constants will not move the shading.
@@ -142,10 +141,10 @@ Public Class FormSalesInvoiceAlert
                                 ' before each cell.
                                 .Row = RowCount + 1
                                 .Col = COLPaymentReference
-                                .Text = Trim(dset.Tables(0).Rows(RowCount).Item("Paydetails"))
+                                .Text = Trim(dset.Tables(0).Rows(RowCount).Item("Paydetails").ToString())
                                 .Row = RowCount + 1
                                 .Col = COLInvoicecreatedby
-                                .Text = Trim(dset.Tables(0).Rows(RowCount).Item("Invoice_customer"))
+                                .Text = Trim(dset.Tables(0).Rows(RowCount).Item("Invoice_customer").ToString())
                             Next RowCount
                         End With
                         txtboxinvoicetot.Text = invoicetotal.ToString("#0.00")
@@ -155,7 +154,7 @@ Public Class FormSalesInvoiceAlert
                     ' its Tag equals "SalesInvoiceAlert"; otherwise it stays open with an empty
                     ' grid.
                     If Me.Tag = "SalesInvoiceAlert" Then
-                        Me.Hide()
+                        Me.BeginInvoke(New System.Windows.Forms.MethodInvoker(AddressOf Me.Hide))
                         Exit Sub
                     Else
                     End If
