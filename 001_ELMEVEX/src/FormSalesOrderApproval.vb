@@ -404,9 +404,11 @@ Public Class FormSalesOrderApproval
                 StrCond = " Customer_Log = 'Y' "
                 StrCond = StrCond & " and userID = " & Val(gblUserId)
                 tblObj = gblSearch.ELMEVEX_CustomerandLogHelp(Trim(TextBoxCompany.Text), StrCond)
-                ' In this branch, the result is written to the box whether or not Ret is true.
-                TextBoxCompany.Text = Trim(tblObj.Customer_Name)
-                TextBoxCompany.Tag = Val(tblObj.Customer_Id)
+                ' In this branch too, the result is written to the box only when Ret is true.
+                If tblObj.Ret = True Then
+                    TextBoxCompany.Text = Trim(tblObj.Customer_Name)
+                    TextBoxCompany.Tag = Val(tblObj.Customer_Id)
+                End If
             End If
         Catch ex As Exception
             MessageBox.Show(ex.Message, Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Warning)
@@ -443,10 +445,10 @@ Public Class FormSalesOrderApproval
             ' ignored.
             strCond = strCond & " and convert(char(10),Order_Date,112) between '" & DtToYMD(DateTimePickerFromDate.Value) & "' and '" & DtToYMD(DateTimePickerToDate.Value) & "'"
             strSql = "select Order_Id,Order_No,convert(char(10),Order_Date,103) as Order_Date,QH.Customer_Id,CM.Customer_Code,CM.Customer_Name,Branch_Id,QH.Remarks,convert(char(10),QH.ApproveDate,103) as ApproveDate,QH.ApproveBy,QH.Approve,QH.Cust_PO_Ref,convert(char(10),QH.Cust_PO_Ref_dt,103) As Cust_PO_Ref_dt, "
-            ' CL is a left join on Customer_Id. An order therefore comes back once for each log
-            ' row of its customer that passes the conditions.
-            strSql = strSql & "Total_Amount,Vat_Amount,Net_Amount,QH.SalesMan_Id,isnull(UM.User_Name,'')as User_Name  " & _
-                             " from ELMEVEX_CUSTOMER_MST as CM, ELMEVEX_SalesOrder_Hdr as QH left outer join ELMEVEX_USER_MST as UM on QH.SalesMan_Id=UM.User_Id left outer join tbl_CustomerLog_dtl as CL on CL.Customer_Id = QH.Customer_Id left outer join ELMEVEX_USER_MST as UMM on CL.userID = UMM.User_Id where QH.Customer_Id=CM.Customer_Id "
+            ' CL is a left join on Customer_Id and the current user, so log rows of other users
+            ' do not repeat an order.
+            strSql = strSql & "Total_Amount,Vat_Amount,Net_Amount,QH.SalesMan_Id,isnull(UM.User_Name,'')as User_Name,isnull(UA.User_Name,'') as ApproveByName  " & _
+                             " from ELMEVEX_CUSTOMER_MST as CM, ELMEVEX_SalesOrder_Hdr as QH left outer join ELMEVEX_USER_MST as UM on QH.SalesMan_Id=UM.User_Id left outer join ELMEVEX_USER_MST as UA on QH.ApproveBy=UA.User_Id left outer join tbl_CustomerLog_dtl as CL on CL.Customer_Id = QH.Customer_Id and CL.userID = " & Val(gblUserId) & " left outer join ELMEVEX_USER_MST as UMM on CL.userID = UMM.User_Id where QH.Customer_Id=CM.Customer_Id "
             strSql = strSql & strCond
             strSqlQuery = WovenServ.ExecuteQuery(Trim(strSql)).OuterXml
             DsTable = modCommon.GetDataSet(strSqlQuery, "")
@@ -512,10 +514,10 @@ Public Class FormSalesOrderApproval
                                     GrdDetails.Text = "Approved"
                                     GrdDetails.ForeColor = Color.Green
                                     GrdDetails.CellTag = 1
-                                    ' The Approved By cell shows the logged-in user's name, not
-                                    ' QH.ApproveBy from the query.
+                                    ' The Approved By cell shows the name of the user stored in
+                                    ' QH.ApproveBy.
                                     GrdDetails.Col = COLApprovedBy
-                                    GrdDetails.Text = gblUserName
+                                    GrdDetails.Text = Trim(.Item("ApproveByName").ToString)
                                 Else
                                     GrdDetails.CellTag = 0
                                     GrdDetails.Text = "Not Approved"
@@ -529,6 +531,7 @@ Public Class FormSalesOrderApproval
             Else : MsgBox("Records not found", MsgBoxStyle.Information, Me.Text)
             End If
         Catch ex As Exception
+            MessageBox.Show(ex.Message, Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Warning)
         End Try
     End Sub
     ''' <summary>
@@ -624,7 +627,7 @@ Public Class FormSalesOrderApproval
             xmlstr = WobjServe.ExecuteQuery("select Delivery_Chellan_Id,Delivery_Chellan_No,Convert(varchar(10),Delivery_Chellan_Date,103) as Delivery_Chellan_Date,CM.Customer_Name from ELMEVEX_Delivery_Chellan_Header as DC left outer join ELMEVEX_CUSTOMER_MST as CM on CM.Customer_Id = DC.Customer_Id  where Order_Id = " & Id.ToString & "  ").OuterXml
             dsXml = modCommon.GetDataSet(xmlstr, "")
             System.Windows.Forms.Application.DoEvents()
-            If dsXml.Tables.Count < 0 Then
+            If dsXml.Tables.Count = 0 OrElse dsXml.Tables(0).Rows.Count = 0 Then
                 MsgBox("No Record Found")
             Else
             End If
@@ -632,7 +635,7 @@ Public Class FormSalesOrderApproval
             xmlstr = WobjServe.ExecuteQuery("select Sales_Bill_No,Convert(varchar(10),Sales_Bill_Date,103) as Sales_Bill_Date,CM.Customer_Name from ELMEVEX_Sales_Bill_Header as DC left outer join ELMEVEX_CUSTOMER_MST as CM on CM.Customer_Id = DC.Customer_Id  where Order_Id = " & Id.ToString & "  ").OuterXml
             dsXml = modCommon.GetDataSet(xmlstr, "")
             System.Windows.Forms.Application.DoEvents()
-            If dsXml.Tables.Count < 0 Then
+            If dsXml.Tables.Count = 0 OrElse dsXml.Tables(0).Rows.Count = 0 Then
                 MsgBox("No Record Found")
             Else
             End If
