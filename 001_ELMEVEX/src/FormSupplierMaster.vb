@@ -213,6 +213,9 @@ Public Class FormSupplierMaster
             Talt = 1
         Else
             Talt = 0
+            If (e.KeyCode = Keys.Enter) And Not TextboxName.Focused Then
+                SendKeys.Send("{TAB}")
+            End If
             Exit Sub
         End If
 
