@@ -1,5 +1,6 @@
 Namespace ELMEVEX
 Public Class FormTomsConnect
+    Private blnFieldsCleared As Boolean
 
 
     Private Sub frmChangePass_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
@@ -155,7 +156,7 @@ Public Class FormTomsConnect
             ' The user id comes from txtCode.Tag via Val, so a cleared Tag sends 0.
             Response = .UserDeviceIdUpdate(Val(txtCode.Tag), Trim(UserPass), Trim(Imeno1), Trim(Imeno2))
             ' For a String, "= Nothing" is also True for "". So both a null and an empty response
-            ' count as success, and any other text is treated as failure with no message and a
+            ' count as success, and any other text is treated as failure, shown in a message, with a
             ' False result.
             If Response = Nothing Then
                 MsgBox("Record  Updated", MsgBoxStyle.Information, Me.Text)
@@ -163,6 +164,8 @@ Public Class FormTomsConnect
                 ' Clear runs only after a successful update. On failure the typed values stay so
                 ' they can be corrected.
                 Clear()
+            Else
+                MsgBox(Response, MsgBoxStyle.Critical, Me.Text)
             End If
 
         End With
@@ -261,11 +264,14 @@ Public Class FormTomsConnect
     End Sub
 
     ''' <summary>
-    ''' Activated fires every time the form becomes active, not only on first show. Returning to the
-    ''' form, including after a message box closes, clears every field and any selected user.
+    ''' Activated fires every time the form becomes active, not only on first show. Only the first
+    ''' activation clears every field and any selected user.
     ''' </summary>
     Private Sub frmChangePass_Activated(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Activated
-        Clear()
+        If Not blnFieldsCleared Then
+            blnFieldsCleared = True
+            Clear()
+        End If
     End Sub
 
     Private Sub Label1_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles Label1.Click
