@@ -37,8 +37,8 @@ Public Class FormVATReturn
             ' The search offers only companies marked active.
             strHelpCond = strHelpCond & " and Active = 'Y'"
             RtnVal = objHelp.ELMEVEX_CompanyHelp(Trim(txtCompany.Text), strHelpCond)
-            ' Text and Tag change only when a company is picked, so cancelling the search keeps
-            ' the previous choice.
+            ' Text and Tag change only when a company is picked, so cancelling the search leaves
+            ' them as they were.
             If RtnVal.Ret Then
                 txtCompany.Text = Trim(RtnVal.Company_Name)
                 txtCompany.Tag = Val(RtnVal.Company_Id)
@@ -84,7 +84,7 @@ Public Class FormVATReturn
     Private Sub FormDCReport_Activated(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Activated
         ' Rebuilt each time the form is activated, so changes to the global company details are
         ' picked up.
-        companyAddress = Trim(gblCompDet.Addr1) & "," & Trim(gblCompDet.Addr2) & "," & Trim(gblCompDet.Addr3) & Trim(gblCompDet.Area) & "," & Trim(gblCompDet.City) & "-" & Trim(gblCompDet.Pincode)
+        companyAddress = Trim(gblCompDet.Addr1) & "," & Trim(gblCompDet.Addr2) & "," & Trim(gblCompDet.Addr3) & "," & Trim(gblCompDet.Area) & "," & Trim(gblCompDet.City) & "-" & Trim(gblCompDet.Pincode)
 
         Me.BackColor = MdiMain.TheamColor
     End Sub
@@ -98,10 +98,14 @@ Public Class FormVATReturn
     End Sub
 
     Private Sub ButtonShowReport_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles ButtonShowReport.Click
-        ' Only the text is checked here, so a typed name that was never looked up still passes
-        ' with whatever Tag holds.
+        ' Editing the text clears Tag, so a typed name that was never looked up is caught here.
         If Trim(txtCompany.Text) = "" Then
             MsgBox("Please Enter the Company Name", MsgBoxStyle.Information, Me.Text)
+            txtCompany.Focus()
+            Exit Sub
+        End If
+        If Val(txtCompany.Tag) = 0 Then
+            MsgBox("Please Select the Company Name", MsgBoxStyle.Information, Me.Text)
             txtCompany.Focus()
             Exit Sub
         End If
@@ -125,6 +129,10 @@ Public Class FormVATReturn
         If e.KeyCode = Keys.F2 Or e.KeyCode = Keys.Enter Then
             Company_Help()
         End If
+    End Sub
+
+    Private Sub TextBoxCompany_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtCompany.TextChanged
+        txtCompany.Tag = ""
     End Sub
 
     ''' <summary>
@@ -316,7 +324,7 @@ Public Class FormVATReturn
 
         Catch ex As Exception
             ' Shows the full exception text, including the stack trace.
-            MessageBox.Show(ex.ToString, Me.Text, MessageBoxButtons.YesNo)
+            MessageBox.Show(ex.ToString, Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
         End Try
     End Sub
 
