@@ -70,8 +70,10 @@ Public Class FormZeroSales
                 condstr = " Customer_Log = 'Y' "
                 condstr = condstr & " and userID = " & Val(gblUserId)
                 CustTmp = HelpSearch.ELMEVEX_CustomerandLogHelp(Trim(TextBoxCustomer.Text), condstr)
-                TextBoxCustomer.Text = Trim(CustTmp.Customer_Name)
-                TextBoxCustomer.Tag = Val(CustTmp.Customer_Id)
+                If CustTmp.Ret = True Then
+                    TextBoxCustomer.Text = Trim(CustTmp.Customer_Name)
+                    TextBoxCustomer.Tag = Val(CustTmp.Customer_Id)
+                End If
             End If
         Catch ex As Exception
             MessageBox.Show(ex.Message, Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
@@ -200,7 +202,7 @@ Public Class FormZeroSales
             ' fragment, never text left over from the previous call.
             Wherecond.Value = Condition("Wherecond")
             GroupBycond.ParameterName = "@GroupBycond"
-            GroupBycond.DbType = DbType.Double
+            GroupBycond.DbType = DbType.String
             GroupBycond.Value = Condition("GroupBycond")
             ' Arr_Param1 already served as @Company_Id for the header call. Here it is renamed,
             ' retyped and sent again as @COMPANYCOND, and param is rebuilt so the header call's
