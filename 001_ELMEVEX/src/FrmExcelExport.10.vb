@@ -33,7 +33,7 @@ Partial Public Class FrmExcelExport
             str = objBL.FillDatasetFromProcedure("ExportToB2B", spar).OuterXml
             dsResult = GetDataSet(str, "")
             ' Stops before any cell is written, so an empty result leaves the sheet untouched.
-            If dsResult.Tables.Count = 0 Then
+            If dsResult.Tables.Count < 2 OrElse dsResult.Tables(0).Rows.Count = 0 Then
                 MsgBox("Record Not Found", MsgBoxStyle.Critical, Me.Text)
                 Exit Sub
             End If
@@ -99,6 +99,7 @@ Partial Public Class FrmExcelExport
 
 
         Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.Critical, Me.Text)
         End Try
     End Sub
 End Class
