@@ -26,7 +26,7 @@ Partial Public Class FrmExcelExport
         Dim TotalCgst As Double = 0
         Dim TotalSgst As Double = 0
         Dim TotalCess As Double = 0
-        ' Any exception ends the export without a message. Cells written before the failure stay
+        ' Any exception ends the export and shows its message. Cells written before the failure stay
         ' on the sheet.
         Try
             sTemp = ""
@@ -79,7 +79,7 @@ Partial Public Class FrmExcelExport
             If ds.Tables(0).Rows.Count = 0 Then
                 Exit Sub
             End If
-            If ds.Tables(1).Rows.Count = 0 Then
+            If ds.Tables.Count < 2 OrElse ds.Tables(1).Rows.Count = 0 Then
                 Exit Sub
             End If
             If ds.Tables.Count > 2 Then
@@ -304,6 +304,7 @@ Partial Public Class FrmExcelExport
             End With
 
         Catch ex As Exception
+            MsgBox(ex.Message)
 
         End Try
 
