@@ -398,6 +398,7 @@ Partial Public Class FrmExcelExport
         ' The export runs on the UI thread inside this tick, so the form does not respond until
         ' Export_To_Excel returns.
         If ProgressBar1.Value = 100 Then
+            Timer1.Enabled = False
             Export_To_Excel()
             ProgressBar1.Visible = False
             lblMessage.Text = "Completed..!"
