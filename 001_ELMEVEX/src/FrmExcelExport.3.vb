@@ -148,13 +148,12 @@ Partial Public Class FrmExcelExport
 
                     .Cells(2, 1) = "No. of Invoices"
                     .Cells(2, 1).BorderAround(, Excel.XlBorderWeight.xlThin, 48, RGB(156, 156, 156))
-                    ' The invoice count is written as trimmed text, centred under its label.
-                    .Cells(3, 1).Value = Trim(DsSaExport.Tables(0).Rows(0)!Totalinvoice)
+                    ' With no tables there are no invoices, so the count is "0", centred under its label.
+                    .Cells(3, 1).Value = "0"
                     .Cells(3, 1).HorizontalAlignment = Excel.XlHAlign.xlHAlignCenter
                     .Cells(2, 3).BorderAround(, Excel.XlBorderWeight.xlThin, 48, RGB(156, 156, 156))
-                    ' Stored as text rounded to two places, e.g. 1234.5 becomes "1234.50"; the
-                    ' number format keeps two decimals on display.
-                    .Cells(3, 3).Value = Format(Val(DsSaExport.Tables(0).Rows(0)!TotalValue), "#0.00")
+                    ' Stored as the text "0.00"; the number format keeps two decimals on display.
+                    .Cells(3, 3).Value = Format(0, "#0.00")
                     .Cells(3, 3).NumberFormat = "0.00"
                     .Cells(3, 3).HorizontalAlignment = Excel.XlHAlign.xlHAlignRight
 
@@ -163,7 +162,7 @@ Partial Public Class FrmExcelExport
                     .Cells(2, 7).BorderAround(, Excel.XlBorderWeight.xlThin, 48, RGB(156, 156, 156))
                     .Cells(2, 8).BorderAround(, Excel.XlBorderWeight.xlThin, 48, RGB(156, 156, 156))
 
-                    .Cells(3, 8).Value = Format(Val(DsSaExport.Tables(0).Rows(0)!CessAmount), "#0.00")
+                    .Cells(3, 8).Value = Format(0, "#0.00")
                     .Cells(3, 3).NumberFormat = "0.00"
                     .Cells(3, 8).HorizontalAlignment = Excel.XlHAlign.xlHAlignRight
 
