@@ -61,7 +61,7 @@ Partial Public Class FrmExcelExport
                     Exit Sub
 
                 End If
-                If objds.Tables(1).Rows.Count = 0 Then
+                If objds.Tables.Count < 2 OrElse objds.Tables(1).Rows.Count = 0 Then
 
                     Exit Sub
 
@@ -110,7 +110,7 @@ Partial Public Class FrmExcelExport
 
                     .Cells(2, 5) = "Total Taxable Value"
                     .Cells(2, 5).BorderAround(, Weight:=2, ColorIndex:=48, Color:=RGB(156, 156, 156))
-                    .Cells(3, 10).Value = Trim(objds.Tables(0).Rows(0)("Totalinvoice"))
+                    .Cells(3, 5).Value = Trim(objds.Tables(0).Rows(0)("Totalinvoice"))
                     .Cells(3, 6).HorizontalAlignment = excel.XlHAlign.xlHAlignRight
 
 
@@ -273,6 +273,7 @@ Partial Public Class FrmExcelExport
             End With
 
         Catch ex As Exception
+            MsgBox(ex.Message)
         End Try
     End Sub
 
