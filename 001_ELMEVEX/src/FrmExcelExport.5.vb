@@ -93,26 +93,24 @@ Namespace ELMEVEX
 
                         .Cells(2, 1) = "No. of Recipients"
                         .Cells(2, 1).BorderAround(, Excel.XlBorderWeight.xlThin, 48, RGB(156, 156, 156))
-                        ' Table 0 row 0 holds the summary totals. Trim turns the value into a
-                        ' string before it goes into the cell.
-                        .Cells(3, 1).Value = Trim(_DataSet.Tables(0).Rows(0).Item("TotalRecipients"))
+                        ' There is no table to read the summary totals from: with no notes they
+                        ' are written as zero, in the forms the other branch uses.
+                        .Cells(3, 1).Value = "0"
                         .Cells(3, 1).HorizontalAlignment = Excel.XlHAlign.xlHAlignCenter
 
                         .Cells(2, 3) = "No. of Notes"
                         .Cells(2, 3).BorderAround(, Excel.XlBorderWeight.xlThin, 48, RGB(156, 156, 156))
-                        .Cells(3, 3).Value = Trim(_DataSet.Tables(0).Rows(0).Item("Totalinvoice"))
+                        .Cells(3, 3).Value = "0"
                         .Cells(3, 3).HorizontalAlignment = Excel.XlHAlign.xlHAlignCenter
 
                         .Cells(2, 9) = "Total Note Value"
                         .Cells(2, 9).BorderAround(, Excel.XlBorderWeight.xlThin, 48, RGB(156, 156, 156))
-                        .Cells(3, 9).Value = Trim(_DataSet.Tables(0).Rows(0).Item("TotalCdrinvoice"))
+                        .Cells(3, 9).Value = "0"
                         .Cells(3, 9).HorizontalAlignment = Excel.XlHAlign.xlHAlignCenter
 
                         .Cells(2, 13) = "Total Cess"
                         .Cells(2, 13).BorderAround(, Excel.XlBorderWeight.xlThin, 48, RGB(156, 156, 156))
-                        ' Val gives 0 for text that does not start with a number, and Format then
-                        ' shows two decimals, for example 12.5 becomes "12.50".
-                        .Cells(3, 13).Value = Format(Val((_DataSet.Tables(0).Rows(0).Item("CessAmount"))), "#0.00")
+                        .Cells(3, 13).Value = Format(0, "#0.00")
                         .Cells(3, 13).HorizontalAlignment = Excel.XlHAlign.xlHAlignRight
 
                         .Cells(4, 1) = "GSTIN/UIN of Recipient"
@@ -268,9 +266,10 @@ Namespace ELMEVEX
                             .Cells(k, 2).Value = dr1("Customer_Name")
                             .Cells(k, 2).BorderAround(, Excel.XlBorderWeight.xlThin, 48, RGB(156, 156, 156))
                             .Cells(k, 2).HorizontalAlignment = Excel.XlHAlign.xlHAlignLeft
-                            ' The note number goes into a TEXT formula, so the cell shows a text
-                            ' result instead of a value Excel would treat as a plain number.
-                            .Cells(k, 3).Formula = "=TEXT(""" & dr1("Invoice_No").ToString & """, 0)"
+                            ' The note number goes into a cell formatted as text, so it is kept as
+                            ' stored (leading zeros too) rather than as a number.
+                            .Cells(k, 3).NumberFormat = "@"
+                            .Cells(k, 3).Value = dr1("Invoice_No").ToString
                             .Cells(k, 3).BorderAround(, Excel.XlBorderWeight.xlThin, 48, RGB(156, 156, 156))
                             .Cells(k, 3).HorizontalAlignment = Excel.XlHAlign.xlHAlignLeft
                             .Cells(k, 4).Value = dr1("Return_date")
