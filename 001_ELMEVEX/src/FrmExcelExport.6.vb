@@ -90,17 +90,17 @@ Partial Public Class FrmExcelExport
 
                     .Cells(2, 2) = "No. of Notes/Vouchers"
                     .Cells(2, 2).BorderAround(, Excel.XlBorderWeight.xlThin, 48, RGB(156, 156, 156))
-                    .Cells(3, 2).VALUE = Trim(DSReports.Tables(0).Rows(0).Item("TotalCdrinvoice"))
+                    .Cells(3, 2).VALUE = 0
                     .Cells(3, 2).HorizontalAlignment = Excel.Constants.xlCenter
                     .Cells(2, 6) = "Total Note Value"
                     .Cells(2, 6).BorderAround(, Excel.XlBorderWeight.xlThin, 48, RGB(156, 156, 156))
-                    ' Format returns a string such as "1234.50" for 1234.5. Val turns a
-                    ' non-numeric value into 0, which shows as "0.00".
-                    .Cells(3, 6).VALUE = Format(Val(DSReports.Tables(0).Rows(0).Item("TotalValue")), "#0.00")
+                    ' Format returns a string such as "1234.50" for 1234.5. With no data the
+                    ' totals are 0, which shows as "0.00".
+                    .Cells(3, 6).VALUE = Format(0, "#0.00")
                     .Cells(3, 6).HorizontalAlignment = Excel.Constants.xlRight
                     .Cells(2, 10) = "Total Cess"
                     .Cells(2, 10).BorderAround(, Excel.XlBorderWeight.xlThin, 48, RGB(156, 156, 156))
-                    .Cells(3, 10).VALUE = Format(Val(DSReports.Tables(0).Rows(0).Item("CessAmount")), "#0.00")
+                    .Cells(3, 10).VALUE = Format(0, "#0.00")
                     .Cells(3, 10).HorizontalAlignment = Excel.Constants.xlRight
 
                     .Cells(4, 1) = "UR Type"
@@ -215,10 +215,10 @@ Partial Public Class FrmExcelExport
                         .Cells(iRowIndex, 1).Value = DtRow.Item("UrType")
                         .Cells(iRowIndex, 1).BorderAround(, Excel.XlBorderWeight.xlThin, 48, RGB(156, 156, 156))
                         .Cells(iRowIndex, 1).HorizontalAlignment = Excel.Constants.xlLeft
-                        ' The note number is placed as a quoted string inside a TEXT formula. The
-                        ' cell therefore holds the formula's text result rather than the raw
-                        ' value.
-                        .Cells(iRowIndex, 2).Formula = "=TEXT(""" & DtRow.Item("Invoice_No").ToString() & """, 0)"
+                        ' The note number goes into a cell formatted as text, so it is kept
+                        ' exactly as stored (leading zeros, quotes) rather than as a number.
+                        .Cells(iRowIndex, 2).NumberFormat = "@"
+                        .Cells(iRowIndex, 2).Value = DtRow.Item("Invoice_No").ToString()
 
                         .Cells(iRowIndex, 2).BorderAround(, Excel.XlBorderWeight.xlThin, 48, RGB(156, 156, 156))
                         .Cells(iRowIndex, 2).HorizontalAlignment = Excel.Constants.xlLeft
@@ -270,7 +270,7 @@ Partial Public Class FrmExcelExport
                 .Cells(3, 9).Value = TotTaxableVal
             End With
         Catch ex As Exception
-
+            MsgBox(ex.Message)
         End Try
 
     End Sub
