@@ -6,7 +6,7 @@ Partial Public Class FrmExcelExport
     Inherits System.Windows.Forms.Form
 
     ''' <summary>
-    ''' Writes the advance-adjusted summary into ws. Rows 1–4 hold headings, row 3 holds the totals,
+    ''' Writes the advance-received summary into ws. Rows 1–4 hold headings, row 3 holds the totals,
     ''' and data starts at row 5. ws must be set before this runs.
     ''' </summary>
     Private Sub ExportToAt()
@@ -49,7 +49,7 @@ Partial Public Class FrmExcelExport
                 ' later.
                 .UsedRange.Font.Name = "Times New Roman"
                 .UsedRange.Interior.Color = ColorTranslator.ToWin32(Color.White)
-                .Cells(1, 1) = "Summary For Advance Adjusted (11B) "
+                .Cells(1, 1) = "Summary For Advance Received (11B) "
                 .Cells(1, 1).BorderAround(, Excel.XlBorderWeight.xlThin, 48, RGB(156, 156, 156))
                 .Range("A2:D2").Font.Size = 10
                 .Range("A2:D2").Font.Bold = True
