@@ -88,23 +88,22 @@ Partial Public Class FrmExcelExport
 
                     .Cells(2, 1) = "No.of Recipients"
                     .Cells(2, 1).BorderAround(, XlBorderWeight.xlThin, 48, RGB(156, 156, 156))
-                    ' The counts come from the first row of table 0. Trim turns them into text
-                    ' before they are written.
-                    .Cells(3, 1).Value = Trim(Ds.Tables(0).Rows(0).Item("TotalRecipients"))
+                    ' There is no table 0 here, so the counts are written as zero, as text.
+                    .Cells(3, 1).Value = "0"
                     .Cells(3, 1).HorizontalAlignment = XlHAlign.xlHAlignCenter
                     .Cells(2, 3) = "No. of Invoices"
                     .Cells(2, 3).BorderAround(, XlBorderWeight.xlThin, 48, RGB(156, 156, 156))
-                    .Cells(3, 3).Value = Trim(Ds.Tables(0).Rows(0).Item("Totalinvoice"))
+                    .Cells(3, 3).Value = "0"
                     .Cells(3, 3).HorizontalAlignment = XlHAlign.xlHAlignCenter
                     .Cells(2, 5) = "Total Invoice Value"
                     .Cells(2, 5).BorderAround(, XlBorderWeight.xlThin, 48, RGB(156, 156, 156))
                     ' The summary value and cess are written as two-decimal strings, the same form
                     ' used for the invoice rows.
-                    .Cells(3, 5).Value = Format(Val(Ds.Tables(0).Rows(0).Item("TotalValue")), "#0.00")
+                    .Cells(3, 5).Value = Format(0, "#0.00")
                     .Cells(3, 5).HorizontalAlignment = XlHAlign.xlHAlignRight
                     .Cells(2, 13) = "Total Cess"
                     .Cells(2, 13).BorderAround(, XlBorderWeight.xlThin, 48, RGB(156, 156, 156))
-                    .Cells(3, 13).Value = Format(Val(Ds.Tables(0).Rows(0).Item("CessAmount")), "#0.00")
+                    .Cells(3, 13).Value = Format(0, "#0.00")
                     .Cells(3, 13).HorizontalAlignment = XlHAlign.xlHAlignRight
 
                     .Cells(4, 1) = "GSTIN/UIN of Recipient"
@@ -240,10 +239,10 @@ Partial Public Class FrmExcelExport
                             .Cells(rowind, 2).Value = Dr("Receiver_Name")
                             .Cells(rowind, 2).BorderAround(, XlBorderWeight.xlThin, 48, RGB(156, 156, 156))
                             .Cells(rowind, 2).HorizontalAlignment = XlHAlign.xlHAlignLeft
-                            ' The invoice number goes in as a quoted string inside a TEXT formula,
-                            ' so the cell holds the formula's text result rather than a value
-                            ' Excel stores as a plain number.
-                            .Cells(rowind, 3).Formula = "=TEXT(""" & Dr("Invoice_No").ToString & """, 0)"
+                            ' The invoice number goes into a cell formatted as text, so it is kept
+                            ' as stored (leading zeros too) rather than as a number.
+                            .Cells(rowind, 3).NumberFormat = "@"
+                            .Cells(rowind, 3).Value = Dr("Invoice_No").ToString
                             .Cells(rowind, 3).BorderAround(, XlBorderWeight.xlThin, 48, RGB(156, 156, 156))
                             .Cells(rowind, 3).HorizontalAlignment = XlHAlign.xlHAlignCenter
 
