@@ -251,6 +251,7 @@ Partial Public Class FrmExcelExportGSTR1
             End Using
 
         Catch ex1 As Exception
+            MsgBox(ex1.Message, MsgBoxStyle.Critical)
 
         End Try
     End Sub
