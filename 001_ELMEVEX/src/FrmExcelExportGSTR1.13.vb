@@ -235,7 +235,7 @@ Partial Public Class FrmExcelExportGSTR1
                         Dim dt As New Date
 
                         Dim dtnew As String
-                        dtnew = dt.ToString(VouchDt)
+                        dtnew = VouchDt
                         Dim Frmt
                         Frmt = "dd/MM/yyyy"
                         With GridHSNHypl
