@@ -200,7 +200,7 @@ Partial Public Class FrmExcelExportGSTR1
                 End Using
             End Using
         Catch ex As Exception
-
+            MsgBox(ex.Message)
         End Try
     End Sub
 
