@@ -257,10 +257,10 @@ Partial Public Class FrmExcelExportGSTR1
                         .Cells(i, 1).Value = rowB2C.Item("GSTNo")
                         .Cells(i, 1).BorderAround(, Excel.XlBorderWeight.xlThin, 48, RGB(156, 156, 156))
                         .Cells(i, 1).HorizontalAlignment = Excel.XlHAlign.xlHAlignLeft
-                        ' The invoice number goes in as a formula rather than a typed value. For
-                        ' example, "123" becomes =TEXT("123", 0), so the cell holds a formula
-                        ' whose result is text.
-                        .Cells(i, 2).Formula = "=TEXT(" & Chr(34) + rowB2C.Item("Invoice_No").ToString + Chr(34) & ", 0)"
+                        ' The invoice number goes in as text in a cell formatted as text. For
+                        ' example, "0123" keeps its leading zero.
+                        .Cells(i, 2).NumberFormat = "@"
+                        .Cells(i, 2).Value = rowB2C.Item("Invoice_No").ToString
                         .Cells(i, 2).BorderAround(, Excel.XlBorderWeight.xlThin, 48, RGB(156, 156, 156))
                         .Cells(i, 2).HorizontalAlignment = Excel.XlHAlign.xlHAlignCenter
                         ' The date format is applied before the value is written.
