@@ -115,7 +115,7 @@ Partial Public Class FrmExcelExportGSTR1
                             .Cells(n, 1).HorizontalAlignment = Excel.XlHAlign.xlHAlignCenter
                             .Cells(n, 2).Value = dr("Sales_Bill_Date").ToString.Trim(""""c)
                             .Cells(n, 2).BorderAround(, Excel.XlBorderWeight.xlThin, 48, RGB(156, 156, 156))
-                            .Cells(n, 4).NumberFormat = "dd-MMM-yy"
+                            .Cells(n, 2).NumberFormat = "dd-MMM-yy"
                             .Cells(n, 3).HorizontalAlignment = Excel.XlHAlign.xlHAlignRight
                             .Cells(n, 3).Value = Format(Val(dr("Net_Amount")), "#0.00")
                             .Cells(n, 3).NumberFormat = "0.00"
@@ -157,7 +157,7 @@ Partial Public Class FrmExcelExportGSTR1
                 End Using
             End Using
         Catch ex As Exception
-
+            MsgBox(ex.Message)
         End Try
     End Sub
 #End Region
