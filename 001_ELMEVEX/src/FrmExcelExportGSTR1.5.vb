@@ -150,6 +150,8 @@ Partial Public Class FrmExcelExportGSTR1
                             ' 20.33, and the total is 30.46.
                             dtTotalTaxable = dtTotalTaxable + Format(Val(dtRow("TaxableValue")), "#0.00")
                             dtCess = dtCess + Format(Val(dtRow("CessAmount")), "#0.00")
+                            .Cells(ik, 6).Value = Format(Val(dtRow("CessAmount")), "#0.00")
+                            .Cells(ik, 6).NumberFormat = "0.00"
                             .Cells(ik, 7).Value = dtRow("E_Commerce_GSTIN").ToString().Trim(""""c)
                         Next
 
@@ -161,13 +163,14 @@ Partial Public Class FrmExcelExportGSTR1
 
                         .Cells(3, 6).NumberFormat = "0.00"
                         .Cells(3, 6).HorizontalAlignment = Excel.XlHAlign.xlHAlignRight
-                        .Cells(3, 6).Value = "0.00"
+                        .Cells(3, 6).Value = dtCess
                     End With
 
                 End Using
             End Using
 
         Catch ex As Exception
+            MsgBox(ex.Message)
         End Try
     End Sub
 
