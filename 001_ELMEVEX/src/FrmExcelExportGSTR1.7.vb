@@ -183,6 +183,7 @@ Partial Public Class FrmExcelExportGSTR1
             End Using
 
         Catch ex As Exception
+            MsgBox(ex.Message)
         End Try
     End Sub
 
