@@ -51,7 +51,7 @@ Partial Public Class FrmExcelExportGSTR2A
                 .UsedRange.Font.Name = "Times New Roman"
                 .UsedRange.Interior.Color = ColorTranslator.ToWin32(Color.White)
 
-                .Cells(1, 1) = "Summary For Advance Adjusted (11B) "
+                .Cells(1, 1) = "Summary For Advance Received (11B) "
                 .Cells(1, 1).BorderAround(, Excel.XlBorderWeight.xlThin, 48, RGB(156, 156, 156))
                 .Range("A2:D2").Font.Size = 10
                 .Range("A2:D2").Font.Bold = True
@@ -92,9 +92,9 @@ Partial Public Class FrmExcelExportGSTR2A
 
 
                 Dim drRow As DataRow
-                ' SumQty is a Long, so every addition is rounded to a whole number before it is
-                ' stored. For example, 100.40 then 200.40 gives 100, then 300, not 300.80.
-                Dim SumQty As Long
+                ' SumQty is a Double, so every addition keeps its fractional part when it is
+                ' stored. For example, 100.40 then 200.40 gives 100.40, then 300.80.
+                Dim SumQty As Double
                 SumQty = 0
                 ' Row 4 holds the column headers, so the data rows start at row 5.
                 LastRow = 4
