@@ -8,7 +8,7 @@ Partial Public Class FrmExcelExportGSTR2A
     Private Sub ExportToAtAdj()
         Try
             Dim Strcond As String = ""
-            Dim totValue As Long = 0
+            Dim totValue As Double = 0
             Dim ds As New DataSet
             Dim dtrow As DataRow
             Dim xmlstring As String
@@ -105,8 +105,8 @@ Partial Public Class FrmExcelExportGSTR2A
                     .Cells(xlRow, 3).NumberFormat = "0.00"
                     .Cells(xlRow, 3).BorderAround(, Excel.XlBorderWeight.xlThin, 48, RGB(156, 156, 156))
                     .Cells(xlRow, 3).HorizontalAlignment = Excel.XlHAlign.xlHAlignRight
-                    ' totValue is a Long, so each addition rounds the running sum to a whole
-                    ' number: 0 + 10.40 gives 10, then 10 + 10.40 gives 20.
+                    ' totValue is a Double, so each addition keeps the fractional part:
+                    ' 0 + 10.40 gives 10.40, then 10.40 + 10.40 gives 20.80.
                     totValue = totValue + Format(Val(dtrow("TaxableValue")), "#0.00")
 
                     '' TaxAmt ''
