@@ -165,7 +165,7 @@ Partial Public Class FrmExcelExportGSTR2A
 
 
         Catch ex As Exception
-
+            MsgBox(ex.Message)
         End Try
 
     End Sub
