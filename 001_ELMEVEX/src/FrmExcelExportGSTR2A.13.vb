@@ -243,7 +243,7 @@ Partial Public Class FrmExcelExportGSTR2A
                 End Using
             End Using
         Catch ex As Exception
-
+            MsgBox(ex.Message, MsgBoxStyle.Exclamation)
         End Try
     End Sub
 End Class
