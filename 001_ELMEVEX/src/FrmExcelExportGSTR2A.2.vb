@@ -83,10 +83,11 @@ Partial Public Class FrmExcelExportGSTR2A
             Prm = New WovenServ.SqlParameter(0) {prm1}
             Result = ws.FillDatasetFromProcedure("ExportToB2B", Prm).OuterXml
             Ds = GetDataSet(Result, "")
-            Dt = Ds.Tables(1)
-            If Ds.Tables.Count = 0 Then
+            If Ds.Tables.Count < 2 Then
                 MessageBox.Show("Record Not Found")
+                Exit Sub
             End If
+            Dt = Ds.Tables(1)
             ' Convert the data rows to a list of invoices
             Invoices = New List(Of Inv)
             For Each row As DataRow In Dt.Rows
@@ -116,6 +117,7 @@ Partial Public Class FrmExcelExportGSTR2A
             ' Serialize the object to JSON
             Dim json As String = JsonConvert.SerializeObject(rootObject)
         Catch ex As Exception
+            MsgBox(ex.Message)
         End Try
     End Sub
 
@@ -243,6 +245,9 @@ Partial Public Class FrmExcelExportGSTR2A
             ' Excel is left open for the user; this routine neither saves the workbook nor quits
             ' the application.
             excelApplication.Visible = True
+            releaseObject(excelWorkSheet)
+            releaseObject(excelWorkBook)
+            releaseObject(excelApplication)
         Catch ex As Exception
             MsgBox(ex.Message)
         End Try
