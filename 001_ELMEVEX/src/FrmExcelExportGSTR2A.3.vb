@@ -255,7 +255,7 @@ Partial Public Class FrmExcelExportGSTR2A
             End Using
 
         Catch ex As Exception
-
+            MsgBox(ex.Message, MsgBoxStyle.Critical)
         End Try
 
     End Sub
