@@ -219,9 +219,10 @@ Partial Public Class FrmExcelExportGSTR2A
                     .Cells(k, 1).BorderAround(, 2, 48, Microsoft.VisualBasic.RGB(156, 156, 156))
                     .Cells(k, 1).HorizontalAlignment = Excel.XlHAlign.xlHAlignLeft
 
-                    ' The invoice number is passed through a TEXT formula so the cell shows the
-                    ' result of that formula rather than a typed number.
-                    .Cells(k, 2).Formula = "=TEXT(" & Chr(34) & dr.Item("Invoice_No").ToString & Chr(34) & ", 0" & ")"
+                    ' The invoice number is written into a text-formatted cell so it is shown
+                    ' exactly as stored rather than as a typed number.
+                    .Cells(k, 2).NumberFormat = "@"
+                    .Cells(k, 2).Value = dr.Item("Invoice_No").ToString
                     .Cells(k, 2).BorderAround(, 2, 48, Microsoft.VisualBasic.RGB(156, 156, 156))
                     .Cells(k, 2).HorizontalAlignment = Excel.XlHAlign.xlHAlignCenter
 
