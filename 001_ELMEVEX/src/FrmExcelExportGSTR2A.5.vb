@@ -135,7 +135,7 @@ Partial Public Class FrmExcelExportGSTR2A
 
                             ws.Cells(l, 2).Value = r("PurInvDate").ToString.Trim(""""c)
                             ws.Cells(l, 2).BorderAround(, Excel.XlBorderWeight.xlThin, 48, RGB(156, 156, 156))
-                            ws.Cells(l, 4).NumberFormat = "dd-MMM-yy"
+                            ws.Cells(l, 2).NumberFormat = "dd-MMM-yy"
                             ws.Cells(l, 3).HorizontalAlignment = Excel.XlHAlign.xlHAlignRight
                             ws.Cells(l, 3).Value = VB.Format(Val(r("Net_Amount")), "#0.00")
                             ws.Cells(l, 3).NumberFormat = "0.00"
@@ -165,7 +165,7 @@ Partial Public Class FrmExcelExportGSTR2A
                             ws.Cells(l, 8).HorizontalAlignment = Excel.XlHAlign.xlHAlignRight
 
                             ws.Cells(l, 9).Value = r("E_Commerce_GSTIN").ToString.Trim(""""c)
-                            ws.Cells(l, 7).NumberFormat = "@"
+                            ws.Cells(l, 9).NumberFormat = "@"
 
                         Next
                         ws.Cells(2, 7).BorderAround(, Excel.XlBorderWeight.xlThin, 48, RGB(156, 156, 156))
@@ -177,6 +177,7 @@ Partial Public Class FrmExcelExportGSTR2A
             End Using
 
         Catch ex As Exception
+            VB.MsgBox(ex.Message)
         End Try
     End Sub
 
