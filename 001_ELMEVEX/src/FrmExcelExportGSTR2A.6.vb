@@ -157,6 +157,8 @@ Partial Public Class FrmExcelExportGSTR2A
                             ' 300.46.
                             TaxableValue += Format(Val(row("TaxableValue")), "#0.00")
                             CessAmount += Format(Val(row("CessAmount")), "#0.00")
+                            .Cells(iRow, 6).Value = Format(Val(row("CessAmount")), "#0.00")
+                            .Cells(iRow, 6).NumberFormat = "0.00"
                             .Cells(iRow, 7).Value = row("E_Commerce_GSTIN").ToString.Trim(""""c)
 
                         Next
@@ -172,6 +174,7 @@ Partial Public Class FrmExcelExportGSTR2A
 
             End Using
         Catch ex As Exception
+            System.Windows.Forms.MessageBox.Show(ex.Message)
         End Try
     End Sub
 #End Region
