@@ -197,7 +197,7 @@ Partial Public Class FrmExcelExportGSTR2A
             End Using
 
         Catch ex As Exception
-
+            MsgBox(ex.Message)
         End Try
     End Sub
 
