@@ -33,9 +33,9 @@ Partial Public Class FrmExcelExportGSTR2B
             Dim sparam() As WovenServ.SqlParameter = {oParam}
             strReturn = oservice.FillDatasetFromProcedure("ExportToB2B", sparam).OuterXml
             ds = GetDataSet(strReturn, "")
-            ' Only an empty result stops here. A result without a second table or without a first
-            ' row throws, and the catch below shows the message.
-            If ds.Tables.Count = 0 Then
+            ' An empty result or a first table without rows stops here. A result without a second
+            ' table throws, and the catch below shows the message.
+            If ds.Tables.Count = 0 OrElse ds.Tables(0).Rows.Count = 0 Then
                 MsgBox("Record Not Found", MsgBoxStyle.Critical, Me.Text)
                 Exit Sub
             End If
