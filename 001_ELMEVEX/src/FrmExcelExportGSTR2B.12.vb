@@ -48,7 +48,7 @@ Partial Public Class FrmExcelExportGSTR2B
             ds = GetDataSet(StrXml, "")
             ' The sheet is left untouched unless the result has rows in both table 0 and table 1.
             If ds Is Nothing Then Exit Sub
-            If ds.Tables.Count = 0 Then Exit Sub
+            If ds.Tables.Count < 2 Then Exit Sub
             If ds.Tables(0).Rows.Count = 0 Then Exit Sub
             If ds.Tables(1).Rows.Count = 0 Then Exit Sub
 
@@ -240,6 +240,7 @@ Partial Public Class FrmExcelExportGSTR2B
                 wsHsn = Nothing
             End If
         Catch ex As Exception
+            MsgBox(ex.Message)
         End Try
     End Sub
 End Class
