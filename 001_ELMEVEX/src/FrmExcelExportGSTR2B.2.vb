@@ -7,8 +7,8 @@ Partial Public Class FrmExcelExportGSTR2B
 #Region "Exportb2b"
     ''' <summary>
     ''' Builds the B2B sheet in ws. Rows 1 to 3 hold the summary, row 4 the headers, and invoice
-    ''' rows start at row 5. An exception from any step is caught and not reported, so the sheet
-    ''' keeps whatever was written before it.
+    ''' rows start at row 5. An exception from any step is caught and shown to the user, and the
+    ''' sheet keeps whatever was written before it.
     ''' </summary>
     Private Sub Exportb2b()
         ' Declared outside the Try so it exists for the whole method. It starts at 0, so with no
@@ -81,20 +81,20 @@ Partial Public Class FrmExcelExportGSTR2B
 
                     .Cells(2, 1) = "No.of Recipients"
                     .Cells(2, 1).BorderAround(, Excel.XlBorderWeight.xlThin, 48, (RGB(156, 156, 156)))
-                    .Cells(3, 1).Value = Trim(Ds.Tables(0).Rows(0)("TotalRecipients"))
+                    .Cells(3, 1).Value = "0"
                     .Cells(3, 1).HorizontalAlignment = Excel.XlHAlign.xlHAlignCenter
                     .Cells(2, 3) = "No. of Invoices"
                     .Cells(2, 3).BorderAround(, Excel.XlBorderWeight.xlThin, 48, (RGB(156, 156, 156)))
-                    .Cells(3, 3).Value = Trim(Ds.Tables(0).Rows(0)("Totalinvoice"))
+                    .Cells(3, 3).Value = "0"
                     .Cells(3, 3).HorizontalAlignment = Excel.XlHAlign.xlHAlignCenter
                     .Cells(2, 5) = "Total Invoice Value"
                     .Cells(2, 5).BorderAround(, Excel.XlBorderWeight.xlThin, 48, (RGB(156, 156, 156)))
-                    .Cells(3, 5).Value = Format(Val(Ds.Tables(0).Rows(0)("TotalValue")), "#0.00")
+                    .Cells(3, 5).Value = Format(0, "#0.00")
                     .Cells(3, 5).HorizontalAlignment = Excel.XlHAlign.xlHAlignRight
 
                     .Cells(2, 13) = "Total Cess"
                     .Cells(2, 13).BorderAround(, Excel.XlBorderWeight.xlThin, 48, (RGB(156, 156, 156)))
-                    .Cells(3, 13).Value = Format(Val(Ds.Tables(0).Rows(0)("CessAmount")), "#0.00")
+                    .Cells(3, 13).Value = Format(0, "#0.00")
                     .Cells(3, 13).HorizontalAlignment = Excel.XlHAlign.xlHAlignRight
 
                     .Cells(4, 1) = "GSTIN/UIN of Recipient"
@@ -230,10 +230,9 @@ Partial Public Class FrmExcelExportGSTR2B
                     ' so the first invoice lands on row 5.
                     Dim row As Integer = 4
 
-                    ' This is always true inside this branch, since it follows the zero-table
-                    ' check. The loop still needs a second table: table 0 carries the one-row
-                    ' summary and table 1 the invoice rows.
-                    If Ds.Tables.Count > 0 Then
+                    ' Table 0 carries the one-row summary and table 1 the invoice rows. With no
+                    ' invoice rows only the summary comes back, and there is no table 1.
+                    If Ds.Tables.Count > 1 Then
 
                         For Each dr As DataRow In Ds.Tables(1).Rows
                             row = row + 1
@@ -249,11 +248,10 @@ Partial Public Class FrmExcelExportGSTR2B
                             .Cells(row, 2).BorderAround(, Excel.XlBorderWeight.xlThin, 48, (RGB(156, 156, 156)))
                             .Cells(row, 2).HorizontalAlignment = Excel.XlHAlign.xlHAlignLeft
 
-                            ' Column 3 holds a formula, not a value, and TEXT returns text. A
-                            ' number-like Invoice_No such as 00123 is coerced and shows as 123.
-                            ' The invoice number sits inside a double-quoted literal in the
-                            ' formula string.
-                            .Cells(row, 3).Formula = "=TEXT(" & Chr(34) & dr("Invoice_No").ToString & Chr(34) & ", 0" & ")"
+                            ' Column 3 is given a text format before the value is written, so a
+                            ' number-like Invoice_No such as 00123 keeps its leading zeros.
+                            .Cells(row, 3).NumberFormat = "@"
+                            .Cells(row, 3).Value = dr("Invoice_No").ToString
                             .Cells(row, 3).BorderAround(, Excel.XlBorderWeight.xlThin, 48, (RGB(156, 156, 156)))
                             .Cells(row, 3).HorizontalAlignment = Excel.XlHAlign.xlHAlignCenter
 
@@ -324,7 +322,7 @@ Partial Public Class FrmExcelExportGSTR2B
                 End With
             End If
         Catch ex As Exception
-
+            System.Windows.Forms.MessageBox.Show(ex.Message)
         End Try
     End Sub
 
