@@ -193,10 +193,9 @@ Partial Public Class FrmExcelExportGSTR2B
                         .Cells(i, 1).BorderAround(, 2, 48, RGB(156, 156, 156))
                         ' -4131 is xlLeft.
                         .Cells(i, 1).HorizontalAlignment = -4131
-                        ' The cell holds a TEXT formula, so the invoice number stays text. Numeric
-                        ' numbers lose leading zeros, e.g. "00123" shows as 123. Non-numeric ones
-                        ' such as "INV1" come back unchanged.
-                        .Cells(i, 2).Formula = "=TEXT(" + Chr(34) + dr("Invoice_No").ToString + Chr(34) + ", 0)"
+                        ' The cell holds a string formula, so the invoice number stays text and
+                        ' numeric numbers keep leading zeros, e.g. "00123". Quotes are doubled.
+                        .Cells(i, 2).Formula = "=" + Chr(34) + dr("Invoice_No").ToString.Replace("""", """""") + Chr(34)
                         .Cells(i, 2).BorderAround(, 2, 48, RGB(156, 156, 156))
                         .Cells(i, 2).HorizontalAlignment = -4108
 
