@@ -85,18 +85,18 @@ Partial Public Class FrmExcelExportGSTR2B
 
                     .Cells(2, 1) = "No. of Invoices"
                     .Cells(2, 1).BorderAround(, Excel.XlBorderWeight.xlThin, 48, RGB(156, 156, 156))
-                    .Cells(3, 1).Value = Trim(ds.Tables(0).Rows(0).Item("Totalinvoice"))
+                    .Cells(3, 1).Value = 0
                     .Cells(3, 1).HorizontalAlignment = Excel.XlHAlign.xlHAlignCenter
 
                     .Cells(2, 3).BorderAround(, Excel.XlBorderWeight.xlThin, 48, RGB(156, 156, 156))
-                    .Cells(3, 3).Value = Format(Val(ds.Tables(0).Rows(0).Item("TotalValue")), "#0.00")
+                    .Cells(3, 3).Value = Format(0, "#0.00")
                     .Cells(3, 3).NumberFormat = "0.00"
                     .Cells(3, 3).HorizontalAlignment = Excel.XlHAlign.xlHAlignRight
 
                     .Cells(2, 7).BorderAround(, Excel.XlBorderWeight.xlThin, 48, RGB(156, 156, 156))
 
                     .Cells(2, 8).BorderAround(, Excel.XlBorderWeight.xlThin, 48, RGB(156, 156, 156))
-                    .Cells(3, 8).Value = Format(Val(ds.Tables(0).Rows(0).Item("CessAmount")), "#0.00")
+                    .Cells(3, 8).Value = Format(0, "#0.00")
                     .Cells(3, 3).NumberFormat = "0.00"
                     .Cells(3, 8).HorizontalAlignment = Excel.XlHAlign.xlHAlignRight
 
@@ -215,7 +215,7 @@ Partial Public Class FrmExcelExportGSTR2B
 
                         .Cells(Trow, 2).Value = dr1("Sales_Bill_Date")
                         .Cells(Trow, 2).BorderAround(, Excel.XlBorderWeight.xlThin, 48, RGB(156, 156, 156))
-                        .Cells(Trow, 4).NumberFormat = "dd-MMM-yy"
+                        .Cells(Trow, 2).NumberFormat = "dd-MMM-yy"
 
                         .Cells(Trow, 3).HorizontalAlignment = Excel.XlHAlign.xlHAlignRight
 
@@ -252,8 +252,8 @@ Partial Public Class FrmExcelExportGSTR2B
                         .Cells(Trow, 8).BorderAround(, Excel.XlBorderWeight.xlThin, 48, RGB(156, 156, 156))
                         .Cells(Trow, 8).HorizontalAlignment = Excel.XlHAlign.xlHAlignRight
 
+                        .Cells(Trow, 9).NumberFormat = "@"
                         .Cells(Trow, 9).Value = dr1("E_Commerce_GSTIN")
-                        .Cells(Trow, 7).NumberFormat = "@"
                     Next
 
                     ' The taxable total is known only after the loop, so row 3 of column G is
@@ -268,6 +268,7 @@ Partial Public Class FrmExcelExportGSTR2B
             End With
 
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
 #End Region
