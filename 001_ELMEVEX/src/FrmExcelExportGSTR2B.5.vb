@@ -41,7 +41,7 @@ Partial Public Class FrmExcelExportGSTR2B
 
             ' Exits before anything is written to the sheet, so no headers appear when there is
             ' nothing to export.
-            If ds.Tables.Count = 0 Then Exit Sub
+            If ds.Tables.Count < 2 Then Exit Sub
 
             If ds.Tables(0).Rows.Count = 0 Then Exit Sub
             If ds.Tables(1).Rows.Count = 0 Then Exit Sub
@@ -81,7 +81,7 @@ Partial Public Class FrmExcelExportGSTR2B
                 .Range("A4:G4").Font.Color = System.Drawing.ColorTranslator.ToOle(System.Drawing.Color.Black)
                 .Cells(2, 5) = "Total Taxable Value"
                 .Cells(2, 5).BorderAround(, Excel.XlBorderWeight.xlThin, 48, RGB(156, 156, 156))
-                .Cells(3, 10).Value = Trim(ds.Tables(0).Rows(0)("Totalinvoice"))
+                .Cells(3, 5).Value = Trim(ds.Tables(0).Rows(0)("Totalinvoice"))
                 .Cells(3, 6).HorizontalAlignment = Excel.XlHAlign.xlHAlignRight
                 .Cells(2, 6) = "Total Cess"
                 .Cells(2, 6).BorderAround(, Excel.XlBorderWeight.xlThin, 48, RGB(156, 156, 156))
@@ -97,7 +97,7 @@ Partial Public Class FrmExcelExportGSTR2B
                 .Cells(4, 4) = "Rate"
                 .Cells(4, 4).BorderAround(, Excel.XlBorderWeight.xlThin, 48, RGB(156, 156, 156))
                 .Cells(4, 5) = "Taxable Value"
-                .Cells(3, 6).Value = Format(Val(ds.Tables(0).Rows(0)("Cess")), "#0.00")
+                .Cells(3, 6).Value = Format(Val(ds.Tables(0).Rows(0)("CessAmount")), "#0.00")
                 .Cells(4, 5).BorderAround(, Excel.XlBorderWeight.xlThin, 48, RGB(156, 156, 156))
                 .Cells(4, 6) = "Cess Amount"
                 .Cells(4, 6).BorderAround(, Excel.XlBorderWeight.xlThin, 48, RGB(156, 156, 156))
@@ -163,7 +163,7 @@ Partial Public Class FrmExcelExportGSTR2B
             ws.Cells(3, 5).Value = TotalInvoice
 
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
 
