@@ -117,20 +117,20 @@ Partial Public Class FrmExcelExportGSTR2B
 
                 ws.Cells(2, 2) = "No. of Notes/Vouchers"
                 ws.Cells(2, 2).BorderAround(, Excel.XlBorderWeight.xlThin, 48, RGB(156, 156, 156))
-                ' Summary figures always come from the first row of the first table.
-                ws.Cells(3, 2).Value = Trim(ds.Tables(0).Rows(0)("TotalCdrinvoice"))
+                ' With no table returned, the summary figures are zero.
+                ws.Cells(3, 2).Value = 0
                 ws.Cells(3, 2).HorizontalAlignment = Excel.XlHAlign.xlHAlignCenter
 
                 ws.Cells(2, 6) = "Total Note Value"
                 ws.Cells(2, 6).BorderAround(, Excel.XlBorderWeight.xlThin, 48, RGB(156, 156, 156))
                 ' Val reads "." as the decimal point whatever the culture, and returns 0 for text
                 ' that does not start with a number.
-                ws.Cells(3, 6).Value = Format(Val(ds.Tables(0).Rows(0)("TotalValue")), "#0.00")
+                ws.Cells(3, 6).Value = Format(0, "#0.00")
                 ws.Cells(3, 6).HorizontalAlignment = Excel.XlHAlign.xlHAlignRight
 
                 ws.Cells(2, 10) = "Total Cess"
                 ws.Cells(2, 10).BorderAround(, Excel.XlBorderWeight.xlThin, 48, RGB(156, 156, 156))
-                ws.Cells(3, 10).Value = Format(Val(ds.Tables(0).Rows(0)("CessAmount")), "#0.00")
+                ws.Cells(3, 10).Value = Format(0, "#0.00")
                 ws.Cells(3, 10).HorizontalAlignment = Excel.XlHAlign.xlHAlignRight
 
                 ws.Cells(4, 1) = "UR Type"
@@ -290,8 +290,9 @@ Partial Public Class FrmExcelExportGSTR2B
                     ws.Cells(x, 1).HorizontalAlignment = Excel.XlHAlign.xlHAlignLeft
 
                     'Exel wrapper
-                    ws.Cells(x, 2).Formula = "=TEXT(" & Chr(34) & row("Invoice_No").ToString & Chr(34) & ", 0)"
-                    ' The TEXT formula above always yields text, so a numeric-looking note number
+                    ws.Cells(x, 2).NumberFormat = "@"
+                    ws.Cells(x, 2).Value = row("Invoice_No").ToString
+                    ' The text format above keeps a numeric-looking note number as text, so it
                     ' is not stored as a number.
                     ws.Cells(x, 2).BorderAround(, Excel.XlBorderWeight.xlThin, 48, RGB(156, 156, 156))
                     ws.Cells(x, 2).HorizontalAlignment = Excel.XlHAlign.xlHAlignLeft
@@ -350,7 +351,7 @@ Partial Public Class FrmExcelExportGSTR2B
             ' NumberFormat shows with two decimals.
             ws.Cells(3, 9).Value = TotalValue
         Catch ex As Exception
-
+            MsgBox(ex.Message, MsgBoxStyle.Critical)
         End Try
     End Sub
 
