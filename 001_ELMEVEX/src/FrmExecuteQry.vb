@@ -27,10 +27,10 @@ Public Class FrmExecuteQry
             Exit Sub
         End If
         lsCmdSql = Trim(txtCmdWindow.Text)
-        ' If the command has no space, this is 0, so the Mid calls below get length -1 and throw;
-        ' the Catch then shows the error. A keyword followed by a line break instead of a space is
-        ' also not recognised.
-        Dim lngFirstSpace As Integer = UCase(InStr(lsCmdSql, " "))
+        ' If the command has no space, tab or line break, this is 0, so the Mid calls below get
+        ' length -1 and throw; the Catch then shows the error. A keyword may be followed by a
+        ' space, tab or line break.
+        Dim lngFirstSpace As Integer = lsCmdSql.IndexOfAny(New Char() {" "c, ControlChars.Tab, ControlChars.Cr, ControlChars.Lf}) + 1
 
         Try
             ' Only these seven leading keywords are accepted, in any letter case.
@@ -76,7 +76,7 @@ Public Class FrmExecuteQry
                     txtOutput.Text = ds.Tables(0).Rows.Count & " records fetched "
                 ElseIf (UCase(Mid(lsCmdSql, 1, lngFirstSpace - 1)) = "CREATE" Or UCase(Mid(lsCmdSql, 1, lngFirstSpace - 1)) = "DROP" Or UCase(Mid(lsCmdSql, 1, lngFirstSpace - 1)) = "ALTER") Then
                     ' Page index 1 is the Output tab.
-                    TabResult.TabPages(1).Select()
+                    TabResult.SelectedTab = TabResult.TabPages(1)
                     Dim ltiri As Integer
                     ltiri = wovenService.ExecuteNonQuery(lsCmdSql)
                     If UCase(Mid(lsCmdSql, 1, lngFirstSpace - 1)) = "CREATE" Then
@@ -87,7 +87,7 @@ Public Class FrmExecuteQry
                         txtOutput.Text = " Table Droped "
                     End If
                 Else
-                    TabResult.TabPages(1).Select()
+                    TabResult.SelectedTab = TabResult.TabPages(1)
                     Dim lintResult As Integer
                     lintResult = wovenService.ExecuteNonQuery(lsCmdSql)
                     txtOutput.Text = "" & UCase(Mid(lsCmdSql, 1, lngFirstSpace - 1)) & " - " & lintResult & " row(s) "
