@@ -99,7 +99,7 @@ Public Class FrmOutlookMail
 
     Private Sub Button2_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles Button2.Click
         ' Tag keeps the full path and Text shows only the part after the last backslash.
-        ofl.ShowDialog()
+        If ofl.ShowDialog() <> System.Windows.Forms.DialogResult.OK Then Exit Sub
         TxtAtt.Tag = ofl.FileName
         Dim s1, s2 As String
         ' The path is reversed and read up to the first "\". Example: "C:\Docs\a.txt" reverses to
@@ -116,7 +116,8 @@ Public Class FrmOutlookMail
             End If
             s2 = s2 + Mid(s1, i, 1)
         Next
-        ' Reached only when the path has no backslash, so TxtAtt.Text is left unchanged.
+        ' Reached only when the path has no backslash, so the whole value is shown.
+        TxtAtt.Text = StrReverse(s2)
         Button2.Focus()
     End Sub
 
@@ -196,7 +197,6 @@ Public Class FrmOutlookMail
         ElseIf e.KeyCode = Keys.F2 Then
             callBCC()
         End If
-        TxtSub.Focus()
     End Sub
 
     Private Sub TxtSub_KeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles TxtSub.KeyDown
@@ -225,6 +225,7 @@ Public Class FrmOutlookMail
         Else
             TxtTo.Text = TxtTo.Text & ";" & frmA.Val
         End If
+        frmA.Dispose()
         TxtTo.Focus()
     End Function
 
@@ -241,6 +242,7 @@ Public Class FrmOutlookMail
         Else
             TxtCC.Text = TxtCC.Text & ";" & frmA.Val
         End If
+        frmA.Dispose()
         TxtCC.Focus()
         TxtCC.Focus()
     End Function
@@ -257,6 +259,7 @@ Public Class FrmOutlookMail
         Else
             TxtBCC.Text = TxtBCC.Text & ";" & frmA.Val
         End If
+        frmA.Dispose()
     End Function
 
     Private Sub TxtCC_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TxtCC.TextChanged
