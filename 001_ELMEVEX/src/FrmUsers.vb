@@ -158,12 +158,12 @@ Public Class FrmUsers
             TxtPassword.Focus()
             Valid_Save = True
         End If
-        If Val(TxtSup1.Tag) = 0 Then
+        If Val(TxtSup1.Tag) = 0 And Optype <> "Delete" Then
             MsgBox("Please Select Supervisor1", MsgBoxStyle.Critical, Me.Text)
             TxtSup1.Focus()
             Valid_Save = True
         End If
-        If Val(txtSup2.Tag) = 0 Then
+        If Val(txtSup2.Tag) = 0 And Optype <> "Delete" Then
             MsgBox("Please Select Supervisor2", MsgBoxStyle.Critical, Me.Text)
             txtSup2.Focus()
             Valid_Save = True
@@ -244,7 +244,7 @@ Public Class FrmUsers
             xmlstring = objservices.UserSave(GetXMLDoc(UserDs))
         Catch ex As Exception
             Me.Cursor = Cursors.Default
-            MsgBox(ex.Message, MsgBoxStyle.Critical, Me.Text) : Exit Function
+            MsgBox(ex.Message, MsgBoxStyle.Critical, Me.Text) : objservices.Dispose() : Exit Function
         End Try
         Me.Cursor = Cursors.Default
         If Trim(xmlstring) = "" Then
@@ -259,7 +259,7 @@ Public Class FrmUsers
             End Select
             Call Init()
         Else
-            MsgBox(xmlstring, MsgBoxStyle.Critical, Me.Text) : Exit Function
+            MsgBox(xmlstring, MsgBoxStyle.Critical, Me.Text) : objservices.Dispose() : Exit Function
         End If
         objservices.Dispose()
         ToolbarWhenAdd(tbrGeneral) : Optype = "New" : CLEARTXT()
@@ -359,9 +359,10 @@ Public Class FrmUsers
 
     Sub UserDetails(ByVal lngUserId As Integer)
 
-        Dim objservices As New WovenServ.WovenService
         Dim doc As Xml.XmlDocument = New Xml.XmlDocument()
-        doc.LoadXml(objservices.UserRet(lngUserId).OuterXml)
+        Using objservices As New WovenServ.WovenService
+            doc.LoadXml(objservices.UserRet(lngUserId).OuterXml)
+        End Using
         UserDs = New DataSet
         UserDs = CType(cnvtToDs(doc), DataSet)
         With UserDs.Tables(0).Rows(0)
