@@ -272,14 +272,14 @@ Partial Public Class FormPurchaseReceipt
     End Sub
     ''' <summary>
     ''' The GST split of a line taken in by the PO help or the product help, as Retrive_Edit shows a saved line: from
-    ''' the GST % (a whole number) CGST and SGST half each, IGST all of it, each with its ledger from Taxledgetdetails.Xml
+    ''' the GST % CGST and SGST half each, IGST all of it, each with its ledger from Taxledgetdetails.Xml
     ''' by TaxPer and TaxCat. GridCalculation then charges CGST + SGST or IGST by the supplier's state.
     ''' </summary>
     Private Sub GST_Split(ByVal IntRow As Integer)
         Dim TaxledgerDs As New DataSet
         TaxledgerDs.ReadXml(Application.StartupPath & "\Taxledgetdetails.Xml")
         GridDetails.Row = IntRow : GridDetails.Col = COLGSTPer
-        Dim GSTPer1 As Integer = Format(Val(GridDetails.Text), Gen_Roundoff_Format)
+        Dim GSTPer1 As Double = Format(Val(GridDetails.Text), Gen_Roundoff_Format)
         For Each Tax In {Tuple.Create(COLCGSTPer, COLCGSTLedger, "CGST", 2), Tuple.Create(COLSGSTPer, COLSGSTLedger, "SGST", 2), Tuple.Create(COLIGSTPer, COLIGSTLedger, "IGST", 1)}
             Dim Per As Single = Format(Val(GSTPer1 / Tax.Item4), Gen_Roundoff_Format)
             GridDetails.Col = Tax.Item1 : GridDetails.Text = Format(Per, Gen_Roundoff_Format)
@@ -380,9 +380,9 @@ Partial Public Class FormPurchaseReceipt
                 .Col = ColActRate
                 ActRate = Val(.Text)
 
-                ' The line amount is received quantity times the actual rate, rounded through
-                ' Gen_Roundoff_Format before it is stored.
-                Amount = Format(Val(ReceivedQunatity * ActRate), Gen_Roundoff_Format)
+                ' The line amount is the actual quantity times the actual rate, both in the unit
+                ' entered, rounded through Gen_Roundoff_Format before it is stored.
+                Amount = Format(Val(ActQty * ActRate), Gen_Roundoff_Format)
 
                 .Row = K
                 .Col = COLAmount
@@ -396,7 +396,7 @@ Partial Public Class FormPurchaseReceipt
                 .Text = Format(RateinAED, Gen_Roundoff_Format)
                 ' The tag keeps the unrounded amount in the exchange currency, while the cell text
                 ' shows the rounded rate.
-                .CellTag = (Val(RateinAED) * Val(ReceivedQunatity))
+                .CellTag = (Val(RateinAED) * Val(ActQty))
 
                 .Row = K
                 .Col = COLCSTPer
