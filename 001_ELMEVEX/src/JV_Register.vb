@@ -189,7 +189,11 @@ Public Class JV_Register
             End If
             Dim RptPara17 As New Microsoft.Reporting.WinForms.ReportParameter
             RptPara17.Name = "StrDate"
-            RptPara17.Values.Add(Trim(" Between " & DateTimePickerFromDate.Text & " and " & DateTimePickerToDate.Text))
+            If ComboBoxDateType.SelectedIndex = 1 Then
+                RptPara17.Values.Add(Trim(" On " & DateTimePickerFromDate.Text))
+            Else
+                RptPara17.Values.Add(Trim(" Between " & DateTimePickerFromDate.Text & " and " & DateTimePickerToDate.Text))
+            End If
             Dim rptParam As New List(Of Microsoft.Reporting.WinForms.ReportParameter)
             rptParam.Add(RptPara3)
             rptParam.Add(RptPara4)
