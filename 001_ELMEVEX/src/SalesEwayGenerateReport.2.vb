@@ -115,7 +115,7 @@ Partial Public Class SalesEwayGenerateReport
             ' Lets pending window messages run after the service call returns.
             Application.DoEvents()
 
-            If ds.Tables.Count < 0 Then
+            If ds.Tables.Count = 0 OrElse ds.Tables(0).Rows.Count = 0 Then
                 MsgBox("No Record Found")
             Else
 
@@ -125,7 +125,7 @@ Partial Public Class SalesEwayGenerateReport
             ds = GetDataSet(xmlResult)
             Application.DoEvents()
 
-            If ds.Tables.Count < 0 Then
+            If ds.Tables.Count = 0 OrElse ds.Tables(0).Rows.Count = 0 Then
                 MsgBox("No Record Found")
             Else
 
@@ -273,8 +273,10 @@ Partial Public Class SalesEwayGenerateReport
                 StrCond = " Customer_Log = 'Y' "
                 StrCond = StrCond & " and userID = " & Val(gblUserId)
                 tblObj = gblSearch.ELMEVEX_CustomerandLogHelp(Trim(TextBoxCompany.Text), StrCond)
-                TextBoxCompany.Text = Trim(tblObj.Customer_Name)
-                TextBoxCompany.Tag = Val(tblObj.Customer_Id)
+                If tblObj.Ret = True Then
+                    TextBoxCompany.Text = Trim(tblObj.Customer_Name)
+                    TextBoxCompany.Tag = Val(tblObj.Customer_Id)
+                End If
             End If
         Catch ex As Exception
             MessageBox.Show(ex.Message, Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Warning)
