@@ -143,8 +143,8 @@ Public Class AdminLogsTest
 
     Private Shared Sub CustomerLogJob()
         Dim N = CStr(Now.Ticks), User = "Sales User " & N, Customer = "Log Customer " & N
-        Dim UserId = NewUser(User)
-        Rows("update ELMEVEX_User_Mst set SalesMan = 'Y', Customer_Log = 'Y' where User_Id = " & UserId & " returning User_Id")
+        Dim UserId = NewUser(User), Other = NewUser("Other User " & N)
+        Rows("update ELMEVEX_User_Mst set SalesMan = 'Y', Customer_Log = 'Y' where User_Id in (" & UserId & "," & Other & ") returning User_Id")
         Rows("insert into ELMEVEX_CUSTOMER_MST (Customer_Id,Customer_Name,Company_Id,Active,Common,Group_Id) select (select isnull(max(Customer_Id),0)+1 from ELMEVEX_CUSTOMER_MST)," &
              "'" & Customer & "',1,'Y',0,Group_Id from ELMEVEX_ACCGROUP_MST where GroupName='Sundry Debtors' returning Customer_Id")
         Rows("do $$ begin execute (select 'update ELMEVEX_CUSTOMER_MST set ' || string_agg(column_name || '=coalesce(' || column_name || ',' ||" &
@@ -171,6 +171,12 @@ Public Class AdminLogsTest
         OpeningStockTest.F2(Form, "txtUserName")
         Grid.Row = 1 : Grid.Col = 2
         Assert.That(Grid.Text, [Is].EqualTo(Customer), "found again")
+        CType(Form.Controls.Find("txtUserName", True).First(), TextBox).Text = "Other User " & N
+        OpeningStockTest.F2(Form, "txtUserName")
+        Grid.Row = 1 : Grid.Col = 2
+        Assert.That(Grid.Text, [Is].Empty, "a user without customers shows none of the user found before")
+        CType(Form.Controls.Find("txtUserName", True).First(), TextBox).Text = User
+        OpeningStockTest.F2(Form, "txtUserName")
         ClickToolbar(Form, "Delete")
         Assert.That(Messages, [Is].EqualTo("Do U Want Delete ? ;Record Deleted;"))
         Assert.That(Rows(Saved), [Is].Empty)
