@@ -29,6 +29,7 @@ Public Class ExecuteQryTest
         Assert.That(Run("UPDATE " & Table & " set Name='three' where Id=2"), [Is].EqualTo("UPDATE - 1 row(s) "))
         Assert.That(Run("SELECT Id,Name FROM " & Table & " order by Id"), [Is].EqualTo("2 records fetched "))
         Assert.That(String.Join(";", Form.LstQuery.Items.Cast(Of ListViewItem).Select(Function(i) i.SubItems(0).Text & "," & i.SubItems(1).Text)), [Is].EqualTo("1,one;2,three"))
+        Assert.That(Run("SELECT" & vbCrLf & "Id FROM " & Table), [Is].EqualTo("2 records fetched "), "the keyword on a line of its own")
         Assert.That(Run("DROP TABLE " & Table), [Is].EqualTo(" Table Droped "))
         Assert.That(Rows("select count(*) from information_schema.tables where table_name='" & Table & "'"), [Is].EqualTo("0"))
         Form.Dispose()
