@@ -158,6 +158,32 @@ Public Class PurchaseBillTest
         frmLogin.FMain.Dispose()
     End Sub
 
+    <Test>
+    Public Sub ItemsPickedTogetherLeaveTheLineBelow()
+        ClientSession.InMessageLoop(AddressOf PickJob)
+    End Sub
+
+    ''' <summary>A line on the bill's second row; then two items picked at once by their codes on the empty first row: they
+    ''' take the first row and one put in under it, and the line below moves down, kept.</summary>
+    Private Shared Sub PickJob()
+        Dim N = CStr(Now.Ticks)
+        Masters(N & "0") : Masters(N & "1") : Masters(N & "2")
+        LogIn()
+        Dim Form = NewBill(N & "0")
+        Dim Grid As Object = Form.Controls.Find("GridDetails", True).First()
+        Grid.MaxRows = 2
+        Grid.Col = 6 : Grid.Row = 2 : Grid.Text = "PB Item " & N & "0"
+        Grid.SetActiveCell(6, 2)
+        Answering(Sub() Press(Grid, Keys.Enter))
+        Grid.Col = 5 : Grid.Row = 1 : Grid.Text = "PBI" & N
+        Grid.SetActiveCell(5, 1)
+        SalesBillTest.Picking(Sub(List) List.Items.Cast(Of ListViewItem).Where(Function(i) i.SubItems.Cast(Of ListViewItem.ListViewSubItem).Any(Function(c) c.Text = "PBI" & N & "1" Or c.Text = "PBI" & N & "2")).ToList().ForEach(Sub(i) i.Checked = True),
+                              Sub() Answering(Sub() Press(Grid, Keys.Enter)))
+        Assert.That(String.Join(";", {1, 2, 3}.Select(Function(r) Cell(Grid, 6, r))), [Is].EqualTo("PB Item " & N & "1;PB Item " & N & "2;PB Item " & N & "0"), "the picks above the line that was there")
+        Form.Dispose()
+        frmLogin.FMain.Dispose()
+    End Sub
+
     ''' <summary>A supplier in Tamil Nadu saved through Masters > Supplier Master, with this GSTIN.</summary>
     Friend Shared Sub SupplierFromMaster(ByVal Name As String, ByVal Gstin As String)
         frmLogin.FMain.MnuSuppMaster.PerformClick()
