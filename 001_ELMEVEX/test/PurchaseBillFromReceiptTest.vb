@@ -128,6 +128,28 @@ Public Class PurchaseBillFromReceiptTest
         Assert.That(Messages, [Is].EqualTo(Global_StrDeleteMessage & ";Record Deleted;"))
         Assert.That(Rows("select sum(D.BilledQty)||','||sum(D.IRUpdatedQty) from ELMEVEX_PURCHASE_RECEIPT_DETAIL D join ELMEVEX_PURCHASE_RECEIPT_HEADER H" &
                          " on H.PO_Receipt_Id=D.PO_Receipt_Id where H.Supplier_Id=" & Supplier), [Is].EqualTo("0.0000,0.0000"), "open again")
+
+        ' Its lines taken in again; then a second receipt, 3 x SB Item, its number typed in the first row's IR No, which holds
+        ' a line: its line goes in there and the two lines already on the bill move down, kept.
+        FromReceipt()
+        frmLogin.FMain.MenuItemMaterialReceipt.PerformClick()
+        Receipt = frmLogin.FMain.MdiChildren.OfType(Of FormPurchaseReceipt).Single()
+        RGrid = RFind("GridDetails")
+        ClickToolbar(Receipt, "Add")
+        RFind("TextBoxsupplierName").Text = Name : ItemReceiptTest.Press(RFind("TextBoxsupplierName"), Keys.Return)
+        RFind("TxtWarehouse").Text = "SB Store " & N : ItemReceiptTest.Press(RFind("TxtWarehouse"), Keys.Return)
+        RGrid.SetActiveCell(6, 1) : RGrid.Row = 1 : RGrid.Col = 6 : RGrid.Text = "SB Item " & N
+        ItemReceiptTest.Press(RGrid, Keys.Return)
+        RGrid.Row = 1 : RGrid.Col = 13 : RGrid.Text = "3"
+        ClickToolbar(Receipt, "Save")
+        Assert.That(Messages, Does.StartWith("Record Saved;"), "the second receipt")
+        Dim ReceiptNo2 = RFind("TextboxGRNo").Text
+        Receipt.Dispose()
+        Grid.Row = 1 : Grid.Col = 3 : Grid.Text = ReceiptNo2
+        Grid.SetActiveCell(3, 1)
+        SalesBillTest.Press(Grid, Keys.Enter)
+        Assert.That(String.Join(";", {1, 2, 3}.Select(Function(r) SalesBillTest.Cell(Grid, 6, r))), [Is].EqualTo("SB Item " & N & ";SB Item " & N & ";" & Name & " item"),
+                    "the second receipt's line above the first receipt's two")
         Form.Dispose()
         frmLogin.FMain.Dispose()
     End Sub
