@@ -24,7 +24,7 @@ Public Class ItemReceiptTest
 
     ''' <summary>The product's GST at Rate (its tax row, CGST and SGST half each) and the company's CGST and SGST ledgers of
     ''' half the rate and IGST ledger of the rate, named after Name.</summary>
-    Private Shared Sub Taxed(ByVal Name As String, ByVal Prod As String, ByVal Rate As Integer)
+    Private Shared Sub Taxed(ByVal Name As String, ByVal Prod As String, ByVal Rate As Double)
         Rows("update ELMEVEX_Product_Details_MST set CGSTPer=" & Rate / 2 & ",SGSTPer=" & Rate / 2 & ",Tax_Id=" & Rows("insert into ELMEVEX_TAX_MST (Tax_Id,Tax_Description,Tax_Percentage) select coalesce(max(Tax_Id),0)+1,'GST " &
              Rate & " " & Name & "'," & Rate & " from ELMEVEX_TAX_MST returning Tax_Id") & " where Product_Details_Id=" & Prod & " returning Product_Details_Id")
         For Each Tax In {"CGST " & Rate / 2, "SGST " & Rate / 2, "IGST " & Rate}
@@ -87,6 +87,42 @@ Public Class ItemReceiptTest
         ClickToolbar(Form, "Delete")
         Assert.That(Messages, [Is].EqualTo(Global_StrDeleteMessage & ";Record Deleted;"))
         Assert.That(Rows("select count(*) from ELMEVEX_PURCHASE_RECEIPT_DETAIL where PO_Receipt_Id=" & Stored(0)) & "," & Stock(Prod, Store), [Is].EqualTo("0,0"), "gone with its stock")
+        Form.Dispose()
+        frmLogin.FMain.Dispose()
+    End Sub
+
+    <Test>
+    Public Sub FractionalGstKeepsItsHalves()
+        ClientSession.InMessageLoop(AddressOf FractionJob)
+    End Sub
+
+    ''' <summary>
+    ''' A product at GST 1.5%: its line splits into CGST and SGST 0.75% and IGST 1.5%, on entry and as the saved receipt is
+    ''' shown again and saved unchanged: 5 x 40 = 200, CGST and SGST 1.50 each, net 203.
+    ''' </summary>
+    Private Shared Sub FractionJob()
+        LogIn()
+        Dim Name = "IRF " & Now.Ticks
+        Dim Supplier = Rows("update ELMEVEX_CUSTOMER_MST set Group_Id=23 where Customer_Id=" & SalesOrderTest.NewCustomer(Name) & " returning Customer_Id")
+        Taxed(Name, NewStoreAndItem(Name).Split(","c)(1), 1.5)
+        frmLogin.FMain.MenuItemMaterialReceipt.PerformClick()
+        Dim Form = frmLogin.FMain.MdiChildren.OfType(Of FormPurchaseReceipt).Single()
+        Dim Find = Function(Named As String) Form.Controls.Find(Named, True).First()
+        Dim Grid As Object = Find("GridDetails")
+        ClickToolbar(Form, "Add")
+        Find("TextBoxsupplierName").Text = Name : Press(Find("TextBoxsupplierName"), Keys.Return)
+        Find("TxtWarehouse").Text = Name & " store" : Press(Find("TxtWarehouse"), Keys.Return)
+        Grid.SetActiveCell(6, 1) : Grid.Row = 1 : Grid.Col = 6 : Grid.Text = Name & " item"
+        Press(Grid, Keys.Return)
+        Grid.Row = 1 : Grid.Col = 13 : Grid.Text = "5"
+        Dim Stored = Function() Rows("select H.VAT_Amount,H.SGSTAmt,H.Net_Amount,D.VAT_Percentage,D.SGSTPer,D.IGSTPer from ELMEVEX_PURCHASE_RECEIPT_HEADER H" &
+                                     " join ELMEVEX_PURCHASE_RECEIPT_DETAIL D on D.PO_Receipt_Id=H.PO_Receipt_Id where H.Supplier_Id=" & Supplier)
+        ClickToolbar(Form, "Save")
+        Assert.That(Messages & String.Join(",", {26, 29, 31, 33}.Select(Function(c) SalesBillTest.Cell(Grid, c, 1))) & "|" & Stored(),
+                    [Is].EqualTo("Record Saved;1.50,0.75,0.75,1.50|1.5000,1.5000,203.0000,0.7500,0.7500,1.5000"), "saved with halves of 1.5 and shown again so")
+        ClickToolbar(Form, "Edit")
+        ClickToolbar(Form, "Save")
+        Assert.That(Messages & Stored(), [Is].EqualTo("Record Saved;1.5000,1.5000,203.0000,0.7500,0.7500,1.5000"), "saved unchanged")
         Form.Dispose()
         frmLogin.FMain.Dispose()
     End Sub
