@@ -124,10 +124,9 @@ Partial Public Class FormSalesBill
                     .Text = ""
                     .CellTag = Val(DS.Tables(1).Rows(a_int_tempcount).Item("PIId"))
                     getupdateId = getupdateId & Val(.CellTag) & ","
-                    ' The trailing comma is cut on every pass and the next pass adds a new one.
-                    ' For two rows the result is "o1,p1,o2,p2".
-                    getupdateId = VB.Left(getupdateId, getupdateId.Length - 1)
-                    Me.getId = getupdateId.ToString
+                    ' getId takes the list without its trailing comma, and the next pass goes on
+                    ' after that comma. For two rows the result is "o1,p1,o2,p2".
+                    Me.getId = VB.Left(getupdateId, getupdateId.Length - 1)
 
 
                     .Row = a_int_tempcount + 1
@@ -231,9 +230,9 @@ Partial Public Class FormSalesBill
                     .Col = COLGSTPer
                     .Text = Format(Val(DS.Tables(1).Rows(a_int_tempcount).Item("GSTPer")), Gen_Roundoff_Format)
 
-                    ' GST% is converted to an Integer before halving, so the split uses the
-                    ' whole-number rate. For example, 18 gives CGST 9, SGST 9 and IGST 18.
-                    Dim taxpert As Integer = Format(Val(DS.Tables(1).Rows(a_int_tempcount).Item("GSTPer")), Gen_Roundoff_Format)
+                    ' GST% is kept as a Single before halving, so any fraction stays in the
+                    ' split. For example, 18 gives CGST 9, SGST 9 and IGST 18.
+                    Dim taxpert As Single = Format(Val(DS.Tables(1).Rows(a_int_tempcount).Item("GSTPer")), Gen_Roundoff_Format)
 
                     .Row = a_int_tempcount + 1
                     .Col = COLCGSTPer
