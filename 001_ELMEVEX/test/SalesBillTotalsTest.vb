@@ -156,6 +156,65 @@ Public Class SalesBillTotalsTest
     End Sub
 
     <Test>
+    Public Sub ProductsPickedOverAFilledLineKeepTheLinesBelow()
+        ClientSession.InMessageLoop(AddressOf PicksJob)
+    End Sub
+
+    ''' <summary>
+    ''' A third item, SB Item N Two, quoted to the customer on the Quotation screen (1 x 50 in its unit). On a bill of 2 x SB
+    ''' Item and 3 x SB Other, SB Item's line is searched again by its description and SB Item and SB Item N Two are picked
+    ''' (SB Item's quantity keyed again): the quoted item takes a new line under it and SB Other's line stays; the three lines
+    ''' are saved, none tied to a sales order line.
+    ''' </summary>
+    Private Shared Sub PicksJob()
+        Dim N = CStr(Now.Ticks)
+        MastersWithOther(N)
+        Rows("insert into ELMEVEX_Product_Details_Mst (Product_Details_Id,ItemCode,Product_Details_Description,UOM_Id,Snd_UOM,ConQty,Tax_Id,CGSTPer,SGSTPer,Sales_Rate," &
+             "Purchase_Rate,MRP_Rate,Qty_On_Hand,Active,ServiceType,CheckBoxSerialNo) select (select max(Product_Details_Id)+1 from ELMEVEX_Product_Details_Mst),'SBK" & N &
+             "','SB Item " & N & " Two',UOM_Id,Snd_UOM,ConQty,Tax_Id,CGSTPer,SGSTPer,50,40,60,0,Active,ServiceType,CheckBoxSerialNo from ELMEVEX_Product_Details_Mst" &
+             " where ItemCode='SBI" & N & "' returning Product_Details_Id")
+        Rows("insert into ELMEVEX_Branch_Wise_Opening_Balance (OpeningBal_Id,Company_id,Branch_id,WareHouseId,Product_Details_Id,Quantity)" &
+             " select (select isnull(max(OpeningBal_Id),0)+1 from ELMEVEX_Branch_Wise_Opening_Balance),1,1,W.Warehouse_Id,P.Product_Details_Id,50" &
+             " from ELMEVEX_COMPANY_WAREHOUSE W,ELMEVEX_Product_Details_Mst P where W.Warehouse_Name='SB Store " & N & "' and P.ItemCode='SBK" & N & "' returning OpeningBal_Id")
+        LogIn()
+        Update_Visible = True
+        frmLogin.FMain.MenuItemQuotation.PerformClick()
+        Dim Quote = frmLogin.FMain.MdiChildren.OfType(Of FormQuotation).Single()
+        Dim QGrid As Object = Quote.Controls.Find("GridDetails", True).First()
+        ClickToolbar(Quote, "Add")
+        Quote.Controls.Find("TextBoxCustomerName", True).First().Text = "SB Customer " & N
+        SalesBillTest.Press(Quote.Controls.Find("TextBoxCustomerName", True).First(), Keys.Return)
+        ' One line as the product help leaves it: the product, its unit, quantity and rate.
+        QGrid.Row = 1 : QGrid.Col = 1 : QGrid.Text = "1"
+        QGrid.Col = 4 : QGrid.Text = "SB Item " & N & " Two" : QGrid.CellTag = Rows("select Product_Details_Id from ELMEVEX_Product_Details_Mst where ItemCode='SBK" & N & "'")
+        QGrid.Col = 8 : QGrid.Text = "Nos" & N : QGrid.CellTag = Rows("select UOM_Id from ELMEVEX_UOM_MST where UOM_Description='Nos" & N & "'")
+        QGrid.Col = 10 : QGrid.Text = "1"
+        QGrid.Col = 11 : QGrid.Text = "50.00"
+        ClickToolbar(Quote, "Save")
+        Assert.That(Messages, Does.StartWith("Record Saved;"))
+        For Each Shown In Application.OpenForms.OfType(Of frmCryReport).ToArray() : Shown.Dispose() : Next
+        Quote.Dispose()
+
+        Dim Form = SalesBillTest.NewBill(N, "2")
+        Dim Find = Function(Name As String) Form.Controls.Find(Name, True).First()
+        Dim Grid As Object = Find("GridDetails")
+        Line(Grid, 2, "SBJ" & N, "3")
+        Grid.SetActiveCell(7, 1)
+        SalesBillTest.Picking(Sub(List) List.Items.Cast(Of ListViewItem).Where(Function(Item) Item.SubItems.Cast(Of ListViewItem.ListViewSubItem).Any(Function(S) S.Text.StartsWith("SB Item " & N))).ToList().ForEach(Sub(Item) Item.Checked = True),
+                              Sub() SalesBillTest.Press(Grid, Keys.Enter))
+        SalesBillTest.TypeInto(Grid, 21, 1, "2")
+        Assert.That(String.Join(";", Enumerable.Range(1, 3).Select(Function(R) SalesBillTest.Cell(Grid, 7, R) & "," & Val(SalesBillTest.Cell(Grid, 21, R)))),
+                    [Is].EqualTo("SB Item " & N & ",2;SB Item " & N & " Two,1;SB Other " & N & ",3"), "the quoted item under the line, SB Other's line kept")
+        Saved(Form)
+        Assert.That(Rows("select string_agg(P.Product_Details_Description||','||D.Act_Qty||','||D.Amount||','||D.Order_Dtl_ID, ';' order by D.Sales_Bill_Detail_Id)" &
+                         " from ELMEVEX_Sales_Bill_Header H,ELMEVEX_Sales_Bill_Detail D,ELMEVEX_Product_Details_Mst P,ELMEVEX_CUSTOMER_MST C" &
+                         " where D.Sales_Bill_Id=H.Sales_Bill_Id and P.Product_Details_Id=D.Product_Details_Id and C.Customer_Id=H.Customer_Id and C.Customer_Name='SB Customer " & N & "'"),
+                    [Is].EqualTo("SB Item " & N & ",2.0000,200.0000,0;SB Item " & N & " Two,1.0000,50.0000,0;SB Other " & N & ",3.0000,225.4500,0"), "three lines saved")
+        Form.Dispose()
+        frmLogin.FMain.Dispose()
+    End Sub
+
+    <Test>
     Public Sub NetRateColumnShownWhileTicked()
         ClientSession.InMessageLoop(AddressOf NetRateJob)
     End Sub
