@@ -63,6 +63,7 @@ Public Class CustomSalesPrintTest
         Assert.That(IO.File.Exists(Pdf(Two)) And Not IO.File.Exists(Pdf(One)), [Is].True, "the ticked bill's PDF only")
         Assert.That(IO.File.ReadAllText(CryXmlPath & "\SalesBillPrint.xml"), Does.Contain(Name & " item").And.Contain("<Quantity>3.0000<").And.Contain("<taxableamt>600.0000<"), "its data")
         Assert.That(Text.Encoding.GetEncoding(28591).GetString(IO.File.ReadAllBytes(Pdf(Two))), Does.Contain("RsInWords = Seven Hundred Eight  Only."), "the amount in words")
+        Assert.That(Text.Encoding.GetEncoding(28591).GetString(IO.File.ReadAllBytes(Pdf(Two))), Does.Contain("  ISEWAY = N"), "the parameters set after the pictures too")
         Assert.That(CompanyMasterTest.Carried(Text.Encoding.GetEncoding(28591).GetString(IO.File.ReadAllBytes(Pdf(Two))), "Logo"), [Is].EqualTo("8x4,ffff0000"), "its Logo names a file with the company's logo")
         IO.File.Delete(Pdf(Two))
         IO.File.Delete(CryXmlPath & "\SalesBillPrint.xml")
