@@ -447,8 +447,8 @@ Public Class FormSalesBillPrint
             ds_Bannerlogo = ws.BannerLogoRetrieve(Val(gblCompId))
             Dim ds_Bankimg As New DataSet
             ds_Bankimg = ws.BankImgRetrieve(Val(gblCompId))
-            ' An error anywhere in this block is swallowed without a message. Every parameter
-            ' after the failing step in this block then stays unset.
+            ' An error anywhere in this block ends the print with its message (the outer Catch);
+            ' an empty picture counts as none.
             ' The logo and banner are written into the "Dont Delete" folder (PictureFolder).
             Try
                 Dim PicFolder As String = PictureFolder()
@@ -460,12 +460,12 @@ Public Class FormSalesBillPrint
 
                         ' Images of 10 bytes or fewer count as absent, and the parameter gets an
                         ' empty path.
-                        If Val(ds_Logo.Tables(0).Rows(0).Item("Company_logo").length) > 10 Then
+                        If Not IsDBNull(ds_Logo.Tables(0).Rows(0).Item("Company_logo")) AndAlso Val(ds_Logo.Tables(0).Rows(0).Item("Company_logo").length) > 10 Then
                             Dim imgbyte() As Byte = ds_Logo.Tables(0).Rows(0).Item("Company_logo")
                             Dim ms As New MemoryStream(imgbyte)
                             ' The report receives a file path, not the bytes. The image is written
                             ' to a fixed file in the "Dont Delete" folder under the start-up path
-                            ' and overwritten for each bill; a failed save lands in the silent Catch below.
+                            ' and overwritten for each bill; a failed save ends the print with its message.
                             TempImg = Drawing.Image.FromStream(ms)
                             TempImg.Save(PicFolder & "TempPhoto.jpeg")
                             Print1 = Application.StartupPath & "\Dont Delete\TempPhoto.jpeg"
@@ -492,7 +492,7 @@ Public Class FormSalesBillPrint
                 If imageSeal = "Y" Then
 
                     If ds_Logo.Tables.Count > 0 Then
-                        If Val(ds_Logo.Tables(0).Rows(0).Item("imgseal").length) > 10 Then
+                        If Not IsDBNull(ds_Logo.Tables(0).Rows(0).Item("imgseal")) AndAlso Val(ds_Logo.Tables(0).Rows(0).Item("imgseal").length) > 10 Then
                             Dim imgbytes() As Byte = ds_Logo.Tables(0).Rows(0).Item("imgseal")
                             Dim ms As New MemoryStream(imgbytes)
                             TempImg = Drawing.Image.FromStream(ms)
@@ -519,7 +519,7 @@ Public Class FormSalesBillPrint
                 ' longer than 10 bytes. The BannerImg setting is passed separately further down.
                 If ds_Bannerlogo.Tables.Count > 0 Then
 
-                    If Val(ds_Bannerlogo.Tables(0).Rows(0).Item("BannerLogo").length) > 10 Then
+                    If Not IsDBNull(ds_Bannerlogo.Tables(0).Rows(0).Item("BannerLogo")) AndAlso Val(ds_Bannerlogo.Tables(0).Rows(0).Item("BannerLogo").length) > 10 Then
                         Dim imgbyteban() As Byte = ds_Bannerlogo.Tables(0).Rows(0).Item("BannerLogo")
                         Dim ms1 As New MemoryStream(imgbyteban)
                         TempBanImg = Drawing.Image.FromStream(ms1)
@@ -544,7 +544,7 @@ Public Class FormSalesBillPrint
                 If FormatPrint = "One" Then
                     If BankQrReq = "Y" Then
                         If ds_Bankimg.Tables.Count > 0 Then
-                            If Val(ds_Bankimg.Tables(0).Rows(0).Item("bankimg").length) > 10 Then
+                            If Not IsDBNull(ds_Bankimg.Tables(0).Rows(0).Item("bankimg")) AndAlso Val(ds_Bankimg.Tables(0).Rows(0).Item("bankimg").length) > 10 Then
                                 Dim imgbytebank() As Byte = ds_Bankimg.Tables(0).Rows(0).Item("bankimg")
                                 Dim ms10 As New MemoryStream(imgbytebank)
                                 TempBankImg = Drawing.Image.FromStream(ms10)
@@ -607,7 +607,7 @@ Public Class FormSalesBillPrint
 
                 ' These calls are gated by format because setting a parameter that the loaded .rpt
                 ' does not define raises an error. A format added to one of these lists must also
-                ' have that parameter in its layout. Inside this Try such an error is silent.
+                ' have that parameter in its layout. Inside this Try such an error ends the print.
                 If FormatPrint = "One" Or FormatPrint = "Seven" Or FormatPrint = "Ten" Or FormatPrint = "Five" Or FormatPrint = "Eight" Then
                     cryRpt.SetParameterValue("Otherreq", OtherDescRequiredForPrint)
                 End If
@@ -619,7 +619,7 @@ Public Class FormSalesBillPrint
                 End If
 
             Catch ex As Exception
-
+                Throw
             End Try
             Dim query As String
             ' Only the first active base-currency row is used. Its CURRENCY_DECIMAL is passed to
