@@ -38,6 +38,7 @@ Public Class SalesBillPrintTest
                 ' This machine has no printer: the printed copy is in the print folder.
                 Dim Printed = IO.Directory.GetFiles(Folder).Except(Before).Select(Function(f) IO.File.ReadAllText(f)).ToArray()
                 Assert.That(Printed.Length & String.Join("", Printed), Does.StartWith("1%PDF").And.Contain("pono = PO" & N & " /").And.Contain("taxableamt = 200.00)").And.Contain("RsInWords = Two Hundred Thirty Six "), "one copy of the bill: 200 taxable, 236 net")
+                Assert.That(String.Join("", Printed), Does.Contain("  ISEWAY = "), "the parameters set after the pictures too")
                 IO.File.Delete(CryXmlPath & "\SalesBillPrint.xml")
                 Form.Dispose()
                 frmLogin.FMain.Dispose()
