@@ -240,6 +240,19 @@ Public Class QuotationTest
         ClickToolbar(Form, "Save")
         Assert.That(Messages, Does.StartWith("Record Saved;"))
         Assert.That(Stored(), Does.StartWith("914.0000,300.0000,CGST,9.0000"), "Edit + Save keeps the net and the tax")
+
+        ' The first line's product help (Enter on it) with its own product and another ticked: the other goes on a new
+        ' line below it, and the second line moves down, kept.
+        Find("TextboxQuotationNo").Text = No
+        ClickToolbar(Form, "Help")
+        ClickToolbar(Form, "Edit")
+        Dim Second = SalesBillTest.Cell(Grid, 4, 2) & "," & SalesBillTest.Cell(Grid, 10, 2)
+        Grid.Row = 1 : Grid.Col = 4 : Grid.Text = "QT item 1"
+        Grid.SetActiveCell(4, 1)
+        SalesBillTest.Picking(Sub(List) List.Items.Cast(Of ListViewItem).ToList().ForEach(Sub(It) It.Checked = It.SubItems(2).Text.EndsWith(" " & N)),
+                              Sub() SalesBillTest.Press(Grid, Keys.Return))
+        Assert.That(SalesBillTest.Cell(Grid, 4, 2) & ";" & SalesBillTest.Cell(Grid, 4, 3) & "," & SalesBillTest.Cell(Grid, 10, 3),
+                    [Is].EqualTo("QT item 18 " & N & ";" & Second), "the pick on a new line, the line below kept")
         Form.Dispose()
         frmLogin.FMain.Dispose()
     End Sub
