@@ -16,7 +16,9 @@ Public Class MaterialIssueTest
         LogIn()
         Dim Cust = SalesOrderTest.NewCustomer("MI Customer " & N)
         Dim Uom = Rows("insert into ELMEVEX_UOM_MST (UOM_Id,UOM_Description) select coalesce(max(UOM_Id),0)+1,'Nos" & N & "' from ELMEVEX_UOM_MST returning UOM_Id")
-        Dim Item = Rows("insert into ELMEVEX_Product_Details_Mst (Product_Details_Id,ItemCode,Product_Details_Description,UOM_Id,Active) select coalesce(max(Product_Details_Id),0)+1,'MI" & N & "','MI Item " & N & "'," & Uom & ",'Y' from ELMEVEX_Product_Details_Mst returning Product_Details_Id")
+        Dim Cat = Rows("insert into ELMEVEX_PRODUCT_CATEGORY_MST (Category_Id,Category_Description,Active) select coalesce(max(Category_Id),0)+1,'MI Cat " & N & "','Y' from ELMEVEX_PRODUCT_CATEGORY_MST returning Category_Id")
+        Rows("insert into ELMEVEX_PRODUCT_CATEGORY_MST (Category_Id,Category_Description,Active) select coalesce(max(Category_Id),0)+1,'MI Other " & N & "','Y' from ELMEVEX_PRODUCT_CATEGORY_MST returning Category_Id")
+        Dim Item = Rows("insert into ELMEVEX_Product_Details_Mst (Product_Details_Id,ItemCode,Product_Details_Description,UOM_Id,Category_Id,Active) select coalesce(max(Product_Details_Id),0)+1,'MI" & N & "','MI Item " & N & "'," & Uom & "," & Cat & ",'Y' from ELMEVEX_Product_Details_Mst returning Product_Details_Id")
         Dim DC = Rows("insert into ELMEVEX_Delivery_Chellan_Header (Delivery_Chellan_Id,Delivery_Chellan_No,Delivery_Chellan_Date,Customer_Id,CBranch_Id,Company_Id) select coalesce(max(Delivery_Chellan_Id),0)+1,9" & N.Substring(10) & ",current_date," &
                       Cust & "," & gblBranchId & "," & gblCompId & " from ELMEVEX_Delivery_Chellan_Header returning Delivery_Chellan_Id")
         Rows("insert into ELMEVEX_Delivery_Chellan_Detail (Delivery_Chellan_Detail_Id,Delivery_Chellan_Id,Product_Details_Id,UOM_Id,Act_UOM,Quantity,Act_Qty) select coalesce(max(Delivery_Chellan_Detail_Id),0)+1," & DC & "," & Item & "," & Uom & "," & Uom & ",4,4 from ELMEVEX_Delivery_Chellan_Detail returning 1")
@@ -47,6 +49,14 @@ Public Class MaterialIssueTest
         Dim Day = Format(Today, "dd/MM/yyyy"), Name = "MI Customer " & N & ",MI Item " & N & ","
         Assert.That(String.Join(";", Got), [Is].EqualTo(Name & ",,,Nos" & N & "," & BillNo & "," & Day & ",3.0000,;" & Name & DCNo & "," & Day & ",4.0000,Nos" & N & ",,,,"),
                     "the bill's 3 and the challan's 4")
+        ' A category picked (text + Enter): another one lists none, the item's own lists its two lines again.
+        Dim Category = Form.Controls.Find("TextBoxCategory", True).First()
+        ItemDetailsTest.Pick(Category, "MI Other " & N)
+        Answering(AddressOf Show.PerformClick)
+        Assert.That(Messages, [Is].EqualTo("Records Not Found;"), "nothing of the item in another category")
+        ItemDetailsTest.Pick(Category, "MI Cat " & N)
+        Answering(AddressOf Show.PerformClick)
+        Assert.That(Messages & "," & Grid.MaxRows, [Is].EqualTo(",2"), "the item's own category")
         CType(Form.Controls.Find("DateTimePickerFromDate", True).First(), DateTimePicker).Value = Today.AddDays(-40)
         CType(Form.Controls.Find("DateTimePickerToDate", True).First(), DateTimePicker).Value = Today.AddDays(-30)
         Answering(AddressOf Show.PerformClick)
