@@ -75,6 +75,22 @@ Public Class SalesOrderApprovalTest
         Grid.Row = Row : Grid.Col = 11
         Assert.That(Grid.Text, [Is].EqualTo("Approved"))
         Form.Dispose()
+
+        ' Another user lists it: Approved By names the user who approved it.
+        Dim Approver = gblUserName
+        Dim User = UserAdminTest.NewUser("SOA")
+        Dim Code = Rows("select User_Code from ELMEVEX_User_Mst where User_Id = (select max(User_Id) from ELMEVEX_User_Mst)")
+        User.Dispose()
+        frmLogin.FMain.Dispose()
+        LogIn(User:=Code, Password:="pw" & Code.Substring(3))
+        frmLogin.FMain.MenuItemSalesOrderApproval.PerformClick()
+        Form = frmLogin.FMain.MdiChildren.OfType(Of FormSalesOrderApproval).Single()
+        Form.RadioButtonApproved.Checked = True
+        Answering(Sub() Form.ButtonShowReport.PerformClick())
+        Grid = Form.GrdDetails
+        Row = Listed()
+        Assert.That(Messages & (Row > 0) & "," & SalesBillTest.Cell(Grid, 10, Row), [Is].EqualTo("True," & Approver), "listed with its approver")
+        Form.Dispose()
         frmLogin.FMain.Dispose()
     End Sub
 
