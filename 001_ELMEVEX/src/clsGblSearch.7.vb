@@ -269,6 +269,7 @@ Partial Public Class clsGblSearch
         End If
         Try
             If HelpDT.Rows.Count <> 0 Then
+                ELMEVEX_CustomerandLogHelp.Ret = True
                 ELMEVEX_CustomerandLogHelp.userID = Val(HelpDT.Rows(0)("userID"))
                 ELMEVEX_CustomerandLogHelp.Customer_Id = Val(HelpDT.Rows(0)("Customer_Id"))
                 ELMEVEX_CustomerandLogHelp.Customer_Name = Trim(HelpDT.Rows(0)("Cutomer_Name"))
