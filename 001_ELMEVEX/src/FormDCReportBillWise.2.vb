@@ -91,8 +91,10 @@ Partial Public Class FormDCReportBillWise
                 strFindQuery = " Customer_Log = 'Y' "
                 strFindQuery = strFindQuery & " and userID = " & Val(gblUserId)
                 RetCust = HelpCust.ELMEVEX_CustomerandLogHelp(Trim(TextBoxCustomer.Text), strFindQuery)
-                TextBoxCustomer.Text = Trim(RetCust.Customer_Name)
-                TextBoxCustomer.Tag = Val(RetCust.Customer_Id)
+                If RetCust.Ret = True Then
+                    TextBoxCustomer.Text = Trim(RetCust.Customer_Name)
+                    TextBoxCustomer.Tag = Val(RetCust.Customer_Id)
+                End If
             End If
         Catch ex As Exception
             MessageBox.Show(ex.Message, Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
