@@ -47,8 +47,10 @@ Public Class FormSalesRegisterMonthWise
                 StrCondition = " Customer_Log = 'Y' "
                 StrCondition += " and userID = " & Val(gblUserId)
                 Ret = ClsObj.ELMEVEX_CustomerandLogHelp(Trim(TextBoxCustomer.Text), StrCondition)
-                TextBoxCustomer.Text = Trim(Ret.Customer_Name)
-                TextBoxCustomer.Tag = Val(Ret.Customer_Id)
+                If Ret.Ret = True Then
+                    TextBoxCustomer.Text = Trim(Ret.Customer_Name)
+                    TextBoxCustomer.Tag = Val(Ret.Customer_Id)
+                End If
             End If
         Catch ex As Exception
             MessageBox.Show(ex.Message, Text, MessageBoxButtons.OK, MessageBoxIcon.Warning)
