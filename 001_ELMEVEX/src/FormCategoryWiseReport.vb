@@ -64,10 +64,11 @@ Public Class FormCategoryWiseReport
 
                 StrSearch = " Customer_Log = 'Y' "
                 StrSearch += " and userID = " & Val(gblUserId)
-                ' In this branch the text and Tag are assigned without checking Ret.
                 udtGblCustomerType = objGblSearch.ELMEVEX_CustomerandLogHelp(Trim(txtCategory.Text), StrSearch)
-                txtCategory.Text = Trim(udtGblCustomerType.Customer_Name)
-                txtCategory.Tag = Val(udtGblCustomerType.Customer_Id)
+                If udtGblCustomerType.Ret = True Then
+                    txtCategory.Text = Trim(udtGblCustomerType.Customer_Name)
+                    txtCategory.Tag = Val(udtGblCustomerType.Customer_Id)
+                End If
             End If
 
         Catch ex As Exception
