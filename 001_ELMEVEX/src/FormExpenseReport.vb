@@ -63,8 +63,10 @@ Public Class FormExpenseReport
                 Condstr = " Customer_Log = 'Y' "
                 Condstr = Condstr & " and userID = " & Val(gblUserId)
                 elmevexCustomer = clsGSearch.ELMEVEX_CustomerandLogHelp(Trim(TextBoxCustomer.Text), Condstr)
-                TextBoxCustomer.Text = Trim(elmevexCustomer.Customer_Name)
-                TextBoxCustomer.Tag = Val(elmevexCustomer.Customer_Id)
+                If elmevexCustomer.Ret = True Then
+                    TextBoxCustomer.Text = Trim(elmevexCustomer.Customer_Name)
+                    TextBoxCustomer.Tag = Val(elmevexCustomer.Customer_Id)
+                End If
             End If
         Catch ex As Exception
             MessageBox.Show(ex.Message, Text, MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
