@@ -447,12 +447,12 @@ Partial Public Class FormDCReportBillWise
                 SalesBillNoStr = Strings.Left(SalesBillNoStr, SalesBillNoStr.Length - 1)
             End If
 
-            ' Assigning to the function name sets the return value. On an exception the Catch
-            ' shows the message and no value is assigned.
+            ' Assigning to the function name sets the return value. An exception is passed to the
+            ' caller.
             RetSalesBillNo_PaymentReceiptDetails_Report = SalesBillNoStr
 
         Catch ex As Exception
-            MsgBox(ex.Message)
+            Throw
 
         End Try
     End Function
