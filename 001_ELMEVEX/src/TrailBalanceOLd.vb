@@ -576,7 +576,7 @@ Public Class TrailBalanceOLd
             If SalesBillNo.Length > 0 Then SalesBillNo = Microsoft.VisualBasic.Left(SalesBillNo, SalesBillNo.Length - 1)
             Return SalesBillNo
         Catch ex As Exception
-            MsgBox(ex.Message)
+            Throw
         End Try
     End Function
 
