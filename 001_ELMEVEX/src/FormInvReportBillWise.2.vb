@@ -50,9 +50,8 @@ Partial Public Class FormInvReportBillWise
                 End If
             End If
             ' The header comes from the first row. For example, Address1 "A", Address2 "B", City
-            ' "C" and Zip "12345" give "A,B,C - 12345". A null column cannot convert to String, so
-            ' the Catch shows the error and no report opens.
-            companyAddress = Trim(Ds.Tables(0).Rows(0).Item("Address1")) & "," & Trim(Ds.Tables(0).Rows(0).Item("Address2")) & "," & Trim(Ds.Tables(0).Rows(0).Item("City")) & " - " & Trim(Ds.Tables(0).Rows(0).Item("Zip_Code"))
+            ' "C" and Zip "12345" give "A,B,C - 12345". A null column gives an empty part.
+            companyAddress = Trim(Ds.Tables(0).Rows(0).Item("Address1").ToString()) & "," & Trim(Ds.Tables(0).Rows(0).Item("Address2").ToString()) & "," & Trim(Ds.Tables(0).Rows(0).Item("City").ToString()) & " - " & Trim(Ds.Tables(0).Rows(0).Item("Zip_Code").ToString())
             P_StrgSelect.ParameterName = "@StrCond"
             P_StrgSelect.DbType = WovenServ.DbType.String
             P_StrgSelect.Value = Condition("CustomerOutstandingSummary")
@@ -181,7 +180,7 @@ Partial Public Class FormInvReportBillWise
                     End If
                 End If
             End If
-            companyAddress = Trim(Ds.Tables(0).Rows(0).Item("Address1")) & "," & Trim(Ds.Tables(0).Rows(0).Item("Address2")) & "," & Trim(Ds.Tables(0).Rows(0).Item("City")) & " - " & Trim(Ds.Tables(0).Rows(0).Item("Zip_Code"))
+            companyAddress = Trim(Ds.Tables(0).Rows(0).Item("Address1").ToString()) & "," & Trim(Ds.Tables(0).Rows(0).Item("Address2").ToString()) & "," & Trim(Ds.Tables(0).Rows(0).Item("City").ToString()) & " - " & Trim(Ds.Tables(0).Rows(0).Item("Zip_Code").ToString())
             P_StrgSelect.ParameterName = "@StrCond"
             P_StrgSelect.DbType = WovenServ.DbType.String
             P_StrgSelect.Value = Condition("PaymentReceiptDetails")
@@ -274,8 +273,7 @@ Partial Public Class FormInvReportBillWise
 
     ''' <summary>
     ''' This returns the comma-joined bill numbers settled by one payment receipt. On no data it
-    ''' shows a message and returns Nothing, and on any error it shows the message and also returns
-    ''' Nothing.
+    ''' shows a message and returns Nothing, and any error is passed to the caller.
     ''' </summary>
     Private Function RetSalesBillNo_PaymentReceiptDetails_Report(PaymentReceiptId As Integer) As String
         Try
@@ -331,7 +329,7 @@ Partial Public Class FormInvReportBillWise
 
 
         Catch ex As Exception
-            MsgBox(ex.Message)
+            Throw
         End Try
     End Function
 
@@ -381,7 +379,7 @@ Partial Public Class FormInvReportBillWise
             End If
             ' Unlike the other two reports, this address also appends the GSTIN from the TNGST
             ' column.
-            companyAddress = Trim(Ds.Tables(0).Rows(0).Item("Address1")) & "," & Trim(Ds.Tables(0).Rows(0).Item("Address2")) & "," & Trim(Ds.Tables(0).Rows(0).Item("City")) & " - " & Trim(Ds.Tables(0).Rows(0).Item("Zip_Code")) & ", GSTIN : " & Trim(Ds.Tables(0).Rows(0).Item("TNGST"))
+            companyAddress = Trim(Ds.Tables(0).Rows(0).Item("Address1").ToString()) & "," & Trim(Ds.Tables(0).Rows(0).Item("Address2").ToString()) & "," & Trim(Ds.Tables(0).Rows(0).Item("City").ToString()) & " - " & Trim(Ds.Tables(0).Rows(0).Item("Zip_Code").ToString()) & ", GSTIN : " & Trim(Ds.Tables(0).Rows(0).Item("TNGST").ToString())
 
             P_StrgSelect.ParameterName = "@StrCond"
             P_StrgSelect.DbType = WovenServ.DbType.String
