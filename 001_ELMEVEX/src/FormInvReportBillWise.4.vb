@@ -47,7 +47,7 @@ Partial Public Class FormInvReportBillWise
             Else
                 ' The address comes out as Address1,Address2,City - Zip_Code, with each part
                 ' trimmed.
-                companyAddress = Trim(dts.Tables(0).Rows(0)("Address1")) & "," & Trim(dts.Tables(0).Rows(0)("Address2")) & "," & Trim(dts.Tables(0).Rows(0)("City")) & " - " & Trim(dts.Tables(0).Rows(0)("Zip_Code"))
+                companyAddress = Trim(dts.Tables(0).Rows(0)("Address1").ToString()) & "," & Trim(dts.Tables(0).Rows(0)("Address2").ToString()) & "," & Trim(dts.Tables(0).Rows(0)("City").ToString()) & " - " & Trim(dts.Tables(0).Rows(0)("Zip_Code").ToString())
             End If
 
             PFar.ParameterName = "@Strcond"
@@ -345,7 +345,7 @@ Partial Public Class FormInvReportBillWise
                 MsgBox("Records Not Found")
                 Exit Sub
             Else
-                companyAddress = Trim(dts.Tables(0).Rows(0)("Address1")) & "," & Trim(dts.Tables(0).Rows(0)("Address2")) & "," & Trim(dts.Tables(0).Rows(0)("City")) & " - " & Trim(dts.Tables(0).Rows(0)("Zip_Code"))
+                companyAddress = Trim(dts.Tables(0).Rows(0)("Address1").ToString()) & "," & Trim(dts.Tables(0).Rows(0)("Address2").ToString()) & "," & Trim(dts.Tables(0).Rows(0)("City").ToString()) & " - " & Trim(dts.Tables(0).Rows(0)("Zip_Code").ToString())
             End If
 
 
