@@ -24,6 +24,11 @@ Public Class ProfitLossReportBillWiseTest
                                                                Form.GridBillWisePL.Col = c
                                                                Return Form.GridBillWisePL.Text
                                                            End Function)), [Is].EqualTo("PL Customer " & N & ",200,160,40,25.00"), "the bill's profit")
+        Form.GridBillWisePL.Row = Form.GridBillWisePL.MaxRows
+        Assert.That(String.Join(",", {1, 4, 5, 6}.Select(Function(c)
+                                                         Form.GridBillWisePL.Col = c
+                                                         Return Form.GridBillWisePL.Text
+                                                     End Function)), [Is].EqualTo("Total,200.00,160.00,40.00"), "the totals on the last row")
         SalesRegisterMonthWiseTest.Press(Form, "ButtonShowReport")
         Assert.That(SalesRegisterMonthWiseTest.Printed("", "Customer_Name", "SalesAmt", "PurchaseAmt"), [Is].EqualTo("PL Customer " & N & ",200.0000,160.0000"), "printed")
         SalesRegisterMonthWiseTest.CloseViewer()
