@@ -95,6 +95,7 @@ Public Class PurchaseReportsTest
         Dim Monthly = Open(Of FormPurchaseRegisterMonthWise)(frmLogin.FMain.MnuMnthWisePurchase, N, "TextBoxCustomer")
         Press(Monthly, "ButtonLoad")
         Assert.That(Grid(Monthly, "GridDetails", 1, Today.Month + 1, 14).Split(";"c)(0), [Is].EqualTo("PR Supplier " & N & ",236,236"), "the bill in its month and the total")
+        Assert.That(Grid(Monthly, "GridDetails", 1, Today.Month + 1, 14).Split(";"c).Last(), [Is].EqualTo("TOTAL,236.00,236.00"), "the TOTAL row, last in the grid")
         Press(Monthly, "ButtonShowReport")
         Assert.That(Printed("Customer_Name", "Total"), [Is].EqualTo("PR Supplier " & N & ",236.0000"), "printed")
         CType(Monthly.Controls.Find("ComboBoxDateType", True).First(), ComboBox).SelectedIndex = 1
