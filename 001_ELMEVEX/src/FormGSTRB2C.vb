@@ -221,7 +221,7 @@ Public Class FormGSTRB2C
             ' The whole condition goes to the procedure as text in @Strcon. Every clause starts
             ' with " and ", so it can only follow an existing predicate. Company is always
             ' filtered. Customer and invoice are filtered only when their Tag holds a nonzero id.
-            StrCondition = " and SBH.Company_Id =" & Val(gblCompDet.CompanyId).ToString & " and isnull(C.GSTNo,'') = ''"
+            StrCondition = " and SBH.Company_Id =" & Val(txtCompany.Tag).ToString & " and isnull(C.GSTNo,'') = ''"
             If Val(txtCustomer.Tag) <> 0 Then StrCondition = StrCondition & " and SBH.Customer_Id=" & Val(txtCustomer.Tag).ToString
             If Val(txtInvoiceNo.Tag) <> 0 Then StrCondition = StrCondition & " and SBH.Sales_Bill_Id=" & Val(txtInvoiceNo.Tag).ToString
             ' Dates are filtered only while ChkFromDate is ticked; unticked means all dates. Style
@@ -229,7 +229,7 @@ Public Class FormGSTRB2C
             ' sides must use that eight-digit form for text order to match date order. Between
             ' includes both ends.
             If ChkFromDate.Checked = True Then
-                StrCondition = StrCondition & " and convert(varchar(10),SBH.Sales_Bill_Date,112) Between '" & DtToYMD(DateTimePickerFromDate.Value) & "' and '" & DtToYMD(DateTimePickerToDate.Value) & "'"
+                StrCondition = StrCondition & " and convert(varchar(10),SBH.Sales_Bill_Date,112) Between '" & DtToYMD(DateTimePickerFromDate.Value) & "' and '" & DtToYMD(If(ComboBoxDateType.SelectedIndex = 1, DateTimePickerFromDate.Value, DateTimePickerToDate.Value)) & "'"
             End If
             DbParameter.ParameterName = "@Strcon"
             DbParameter.DbType = ELMEVEX.WovenServ.DbType.String
@@ -393,12 +393,12 @@ Public Class FormGSTRB2C
             Dim renameFile As String
 
             StrCondition = ""
-            StrCondition = " and SBH.Company_Id =" & Val(gblCompDet.CompanyId).ToString & " and isnull(C.GSTNo,'') = ''"
+            StrCondition = " and SBH.Company_Id =" & Val(txtCompany.Tag).ToString & " and isnull(C.GSTNo,'') = ''"
             If Val(txtCustomer.Tag) <> 0 Then StrCondition = StrCondition & " and SBH.Customer_Id=" & Val(txtCustomer.Tag).ToString
             If Val(txtInvoiceNo.Tag) <> 0 Then StrCondition = StrCondition & " and SBH.Sales_Bill_Id=" & Val(txtInvoiceNo.Tag).ToString
-            ' Here Sales_Bill_Date is compared with the yyyymmdd literals directly, not through
-            ' convert(varchar(10), ..., 112) as in GSTR1_Report.
-            If ChkFromDate.Checked = True Then StrCondition = StrCondition & " and SBH.Sales_Bill_Date Between '" & DtToYMD(DateTimePickerFromDate.Value) & "' and '" & DtToYMD(DateTimePickerToDate.Value) & "'"
+            ' As in GSTR1_Report, the style-112 conversion drops the time, so bills dated at any
+            ' time on the To date still fall inside the range.
+            If ChkFromDate.Checked = True Then StrCondition = StrCondition & " and convert(varchar(10),SBH.Sales_Bill_Date,112) Between '" & DtToYMD(DateTimePickerFromDate.Value) & "' and '" & DtToYMD(If(ComboBoxDateType.SelectedIndex = 1, DateTimePickerFromDate.Value, DateTimePickerToDate.Value)) & "'"
             DbParameter.ParameterName = "@Strcon"
             DbParameter.DbType = ELMEVEX.WovenServ.DbType.String
             DbParameter.Value = StrCondition
@@ -1113,15 +1113,14 @@ EndHere:
             DateTimePickerFromDate.Enabled = True
             DateTimePickerToDate.Enabled = True
         ElseIf ComboBoxDateType.SelectedIndex = 1 Then
-            ' For "On", the From date takes the To date's text and To is locked.
-            DateTimePickerFromDate.Text = DateTimePickerToDate.Text
+            ' For "On", the From date takes the To date and To is locked.
+            DateTimePickerFromDate.Value = DateTimePickerToDate.Value
             DateTimePickerFromDate.Enabled = True
             DateTimePickerToDate.Enabled = False
         ElseIf ComboBoxDateType.SelectedIndex = 2 Then
             DateTimePickerFromDate.Enabled = False
-            ' The text is day/month/year and Text is parsed with the current culture, so it lands
-            ' on the first of the month only under a day-first culture.
-            DateTimePickerFromDate.Text = "01/" & Today.Month.ToString & "/" & Today.Year.ToString
+            ' The from date is set to the first day of the current month, whatever the culture.
+            DateTimePickerFromDate.Value = New Date(Today.Year, Today.Month, 1)
             DateTimePickerToDate.Enabled = True
         ElseIf ComboBoxDateType.SelectedIndex = 3 Then
             DateTimePickerFromDate.Enabled = False
@@ -1200,7 +1199,7 @@ EndHere:
         ClsSearch = New clsGblSearch
         PurRe = New clsGblSearch.ELMEVEX_SalesBillType
         Try
-            SqlStr = " And SBH.Company_Id = " & Val((gblCompDet.CompanyId))
+            SqlStr = " And SBH.Company_Id = " & Val(txtCompany.Tag)
             If Val(txtCustomer.Tag) > 0 Then SqlStr = SqlStr & " And SBH.Customer_Id = " & Val(txtCustomer.Tag)
             SqlStr = SqlStr & " And SBH.Type= 'R'"
             SqlStr = SqlStr & " And SBH.Fiscal_Year= '" & gblFiscalYear & "'"
