@@ -282,10 +282,9 @@ Public Class FormGSTRBuyerReport
                 End If
                 ' Style 112 renders dates as yyyymmdd, so a plain string BETWEEN keeps calendar
                 ' order, e.g. '20240101' to '20240131'. Only the check box decides whether dates
-                ' filter at all. The Date Type list matters only through the dates it puts in the
-                ' pickers.
+                ' filter at all. For "On" (index 1) the locked To date is not read.
                 If ChkFromDate.Checked = True Then
-                    strsql = strsql & " and convert(varchar(10),SBH.Sales_Bill_Date,112) Between '" & DtToYMD(DateTimePickerFromDate.Value) & "' and '" & DtToYMD(DateTimePickerToDate.Value) & "'"
+                    strsql = strsql & " and convert(varchar(10),SBH.Sales_Bill_Date,112) Between '" & DtToYMD(DateTimePickerFromDate.Value) & "' and '" & DtToYMD(If(ComboBoxDateType.SelectedIndex = 1, DateTimePickerFromDate.Value, DateTimePickerToDate.Value)) & "'"
                 End If
 
                 spdocnoFrom.ParameterName = "@Strcon"
@@ -1133,8 +1132,8 @@ Public Class FormGSTRBuyerReport
     End Sub
 
     ''' <summary>
-    ''' Keeps the pickers consistent with the chosen date type. Fixed dates are typed into Text,
-    ''' which the picker parses with the current culture.
+    ''' Keeps the pickers consistent with the chosen date type. The year's "01/01/" is typed into
+    ''' Text, which reads the same in any culture.
     ''' </summary>
     Private Sub ComboBoxDateType_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ComboBoxDateType.SelectedIndexChanged
         If ComboBoxDateType.SelectedIndex = 0 Then
@@ -1142,13 +1141,13 @@ Public Class FormGSTRBuyerReport
             DateTimePickerToDate.Enabled = True
         ElseIf ComboBoxDateType.SelectedIndex = 1 Then
             ' "On" copies the To date into From and locks To, so both hold the same day.
-            DateTimePickerFromDate.Text = DateTimePickerToDate.Text
+            DateTimePickerFromDate.Value = DateTimePickerToDate.Value
             DateTimePickerFromDate.Enabled = True
             DateTimePickerToDate.Enabled = False
         ElseIf ComboBoxDateType.SelectedIndex = 2 Then
             DateTimePickerFromDate.Enabled = False
             ' Month to Date fixes From at the first of the current month and leaves To editable.
-            DateTimePickerFromDate.Text = "01/" & Today.Month.ToString & "/" & Today.Year.ToString
+            DateTimePickerFromDate.Value = New Date(Today.Year, Today.Month, 1)
             DateTimePickerToDate.Enabled = True
         ElseIf ComboBoxDateType.SelectedIndex = 3 Then
             DateTimePickerFromDate.Enabled = False
