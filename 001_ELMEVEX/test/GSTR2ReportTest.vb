@@ -58,6 +58,10 @@ Public Class GSTR2ReportTest
                                  "B" & No & "," & Name & ",33AAAAA0000A1Z5,33-Tamil Nadu,5.0000,300.0000,0.0000,315.0000;" &
                                  "A" & No & "," & Name & ",33AAAAA0000A1Z5,33-Tamil Nadu,12.0000,400.0000,10.0000,1638.0000;" &
                                  "A" & No & "," & Name & ",33AAAAA0000A1Z5,33-Tamil Nadu,18.0000,1000.0000,10.0000,1638.0000"))
+        Form.ComboBoxDateType.SelectedIndex = 1 : Form.DateTimePickerFromDate.Value = Today.AddDays(-1)
+        Answering(Sub() Form.ButtonShowReport.PerformClick())
+        Assert.That(GSTR1ReportTest.Shown("PO_Receipt_No"), [Is].EqualTo("NoofInv = 1 TotalAmt = 315 NoofCus = 1 CessAmt = 0|GSTR_DS_USP_GSTR_Report|B" & No), "On: the from date alone")
+        Form.ComboBoxDateType.SelectedIndex = 0
 
         Form.DateTimePickerFromDate.Value = Today : Form.DateTimePickerToDate.Value = Today
         Answering(Sub() Form.ButtonShowReport.PerformClick())
