@@ -198,6 +198,10 @@ Public Class GSTRB2BTest
         ReceiptTest.EnterLedger(Form.txtSeller, "PB Supplier " & N)
         Assert.That(Shown(Form, "Supplier_Name,PurInvNo,PHSNCode,Rate,Quantity,TaxableValue,CGSTAmt,SGSTAmt,IGSTAmt,TotalAmount"), [Is].EqualTo(
                     "|PB Supplier " & N & ",INV" & N & "," & Hsn1 & ",18.0000,2.0000,160.0000,14.40,14.40,0.00,188.8000"), "160 at 18% within the state: CGST and SGST 14.40 each, no IGST")
+        Form.ComboBoxDateType.SelectedIndex = 1 : Form.DateTimePickerFromDate.Value = Today.AddDays(-1)
+        Answering(AddressOf Form.ButtonShowReport.PerformClick)
+        Assert.That(Messages, [Is].EqualTo("Records Not Found;"), "On: the from date alone, a day without this seller's bills")
+        Form.ComboBoxDateType.SelectedIndex = 0 : Form.DateTimePickerFromDate.Value = Today
         Form.TextBoxHsnCode.Text = "0" & Hsn1
         Answering(AddressOf Form.ButtonShowReport.PerformClick)
         Assert.That(Messages, [Is].EqualTo("Records Not Found;"), "an HSN code not bought from this seller")
