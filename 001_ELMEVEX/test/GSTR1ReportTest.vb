@@ -149,6 +149,9 @@ Public Class GSTR1ReportTest
         SavingAs(Book & "s", Sub() Answering(AddressOf Form.ButtonShowReport.PerformClick))
         Assert.That(Messages, [Is].EqualTo("Report Exported Successfully;"))
         Assert.That(Sheet(Book & "s", "Date", 10), Does.StartWith(",1,,2,1700,36,102.5,102.5,0,1941;").And.Contain("," & Name & ",33AAAAA0000A1Z5," & (No + 1) & ",200,36,0,0,0,236"), "the summary: totals, then a row per bill")
+        Using Book2 As New ClosedXML.Excel.XLWorkbook(Book & "s.xlsx")
+            Assert.That(Book2.Worksheets.Single(Function(w) w.Cell(5, 1).GetString() = "Date").Cell(6, 4).GetFormattedString(), [Is].EqualTo(CStr(No)), "the invoice no shown as the number, not as a date")
+        End Using
 
         IO.File.Delete(Book & "d.xlsx") : IO.File.Delete(Book & "s.xlsx")
         Rows("delete from ELMEVEX_Sales_Bill_Detail where Sales_Bill_Id in (select Sales_Bill_Id from ELMEVEX_Sales_Bill_Header where Customer_Id=" & Party & ") returning Sales_Bill_Id")
