@@ -305,9 +305,10 @@ Partial Public Class FrmExcelExport
                     ws.Cells(iRow, 1).BorderAround(, Excel.XlBorderWeight.xlThin, 48, RGB(156, 156, 156))
                     ws.Cells(iRow, 1).HorizontalAlignment = Excel.XlHAlign.xlHAlignLeft
 
-                    ' TEXT always returns text, so the cell shows the invoice number as text
-                    ' rather than as a numeric value.
-                    ws.Cells(iRow, 2).Formula = "=TEXT(""" & RowE.Item("Invoice_No").ToString() & """, 0)"
+                    ' The invoice number goes into a cell formatted as text, so it is kept as
+                    ' stored (leading zeros too) rather than as a number.
+                    ws.Cells(iRow, 2).NumberFormat = "@"
+                    ws.Cells(iRow, 2).Value = RowE.Item("Invoice_No").ToString()
 
                     ws.Cells(iRow, 2).BorderAround(, Excel.XlBorderWeight.xlThin, 48, RGB(156, 156, 156))
                     ws.Cells(iRow, 2).HorizontalAlignment = Excel.XlHAlign.xlHAlignCenter
