@@ -148,6 +148,13 @@ Public Class ExcelExportGSTR1Test
         Assert.That(Grid(Form, "GridB2BSEZ", 1, 5) & ";" & Grid(Form, "GridB2BSEZ", 3, 8), [Is].EqualTo(
                     "1,,1,,236.00/3;" & Gstin & ",G1 Registered " & N & "," & B2B & "," & Shown & ",236.00,18,200.00,0.00/3"), "B2B tab: the bill")
         Assert.That(Grid(Form, "GridCdnur", 3, 9), [Is].EqualTo("B2CL," & LocalNoteNo & "," & Shown & ",C,33-Tamil Nadu,118.00,18,100.00,0.00/3"), "CDNUR tab: the local note")
+
+        ' B2CS cess: the next day the local customer buys 1 x 100 at CGST 9% + SGST 9% with a cess of 1.
+        Bill(Day.AddDays(1), Local, 119, {"G1T" & N, 1, 100, 9, 9, 0})
+        Rows("update ELMEVEX_Sales_Bill_Header set SalesExciseAmt=1 where Customer_Id=" & Local & " and Sales_Bill_Date='" & Format(Day.AddDays(1), "yyyyMMdd") & "' returning Sales_Bill_Id")
+        Using Wb = Export(Form, Day.AddDays(1))
+            Assert.That(Line(Wb, "b2cs", 3, 6) & ";" & Line(Wb, "b2cs", 5, 6), [Is].EqualTo(",,,,100,1;OE,33-Tamil Nadu,,18,100,1"), "B2CS: the line's cess and the total cess")
+        End Using
     End Sub
 
     <Test>
