@@ -106,25 +106,23 @@ Partial Public Class FrmExcelExportGSTR2B
                     End With
                     .Cells(2, 1) = "No. of Recipients"
                     .Cells(2, 1).BorderAround(, Excel.XlBorderWeight.xlThin, 48, RGB(156, 156, 156))
-                    ' Trim turns the field into a string, so the summary counts go in as text.
-                    .Cells(3, 1).Value = Trim(objDs.Tables(0).Rows(0).Item("TotalRecipients"))
+                    ' With no table returned, the summary figures are zero.
+                    .Cells(3, 1).Value = "0"
                     .Cells(3, 1).HorizontalAlignment = Excel.XlHAlign.xlHAlignCenter
 
                     .Cells(2, 3) = "No. of Notes"
                     .Cells(2, 3).BorderAround(, Excel.XlBorderWeight.xlThin, 48, RGB(156, 156, 156))
-                    .Cells(3, 3).Value = Trim(objDs.Tables(0).Rows(0).Item("Totalinvoice"))
+                    .Cells(3, 3).Value = "0"
                     .Cells(3, 3).HorizontalAlignment = Excel.XlHAlign.xlHAlignCenter
 
                     .Cells(2, 9) = "Total Note Value"
                     .Cells(2, 9).BorderAround(, Excel.XlBorderWeight.xlThin, 48, RGB(156, 156, 156))
-                    .Cells(3, 9).Value = Format(Val(objDs.Tables(0).Rows(0).Item("TotalValue")), "#0.00")
+                    .Cells(3, 9).Value = Format(0, "#0.00")
                     .Cells(3, 9).HorizontalAlignment = Excel.XlHAlign.xlHAlignCenter
 
                     .Cells(2, 13) = "Total Cess"
                     .Cells(2, 13).BorderAround(, Excel.XlBorderWeight.xlThin, 48, RGB(156, 156, 156))
-                    ' Val returns 0 for text that does not start with a number, and Format rounds
-                    ' to two decimals, e.g. 12.5 becomes "12.50".
-                    .Cells(3, 13).Value = Format((Val(objDs.Tables(0).Rows(0).Item("CessAmount"))), "#0.00")
+                    .Cells(3, 13).Value = Format(0, "#0.00")
                     .Cells(3, 13).HorizontalAlignment = Excel.XlHAlign.xlHAlignRight
 
 
@@ -281,9 +279,10 @@ Partial Public Class FrmExcelExportGSTR2B
                         .Cells(icnt, 2).BorderAround(, Excel.XlBorderWeight.xlThin, 48, RGB(156, 156, 156))
                         .Cells(icnt, 2).HorizontalAlignment = Excel.XlHAlign.xlHAlignLeft
 
-                        ' The note number is placed inside a quoted literal in the formula, so it
-                        ' must not contain a double quote. The formula's result is a text value.
-                        .Cells(icnt, 3).Formula = "=TEXT(""" & (dr("Invoice_No").ToString()) & """, 0)"
+                        ' The note number goes into a text-formatted cell, so a number-like one
+                        ' such as 00123 keeps its leading zeros.
+                        .Cells(icnt, 3).NumberFormat = "@"
+                        .Cells(icnt, 3).Value = dr("Invoice_No").ToString()
                         .Cells(icnt, 3).BorderAround(, Excel.XlBorderWeight.xlThin, 48, RGB(156, 156, 156))
                         .Cells(icnt, 3).HorizontalAlignment = Excel.XlHAlign.xlHAlignLeft
 
