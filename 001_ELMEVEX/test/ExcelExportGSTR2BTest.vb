@@ -55,12 +55,12 @@ Public Class ExcelExportGSTR2BTest
         Dim Book = ExcelExportGSTR2ATest.Workbook(Before)
         Assert.That(String.Join("|", Book.Keys), [Is].EqualTo("b2b,sez,de|b2cl|b2cs|cdnr|cdnur|hsn|Exempted"))
         Dim Buyer = "33AAAAA0000A1Z5,2B Buyer " & N
-        Assert.That(Book("b2b,sez,de"), [Is].EqualTo("1,,1,,1705,,,,,,,1500.00,0;" & Buyer & ",=TEXT(""" & N & """, 0)," & Shown & ",1705.00,33-Tamil Nadu,N,,Regular,,5.00,500.00,0.00;" &
-                                                   Buyer & ",=TEXT(""" & N & """, 0)," & Shown & ",1705.00,33-Tamil Nadu,N,,Regular,,18.00,1000.00,0.00"), "B2B: a row per bill and rate, the cancelled bill left out")
-        Assert.That(Book("b2cl"), [Is].EqualTo("1,,354000.00,,,,300000.00,0.00;" & N + 1 & "," & Shown & ",354000.00,27-Maharashtra,,18.00,300000,0.00"), "B2CL: no GSTIN, inter-state, over 2.5 lakh")
-        Assert.That(Book("b2cs"), [Is].EqualTo(",,,,200.00,0.00,,,,1;OE,27-Maharashtra,,12.00,200.00"), "B2CS: per place and rate")
-        Assert.That(Book("cdnr"), [Is].EqualTo("1,,1,,,,,,118,,,100.00,0;" & Buyer & ",=TEXT(""" & N + 5 & """, 0)," & Shown & ",C,33-Tamil Nadu,N,Regular,118.00,,18.00,100.00,0.00"), "the credit note: one note of 118 in all")
-        Assert.That(Book("cdnur"), [Is].EqualTo(",1,,,,59,,,50.00,0;B2CS,=TEXT(""" & N + 6 & """, 0)," & Shown & ",C,27-Maharashtra,59.00,,18.00,50.00,0.00"), "the credit note of the unregistered buyer")
+        Assert.That(Book("b2b,sez,de"), [Is].EqualTo("1,,1,,1705,,,,,,,1500.00,0;" & Buyer & "," & N & "," & Shown & ",1705.00,33-Tamil Nadu,N,,Regular,,5.00,500.00,0.00;" &
+                                                   Buyer & "," & N & "," & Shown & ",1705.00,33-Tamil Nadu,N,,Regular,,18.00,1000.00,0.00"), "B2B: a row per bill and rate, the cancelled bill left out")
+        Assert.That(Book("b2cl"), [Is].EqualTo("1,,354000.00,,,,300000.00,0.00;" & N + 1 & "," & Shown & ",354000.00,27-Maharashtra,,18.00,300000.00,0.00"), "B2CL: no GSTIN, inter-state, over 2.5 lakh")
+        Assert.That(Book("b2cs"), [Is].EqualTo(",,,,200.00,0.00;OE,27-Maharashtra,,12.00,200.00"), "B2CS: per place and rate")
+        Assert.That(Book("cdnr"), [Is].EqualTo("1,,1,,,,,,118,,,100.00,0;" & Buyer & "," & N + 5 & "," & Shown & ",C,33-Tamil Nadu,N,Regular,118.00,,18.00,100.00,0.00"), "the credit note: one note of 118 in all")
+        Assert.That(Book("cdnur"), [Is].EqualTo(",1,,,,59,,,50.00,0;B2CS," & N + 6 & "," & Shown & ",C,27-Maharashtra,59.00,,18.00,50.00,0.00"), "the credit note of the unregistered buyer")
         Assert.That(Book("hsn"), [Is].EqualTo("1,,,,355752.00,,301550.00,53991.00,105.50,105.50,0.00;" & String.Join(";", {"1.00,525.00,5.00,500.00,0.00,12.50,12.50", "1.00,224.00,12.00,200.00,0.00,12.00,12.00",
                                               "0.00,355003.00,18.00,300850.00,53991.00,81.00,81.00"}.Select(Function(x) "85" & N Mod 1000000 & ",2B Item " & N & ",NOS," & x & ",0.00"))),
                     "HSN per rate: the bills' lines less the credit notes' lines")
@@ -72,6 +72,8 @@ Public Class ExcelExportGSTR2BTest
         Rows("delete from ELMEVEX_Product_Details_MST where Product_Details_Id=" & Product & " returning Product_Details_Id")
         Rows("delete from ELMEVEX_CUSTOMER_MST where Customer_Id in (" & Registered & "," & Walkin & ") returning Customer_Id")
         Rows("delete from ELMEVEX_UOM_MST where UOM_Id=" & Uom & " returning UOM_Id")
+        Answering(Sub() Form.BtnExcel.PerformClick())
+        Assert.That(Messages, [Is].Empty, "the day again, with no bills: no message")
         Form.Dispose()
         frmLogin.FMain.Dispose()
     End Sub
