@@ -79,8 +79,8 @@ Public Class ExcelExportGSTR2ATest
         Dim Party = "33BBBBB1111B1Z5,2A Supplier " & N
         Assert.That(Book("b2b,sez,de"), [Is].EqualTo("1,,1,,1705,,,,,,,1500.00,0;" & Party & ",R" & N & "," & Shown & ",1705.00,33-Tamil Nadu,N,,Regular,,5.00,500.00,0.00;" &
                                                    Party & ",R" & N & "," & Shown & ",1705.00,33-Tamil Nadu,N,,Regular,,18.00,1000.00,0.00"), "B2B: a row per bill and rate, the bill counted once, the next day's bill left out")
-        Assert.That(Book("b2cl"), [Is].EqualTo("1,,354000.00,,,,300000.00,0.00;L" & N & "," & Shown & ",354000.00,27-Maharashtra,,18.00,300000,0.00"), "B2CL: unregistered, inter-state, over 2.5 lakh")
-        Assert.That(Book("b2cs"), [Is].EqualTo(",,,,200.00,0.00;OE,27-Maharashtra,,0.00,200.00"), "B2CS: the small bill per place and rate")
+        Assert.That(Book("b2cl"), [Is].EqualTo("1,,354000.00,,,,300000.00,0.00;L" & N & "," & Shown & ",354000.00,27-Maharashtra,,18.00,300000.00,0.00"), "B2CL: unregistered, inter-state, over 2.5 lakh")
+        Assert.That(Book("b2cs"), [Is].EqualTo(",,,,200.00,0.00;OE,27-Maharashtra,,0.00,200.00,0.00"), "B2CS: the small bill per place and rate")
         Assert.That(Book("dnr"), [Is].EqualTo("1,,1,,,,,,118,,,100.00,0;" & Party & "," & NoteNo & "," & Shown & ",D,33-Tamil Nadu,N,Regular,118.00,,18.00,100.00,0.00"), "the debit note")
         Assert.That(Book("dnur"), [Is].EqualTo(",1,,,,59,,,50.00,0;B2CS," & UrNoteNo & "," & Shown & ",D,27-Maharashtra,59.00,,18.00,50.00,0.00"), "the debit note of the unregistered supplier")
         Assert.That(Book("hsn"), [Is].EqualTo("1,,,,355728.00,,301550.00,53991.00,93.50,93.50,0.00;" & String.Join(";", {"1.00,200.00,0.00,200.00,0.00,0.00,0.00", "1.00,525.00,5.00,500.00,0.00,12.50,12.50",
@@ -95,6 +95,8 @@ Public Class ExcelExportGSTR2ATest
         Rows("delete from ELMEVEX_Product_Details_MST where Product_Details_Id=" & Product & " returning Product_Details_Id")
         Rows("delete from ELMEVEX_CUSTOMER_MST where Customer_Id in (" & Registered & "," & Unregistered & ") returning Customer_Id")
         Rows("delete from ELMEVEX_UOM_MST where UOM_Id=" & Uom & " returning UOM_Id")
+        Answering(Sub() Form.BtnExcel.PerformClick())
+        Assert.That(Messages, [Is].Empty, "the day again, with no bills: no message")
         Form.Dispose()
         frmLogin.FMain.Dispose()
     End Sub
