@@ -10,7 +10,7 @@ Partial Public Class FrmExcelExportGSTR2B
 
 #Region " B2B Advance Adjusted (11B) Excel Sheet "
     ''' <summary>
-    ''' Writes the advance adjusted summary into ws, which must already be set. Totals go in row 3,
+    ''' Writes the advance received summary into ws, which must already be set. Totals go in row 3,
     ''' headers in row 4, and one row per place of supply from row 5.
     ''' </summary>
     Private Sub ExportToAt()
@@ -62,7 +62,7 @@ Partial Public Class FrmExcelExportGSTR2B
                 ' settings reach only cells already in use.
                 .UsedRange.Font.Name = "Times New Roman"
                 .UsedRange.Interior.Color = ColorTranslator.ToWin32(Color.White)
-                .Cells(1, 1) = "Summary For Advance Adjusted (11B) "
+                .Cells(1, 1) = "Summary For Advance Received (11B) "
                 .Cells(1, 1).BorderAround(, Excel.XlBorderWeight.xlThin, 48, RGB(156, 156, 156))
 
                 .Range("A2:D2").Font.Size = 10
