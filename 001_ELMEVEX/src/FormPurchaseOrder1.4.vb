@@ -78,6 +78,7 @@ Partial Public Class FormPurchaseOrder1
             cntrl_GridDetails.Row = introw
             cntrl_GridDetails.Col = COLDiscountPer
             dblDisc_Per = Val(cntrl_GridDetails.CellTag)
+            If dblDisc_Per = 0 Then Exit Sub
 
             ' Column 20's CellTag holds the factor between the two units, so primary is divided
             ' and multiplied by it. For example, rate 100, qty 2 and factor 4 give a secondary
@@ -106,6 +107,7 @@ Partial Public Class FormPurchaseOrder1
             cntrl_GridDetails.Row = introw
             cntrl_GridDetails.Col = COLDiscountPer
             dblDisc_Per = Val(cntrl_GridDetails.CellTag)
+            If dblDisc_Per = 0 Then Exit Sub
 
             ' This reverses the primary-side step. A secondary rate of 25 and qty of 8 with factor
             ' 4 give a rate of 100 and a qty of 2.
