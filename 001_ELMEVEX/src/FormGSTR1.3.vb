@@ -16,6 +16,7 @@ Partial Public Class FormGSTR1
         Application.DoEvents()
         Me.Cursor = Cursors.WaitCursor
         Dim oExcel As Excel.Application = Nothing
+        Dim oBook As Excel.Workbook = Nothing
 
         Try
 
@@ -173,7 +174,6 @@ Partial Public Class FormGSTR1
 
 
             oExcel = New Excel.Application
-            Dim oBook As Excel.Workbook
             Dim oSheet As Excel.Worksheet
 
             oBook = oExcel.Workbooks.Add
@@ -405,14 +405,12 @@ Partial Public Class FormGSTR1
                     MessageBox.Show("Report Exported Successfully", Me.Text, MessageBoxButtons.OK)
                 Catch ex As Exception
                     MsgBox(ex.Message)
-                    oBook.Close(False)
-                    oExcel.Quit()
+                    QuitExcel(oExcel, oBook)
                     releaseObject(oExcel)
                     releaseObject(oSheet)
                 End Try
             Else
-                oBook.Close(False)
-                oExcel.Quit()
+                QuitExcel(oExcel, oBook)
                 releaseObject(oExcel)
                 releaseObject(oSheet)
             End If
@@ -422,8 +420,7 @@ Partial Public Class FormGSTR1
             MsgBox(ex.Message)
             Me.Cursor = Cursors.Default
             If oExcel IsNot Nothing Then
-                oExcel.DisplayAlerts = False
-                oExcel.Quit()
+                QuitExcel(oExcel, oBook)
                 releaseObject(oExcel)
             End If
         End Try
