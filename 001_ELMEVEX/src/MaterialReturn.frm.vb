@@ -301,7 +301,7 @@ Partial Public Class FormMaterialReturn
 
                                     ' Each item goes on the next row down from the active row.
                                     lngActRow = lngActRow + 1
-                                    GridCalculation(GridDetails.ActiveRow)
+                                    GridCalculation(lngActRow - 1)
                                 Next I
                             End If
                         End If
@@ -511,7 +511,7 @@ Partial Public Class FormMaterialReturn
                                     .CellType = FPUSpreadADO.CellTypeConstants.CellTypeStaticText
                                 End If
                                 lngActRow = lngActRow + 1
-                                GridCalculation(GridDetails.ActiveRow)
+                                GridCalculation(lngActRow - 1)
                             Next I
                         End If
                     End If
