@@ -37,7 +37,7 @@ Partial Public Class MdiMain
                                         ' Tag is the button's key; it is overwritten with 0 once a
                                         ' right is denied, so a second pass over the same form no
                                         ' longer matches that button.
-                                        Select Case .Tag
+                                        Select Case Convert.ToString(.Tag)
                                             Case "Add"
                                                 If obj(4) <> "Y" Then
                                                     .Tag = 0
@@ -159,7 +159,7 @@ Partial Public Class MdiMain
         ' taken out of the user's own rights, so the user cannot see a menu the admin cannot see.
         If gblAdminUser = "N" Then
             Dim dsAdmin As DataSet = LoadUserDetails(GetAdminUser)
-            If dsAdmin.Tables.Count <> 0 Then
+            If dsAdmin.Tables.Count <> 0 AndAlso dsUserDtls.Tables.Count <> 0 Then
                 If dsAdmin.Tables(0).Rows.Count <> 0 Then
                     Dim lstdr As DataRow()
                     lstdr = dsAdmin.Tables(0).Select("Visible='N'")
