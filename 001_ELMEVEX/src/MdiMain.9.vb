@@ -50,6 +50,8 @@ Partial Public Class MdiMain
                             ' Processes pending window messages so the visibility change is
                             ' painted before the handler returns.
                             Application.DoEvents()
+                        Else
+                            LblBlink.Visible = False
                         End If
                     Else
                         LblBlink.Visible = False
@@ -204,9 +206,11 @@ Partial Public Class MdiMain
             FrmSales.Show()
         Else
             tFrm.WindowState = FormWindowState.Normal
+            FrmSales.Dispose()
+            FrmSales = DirectCast(tFrm, FormContractMaster)
         End If
-        ' AuthenticateToolbars always receives the new FrmSales instance, even when an existing
-        ' window was restored instead. sender.TAG is resolved at run time from the clicked menu
+        ' AuthenticateToolbars receives the window on screen, either the new FrmSales instance or
+        ' the restored one. sender.TAG is resolved at run time from the clicked menu
         ' item.
         AuthenticateToolbars(FrmSales, sender.TAG)
     End Sub
