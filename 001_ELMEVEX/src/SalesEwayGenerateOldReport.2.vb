@@ -28,7 +28,11 @@ Partial Public Class SalesEwayGenerateoldReport
         Dim Col As Long
         Dim Row As Long
         Dim I As Integer
+        Static buttonBusy As Boolean
 
+        If buttonBusy Then Exit Sub
+        buttonBusy = True
+        Try
         With AxfpSpread4
             ' The clicked column picks the path. The clicked row is read but not used; the loop
             ' walks all rows from 1 to MaxRows.
@@ -41,7 +45,7 @@ Partial Public Class SalesEwayGenerateoldReport
                             ' SecurityProtocol is process-wide and is read when a request is
                             ' created. It is set again for each row before any HttpWebRequest is
                             ' built.
-                            ServicePointManager.SecurityProtocol = CType(&HC0, SecurityProtocolType)
+                            ServicePointManager.SecurityProtocol = CType(3072, SecurityProtocolType)
                             AxfpSpread4.Row = I
                             AxfpSpread4.Col = COLSEL
                             ' Only rows whose select cell reads "1" are sent. Other rows only cost
@@ -172,7 +176,7 @@ Partial Public Class SalesEwayGenerateoldReport
 
                                 ' json7 is set only inside this block. When it stays empty, the
                                 ' ShipDtls key is left out of J1 below.
-                                If Trim((DS.Tables(5).Rows.Count - 1)) <> 0 Then
+                                If DS.Tables(5).Rows.Count > 0 AndAlso Trim(DS.Tables(5).Rows(0)("TrdNm").ToString()) <> "" Then
                                     Dim ShipDtls As List(Of ShipDtls) = New List(Of ShipDtls)()
                                     For Data As Integer = 0 To DS.Tables(5).Rows.Count - 1
                                         Dim Row_Master As DataRow = DS.Tables(5).Rows(Data)
@@ -307,7 +311,7 @@ Partial Public Class SalesEwayGenerateoldReport
                                 Dim p_ApiSecret As String = "<API_SECRET>"
                                 Dim p_Sorce As String = "API"
 
-                                System.Net.ServicePointManager.SecurityProtocol = CType(&HC0, SecurityProtocolType)
+                                System.Net.ServicePointManager.SecurityProtocol = CType(3072, SecurityProtocolType)
 
                                 Dim p_payload As Object
 
@@ -478,7 +482,7 @@ Partial Public Class SalesEwayGenerateoldReport
                         ' This Try also covers the token request, so a failed token shows a
                         ' message and skips only this row.
                         Try
-                            ServicePointManager.SecurityProtocol = CType(&HC0, SecurityProtocolType)
+                            ServicePointManager.SecurityProtocol = CType(3072, SecurityProtocolType)
                             Dim username As String = "<ASP_ID>"
                             Dim pass As String = "<ASP_PASSWORD>"
                             Dim Parameter = "ACCESSTOKEN"
@@ -743,6 +747,9 @@ Partial Public Class SalesEwayGenerateoldReport
                     Next
             End Select
         End With
+        Finally
+            buttonBusy = False
+        End Try
     End Sub
 
 End Class
