@@ -51,6 +51,9 @@ Partial Public Class SalesEwayGenerateReport
             AxfpSpread4.Col = ColEwayNo
             AxfpSpread4.ColHidden = False
 
+            AxfpSpread4.SetText(16, 0, "Cancelled Date")
+            AxfpSpread4.SetText(ColCancelledBy, 0, "Cancelled By")
+
             checkcancel.Enabled = True
         End If
     End Sub
@@ -88,7 +91,7 @@ Partial Public Class SalesEwayGenerateReport
         End With
         drowGen = dtdetGen.NewRow
 
-        drowGen!ReqId = Val(Salesbillid)
+        drowGen!ReqId = Val(TransId)
         drowGen!RequestUrl = Trim(RequestUrl)
         drowGen!JsonReq = Trim(JsonReq)
         drowGen!JsonRes = Trim(JsonRes)
