@@ -193,7 +193,7 @@ Partial Public Class SalesEwayGenerateReport
                         End If
                         'EwbDtls
                         Dim eBdtls = New List(Of EwbDtls)()
-                        Dim Ewbdoc As String
+                        Dim Ewbdoc As String = "DOC01"
                         For _i = 0 To ModMain.DS.Tables(6).Rows.Count - 1
                             Dim dtm = DS.Tables(6).Rows(_i)
                             ' An Amount of "N" means no e-way bill for this document. Ewbdoc
@@ -653,7 +653,7 @@ Partial Public Class SalesEwayGenerateReport
                 Catch ex As Exception
                     ' Any failure on this row is logged with the full exception text.
                     Dim msg As String = ex.ToString
-                    Dim Typ = Trim(ModMain.DS.Tables(1).Rows(0)("Typ"))
+                    Dim Typ = If(ModMain.DS IsNot Nothing AndAlso ModMain.DS.Tables.Count > 1 AndAlso ModMain.DS.Tables(1).Rows.Count > 0, Trim(ModMain.DS.Tables(1).Rows(0)("Typ")), "")
                     Try
                         Log_Save(0, "", "", "", "Einvoice", "0", msg, "", "Edit", Typ, Salesbillid)
 
