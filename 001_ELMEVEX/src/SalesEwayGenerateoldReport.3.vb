@@ -75,9 +75,9 @@ Partial Public Class SalesEwayGenerateoldReport
             .Columns.Add("Optype", System.Type.GetType("System.String"))
         End With
         dr = dt.NewRow()
-        ' Val yields 0 for text that is not numeric, so a bad id is logged as 0 rather than
-        ' failing.
-        dr("ReqId") = Val(Salesbillid)
+        ' The request is logged under the bill it was made for (the callers' ReqId only tells
+        ' whether the portal answered).
+        dr("ReqId") = Val(TransId)
         dr("RequestUrl") = Trim(RequestUrl)
         dr("JsonReq") = Trim(JsonReq)
         dr("JsonRes") = Trim(JsonRes)
@@ -148,9 +148,9 @@ Partial Public Class SalesEwayGenerateoldReport
             xmldoc = ws.ExecuteQuery(strSql.ToString).OuterXml
             ds = GetDataSet(xmldoc, "")
 
-            ' Only the first row is checked. A blank or zero distance counts as not entered. With
-            ' no rows, Rows(0) throws and the catch below runs.
-            If Val(ds.Tables(0).Rows(0).Item("Distance")) = 0 Then
+            ' Only the first row is checked. A blank or zero distance counts as not entered, and
+            ' so does having no row at all.
+            If ds.Tables.Count = 0 OrElse ds.Tables(0).Rows.Count = 0 OrElse Val(ds.Tables(0).Rows(0).Item("Distance")) = 0 Then
                 MsgBox("Please Fill the Ewaybill Details", MsgBoxStyle.Information, Me.Text)
                 Dim frm As New FormEwayBillDetails
                 frm.Tag = "FormEwayBillDetails"
