@@ -99,6 +99,7 @@ Partial Public Class SalesEwayGenerateoldReport
                             strHdr = objWb.FillDatasetFromProcedure(storeproc, AtrReseriveParaInv).OuterXml
                             DS = GetDataSet(strHdr, "")
                             Dim EwbLst As New List(Of EwbBillIrn)()
+                            json = Nothing
 
                             ' Each result row is serialized into json, but only the last one
                             ' survives the loop, so the post carries a single item.
@@ -277,18 +278,22 @@ Partial Public Class SalesEwayGenerateoldReport
                         Dim Btype As String = Trim(.Text)
                         Try
                             Log_Save(0, "", "", "", "IRNEway", "0", ExError, "", "Edit", Btype, Salesbillid)
-                            ' For any exception that is not a WebException, TryCast yields Nothing
-                            ' and reading its response throws. That inner error is swallowed, so
-                            ' only the log entry above remains.
-                            Dim resp As WebResponse = TryCast(ex, WebException).Response
-                            Using stream_1 As Stream = resp.GetResponseStream()
-                                Using sr As New StreamReader(stream_1)
-                                    ExError = sr.ReadToEnd()
-                                    MsgBox(ExError.ToString)
-                                    sr.Dispose()
-                                    sr.Close()
+                            ' For any exception that is not a WebException, or one without a
+                            ' response, the exception message is shown instead.
+                            Dim resp As WebResponse = Nothing
+                            If TypeOf ex Is WebException Then resp = DirectCast(ex, WebException).Response
+                            If resp Is Nothing Then
+                                MsgBox(ex.Message)
+                            Else
+                                Using stream_1 As Stream = resp.GetResponseStream()
+                                    Using sr As New StreamReader(stream_1)
+                                        ExError = sr.ReadToEnd()
+                                        MsgBox(ExError.ToString)
+                                        sr.Dispose()
+                                        sr.Close()
+                                    End Using
                                 End Using
-                            End Using
+                            End If
                         Catch ex1 As Exception
                         End Try
                     End Try
@@ -368,6 +373,7 @@ Partial Public Class SalesEwayGenerateoldReport
                             'getting the value
                             DS = GetDataSet(strHdr, "")
                             Dim EwbLst As New List(Of EwayBillhdr)()
+                            JsonString = Nothing
 
                             For J1 As Integer = 0 To DS.Tables(0).Rows.Count - 1
                                 Dim row As DataRow = DS.Tables(0).Rows(J1)
@@ -430,8 +436,8 @@ Partial Public Class SalesEwayGenerateoldReport
 
 
                             Next
-                            ' If table 0 is empty on the first selected row, JsonString is still
-                            ' Nothing and this Trim throws into the row's Catch.
+                            ' If table 0 is empty, JsonString is still Nothing and this Trim
+                            ' throws into the row's Catch.
                             If JsonString.Trim(" ").Length > 0 Then
 
                                 ' Drops the closing brace so the itemList property can be appended
@@ -592,11 +598,9 @@ Partial Public Class SalesEwayGenerateoldReport
                                             ewayBillval = "01/01/1900"
                                         End Try
 
-                                        ' data.alert must be present. Without it this line throws
-                                        ' into the row's Catch, and the returned bill is not saved
-                                        ' locally.
+                                        ' A missing data.alert is stored as an empty remark.
                                         alert = stg.SelectToken("data.alert")
-                                        alert = alert.Replace(ControlChars.Quote, "").Trim
+                                        alert = If(alert Is Nothing, "", alert.Replace(ControlChars.Quote, "").Trim)
                                         alertattribute = "Y"
                                         Dim objDs As New DataSet
                                         Dim Objxml As New XmlDocument
