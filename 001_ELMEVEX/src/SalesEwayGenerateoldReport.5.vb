@@ -115,10 +115,9 @@ Partial Public Class SalesEwayGenerateoldReport
                                 DS = GetDataSet(STRXML, "")
 
                                 ' Val makes the number a Double before it is stored as a string,
-                                ' so leading zeros are dropped ("00123" becomes "123") and
-                                ' non-numeric text becomes "0". Ewbno is therefore never empty
-                                ' when it reaches the check below.
-                                Ewbno = Val(DS.Tables(0).Rows(0).Item("EwbNo"))
+                                ' so leading zeros are dropped ("00123" becomes "123"). Blank or
+                                ' non-numeric text leaves Ewbno empty for the check below.
+                                If IsNumeric(DS.Tables(0).Rows(0).Item("EwbNo")) Then Ewbno = Val(DS.Tables(0).Rows(0).Item("EwbNo"))
                                 Dim jsonstr As String
                                 Dim Jobj As Object
                                 Dim Serialize As String
@@ -274,17 +273,19 @@ Partial Public Class SalesEwayGenerateoldReport
                         Catch ex As Exception
                             ' The exception is logged first. Reading a response body only works
                             ' for a WebException; for any other exception, DirectCast throws and
-                            ' the empty Catch leaves just the log entry.
+                            ' the inner Catch shows the exception message.
                             Dim sts As String = ex.ToString
 
                             .Row = row
                             .Col = 1
                             Dim r_branchname2 As String = Trim(AxfpSpread4.Text)
+                            .Col = 2
+                            Dim r_billid2 As Integer = Val(.CellTag)
 
                             Try
-                                ' Salesbillid here is the form member. The per-row _SalesBillId is
-                                ' out of scope inside Catch.
-                                Call Log_Save(0, "", "", "", "IRNEwayCancel", "", sts, "", "Edit", r_branchname2, Salesbillid)
+                                ' The per-row _SalesBillId is out of scope inside Catch, so the
+                                ' bill id is read again from column 2's CellTag.
+                                Call Log_Save(0, "", "", "", "IRNEwayCancel", "", sts, "", "Edit", r_branchname2, r_billid2)
 
                                 Dim response1 As WebResponse = DirectCast(ex, WebException).Response
                                 Dim reader As Object = ""
@@ -297,6 +298,7 @@ Partial Public Class SalesEwayGenerateoldReport
                                     End Using
                                 End Using
                             Catch
+                                MsgBox(ex.Message)
                             End Try
 
 
@@ -352,7 +354,7 @@ Partial Public Class SalesEwayGenerateoldReport
 
                                 DS = GetDataSet(STRXML, "")
 
-                                Ewbno = Val(DS.Tables(0).Rows(0).Item("EwbNo"))
+                                If IsNumeric(DS.Tables(0).Rows(0).Item("EwbNo")) Then Ewbno = Val(DS.Tables(0).Rows(0).Item("EwbNo"))
                                 Dim jsonstr As String
                                 Dim Jobj As Object
                                 Dim Serialize As String
@@ -548,14 +550,16 @@ Partial Public Class SalesEwayGenerateoldReport
                             .Col = 1
                             Dim r_branchname2 As String = Trim(AxfpSpread4.Text)
 
+                            .Col = 2
+                            Dim r_billid2 As Integer = Val(.CellTag)
+
                             Try
 
-                                ' Here an empty Tag selects 'DCEwaycancel', which is the reverse
-                                ' of the Tag test used before the request.
-                                If Me.Tag = "" = True Then
-                                    Call Log_Save(0, "", "", "", "DCEwaycancel", " 0", sts, "", "Edit", r_branchname2, Salesbillid)
+                                ' The same Tag test as before the request selects 'DCEwaycancel'.
+                                If Me.Tag = "SalesGenerateDCTag" = True Then
+                                    Call Log_Save(0, "", "", "", "DCEwaycancel", " 0", sts, "", "Edit", r_branchname2, r_billid2)
                                 Else
-                                    Call Log_Save(0, "", "", "", "Ewaycancel", " 0", sts, "", "Edit", r_branchname2, Salesbillid)
+                                    Call Log_Save(0, "", "", "", "Ewaycancel", " 0", sts, "", "Edit", r_branchname2, r_billid2)
                                 End If
                                 ' As in the IRN path, only a WebException has a body to read; for
                                 ' anything else, the cast throws and the empty Catch swallows it.
