@@ -199,8 +199,8 @@ Partial Public Class UpdateCustomerMaster
         DR.Item("Modify_By") = gblUserId
         DR.Item("Modify_Date") = DtToYMD(Today)
         DR.Item("Exceed_Days") = Val(TextBoxexceedamount.Text)
-        ' Every master and detail row carries "Edit", whatever the form's OpType is.
-        DR.Item("OpType") = "Edit"
+        ' The master row carries the form's OpType. Detail rows carry "Edit".
+        DR.Item("OpType") = OpType
         DR.Item("Company_Id") = Val(TextBoxCompany.Tag)
         If CheckBoxCompany.Checked = True Then
             ' Common, ZeroSales and Promotional are sent as 1 or 0 even though their columns hold
@@ -326,6 +326,8 @@ Partial Public Class UpdateCustomerMaster
             MsgBox(ex.Message, MsgBoxStyle.Critical, Me.Text)
             Me.Cursor = Cursors.Default
             Exit Function
+        Finally
+            CmpClient.Dispose()
         End Try
         ' Only "Edit" is reported as a save. Any other OpType, including an empty one, falls into
         ' the delete branch and shows the delete messages.
@@ -379,7 +381,6 @@ Partial Public Class UpdateCustomerMaster
         End If
         ' Only a successful edit reaches this point, because every other path exits earlier. So
         ' OpType is cleared only after a save has gone through.
-        CmpClient.Dispose()
         OpType = ""
         Me.Cursor = Cursors.Default
     End Function
@@ -404,6 +405,8 @@ Partial Public Class UpdateCustomerMaster
 
         Catch ex As Exception
 
+        Finally
+            CmpClient.Dispose()
         End Try
     End Sub
 
