@@ -200,7 +200,7 @@ Partial Public Class clsGblSearch
         StrColName(9) = "Curr"
         StrColName(10) = "PurType"
         StrColName(11) = "PoType"
-        StrColName(0) = "Po id"
+        StrColCap(0) = "Po id"
         StrColCap(1) = "Po No"
         StrColCap(2) = "Po Dt"
         StrColCap(3) = "Del Dt"
