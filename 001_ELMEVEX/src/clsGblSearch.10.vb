@@ -316,9 +316,9 @@ Partial Public Class clsGblSearch
         StrColCap(4) = "Total Pay"
         StrColCap(5) = "Bill No"
         StrColCap(6) = "BillNumber"
-        StrColName(7) = "BillDate"
-        StrColName(8) = "NetAmt"
-        StrColName(9) = "Already Paid"
+        StrColCap(7) = "BillDate"
+        StrColCap(8) = "NetAmt"
+        StrColCap(9) = "Already Paid"
 
         StrColWidth(0) = 0
         StrColWidth(1) = 300
