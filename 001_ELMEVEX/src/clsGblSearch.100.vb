@@ -234,7 +234,7 @@ Partial Public Class clsGblSearch
         StrColWidth(11) = 0
 
         HelpQry = " select MTH.Mt_Return_Id,MTH.Tr_No,MTH.FromBranch_Id,Branch_Name,Convert(varchar(10),MTH.Tr_Date,103) as Tr_Date,BRH.Mtr_No,Convert(varchar(10),BRH.Mtr_Date,103) as Mtr_Date, " & _
-                  " MTH.Remarks,BRH.Return_Id,isnull(CM.WareHouse_Name,'') as WareHouse_Name,isnull(MTH.WareHouse_Id,0) as WareHouse_Id,CMM.WareHouse_Name as FromWareHouse_Name from ELMEVEX_MaterialTransfer_Header as MTH" & _
+                  " isnull(MTH.Remarks,'') as Remarks,BRH.Return_Id,isnull(CM.WareHouse_Name,'') as WareHouse_Name,isnull(MTH.WareHouse_Id,0) as WareHouse_Id,isnull(CMM.WareHouse_Name,'') as FromWareHouse_Name from ELMEVEX_MaterialTransfer_Header as MTH" & _
                   " left outer join ELMEVEX_COMPANY_WAREHOUSE CM on CM.WareHouse_Id=MTH.WareHouse_Id left outer join ELMEVEX_COMPANY_WAREHOUSE as  CMM" & _
                   " on FromBranch_id = CMM.WareHouse_Id,ELMEVEX_BrachReturn_Header as BRH,ELMEVEX_COMPANY_BRANCH as BM" & _
                   " where  MTH.MTR_No = BRH.Return_Id and MTH.Branch_Id =BM.Branch_Id"
@@ -266,6 +266,7 @@ Partial Public Class clsGblSearch
                 ELMEVEX_MaterialTransfer.FromWareHouse_Name = Trim(HelpDT.Rows(0)(11))
             End If
         Catch ex As Exception
+            ELMEVEX_MaterialTransfer.Ret = False
             MsgBox(ex.ToString)
         End Try
 
