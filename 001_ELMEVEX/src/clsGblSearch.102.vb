@@ -238,72 +238,71 @@ Partial Public Class clsGblSearch
             ' Only the first row of HelpDT is used.
             If HelpDT.Rows.Count <> 0 Then
                 ' Ret is set before any field is read. If a later conversion throws, the Catch
-                ' below still returns this structure with Ret True and only the fields up to the
-                ' failing column filled, so callers cannot treat Ret as proof that every field is
-                ' loaded.
+                ' below resets this structure, so it comes back with Ret False and every field at
+                ' its default.
                 ELMEVEX_Company.Ret = True
-                ' Trim and Val get the raw cell value. Columns not wrapped in isnull in the query
-                ' can hold DBNull, and a DBNull in a Trim column raises an exception that is
-                ' caught below.
+                ' Columns not wrapped in isnull in the query can hold DBNull; appending "" reads
+                ' it as empty.
                 ELMEVEX_Company.Company_Id = Val(HelpDT.Rows(0)("Company_Id"))
                 ELMEVEX_Company.Company_Name = Trim(HelpDT.Rows(0)("Company_Name"))
-                ELMEVEX_Company.Company_Code = Val(HelpDT.Rows(0)("Company_Code"))
-                ELMEVEX_Company.Contact_Person = Trim(HelpDT.Rows(0)("Contact_Person"))
-                ELMEVEX_Company.Address1 = Trim(HelpDT.Rows(0)("Address1"))
-                ELMEVEX_Company.Address2 = Trim(HelpDT.Rows(0)("Address2"))
-                ELMEVEX_Company.Area_Code = Trim(HelpDT.Rows(0)("Area_Code"))
-                ELMEVEX_Company.City = Trim(HelpDT.Rows(0)("City"))
-                ELMEVEX_Company.Zip_Code = Trim(HelpDT.Rows(0)("Zip_Code"))
-                ELMEVEX_Company.State = Trim(HelpDT.Rows(0)("State"))
-                ELMEVEX_Company.Country = Trim(HelpDT.Rows(0)("Country"))
-                ELMEVEX_Company.Phone = Trim(HelpDT.Rows(0)("Phone"))
-                ELMEVEX_Company.Fax = Trim(HelpDT.Rows(0)("Fax"))
-                ELMEVEX_Company.EmailId = Trim(HelpDT.Rows(0)("EmailId"))
-                ELMEVEX_Company.TNGST = Trim(HelpDT.Rows(0)("TNGST"))
-                ELMEVEX_Company.CST = Trim(HelpDT.Rows(0)("CST"))
-                ELMEVEX_Company.TIN_No = Trim(HelpDT.Rows(0)("TIN_No"))
-                ELMEVEX_Company.WebSit = Trim(HelpDT.Rows(0)("WebSit"))
-                ELMEVEX_Company.Remarks = Trim(HelpDT.Rows(0)("Remarks"))
-                ELMEVEX_Company.Banner = Trim(HelpDT.Rows(0)("Banner"))
-                ELMEVEX_Company.Active = Trim(HelpDT.Rows(0)("Active"))
+                ELMEVEX_Company.Company_Code = Val(HelpDT.Rows(0)("Company_Code") & "")
+                ELMEVEX_Company.Contact_Person = Trim(HelpDT.Rows(0)("Contact_Person") & "")
+                ELMEVEX_Company.Address1 = Trim(HelpDT.Rows(0)("Address1") & "")
+                ELMEVEX_Company.Address2 = Trim(HelpDT.Rows(0)("Address2") & "")
+                ELMEVEX_Company.Area_Code = Trim(HelpDT.Rows(0)("Area_Code") & "")
+                ELMEVEX_Company.City = Trim(HelpDT.Rows(0)("City") & "")
+                ELMEVEX_Company.Zip_Code = Trim(HelpDT.Rows(0)("Zip_Code") & "")
+                ELMEVEX_Company.State = Trim(HelpDT.Rows(0)("State") & "")
+                ELMEVEX_Company.Country = Trim(HelpDT.Rows(0)("Country") & "")
+                ELMEVEX_Company.Phone = Trim(HelpDT.Rows(0)("Phone") & "")
+                ELMEVEX_Company.Fax = Trim(HelpDT.Rows(0)("Fax") & "")
+                ELMEVEX_Company.EmailId = Trim(HelpDT.Rows(0)("EmailId") & "")
+                ELMEVEX_Company.TNGST = Trim(HelpDT.Rows(0)("TNGST") & "")
+                ELMEVEX_Company.CST = Trim(HelpDT.Rows(0)("CST") & "")
+                ELMEVEX_Company.TIN_No = Trim(HelpDT.Rows(0)("TIN_No") & "")
+                ELMEVEX_Company.WebSit = Trim(HelpDT.Rows(0)("WebSit") & "")
+                ELMEVEX_Company.Remarks = Trim(HelpDT.Rows(0)("Remarks") & "")
+                ELMEVEX_Company.Banner = Trim(HelpDT.Rows(0)("Banner") & "")
+                ELMEVEX_Company.Active = Trim(HelpDT.Rows(0)("Active") & "")
 
 
-                ELMEVEX_Company.mailpassword = Trim(HelpDT.Rows(0)("mailpassword"))
-                ELMEVEX_Company.SMTPServer = Trim(HelpDT.Rows(0)("SMTPServer"))
-                ELMEVEX_Company.SMTPPort = Trim(HelpDT.Rows(0)("SMTPPort"))
+                ELMEVEX_Company.mailpassword = Trim(HelpDT.Rows(0)("mailpassword") & "")
+                ELMEVEX_Company.SMTPServer = Trim(HelpDT.Rows(0)("SMTPServer") & "")
+                ELMEVEX_Company.SMTPPort = Trim(HelpDT.Rows(0)("SMTPPort") & "")
                 ' The bit column is compared to True and turned into 1 or 0, and Option Strict Off
                 ' stores that number in a String field, so callers see "1" or "0", not "True" or
                 ' "False".
-                ELMEVEX_Company.SSLRequired = Val(IIf(HelpDT.Rows(0)("SSLRequired") = True, 1, 0))
-                ELMEVEX_Company.CCRequired = Val(IIf(HelpDT.Rows(0)("CCRequired") = True, 1, 0))
-                ELMEVEX_Company.CCEmailId = Trim(HelpDT.Rows(0)("CCEmailId"))
+                ELMEVEX_Company.SSLRequired = Val(IIf((HelpDT.Rows(0)("SSLRequired") & "") <> "" AndAlso HelpDT.Rows(0)("SSLRequired") = True, 1, 0))
+                ELMEVEX_Company.CCRequired = Val(IIf((HelpDT.Rows(0)("CCRequired") & "") <> "" AndAlso HelpDT.Rows(0)("CCRequired") = True, 1, 0))
+                ELMEVEX_Company.CCEmailId = Trim(HelpDT.Rows(0)("CCEmailId") & "")
 
                 ELMEVEX_Company.Bank = Trim(HelpDT.Rows(0)("AccBranch"))
                 ELMEVEX_Company.IFSC = Trim(HelpDT.Rows(0)("IFSCCode"))
                 ELMEVEX_Company.AccNo = Trim(HelpDT.Rows(0)("AccNo"))
-                ELMEVEX_Company.PanNo = Trim(HelpDT.Rows(0)("PanNo"))
-                ELMEVEX_Company.IssueDate = Trim(HelpDT.Rows(0)("IssueDate"))
-                ELMEVEX_Company.ExpiryDate = Trim(HelpDT.Rows(0)("ExpiryDate"))
+                ELMEVEX_Company.PanNo = Trim(HelpDT.Rows(0)("PanNo") & "")
+                ELMEVEX_Company.IssueDate = Trim(HelpDT.Rows(0)("IssueDate") & "")
+                ELMEVEX_Company.ExpiryDate = Trim(HelpDT.Rows(0)("ExpiryDate") & "")
                 ' Bank_ID is the key joined to the customer master's Customer_Id.
-                ELMEVEX_Company.Bank_ID = Val(HelpDT.Rows(0)("Bank_ID"))
+                ELMEVEX_Company.Bank_ID = Val(HelpDT.Rows(0)("Bank_ID") & "")
                 ELMEVEX_Company.Bank_Name = Trim(HelpDT.Rows(0)("Customer_Name"))
                 ELMEVEX_Company.SwiftCode = Trim(HelpDT.Rows(0)("SwiftCode"))
                 ELMEVEX_Company.MICRCode = Trim(HelpDT.Rows(0)("MICRCode"))
 
-                ELMEVEX_Company.StateCode = Trim(HelpDT.Rows(0)("StateCode"))
-                ELMEVEX_Company.StateId = Val(HelpDT.Rows(0)("StateId"))
-                ELMEVEX_Company.Prefix = Trim(HelpDT.Rows(0)("Prefix"))
-                ELMEVEX_Company.DrugLicense = Trim(HelpDT.Rows(0)("DrugLicense"))
-                ELMEVEX_Company.E_invoice_username = Trim(HelpDT.Rows(0)("E_invoice_username"))
-                ELMEVEX_Company.E_invoice_password = Trim(HelpDT.Rows(0)("E_invoice_password"))
+                ELMEVEX_Company.StateCode = Trim(HelpDT.Rows(0)("StateCode") & "")
+                ELMEVEX_Company.StateId = Val(HelpDT.Rows(0)("StateId") & "")
+                ELMEVEX_Company.Prefix = Trim(HelpDT.Rows(0)("Prefix") & "")
+                ELMEVEX_Company.DrugLicense = Trim(HelpDT.Rows(0)("DrugLicense") & "")
+                ELMEVEX_Company.E_invoice_username = Trim(HelpDT.Rows(0)("E_invoice_username") & "")
+                ELMEVEX_Company.E_invoice_password = Trim(HelpDT.Rows(0)("E_invoice_password") & "")
 
-                ELMEVEX_Company.UdhayamRegNo = Trim(HelpDT.Rows(0)("UdhayamRegNo"))
-                ELMEVEX_Company.Suffix = Trim(HelpDT.Rows(0)("Suffix"))
+                ELMEVEX_Company.UdhayamRegNo = Trim(HelpDT.Rows(0)("UdhayamRegNo") & "")
+                ELMEVEX_Company.Suffix = Trim(HelpDT.Rows(0)("Suffix") & "")
             End If
         Catch ex As Exception
-            ' The exception is shown to the user and not rethrown, and the structure built so far
-            ' is returned.
+            ' The exception is shown to the user and not rethrown, and an empty structure is
+            ' returned.
             MsgBox(ex.ToString)
+            ELMEVEX_Company = New ELMEVEX_CompanyType
         End Try
         Return ELMEVEX_Company
     End Function
@@ -393,8 +392,8 @@ Partial Public Class clsGblSearch
         If objHelp.PopulateControls(2, "CRM Quotation", 1, Trim(StrDefText), True) = True Then objHelp.ShowDialog()
         Try
             If HelpDT.Rows.Count <> 0 Then
-                ' Ret is set before the fields, so an exception in any conversion below returns a
-                ' partly filled structure that still reports success.
+                ' Ret is set before the fields. An exception in any conversion below makes the
+                ' Catch return an empty structure with Ret False.
                 ELMEVEX_CRMQuotation__.Ret = True
                 ELMEVEX_CRMQuotation__.COMPANY_ID = Val(HelpDT.Rows(0)("COMPANY_ID"))
                 ELMEVEX_CRMQuotation__.Branch_Id = Val(HelpDT.Rows(0)("BRANCH_ID"))
@@ -408,8 +407,7 @@ Partial Public Class clsGblSearch
                 ELMEVEX_CRMQuotation__.City = Trim(HelpDT.Rows(0)("CITY"))
                 ELMEVEX_CRMQuotation__.sTATEID = Val(HelpDT.Rows(0)("STATE_ID"))
                 ' CLng is stricter than Val. "33" gives 33, but an empty or non-numeric STATE_CODE
-                ' throws, and the structure comes back with Ret already True and the later fields
-                ' unset.
+                ' throws, and the structure comes back empty with Ret False.
                 ELMEVEX_CRMQuotation__.sTATE_cODE = CLng(Trim(HelpDT.Rows(0)("STATE_CODE")))
                 ELMEVEX_CRMQuotation__.sTATE_NAME = Trim(HelpDT.Rows(0)("STATE_NAME"))
                 ELMEVEX_CRMQuotation__.Country = Trim(HelpDT.Rows(0)("COUNTRY"))
@@ -421,6 +419,7 @@ Partial Public Class clsGblSearch
             End If
         Catch ex As Exception
             MsgBox(ex.ToString)
+            ELMEVEX_CRMQuotation__ = New ELMEVEX_CRMQuotation
         End Try
         Return ELMEVEX_CRMQuotation__
     End Function
