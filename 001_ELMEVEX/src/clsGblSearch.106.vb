@@ -114,7 +114,7 @@ Partial Public Class clsGblSearch
                 ELMEVEX_Order_NoHelp_New.Order_Date = Trim(HelpDT.Rows(0).Item("Order_Date"))
                 ELMEVEX_Order_NoHelp_New.Customer_Id = Val(HelpDT.Rows(0).Item("Customer_Id"))
                 ELMEVEX_Order_NoHelp_New.Customer_Name = Trim(HelpDT.Rows(0).Item("Customer_Name"))
-                ELMEVEX_Order_NoHelp_New.Customer_Code = Val(HelpDT.Rows(0).Item("Customer_Code"))
+                ELMEVEX_Order_NoHelp_New.Customer_Code = Trim(HelpDT.Rows(0).Item("Customer_Code"))
                 ELMEVEX_Order_NoHelp_New.Remarks = Trim(HelpDT.Rows(0).Item("REMARKS"))
                 ELMEVEX_Order_NoHelp_New.Total_Amount = Val(HelpDT.Rows(0).Item("TOTAL_AMOUNT"))
                 ELMEVEX_Order_NoHelp_New.Discount_Amount = Val(HelpDT.Rows(0).Item("DISCOUNT_AMOUNT"))
