@@ -95,6 +95,7 @@ Partial Public Class clsGblSearch
 
         Dim HLP As New frmHelp
         If HLP.PopulateControls(1, "Enquiry Help", 1, Trim(StrDefText), True) = True Then HLP.ShowDialog()
+        HLP.Dispose()
         Try
             If HelpDT.Rows.Count <> 0 Then
                 ELMEVEX_Enquiry_Help.Ret = True
@@ -104,29 +105,30 @@ Partial Public Class clsGblSearch
                 ELMEVEX_Enquiry_Help.COMPANY_ID = Trim(HelpDT.Rows(0).Item("COMPANY_ID"))
                 ELMEVEX_Enquiry_Help.BRANCH_ID = Trim(HelpDT.Rows(0).Item("BRANCH_ID"))
                 ELMEVEX_Enquiry_Help.CUSTOMER_NAME = Trim(HelpDT.Rows(0).Item("CUSTOMER_NAME"))
-                ELMEVEX_Enquiry_Help.CONTACT_PERSON = Trim(HelpDT.Rows(0).Item("CONTACT_PERSON"))
-                ELMEVEX_Enquiry_Help.ADDRESS1 = Trim(HelpDT.Rows(0).Item("ADDRESS1"))
-                ELMEVEX_Enquiry_Help.ADDRESS2 = Trim(HelpDT.Rows(0).Item("ADDRESS2"))
-                ELMEVEX_Enquiry_Help.PINCODE = Trim(HelpDT.Rows(0).Item("PINCODE"))
-                ELMEVEX_Enquiry_Help.CITY = Trim(HelpDT.Rows(0).Item("CITY"))
+                ELMEVEX_Enquiry_Help.CONTACT_PERSON = Trim(HelpDT.Rows(0).Item("CONTACT_PERSON") & "")
+                ELMEVEX_Enquiry_Help.ADDRESS1 = Trim(HelpDT.Rows(0).Item("ADDRESS1") & "")
+                ELMEVEX_Enquiry_Help.ADDRESS2 = Trim(HelpDT.Rows(0).Item("ADDRESS2") & "")
+                ELMEVEX_Enquiry_Help.PINCODE = Trim(HelpDT.Rows(0).Item("PINCODE") & "")
+                ELMEVEX_Enquiry_Help.CITY = Trim(HelpDT.Rows(0).Item("CITY") & "")
                 ELMEVEX_Enquiry_Help.STATE_ID = Trim(HelpDT.Rows(0).Item("STATE_ID"))
-                ELMEVEX_Enquiry_Help.STATE_CODE = Trim(HelpDT.Rows(0).Item("STATE_CODE"))
-                ELMEVEX_Enquiry_Help.STATE_NAME = Trim(HelpDT.Rows(0).Item("STATE_NAME"))
-                ELMEVEX_Enquiry_Help.COUNTRY = Trim(HelpDT.Rows(0).Item("COUNTRY"))
-                ELMEVEX_Enquiry_Help.EMAIL_ID = Trim(HelpDT.Rows(0).Item("EMAIL_ID"))
-                ELMEVEX_Enquiry_Help.Remarks = Trim(HelpDT.Rows(0).Item("Remarks"))
+                ELMEVEX_Enquiry_Help.STATE_CODE = Trim(HelpDT.Rows(0).Item("STATE_CODE") & "")
+                ELMEVEX_Enquiry_Help.STATE_NAME = Trim(HelpDT.Rows(0).Item("STATE_NAME") & "")
+                ELMEVEX_Enquiry_Help.COUNTRY = Trim(HelpDT.Rows(0).Item("COUNTRY") & "")
+                ELMEVEX_Enquiry_Help.EMAIL_ID = Trim(HelpDT.Rows(0).Item("EMAIL_ID") & "")
+                ELMEVEX_Enquiry_Help.Remarks = Trim(HelpDT.Rows(0).Item("Remarks") & "")
                 ELMEVEX_Enquiry_Help.FiscalYear = Trim(HelpDT.Rows(0).Item("FISCAL_YEAR"))
-                ELMEVEX_Enquiry_Help.PHONE = Trim(HelpDT.Rows(0).Item("PHONE"))
-                ELMEVEX_Enquiry_Help.MOBILE = Trim(HelpDT.Rows(0).Item("MOBILE"))
-                ELMEVEX_Enquiry_Help.TotalAmt = Val(HelpDT.Rows(0).Item("TOTAL_AMOUNT"))
+                ELMEVEX_Enquiry_Help.PHONE = Trim(HelpDT.Rows(0).Item("PHONE") & "")
+                ELMEVEX_Enquiry_Help.MOBILE = Trim(HelpDT.Rows(0).Item("MOBILE") & "")
+                ELMEVEX_Enquiry_Help.TotalAmt = Val(HelpDT.Rows(0).Item("TOTAL_AMOUNT") & "")
                 ELMEVEX_Enquiry_Help.EnqStatus = Trim(HelpDT.Rows(0).Item("ENQUIRY_STATUS"))
-                ELMEVEX_Enquiry_Help.CustomerType = Trim(HelpDT.Rows(0).Item("CustomerType"))
-                ELMEVEX_Enquiry_Help.CustomerId = Trim(HelpDT.Rows(0).Item("CustomerId"))
-                ELMEVEX_Enquiry_Help.FileName = Trim(HelpDT.Rows(0).Item("FileName"))
-                ELMEVEX_Enquiry_Help.fileType = Trim(HelpDT.Rows(0).Item("FileType"))
+                ELMEVEX_Enquiry_Help.CustomerType = Trim(HelpDT.Rows(0).Item("CustomerType") & "")
+                ELMEVEX_Enquiry_Help.CustomerId = Trim(HelpDT.Rows(0).Item("CustomerId") & "")
+                ELMEVEX_Enquiry_Help.FileName = Trim(HelpDT.Rows(0).Item("FileName") & "")
+                ELMEVEX_Enquiry_Help.fileType = Trim(HelpDT.Rows(0).Item("FileType") & "")
             End If
         Catch ex As Exception
             MsgBox(ex.ToString())
+            ELMEVEX_Enquiry_Help.Ret = False
         End Try
     End Function
     Public Function ELMEVEX_EnquiryCustomer_Help(Optional ByVal StrDefText As String = "", Optional ByVal StrCond As String = "") As ELMEVEX_EnquiryType
@@ -189,28 +191,30 @@ Partial Public Class clsGblSearch
         HelpQry = HelpQry & " Order by eh.CUSTOMER_NAME desc"
         Dim HLP As New frmHelp
         If HLP.PopulateControls(0, "Enquiry Customer Help", 1, Trim(StrDefText), True) = True Then HLP.ShowDialog()
+        HLP.Dispose()
         Try
             If HelpDT.Rows.Count <> 0 Then
                 ELMEVEX_EnquiryCustomer_Help.Ret = True
                 ELMEVEX_EnquiryCustomer_Help.CUSTOMER_NAME = Trim(HelpDT.Rows(0).Item("CUSTOMER_NAME"))
 
-                ELMEVEX_EnquiryCustomer_Help.CONTACT_PERSON = Trim(HelpDT.Rows(0).Item("CONTACT_PERSON"))
-                ELMEVEX_EnquiryCustomer_Help.ADDRESS1 = Trim(HelpDT.Rows(0).Item("ADDRESS1"))
-                ELMEVEX_EnquiryCustomer_Help.ADDRESS2 = Trim(HelpDT.Rows(0).Item("ADDRESS2"))
-                ELMEVEX_EnquiryCustomer_Help.PINCODE = Trim(HelpDT.Rows(0).Item("PINCODE"))
-                ELMEVEX_EnquiryCustomer_Help.CITY = Trim(HelpDT.Rows(0).Item("CITY"))
+                ELMEVEX_EnquiryCustomer_Help.CONTACT_PERSON = Trim(HelpDT.Rows(0).Item("CONTACT_PERSON") & "")
+                ELMEVEX_EnquiryCustomer_Help.ADDRESS1 = Trim(HelpDT.Rows(0).Item("ADDRESS1") & "")
+                ELMEVEX_EnquiryCustomer_Help.ADDRESS2 = Trim(HelpDT.Rows(0).Item("ADDRESS2") & "")
+                ELMEVEX_EnquiryCustomer_Help.PINCODE = Trim(HelpDT.Rows(0).Item("PINCODE") & "")
+                ELMEVEX_EnquiryCustomer_Help.CITY = Trim(HelpDT.Rows(0).Item("CITY") & "")
                 ELMEVEX_EnquiryCustomer_Help.STATE_ID = Trim(HelpDT.Rows(0).Item("STATE_ID"))
-                ELMEVEX_EnquiryCustomer_Help.STATE_CODE = Trim(HelpDT.Rows(0).Item("STATE_CODE"))
-                ELMEVEX_EnquiryCustomer_Help.STATE_NAME = Trim(HelpDT.Rows(0).Item("STATE_NAME"))
-                ELMEVEX_EnquiryCustomer_Help.COUNTRY = Trim(HelpDT.Rows(0).Item("COUNTRY"))
-                ELMEVEX_EnquiryCustomer_Help.EMAIL_ID = Trim(HelpDT.Rows(0).Item("EMAIL_ID"))
-                ELMEVEX_EnquiryCustomer_Help.Remarks = Trim(HelpDT.Rows(0).Item("Remarks"))
+                ELMEVEX_EnquiryCustomer_Help.STATE_CODE = Trim(HelpDT.Rows(0).Item("STATE_CODE") & "")
+                ELMEVEX_EnquiryCustomer_Help.STATE_NAME = Trim(HelpDT.Rows(0).Item("STATE_NAME") & "")
+                ELMEVEX_EnquiryCustomer_Help.COUNTRY = Trim(HelpDT.Rows(0).Item("COUNTRY") & "")
+                ELMEVEX_EnquiryCustomer_Help.EMAIL_ID = Trim(HelpDT.Rows(0).Item("EMAIL_ID") & "")
+                ELMEVEX_EnquiryCustomer_Help.Remarks = Trim(HelpDT.Rows(0).Item("Remarks") & "")
                 ELMEVEX_EnquiryCustomer_Help.FiscalYear = Trim(HelpDT.Rows(0).Item("FISCAL_YEAR"))
-                ELMEVEX_EnquiryCustomer_Help.PHONE = Trim(HelpDT.Rows(0).Item("PHONE"))
-                ELMEVEX_EnquiryCustomer_Help.MOBILE = Trim(HelpDT.Rows(0).Item("MOBILE"))
+                ELMEVEX_EnquiryCustomer_Help.PHONE = Trim(HelpDT.Rows(0).Item("PHONE") & "")
+                ELMEVEX_EnquiryCustomer_Help.MOBILE = Trim(HelpDT.Rows(0).Item("MOBILE") & "")
             End If
         Catch ex As Exception
             MsgBox(ex.ToString())
+            ELMEVEX_EnquiryCustomer_Help.Ret = False
         End Try
     End Function
     Public Function ELMEVEX_COLD_CALLCustomer_Help(Optional ByVal StrDefText As String = "", Optional ByVal StrCond As String = "") As ELMEVEX_ColdCallType
@@ -286,6 +290,7 @@ Partial Public Class clsGblSearch
         HelpQry = HelpQry & " Order by TCC.CUSTOMER_NAME Desc"
         Dim HLP As New frmHelp
         If HLP.PopulateControls(4, "Cold Call Help", 1, Trim(StrDefText), True) = True Then HLP.ShowDialog()
+        HLP.Dispose()
         Try
             If HelpDT.Rows.Count <> 0 Then
                 ELMEVEX_COLD_CALLCustomer_Help.Ret = True
@@ -294,25 +299,26 @@ Partial Public Class clsGblSearch
                 ELMEVEX_COLD_CALLCustomer_Help.COMPANY_ID = Trim(HelpDT.Rows(0).Item("COMPANY_ID"))
                 ELMEVEX_COLD_CALLCustomer_Help.BRANCH_ID = Trim(HelpDT.Rows(0).Item("BRANCH_ID"))
                 ELMEVEX_COLD_CALLCustomer_Help.CUSTOMER_NAME = Trim(HelpDT.Rows(0).Item("CUSTOMER_NAME"))
-                ELMEVEX_COLD_CALLCustomer_Help.CONTACT_PERSON = Trim(HelpDT.Rows(0).Item("CONTACT_PERSON"))
-                ELMEVEX_COLD_CALLCustomer_Help.ADDRESS1 = Trim(HelpDT.Rows(0).Item("ADDRESS1"))
-                ELMEVEX_COLD_CALLCustomer_Help.ADDRESS2 = Trim(HelpDT.Rows(0).Item("ADDRESS2"))
-                ELMEVEX_COLD_CALLCustomer_Help.PINCODE = Trim(HelpDT.Rows(0).Item("PINCODE"))
-                ELMEVEX_COLD_CALLCustomer_Help.CITY = Trim(HelpDT.Rows(0).Item("CITY"))
+                ELMEVEX_COLD_CALLCustomer_Help.CONTACT_PERSON = Trim(HelpDT.Rows(0).Item("CONTACT_PERSON") & "")
+                ELMEVEX_COLD_CALLCustomer_Help.ADDRESS1 = Trim(HelpDT.Rows(0).Item("ADDRESS1") & "")
+                ELMEVEX_COLD_CALLCustomer_Help.ADDRESS2 = Trim(HelpDT.Rows(0).Item("ADDRESS2") & "")
+                ELMEVEX_COLD_CALLCustomer_Help.PINCODE = Trim(HelpDT.Rows(0).Item("PINCODE") & "")
+                ELMEVEX_COLD_CALLCustomer_Help.CITY = Trim(HelpDT.Rows(0).Item("CITY") & "")
                 ELMEVEX_COLD_CALLCustomer_Help.STATE_ID = Trim(HelpDT.Rows(0).Item("STATE_ID"))
-                ELMEVEX_COLD_CALLCustomer_Help.STATE_CODE = Trim(HelpDT.Rows(0).Item("STATE_CODE"))
-                ELMEVEX_COLD_CALLCustomer_Help.STATE_NAME = Trim(HelpDT.Rows(0).Item("STATE_NAME"))
-                ELMEVEX_COLD_CALLCustomer_Help.COUNTRY = Trim(HelpDT.Rows(0).Item("COUNTRY"))
-                ELMEVEX_COLD_CALLCustomer_Help.EMAIL_ID = Trim(HelpDT.Rows(0).Item("EMAIL_ID"))
-                ELMEVEX_COLD_CALLCustomer_Help.CUSTOMER_STATUS = Trim(HelpDT.Rows(0).Item("CUSTOMER_STATUS"))
-                ELMEVEX_COLD_CALLCustomer_Help.CALL_DESC = Trim(HelpDT.Rows(0).Item("CALL_DESC"))
-                ELMEVEX_COLD_CALLCustomer_Help.GSTIN = Trim(HelpDT.Rows(0).Item("GSTIN"))
-                ELMEVEX_COLD_CALLCustomer_Help.PHONE = Trim(HelpDT.Rows(0).Item("PHONE"))
-                ELMEVEX_COLD_CALLCustomer_Help.MOBILE = Trim(HelpDT.Rows(0).Item("MOBILE"))
-                ELMEVEX_COLD_CALLCustomer_Help.FAX = Trim(HelpDT.Rows(0).Item("FAX"))
+                ELMEVEX_COLD_CALLCustomer_Help.STATE_CODE = Trim(HelpDT.Rows(0).Item("STATE_CODE") & "")
+                ELMEVEX_COLD_CALLCustomer_Help.STATE_NAME = Trim(HelpDT.Rows(0).Item("STATE_NAME") & "")
+                ELMEVEX_COLD_CALLCustomer_Help.COUNTRY = Trim(HelpDT.Rows(0).Item("COUNTRY") & "")
+                ELMEVEX_COLD_CALLCustomer_Help.EMAIL_ID = Trim(HelpDT.Rows(0).Item("EMAIL_ID") & "")
+                ELMEVEX_COLD_CALLCustomer_Help.CUSTOMER_STATUS = Trim(HelpDT.Rows(0).Item("CUSTOMER_STATUS") & "")
+                ELMEVEX_COLD_CALLCustomer_Help.CALL_DESC = Trim(HelpDT.Rows(0).Item("CALL_DESC") & "")
+                ELMEVEX_COLD_CALLCustomer_Help.GSTIN = Trim(HelpDT.Rows(0).Item("GSTIN") & "")
+                ELMEVEX_COLD_CALLCustomer_Help.PHONE = Trim(HelpDT.Rows(0).Item("PHONE") & "")
+                ELMEVEX_COLD_CALLCustomer_Help.MOBILE = Trim(HelpDT.Rows(0).Item("MOBILE") & "")
+                ELMEVEX_COLD_CALLCustomer_Help.FAX = Trim(HelpDT.Rows(0).Item("FAX") & "")
             End If
         Catch ex As Exception
             MsgBox(ex.ToString())
+            ELMEVEX_COLD_CALLCustomer_Help.Ret = False
         End Try
     End Function
 
