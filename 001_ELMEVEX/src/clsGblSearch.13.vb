@@ -131,48 +131,48 @@ Partial Public Class clsGblSearch
                 Exit Try
             End If
 
-            ' Ret is set before the fields are copied. If a later conversion throws, the caller
-            ' gets Ret True with only the earlier fields filled.
+            ' Ret is set before the fields are copied. If a later conversion throws, the Catch
+            ' resets it to False.
             ELMEVEX_CompanyBranchTypeHelp.Ret = True
             ' Val takes the leading numeric part of the text, so a value with no leading number
             ' becomes 0.
             ELMEVEX_CompanyBranchTypeHelp.Branch_Id = Val(HelpDT.Rows(0).Item(0))
-            ' Trim on a database NULL fails the conversion to String and goes straight to the
-            ' Catch.
-            ELMEVEX_CompanyBranchTypeHelp.Branch_Name = Trim(HelpDT.Rows(0).Item(1))
-            ELMEVEX_CompanyBranchTypeHelp.Head_Office = Trim(HelpDT.Rows(0).Item(2))
+            ' Appending "" turns a database NULL into an empty string before Trim.
+            ELMEVEX_CompanyBranchTypeHelp.Branch_Name = Trim(HelpDT.Rows(0).Item(1) & "")
+            ELMEVEX_CompanyBranchTypeHelp.Head_Office = Trim(HelpDT.Rows(0).Item(2) & "")
             ELMEVEX_CompanyBranchTypeHelp.Company_Id = Val(HelpDT.Rows(0).Item(3))
-            ELMEVEX_CompanyBranchTypeHelp.Contact_Person = Trim(HelpDT.Rows(0).Item(4))
-            ELMEVEX_CompanyBranchTypeHelp.Address1 = Trim(HelpDT.Rows(0).Item(5))
-            ELMEVEX_CompanyBranchTypeHelp.Address2 = Trim(HelpDT.Rows(0).Item(6))
-            ELMEVEX_CompanyBranchTypeHelp.Area_Code = Trim(HelpDT.Rows(0).Item(7))
-            ELMEVEX_CompanyBranchTypeHelp.City = Trim(HelpDT.Rows(0).Item(8))
-            ELMEVEX_CompanyBranchTypeHelp.Zip_Code = Trim(HelpDT.Rows(0).Item(9))
-            ELMEVEX_CompanyBranchTypeHelp.State = Trim(HelpDT.Rows(0).Item(10))
-            ELMEVEX_CompanyBranchTypeHelp.Country = Trim(HelpDT.Rows(0).Item(11))
-            ELMEVEX_CompanyBranchTypeHelp.Phone = Trim(HelpDT.Rows(0).Item(12))
-            ELMEVEX_CompanyBranchTypeHelp.Fax = Trim(HelpDT.Rows(0).Item(13))
-            ELMEVEX_CompanyBranchTypeHelp.EmailId = Trim(HelpDT.Rows(0).Item(14))
-            ELMEVEX_CompanyBranchTypeHelp.VAT_No = Trim(HelpDT.Rows(0).Item(15))
-            ELMEVEX_CompanyBranchTypeHelp.Active = Trim(HelpDT.Rows(0).Item(16))
-            ELMEVEX_CompanyBranchTypeHelp.Company_Name = Trim(HelpDT.Rows(0).Item(17))
-            ELMEVEX_CompanyBranchTypeHelp.banner = Trim(HelpDT.Rows(0).Item(18))
-            ELMEVEX_CompanyBranchTypeHelp.website = Trim(HelpDT.Rows(0).Item(19))
-            ELMEVEX_CompanyBranchTypeHelp.prefix = Trim(HelpDT.Rows(0).Item(20))
-            ELMEVEX_CompanyBranchTypeHelp.remark = Trim(HelpDT.Rows(0).Item(21))
-            ELMEVEX_CompanyBranchTypeHelp.mobileno = Trim(HelpDT.Rows(0).Item(22))
-            ELMEVEX_CompanyBranchTypeHelp.rfax = Trim(HelpDT.Rows(0).Item(23))
+            ELMEVEX_CompanyBranchTypeHelp.Contact_Person = Trim(HelpDT.Rows(0).Item(4) & "")
+            ELMEVEX_CompanyBranchTypeHelp.Address1 = Trim(HelpDT.Rows(0).Item(5) & "")
+            ELMEVEX_CompanyBranchTypeHelp.Address2 = Trim(HelpDT.Rows(0).Item(6) & "")
+            ELMEVEX_CompanyBranchTypeHelp.Area_Code = Trim(HelpDT.Rows(0).Item(7) & "")
+            ELMEVEX_CompanyBranchTypeHelp.City = Trim(HelpDT.Rows(0).Item(8) & "")
+            ELMEVEX_CompanyBranchTypeHelp.Zip_Code = Trim(HelpDT.Rows(0).Item(9) & "")
+            ELMEVEX_CompanyBranchTypeHelp.State = Trim(HelpDT.Rows(0).Item(10) & "")
+            ELMEVEX_CompanyBranchTypeHelp.Country = Trim(HelpDT.Rows(0).Item(11) & "")
+            ELMEVEX_CompanyBranchTypeHelp.Phone = Trim(HelpDT.Rows(0).Item(12) & "")
+            ELMEVEX_CompanyBranchTypeHelp.Fax = Trim(HelpDT.Rows(0).Item(13) & "")
+            ELMEVEX_CompanyBranchTypeHelp.EmailId = Trim(HelpDT.Rows(0).Item(14) & "")
+            ELMEVEX_CompanyBranchTypeHelp.VAT_No = Trim(HelpDT.Rows(0).Item(15) & "")
+            ELMEVEX_CompanyBranchTypeHelp.Active = Trim(HelpDT.Rows(0).Item(16) & "")
+            ELMEVEX_CompanyBranchTypeHelp.Company_Name = Trim(HelpDT.Rows(0).Item(17) & "")
+            ELMEVEX_CompanyBranchTypeHelp.banner = Trim(HelpDT.Rows(0).Item(18) & "")
+            ELMEVEX_CompanyBranchTypeHelp.website = Trim(HelpDT.Rows(0).Item(19) & "")
+            ELMEVEX_CompanyBranchTypeHelp.prefix = Trim(HelpDT.Rows(0).Item(20) & "")
+            ELMEVEX_CompanyBranchTypeHelp.remark = Trim(HelpDT.Rows(0).Item(21) & "")
+            ELMEVEX_CompanyBranchTypeHelp.mobileno = Trim(HelpDT.Rows(0).Item(22) & "")
+            ELMEVEX_CompanyBranchTypeHelp.rfax = Trim(HelpDT.Rows(0).Item(23) & "")
             ' Here the dates come back unformatted, so their text depends on how the value
             ' converts to String. The warehouse lookup formats them in SQL instead.
-            ELMEVEX_CompanyBranchTypeHelp.issuedate = Trim(HelpDT.Rows(0).Item(24))
-            ELMEVEX_CompanyBranchTypeHelp.expirydate = Trim(HelpDT.Rows(0).Item(25))
-            ELMEVEX_CompanyBranchTypeHelp.StateCode = Trim(HelpDT.Rows(0).Item(26))
+            ELMEVEX_CompanyBranchTypeHelp.issuedate = Trim(HelpDT.Rows(0).Item(24) & "")
+            ELMEVEX_CompanyBranchTypeHelp.expirydate = Trim(HelpDT.Rows(0).Item(25) & "")
+            ELMEVEX_CompanyBranchTypeHelp.StateCode = Trim(HelpDT.Rows(0).Item(26) & "")
             ELMEVEX_CompanyBranchTypeHelp.StateId = Val(HelpDT.Rows(0).Item(27))
 
         Catch ex As Exception
-            ' Shows the full exception text, including the stack trace, and returns whatever had
-            ' been assigned so far.
+            ' Shows the full exception text, including the stack trace, and returns Ret False
+            ' with whatever had been assigned so far.
             MsgBox(ex.ToString)
+            ELMEVEX_CompanyBranchTypeHelp.Ret = False
         End Try
 
     End Function
@@ -301,38 +301,39 @@ Partial Public Class clsGblSearch
 
             ELMEVEX_WarehouseHelp.Ret = True
             ELMEVEX_WarehouseHelp.Warehouse_Id = Val(HelpDT.Rows(0).Item(0))
-            ELMEVEX_WarehouseHelp.Warehouse_Name = Trim(HelpDT.Rows(0).Item(1))
-            ELMEVEX_WarehouseHelp.Head_Office = Trim(HelpDT.Rows(0).Item(2))
+            ELMEVEX_WarehouseHelp.Warehouse_Name = Trim(HelpDT.Rows(0).Item(1) & "")
+            ELMEVEX_WarehouseHelp.Head_Office = Trim(HelpDT.Rows(0).Item(2) & "")
             ELMEVEX_WarehouseHelp.Company_Id = Val(HelpDT.Rows(0).Item(3))
-            ELMEVEX_WarehouseHelp.Contact_Person = Trim(HelpDT.Rows(0).Item(4))
-            ELMEVEX_WarehouseHelp.Address1 = Trim(HelpDT.Rows(0).Item(5))
-            ELMEVEX_WarehouseHelp.Address2 = Trim(HelpDT.Rows(0).Item(6))
-            ELMEVEX_WarehouseHelp.Area_Code = Trim(HelpDT.Rows(0).Item(7))
-            ELMEVEX_WarehouseHelp.City = Trim(HelpDT.Rows(0).Item(8))
-            ELMEVEX_WarehouseHelp.Zip_Code = Trim(HelpDT.Rows(0).Item(9))
-            ELMEVEX_WarehouseHelp.State = Trim(HelpDT.Rows(0).Item(10))
-            ELMEVEX_WarehouseHelp.Country = Trim(HelpDT.Rows(0).Item(11))
-            ELMEVEX_WarehouseHelp.Phone = Trim(HelpDT.Rows(0).Item(12))
-            ELMEVEX_WarehouseHelp.Fax = Trim(HelpDT.Rows(0).Item(13))
-            ELMEVEX_WarehouseHelp.EmailId = Trim(HelpDT.Rows(0).Item(14))
-            ELMEVEX_WarehouseHelp.VAT_No = Trim(HelpDT.Rows(0).Item(15))
-            ELMEVEX_WarehouseHelp.Active = Trim(HelpDT.Rows(0).Item(16))
-            ELMEVEX_WarehouseHelp.Company_Name = Trim(HelpDT.Rows(0).Item(17))
-            ELMEVEX_WarehouseHelp.banner = Trim(HelpDT.Rows(0).Item(18))
-            ELMEVEX_WarehouseHelp.website = Trim(HelpDT.Rows(0).Item(19))
-            ELMEVEX_WarehouseHelp.prefix = Trim(HelpDT.Rows(0).Item(20))
-            ELMEVEX_WarehouseHelp.remark = Trim(HelpDT.Rows(0).Item(21))
-            ELMEVEX_WarehouseHelp.mobileno = Trim(HelpDT.Rows(0).Item(22))
-            ELMEVEX_WarehouseHelp.rfax = Trim(HelpDT.Rows(0).Item(23))
-            ELMEVEX_WarehouseHelp.issuedate = Trim(HelpDT.Rows(0).Item(24))
-            ELMEVEX_WarehouseHelp.expirydate = Trim(HelpDT.Rows(0).Item(25))
+            ELMEVEX_WarehouseHelp.Contact_Person = Trim(HelpDT.Rows(0).Item(4) & "")
+            ELMEVEX_WarehouseHelp.Address1 = Trim(HelpDT.Rows(0).Item(5) & "")
+            ELMEVEX_WarehouseHelp.Address2 = Trim(HelpDT.Rows(0).Item(6) & "")
+            ELMEVEX_WarehouseHelp.Area_Code = Trim(HelpDT.Rows(0).Item(7) & "")
+            ELMEVEX_WarehouseHelp.City = Trim(HelpDT.Rows(0).Item(8) & "")
+            ELMEVEX_WarehouseHelp.Zip_Code = Trim(HelpDT.Rows(0).Item(9) & "")
+            ELMEVEX_WarehouseHelp.State = Trim(HelpDT.Rows(0).Item(10) & "")
+            ELMEVEX_WarehouseHelp.Country = Trim(HelpDT.Rows(0).Item(11) & "")
+            ELMEVEX_WarehouseHelp.Phone = Trim(HelpDT.Rows(0).Item(12) & "")
+            ELMEVEX_WarehouseHelp.Fax = Trim(HelpDT.Rows(0).Item(13) & "")
+            ELMEVEX_WarehouseHelp.EmailId = Trim(HelpDT.Rows(0).Item(14) & "")
+            ELMEVEX_WarehouseHelp.VAT_No = Trim(HelpDT.Rows(0).Item(15) & "")
+            ELMEVEX_WarehouseHelp.Active = Trim(HelpDT.Rows(0).Item(16) & "")
+            ELMEVEX_WarehouseHelp.Company_Name = Trim(HelpDT.Rows(0).Item(17) & "")
+            ELMEVEX_WarehouseHelp.banner = Trim(HelpDT.Rows(0).Item(18) & "")
+            ELMEVEX_WarehouseHelp.website = Trim(HelpDT.Rows(0).Item(19) & "")
+            ELMEVEX_WarehouseHelp.prefix = Trim(HelpDT.Rows(0).Item(20) & "")
+            ELMEVEX_WarehouseHelp.remark = Trim(HelpDT.Rows(0).Item(21) & "")
+            ELMEVEX_WarehouseHelp.mobileno = Trim(HelpDT.Rows(0).Item(22) & "")
+            ELMEVEX_WarehouseHelp.rfax = Trim(HelpDT.Rows(0).Item(23) & "")
+            ELMEVEX_WarehouseHelp.issuedate = Trim(HelpDT.Rows(0).Item(24) & "")
+            ELMEVEX_WarehouseHelp.expirydate = Trim(HelpDT.Rows(0).Item(25) & "")
             ' Index 26 is the DefultWH alias. Keep this assignment in step with the SELECT order.
-            ELMEVEX_WarehouseHelp.DefulatWH = Trim(HelpDT.Rows(0).Item(26))
-            ELMEVEX_WarehouseHelp.StateCode = Trim(HelpDT.Rows(0).Item(27))
+            ELMEVEX_WarehouseHelp.DefulatWH = Trim(HelpDT.Rows(0).Item(26) & "")
+            ELMEVEX_WarehouseHelp.StateCode = Trim(HelpDT.Rows(0).Item(27) & "")
             ELMEVEX_WarehouseHelp.StateId = Val(HelpDT.Rows(0).Item(28))
 
         Catch ex As Exception
             MsgBox(ex.ToString)
+            ELMEVEX_WarehouseHelp.Ret = False
         End Try
 
 
