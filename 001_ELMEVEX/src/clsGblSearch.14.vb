@@ -138,6 +138,7 @@ Partial Public Class clsGblSearch
         If ProductListHelping.PopulateControls(1, "Product Details Help", 1, Trim(StrDefText), True) = True Then
             ProductListHelping.ShowDialog()
         End If
+        ProductListHelping.Dispose()
 
 
         With ELMEVEX_ProductDetailsHelp
@@ -153,7 +154,7 @@ Partial Public Class clsGblSearch
                     .UOM_Id = Val(HelpDT.Rows(0).Item("UOM_Id"))
                     .UOM_Description = Trim(CStr(HelpDT.Rows(0).Item("UOM_Description")))
                     .Tax_Id = Val(HelpDT.Rows(0).Item("Tax_Id"))
-                    .Tax_Description = Val(HelpDT.Rows(0).Item("Tax_Description"))
+                    .Tax_Description = Trim(CStr(HelpDT.Rows(0).Item("Tax_Description")))
                     .Tax_Percentage = Val(HelpDT.Rows(0).Item("Tax_Percentage"))
                     .Brand_Id = Val(HelpDT.Rows(0).Item("Brand_Id"))
                     .Purchase_Rate = Format(Val(HelpDT.Rows(0).Item("Purchase_Rate")), "#0.00")
@@ -311,6 +312,7 @@ Partial Public Class clsGblSearch
         If ProductListHelping.PopulateControls(1, "Product Details Help", 1, Trim(StrDefText), True) = True Then
             ProductListHelping.ShowDialog()
         End If
+        ProductListHelping.Dispose()
 
 
         With ELMEVEX_ItemProductDetailsHelp
@@ -326,7 +328,7 @@ Partial Public Class clsGblSearch
                     .UOM_Id = Val(HelpDT.Rows(0).Item("UOM_Id"))
                     .UOM_Description = Trim(CStr(HelpDT.Rows(0).Item("UOM_Description")))
                     .Tax_Id = Val(HelpDT.Rows(0).Item("Tax_Id"))
-                    .Tax_Description = Val(HelpDT.Rows(0).Item("Tax_Description"))
+                    .Tax_Description = Trim(CStr(HelpDT.Rows(0).Item("Tax_Description")))
                     .Tax_Percentage = Val(HelpDT.Rows(0).Item("Tax_Percentage"))
                     .Brand_Id = Val(HelpDT.Rows(0).Item("Brand_Id"))
                     .Purchase_Rate = Format(Val(HelpDT.Rows(0).Item("Purchase_Rate")), "#0.00")
