@@ -174,12 +174,11 @@ Partial Public Class clsGblSearch
         ' "N" reads the non-stock view with Qty_On_Hand fixed at 0 and no grouping. Any other
         ' value, including an empty parameter, takes the stock query.
         If IsStockApplicable = "N" Then
-            ' CAST to bigint drops the fraction of the tax rate, so 2.5 becomes 2 and 18.0 becomes
-            ' 18. CGSTPer and SGSTPer are returned uncast.
+            ' Tax_Percentage, CGSTPer and SGSTPer are returned uncast.
             HelpQry = " select distinct Product_Details_Id,ItemCode,Product_Details_Description,Product_Details_Code," _
                     & "PHSNCode,Category_Id,Category_Description,UOM_Id," _
                     & "  UOM_Description,isnull(Tax_Id,0) as Tax_Id,Tax_Description," _
-                    & "CAST(Tax_Percentage AS bigint) as Tax_Percentage,isnull(V.Brand_Id,0) as Brand_Id,MRP_Rate AS Mrp," _
+                    & "Tax_Percentage as Tax_Percentage,isnull(V.Brand_Id,0) as Brand_Id,MRP_Rate AS Mrp," _
                     & "convert(numeric(18,3),Purchase_Rate) as Purchase_Rate," _
                     & "Sales_Rate,Openning_Balance,Purchase_Qty," _
                     & "  Sales_Qty,0 as Qty_On_Hand,V.Active,isnull(v.Brand,'') as Brand,CheckBoxSerialNo,WarrantyYears,WarrantyMonths,CheckGNL,ConQty,Snd_UOM,SUOM_Description,Sec_Purchase_Rate,ProcessRate,CGSTPer,SGSTPer,0 as  Quantity,0 as DisPer,0 as Quotation_Rate,0 as ExcisePer,0 as ExciseId, '' as OtherDesc from ELMEVEX_View_Product_Details_ForAllTransNonStock as V Where 1=1 and CompanyId= " & gblCompDet.CompanyId & StrCond
@@ -198,7 +197,7 @@ Partial Public Class clsGblSearch
             HelpQry = " select distinct Product_Details_Id,ItemCode,Product_Details_Description,Product_Details_Code," _
                     & "PHSNCode,Category_Id,Category_Description,UOM_Id," _
                     & "  UOM_Description,isnull(Tax_Id,0) as Tax_Id,Tax_Description," _
-                    & "CAST(Tax_Percentage AS bigint) as Tax_Percentage,isnull(V.Brand_Id,0) as Brand_Id,MRP_Rate AS Mrp," _
+                    & "Tax_Percentage as Tax_Percentage,isnull(V.Brand_Id,0) as Brand_Id,MRP_Rate AS Mrp," _
                     & "convert(numeric(18,3),Purchase_Rate) as Purchase_Rate," _
                     & "Sales_Rate,Openning_Balance,Purchase_Qty," _
                     & "  Sales_Qty,isnull(sum(Stock),0) as Qty_On_Hand,V.Active,isnull(v.Brand,'') as Brand,CheckBoxSerialNo,WarrantyYears,WarrantyMonths,CheckGNL,ConQty,Snd_UOM,SUOM_Description,Sec_Purchase_Rate,ProcessRate,CGSTPer,SGSTPer,0 as  Quantity,0 as DisPer,0 as Quotation_Rate,0 as ExcisePer,0 as ExciseId,'' as OtherDesc from ELMEVEX_View_Product_Details_ForAllTrans as V Where 1=1 and CompanyId= " & gblCompDet.CompanyId & StrCond & " Group by Product_Details_Id,Product_Details_Description,Product_Details_Code," _
@@ -206,7 +205,7 @@ Partial Public Class clsGblSearch
                     & "  UOM_Description,Tax_Id,Tax_Description," _
                     & "Tax_Percentage,Brand,MRP_Rate,Purchase_Rate,Sec_Purchase_Rate," _
                     & "Sales_Rate,Openning_Balance,Purchase_Qty," _
-                    & "Sales_Qty,v.Active,ItemCode,CheckBoxSerialNo,Warehouse_Name,SUOM_Description, Snd_UOM,ConQty,Brand_Id,WarrantyYears,WarrantyMonths,ProcessRate,CheckGNL,CGSTPer,SGSTPer"
+                    & "Sales_Qty,v.Active,ItemCode,CheckBoxSerialNo,SUOM_Description, Snd_UOM,ConQty,Brand_Id,WarrantyYears,WarrantyMonths,ProcessRate,CheckGNL,CGSTPer,SGSTPer"
         End If
         HelpQry = HelpQry
 
@@ -239,6 +238,10 @@ Partial Public Class clsGblSearch
         Else
             If ProductType = "COLProduct" Then
                 If frm1.PopulateControls(2, "Product Details Help", 1, Trim(StrDefText), True) = True Then
+                    frm1.ShowDialog()
+                End If
+            ElseIf ProductType = "COLItemCode" Then
+                If frm1.PopulateControls(IIf(CheckProductCodeRequired = "Y", 3, 1), "Product Details Help", 1, Trim(StrDefText), True) = True Then
                     frm1.ShowDialog()
                 End If
             Else
@@ -309,7 +312,7 @@ Partial Public Class clsGblSearch
                 ELMEVEX_ProductDetailsMutli.UOM_Id(I) = Val(HelpDT.Rows(I).Item("UOM_Id"))
                 ELMEVEX_ProductDetailsMutli.UOM_Description(I) = Trim(HelpDT.Rows(I).Item("UOM_Description"))
                 ELMEVEX_ProductDetailsMutli.Tax_Id(I) = Val(HelpDT.Rows(I).Item("Tax_Id"))
-                ELMEVEX_ProductDetailsMutli.Tax_Description(I) = Val(HelpDT.Rows(I).Item("Tax_Description"))
+                ELMEVEX_ProductDetailsMutli.Tax_Description(I) = Trim(HelpDT.Rows(I).Item("Tax_Description"))
                 ELMEVEX_ProductDetailsMutli.Tax_Percentage(I) = Val(HelpDT.Rows(I).Item("Tax_Percentage"))
                 ELMEVEX_ProductDetailsMutli.Brand_Id(I) = Val(HelpDT.Rows(I).Item("Brand_Id"))
                 ' Val first turns text without leading digits into 0. Format then fixes two
