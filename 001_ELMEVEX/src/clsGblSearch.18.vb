@@ -50,7 +50,7 @@ Partial Public Class clsGblSearch
                 RetStr.UOM_Id = Val(HelpDT.Rows(0)("UOM_Id"))
                 RetStr.UOM_Description = Trim(HelpDT.Rows(0)("UOM_Description"))
                 RetStr.Tax_Id = Val(HelpDT.Rows(0)("Tax_Id"))
-                RetStr.Tax_Description = Val(HelpDT.Rows(0)("Tax_Description"))
+                RetStr.Tax_Description = Trim(HelpDT.Rows(0)("Tax_Description"))
                 RetStr.Tax_Percentage = Val(HelpDT.Rows(0)("Tax_Percentage"))
                 RetStr.Brand_Id = Val(HelpDT.Rows(0)("Brand_Id"))
                 RetStr.Purchase_Rate = VB.Format(Val(HelpDT.Rows(0)("Purchase_Rate")), "#0.00")
@@ -125,6 +125,7 @@ Partial Public Class clsGblSearch
 
         StrColCap(0) = "Category_Id" : StrColCap(1) = "Category_Description" : StrColCap(2) = "Product_Id" : StrColCap(3) = "Product_Details_Description"
         StrColName(4) = "UOM" : StrColName(5) = "UOM_Desc" : StrColName(6) = "StockQty" : StrColName(7) = "TransferredQty" : StrColCap(8) = "UOM_Id"
+        StrColCap(4) = "UOM" : StrColCap(5) = "UOM_Desc" : StrColCap(6) = "StockQty" : StrColCap(7) = "TransferredQty"
         StrColCap(9) = "UOM_Description" : StrColCap(10) = "Transfer_Qty" : StrColCap(11) = "CheckBoxSerialNo"
         StrColCap(12) = "Snd_UOM" : StrColCap(13) = "SUOM_Description" : StrColCap(14) = "ReceiptQty" : StrColCap(15) = "ConQty" : StrColCap(16) = "ItemCode"
 
