@@ -156,7 +156,7 @@ Partial Public Class clsGblSearch
                     ELMEVEX_ProductDetails.UOM_Id(I) = Val(HelpDT.Rows(I).Item("UOM_Id"))
                     ELMEVEX_ProductDetails.UOM_Description(I) = Trim(HelpDT.Rows(I).Item("UOM_Description"))
                     ELMEVEX_ProductDetails.Tax_Id(I) = Val(HelpDT.Rows(I).Item("Tax_Id"))
-                    ELMEVEX_ProductDetails.Tax_Description(I) = Val(HelpDT.Rows(I).Item("Tax_Description"))
+                    ELMEVEX_ProductDetails.Tax_Description(I) = Trim(HelpDT.Rows(I).Item("Tax_Description").ToString())
                     ELMEVEX_ProductDetails.Tax_Percentage(I) = Val(HelpDT.Rows(I).Item("Tax_Percentage"))
 
                     ELMEVEX_ProductDetails.Brand(I) = Trim(HelpDT.Rows(I).Item("Brand"))
@@ -291,7 +291,7 @@ Partial Public Class clsGblSearch
                 ELMEVEX_ProductDetails.UOM_Id = Val(HelpDT.Rows(0).Item("UOM_Id"))
                 ELMEVEX_ProductDetails.UOM_Description = Trim(HelpDT.Rows(0).Item("UOM_Description"))
                 ELMEVEX_ProductDetails.Tax_Id = Val(HelpDT.Rows(0).Item("Tax_Id"))
-                ELMEVEX_ProductDetails.Tax_Description = Val(HelpDT.Rows(0).Item("Tax_Description"))
+                ELMEVEX_ProductDetails.Tax_Description = Trim(HelpDT.Rows(0).Item("Tax_Description").ToString())
                 ELMEVEX_ProductDetails.Tax_Percentage = Val(HelpDT.Rows(0).Item("Tax_Percentage"))
                 ELMEVEX_ProductDetails.Brand = Trim(HelpDT.Rows(0).Item("Brand"))
                 ELMEVEX_ProductDetails.Purchase_Rate = Format(Val(HelpDT.Rows(0).Item("Purchase_Rate")), "#0.00")
