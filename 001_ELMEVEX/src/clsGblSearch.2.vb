@@ -61,30 +61,31 @@ Partial Public Class clsGblSearch
                 ELMEVEX_BillPaymentHelp.Supplier_Name = Trim(HelpDT.Rows(0)("Customer_Name"))
                 ELMEVEX_BillPaymentHelp.Mode_Of_Payment = Trim(HelpDT.Rows(0)("Mode_Of_Payment"))
                 ELMEVEX_BillPaymentHelp.Bill_Payment_Amount = Val(HelpDT.Rows(0)("Bill_Payment_Amount"))
-                ELMEVEX_BillPaymentHelp.Mode_Of_Payment_No = Trim(HelpDT.Rows(0)("Mode_Of_Payment_No"))
-                ELMEVEX_BillPaymentHelp.Mode_Of_Payment_Date = Trim(HelpDT.Rows(0)("Mode_Of_Payment_Date"))
-                ELMEVEX_BillPaymentHelp.Bank_Name = Trim(HelpDT.Rows(0)("Bank_Name"))
-                ELMEVEX_BillPaymentHelp.Remarks = Trim(HelpDT.Rows(0)("Remarks"))
-                ELMEVEX_BillPaymentHelp.AgainstBill = Trim(HelpDT.Rows(0)("AgainstBill"))
+                ELMEVEX_BillPaymentHelp.Mode_Of_Payment_No = Trim(HelpDT.Rows(0)("Mode_Of_Payment_No") & "")
+                ELMEVEX_BillPaymentHelp.Mode_Of_Payment_Date = Trim(HelpDT.Rows(0)("Mode_Of_Payment_Date") & "")
+                ELMEVEX_BillPaymentHelp.Bank_Name = Trim(HelpDT.Rows(0)("Bank_Name") & "")
+                ELMEVEX_BillPaymentHelp.Remarks = Trim(HelpDT.Rows(0)("Remarks") & "")
+                ELMEVEX_BillPaymentHelp.AgainstBill = Trim(HelpDT.Rows(0)("AgainstBill") & "")
                 ELMEVEX_BillPaymentHelp.Branch_Id = Val(HelpDT.Rows(0)("Branch_Id"))
                 ELMEVEX_BillPaymentHelp.Branch_Name = Trim(HelpDT.Rows(0)("Branch_Name"))
                 ELMEVEX_BillPaymentHelp.BankId = Val(HelpDT.Rows(0)("BankId"))
                 ELMEVEX_BillPaymentHelp.PaymentReq_Id = Val(HelpDT.Rows(0)("PaymentReq_Id"))
                 ELMEVEX_BillPaymentHelp.PaymentReq_NO = Val(HelpDT.Rows(0)("PaymentReq_NO"))
-                ELMEVEX_BillPaymentHelp.PDC = Trim(HelpDT.Rows(0)("PDC"))
-                ELMEVEX_BillPaymentHelp.PdcDate = Trim(HelpDT.Rows(0)("PdcDate"))
+                ELMEVEX_BillPaymentHelp.PDC = Trim(HelpDT.Rows(0)("PDC") & "")
+                ELMEVEX_BillPaymentHelp.PdcDate = Trim(HelpDT.Rows(0)("PdcDate") & "")
                 ' This read is by ordinal, not by name. PaymentReq_Date is index 20 of the select
                 ' above, so adding, removing or reordering any earlier column shifts this read to
                 ' another field.
                 ELMEVEX_BillPaymentHelp.PaymentReq_Date = Trim(HelpDT.Rows(0)(20))
                 ELMEVEX_BillPaymentHelp.Paymode = Trim(HelpDT.Rows(0)("Paymode"))
-                ELMEVEX_BillPaymentHelp.Updated_In_Tally = Trim(HelpDT.Rows(0)("Updated_In_Tally"))
+                ELMEVEX_BillPaymentHelp.Updated_In_Tally = Trim(HelpDT.Rows(0)("Updated_In_Tally") & "")
                 ELMEVEX_BillPaymentHelp.OnAccount = Val(HelpDT.Rows(0)("OnAccount"))
                 ELMEVEX_BillPaymentHelp.Fiscal_Year = Trim(HelpDT.Rows(0)("Fiscal_Year"))
             End If
         Catch ex As Exception
-            ' The exception is shown to the user and not rethrown. The caller receives whatever
-            ' fields were copied before it.
+            ' The exception is shown to the user and not rethrown. The caller receives Ret False
+            ' and whatever fields were copied before it.
+            ELMEVEX_BillPaymentHelp.Ret = False
             MsgBox(ex.ToString)
         End Try
     End Function
@@ -134,23 +135,24 @@ Partial Public Class clsGblSearch
                 ELMEVEX_BillPaymentReportHelp.Supplier_Name = Trim(HelpDT.Rows(0)("Customer_Name"))
                 ELMEVEX_BillPaymentReportHelp.Mode_Of_Payment = Trim(HelpDT.Rows(0)("Mode_Of_Payment"))
                 ELMEVEX_BillPaymentReportHelp.Bill_Payment_Amount = Val(HelpDT.Rows(0)("Bill_Payment_Amount"))
-                ELMEVEX_BillPaymentReportHelp.Mode_Of_Payment_No = Trim(HelpDT.Rows(0)("Mode_Of_Payment_No"))
-                ELMEVEX_BillPaymentReportHelp.Mode_Of_Payment_Date = Trim(HelpDT.Rows(0)("Mode_Of_Payment_Date"))
-                ELMEVEX_BillPaymentReportHelp.Bank_Name = Trim(HelpDT.Rows(0)("Bank_Name"))
-                ELMEVEX_BillPaymentReportHelp.Remarks = Trim(HelpDT.Rows(0)("Remarks"))
-                ELMEVEX_BillPaymentReportHelp.AgainstBill = Trim(HelpDT.Rows(0)("AgainstBill"))
+                ELMEVEX_BillPaymentReportHelp.Mode_Of_Payment_No = Trim(HelpDT.Rows(0)("Mode_Of_Payment_No") & "")
+                ELMEVEX_BillPaymentReportHelp.Mode_Of_Payment_Date = Trim(HelpDT.Rows(0)("Mode_Of_Payment_Date") & "")
+                ELMEVEX_BillPaymentReportHelp.Bank_Name = Trim(HelpDT.Rows(0)("Bank_Name") & "")
+                ELMEVEX_BillPaymentReportHelp.Remarks = Trim(HelpDT.Rows(0)("Remarks") & "")
+                ELMEVEX_BillPaymentReportHelp.AgainstBill = Trim(HelpDT.Rows(0)("AgainstBill") & "")
                 ELMEVEX_BillPaymentReportHelp.Branch_Id = Val(HelpDT.Rows(0)("Branch_Id"))
                 ELMEVEX_BillPaymentReportHelp.Branch_Name = Trim(HelpDT.Rows(0)("Branch_Name"))
                 ELMEVEX_BillPaymentReportHelp.BankId = Val(HelpDT.Rows(0)("BankId"))
                 ELMEVEX_BillPaymentReportHelp.PaymentReq_Id = Val(HelpDT.Rows(0)("PaymentReq_Id"))
                 ELMEVEX_BillPaymentReportHelp.PaymentReq_NO = Val(HelpDT.Rows(0)("PaymentReq_NO"))
-                ELMEVEX_BillPaymentReportHelp.PDC = Trim(HelpDT.Rows(0)("PDC"))
-                ELMEVEX_BillPaymentReportHelp.PdcDate = Trim(HelpDT.Rows(0)("PdcDate"))
+                ELMEVEX_BillPaymentReportHelp.PDC = Trim(HelpDT.Rows(0)("PDC") & "")
+                ELMEVEX_BillPaymentReportHelp.PdcDate = Trim(HelpDT.Rows(0)("PdcDate") & "")
                 ' Index 20 is PaymentReq_Date here too, even though this select starts with
                 ' Mode_Of_Payment_No. Both column lists must keep it at that position.
                 ELMEVEX_BillPaymentReportHelp.PaymentReq_Date = Trim(HelpDT.Rows(0)(20))
             End If
         Catch ex As Exception
+            ELMEVEX_BillPaymentReportHelp.Ret = False
             MsgBox(ex.ToString)
         End Try
     End Function
