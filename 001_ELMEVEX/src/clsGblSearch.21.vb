@@ -110,11 +110,11 @@ Partial Public Class clsGblSearch
                 ELMEVEX_GetProductFromQuotation.Product_Details_Description = Trim(HelpDT.Rows(0).Item("Product_Details_Description"))
                 ELMEVEX_GetProductFromQuotation.Product_Details_Code = Val(HelpDT.Rows(0).Item("Product_Details_Code"))
                 ELMEVEX_GetProductFromQuotation.Category_Id = Val(HelpDT.Rows(0).Item("Category_Id"))
-                ELMEVEX_GetProductFromQuotation.Category_Description = Trim(HelpDT.Rows(0).Item("Category_Description"))
+                ELMEVEX_GetProductFromQuotation.Category_Description = Trim(HelpDT.Rows(0).Item("Category_Description") & "")
                 ELMEVEX_GetProductFromQuotation.UOM_Id = Val(HelpDT.Rows(0).Item("UOM_Id"))
-                ELMEVEX_GetProductFromQuotation.UOM_Description = Trim(HelpDT.Rows(0).Item("UOM_Description"))
+                ELMEVEX_GetProductFromQuotation.UOM_Description = Trim(HelpDT.Rows(0).Item("UOM_Description") & "")
                 ELMEVEX_GetProductFromQuotation.Tax_Id = Val(HelpDT.Rows(0).Item("Tax_Id"))
-                ELMEVEX_GetProductFromQuotation.Tax_Description = Trim(HelpDT.Rows(0).Item("Tax_Description"))
+                ELMEVEX_GetProductFromQuotation.Tax_Description = Trim(HelpDT.Rows(0).Item("Tax_Description") & "")
                 ELMEVEX_GetProductFromQuotation.Tax_Percentage = Val(HelpDT.Rows(0).Item("Tax_Percentage"))
                 ELMEVEX_GetProductFromQuotation.Brand = Trim(HelpDT.Rows(0).Item("Brand"))
                 ELMEVEX_GetProductFromQuotation.Purchase_Rate = Format(Val(HelpDT.Rows(0).Item("Purchase_Rate")), "#0.00")
@@ -123,17 +123,18 @@ Partial Public Class clsGblSearch
                 ELMEVEX_GetProductFromQuotation.Purchase_Qty = Val(HelpDT.Rows(0).Item("Purchase_Qty"))
                 ELMEVEX_GetProductFromQuotation.Sales_Qty = Val(HelpDT.Rows(0).Item("Sales_Qty"))
                 ELMEVEX_GetProductFromQuotation.Qty_On_Hand = Val(HelpDT.Rows(0).Item("Qty_On_Hand"))
-                ELMEVEX_GetProductFromQuotation.Active = Trim(HelpDT.Rows(0).Item("Active"))
-                ELMEVEX_GetProductFromQuotation.ItemCode = Trim(HelpDT.Rows(0).Item("ItemCode"))
-                ELMEVEX_GetProductFromQuotation.CheckBoxSerialNo = Trim(HelpDT.Rows(0).Item("CheckBoxSerialNo"))
+                ELMEVEX_GetProductFromQuotation.Active = Trim(HelpDT.Rows(0).Item("Active") & "")
+                ELMEVEX_GetProductFromQuotation.ItemCode = Trim(HelpDT.Rows(0).Item("ItemCode") & "")
+                ELMEVEX_GetProductFromQuotation.CheckBoxSerialNo = Trim(HelpDT.Rows(0).Item("CheckBoxSerialNo") & "")
                 ELMEVEX_GetProductFromQuotation.Sec_Purchase_Rate = Trim(HelpDT.Rows(0).Item("Sec_Purchase_Rate"))
                 ELMEVEX_GetProductFromQuotation.Snd_UOM = Val(HelpDT.Rows(0).Item("Snd_UOM"))
-                ELMEVEX_GetProductFromQuotation.SUOM_Description = Trim(HelpDT.Rows(0).Item("SUOM_Description"))
+                ELMEVEX_GetProductFromQuotation.SUOM_Description = Trim(HelpDT.Rows(0).Item("SUOM_Description") & "")
 
             Catch ex As Exception
+                ELMEVEX_GetProductFromQuotation = Nothing
                 MsgBox(ex.ToString)
             Finally
-
+                Ps.Dispose()
             End Try
         End With
     End Function
