@@ -238,7 +238,7 @@ Partial Public Class clsGblSearch
                     MultiHelp.UOM_Id(Cntr) = Val(HelpDT.Rows(Cntr).Item("UOM_Id"))
                     MultiHelp.UOM_Description(Cntr) = Trim(HelpDT.Rows(Cntr).Item("UOM_Description"))
                     MultiHelp.Tax_Id(Cntr) = Val(HelpDT.Rows(Cntr).Item("Tax_Id"))
-                    MultiHelp.Tax_Description(Cntr) = Val(HelpDT.Rows(Cntr).Item("Tax_Description"))
+                    MultiHelp.Tax_Description(Cntr) = Trim(HelpDT.Rows(Cntr).Item("Tax_Description"))
                     MultiHelp.Tax_Percentage(Cntr) = Val(HelpDT.Rows(Cntr).Item("Tax_Percentage"))
                     MultiHelp.Brand(Cntr) = Trim(HelpDT.Rows(Cntr).Item("Brand"))
                     MultiHelp.Purchase_Rate(Cntr) = Format(Val(HelpDT.Rows(Cntr).Item("Purchase_Rate")), "#0.00")
@@ -279,6 +279,7 @@ Partial Public Class clsGblSearch
         Catch ex As Exception
             MsgBox(ex.ToString)
         End Try
+        ctrlNew.Dispose()
         Return MultiHelp
     End Function
 
