@@ -31,18 +31,18 @@ Partial Public Class clsGblSearch
         StrColCap(0) = "PI_No" : StrColCap(1) = "PI_Date"
         StrColCap(2) = "Product Id" : StrColCap(3) = "ItemCode"
         StrColCap(4) = "Product Description" : StrColCap(5) = "Product Code"
-        StrColName(6) = "PHSNCode"
+        StrColCap(6) = "PHSNCode"
         StrColCap(7) = "Category Id" : StrColCap(8) = "Category"
         StrColCap(9) = "UOM Id" : StrColCap(10) = "UOM "
         StrColCap(11) = "Tax Id" : StrColCap(12) = "Tax " : StrColCap(13) = "Tax Percentage"
         StrColCap(14) = "Purchase Rate" : StrColCap(15) = "Sales Rate" : StrColCap(16) = "Openning Balance"
         StrColCap(17) = "Purchase Qty" : StrColCap(18) = "Sales Qty" : StrColCap(19) = "Active" : StrColCap(20) = "CheckBoxSerialNo"
         StrColCap(21) = "Sec_Purchase_Rate" : StrColCap(22) = "SUOM_Description" : StrColCap(23) = "Snd_UOM"
-        StrColName(24) = "ConQty" : StrColCap(25) = "Quantity" : StrColCap(26) = "Rate" : StrColCap(27) = "UOMtype"
+        StrColCap(24) = "ConQty" : StrColCap(25) = "Quantity" : StrColCap(26) = "Rate" : StrColCap(27) = "UOMtype"
         StrColCap(28) = "Quotation_Detail_Id" : StrColCap(29) = "DisPer" : StrColCap(30) = "DisAmt"
         StrColCap(31) = "ExcisePer" : StrColCap(32) = "ExciseLedger" : StrColCap(33) = "VatDesc"
         StrColCap(34) = "ExciseId"
-        StrColCap(35) = "VatDesc" : StrColCap(36) = "ExciseId"
+        StrColCap(35) = "Act_UOMId" : StrColCap(36) = "Act_UOmDesc"
         StrColCap(37) = "LpoNo" : StrColCap(38) = "Quotation_Id" : StrColCap(39) = "OtherDesc" : StrColCap(40) = "LpoDate"
         StrColCap(41) = "Amount" : StrColCap(42) = "MRP_Rate" : StrColCap(43) = "ProductMRP"
 
@@ -93,6 +93,7 @@ Partial Public Class clsGblSearch
                 Ctrl.ShowDialog()
             End If
         End If
+        Ctrl.Dispose()
         ' The selection is read from HelpDT after the dialog closes, not from Ctrl.
         Try
             ' A nonzero row count converts to True. With no rows, Ret is never set and the arrays
@@ -166,7 +167,7 @@ Partial Public Class clsGblSearch
                     ty.UOM_Id(J) = Val(HelpDT.Rows(J).Item("PriUOM_Id"))
                     ty.UOM_Description(J) = Trim(HelpDT.Rows(J).Item("Pri_UOmDesc"))
                     ty.Tax_Id(J) = Val(HelpDT.Rows(J).Item("Tax_Id"))
-                    ty.Tax_Description(J) = Val(HelpDT.Rows(J).Item("Tax_Description"))
+                    ty.Tax_Description(J) = Trim(HelpDT.Rows(J).Item("Tax_Description"))
                     ty.Tax_Percentage(J) = Val(HelpDT.Rows(J).Item("Tax_Percentage"))
                     ' The rates become two-decimal text. For example, 12.5 gives "12.50" and 0
                     ' gives "0.00".
