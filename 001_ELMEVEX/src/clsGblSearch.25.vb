@@ -104,7 +104,7 @@ Partial Public Class clsGblSearch
                     myType.UOM_Id(I) = Val(HelpDT.Rows(I)("PriUOM_Id"))
                     myType.UOM_Description(I) = Trim(HelpDT.Rows(I)("Pri_UOmDesc"))
                     myType.Tax_Id(I) = Val(HelpDT.Rows(I)("Tax_Id"))
-                    myType.Tax_Description(I) = CStr(Val(HelpDT.Rows(I)("Tax_Description")))
+                    myType.Tax_Description(I) = Trim(HelpDT.Rows(I)("Tax_Description").ToString)
 
 
                     myType.Tax_Percentage(I) = Val(HelpDT.Rows(I)("Tax_Percentage"))
@@ -137,7 +137,7 @@ Partial Public Class clsGblSearch
                     myType.RefNo(I) = Trim(HelpDT.Rows(I)("RefNo"))
 
                     myType.Act_UOMId(I) = Val(HelpDT.Rows(I)("Act_UOMId"))
-                    myType.Act_UOMDes(I) = Trim(HelpDT.Rows(I)("Act_UOmDesc"))
+                    myType.Act_UOMDes(I) = Trim(HelpDT.Rows(I)("Act_UOmDesc").ToString)
 
                 Next I
                 myType.Ret = True
