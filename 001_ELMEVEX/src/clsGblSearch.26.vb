@@ -196,8 +196,8 @@ Partial Public Class clsGblSearch
 				ELMEVEX_QuotationHelp.User_Name = Trim(HelpDT.Rows(0)("User_Name"))
 				ELMEVEX_QuotationHelp.User_Id = Val(HelpDT.Rows(0)("User_Id"))
 				ELMEVEX_QuotationHelp.EXCHANGE_RATE = Format(Val(HelpDT.Rows(0)("EXCHANGE_RATE")), "#0.00")
-				ELMEVEX_QuotationHelp.Approve = CChar(Trim(HelpDT.Rows(0).Item(21)))
-				ELMEVEX_QuotationHelp.ApproveDate = Trim(HelpDT.Rows(0).Item(22))
+				ELMEVEX_QuotationHelp.Approve = CChar(Trim(HelpDT.Rows(0).Item(21).ToString))
+				ELMEVEX_QuotationHelp.ApproveDate = Trim(HelpDT.Rows(0).Item(22).ToString)
 				ELMEVEX_QuotationHelp.Approve_By = Val(HelpDT.Rows(0).Item(23))
 				ELMEVEX_QuotationHelp.BankID = Val(HelpDT.Rows(0).Item(24))
 				ELMEVEX_QuotationHelp.BankName = Trim(HelpDT.Rows(0).Item(25))
@@ -223,6 +223,7 @@ Partial Public Class clsGblSearch
 				ELMEVEX_QuotationHelp.registertype = Trim(HelpDT.Rows(0).Item(44))
 			End If
 		Catch exp As Exception
+			ELMEVEX_QuotationHelp.Ret = False
 			MsgBox(exp.ToString)
 		End Try
 	End Function
