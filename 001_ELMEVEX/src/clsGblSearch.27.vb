@@ -21,7 +21,7 @@ Partial Public Class clsGblSearch
         StrColCap(0) = "Quotation_Id" : StrColCap(1) = "PI_No" : StrColCap(2) = "PI_Date" : StrColCap(3) = "Customer_Id" : StrColCap(4) = "Customer_Code" : StrColCap(5) = "Customer_Name"
         StrColCap(6) = "Branch_Id" : StrColCap(7) = "RefNo" : StrColCap(8) = "Remarks" : StrColCap(9) = "Payment" : StrColCap(10) = "Delivery" : StrColCap(11) = "Tax" : StrColCap(12) = "TotalAmount"
         StrColCap(13) = "VatAmount" : StrColCap(14) = "NetAmount" : StrColCap(15) = "CurrencyId" : StrColCap(16) = "Currency" : StrColCap(17) = "Branch_Name"
-        StrColCap(18) = "EXCHANGE_RATE" : StrColCap(21) = "Approve" : StrColCap(22) = "ApproveDate" : StrColCap(23) = "Approve_By" : StrColCap(24) = "Bank_Id" : StrColCap(25) = "Bank_Name" : StrColCap(26) = "OtherChargers"
+        StrColCap(18) = "User_Name" : StrColCap(19) = "User_Id" : StrColCap(20) = "EXCHANGE_RATE" : StrColCap(21) = "Approve" : StrColCap(22) = "ApproveDate" : StrColCap(23) = "Approve_By" : StrColCap(24) = "Bank_Id" : StrColCap(25) = "Bank_Name" : StrColCap(26) = "OtherChargers"
         StrColCap(27) = "OtherChargersAED" : StrColCap(28) = "ExciseAmt" : StrColCap(29) = "Discount_Amount" : StrColCap(30) = "QuoType" : StrColCap(31) = "LpoNo" : StrColCap(32) = "LpoDate"
         StrColCap(33) = "TBM.Branch_Id" : StrColCap(34) = "TBM.Branch_Name" : StrColCap(35) = "department" : StrColCap(36) = "RoundOff" : StrColCap(37) = "RoundOffAmt" : StrColCap(38) = "Paymode" : StrColCap(39) = "Paydetails"
         StrColCap(40) = "Warehouse_id" : StrColCap(41) = "Warehouse_Name" : StrColCap(42) = "igstapplicable" : StrColCap(43) = "RegisterType"
@@ -61,6 +61,7 @@ Partial Public Class clsGblSearch
         If ldlg.PopulateControls(1, "Proforma Invoice Help", 1, (Trim(StrDefText)), True) = True Then
             ldlg.ShowDialog()
         End If
+        ldlg.Dispose()
         Try
             If HelpDT.Rows.Count <> 0 Then
                 Retvals.Ret = True
@@ -86,9 +87,9 @@ Partial Public Class clsGblSearch
                 Retvals.User_Name = Trim(HelpDT.Rows(0)("User_Name"))
                 Retvals.User_Id = Val(HelpDT.Rows(0)("User_Id"))
                 Retvals.EXCHANGE_RATE = Format(Val(HelpDT.Rows(0)("EXCHANGE_RATE")), "#0.00")
-                Retvals.Approve = Trim(HelpDT.Rows(0)(21)) 'api approve 
-                Retvals.ApproveDate = Trim(HelpDT.Rows(0)(22)) ' aapi date 
-                Retvals.Approve_By = Val(HelpDT.Rows(0)(23))  'aappi_by 
+                Retvals.Approve = Trim(HelpDT.Rows(0)(21) & "") 'api approve 
+                Retvals.ApproveDate = Trim(HelpDT.Rows(0)(22) & "") ' aapi date 
+                Retvals.Approve_By = Val(HelpDT.Rows(0)(23) & "")  'aappi_by 
                 Retvals.BankID = Val(HelpDT.Rows(0)(24))  'bank_id
                 Retvals.BankName = Trim(HelpDT.Rows(0)(25))  'bank_name 
                 Retvals.OtherChargers = Val(HelpDT.Rows(0)(26))  'other charges
@@ -96,8 +97,8 @@ Partial Public Class clsGblSearch
                 Retvals.ExciseAmt = Val(HelpDT.Rows(0)(28))  'EXCISE AMOUNT
                 Retvals.Dis_Amt = Val(HelpDT.Rows(0)(29))   'Discount_Amount
                 Retvals.QuoType = Trim(HelpDT.Rows(0)(30))  'QuoType
-                Retvals.Lpono = Trim(HelpDT.Rows(0)(31))  'LPONO
-                Retvals.LpoDate = Trim(HelpDT.Rows(0)(32))  'LPODATE
+                Retvals.Lpono = Trim(HelpDT.Rows(0)(31) & "")  'LPONO
+                Retvals.LpoDate = Trim(HelpDT.Rows(0)(32) & "")  'LPODATE
                 If IsDBNull(HelpDT.Rows(0)(33)) Then
                     Retvals.CusBranchid = Val(0)
                 Else
@@ -113,13 +114,14 @@ Partial Public Class clsGblSearch
                 Retvals.RoundoffAmt = Val(HelpDT.Rows(0)("RoundOffAmt"))
                 Retvals.PayMode = Trim(HelpDT.Rows(0)("Paymode"))
                 Retvals.Paydetails = Trim(HelpDT.Rows(0)("Paydetails"))
-                Retvals.Warehouse_id = Val(HelpDT.Rows(0)("Warehouse_Id"))
-                Retvals.Warehouse_Name = Trim(HelpDT.Rows(0)("Warehouse_Name"))
+                Retvals.Warehouse_id = Val(HelpDT.Rows(0)("Warehouse_Id") & "")
+                Retvals.Warehouse_Name = Trim(HelpDT.Rows(0)("Warehouse_Name") & "")
                 Retvals.igstapplicable = Trim(HelpDT.Rows(0)("igstapplicable"))
                 Retvals.RegisterType = Trim(HelpDT.Rows(0)("RegisterType"))
             End If
         Catch ex As Exception
             MsgBox(ex.ToString)
+            Retvals.Ret = False
         End Try
         Return Retvals
     End Function
@@ -155,6 +157,7 @@ Partial Public Class clsGblSearch
         If ldlg.PopulateControls(1, "Proforma Invoice Help", 1, (Trim(StrDefText)), True) = True Then
             ldlg.ShowDialog()
         End If
+        ldlg.Dispose()
         Try
             If HelpDT.Rows.Count <> 0 Then
                 Retvals.Ret = True
