@@ -66,7 +66,9 @@ Partial Public Class clsGblSearch
         StrColCap(15) = "CurrencyId"
         StrColCap(16) = "Currency"
         StrColCap(17) = "Branch_Name"
-        StrColCap(18) = "EXCHANGE_RATE"
+        StrColCap(18) = "User_Name"
+        StrColCap(19) = "User_Id"
+        StrColCap(20) = "EXCHANGE_RATE"
         StrColCap(21) = "Approve"
         StrColCap(22) = "ApproveDate"
         StrColCap(23) = "Approve_By"
@@ -138,7 +140,7 @@ Partial Public Class clsGblSearch
                 ELMEVEX_PIObj.Customer_Name = Trim(HelpDT.Rows(0).Item("Customer_Name"))
                 ELMEVEX_PIObj.Branch_Id = Trim(HelpDT.Rows(0).Item("Branch_Id"))
                 ELMEVEX_PIObj.RefNo = Trim(HelpDT.Rows(0).Item("RefNo"))
-                ELMEVEX_PIObj.Remarks = Trim(HelpDT.Rows(0).Item("Remarks"))
+                ELMEVEX_PIObj.Remarks = Trim(HelpDT.Rows(0).Item("Remarks") & "")
                 ELMEVEX_PIObj.Payment = Trim(HelpDT.Rows(0).Item("Payment"))
                 ELMEVEX_PIObj.Delivery = Trim(HelpDT.Rows(0).Item("Delivery"))
                 ELMEVEX_PIObj.Tax = Trim(HelpDT.Rows(0).Item("Tax"))
@@ -151,9 +153,9 @@ Partial Public Class clsGblSearch
                 ELMEVEX_PIObj.Branch_Name = Trim(HelpDT.Rows(0).Item("Branch_Name"))
                 ELMEVEX_PIObj.User_Name = Trim(HelpDT.Rows(0).Item("User_Name"))
                 ELMEVEX_PIObj.User_Id = Val(HelpDT.Rows(0).Item("User_Id"))
-                ELMEVEX_PIObj.EXCHANGE_RATE = Format(Val(HelpDT.Rows(0).Item("EXCHANGE_RATE")), "#0.00")
+                ELMEVEX_PIObj.EXCHANGE_RATE = Val(HelpDT.Rows(0).Item("EXCHANGE_RATE"))
                 ELMEVEX_PIObj.Approve = Trim(HelpDT.Rows(0).Item(21))
-                ELMEVEX_PIObj.ApproveDate = Trim(HelpDT.Rows(0).Item(22))
+                ELMEVEX_PIObj.ApproveDate = Trim(HelpDT.Rows(0).Item(22) & "")
                 ELMEVEX_PIObj.Approve_By = Val(HelpDT.Rows(0).Item(23))
 
                 ELMEVEX_PIObj.BankID = Val(HelpDT.Rows(0).Item(24))
@@ -163,11 +165,12 @@ Partial Public Class clsGblSearch
                 ELMEVEX_PIObj.ExciseAmt = Val(HelpDT.Rows(0).Item(28))
                 ELMEVEX_PIObj.Dis_Amt = Val(HelpDT.Rows(0).Item(29))
                 ELMEVEX_PIObj.QuoType = Trim(HelpDT.Rows(0).Item(30))
-                ELMEVEX_PIObj.Lpono = Trim(HelpDT.Rows(0).Item(31))
-                ELMEVEX_PIObj.LpoDate = Trim(HelpDT.Rows(0).Item(32))
+                ELMEVEX_PIObj.Lpono = Trim(HelpDT.Rows(0).Item(31) & "")
+                ELMEVEX_PIObj.LpoDate = Trim(HelpDT.Rows(0).Item(32) & "")
             End If
         Catch Excep As Exception
             MsgBox(Excep.ToString)
+            ELMEVEX_PIObj.Ret = False
         End Try
         Return ELMEVEX_PIObj
     End Function
@@ -238,6 +241,7 @@ Partial Public Class clsGblSearch
             End If
         Catch Excep As Exception
             MsgBox(Excep.ToString)
+            ProductObj.Ret = False
         End Try
         Return ProductObj
     End Function
