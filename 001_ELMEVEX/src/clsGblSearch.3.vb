@@ -98,12 +98,11 @@ Partial Public Class clsGblSearch
         If Helpfrm.PopulateControls(0, "Account Receipt Help", 1, Trim(StrDefText), True) = True Then
             Helpfrm.ShowDialog()
         End If
+        Helpfrm.Dispose()
 
 
         Try
             If HelpDT.Rows.Count <> 0 Then
-                ELMEVEX_PaymentReceiptMstTyp.Ret = True
-
                 ELMEVEX_PaymentReceiptMstTyp.Payment_Receipt_Id = Val(HelpDT.Rows(0)("Payment_Receipt_Id"))
                 ELMEVEX_PaymentReceiptMstTyp.Payment_Receipt_No = Trim(HelpDT.Rows(0)("Payment_Receipt_No"))
                 ELMEVEX_PaymentReceiptMstTyp.Payment_Receipt_Date = Trim(HelpDT.Rows(0).Item(4))
@@ -112,18 +111,19 @@ Partial Public Class clsGblSearch
                 ELMEVEX_PaymentReceiptMstTyp.Customer_Code = Trim(HelpDT.Rows(0)("Customer_Code"))
                 ELMEVEX_PaymentReceiptMstTyp.Mode_Of_Payment = Trim(HelpDT.Rows(0)("Mode_Of_Payment"))
                 ELMEVEX_PaymentReceiptMstTyp.Payment_Receipt_Amount = Val(HelpDT.Rows(0)("Payment_Receipt_Amount"))
-                ELMEVEX_PaymentReceiptMstTyp.Mode_Of_Payment_No = Trim(HelpDT.Rows(0)("Mode_Of_Payment_No"))
-                ELMEVEX_PaymentReceiptMstTyp.Mode_Of_Payment_Date = Trim(HelpDT.Rows(0).Item(10))
-                ELMEVEX_PaymentReceiptMstTyp.Bank_Name = Trim(HelpDT.Rows(0)("Bank_Name"))
+                ELMEVEX_PaymentReceiptMstTyp.Mode_Of_Payment_No = Trim(HelpDT.Rows(0)("Mode_Of_Payment_No") & "")
+                ELMEVEX_PaymentReceiptMstTyp.Mode_Of_Payment_Date = Trim(HelpDT.Rows(0).Item(10) & "")
+                ELMEVEX_PaymentReceiptMstTyp.Bank_Name = Trim(HelpDT.Rows(0)("Bank_Name") & "")
                 ELMEVEX_PaymentReceiptMstTyp.Deposit_Bank_Id = Val(HelpDT.Rows(0)("Deposit_Bank_Id"))
-                ELMEVEX_PaymentReceiptMstTyp.Remarks = Trim(HelpDT.Rows(0)("Remarks"))
-                ELMEVEX_PaymentReceiptMstTyp.Type = Trim(HelpDT.Rows(0)("Type"))
+                ELMEVEX_PaymentReceiptMstTyp.Remarks = Trim(HelpDT.Rows(0)("Remarks") & "")
+                ELMEVEX_PaymentReceiptMstTyp.Type = Trim(HelpDT.Rows(0)("Type") & "")
                 ELMEVEX_PaymentReceiptMstTyp.AgainstBill = HelpDT.Rows(0)("AgainstBill")
-                ELMEVEX_PaymentReceiptMstTyp.Prefix = Trim(HelpDT.Rows(0)("Prefix"))
+                ELMEVEX_PaymentReceiptMstTyp.Prefix = Trim(HelpDT.Rows(0)("Prefix") & "")
                 ELMEVEX_PaymentReceiptMstTyp.Branch_Id = Val(HelpDT.Rows(0)("Branch_Id"))
                 ELMEVEX_PaymentReceiptMstTyp.Branch_Name = Trim(HelpDT.Rows(0)("Branch_Name"))
-                ELMEVEX_PaymentReceiptMstTyp.Pdc = Trim(HelpDT.Rows(0)("Pdc"))
-                ELMEVEX_PaymentReceiptMstTyp.PdcDate = Trim(HelpDT.Rows(0).Item(19))
+                ELMEVEX_PaymentReceiptMstTyp.Pdc = Trim(HelpDT.Rows(0)("Pdc") & "")
+                ELMEVEX_PaymentReceiptMstTyp.PdcDate = Trim(HelpDT.Rows(0).Item(19) & "")
+                ELMEVEX_PaymentReceiptMstTyp.Ret = True
             End If
         Catch ex As Exception
             MsgBox(ex.ToString)
@@ -173,6 +173,7 @@ Partial Public Class clsGblSearch
         If Helpfrm.PopulateControls(2, "Count Construction Help", 1, Trim(StrDefText), True) = True Then
             Helpfrm.ShowDialog()
         End If
+        Helpfrm.Dispose()
 
         Try
             If HelpDT.Rows.Count <> 0 Then
@@ -247,6 +248,7 @@ Partial Public Class clsGblSearch
         If Helpfrm.PopulateControls(1, "Buyer Selection ", 1, Trim(StrDefText), True) = True Then
             Helpfrm.ShowDialog()
         End If
+        Helpfrm.Dispose()
 
         Try
             If HelpDT.Rows.Count <> 0 Then
@@ -298,6 +300,7 @@ Partial Public Class clsGblSearch
         If Helpfrm.PopulateControls(1, "Buyer/Agent Help", 0, Trim(StrDefText), True) = True Then
             Helpfrm.ShowDialog()
         End If
+        Helpfrm.Dispose()
 
         Try
             If HelpDT.Rows.Count <> 0 Then
@@ -345,6 +348,7 @@ Partial Public Class clsGblSearch
         If Helpfrm.PopulateControls(0, "MOQ HELP", 1, Trim(StrDefText), True) = True Then
             Helpfrm.ShowDialog()
         End If
+        Helpfrm.Dispose()
 
         Try
             If HelpDT.Rows.Count <> 0 Then
@@ -449,6 +453,7 @@ Partial Public Class clsGblSearch
         If Helpfrm.PopulateControls(1, "Company Help", 1, Trim(StrDefText), True) = True Then
             Helpfrm.ShowDialog()
         End If
+        Helpfrm.Dispose()
 
         Try
             If HelpDT.Rows.Count <> 0 Then
