@@ -64,8 +64,8 @@ Partial Public Class clsGblSearch
         If objHelp.PopulateControls(1, "Item  Transfer Help", 1, Trim(StrDefText), True) = True Then
             objHelp.ShowDialog()
         End If
-        ' Ret is set before the fields are copied. If a copy throws, for example Trim on a DBNull,
-        ' the caller still gets Ret True with the later fields empty after the message box.
+        ' Ret is set before the fields are copied. If a copy throws, Ret is set back to False
+        ' after the message box.
         Try
             If HelpDT.Rows.Count <> 0 Then
                 GblBranchStruc.Ret = True
@@ -75,15 +75,16 @@ Partial Public Class clsGblSearch
                 GblBranchStruc.ToBranch_Id = Val(HelpDT.Rows(0)("ToBranch_Id"))
                 ' Index 5 is Branch_Name in the select list, so reordering the selected columns
                 ' changes what is read here.
-                GblBranchStruc.Branch_Name = Trim(HelpDT.Rows(0)(5))
-                GblBranchStruc.Remarks = Trim(HelpDT.Rows(0)("Remarks"))
-                GblBranchStruc.WareHouse = Trim(HelpDT.Rows(0)("WareHouse_Name"))
+                GblBranchStruc.Branch_Name = Trim(HelpDT.Rows(0)(5).ToString())
+                GblBranchStruc.Remarks = Trim(HelpDT.Rows(0)("Remarks").ToString())
+                GblBranchStruc.WareHouse = Trim(HelpDT.Rows(0)("WareHouse_Name").ToString())
                 GblBranchStruc.WareHouse_Id = Val(HelpDT.Rows(0)("WareHouse_Id"))
-                GblBranchStruc.ToWareHouse_Name = Trim(HelpDT.Rows(0)("ToWareHouse_Name"))
+                GblBranchStruc.ToWareHouse_Name = Trim(HelpDT.Rows(0)("ToWareHouse_Name").ToString())
                 GblBranchStruc.Branch_Id = Val(HelpDT.Rows(0)("Branch_Id"))
             End If
         Catch Excep As Exception
             MsgBox(Excep.ToString)
+            GblBranchStruc.Ret = False
         End Try
         ELMEVEX_BranchTransferHelp = GblBranchStruc
     End Function
@@ -144,15 +145,16 @@ Partial Public Class clsGblSearch
                 GblDCReturnStruc.Delivery_Chellan_No = Val(HelpDT.Rows(0)("Delivery_Chellan_No"))
                 GblDCReturnStruc.Branch_Id = Val(HelpDT.Rows(0)("Branch_Id"))
                 GblDCReturnStruc.Customer_Id = Val(HelpDT.Rows(0)("Customer_Id"))
-                GblDCReturnStruc.Remarks = Trim(HelpDT.Rows(0)("Remarks"))
-                GblDCReturnStruc.Fiscal_Year = Trim(HelpDT.Rows(0)("Fiscal_Year"))
-                GblDCReturnStruc.Branch_Name = Trim(HelpDT.Rows(0)("Branch_Name"))
+                GblDCReturnStruc.Remarks = Trim(HelpDT.Rows(0)("Remarks").ToString())
+                GblDCReturnStruc.Fiscal_Year = Trim(HelpDT.Rows(0)("Fiscal_Year").ToString())
+                GblDCReturnStruc.Branch_Name = Trim(HelpDT.Rows(0)("Branch_Name").ToString())
                 GblDCReturnStruc.Customer_Name = Trim(HelpDT.Rows(0)("Customer_Name"))
                 GblDCReturnStruc.Delivery_Chellan_Date = Trim(HelpDT.Rows(0)("Delivery_Chellan_Date"))
-                GblDCReturnStruc.CBranch_Id = Trim(HelpDT.Rows(0)("CBranch_Id"))
+                GblDCReturnStruc.CBranch_Id = Trim(HelpDT.Rows(0)("CBranch_Id").ToString())
             End If
         Catch Excep As Exception
             MsgBox(Excep.ToString)
+            GblDCReturnStruc.Ret = False
         End Try
         ELMEVEX_DCReturnDisplayHelp = GblDCReturnStruc
 
