@@ -141,6 +141,7 @@ Partial Public Class clsGblSearch
         If obj.PopulateControls(2, " Delivery Challan Help", 1, Trim(StrDefText), True) = True Then
             obj.ShowDialog()
         End If
+        obj.Dispose()
         Try
             If HelpDT.Rows.Count <> 0 Then
                 ELMEVEX_DeliveryChellanHelp.Ret = True
@@ -148,45 +149,46 @@ Partial Public Class clsGblSearch
                 ELMEVEX_DeliveryChellanHelp.Delivery_Chellan_No = Trim(HelpDT.Rows(0)("Delivery_Chellan_No"))
                 ELMEVEX_DeliveryChellanHelp.Delivery_Chellan_Date = Trim(HelpDT.Rows(0)("Delivery_Chellan_Date"))
                 ELMEVEX_DeliveryChellanHelp.Customer_Id = Val(HelpDT.Rows(0)("Customer_Id"))
-                ELMEVEX_DeliveryChellanHelp.Customer_Code = Trim(HelpDT.Rows(0)("Customer_Code"))
-                ELMEVEX_DeliveryChellanHelp.Customer_Name = Trim(HelpDT.Rows(0)("Customer_Name"))
-                ELMEVEX_DeliveryChellanHelp.Remarks = Trim(HelpDT.Rows(0)("Remarks"))
+                ELMEVEX_DeliveryChellanHelp.Customer_Code = Trim(Convert.ToString(HelpDT.Rows(0)("Customer_Code")))
+                ELMEVEX_DeliveryChellanHelp.Customer_Name = Trim(Convert.ToString(HelpDT.Rows(0)("Customer_Name")))
+                ELMEVEX_DeliveryChellanHelp.Remarks = Trim(Convert.ToString(HelpDT.Rows(0)("Remarks")))
                 ELMEVEX_DeliveryChellanHelp.Total_Amount = Val(HelpDT.Rows(0)("Total_Amount"))
                 ELMEVEX_DeliveryChellanHelp.Branch_Id = Trim(HelpDT.Rows(0)("Branch_Id"))
                 ELMEVEX_DeliveryChellanHelp.Type = Val(HelpDT.Rows(0)("Type"))
-                ELMEVEX_DeliveryChellanHelp.Prefix = Trim(HelpDT.Rows(0)("Prefix"))
-                ELMEVEX_DeliveryChellanHelp.department = Trim(HelpDT.Rows(0)("department"))
+                ELMEVEX_DeliveryChellanHelp.Prefix = Trim(Convert.ToString(HelpDT.Rows(0)("Prefix")))
+                ELMEVEX_DeliveryChellanHelp.department = Trim(Convert.ToString(HelpDT.Rows(0)("department")))
                 ELMEVEX_DeliveryChellanHelp.Consignee_Id = Val(HelpDT.Rows(0)("Consignee_Id"))
                 ELMEVEX_DeliveryChellanHelp.Consignee_Name = Trim(HelpDT.Rows(0)("Consignee_Name"))
-                ELMEVEX_DeliveryChellanHelp.Consignee_Code = Val(HelpDT.Rows(0)("Consignee_Code"))
-                ELMEVEX_DeliveryChellanHelp.CBranch_Name = Trim(HelpDT.Rows(0)("Branch_Name"))
-                ELMEVEX_DeliveryChellanHelp.CBranch_Id = Trim(HelpDT.Rows(0)("CBranch_Id"))
+                ELMEVEX_DeliveryChellanHelp.Consignee_Code = Trim(Convert.ToString(HelpDT.Rows(0)("Consignee_Code")))
+                ELMEVEX_DeliveryChellanHelp.CBranch_Name = Trim(Convert.ToString(HelpDT.Rows(0)("Branch_Name")))
+                ELMEVEX_DeliveryChellanHelp.CBranch_Id = Trim(Convert.ToString(HelpDT.Rows(0)("CBranch_Id")))
                 ELMEVEX_DeliveryChellanHelp.BBranchName = Trim(HelpDT.Rows(0)("BBranchName"))
                 ELMEVEX_DeliveryChellanHelp.CURRENCY_ID = Val(HelpDT.Rows(0)("CURRENCY_ID"))
                 ELMEVEX_DeliveryChellanHelp.CURRENCY_DESC = Trim(HelpDT.Rows(0)("Currency"))
                 ELMEVEX_DeliveryChellanHelp.WarehouseID = Val(HelpDT.Rows(0)("Warehouse_Id"))
                 ELMEVEX_DeliveryChellanHelp.WarehouseName = Trim(HelpDT.Rows(0)("Warehouse_Name"))
-                ELMEVEX_DeliveryChellanHelp.DeliveryNote = Trim(HelpDT.Rows(0)("DeliveryNote"))
-                ELMEVEX_DeliveryChellanHelp.DeliveryType = Trim(HelpDT.Rows(0)("DeliveryType"))
+                ELMEVEX_DeliveryChellanHelp.DeliveryNote = Trim(Convert.ToString(HelpDT.Rows(0)("DeliveryNote")))
+                ELMEVEX_DeliveryChellanHelp.DeliveryType = Trim(Convert.ToString(HelpDT.Rows(0)("DeliveryType")))
                 ELMEVEX_DeliveryChellanHelp.Order_Ref_Num = Trim(HelpDT.Rows(0)("Order_Ref_Num"))
-                ELMEVEX_DeliveryChellanHelp.Order_Ref_date = Trim(HelpDT.Rows(0)("Order_Ref_date"))
+                ELMEVEX_DeliveryChellanHelp.Order_Ref_date = Trim(Convert.ToString(HelpDT.Rows(0)("Order_Ref_date")))
                 ELMEVEX_DeliveryChellanHelp.EXCHANGE_RATE = Val(HelpDT.Rows(0)("EXCHANGE_RATE"))
-                ELMEVEX_DeliveryChellanHelp.add1 = Trim(HelpDT.Rows(0)("Add1"))
-                ELMEVEX_DeliveryChellanHelp.add2 = Trim(HelpDT.Rows(0)("Add2"))
-                ELMEVEX_DeliveryChellanHelp.PO_No = Trim(HelpDT.Rows(0)("DC_PO_NO"))
-                ELMEVEX_DeliveryChellanHelp.Po_Date = Trim(HelpDT.Rows(0)("DC_PO_Date"))
-                ELMEVEX_DeliveryChellanHelp.RoundOff = Trim(HelpDT.Rows(0)("RoundOff"))
+                ELMEVEX_DeliveryChellanHelp.add1 = Trim(Convert.ToString(HelpDT.Rows(0)("Add1")))
+                ELMEVEX_DeliveryChellanHelp.add2 = Trim(Convert.ToString(HelpDT.Rows(0)("Add2")))
+                ELMEVEX_DeliveryChellanHelp.PO_No = Trim(Convert.ToString(HelpDT.Rows(0)("DC_PO_NO")))
+                ELMEVEX_DeliveryChellanHelp.Po_Date = Trim(Convert.ToString(HelpDT.Rows(0)("DC_PO_Date")))
+                ELMEVEX_DeliveryChellanHelp.RoundOff = Trim(Convert.ToString(HelpDT.Rows(0)("RoundOff")))
                 ELMEVEX_DeliveryChellanHelp.RoundOffAmt = Val(HelpDT.Rows(0)("RoundOffAmt"))
-                ELMEVEX_DeliveryChellanHelp.CPerson = Trim(HelpDT.Rows(0)("CPerson"))
-                ELMEVEX_DeliveryChellanHelp.CContactNo = Trim(HelpDT.Rows(0)("CContactNo"))
-                ELMEVEX_DeliveryChellanHelp.OrderedBy = Trim(HelpDT.Rows(0)("OrderedBy"))
-                ELMEVEX_DeliveryChellanHelp.DispatchedBy = Trim(HelpDT.Rows(0)("DispatchedBy"))
-                ELMEVEX_DeliveryChellanHelp.GetProductFromPi = Trim(HelpDT.Rows(0)("Get_Product_From_Pi"))
-                ELMEVEX_DeliveryChellanHelp.GetProductFromQuotation = Trim(HelpDT.Rows(0)("Get_Product_From_Quotation"))
+                ELMEVEX_DeliveryChellanHelp.CPerson = Trim(Convert.ToString(HelpDT.Rows(0)("CPerson")))
+                ELMEVEX_DeliveryChellanHelp.CContactNo = Trim(Convert.ToString(HelpDT.Rows(0)("CContactNo")))
+                ELMEVEX_DeliveryChellanHelp.OrderedBy = Trim(Convert.ToString(HelpDT.Rows(0)("OrderedBy")))
+                ELMEVEX_DeliveryChellanHelp.DispatchedBy = Trim(Convert.ToString(HelpDT.Rows(0)("DispatchedBy")))
+                ELMEVEX_DeliveryChellanHelp.GetProductFromPi = Trim(Convert.ToString(HelpDT.Rows(0)("Get_Product_From_Pi")))
+                ELMEVEX_DeliveryChellanHelp.GetProductFromQuotation = Trim(Convert.ToString(HelpDT.Rows(0)("Get_Product_From_Quotation")))
 
             End If
         Catch ex As Exception
             MsgBox(ex.ToString)
+            ELMEVEX_DeliveryChellanHelp.Ret = False
         End Try
     End Function
 
@@ -247,16 +249,17 @@ Partial Public Class clsGblSearch
                 ELMEVEX_DeliveryChellan_header_Help.Delivery_Chellan_No = Trim(HelpDT.Rows(0)("Delivery_Chellan_No"))
                 ELMEVEX_DeliveryChellan_header_Help.Delivery_Chellan_Date = Trim(HelpDT.Rows(0)("Delivery_Chellan_Date"))
                 ELMEVEX_DeliveryChellan_header_Help.Customer_Id = Val(HelpDT.Rows(0)("Customer_Id"))
-                ELMEVEX_DeliveryChellan_header_Help.Customer_Code = Trim(HelpDT.Rows(0)("Customer_Code"))
-                ELMEVEX_DeliveryChellan_header_Help.Customer_Name = Trim(HelpDT.Rows(0)("Customer_Name"))
+                ELMEVEX_DeliveryChellan_header_Help.Customer_Code = Trim(Convert.ToString(HelpDT.Rows(0)("Customer_Code")))
+                ELMEVEX_DeliveryChellan_header_Help.Customer_Name = Trim(Convert.ToString(HelpDT.Rows(0)("Customer_Name")))
                 ELMEVEX_DeliveryChellan_header_Help.DC_PO_NO = Val(HelpDT.Rows(0)("DC_PO_NO"))
                 ELMEVEX_DeliveryChellan_header_Help.Type = Val(HelpDT.Rows(0)("Type"))
                 ELMEVEX_DeliveryChellan_header_Help.CURRENCY_ID = Val(HelpDT.Rows(0)("CURRENCY_ID"))
-                ELMEVEX_DeliveryChellan_header_Help.E_WaybillStatus = Trim(HelpDT.Rows(0)("E_WaybillStatus"))
+                ELMEVEX_DeliveryChellan_header_Help.E_WaybillStatus = Trim(Convert.ToString(HelpDT.Rows(0)("E_WaybillStatus")))
                 ELMEVEX_DeliveryChellan_header_Help.Total_Amount = Val(HelpDT.Rows(0)("Total_Amount"))
             End If
         Catch ex As Exception
             MsgBox(ex.ToString)
+            ELMEVEX_DeliveryChellan_header_Help.Ret = False
         End Try
     End Function
 
