@@ -63,6 +63,7 @@ Partial Public Class clsGblSearch
         If Frmobj.PopulateControls(1, "DN Help", 1, Trim(StrDeftext)) = True Then
             Frmobj.ShowDialog()
         End If
+        Frmobj.Dispose()
         Try
             If HelpDT.Rows.Count <> 0 Then
                 ReDim ELMEVEX_SalesBillMultipleDeliveryChellanHelp.Delivery_Chellan_Id(HelpDT.Rows.Count - 1)
@@ -332,7 +333,7 @@ Partial Public Class clsGblSearch
 
         Dim Frmobj As New frmHelp
 
-        If Frmobj.PopulateControls(1, "Opening Balance Help", 1, "", True) = True Then
+        If Frmobj.PopulateControls(1, "Opening Balance Help", 1, Trim(StrDefText), True) = True Then
             Frmobj.ShowDialog()
         End If
         Try
