@@ -224,7 +224,11 @@ Partial Public Class clsGblSearch
 
             HelpQry = HelpQry & StrCond
 
-            HelpQry = HelpQry & "  ORDER BY SALES_BILL_ID DESC "
+            If Orderby_Decending = True Then
+                HelpQry = HelpQry & "  ORDER BY SALES_BILL_ID DESC "
+            Else
+                HelpQry = HelpQry & "  ORDER BY SALES_BILL_ID ASC "
+            End If
 
             VarHelpF1 = New frmHelp
             If VarHelpF1.PopulateControls(1, " Sales Bill Help", 1, Trim(StrDefText), True) Then
