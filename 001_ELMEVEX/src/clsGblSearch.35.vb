@@ -237,7 +237,7 @@ Partial Public Class clsGblSearch
         ' conditions. A bill with no matching row in any of those three tables is dropped from the
         ' list. Every other lookup is a left join, and its isnull turns a missing match into '' or
         ' 0.
-        HelpQry = " select Sales_Bill_Id,Sales_Bill_No,SBH.Prefix,Convert(varchar(10),Sales_Bill_Date,103) as Sales_Bill_Date,SBH.Customer_Id,CM.Customer_Name,SBH.Branch_Id,SBH.Department,Order_Reference_No," & _
+        HelpQry = " select distinct Sales_Bill_Id,Sales_Bill_No,SBH.Prefix,Convert(varchar(10),Sales_Bill_Date,103) as Sales_Bill_Date,SBH.Customer_Id,CM.Customer_Name,SBH.Branch_Id,SBH.Department,Order_Reference_No," & _
                   " Convert(varchar(10),Order_Reference_Date,103) as Order_Reference_Date,convert(numeric(18,2),Total_Amount) as Total_Amount,SBH.Discount_Amount,SBH.VAT_Amount,CST_Amount,convert(numeric(18,2),SBH.Net_Amount)as Net_Amount," & _
                   "Update_Received_Amount,SBH.Update_Credit_Note_Amount,Remarks,SBH.Type,SBH.Consignee_Id, isnull(CO.Consignee_Name,'')as Consignee_Name ,isnull(CO.Consignee_Code,'')as Consignee_Code,SBH.CurrencyId,Currency,SBH.CBranch_Id,isnull(brl.branch_name,'')as CBranch_Name,Commission,SBH.EXCHANGE_RATE," & _
                   " isnull(UM.User_Name,'') as User_Name,SBH.SalesManId,isnull(SBH.Warehouse_Id,0) as Warehouse_Id,isnull(WR.Warehouse_Name,'') as Warehouse_Name,SBH.Bank_Id,isnull(BR.Customer_Name,'') as Bank_Name,isnull(paymentTerms,'') as paymentTerms,isnull(CommAmt,0) as CommAmt,isnull(SBH.DiscId,0) as DiscId," & _
@@ -275,8 +275,8 @@ Partial Public Class clsGblSearch
         If h.PopulateControls(1, " Sales Bill Help", 1, Trim(StrDefText), True) Then h.ShowDialog()
         Try
             If HelpDT.Rows.Count <> 0 Then
-                ' Ret is set before any field is copied. If a later line throws, the caller still
-                ' sees Ret as True, along with only the fields assigned up to that point.
+                ' Ret is set before any field is copied. If a later line throws, the Catch block
+                ' sets Ret back to False.
                 ELMEVEX_SalesBillHelp.Ret = True
                 ' Val keeps only the leading number: "12A" gives 12, and "" or "A12" gives 0.
                 ELMEVEX_SalesBillHelp.Sales_Bill_Id = Val(HelpDT.Rows(0).Item("Sales_Bill_Id"))
@@ -290,7 +290,7 @@ Partial Public Class clsGblSearch
                 ELMEVEX_SalesBillHelp.Branch_Id = Val(HelpDT.Rows(0).Item("Branch_Id"))
                 ELMEVEX_SalesBillHelp.Department = Trim(HelpDT.Rows(0).Item("Department"))
                 ELMEVEX_SalesBillHelp.Order_Reference_No = Trim(HelpDT.Rows(0).Item("Order_Reference_No"))
-                ELMEVEX_SalesBillHelp.Order_Reference_Date = Trim(HelpDT.Rows(0).Item("Order_Reference_Date"))
+                ELMEVEX_SalesBillHelp.Order_Reference_Date = Trim(If(IsDBNull(HelpDT.Rows(0).Item("Order_Reference_Date")), "", HelpDT.Rows(0).Item("Order_Reference_Date")))
                 ELMEVEX_SalesBillHelp.Total_Amount = Val(HelpDT.Rows(0).Item("Total_Amount"))
                 ELMEVEX_SalesBillHelp.Discount_Amount = Val(HelpDT.Rows(0).Item("Discount_Amount"))
                 ELMEVEX_SalesBillHelp.VAT_Amount = Val(HelpDT.Rows(0).Item("VAT_Amount"))
@@ -349,7 +349,7 @@ Partial Public Class clsGblSearch
                 ELMEVEX_SalesBillHelp.OrderedBy = Trim(HelpDT.Rows(0).Item("OrderedBy"))
                 ELMEVEX_SalesBillHelp.DispatchedBy = Trim(HelpDT.Rows(0).Item("DispatchedBy"))
                 ELMEVEX_SalesBillHelp.APPROVED = Trim(HelpDT.Rows(0).Item("APPROVED"))
-                ELMEVEX_SalesBillHelp.ApprovedDate = Trim(HelpDT.Rows(0).Item("ApprovedDate"))
+                ELMEVEX_SalesBillHelp.ApprovedDate = Trim(If(IsDBNull(HelpDT.Rows(0).Item("ApprovedDate")), "", HelpDT.Rows(0).Item("ApprovedDate")))
                 ELMEVEX_SalesBillHelp.ApprovedBy = Val(HelpDT.Rows(0).Item("ApprovedBy"))
                 ELMEVEX_SalesBillHelp.Approveuser = Trim(HelpDT.Rows(0).Item("ApprovedUser"))
                 ELMEVEX_SalesBillHelp.S_NatureofTrans = Trim(HelpDT.Rows(0).Item("S_NatureofTrans"))
@@ -363,8 +363,9 @@ Partial Public Class clsGblSearch
                 ELMEVEX_SalesBillHelp.SalesInvoice = Trim(HelpDT.Rows(0).Item("SalesInvoice"))
             End If
         Catch ex As Exception
-            ' The error is only shown to the user. The function still returns normally with
-            ' whatever had been assigned before the failure.
+            ' The error is only shown to the user. The function still returns normally, with
+            ' Ret set to False.
+            ELMEVEX_SalesBillHelp.Ret = False
             MsgBox(ex.ToString)
         End Try
     End Function
