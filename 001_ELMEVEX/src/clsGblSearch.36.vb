@@ -219,6 +219,7 @@ Partial Public Class clsGblSearch
                 ELMEVEX_DC_Eway.VehNo = Trim(HelpDT.Rows(0)("VehNo"))
                 ELMEVEX_DC_Eway.VehType = Trim(HelpDT.Rows(0)("VehType"))
                 ELMEVEX_DC_Eway.EwbNo = Trim(HelpDT.Rows(0)("EwbNo"))
+                ELMEVEX_DC_Eway.Customer_Name = Trim(HelpDT.Rows(0)("Customer_Name"))
 
 
             End If
@@ -288,7 +289,7 @@ Partial Public Class clsGblSearch
         If Orderby_Decending = True Then
             HelpQry += " Order by SBH.Sales_Bill_Id desc"
         Else
-            HelpQry += " Order by SBH.Sales_Bill_Id desc"
+            HelpQry += " Order by SBH.Sales_Bill_Id asc"
         End If
 
 
@@ -307,10 +308,10 @@ Partial Public Class clsGblSearch
                 ELMEVEX_SalesBillHeaderHelp.Customer_Name = Trim(HelpDT.Rows(0)(4))
                 ELMEVEX_SalesBillHeaderHelp.Cancellation = Trim(HelpDT.Rows(0)("Cancellation"))
                 ELMEVEX_SalesBillHeaderHelp.Amount_Paid = Val(HelpDT.Rows(0)("Update_Received_Amount"))
-                ELMEVEX_SalesBillHeaderHelp.E_InvoiceStatus = Trim(HelpDT.Rows(0)("E_InvoiceStatus"))
+                ELMEVEX_SalesBillHeaderHelp.E_InvoiceStatus = Trim(HelpDT.Rows(0)("E_InvoiceStatus").ToString)
                 ELMEVEX_SalesBillHeaderHelp.Net_Amount = Val(HelpDT.Rows(0)("Net_Amount"))
 
-                ELMEVEX_SalesBillHeaderHelp.E_WaybillStatus = Trim(HelpDT.Rows(0)("E_WaybillStatus"))
+                ELMEVEX_SalesBillHeaderHelp.E_WaybillStatus = Trim(HelpDT.Rows(0)("E_WaybillStatus").ToString)
 
                 ELMEVEX_SalesBillHeaderHelp.Update_Credit_Note_Amount = Trim(HelpDT.Rows(0)("Update_Credit_Note_Amount"))
 
@@ -320,6 +321,7 @@ Partial Public Class clsGblSearch
             End If
         Catch ex As Exception
             MsgBox(ex.ToString)
+            ELMEVEX_SalesBillHeaderHelp.Ret = False
         End Try
 
     End Function
@@ -364,7 +366,7 @@ Partial Public Class clsGblSearch
         StrColWidth(8) = 200
         StrColWidth(9) = 0
 
-        HelpQry = " select Sales_Bill_Id,Sales_Bill_No,Convert(varchar(10),Sales_Bill_Date,103) as Sales_Bill_Date,SBH.Customer_Id,CM.Customer_Name,Cancellation,Update_Received_Amount,E_InvoiceStatus,Net_Amount,E_WaybillStatus" & _
+        HelpQry = " select distinct Sales_Bill_Id,Sales_Bill_No,Convert(varchar(10),Sales_Bill_Date,103) as Sales_Bill_Date,SBH.Customer_Id,CM.Customer_Name,Cancellation,Update_Received_Amount,E_InvoiceStatus,Net_Amount,E_WaybillStatus" & _
                   " From elmevex_sales_Bill_Header as SBH  left outer join ELMEVEX_Customer_Mst as cm on  SBH.Customer_Id=CM.Customer_Id" & _
                   " left outer  join TBL_SALES_E_Invoice_E_WAY On Sales_Bill_Id=SalesBillId  " & _
                   " left outer join tbl_CustomerLog_dtl as CL on CL.Customer_Id = SBH.Customer_Id " & _
@@ -381,7 +383,7 @@ Partial Public Class clsGblSearch
         If Orderby_Decending = True Then
             HelpQry += " Order by SBH.Sales_Bill_Id desc"
         Else
-            HelpQry += " Order by SBH.Sales_Bill_Id desc"
+            HelpQry += " Order by SBH.Sales_Bill_Id asc"
         End If
 
 
