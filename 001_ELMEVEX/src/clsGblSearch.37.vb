@@ -14,12 +14,13 @@ Partial Public Class clsGblSearch
         ' StrCond is appended straight after "WHERE 1=1" with no space, so it must begin with "
         ' AND ..."; an empty StrCond lists every row.
         HelpQry = HelpQry & StrCond
-        If Orderby_Decending = True Then HelpQry = HelpQry & " Order by Invid desc" Else HelpQry = HelpQry & " Order by Invid desc"
+        If Orderby_Decending = True Then HelpQry = HelpQry & " Order by Invid desc" Else HelpQry = HelpQry & " Order by Invid"
         Dim RtnBillDet As ELMEVEXTallyBillHeaderType
         With New frmHelp
             ' The dialog opens only when PopulateControls returns True, but HelpDT is read either
             ' way.
             If .PopulateControls(1, " Sales Bill Help", 1, Trim(StrDefText), True) Then .ShowDialog()
+            .Dispose()
         End With
         Try
             ' Only the first row of HelpDT is used. With no rows, the result keeps Ret = False and
@@ -58,10 +59,11 @@ Partial Public Class clsGblSearch
         ' DISTINCT merges log rows that repeat the same invoice, customer and requester values.
         HelpQry = "SELECT  distinct INVID,INVNO,INVDATE,TML.Company_id,CM.Customer_Id,Customer_Name,RequestBy FROM TEMPAPIRESPONSELOG as TML left outer join ELMEVEX_CUSTOMER_MST as CM on TML.Customer_Id =CM.Customer_Id WHERE 1=1  "
         HelpQry = HelpQry & StrCond
-        If Orderby_Decending = True Then HelpQry = HelpQry & " Order by INVNO desc" Else HelpQry = HelpQry & " Order by INVNO desc"
+        If Orderby_Decending = True Then HelpQry = HelpQry & " Order by INVNO desc" Else HelpQry = HelpQry & " Order by INVNO"
         Dim EInvoice_LogNo_Help As TBSEInvoice_Log_INVNo_helpType
         With New frmHelp
             If .PopulateControls(1, " EInvoice Log INVNo help", 1, Trim(StrDefText), True) Then .ShowDialog()
+            .Dispose()
         End With
         Try
             If HelpDT.Rows.Count <> 0 Then
@@ -72,12 +74,13 @@ Partial Public Class clsGblSearch
                     .INVDATE = Trim(HelpDT.Rows(0).Item("INVDATE"))
                     .Company_id = Val(HelpDT.Rows(0).Item("Company_id"))
                     .Customer_Id = Val(HelpDT.Rows(0).Item("Customer_Id"))
-                    .Customer_Name = Trim(HelpDT.Rows(0).Item("Customer_Name"))
+                    .Customer_Name = Trim(HelpDT.Rows(0).Item("Customer_Name").ToString())
                     .RequestBy = Trim(HelpDT.Rows(0).Item("RequestBy"))
                 End With
             End If
         Catch ex As Exception
             MsgBox(ex.ToString())
+            EInvoice_LogNo_Help.Ret = False
         End Try
         Return EInvoice_LogNo_Help
     End Function
