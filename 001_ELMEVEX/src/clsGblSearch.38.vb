@@ -232,7 +232,7 @@ Partial Public Class clsGblSearch
         ' listed. The other tables are left joins, and most of their columns are wrapped in isnull
         ' so the reads below get '' or 0 instead of DBNull. Total and Net are cast to
         ' numeric(18,2), and both dates come back as dd/mm/yyyy text.
-        HelpQry = " select Sales_Bill_Id,Sales_Bill_No,SBH.Prefix,Convert(varchar(10),Sales_Bill_Date,103) as Sales_Bill_Date," _
+        HelpQry = " select distinct Sales_Bill_Id,Sales_Bill_No,SBH.Prefix,Convert(varchar(10),Sales_Bill_Date,103) as Sales_Bill_Date," _
          + "SBH.Customer_Id,CM.Customer_Name,SBH.Branch_Id,SBH.Department,Order_Reference_No, Convert(varchar(10),Order_Reference_Date,103) as " _
          + "Order_Reference_Date,convert(numeric(18,2),Total_Amount) as Total_Amount,SBH.Discount_Amount,SBH.VAT_Amount,CST_Amount,convert(numeric(18,2),SBH.Net_Amount)as Net_Amount,Update_Received_Amount,SBH.Update_Credit_Note_Amount" _
          + ",Remarks,SBH.Type,SBH.Consignee_Id, isnull(CO.Consignee_Name,'')as Consignee_Name ,isnull(CO.Consignee_Code,'')as Consignee_Code,SBH.CurrencyId,Currency,SBH.CBranch_Id,BRL.Branch_Name,Commission,SBH.EXCHANGE_RATE," _
@@ -274,8 +274,8 @@ Partial Public Class clsGblSearch
             ' HelpDT is read even when the dialog was not shown. Whatever rows it holds at this
             ' point decide the result, and only row 0 is used.
             If HelpDT.Rows.Count <> 0 Then
-                ' Ret is set before any field. If a later read throws, the caller still sees Ret =
-                ' True, with only the fields before the failing line filled.
+                ' Ret is set before any field. If a later read throws, Ret is set back to False,
+                ' with only the fields before the failing line filled.
                 ELMEVEX_SalesBillHelp_JV.Ret = True
                 ELMEVEX_SalesBillHelp_JV.Sales_Bill_Id = Val(HelpDT.Rows(0)("Sales_Bill_Id"))
                 ' Val keeps only a leading number, so a bill number with a non-numeric start
@@ -359,11 +359,12 @@ Partial Public Class clsGblSearch
                 ELMEVEX_SalesBillHelp_JV.SalesAccLedger = Trim(HelpDT.Rows(0)("SalesAccLedger"))
                 ELMEVEX_SalesBillHelp_JV.Cancellation = Trim(HelpDT.Rows(0)("Cancellation"))
                 ELMEVEX_SalesBillHelp_JV.RegisterType = Trim(HelpDT.Rows(0)("RegisterType"))
-                ELMEVEX_SalesBillHelp_JV.BranchName = Trim(HelpDT.Rows(0)("Branch_Name"))
+                ELMEVEX_SalesBillHelp_JV.BranchName = Trim(HelpDT.Rows(0).Item(66))
             End If
         Catch ex As Exception
             ' Any exception in the copy is shown to the user in full, and the partly filled
-            ' structure is still returned.
+            ' structure is still returned, with Ret False.
+            ELMEVEX_SalesBillHelp_JV.Ret = False
             MsgBox(ex.ToString)
         End Try
     End Function
