@@ -148,7 +148,7 @@ Partial Public Class clsGblSearch
             F.ShowDialog()
         End If
         ' Any conversion failure while copying fields is shown in a message box. The partly filled
-        ' Returninfo is still returned, with Ret already True.
+        ' Returninfo is still returned, with Ret set back to False.
         Try
             ' With no rows, Returninfo comes back with Ret left at its default, and callers should
             ' test Ret before using any field.
@@ -166,7 +166,7 @@ Partial Public Class clsGblSearch
                     .Branch_Id = Val(HelpDT.Rows(0).Item("Branch_Id"))
                     .Department = Trim(HelpDT.Rows(0).Item("Department"))
                     .Order_Reference_No = Trim(HelpDT.Rows(0).Item("Order_Reference_No"))
-                    .Order_Reference_Date = Trim(HelpDT.Rows(0).Item("Order_Reference_Date"))
+                    .Order_Reference_Date = Trim(HelpDT.Rows(0).Item("Order_Reference_Date").ToString)
                     ' Total_Amount and Net_Amount were already rounded to two decimals by
                     ' numeric(18,2) in the query.
                     .Total_Amount = Val(HelpDT.Rows(0).Item("Total_Amount"))
@@ -183,12 +183,12 @@ Partial Public Class clsGblSearch
                     ' 150) = 250. A negative result means receipts and credit notes exceed the
                     ' bill.
                     .Balance_Amount = (Val(HelpDT.Rows(0).Item("Net_Amount"))) - (Val(HelpDT.Rows(0).Item("Update_Received_Amount")) + Val(HelpDT.Rows(0).Item("Update_Credit_Note_Amount")))
-                    .Remarks = Trim(HelpDT.Rows(0).Item("Remarks"))
+                    .Remarks = Trim(HelpDT.Rows(0).Item("Remarks").ToString)
                     .Type = Trim(HelpDT.Rows(0).Item("Type"))
                     .Consignee_Id = Val(HelpDT.Rows(0).Item("Consignee_Id"))
                     .Consignee_Name = Trim(HelpDT.Rows(0).Item("Consignee_Name"))
                     .Consignee_Code = Val(HelpDT.Rows(0).Item("Consignee_Code"))
-                    .Prefix = Trim(HelpDT.Rows(0).Item("Prefix"))
+                    .Prefix = Trim(HelpDT.Rows(0).Item("Prefix").ToString)
                     .CurrencyId = Val(HelpDT.Rows(0).Item("CurrencyId"))
                     .Currency = Trim(HelpDT.Rows(0).Item("Currency"))
                     .CBranch_Id = Trim(HelpDT.Rows(0).Item("CBranch_Id"))
@@ -251,6 +251,7 @@ Partial Public Class clsGblSearch
         Catch ex As Exception
             ' The exception text is shown to the user and is not rethrown, so the caller only ever
             ' receives Returninfo.
+            Returninfo.Ret = False
             MsgBox(ex.ToString)
         End Try
         Return Returninfo
