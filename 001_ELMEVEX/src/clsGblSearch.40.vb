@@ -241,8 +241,6 @@ Partial Public Class clsGblSearch
             " on CO.Consignee_Id=SBH.Consignee_Id " & _
             " left outer join ELMEVEX_USER_MST UM on SBH.SalesManId=UM.User_Id " & _
             " left outer join ELMEVEX_Customer_Mst BR on SBH.Bank_Id=BR.Customer_Id" & _
-            " left outer join tbl_CustomerLog_dtl as CL on CL.Customer_Id = SBH.Customer_Id" & _
-            " left outer join ELMEVEX_USER_MST as UMM on CL.userID = UMM.User_Id" & _
             " left outer join ELMEVEX_COMPANY_WAREHOUSE as WR on SBH.Warehouse_Id=WR.Warehouse_Id," & _
         " ELMEVEX_Customer_Mst as CM,CurrencyMaster as CU,ELMEVEX_COMPANY_BRANCH as BRL " & _
              " where SBH.Customer_Id=CM.Customer_Id and SBH.CurrencyId=CU.CurrencyId and SBH.CBranch_Id=BRL.Branch_Id "
@@ -328,9 +326,9 @@ Partial Public Class clsGblSearch
                     ELMEVEX_SalesBillTypeMulti.Customer_Id(i) = Val(HelpDT.Rows(i).Item("Customer_Id"))
                     ELMEVEX_SalesBillTypeMulti.Customer_Name(i) = Trim(HelpDT.Rows(i).Item("Customer_Name"))
                     ELMEVEX_SalesBillTypeMulti.Branch_Id(i) = Val(HelpDT.Rows(i).Item("Branch_Id"))
-                    ELMEVEX_SalesBillTypeMulti.Department(i) = Trim(HelpDT.Rows(i).Item("Department"))
-                    ELMEVEX_SalesBillTypeMulti.Order_Reference_No(i) = Trim(HelpDT.Rows(i).Item("Order_Reference_No"))
-                    ELMEVEX_SalesBillTypeMulti.Order_Reference_Date(i) = Trim(HelpDT.Rows(i).Item("Order_Reference_Date"))
+                    ELMEVEX_SalesBillTypeMulti.Department(i) = Trim(HelpDT.Rows(i).Item("Department").ToString)
+                    ELMEVEX_SalesBillTypeMulti.Order_Reference_No(i) = Trim(HelpDT.Rows(i).Item("Order_Reference_No").ToString)
+                    ELMEVEX_SalesBillTypeMulti.Order_Reference_Date(i) = Trim(HelpDT.Rows(i).Item("Order_Reference_Date").ToString)
                     ELMEVEX_SalesBillTypeMulti.Total_Amount(i) = Val(HelpDT.Rows(i).Item("Total_Amount"))
                     ELMEVEX_SalesBillTypeMulti.Discount_Amount(i) = Val(HelpDT.Rows(i).Item("Discount_Amount"))
                     ELMEVEX_SalesBillTypeMulti.VAT_Amount(i) = Val(HelpDT.Rows(i).Item("VAT_Amount"))
@@ -344,7 +342,7 @@ Partial Public Class clsGblSearch
                     ELMEVEX_SalesBillTypeMulti.Credit_Note_Amount(i) = Val(HelpDT.Rows(i).Item("Update_Credit_Note_Amount"))
                     'Balace Amount is EXCH_NETAMOUT - EXCH_RECEIVED - AND CREDIT NT MSG BOX NON DOMESTIC CUSTOMER
                     ELMEVEX_SalesBillTypeMulti.Balance_Amount(i) = (Val(HelpDT.Rows(i).Item("Net_Amount")) * Val(HelpDT.Rows(i).Item("EXCHANGE_RATE"))) - (Val(HelpDT.Rows(i).Item("Update_Received_Amount")) + Val(HelpDT.Rows(i).Item("Update_Credit_Note_Amount")))
-                    ELMEVEX_SalesBillTypeMulti.Remarks(i) = Trim(HelpDT.Rows(i).Item("Remarks"))
+                    ELMEVEX_SalesBillTypeMulti.Remarks(i) = Trim(HelpDT.Rows(i).Item("Remarks").ToString)
                     ELMEVEX_SalesBillTypeMulti.Type(i) = Trim(HelpDT.Rows(i).Item("Type"))
                     ELMEVEX_SalesBillTypeMulti.Consignee_Id(i) = Val(HelpDT.Rows(i).Item("Consignee_Id"))
                     ELMEVEX_SalesBillTypeMulti.Consignee_Name(i) = Trim(HelpDT.Rows(i).Item("Consignee_Name"))
