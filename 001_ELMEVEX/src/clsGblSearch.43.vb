@@ -32,7 +32,7 @@ Partial Public Class clsGblSearch
         StrColName(21) = "Product_Details_Description"
 
         StrColCap(0) = "PO Id" : StrColCap(1) = "PO No" : StrColCap(2) = "PO Date" : StrColCap(3) = "Supplier Id" : StrColCap(4) = "Supplier Name" : StrColCap(5) = "Supplier Code" : StrColCap(6) = "Remarks" : StrColCap(7) = "Total Amount" : StrColCap(8) = "Discount Amount"
-        StrColCap(9) = "VAT Amount" : StrColCap(10) = "CST Amount" : StrColCap(11) = "Net Amount" : StrColCap(12) = "CurrencyId" : StrColCap(13) = "Currency" : StrColName(14) = "Branch_Id" : StrColName(15) = "Branch_Name" : StrColCap(16) = "AmountinAED"
+        StrColCap(9) = "VAT Amount" : StrColCap(10) = "CST Amount" : StrColCap(11) = "Net Amount" : StrColCap(12) = "CurrencyId" : StrColCap(13) = "Currency" : StrColCap(14) = "Branch Id" : StrColCap(15) = "Branch Name" : StrColCap(16) = "AmountinAED"
         StrColCap(17) = "EXCHANGE_RATE"
         StrColCap(18) = "Category_Id"
         StrColCap(19) = "Category_Description"
@@ -65,7 +65,7 @@ Partial Public Class clsGblSearch
                 .Supplier_Id = Val(HelpDT.Rows(0).Item("SUPPLIER_ID"))
                 .Supplier_Name = Trim(HelpDT.Rows(0).Item("Customer_Name"))
                 .Supplier_Code = Val(HelpDT.Rows(0).Item("Customer_Code"))
-                .Remarks = Trim(HelpDT.Rows(0).Item("REMARKS"))
+                .Remarks = Trim(HelpDT.Rows(0).Item("REMARKS") & "")
                 .Total_Amount = Val(HelpDT.Rows(0).Item("TOTAL_AMOUNT"))
                 .Discount_Amount = Val(HelpDT.Rows(0).Item("DISCOUNT_AMOUNT"))
                 .VAT_Amount = Val(HelpDT.Rows(0).Item("VAT_AMOUNT"))
@@ -88,6 +88,7 @@ Partial Public Class clsGblSearch
 
             End With
         Catch Ex As Exception
+            ELMEVEX_POHelpProduct.Ret = False
             MsgBox(Ex.ToString)
         End Try
 
