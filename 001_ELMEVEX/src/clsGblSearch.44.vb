@@ -193,7 +193,7 @@ Partial Public Class clsGblSearch
                     .Supplier_Id = Val(HelpDT.Rows(0)("Supplier_Id"))
                     .Supplier_Code = Trim(HelpDT.Rows(0)("Customer_Code"))
                     .Supplier_Name = Trim(HelpDT.Rows(0)(7))
-                    .Remarks = Trim(HelpDT.Rows(0)("Remarks"))
+                    .Remarks = Trim(HelpDT.Rows(0)("Remarks") & "")
                     .VatAmt = Val(HelpDT.Rows(0)("VatAmt"))
                     .CstAmt = Val(HelpDT.Rows(0)("CstAmt"))
                     .DiscAmt = Val(HelpDT.Rows(0)("DiscAmt"))
@@ -232,16 +232,18 @@ Partial Public Class clsGblSearch
                     .Roundoff = Trim(HelpDT.Rows(0)("RoundOff"))
                     .RoundoffAmt = Val(HelpDT.Rows(0)("RoundOffAmt"))
 
-                    .RegisterType = Trim(HelpDT.Rows(0)("RegisterType"))
+                    .RegisterType = Trim(HelpDT.Rows(0)("RegisterType") & "")
                     .Roundoffstatus = Trim(HelpDT.Rows(0)("Round_off_status"))
                     .UpdatedinTally = Trim(HelpDT.Rows(0)("Updated_In_Tally"))
-                    .IGSTApplicable = Trim(HelpDT.Rows(0)("IGSTApplicable"))
+                    .IGSTApplicable = Trim(HelpDT.Rows(0)("IGSTApplicable") & "")
                     .Total_FreightCharges = Val(HelpDT.Rows(0)("Total_FreightCharges"))
                     .LandingCost = Val(HelpDT.Rows(0)("LandingCost"))
                 End If
             Catch ex As Exception
+                .Ret = False
                 MsgBox(ex.ToString)
             End Try
+            HlpForm.Dispose()
         End With
         Return LocalELMEVEX_PurchaseBill
 
