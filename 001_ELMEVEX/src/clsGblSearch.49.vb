@@ -80,12 +80,12 @@ Partial Public Class clsGblSearch
                 objPOReceipt.PO_Receipt_Id = Val(HelpDT.Rows(0).Item("PO_Receipt_Id"))
                 objPOReceipt.PO_Receipt_No = Val(HelpDT.Rows(0).Item("PO_Receipt_No"))
                 objPOReceipt.PO_Receipt_Date = Trim(HelpDT.Rows(0).Item("PO_Receipt_Date"))
-                objPOReceipt.DC_No = Trim(HelpDT.Rows(0).Item("DC_NO"))
-                objPOReceipt.DC_Date = Trim(HelpDT.Rows(0).Item("DC_Date"))
+                objPOReceipt.DC_No = Trim(HelpDT.Rows(0).Item("DC_NO").ToString)
+                objPOReceipt.DC_Date = Trim(HelpDT.Rows(0).Item("DC_Date").ToString)
                 objPOReceipt.Supplier_Id = Val(HelpDT.Rows(0).Item("SUPPLIER_ID"))
                 objPOReceipt.Supplier_Name = Trim(HelpDT.Rows(0).Item(7))
                 objPOReceipt.Supplier_Code = Val(HelpDT.Rows(0).Item(6))
-                objPOReceipt.Remarks = Trim(HelpDT.Rows(0).Item("REMARKS"))
+                objPOReceipt.Remarks = Trim(HelpDT.Rows(0).Item("REMARKS").ToString)
 
                 objPOReceipt.Total_Amount = Val(HelpDT.Rows(0).Item("TOTAL_AMOUNT"))
                 objPOReceipt.Net_Amount = Val(HelpDT.Rows(0).Item("Net_Amount"))
@@ -98,6 +98,7 @@ Partial Public Class clsGblSearch
                 objPOReceipt.Product_Details_Description = Trim(HelpDT.Rows(0).Item("Product_Details_Description"))
             End If
         Catch ex As Exception
+            objPOReceipt.Ret = False
             MsgBox(ex.ToString)
         End Try
 
