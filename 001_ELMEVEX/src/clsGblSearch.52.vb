@@ -85,8 +85,8 @@ Partial Public Class clsGblSearch
             If HelpDT.Rows.Count <> 0 Then
                 ELMEVEX_CreditNoteHelp.Ret = True
                 ELMEVEX_CreditNoteHelp.Credit_Note_Id = Val(HelpDT.Rows(0).Item("CREDIT_NOTE_ID"))
-                ' Trim throws on a NULL column. The Catch then shows the message, Ret is already
-                ' True, and the fields after the failing one are not set.
+                ' Trim throws on a NULL column. The Catch then shows the message and sets Ret back
+                ' to False, so the fields after the failing one are not used.
                 ELMEVEX_CreditNoteHelp.Credit_Note_No = Trim(HelpDT.Rows(0).Item("CREDIT_NOTE_NO"))
                 ' Read by position, so CREDIT_NOTE_DATE must stay the fourth column of the SELECT.
                 ELMEVEX_CreditNoteHelp.Credit_Note_Date = Trim(HelpDT.Rows(0).Item(3))
@@ -95,7 +95,7 @@ Partial Public Class clsGblSearch
                 ' 0.
                 ELMEVEX_CreditNoteHelp.Customer_Code = Val(HelpDT.Rows(0).Item("Customer_Code"))
                 ELMEVEX_CreditNoteHelp.Customer_Name = Trim(HelpDT.Rows(0).Item("CUSTOMER_NAME"))
-                ELMEVEX_CreditNoteHelp.Remarks = Trim(HelpDT.Rows(0).Item("REMARKS"))
+                ELMEVEX_CreditNoteHelp.Remarks = Trim(HelpDT.Rows(0).Item("REMARKS") & "")
                 ELMEVEX_CreditNoteHelp.Type = Trim(HelpDT.Rows(0).Item("TYPE"))
                 ELMEVEX_CreditNoteHelp.Prefix = Trim(HelpDT.Rows(0).Item("Prefix"))
                 ELMEVEX_CreditNoteHelp.Branch_Id = Val(HelpDT.Rows(0).Item("Branch_Id"))
@@ -103,10 +103,11 @@ Partial Public Class clsGblSearch
 
                 ELMEVEX_CreditNoteHelp.Approve = Trim(HelpDT.Rows(0).Item("Approve"))
                 ELMEVEX_CreditNoteHelp.ApprovedBy = Val(HelpDT.Rows(0).Item("ApprovedBy"))
-                ELMEVEX_CreditNoteHelp.ApprovedDate = Trim(HelpDT.Rows(0).Item("ApprovedDate"))
+                ELMEVEX_CreditNoteHelp.ApprovedDate = Trim(HelpDT.Rows(0).Item("ApprovedDate") & "")
 
             End If
         Catch Ex As Exception
+            ELMEVEX_CreditNoteHelp.Ret = False
             MsgBox(Ex.ToString)
         End Try
     End Function
@@ -189,15 +190,16 @@ Partial Public Class clsGblSearch
                 ELMEVEX_DebitNoteHelp.Supplier_Id = Val(HelpDT.Rows(0).Item("SUPPLIER_ID"))
                 ELMEVEX_DebitNoteHelp.Supplier_Code = Val(HelpDT.Rows(0).Item("SUPPLIER_CODE"))
                 ELMEVEX_DebitNoteHelp.Supplier_Name = Trim(HelpDT.Rows(0).Item("SUPPLIER_NAME"))
-                ELMEVEX_DebitNoteHelp.Remarks = Trim(HelpDT.Rows(0).Item("REMARKS"))
+                ELMEVEX_DebitNoteHelp.Remarks = Trim(HelpDT.Rows(0).Item("REMARKS") & "")
                 ELMEVEX_DebitNoteHelp.Branch_Id = Val(HelpDT.Rows(0).Item("Branch_Id"))
                 ELMEVEX_DebitNoteHelp.Branch_Name = Trim(HelpDT.Rows(0).Item("Branch_Name"))
 
                 ELMEVEX_DebitNoteHelp.Approve = Trim(HelpDT.Rows(0).Item("Approve"))
-                ELMEVEX_DebitNoteHelp.ApproveDate = Trim(HelpDT.Rows(0).Item("ApproveDate"))
+                ELMEVEX_DebitNoteHelp.ApproveDate = Trim(HelpDT.Rows(0).Item("ApproveDate") & "")
                 ELMEVEX_DebitNoteHelp.Approve_By = Val(HelpDT.Rows(0).Item("Approve_By"))
             End If
         Catch Ex As Exception
+            ELMEVEX_DebitNoteHelp.Ret = False
             MsgBox(Ex.ToString)
         End Try
     End Function
