@@ -28,6 +28,7 @@ Partial Public Class clsGblSearch
         Dim HP As frmHelp
         HP = New frmHelp
         If HP.PopulateControls(1, StrHelpCap, 1, Trim(StrDefText)) Then HP.ShowDialog()
+        HP.Dispose()
         'STE7 20160618
         Try
             If HelpDT.Rows.Count = 0 Then
@@ -81,7 +82,7 @@ Partial Public Class clsGblSearch
         Dim FC As Long = FirstColumn
         If Len(StrHelpCap) = 0 Then StrHelpCap = "Country(Master)"
         HP = New frmHelp
-        If HP.PopulateControls(0, StrHelpCap, 1, Trim(strDefText)) Then HP.ShowDialog()
+        If HP.PopulateControls(FC, StrHelpCap, 1, Trim(strDefText)) Then HP.ShowDialog()
         Try
             If HelpDT.Rows.Count = 0 Then Exit Function
             With CountryMaster
@@ -89,13 +90,14 @@ Partial Public Class clsGblSearch
                 .Currency = Trim(HelpDT.Rows(0)(0))
                 .CountryId = Val(HelpDT.Rows(0)(1))
                 .Country = Trim(HelpDT.Rows(0)(2))
-                .Symbol = Trim(HelpDT.Rows(0)(3))
+                .Symbol = Trim(HelpDT.Rows(0)(3) & "")
                 .dblExchange = Val(HelpDT.Rows(0)(4))
-                .IntegerPart = Trim(HelpDT.Rows(0)(5))
-                .RealPart = Trim(HelpDT.Rows(0)(6))
+                .IntegerPart = Trim(HelpDT.Rows(0)(5) & "")
+                .RealPart = Trim(HelpDT.Rows(0)(6) & "")
             End With
         Catch ex As Exception
             MsgBox(ex.ToString)
+            CountryMaster.Ret = False
         End Try
 
     End Function
@@ -130,7 +132,7 @@ Partial Public Class clsGblSearch
         Dim FC As Long = FirstColumn
         If Len(StrHelpCap) = 0 Then StrHelpCap = "Color(Master)"
         HP = New frmHelp
-        If HP.PopulateControls(1, "Color Help", 1, Trim(strDefText)) Then HP.ShowDialog()
+        If HP.PopulateControls(1, StrHelpCap, 1, Trim(strDefText)) Then HP.ShowDialog()
 
         Try
             If HelpDT.Rows.Count = 0 Then Exit Function
