@@ -102,6 +102,8 @@ Partial Public Class clsGblSearch
                  " F.Width,F.OpStock+F.StockQty+F.OpStockA+F.OpstockB+F.StockQtyA+F.StockQtyB as Stock,F.Reference as FabRef,0 as POSLNO, " & _
                   " F.OpStock+F.StockQty as StockQty,F.OpStockA+F.StockQtyA as StockQtyA,F.OpStockB+F.StockQtyB as StockQtyB " & _
                  " from FabricMst F  Where 1=1 " & strCond
+        Else
+            Exit Function
         End If
 
         Dim frmobjHelp As New frmHelp
@@ -112,8 +114,8 @@ Partial Public Class clsGblSearch
             ' set and the other fields stay at their defaults.
             If HelpDT.Rows.Count <> 0 Then
                 RegIssITemCode.Ret = True
-                ' A DBNull passed to Trim throws. The catch then shows the error, and the fields
-                ' already filled are returned with Ret already True.
+                ' A DBNull passed to Trim throws. The catch then shows the error and sets Ret back
+                ' to False.
                 RegIssITemCode.ItemCode = Trim(HelpDT.Rows(0)("ItemCode"))
                 RegIssITemCode.FabId = Val(HelpDT.Rows(0)("FabId"))
                 RegIssITemCode.FabType = Trim(HelpDT.Rows(0)("FabType"))
@@ -125,17 +127,18 @@ Partial Public Class clsGblSearch
                 RegIssITemCode.Color = Trim(HelpDT.Rows(0)("Color"))
                 RegIssITemCode.Width = Trim(HelpDT.Rows(0)("Width"))
                 RegIssITemCode.FabWeaveId = Val(HelpDT.Rows(0)("FabWeaveID"))
-                RegIssITemCode.FabWeaveType = Trim(HelpDT.Rows(0)("FabWeaveType"))
+                RegIssITemCode.FabWeaveType = Trim(HelpDT.Rows(0)("FabWeaveType") & "")
                 RegIssITemCode.Stock = Val(HelpDT.Rows(0)("Stock"))
                 RegIssITemCode.StockQty = Val(HelpDT.Rows(0)("StockQty"))
                 RegIssITemCode.StockQtyA = Val(HelpDT.Rows(0)("StockQtyA"))
                 RegIssITemCode.StockQtyB = Val(HelpDT.Rows(0)("StockQtyB"))
-                RegIssITemCode.FabRef = Trim(HelpDT.Rows(0)("FabRef"))
+                RegIssITemCode.FabRef = Trim(HelpDT.Rows(0)("FabRef") & "")
                 RegIssITemCode.POSLNO = Val(HelpDT.Rows(0)("POSLNO"))
 
             End If
         Catch ex As Exception
             MsgBox(ex.ToString)
+            RegIssITemCode.Ret = False
         End Try
     End Function
     Public Function FabHelpForrpt(Optional ByVal strDefText As String = "", Optional ByVal strCond As String = "") As FabItemType
