@@ -99,12 +99,12 @@ Partial Public Class clsGblSearch
                                        " From tblTrimMst T,tblContentMst C,tblTypeMSt M,tblCostTrimDtl as CT Where " & _
                                        " M.TypeID=T.TypeID And C.ContentID=T.ContentID And CT.Trimid=T.Trimid and T.Active='" & Trim(StrActive) & "' " & strCond
             Case "S"
-                If SelectType <> "C" Then
+                If SelectType <> "S" Then
                     Tds.Clear()
 
                     GuIdentity = "T"
                 End If
-                SelectType = "C"
+                SelectType = "S"
                 HelpQry = " Select Distinct ItemCode,UserCode, T.TrimID,M.ItemType as ItemType,T.TypeID as TypeID,C.Content as Content, " & _
                            " C.ContentID as ContentID,T.ItemDesc as ItemDesc,T.ITColor , " & _
                            " T.ItSize as ITSize, T.ITStyle as ItStyle, (T.OpStock + T.StockQty) as Stock,T.Rate,T.Unit,T.StockReq " & _
@@ -130,15 +130,16 @@ Partial Public Class clsGblSearch
                 TrimITemCode.TrimContent = Trim(HelpDT.Rows(0).Item("Content"))
                 TrimITemCode.ContentID = Val(HelpDT.Rows(0).Item("ContentId"))
                 TrimITemCode.TrimDesc = Trim(HelpDT.Rows(0).Item("ItemDesc"))
-                TrimITemCode.TrimSize = Trim(HelpDT.Rows(0).Item("ITSize"))
-                TrimITemCode.TrimColor = Trim(HelpDT.Rows(0).Item("ItColor"))
-                TrimITemCode.TrimStyle = Trim(HelpDT.Rows(0).Item("ItStyle"))
+                TrimITemCode.TrimSize = Trim(HelpDT.Rows(0).Item("ITSize") & "")
+                TrimITemCode.TrimColor = Trim(HelpDT.Rows(0).Item("ItColor") & "")
+                TrimITemCode.TrimStyle = Trim(HelpDT.Rows(0).Item("ItStyle") & "")
                 TrimITemCode.Stock = Val(HelpDT.Rows(0).Item("Stock"))
                 TrimITemCode.TrimRate = Val(HelpDT.Rows(0).Item("Rate"))
-                TrimITemCode.Unit = Trim(HelpDT.Rows(0).Item("Unit"))
+                TrimITemCode.Unit = Trim(HelpDT.Rows(0).Item("Unit") & "")
                 TrimITemCode.StockReq = Trim(HelpDT.Rows(0).Item("StockReq"))
             End If
         Catch ex As Exception
+            TrimITemCode.Ret = False
             MsgBox(ex.ToString)
         End Try
     End Function
