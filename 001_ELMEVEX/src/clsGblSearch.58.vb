@@ -135,8 +135,8 @@ Partial Public Class clsGblSearch
             ' is ever read.
             If HelpDT.Rows.Count Then
                 With ItemReturnCustomer
-                    ' Ret is set before any field is read. If a later read throws, the caller
-                    ' still gets Ret = True with only the earlier fields filled.
+                    ' Ret is set before any field is read. If a later read throws, the Catch
+                    ' sets it back to False.
                     .Ret = True
                     .Return_id = Val(HelpDT.Rows(0).Item("Return_id"))
                     .Return_no = Val(HelpDT.Rows(0).Item("Return_no"))
@@ -144,12 +144,12 @@ Partial Public Class clsGblSearch
                     .Sales_Bill_Date = Trim(HelpDT.Rows(0).Item("Sales_Bill_Date"))
                     .company_id = Val(HelpDT.Rows(0).Item("company_id"))
                     .Branch_id = Val(HelpDT.Rows(0).Item("Branch_id"))
-                    .Branch_Name = Trim(HelpDT.Rows(0).Item("Branch_Name"))
+                    .Branch_Name = Trim(HelpDT.Rows(0).Item("Branch_Name").ToString)
                     .Customer_id = Val(HelpDT.Rows(0).Item("Customer_id"))
                     .Customer_Name = Trim(HelpDT.Rows(0).Item("Customer_Name"))
                     .company_id = Val(HelpDT.Rows(0).Item("company_id"))
                     .Warehouse_id = Val(HelpDT.Rows(0).Item("Warehouse_id"))
-                    .Warehouse_Name = Trim(HelpDT.Rows(0).Item("Warehouse_Name"))
+                    .Warehouse_Name = Trim(HelpDT.Rows(0).Item("Warehouse_Name").ToString)
                     .CurrencyId = Val(HelpDT.Rows(0).Item("CurrencyId"))
                     .Currency = Trim(HelpDT.Rows(0).Item("Currency"))
                     .EXCHANGE_RATE = Val(HelpDT.Rows(0).Item("EXCHANGE_RATE"))
@@ -173,13 +173,14 @@ Partial Public Class clsGblSearch
                     .Round_off_status = Trim(HelpDT.Rows(0).Item("Round_off_status"))
                     .CNType = Trim(HelpDT.Rows(0).Item("CNType"))
                     .IGSTApplicable = Trim(HelpDT.Rows(0).Item("IGSTApplicable"))
-                    .RegisterType = Trim(HelpDT.Rows(0).Item("RegisterType"))
+                    .RegisterType = Trim(HelpDT.Rows(0).Item("RegisterType").ToString)
                     .OnAccount = Val(HelpDT.Rows(0).Item("OnAccount"))
                     .Return_DiscAmt = Val(HelpDT.Rows(0).Item("Return_DiscAmt"))
                     .Return_Discid = Val(HelpDT.Rows(0).Item("Return_Discid"))
                 End With
             End If
         Catch ex As Exception
+            ItemReturnCustomer.Ret = False
             ' Shows the full exception text, including the stack trace.
             MsgBox(ex.ToString)
         End Try
@@ -246,9 +247,9 @@ Partial Public Class clsGblSearch
                     .IPONO = Val(HelpDT.Rows(0).Item(0))
                     .JWPNo = Trim(HelpDT.Rows(0).Item(1))
                     .OurRefNo = Trim(HelpDT.Rows(0).Item(2))
-                    ' IpoDt is dd/mm/yyyy text, and its implicit conversion to DateTime follows
+                    ' IpoDt is dd/mm/yyyy text and is parsed with that exact pattern, whatever
                     ' the current culture's date order.
-                    .IPODate = Trim(HelpDT.Rows(0).Item("IpoDt"))
+                    .IPODate = DateTime.ParseExact(Trim(HelpDT.Rows(0).Item("IpoDt")), "dd/MM/yyyy", System.Globalization.CultureInfo.InvariantCulture)
                     .StyleNo = Trim(HelpDT.Rows(0).Item("StyleNo"))
                     .Fabric = Trim(HelpDT.Rows(0).Item("Fabric"))
                     ' These fields are assigned without Val or Trim, so they rely on the column
