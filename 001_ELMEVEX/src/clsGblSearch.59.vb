@@ -87,7 +87,7 @@ Partial Public Class clsGblSearch
                 ' returned as a string, not a Date.
                 JWPNOHelpOnly.IPODate = Trim(HelpDT.Rows(0)("IpoDt"))
                 JWPNOHelpOnly.StyleNo = Trim(HelpDT.Rows(0)("StyleNo"))
-                JWPNOHelpOnly.Fabric = Trim(HelpDT.Rows(0)("Fabric"))
+                JWPNOHelpOnly.Fabric = Trim(HelpDT.Rows(0)("Fabric") & "")
                 JWPNOHelpOnly.GarmentID = HelpDT.Rows(0)("GarmentID")
                 JWPNOHelpOnly.Garment = Trim(HelpDT.Rows(0)("Garment"))
                 JWPNOHelpOnly.SeasonID = HelpDT.Rows(0)("SeasonID")
@@ -105,12 +105,13 @@ Partial Public Class clsGblSearch
                 JWPNOHelpOnly.SamplesNo = Val(HelpDT.Rows(0)(17))
                 JWPNOHelpOnly.CostNo = Val(HelpDT.Rows(0)(18))
                 JWPNOHelpOnly.CostSno = Val(HelpDT.Rows(0)(19))
-                JWPNOHelpOnly.OrderNos = Trim(HelpDT.Rows(0)("BuyerOrderNos"))
+                JWPNOHelpOnly.OrderNos = Trim(HelpDT.Rows(0)("BuyerOrderNos") & "")
                 JWPNOHelpOnly.OrderType = Trim(HelpDT.Rows(0)("OrderType"))
                 JWPNOHelpOnly.DeptId = Val(HelpDT.Rows(0)("DivId"))
                 JWPNOHelpOnly.Department = Trim(HelpDT.Rows(0)("Division"))
             End If
         Catch ex As Exception
+            JWPNOHelpOnly.Ret = False
             MsgBox(ex.Message)
         End Try
     End Function
@@ -218,12 +219,12 @@ Partial Public Class clsGblSearch
                 CountryIpoHelp.OrderNo = Trim(HelpDT.Rows(0)(2))
                 CountryIpoHelp.Style = Trim(HelpDT.Rows(0)(3))
                 CountryIpoHelp.country = Trim(HelpDT.Rows(0)(4))
-                CountryIpoHelp.Dest = Trim(HelpDT.Rows(0)(5))
+                CountryIpoHelp.Dest = Trim(HelpDT.Rows(0)(5) & "")
                 CountryIpoHelp.Qty = Val(HelpDT.Rows(0)(6))
                 CountryIpoHelp.OrderSlno = Val(HelpDT.Rows(0)(7))
                 CountryIpoHelp.ConSlno = Val(HelpDT.Rows(0)(8))
                 CountryIpoHelp.DelDt = Trim(HelpDT.Rows(0)(9))
-                CountryIpoHelp.Article = Trim(HelpDT.Rows(0)(10))
+                CountryIpoHelp.Article = Trim(HelpDT.Rows(0)(10) & "")
                 CountryIpoHelp.Season = Trim(HelpDT.Rows(0)(11))
                 CountryIpoHelp.Garment = Trim(HelpDT.Rows(0)(12))
                 CountryIpoHelp.Buyer = Trim(HelpDT.Rows(0)(13))
@@ -237,6 +238,7 @@ Partial Public Class clsGblSearch
                 CountryIpoHelp.Ret = False
             End If
         Catch ex As Exception
+            CountryIpoHelp.Ret = False
             MsgBox(ex.ToString, MsgBoxStyle.Information, "Ipo Selection")
         End Try
     End Function
@@ -274,7 +276,11 @@ Partial Public Class clsGblSearch
         ' Distinct folds orders with several spec rows into one line.
         HelpQry = " Select Distinct Q.Orderid,Q.Ipono,Q.Orderno,Q.Style,Q.ArtNo, " & _
                           "Q.Buyer, Q.Company, CompanyId, BuyerId,Q.Country,Q.CountryID " & _
-                          " From QryBookedOrders Q,tblFabSpec S Where S.OrderID=Q.OrderID " & StrCond & " Order by Q.IPoNo Desc "
+                          " From QryBookedOrders Q,tblFabSpec S Where S.OrderID=Q.OrderID " & StrCond
+        If blnChkBuyerLog Then
+            HelpQry = HelpQry & " And Q.BuyerId in " & Trim(gblUserDet.strBuyerIds)
+        End If
+        HelpQry = HelpQry & " Order by Q.IPoNo Desc "
         Dim dsHelp As frmHelp = New frmHelp
         If dsHelp.PopulateControls(1, "IPO Selection", 1, Trim(StrDeftext), True) Then dsHelp.ShowDialog()
         Try
