@@ -160,9 +160,6 @@ Partial Public Class clsGblSearch
             HelpQry = HelpQry & " And Closed ='N'"
         End If
 
-        If Len(StrCond) > 0 Then
-            HelpQry = HelpQry & StrCond
-        End If
         HelpQry = HelpQry & " Order by Ipono Desc"
 
         Dim ipoRec As IPONO
@@ -242,7 +239,7 @@ Partial Public Class clsGblSearch
         ReDim StrColWidth(2)
 
         Dim ProdProcessType As ProdProcessTypeMulti
-        Dim StrCond As String = StrSerCond
+        Dim StrCond As String = ""
 
         StrColName(0) = "ProdName"
         StrColName(1) = "ProdProcessID"
