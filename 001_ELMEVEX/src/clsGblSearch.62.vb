@@ -130,7 +130,7 @@ Partial Public Class clsGblSearch
                   " Convert(varchar(10),FabLockDt,103)as FabLockDt, Convert(varchar(10),TrimLockDt,103)as TrimLockDt, Convert(varchar(10),IpoDt,103) as IpoDt, " & _
                   " PropSpec,Exchange,Curr,CostNo " & _
                   " From QryBookedOrders O " & _
-                  " Where 1 = 1 " & StrCond
+                  " Where 1 = 1 "
 
         If blnChkBuyerLog = True Then
             HelpQry = HelpQry & " And BuyerId in " & Trim(gblUserDet.strBuyerIds)
