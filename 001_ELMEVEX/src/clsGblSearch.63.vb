@@ -38,6 +38,7 @@ Partial Public Class clsGblSearch
         End If
         ret1 = FGen.PopulateControls(1, "IPO Selection", 1, Trim(StrDeftext), True)
         If ret1 = True Then FGen.ShowDialog()
+        FGen.Dispose()
         Try
             If HelpDT.Rows.Count <> 0 Then
                 EndorsIPOHelp.Orderid = HelpDT.Rows(0)("Orderid")
@@ -80,6 +81,7 @@ Partial Public Class clsGblSearch
         FGen = New frmHelp
         ret1 = FGen.PopulateControls(1, "IPO Selection", 1, Trim(StrDeftext), True)
         If ret1 = True Then FGen.ShowDialog()
+        FGen.Dispose()
         Try
             If HelpDT.Rows.Count <> 0 Then
                 GreyIPOHelp.Orderid = HelpDT.Rows(0)("Orderid")
@@ -124,6 +126,7 @@ Partial Public Class clsGblSearch
         FGen = New frmHelp
         ret1 = FGen.PopulateControls(1, "IPO Selection", 1, Trim(StrDeftext), True)
         If ret1 = True Then FGen.ShowDialog()
+        FGen.Dispose()
         Try
             If HelpDT.Rows.Count <> 0 Then
                 TrimGreyIPOHelp.Orderid = HelpDT.Rows(0)("Orderid")
@@ -198,6 +201,7 @@ Partial Public Class clsGblSearch
 
         ret1 = FGen.PopulateControls(0, "Factory Order Sheet HELP", 1, Trim(StrDeftext), True)
         If ret1 = True Then FGen.ShowDialog()
+        FGen.Dispose()
         Try
             If HelpDT.Rows.Count <> 0 Then
                 WOHelp.WONO = HelpDT.Rows(0)(0)
@@ -246,7 +250,7 @@ Partial Public Class clsGblSearch
         StrColName(9) = "BuyerID" : StrColCap(9) = "BuyerId" : StrColWidth(9) = 0
         StrColName(10) = "Company" : StrColCap(10) = "Company" : StrColWidth(10) = 100
         StrColName(11) = "CompanyId" : StrColCap(11) = "CompanyId" : StrColWidth(11) = 0
-        StrColName(12) = "OrderID" : StrColName(12) = "OrderID" : StrColWidth(12) = 0
+        StrColName(12) = "OrderID" : StrColCap(12) = "OrderID" : StrColWidth(12) = 0
 
         HelpQry = " Select Distinct B.WONO,Convert(Varchar(10),W.WoDt,103) as WoDt,G.AccName as unit,G.AccId as UnitID, " & _
                     " O.IPONO, O.OrderNo, O.Style, O.ArtNo, O.Buyer, O.BuyerId, O.Company, O.CompanyID, O.OrderID " & _
@@ -257,6 +261,7 @@ Partial Public Class clsGblSearch
         FGen = New frmHelp
         ret1 = FGen.PopulateControls(0, "Wo No HELP", 1, Trim(StrDeftext), True)
         If ret1 = True Then FGen.ShowDialog()
+        FGen.Dispose()
         Try
             If HelpDT.Rows.Count <> 0 Then
                 WOIssHelp.WONO = HelpDT.Rows(0)("WONO")
