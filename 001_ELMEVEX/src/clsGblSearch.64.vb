@@ -214,13 +214,14 @@ Partial Public Class clsGblSearch
                 ELMEVEX_Update_Ewaybill_Response_Help.Sales_Bill_No = Val(HelpDT.Rows(0)("Sales_Bill_No"))
                 ELMEVEX_Update_Ewaybill_Response_Help.Customer_Name = Trim(HelpDT.Rows(0)("Customer_Name"))
                 ELMEVEX_Update_Ewaybill_Response_Help.Customer_Id = Val(HelpDT.Rows(0)("Customer_Id"))
-                ELMEVEX_Update_Ewaybill_Response_Help.EwbNo = Trim(HelpDT.Rows(0)("EwbNo"))
-                ELMEVEX_Update_Ewaybill_Response_Help.EwbDt = Trim(HelpDT.Rows(0)("EwbDt"))
-                ELMEVEX_Update_Ewaybill_Response_Help.EwbValidTill = Trim(HelpDT.Rows(0)("EwbValidTill"))
+                ELMEVEX_Update_Ewaybill_Response_Help.EwbNo = Trim(Convert.ToString(HelpDT.Rows(0)("EwbNo")))
+                ELMEVEX_Update_Ewaybill_Response_Help.EwbDt = Trim(Convert.ToString(HelpDT.Rows(0)("EwbDt")))
+                ELMEVEX_Update_Ewaybill_Response_Help.EwbValidTill = Trim(Convert.ToString(HelpDT.Rows(0)("EwbValidTill")))
 
             End If
 
         Catch ex As Exception
+            ELMEVEX_Update_Ewaybill_Response_Help.Ret = False
             MsgBox(ex.ToString)
         End Try
 
