@@ -116,33 +116,31 @@ Partial Public Class clsGblSearch
         StrColName(2) = "FinFabric_Allocation_Date"
         StrColName(3) = "WoNo"
         StrColName(4) = "WoDt"
-        StrColName(5) = "RefNo"
-        StrColName(6) = "CompanyId"
-        StrColName(7) = "Company"
-        StrColName(8) = "AccName"
-        StrColName(9) = "AccId"
+        StrColName(5) = "CompanyId"
+        StrColName(6) = "Company"
+        StrColName(7) = "AccName"
+        StrColName(8) = "AccId"
 
         StrColCap(0) = "Allocation Id"
         StrColCap(1) = "Allocation No"
         StrColCap(2) = "Date"
         StrColCap(3) = "Wo No"
         StrColCap(4) = "Wo Date"
-        StrColCap(5) = "Ref No"
-        StrColCap(6) = "CompanyId"
-        StrColCap(7) = "Company"
-        StrColCap(8) = "Supplier"
-        StrColCap(9) = "Id"
+        StrColCap(5) = "CompanyId"
+        StrColCap(6) = "Company"
+        StrColCap(7) = "Supplier"
+        StrColCap(8) = "Id"
 
         StrColWidth(0) = 0
         StrColWidth(1) = 80
         StrColWidth(2) = 80
         StrColWidth(3) = 0
         StrColWidth(4) = 80
-        StrColWidth(5) = 100
-        StrColWidth(6) = 80
-        StrColWidth(7) = 0
+        StrColWidth(5) = 80
+        StrColWidth(6) = 0
+        StrColWidth(7) = 80
         StrColWidth(8) = 80
-        StrColWidth(9) = 80
+        StrColWidth(9) = 0
         StrColWidth(10) = 0
 
         HelpQry = " Select tblFinFabricAllocationHdr.FinFabric_Allocation_Id,tblFinFabricAllocationHdr.FinFabric_Allocation_No, " & _
