@@ -118,6 +118,7 @@ Partial Public Class clsGblSearch
         If Dbhelp.PopulateControls(0, "Fabric Receipt Help", 1, Trim(DefText), True) = True Then
             Dbhelp.ShowDialog()
         End If
+        Dbhelp.Dispose()
         Try
             ' An empty HelpDT means nothing was picked, and vReturn is returned untouched.
             If HelpDT.Rows.Count <> 0 Then
@@ -230,6 +231,7 @@ Partial Public Class clsGblSearch
         If Dbhelp.PopulateControls(0, "Fabric Receipt Help", 1, Trim(DefText), True) = True Then
             Dbhelp.ShowDialog()
         End If
+        Dbhelp.Dispose()
         Try
             If HelpDT.Rows.Count <> 0 Then
                 vReturn.ret = True
@@ -242,19 +244,20 @@ Partial Public Class clsGblSearch
                 vReturn.PoNo = Val(HelpDT.Rows(0).Item("PONO"))
                 vReturn.PoDt = Trim(HelpDT.Rows(0).Item("PoDt"))
                 vReturn.DelDt = Trim(HelpDT.Rows(0).Item("DelDt"))
-                vReturn.DcDt = Trim(HelpDT.Rows(0).Item("DcDt"))
+                vReturn.DcDt = Trim(HelpDT.Rows(0).Item("DcDt") & "")
                 vReturn.RecDt = Trim(HelpDT.Rows(0).Item("RecDt"))
                 vReturn.Vendor = Trim(HelpDT.Rows(0).Item("Vendor"))
                 vReturn.VendorId = Val(HelpDT.Rows(0).Item("VendorId"))
                 vReturn.Curr = Trim(HelpDT.Rows(0).Item("Curr"))
                 vReturn.PurType = Trim(HelpDT.Rows(0).Item("PurType"))
                 vReturn.PoType = Trim(HelpDT.Rows(0).Item("PoType"))
-                vReturn.DcNo = Trim(HelpDT.Rows(0).Item("DcNo"))
-                vReturn.Remarks = Trim(HelpDT.Rows(0).Item("Remarks"))
+                vReturn.DcNo = Trim(HelpDT.Rows(0).Item("DcNo") & "")
+                vReturn.Remarks = Trim(HelpDT.Rows(0).Item("Remarks") & "")
                 vReturn.ToUnit = Val(HelpDT.Rows(0).Item("ToUnit"))
                 vReturn.Company = Trim(HelpDT.Rows(0).Item("company"))
             End If
         Catch ex As Exception
+            vReturn.ret = False
             MsgBox(ex.ToString)
         End Try
         Return vReturn
@@ -352,6 +355,7 @@ Partial Public Class clsGblSearch
         If Dbhelp.PopulateControls(0, "Trim Receipt Help", 1, Trim(DefText), True) = True Then
             Dbhelp.ShowDialog()
         End If
+        Dbhelp.Dispose()
         Try
             If HelpDT.Rows.Count <> 0 Then
                 vReturn.ret = True
@@ -362,13 +366,13 @@ Partial Public Class clsGblSearch
                 vReturn.PoNo = Val(HelpDT.Rows(0).Item(12))
                 vReturn.PoDt = Trim(HelpDT.Rows(0).Item("PoDt"))
                 vReturn.DelDt = Trim(HelpDT.Rows(0).Item("DelDt"))
-                vReturn.DcDt = Trim(HelpDT.Rows(0).Item("DcDt"))
+                vReturn.DcDt = Trim(HelpDT.Rows(0).Item("DcDt") & "")
                 vReturn.RecDt = Trim(HelpDT.Rows(0).Item("RecDt"))
                 vReturn.Vendor = Trim(HelpDT.Rows(0).Item(5))
                 vReturn.VendorId = Val(HelpDT.Rows(0).Item("VendorId"))
                 vReturn.PoType = Trim(HelpDT.Rows(0).Item("PoType"))
-                vReturn.DcNo = Trim(HelpDT.Rows(0).Item("DcNo"))
-                vReturn.Remarks = Trim(HelpDT.Rows(0).Item("Remarks"))
+                vReturn.DcNo = Trim(HelpDT.Rows(0).Item("DcNo") & "")
+                vReturn.Remarks = Trim(HelpDT.Rows(0).Item("Remarks") & "")
                 vReturn.PurNo = Trim(HelpDT.Rows(0).Item("PurNo"))
                 vReturn.Company = Trim(HelpDT.Rows(0).Item(14))
                 vReturn.CompanyId = Val(HelpDT.Rows(0).Item("CompanyID"))
@@ -376,6 +380,7 @@ Partial Public Class clsGblSearch
 
             End If
         Catch ex As Exception
+            vReturn.ret = False
             MsgBox(ex.ToString)
         End Try
         Return vReturn
