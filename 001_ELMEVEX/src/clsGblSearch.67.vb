@@ -44,19 +44,20 @@ Partial Public Class clsGblSearch
                 MultiTrimRecHelp.PoNo = Val(HelpDT.Rows(0)("PONO"))
                 MultiTrimRecHelp.PoDt = Trim(HelpDT.Rows(0)("PoDt"))
                 MultiTrimRecHelp.DelDt = Trim(HelpDT.Rows(0)("DelDt"))
-                MultiTrimRecHelp.DcDt = Trim(HelpDT.Rows(0)("DcDt"))
-                MultiTrimRecHelp.RecDt = Trim(HelpDT.Rows(0)("RecDt"))
-                MultiTrimRecHelp.Vendor = Trim(HelpDT.Rows(0)(5))
+                MultiTrimRecHelp.DcDt = Trim(HelpDT.Rows(0)("DcDt").ToString)
+                MultiTrimRecHelp.RecDt = Trim(HelpDT.Rows(0)("RecDt").ToString)
+                MultiTrimRecHelp.Vendor = Trim(HelpDT.Rows(0)(5).ToString)
                 MultiTrimRecHelp.VendorId = Val(HelpDT.Rows(0)("VendorId"))
-                MultiTrimRecHelp.PoType = Trim(HelpDT.Rows(0)("PoType"))
-                MultiTrimRecHelp.DcNo = Trim(HelpDT.Rows(0)("DcNo"))
-                MultiTrimRecHelp.Remarks = Trim(HelpDT.Rows(0)(11))
+                MultiTrimRecHelp.PoType = Trim(HelpDT.Rows(0)("PoType").ToString)
+                MultiTrimRecHelp.DcNo = Trim(HelpDT.Rows(0)("DcNo").ToString)
+                MultiTrimRecHelp.Remarks = Trim(HelpDT.Rows(0)(11).ToString)
                 MultiTrimRecHelp.PurNo = Trim(HelpDT.Rows(0)("PurNo"))
-                MultiTrimRecHelp.Company = Trim(HelpDT.Rows(0)("Company"))
+                MultiTrimRecHelp.Company = Trim(HelpDT.Rows(0)("Company").ToString)
                 MultiTrimRecHelp.CompanyId = Val(HelpDT.Rows(0)("CompanyID"))
                 MultiTrimRecHelp.ToUnit = Val(HelpDT.Rows(0)("ToUnit"))
             End If
         Catch ex As Exception
+            MultiTrimRecHelp.ret = False
             MsgBox(ex.ToString)
         End Try
     End Function
