@@ -63,14 +63,15 @@ Partial Public Class clsGblSearch
                 RetVals.VendorId = Val(HelpDT.Rows(0).Item("VendorId"))
                 RetVals.Company = Trim(HelpDT.Rows(0).Item("Company"))
                 RetVals.CompanyID = Val(HelpDT.Rows(0).Item("CompanyID"))
-                RetVals.Purpose = Trim(HelpDT.Rows(0).Item("Purpose"))
+                RetVals.Purpose = Trim(HelpDT.Rows(0).Item("Purpose") & "")
                 RetVals.PoType = Trim(HelpDT.Rows(0).Item("Potype"))
                 RetVals.PurNo = Trim(HelpDT.Rows(0).Item("PurNo"))
             End If
         Catch ex As Exception
             ' A DBNull field passed to Trim or a missing column throws. The message is shown and
-            ' the partly filled RetVals is returned with Ret already True.
+            ' an empty RetVals is returned with Ret left at its default.
             MsgBox(ex.ToString)
+            RetVals = New TrimRetType
         End Try
         Return RetVals
     End Function
@@ -158,13 +159,13 @@ Partial Public Class clsGblSearch
                 RetVals.QcSno = Trim(HelpDT.Rows(0).Item("QcSNo"))
                 RetVals.QcNo = Val(HelpDT.Rows(0).Item("QcNO"))
                 RetVals.QcDt = Trim(HelpDT.Rows(0).Item("QcDt"))
-                RetVals.DcDt = Trim(HelpDT.Rows(0).Item("DcDt"))
+                RetVals.DcDt = Trim(HelpDT.Rows(0).Item("DcDt") & "")
                 RetVals.RecDt = Trim(HelpDT.Rows(0).Item("RecDt"))
                 ' Vendor is read by position, not by name, so Vendor must stay the fourth selected
                 ' column (index 3) in all three queries above: QcSNo, QcNo, QcDt, then Vendor.
                 RetVals.Vendor = Trim(HelpDT.Rows(0).Item(3))
                 RetVals.VendorId = Val(HelpDT.Rows(0).Item("VendorId"))
-                RetVals.Remarks = Trim(HelpDT.Rows(0).Item("Remarks"))
+                RetVals.Remarks = Trim(HelpDT.Rows(0).Item("Remarks") & "")
                 RetVals.Purno = Trim(HelpDT.Rows(0).Item("PurNo"))
                 RetVals.PONO = Val(HelpDT.Rows(0).Item("PONO"))
                 RetVals.RecSNo = Trim(HelpDT.Rows(0).Item("RecSno"))
@@ -175,6 +176,7 @@ Partial Public Class clsGblSearch
             End If
         Catch ex As Exception
             MsgBox(ex.ToString)
+            RetVals = New FabQcType
         End Try
         Return RetVals
     End Function
@@ -201,13 +203,13 @@ Partial Public Class clsGblSearch
                 RetVals.QcSno = Val(HelpDT.Rows(0).Item("QcSNo"))
                 RetVals.QcNo = Val(HelpDT.Rows(0).Item("QcNO"))
                 RetVals.QcDt = Trim(HelpDT.Rows(0).Item("QcDt"))
-                RetVals.DcDt = Trim(HelpDT.Rows(0).Item("DcDt"))
+                RetVals.DcDt = Trim(HelpDT.Rows(0).Item("DcDt") & "")
                 RetVals.RecDt = Trim(HelpDT.Rows(0).Item("RecDt"))
                 ' Read by position: index 4 is Vendor because Finyear sits at index 1 in this
                 ' query. Adding or moving a selected column ahead of it shifts this read.
                 RetVals.Vendor = Trim(HelpDT.Rows(0).Item(4))
                 RetVals.VendorId = Val(HelpDT.Rows(0).Item("VendorId"))
-                RetVals.Remarks = Trim(HelpDT.Rows(0).Item("Remarks"))
+                RetVals.Remarks = Trim(HelpDT.Rows(0).Item("Remarks") & "")
                 ' The query selects '' as PoNo here, so Val gives 0 for every row.
                 RetVals.PONO = Val(HelpDT.Rows(0).Item("PONO"))
                 RetVals.RecSNo = Val(HelpDT.Rows(0).Item("RecSNo"))
@@ -218,6 +220,7 @@ Partial Public Class clsGblSearch
             End If
         Catch ex As Exception
             MsgBox(ex.ToString)
+            RetVals = New FabQcType
         End Try
         Return RetVals
     End Function
