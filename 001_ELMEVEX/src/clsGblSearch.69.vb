@@ -42,7 +42,7 @@ Partial Public Class clsGblSearch
         StrColWidth(5) = 0 : StrColWidth(6) = 300 : StrColWidth(7) = 50 : StrColWidth(8) = 100 : StrColWidth(9) = 100 : StrColWidth(10) = 0
         StrColWidth(11) = 0 : StrColWidth(12) = 50 : StrColWidth(13) = 0
         If InStr(LCase(StrCond), "tounit") > 0 Then StrColWidth(14) = 0 Else StrColWidth(14) = 100
-        If type = 2 Then
+        If Val(type) = 2 Then
             HelpQry = " Select Distinct Q.QcsNo,Q.Finyear,QcNo,convert(char(10),QcDt,103) as QcDt,'' as Vendor,0 as VendorID, " & _
                     "Q.Remarks,R.Recsno,R.RecNo,convert(char(10),R.RecDt,103) as RecDt, " & _
                     " convert(char(10),R.DcDt,103) as DcDt,0 as PoNo,'J' as PoType, " & _
@@ -139,7 +139,7 @@ Partial Public Class clsGblSearch
 
         Dim mFabGrInterface As New FabGrType
         Dim ObjFrmHelp As New frmHelp
-        If ObjFrmHelp.PopulateControls(0, "Grey Receipt Help", 1, "", True) Then ObjFrmHelp.ShowDialog()
+        If ObjFrmHelp.PopulateControls(0, "Grey Receipt Help", 1, Trim(DefText), True) Then ObjFrmHelp.ShowDialog()
         Try
             If HelpDT.Rows.Count <> 0 Then
                 mFabGrInterface.ret = True
