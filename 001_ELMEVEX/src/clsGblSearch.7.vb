@@ -189,48 +189,48 @@ Partial Public Class clsGblSearch
                     ELMEVEX_CustomerHelpMulti.Customer_Id(i) = Val(HelpDT.Rows(i)("Customer_Id"))
                     ELMEVEX_CustomerHelpMulti.Customer_Name(i) = Trim(HelpDT.Rows(i)("Customer_Name"))
                     ELMEVEX_CustomerHelpMulti.Customer_Code(i) = Val(HelpDT.Rows(i)("Customer_Code"))
-                    ELMEVEX_CustomerHelpMulti.Contact_Person(i) = Trim(HelpDT.Rows(i)("Contact_Person"))
-                    ELMEVEX_CustomerHelpMulti.Type(i) = Trim(HelpDT.Rows(i)("Type"))
-                    ELMEVEX_CustomerHelpMulti.Address1(i) = Trim(HelpDT.Rows(i)("Address1"))
-                    ELMEVEX_CustomerHelpMulti.Address2(i) = Trim(HelpDT.Rows(i)("Address2"))
-                    ELMEVEX_CustomerHelpMulti.Area_Code(i) = Trim(HelpDT.Rows(i)("Area_Code"))
-                    ELMEVEX_CustomerHelpMulti.City(i) = Trim(HelpDT.Rows(i)("City"))
-                    ELMEVEX_CustomerHelpMulti.Zip_Code(i) = Trim(HelpDT.Rows(i)("Zip_Code"))
-                    ELMEVEX_CustomerHelpMulti.State(i) = Trim(HelpDT.Rows(i)("State"))
-                    ELMEVEX_CustomerHelpMulti.Country(i) = Trim(HelpDT.Rows(i)("Country"))
-                    ELMEVEX_CustomerHelpMulti.Phone(i) = Trim(HelpDT.Rows(i)("Phone"))
-                    ELMEVEX_CustomerHelpMulti.Fax(i) = Trim(HelpDT.Rows(i)("Fax"))
-                    ELMEVEX_CustomerHelpMulti.EmailId(i) = Trim(HelpDT.Rows(i)("EmailId"))
-                    ELMEVEX_CustomerHelpMulti.AccountsEmailId(i) = Trim(HelpDT.Rows(i)("AccountsMailId"))
-                    ELMEVEX_CustomerHelpMulti.PurchaseEmailId(i) = Trim(HelpDT.Rows(i)("PurchaseMailId"))
-                    ELMEVEX_CustomerHelpMulti.TIN_No(i) = Trim(HelpDT.Rows(i)("TIN_No"))
+                    ELMEVEX_CustomerHelpMulti.Contact_Person(i) = Trim(HelpDT.Rows(i)("Contact_Person").ToString)
+                    ELMEVEX_CustomerHelpMulti.Type(i) = Trim(HelpDT.Rows(i)("Type").ToString)
+                    ELMEVEX_CustomerHelpMulti.Address1(i) = Trim(HelpDT.Rows(i)("Address1").ToString)
+                    ELMEVEX_CustomerHelpMulti.Address2(i) = Trim(HelpDT.Rows(i)("Address2").ToString)
+                    ELMEVEX_CustomerHelpMulti.Area_Code(i) = Trim(HelpDT.Rows(i)("Area_Code").ToString)
+                    ELMEVEX_CustomerHelpMulti.City(i) = Trim(HelpDT.Rows(i)("City").ToString)
+                    ELMEVEX_CustomerHelpMulti.Zip_Code(i) = Trim(HelpDT.Rows(i)("Zip_Code").ToString)
+                    ELMEVEX_CustomerHelpMulti.State(i) = Trim(HelpDT.Rows(i)("State").ToString)
+                    ELMEVEX_CustomerHelpMulti.Country(i) = Trim(HelpDT.Rows(i)("Country").ToString)
+                    ELMEVEX_CustomerHelpMulti.Phone(i) = Trim(HelpDT.Rows(i)("Phone").ToString)
+                    ELMEVEX_CustomerHelpMulti.Fax(i) = Trim(HelpDT.Rows(i)("Fax").ToString)
+                    ELMEVEX_CustomerHelpMulti.EmailId(i) = Trim(HelpDT.Rows(i)("EmailId").ToString)
+                    ELMEVEX_CustomerHelpMulti.AccountsEmailId(i) = Trim(HelpDT.Rows(i)("AccountsMailId").ToString)
+                    ELMEVEX_CustomerHelpMulti.PurchaseEmailId(i) = Trim(HelpDT.Rows(i)("PurchaseMailId").ToString)
+                    ELMEVEX_CustomerHelpMulti.TIN_No(i) = Trim(HelpDT.Rows(i)("TIN_No").ToString)
                     ELMEVEX_CustomerHelpMulti.Exceed_Days(i) = Val(HelpDT.Rows(i)("Exceed_Days"))
                     ELMEVEX_CustomerHelpMulti.Company_Id(i) = Val(HelpDT.Rows(i)("Company_Id"))
-                    ELMEVEX_CustomerHelpMulti.Common(i) = Trim(HelpDT.Rows(i)("Common"))
-                    ELMEVEX_CustomerHelpMulti.Active(i) = Trim(HelpDT.Rows(i)("Active"))
+                    ELMEVEX_CustomerHelpMulti.Common(i) = Trim(HelpDT.Rows(i)("Common").ToString)
+                    ELMEVEX_CustomerHelpMulti.Active(i) = Trim(HelpDT.Rows(i)("Active").ToString)
                     If HelpDT.Rows(i)("ZeroSales") = True Then
                         ELMEVEX_CustomerHelpMulti.ZeroSales(i) = Val(1)
                     Else
                         ELMEVEX_CustomerHelpMulti.ZeroSales(i) = Val(0)
                     End If
                     ELMEVEX_CustomerHelpMulti.Group_Id(i) = Val(HelpDT.Rows(i)("Group_Id"))
-                    ELMEVEX_CustomerHelpMulti.GroupName(i) = Trim(HelpDT.Rows(i)("GroupName"))
-                    ELMEVEX_CustomerHelpMulti.Under_GrpName(i) = Trim(HelpDT.Rows(i)("Under_GrpName"))
+                    ELMEVEX_CustomerHelpMulti.GroupName(i) = Trim(HelpDT.Rows(i)("GroupName").ToString)
+                    ELMEVEX_CustomerHelpMulti.Under_GrpName(i) = Trim(HelpDT.Rows(i)("Under_GrpName").ToString)
                     ELMEVEX_CustomerHelpMulti.OpeningBal(i) = Val(HelpDT.Rows(i)("OpeningBal"))
-                    ELMEVEX_CustomerHelpMulti.PANNo(i) = Trim(HelpDT.Rows(i)("PANNo"))
-                    ELMEVEX_CustomerHelpMulti.STNo(i) = Trim(HelpDT.Rows(i)("STNo"))
-                    ELMEVEX_CustomerHelpMulti.GSTNo(i) = Trim(HelpDT.Rows(i)("GSTNo"))
-                    ELMEVEX_CustomerHelpMulti.OpeningDate(i) = Trim(HelpDT.Rows(i)("OpeningDate"))
-                    ELMEVEX_CustomerHelpMulti.AccNo(i) = Trim(HelpDT.Rows(i)("AccNo"))
-                    ELMEVEX_CustomerHelpMulti.AccBranch(i) = Trim(HelpDT.Rows(i)("AccBranch"))
-                    ELMEVEX_CustomerHelpMulti.IFSCCode(i) = Trim(HelpDT.Rows(i)("IFSCCode"))
-                    ELMEVEX_CustomerHelpMulti.MICRCode(i) = Trim(HelpDT.Rows(i)("MICRCode"))
-                    ELMEVEX_CustomerHelpMulti.SwiftCode(i) = Trim(HelpDT.Rows(i)("SwiftCode"))
-                    ELMEVEX_CustomerHelpMulti.Promotional(i) = Trim(HelpDT.Rows(i)("Promotional"))
+                    ELMEVEX_CustomerHelpMulti.PANNo(i) = Trim(HelpDT.Rows(i)("PANNo").ToString)
+                    ELMEVEX_CustomerHelpMulti.STNo(i) = Trim(HelpDT.Rows(i)("STNo").ToString)
+                    ELMEVEX_CustomerHelpMulti.GSTNo(i) = Trim(HelpDT.Rows(i)("GSTNo").ToString)
+                    ELMEVEX_CustomerHelpMulti.OpeningDate(i) = Trim(HelpDT.Rows(i)("OpeningDate").ToString)
+                    ELMEVEX_CustomerHelpMulti.AccNo(i) = Trim(HelpDT.Rows(i)("AccNo").ToString)
+                    ELMEVEX_CustomerHelpMulti.AccBranch(i) = Trim(HelpDT.Rows(i)("AccBranch").ToString)
+                    ELMEVEX_CustomerHelpMulti.IFSCCode(i) = Trim(HelpDT.Rows(i)("IFSCCode").ToString)
+                    ELMEVEX_CustomerHelpMulti.MICRCode(i) = Trim(HelpDT.Rows(i)("MICRCode").ToString)
+                    ELMEVEX_CustomerHelpMulti.SwiftCode(i) = Trim(HelpDT.Rows(i)("SwiftCode").ToString)
+                    ELMEVEX_CustomerHelpMulti.Promotional(i) = Trim(HelpDT.Rows(i)("Promotional").ToString)
                     ELMEVEX_CustomerHelpMulti.CreditLimit(i) = Val(HelpDT.Rows(i)("CreditLimit"))
-                    ELMEVEX_CustomerHelpMulti.IssueDate(i) = Trim(HelpDT.Rows(i)("IssueDate"))
-                    ELMEVEX_CustomerHelpMulti.ExpiryDate(i) = Trim(HelpDT.Rows(i)("ExpiryDate"))
-                    ELMEVEX_CustomerHelpMulti.Bank(i) = Trim(HelpDT.Rows(i)("Bank"))
+                    ELMEVEX_CustomerHelpMulti.IssueDate(i) = Trim(HelpDT.Rows(i)("IssueDate").ToString)
+                    ELMEVEX_CustomerHelpMulti.ExpiryDate(i) = Trim(HelpDT.Rows(i)("ExpiryDate").ToString)
+                    ELMEVEX_CustomerHelpMulti.Bank(i) = Trim(HelpDT.Rows(i)("Bank").ToString)
                 Next
                 ELMEVEX_CustomerHelpMulti.Ret = True
             End If
@@ -259,8 +259,9 @@ Partial Public Class clsGblSearch
         StrColWidth(2) = 450
         StrColWidth(3) = 0
 
-        HelpQry = "select CL.userID,CL.Customer_Id,CL.Cutomer_Name,isnull(UM.Customer_Log,'') as Customer_Log from tbl_CustomerLog_dtl as CL left outer join ELMEVEX_USER_MST as UM on CL.userID = UM.User_Id where"
-        HelpQry += StrCond
+        HelpQry = "select CL.userID,CL.Customer_Id,CL.Cutomer_Name,isnull(UM.Customer_Log,'') as Customer_Log from tbl_CustomerLog_dtl as CL left outer join ELMEVEX_USER_MST as UM on CL.userID = UM.User_Id where 1=1 "
+        If Trim(StrCond) <> "" AndAlso Not Trim(StrCond).ToLower.StartsWith("and ") Then HelpQry += " and "
+        HelpQry += " " & StrCond
         HelpQry += " Order by CL.Cutomer_Name asc"
 
         Dim frmHelp As New frmHelp
@@ -342,12 +343,13 @@ Partial Public Class clsGblSearch
                 LedgerHelp.Credit = Val(HelpDT.Rows(0)("Credit"))
                 LedgerHelp.Debit = Val(HelpDT.Rows(0)("Debit"))
                 LedgerHelp.Balance = Trim(HelpDT.Rows(0)("Balance"))
-                LedgerHelp.GroupName = Trim(HelpDT.Rows(0)("GroupName")) '---25-04-2017
+                LedgerHelp.GroupName = Trim(HelpDT.Rows(0)("GroupName").ToString) '---25-04-2017
                 LedgerHelp.Group_Id = Val(HelpDT.Rows(0)("Group_Id")) '---26-04-2017
                 LedgerHelp.OnAccount = Val(HelpDT.Rows(0)("OnAccount")) '---13-06-2017
             End If
         Catch ex As Exception
             MsgBox(ex.ToString)
+            LedgerHelp.Ret = False
         End Try
     End Function
 End Class
