@@ -99,12 +99,13 @@ Partial Public Class clsGblSearch
                 MultiGreyRecHelp.Curr = Trim(HelpDT.Rows(0)("Curr"))
                 MultiGreyRecHelp.PurType = Trim(HelpDT.Rows(0)("PurType"))
                 MultiGreyRecHelp.PoType = Trim(HelpDT.Rows(0)("PoType"))
-                MultiGreyRecHelp.DcNo = Trim(HelpDT.Rows(0)("DcNo"))
-                MultiGreyRecHelp.Remarks = Trim(HelpDT.Rows(0)("Remarks"))
+                MultiGreyRecHelp.DcNo = Trim(HelpDT.Rows(0)("DcNo") & "")
+                MultiGreyRecHelp.Remarks = Trim(HelpDT.Rows(0)("Remarks") & "")
                 MultiGreyRecHelp.ToUnit = Val(HelpDT.Rows(0)("ToUnit"))
                 MultiGreyRecHelp.Company = Trim(HelpDT.Rows(0)("Company"))
             End If
         Catch ex As Exception
+            MultiGreyRecHelp.ret = False
             MsgBox(ex.ToString)
         End Try
     End Function
@@ -205,8 +206,8 @@ Partial Public Class clsGblSearch
                 MultiTrimGenRecHelp.Curr = Trim(HelpDT.Rows(0)("Curr"))
                 MultiTrimGenRecHelp.PurType = Trim(HelpDT.Rows(0)("PurType"))
                 MultiTrimGenRecHelp.PoType = Trim(HelpDT.Rows(0)("PoType"))
-                MultiTrimGenRecHelp.DcNo = Trim(HelpDT.Rows(0)("DcNo"))
-                MultiTrimGenRecHelp.Remarks = Trim(HelpDT.Rows(0)("Remarks"))
+                MultiTrimGenRecHelp.DcNo = Trim(HelpDT.Rows(0)("DcNo") & "")
+                MultiTrimGenRecHelp.Remarks = Trim(HelpDT.Rows(0)("Remarks") & "")
                 MultiTrimGenRecHelp.Company = Trim(HelpDT.Rows(0)("Company"))
                 MultiTrimGenRecHelp.CompanyId = Val(HelpDT.Rows(0)("CompanyID"))
                 MultiTrimGenRecHelp.ToUnit = Val(HelpDT.Rows(0)("ToUnit"))
@@ -214,6 +215,7 @@ Partial Public Class clsGblSearch
 
 
         Catch ex As Exception
+            MultiTrimGenRecHelp.ret = False
             MsgBox(ex.ToString)
         End Try
     End Function
