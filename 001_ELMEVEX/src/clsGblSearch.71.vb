@@ -110,7 +110,7 @@ Partial Public Class clsGblSearch
                 If HelpDT.Rows.Count <> 0 Then
                     ' Ret is set before any field is read. If a later Trim or Val throws, for
                     ' example on a NULL column, the message is shown and the function returns with
-                    ' Ret True and the remaining fields unset.
+                    ' Ret set back to False.
                     TrimGenRecHelp.ret = True
                     TrimGenRecHelp.RecSNo = Val(HelpDT.Rows(0).Item("RecSno"))
                     TrimGenRecHelp.RecNo = Val(HelpDT.Rows(0).Item("RecNO"))
@@ -119,22 +119,23 @@ Partial Public Class clsGblSearch
                     ' Reordering the SELECT list changes what lands here.
                     TrimGenRecHelp.PoNo = Val(HelpDT.Rows(0).Item(15))
                     TrimGenRecHelp.PoDt = Trim(HelpDT.Rows(0).Item("PoDt"))
-                    TrimGenRecHelp.DelDt = Trim(HelpDT.Rows(0).Item("DelDt"))
-                    TrimGenRecHelp.DcDt = Trim(HelpDT.Rows(0).Item("DcDt"))
+                    TrimGenRecHelp.DelDt = Trim(HelpDT.Rows(0).Item("DelDt") & "")
+                    TrimGenRecHelp.DcDt = Trim(HelpDT.Rows(0).Item("DcDt") & "")
                     TrimGenRecHelp.RecDt = Trim(HelpDT.Rows(0).Item("RecDt"))
                     TrimGenRecHelp.Vendor = Trim(HelpDT.Rows(0).Item(5))
                     TrimGenRecHelp.VendorId = Val(HelpDT.Rows(0).Item("VendorId"))
                     TrimGenRecHelp.Curr = Trim(HelpDT.Rows(0).Item("Curr"))
                     TrimGenRecHelp.PurType = Trim(HelpDT.Rows(0).Item("PurType"))
                     TrimGenRecHelp.PoType = Trim(HelpDT.Rows(0).Item("PoType"))
-                    TrimGenRecHelp.DcNo = Trim(HelpDT.Rows(0).Item("DcNo"))
-                    TrimGenRecHelp.Remarks = Trim(HelpDT.Rows(0).Item("Remarks"))
+                    TrimGenRecHelp.DcNo = Trim(HelpDT.Rows(0).Item("DcNo") & "")
+                    TrimGenRecHelp.Remarks = Trim(HelpDT.Rows(0).Item("Remarks") & "")
 
                     TrimGenRecHelp.Company = Trim(HelpDT.Rows(0).Item("Company"))
                     TrimGenRecHelp.CompanyId = Val(HelpDT.Rows(0).Item("CompanyID"))
                     TrimGenRecHelp.ToUnit = Val(HelpDT.Rows(0).Item("ToUnit"))
                 End If
             Catch ex As Exception
+                TrimGenRecHelp.ret = False
                 MsgBox(ex.ToString)
             End Try
         End With
