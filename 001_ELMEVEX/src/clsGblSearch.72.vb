@@ -99,6 +99,7 @@ Partial Public Class clsGblSearch
         If frmHelp1.PopulateControls(0, "Enquiry Help", 1, Trim(StrDefText), True) Then
             frmHelp1.ShowDialog()
         End If
+        frmHelp1.Dispose()
         Try
             If HelpDT.Rows.Count <> 0 Then
                 EnqHelp.Ret = True
