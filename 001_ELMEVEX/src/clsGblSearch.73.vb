@@ -31,20 +31,21 @@ Partial Public Class clsGblSearch
                 Ret.Counts = HelpDT.Rows(0).Item("Counts")
                 Ret.WeavenType = HelpDT.Rows(0).Item("WeavenType")
                 Ret.WeavenId = HelpDT.Rows(0).Item("WeavenId")
-                Ret.Color = HelpDT.Rows(0).Item("Color")
+                Ret.Color = HelpDT.Rows(0).Item("Color") & ""
                 Ret.Rate = HelpDT.Rows(0).Item("Rate")
                 Ret.OpStock = Val(HelpDT.Rows(0).Item("OpStock"))
                 Ret.StockQTy = Val(HelpDT.Rows(0).Item("StockQty"))
                 Ret.Active = HelpDT.Rows(0).Item("Active")
                 Ret.Unit = HelpDT.Rows(0).Item("Unit")
-                Ret.secUnit = HelpDT.Rows(0).Item("SecUnit")
+                Ret.secUnit = HelpDT.Rows(0).Item("SecUnit") & ""
                 Ret.ItemCode = HelpDT.Rows(0).Item("ItemCode")
-                Ret.USerCode = HelpDT.Rows(0).Item("USerCode")
-                Ret.WidthUnit = HelpDT.Rows(0).Item("WidthUnit")
-                Ret.Width = HelpDT.Rows(0).Item("GSM")
+                Ret.USerCode = HelpDT.Rows(0).Item("USerCode") & ""
+                Ret.WidthUnit = HelpDT.Rows(0).Item("WidthUnit") & ""
+                Ret.Width = HelpDT.Rows(0).Item("GSM") & ""
 
             End If
         Catch ex As Exception
+            Ret.Ret = False
             MsgBox(ex.ToString)
         End Try
         Return Ret
@@ -180,16 +181,17 @@ Partial Public Class clsGblSearch
                 Ret.CostNo = HelpDT.Rows(0).Item("CostNo")
                 Ret.CostDt = HelpDT.Rows(0).Item("CostDt")
                 Ret.Buyer = HelpDT.Rows(0).Item("Buyer")
-                Ret.Style = HelpDT.Rows(0).Item("Style")
-                Ret.Garment = HelpDT.Rows(0).Item("Garment")
-                Ret.Reference = HelpDT.Rows(0).Item("EnqRef")
+                Ret.Style = HelpDT.Rows(0).Item("Style") & ""
+                Ret.Garment = HelpDT.Rows(0).Item("Garment") & ""
+                Ret.Reference = HelpDT.Rows(0).Item("EnqRef") & ""
                 Ret.Fob = HelpDT.Rows(0).Item("ArrivedPrice")
-                Ret.OrderNo = HelpDT.Rows(0).Item("OrderNo")
+                Ret.OrderNo = HelpDT.Rows(0).Item("OrderNo") & ""
                 Ret.Company = HelpDT.Rows(0).Item("Company")
                 Ret.CompanyId = HelpDT.Rows(0).Item("CompanyId")
                 Ret.BuyerId = Val(HelpDT.Rows(0).Item("BuyerID"))
             End If
         Catch ex As Exception
+            Ret.Ret = False
             MsgBox(ex.ToString, MsgBoxStyle.Information, "Costing Help")
         End Try
         Return Ret
@@ -206,10 +208,10 @@ Partial Public Class clsGblSearch
         HelpQry = " Select PcostNo,convert(Varchar(10),CostDt,103) as CostDT,O.IPONO, " & _
             " O.OrderNo, O.Style, O.company, O.companyID, O.Buyer, O.BuyerID, P.ExRate,O.ORderID " & _
             " from tblPostCosthdr P,QryBookedOrders O " & _
-            " Where O.ORderID = P.OrderID Order by PcostNo Desc"
+            " Where O.ORderID = P.OrderID "
 
-        If Len(StrCond) > 0 Then HelpQry = HelpQry & " Where 1=1 " & StrCond
-        HelpQry = HelpQry & " Order by Costno desc"
+        If Len(StrCond) > 0 Then HelpQry = HelpQry & " " & StrCond
+        HelpQry = HelpQry & " Order by PcostNo Desc"
 
         Dim Ret As Costtype
         Dim objHelp As New frmHelp
