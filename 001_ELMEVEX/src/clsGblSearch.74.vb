@@ -21,7 +21,7 @@ Partial Public Class clsGblSearch
                  " 'No' " & _
                  " End " & _
                  " as Approval From CostHdr "
-        If Len(StrCond) > 0 Then HelpQry += " Where 1=1 " & StrCond
+        HelpQry += " Where 1=1 " & StrCond
 
         If blnChkBuyerLog Then
             HelpQry += " And BuyerId in " & Trim(gblUserDet.strBuyerIds)
