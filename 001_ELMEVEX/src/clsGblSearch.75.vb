@@ -14,6 +14,7 @@ Partial Public Class clsGblSearch
         If HlpFrm.PopulateControls(0, "Instruction Help", 1, "", True) Then
             HlpFrm.ShowDialog()
         End If
+        HlpFrm.Dispose()
         Try
             If HelpDT.Rows.Count <> 0 Then
                 Ins.Inst = HelpDT.Rows(0).Item("Ins")
@@ -75,7 +76,7 @@ Partial Public Class clsGblSearch
         StrColCap(0) = StrFldCaption
         StrColWidth(0) = 520
         If Len(Trim(StrGCond)) > 0 Then
-            If Left(Trim(StrGCond), 3) <> "and" Then
+            If LCase(Left(Trim(StrGCond), 3)) <> "and" Then
                 StrGCond = " and " & StrGCond
             End If
 
