@@ -83,7 +83,7 @@ Partial Public Class clsGblSearch
                   " Order by H.IssueNo Desc"
         Dim FromFabIssType As New FabIssType
         Dim nfrmHelp As New frmHelp
-        If nfrmHelp.PopulateControls(0, "Fabric Issues Help", 1, "", True) = True Then
+        If nfrmHelp.PopulateControls(0, "Fabric Issues Help", 1, Trim(DefText), True) = True Then
             nfrmHelp.ShowDialog()
         End If
         Try
@@ -97,8 +97,8 @@ Partial Public Class clsGblSearch
                 FromFabIssType.Unit = Trim(HelpDT.Rows(0).Item("Unit"))
                 FromFabIssType.unitId = Val(HelpDT.Rows(0).Item("UnitId"))
                 FromFabIssType.OrderNo = Trim(HelpDT.Rows(0).Item("OrderNo"))
-                FromFabIssType.Style = Trim(HelpDT.Rows(0).Item("Style"))
-                FromFabIssType.ArtNo = Trim(HelpDT.Rows(0).Item("ArtNo"))
+                FromFabIssType.Style = Trim(HelpDT.Rows(0).Item("Style") & "")
+                FromFabIssType.ArtNo = Trim(HelpDT.Rows(0).Item("ArtNo") & "")
                 FromFabIssType.IPONO = Val(HelpDT.Rows(0).Item("IPONO"))
                 FromFabIssType.OrderID = Val(HelpDT.Rows(0).Item("OrderId"))
                 FromFabIssType.Company = Trim(HelpDT.Rows(0).Item("Company"))
@@ -107,10 +107,11 @@ Partial Public Class clsGblSearch
                 FromFabIssType.BuyerId = Val(HelpDT.Rows(0).Item("BuyerId"))
                 FromFabIssType.Deliver = Trim(HelpDT.Rows(0).Item("Deliver"))
                 FromFabIssType.AccId = Val(HelpDT.Rows(0).Item("AccID"))
-                FromFabIssType.Remarks = Trim(HelpDT.Rows(0).Item("Remarks"))
+                FromFabIssType.Remarks = Trim(HelpDT.Rows(0).Item("Remarks") & "")
                 FromFabIssType.Garment = Trim(HelpDT.Rows(0).Item("garment"))
             End If
         Catch ex As Exception
+            FromFabIssType.Ret = False
             MsgBox(ex.ToString)
         End Try
         Return FromFabIssType
@@ -173,6 +174,7 @@ Partial Public Class clsGblSearch
         StrColWidth(8) = 100
         StrColWidth(9) = 100
         StrColWidth(10) = 100
+        StrColWidth(11) = 100
         StrColWidth(12) = 0
         StrColWidth(13) = 100
         StrColWidth(14) = 0
@@ -321,17 +323,18 @@ Partial Public Class clsGblSearch
                 FromFabIssType.Unit = Trim(HelpDT.Rows(0).Item("Unit"))
                 FromFabIssType.unitId = Val(HelpDT.Rows(0).Item("UnitId"))
                 FromFabIssType.OrderNo = Trim(HelpDT.Rows(0).Item("OrderNo"))
-                FromFabIssType.Style = Trim(HelpDT.Rows(0).Item("Style"))
-                FromFabIssType.ArtNo = Trim(HelpDT.Rows(0).Item("ArtNo"))
+                FromFabIssType.Style = Trim(HelpDT.Rows(0).Item("Style") & "")
+                FromFabIssType.ArtNo = Trim(HelpDT.Rows(0).Item("ArtNo") & "")
                 FromFabIssType.IPONO = Val(HelpDT.Rows(0).Item("IPONO"))
                 FromFabIssType.OrderID = Val(HelpDT.Rows(0).Item("OrderId"))
                 FromFabIssType.Company = Trim(HelpDT.Rows(0).Item("Company"))
                 FromFabIssType.CompanyId = Val(HelpDT.Rows(0).Item("CompanyID"))
                 FromFabIssType.Buyer = Trim(HelpDT.Rows(0).Item("Buyer"))
                 FromFabIssType.BuyerId = Val(HelpDT.Rows(0).Item("BuyerId"))
-                FromFabIssType.Remarks = Trim(HelpDT.Rows(0).Item("PuPose"))
+                FromFabIssType.Remarks = Trim(HelpDT.Rows(0).Item("PuPose") & "")
             End If
         Catch ex As Exception
+            FromFabIssType.Ret = False
             MsgBox(ex.ToString)
         End Try
         Return FromFabIssType
