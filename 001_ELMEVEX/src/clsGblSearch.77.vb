@@ -33,8 +33,9 @@ Partial Public Class clsGblSearch
 
             Try
                 If HelpDT.Rows.Count <> 0 Then
-                    .Ret = True : .PurNo = Trim(HelpDT.Rows(0).Item("PurNo"))
-                    .PONO = Val(HelpDT.Rows(0).Item("PoNo")) : .PoDt = Trim(HelpDT.Rows(0).Item("PoDt")) : .DelDt = Trim(HelpDT.Rows(0).Item("DelDt")) : .Vendor = Trim(HelpDT.Rows(0).Item("AccName")) : .vendorId = Val(HelpDT.Rows(0).Item("VendorId")) : .Company = Trim(HelpDT.Rows(0).Item("Company")) : .CompanyId = Val(HelpDT.Rows(0).Item("CompanyId"))
+                    .PurNo = Trim(HelpDT.Rows(0).Item("PurNo"))
+                    .PONO = Val(HelpDT.Rows(0).Item("PoNo")) : .PoDt = Trim(HelpDT.Rows(0).Item("PoDt")) : .DelDt = Trim(HelpDT.Rows(0).Item("DelDt") & "") : .Vendor = Trim(HelpDT.Rows(0).Item("AccName")) : .vendorId = Val(HelpDT.Rows(0).Item("VendorId")) : .Company = Trim(HelpDT.Rows(0).Item("Company")) : .CompanyId = Val(HelpDT.Rows(0).Item("CompanyId"))
+                    .Ret = True
                     Return HelpOperation
                 End If
 
@@ -130,7 +131,7 @@ Partial Public Class clsGblSearch
 
             Try
                 If HelpDT.Rows.Count <> 0 Then
-                    .Ret = True : .PurNo = Trim(HelpDT.Rows(0).Item("PurNo")) : .PONO = Val(HelpDT.Rows(0).Item("PoNo")) : .PoDt = Trim(HelpDT.Rows(0).Item("PoDt")) : .DelDt = Trim(HelpDT.Rows(0).Item("DelDt")) : .Reference = Trim(HelpDT.Rows(0).Item("Reference")) : .Vendor = Trim(HelpDT.Rows(0).Item("AccName")) : .vendorId = Val(HelpDT.Rows(0).Item("VendorId")) : .Company = Trim(HelpDT.Rows(0).Item("Company")) : .CompanyId = Val(HelpDT.Rows(0).Item("CompanyId")) : .PoType = Trim(HelpDT.Rows(0).Item("PoType")) : .PurType = Trim(HelpDT.Rows(0).Item("PurType")) : .Source = Trim(HelpDT.Rows(0).Item(8))
+                    .Ret = True : .PurNo = Trim(HelpDT.Rows(0).Item("PurNo")) : .PONO = Val(HelpDT.Rows(0).Item("PoNo")) : .PoDt = Trim(HelpDT.Rows(0).Item("PoDt")) : .DelDt = Trim(HelpDT.Rows(0).Item("DelDt")) : .Reference = Trim(HelpDT.Rows(0).Item("Reference")) : .Vendor = Trim(HelpDT.Rows(0).Item("AccName")) : .vendorId = Val(HelpDT.Rows(0).Item("VendorId")) : .Company = Trim(HelpDT.Rows(0).Item("Company")) : .CompanyId = Val(HelpDT.Rows(0).Item("CompanyId")) : .PoType = Trim(HelpDT.Rows(0).Item("PoType")) : .PurType = Trim(HelpDT.Rows(0).Item("PurType")) : .Source = Trim(HelpDT.Rows(0).Item(8)) : .Curr = Trim(HelpDT.Rows(0).Item("Curr"))
                     Return HelpOperation
                 End If
 
