@@ -69,20 +69,21 @@ Partial Public Class clsGblSearch
                 FabTyp.IPONO = Val(HelpDT.Rows(0).Item("IPoNo"))
                 FabTyp.OrderID = Val(HelpDT.Rows(0).Item("OrderID"))
                 FabTyp.OrderNo = Trim(HelpDT.Rows(0).Item("OrderNO"))
-                FabTyp.Style = Trim(HelpDT.Rows(0).Item("Style"))
-                FabTyp.ArtNo = Trim(HelpDT.Rows(0).Item("ArtNo"))
+                FabTyp.Style = Trim(HelpDT.Rows(0).Item("Style") & "")
+                FabTyp.ArtNo = Trim(HelpDT.Rows(0).Item("ArtNo") & "")
                 FabTyp.Company = Trim(HelpDT.Rows(0).Item("Company"))
                 FabTyp.CompanyId = Val(HelpDT.Rows(0).Item("companyID"))
                 FabTyp.Buyer = Trim(HelpDT.Rows(0).Item("Buyer"))
                 FabTyp.BuyerId = Val(HelpDT.Rows(0).Item("BuyerID"))
                 FabTyp.Unit = Trim(HelpDT.Rows(0).Item("Unit"))
                 FabTyp.unitId = Val(HelpDT.Rows(0).Item("UnitID"))
-                FabTyp.ProcessPoNo = Val(HelpDT.Rows(0).Item("ProcessPoNo"))
+                FabTyp.ProcessPoNo = Val(HelpDT.Rows(0).Item("ProcessPoNo") & "")
                 FabTyp.Vendor = Trim(HelpDT.Rows(0).Item("Vendor"))
                 FabTyp.vendorID = Val(HelpDT.Rows(0).Item("VendorID"))
             End If
 
         Catch ex As Exception
+            FabTyp.Ret = False
             MsgBox(ex.ToString)
         End Try
 
@@ -111,11 +112,11 @@ Partial Public Class clsGblSearch
         StrColCap(15) = "ProcessPoNo"
 
         StrColWidth(0) = 70 : StrColWidth(1) = 70 : StrColWidth(2) = 70
-        StrColWidth(3) = 0 : StrColWidth(4) = 100
-        StrColWidth(5) = 50 : StrColWidth(6) = 60
-        StrColWidth(7) = 100 : StrColWidth(8) = 0
-        StrColWidth(9) = 100 : StrColWidth(10) = 0
-        StrColWidth(11) = 100 : StrColWidth(12) = 0
+        StrColWidth(3) = 70 : StrColWidth(4) = 0
+        StrColWidth(5) = 100 : StrColWidth(6) = 50
+        StrColWidth(7) = 60 : StrColWidth(8) = 100
+        StrColWidth(9) = 0 : StrColWidth(10) = 100
+        StrColWidth(11) = 0 : StrColWidth(12) = 100
         StrColWidth(13) = 0 : StrColWidth(14) = 0
         StrColWidth(15) = 0
         If blnPoClose = True Then StrCOnd += " and P.PoClose='N'"
