@@ -53,7 +53,7 @@ Partial Public Class clsGblSearch
                     BomRecHelp.IssuesNo = Val(HelpDT.Rows(0).Item("IssuesNo"))
                     BomRecHelp.IssueNo = Val(HelpDT.Rows(0).Item("IssueNo"))
                     BomRecHelp.BomRecDt = Trim(HelpDT.Rows(0).Item("BomRecDt"))
-                    BomRecHelp.Remarks = Trim(HelpDT.Rows(0).Item("Remarks"))
+                    BomRecHelp.Remarks = Trim(HelpDT.Rows(0).Item("Remarks") & "")
                     BomRecHelp.Unit = Trim(HelpDT.Rows(0).Item("Unit"))
                     BomRecHelp.UnitId = Val(HelpDT.Rows(0).Item("UnitId"))
                     BomRecHelp.IssueDt = Trim(HelpDT.Rows(0).Item("IssueDt"))
@@ -61,8 +61,10 @@ Partial Public Class clsGblSearch
 
                 End If
             Catch ex As Exception
+                BomRecHelp.Ret = False
                 MsgBox(ex.ToString)
             End Try
+            .Dispose()
         End With
     End Function
     Public Function GenFabIss(ByVal DefText As String, ByVal StrCond As String) As GenFabIssHelp
@@ -116,15 +118,17 @@ Partial Public Class clsGblSearch
                     GenFabIss.unitId = Val(HelpDT.Rows(0).Item("UnitId"))
                     GenFabIss.Company = Trim(HelpDT.Rows(0).Item("Company"))
                     GenFabIss.CompanyId = Val(HelpDT.Rows(0).Item("CompanyID"))
-                    GenFabIss.Remarks = Trim(HelpDT.Rows(0).Item("Remarks"))
-                    GenFabIss.Refno = Val(HelpDT.Rows(0).Item("RefNo"))
-                    GenFabIss.RefType = Trim(HelpDT.Rows(0).Item("RefType"))
+                    GenFabIss.Remarks = Trim(HelpDT.Rows(0).Item("Remarks") & "")
+                    GenFabIss.Refno = Val(HelpDT.Rows(0).Item("RefNo") & "")
+                    GenFabIss.RefType = Trim(HelpDT.Rows(0).Item("RefType") & "")
 
 
                 End If
             Catch ex As Exception
+                GenFabIss.Ret = False
                 MsgBox(ex.ToString)
             End Try
+            .Dispose()
         End With
     End Function
     Public Function TrimITemCodeFilter(ByVal intType As Integer, ByVal lngOrderId As Long, Optional ByVal strDefText As String = "", Optional ByVal strCond As String = "", Optional ByVal IntDefCol As Integer = 0) As TrimCodeType
@@ -161,6 +165,7 @@ Partial Public Class clsGblSearch
             Catch ex As Exception
                 MsgBox(ex.ToString)
             End Try
+            .Dispose()
         End With
     End Function
     Public Function InvoiceHelp(ByVal DefText As String, ByVal StrCond As String) As LCType
@@ -204,12 +209,12 @@ Partial Public Class clsGblSearch
 
         HelpQry = " Select Distinct InvNo,InvID,Convert(varchar(10),InvDt,103) as InvDt,C.company,c.CompanyId,b.buyer,B.BuyerID,I.AgentID,Co.Buyer as Cons,Co.BuyerID as consID  from tblInvoicehdr I,tblCompanyMst C,tblBuyerMst B,tblBuyerMst CO  Where C.CompanyID=I.CompanyId And B.BuyerID=I.BuyerID And CO.BuyerID=I.ConsigneeID " & StrCond & " Order by InvID Desc"
         With New frmHelp
-            If .PopulateControls(1, "Invoice Help", 1, "", True) = True Then .ShowDialog()
+            If .PopulateControls(1, "Invoice Help", 1, Trim(DefText), True) = True Then .ShowDialog()
             Try
                 If HelpDT.Rows.Count <> 0 Then
                     InvoiceHelp.Ret = True
                     InvoiceHelp.InvNO = Trim(HelpDT.Rows(0).Item("InvNo"))
-                    InvoiceHelp.InvDt = CDate(HelpDT.Rows(0).Item("InvDt"))
+                    InvoiceHelp.InvDt = Trim(HelpDT.Rows(0).Item("InvDt"))
                     InvoiceHelp.InvId = Val(HelpDT.Rows(0).Item("InvID"))
                     InvoiceHelp.company = Trim(HelpDT.Rows(0).Item("Company"))
                     InvoiceHelp.CompanyId = Val(HelpDT.Rows(0).Item("companyID"))
@@ -224,6 +229,7 @@ Partial Public Class clsGblSearch
             Catch ex As Exception
                 MsgBox(ex.ToString)
             End Try
+            .Dispose()
         End With
 
     End Function
@@ -260,7 +266,7 @@ Partial Public Class clsGblSearch
         StrColWidth(8) = 0
         HelpQry = " Select ShipNo,InvNo,convert(varchar(10),Invdt,103) as InvDt,convert(varchar(10),EntryDt,103) as EntryDt,S.remarks,C.company,C.CompanyID,B.Buyer,B.BuyerID  from tblShipmentMst S,tblCompanyMst c,tblBuyerMst B  Where C.CompanyID = S.CompanyId And B.BuyerID = s.BuyerID " & StrCond & " Order by ShipNo Desc"
         With New frmHelp
-            If .PopulateControls(0, "Shipment Help", 1, "", True) = True Then .ShowDialog()
+            If .PopulateControls(0, "Shipment Help", 1, Trim(DefText), True) = True Then .ShowDialog()
             Try
                 If HelpDT.Rows.Count <> 0 Then
                     KShipHelp.Ret = True
@@ -278,6 +284,7 @@ Partial Public Class clsGblSearch
             Catch ex As Exception
                 MsgBox(ex.ToString)
             End Try
+            .Dispose()
         End With
     End Function
 
