@@ -83,32 +83,34 @@ Partial Public Class clsGblSearch
         If FRMHLP.PopulateControls(1, "Consignee Help", 1, Trim(StrDefText), True) = True Then
             FRMHLP.ShowDialog()
         End If
+        FRMHLP.Dispose()
         Try
             If HelpDT.Rows.Count <> 0 Then
                 type.Ret = True
-                type.Consignee_Id = Val(HelpDT.Rows(0).Item("Consignee_Id"))
-                type.Consignee_Name = Trim(HelpDT.Rows(0).Item("Consignee_Name"))
-                type.Consignee_Code = Val(HelpDT.Rows(0).Item("Consignee_Code"))
-                type.Customer_Id = Val(HelpDT.Rows(0).Item("Customer_Id"))
-                type.Contact_Person = Trim(HelpDT.Rows(0).Item("Contact_Person"))
-                type.Address1 = Trim(HelpDT.Rows(0).Item("Address1"))
-                type.Address2 = Trim(HelpDT.Rows(0).Item("Address2"))
-                type.Area_Code = Trim(HelpDT.Rows(0).Item("Area_Code"))
-                type.City = Trim(HelpDT.Rows(0).Item("City"))
-                type.Zip_Code = Trim(HelpDT.Rows(0).Item("Zip_Code"))
-                type.State = Trim(HelpDT.Rows(0).Item("State"))
-                type.Country = Trim(HelpDT.Rows(0).Item("Country"))
-                type.Phone = Trim(HelpDT.Rows(0).Item("Phone"))
-                type.Fax = Trim(HelpDT.Rows(0).Item("Fax"))
-                type.EmailId = Trim(HelpDT.Rows(0).Item("EmailId"))
-                type.TIN_No = Trim(HelpDT.Rows(0).Item("TIN_No"))
-                type.Company_Id = Trim(HelpDT.Rows(0).Item("Company_Id"))
-                type.Active = Trim(HelpDT.Rows(0).Item("Active"))
-                type.Customer_Code = Val(HelpDT.Rows(0).Item("Customer_Code"))
-                type.Customer_Name = Trim(HelpDT.Rows(0).Item("Customer_Name"))
+                type.Consignee_Id = Val(HelpDT.Rows(0).Item("Consignee_Id") & "")
+                type.Consignee_Name = Trim(HelpDT.Rows(0).Item("Consignee_Name") & "")
+                type.Consignee_Code = Val(HelpDT.Rows(0).Item("Consignee_Code") & "")
+                type.Customer_Id = Val(HelpDT.Rows(0).Item("Customer_Id") & "")
+                type.Contact_Person = Trim(HelpDT.Rows(0).Item("Contact_Person") & "")
+                type.Address1 = Trim(HelpDT.Rows(0).Item("Address1") & "")
+                type.Address2 = Trim(HelpDT.Rows(0).Item("Address2") & "")
+                type.Area_Code = Trim(HelpDT.Rows(0).Item("Area_Code") & "")
+                type.City = Trim(HelpDT.Rows(0).Item("City") & "")
+                type.Zip_Code = Trim(HelpDT.Rows(0).Item("Zip_Code") & "")
+                type.State = Trim(HelpDT.Rows(0).Item("State") & "")
+                type.Country = Trim(HelpDT.Rows(0).Item("Country") & "")
+                type.Phone = Trim(HelpDT.Rows(0).Item("Phone") & "")
+                type.Fax = Trim(HelpDT.Rows(0).Item("Fax") & "")
+                type.EmailId = Trim(HelpDT.Rows(0).Item("EmailId") & "")
+                type.TIN_No = Trim(HelpDT.Rows(0).Item("TIN_No") & "")
+                type.Company_Id = Val(HelpDT.Rows(0).Item("Company_Id") & "")
+                type.Active = Trim(HelpDT.Rows(0).Item("Active") & "")
+                type.Customer_Code = Val(HelpDT.Rows(0).Item("Customer_Code") & "")
+                type.Customer_Name = Trim(HelpDT.Rows(0).Item("Customer_Name") & "")
             End If
         Catch ex As System.Exception
             MsgBox(ex.ToString)
+            type.Ret = False
         End Try
         Return type
     End Function
@@ -149,6 +151,7 @@ Partial Public Class clsGblSearch
         If FRMHLP.PopulateControls(1, "Parameter Help", 1, Trim(StrDefText), True) = True Then
             FRMHLP.ShowDialog()
         End If
+        FRMHLP.Dispose()
         Try
             If HelpDT.Rows.Count <> 0 Then
                 typ.Ret = True
@@ -204,6 +207,7 @@ Partial Public Class clsGblSearch
         If FRMHLP.PopulateControls(1, "Tax Help", 1, Trim(StrDefText), True) = True Then
             FRMHLP.ShowDialog()
         End If
+        FRMHLP.Dispose()
         Try
             If HelpDT.Rows.Count <> 0 Then
                 type.Ret = True
@@ -258,6 +262,7 @@ Partial Public Class clsGblSearch
         If FRMHLP.PopulateControls(2, "UOM Help", 1, Trim(StrDefText), True) = True Then
             FRMHLP.ShowDialog()
         End If
+        FRMHLP.Dispose()
         Try
             If HelpDT.Rows.Count <> 0 Then
                 type.Ret = True
@@ -317,6 +322,7 @@ Partial Public Class clsGblSearch
         If FRMHLP.PopulateControls(2, "Product Category Help", 1, Trim(StrDefText), True) = True Then
             FRMHLP.ShowDialog()
         End If
+        FRMHLP.Dispose()
         Try
             If HelpDT.Rows.Count <> 0 Then
                 type.Ret = True
@@ -362,6 +368,7 @@ Partial Public Class clsGblSearch
         If FRMHLP.PopulateControls(1, "Brand Help", 1, Trim(StrDefText), True) = True Then
             FRMHLP.ShowDialog()
         End If
+        FRMHLP.Dispose()
         Try
             If HelpDT.Rows.Count <> 0 Then
                 type.Ret = True
@@ -417,6 +424,7 @@ Partial Public Class clsGblSearch
         If FRMHLP.PopulateControls(2, "Currency Help", 1, Trim(StrDefText), True) = True Then
             FRMHLP.ShowDialog()
         End If
+        FRMHLP.Dispose()
         Try
             If HelpDT.Rows.Count <> 0 Then
                 type.Ret = True
@@ -447,6 +455,7 @@ Partial Public Class clsGblSearch
         Dim type As ELMEVEX_UOMType
         Dim FRMHLP As New frmHelp
         If FRMHLP.PopulateControls(2, "Department Help", 1, Trim(StrDefText), True) = True Then FRMHLP.ShowDialog()
+        FRMHLP.Dispose()
         Try
             If HelpDT.Rows.Count <> 0 Then
                 type.Ret = True
@@ -469,6 +478,7 @@ Partial Public Class clsGblSearch
         Dim type As ELMEVEX_UOMType
         Dim FRMHLP As New frmHelp
         If FRMHLP.PopulateControls(2, "Designation Help", 1, Trim(StrDefText), True) = True Then FRMHLP.ShowDialog()
+        FRMHLP.Dispose()
         Try
             If HelpDT.Rows.Count <> 0 Then
                 type.Ret = True
@@ -494,6 +504,7 @@ Partial Public Class clsGblSearch
         Dim type As ELMEVEX_DriverType
         Dim FRMHLP As New frmHelp
         If FRMHLP.PopulateControls(2, "Driver Help", 1, Trim(StrDefText), True) = True Then FRMHLP.ShowDialog()
+        FRMHLP.Dispose()
         Try
             If HelpDT.Rows.Count <> 0 Then
                 type.Ret = True
@@ -521,6 +532,7 @@ Partial Public Class clsGblSearch
         Dim type As ELMEVEX_TransporterType
         Dim FRMHLP As New frmHelp
         If FRMHLP.PopulateControls(2, "Transporter Help", 1, Trim(StrDefText), True) = True Then FRMHLP.ShowDialog()
+        FRMHLP.Dispose()
         Try
             If HelpDT.Rows.Count <> 0 Then
                 type.Ret = True
@@ -558,6 +570,7 @@ Partial Public Class clsGblSearch
         Dim type As ELMEVEX_BankType
         Dim FRMHLP As New frmHelp
         If FRMHLP.PopulateControls(2, "Bank Help", 1, Trim(StrDefText), True) = True Then FRMHLP.ShowDialog()
+        FRMHLP.Dispose()
         Try
             If HelpDT.Rows.Count <> 0 Then
                 type.Ret = True
@@ -602,6 +615,7 @@ Partial Public Class clsGblSearch
         Dim type As ELMEVEX_BranchType
         Dim FRMHLP As New frmHelp
         If FRMHLP.PopulateControls(1, "Customer Branch Help", 1, Trim(StrDefText), True) = True Then FRMHLP.ShowDialog()
+        FRMHLP.Dispose()
         Try
             If HelpDT.Rows.Count <> 0 Then
                 type.Ret = True
