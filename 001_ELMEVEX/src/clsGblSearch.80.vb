@@ -24,17 +24,19 @@ Partial Public Class clsGblSearch
         If Frmobj.PopulateControls(0, "Order Help", 1, "", True) = True Then
             Frmobj.ShowDialog()
         End If
+        Frmobj.Dispose()
         Try
             If HelpDT.Rows.Count <> 0 Then
-                RetStruct.Ret = True : RetStruct.IpoNo = Val(HelpDT.Rows(0).Item(0)) : RetStruct.OrderNo = Trim(HelpDT.Rows(0).Item("ORderNO")) : RetStruct.OrderId = Val(HelpDT.Rows(0).Item("OrderID")) : RetStruct.Style = Trim(HelpDT.Rows(0).Item("Style"))
+                RetStruct.Ret = True : RetStruct.IpoNo = Val(HelpDT.Rows(0).Item(0)) : RetStruct.OrderNo = Trim(HelpDT.Rows(0).Item("ORderNO")) : RetStruct.OrderId = Val(HelpDT.Rows(0).Item("OrderID")) : RetStruct.Style = Trim(HelpDT.Rows(0).Item("Style") & "")
                 RetStruct.colorId = Trim(HelpDT.Rows(0).Item("ColorId")) : RetStruct.color = Trim(HelpDT.Rows(0).Item("Color")) : RetStruct.Country = Trim(HelpDT.Rows(0).Item("Country")) : RetStruct.countryId = Val(HelpDT.Rows(0).Item("CountryID"))
-                RetStruct.Dest = Trim(HelpDT.Rows(0).Item("Dest")) : RetStruct.Mode = Trim(HelpDT.Rows(0).Item("ShipMode")) : RetStruct.curr = Trim(HelpDT.Rows(0).Item("Curr")) : RetStruct.OrdQTy = Val(HelpDT.Rows(0).Item("OrderQty"))
+                RetStruct.Dest = Trim(HelpDT.Rows(0).Item("Dest") & "") : RetStruct.Mode = Trim(HelpDT.Rows(0).Item("ShipMode")) : RetStruct.curr = Trim(HelpDT.Rows(0).Item("Curr")) : RetStruct.OrdQTy = Val(HelpDT.Rows(0).Item("OrderQty"))
                 RetStruct.AlShipQty = Val(HelpDT.Rows(0).Item("alShipQty")) : RetStruct.ShipQty = Val(HelpDT.Rows(0).Item("ShipQty")) : RetStruct.BalQty = Val(HelpDT.Rows(0).Item("BalQty")) : RetStruct.Unit = Trim(HelpDT.Rows(0).Item("Unit"))
                 RetStruct.Rate = Val(HelpDT.Rows(0).Item("rate")) : RetStruct.Amount = Val(HelpDT.Rows(0).Item("Amount")) : RetStruct.Shiptype = Trim(HelpDT.Rows(0).Item("ShipType")) : RetStruct.Remarks = Trim(HelpDT.Rows(0).Item("Remarks"))
                 RetStruct.slno = Val(HelpDT.Rows(0).Item("SlNo")) : RetStruct.ID = Val(HelpDT.Rows(0).Item("ID")) : RetStruct.CancelQty = Val(HelpDT.Rows(0).Item("CancelQty"))
                 RetStruct.OrderDate = Trim(HelpDT.Rows(0).Item("OrderDt")) : RetStruct.ShipDate = Trim(HelpDT.Rows(0).Item("ShipDt"))
             End If
         Catch ex As Exception
+            RetStruct.Ret = False
             MsgBox(ex.ToString)
         End Try
         Return RetStruct
@@ -54,14 +56,16 @@ Partial Public Class clsGblSearch
         If Frmobj.PopulateControls(0, "Sampel Size Help", 1, "", True) = True Then
             Frmobj.ShowDialog()
         End If
+        Frmobj.Dispose()
         Try
             If HelpDT.Rows.Count <> 0 Then
                 RetStruct.Ret = True : RetStruct.ProgNo = Val(HelpDT.Rows(0).Item(0)) : RetStruct.EntryDt = Trim(HelpDT.Rows(0).Item("Entrydt")) : RetStruct.SampsNo = Val(HelpDT.Rows(0).Item("SamplesNo"))
                 RetStruct.SampNo = Val(HelpDT.Rows(0).Item("SampNo")) : RetStruct.SampDt = Trim(HelpDT.Rows(0).Item("Sampdt")) : RetStruct.JobNo = Val(HelpDT.Rows(0).Item("jobNo"))
-                RetStruct.jobDt = Trim(HelpDT.Rows(0).Item("JobDt")) : RetStruct.Buyer = Trim(HelpDT.Rows(0).Item("Buyer")) : RetStruct.BuyerId = Val(HelpDT.Rows(0).Item("BuyerID")) : RetStruct.OrderNo = Trim(HelpDT.Rows(0).Item("OrderNo"))
-                RetStruct.Style = Trim(HelpDT.Rows(0).Item("Style"))
+                RetStruct.jobDt = Trim(HelpDT.Rows(0).Item("JobDt") & "") : RetStruct.Buyer = Trim(HelpDT.Rows(0).Item("Buyer")) : RetStruct.BuyerId = Val(HelpDT.Rows(0).Item("BuyerID")) : RetStruct.OrderNo = Trim(HelpDT.Rows(0).Item("OrderNo") & "")
+                RetStruct.Style = Trim(HelpDT.Rows(0).Item("Style") & "")
             End If
         Catch ex As Exception
+            RetStruct.Ret = False
             MsgBox(ex.ToString)
         End Try
         Return RetStruct
@@ -82,16 +86,18 @@ Partial Public Class clsGblSearch
         If Frmobj.PopulateControls(0, "Budget Help", 1, "", True) = True Then
             Frmobj.ShowDialog()
         End If
+        Frmobj.Dispose()
         Try
             If HelpDT.Rows.Count <> 0 Then
                 With RetStruct
-                    .Ret = True : .BudgetNo = Val(HelpDT.Rows(0).Item("BudgetNo")) : .BudgetDt = Trim(HelpDT.Rows(0).Item("Budgetdt")) : .IPONO = Val(HelpDT.Rows(0).Item("IPONO")) : .OrderNo = Trim(HelpDT.Rows(0).Item("OrderNo")) : .Style = Trim(HelpDT.Rows(0).Item("Style"))
-                    .artNo = Trim(HelpDT.Rows(0).Item("artNo")) : .Company = Trim(HelpDT.Rows(0).Item("Company")) : .companyID = Val(HelpDT.Rows(0).Item("CompanyID")) : .Buyer = Trim(HelpDT.Rows(0).Item("Buyer")) : .BuyerId = Val(HelpDT.Rows(0).Item("BuyerID"))
+                    .Ret = True : .BudgetNo = Val(HelpDT.Rows(0).Item("BudgetNo")) : .BudgetDt = Trim(HelpDT.Rows(0).Item("Budgetdt")) : .IPONO = Val(HelpDT.Rows(0).Item("IPONO")) : .OrderNo = Trim(HelpDT.Rows(0).Item("OrderNo")) : .Style = Trim(HelpDT.Rows(0).Item("Style") & "")
+                    .artNo = Trim(HelpDT.Rows(0).Item("artNo") & "") : .Company = Trim(HelpDT.Rows(0).Item("Company")) : .companyID = Val(HelpDT.Rows(0).Item("CompanyID")) : .Buyer = Trim(HelpDT.Rows(0).Item("Buyer")) : .BuyerId = Val(HelpDT.Rows(0).Item("BuyerID"))
                     .country = Trim(HelpDT.Rows(0).Item("Country")) : .CountryId = Val(HelpDT.Rows(0).Item("CountryId")) : .ExRate = Val(HelpDT.Rows(0).Item("Exrate")) : .Curr = Trim(HelpDT.Rows(0).Item("Curr")) : .Garment = Trim(HelpDT.Rows(0).Item("Garment"))
-                    .GarmentID = Val(HelpDT.Rows(0).Item("GarmentID")) : .Season = Trim(HelpDT.Rows(0).Item("Season")) : .SeasonID = Val(HelpDT.Rows(0).Item("SeasonID")) : .OrderID = Val(HelpDT.Rows(0).Item("OrderID"))
+                    .GarmentID = Val(HelpDT.Rows(0).Item("GarmentID")) : .Season = Trim(HelpDT.Rows(0).Item("Season") & "") : .SeasonID = Val(HelpDT.Rows(0).Item("SeasonID")) : .OrderID = Val(HelpDT.Rows(0).Item("OrderID"))
                 End With
             End If
         Catch ex As Exception
+            RetStruct.Ret = False
             MsgBox(ex.ToString)
         End Try
         Return RetStruct
