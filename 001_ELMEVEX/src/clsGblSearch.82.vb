@@ -82,14 +82,13 @@ Partial Public Class clsGblSearch
         End If
         frmH = New frmHelp
         If frmH.PopulateControls(1, "DCIn Help", 1, Trim(DefText), True) = True Then frmH.ShowDialog()
+        frmH.Dispose()
         Try
             ' Nothing here sets Ret to False. With no rows in HelpDT, the returned value keeps its
             ' defaults, and that is the not-found case.
             If HelpDT.Rows.Count <> 0 Then
-                ' Ret is set before the fields. If a later read throws, for example Trim on a
-                ' DBNull Remarks, the message is shown and the caller still gets Ret True with
-                ' only the fields read so far.
-                DcInHelp.Ret = True
+                ' Ret is set after the fields. If a read throws, for example Trim on a
+                ' DBNull Remarks, the message is shown and the caller gets Ret False.
                 DcInHelp.DcInNo = Val(HelpDT.Rows(0)("DcInNo"))
                 ' Val keeps only the leading numeric part, so "12A" gives 12 and text with no
                 ' leading digits gives 0.
@@ -101,13 +100,14 @@ Partial Public Class clsGblSearch
                 DcInHelp.VendorID = Val(HelpDT.Rows(0)("VendorID"))
                 DcInHelp.Company = Trim(HelpDT.Rows(0)("Company"))
                 DcInHelp.CompanyID = Val(HelpDT.Rows(0)("CompanyID"))
-                DcInHelp.Remarks = Trim(HelpDT.Rows(0)("Remarks"))
+                DcInHelp.Remarks = Trim(HelpDT.Rows(0)("Remarks") & "")
                 DcInHelp.UnitName = Trim(HelpDT.Rows(0)("UnitName")) 'DAILY
                 ' UnitID is filled from U.TypeID, the KPurchaseUnit row matched through H.CurrUnit
                 ' and H.cType. That is why caption 11 reads UnitID while the column name is
                 ' TypeID.
                 DcInHelp.UnitID = Val(HelpDT.Rows(0)("TypeID")) 'DAILY
                 DcInHelp.Type = Trim(HelpDT.Rows(0)("Type"))
+                DcInHelp.Ret = True
             End If
         Catch ex As Exception
             ' Errors are shown, not raised, so the caller always gets a value back.
