@@ -70,7 +70,7 @@ Partial Public Class clsGblSearch
         End If
         Dim tempBillType As New ProcBillType
         Dim DesignerHelp As New frmHelp
-        If DesignerHelp.PopulateControls(0, "Bill Help", 1, "", True) = True Then DesignerHelp.ShowDialog()
+        If DesignerHelp.PopulateControls(0, "Bill Help", 1, Trim(DefText), True) = True Then DesignerHelp.ShowDialog()
         Try
             If HelpDT.Rows.Count <> 0 Then
                 tempBillType.ret = True
@@ -82,17 +82,17 @@ Partial Public Class clsGblSearch
                 tempBillType.Vendor = Trim(CStr(HelpDT.Rows(0)("Vendor")))
                 tempBillType.VendorID = Val(HelpDT.Rows(0)("VendorID"))
                 tempBillType.PIAmt = Val(HelpDT.Rows(0)("PIAmt"))
-                tempBillType.PaymentTerms = Trim(CStr(HelpDT.Rows(0)("PaymentTerms")))
+                tempBillType.PaymentTerms = Trim(CStr(HelpDT.Rows(0)("PaymentTerms") & ""))
                 tempBillType.BillAmt = Val(HelpDT.Rows(0)("Billamt"))
                 tempBillType.AmtDiff = Val(HelpDT.Rows(0)("AmtDiff"))
                 tempBillType.EnteredBy = Trim(CStr(HelpDT.Rows(0)("EnteredBy")))
                 tempBillType.UserId = Val(HelpDT.Rows(0)("UserID"))
-                tempBillType.PassedBy = Trim(CStr(HelpDT.Rows(0)("PassedBy")))
-                tempBillType.CheckedBy = Trim(CStr(HelpDT.Rows(0)("CheckedBY")))
-                tempBillType.Remarks = Trim(CStr(HelpDT.Rows(0)("Remarks")))
+                tempBillType.PassedBy = Trim(CStr(HelpDT.Rows(0)("PassedBy") & ""))
+                tempBillType.CheckedBy = Trim(CStr(HelpDT.Rows(0)("CheckedBY") & ""))
+                tempBillType.Remarks = Trim(CStr(HelpDT.Rows(0)("Remarks") & ""))
                 tempBillType.Company = Trim(CStr(HelpDT.Rows(0)("Company")))
                 tempBillType.CompanyID = Val(HelpDT.Rows(0)("companyID"))
-                tempBillType.Remarks = Trim(CStr(HelpDT.Rows(0)("Remarks")))
+                tempBillType.Remarks = Trim(CStr(HelpDT.Rows(0)("Remarks") & ""))
                 tempBillType.Type = Trim(CStr(HelpDT.Rows(0)("Type")))
                 tempBillType.Process = Trim(CStr(HelpDT.Rows(0)("Process")))
                 tempBillType.ProcessId = Val(HelpDT.Rows(0)("ProcessId"))
@@ -101,6 +101,7 @@ Partial Public Class clsGblSearch
                 tempBillType.UnitType = Trim(CStr(HelpDT.Rows(0)("UnitType")))
             End If
         Catch ex As Exception
+            tempBillType.ret = False
             MsgBox(ex.ToString)
         End Try
         Return tempBillType
@@ -131,9 +132,9 @@ Partial Public Class clsGblSearch
                 tempJobFabGrType.RecNo = Val(HelpDT.Rows(0)("RecNo"))
                 tempJobFabGrType.RecDt = Trim(CStr(HelpDT.Rows(0)("RecDt")))
                 tempJobFabGrType.DcDt = Trim(CStr(HelpDT.Rows(0)("DcDt")))
-                tempJobFabGrType.DcNo = Val(HelpDT.Rows(0)("DcNo"))
+                tempJobFabGrType.DcNo = Trim(CStr(HelpDT.Rows(0)("DcNo")))
                 tempJobFabGrType.Remarks = Trim(CStr(HelpDT.Rows(0)("Remarks")))
-                tempJobFabGrType.IpoNo = Val(HelpDT.Rows(0)("IPONO"))
+                tempJobFabGrType.IpoNo = Trim(CStr(HelpDT.Rows(0)("IPONO")))
                 tempJobFabGrType.OrderId = Val(HelpDT.Rows(0)("PONO"))
                 tempJobFabGrType.OrderNo = Trim(CStr(HelpDT.Rows(0)("OrderNo")))
                 tempJobFabGrType.Buyer = Trim(CStr(HelpDT.Rows(0)("Buyer")))
@@ -200,9 +201,9 @@ Partial Public Class clsGblSearch
                 tempJobFabGrType.RecNo = Val(HelpDT.Rows(0)("RecNo"))
                 tempJobFabGrType.RecDt = Trim(CStr(HelpDT.Rows(0)("RecDt")))
                 tempJobFabGrType.DcDt = Trim(CStr(HelpDT.Rows(0)("DcDt")))
-                tempJobFabGrType.DcNo = Val(HelpDT.Rows(0)("DcNo"))
+                tempJobFabGrType.DcNo = Trim(CStr(HelpDT.Rows(0)("DcNo")))
                 tempJobFabGrType.Remarks = Trim(CStr(HelpDT.Rows(0)("Remarks")))
-                tempJobFabGrType.IpoNo = Val(HelpDT.Rows(0)("IPONO"))
+                tempJobFabGrType.IpoNo = Trim(CStr(HelpDT.Rows(0)("IPONO")))
                 tempJobFabGrType.OrderId = Val(HelpDT.Rows(0)("PONO"))
                 tempJobFabGrType.OrderNo = Trim(CStr(HelpDT.Rows(0)("OrderNo")))
                 tempJobFabGrType.Buyer = Trim(CStr(HelpDT.Rows(0)("Buyer")))
