@@ -94,24 +94,24 @@ Partial Public Class clsGblSearch
 
         Try
             If HelpDT.Rows.Count <> 0 Then
-                TrimITemCodee.Ret = True
                 TrimITemCodee.TrimID = Val(HelpDT.Rows(0).Item(0))
-                TrimITemCodee.Itemtype = Trim(HelpDT.Rows(0).Item(1))
-                TrimITemCodee.TrimDesc = Trim(HelpDT.Rows(0).Item(2))
-                TrimITemCodee.ItemCode = Trim(HelpDT.Rows(0).Item(3))
-                TrimITemCodee.TrimSize = Trim(HelpDT.Rows(0).Item(4))
-                TrimITemCodee.TrimColor = Trim(HelpDT.Rows(0).Item(5))
-                TrimITemCodee.TrimStyle = Trim(HelpDT.Rows(0).Item(6))
-                TrimITemCodee.UOM = Trim(HelpDT.Rows(0).Item(7))
+                TrimITemCodee.Itemtype = Trim(HelpDT.Rows(0).Item(1) & "")
+                TrimITemCodee.TrimDesc = Trim(HelpDT.Rows(0).Item(2) & "")
+                TrimITemCodee.ItemCode = Trim(HelpDT.Rows(0).Item(3) & "")
+                TrimITemCodee.TrimSize = Trim(HelpDT.Rows(0).Item(4) & "")
+                TrimITemCodee.TrimColor = Trim(HelpDT.Rows(0).Item(5) & "")
+                TrimITemCodee.TrimStyle = Trim(HelpDT.Rows(0).Item(6) & "")
+                TrimITemCodee.UOM = Trim(HelpDT.Rows(0).Item(7) & "")
                 TrimITemCodee.UOMID = Val(HelpDT.Rows(0).Item(8))
                 TrimITemCodee.Rate = Val(HelpDT.Rows(0).Item(9))
-                TrimITemCodee.RateUOM = Trim(HelpDT.Rows(0).Item(10))
+                TrimITemCodee.RateUOM = Trim(HelpDT.Rows(0).Item(10) & "")
                 TrimITemCodee.RateUOMID = Val(HelpDT.Rows(0).Item(11))
                 TrimITemCodee.Stock = Val(HelpDT.Rows(0).Item(12))
-                TrimITemCodee.Active = Trim(HelpDT.Rows(0).Item(13))
-                TrimITemCodee.Currency = Trim(HelpDT.Rows(0).Item(14))
+                TrimITemCodee.Active = Trim(HelpDT.Rows(0).Item(13) & "")
+                TrimITemCodee.Currency = Trim(HelpDT.Rows(0).Item(14) & "")
                 TrimITemCodee.TypeID = Val(HelpDT.Rows(0).Item(15))
                 TrimITemCodee.StockQty = Val(HelpDT.Rows(0).Item(16))
+                TrimITemCodee.Ret = True
             End If
         Catch e As Exception
             MsgBox(e.ToString)
