@@ -217,7 +217,7 @@ Partial Public Class clsGblSearch
                 YLMT.Lot_No = Trim(HelpDT.Rows.Item(0).Item(1))
                 YLMT.Lot_Type = Trim(HelpDT.Rows.Item(0).Item(2))
                 YLMT.Lot_In_Qty = Val(HelpDT.Rows.Item(0).Item(3))
-                YLMT.Lot_Out_Qty = Val(HelpDT.Rows.Item(0).Item(4))
+                YLMT.Lot_Available_Qty = Val(HelpDT.Rows.Item(0).Item(4))
                 YLMT.COMPANY_ID = Val(HelpDT.Rows.Item(0).Item(5))
                 YLMT.COMPANY_NAME = Trim(HelpDT.Rows.Item(0).Item(6))
 
