@@ -160,7 +160,7 @@ Partial Public Class clsGblSearch
                   " D.UOMID,U.UOMCode,D.Cons,F.RateUOMId,UM.UOMCode,F.Rate,D.Allow,D.Position,Source,isnull(Remarks,'') as Remarks,F.OpStock  " & _
                   " From tblFabricMst as F,tblTypeMst as T,TblContentMst as C,TblUOMmst as U,TblUOMmst as UM,tblSampleFabricDtl D  " & _
                   " Where D.FabId = F.FabId And F.TypeId = T.TypeId" & _
-                  " And F.ContentId = C.ContentId And U.UOMId = F.UOMID and UM.UOMId = F.RateUOMID " & strCond
+                  " And F.ContentId = C.ContentId And U.UOMId = D.UOMID and UM.UOMId = F.RateUOMID " & strCond
 
         Dim FrmM As New frmHelp
         If FrmM.PopulateControls(SearchBy, "Fabric Master", 1, Trim(strDefText), True) Then FrmM.ShowDialog()
