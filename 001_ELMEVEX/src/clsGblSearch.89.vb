@@ -19,7 +19,7 @@ Partial Public Class clsGblSearch
         ' The id column gets width 0, but its value is still read from HelpDT below.
         StrColWidth(0) = 0 : StrColWidth(1) = 80 : StrColWidth(2) = 80 : StrColWidth(3) = 100 : StrColWidth(4) = 100
         ' AvailableQty is in minus out. For example, 500 in and 120 out gives 380.
-        HelpQry = " Select tblFinFabric_Batch_Master.FinFabric_Batch_Id,tblFinFabric_Batch_Master.FinFabric_Batch_No,tblFinFabric_Batch_Master.FinFabric_Batch_Type,tblFinFabric_Batch_Master.FinFabric_Batch_In_Qty as TotalBatchQty,(tblFinFabric_Batch_Master.FinFabric_Batch_In_Qty - tblFinFabric_Batch_Master.FinFabric_Batch_Out_Qty ) as AvailableQty From COMPANY_MST,tblFinFabric_Batch_Master"
+        HelpQry = " Select tblFinFabric_Batch_Master.FinFabric_Batch_Id,tblFinFabric_Batch_Master.FinFabric_Batch_No,tblFinFabric_Batch_Master.FinFabric_Batch_Type,tblFinFabric_Batch_Master.FinFabric_Batch_In_Qty as TotalBatchQty,(tblFinFabric_Batch_Master.FinFabric_Batch_In_Qty - tblFinFabric_Batch_Master.FinFabric_Batch_Out_Qty ) as AvailableQty From tblFinFabric_Batch_Master"
         Dim frmH As New frmHelp
         If frmH.PopulateControls(1, StrDefHelpName, 1, Trim(StrDefText), True) = True Then frmH.ShowDialog()
         Try
@@ -124,7 +124,7 @@ Partial Public Class clsGblSearch
                 ' DataRow lookups by name ignore case when the name is unique, so "WODt" matches
                 ' the WoDt alias.
                 JWPNOHelp.WODate = HelpDT.Rows(0)("WODt")
-                JWPNOHelp.Ipono = HelpDT.Rows(0)(0)
+                JWPNOHelp.Ipono = HelpDT.Rows(0)(5)
                 JWPNOHelp.Style = HelpDT.Rows(0)("Style")
                 JWPNOHelp.Garment = HelpDT.Rows(0)("Garment")
                 JWPNOHelp.Season = HelpDT.Rows(0)("Season")
