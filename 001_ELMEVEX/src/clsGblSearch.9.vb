@@ -61,6 +61,7 @@ Partial Public Class clsGblSearch
         If objHelp.PopulateControls(1, "Group Help", 2, Trim(StrDefText), True) = True Then
             objHelp.ShowDialog()
         End If
+        objHelp.Dispose()
         Try
             If HelpDT.Rows.Count <> 0 Then
                 ELMEVEX_AccGroupHelp_UnderGrp.Ret = True
@@ -138,6 +139,7 @@ Partial Public Class clsGblSearch
         If objHelp.PopulateControls(1, "Group Help", 2, Trim(StrDefText), True) = True Then
             objHelp.ShowDialog()
         End If
+        objHelp.Dispose()
         Try
             If HelpDT.Rows.Count <> 0 Then
                 ELMEVEX_AccGroupHelp.Ret = True
@@ -227,28 +229,30 @@ Partial Public Class clsGblSearch
         If objHelp.PopulateControls(1, "Supplier Help", 1, Trim(StrDefText), True) = True Then
             objHelp.ShowDialog()
         End If
+        objHelp.Dispose()
         Try
             If HelpDT.Rows.Count <> 0 Then
                 ELMEVEX_SupplierHelp.Ret = True
                 ELMEVEX_SupplierHelp.Supplier_Id = Val(HelpDT.Rows(0).Item(0))
                 ELMEVEX_SupplierHelp.Supplier_Name = Trim(HelpDT.Rows(0).Item(1))
                 ELMEVEX_SupplierHelp.Supplier_Code = Val(HelpDT.Rows(0).Item(2))
-                ELMEVEX_SupplierHelp.Contact_Person = Trim(HelpDT.Rows(0).Item(3))
-                ELMEVEX_SupplierHelp.Address1 = Trim(HelpDT.Rows(0).Item(4))
-                ELMEVEX_SupplierHelp.Address2 = Trim(HelpDT.Rows(0).Item(5))
-                ELMEVEX_SupplierHelp.Area_Code = Trim(HelpDT.Rows(0).Item(6))
-                ELMEVEX_SupplierHelp.City = Trim(HelpDT.Rows(0).Item(7))
-                ELMEVEX_SupplierHelp.Zip_Code = Trim(HelpDT.Rows(0).Item(8))
-                ELMEVEX_SupplierHelp.State = Trim(HelpDT.Rows(0).Item(9))
-                ELMEVEX_SupplierHelp.Country = Trim(HelpDT.Rows(0).Item(10))
-                ELMEVEX_SupplierHelp.Phone = Trim(HelpDT.Rows(0).Item(11))
-                ELMEVEX_SupplierHelp.Fax = Trim(HelpDT.Rows(0).Item(12))
-                ELMEVEX_SupplierHelp.EmailId = Trim(HelpDT.Rows(0).Item(13))
-                ELMEVEX_SupplierHelp.TIN_No = Trim(HelpDT.Rows(0).Item(14))
-                ELMEVEX_SupplierHelp.Active = Trim(HelpDT.Rows(0)("Active"))
+                ELMEVEX_SupplierHelp.Contact_Person = Trim(HelpDT.Rows(0).Item(3).ToString)
+                ELMEVEX_SupplierHelp.Address1 = Trim(HelpDT.Rows(0).Item(4).ToString)
+                ELMEVEX_SupplierHelp.Address2 = Trim(HelpDT.Rows(0).Item(5).ToString)
+                ELMEVEX_SupplierHelp.Area_Code = Trim(HelpDT.Rows(0).Item(6).ToString)
+                ELMEVEX_SupplierHelp.City = Trim(HelpDT.Rows(0).Item(7).ToString)
+                ELMEVEX_SupplierHelp.Zip_Code = Trim(HelpDT.Rows(0).Item(8).ToString)
+                ELMEVEX_SupplierHelp.State = Trim(HelpDT.Rows(0).Item(9).ToString)
+                ELMEVEX_SupplierHelp.Country = Trim(HelpDT.Rows(0).Item(10).ToString)
+                ELMEVEX_SupplierHelp.Phone = Trim(HelpDT.Rows(0).Item(11).ToString)
+                ELMEVEX_SupplierHelp.Fax = Trim(HelpDT.Rows(0).Item(12).ToString)
+                ELMEVEX_SupplierHelp.EmailId = Trim(HelpDT.Rows(0).Item(13).ToString)
+                ELMEVEX_SupplierHelp.TIN_No = Trim(HelpDT.Rows(0).Item(14).ToString)
+                ELMEVEX_SupplierHelp.Active = Trim(HelpDT.Rows(0)("Active").ToString)
             End If
         Catch ex As Exception
             MsgBox(ex.ToString)
+            ELMEVEX_SupplierHelp.Ret = False
         End Try
     End Function
 
@@ -286,6 +290,7 @@ Partial Public Class clsGblSearch
         If objHelp.PopulateControls(1, "Bill Payment Request", 1, Trim(StrDefText), True) = True Then
             objHelp.ShowDialog()
         End If
+        objHelp.Dispose()
         Try
             If HelpDT.Rows.Count <> 0 Then
                 ELMEVEX_PaymentApprovalReqHelp.Ret = True
@@ -324,6 +329,7 @@ Partial Public Class clsGblSearch
         If objHelp.PopulateControls(1, "Account Payment", 1, Trim(StrDefText), True) = True Then
             objHelp.ShowDialog()
         End If
+        objHelp.Dispose()
 
         Try
             If HelpDT.Rows.Count <> 0 Then
@@ -355,6 +361,7 @@ Partial Public Class clsGblSearch
         If objHelp.PopulateControls(1, "Ledger Help ", 1, Trim(StrDefText), True) = True Then
             objHelp.ShowDialog()
         End If
+        objHelp.Dispose()
         Try
             If HelpDT.Rows.Count <> 0 Then
                 ELMEVEX_AccountPaymenCustHelP_New.Ret = True
@@ -418,6 +425,7 @@ Partial Public Class clsGblSearch
         If objHelp.PopulateControls(1, "Account Payment", 1, Trim(StrDefText), True) = True Then
             objHelp.ShowDialog()
         End If
+        objHelp.Dispose()
 
         Try
             If HelpDT.Rows.Count <> 0 Then
@@ -425,7 +433,7 @@ Partial Public Class clsGblSearch
                 ELMEVEX_AccountPaymentHelp.Ledger_Id = Val(HelpDT.Rows(0).Item(0))
                 ELMEVEX_AccountPaymentHelp.Customer_Name = Trim(HelpDT.Rows(0).Item(1))
                 ELMEVEX_AccountPaymentHelp.PaymentReq_NO = Val(HelpDT.Rows(0).Item(2))
-                ELMEVEX_AccountPaymentHelp.Remarks = Trim(HelpDT.Rows(0).Item(3))
+                ELMEVEX_AccountPaymentHelp.Remarks = Trim(HelpDT.Rows(0).Item(3).ToString)
                 ELMEVEX_AccountPaymentHelp.TotalPay = Val(HelpDT.Rows(0).Item(4))
                 ELMEVEX_AccountPaymentHelp.PurNo = Val(HelpDT.Rows(0).Item(5))
                 ELMEVEX_AccountPaymentHelp.BillNo = Val(HelpDT.Rows(0).Item(6))
@@ -435,6 +443,7 @@ Partial Public Class clsGblSearch
             End If
         Catch ex As Exception
             MsgBox(ex.ToString)
+            ELMEVEX_AccountPaymentHelp.Ret = False
         End Try
     End Function
 
