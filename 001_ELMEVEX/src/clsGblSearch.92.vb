@@ -59,7 +59,7 @@ Partial Public Class clsGblSearch
         " Garment, Season,WoQty,Buyer,BuyerId, " & _
         " W.Started, Q.Company, Q.CompanyId, W.SuppCostNo,W.ConfirmCost " & _
         " From  QryBookedOrderHeader Q,tblWOHdr W,tblBomTrimDtl B, tblGenMst G Where " & _
-        " W.UnitId = G.AccId And W.Ipono=Q.Ipono " & StrCond & " And W.Wono=B.Wono And W.LotClose = 'N'  "
+        " W.UnitId = G.AccId And W.Ipono=Q.Ipono And W.Wono=B.Wono And W.LotClose = 'N'  "
         If blnChkBuyerLog = True Then
             HelpQry = HelpQry & " And Q.BuyerId in " & gblUserDet.strBuyerIds
             If gblUserDet.blnBuyerlog = True Then
@@ -82,6 +82,7 @@ Partial Public Class clsGblSearch
         If Frm.PopulateControls(0, "Issue Order Help", 1, Trim(StrDeftext), True) Then
             Frm.ShowDialog()
         End If
+        Frm.Dispose()
         Try
             With TrimFOSNOHelp
                 If HelpDT.Rows.Count <> 0 Then
@@ -138,20 +139,22 @@ Partial Public Class clsGblSearch
         If Frm.PopulateControls(1, "Issue No Help", 1, Trim(StrDefText), True) Then
             Frm.ShowDialog()
         End If
+        Frm.Dispose()
         Try
             With IssueNoHelp
                 If HelpDT.Rows.Count <> 0 Then
                     .Ret = True
                     .FinFabric_Issue_Id = Val(HelpDT.Rows(0)(0))
                     .FinFabric_IssueNo = Val(HelpDT.Rows(0)(1))
-                    .FinFabric_Issue_Date = Trim(HelpDT.Rows(0)(2))
+                    .FinFabric_Issue_Date = Trim(HelpDT.Rows(0)(2).ToString)
                     .Wono = Trim(HelpDT.Rows(0)(3))
-                    .Receiver_Name = Trim(HelpDT.Rows(0)(4))
+                    .Receiver_Name = Trim(HelpDT.Rows(0)(4).ToString)
                 Else
                     .Ret = False
                 End If
             End With
         Catch ex As Exception
+            IssueNoHelp.Ret = False
             MsgBox(ex.ToString)
         End Try
     End Function
@@ -183,6 +186,7 @@ Partial Public Class clsGblSearch
         If Frm.PopulateControls(1, "Issue No Help", 1, Trim(StrDefText), True) Then
             Frm.ShowDialog()
         End If
+        Frm.Dispose()
         Try
             With TrimIssueNoHelp
                 If HelpDT.Rows.Count <> 0 Then
@@ -258,6 +262,7 @@ Partial Public Class clsGblSearch
         If Frm.PopulateControls(1, "Yarn PoNo Help", 1, Trim(DefText), True) Then
             Frm.ShowDialog()
         End If
+        Frm.Dispose()
         Try
             With Yarn_DistinctPONO_Help
                 If HelpDT.Rows.Count <> 0 Then
@@ -270,13 +275,14 @@ Partial Public Class clsGblSearch
                     .vendorId = Val(HelpDT.Rows(0)("Vendor_Id"))
                     .Company = Trim(HelpDT.Rows(0)("Company"))
                     .CompanyId = Val(HelpDT.Rows(0)("Company_Id"))
-                    .PoType = Trim(HelpDT.Rows(0)("PoType"))
-                    .PurType = Trim(HelpDT.Rows(0)("PurType"))
-                    .Source = Trim(HelpDT.Rows(0)("Source"))
-                    .Curr = Trim(HelpDT.Rows(0)("Curr"))
+                    .PoType = Trim(HelpDT.Rows(0)("PoType").ToString)
+                    .PurType = Trim(HelpDT.Rows(0)("PurType").ToString)
+                    .Source = Trim(HelpDT.Rows(0)("Source").ToString)
+                    .Curr = Trim(HelpDT.Rows(0)("Curr").ToString)
                 End If
             End With
         Catch ex As Exception
+            Yarn_DistinctPONO_Help.Ret = False
             MsgBox(ex.ToString)
         End Try
     End Function
@@ -324,6 +330,7 @@ Partial Public Class clsGblSearch
         If Frm.PopulateControls(1, "GR No Help", 1, Trim(StrDefText), True) Then
             Frm.ShowDialog()
         End If
+        Frm.Dispose()
 
         Try
             With Yarn_GrNoHelp
@@ -384,6 +391,7 @@ Partial Public Class clsGblSearch
         If Frm.PopulateControls(1, " QC NO Help ", 1, Trim(StrDefText), True) Then
             Frm.ShowDialog()
         End If
+        Frm.Dispose()
 
         Try
             With Yarn_QCPassNo_Help
