@@ -42,11 +42,11 @@ Partial Public Class clsGblSearch
                 Yarn_IssueNoHelp.Yarn_Issue_Date = Trim(HelpDT.Rows(0).Item(2))
                 Yarn_IssueNoHelp.Factory_Id = Val(HelpDT.Rows(0).Item(3))
                 Yarn_IssueNoHelp.Factory = Trim(HelpDT.Rows(0).Item(4))
-                Yarn_IssueNoHelp.Receiver_Name = Trim(HelpDT.Rows(0).Item(5))
+                Yarn_IssueNoHelp.Receiver_Name = Trim(HelpDT.Rows(0).Item(5).ToString)
             Else
                 Yarn_IssueNoHelp.Ret = False
             End If
-        Catch err As Exception : MsgBox(err.ToString)
+        Catch err As Exception : Yarn_IssueNoHelp.Ret = False : MsgBox(err.ToString)
         End Try
 
     End Function
@@ -74,9 +74,9 @@ Partial Public Class clsGblSearch
                 YarnStockTransferRequest_Help.Yarn_Stock_Request_Id = Val(HelpDT.Rows(0).Item("Yarn_Stock_Request_Id"))
                 YarnStockTransferRequest_Help.Yarn_Stock_RequestNo = Val(HelpDT.Rows(0).Item("Yarn_Stock_RequestNo"))
                 YarnStockTransferRequest_Help.Yarn_Stock_RequestDate = Trim(HelpDT.Rows(0).Item("Yarn_Stock_RequestDate"))
-                YarnStockTransferRequest_Help.StyleRef = Trim(HelpDT.Rows(0).Item("StyleRef"))
-                YarnStockTransferRequest_Help.Purpose = Trim(HelpDT.Rows(0).Item("Purpose"))
-                YarnStockTransferRequest_Help.Remarks = Trim(HelpDT.Rows(0).Item("Remarks"))
+                YarnStockTransferRequest_Help.StyleRef = Trim(HelpDT.Rows(0).Item("StyleRef").ToString)
+                YarnStockTransferRequest_Help.Purpose = Trim(HelpDT.Rows(0).Item("Purpose").ToString)
+                YarnStockTransferRequest_Help.Remarks = Trim(HelpDT.Rows(0).Item("Remarks").ToString)
                 YarnStockTransferRequest_Help.CompanyId = Val(HelpDT.Rows(0).Item("CompanyId"))
                 YarnStockTransferRequest_Help.Company = Trim(HelpDT.Rows(0).Item("Company"))
                 YarnStockTransferRequest_Help.UserId = Val(HelpDT.Rows(0).Item("UserId"))
@@ -86,6 +86,7 @@ Partial Public Class clsGblSearch
                 YarnStockTransferRequest_Help.Ret = False
             End If
         Catch err As Exception
+            YarnStockTransferRequest_Help.Ret = False
             MsgBox(err.ToString)
         End Try
     End Function
