@@ -22,6 +22,7 @@ Partial Public Class clsGblSearch
     Catch Ex As Exception
       MsgBox(Ex.ToString)
     Finally
+      iH.Dispose()
     End Try
   End Function
   Public Function Gauge_Help(Optional ByVal StrDefText As String = "", Optional ByVal StrDefHelpName As String = "") As Gauge_Type
@@ -104,14 +105,15 @@ Partial Public Class clsGblSearch
         KPNO_HELP.Company = Trim(HelpDT.Rows(0).Item(5))
         KPNO_HELP.BuyerId = Val(HelpDT.Rows(0).Item(6))
         KPNO_HELP.Buyer = Trim(HelpDT.Rows(0).Item(7))
-        KPNO_HELP.StyleNo = Trim(HelpDT.Rows(0).Item(8))
-        KPNO_HELP.JWPNo = Trim(HelpDT.Rows(0).Item(9))
-        KPNO_HELP.Fabric = Trim(HelpDT.Rows(0).Item(10))
-        KPNO_HELP.BuyerOrderNos = Trim(HelpDT.Rows(0).Item(11))
+        KPNO_HELP.StyleNo = Trim(HelpDT.Rows(0).Item(8).ToString)
+        KPNO_HELP.JWPNo = Trim(HelpDT.Rows(0).Item(9).ToString)
+        KPNO_HELP.Fabric = Trim(HelpDT.Rows(0).Item(10).ToString)
+        KPNO_HELP.BuyerOrderNos = Trim(HelpDT.Rows(0).Item(11).ToString)
       Else
         KPNO_HELP.Ret = False
       End If
     Catch Ex As Exception
+      KPNO_HELP.Ret = False
       MsgBox(Ex.ToString)
     Finally
     End Try
@@ -160,16 +162,17 @@ Partial Public Class clsGblSearch
         WONO_Help.KP_WorkOrder_Date = Trim(HelpDT.Rows(0).Item(2))
         WONO_Help.Supplier_Id = Val(HelpDT.Rows(0).Item(3))
         WONO_Help.AccName = Trim(HelpDT.Rows(0).Item(4))
-        WONO_Help.JWPNo = Trim(HelpDT.Rows(0).Item(5))
+        WONO_Help.JWPNo = Trim(HelpDT.Rows(0).Item(5).ToString)
         WONO_Help.IpoNo = Val(HelpDT.Rows(0).Item(6))
-        WONO_Help.StyleNo = Trim(HelpDT.Rows(0).Item(7))
+        WONO_Help.StyleNo = Trim(HelpDT.Rows(0).Item(7).ToString)
         WONO_Help.BuyerId = Val(HelpDT.Rows(0).Item(8))
         WONO_Help.Buyer = Trim(HelpDT.Rows(0).Item(9))
-        WONO_Help.RefNo = Trim(HelpDT.Rows(0).Item(10))
+        WONO_Help.RefNo = Trim(HelpDT.Rows(0).Item(10).ToString)
       Else
         WONO_Help.Ret = False
       End If
     Catch Ex As Exception
+      WONO_Help.Ret = False
       MsgBox(Ex.ToString)
     Finally
     End Try
