@@ -38,6 +38,7 @@ Partial Public Class clsGblSearch
         If FindGen.PopulateControls(1, StrDefHelpName, 1, Trim(StrDefText), True) = True Then
             FindGen.ShowDialog()
         End If
+        FindGen.Dispose()
 
         Try
             If HelpDT.Rows.Count <> 0 Then
@@ -53,16 +54,18 @@ Partial Public Class clsGblSearch
                 YarnReturnReceipt_Help.KP_WorkOrder_DelDate = Trim(HelpDT.Rows(0)("KP_WorkOrder_DelDate"))
                 YarnReturnReceipt_Help.IpoNo = Val(HelpDT.Rows(0)("IpoNo"))
                 YarnReturnReceipt_Help.IpoDt = Trim(HelpDT.Rows(0)("IpoDt"))
-                YarnReturnReceipt_Help.StyleNo = Trim(HelpDT.Rows(0)("StyleNo"))
-                YarnReturnReceipt_Help.JWPNo = Trim(HelpDT.Rows(0)("JWPNo"))
+                YarnReturnReceipt_Help.StyleNo = Trim(HelpDT.Rows(0)("StyleNo").ToString)
+                YarnReturnReceipt_Help.JWPNo = Trim(HelpDT.Rows(0)("JWPNo").ToString)
                 YarnReturnReceipt_Help.ReturnType = Trim(HelpDT.Rows(0)("ReturnType"))
-                YarnReturnReceipt_Help.Yarn_ReturnReceipt_Dc_No = Trim(HelpDT.Rows(0)("Yarn_ReturnReceipt_Dc_No"))
-                YarnReturnReceipt_Help.Yarn_ReturnReceipt_Dc_Date = Trim(HelpDT.Rows(0)("Yarn_ReturnReceipt_Dc_Date"))
+                YarnReturnReceipt_Help.Yarn_ReturnReceipt_Dc_No = Trim(HelpDT.Rows(0)("Yarn_ReturnReceipt_Dc_No").ToString)
+                YarnReturnReceipt_Help.Yarn_ReturnReceipt_Dc_Date = Trim(HelpDT.Rows(0)("Yarn_ReturnReceipt_Dc_Date").ToString)
+                YarnReturnReceipt_Help.Gate_Pass_No = Trim(HelpDT.Rows(0)("Gate_Pass_No").ToString)
             Else
                 YarnReturnReceipt_Help.Ret = False
             End If
 
         Catch ex As Exception
+            YarnReturnReceipt_Help.Ret = False
             MsgBox(ex.ToString)
         End Try
 
@@ -91,6 +94,7 @@ Partial Public Class clsGblSearch
         If FindGen.PopulateControls(1, StrDefHelpName, 1, Trim(StrDefText), True) = True Then
             FindGen.ShowDialog()
         End If
+        FindGen.Dispose()
 
         Try
             If HelpDT.Rows.Count <> 0 Then
@@ -139,6 +143,7 @@ Partial Public Class clsGblSearch
         If FindGen.PopulateControls(1, StrDefHelpName, 1, Trim(StrDefText), True) = True Then
             FindGen.ShowDialog()
         End If
+        FindGen.Dispose()
 
         Try
             If HelpDT.Rows.Count <> 0 Then
@@ -183,6 +188,7 @@ Partial Public Class clsGblSearch
         If FindGen.PopulateControls(1, StrDefHelpName, 1, Trim(StrDefText), True) = True Then
             FindGen.ShowDialog()
         End If
+        FindGen.Dispose()
 
         Try
             If HelpDT.Rows.Count <> 0 Then
