@@ -385,11 +385,12 @@ Partial Public Class clsGblSearch
                 GRNO.WorkOrderNo = Val(HelpDT.Rows(0).Item("DP_WorkOrder_No"))
                 GRNO.SupplierId = Val(HelpDT.Rows(0).Item("Supplier_Id"))
                 GRNO.Supplier = VB.Trim(HelpDT.Rows(0).Item("AccName"))
-                GRNO.RefNo = VB.Trim(HelpDT.Rows(0).Item("RefNo"))
+                GRNO.RefNo = VB.Trim(HelpDT.Rows(0).Item("RefNo").ToString)
             Else
                 GRNO.Ret = False
             End If
         Catch ex As Exception
+            GRNO.Ret = False
             MsgBox(ex.ToString)
         End Try
         Return GRNO
