@@ -58,6 +58,7 @@ Partial Public Class clsGblSearch
         If FormHelp.PopulateControls(1, StrDefHelpName, 1, Trim(StrDefText), True) = True Then
             FormHelp.ShowDialog()
         End If
+        FormHelp.Dispose()
 
         Try
             If HelpDT.Rows.Count <> 0 Then
@@ -146,6 +147,7 @@ Partial Public Class clsGblSearch
         If FormHelp.PopulateControls(1, StrDefHelpName, 1, Trim(StrDefText), True) = True Then
             FormHelp.ShowDialog()
         End If
+        FormHelp.Dispose()
 
         Try
             If HelpDT.Rows.Count <> 0 Then
@@ -223,6 +225,7 @@ Partial Public Class clsGblSearch
         If FormHelp.PopulateControls(1, StrDefHelpName, 1, Trim(StrDefText), True) = True Then
             FormHelp.ShowDialog()
         End If
+        FormHelp.Dispose()
 
         Try
             If HelpDT.Rows.Count <> 0 Then
@@ -292,6 +295,7 @@ Partial Public Class clsGblSearch
         If FormHelp.PopulateControls(1, StrDefHelpName, 1, Trim(StrDefText), True) = True Then
             FormHelp.ShowDialog()
         End If
+        FormHelp.Dispose()
 
         Try
             If HelpDT.Rows.Count <> 0 Then
@@ -369,6 +373,7 @@ Partial Public Class clsGblSearch
         If FormHelp.PopulateControls(1, StrDefHelpName, 1, Trim(StrDefText), True) = True Then
             FormHelp.ShowDialog()
         End If
+        FormHelp.Dispose()
 
         Try
             If HelpDT.Rows.Count <> 0 Then
