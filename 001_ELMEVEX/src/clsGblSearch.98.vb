@@ -62,6 +62,7 @@ Partial Public Class clsGblSearch
         If BBox.PopulateControls(1, StrDefHelpName, 1, Trim(StrDefText), True) = True Then
             BBox.ShowDialog()
         End If
+        BBox.Dispose()
         Dim Ret As FinishFabricReProcess_Type
 
         Try
@@ -72,19 +73,20 @@ Partial Public Class clsGblSearch
                 Ret.FinFabric_ReProcess_No = Val(HelpDT.Rows(0).Item(1))
                 Ret.FinFabric_ReProcess_Date = Trim(HelpDT.Rows(0).Item(2))
                 Ret.FinFabric_ReProcess_DelDate = Trim(HelpDT.Rows(0).Item(3))
-                Ret.AttnPerson = Trim(HelpDT.Rows(0).Item(4))
-                Ret.Remarks = Trim(HelpDT.Rows(0).Item(5))
-                Ret.ReasonForReprocess = Trim(HelpDT.Rows(0).Item(6))
+                Ret.AttnPerson = Trim(HelpDT.Rows(0).Item(4).ToString)
+                Ret.Remarks = Trim(HelpDT.Rows(0).Item(5).ToString)
+                Ret.ReasonForReprocess = Trim(HelpDT.Rows(0).Item(6).ToString)
                 Ret.DP_WorkOrder_Id = Val(HelpDT.Rows(0).Item(7))
                 Ret.DP_WorkOrder_No = Val(HelpDT.Rows(0).Item(8))
                 Ret.DP_WorkOrder_Date = Trim(HelpDT.Rows(0).Item(9))
                 Ret.DP_WorkOrder_DelDate = Trim(HelpDT.Rows(0).Item(10))
-                Ret.RefNo = Trim(HelpDT.Rows(0).Item(11))
+                Ret.RefNo = Trim(HelpDT.Rows(0).Item(11).ToString)
 
             Else
                 Ret.Ret = False
             End If
         Catch ex As Exception
+            Ret.Ret = False
             MsgBox(ex.ToString)
         End Try
         Return Ret
@@ -224,14 +226,15 @@ Partial Public Class clsGblSearch
                 Ret.KP_Receipt_Date = Trim(HelpDT.Rows(0).Item(2))
                 Ret.KP_WorkOrder_Id = Val(HelpDT.Rows(0).Item(3))
                 Ret.KP_WorkOrder_No = Val(HelpDT.Rows(0).Item(4))
-                Ret.YarnAllow_Percent = Trim(HelpDT.Rows(0).Item(5))
-                Ret.Remarks = Trim(HelpDT.Rows(0).Item(6))
+                Ret.YarnAllow_Percent = Val(HelpDT.Rows(0).Item(5).ToString)
+                Ret.Remarks = Trim(HelpDT.Rows(0).Item(6).ToString)
 
             Else
                 Ret.Ret = False
 
             End If
         Catch ex As Exception
+            Ret.Ret = False
             MsgBox(ex.ToString)
         End Try
         Return Ret
