@@ -83,6 +83,7 @@ Partial Public Class clsGblSearch
         If cntFrm.PopulateControls(1, "Grey Receipt Help", 1, "", True) Then
             cntFrm.ShowDialog()
         End If
+        cntFrm.Dispose()
         Try
             If HelpDT.Rows.Count Then
                 MultiGreyRecHelp.ret = True
@@ -190,6 +191,7 @@ Partial Public Class clsGblSearch
         If cntFrm.PopulateControls(1, "Grey Receipt Help", 1, "", True) Then
             cntFrm.ShowDialog()
         End If
+        cntFrm.Dispose()
         Try
             If HelpDT.Rows.Count Then
                 MultiTrimGenRecHelp.ret = True
@@ -276,6 +278,7 @@ Partial Public Class clsGblSearch
         If cntFrm.PopulateControls(1, StrDefHelpName, 1, Trim(StrDefText), True) Then
             cntFrm.ShowDialog()
         End If
+        cntFrm.Dispose()
         Try
             If HelpDT.Rows.Count Then
                 GreyFabricReturnReceipt_Help.Ret = True
@@ -284,17 +287,18 @@ Partial Public Class clsGblSearch
                 GreyFabricReturnReceipt_Help.Fabric_ReturnReceipt_Date = Trim(HelpDT.Rows(0)(2))
                 GreyFabricReturnReceipt_Help.Fabric_ReturnReceipt_Dc_No = Trim(HelpDT.Rows(0)(3))
                 GreyFabricReturnReceipt_Help.Fabric_ReturnReceipt_Dc_Date = Trim(HelpDT.Rows(0)(4))
-                GreyFabricReturnReceipt_Help.Gate_Pass_No = Trim(HelpDT.Rows(0)(5))
+                GreyFabricReturnReceipt_Help.Gate_Pass_No = Trim(HelpDT.Rows(0)(5) & "")
                 GreyFabricReturnReceipt_Help.AccId = Val(HelpDT.Rows(0)(6))
                 GreyFabricReturnReceipt_Help.AccName = Trim(HelpDT.Rows(0)(7))
                 GreyFabricReturnReceipt_Help.DP_WorkOrder_No = Val(HelpDT.Rows(0)(8))
                 GreyFabricReturnReceipt_Help.DP_WorkOrder_Date = Trim(HelpDT.Rows(0)(9))
                 GreyFabricReturnReceipt_Help.DP_WorkOrder_DelDate = Trim(HelpDT.Rows(0)(10))
-                GreyFabricReturnReceipt_Help.RefNo = Trim(HelpDT.Rows(0)(11))
+                GreyFabricReturnReceipt_Help.RefNo = Trim(HelpDT.Rows(0)(11) & "")
             Else
                 GreyFabricReturnReceipt_Help.Ret = False
             End If
         Catch ex As Exception
+            GreyFabricReturnReceipt_Help.Ret = False
             MsgBox(ex.ToString)
         End Try
     End Function
