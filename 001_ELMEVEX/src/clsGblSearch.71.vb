@@ -102,7 +102,7 @@ Partial Public Class clsGblSearch
                  & " And P.PoClose='N' and RD.PONO=P.PONO And RD.REcNo=R.RecNo And F.PoslNo=Rd.PosLNO and C.CompanyID=P.CompanyID " & StrCond & " Order by R.RecNO desc "
         Dim FormHelp As New frmHelp
         With FormHelp
-            If .PopulateControls(1, "Grey Receipt Help", 1, "", True) Then
+            If .PopulateControls(1, "Grey Receipt Help", 1, Trim(DefText), True) Then
                 .ShowDialog()
             End If
 
@@ -138,6 +138,7 @@ Partial Public Class clsGblSearch
                 TrimGenRecHelp.ret = False
                 MsgBox(ex.ToString)
             End Try
+            .Dispose()
         End With
 
     End Function
@@ -195,7 +196,7 @@ Partial Public Class clsGblSearch
 
         Dim FormHelp As New frmHelp
         With FormHelp
-            If .PopulateControls(0, "Fabric Purchase Help", 1, "", True) Then
+            If .PopulateControls(0, "Fabric Purchase Help", 1, Trim(DefText), True) Then
                 .ShowDialog()
             End If
 
@@ -204,13 +205,13 @@ Partial Public Class clsGblSearch
                 If HelpDT.Rows.Count <> 0 Then
                     FabPORecHelp.Ret = True
                     FabPORecHelp.PurNo = Trim(HelpDT.Rows(0).Item("PurNo"))
-                    ' As above, a NULL in any of these columns ends the copy in the Catch, with
-                    ' Ret already True.
+                    ' As above, a NULL in any of these columns ends the copy in the Catch, which
+                    ' sets Ret back to False.
                     FabPORecHelp.Finyear = Val(HelpDT.Rows(0).Item("FinYear"))
                     FabPORecHelp.PONO = Val(HelpDT.Rows(0).Item("PONO"))
                     FabPORecHelp.PoDt = Trim(HelpDT.Rows(0).Item("PoDt"))
                     FabPORecHelp.DelDt = Trim(HelpDT.Rows(0).Item("DelDt"))
-                    FabPORecHelp.Reference = Trim(HelpDT.Rows(0).Item("Reference"))
+                    FabPORecHelp.Reference = Trim(HelpDT.Rows(0).Item("Reference") & "")
                     FabPORecHelp.Vendor = Trim(HelpDT.Rows(0).Item("Vendor"))
                     FabPORecHelp.vendorId = Val(HelpDT.Rows(0).Item("VendorId"))
                     FabPORecHelp.Curr = Trim(HelpDT.Rows(0).Item("Curr"))
@@ -218,8 +219,10 @@ Partial Public Class clsGblSearch
                     FabPORecHelp.PoType = Trim(HelpDT.Rows(0).Item("PoType"))
                 End If
             Catch ex As Exception
+                FabPORecHelp.Ret = False
                 MsgBox(ex.ToString)
             End Try
+            .Dispose()
         End With
 
     End Function
@@ -274,6 +277,7 @@ Partial Public Class clsGblSearch
             Catch ex As Exception
                 MsgBox(ex.ToString)
             End Try
+            .Dispose()
         End With
 
     End Function
@@ -353,30 +357,31 @@ Partial Public Class clsGblSearch
             End If
             Try
                 If HelpDT.Rows.Count <> 0 Then
-                    ' Ret is set first. A failed assignment below shows the exception and leaves
-                    ' Ret True with later fields unset.
+                    ' Ret is set first. A failed assignment below shows the exception and sets
+                    ' Ret back to False.
                     ProcessMstHelp.Ret = True
                     ProcessMstHelp.ProcessId = HelpDT.Rows(0).Item("ProcessId")
                     ProcessMstHelp.Process = HelpDT.Rows(0).Item("Process")
-                    ProcessMstHelp.ShCode = HelpDT.Rows(0).Item("ShCode")
+                    ProcessMstHelp.ShCode = HelpDT.Rows(0).Item("ShCode") & ""
                     ProcessMstHelp.Type = HelpDT.Rows(0).Item("Type")
                     ProcessMstHelp.JobWork = HelpDT.Rows(0).Item("JobWork")
                     ProcessMstHelp.POAllow = HelpDT.Rows(0).Item("PoAllow")
                     ProcessMstHelp.RecAllow = HelpDT.Rows(0).Item("RecAllow")
                     ProcessMstHelp.IssueAllow = HelpDT.Rows(0).Item("IssueAllow")
-                    ProcessMstHelp.SpecName = HelpDT.Rows(0).Item("SpecName")
-                    ProcessMstHelp.POName = HelpDT.Rows(0).Item("POName")
-                    ProcessMstHelp.RecName = HelpDT.Rows(0).Item("RecName")
-                    ProcessMstHelp.RetName = HelpDT.Rows(0).Item("RetName")
-                    ProcessMstHelp.QcName = HelpDT.Rows(0).Item("QcName")
-                    ProcessMstHelp.IssName = HelpDT.Rows(0).Item("IssName")
+                    ProcessMstHelp.SpecName = HelpDT.Rows(0).Item("SpecName") & ""
+                    ProcessMstHelp.POName = HelpDT.Rows(0).Item("POName") & ""
+                    ProcessMstHelp.RecName = HelpDT.Rows(0).Item("RecName") & ""
+                    ProcessMstHelp.RetName = HelpDT.Rows(0).Item("RetName") & ""
+                    ProcessMstHelp.QcName = HelpDT.Rows(0).Item("QcName") & ""
+                    ProcessMstHelp.IssName = HelpDT.Rows(0).Item("IssName") & ""
                     ProcessMstHelp.PoApp = HelpDT.Rows(0).Item("PoApp")
-                    ProcessMstHelp.GarmentType = HelpDT.Rows(0).Item("GarmentType")
+                    ProcessMstHelp.GarmentType = HelpDT.Rows(0).Item("GarmentType") & ""
                 End If
             Catch ex As Exception
+                ProcessMstHelp.Ret = False
                 MsgBox(ex.ToString)
             End Try
-
+            .Dispose()
         End With
     End Function
 
