@@ -112,22 +112,23 @@ Partial Public Class clsGblSearch
                 EnqHelp.BuyerID = HelpDT.Rows(0)(11)
                 EnqHelp.Garment = HelpDT.Rows(0)(6)
                 EnqHelp.GarmentId = HelpDT.Rows(0)(7)
-                EnqHelp.OrderNo = HelpDT.Rows(0)(3)
-                EnqHelp.Style = HelpDT.Rows(0)(4)
+                EnqHelp.OrderNo = HelpDT.Rows(0)(3) & ""
+                EnqHelp.Style = HelpDT.Rows(0)(4) & ""
                 EnqHelp.Country = HelpDT.Rows(0)(8)
                 EnqHelp.CountryId = HelpDT.Rows(0)(9)
 
 
-                EnqHelp.ApxdelDt = HelpDT.Rows(0)(14)
+                EnqHelp.ApxdelDt = HelpDT.Rows(0)(14) & ""
                 EnqHelp.ApxQty = HelpDT.Rows(0)(15)
                 EnqHelp.QtyUnit = HelpDT.Rows(0)(16)
-                EnqHelp.FSource = HelpDT.Rows(0)(17)
-                EnqHelp.Tsource = HelpDT.Rows(0)(18)
-                EnqHelp.Remarks = HelpDT.Rows(0)(19)
-                EnqHelp.Fabric = HelpDT.Rows(0)(20)
+                EnqHelp.FSource = HelpDT.Rows(0)(17) & ""
+                EnqHelp.Tsource = HelpDT.Rows(0)(18) & ""
+                EnqHelp.Remarks = HelpDT.Rows(0)(19) & ""
+                EnqHelp.Fabric = HelpDT.Rows(0)(20) & ""
                 EnqHelp.status = HelpDT.Rows(0)(21)
             End If
         Catch ex As Exception
+            EnqHelp.Ret = False
             MsgBox(ex.ToString)
         End Try
 
@@ -193,6 +194,7 @@ Partial Public Class clsGblSearch
         If frmHelp1.PopulateControls(0, "Pattern Help", 1, Trim(StrDefText), True) Then
             frmHelp1.ShowDialog()
         End If
+        frmHelp1.Dispose()
 
         Try
             If HelpDT.Rows.Count <> 0 Then
@@ -205,12 +207,13 @@ Partial Public Class clsGblSearch
                 PatHelp.BuyerID = HelpDT.Rows(0)("BuyerID")
                 PatHelp.Garment = HelpDT.Rows(0)("Garment")
                 PatHelp.GarmentId = HelpDT.Rows(0)("GarmentId")
-                PatHelp.OrderNo = HelpDT.Rows(0)("OrderNo")
-                PatHelp.Style = HelpDT.Rows(0)("Style")
+                PatHelp.OrderNo = HelpDT.Rows(0)("OrderNo") & ""
+                PatHelp.Style = HelpDT.Rows(0)("Style") & ""
                 PatHelp.Country = HelpDT.Rows(0)("Country")
                 PatHelp.CountryId = HelpDT.Rows(0)("CountryId")
             End If
         Catch ex As Exception
+            PatHelp.Ret = False
             MsgBox(ex.ToString)
         End Try
     End Function
@@ -283,6 +286,7 @@ Partial Public Class clsGblSearch
         If frmHelp1.PopulateControls(0, "Sample Help", 1, Trim(StrDefText), True) Then
             frmHelp1.ShowDialog()
         End If
+        frmHelp1.Dispose()
         Try
             If HelpDT.Rows.Count <> 0 Then
                 SampleHelp.Ret = True
@@ -296,12 +300,13 @@ Partial Public Class clsGblSearch
                 SampleHelp.Garment = HelpDT.Rows(0)("Garment")
                 SampleHelp.GarmentId = HelpDT.Rows(0)("GarmentId")
 
-                SampleHelp.OrderNo = HelpDT.Rows(0)("OrderNo")
-                SampleHelp.Style = HelpDT.Rows(0)("Style")
-                SampleHelp.ArtNo = HelpDT.Rows(0)("ArtNo")
+                SampleHelp.OrderNo = HelpDT.Rows(0)("OrderNo") & ""
+                SampleHelp.Style = HelpDT.Rows(0)("Style") & ""
+                SampleHelp.ArtNo = HelpDT.Rows(0)("ArtNo") & ""
                 SampleHelp.SampTye = HelpDT.Rows(0)("SampleType")
             End If
         Catch ex As Exception
+            SampleHelp.Ret = False
             MsgBox(ex.ToString)
         End Try
     End Function
@@ -378,6 +383,7 @@ Partial Public Class clsGblSearch
         If frmHelp1.PopulateControls(0, "Sample Help", 1, Trim(StrDefText), True) Then
             frmHelp1.ShowDialog()
         End If
+        frmHelp1.Dispose()
         Try
             If HelpDT.Rows.Count <> 0 Then
                 SampleAssortHelp.Ret = True
@@ -391,15 +397,16 @@ Partial Public Class clsGblSearch
                 SampleAssortHelp.Garment = HelpDT.Rows(0)("Garment")
                 SampleAssortHelp.GarmentId = HelpDT.Rows(0)("GarmentId")
 
-                SampleAssortHelp.OrderNo = HelpDT.Rows(0)("OrderNo")
-                SampleAssortHelp.Style = HelpDT.Rows(0)("Style")
+                SampleAssortHelp.OrderNo = HelpDT.Rows(0)("OrderNo") & ""
+                SampleAssortHelp.Style = HelpDT.Rows(0)("Style") & ""
                 SampleAssortHelp.Country = HelpDT.Rows(0)("Country")
                 SampleAssortHelp.CountryId = HelpDT.Rows(0)("CountryId")
-                SampleAssortHelp.ArtNo = HelpDT.Rows(0)("ArtNo")
+                SampleAssortHelp.ArtNo = HelpDT.Rows(0)("ArtNo") & ""
                 SampleAssortHelp.JobNo = HelpDT.Rows(0)("JobNo")
-                SampleAssortHelp.jobDt = Trim(HelpDT.Rows(0)("JobDT"))
+                SampleAssortHelp.jobDt = Trim(HelpDT.Rows(0)("JobDT") & "")
             End If
         Catch ex As Exception
+            SampleAssortHelp.Ret = False
             MsgBox(ex.ToString)
         End Try
     End Function
