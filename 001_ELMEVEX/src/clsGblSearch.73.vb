@@ -19,6 +19,7 @@ Partial Public Class clsGblSearch
         If objHelp.PopulateControls(1, "Fabric Details Help", 1, "", True) = True Then
             objHelp.ShowDialog()
         End If
+        objHelp.Dispose()
         Try
             If HelpDT.Rows.Count <> 0 Then
                 Ret.Ret = True
@@ -69,6 +70,7 @@ Partial Public Class clsGblSearch
         If objHelp.PopulateControls(1, "Yarn Details Help", 1, "", True) = True Then
             objHelp.ShowDialog()
         End If
+        objHelp.Dispose()
         Try
             If HelpDT.Rows.Count <> 0 Then
                 Ret.Ret = True
@@ -79,16 +81,17 @@ Partial Public Class clsGblSearch
                 Ret.ContentId = HelpDT.Rows(0).Item("ContentId")
                 Ret.Content = HelpDT.Rows(0).Item("Content")
                 Ret.Counts = HelpDT.Rows(0).Item("Counts")
-                Ret.Color = HelpDT.Rows(0).Item("Color")
+                Ret.Color = HelpDT.Rows(0).Item("Color") & ""
                 Ret.Rate = HelpDT.Rows(0).Item("Rate")
                 Ret.OpStock = HelpDT.Rows(0).Item("OpStock")
                 Ret.Unit = HelpDT.Rows(0).Item("Unit")
-                Ret.secUnit = HelpDT.Rows(0).Item("SecUnit")
+                Ret.secUnit = HelpDT.Rows(0).Item("SecUnit") & ""
                 Ret.ItemCode = HelpDT.Rows(0).Item("ItemCode")
-                Ret.USerCode = HelpDT.Rows(0).Item("USerCode")
+                Ret.USerCode = HelpDT.Rows(0).Item("USerCode") & ""
 
             End If
         Catch ex As Exception
+            Ret.Ret = False
             MsgBox(ex.ToString)
         End Try
         Return Ret
@@ -107,18 +110,20 @@ Partial Public Class clsGblSearch
         If objHelp.PopulateControls(0, "BuyerOrder Comments Help", 1, Trim(StrDefText), True) = True Then
             objHelp.ShowDialog()
         End If
+        objHelp.Dispose()
         Try
             If HelpDT.Rows.Count <> 0 Then
                 Ret.Ret = True
                 Ret.CommentNo = HelpDT.Rows(0).Item("CommentNo")
                 Ret.CommentDt = HelpDT.Rows(0).Item("CommentDt")
-                Ret.Refer = HelpDT.Rows(0).Item("Refer")
-                Ret.OrderNo = HelpDT.Rows(0).Item("OrderNo")
-                Ret.Style = HelpDT.Rows(0).Item("Style")
-                Ret.ArtNo = HelpDT.Rows(0).Item("ArtNo")
+                Ret.Refer = HelpDT.Rows(0).Item("Refer") & ""
+                Ret.OrderNo = HelpDT.Rows(0).Item("OrderNo") & ""
+                Ret.Style = HelpDT.Rows(0).Item("Style") & ""
+                Ret.ArtNo = HelpDT.Rows(0).Item("ArtNo") & ""
                 Ret.Type = HelpDT.Rows(0).Item("Type")
             End If
         Catch ex As Exception
+            Ret.Ret = False
             MsgBox(ex.Message)
         End Try
         Return Ret
@@ -140,6 +145,7 @@ Partial Public Class clsGblSearch
         If objHelp.PopulateControls(0, "Trim Issues Help", 1, Trim(DefText), True) = True Then
             objHelp.ShowDialog()
         End If
+        objHelp.Dispose()
         Try
             If HelpDT.Rows.Count <> 0 Then
                 Ret.Ret = True
@@ -149,9 +155,10 @@ Partial Public Class clsGblSearch
                 Ret.unitId = Val(HelpDT.Rows(0).Item("UnitId"))
                 Ret.WONO = Val(HelpDT.Rows(0).Item(5))
                 Ret.Unit = Trim(HelpDT.Rows(0).Item("AccName"))
-                Ret.Remarks = Trim(HelpDT.Rows(0).Item("Pupose"))
+                Ret.Remarks = Trim(HelpDT.Rows(0).Item("Pupose") & "")
             End If
         Catch ex As Exception
+            Ret.Ret = False
             MsgBox(ex.ToString)
         End Try
         Return Ret
@@ -173,6 +180,7 @@ Partial Public Class clsGblSearch
         If objHelp.PopulateControls(0, "Costing Help", 1, Trim(strDefText), True) Then
             objHelp.ShowDialog()
         End If
+        objHelp.Dispose()
         Try
             If HelpDT.Rows.Count <> 0 Then
                 Ret.Ret = True
@@ -218,6 +226,7 @@ Partial Public Class clsGblSearch
         If objHelp.PopulateControls(0, "Costing Help", 1, Trim(strDefText), True) Then
             objHelp.ShowDialog()
         End If
+        objHelp.Dispose()
 
         Try
             If HelpDT.Rows.Count <> 0 Then
@@ -225,8 +234,8 @@ Partial Public Class clsGblSearch
                 Ret.CostNo = HelpDT.Rows(0).Item("PCostNo")
                 Ret.CostDt = HelpDT.Rows(0).Item("CostDt")
                 Ret.IPONO = Val(HelpDT.Rows(0).Item("IPONO"))
-                Ret.OrderNo = Trim(HelpDT.Rows(0).Item("OrderNo"))
-                Ret.Style = Trim(HelpDT.Rows(0).Item("Style"))
+                Ret.OrderNo = Trim(HelpDT.Rows(0).Item("OrderNo") & "")
+                Ret.Style = Trim(HelpDT.Rows(0).Item("Style") & "")
                 Ret.Company = Trim(HelpDT.Rows(0).Item("company"))
                 Ret.CompanyId = Val(HelpDT.Rows(0).Item("companyID"))
                 Ret.Buyer = Trim(HelpDT.Rows(0).Item("Buyer"))
@@ -235,6 +244,7 @@ Partial Public Class clsGblSearch
                 Ret.OrderID = Val(HelpDT.Rows(0).Item("OrderID"))
             End If
         Catch ex As Exception
+            Ret.Ret = False
             MsgBox(ex.ToString, MsgBoxStyle.Information, "Costing Help")
         End Try
         Return Ret
