@@ -34,6 +34,7 @@ Partial Public Class clsGblSearch
 
         Dim frmHlp As New frmHelp
         If frmHlp.PopulateControls(0, "Costing Help", 1, Trim(strDefText), True) Then frmHlp.ShowDialog()
+        frmHlp.Dispose()
         Try
             If HelpDT.Rows.Count <> 0 Then
                 CostingHelp.Ret = True
@@ -41,11 +42,11 @@ Partial Public Class clsGblSearch
                 CostingHelp.CostNo = CInt(HelpDT.Rows(0)("CostNo"))
                 CostingHelp.CostDt = HelpDT.Rows(0)("CostDt")
                 CostingHelp.Buyer = HelpDT.Rows(0)("Buyer")
-                CostingHelp.Style = HelpDT.Rows(0)("Style")
-                CostingHelp.Garment = HelpDT.Rows(0)("Garment")
-                CostingHelp.Reference = HelpDT.Rows(0)("EnqRef")
+                CostingHelp.Style = HelpDT.Rows(0)("Style") & ""
+                CostingHelp.Garment = HelpDT.Rows(0)("Garment") & ""
+                CostingHelp.Reference = HelpDT.Rows(0)("EnqRef") & ""
                 CostingHelp.Fob = CDbl(HelpDT.Rows(0)("ArrivedPrice"))
-                CostingHelp.OrderNo = HelpDT.Rows(0)("OrderNo")
+                CostingHelp.OrderNo = HelpDT.Rows(0)("OrderNo") & ""
                 CostingHelp.Company = HelpDT.Rows(0)("Company")
                 CostingHelp.CompanyId = CInt(HelpDT.Rows(0)("CompanyId"))
                 CostingHelp.BuyerId = Val(HelpDT.Rows(0)("BuyerID"))
@@ -53,6 +54,7 @@ Partial Public Class clsGblSearch
                 CostingHelp.Amended = Trim(CStr(HelpDT.Rows(0)("Amended")))
             End If
         Catch ex As Exception
+            CostingHelp.Ret = False
             MsgBox(ex.ToString, MsgBoxStyle.Information, "Costing Help")
         End Try
     End Function
@@ -88,25 +90,27 @@ Partial Public Class clsGblSearch
 
         Dim frmHlp As New frmHelp
         If frmHlp.PopulateControls(0, "PreCosting Help", 1, Trim(strDefText), True) Then frmHlp.ShowDialog()
+        frmHlp.Dispose()
         Try
             If HelpDT.Rows.Count <> 0 Then
                 preCostingHelp.Ret = True
                 preCostingHelp.CostsNo = Val(HelpDT.Rows(0)("CostsNo"))
                 preCostingHelp.CostNo = CInt(HelpDT.Rows(0)("CostNo"))
                 preCostingHelp.CostDt = HelpDT.Rows(0)("CostDt")
-                preCostingHelp.JWPNO = HelpDT.Rows(0)("JWPNO")
+                preCostingHelp.JWPNO = HelpDT.Rows(0)("JWPNO") & ""
                 preCostingHelp.Buyer = HelpDT.Rows(0)("Buyer")
-                preCostingHelp.Style = HelpDT.Rows(0)("Style")
-                preCostingHelp.Garment = HelpDT.Rows(0)("Garment")
-                preCostingHelp.OrderNo = HelpDT.Rows(0)("OrderNo")
+                preCostingHelp.Style = HelpDT.Rows(0)("Style") & ""
+                preCostingHelp.Garment = HelpDT.Rows(0)("Garment") & ""
+                preCostingHelp.OrderNo = HelpDT.Rows(0)("OrderNo") & ""
                 preCostingHelp.BuyerId = Val(HelpDT.Rows(0)("BuyerID"))
                 preCostingHelp.Amended = Trim(CStr(HelpDT.Rows(0)("Amended")))
                 preCostingHelp.Approval = Trim(CStr(HelpDT.Rows(0)("AppFlag")))
                 preCostingHelp.CostRate = Val(HelpDT.Rows(0)(12))
                 preCostingHelp.ImageId = Val(HelpDT.Rows(0)("ImageId"))
-                preCostingHelp.OurRefno = Trim(CStr(HelpDT.Rows(0)("OurRefNo")))
+                preCostingHelp.OurRefno = Trim(CStr(HelpDT.Rows(0)("OurRefNo") & ""))
             End If
         Catch ex As Exception
+            preCostingHelp.Ret = False
             MsgBox(ex.ToString, MsgBoxStyle.Information, "Pre Costing Help")
         End Try
     End Function
@@ -135,6 +139,7 @@ Partial Public Class clsGblSearch
 
         Dim frmHlp As New frmHelp
         If frmHlp.PopulateControls(0, "PreCosting Help", 1, Trim(strDefText), True) Then frmHlp.ShowDialog()
+        frmHlp.Dispose()
         Try
             If HelpDT.Rows.Count <> 0 Then
                 preCostingAmendHelp.Ret = True
@@ -142,9 +147,9 @@ Partial Public Class clsGblSearch
                 preCostingAmendHelp.CostNo = CInt(HelpDT.Rows(0)("CostNo"))
                 preCostingAmendHelp.CostDt = HelpDT.Rows(0)("CostDt")
                 preCostingAmendHelp.Buyer = HelpDT.Rows(0)("Buyer")
-                preCostingAmendHelp.Style = HelpDT.Rows(0)("Style")
-                preCostingAmendHelp.Garment = HelpDT.Rows(0)("Garment")
-                preCostingAmendHelp.OrderNo = HelpDT.Rows(0)("OrderNo")
+                preCostingAmendHelp.Style = HelpDT.Rows(0)("Style") & ""
+                preCostingAmendHelp.Garment = HelpDT.Rows(0)("Garment") & ""
+                preCostingAmendHelp.OrderNo = HelpDT.Rows(0)("OrderNo") & ""
                 preCostingAmendHelp.BuyerId = Val(HelpDT.Rows(0)("BuyerID"))
                 preCostingAmendHelp.Amended = Trim(CStr(HelpDT.Rows(0)("Amended")))
                 preCostingAmendHelp.Approval = Trim(CStr(HelpDT.Rows(0)("AppFlag")))
@@ -154,6 +159,7 @@ Partial Public Class clsGblSearch
                 preCostingAmendHelp.AmendDt = HelpDT.Rows(0)("AmendDt")
             End If
         Catch ex As Exception
+            preCostingAmendHelp.Ret = False
             MsgBox(ex.ToString, MsgBoxStyle.Information, "Pre Costing Help")
         End Try
    End Function
@@ -200,6 +206,7 @@ Partial Public Class clsGblSearch
             frmHlp.lblLog.Visible = False
         End If
         If frmHlp.PopulateControls(0, "IPONO Help", 1, Trim(strDefText), True) Then frmHlp.ShowDialog()
+        frmHlp.Dispose()
         Try
             If HelpDT.Rows.Count <> 0 Then
                 DistIPO.Ret = True
@@ -226,16 +233,18 @@ Partial Public Class clsGblSearch
 
         Dim frmHlp As New frmHelp
         If frmHlp.PopulateControls(0, "Costing Help", 1, Trim(strDefText), True) Then frmHlp.ShowDialog()
+        frmHlp.Dispose()
         Try
             If HelpDT.Rows.Count <> 0 Then
                 CommercialCost.Ret = True
                 CommercialCost.CostNo = Val(HelpDT.Rows(0)("CommNo"))
                 CommercialCost.CostDt = Trim(HelpDT.Rows(0)("CommDt"))
-                CommercialCost.Style = Trim(HelpDT.Rows(0)("Style"))
-                CommercialCost.Garment = Trim(HelpDT.Rows(0)("Garment"))
+                CommercialCost.Style = Trim(HelpDT.Rows(0)("Style") & "")
+                CommercialCost.Garment = Trim(HelpDT.Rows(0)("Garment") & "")
                 CommercialCost.Fob = CDbl(HelpDT.Rows(0)("Fob"))
             End If
         Catch ex As Exception
+            CommercialCost.Ret = False
             MsgBox(ex.ToString, MsgBoxStyle.Information, "Costing Help")
         End Try
     End Function
