@@ -53,6 +53,7 @@ Partial Public Class clsGblSearch
         If HlpFrm.PopulateControls(0, StrFldCaption + " Selection ", 1, StrGDefText) Then
             HlpFrm.ShowDialog()
         End If
+        HlpFrm.Dispose()
         Try
             If HelpDT.Rows.Count <> 0 Then
                 ReDim GeneralDistinctHelpMulti.RetVal(HelpDT.Rows.Count - 1)
@@ -94,6 +95,7 @@ Partial Public Class clsGblSearch
         If HlpFrm.PopulateControls(0, StrFldCaption + " Selection ", 1, Trim(StrDText), True) Then
             HlpFrm.ShowDialog()
         End If
+        HlpFrm.Dispose()
         Try
             If HelpDT.Rows.Count <> 0 Then
                 GeneralDistinctHelp.RetVal = HelpDT.Rows(0).Item(0).ToString
@@ -125,6 +127,7 @@ Partial Public Class clsGblSearch
 
             HlpFrm.ShowDialog()
         End If
+        HlpFrm.Dispose()
         Try
             If HelpDT.Rows.Count <> 0 Then
                 GeneralDistinctHelpID.RetVal = HelpDT.Rows(0).Item(0).ToString
@@ -161,6 +164,7 @@ Partial Public Class clsGblSearch
         If HlpFrm.PopulateControls(1, "Goods Deliver Help", 1, Trim(StrDefText), True) Then
             HlpFrm.ShowDialog()
         End If
+        HlpFrm.Dispose()
         Try
             If HelpDT.Rows.Count <> 0 Then
                 FabPurUnit.Ret = True
@@ -197,6 +201,7 @@ Partial Public Class clsGblSearch
         If HlpFrm.PopulateControls(1, "Supplier Help", 1, Trim(StrDefText), True) Then
             HlpFrm.ShowDialog()
         End If
+        HlpFrm.Dispose()
         Try
             If HelpDT.Rows.Count <> 0 Then
                 FabSuppHelp.Ret = True
@@ -234,6 +239,7 @@ Partial Public Class clsGblSearch
         If HlpFrm.PopulateControls(1, "Production  Process Help", 1, Trim(StrDefText), True) Then
             HlpFrm.ShowDialog()
         End If
+        HlpFrm.Dispose()
         Try
             If HelpDT.Rows.Count <> 0 Then
                 ProdProcessHelp.Ret = True
@@ -266,6 +272,7 @@ Partial Public Class clsGblSearch
         If HlpFrm.PopulateControls(1, "Parameters  Details", 1, Trim(strDefText), True) Then
             HlpFrm.ShowDialog()
         End If
+        HlpFrm.Dispose()
         Try
             If HelpDT.Rows.Count <> 0 Then
                 ParameterHelp = HelpDT
@@ -329,21 +336,23 @@ Partial Public Class clsGblSearch
         If HlpFrm.PopulateControls(0, "Others Receipt Help", 1, Trim(DefText), True) Then
             HlpFrm.ShowDialog()
         End If
+        HlpFrm.Dispose()
         Try
             If HelpDT.Rows.Count <> 0 Then
                 OthGRHelp.Ret = True
                 OthGRHelp.Recsno = Val(HelpDT.Rows(0).Item("RecsNo"))
                 OthGRHelp.RecNo = Val(HelpDT.Rows(0).Item("RecNO"))
                 OthGRHelp.PONO = Val(HelpDT.Rows(0).Item("PONO"))
-                OthGRHelp.DcDt = Trim(HelpDT.Rows(0).Item("DcDt"))
+                OthGRHelp.DcDt = Trim(HelpDT.Rows(0).Item("DcDt") & "")
                 OthGRHelp.RecDt = Trim(HelpDT.Rows(0).Item("RecDt"))
                 OthGRHelp.Vendor = Trim(HelpDT.Rows(0).Item("Vendor"))
                 OthGRHelp.VendorId = Val(HelpDT.Rows(0).Item("VendorId"))
-                OthGRHelp.DcNo = Trim(HelpDT.Rows(0).Item("DcNo"))
-                OthGRHelp.Remarks = Trim(HelpDT.Rows(0).Item("Remarks"))
+                OthGRHelp.DcNo = Trim(HelpDT.Rows(0).Item("DcNo") & "")
+                OthGRHelp.Remarks = Trim(HelpDT.Rows(0).Item("Remarks") & "")
                 OthGRHelp.PurNo = Trim(HelpDT.Rows(0).Item("PurNo"))
             End If
         Catch ex As Exception
+            OthGRHelp.Ret = False
             MsgBox(ex.ToString)
         End Try
 
