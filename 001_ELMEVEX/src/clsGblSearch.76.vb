@@ -86,6 +86,7 @@ Partial Public Class clsGblSearch
         If nfrmHelp.PopulateControls(0, "Fabric Issues Help", 1, Trim(DefText), True) = True Then
             nfrmHelp.ShowDialog()
         End If
+        nfrmHelp.Dispose()
         Try
             If HelpDT.Rows.Count <> 0 Then
                 FromFabIssType.Ret = True
@@ -200,20 +201,21 @@ Partial Public Class clsGblSearch
         If nfrmHelp.PopulateControls(0, "Grey Fabric Issues Help", 1, Trim(DefText), True) = True Then
             nfrmHelp.ShowDialog()
         End If
+        nfrmHelp.Dispose()
         Try
             If HelpDT.Rows.Count <> 0 Then
                 FromFabIssType.Ret = True
                 FromFabIssType.IssueSNo = Val(HelpDT.Rows(0).Item("IssuesNo"))
                 FromFabIssType.Issueno = Val(HelpDT.Rows(0).Item("IssueNo"))
                 FromFabIssType.IssueDt = Trim(HelpDT.Rows(0).Item("IssueDt"))
-                FromFabIssType.PurNo = Val(HelpDT.Rows(0).Item("PurNo"))
+                FromFabIssType.PurNo = Trim(HelpDT.Rows(0).Item("PurNo"))
                 FromFabIssType.PONO = Val(HelpDT.Rows(0).Item("PONO"))
                 FromFabIssType.PoDT = Trim(HelpDT.Rows(0).Item("PODt"))
                 FromFabIssType.Unit = Trim(HelpDT.Rows(0).Item("Unit"))
                 FromFabIssType.unitId = Val(HelpDT.Rows(0).Item("UnitId"))
                 FromFabIssType.OrderNo = Trim(HelpDT.Rows(0).Item("OrderNo"))
-                FromFabIssType.Style = Trim(HelpDT.Rows(0).Item("Style"))
-                FromFabIssType.ArtNo = Trim(HelpDT.Rows(0).Item("ArtNo"))
+                FromFabIssType.Style = Trim(HelpDT.Rows(0).Item("Style") & "")
+                FromFabIssType.ArtNo = Trim(HelpDT.Rows(0).Item("ArtNo") & "")
                 FromFabIssType.IPONO = Val(HelpDT.Rows(0).Item("IPONO"))
                 FromFabIssType.OrderID = Val(HelpDT.Rows(0).Item("OrderId"))
                 FromFabIssType.Company = Trim(HelpDT.Rows(0).Item("Company"))
@@ -222,9 +224,10 @@ Partial Public Class clsGblSearch
                 FromFabIssType.BuyerId = Val(HelpDT.Rows(0).Item("BuyerId"))
                 FromFabIssType.Deliver = Trim(HelpDT.Rows(0).Item("Deliver"))
                 FromFabIssType.AccId = Val(HelpDT.Rows(0).Item("AccID"))
-                FromFabIssType.Remarks = Trim(HelpDT.Rows(0).Item("Remarks"))
+                FromFabIssType.Remarks = Trim(HelpDT.Rows(0).Item("Remarks") & "")
             End If
         Catch ex As Exception
+            FromFabIssType.Ret = False
             MsgBox(ex.ToString)
         End Try
         Return FromFabIssType
@@ -307,9 +310,10 @@ Partial Public Class clsGblSearch
 
         Dim FromFabIssType As New FabIssType
         Dim nfrmHelp As New frmHelp
-        If nfrmHelp.PopulateControls(1, "Grey Fabric Issues Help", 1, "", True) = True Then
+        If nfrmHelp.PopulateControls(1, "Grey Fabric Issues Help", 1, Trim(DefText), True) = True Then
             nfrmHelp.ShowDialog()
         End If
+        nfrmHelp.Dispose()
         Try
 
             If HelpDT.Rows.Count <> 0 Then
