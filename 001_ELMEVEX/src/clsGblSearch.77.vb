@@ -29,7 +29,8 @@ Partial Public Class clsGblSearch
         With HelpOperation
 
             Dim objHelp As New frmHelp
-            If objHelp.PopulateControls(0, "Trim PoNo Help", 1, "", True) = True Then objHelp.ShowDialog()
+            If objHelp.PopulateControls(0, "Trim PoNo Help", 1, Trim(DefText), True) = True Then objHelp.ShowDialog()
+            objHelp.Dispose()
 
             Try
                 If HelpDT.Rows.Count <> 0 Then
@@ -76,16 +77,18 @@ Partial Public Class clsGblSearch
 
             Dim objHelp As New frmHelp
             If objHelp.PopulateControls(0, "Trim PoNo Help", 1, Trim(DefText), True) = True Then objHelp.ShowDialog()
+            objHelp.Dispose()
 
             Try
                 If HelpDT.Rows.Count <> 0 Then
-                    .Ret = True : .PurNo = Trim(HelpDT.Rows(0).Item("Trim_Pono")) : .PoDt = Trim(HelpDT.Rows(0).Item("PoDt")) : .DelDt = Trim(HelpDT.Rows(0).Item("DelDt")) : .Vendor = Trim(HelpDT.Rows(0).Item("AccName")) : .vendorId = Val(HelpDT.Rows(0).Item("VendorId")) : .Company = Trim(HelpDT.Rows(0).Item("Company")) : .CompanyId = Val(HelpDT.Rows(0).Item("CompanyId")) : .PoType = Trim(HelpDT.Rows(0).Item("PoType")) : .PurType = Trim(HelpDT.Rows(0).Item("PurType")) : .Source = Trim(HelpDT.Rows(0).Item("Source")) : .Curr = Trim(HelpDT.Rows(0).Item("Curr"))
+                    .Ret = True : .PurNo = Trim(HelpDT.Rows(0).Item("Trim_Pono")) : .PoDt = Trim(HelpDT.Rows(0).Item("PoDt")) : .DelDt = Trim(HelpDT.Rows(0).Item("DelDt") & "") : .Vendor = Trim(HelpDT.Rows(0).Item("AccName")) : .vendorId = Val(HelpDT.Rows(0).Item("VendorId")) : .Company = Trim(HelpDT.Rows(0).Item("Company")) : .CompanyId = Val(HelpDT.Rows(0).Item("CompanyId")) : .PoType = Trim(HelpDT.Rows(0).Item("PoType")) : .PurType = Trim(HelpDT.Rows(0).Item("PurType")) : .Source = Trim(HelpDT.Rows(0).Item("Source")) : .Curr = Trim(HelpDT.Rows(0).Item("Curr"))
                     .Trim_Po_ID = Val(HelpDT.Rows(0).Item("Trim_Po_ID"))
 
                     Return HelpOperation
                 End If
 
             Catch ex As Exception
+                .Ret = False
                 MsgBox(ex.ToString)
             End Try
         End With
@@ -128,14 +131,16 @@ Partial Public Class clsGblSearch
 
             Dim objHelp As New frmHelp
             If objHelp.PopulateControls(0, "Trim PoNo Help", 1, Trim(DefText), True) = True Then objHelp.ShowDialog()
+            objHelp.Dispose()
 
             Try
                 If HelpDT.Rows.Count <> 0 Then
-                    .Ret = True : .PurNo = Trim(HelpDT.Rows(0).Item("PurNo")) : .PONO = Val(HelpDT.Rows(0).Item("PoNo")) : .PoDt = Trim(HelpDT.Rows(0).Item("PoDt")) : .DelDt = Trim(HelpDT.Rows(0).Item("DelDt")) : .Reference = Trim(HelpDT.Rows(0).Item("Reference")) : .Vendor = Trim(HelpDT.Rows(0).Item("AccName")) : .vendorId = Val(HelpDT.Rows(0).Item("VendorId")) : .Company = Trim(HelpDT.Rows(0).Item("Company")) : .CompanyId = Val(HelpDT.Rows(0).Item("CompanyId")) : .PoType = Trim(HelpDT.Rows(0).Item("PoType")) : .PurType = Trim(HelpDT.Rows(0).Item("PurType")) : .Source = Trim(HelpDT.Rows(0).Item(8)) : .Curr = Trim(HelpDT.Rows(0).Item("Curr"))
+                    .Ret = True : .PurNo = Trim(HelpDT.Rows(0).Item("PurNo")) : .PONO = Val(HelpDT.Rows(0).Item("PoNo")) : .PoDt = Trim(HelpDT.Rows(0).Item("PoDt")) : .DelDt = Trim(HelpDT.Rows(0).Item("DelDt") & "") : .Reference = Trim(HelpDT.Rows(0).Item("Reference")) : .Vendor = Trim(HelpDT.Rows(0).Item("AccName")) : .vendorId = Val(HelpDT.Rows(0).Item("VendorId")) : .Company = Trim(HelpDT.Rows(0).Item("Company")) : .CompanyId = Val(HelpDT.Rows(0).Item("CompanyId")) : .PoType = Trim(HelpDT.Rows(0).Item("PoType")) : .PurType = Trim(HelpDT.Rows(0).Item("PurType")) : .Source = Trim(HelpDT.Rows(0).Item(8)) : .Curr = Trim(HelpDT.Rows(0).Item("Curr"))
                     Return HelpOperation
                 End If
 
             Catch ex As Exception
+                .Ret = False
                 MsgBox(ex.ToString)
             End Try
         End With
@@ -170,16 +175,18 @@ Partial Public Class clsGblSearch
         Dim HelpOperation As FabIssType
         With HelpOperation
             Dim objHelp As New frmHelp
-            If objHelp.PopulateControls(0, "Grey PoNo Help", 1, "", True) = True Then objHelp.ShowDialog()
+            If objHelp.PopulateControls(0, "Grey PoNo Help", 1, Trim(DefText), True) = True Then objHelp.ShowDialog()
+            objHelp.Dispose()
             Try
                 If HelpDT.Rows.Count <> 0 Then
                     .Ret = True : .PONO = Val(HelpDT.Rows(0).Item("PoNo")) : .PoDT = Trim(HelpDT.Rows(0).Item("PoDt")) : .IPONO = Val(HelpDT.Rows(0).Item("IPoNo"))
-                    .OrderID = Val(HelpDT.Rows(0).Item("OrderID")) : .OrderNo = Trim(HelpDT.Rows(0).Item("OrderNO")) : .Style = Trim(HelpDT.Rows(0).Item("Style")) : .ArtNo = Trim(HelpDT.Rows(0).Item("ArtNo"))
+                    .OrderID = Val(HelpDT.Rows(0).Item("OrderID")) : .OrderNo = Trim(HelpDT.Rows(0).Item("OrderNO")) : .Style = Trim(HelpDT.Rows(0).Item("Style") & "") : .ArtNo = Trim(HelpDT.Rows(0).Item("ArtNo") & "")
                     .Company = Trim(HelpDT.Rows(0).Item("Company")) : .CompanyId = Val(HelpDT.Rows(0).Item("companyID")) : .Buyer = Trim(HelpDT.Rows(0).Item("Buyer")) : .BuyerId = Val(HelpDT.Rows(0).Item("BuyerID"))
                     .Unit = Trim(HelpDT.Rows(0).Item("Unit")) : .unitId = Val(HelpDT.Rows(0).Item("UnitID"))
                     Return HelpOperation
                 End If
             Catch ex As Exception
+                .Ret = False
                 MsgBox(ex.ToString)
             End Try
         End With
