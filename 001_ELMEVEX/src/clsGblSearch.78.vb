@@ -57,13 +57,14 @@ Partial Public Class clsGblSearch
 
         'reckonning the frmHelp
         Dim objHelp As New frmHelp
-        If objHelp.PopulateControls(0, "Grey PoNo Help", 1, "", True) = True Then objHelp.ShowDialog()
+        If objHelp.PopulateControls(0, "Grey PoNo Help", 1, Trim(DefText), True) = True Then objHelp.ShowDialog()
+        objHelp.Dispose()
         Dim FabTyp As New FabIssType
         Try
             If HelpDT.Rows.Count <> 0 Then
                 FabTyp.Ret = True
 
-                FabTyp.PurNo = Val(HelpDT.Rows(0).Item("Purno"))
+                FabTyp.PurNo = Trim(HelpDT.Rows(0).Item("Purno"))
                 FabTyp.PONO = Val(HelpDT.Rows(0).Item("PoNo"))
                 FabTyp.PoDT = Trim(HelpDT.Rows(0).Item("PoDt"))
                 FabTyp.IPONO = Val(HelpDT.Rows(0).Item("IPoNo"))
@@ -128,7 +129,8 @@ Partial Public Class clsGblSearch
                   "And F.TrimID=D.TrimID And S.SpNo=D.spNo " & _
                    StrCOnd & "  And S.OrderID=Q.ORderID  Order by P.PONo Desc "
         Dim objHelp As New frmHelp
-        If objHelp.PopulateControls(0, "Trim Process PoNo Help", 1, "", True) = True Then objHelp.ShowDialog()
+        If objHelp.PopulateControls(0, "Trim Process PoNo Help", 1, Trim(DefText), True) = True Then objHelp.ShowDialog()
+        objHelp.Dispose()
         Dim FabTyp As New FabIssType
         Try
             If HelpDT.Rows.Count <> 0 Then
@@ -139,18 +141,19 @@ Partial Public Class clsGblSearch
                 FabTyp.IPONO = Val(HelpDT.Rows(0).Item("IPoNo"))
                 FabTyp.OrderID = Val(HelpDT.Rows(0).Item("OrderID"))
                 FabTyp.OrderNo = Trim(HelpDT.Rows(0).Item("OrderNO"))
-                FabTyp.Style = Trim(HelpDT.Rows(0).Item("Style"))
-                FabTyp.ArtNo = Trim(HelpDT.Rows(0).Item("ArtNo"))
+                FabTyp.Style = Trim(HelpDT.Rows(0).Item("Style") & "")
+                FabTyp.ArtNo = Trim(HelpDT.Rows(0).Item("ArtNo") & "")
                 FabTyp.Company = Trim(HelpDT.Rows(0).Item("Company"))
                 FabTyp.CompanyId = Val(HelpDT.Rows(0).Item("companyID"))
                 FabTyp.Buyer = Trim(HelpDT.Rows(0).Item("Buyer"))
                 FabTyp.BuyerId = Val(HelpDT.Rows(0).Item("BuyerID"))
                 FabTyp.Unit = Trim(HelpDT.Rows(0).Item("Unit"))
                 FabTyp.unitId = Val(HelpDT.Rows(0).Item("UnitID"))
-                FabTyp.ProcPurNo = Trim(HelpDT.Rows(0).Item("ProcPurNo"))
+                FabTyp.ProcPurNo = Trim(HelpDT.Rows(0).Item("ProcPurNo") & "")
                 FabTyp.ProcPoNo = Val(HelpDT.Rows(0).Item("ProcPoNo"))
             End If
         Catch ex As Exception
+            FabTyp.Ret = False
             MsgBox(ex.ToString)
         End Try
 
@@ -169,7 +172,8 @@ Partial Public Class clsGblSearch
         HelpQry = " Select AccName as Unit,AccId as UnitID from tblGenMst G Where G.AccType='P' or G.AccType='F'  " & _
 "Order by Unit "
         Dim objHelp As New frmHelp
-        If objHelp.PopulateControls(0, "Unit Help", 1, "", True) = True Then objHelp.ShowDialog()
+        If objHelp.PopulateControls(0, "Unit Help", 1, Trim(DefText), True) = True Then objHelp.ShowDialog()
+        objHelp.Dispose()
         Dim FabTyp As New FabIssType
         Try
             If HelpDT.Rows.Count <> 0 Then
@@ -233,6 +237,7 @@ Partial Public Class clsGblSearch
 
         Dim objHelp As New frmHelp
         If objHelp.PopulateControls(0, "Trim PoNo Help", 1, Trim(DefText), True) = True Then objHelp.ShowDialog()
+        objHelp.Dispose()
         Dim TrimPO As New TrimPOType
         Try
             If HelpDT.Rows.Count <> 0 Then
@@ -240,7 +245,7 @@ Partial Public Class clsGblSearch
                 TrimPO.PurNo = Trim(HelpDT.Rows(0).Item("Trim_Pono"))
                 TrimPO.Trim_Po_ID = Val(HelpDT.Rows(0).Item("Trim_Po_Id"))
                 TrimPO.PoDt = Trim(HelpDT.Rows(0).Item("PoDt"))
-                TrimPO.DelDt = Trim(HelpDT.Rows(0).Item("DelDt"))
+                TrimPO.DelDt = Trim(HelpDT.Rows(0).Item("DelDt") & "")
                 TrimPO.vendorId = Val(HelpDT.Rows(0).Item("VendorId"))
                 TrimPO.Vendor = Trim(HelpDT.Rows(0).Item("Vendor"))
                 TrimPO.PoType = Trim(HelpDT.Rows(0).Item("POType"))
@@ -248,6 +253,7 @@ Partial Public Class clsGblSearch
                 TrimPO.CompanyId = Val(HelpDT.Rows(0).Item("ToUnit"))
             End If
         Catch ex As Exception
+            TrimPO.Ret = False
             MsgBox(ex.ToString)
         End Try
         Return TrimPO
@@ -285,21 +291,23 @@ Partial Public Class clsGblSearch
                 "as ShipDt,D.Buyerid,B.Buyer,D.CompanyId,C.Company  From tblDocHdr as D,tblCompanyMst as C,tblBuyerMst as B " & _
                 "Where D.CompanyId=C.CompanyId and  D.BuyerId=B.BuyerId " & StrCond & " Order by Docid desc"
         Dim objHelp As New frmHelp
-        If objHelp.PopulateControls(0, "Endorsment Help", 1, "", True) = True Then objHelp.ShowDialog()
+        If objHelp.PopulateControls(0, "Endorsment Help", 1, Trim(DefText), True) = True Then objHelp.ShowDialog()
+        objHelp.Dispose()
         Dim TrimPO As New EndorsType
         Try
             If HelpDT.Rows.Count <> 0 Then
                 TrimPO.Ret = True
                 TrimPO.DocId = Val(HelpDT.Rows(0).Item(0))
                 TrimPO.DocDt = Trim(HelpDT.Rows(0).Item(1))
-                TrimPO.OrderDtls = Trim(HelpDT.Rows(0).Item(2))
-                TrimPO.ShipDt = Trim(HelpDT.Rows(0).Item(3))
+                TrimPO.OrderDtls = Trim(HelpDT.Rows(0).Item(2) & "")
+                TrimPO.ShipDt = Trim(HelpDT.Rows(0).Item(3) & "")
                 TrimPO.BuyerId = Val(HelpDT.Rows(0).Item(4))
                 TrimPO.Buyer = Trim(HelpDT.Rows(0).Item(5))
                 TrimPO.CompanyId = Val(HelpDT.Rows(0).Item(6))
                 TrimPO.Company = Trim(HelpDT.Rows(0).Item(7))
             End If
         Catch ex As Exception
+            TrimPO.Ret = False
             MsgBox(ex.ToString)
         End Try
 
