@@ -278,10 +278,11 @@ Partial Public Class clsGblSearch
                     KShipHelp.CompanyId = Val(HelpDT.Rows(0).Item("companyId"))
                     KShipHelp.Buyer = Trim(HelpDT.Rows(0).Item("Buyer"))
                     KShipHelp.BuyerId = Val(HelpDT.Rows(0).Item("BuyerID"))
-                    KShipHelp.Remarks = Trim(HelpDT.Rows(0).Item("Remarks"))
+                    KShipHelp.Remarks = Trim(HelpDT.Rows(0).Item("Remarks") & "")
 
                 End If
             Catch ex As Exception
+                KShipHelp.Ret = False
                 MsgBox(ex.ToString)
             End Try
             .Dispose()
