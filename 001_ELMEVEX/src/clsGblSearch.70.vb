@@ -284,14 +284,14 @@ Partial Public Class clsGblSearch
                 GreyFabricReturnReceipt_Help.Ret = True
                 GreyFabricReturnReceipt_Help.Fabric_ReturnReceipt_Id = Val(HelpDT.Rows(0)(0))
                 GreyFabricReturnReceipt_Help.Fabric_ReturnReceipt_No = Val(HelpDT.Rows(0)(1))
-                GreyFabricReturnReceipt_Help.Fabric_ReturnReceipt_Date = Trim(HelpDT.Rows(0)(2))
+                GreyFabricReturnReceipt_Help.Fabric_ReturnReceipt_Date = Date.ParseExact(Trim(HelpDT.Rows(0)(2)), "dd/MM/yyyy", System.Globalization.CultureInfo.InvariantCulture)
                 GreyFabricReturnReceipt_Help.Fabric_ReturnReceipt_Dc_No = Trim(HelpDT.Rows(0)(3))
-                GreyFabricReturnReceipt_Help.Fabric_ReturnReceipt_Dc_Date = Trim(HelpDT.Rows(0)(4))
+                GreyFabricReturnReceipt_Help.Fabric_ReturnReceipt_Dc_Date = Date.ParseExact(Trim(HelpDT.Rows(0)(4)), "dd/MM/yyyy", System.Globalization.CultureInfo.InvariantCulture)
                 GreyFabricReturnReceipt_Help.Gate_Pass_No = Trim(HelpDT.Rows(0)(5) & "")
                 GreyFabricReturnReceipt_Help.AccId = Val(HelpDT.Rows(0)(6))
                 GreyFabricReturnReceipt_Help.AccName = Trim(HelpDT.Rows(0)(7))
                 GreyFabricReturnReceipt_Help.DP_WorkOrder_No = Val(HelpDT.Rows(0)(8))
-                GreyFabricReturnReceipt_Help.DP_WorkOrder_Date = Trim(HelpDT.Rows(0)(9))
+                GreyFabricReturnReceipt_Help.DP_WorkOrder_Date = Date.ParseExact(Trim(HelpDT.Rows(0)(9)), "dd/MM/yyyy", System.Globalization.CultureInfo.InvariantCulture)
                 GreyFabricReturnReceipt_Help.DP_WorkOrder_DelDate = Trim(HelpDT.Rows(0)(10))
                 GreyFabricReturnReceipt_Help.RefNo = Trim(HelpDT.Rows(0)(11) & "")
             Else
