@@ -21,7 +21,7 @@ Partial Public Class clsGblSearch
                   " Order by O.OrderID Desc"
         Dim RetStruct As ShipIpoNoType
         Dim Frmobj As New frmHelp
-        If Frmobj.PopulateControls(0, "Order Help", 1, "", True) = True Then
+        If Frmobj.PopulateControls(0, "Order Help", 1, Trim(DefText), True) = True Then
             Frmobj.ShowDialog()
         End If
         Frmobj.Dispose()
@@ -53,7 +53,7 @@ Partial Public Class clsGblSearch
                   " Order by s.ProgID desc "
         Dim RetStruct As SampSizeType
         Dim Frmobj As New frmHelp
-        If Frmobj.PopulateControls(0, "Sampel Size Help", 1, "", True) = True Then
+        If Frmobj.PopulateControls(0, "Sampel Size Help", 1, Trim(DefText), True) = True Then
             Frmobj.ShowDialog()
         End If
         Frmobj.Dispose()
@@ -83,7 +83,7 @@ Partial Public Class clsGblSearch
                   " Order by BudgetNo Desc"
         Dim RetStruct As BudgetType
         Dim Frmobj As New frmHelp
-        If Frmobj.PopulateControls(0, "Budget Help", 1, "", True) = True Then
+        If Frmobj.PopulateControls(0, "Budget Help", 1, Trim(DefText), True) = True Then
             Frmobj.ShowDialog()
         End If
         Frmobj.Dispose()
