@@ -151,6 +151,7 @@ Partial Public Class clsGblSearch
             frmH = New frmHelp
             If frmH.PopulateControls(0, "Machine Help", 1, Trim(DefText), True) = True Then frmH.ShowDialog()
         End If
+        frmH.Dispose()
 
         Try
             If HelpDT.Rows.Count <> 0 Then
@@ -158,11 +159,12 @@ Partial Public Class clsGblSearch
                 DcMachHelp.SrNo = Trim(HelpDT.Rows(0)("SrNo"))
                 DcMachHelp.Machine = Trim(HelpDT.Rows(0)("Machine"))
                 DcMachHelp.MachineID = Val(HelpDT.Rows(0)("MachineID"))
-                DcMachHelp.Brand = Trim(HelpDT.Rows(0)("Brand"))
+                DcMachHelp.Brand = Trim(HelpDT.Rows(0)("Brand") & "")
                 DcMachHelp.Machinetype = Trim(HelpDT.Rows(0)("Machinetype"))
                 DcMachHelp.TypeId = Val(HelpDT.Rows(0)("MachTypeId"))
             End If
         Catch ex As Exception
+            DcMachHelp.Ret = False
             MsgBox(ex.ToString)
         End Try
     End Function
@@ -181,6 +183,7 @@ Partial Public Class clsGblSearch
         HelpQry = "Select Distinct MAchinetype,MachtypeID from tblmachtypeMst"
         frmH = New frmHelp
         If frmH.PopulateControls(0, "Machine Type Help", 1, Trim(DefText), True) = True Then frmH.ShowDialog()
+        frmH.Dispose()
         Try
             If HelpDT.Rows.Count <> 0 Then
                 MachTypeHelp.Ret = True
@@ -236,6 +239,7 @@ Partial Public Class clsGblSearch
 
         frmH = New frmHelp
         If frmH.PopulateControls(0, "Machine Dc Out Help", 1, Trim(DefText), True) = True Then frmH.ShowDialog()
+        frmH.Dispose()
         Try
             If HelpDT.Rows.Count <> 0 Then
                 MDCOUTHELP.Ret = True
@@ -246,11 +250,12 @@ Partial Public Class clsGblSearch
                 MDCOUTHELP.FromID = Val(HelpDT.Rows(0)("FromID"))
                 MDCOUTHELP.ToUnit = Trim(HelpDT.Rows(0)("ToUnit"))
                 MDCOUTHELP.ToId = Val(HelpDT.Rows(0)("ToID"))
-                MDCOUTHELP.CarriedBy = Trim(HelpDT.Rows(0)("carriedBy"))
-                MDCOUTHELP.Remarks = Trim(HelpDT.Rows(0)("Remarks"))
-                MDCOUTHELP.Transport = Trim(HelpDT.Rows(0)("Transport"))
+                MDCOUTHELP.CarriedBy = Trim(HelpDT.Rows(0)("carriedBy") & "")
+                MDCOUTHELP.Remarks = Trim(HelpDT.Rows(0)("Remarks") & "")
+                MDCOUTHELP.Transport = Trim(HelpDT.Rows(0)("Transport") & "")
             End If
         Catch ex As Exception
+            MDCOUTHELP.Ret = False
             MsgBox(ex.ToString)
         End Try
     End Function
@@ -298,6 +303,7 @@ Partial Public Class clsGblSearch
             & "I.DcinNo desc"
         frmH = New frmHelp
         If frmH.PopulateControls(0, "Machine Dc IN Help", 1, Trim(DefText), True) = True Then frmH.ShowDialog()
+        frmH.Dispose()
         Try
             If HelpDT.Rows.Count <> 0 Then
                 MDCInHELP.REt = True
@@ -307,12 +313,13 @@ Partial Public Class clsGblSearch
                 MDCInHELP.DcoutDt = Trim(HelpDT.Rows(0)("dcOutDt"))
                 MDCInHELP.Unit = Trim(HelpDT.Rows(0)("Unit"))
                 MDCInHELP.UnitId = Val(HelpDT.Rows(0)("UnitId"))
-                MDCInHELP.Remarks = Trim(HelpDT.Rows(0)("Remarks"))
+                MDCInHELP.Remarks = Trim(HelpDT.Rows(0)("Remarks") & "")
                 MDCInHELP.User = Trim(HelpDT.Rows(0)("UserName"))
                 MDCInHELP.UserId = Val(HelpDT.Rows(0)("UserID"))
 
             End If
         Catch ex As Exception
+            MDCInHELP.Ret = False
             MsgBox(ex.ToString)
         End Try
     End Function
