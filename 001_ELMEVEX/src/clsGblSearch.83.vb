@@ -71,6 +71,7 @@ Partial Public Class clsGblSearch
         Dim tempBillType As New ProcBillType
         Dim DesignerHelp As New frmHelp
         If DesignerHelp.PopulateControls(0, "Bill Help", 1, Trim(DefText), True) = True Then DesignerHelp.ShowDialog()
+        DesignerHelp.Dispose()
         Try
             If HelpDT.Rows.Count <> 0 Then
                 tempBillType.ret = True
@@ -125,15 +126,16 @@ Partial Public Class clsGblSearch
         Dim tempJobFabGrType As New JobFabGrType
         Dim DesignerHelp As New frmHelp
         If DesignerHelp.PopulateControls(0, "Fabric Receipt Help", 1, Trim(DefText), True) = True Then DesignerHelp.ShowDialog()
+        DesignerHelp.Dispose()
         Try
             If HelpDT.Rows.Count <> 0 Then
                 tempJobFabGrType.ret = True
                 tempJobFabGrType.RecSno = Val(HelpDT.Rows(0)("RecsNo"))
                 tempJobFabGrType.RecNo = Val(HelpDT.Rows(0)("RecNo"))
                 tempJobFabGrType.RecDt = Trim(CStr(HelpDT.Rows(0)("RecDt")))
-                tempJobFabGrType.DcDt = Trim(CStr(HelpDT.Rows(0)("DcDt")))
-                tempJobFabGrType.DcNo = Trim(CStr(HelpDT.Rows(0)("DcNo")))
-                tempJobFabGrType.Remarks = Trim(CStr(HelpDT.Rows(0)("Remarks")))
+                tempJobFabGrType.DcDt = Trim(CStr(HelpDT.Rows(0)("DcDt") & ""))
+                tempJobFabGrType.DcNo = Trim(CStr(HelpDT.Rows(0)("DcNo") & ""))
+                tempJobFabGrType.Remarks = Trim(CStr(HelpDT.Rows(0)("Remarks") & ""))
                 tempJobFabGrType.IpoNo = Trim(CStr(HelpDT.Rows(0)("IPONO")))
                 tempJobFabGrType.OrderId = Val(HelpDT.Rows(0)("PONO"))
                 tempJobFabGrType.OrderNo = Trim(CStr(HelpDT.Rows(0)("OrderNo")))
@@ -144,6 +146,7 @@ Partial Public Class clsGblSearch
                 tempJobFabGrType.RecType = Trim(CStr(HelpDT.Rows(0)("RecType")))
             End If
         Catch ex As Exception
+            tempJobFabGrType.ret = False
             MsgBox(ex.ToString)
         End Try
         Return tempJobFabGrType
@@ -161,6 +164,7 @@ Partial Public Class clsGblSearch
         Dim tempELMEVEX_City As New ELMEVEX_City
         Dim DesignerHelp As New frmHelp
         If DesignerHelp.PopulateControls(2, "City Master Help", 1, Trim(StrDefText), True) = True Then DesignerHelp.ShowDialog()
+        DesignerHelp.Dispose()
         Try
             If HelpDT.Rows.Count <> 0 Then
                 tempELMEVEX_City.Ret = True
@@ -194,15 +198,16 @@ Partial Public Class clsGblSearch
         Dim tempJobFabGrType As New JobFabGrType
         Dim DesignerHelp As New frmHelp
         If DesignerHelp.PopulateControls(0, "Trim Receipt Help", 1, Trim(DefText), True) = True Then DesignerHelp.ShowDialog()
+        DesignerHelp.Dispose()
         Try
             If HelpDT.Rows.Count <> 0 Then
                 tempJobFabGrType.ret = True
                 tempJobFabGrType.RecSno = Val(HelpDT.Rows(0)("REcsNo"))
                 tempJobFabGrType.RecNo = Val(HelpDT.Rows(0)("RecNo"))
                 tempJobFabGrType.RecDt = Trim(CStr(HelpDT.Rows(0)("RecDt")))
-                tempJobFabGrType.DcDt = Trim(CStr(HelpDT.Rows(0)("DcDt")))
-                tempJobFabGrType.DcNo = Trim(CStr(HelpDT.Rows(0)("DcNo")))
-                tempJobFabGrType.Remarks = Trim(CStr(HelpDT.Rows(0)("Remarks")))
+                tempJobFabGrType.DcDt = Trim(CStr(HelpDT.Rows(0)("DcDt") & ""))
+                tempJobFabGrType.DcNo = Trim(CStr(HelpDT.Rows(0)("DcNo") & ""))
+                tempJobFabGrType.Remarks = Trim(CStr(HelpDT.Rows(0)("Remarks") & ""))
                 tempJobFabGrType.IpoNo = Trim(CStr(HelpDT.Rows(0)("IPONO")))
                 tempJobFabGrType.OrderId = Val(HelpDT.Rows(0)("PONO"))
                 tempJobFabGrType.OrderNo = Trim(CStr(HelpDT.Rows(0)("OrderNo")))
@@ -214,6 +219,7 @@ Partial Public Class clsGblSearch
                 tempJobFabGrType.GateNo = Trim(CStr(HelpDT.Rows(0)("GateNo")))
             End If
         Catch ex As Exception
+            tempJobFabGrType.ret = False
             MsgBox(ex.ToString)
         End Try
         Return tempJobFabGrType
