@@ -20,6 +20,7 @@ Partial Public Class clsGblSearch
         If HelpFrm.PopulateControls(0, "Style Help", 1, Trim(StrDeftext), True) Then
             HelpFrm.ShowDialog()
         End If
+        HelpFrm.Dispose()
         Try
             ' HelpDT holds the rows that came back from the dialog, and Ret is set only when there
             ' is at least one. Any conversion error is shown in a message box, and the result is
@@ -112,6 +113,7 @@ Partial Public Class clsGblSearch
         If HelpFrm.PopulateControls(0, "IPO Selection", 1, Trim(StrDeftext)) Then
             HelpFrm.ShowDialog()
         End If
+        HelpFrm.Dispose()
         Try
             If HelpDT.Rows.Count <> 0 Then
                 ' Each result array is sized to the number of picked rows. Index i of every array
@@ -181,6 +183,7 @@ Partial Public Class clsGblSearch
         If HelpFrm.PopulateControls(lngHelpSelColIndex, StrHelpCap, 1, Trim(strDefText)) Then
             HelpFrm.ShowDialog()
         End If
+        HelpFrm.Dispose()
         Try
             If HelpDT.Rows.Count <> 0 Then
                 ReDim AlertMsgTo.UserID(HelpDT.Rows.Count - 1)
@@ -193,11 +196,12 @@ Partial Public Class clsGblSearch
                     AlertMsgTo.UserID(cntRow) = Val(HelpDT.Rows(cntRow)(1))
                     AlertMsgTo.UserCOde(cntRow) = Trim(HelpDT.Rows(cntRow)(0))
                     AlertMsgTo.UserName(cntRow) = Trim(HelpDT.Rows(cntRow)(2))
-                    AlertMsgTo.Dept(cntRow) = Trim(HelpDT.Rows(cntRow)(3))
+                    AlertMsgTo.Dept(cntRow) = Trim(HelpDT.Rows(cntRow)(3) & "")
 
                 Next
             End If
         Catch ex As Exception
+            AlertMsgTo.Ret = False
             MsgBox(ex.ToString)
         End Try
     End Function
@@ -235,17 +239,19 @@ Partial Public Class clsGblSearch
         If HelpFrm.PopulateControls(0, "AlertNo Help", 1, Trim(StrDefText), True) Then
             HelpFrm.ShowDialog()
         End If
+        HelpFrm.Dispose()
         Try
             If HelpDT.Rows.Count <> 0 Then
                 AlertNoHelp.Ret = True
                 AlertNoHelp.AlertId = Val(HelpDT.Rows(0)(0))
                 AlertNoHelp.AlCrDt = Trim(HelpDT.Rows(0)(1))
-                AlertNoHelp.AlertSubj = Trim(HelpDT.Rows(0)(2))
-                AlertNoHelp.AlertMsg = Trim(HelpDT.Rows(0)(3))
+                AlertNoHelp.AlertSubj = Trim(HelpDT.Rows(0)(2) & "")
+                AlertNoHelp.AlertMsg = Trim(HelpDT.Rows(0)(3) & "")
             Else
                 AlertNoHelp.Ret = False
             End If
         Catch ex As Exception
+            AlertNoHelp.Ret = False
             MsgBox(ex.ToString)
         End Try
     End Function
@@ -298,6 +304,7 @@ Partial Public Class clsGblSearch
         If HelpFrm.PopulateControls(lngColIndex, "IPONo Selection", 1, Trim(StrDeftext), True) Then
             HelpFrm.ShowDialog()
         End If
+        HelpFrm.Dispose()
         Try
             If HelpDT.Rows.Count <> 0 Then
 
@@ -375,6 +382,7 @@ Partial Public Class clsGblSearch
         If HelpFrm.PopulateControls(lngColIndex, "SuppCostNo Help", 0, Trim(StrDeftext), True) Then
             HelpFrm.ShowDialog()
         End If
+        HelpFrm.Dispose()
         Try
             If HelpDT.Rows.Count <> 0 Then
                 SupplierCostNoHelp.SuppCostNo = HelpDT.Rows(0)("SuppCostNo")
@@ -427,15 +435,17 @@ Partial Public Class clsGblSearch
         If HelpFrm.PopulateControls(FirstColumn, StrHelpCap, 1, Trim(strDefText), True) Then
             HelpFrm.ShowDialog()
         End If
+        HelpFrm.Dispose()
         Try
             If HelpDT.Rows.Count <> 0 Then
                 UOMMasterHelp.Ret = True
                 UOMMasterHelp.UOMCode = Trim(HelpDT.Rows(0)(1))
                 ' Val gives 0 for a non-numeric id.
                 UOMMasterHelp.UOMId = Val(HelpDT.Rows(0)(0))
-                UOMMasterHelp.UOMDesc = Trim(HelpDT.Rows(0)(2))
+                UOMMasterHelp.UOMDesc = Trim(HelpDT.Rows(0)(2) & "")
             End If
         Catch ex As Exception
+            UOMMasterHelp.Ret = False
             MsgBox(ex.ToString)
         End Try
     End Function
@@ -486,6 +496,7 @@ Partial Public Class clsGblSearch
         If HelpFrm.PopulateControls(FirstColumn, StrHelpCap, 1, Trim(strDefText), True) Then
             HelpFrm.ShowDialog()
         End If
+        HelpFrm.Dispose()
         Try
             If HelpDT.Rows.Count <> 0 Then
                 UOMConverterHelp.Ret = True
