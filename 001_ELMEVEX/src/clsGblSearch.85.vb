@@ -91,6 +91,7 @@ Partial Public Class clsGblSearch
                 OBJFRMHELP.ShowDialog()
             End If
         End If
+        OBJFRMHELP.Dispose()
 
         Try
             If HelpDT.Rows.Count <> 0 Then
@@ -205,27 +206,28 @@ Partial Public Class clsGblSearch
                 OBJFRMHELP.ShowDialog()
             End If
         End If
+        OBJFRMHELP.Dispose()
 
         Try
             If HelpDT.Rows.Count <> 0 Then
-                TrimITemCodeewithBasicTrims.Ret = True
                 TrimITemCodeewithBasicTrims.TrimID = Val(HelpDT.Rows(0).Item(0))
-                TrimITemCodeewithBasicTrims.TrimDesc = Trim(HelpDT.Rows(0).Item(1))
-                TrimITemCodeewithBasicTrims.ItemCode = Trim(HelpDT.Rows(0).Item(2))
-                TrimITemCodeewithBasicTrims.TrimSize = Trim(HelpDT.Rows(0).Item(3))
-                TrimITemCodeewithBasicTrims.TrimColor = Trim(HelpDT.Rows(0).Item(4))
-                TrimITemCodeewithBasicTrims.TrimStyle = Trim(HelpDT.Rows(0).Item(5))
-                TrimITemCodeewithBasicTrims.UOM = Trim(HelpDT.Rows(0).Item(6))
+                TrimITemCodeewithBasicTrims.TrimDesc = Trim(HelpDT.Rows(0).Item(1) & "")
+                TrimITemCodeewithBasicTrims.ItemCode = Trim(HelpDT.Rows(0).Item(2) & "")
+                TrimITemCodeewithBasicTrims.TrimSize = Trim(HelpDT.Rows(0).Item(3) & "")
+                TrimITemCodeewithBasicTrims.TrimColor = Trim(HelpDT.Rows(0).Item(4) & "")
+                TrimITemCodeewithBasicTrims.TrimStyle = Trim(HelpDT.Rows(0).Item(5) & "")
+                TrimITemCodeewithBasicTrims.UOM = Trim(HelpDT.Rows(0).Item(6) & "")
                 TrimITemCodeewithBasicTrims.UOMID = Val(HelpDT.Rows(0).Item(7))
                 TrimITemCodeewithBasicTrims.Rate = Val(HelpDT.Rows(0).Item(8))
-                TrimITemCodeewithBasicTrims.RateUOM = Trim(HelpDT.Rows(0).Item(9))
+                TrimITemCodeewithBasicTrims.RateUOM = Trim(HelpDT.Rows(0).Item(9) & "")
                 TrimITemCodeewithBasicTrims.RateUOMID = Val(HelpDT.Rows(0).Item(10))
                 TrimITemCodeewithBasicTrims.Stock = Val(HelpDT.Rows(0).Item(11))
-                TrimITemCodeewithBasicTrims.Active = Trim(HelpDT.Rows(0).Item(12))
-                TrimITemCodeewithBasicTrims.Currency = Trim(HelpDT.Rows(0).Item(13))
-                TrimITemCodeewithBasicTrims.Itemtype = Trim(HelpDT.Rows(0).Item(14))
+                TrimITemCodeewithBasicTrims.Active = Trim(HelpDT.Rows(0).Item(12) & "")
+                TrimITemCodeewithBasicTrims.Currency = Trim(HelpDT.Rows(0).Item(13) & "")
+                TrimITemCodeewithBasicTrims.Itemtype = Trim(HelpDT.Rows(0).Item(14) & "")
                 TrimITemCodeewithBasicTrims.TypeID = Val(HelpDT.Rows(0).Item(15))
                 TrimITemCodeewithBasicTrims.Consumption = Val(HelpDT.Rows(0).Item(16))
+                TrimITemCodeewithBasicTrims.Ret = True
             End If
         Catch e As Exception
             MsgBox(e.ToString)
@@ -319,29 +321,30 @@ Partial Public Class clsGblSearch
                 OBJFRMHELP.ShowDialog()
             End If
         End If
+        OBJFRMHELP.Dispose()
 
         Try
             If HelpDT.Rows.Count <> 0 Then
-                CostTrimITemCode.Ret = True
                 CostTrimITemCode.TrimID = Val(HelpDT.Rows(0).Item(0))
-                CostTrimITemCode.TrimDesc = Trim(HelpDT.Rows(0).Item(1))
-                CostTrimITemCode.ItemCode = Trim(HelpDT.Rows(0).Item(2))
-                CostTrimITemCode.TrimSize = Trim(HelpDT.Rows(0).Item(3))
-                CostTrimITemCode.TrimColor = Trim(HelpDT.Rows(0).Item(4))
-                CostTrimITemCode.TrimStyle = Trim(HelpDT.Rows(0).Item(5))
-                CostTrimITemCode.UOM = Trim(HelpDT.Rows(0).Item(6))
+                CostTrimITemCode.TrimDesc = Trim(HelpDT.Rows(0).Item(1) & "")
+                CostTrimITemCode.ItemCode = Trim(HelpDT.Rows(0).Item(2) & "")
+                CostTrimITemCode.TrimSize = Trim(HelpDT.Rows(0).Item(3) & "")
+                CostTrimITemCode.TrimColor = Trim(HelpDT.Rows(0).Item(4) & "")
+                CostTrimITemCode.TrimStyle = Trim(HelpDT.Rows(0).Item(5) & "")
+                CostTrimITemCode.UOM = Trim(HelpDT.Rows(0).Item(6) & "")
                 CostTrimITemCode.UOMID = Val(HelpDT.Rows(0).Item(7))
                 CostTrimITemCode.Rate = Val(HelpDT.Rows(0).Item(8))
-                CostTrimITemCode.RateUOM = Trim(HelpDT.Rows(0).Item(9))
+                CostTrimITemCode.RateUOM = Trim(HelpDT.Rows(0).Item(9) & "")
                 CostTrimITemCode.RateUOMID = Val(HelpDT.Rows(0).Item(10))
                 CostTrimITemCode.Cons = Val(HelpDT.Rows(0).Item(11))
-                CostTrimITemCode.Currency = Trim(HelpDT.Rows(0).Item(12))
-                CostTrimITemCode.Source = Trim(HelpDT.Rows(0).Item(13))
-                CostTrimITemCode.Remarks = Trim(HelpDT.Rows(0).Item(14))
+                CostTrimITemCode.Currency = Trim(HelpDT.Rows(0).Item(12) & "")
+                CostTrimITemCode.Source = Trim(HelpDT.Rows(0).Item(13) & "")
+                CostTrimITemCode.Remarks = Trim(HelpDT.Rows(0).Item(14) & "")
                 CostTrimITemCode.Stock = Val(HelpDT.Rows(0).Item(15))
-                CostTrimITemCode.Active = Trim(HelpDT.Rows(0).Item(16))
-                CostTrimITemCode.Itemtype = Trim(HelpDT.Rows(0).Item(17))
+                CostTrimITemCode.Active = Trim(HelpDT.Rows(0).Item(16) & "")
+                CostTrimITemCode.Itemtype = Trim(HelpDT.Rows(0).Item(17) & "")
                 CostTrimITemCode.TypeID = Trim(HelpDT.Rows(0).Item(18))
+                CostTrimITemCode.Ret = True
 
             End If
         Catch e As Exception
