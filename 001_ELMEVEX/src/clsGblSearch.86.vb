@@ -102,6 +102,7 @@ Partial Public Class clsGblSearch
                 FrmHlp.ShowDialog()
             End If
         End If
+        FrmHlp.Dispose()
         Try
             ' Row 0 is read by position, so the Item indexes must follow the SELECT order in
             ' HelpQry, not the StrColName order.
@@ -116,9 +117,9 @@ Partial Public Class clsGblSearch
                     .TrimID = Val(HelpDT.Rows.Item(0).Item(0))
                     .TrimDesc = Trim(HelpDT.Rows.Item(0).Item(1))
                     .ItemCode = Trim(HelpDT.Rows.Item(0).Item(2))
-                    .TrimSize = Trim(HelpDT.Rows.Item(0).Item(3))
-                    .TrimColor = Trim(HelpDT.Rows.Item(0).Item(4))
-                    .TrimStyle = Trim(HelpDT.Rows.Item(0).Item(5))
+                    .TrimSize = Trim(HelpDT.Rows.Item(0).Item(3) & "")
+                    .TrimColor = Trim(HelpDT.Rows.Item(0).Item(4) & "")
+                    .TrimStyle = Trim(HelpDT.Rows.Item(0).Item(5) & "")
                     .UOM = Trim(HelpDT.Rows.Item(0).Item(6))
                     .UOMID = Val(HelpDT.Rows.Item(0).Item(7))
                     .Cons = Val(HelpDT.Rows.Item(0).Item(8))
@@ -126,7 +127,7 @@ Partial Public Class clsGblSearch
                     .RateUOM = Trim(HelpDT.Rows.Item(0).Item(10))
                     .Rate = Val(HelpDT.Rows.Item(0).Item(11))
                     .Allow = Val(HelpDT.Rows.Item(0).Item(12))
-                    .Source = Trim(HelpDT.Rows.Item(0).Item(13))
+                    .Source = Trim(HelpDT.Rows.Item(0).Item(13) & "")
                     .Remarks = Trim(HelpDT.Rows.Item(0).Item(14))
                     .Stock = Val(HelpDT.Rows.Item(0).Item(15))
                     .Active = Trim(HelpDT.Rows.Item(0).Item(16))
@@ -136,6 +137,7 @@ Partial Public Class clsGblSearch
             End If
 
         Catch ex As Exception
+            TIT.Ret = False
             MsgBox(ex.ToString)
         End Try
 
@@ -166,6 +168,7 @@ Partial Public Class clsGblSearch
         If FrmHlp.PopulateControls(1, StrDefHelpName, 1, Trim(StrDefText), True) = True Then
             FrmHlp.ShowDialog()
         End If
+        FrmHlp.Dispose()
 
         Try
             If HelpDT.Rows.Count <> 0 Then
@@ -209,6 +212,7 @@ Partial Public Class clsGblSearch
         If FrmHlp.PopulateControls(1, StrDefHelpName, 1, Trim(StrDefText), True) = True Then
             FrmHlp.ShowDialog()
         End If
+        FrmHlp.Dispose()
 
         Try
             If HelpDT.Rows.Count <> 0 Then
@@ -267,6 +271,7 @@ Partial Public Class clsGblSearch
         If FrmHlp.PopulateControls(IntDefCol, "Color Master", 1, Trim(strDefText), True) Then
             FrmHlp.ShowDialog()
         End If
+        FrmHlp.Dispose()
         Try
             If HelpDT.Rows.Count <> 0 Then
                 M.Ret = True
@@ -351,6 +356,7 @@ Partial Public Class clsGblSearch
         If FrmHlp.PopulateControls(SearchBy, "Fabric Master", 1, Trim(strDefText), True) Then
             FrmHlp.ShowDialog()
         End If
+        FrmHlp.Dispose()
 
         Try
             ' HelpQry selects Contentid before Composition, so index 3 is the content id and index
@@ -362,7 +368,7 @@ Partial Public Class clsGblSearch
                 fb.TypeId = Val(HelpDT.Rows.Item(0).Item(2))
                 fb.Contentid = Val(HelpDT.Rows.Item(0).Item(3))
                 fb.Composition = Trim(HelpDT.Rows.Item(0).Item(4))
-                fb.ItemCode = Trim(HelpDT.Rows.Item(0).Item(5))
+                fb.ItemCode = Trim(HelpDT.Rows.Item(0).Item(5) & "")
                 fb.GSM = Val(HelpDT.Rows.Item(0).Item(6))
                 fb.Rate = Val(HelpDT.Rows.Item(0).Item(7))
                 fb.OpStock = Val(HelpDT.Rows.Item(0).Item(8))
@@ -372,6 +378,7 @@ Partial Public Class clsGblSearch
                 fb.UOMCode = Trim(HelpDT.Rows.Item(0).Item(12))
             End If
         Catch ex As Exception
+            fb.Ret = False
             MsgBox(ex.ToString)
         End Try
 
