@@ -68,6 +68,7 @@ Partial Public Class clsGblSearch
 
         Dim FrmM As New frmHelp
         If FrmM.PopulateControls(SearchBy, "Fabric Master", 1, Trim(strDefText), True) Then FrmM.ShowDialog()
+        FrmM.Dispose()
 
         Try
             If HelpDT.Rows.Count <> 0 Then
@@ -77,7 +78,7 @@ Partial Public Class clsGblSearch
                 CostItemCodeRet.TypeId = Val(HelpDT.Rows(0).Item(2))
                 CostItemCodeRet.Contentid = Val(HelpDT.Rows(0).Item(3))
                 CostItemCodeRet.Composition = Trim(HelpDT.Rows(0).Item(4))
-                CostItemCodeRet.ItemCode = Trim(HelpDT.Rows(0).Item(5))
+                CostItemCodeRet.ItemCode = Trim(HelpDT.Rows(0).Item(5) & "")
                 CostItemCodeRet.GSM = Val(HelpDT.Rows(0).Item(6))
                 CostItemCodeRet.UOMID = Val(HelpDT.Rows(0)(7))
                 CostItemCodeRet.UOMCode = Trim(HelpDT.Rows(0)(8))
@@ -85,12 +86,13 @@ Partial Public Class clsGblSearch
                 CostItemCodeRet.RateUOMId = Val(HelpDT.Rows(0)(10))
                 CostItemCodeRet.RateUOMCode = Trim(HelpDT.Rows(0)(11))
                 CostItemCodeRet.Rate = Val(HelpDT.Rows(0)(12))
-                CostItemCodeRet.Currency = Trim(HelpDT.Rows(0)(13))
-                CostItemCodeRet.source = Trim(HelpDT.Rows(0)(14))
+                CostItemCodeRet.Currency = Trim(HelpDT.Rows(0)(13) & "")
+                CostItemCodeRet.source = Trim(HelpDT.Rows(0)(14) & "")
                 CostItemCodeRet.OpStock = Val(HelpDT.Rows(0)(15))
                 CostItemCodeRet.Remarks = Trim(HelpDT.Rows(0)(16))
             End If
         Catch ex As Exception
+            CostItemCodeRet.Ret = False
             MsgBox(ex.ToString)
         End Try
     End Function
@@ -164,6 +166,7 @@ Partial Public Class clsGblSearch
 
         Dim FrmM As New frmHelp
         If FrmM.PopulateControls(SearchBy, "Fabric Master", 1, Trim(strDefText), True) Then FrmM.ShowDialog()
+        FrmM.Dispose()
 
         Try
             If HelpDT.Rows.Count <> 0 Then
@@ -173,7 +176,7 @@ Partial Public Class clsGblSearch
                 SampleItemCodeRet.TypeId = Val(HelpDT.Rows(0).Item(2))
                 SampleItemCodeRet.Contentid = Val(HelpDT.Rows(0).Item(3))
                 SampleItemCodeRet.Composition = Trim(HelpDT.Rows(0).Item(4))
-                SampleItemCodeRet.ItemCode = Trim(HelpDT.Rows(0).Item(5))
+                SampleItemCodeRet.ItemCode = Trim(HelpDT.Rows(0).Item(5) & "")
                 SampleItemCodeRet.GSM = Val(HelpDT.Rows(0).Item(6))
                 SampleItemCodeRet.UOMID = Val(HelpDT.Rows(0)(7))
                 SampleItemCodeRet.UOMCode = Trim(HelpDT.Rows(0)(8))
@@ -182,12 +185,13 @@ Partial Public Class clsGblSearch
                 SampleItemCodeRet.RateUOMCode = Trim(HelpDT.Rows(0)(11))
                 SampleItemCodeRet.Rate = Val(HelpDT.Rows(0)(12))
                 SampleItemCodeRet.Allow = Val(HelpDT.Rows(0)(13))
-                SampleItemCodeRet.Position = Trim(HelpDT.Rows(0).Item(14))
-                SampleItemCodeRet.source = Trim(HelpDT.Rows(0)(15))
+                SampleItemCodeRet.Position = Trim(HelpDT.Rows(0).Item(14) & "")
+                SampleItemCodeRet.source = Trim(HelpDT.Rows(0)(15) & "")
                 SampleItemCodeRet.Remarks = Trim(HelpDT.Rows(0)(16))
                 SampleItemCodeRet.OpStock = Val(HelpDT.Rows(0)(17))
             End If
         Catch ex As Exception
+            SampleItemCodeRet.Ret = False
             MsgBox(ex.ToString)
         End Try
     End Function
@@ -218,6 +222,7 @@ Partial Public Class clsGblSearch
         Dim FrmM As New frmHelp
         If Len(StrHelpCap) = 0 Then StrHelpCap = "Size(Master)"
         If FrmM.PopulateControls((FirstColumn), StrHelpCap, 1, Trim(strDefText), True) Then FrmM.ShowDialog()
+        FrmM.Dispose()
 
         Try
             If HelpDT.Rows.Count <> 0 Then
@@ -269,22 +274,24 @@ Partial Public Class clsGblSearch
 
         Dim FrmM As New frmHelp
         If FrmM.PopulateControls(1, StrCaption, 1, Trim(StrDefText), True) Then FrmM.ShowDialog()
+        FrmM.Dispose()
         Try
             If HelpDT.Rows.Count <> 0 Then
                 FactoryHelp.Ret = True
                 FactoryHelp.FactoryId = Val(HelpDT.Rows(0).Item("ACCID"))
                 FactoryHelp.FactoryName = Trim(HelpDT.Rows(0).Item("ACCNAME"))
-                FactoryHelp.Shcode = Trim(HelpDT.Rows(0).Item("SHCODE"))
-                FactoryHelp.Addr1 = Trim(HelpDT.Rows(0).Item("ADDR1"))
-                FactoryHelp.Area = Trim(HelpDT.Rows(0).Item("AREA"))
-                FactoryHelp.City = Trim(HelpDT.Rows(0).Item("CITY"))
-                FactoryHelp.State = Trim(HelpDT.Rows(0).Item("STATE"))
-                FactoryHelp.Country = Trim(HelpDT.Rows(0).Item("COUNTRY"))
-                FactoryHelp.SwiftCode = Trim(HelpDT.Rows(0).Item("SWIFTCODE"))
+                FactoryHelp.Shcode = Trim(HelpDT.Rows(0).Item("SHCODE") & "")
+                FactoryHelp.Addr1 = Trim(HelpDT.Rows(0).Item("ADDR1") & "")
+                FactoryHelp.Area = Trim(HelpDT.Rows(0).Item("AREA") & "")
+                FactoryHelp.City = Trim(HelpDT.Rows(0).Item("CITY") & "")
+                FactoryHelp.State = Trim(HelpDT.Rows(0).Item("STATE") & "")
+                FactoryHelp.Country = Trim(HelpDT.Rows(0).Item("COUNTRY") & "")
+                FactoryHelp.SwiftCode = Trim(HelpDT.Rows(0).Item("SWIFTCODE") & "")
             Else
                 FactoryHelp.Ret = False
             End If
         Catch ex As Exception
+            FactoryHelp.Ret = False
             MsgBox(ex.ToString)
         End Try
     End Function
@@ -349,6 +356,7 @@ Partial Public Class clsGblSearch
 
         Dim FrmM As New frmHelp
         If FrmM.PopulateControls(3, StrDefHelpName, 1, Trim(StrDefText), True) Then FrmM.ShowDialog()
+        FrmM.Dispose()
 
         Try
             If HelpDT.Rows.Count <> 0 Then
@@ -362,7 +370,7 @@ Partial Public Class clsGblSearch
                 Yarn_Description_Help.YARN_COUNT_ID = Val(HelpDT.Rows(0)(6))
                 Yarn_Description_Help.YARN_COUNT_DESCRIPTION = Trim(HelpDT.Rows(0)(7))
                 Yarn_Description_Help.STOCK_QTY = Val(HelpDT.Rows(0)(8))
-                Yarn_Description_Help.SOURCE = Trim(HelpDT.Rows(0)(9))
+                Yarn_Description_Help.SOURCE = Trim(HelpDT.Rows(0)(9) & "")
                 Yarn_Description_Help.RATE = Val(HelpDT.Rows(0)(10))
                 Yarn_Description_Help.REORDERQTY = Val(HelpDT.Rows(0)(11))
                 Yarn_Description_Help.UOM_ID = Val(HelpDT.Rows(0)(12))
@@ -373,6 +381,7 @@ Partial Public Class clsGblSearch
                 Yarn_Description_Help.Ret = False
             End If
         Catch ex As Exception
+            Yarn_Description_Help.Ret = False
             MsgBox(ex.ToString)
         End Try
     End Function
