@@ -96,6 +96,7 @@ Partial Public Class clsGblSearch
         If objHelp.PopulateControls(3, StrDefHelpName, 1, Trim(StrDefText), True) = True Then
             objHelp.ShowDialog()
         End If
+        objHelp.Dispose()
 
         Try
             ' Only the first row is used. An empty table means nothing was picked.
@@ -111,7 +112,7 @@ Partial Public Class clsGblSearch
                 YarnType.YARN_COUNT_ID = Val(HelpDT.Rows(0).Item(6))
                 YarnType.YARN_COUNT_DESCRIPTION = Trim(HelpDT.Rows(0).Item(7))
                 YarnType.STOCK_QTY = Val(HelpDT.Rows(0).Item(8))
-                YarnType.SOURCE = Trim(HelpDT.Rows(0).Item(9))
+                YarnType.SOURCE = Trim(HelpDT.Rows(0).Item(9) & "")
                 YarnType.RATE = Val(HelpDT.Rows(0).Item(10))
                 YarnType.REORDERQTY = Val(HelpDT.Rows(0).Item(11))
                 YarnType.UOM_ID = Val(HelpDT.Rows(0).Item(12))
@@ -121,6 +122,7 @@ Partial Public Class clsGblSearch
             End If
 
         Catch ex As Exception
+            YarnType.Ret = False
             ' Errors while copying the row are shown to the user and not rethrown. The record is
             ' still returned.
             MsgBox(ex.ToString)
@@ -210,6 +212,7 @@ Partial Public Class clsGblSearch
         If objHelp.PopulateControls(1, StrDefHelpName, 1, Trim(StrDefText), True) = True Then
             objHelp.ShowDialog()
         End If
+        objHelp.Dispose()
 
         Try
             If HelpDT.Rows.Count <> 0 Then
@@ -225,7 +228,7 @@ Partial Public Class clsGblSearch
                 YarnType.YARN_COUNT_ID = Val(HelpDT.Rows(0).Item(8))
                 YarnType.YARN_COUNT_DESCRIPTION = Trim(HelpDT.Rows(0).Item(9))
                 YarnType.STOCK_QTY = Val(HelpDT.Rows(0).Item(10))
-                YarnType.SOURCE = Trim(HelpDT.Rows(0).Item(11))
+                YarnType.SOURCE = Trim(HelpDT.Rows(0).Item(11) & "")
                 YarnType.RATE = Val(HelpDT.Rows(0).Item(12))
                 YarnType.REORDERQTY = Val(HelpDT.Rows(0).Item(13))
                 YarnType.UOM_ID = Val(HelpDT.Rows(0).Item(14))
@@ -235,6 +238,7 @@ Partial Public Class clsGblSearch
             End If
 
         Catch ex As Exception
+            YarnType.Ret = False
             MsgBox(ex.ToString)
 
         End Try
@@ -289,6 +293,7 @@ Partial Public Class clsGblSearch
         If objHelp.PopulateControls(1, StrDefHelpName, 1, Trim(StrDefText), True) = True Then
             objHelp.ShowDialog()
         End If
+        objHelp.Dispose()
 
         Try
             If HelpDT.Rows.Count <> 0 Then
@@ -298,14 +303,15 @@ Partial Public Class clsGblSearch
                 YarnLotType.Lot_Type = Trim(HelpDT.Rows(0).Item(2))
                 YarnLotType.Lot_In_Qty = Val(HelpDT.Rows(0).Item(3))
                 YarnLotType.Lot_Out_Qty = Val(HelpDT.Rows(0).Item(4))
-                YarnLotType.Yarn_ReturnReceipt_Detail_Id = Val(HelpDT.Rows(0).Item(5))
-                YarnLotType.Yarn_Gr_Detail_Id = Val(HelpDT.Rows(0).Item(6))
-                YarnLotType.YarnId = Val(HelpDT.Rows(0).Item(7))
+                YarnLotType.Yarn_ReturnReceipt_Detail_Id = Val(HelpDT.Rows(0).Item(5) & "")
+                YarnLotType.Yarn_Gr_Detail_Id = Val(HelpDT.Rows(0).Item(6) & "")
+                YarnLotType.YarnId = Val(HelpDT.Rows(0).Item(7) & "")
             Else
                 YarnLotType.Ret = False
             End If
 
         Catch ex As Exception
+            YarnLotType.Ret = False
             MsgBox(ex.ToString)
 
         End Try
@@ -352,6 +358,7 @@ Partial Public Class clsGblSearch
         If objHelp.PopulateControls(1, StrDefHelpName, 1, Trim(StrDefText), True) = True Then
             objHelp.ShowDialog()
         End If
+        objHelp.Dispose()
 
         Try
             If HelpDT.Rows.Count <> 0 Then
@@ -416,6 +423,7 @@ Partial Public Class clsGblSearch
         If objHelp.PopulateControls(1, StrDefHelpName, 1, Trim(StrDefText), True) = True Then
             objHelp.ShowDialog()
         End If
+        objHelp.Dispose()
 
         Try
             If HelpDT.Rows.Count <> 0 Then
