@@ -22,6 +22,7 @@ Partial Public Class clsGblSearch
         HelpQry = " Select tblFinFabric_Batch_Master.FinFabric_Batch_Id,tblFinFabric_Batch_Master.FinFabric_Batch_No,tblFinFabric_Batch_Master.FinFabric_Batch_Type,tblFinFabric_Batch_Master.FinFabric_Batch_In_Qty as TotalBatchQty,(tblFinFabric_Batch_Master.FinFabric_Batch_In_Qty - tblFinFabric_Batch_Master.FinFabric_Batch_Out_Qty ) as AvailableQty From tblFinFabric_Batch_Master"
         Dim frmH As New frmHelp
         If frmH.PopulateControls(1, StrDefHelpName, 1, Trim(StrDefText), True) = True Then frmH.ShowDialog()
+        frmH.Dispose()
         Try
             If HelpDT.Rows.Count <> 0 Then
                 FinFabricBatch_Help.Ret = True
@@ -51,6 +52,7 @@ Partial Public Class clsGblSearch
         " And COMPANY_MST.COMPANY_ID = tblFinFabric_Batch_Master.Company_Id"
         Dim frmH As New frmHelp
         If frmH.PopulateControls(1, StrDefHelpName, 1, Trim(StrDefText), True) = True Then frmH.ShowDialog()
+        frmH.Dispose()
         Try
             If HelpDT.Rows.Count <> 0 Then
                 FinishFabricBatch_Help.Ret = True
@@ -118,6 +120,7 @@ Partial Public Class clsGblSearch
         End If
         frmH.FromOtherDB = True
         If frmH.PopulateControls(0, "JWPNO HELP", 1, Trim(StrDeftext), True) = True Then frmH.ShowDialog()
+        frmH.Dispose()
         Try
             If HelpDT.Rows.Count <> 0 Then
                 JWPNOHelp.WONO = HelpDT.Rows(0)(0)
@@ -190,6 +193,7 @@ Partial Public Class clsGblSearch
         End If
         frmH.FromOtherDB = True
         If frmH.PopulateControls(1, "JWPNO HELP", 1, Trim(StrDeftext), True) = True Then frmH.ShowDialog()
+        frmH.Dispose()
         Try
             If HelpDT.Rows.Count <> 0 Then
                 ' Fields are read by position, so the SELECT column order must stay as it is.
@@ -236,6 +240,7 @@ Partial Public Class clsGblSearch
                     StrCond & " Order by H.FinFabric_Po_Id Desc "
         Dim frmH As New frmHelp
         If frmH.PopulateControls(0, "Finished Fabric PoNo Help", 1, Trim(DefText), True) = True Then frmH.ShowDialog()
+        frmH.Dispose()
         Try
             If HelpDT.Rows.Count <> 0 Then
                 FinishedFabricPONO_Help.Ret = True
@@ -245,17 +250,18 @@ Partial Public Class clsGblSearch
                 ' user.
                 FinishedFabricPONO_Help.PONO = Val(HelpDT.Rows(0)("PoNo"))
                 FinishedFabricPONO_Help.PoDt = Trim(HelpDT.Rows(0)("PoDt"))
-                FinishedFabricPONO_Help.DelDt = Trim(HelpDT.Rows(0)("DelDt"))
+                FinishedFabricPONO_Help.DelDt = Trim(HelpDT.Rows(0)("DelDt") & "")
                 FinishedFabricPONO_Help.Vendor = Trim(HelpDT.Rows(0)("AccName"))
                 FinishedFabricPONO_Help.vendorId = Val(HelpDT.Rows(0)("Vendor_Id"))
                 FinishedFabricPONO_Help.Company = Trim(HelpDT.Rows(0)("Company"))
                 FinishedFabricPONO_Help.CompanyId = Val(HelpDT.Rows(0)("Company_Id"))
                 FinishedFabricPONO_Help.PoType = Trim(HelpDT.Rows(0)("PoType"))
                 FinishedFabricPONO_Help.PurType = Trim(HelpDT.Rows(0)("PurType"))
-                FinishedFabricPONO_Help.Source = Trim(HelpDT.Rows(0)("Source"))
+                FinishedFabricPONO_Help.Source = Trim(HelpDT.Rows(0)("Source") & "")
                 FinishedFabricPONO_Help.Curr = Trim(HelpDT.Rows(0)("Curr"))
             End If
         Catch EX As Exception
+            FinishedFabricPONO_Help.Ret = False
             MsgBox(EX.ToString)
         End Try
     End Function
