@@ -80,7 +80,7 @@ Partial Public Class clsGblSearch
             & " And RD.PONO=P.PONO And RD.REcNo=R.RecNo and C.CompanyID=P.CompanyID" + StrCond + " Order by R.RecNO desc "
 
         Dim cntFrm As New frmHelp
-        If cntFrm.PopulateControls(1, "Grey Receipt Help", 1, "", True) Then
+        If cntFrm.PopulateControls(1, "Grey Receipt Help", 1, Trim(DefText), True) Then
             cntFrm.ShowDialog()
         End If
         cntFrm.Dispose()
@@ -188,7 +188,7 @@ Partial Public Class clsGblSearch
             & " And RD.PONO=P.PONO And RD.REcNo=R.RecNo And C.CompanyID=P.companyID " + StrCond + " Order by R.RecNO desc "
 
         Dim cntFrm As New frmHelp
-        If cntFrm.PopulateControls(1, "Grey Receipt Help", 1, "", True) Then
+        If cntFrm.PopulateControls(1, "Grey Receipt Help", 1, Trim(DefText), True) Then
             cntFrm.ShowDialog()
         End If
         cntFrm.Dispose()
