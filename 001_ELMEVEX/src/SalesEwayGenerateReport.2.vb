@@ -200,6 +200,7 @@ Partial Public Class SalesEwayGenerateReport
                     CallType = "DC"
                     ' The toolbar icons come from a new MdiMain instance's image list.
                     ChildFormObj.tbrGeneral.ImageList = MDIFormObj.imgIcon
+                    AddHandler ChildFormObj.FormClosed, Sub(s, ev) MDIFormObj.Dispose()
                     ChildFormObj.Show()
                 End If
             End If
