@@ -655,7 +655,7 @@ Partial Public Class SalesEwayGenerateReport
                     Dim msg As String = ex.ToString
                     Dim Typ = If(ModMain.DS IsNot Nothing AndAlso ModMain.DS.Tables.Count > 1 AndAlso ModMain.DS.Tables(1).Rows.Count > 0, Trim(ModMain.DS.Tables(1).Rows(0)("Typ")), "")
                     Try
-                        Log_Save(0, "", "", "", "Einvoice", "0", msg, "", "Edit", Typ, Salesbillid)
+                        Log_Save(0, "", "", "", "Einvoice", "0", msg, "", "Edit", Typ, spd)
 
                         ' Only a WebException that carries a response shows the service's error
                         ' body. For any other exception the cast throws inside this Try, is
