@@ -58,13 +58,13 @@ Partial Public Class SalesEwayGenerateReport
         ' the loop moves on to the next selected row.
         For i As Integer = 1 To AxfpSpread4.MaxRows
 
+            Dim Salesbillid As Integer = 0
             Try
                 ' This is a process-wide setting. It has to be in place before the first
                 ' HttpWebRequest is created.
                 System.Net.ServicePointManager.SecurityProtocol = SecurityProtocolType.Tls12
                 ' The document type of the screen (as @InvType below) goes into the log entries.
                 Dim typ As String = If(Me.Tag = "EInvoiceBill", "INV", If(Me.Tag = "EDebitNote", "DBN", "CRN"))
-                Dim Salesbillid As Integer
                 AxfpSpread4.Row = i
                 AxfpSpread4.Col = COLSEL
 
