@@ -278,9 +278,9 @@ Partial Public Class SalesEwayGenerateoldReport
                                 ' key order, with Version 1.1 first. Each section string must
                                 ' already be valid JSON, or the request body is malformed.
                                 If json7 <> "" Then
-                                    J1 = "{""Version"":""1.1"",""TranDtls"":" & json1 & ",""DocDtls"":" & json3 & ",""SellerDtls"":" & json4 & ",""BuyerDtls"":" & json5 & ",""DispDtls"":" & json6 & ",""ShipDtls"":" & json7 & ",""EwbDtls"":" & json8 & ",""ItemList"":" & json10 & ",""ValDtls"":" & json11 & "}"
+                                    J1 = "{""Version"":""1.1"",""TranDtls"":" & json1 & ",""DocDtls"":" & json3 & ",""SellerDtls"":" & json4 & ",""BuyerDtls"":" & json5 & ",""DispDtls"":" & json6 & ",""ShipDtls"":" & json7 & If(json8 <> "", ",""EwbDtls"":" & json8, "") & ",""ItemList"":" & json10 & ",""ValDtls"":" & json11 & "}"
                                 Else
-                                    J1 = "{""Version"":""1.1"",""TranDtls"":" & json1 & ",""DocDtls"":" & json3 & ",""SellerDtls"":" & json4 & ",""BuyerDtls"":" & json5 & ",""DispDtls"":" & json6 & ",""EwbDtls"":" & json8 & ",""ItemList"":" & json10 & ",""ValDtls"":" & json11 & "}"
+                                    J1 = "{""Version"":""1.1"",""TranDtls"":" & json1 & ",""DocDtls"":" & json3 & ",""SellerDtls"":" & json4 & ",""BuyerDtls"":" & json5 & ",""DispDtls"":" & json6 & If(json8 <> "", ",""EwbDtls"":" & json8, "") & ",""ItemList"":" & json10 & ",""ValDtls"":" & json11 & "}"
                                 End If
 
                                 Dim JsonString As String = JsonConvert.SerializeObject(J1)
