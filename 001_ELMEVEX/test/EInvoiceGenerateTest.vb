@@ -207,5 +207,24 @@ Public Class EInvoiceGenerateTest
         frmLogin.FMain.Dispose()
     End Sub
 
+    <Test>
+    Public Sub PlainListHeadedAgainAfterTheEInvoicedOne()
+        ClientSession.InMessageLoop(AddressOf HeadsJob)
+    End Sub
+
+    ''' <summary>E-Invoice ticked heads columns 16 and 18 as generated; unticked they read as the cancel's again, 16 still shown (the cancelled list fills it).</summary>
+    Private Shared Sub HeadsJob()
+        LogIn()
+        Dim Form = Listed(frmLogin.FMain.Mnueinvoice, True)
+        Listed(Nothing, False, Form)
+        Dim Grid As Object = Form.Controls.Find("AxfpSpread4", True).First()
+        Grid.Row = 0 : Grid.Col = 16
+        Dim Heads As String = Grid.Text & "," & Grid.ColHidden
+        Grid.Col = 18
+        Assert.That(Messages & Heads & "," & Grid.Text, [Is].EqualTo("Cancelled Date,False,Cancelled By"))
+        Form.Dispose()
+        frmLogin.FMain.Dispose()
+    End Sub
+
 End Class
 End Namespace
