@@ -75,6 +75,7 @@ Partial Public Class clsGblSearch
 
         Dim FRM As New frmHelpmulti
         If FRM.PopulateControls(3, " Allocated Bill Help", 1, Trim(StrDefText)) = True Then FRM.ShowDialog()
+        FRM.Dispose()
         Try
             If HelpDT.Rows.Count <> 0 Then
                 Dim SNo As Integer
@@ -251,6 +252,7 @@ Partial Public Class clsGblSearch
         HelpQry = HelpQry & " Order by PO_ID Desc"
         Dim FRM As New frmHelp
         If FRM.PopulateControls(1, " Purchase Order Help", 1, Trim(StrDefText), True) = True Then FRM.ShowDialog()
+        FRM.Dispose()
         Try
             If HelpDT.Rows.Count <> 0 Then
                 ELMEVEX_POHelp.PO_Id = Val(HelpDT.Rows(0)!PO_ID)
