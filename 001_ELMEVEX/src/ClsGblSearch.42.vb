@@ -81,6 +81,7 @@ Partial Public Class clsGblSearch
         HelpQry += " Order by PO_ID Desc"
         Dim H As New frmHelp
         If H.PopulateControls(19, " Purchase Order Help", 1, Trim(StrDefText), True) = True Then H.ShowDialog()
+        H.Dispose()
         Try
             If HelpDT.Rows.Count <> 0 Then
                 PO_Categoryhelp.PO_Id = Val(HelpDT.Rows(0)("PO_ID"))
@@ -192,6 +193,7 @@ Partial Public Class clsGblSearch
         HelpQry += " Order by PO_ID Desc"
         Dim H As New frmHelp
         If H.PopulateControls(19, " Purchase Order Help", 1, Trim(StrDefText), True) = True Then H.ShowDialog()
+        H.Dispose()
         Try
             If HelpDT.Rows.Count <> 0 Then
                 ELMEVEX_POHelpcategory.PO_Id = Val(HelpDT.Rows(0)("PO_ID"))
