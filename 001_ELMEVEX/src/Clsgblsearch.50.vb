@@ -154,6 +154,7 @@ Partial Public Class clsGblSearch
         If ctrl.PopulateControls(4, " Purchase Bill Help", 1, Trim(StrDefText)) = True Then
             ctrl.ShowDialog()
         End If
+        ctrl.Dispose()
         Dim i As Integer
         Try
             If HelpDT.Rows.Count <> 0 Then
@@ -322,6 +323,7 @@ Partial Public Class clsGblSearch
         If ctrl.PopulateControls(1, " PO Receipt Help", 1, Trim(StrDefText), True) = True Then
             ctrl.ShowDialog()
         End If
+        ctrl.Dispose()
         Try
             If HelpDT.Rows.Count <> 0 Then
                 ELMEVEX_POReceiptHelp_New.Ret = True
