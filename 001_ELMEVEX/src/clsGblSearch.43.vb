@@ -53,6 +53,7 @@ Partial Public Class clsGblSearch
         If FRH_Help.PopulateControls(21, " Purchase Order Help", 1, Trim(StrDefText), True) = True Then
             FRH_Help.ShowDialog()
         End If
+        FRH_Help.Dispose()
 
         Try
             If HelpDT.Rows.Count = 0 Then Exit Function
@@ -138,6 +139,7 @@ Partial Public Class clsGblSearch
         If FRH_Help.PopulateControls(1, " Bundle Help", 1, Trim(StrDefText), True) = True Then
             FRH_Help.ShowDialog()
         End If
+        FRH_Help.Dispose()
         Try
             If HelpDT.Rows.Count = 0 Then Exit Function
 
