@@ -173,6 +173,7 @@ Partial Public Class clsGblSearch
 
         Dim frmHP As New frmHelpmulti
         If frmHP.PopulateControls(0, "Purchase Bill Help", 1, Trim(StrDefText)) = True Then frmHP.ShowDialog()
+        frmHP.Dispose()
 
 
         Try
