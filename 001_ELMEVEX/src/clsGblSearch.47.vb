@@ -168,6 +168,7 @@ Partial Public Class clsGblSearch
         If (hlp.PopulateControls(1, "Item Receipt Help", 1, Trim(StrDefText)) = True) Then
             hlp.ShowDialog()
         End If
+        hlp.Dispose()
 
         Try
             ' With no rows, the arrays stay unallocated and Ret keeps its default.
