@@ -115,6 +115,7 @@ Partial Public Class clsGblSearch
         If frm.PopulateControls(1, " Item Receipt Help", 1, Trim(StrDefText)) = True Then
             frm.ShowDialog()
         End If
+        frm.Dispose()
         Dim vAllItems As ELMEVEX_POReceiptTypeMulti
         Try
             ' If no rows are chosen, the arrays stay Nothing, so callers must check Ret before
@@ -258,6 +259,7 @@ Partial Public Class clsGblSearch
         If frm.PopulateControls(1, " IR Receipt Help", 1, Trim(StrDefText), True) = True Then
             frm.ShowDialog()
         End If
+        frm.Dispose()
 
         Dim vHead As ELMEVEX_POReceiptType
         Try
