@@ -72,6 +72,7 @@ Partial Public Class clsGblSearch
         If hlp.PopulateControls((17), " Product Help", 1, Trim(StrDefText)) = True Then
             hlp.ShowDialog()
         End If
+        hlp.Dispose()
 
         Dim objPOReceipt As New ELMEVEX_POReceiptType
         Try
@@ -151,6 +152,7 @@ Partial Public Class clsGblSearch
         If hlp.PopulateControls((1), " Matrial Receipt", 1, Trim(StrDefText)) = True Then
             hlp.ShowDialog()
         End If
+        hlp.Dispose()
 
         Dim objPOReceipt As New ELMEVEX_POReceiptType
         Try
@@ -223,6 +225,7 @@ Partial Public Class clsGblSearch
         If hlp.PopulateControls((2), " PO Receipt Help", 1, "") = True Then
             hlp.ShowDialog()
         End If
+        hlp.Dispose()
 
         Dim objPurchase As New ELMEVEX_MatrialReturnGrid
         Try
