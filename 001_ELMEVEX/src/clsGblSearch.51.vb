@@ -28,6 +28,7 @@ Partial Public Class clsGblSearch
         If ObjHelp.PopulateControls(1, " PO Receipt Help", 1, Trim(StrDefText)) = True Then
             ObjHelp.ShowDialog()
         End If
+        ObjHelp.Dispose()
 
         Try
             If HelpDT.Rows.Count <> 0 Then
@@ -84,6 +85,7 @@ Partial Public Class clsGblSearch
         If ObjHelp.PopulateControls(1, " PO Receipt Help", 1, Trim(StrDefText), True) = True Then
             ObjHelp.ShowDialog()
         End If
+        ObjHelp.Dispose()
         Try
             ' Only the first row of HelpDT is copied, so the caller gets one PO detail line even
             ' if more rows are present.
@@ -134,6 +136,7 @@ Partial Public Class clsGblSearch
         If ObjHelp.PopulateControls(0, "PO Help", 1, Trim(StrDefText)) = True Then
             ObjHelp.ShowDialog()
         End If
+        ObjHelp.Dispose()
         Try
             If HelpDT.Rows.Count <> 0 Then
                 With ELMEVEX_ReceiptMultiPO_Help
