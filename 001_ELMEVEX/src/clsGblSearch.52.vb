@@ -79,6 +79,7 @@ Partial Public Class clsGblSearch
         If ObjHelp.PopulateControls(2, "CreditNote Help", 2, Trim(StrDefText), True) = True Then
             ObjHelp.ShowDialog()
         End If
+        ObjHelp.Dispose()
         Try
             ' Row 0 of HelpDT is taken as the chosen row, and Ret is set True only when that row
             ' exists.
@@ -181,6 +182,7 @@ Partial Public Class clsGblSearch
         If ObjHelp.PopulateControls(1, "DebitNote Help", 1, Trim(StrDefText), True) = True Then
             ObjHelp.ShowDialog()
         End If
+        ObjHelp.Dispose()
         Try
             If HelpDT.Rows.Count <> 0 Then
                 ELMEVEX_DebitNoteHelp.Ret = True
@@ -258,6 +260,7 @@ Partial Public Class clsGblSearch
         ' must not change.
         Dim ObjHelp As New frmHelp
         If ObjHelp.PopulateControls(1, "Company Help", 1, Trim(StrDefText), True) = True Then ObjHelp.ShowDialog()
+        ObjHelp.Dispose()
         Try
             If HelpDT.Rows.Count <> 0 Then
                 CompanyHelp.Ret = True
@@ -307,6 +310,7 @@ Partial Public Class clsGblSearch
 
         Dim ObjHelp As New frmHelp
         If ObjHelp.PopulateControls(1, "Account Type", 1, Trim(StrDefText), True) = True Then ObjHelp.ShowDialog()
+        ObjHelp.Dispose()
         Try
             If HelpDT.Rows.Count <> 0 Then
                 AccountMaster.Ret = True
@@ -354,6 +358,7 @@ Partial Public Class clsGblSearch
 
         Dim ObjHelp As New frmHelp
         If ObjHelp.PopulateControls(1, StrHelpCap, 1, Trim(StrDefText), True) = True Then ObjHelp.ShowDialog()
+        ObjHelp.Dispose()
         Try
             If HelpDT.Rows.Count <> 0 Then
                 ProcessHlp.Ret = True
@@ -400,6 +405,7 @@ Partial Public Class clsGblSearch
 
         Dim ObjHelp As New frmHelp
         If ObjHelp.PopulateControls(1, StrHelpCap, 1, Trim(StrDefText), True) = True Then ObjHelp.ShowDialog()
+        ObjHelp.Dispose()
         Try
             If HelpDT.Rows.Count <> 0 Then
                 GeneralMaster.Ret = True
@@ -450,6 +456,7 @@ Partial Public Class clsGblSearch
 
         Dim ObjHelp As New frmHelp
         If ObjHelp.PopulateControls(1, StrHelpCap, 1, Trim(StrDefText), True) = True Then ObjHelp.ShowDialog()
+        ObjHelp.Dispose()
         Try
             If HelpDT.Rows.Count <> 0 Then
                 FactoryUnit.Ret = True
