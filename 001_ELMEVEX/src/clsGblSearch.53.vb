@@ -83,6 +83,7 @@ Partial Public Class clsGblSearch
         If Len(StrHelpCap) = 0 Then StrHelpCap = "Country(Master)"
         HP = New frmHelp
         If HP.PopulateControls(FC, StrHelpCap, 1, Trim(strDefText)) Then HP.ShowDialog()
+        HP.Dispose()
         Try
             If HelpDT.Rows.Count = 0 Then Exit Function
             With CountryMaster
@@ -133,6 +134,7 @@ Partial Public Class clsGblSearch
         If Len(StrHelpCap) = 0 Then StrHelpCap = "Color(Master)"
         HP = New frmHelp
         If HP.PopulateControls(1, StrHelpCap, 1, Trim(strDefText)) Then HP.ShowDialog()
+        HP.Dispose()
 
         Try
             If HelpDT.Rows.Count = 0 Then Exit Function
@@ -181,6 +183,7 @@ Partial Public Class clsGblSearch
         If Len(StrHelpCap) = 0 Then StrHelpCap = "Country(Master)"
         HP = New frmHelpmulti
         If HP.PopulateControls(FC, StrHelpCap, 1, Trim(strDefText)) Then HP.ShowDialog()
+        HP.Dispose()
         Try
             If HelpDT.Rows.Count = 0 Then
                 Exit Function
@@ -250,6 +253,7 @@ Partial Public Class clsGblSearch
         Dim HP As frmHelp
         HP = New frmHelp
         If HP.PopulateControls(1, "Component Master", 1, Trim(strDefText)) Then HP.ShowDialog()
+        HP.Dispose()
         Try
             If HelpDT.Rows.Count = 0 Then
                 ComponentMaster.Ret = False
@@ -286,6 +290,7 @@ Partial Public Class clsGblSearch
         Dim HP As FrmHelp
         HP = New FrmHelp
         If HP.PopulateControls(1, "Department Master", 1, Trim(strDefText)) Then HP.ShowDialog()
+        HP.Dispose()
 
         Try
             If HelpDT.Rows.Count = 0 Then
@@ -324,6 +329,7 @@ Partial Public Class clsGblSearch
         Dim HP As FrmHelp
         HP = New FrmHelp
         If HP.PopulateControls(1, "Stylish Help", 1, Trim(strDefText)) Then HP.ShowDialog()
+        HP.Dispose()
 
         Try
             If HelpDT.Rows.Count = 0 Then
@@ -362,6 +368,7 @@ Partial Public Class clsGblSearch
         Dim HP As FrmHelp
         HP = New FrmHelp
         If HP.PopulateControls(1, "Season Selection", 1, Trim(strDefText)) Then HP.ShowDialog()
+        HP.Dispose()
 
         Try
             If HelpDT.Rows.Count = 0 Then
@@ -452,6 +459,7 @@ Partial Public Class clsGblSearch
             Dim HP As FrmHelp
             HP = New FrmHelp
         If HP.PopulateControls(1, StrHelpMstText, 1, Trim(StrDefText)) Then HP.ShowDialog()
+        HP.Dispose()
 
         Try
             If HelpDT.Rows.Count = 0 Then
@@ -508,6 +516,7 @@ Partial Public Class clsGblSearch
         Dim HP As FrmHelp
         HP = New FrmHelp
         If HP.PopulateControls(1, StrWidthText, 1, Trim(StrDefText)) Then HP.ShowDialog()
+        HP.Dispose()
 
         Try
             If HelpDT.Rows.Count = 0 Then
