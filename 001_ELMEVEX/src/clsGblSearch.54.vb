@@ -28,6 +28,7 @@ Partial Public Class clsGblSearch
 
         Dim FRMHLP As New frmHelp
         If FRMHLP.PopulateControls(1, StrDispCol, 1, Trim(strDefText), True) = True Then FRMHLP.ShowDialog()
+        FRMHLP.Dispose()
         Try
             If HelpDT.Rows.Count <> 0 Then
                 OrderItemType.Ret = True
@@ -61,6 +62,7 @@ Partial Public Class clsGblSearch
         HelpQry = " Select ContentId, Content From  tblContentMst  " & StrCond & " Order by ContentId Desc "
         Dim FRMHLP As New frmHelp
         If FRMHLP.PopulateControls(1, "Composition", 1, Trim(StrDefText), True) = True Then FRMHLP.ShowDialog()
+        FRMHLP.Dispose()
         Try
             If HelpDT.Rows.Count <> 0 Then
                 ContentMaster.Ret = True
@@ -91,6 +93,7 @@ Partial Public Class clsGblSearch
         HelpQry = " Select ProcessId, Process From  tblProcessMst  " & StrCond & " Order by ProcessID "
         Dim FRMHLP As New frmHelp
         If FRMHLP.PopulateControls(1, "Process Help", 1, Trim(StrDefText), True) = True Then FRMHLP.ShowDialog()
+        FRMHLP.Dispose()
         Try
             If HelpDT.Rows.Count <> 0 Then
                 ProcessHelp.Ret = True
@@ -136,6 +139,7 @@ Partial Public Class clsGblSearch
                          "Where  T.Type = G.Type And d.DivID=G.DivID " & StrCond & " Order by GarmentId Desc "
         Dim FRMHLP As New frmHelp
         If FRMHLP.PopulateControls(1, "Garment Master", 1, Trim(strDefText), True) = True Then FRMHLP.ShowDialog()
+        FRMHLP.Dispose()
         Try
             If HelpDT.Rows.Count <> 0 Then
                 GarmentMaster.Ret = True
@@ -201,6 +205,7 @@ Partial Public Class clsGblSearch
 
         Dim FRMHLP As New frmHelp
         If FRMHLP.PopulateControls(0, "Yarn Master", 1, Trim(strDefText), True) = True Then FRMHLP.ShowDialog()
+        FRMHLP.Dispose()
         Try
             If HelpDT.Rows.Count <> 0 Then
                 YarnITemCode.Ret = True
@@ -319,6 +324,7 @@ Partial Public Class clsGblSearch
         End If
         Dim FRMHLP As New frmHelp
         If FRMHLP.PopulateControls(SearchBy, "Fabric Master", 1, Trim(strDefText), True) = True Then FRMHLP.ShowDialog()
+        FRMHLP.Dispose()
         Try
             If HelpDT.Rows.Count <> 0 Then
                 FabITemCode.Ret = True
