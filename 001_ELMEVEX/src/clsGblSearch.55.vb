@@ -109,6 +109,7 @@ Partial Public Class clsGblSearch
         Dim frmobjHelp As New frmHelp
         ' The dialog is shown only when PopulateControls returns True. HelpDT is read either way.
         If frmobjHelp.PopulateControls(0, "Fabric Master", 1, Trim(strDefText), True) = True Then frmobjHelp.ShowDialog()
+        frmobjHelp.Dispose()
         Try
             ' HelpDT holds the picked row, and Rows(0) is the selection. With no rows, Ret is not
             ' set and the other fields stay at their defaults.
@@ -173,6 +174,7 @@ Partial Public Class clsGblSearch
         HelpQry = " Select Distinct Color,Counts,Width,Reference,Itemcode,Fabid From " & strCond
         Dim frmobjHelp As New frmHelp
         If frmobjHelp.PopulateControls(0, "Used Fabric List", 1, Trim(strDefText), True) = True Then frmobjHelp.ShowDialog()
+        frmobjHelp.Dispose()
         Try
             If HelpDT.Rows.Count <> 0 Then
                 FabHelpForrpt.Ret = True
@@ -218,6 +220,7 @@ Partial Public Class clsGblSearch
         HelpQry = " Select Distinct TrimType,ItemDesc,ItColor,ItSize,ItStyle,Trimid From " & strCond
         Dim frmobjHelp As New frmHelp
         If frmobjHelp.PopulateControls(0, "Used Trims List", 1, Trim(strDefText), True) = True Then frmobjHelp.ShowDialog()
+        frmobjHelp.Dispose()
         Try
             If HelpDT.Rows.Count <> 0 Then
                 TrimHelpForrpt.Ret = True
@@ -270,6 +273,7 @@ Partial Public Class clsGblSearch
         HelpQry = " Select Distinct ItemCode,FabColor,CntCns,Width,Fabid,Weaven,Content From " & strCond
         Dim frmobjHelp As New frmHelp
         If frmobjHelp.PopulateControls(0, strHelpHdr, 1, Trim(strDefText), True) = True Then frmobjHelp.ShowDialog()
+        frmobjHelp.Dispose()
         Try
             If HelpDT.Rows.Count <> 0 Then
                 FabHelpForOrd.Ret = True
@@ -346,6 +350,7 @@ Partial Public Class clsGblSearch
 
         Dim frmobjHelp As New frmHelp
         If frmobjHelp.PopulateControls(0, "Used Fabric List", 1, Trim(strDefText), True) = True Then frmobjHelp.ShowDialog()
+        frmobjHelp.Dispose()
         Try
             If HelpDT.Rows.Count <> 0 Then
                 FabHelpForOrdStk.Ret = True
@@ -413,6 +418,7 @@ Partial Public Class clsGblSearch
         End If
         Dim frmobjHelp As New frmHelp
         If frmobjHelp.PopulateControls(0, Title, 1, Trim(strDefText), True) = True Then frmobjHelp.ShowDialog()
+        frmobjHelp.Dispose()
         Try
             If HelpDT.Rows.Count <> 0 Then
                 TrimHelpForOrd.Ret = True
