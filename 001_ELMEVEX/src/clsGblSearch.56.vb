@@ -119,6 +119,7 @@ Partial Public Class clsGblSearch
                 If HelpDT.Rows.Count <> 1 Then .ShowDialog()
             End If
         End With
+        frmH_Help.Dispose()
         Try
 
             If HelpDT.Rows.Count <> 0 Then
@@ -162,6 +163,7 @@ Partial Public Class clsGblSearch
                 .ShowDialog()
             End If
         End With
+        frmH_Help.Dispose()
         Try
 
             If HelpDT.Rows.Count <> 0 Then
@@ -189,6 +191,7 @@ Partial Public Class clsGblSearch
                 .ShowDialog()
             End If
         End With
+        frmH_Help.Dispose()
         Try
             If HelpDT.Rows.Count <> 0 Then
                 FabColorHelp.Color = HelpDT.Rows(0)("Color")
@@ -219,6 +222,7 @@ Partial Public Class clsGblSearch
                 .ShowDialog()
             End If
         End With
+        frmH_Help.Dispose()
         Try
             If HelpDT.Rows.Count <> 0 Then
                 UnitHelp.Ret = True
@@ -247,6 +251,7 @@ Partial Public Class clsGblSearch
                 .ShowDialog()
             End If
         End With
+        frmH_Help.Dispose()
         Try
             If HelpDT.Rows.Count <> 0 Then
                 PositionHelp.Ret = True
@@ -279,6 +284,7 @@ Partial Public Class clsGblSearch
                 .ShowDialog()
             End If
         End With
+        frmH_Help.Dispose()
         Try
             If HelpDT.Rows.Count <> 0 Then
                 RefHelp.Ret = True
@@ -310,6 +316,7 @@ Partial Public Class clsGblSearch
                 .ShowDialog()
             End If
         End With
+        frmH_Help.Dispose()
         Try
             If HelpDT.Rows.Count <> 0 Then
                 ColPATHelp.Ret = True
@@ -347,6 +354,7 @@ Partial Public Class clsGblSearch
                 .ShowDialog()
             End If
         End With
+        frmH_Help.Dispose()
         Try
             If HelpDT.Rows.Count <> 0 Then
                 IPONOHelp.Ret = True
