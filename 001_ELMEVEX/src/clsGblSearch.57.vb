@@ -149,6 +149,7 @@ Partial Public Class clsGblSearch
         ' The dialog opens only when PopulateControls returns True. HelpDT is read below in either
         ' case.
         If frmHelp.PopulateControls(1, " Debit Note Help", 1, StrDefText, True) = True Then frmHelp.ShowDialog()
+        frmHelp.Dispose()
         Try
             ' With no rows, nothing is assigned to the result.
             If HelpDT.Rows.Count <> 0 Then
