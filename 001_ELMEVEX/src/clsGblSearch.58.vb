@@ -130,6 +130,7 @@ Partial Public Class clsGblSearch
         ' HelpDT is read whether or not the dialog was shown, so when PopulateControls returns
         ' False the result depends on what HelpDT already holds.
         If FrmObj.PopulateControls(1, "  Credit Note Help", 1, StrDefText, True) = True Then FrmObj.ShowDialog()
+        FrmObj.Dispose()
         Try
             ' Rows.Count is used as a Boolean, so any nonzero count counts as a pick. Only row 0
             ' is ever read.
@@ -240,6 +241,7 @@ Partial Public Class clsGblSearch
             FrmObj.lblLog.Visible = False
         End If
         If FrmObj.PopulateControls(0, "IPONO Help", 1, strDefText, True) = True Then FrmObj.ShowDialog()
+        FrmObj.Dispose()
         Try
             If HelpDT.Rows.Count Then
                 With IPONOHelpOnly
