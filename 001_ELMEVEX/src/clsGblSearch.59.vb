@@ -75,6 +75,7 @@ Partial Public Class clsGblSearch
         ' The dialog opens only when PopulateControls returns True. In either case, the first row
         ' of HelpDT is taken as the chosen row.
         If dsHelp.PopulateControls(0, "JWPNO Help", 1, strDefText, True) Then dsHelp.ShowDialog()
+        dsHelp.Dispose()
         Try
             ' Ret is set only when a row came back. Callers should test Ret before reading any
             ' other field.
@@ -127,6 +128,7 @@ Partial Public Class clsGblSearch
                   "From  tblTaxMst Where TaxId <> 1  Order by TaxName "
         Dim dsHelp As frmHelp = New frmHelp
         If dsHelp.PopulateControls(1, "Tax Master", 1, Trim(strDefText), True) Then dsHelp.ShowDialog()
+        dsHelp.Dispose()
         Try
             If HelpDT.Rows.Count <> 0 Then
                 TaxMaster.Ret = True
@@ -152,6 +154,7 @@ Partial Public Class clsGblSearch
         HelpQry = " Select TrackId,Track_Code,TrackName From  tblTrackMst  " & strCondition & " Order by TrackId Desc "
         Dim dsHelp As frmHelp = New frmHelp
         If dsHelp.PopulateControls(1, "Track Master", 1, Trim(strDefText), True) Then dsHelp.ShowDialog()
+        dsHelp.Dispose()
         Try
             If HelpDT.Rows.Count <> 0 Then
                 TrackMaster.Ret = True
@@ -209,6 +212,7 @@ Partial Public Class clsGblSearch
         HelpQry = HelpQry & " Order by OrderId Desc"
         Dim dsHelp As frmHelp = New frmHelp
         If dsHelp.PopulateControls(1, "Ipo Selection", 1, StrDefText, True) Then dsHelp.ShowDialog()
+        dsHelp.Dispose()
         Try
             If HelpDT.Rows.Count <> 0 Then
                 CountryIpoHelp.Ret = True
@@ -283,6 +287,7 @@ Partial Public Class clsGblSearch
         HelpQry = HelpQry & " Order by Q.IPoNo Desc "
         Dim dsHelp As frmHelp = New frmHelp
         If dsHelp.PopulateControls(1, "IPO Selection", 1, Trim(StrDeftext), True) Then dsHelp.ShowDialog()
+        dsHelp.Dispose()
         Try
             If HelpDT.Rows.Count <> 0 Then
                 ' These values are copied without Trim or Val. Ret is set only after all of them,
