@@ -72,6 +72,7 @@ Partial Public Class clsGblSearch
         ' The first row of HelpDT is treated as the chosen record. It is read whether or not the
         ' dialog was shown.
         If FSearch.PopUlateControls(1, "IPO Selection", 1, Trim(StrDeftext), True) Then FSearch.ShowDialog()
+        FSearch.Dispose()
         Try
             ' If no row is present, the function returns its default value, whose Ret is False.
             ' Callers should test Ret before using any field.
@@ -118,6 +119,7 @@ Partial Public Class clsGblSearch
         Dim stRET As PPMType
         Dim FSearch As New frmHelp
         If FSearch.PopUlateControls(1, "PPM Selection", 1, Trim(StrDeftext), True) Then FSearch.ShowDialog()
+        FSearch.Dispose()
 
         Try
             If HelpDT.Rows.Count = 0 Then Exit Function
@@ -303,6 +305,7 @@ Partial Public Class clsGblSearch
         End If
 
         If FSearch.PopUlateControls(1, "IPO Selection", 1, Trim(StrDeftext), True) Then FSearch.ShowDialog()
+        FSearch.Dispose()
         Try
             If HelpDT.Rows.Count = 0 Then Exit Function
             stRET.Orderid = HelpDT.Rows(0).Item("Orderid")
