@@ -178,6 +178,7 @@ Partial Public Class clsGblSearch
                 .ShowDialog()
             End If
         End With
+        f.Dispose()
 
         Try
 
@@ -263,6 +264,7 @@ Partial Public Class clsGblSearch
                 .ShowDialog()
             End If
         End With
+        f.Dispose()
 
         Try
 
