@@ -161,6 +161,7 @@ Partial Public Class clsGblSearch
         If Fhelp.PopulateControls(0, "IPO Selection", 1, Trim(StrDeftext)) = True Then
             Fhelp.ShowDialog()
         End If
+        Fhelp.Dispose()
         Try
             If HelpDT.Rows.Count <> 0 Then
                 Dim RowCnt As Integer
@@ -277,6 +278,7 @@ Partial Public Class clsGblSearch
         If Fhelp.PopulateControls(0, "Task List", 1, Trim(StrDeftext)) = True Then
             Fhelp.ShowDialog()
         End If
+        Fhelp.Dispose()
         Try
             If HelpDT.Rows.Count <> 0 Then
                 Dim intCnt As Integer
@@ -401,6 +403,7 @@ Partial Public Class clsGblSearch
         If Fhelp.PopulateControls(0, "IPO Selection", 1, Trim(StrDeftext), True) = True Then
             Fhelp.ShowDialog()
         End If
+        Fhelp.Dispose()
         Try
             If HelpDT.Rows.Count <> 0 Then
                 ret.Orderid = HelpDT.Rows(0).Item("Orderid")
