@@ -65,6 +65,7 @@ Partial Public Class clsGblSearch
 
         Dim objHelp As New frmHelp
         If objHelp.PopulateControls(1, "Sales Bill HELP", 1, Trim(StrDefText), True) = True Then objHelp.ShowDialog()
+        objHelp.Dispose()
 
         Try
 
@@ -136,6 +137,7 @@ Partial Public Class clsGblSearch
 
         Dim objHelp As New frmHelp
         If objHelp.PopulateControls(1, "Sales Bill HELP", 1, Trim(StrDefText), True) = True Then objHelp.ShowDialog()
+        objHelp.Dispose()
 
         Try
 
@@ -204,6 +206,7 @@ Partial Public Class clsGblSearch
 
         Dim objHelp As New frmHelp
         If objHelp.PopulateControls(1, "Sales Bill HELP", 1, Trim(StrDefText), True) = True Then objHelp.ShowDialog()
+        objHelp.Dispose()
 
         Try
 
@@ -273,6 +276,7 @@ Partial Public Class clsGblSearch
 
         Dim objHelp As New frmHelp
         If objHelp.PopulateControls(DefaultIndex, HelpName, 1, Trim(strDefText), True) = True Then objHelp.ShowDialog()
+        objHelp.Dispose()
 
         Try
 
@@ -367,6 +371,7 @@ Partial Public Class clsGblSearch
 
         Dim objHelp As New frmHelp
         If objHelp.PopulateControls(0, "General Purchase Help", 1, Trim(DefText), True) = True Then objHelp.ShowDialog()
+        objHelp.Dispose()
 
         Try
 
@@ -453,6 +458,7 @@ Partial Public Class clsGblSearch
 
         Dim objHelp As New frmHelp
         If objHelp.PopulateControls(0, "Fabric Purchase Help", 1, Trim(DefText), True) = True Then objHelp.ShowDialog()
+        objHelp.Dispose()
 
         Try
 
