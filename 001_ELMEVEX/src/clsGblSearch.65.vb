@@ -83,6 +83,7 @@ Partial Public Class clsGblSearch
         If FrmObj.PopulateControls(0, "Fabric Purchase Help", 1, DefText, True) Then
             FrmObj.ShowDialog()
         End If
+        FrmObj.Dispose()
         Try
             If HelpDT.Rows.Count <> 0 Then
                 Retpara.Ret = True
@@ -152,6 +153,7 @@ Partial Public Class clsGblSearch
         If FrmObj.PopulateControls(1, StrDefHelpName, 1, VB.Trim(StrDefText), True) Then
             FrmObj.ShowDialog()
         End If
+        FrmObj.Dispose()
         Try
             If HelpDT.Rows.Count <> 0 Then
                 Retpara.Ret = True
@@ -218,6 +220,7 @@ Partial Public Class clsGblSearch
         If FrmObj.PopulateControls(1, StrDefHelpName, 1, VB.Trim(StrDefText), True) Then
             FrmObj.ShowDialog()
         End If
+        FrmObj.Dispose()
         Try
             If HelpDT.Rows.Count <> 0 Then
                 Retpara.Ret = True
@@ -290,6 +293,7 @@ Partial Public Class clsGblSearch
         If FrmObj.PopulateControls(1, "Trim Purchase Help", 1, DefText, True) Then
             FrmObj.ShowDialog()
         End If
+        FrmObj.Dispose()
         Try
             If HelpDT.Rows.Count <> 0 Then
                 Retpara.Ret = True
