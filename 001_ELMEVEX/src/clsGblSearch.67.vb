@@ -36,6 +36,7 @@ Partial Public Class clsGblSearch
         If frmOrdHlp.PopulateControls(0, "Trim Receipt Help", 1, Trim(DefText), True) = True Then
             frmOrdHlp.ShowDialog()
         End If
+        frmOrdHlp.Dispose()
         Try
             If HelpDT.Rows.Count <> 0 Then
                 MultiTrimRecHelp.ret = True
@@ -87,6 +88,7 @@ Partial Public Class clsGblSearch
         If frmOrdHlp.PopulateControls(0, "Fabric Return Help", 1, Trim(DefText), True) = True Then
             frmOrdHlp.ShowDialog()
         End If
+        frmOrdHlp.Dispose()
         Try
             If HelpDT.Rows.Count <> 0 Then
                 MultiFabRetHelp.Ret = True
@@ -133,6 +135,7 @@ Partial Public Class clsGblSearch
         If frmOrdHlp.PopulateControls(0, "Fabric Return Help", 1, Trim(DefText), True) = True Then
             frmOrdHlp.ShowDialog()
         End If
+        frmOrdHlp.Dispose()
         Try
             If HelpDT.Rows.Count <> 0 Then
                 FabRetHelp.Ret = True
@@ -183,6 +186,7 @@ Partial Public Class clsGblSearch
         If frmOrdHlp.PopulateControls(0, "Trim Return Help", 1, Trim(DefText), True) = True Then
             frmOrdHlp.ShowDialog()
         End If
+        frmOrdHlp.Dispose()
         Try
             If HelpDT.Rows.Count <> 0 Then
                 MultiTrimRetHelp.Ret = True
