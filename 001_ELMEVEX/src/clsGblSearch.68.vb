@@ -45,6 +45,7 @@ Partial Public Class clsGblSearch
         If ObjFrmHelp.PopulateControls(0, "Trim Return Help", 1, Trim(DefText), True) = True Then
             ObjFrmHelp.ShowDialog()
         End If
+        ObjFrmHelp.Dispose()
         Try
             ' Only the first row of HelpDT is used. With no rows, Ret keeps its default and every
             ' other field stays unset.
@@ -153,6 +154,7 @@ Partial Public Class clsGblSearch
         If ObjFrmHelp.PopulateControls(0, "Fabric QC Help", 1, Trim(DefText), True) = True Then
             ObjFrmHelp.ShowDialog()
         End If
+        ObjFrmHelp.Dispose()
         Try
             If HelpDT.Rows.Count <> 0 Then
                 RetVals.Ret = True
@@ -197,6 +199,7 @@ Partial Public Class clsGblSearch
         If ObjFrmHelp.PopulateControls(0, "Fabric QC Help", 1, Trim(DefText), True) = True Then
             ObjFrmHelp.ShowDialog()
         End If
+        ObjFrmHelp.Dispose()
         Try
             If HelpDT.Rows.Count <> 0 Then
                 RetVals.Ret = True
@@ -244,6 +247,7 @@ Partial Public Class clsGblSearch
         If ObjFrmHelp.PopulateControls(0, "Fabric QC Help", 1, Trim(DefText), True) = True Then
             ObjFrmHelp.ShowDialog()
         End If
+        ObjFrmHelp.Dispose()
         Try
             If HelpDT.Rows.Count <> 0 Then
                 RetVals.Ret = True
