@@ -60,6 +60,7 @@ Partial Public Class clsGblSearch
         Dim mTrimQcInterface As New TrimQcType
         Dim ObjFrmHelp As New frmHelp
         If ObjFrmHelp.PopulateControls(0, "Trim QC Help", 1, Trim(DefText), True) Then ObjFrmHelp.ShowDialog()
+        ObjFrmHelp.Dispose()
         Try
             If HelpDT.Rows.Count <> 0 Then
                 mTrimQcInterface.Ret = True
@@ -140,6 +141,7 @@ Partial Public Class clsGblSearch
         Dim mFabGrInterface As New FabGrType
         Dim ObjFrmHelp As New frmHelp
         If ObjFrmHelp.PopulateControls(0, "Grey Receipt Help", 1, Trim(DefText), True) Then ObjFrmHelp.ShowDialog()
+        ObjFrmHelp.Dispose()
         Try
             If HelpDT.Rows.Count <> 0 Then
                 mFabGrInterface.ret = True
@@ -201,6 +203,7 @@ Partial Public Class clsGblSearch
         Dim mTrimReturntoSubcontractorInterface As New TrimReturntoSubcontractorType
         Dim ObjFrmHelp As New frmHelp
         If ObjFrmHelp.PopulateControls(1, StrDefHelpName, 1, Trim(StrDefText), True) Then ObjFrmHelp.ShowDialog()
+        ObjFrmHelp.Dispose()
 
         Try
             If HelpDT.Rows.Count <> 0 Then
@@ -255,6 +258,7 @@ Partial Public Class clsGblSearch
         Dim mTrimReturntoSubcontractorInterface As New TrimReturntoSubcontractorType
         Dim ObjFrmHelp As New frmHelp
         If ObjFrmHelp.PopulateControls(1, StrDefHelpName, 1, Trim(StrDefText), True) Then ObjFrmHelp.ShowDialog()
+        ObjFrmHelp.Dispose()
 
         Try
             If HelpDT.Rows.Count <> 0 Then
