@@ -60,7 +60,7 @@ Partial Public Class clsGblSearch
         StrColName(42) = "IGSTPer"
         StrColName(43) = "Pri_ReturnedRate"
         StrColCap(0) = "Category_Id"
-        StrColName(1) = "PurNo"
+        StrColCap(1) = "PurNo"
         StrColCap(2) = "Category_Description"
         StrColCap(3) = "Product_Details_Id"
         StrColCap(4) = "Product_Details_Description"
