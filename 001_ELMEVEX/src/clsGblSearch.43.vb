@@ -149,13 +149,14 @@ Partial Public Class clsGblSearch
                 .Bundle_No = Val(HelpDT.Rows(0).Item("Bundle_No"))
                 .Bundle_Date = Trim(HelpDT.Rows(0).Item("Bundle_Date"))
                 .BundleName = Trim(HelpDT.Rows(0).Item("BundleName"))
-                .Remarks = Trim(HelpDT.Rows(0).Item("REMARKS"))
+                .Remarks = Trim(HelpDT.Rows(0).Item("REMARKS") & "")
                 .Total_Amount = Val(HelpDT.Rows(0).Item("TOTAL_AMOUNT"))
                 .Net_Amount = Val(HelpDT.Rows(0).Item("NET_AMOUNT"))
                 .Branch_Id = Val(HelpDT.Rows(0).Item("Branch_Id"))
                 .AmountinAED = Val(HelpDT.Rows(0).Item("AmountinAED"))
             End With
         Catch Ex As Exception
+            ELMEVEX_BundleHelp.Ret = False
             MsgBox(Ex.ToString)
         End Try
 
