@@ -253,7 +253,7 @@ Partial Public Class clsGblSearch
                     ' the current culture's date order.
                     .IPODate = DateTime.ParseExact(Trim(HelpDT.Rows(0).Item("IpoDt")), "dd/MM/yyyy", System.Globalization.CultureInfo.InvariantCulture)
                     .StyleNo = Trim(HelpDT.Rows(0).Item("StyleNo"))
-                    .Fabric = Trim(HelpDT.Rows(0).Item("Fabric"))
+                    .Fabric = Trim(HelpDT.Rows(0).Item("Fabric").ToString)
                     ' These fields are assigned without Val or Trim, so they rely on the column
                     ' values converting directly to the field types.
                     .GarmentID = HelpDT.Rows(0).Item("GarmentID")
@@ -271,13 +271,14 @@ Partial Public Class clsGblSearch
                     .SamplesNo = Val(HelpDT.Rows(0).Item(17))
                     .CostNo = Val(HelpDT.Rows(0).Item(18))
                     .CostSno = Val(HelpDT.Rows(0).Item(19))
-                    .OrderNos = Trim(HelpDT.Rows(0).Item("BuyerOrderNos"))
+                    .OrderNos = Trim(HelpDT.Rows(0).Item("BuyerOrderNos").ToString)
                     .OrderType = Trim(HelpDT.Rows(0).Item("OrderType"))
                     .DeptId = Val(HelpDT.Rows(0).Item("DivId"))
                     .Department = Trim(HelpDT.Rows(0).Item("Division"))
                 End With
             End If
         Catch ex As Exception
+            IPONOHelpOnly.Ret = False
             ' Only the message is shown here, without the stack trace.
             MsgBox(ex.Message)
         End Try
