@@ -136,10 +136,11 @@ Partial Public Class clsGblSearch
                 TaxMaster.TaxName = Trim(HelpDT.Rows(0)(1))
                 TaxMaster.taxPer = Val(HelpDT.Rows(0)(2))
                 TaxMaster.SurCharge = Val(HelpDT.Rows(0)(3))
-                TaxMaster.SubTaxName = Trim(HelpDT.Rows(0)(4))
-                TaxMaster.SubType = Trim(HelpDT.Rows(0)(5))
+                TaxMaster.SubTaxName = Trim(HelpDT.Rows(0)(4) & "")
+                TaxMaster.SubType = Trim(HelpDT.Rows(0)(5) & "")
             End If
         Catch ex As Exception
+            TaxMaster.Ret = False
             MsgBox(ex.ToString)
         End Try
     End Function
@@ -163,6 +164,7 @@ Partial Public Class clsGblSearch
                 TrackMaster.TrackName = Trim(HelpDT.Rows(0)(2))
             End If
         Catch ex As Exception
+            TrackMaster.Ret = False
 
             MsgBox(ex.ToString)
         End Try
