@@ -164,12 +164,13 @@ Partial Public Class clsGblSearch
                 objPOReceipt.Supplier_Id = Val(HelpDT.Rows(0).Item("SUPPLIER_ID"))
                 objPOReceipt.Customer_Name = Trim(HelpDT.Rows(0).Item("Customer_Name"))
                 objPOReceipt.WarehouseID = Val(HelpDT.Rows(0).Item(5))
-                objPOReceipt.WarehouseName = Trim(HelpDT.Rows(0).Item(6))
+                objPOReceipt.WarehouseName = Trim(HelpDT.Rows(0).Item(6).ToString)
                 objPOReceipt.CURRENCY_ID = Val(HelpDT.Rows(0).Item("CurrencyId"))
                 objPOReceipt.Currency = Trim(HelpDT.Rows(0).Item("Currency"))
                 objPOReceipt.EXCHANGE_RATE = Val(HelpDT.Rows(0).Item("EXCHANGE_RATE"))
             End If
         Catch ex As Exception
+            objPOReceipt.Ret = False
             MsgBox(ex.ToString)
         End Try
 
@@ -240,9 +241,10 @@ Partial Public Class clsGblSearch
                 objPurchase.Order_Quantity = Val(HelpDT.Rows(0).Item("Order_Quantity"))
                 objPurchase.Received_Quantity = Val(HelpDT.Rows(0).Item("Received_Quantity"))
                 objPurchase.Ret_Qty = Val(HelpDT.Rows(0).Item(8))
-                objPurchase.CheckBoxSerialNo = Trim(HelpDT.Rows(0).Item("CheckBoxSerialNo"))
+                objPurchase.CheckBoxSerialNo = Trim(HelpDT.Rows(0).Item("CheckBoxSerialNo").ToString)
             End If
         Catch ex As Exception
+            objPurchase.Ret = False
             MsgBox(ex.ToString)
         End Try
 
