@@ -270,15 +270,15 @@ Partial Public Class clsGblSearch
                 vHead.PO_Receipt_Id = Val(HelpDT.Rows(0)("PO_Receipt_Id"))
                 vHead.PO_Receipt_No = Val(HelpDT.Rows(0)("PO_Receipt_No"))
                 vHead.PO_Receipt_Date = Trim(HelpDT.Rows(0)("PO_Receipt_Date"))
-                vHead.DC_No = Trim(HelpDT.Rows(0)("DC_NO"))
-                vHead.DC_Date = Trim(HelpDT.Rows(0)("DC_Date"))
+                vHead.DC_No = Trim(HelpDT.Rows(0)("DC_NO").ToString)
+                vHead.DC_Date = Trim(HelpDT.Rows(0)("DC_Date").ToString)
                 vHead.Supplier_Id = Val(HelpDT.Rows(0)("SUPPLIER_ID"))
                 ' The query aliases these columns as Supplier_Name and Supplier_Code, so they are
                 ' read by position: 7 and 6 in the SELECT order. Reordering the SELECT list
                 ' changes what is read here.
                 vHead.Supplier_Name = Trim(HelpDT.Rows(0).Item(7))
                 vHead.Supplier_Code = Val(HelpDT.Rows(0).Item(6))
-                vHead.Remarks = Trim(HelpDT.Rows(0)("REMARKS"))
+                vHead.Remarks = Trim(HelpDT.Rows(0)("REMARKS").ToString)
                 vHead.Total_Amount = Val(HelpDT.Rows(0)("TOTAL_AMOUNT"))
                 vHead.Net_Amount = Val(HelpDT.Rows(0)("Net_Amount"))
                 vHead.Update_Bill_Amount = Val(HelpDT.Rows(0)("Update_Bill_Amount"))
@@ -287,6 +287,7 @@ Partial Public Class clsGblSearch
 
             End If
         Catch ex As Exception
+            vHead.Ret = False
             MsgBox(ex.ToString)
         End Try
         Return vHead
