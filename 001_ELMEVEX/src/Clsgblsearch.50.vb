@@ -330,12 +330,12 @@ Partial Public Class clsGblSearch
                 ELMEVEX_POReceiptHelp_New.PO_Receipt_Id = Val(HelpDT.Rows(0)("PO_Receipt_Id"))
                 ELMEVEX_POReceiptHelp_New.PO_Receipt_No = Val(HelpDT.Rows(0)("PO_Receipt_No"))
                 ELMEVEX_POReceiptHelp_New.PO_Receipt_Date = Trim(HelpDT.Rows(0)("PO_Receipt_Date"))
-                ELMEVEX_POReceiptHelp_New.DC_No = Trim(HelpDT.Rows(0)("DC_NO"))
-                ELMEVEX_POReceiptHelp_New.DC_Date = Trim(HelpDT.Rows(0)("DC_Date"))
+                ELMEVEX_POReceiptHelp_New.DC_No = Trim(HelpDT.Rows(0)("DC_NO").ToString)
+                ELMEVEX_POReceiptHelp_New.DC_Date = Trim(HelpDT.Rows(0)("DC_Date").ToString)
                 ELMEVEX_POReceiptHelp_New.Supplier_Id = Val(HelpDT.Rows(0)("SUPPLIER_ID"))
                 ELMEVEX_POReceiptHelp_New.Supplier_Name = Trim(HelpDT.Rows(0)("Customer_NAME"))
                 ELMEVEX_POReceiptHelp_New.Supplier_Code = Val(HelpDT.Rows(0)("Customer_CODE"))
-                ELMEVEX_POReceiptHelp_New.Remarks = Trim(HelpDT.Rows(0)("REMARKS"))
+                ELMEVEX_POReceiptHelp_New.Remarks = Trim(HelpDT.Rows(0)("REMARKS").ToString)
                 ELMEVEX_POReceiptHelp_New.Total_Amount = Val(HelpDT.Rows(0)("TOTAL_AMOUNT"))
                 ELMEVEX_POReceiptHelp_New.Net_Amount = Val(HelpDT.Rows(0)("Net_Amount"))
                 ELMEVEX_POReceiptHelp_New.Update_Bill_Amount = Val(HelpDT.Rows(0)("Update_Bill_Amount"))
@@ -343,6 +343,7 @@ Partial Public Class clsGblSearch
                 ELMEVEX_POReceiptHelp_New.PurBill_Raised = Trim(HelpDT.Rows(0)("PurBill_Raised"))
             End If
         Catch ex As Exception
+            ELMEVEX_POReceiptHelp_New.Ret = False
             MsgBox(ex.ToString)
         End Try
 
