@@ -91,8 +91,8 @@ Partial Public Class clsGblSearch
             ' if more rows are present.
             If HelpDT.Rows.Count <> 0 Then
                 With ELMEVEX_ReceiptPO_Help
-                    ' Ret is set before the fields, so an exception in a later line leaves Ret
-                    ' True with the remaining fields at their defaults.
+                    ' Ret is set before the fields; an exception in a later line sets it back
+                    ' to False in the Catch.
                     .Ret = True
                     .PO_ID = (Val(HelpDT.Rows(0).Item("PO_ID")))
                     .PO_NO = (Val(HelpDT.Rows(0).Item("PO_NO")))
@@ -115,6 +115,7 @@ Partial Public Class clsGblSearch
                 End With
             End If
         Catch ex As Exception
+            ELMEVEX_ReceiptPO_Help.Ret = False
             MsgBox(ex.ToString)
         End Try
     End Function
