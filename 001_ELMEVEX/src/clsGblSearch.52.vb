@@ -271,15 +271,16 @@ Partial Public Class clsGblSearch
                 CompanyHelp.CompanyId = Val(HelpDT.Rows(0).Item(0))
                 CompanyHelp.ShCode = Trim(HelpDT.Rows(0).Item(2))
                 CompanyHelp.Addr1 = Trim(HelpDT.Rows(0).Item(3))
-                CompanyHelp.Addr2 = Trim(HelpDT.Rows(0).Item(4))
-                CompanyHelp.Addr3 = Trim(HelpDT.Rows(0).Item(5))
-                CompanyHelp.Area = Trim(HelpDT.Rows(0).Item(6))
+                CompanyHelp.Addr2 = Trim(HelpDT.Rows(0).Item(4) & "")
+                CompanyHelp.Addr3 = Trim(HelpDT.Rows(0).Item(5) & "")
+                CompanyHelp.Area = Trim(HelpDT.Rows(0).Item(6) & "")
                 CompanyHelp.City = Trim(HelpDT.Rows(0).Item(7))
                 CompanyHelp.Pincode = Trim(HelpDT.Rows(0).Item(8))
-                CompanyHelp.Contactperson = Trim(HelpDT.Rows(0).Item("Contact_Person"))
+                CompanyHelp.Contactperson = Trim(HelpDT.Rows(0).Item("Contact_Person") & "")
 
             End If
         Catch Ex As Exception
+            CompanyHelp.Ret = False
             MsgBox(Ex.ToString)
         End Try
     End Function
@@ -321,6 +322,7 @@ Partial Public Class clsGblSearch
 
             End If
         Catch Ex As Exception
+            AccountMaster.Ret = False
             MsgBox(Ex.ToString)
         End Try
     End Function
@@ -364,10 +366,11 @@ Partial Public Class clsGblSearch
                 ProcessHlp.Ret = True
                 ProcessHlp.AccName = Trim(HelpDT.Rows(0).Item(1))
                 ProcessHlp.AccId = Val(HelpDT.Rows(0).Item(0))
-                ProcessHlp.AccCode = Trim(HelpDT.Rows(0).Item(2))
+                ProcessHlp.AccCode = Trim(HelpDT.Rows(0).Item(2) & "")
                 ProcessHlp.UnitPerProd = Trim(HelpDT.Rows(0).Item(3))
             End If
         Catch Ex As Exception
+            ProcessHlp.Ret = False
             MsgBox(Ex.ToString)
         End Try
     End Function
@@ -411,10 +414,11 @@ Partial Public Class clsGblSearch
                 GeneralMaster.Ret = True
                 GeneralMaster.AccName = Trim(HelpDT.Rows(0).Item(1))
                 GeneralMaster.AccId = Val(HelpDT.Rows(0).Item(0))
-                GeneralMaster.AccCode = Trim(HelpDT.Rows(0).Item(2))
+                GeneralMaster.AccCode = Trim(HelpDT.Rows(0).Item(2) & "")
                 GeneralMaster.UnitPerProd = Trim(HelpDT.Rows(0).Item(3))
             End If
         Catch Ex As Exception
+            GeneralMaster.Ret = False
             MsgBox(Ex.ToString)
         End Try
     End Function
@@ -462,10 +466,11 @@ Partial Public Class clsGblSearch
                 FactoryUnit.Ret = True
                 FactoryUnit.AccName = Trim(HelpDT.Rows(0).Item(1))
                 FactoryUnit.AccId = Val(HelpDT.Rows(0).Item(0))
-                FactoryUnit.AccCode = Trim(HelpDT.Rows(0).Item(2))
+                FactoryUnit.AccCode = Trim(HelpDT.Rows(0).Item(2) & "")
                 FactoryUnit.UnitPerProd = Trim(HelpDT.Rows(0).Item(3))
             End If
         Catch Ex As Exception
+            FactoryUnit.Ret = False
             MsgBox(Ex.ToString)
         End Try
     End Function
