@@ -39,6 +39,7 @@ Partial Public Class clsGblSearch
                 ProdProcHelp.ProcessID = Val(HelpDT.Rows(0)(0))
             End If
         Catch ex As Exception
+            ProdProcHelp.Ret = False
             MsgBox(ex.ToString)
         End Try
     End Function
@@ -142,9 +143,10 @@ Partial Public Class clsGblSearch
                 .Ret = True
                 .ColorId = Val(HelpDT.Rows(0)(0))
                 .ColorDesc = Trim(HelpDT.Rows(0)(1))
-                .ColorCode = Trim(HelpDT.Rows(0)(2))
+                .ColorCode = Trim(HelpDT.Rows(0)(2) & "")
             End With
         Catch ex As Exception
+            ColorMaster.Ret = False
             MsgBox(ex.ToString)
         End Try
     End Function
@@ -199,12 +201,13 @@ Partial Public Class clsGblSearch
                         .Country(K1) = Trim(HelpDT.Rows(K1)(0))
                         .CountryId(K1) = Val(HelpDT.Rows(K1)(1))
                         .Currency(K1) = Trim(HelpDT.Rows(K1)(2))
-                        .Symbol(K1) = Trim(HelpDT.Rows(K1)(3))
+                        .Symbol(K1) = Trim(HelpDT.Rows(K1)(3) & "")
                         .dblExchange(K1) = Val(HelpDT.Rows(K1)(4))
                     End With
                 Next
             End If
         Catch ex As Exception
+            CountryMasterNew.Ret = False
             MsgBox(ex.ToString)
         End Try
 
@@ -265,6 +268,7 @@ Partial Public Class clsGblSearch
                 End With
             End If
         Catch ex As Exception
+            ComponentMaster.Ret = False
             MsgBox(ex.ToString)
         End Try
     End Function
@@ -303,6 +307,7 @@ Partial Public Class clsGblSearch
                 End With
             End If
         Catch ex As Exception
+            DivisionMaster.Ret = False
             MsgBox(ex.ToString)
         End Try
     End Function
@@ -342,6 +347,7 @@ Partial Public Class clsGblSearch
                 End With
             End If
         Catch ex As Exception
+            StylishMaster.Ret = False
             MsgBox(ex.ToString)
         End Try
     End Function
@@ -381,6 +387,7 @@ Partial Public Class clsGblSearch
                 End With
             End If
         Catch ex As Exception
+            SeasonMaster.Ret = False
             MsgBox(ex.ToString)
         End Try
     End Function
@@ -473,6 +480,7 @@ Partial Public Class clsGblSearch
                 End With
             End If
         Catch ex As Exception
+            ItemTypeMaster.Ret = False
             MsgBox(ex.ToString)
         End Try
     End Function
@@ -530,6 +538,7 @@ Partial Public Class clsGblSearch
                 End With
             End If
         Catch ex As Exception
+            UOMMaster.Ret = False
             MsgBox(ex.ToString)
         End Try
     End Function
