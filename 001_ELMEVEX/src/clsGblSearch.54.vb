@@ -36,6 +36,7 @@ Partial Public Class clsGblSearch
                 OrderItemType.ah = Trim(HelpDT.Rows(0).Item("Trims"))
             End If
         Catch ex As Exception
+            OrderItemType.Ret = False
             MsgBox(ex.ToString)
         End Try
     End Function
@@ -72,6 +73,7 @@ Partial Public Class clsGblSearch
                 ContentMaster.Ret = False
             End If
         Catch ex As Exception
+            ContentMaster.Ret = False
             MsgBox(ex.ToString)
         End Try
     End Function
@@ -101,6 +103,7 @@ Partial Public Class clsGblSearch
                 ProcessHelp.Process = Trim(HelpDT.Rows(0).Item(1))
             End If
         Catch ex As Exception
+            ProcessHelp.Ret = False
             MsgBox(ex.ToString)
         End Try
     End Function
@@ -152,6 +155,7 @@ Partial Public Class clsGblSearch
                 GarmentMaster.DivId = Val(HelpDT.Rows(0).Item(6))
             End If
         Catch ex As Exception
+            GarmentMaster.Ret = False
             MsgBox(ex.ToString)
         End Try
     End Function
@@ -217,11 +221,12 @@ Partial Public Class clsGblSearch
                 YarnITemCode.ContentId = Val(HelpDT.Rows(0).Item(5))
                 YarnITemCode.CntCns = Trim(HelpDT.Rows(0).Item("Counts"))
                 YarnITemCode.CountId = Val(HelpDT.Rows(0).Item("CountId"))
-                YarnITemCode.Color = Trim(HelpDT.Rows(0).Item("Color"))
+                YarnITemCode.Color = Trim(HelpDT.Rows(0).Item("Color") & "")
                 YarnITemCode.YarnName = Trim(HelpDT.Rows(0).Item("YarnName"))
                 YarnITemCode.YarnRate = Trim(HelpDT.Rows(0).Item("Rate"))
             End If
         Catch ex As Exception
+            YarnITemCode.Ret = False
             MsgBox(ex.ToString)
         End Try
     End Function
@@ -343,10 +348,10 @@ Partial Public Class clsGblSearch
                 FabITemCode.Width = Trim(HelpDT.Rows(0).Item("Width"))
                 FabITemCode.FabRate = Val(HelpDT.Rows(0).Item("Rate"))
                 FabITemCode.FabWeaveId = Val(HelpDT.Rows(0).Item("WeavenId"))
-                FabITemCode.FabWeaveType = Trim(HelpDT.Rows(0).Item("WeavenType"))
+                FabITemCode.FabWeaveType = Trim(HelpDT.Rows(0).Item("WeavenType") & "")
                 FabITemCode.Stock = Val(HelpDT.Rows(0).Item("Stock"))
                 FabITemCode.Unit = Trim(HelpDT.Rows(0).Item("Unit"))
-                FabITemCode.FabRef = Trim(HelpDT.Rows(0).Item("Reference"))
+                FabITemCode.FabRef = Trim(HelpDT.Rows(0).Item("Reference") & "")
                 FabITemCode.WidthUnit = Trim(HelpDT.Rows(0).Item("WidthUnit"))
                 FabITemCode.StockQty = Val(HelpDT.Rows(0).Item("StockQty"))
                 FabITemCode.StockQtyA = Val(HelpDT.Rows(0).Item("STockQtyA"))
@@ -355,6 +360,7 @@ Partial Public Class clsGblSearch
 
             End If
         Catch ex As Exception
+            FabITemCode.Ret = False
             MsgBox(ex.ToString)
         End Try
     End Function
