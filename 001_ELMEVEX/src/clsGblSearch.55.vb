@@ -184,9 +184,10 @@ Partial Public Class clsGblSearch
                 FabHelpForrpt.CntCns = Trim(HelpDT.Rows(0)("Counts"))
                 FabHelpForrpt.Color = Trim(HelpDT.Rows(0)("Color"))
                 FabHelpForrpt.Width = Trim(HelpDT.Rows(0)("Width"))
-                FabHelpForrpt.FabRef = Trim(HelpDT.Rows(0)("Reference"))
+                FabHelpForrpt.FabRef = Trim(HelpDT.Rows(0)("Reference") & "")
             End If
         Catch ex As Exception
+            FabHelpForrpt.Ret = False
             MsgBox(ex.ToString)
         End Try
     End Function
@@ -226,11 +227,12 @@ Partial Public Class clsGblSearch
                 TrimHelpForrpt.Ret = True
                 TrimHelpForrpt.TrimID = Val(HelpDT.Rows(0)("TrimId"))
                 TrimHelpForrpt.TrimType = Trim(HelpDT.Rows(0)("TrimType"))
-                TrimHelpForrpt.TrimColor = Trim(HelpDT.Rows(0)("ItColor"))
-                TrimHelpForrpt.TrimSize = Trim(HelpDT.Rows(0)("ItSize"))
-                TrimHelpForrpt.TrimStyle = Trim(HelpDT.Rows(0)("ItStyle"))
+                TrimHelpForrpt.TrimColor = Trim(HelpDT.Rows(0)("ItColor") & "")
+                TrimHelpForrpt.TrimSize = Trim(HelpDT.Rows(0)("ItSize") & "")
+                TrimHelpForrpt.TrimStyle = Trim(HelpDT.Rows(0)("ItStyle") & "")
             End If
         Catch ex As Exception
+            TrimHelpForrpt.Ret = False
             MsgBox(ex.ToString)
         End Try
     End Function
@@ -279,13 +281,14 @@ Partial Public Class clsGblSearch
                 FabHelpForOrd.Ret = True
                 FabHelpForOrd.Content = Trim(HelpDT.Rows(0)("Content"))
                 FabHelpForOrd.ItemCode = Trim(HelpDT.Rows(0)("ItemCode"))
-                FabHelpForOrd.FabWeaveType = Trim(HelpDT.Rows(0)("Weaven"))
+                FabHelpForOrd.FabWeaveType = Trim(HelpDT.Rows(0)("Weaven") & "")
                 FabHelpForOrd.FabId = Val(HelpDT.Rows(0)("FabId"))
                 FabHelpForOrd.CntCns = Trim(HelpDT.Rows(0)("CntCns"))
                 FabHelpForOrd.Color = Trim(HelpDT.Rows(0)("FabColor"))
                 FabHelpForOrd.Width = Trim(HelpDT.Rows(0)("Width"))
             End If
         Catch ex As Exception
+            FabHelpForOrd.Ret = False
             MsgBox(ex.ToString)
         End Try
     End Function
@@ -359,14 +362,15 @@ Partial Public Class clsGblSearch
                 ' Positions 6, 3 and 1 are read by ordinal because their names differ between the
                 ' two modes. The Select lists above must keep Weave, Counts and Colour at those
                 ' positions.
-                FabHelpForOrdStk.FabWeaveType = Trim(HelpDT.Rows(0)(6))
+                FabHelpForOrdStk.FabWeaveType = Trim(HelpDT.Rows(0)(6) & "")
                 FabHelpForOrdStk.FabId = Val(HelpDT.Rows(0)("FabId"))
                 FabHelpForOrdStk.CntCns = Trim(HelpDT.Rows(0)(3))
                 FabHelpForOrdStk.Color = Trim(HelpDT.Rows(0)(1))
                 FabHelpForOrdStk.Width = Trim(HelpDT.Rows(0)("Width"))
-                FabHelpForOrdStk.FabRef = Trim(HelpDT.Rows(0)("Reference"))
+                FabHelpForOrdStk.FabRef = Trim(HelpDT.Rows(0)("Reference") & "")
             End If
         Catch ex As Exception
+            FabHelpForOrdStk.Ret = False
             MsgBox(ex.ToString)
         End Try
     End Function
@@ -425,11 +429,12 @@ Partial Public Class clsGblSearch
                 TrimHelpForOrd.TrimID = Val(HelpDT.Rows(0)("TrimId"))
                 ' Position 1 is either Type or TrimType, depending on Hlptype.
                 TrimHelpForOrd.TrimType = Trim(HelpDT.Rows(0)(1))
-                TrimHelpForOrd.TrimColor = Trim(HelpDT.Rows(0)("ItColor"))
-                TrimHelpForOrd.TrimSize = Trim(HelpDT.Rows(0)("ItSize"))
-                TrimHelpForOrd.TrimStyle = Trim(HelpDT.Rows(0)("ItStyle"))
+                TrimHelpForOrd.TrimColor = Trim(HelpDT.Rows(0)("ItColor") & "")
+                TrimHelpForOrd.TrimSize = Trim(HelpDT.Rows(0)("ItSize") & "")
+                TrimHelpForOrd.TrimStyle = Trim(HelpDT.Rows(0)("ItStyle") & "")
             End If
         Catch ex As Exception
+            TrimHelpForOrd.Ret = False
             MsgBox(ex.ToString)
         End Try
     End Function
