@@ -111,6 +111,8 @@ Partial Public Class clsGblSearch
                            " From tblOrderDtl as O,tblSamplehdr H,tblSampleTrims S,tblTrimMst T,tblContentMst C,tblTypeMSt M Where " & _
                            " O.Style=H.Style and O.SeasonId=H.SeasonId and H.SampNo=S.SampNo and T.TrimId=S.Trimid and " & _
                            "M.TypeID=T.TypeID And C.ContentID=T.ContentID And T.Active='" & Trim(StrActive) & "' " & strCond
+            Case Else
+                Exit Function
         End Select
 
         Dim frmH_Help As New frmHelp
@@ -215,6 +217,8 @@ Partial Public Class clsGblSearch
             HelpQry = "Select Distinct Unit from tblFabricMst " & StrCondition
         ElseIf Type = "Y" Then
             HelpQry = "Select Distinct Unit from tblYarnMst " & StrCondition
+        Else
+            Exit Function
         End If
         Dim frmH_Help As New frmHelp
         With frmH_Help
@@ -277,6 +281,8 @@ Partial Public Class clsGblSearch
             HelpQry = "Select Distinct Reference from tblFabricMst " & StrCondition
         ElseIf Type = "Y" Then
             HelpQry = "Select Distinct Reference from tblYarnMst " & StrCondition
+        Else
+            Exit Function
         End If
         Dim frmH_Help As New frmHelp
         With frmH_Help
@@ -309,6 +315,8 @@ Partial Public Class clsGblSearch
             HelpQry = "Select Distinct Color from tblFabricMst where color <>''" & StrCondition
         ElseIf Type = "Y" Then
             HelpQry = "Select Distinct Color from tblYarnMst where color <>''" & StrCondition
+        Else
+            Exit Function
         End If
         Dim frmH_Help As New frmHelp
         With frmH_Help
