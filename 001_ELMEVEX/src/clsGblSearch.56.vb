@@ -233,6 +233,7 @@ Partial Public Class clsGblSearch
                 UnitHelp.Unit = Trim(HelpDT.Rows(0).Item(0))
             End If
         Catch ex As Exception
+            UnitHelp.Ret = False
             MsgBox(ex.ToString)
         End Try
 
@@ -263,6 +264,7 @@ Partial Public Class clsGblSearch
             Else : PositionHelp.Ret = False
             End If
         Catch ex As Exception
+            PositionHelp.Ret = False
             MsgBox(ex.ToString)
         End Try
 
@@ -298,6 +300,7 @@ Partial Public Class clsGblSearch
             Else : RefHelp.Ret = False
             End If
         Catch ex As Exception
+            RefHelp.Ret = False
             MsgBox(ex.ToString)
         End Try
 
@@ -332,6 +335,7 @@ Partial Public Class clsGblSearch
             Else : ColPATHelp.Ret = False
             End If
         Catch ex As Exception
+            ColPATHelp.Ret = False
             MsgBox(ex.ToString)
         End Try
 
@@ -374,6 +378,7 @@ Partial Public Class clsGblSearch
                 IPONOHelp.BuyerId = Trim(HelpDT.Rows(0)(5))
             End If
         Catch ex As Exception
+            IPONOHelp.Ret = False
             MsgBox(ex.ToString)
         End Try
 
