@@ -153,22 +153,22 @@ Partial Public Class clsGblSearch
         Try
             ' With no rows, nothing is assigned to the result.
             If HelpDT.Rows.Count <> 0 Then
-                ' Ret is set before any field is read. If a later read throws, the caller still
-                ' gets Ret True with only the fields read so far.
+                ' Ret is set before any field is read. If a later read throws, the Catch sets it
+                ' back to False.
                 MartialRetSearchHead.Ret = True
                 MartialRetSearchHead.Branch_Id = Val(HelpDT.Rows(0).Item("Branch_Id"))
-                MartialRetSearchHead.Branch_Name = Trim(HelpDT.Rows(0).Item("Branch_Name"))
+                MartialRetSearchHead.Branch_Name = Trim(HelpDT.Rows(0).Item("Branch_Name") & "")
                 MartialRetSearchHead.Supplier_Id = Trim(HelpDT.Rows(0).Item("Supp_Id"))
 
                 ' These reads go by position, not name. Moving a column in the SELECT changes what
                 ' lands here.
-                MartialRetSearchHead.Customer_Name = Trim(HelpDT.Rows(0).Item(3))
+                MartialRetSearchHead.Customer_Name = Trim(HelpDT.Rows(0).Item(3) & "")
                 MartialRetSearchHead.Mr_No = Trim(HelpDT.Rows(0).Item("Mr_No"))
                 MartialRetSearchHead.Mr_Date = Trim(HelpDT.Rows(0).Item(2))
 
                 MartialRetSearchHead.GRN_Id = Val(HelpDT.Rows(0).Item("PurId"))
                 MartialRetSearchHead.GRN_Date = Trim(HelpDT.Rows(0).Item(5))
-                MartialRetSearchHead.Remarks = Trim(HelpDT.Rows(0).Item("Remarks"))
+                MartialRetSearchHead.Remarks = Trim(HelpDT.Rows(0).Item("Remarks") & "")
                 MartialRetSearchHead.Company_Id = Trim(HelpDT.Rows(0).Item("Company_Id"))
                 MartialRetSearchHead.PO_Receipt_No = Trim(HelpDT.Rows(0).Item(4))
 
@@ -192,7 +192,7 @@ Partial Public Class clsGblSearch
                 MartialRetSearchHead.Round_off_status = Trim(HelpDT.Rows(0).Item("Round_off_status"))
                 MartialRetSearchHead.IGSTApplicable = Trim(HelpDT.Rows(0).Item("IGSTApplicable"))
                 MartialRetSearchHead.DNType = Trim(HelpDT.Rows(0).Item("DNType"))
-                MartialRetSearchHead.RegisterType = Trim(HelpDT.Rows(0).Item("RegisterType"))
+                MartialRetSearchHead.RegisterType = Trim(HelpDT.Rows(0).Item("RegisterType") & "")
                 MartialRetSearchHead.StateCode = Trim(HelpDT.Rows(0).Item("StateCode"))
 
                 ' Val keeps only leading digits, so "12A" gives 12 and "INV12" gives 0.
@@ -204,8 +204,8 @@ Partial Public Class clsGblSearch
 
             End If
         Catch ex As Exception
-            ' An exception shows its full text to the user and is not rethrown. Examples are a
-            ' NULL in an unwrapped column such as Remarks, Branch_Name or Customer_Name.
+            MartialRetSearchHead.Ret = False
+            ' An exception shows its full text to the user and is not rethrown.
             MsgBox(ex.ToString)
         End Try
     End Function
