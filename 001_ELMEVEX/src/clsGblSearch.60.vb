@@ -285,9 +285,6 @@ Partial Public Class clsGblSearch
         End If
 
 
-        ' Anything added from here on still lands before the Order by, which has to come last.
-        If Len(StrCond) > 0 Then HelpQry += StrCond
-
         HelpQry += " Order by Ipono Desc"
 
         Dim stRET As IPONO
