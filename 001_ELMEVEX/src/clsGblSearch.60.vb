@@ -63,7 +63,11 @@ Partial Public Class clsGblSearch
 
         HelpQry = " Select Distinct Q.Orderid,Q.Ipono,Q.Orderno,Q.Style,Q.ArtNo, Q.Buyer, Q.Company, CompanyId, BuyerId,Q.Country,Q.CountryID " & _
          " From QryBookedOrders Q,tblTrimSpec S" & _
-                  " Where S.OrderID=Q.OrderID " & StrCond & " Order by Q.IPoNo Desc "
+                  " Where S.OrderID=Q.OrderID " & StrCond
+        If blnChkBuyerLog Then
+            HelpQry = HelpQry & " And Q.BuyerId in " & Trim(gblUserDet.strBuyerIds)
+        End If
+        HelpQry = HelpQry & " Order by Q.IPoNo Desc "
 
 
         Dim stRET As IPONO
