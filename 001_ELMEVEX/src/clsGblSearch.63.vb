@@ -76,6 +76,9 @@ Partial Public Class clsGblSearch
             " Company,O.CompanyId, Buyer, BuyerId, Country, CountryID  " & _
             " From QryBookedOrders O,tblFabPurHdr P,TblFabSpec S,tblFabPurDtl D  " & _
             " Where 1 = 1 And P.PoNo=D.PoNo And s.SpNo=D.SpNo And O.OrderID=S.OrderID " & StrCond & " And POType='G' "
+        If blnChkBuyerLog Then
+            HelpQry = HelpQry & " And O.BuyerId in " & Trim(gblUserDet.strBuyerIds)
+        End If
         HelpQry = HelpQry & " Order by Ipono Desc"
         Dim FGen As frmHelp, ret1 As Boolean
         FGen = New frmHelp
@@ -121,6 +124,9 @@ Partial Public Class clsGblSearch
                   " From QryBookedOrders O,tblTrimPurHdr P,tblTrimPurDtl D,tblTrimSpec s " & _
                   " Where 1 = 1  and P.Pono=d.PONO And POType='P' " & StrCond & _
                   " And S.SpNo=D.SPNo And S.OrderID=O.OrderID "
+        If blnChkBuyerLog Then
+            HelpQry = HelpQry & " And O.BuyerId in " & Trim(gblUserDet.strBuyerIds)
+        End If
         HelpQry = HelpQry & " Order by Ipono Desc"
         Dim FGen As frmHelp, ret1 As Boolean
         FGen = New frmHelp
