@@ -223,7 +223,7 @@ Partial Public Class clsGblSearch
 
 
         Dim hlp As New frmHelp
-        If hlp.PopulateControls((2), " PO Receipt Help", 1, "") = True Then
+        If hlp.PopulateControls((2), " PO Receipt Help", 1, Trim(StrDefText)) = True Then
             hlp.ShowDialog()
         End If
         hlp.Dispose()
