@@ -67,11 +67,11 @@ Partial Public Class clsGblSearch
                 mTrimQcInterface.QcSNo = Val(HelpDT.Rows(0).Item("QcsNo"))
                 mTrimQcInterface.QcNo = Val(HelpDT.Rows(0).Item("QcNO"))
                 mTrimQcInterface.QcDt = Trim(HelpDT.Rows(0).Item("QcDt"))
-                mTrimQcInterface.DcDt = Trim(HelpDT.Rows(0).Item("DcDt"))
+                mTrimQcInterface.DcDt = Trim(HelpDT.Rows(0).Item("DcDt") & "")
                 mTrimQcInterface.RecDt = Trim(HelpDT.Rows(0).Item("RecDt"))
                 mTrimQcInterface.Vendor = Trim(HelpDT.Rows(0).Item(4))
                 mTrimQcInterface.VendorId = Val(HelpDT.Rows(0).Item("VendorId"))
-                mTrimQcInterface.Remarks = Trim(HelpDT.Rows(0).Item(6))
+                mTrimQcInterface.Remarks = Trim(HelpDT.Rows(0).Item(6) & "")
                 mTrimQcInterface.PONO = Val(HelpDT.Rows(0).Item("PONO"))
                 mTrimQcInterface.RecsNo = Val(HelpDT.Rows(0).Item("RecsNo"))
                 mTrimQcInterface.RecNo = Val(HelpDT.Rows(0).Item("RecNo"))
@@ -81,6 +81,7 @@ Partial Public Class clsGblSearch
                 mTrimQcInterface.Company = Trim(HelpDT.Rows(0).Item("Company"))
             End If
         Catch ex As Exception : MsgBox(ex.ToString)
+            mTrimQcInterface.Ret = False
         End Try
         Return mTrimQcInterface
     End Function
@@ -152,19 +153,20 @@ Partial Public Class clsGblSearch
                 mFabGrInterface.PoNo = Val(HelpDT.Rows(0).Item("PONO"))
                 mFabGrInterface.PoDt = Trim(HelpDT.Rows(0).Item("PoDt"))
                 mFabGrInterface.DelDt = Trim(HelpDT.Rows(0).Item("DelDt"))
-                mFabGrInterface.DcDt = Trim(HelpDT.Rows(0).Item("DcDt"))
+                mFabGrInterface.DcDt = Trim(HelpDT.Rows(0).Item("DcDt") & "")
                 mFabGrInterface.RecDt = Trim(HelpDT.Rows(0).Item("RecDt"))
                 mFabGrInterface.Vendor = Trim(HelpDT.Rows(0).Item(5))
                 mFabGrInterface.VendorId = Val(HelpDT.Rows(0).Item("VendorId"))
                 mFabGrInterface.Curr = Trim(HelpDT.Rows(0).Item("Curr"))
                 mFabGrInterface.PurType = Trim(HelpDT.Rows(0).Item("PurType"))
                 mFabGrInterface.PoType = Trim(HelpDT.Rows(0).Item("PoType"))
-                mFabGrInterface.DcNo = Trim(HelpDT.Rows(0).Item("DcNo"))
-                mFabGrInterface.Remarks = Trim(HelpDT.Rows(0).Item("Remarks"))
+                mFabGrInterface.DcNo = Trim(HelpDT.Rows(0).Item("DcNo") & "")
+                mFabGrInterface.Remarks = Trim(HelpDT.Rows(0).Item("Remarks") & "")
                 mFabGrInterface.ToUnit = Val(HelpDT.Rows(0).Item("ToUnit"))
                 mFabGrInterface.Company = Trim(HelpDT.Rows(0).Item("Company"))
             End If
         Catch ex As Exception : MsgBox(ex.ToString)
+            mFabGrInterface.ret = False
         End Try
         Return mFabGrInterface
     End Function
@@ -211,7 +213,7 @@ Partial Public Class clsGblSearch
                 mTrimReturntoSubcontractorInterface.Trim_ReturnReceipt_Id = Val(HelpDT.Rows(0).Item("Trim_ReturnReceipt_Id"))
                 mTrimReturntoSubcontractorInterface.Trim_ReturnReceipt_No = Val(HelpDT.Rows(0).Item("Trim_ReturnReceipt_No"))
                 mTrimReturntoSubcontractorInterface.Trim_ReturnReceipt_Date = Trim(HelpDT.Rows(0).Item("Trim_ReturnReceipt_Date"))
-                mTrimReturntoSubcontractorInterface.Trim_ReturnReceipt_Dc_No = Trim(HelpDT.Rows(0).Item("Trim_ReturnReceipt_Dc_No"))
+                mTrimReturntoSubcontractorInterface.Trim_ReturnReceipt_Dc_No = Trim(HelpDT.Rows(0).Item("Trim_ReturnReceipt_Dc_No") & "")
                 mTrimReturntoSubcontractorInterface.Trim_ReturnReceipt_Dc_Date = Trim(HelpDT.Rows(0).Item("Trim_ReturnReceipt_Dc_Date"))
                 mTrimReturntoSubcontractorInterface.WoNo = Val(HelpDT.Rows(0).Item("WoNo"))
                 mTrimReturntoSubcontractorInterface.WoDt = Trim(HelpDT.Rows(0).Item("WoDt"))
@@ -222,6 +224,7 @@ Partial Public Class clsGblSearch
                 mTrimReturntoSubcontractorInterface.Ret = False
             End If
         Catch ex As Exception : MsgBox(ex.ToString)
+            mTrimReturntoSubcontractorInterface.Ret = False
         End Try
         Return mTrimReturntoSubcontractorInterface
     End Function
@@ -266,13 +269,14 @@ Partial Public Class clsGblSearch
                 mTrimReturntoSubcontractorInterface.Trim_ReturnReceipt_Id = Val(HelpDT.Rows(0).Item("Trim_ReturnReceipt_Id"))
                 mTrimReturntoSubcontractorInterface.Trim_ReturnReceipt_No = Val(HelpDT.Rows(0).Item("Trim_ReturnReceipt_No"))
                 mTrimReturntoSubcontractorInterface.Trim_ReturnReceipt_Date = Trim(HelpDT.Rows(0).Item("Trim_ReturnReceipt_Date"))
-                mTrimReturntoSubcontractorInterface.Trim_ReturnReceipt_Dc_No = Trim(HelpDT.Rows(0).Item("Trim_ReturnReceipt_Dc_No"))
+                mTrimReturntoSubcontractorInterface.Trim_ReturnReceipt_Dc_No = Trim(HelpDT.Rows(0).Item("Trim_ReturnReceipt_Dc_No") & "")
                 mTrimReturntoSubcontractorInterface.Trim_ReturnReceipt_Dc_Date = Trim(HelpDT.Rows(0).Item("Trim_ReturnReceipt_Dc_Date"))
 
             Else
                 mTrimReturntoSubcontractorInterface.Ret = False
             End If
         Catch ex As Exception : MsgBox(ex.ToString)
+            mTrimReturntoSubcontractorInterface.Ret = False
         End Try
         Return mTrimReturntoSubcontractorInterface
     End Function
