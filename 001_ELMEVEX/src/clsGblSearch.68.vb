@@ -255,11 +255,11 @@ Partial Public Class clsGblSearch
                 RetVals.RecsNo = Val(HelpDT.Rows(0).Item("recsNo"))
                 RetVals.QcNo = Val(HelpDT.Rows(0).Item("QcNO"))
                 RetVals.QcDt = Trim(HelpDT.Rows(0).Item("QcDt"))
-                RetVals.DcDt = Trim(HelpDT.Rows(0).Item("DcDt"))
+                RetVals.DcDt = Trim(HelpDT.Rows(0).Item("DcDt") & "")
                 RetVals.RecDt = Trim(HelpDT.Rows(0).Item("RecDt"))
                 RetVals.Vendor = Trim(HelpDT.Rows(0).Item(4))
                 RetVals.VendorId = Val(HelpDT.Rows(0).Item("VendorId"))
-                RetVals.Remarks = Trim(HelpDT.Rows(0).Item("Remarks"))
+                RetVals.Remarks = Trim(HelpDT.Rows(0).Item("Remarks") & "")
                 RetVals.PONO = Val(HelpDT.Rows(0).Item("PONO"))
                 ' Index 8 is R.RecNo (QcsNo, Finyear, QcNo, QcDt, Vendor, VendorID, Remarks,
                 ' recsNo, RecNo), so the column order in the query must stay as it is.
@@ -270,6 +270,7 @@ Partial Public Class clsGblSearch
                 RetVals.Company = Trim(HelpDT.Rows(0).Item("Company"))
             End If
         Catch ex As Exception
+            RetVals.Ret = False
             MsgBox(ex.ToString)
         End Try
         Return RetVals
