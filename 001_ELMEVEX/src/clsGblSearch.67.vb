@@ -101,10 +101,11 @@ Partial Public Class clsGblSearch
                 MultiFabRetHelp.VendorId = Val(HelpDT.Rows(0)("VendorId"))
                 MultiFabRetHelp.Company = Trim(HelpDT.Rows(0)("Company"))
                 MultiFabRetHelp.CompanyID = Val(HelpDT.Rows(0)("CompanyID"))
-                MultiFabRetHelp.Purpose = Trim(HelpDT.Rows(0)("Purpose"))
+                MultiFabRetHelp.Purpose = Trim(HelpDT.Rows(0)("Purpose").ToString)
                 MultiFabRetHelp.RecDt = Trim(HelpDT.Rows(0)("Recdt"))
             End If
         Catch ex As Exception
+            MultiFabRetHelp.Ret = False
             MsgBox(ex.ToString)
         End Try
     End Function
@@ -150,10 +151,11 @@ Partial Public Class clsGblSearch
                 FabRetHelp.VendorId = Val(HelpDT.Rows(0)("VendorId"))
                 FabRetHelp.Company = Trim(HelpDT.Rows(0)("Company"))
                 FabRetHelp.CompanyID = Val(HelpDT.Rows(0)("CompanyID"))
-                FabRetHelp.Purpose = Trim(HelpDT.Rows(0)("Purpose"))
+                FabRetHelp.Purpose = Trim(HelpDT.Rows(0)("Purpose").ToString)
                 FabRetHelp.PoType = Trim(HelpDT.Rows(0)("Potype"))
             End If
         Catch ex As Exception
+            FabRetHelp.Ret = False
             MsgBox(ex.ToString)
         End Try
     End Function
@@ -199,11 +201,12 @@ Partial Public Class clsGblSearch
                 MultiTrimRetHelp.VendorId = Val(HelpDT.Rows(0)("VendorId"))
                 MultiTrimRetHelp.Company = Trim(HelpDT.Rows(0)("Company"))
                 MultiTrimRetHelp.CompanyID = Val(HelpDT.Rows(0)("CompanyID"))
-                MultiTrimRetHelp.Purpose = Trim(HelpDT.Rows(0)("Purpose"))
+                MultiTrimRetHelp.Purpose = Trim(HelpDT.Rows(0)("Purpose").ToString)
                 MultiTrimRetHelp.PoType = Trim(HelpDT.Rows(0)("Potype"))
                 MultiTrimRetHelp.RecDt = Trim(HelpDT.Rows(0)("Recdt"))
             End If
         Catch ex As Exception
+            MultiTrimRetHelp.Ret = False
             MsgBox(ex.ToString)
         End Try
     End Function
