@@ -132,22 +132,22 @@ Partial Public Class clsGblSearch
                 vReturn.PoNo = Val(HelpDT.Rows(0).Item("PONO"))
                 vReturn.PoDt = Trim(HelpDT.Rows(0).Item("PoDt"))
                 vReturn.DelDt = Trim(HelpDT.Rows(0).Item("DelDt"))
-                vReturn.DcDt = Trim(HelpDT.Rows(0).Item("DcDt"))
+                vReturn.DcDt = Trim(HelpDT.Rows(0).Item("DcDt") & "")
                 vReturn.RecDt = Trim(HelpDT.Rows(0).Item("RecDt"))
                 vReturn.Vendor = Trim(HelpDT.Rows(0).Item(5))
                 vReturn.VendorId = Val(HelpDT.Rows(0).Item("VendorId"))
                 vReturn.Curr = Trim(HelpDT.Rows(0).Item("Curr"))
                 vReturn.PurType = Trim(HelpDT.Rows(0).Item("PurType"))
                 vReturn.PoType = Trim(HelpDT.Rows(0).Item("PoType"))
-                vReturn.DcNo = Trim(HelpDT.Rows(0).Item("DcNo"))
-                vReturn.Remarks = Trim(HelpDT.Rows(0).Item("Remarks"))
+                vReturn.DcNo = Trim(HelpDT.Rows(0).Item("DcNo") & "")
+                vReturn.Remarks = Trim(HelpDT.Rows(0).Item("Remarks") & "")
                 vReturn.Company = Trim(HelpDT.Rows(0).Item("Company"))
                 vReturn.ToUnit = Val(HelpDT.Rows(0).Item("toUnit"))
 
             End If
         Catch ex As Exception
-            ' If reading a column fails, the error is shown and the fields set before it are
-            ' returned, with ret already True.
+            vReturn.ret = False
+            ' If reading a column fails, the error is shown and ret is set back to False.
             MsgBox(ex.ToString)
         End Try
         Return vReturn
