@@ -74,8 +74,8 @@ Partial Public Class clsGblSearch
             ' dialog was shown.
             If HelpDT.Rows.Count <> 0 Then
 
-                ' Ret is set before the fields. If a conversion below throws, the caller still
-                ' gets Ret True with only the earlier fields filled.
+                ' Ret is set before the fields. If a conversion below throws, the Catch sets it
+                ' back to False.
                 ELMEVEX_Update_EInvoice_Response.Ret = True
                 ELMEVEX_Update_EInvoice_Response.Sales_Bill_Id = Val(HelpDT.Rows(0)("Sales_Bill_Id"))
                 ELMEVEX_Update_EInvoice_Response.Sales_Bill_No = Val(HelpDT.Rows(0)("Sales_Bill_No"))
@@ -85,11 +85,12 @@ Partial Public Class clsGblSearch
                 ELMEVEX_Update_EInvoice_Response.E_InvoiceStatus = Trim(HelpDT.Rows(0)("E_InvoiceStatus"))
                 ELMEVEX_Update_EInvoice_Response.Company_Id = Val(HelpDT.Rows(0)("Company_Id"))
                 ELMEVEX_Update_EInvoice_Response.Customer_Id = Val(HelpDT.Rows(0)("Customer_Id"))
-                ELMEVEX_Update_EInvoice_Response.Fiscal_Year = Trim(HelpDT.Rows(0)("Fiscal_Year"))
+                ELMEVEX_Update_EInvoice_Response.Fiscal_Year = Trim(HelpDT.Rows(0)("Fiscal_Year") & "")
 
             End If
 
         Catch ex As Exception
+            ELMEVEX_Update_EInvoice_Response.Ret = False
             MsgBox(ex.ToString)
         End Try
 
@@ -158,6 +159,7 @@ Partial Public Class clsGblSearch
             End If
 
         Catch ex As Exception
+            ELMEVEX_Update_EInvoice_Response_Help.Ret = False
             MsgBox(ex.ToString)
         End Try
 
@@ -286,9 +288,9 @@ Partial Public Class clsGblSearch
                 UsersHelp.userid = HelpDT.Rows(0).Item("User_Id")
                 UsersHelp.UserCode = HelpDT.Rows(0).Item("User_Code")
                 UsersHelp.UserName = HelpDT.Rows(0).Item("User_Name")
-                UsersHelp.Dept = HelpDT.Rows(0).Item("Department")
-                UsersHelp.Designation = HelpDT.Rows(0).Item("Designation")
-                UsersHelp.MailId = HelpDT.Rows(0).Item("Emailid")
+                UsersHelp.Dept = HelpDT.Rows(0).Item("Department") & ""
+                UsersHelp.Designation = HelpDT.Rows(0).Item("Designation") & ""
+                UsersHelp.MailId = HelpDT.Rows(0).Item("Emailid") & ""
                 UsersHelp.Sup1 = HelpDT.Rows(0).Item("Created_By")
                 ' The query wraps Modify_By in isnull, so Sup2 receives 0 instead of DBNull when
                 ' no value is stored.
@@ -297,6 +299,7 @@ Partial Public Class clsGblSearch
             End If
 
         Catch ex As Exception
+            UsersHelp.Ret = False
             MsgBox(ex.ToString)
         End Try
 
@@ -384,7 +387,7 @@ Partial Public Class clsGblSearch
                 ' Moving a column in the select list shifts this index.
                 GenPOHelp.PONO = Val(HelpDT.Rows(0).Item(2))
                 GenPOHelp.PoDt = Trim(HelpDT.Rows(0).Item("PoDt"))
-                GenPOHelp.DelDt = Trim(HelpDT.Rows(0).Item("DelDt"))
+                GenPOHelp.DelDt = Trim(HelpDT.Rows(0).Item("DelDt") & "")
                 GenPOHelp.Vendor = Trim(HelpDT.Rows(0).Item("AccName"))
                 GenPOHelp.vendorId = Val(HelpDT.Rows(0).Item("VendorId"))
                 GenPOHelp.Curr = Trim(HelpDT.Rows(0).Item("Curr"))
@@ -397,6 +400,7 @@ Partial Public Class clsGblSearch
             End If
 
         Catch ex As Exception
+            GenPOHelp.Ret = False
             MsgBox(ex.ToString)
         End Try
 
@@ -469,7 +473,7 @@ Partial Public Class clsGblSearch
                 RecFabPOHelp.Finyear = Val(HelpDT.Rows(0).Item("FinYEar"))
                 RecFabPOHelp.PONO = Val(HelpDT.Rows(0).Item(2))
                 RecFabPOHelp.PoDt = Trim(HelpDT.Rows(0).Item("PoDt"))
-                RecFabPOHelp.DelDt = Trim(HelpDT.Rows(0).Item("DelDt"))
+                RecFabPOHelp.DelDt = Trim(HelpDT.Rows(0).Item("DelDt") & "")
                 ' Read by position because the query aliases G.AccName as Vendor, so no AccName
                 ' column exists. It must stay the sixth column in the select list.
                 RecFabPOHelp.Vendor = Trim(HelpDT.Rows(0).Item(5))
@@ -480,6 +484,7 @@ Partial Public Class clsGblSearch
             End If
 
         Catch ex As Exception
+            RecFabPOHelp.Ret = False
             MsgBox(ex.ToString)
         End Try
 
