@@ -91,8 +91,8 @@ Partial Public Class clsGblSearch
                 Retpara.Finyear = Val(HelpDT.Rows(0)("FinYear"))
                 Retpara.PONO = Val(HelpDT.Rows(0)(2))
                 Retpara.PoDt = VB.Trim(HelpDT.Rows(0)(3))
-                Retpara.DelDt = VB.Trim(HelpDT.Rows(0)(4))
-                Retpara.Reference = VB.Trim(HelpDT.Rows(0)(5))
+                Retpara.DelDt = VB.Trim(HelpDT.Rows(0)(4) & "")
+                Retpara.Reference = VB.Trim(HelpDT.Rows(0)(5) & "")
                 Retpara.Vendor = VB.Trim(HelpDT.Rows(0)("AccName"))
                 Retpara.vendorId = Val(HelpDT.Rows(0)("AccId"))
                 Retpara.Curr = VB.Trim(HelpDT.Rows(0)(8))
@@ -103,6 +103,7 @@ Partial Public Class clsGblSearch
                 Retpara.PoType = VB.Trim(HelpDT.Rows(0)("PoType"))
             End If
         Catch ex As Exception
+            Retpara.Ret = False
             MsgBox(ex.ToString)
         End Try
         Return Retpara
@@ -170,6 +171,7 @@ Partial Public Class clsGblSearch
                 Retpara.Ret = False
             End If
         Catch ex As Exception
+            Retpara.Ret = False
             MsgBox(ex.ToString)
         End Try
         Return Retpara
@@ -230,13 +232,14 @@ Partial Public Class clsGblSearch
                 Retpara.DP_WorkOrder_Id = Val(HelpDT.Rows(0)(3))
                 Retpara.DP_WorkOrder_No = Val(HelpDT.Rows(0)(4))
                 Retpara.DP_WorkOrder_Date = VB.Trim(HelpDT.Rows(0)(5))
-                Retpara.RefNo = VB.Trim(HelpDT.Rows(0)(6))
+                Retpara.RefNo = VB.Trim(HelpDT.Rows(0)(6) & "")
                 Retpara.CompanyId = Val(HelpDT.Rows(0)(7))
                 Retpara.Company = VB.Trim(HelpDT.Rows(0)(8))
             Else
                 Retpara.Ret = False
             End If
         Catch ex As Exception
+            Retpara.Ret = False
             MsgBox(ex.ToString)
         End Try
         Return Retpara
@@ -300,7 +303,7 @@ Partial Public Class clsGblSearch
                 Retpara.PurNo = Trim(HelpDT.Rows(0)(1))
                 Retpara.Pono = Val(HelpDT.Rows(0)(0))
                 Retpara.Podt = Trim(HelpDT.Rows(0)(4))
-                Retpara.DelDt = Trim(HelpDT.Rows(0)(5))
+                Retpara.DelDt = Trim(HelpDT.Rows(0)(5) & "")
                 Retpara.Vendor = Trim(HelpDT.Rows(0)(2))
                 Retpara.Vendorid = Val(HelpDT.Rows(0)(3))
                 Retpara.CompanyId = Val(HelpDT.Rows(0)(6))
@@ -309,6 +312,7 @@ Partial Public Class clsGblSearch
                 Retpara.Ret = False
             End If
         Catch ex As Exception
+            Retpara.Ret = False
             MsgBox(ex.ToString, MsgBoxStyle.Information, "Trims Po Help")
         End Try
         Return Retpara
