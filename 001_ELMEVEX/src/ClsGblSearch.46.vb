@@ -160,14 +160,14 @@ Partial Public Class clsGblSearch
 
                 ' DataTable column lookup falls back to a case-insensitive match, so "DC_NO" finds
                 ' the DC_No alias.
-                LocalELMEVEX_POReceiptType.DC_No = Trim(CStr(HelpDT.Rows(0).Item("DC_NO")))
-                LocalELMEVEX_POReceiptType.DC_Date = Trim(CStr(HelpDT.Rows(0).Item("DC_Date")))
+                LocalELMEVEX_POReceiptType.DC_No = Trim(CStr(HelpDT.Rows(0).Item("DC_NO") & ""))
+                LocalELMEVEX_POReceiptType.DC_Date = Trim(CStr(HelpDT.Rows(0).Item("DC_Date") & ""))
                 LocalELMEVEX_POReceiptType.Supplier_Id = Val(HelpDT.Rows(0).Item("SUPPLIER_ID"))
                 LocalELMEVEX_POReceiptType.Supplier_Name = Trim(CStr(HelpDT.Rows(0).Item("Customer_NAME")))
                 ' Val keeps only the leading digits, so a code like "12AB" gives 12, and one with
                 ' no leading digit gives 0.
                 LocalELMEVEX_POReceiptType.Supplier_Code = Val(HelpDT.Rows(0).Item("Customer_CODE"))
-                LocalELMEVEX_POReceiptType.Remarks = Trim(CStr(HelpDT.Rows(0).Item("REMARKS")))
+                LocalELMEVEX_POReceiptType.Remarks = Trim(CStr(HelpDT.Rows(0).Item("REMARKS") & ""))
 
                 LocalELMEVEX_POReceiptType.Total_Amount = Val(HelpDT.Rows(0).Item("TOTAL_AMOUNT"))
                 LocalELMEVEX_POReceiptType.Net_Amount = Val(HelpDT.Rows(0).Item("Net_Amount"))
