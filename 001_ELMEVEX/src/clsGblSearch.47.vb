@@ -219,13 +219,13 @@ Partial Public Class clsGblSearch
                         ' The receipt number goes through Val, so "123A" becomes 123.
                         .PO_Receipt_No(i) = Val(HelpDT.Rows(i).Item("PO_Receipt_No"))
                         .PO_Receipt_Date(i) = Trim(HelpDT.Rows(i).Item("PO_Receipt_Date"))
-                        .DC_No(i) = Trim(HelpDT.Rows(i).Item("DC_NO"))
-                        .DC_Date(i) = Trim(HelpDT.Rows(i).Item("DC_Date"))
+                        .DC_No(i) = Trim(HelpDT.Rows(i).Item("DC_NO") & "")
+                        .DC_Date(i) = Trim(HelpDT.Rows(i).Item("DC_Date") & "")
                         .Supplier_Id(i) = Val(HelpDT.Rows(i).Item("SUPPLIER_ID"))
                         .Supplier_Name(i) = Trim(HelpDT.Rows(i).Item("Customer_NAME"))
                         ' The supplier code is also numeric here, parsed with Val.
                         .Supplier_Code(i) = Val(HelpDT.Rows(i).Item("Customer_CODE"))
-                        .Remarks(i) = Trim(HelpDT.Rows(i).Item("REMARKS"))
+                        .Remarks(i) = Trim(HelpDT.Rows(i).Item("REMARKS") & "")
                         .Total_Amount(i) = Val(HelpDT.Rows(i).Item("TOTAL_AMOUNT"))
                         .Net_Amount(i) = Val(HelpDT.Rows(i).Item("Net_Amount"))
                         .Update_Bill_Amount(i) = Val(HelpDT.Rows(i).Item("Update_Bill_Amount"))
