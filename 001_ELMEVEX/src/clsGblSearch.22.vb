@@ -197,6 +197,7 @@ Partial Public Class clsGblSearch
                 objfrmHelp.ShowDialog()
             End If
         End If
+        objfrmHelp.Dispose()
         Try
             ' With zero rows the arrays stay unallocated and Ret keeps its default, so a caller
             ' must check Ret before indexing.
@@ -267,7 +268,7 @@ Partial Public Class clsGblSearch
                     ProductDetailsInfo.UOM_Id(j) = Val(HelpDT.Rows(j)("UOM_Id"))
                     ProductDetailsInfo.UOM_Description(j) = Trim(HelpDT.Rows(j)("UOM_Description"))
                     ProductDetailsInfo.Tax_Id(j) = Val(HelpDT.Rows(j)("Tax_Id"))
-                    ProductDetailsInfo.Tax_Description(j) = Val(HelpDT.Rows(j)("Tax_Description"))
+                    ProductDetailsInfo.Tax_Description(j) = Trim(HelpDT.Rows(j)("Tax_Description"))
                     ProductDetailsInfo.Tax_Percentage(j) = Val(HelpDT.Rows(j)("Tax_Percentage"))
                     ProductDetailsInfo.Brand(j) = Trim(HelpDT.Rows(j)("Brand"))
                     ' Val takes the leading numeric part and Format pads it to two decimals. For
