@@ -43,6 +43,7 @@ Partial Public Class clsGblSearch
                 frmHelp_Renamed.ShowDialog()
             End If
         End If
+        frmHelp_Renamed.Dispose()
 
         Try
 
@@ -165,6 +166,7 @@ Partial Public Class clsGblSearch
         If frmHelp_Renamed.PopulateControls(3, "TERMS AND CONDITIONS HELP", 1, Trim(StrDefText), True) = True Then
             frmHelp_Renamed.ShowDialog()
         End If
+        frmHelp_Renamed.Dispose()
 
         Try
             If Not HelpDT.Rows.Count = 0 Then
