@@ -170,6 +170,7 @@ Partial Public Class clsGblSearch
 		HelpQry = "Select * from Tempquotationhelp"
 		Dim objFrh As New frmHelp
 		If objFrh.PopulateControls(1, "Quotation Help", 1, Trim(StrDefText), True) = True Then objFrh.ShowDialog()
+		objFrh.Dispose()
 		Try
 			If HelpDT.Rows.Count <> 0 Then
 				ELMEVEX_QuotationHelp.Ret = True
@@ -272,6 +273,7 @@ Partial Public Class clsGblSearch
 
 		Dim objFrh As New frmHelp
 		If objFrh.PopulateControls(1, "Quotation Help", 1, Trim(StrDefText), True) = True Then objFrh.ShowDialog()
+		objFrh.Dispose()
 		Try
 			If HelpDT.Rows.Count <> 0 Then
 				ELMEVEX_Quotation_HeaderHelp.Ret = True
