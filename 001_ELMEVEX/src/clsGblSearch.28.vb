@@ -174,6 +174,7 @@ Partial Public Class clsGblSearch
             If frmHelp.PopulateControls(1, "Proforma Invoice Help", 1, (Trim(StrDefText))) = True Then
                 Call frmHelp.ShowDialog()
             End If
+            frmHelp.Dispose()
             Try
                 If HelpDT.Rows.Count = 0 Then
                     Exit Function
