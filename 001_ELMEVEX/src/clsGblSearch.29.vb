@@ -129,6 +129,7 @@ Partial Public Class clsGblSearch
         If Frmhelp.PopulateControls(1, "Proforma Invoice Help", 1, Trim(StrDefText), True) = True Then
             Frmhelp.ShowDialog()
         End If
+        Frmhelp.Dispose()
         Try
             If HelpDT.Rows.Count <> 0 Then
                 ELMEVEX_PIObj.Ret = True
@@ -224,6 +225,7 @@ Partial Public Class clsGblSearch
         If Frmhelp.PopulateControls(5, " Product Details Help", 1, Trim(StrDefText), True) = True Then
             Frmhelp.ShowDialog()
         End If
+        Frmhelp.Dispose()
         Try
             If HelpDT.Rows.Count <> 0 Then
                 ProductObj.Ret = True
@@ -298,6 +300,7 @@ Partial Public Class clsGblSearch
         If Frmhelp.PopulateControls(5, " Product Details Help", 1, Trim(StrDefText)) = True Then
             Frmhelp.ShowDialog()
         End If
+        Frmhelp.Dispose()
         Try
             If HelpDT.Rows.Count <> 0 Then
                 Dim ItemIndex As Integer
