@@ -64,6 +64,7 @@ Partial Public Class clsGblSearch
         If objHelp.PopulateControls(1, "Item  Transfer Help", 1, Trim(StrDefText), True) = True Then
             objHelp.ShowDialog()
         End If
+        objHelp.Dispose()
         ' Ret is set before the fields are copied. If a copy throws, Ret is set back to False
         ' after the message box.
         Try
@@ -138,6 +139,7 @@ Partial Public Class clsGblSearch
         If objHelp.PopulateControls(1, " DC Return Help", 1, Trim(StrDefText), True) = True Then
             objHelp.ShowDialog()
         End If
+        objHelp.Dispose()
         Try
             If HelpDT.Rows.Count <> 0 Then
                 GblDCReturnStruc.Ret = True
@@ -232,6 +234,7 @@ Partial Public Class clsGblSearch
         If objHelp.PopulateControls(7, " DN Return Help", 1, Trim(StrDefText), True) = True Then
             objHelp.ShowDialog()
         End If
+        objHelp.Dispose()
         Try
             If HelpDT.Rows.Count <> 0 Then
                 GblDCReturnStruc.Ret = True
@@ -310,6 +313,7 @@ Partial Public Class clsGblSearch
         If objHelp.PopulateControls(2, " Payment Collection Help", 1, Trim(StrDefText), True) = True Then
             objHelp.ShowDialog()
         End If
+        objHelp.Dispose()
         Try
             If HelpDT.Rows.Count <> 0 Then
                 GblPaymentCollection.Ret = True
