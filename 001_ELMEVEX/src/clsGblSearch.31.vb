@@ -242,6 +242,7 @@ Partial Public Class clsGblSearch
         If obj.PopulateControls(1, " Delivery Challan Help", 1, Trim(StrDefText), True) = True Then
             obj.ShowDialog()
         End If
+        obj.Dispose()
         Try
             If HelpDT.Rows.Count <> 0 Then
                 ELMEVEX_DeliveryChellan_header_Help.Ret = True
@@ -304,6 +305,7 @@ Partial Public Class clsGblSearch
         If obj.PopulateControls(1, "DELIVERY Help", 2, Trim(StrDeftext), True) = True Then
             obj.ShowDialog()
         End If
+        obj.Dispose()
         Try
             If HelpDT.Rows.Count <> 0 Then
                 Dim i As Integer
