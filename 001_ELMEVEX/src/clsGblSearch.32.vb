@@ -77,6 +77,7 @@ Partial Public Class clsGblSearch
         ' The dialog is shown only when PopulateControls returns True, but HelpDT is read either
         ' way.
         If HelpObj.PopulateControls(1, "DISPATCH Help", 1, Trim(StrDeftext)) Then HelpObj.ShowDialog()
+        HelpObj.Dispose()
         Try
             ' The rows of HelpDT are taken as the selection. When it is empty, Ret stays False and
             ' every array stays Nothing.
@@ -193,6 +194,7 @@ Partial Public Class clsGblSearch
 
         Dim HelpObj As New frmHelp(), Cnt As Integer
         If HelpObj.PopulateControls(1, " DISPATCH Help", 1, Trim(StrDeftext), True) Then HelpObj.ShowDialog()
+        HelpObj.Dispose()
         Try
             If (HelpDT.Rows.Count <> 0) Then
                 Cnt = HelpDT.Rows.Count - 1
@@ -277,6 +279,7 @@ Partial Public Class clsGblSearch
 
         Dim HelpObj As New frmHelpmulti(), Cnt As Integer
         If HelpObj.PopulateControls(1, "SI Help", 1, Trim(StrDefText)) Then HelpObj.ShowDialog()
+        HelpObj.Dispose()
         Try
             If (HelpDT.Rows.Count <> 0) Then
                 Cnt = HelpDT.Rows.Count - 1
@@ -356,6 +359,7 @@ Partial Public Class clsGblSearch
 
         Dim HelpObj As New frmHelpmulti(), Cnt As Integer
         If HelpObj.PopulateControls(1, "DC Help", 1, Trim(StrDefText)) Then HelpObj.ShowDialog()
+        HelpObj.Dispose()
         Try
             If (HelpDT.Rows.Count <> 0) Then
                 Cnt = HelpDT.Rows.Count - 1
