@@ -143,6 +143,7 @@ Partial Public Class clsGblSearch
         If Frmobj.PopulateControls(0, "Opening Balance Help", 2, Trim(StrDeftext)) = True Then
             Frmobj.ShowDialog()
         End If
+        Frmobj.Dispose()
         Try
             If HelpDT.Rows.Count <> 0 Then
                 ReDim ELMEVEX_OpenBalanceDetMultipleHelp.BillNo(HelpDT.Rows.Count - 1)
@@ -243,6 +244,7 @@ Partial Public Class clsGblSearch
         If Frmobj.PopulateControls(0, " Sales Bill Help", 1, Trim(StrDeftext)) = True Then
             Frmobj.ShowDialog()
         End If
+        Frmobj.Dispose()
 
         Try
             If HelpDT.Rows.Count <> 0 Then
@@ -336,6 +338,7 @@ Partial Public Class clsGblSearch
         If Frmobj.PopulateControls(1, "Opening Balance Help", 1, Trim(StrDefText), True) = True Then
             Frmobj.ShowDialog()
         End If
+        Frmobj.Dispose()
         Try
             If HelpDT.Rows.Count <> 0 Then
                 ELMEVEX_BranchOpeninigbalanceHelp.Ret = True
