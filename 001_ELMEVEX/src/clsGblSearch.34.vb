@@ -55,6 +55,7 @@ Partial Public Class clsGblSearch
             If VarHelpF1.PopulateControls(0, " Purchase Bill Help", 1, Trim(StrDeftext)) Then
                 VarHelpF1.ShowDialog()
             End If
+            VarHelpF1.Dispose()
 
             Try
                 If HelpDT.Rows.Count <> 0 Then
@@ -154,6 +155,7 @@ Partial Public Class clsGblSearch
             If VarHelpF1.PopulateControls(2, " Delivery Chellan Help", 2, Trim(StrDefText), True) Then
                 VarHelpF1.ShowDialog()
             End If
+            VarHelpF1.Dispose()
 
             Try
 
@@ -234,6 +236,7 @@ Partial Public Class clsGblSearch
             If VarHelpF1.PopulateControls(1, " Sales Bill Help", 1, Trim(StrDefText), True) Then
                 VarHelpF1.ShowDialog()
             End If
+            VarHelpF1.Dispose()
 
             Try
 
