@@ -273,6 +273,7 @@ Partial Public Class clsGblSearch
         ' The dialog opens only when PopulateControls returns True. HelpDT is read below whether
         ' or not it was shown.
         If h.PopulateControls(1, " Sales Bill Help", 1, Trim(StrDefText), True) Then h.ShowDialog()
+        h.Dispose()
         Try
             If HelpDT.Rows.Count <> 0 Then
                 ' Ret is set before any field is copied. If a later line throws, the Catch block
