@@ -88,6 +88,7 @@ Partial Public Class clsGblSearch
         If frmObj.PopulateControls(1, "Sales Bill HELP", 1, Trim(StrDefText), True) = True Then
             frmObj.ShowDialog()
         End If
+        frmObj.Dispose()
 
         Try
             If HelpDT.Rows.Count <> 0 Then
@@ -198,6 +199,7 @@ Partial Public Class clsGblSearch
         If frmObj.PopulateControls(1, "Delivery Challan HELP", 1, Trim(StrDefText), True) = True Then
             frmObj.ShowDialog()
         End If
+        frmObj.Dispose()
 
         Try
             If HelpDT.Rows.Count <> 0 Then
@@ -297,6 +299,7 @@ Partial Public Class clsGblSearch
         If frmObj.PopulateControls(1, " Sales Bill Help", 1, Trim(StrDefText), True) = True Then
             frmObj.ShowDialog()
         End If
+        frmObj.Dispose()
 
         Try
             If HelpDT.Rows.Count <> 0 Then
@@ -391,6 +394,7 @@ Partial Public Class clsGblSearch
         If frmObj.PopulateControls(1, " Sales Bill Help", 1, Trim(StrDefText), True) = True Then
             frmObj.ShowDialog()
         End If
+        frmObj.Dispose()
 
         Try
             If HelpDT.Rows.Count <> 0 Then
