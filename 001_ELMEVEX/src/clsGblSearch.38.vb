@@ -270,6 +270,7 @@ Partial Public Class clsGblSearch
         If Ret = True Then
             frmObj.ShowDialog()
         End If
+        frmObj.Dispose()
         Try
             ' HelpDT is read even when the dialog was not shown. Whatever rows it holds at this
             ' point decide the result, and only row 0 is used.
