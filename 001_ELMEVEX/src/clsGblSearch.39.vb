@@ -147,6 +147,7 @@ Partial Public Class clsGblSearch
         If F.PopulateControls(1, " Sales Bill Help", 1, Trim(StrDefText), True) Then
             F.ShowDialog()
         End If
+        F.Dispose()
         ' Any conversion failure while copying fields is shown in a message box. The partly filled
         ' Returninfo is still returned, with Ret set back to False.
         Try
