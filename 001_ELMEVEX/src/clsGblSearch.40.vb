@@ -39,6 +39,7 @@ Partial Public Class clsGblSearch
         ' The dialog opens only when PopulateControls returns True, but HelpDT is read below
         ' either way.
         If FRM.PopulateControls(0, " Hsn Code Help", 0, Trim(StrDefText), True) = True Then FRM.ShowDialog()
+        FRM.Dispose()
         Try
 
             If HelpDT.Rows.Count <> 0 Then
@@ -77,6 +78,7 @@ Partial Public Class clsGblSearch
         Dim FRM As New frmHelp
 
         If FRM.PopulateControls(0, " Hsn Code Help", 0, Trim(StrDefText), True) = True Then FRM.ShowDialog()
+        FRM.Dispose()
         Try
 
             If HelpDT.Rows.Count <> 0 Then
@@ -260,6 +262,7 @@ Partial Public Class clsGblSearch
         Dim FRM As New frmHelpmulti
 
         If FRM.PopulateControls(1, " Sales Bill Help", 1, Trim(StrDefText)) = True Then FRM.ShowDialog()
+        FRM.Dispose()
         Try
 
             If HelpDT.Rows.Count <> 0 Then
