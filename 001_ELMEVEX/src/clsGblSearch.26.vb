@@ -153,7 +153,7 @@ Partial Public Class clsGblSearch
 					"begin " & _
 					" Drop table Tempquotationhelp " & _
 					"end " & _
-					"select qh.quotation_id as quotation_id,qh.quotation_no as quotation_no,convert(char(10),qh.quotation_date,103) as quotation_date," & _
+					"select distinct qh.quotation_id as quotation_id,qh.quotation_no as quotation_no,convert(char(10),qh.quotation_date,103) as quotation_date," & _
 						"qh.customer_id as customer_id,cm.customer_code as customer_code, cm.customer_name as customer_name,brl.branch_id as branch_id," & _
 						"refno,qh.remarks as remarks,payment,delivery,tax,totalamount,vatamount,netamount,qh.currencyid as currencyid," & _
 						"currency,brl.branch_name as branch_name,isnull(tum.user_name,'') as user_name,isnull(tum.user_id,'') as user_id,qh.exchange_rate as exchange_rate, " & _
@@ -261,7 +261,7 @@ Partial Public Class clsGblSearch
 		StrColWidth(6) = 80
 		StrColWidth(7) = 80
 
-		HelpQry = " select qh.quotation_id as quotation_id,qh.quotation_no as quotation_no,convert(char(10),qh.quotation_date,103) as quotation_date," & _
+		HelpQry = " select distinct qh.quotation_id as quotation_id,qh.quotation_no as quotation_no,convert(char(10),qh.quotation_date,103) as quotation_date," & _
 				  "qh.customer_id as customer_id,cm.customer_code as customer_code, cm.customer_name as customer_name,NetAmount,refno " & _
 				  " from  elmevex_quotation_header as qh   left outer join elmevex_customer_mst as cm on (cm.customer_id = qh.customer_id) " & _
 				   " left outer join tbl_customerlog_dtl as cl on(qh.customer_id =cl.customer_id) " & _
