@@ -36,7 +36,7 @@ Partial Public Class clsGblSearch
         StrColWidth(36) = 0 : StrColWidth(37) = 0 : StrColWidth(38) = 0 : StrColWidth(39) = 0
         StrColWidth(40) = 0 : StrColWidth(41) = 0 : StrColWidth(42) = 0 : StrColWidth(43) = 0
 
-        HelpQry = "  select Quotation_Id,Quotation_No " & _
+        HelpQry = "  select distinct Quotation_Id,Quotation_No " & _
                                 ",convert(char(10),Quotation_Date,103) as Quotation_Date,QH.Customer_Id," & _
                                 "CM.Customer_Code, CM.Customer_Name,BRL.Branch_Id,RefNo,Remarks,Payment, " & _
                                 " Delivery,Tax,TotalAmount,VatAmount,NetAmount,QH.CurrencyId, " & _
@@ -141,7 +141,7 @@ Partial Public Class clsGblSearch
         StrColWidth(0) = 0 : StrColWidth(1) = 100 : StrColWidth(2) = 80 : StrColWidth(3) = 0 : StrColWidth(4) = 0
         StrColWidth(5) = 250 : StrColWidth(6) = 100
 
-        HelpQry = "  select Quotation_Id,Quotation_No " & _
+        HelpQry = "  select distinct Quotation_Id,Quotation_No " & _
                                 ",convert(char(10),Quotation_Date,103) as Quotation_Date,QH.Customer_Id," & _
                                 "CM.Customer_Code, CM.Customer_Name,NetAmount  " & _
                                 " from ELMEVEX_ProformaInvoice_Header as QH  " & _
