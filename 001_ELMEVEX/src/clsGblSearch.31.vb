@@ -128,7 +128,7 @@ Partial Public Class clsGblSearch
         StrColWidth(37) = 0
         StrColWidth(38) = 0
 
-        HelpQry = "select DCH.Delivery_Chellan_Id,DCH.Prefix,DCH.Delivery_Chellan_No,convert(varchar(10),DCH.Delivery_Chellan_Date,103) as Delivery_Chellan_Date ," _
+        HelpQry = "select distinct DCH.Delivery_Chellan_Id,DCH.Prefix,DCH.Delivery_Chellan_No,convert(varchar(10),DCH.Delivery_Chellan_Date,103) as Delivery_Chellan_Date ," _
                 & " DCH.Customer_Id,CM.Customer_Code,CM.Customer_Name,DCH.Remarks,DCH.Total_Amount,isnull(DCH.Branch_Id,0) as Branch_Id,DCH.Type,DCH.department,DCH.Consignee_Id,isnull(CO.Consignee_Name,'')as Consignee_Name ,isnull(CO.Consignee_Code,'')as Consignee_Code,DCH.CBranch_Id,BRL.Branch_Name,isnull(BM.Branch_Name,'') as BBranchName,DCH.CURRENCY_ID,isnull(CU.Currency,'') as  Currency,isnull(DCH.Warehouse_Id,0) as Warehouse_Id,isnull(WR.Warehouse_Name,'') as Warehouse_Name,DeliveryNote,DeliveryType,isnull(DCH.Order_Ref_Num,'') as  Order_Ref_Num,convert(varchar(10),DCH.Order_Ref_date,103) as  Order_Ref_date," _
                 & "DCH.EXCHANGE_RATE,dch.Add1,dch.Add2,DCH.DC_PO_NO,DCH.DC_PO_Date,RoundOff,isnull(RoundOffAmt,0) as RoundOffAmt,CPerson,CContactNo,OrderedBy,DispatchedBy,DCH.Get_Product_From_Pi,DCH.Get_Product_From_Quotation   " _
                 & " from  ELMEVEX_Delivery_Chellan_Header as DCH left outer join  Elmevex_branch_Mst  as BM on ( DCH.Branch_Id = BM.Branch_Id) left outer join TblConsigneeMaster as CO on CO.Consignee_Id=DCH.Consignee_Id  left outer join CURRENCYMASTER as CU on (DCH.CURRENCY_ID = CU.CurrencyId) left outer join tbl_CustomerLog_dtl as CL on CL.Customer_Id = DCH.Customer_Id left outer join ELMEVEX_USER_MST as UM on CL.userID = UM.User_Id left outer" _
@@ -232,7 +232,7 @@ Partial Public Class clsGblSearch
         StrColWidth(9) = 0
         StrColWidth(10) = 80
 
-        HelpQry = "select DCH.Delivery_Chellan_Id,DCH.Delivery_Chellan_No,convert(varchar(10),DCH.Delivery_Chellan_Date,103) as Delivery_Chellan_Date , DCH.Customer_Id,CM.Customer_Code,CM.Customer_Name,DCH.Type,DCH.CURRENCY_ID,DC_PO_NO,DCH.E_WaybillStatus,DCH.Total_Amount  " _
+        HelpQry = "select distinct DCH.Delivery_Chellan_Id,DCH.Delivery_Chellan_No,convert(varchar(10),DCH.Delivery_Chellan_Date,103) as Delivery_Chellan_Date , DCH.Customer_Id,CM.Customer_Code,CM.Customer_Name,DCH.Type,DCH.CURRENCY_ID,DC_PO_NO,DCH.E_WaybillStatus,DCH.Total_Amount  " _
                 & "from  ELMEVEX_Delivery_Chellan_Header as DCH    left outer join tbl_CustomerLog_dtl as CL on CL.Customer_Id = DCH.Customer_Id left outer join ELMEVEX_USER_MST as UM on CL.userID = UM.User_Id    left outer join  elmevex_customer_mst as cm on cm.Customer_Id=dch.Customer_Id  " _
                 & "LEFT OUTER JOIN ELMEVEX_BRANCH_MST AS bm ON bM.Branch_Id=DCH.Branch_Id  where 1=1"
         HelpQry = HelpQry & StrCond
