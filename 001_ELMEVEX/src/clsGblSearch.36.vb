@@ -406,14 +406,15 @@ Partial Public Class clsGblSearch
                 ELMEVEX_SalesBillHeaderHelpNew.Customer_Name = Trim(HelpDT.Rows(0)(4))
                 ELMEVEX_SalesBillHeaderHelpNew.Cancellation = Trim(HelpDT.Rows(0)("Cancellation"))
                 ELMEVEX_SalesBillHeaderHelpNew.Amount_Paid = Val(HelpDT.Rows(0)("Update_Received_Amount"))
-                ELMEVEX_SalesBillHeaderHelpNew.E_InvoiceStatus = Trim(HelpDT.Rows(0)("E_InvoiceStatus"))
+                ELMEVEX_SalesBillHeaderHelpNew.E_InvoiceStatus = Trim(HelpDT.Rows(0)("E_InvoiceStatus").ToString)
                 ELMEVEX_SalesBillHeaderHelpNew.Net_Amount = Val(HelpDT.Rows(0)("Net_Amount"))
 
-                ELMEVEX_SalesBillHeaderHelpNew.E_WaybillStatus = Trim(HelpDT.Rows(0)("E_WaybillStatus"))
+                ELMEVEX_SalesBillHeaderHelpNew.E_WaybillStatus = Trim(HelpDT.Rows(0)("E_WaybillStatus").ToString)
 
             End If
         Catch ex As Exception
             MsgBox(ex.ToString)
+            ELMEVEX_SalesBillHeaderHelpNew.Ret = False
         End Try
 
     End Function
