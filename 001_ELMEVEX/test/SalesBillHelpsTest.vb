@@ -187,6 +187,34 @@ Public Class SalesBillHelpsTest
     End Sub
 
     <Test>
+    Public Sub BillOfACustomerInTwoUsersLogsFoundOnce()
+        ClientSession.InMessageLoop(AddressOf LogRowsJob)
+    End Sub
+
+    ''' <summary>
+    ''' A saved bill whose customer is in two users' Customer Log (a row each, as that screen saves them): the sales bill
+    ''' help finds the bill once, so it is picked with no list to choose from.
+    ''' </summary>
+    Private Shared Sub LogRowsJob()
+        Dim Id = SalesBillTest.SavedBill(CStr(Now.Ticks), 18, "33ABCDE1234F1Z5").Split(","c)(0)
+        Dim Other = Rows("select User_Id from ELMEVEX_User_Mst where User_Name='" & NewUserName("L") & "'")
+        Rows("insert into tbl_CustomerLog_dtl (Customer_Id,userID) select Customer_Id,U from ELMEVEX_Sales_Bill_Header,(values (1),(" & Other & ")) as L(U) where Sales_Bill_Id=" & Id & " returning Customer_Id")
+        Dim Listed = 0
+        Dim Closer As New System.Windows.Forms.Timer With {.Interval = 200}
+        AddHandler Closer.Tick, Sub()
+                                    For Each Help In Application.OpenForms.OfType(Of frmHelp).Where(Function(f) f.Visible).ToArray()
+                                        Listed = Help.lstView.Items.Count
+                                        Help.Close()
+                                    Next
+                                End Sub
+        Closer.Start()
+        Dim Found = New clsGblSearch().ELMEVEX_SalesBillHelp("", " and SBH.Sales_Bill_Id=" & Id)
+        Closer.Stop()
+        Assert.That(Listed & "," & Found.Ret & "," & Found.Sales_Bill_Id, [Is].EqualTo("0,True," & Id), "no list shown, the bill picked")
+        frmLogin.FMain.Dispose()
+    End Sub
+
+    <Test>
     Public Sub BackwardAndForwardStepThroughTheSavedBills()
         ClientSession.InMessageLoop(AddressOf StepJob)
     End Sub
