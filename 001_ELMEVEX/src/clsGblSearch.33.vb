@@ -239,7 +239,11 @@ Partial Public Class clsGblSearch
         HelpQry = " select Sales_Bill_No,Sales_Bill_Id,SBH.Prefix,Convert(varchar(10),Sales_Bill_Date,103) as Sales_Bill_Date,SBH.Customer_Id,Customer_Name,Branch_Id,Department,Order_Reference_No, Order_Reference_Date,Total_Amount,Discount_Amount,VAT_Amount,CST_Amount,Net_Amount,Update_Received_Amount,Update_Credit_Note_Amount,Remarks,SBH.Type ,(Net_Amount - (Update_Received_Amount+Update_Credit_Note_Amount)) as Balance From elmevex_sales_Bill_Header as SBH,ELMEVEX_Customer_Mst as CM where SBH.Customer_Id=CM.Customer_Id "
 
         HelpQry = HelpQry & StrCond
-        HelpQry = HelpQry & " Order by Sales_Bill_Id Desc"
+        If Orderby_Decending = True Then
+            HelpQry = HelpQry & " Order by Sales_Bill_Id Desc"
+        Else
+            HelpQry = HelpQry & " Order by Sales_Bill_Id Asc"
+        End If
         Dim Frmobj As New frmHelpmulti
         If Frmobj.PopulateControls(0, " Sales Bill Help", 1, Trim(StrDeftext)) = True Then
             Frmobj.ShowDialog()
