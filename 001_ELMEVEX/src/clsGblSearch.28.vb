@@ -230,7 +230,7 @@ Partial Public Class clsGblSearch
                     .Quotation_No(i) = Trim(HelpDT.Rows(i).Item("Quotation_No"))
                     .Quotation_Date(i) = Trim(HelpDT.Rows(i).Item("Quotation_Date"))
                     .Customer_Id(i) = Val(HelpDT.Rows(i).Item("Customer_Id"))
-                    .Customer_Code(i) = Val(HelpDT.Rows(i).Item("Customer_Code"))
+                    .Customer_Code(i) = Trim(HelpDT.Rows(i).Item("Customer_Code"))
                     .Customer_Name(i) = Trim(HelpDT.Rows(i).Item("Customer_Name"))
                     .Branch_Id(i) = Trim(HelpDT.Rows(i).Item("Branch_Id"))
                     .RefNo(i) = Trim(HelpDT.Rows(i).Item("RefNo"))
