@@ -137,7 +137,7 @@ Partial Public Class clsGblSearch
                 ELMEVEX_PIObj.Quotation_No = Trim(HelpDT.Rows(0).Item("Quotation_No"))
                 ELMEVEX_PIObj.Quotation_Date = Trim(HelpDT.Rows(0).Item("Quotation_Date"))
                 ELMEVEX_PIObj.Customer_Id = Val(HelpDT.Rows(0).Item("Customer_Id"))
-                ELMEVEX_PIObj.Customer_Code = Val(HelpDT.Rows(0).Item("Customer_Code"))
+                ELMEVEX_PIObj.Customer_Code = Trim(HelpDT.Rows(0).Item("Customer_Code"))
                 ELMEVEX_PIObj.Customer_Name = Trim(HelpDT.Rows(0).Item("Customer_Name"))
                 ELMEVEX_PIObj.Branch_Id = Trim(HelpDT.Rows(0).Item("Branch_Id"))
                 ELMEVEX_PIObj.RefNo = Trim(HelpDT.Rows(0).Item("RefNo"))
