@@ -249,15 +249,16 @@ Partial Public Class clsGblSearch
                 GblDCReturnStruc.Customer_Id = Val(HelpDT.Rows(0)("Customer_Id"))
                 GblDCReturnStruc.Remarks = Trim(HelpDT.Rows(0)("Remarks"))
                 GblDCReturnStruc.DC_ID = Trim(HelpDT.Rows(0)("DC_ID"))
-                GblDCReturnStruc.Branch_Name = Trim(HelpDT.Rows(0)("Branch_Name"))
+                GblDCReturnStruc.Branch_Name = Trim(HelpDT.Rows(0)("Branch_Name").ToString())
                 GblDCReturnStruc.Customer_Name = Trim(HelpDT.Rows(0)("Customer_Name"))
                 GblDCReturnStruc.Delivery_Chellan_Date = Trim(HelpDT.Rows(0)("Delivery_Chellan_Date"))
-                GblDCReturnStruc.CBranch_Id = Trim(HelpDT.Rows(0)("CBranch_Id"))
+                GblDCReturnStruc.CBranch_Id = Trim(HelpDT.Rows(0)("CBranch_Id").ToString())
                 GblDCReturnStruc.WareHouse = Trim(HelpDT.Rows(0)("WareHouse_Name"))
                 GblDCReturnStruc.WareHouse_Id = Val(HelpDT.Rows(0)("WareHouse_Id"))
             End If
         Catch Excep As Exception
             MsgBox(Excep.ToString)
+            GblDCReturnStruc.Ret = False
         End Try
         ELMEVEX_DCReturnDisplaySearchHelp = GblDCReturnStruc
 
