@@ -15,9 +15,9 @@ Partial Public Class clsGblSearch
         StrColCap(0) = "Quotation_No" : StrColCap(1) = "Quotation_Date" : StrColCap(2) = "Product Id" : StrColCap(3) = "ItemCode" : StrColCap(4) = "Product Description" : StrColCap(5) = "Product Code"
         StrColCap(6) = "Category Id" : StrColCap(7) = "Category" : StrColCap(8) = "UOM Id" : StrColCap(9) = "UOM " : StrColCap(10) = "Tax Id" : StrColCap(11) = "Tax " : StrColCap(12) = "Tax Percentage"
         StrColCap(13) = "Purchase Rate" : StrColCap(14) = "Sales Rate" : StrColCap(15) = "Openning Balance" : StrColCap(16) = "Purchase Qty" : StrColCap(17) = "Sales Qty" : StrColCap(18) = "Active"
-        StrColCap(19) = "CheckBoxSerialNo" : StrColCap(20) = "Sec_Purchase_Rate" : StrColCap(21) = "SUOM_Description" : StrColCap(22) = "Snd_UOM" : StrColName(23) = "ConQty"
+        StrColCap(19) = "CheckBoxSerialNo" : StrColCap(20) = "Sec_Purchase_Rate" : StrColCap(21) = "SUOM_Description" : StrColCap(22) = "Snd_UOM" : StrColCap(23) = "ConQty"
         StrColCap(24) = "Quantity" : StrColCap(25) = "Rate" : StrColCap(26) = "UOMtype" : StrColCap(27) = "Quotation_Detail_Id"
-        StrColCap(28) = "DisPer" : StrColCap(29) = "DisAmt" : StrColCap(30) = "ExcisePer" : StrColCap(31) = "ExciseLedger" : StrColCap(32) = "VatDesc" : StrColCap(33) = "ExciseId" : StrColCap(34) = "VatDesc" : StrColCap(35) = "ExciseId" : StrColCap(36) = "RefNo"
+        StrColCap(28) = "DisPer" : StrColCap(29) = "DisAmt" : StrColCap(30) = "ExcisePer" : StrColCap(31) = "ExciseLedger" : StrColCap(32) = "VatDesc" : StrColCap(33) = "ExciseId" : StrColCap(34) = "Act_UOMId" : StrColCap(35) = "Act_UOmDesc" : StrColCap(36) = "RefNo"
 
         StrColWidth(0) = 80 : StrColWidth(1) = 100 : StrColWidth(2) = 0 : StrColWidth(3) = 100 : StrColWidth(4) = 300 : StrColWidth(5) = 0
         StrColWidth(6) = 0 : StrColWidth(7) = 0 : StrColWidth(8) = 0 : StrColWidth(9) = 80 : StrColWidth(10) = 0 : StrColWidth(11) = 0
