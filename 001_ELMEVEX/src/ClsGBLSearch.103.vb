@@ -130,6 +130,7 @@ Partial Public Class clsGblSearch
         HelpQry = HelpQry & " Order by QUOTATION_ID Desc"
         Dim objHelp As New frmHelp
         If objHelp.PopulateControls(0, "CRM Quotation", 1, Trim(StrDefText), True) = True Then objHelp.ShowDialog()
+        objHelp.Dispose()
         Try
             ' Only the first row of HelpDT is used. When it is empty nothing is assigned, and the
             ' caller gets the default return value with Ret not set.
@@ -220,6 +221,7 @@ Partial Public Class clsGblSearch
         If objHelp.PopulateControls(0, "CRM Quotation", 1, Trim(StrDefText), True) = True Then
             objHelp.ShowDialog()
         End If
+        objHelp.Dispose()
         Try
             If HelpDT.Rows.Count = 0 Then
 
