@@ -58,6 +58,7 @@ Partial Public Class clsGblSearch
         If frmYarnPOHelp.PopulateControls(1, "Yarn PoNo Help", 1, Trim(DefText), True) = True Then
             frmYarnPOHelp.ShowDialog()
         End If
+        frmYarnPOHelp.Dispose()
 
         Try
             If HelpDT.Rows.Count <> 0 Then
@@ -110,6 +111,7 @@ Partial Public Class clsGblSearch
         If frmTemplateHelp.PopulateControls(1, "Template Help", 1, Trim(StrDefText), True) = True Then
             frmTemplateHelp.ShowDialog()
         End If
+        frmTemplateHelp.Dispose()
 
         Try
             If HelpDT.Rows.Count <> 0 Then
@@ -162,6 +164,7 @@ Partial Public Class clsGblSearch
         If frmGrNoHelp.PopulateControls(1, "GR No Help", 1, Trim(StrDefText), True) = True Then
             frmGrNoHelp.ShowDialog()
         End If
+        frmGrNoHelp.Dispose()
 
         Try
             If HelpDT.Rows.Count <> 0 Then
@@ -243,6 +246,7 @@ Partial Public Class clsGblSearch
         If frmtPoHelp.PopulateControls(1, "Finished Fabric PoNo Help", 1, Trim(DefText), True) = True Then
             frmtPoHelp.ShowDialog()
         End If
+        frmtPoHelp.Dispose()
 
         Try
             If HelpDT.Rows.Count <> 0 Then
@@ -328,6 +332,7 @@ Partial Public Class clsGblSearch
         If frmTrimGRNoHelp.PopulateControls(1, "Trim GRNo Help", 1, Trim(StrDefText), True) = True Then
             frmTrimGRNoHelp.ShowDialog()
         End If
+        frmTrimGRNoHelp.Dispose()
 
         Try
             If HelpDT.Rows.Count <> 0 Then
