@@ -86,6 +86,7 @@ Partial Public Class clsGblSearch
         If HelpDg.PopulateControls(DefaultID, "Account Receipt Help", 1, Trim(StrDefText), True) = True Then
             HelpDg.ShowDialog()
         End If
+        HelpDg.Dispose()
         Dim ELMEVEX_PaymentReceipt As ELMEVEX_PaymentReceiptType
         Try
             If HelpDT.Rows.Count <> 0 Then
@@ -165,6 +166,7 @@ Partial Public Class clsGblSearch
         If HelpDg.PopulateControls(DefaultID, "Material Transfer Help ", 1, Trim(StrDefText), True) = True Then
             HelpDg.ShowDialog()
         End If
+        HelpDg.Dispose()
 
 
         Try
@@ -247,6 +249,7 @@ Partial Public Class clsGblSearch
         If HelpDg.PopulateControls(DefaultID, "Item Transfer Receipt Help ", 1, Trim(StrDefText), True) = True Then
             HelpDg.ShowDialog()
         End If
+        HelpDg.Dispose()
 
 
         Try
@@ -321,6 +324,7 @@ Partial Public Class clsGblSearch
         If HelpDg.PopulateControls(DefaultID, "Contra Help", 1, Trim(StrDefText), True) = True Then
             HelpDg.ShowDialog()
         End If
+        HelpDg.Dispose()
         Try
             If HelpDT.Rows.Count <> 0 Then
                 ELMEVEX_Contra.Ret = 1
