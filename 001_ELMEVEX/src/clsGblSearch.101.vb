@@ -52,6 +52,7 @@ Partial Public Class clsGblSearch
         If NewHelp.PopulateControls(1, "Journal Help", 1, Trim(StrDefText), True) = True Then
             NewHelp.ShowDialog()
         End If
+        NewHelp.Dispose()
         Try
             If HelpDT.Rows.Count <> 0 Then
                 pDefaultType.Ret = True
@@ -161,6 +162,7 @@ Partial Public Class clsGblSearch
         If NewHelp.PopulateControls(1, "Purchase Bill Help", 1, Trim(StrDefText), True) = True Then
             NewHelp.ShowDialog()
         End If
+        NewHelp.Dispose()
         Try
             If HelpDT.Rows.Count <> 0 Then
                 pDefaultType.Ret = True
