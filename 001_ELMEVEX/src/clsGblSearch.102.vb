@@ -234,6 +234,7 @@ Partial Public Class clsGblSearch
         ' The dialog opens only when PopulateControls returns True. HelpDT is read after this line
         ' in either case.
         If objHelp.PopulateControls(1, "Company Help", 1, Trim(StrDefText), True) = True Then objHelp.ShowDialog()
+        objHelp.Dispose()
         Try
             ' Only the first row of HelpDT is used.
             If HelpDT.Rows.Count <> 0 Then
@@ -390,6 +391,7 @@ Partial Public Class clsGblSearch
         Dim ELMEVEX_CRMQuotation__ As ELMEVEX_CRMQuotation
         objHelp = New frmHelp
         If objHelp.PopulateControls(2, "CRM Quotation", 1, Trim(StrDefText), True) = True Then objHelp.ShowDialog()
+        objHelp.Dispose()
         Try
             If HelpDT.Rows.Count <> 0 Then
                 ' Ret is set before the fields. An exception in any conversion below makes the
