@@ -157,6 +157,7 @@ Partial Public Class clsGblSearch
         If CtrFrm.PopulateControls(0, "Order Help", 1, Trim(StrDefText), True) Then
             CtrFrm.ShowDialog()
         End If
+        CtrFrm.Dispose()
         Try
             If HelpDT.Rows.Count <> 0 Then
                 ' Ret is set True before the fields are copied. If a later read throws, the caller
@@ -297,6 +298,7 @@ Partial Public Class clsGblSearch
         If CtrFrm.PopulateControls(0, "PO Customer Order Help", 1, Trim(StrDefText), True) Then
             CtrFrm.ShowDialog()
         End If
+        CtrFrm.Dispose()
         Try
             If HelpDT.Rows.Count <> 0 Then
                 ' Branch, SGSTAmt, IGSTAmt, user, Approve and Closed appear in the list but are
@@ -351,6 +353,7 @@ Partial Public Class clsGblSearch
         If CtrFrm.PopulateControls(1, "Customer Branch Help", 0, Trim(StrDefText), True) Then
             CtrFrm.ShowDialog()
         End If
+        CtrFrm.Dispose()
         Try
             ' Branch_Name is read without an isnull guard, so a NULL name raises in Trim and ends
             ' up in the message box.
