@@ -47,6 +47,7 @@ Partial Public Class clsGblSearch
         If frmh.PopulateControls(1, " Order Help", 1, Trim(StrDefText), True) Then
             frmh.ShowDialog()
         End If
+        frmh.Dispose()
         Try
             If HelpDT.Rows.Count Then
                 soh.Ret = True
@@ -131,6 +132,7 @@ Partial Public Class clsGblSearch
         If frmh.PopulateControls(1, " Order Help", 1, Trim(StrDefText)) Then
             frmh.ShowDialog()
         End If
+        frmh.Dispose()
         Try
             If HelpDT.Rows.Count Then
                 ReDim som.Order_Id(HelpDT.Rows.Count - 1)
@@ -230,6 +232,7 @@ Partial Public Class clsGblSearch
         If frmh.PopulateControls(1, " Sales Bill Help", 1, Trim(StrDefText)) Then
             frmh.ShowDialog()
         End If
+        frmh.Dispose()
         Try
             If HelpDT.Rows.Count Then
                 ReDim som.Sales_Bill_Id(HelpDT.Rows.Count - 1)
@@ -332,6 +335,7 @@ Partial Public Class clsGblSearch
         Dim frmh As New frmHelpmulti
 
         If frmh.PopulateControls(3, " Product Help", 1, Trim(StrDefText)) Then frmh.ShowDialog()
+        frmh.Dispose()
         Try
             If HelpDT.Rows.Count Then
                 ReDim pd.Category_Id(HelpDT.Rows.Count - 1)
