@@ -96,6 +96,7 @@ Partial Public Class clsGblSearch
 
         Dim objHelp As New frmHelp
         If objHelp.PopulateControls(0, " Order Help", 1, Trim(StrDefText), True) Then objHelp.ShowDialog()
+        objHelp.Dispose()
 
 
         Try
@@ -166,6 +167,7 @@ Partial Public Class clsGblSearch
 
         Dim objHelp As New frmHelp
         If objHelp.PopulateControls(2, "Template Help", 1, Trim(StrDefText), True) Then objHelp.ShowDialog()
+        objHelp.Dispose()
 
         Try
             If HelpDT.Rows.Count = 0 Then
@@ -263,6 +265,7 @@ Partial Public Class clsGblSearch
 
         Dim objHelp As New frmHelp
         If objHelp.PopulateControls(1, "Dealer Commission Help", 1, Trim(StrDefText), True) Then objHelp.ShowDialog()
+        objHelp.Dispose()
 
         Try
             If HelpDT.Rows.Count = 0 Then
