@@ -107,6 +107,7 @@ Partial Public Class clsGblSearch
         If Frm.PopulateControls(1, "Sales Man Commission Help", 1, Trim(StrDefText), True) Then
             Frm.ShowDialog()
         End If
+        Frm.Dispose()
 
         Try
             If HelpDT.Rows.Count <> 0 Then
@@ -176,6 +177,7 @@ Partial Public Class clsGblSearch
         If Frm.PopulateControls(1, "Category Help", 1, Trim(StrDefText), True) Then
             Frm.ShowDialog()
         End If
+        Frm.Dispose()
 
         Try
             If HelpDT.Rows.Count <> 0 Then
@@ -217,6 +219,7 @@ Partial Public Class clsGblSearch
         If Frm.PopulateControls(1, "Product Help", 1, Trim(StrDefText)) Then
             Frm.ShowDialog()
         End If
+        Frm.Dispose()
 
         Try
             If HelpDT.Rows.Count <> 0 Then
@@ -261,6 +264,7 @@ Partial Public Class clsGblSearch
         If Frm.PopulateControls(1, "Product Help", 1, Trim(StrDefText), True) Then
             Frm.ShowDialog()
         End If
+        Frm.Dispose()
 
         Try
             If HelpDT.Rows.Count <> 0 Then
@@ -298,6 +302,7 @@ Partial Public Class clsGblSearch
         If Frm.PopulateControls(0, "VAT Help", 1, Trim(StrDefText), True) Then
             Frm.ShowDialog()
         End If
+        Frm.Dispose()
 
         Try
             If HelpDT.Rows.Count <> 0 Then
@@ -336,6 +341,7 @@ Partial Public Class clsGblSearch
         If Frm.PopulateControls(1, "GST Help", 1, Trim(StrDefText), True) Then
             Frm.ShowDialog()
         End If
+        Frm.Dispose()
 
         Try
             If HelpDT.Rows.Count <> 0 Then
@@ -394,6 +400,7 @@ Partial Public Class clsGblSearch
         If Frm.PopulateControls(2, "Serial Number Help", 1, Trim(StrDefText)) Then
             Frm.ShowDialog()
         End If
+        Frm.Dispose()
 
         Try
             If HelpDT.Rows.Count <> 0 Then
