@@ -62,6 +62,7 @@ Partial Public Class clsGblSearch
         If StrDefText.Length > 0 Then HelpQry &= " and SerialNo like '" & Replace(Trim(StrDefText), "'", "''") & "%' "
         Dim frmObj As New frmHelp
         If frmObj.PopulateControls(2, "Serial Number Help", 1, Trim(StrDefText), True) Then frmObj.ShowDialog()
+        frmObj.Dispose()
         Try
             ' HelpDT is read whether or not the dialog was shown. When PopulateControls returns
             ' False, the result comes from whatever rows HelpDT already holds.
@@ -125,6 +126,7 @@ Partial Public Class clsGblSearch
         If StrDefText.Length > 0 Then HelpQry &= " and SerialNo like '" & Replace(Trim(StrDefText), "'", "''") & "%' "
         Dim frmObj As New frmHelpmulti
         If frmObj.PopulateControls(2, "Serial Number Help", 1, Trim(StrDefText)) Then frmObj.ShowDialog()
+        frmObj.Dispose()
         Try
             If HelpDT.Rows.Count <> 0 Then
                 Dim i As Integer
@@ -194,6 +196,7 @@ Partial Public Class clsGblSearch
         If StrDefText.Length > 0 Then HelpQry &= " and SerialNo like '" & Replace(Trim(StrDefText), "'", "''") & "%' "
         Dim frmObj As New frmHelpmulti
         If frmObj.PopulateControls(2, "Serial Number Help", 1, Trim(StrDefText)) Then frmObj.ShowDialog()
+        frmObj.Dispose()
         Try
             ' Sizing and copying work as in ELMEVEX_DCReturn_multi: the arrays get one entry per
             ' HelpDT row.
@@ -258,6 +261,7 @@ Partial Public Class clsGblSearch
         If StrDefText.Length > 0 Then HelpQry &= " and SerialNo like '" & Replace(Trim(StrDefText), "'", "''") & "%' "
         Dim frmObj As New frmHelpmulti
         If frmObj.PopulateControls(2, "Serial Number Help", 1, Trim(StrDefText)) Then frmObj.ShowDialog()
+        frmObj.Dispose()
         Try
             ' Sizing and copying work as in ELMEVEX_DCReturn_multi: the arrays get one entry per
             ' HelpDT row.
@@ -322,6 +326,7 @@ Partial Public Class clsGblSearch
         If StrDefText.Length > 0 Then HelpQry &= " and SerialNo like '" & Replace(Trim(StrDefText), "'", "''") & "%' "
         Dim frmObj As New frmHelpmulti
         If frmObj.PopulateControls(2, "Serial Number Help", 1, Trim(StrDefText)) Then frmObj.ShowDialog()
+        frmObj.Dispose()
         Try
             ' Sizing and copying work as in ELMEVEX_DCReturn_multi: the arrays get one entry per
             ' HelpDT row.
@@ -392,6 +397,7 @@ Partial Public Class clsGblSearch
         If StrDefText.Length > 0 Then HelpQry &= " and SD.SerialNo like '" & Replace(Trim(StrDefText), "'", "''") & "%' "
         Dim frmObj As New frmHelpmulti
         If frmObj.PopulateControls(2, "Serial Number Help", 1, Trim(StrDefText)) Then frmObj.ShowDialog()
+        frmObj.Dispose()
         Try
             ' Sizing and copying work as in ELMEVEX_DCReturn_multi, plus a TransferId array of
             ' the same length.
