@@ -33,6 +33,7 @@ Partial Public Class clsGblSearch
         Dim ItemdetailsStruct As New ELMEVEX_ProductDetailsType
         Dim frmobj_Help As New frmHelp
         If frmobj_Help.PopulateControls(1, "Product Details Help", 1, Trim(StrDefText), True) = True Then frmobj_Help.ShowDialog()
+        frmobj_Help.Dispose()
         Try
             If HelpDT.Rows.Count <> 0 Then
                 ItemdetailsStruct.Ret = True
@@ -85,6 +86,7 @@ Partial Public Class clsGblSearch
         Dim ItemdetailsStruct As New ELMEVEX_ProductDetailsType
         Dim frmobj_Help As New frmHelp
         If frmobj_Help.PopulateControls(18, "Product Details Help", 1, Trim(StrDefText), True) = True Then frmobj_Help.ShowDialog()
+        frmobj_Help.Dispose()
         Try
             If HelpDT.Rows.Count <> 0 Then
                 ItemdetailsStruct.Ret = True
