@@ -888,6 +888,7 @@ Partial Public Class clsGblSearch
         ' ShowDialog runs only when PopulateControls returns True, but HelpDT is read below either
         ' way.
         If HelpForm.PopulateControls(18, "Product Details Help", 1, Trim(StrDefText), True) Then HelpForm.ShowDialog()
+        HelpForm.Dispose()
         Try
             ' Only the first row of HelpDT is used. With no row, every field keeps its default and
             ' Ret stays False, which is how callers can tell nothing was chosen.
@@ -989,6 +990,7 @@ Partial Public Class clsGblSearch
         Dim HelpRet As ELMEVEX_JournalType
         Dim HelpForm As New frmHelp
         If HelpForm.PopulateControls(1, "Journal Help", 1, Trim(StrDefText), True) Then HelpForm.ShowDialog()
+        HelpForm.Dispose()
         Try
             If HelpDT.Rows.Count <> 0 Then
                 HelpRet.Ret = True
