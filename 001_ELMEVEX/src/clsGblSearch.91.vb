@@ -63,6 +63,7 @@ Partial Public Class clsGblSearch
         If Hl.PopulateControls(1, StrDefHelpName, 1, VB.Trim(StrDefText), True) Then
             Hl.ShowDialog()
         End If
+        Hl.Dispose()
         Try
             ' Only the first row of HelpDT is used, even if it holds more.
             If HelpDT.Rows.Count <> 0 Then
@@ -136,6 +137,7 @@ Partial Public Class clsGblSearch
         If Hl.PopulateControls(1, " QC NO Help ", 1, VB.Trim(StrDefText), True) Then
             Hl.ShowDialog()
         End If
+        Hl.Dispose()
         Try
             If HelpDT.Rows.Count <> 0 Then
                 QCPassNo_Help.Ret = True
@@ -211,6 +213,7 @@ Partial Public Class clsGblSearch
         If Hl.PopulateControls(1, "Trim QCNO Help", 1, VB.Trim(StrDefText), True) Then
             Hl.ShowDialog()
         End If
+        Hl.Dispose()
         Try
             If HelpDT.Rows.Count <> 0 Then
 
@@ -350,6 +353,7 @@ Partial Public Class clsGblSearch
                 "Factory Order Sheet HELP", 1, VB.Trim(StrDeftext), True) Then
             Hl.ShowDialog()
         End If
+        Hl.Dispose()
 
         Try
             If HelpDT.Rows.Count <> 0 Then
