@@ -34,6 +34,7 @@ Partial Public Class clsGblSearch
 
         Dim h As New frmHelp
         If h.PopulateControls(1, "Issue No Help", 1, Trim(StrDefText)) = True Then h.ShowDialog()
+        h.Dispose()
         Try
             If HelpDT.Rows.Count <> 0 Then
                 Yarn_IssueNoHelp.Ret = True
@@ -68,6 +69,7 @@ Partial Public Class clsGblSearch
                     " order by tblYarnStockRequestHdr.Yarn_Stock_Request_Id desc"
         Dim h As New frmHelp
         If h.PopulateControls(1, StrDefHelpName, 1, Trim(StrDefText)) = True Then h.ShowDialog()
+        h.Dispose()
         Try
             If HelpDT.Rows.Count <> 0 Then
                 YarnStockTransferRequest_Help.Ret = True
@@ -103,6 +105,7 @@ Partial Public Class clsGblSearch
 
         Dim h As New frmHelp
         If h.PopulateControls(1, "Buyer Help", 1, Trim(DefText)) = True Then h.ShowDialog()
+        h.Dispose()
         Try
             If HelpDT.Rows.Count <> 0 Then
                 BuyerHelpRet.Ret = True
@@ -127,6 +130,7 @@ Partial Public Class clsGblSearch
 
         Dim h As New frmHelp
         If h.PopulateControls(0, "IPoNo Help", 1, Trim(DefText)) = True Then h.ShowDialog()
+        h.Dispose()
         Try
             If HelpDT.Rows.Count <> 0 Then
                 IPONOHelp.Ret = True
@@ -152,6 +156,7 @@ Partial Public Class clsGblSearch
 
         Dim h As New frmHelp
         If h.PopulateControls(0, "Supplier Help", 1, Trim(DefText)) = True Then h.ShowDialog()
+        h.Dispose()
         Try
             If HelpDT.Rows.Count <> 0 Then
                 SupplierHelp.Ret = True
@@ -181,6 +186,7 @@ Partial Public Class clsGblSearch
 
         Dim h As New frmHelp
         If h.PopulateControls(1, "Trim PoNo Help", 1, Trim(DefText)) = True Then h.ShowDialog()
+        h.Dispose()
         Try
             If HelpDT.Rows.Count <> 0 Then
                 PoNoHelp.Ret = True
@@ -212,6 +218,7 @@ Partial Public Class clsGblSearch
 
         Dim h As New frmHelp
         If h.PopulateControls(0, "Item Description Help", 1, Trim(DefText)) = True Then h.ShowDialog()
+        h.Dispose()
         Try
             If HelpDT.Rows.Count <> 0 Then
                 ItemDescHelp.Ret = True
@@ -240,6 +247,7 @@ Partial Public Class clsGblSearch
 
         Dim h As New frmHelp
         If h.PopulateControls(0, "Fabric PoNo Help", 1, Trim(DefText)) = True Then h.ShowDialog()
+        h.Dispose()
         Try
             If HelpDT.Rows.Count <> 0 Then
                 FabricPoNoHelp.Ret = True
@@ -274,6 +282,7 @@ Partial Public Class clsGblSearch
 
         Dim h As New frmHelp
         If h.PopulateControls(0, "Yarn PoNo Help", 1, Trim(DefText)) = True Then h.ShowDialog()
+        h.Dispose()
         Try
             If HelpDT.Rows.Count <> 0 Then
                 YarnPoNoHelp.Ret = True
