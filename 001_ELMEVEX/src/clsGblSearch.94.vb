@@ -32,6 +32,7 @@ Partial Public Class clsGblSearch
     HelpQry = " Select tblGaugeMst.Gauge_Id,tblGaugeMst.Gauge_Description From tblGaugeMst Where 1=1 Order By Gauge_Id Desc"
     Dim iH As New frmHelp
     If iH.PopulateControls(1, StrDefHelpName, 1, Trim(StrDefText), True) = True Then iH.ShowDialog()
+    iH.Dispose()
     Try
       If HelpDT.Rows.Count <> 0 Then
         Gauge_Help.Ret = True
@@ -52,6 +53,7 @@ Partial Public Class clsGblSearch
     HelpQry = " Select tblDiaMst.Dia_Id,tblDiaMst.Dia_Description From tblDiaMst Where 1=1 Order by Dia_Id Desc"
     Dim iH As New frmHelp
     If iH.PopulateControls(1, StrDefHelpName, 1, Trim(StrDefText), True) = True Then iH.ShowDialog()
+    iH.Dispose()
     Try
       If HelpDT.Rows.Count <> 0 Then
         Dia_Help.Ret = True
@@ -94,6 +96,7 @@ Partial Public Class clsGblSearch
               StrCond & " Order By tblKnitProgramHdr.KP_Id Desc"
     Dim iH As New frmHelp
     If iH.PopulateControls(1, StrDefHelpName, 1, Trim(StrDefText), True) = True Then iH.ShowDialog()
+    iH.Dispose()
     Try
       If HelpDT.Rows.Count <> 0 Then
         KPNO_HELP.Ret = True
@@ -154,6 +157,7 @@ Partial Public Class clsGblSearch
               " Order By tblKnitWorkOrderHdr.KP_WorkOrder_Id Desc"
     Dim iH As New frmHelp
     If iH.PopulateControls(1, StrDefHelpName, 1, Trim(StrDefText), True) = True Then iH.ShowDialog()
+    iH.Dispose()
     Try
       If HelpDT.Rows.Count <> 0 Then
         WONO_Help.Ret = True
@@ -205,6 +209,7 @@ Partial Public Class clsGblSearch
               " Order By tblKnitProgramReceiptHdr.KP_Receipt_Id Desc"
     Dim iH As New frmHelp
     If iH.PopulateControls(1, StrDefHelpName, 1, Trim(StrDefText), True) = True Then iH.ShowDialog()
+    iH.Dispose()
     Try
       If HelpDT.Rows.Count <> 0 Then
         GRNO_HELP.Ret = True
