@@ -68,6 +68,7 @@ Partial Public Class clsGblSearch
         If FrmObj.PopulateControls((1), StrDefHelpName, 1, VB.Trim(StrDefText), True) Then
             FrmObj.ShowDialog()
         End If
+        FrmObj.Dispose()
         Try
             If HelpDT.Rows.Count <> 0 Then
                 Wono.Ret = True
@@ -153,6 +154,7 @@ Partial Public Class clsGblSearch
         If FrmObj.PopulateControls(1, StrDefHelpName, 1, VB.Trim(StrDefText), True) Then
             FrmObj.ShowDialog()
         End If
+        FrmObj.Dispose()
         Try
             If HelpDT.Rows.Count <> 0 Then
                 Issue.Ret = True
@@ -198,6 +200,7 @@ Partial Public Class clsGblSearch
         If frmObj.PopulateControls(1, "Buyer Help", 1, VB.Trim(DefText), True) Then
             frmObj.ShowDialog()
         End If
+        frmObj.Dispose()
         Try
             If HelpDT.Rows.Count <> 0 Then
                 DistinctBuyerHelp.Ret = True
@@ -230,6 +233,7 @@ Partial Public Class clsGblSearch
         If frmObj.PopulateControls(1, "Garment Help", 1, VB.Trim(DefText), True) Then
             frmObj.ShowDialog()
         End If
+        frmObj.Dispose()
         Try
             If HelpDT.Rows.Count <> 0 Then
                 DistinctGarmentHelp.Ret = True
@@ -290,6 +294,7 @@ Partial Public Class clsGblSearch
         If FrmObj.PopulateControls(1, StrDefHelpName, 1, VB.Trim(StrDefText), True) Then
             FrmObj.ShowDialog()
         End If
+        FrmObj.Dispose()
 
         Try
             If HelpDT.Rows.Count <> 0 Then
@@ -371,6 +376,7 @@ Partial Public Class clsGblSearch
         If FrmObj.PopulateControls(1, StrDefHelpName, 1, VB.Trim(StrDefText), True) Then
             FrmObj.ShowDialog()
         End If
+        FrmObj.Dispose()
 
         Try
             If HelpDT.Rows.Count <> 0 Then
