@@ -123,6 +123,7 @@ Partial Public Class clsGblSearch
         If BBox.PopulateControls(1, StrDefHelpName, 1, Trim(StrDefText), True) = True Then
             BBox.ShowDialog()
         End If
+        BBox.Dispose()
         Dim Ret As BASICTEMPLATE_TYPE
         Try
             If HelpDT.Rows.Count <> 0 Then
@@ -168,6 +169,7 @@ Partial Public Class clsGblSearch
         If BBox.PopulateControls(1, "Size Help", 1, Trim(strDefText), True) = True Then
             BBox.ShowDialog()
         End If
+        BBox.Dispose()
         Try
             If HelpDT.Rows.Count <> 0 Then
                 Ret.Ret = True
@@ -217,6 +219,7 @@ Partial Public Class clsGblSearch
         If BBox.PopulateControls(1, StrDefHelpName, 1, Trim(StrDefText), True) = True Then
             BBox.ShowDialog()
         End If
+        BBox.Dispose()
         Dim Ret As GRNO_TYPE
         Try
             If HelpDT.Rows.Count <> 0 Then
@@ -270,6 +273,7 @@ Partial Public Class clsGblSearch
         If BBox.PopulateControls(1, StrDefHelpName, 1, Trim(StrDefText), True) = True Then
             BBox.ShowDialog()
         End If
+        BBox.Dispose()
         Dim Ret As GRNO_TYPE
         Try
             If HelpDT.Rows.Count <> 0 Then
@@ -326,6 +330,7 @@ Partial Public Class clsGblSearch
         If BBox.PopulateControls(1, "Issue No Help", 1, Trim(StrDefText), True) = True Then
             BBox.ShowDialog()
         End If
+        BBox.Dispose()
         Try
             If HelpDT.Rows.Count <> 0 Then
                 Ret.Ret = True
@@ -365,6 +370,7 @@ Partial Public Class clsGblSearch
         If BBox.PopulateControls(IntDefCol, "Color Master", 1, Trim(strDefText), True) = True Then
             BBox.ShowDialog()
         End If
+        BBox.Dispose()
         Dim Ret As ColorCode
         Try
             If HelpDT.Rows.Count <> 0 Then
@@ -411,6 +417,7 @@ Partial Public Class clsGblSearch
         If BBox.PopulateControls(FirstColumn, StrHelpCap, 1, Trim(strDefText), True) = True Then
             BBox.ShowDialog()
         End If
+        BBox.Dispose()
         Try
             If HelpDT.Rows.Count <> 0 Then
                 Ret.Ret = True
