@@ -55,6 +55,7 @@ Namespace ELMEVEX
             Dim YarnPurchaseReturn As YarnPurchaseReturn_Type
             Dim frmh As New frmHelp
             If frmh.PopulateControls(1, StrDefHelpName, 1, Trim(StrDefText), True) = True Then frmh.ShowDialog()
+            frmh.Dispose()
             Try
                 If HelpDT.Rows.Count <> 0 Then
                     YarnPurchaseReturn.Ret = True
@@ -96,6 +97,7 @@ Namespace ELMEVEX
             Dim Position As Position_Type
             Dim frmh As New frmHelp
             If frmh.PopulateControls(1, StrDefHelpName, 1, Trim(StrDefText), True) = True Then frmh.ShowDialog()
+            frmh.Dispose()
             Try
                 If HelpDT.Rows.Count <> 0 Then
                     Position.Ret = True
@@ -125,6 +127,7 @@ Namespace ELMEVEX
             Dim GSM As GSM_TYPE
             Dim frmh As New frmHelp
             If frmh.PopulateControls(1, StrDefHelpName, 1, Trim(StrDefText), True) = True Then frmh.ShowDialog()
+            frmh.Dispose()
             Try
                 If HelpDT.Rows.Count <> 0 Then
                     GSM.Ret = True
@@ -155,6 +158,7 @@ Namespace ELMEVEX
             Dim WashType As WashType_Type
             Dim frmh As New frmHelp
             If frmh.PopulateControls(1, StrDefHelpName, 1, Trim(StrDefText), True) = True Then frmh.ShowDialog()
+            frmh.Dispose()
             Try
                 If HelpDT.Rows.Count <> 0 Then
                     WashType.Ret = True
@@ -199,6 +203,7 @@ Namespace ELMEVEX
             Dim Deying As Deying_Type
             Dim frmh As New frmHelp
             If frmh.PopulateControls(2, StrDefHelpName, 1, Trim(StrDefText), True) = True Then frmh.ShowDialog()
+            frmh.Dispose()
             Try
                 If HelpDT.Rows.Count <> 0 Then
                     Deying.Ret = True
@@ -244,6 +249,7 @@ Namespace ELMEVEX
             Dim Garment As GarmentType
             Dim frmh As New frmHelp
             If frmh.PopulateControls(1, "Division Master", 1, Trim(strDefText), True) = True Then frmh.ShowDialog()
+            frmh.Dispose()
             Try
                 If HelpDT.Rows.Count <> 0 Then
                     Garment.Ret = True
@@ -294,6 +300,7 @@ Namespace ELMEVEX
             Dim COURIER As COURIER_TYPE
             Dim frmh As New frmHelp
             If frmh.PopulateControls(1, StrDefHelpName, 1, Trim(StrDefText), True) = True Then frmh.ShowDialog()
+            frmh.Dispose()
             Try
                 If HelpDT.Rows.Count <> 0 Then
                     COURIER.Ret = True
