@@ -150,24 +150,24 @@ Partial Public Class clsGblSearch
                 ELMEVEX_CRMQuotationHelp.COMPANY_ID = Val(HelpDT.Rows(0).Item("COMPANY_ID"))
                 ELMEVEX_CRMQuotationHelp.Branch_Id = Val(HelpDT.Rows(0).Item("BRANCH_ID"))
                 ' Trim throws on a DBNull value, so any column here that is not wrapped in isnull
-                ' must never be NULL. Otherwise the Catch runs with only the earlier fields filled
-                ' in.
+                ' or read through ToString must never be NULL. Otherwise the Catch runs and Ret
+                ' comes back False.
                 ELMEVEX_CRMQuotationHelp.Customer_Name = Trim(HelpDT.Rows(0).Item("CUSTOMER_NAME"))
-                ELMEVEX_CRMQuotationHelp.Conectperson = Trim(HelpDT.Rows(0).Item("CONTACT_PERSON"))
-                ELMEVEX_CRMQuotationHelp.Add1 = Trim(HelpDT.Rows(0).Item("ADDRESS1"))
-                ELMEVEX_CRMQuotationHelp.Add2 = Trim(HelpDT.Rows(0).Item("ADDRESS2"))
-                ELMEVEX_CRMQuotationHelp.pincode = Trim(HelpDT.Rows(0).Item("PINCODE"))
-                ELMEVEX_CRMQuotationHelp.City = Trim(HelpDT.Rows(0).Item("CITY"))
+                ELMEVEX_CRMQuotationHelp.Conectperson = Trim(HelpDT.Rows(0).Item("CONTACT_PERSON").ToString)
+                ELMEVEX_CRMQuotationHelp.Add1 = Trim(HelpDT.Rows(0).Item("ADDRESS1").ToString)
+                ELMEVEX_CRMQuotationHelp.Add2 = Trim(HelpDT.Rows(0).Item("ADDRESS2").ToString)
+                ELMEVEX_CRMQuotationHelp.pincode = Trim(HelpDT.Rows(0).Item("PINCODE").ToString)
+                ELMEVEX_CRMQuotationHelp.City = Trim(HelpDT.Rows(0).Item("CITY").ToString)
                 ELMEVEX_CRMQuotationHelp.sTATEID = Val(HelpDT.Rows(0).Item("STATE_ID"))
                 ELMEVEX_CRMQuotationHelp.sTATE_cODE = Trim(HelpDT.Rows(0).Item("STATE_CODE"))
-                ELMEVEX_CRMQuotationHelp.sTATE_NAME = Trim(HelpDT.Rows(0).Item("STATE_NAME"))
-                ELMEVEX_CRMQuotationHelp.Country = Trim(HelpDT.Rows(0).Item("COUNTRY"))
-                ELMEVEX_CRMQuotationHelp.Emaild = Trim(HelpDT.Rows(0).Item("EMAIL_ID"))
-                ELMEVEX_CRMQuotationHelp.Remarks = Trim(HelpDT.Rows(0).Item("REMARKS"))
-                ELMEVEX_CRMQuotationHelp.DELIVERY_TERMS = Trim(HelpDT.Rows(0).Item("DELIVERY_TERMS"))
+                ELMEVEX_CRMQuotationHelp.sTATE_NAME = Trim(HelpDT.Rows(0).Item("STATE_NAME").ToString)
+                ELMEVEX_CRMQuotationHelp.Country = Trim(HelpDT.Rows(0).Item("COUNTRY").ToString)
+                ELMEVEX_CRMQuotationHelp.Emaild = Trim(HelpDT.Rows(0).Item("EMAIL_ID").ToString)
+                ELMEVEX_CRMQuotationHelp.Remarks = Trim(HelpDT.Rows(0).Item("REMARKS").ToString)
+                ELMEVEX_CRMQuotationHelp.DELIVERY_TERMS = Trim(HelpDT.Rows(0).Item("DELIVERY_TERMS").ToString)
                 ELMEVEX_CRMQuotationHelp.PAYMENT_TERMS = Trim(HelpDT.Rows(0).Item("PAYMENT_TERMS"))
-                ELMEVEX_CRMQuotationHelp.Phno = Trim(HelpDT.Rows(0).Item("PHONE"))
-                ELMEVEX_CRMQuotationHelp.MobNo = Trim(HelpDT.Rows(0).Item("MOBILE"))
+                ELMEVEX_CRMQuotationHelp.Phno = Trim(HelpDT.Rows(0).Item("PHONE").ToString)
+                ELMEVEX_CRMQuotationHelp.MobNo = Trim(HelpDT.Rows(0).Item("MOBILE").ToString)
 
                 ELMEVEX_CRMQuotationHelp.Total_Amount = Val(HelpDT.Rows(0).Item("GROSS_AMOUNT"))
                 ELMEVEX_CRMQuotationHelp.Discount_Amount = Val(HelpDT.Rows(0).Item("DISC_AMOUNT"))
@@ -183,6 +183,7 @@ Partial Public Class clsGblSearch
 
             End If
         Catch ex As Exception
+            ELMEVEX_CRMQuotationHelp.Ret = False
             MsgBox(ex.ToString)
         End Try
     End Function
@@ -234,6 +235,7 @@ Partial Public Class clsGblSearch
                 ELMEVEX_CustomerCRMQuotationHelp.Customer_Name = Trim(HelpDT.Rows(0).Item("CUSTOMER_NAME"))
             End If
         Catch ex As Exception
+            ELMEVEX_CustomerCRMQuotationHelp.Ret = False
             MsgBox(ex.ToString)
         End Try
 
