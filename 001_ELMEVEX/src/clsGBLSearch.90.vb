@@ -66,17 +66,18 @@ Partial Public Class clsGblSearch
                 YarnPONO_Help.POID = Val(HelpDT.Rows(0)("Yarn_Po_Id"))
                 YarnPONO_Help.PurNo = Trim(HelpDT.Rows(0)("Yarn_Pono"))
                 YarnPONO_Help.PoDt = Trim(HelpDT.Rows(0)("PoDt"))
-                YarnPONO_Help.DelDt = Trim(HelpDT.Rows(0)("DelDt"))
+                YarnPONO_Help.DelDt = Trim(HelpDT.Rows(0)("DelDt").ToString)
                 YarnPONO_Help.Vendor = Trim(HelpDT.Rows(0)("AccName"))
                 YarnPONO_Help.vendorId = Val(HelpDT.Rows(0)("Vendor_Id"))
                 YarnPONO_Help.Company = Trim(HelpDT.Rows(0)("Company"))
                 YarnPONO_Help.CompanyId = Val(HelpDT.Rows(0)("Company_Id"))
-                YarnPONO_Help.Source = Trim(HelpDT.Rows(0)("Source"))
-                YarnPONO_Help.Curr = Trim(HelpDT.Rows(0)("Curr"))
-                YarnPONO_Help.Style = Trim(HelpDT.Rows(0)("Style"))
+                YarnPONO_Help.Source = Trim(HelpDT.Rows(0)("Source").ToString)
+                YarnPONO_Help.Curr = Trim(HelpDT.Rows(0)("Curr").ToString)
+                YarnPONO_Help.Style = Trim(HelpDT.Rows(0)("Style").ToString)
 
             End If
         Catch ex As Exception
+            YarnPONO_Help.Ret = False
             MsgBox(ex.ToString)
         End Try
 
@@ -122,6 +123,7 @@ Partial Public Class clsGblSearch
 
             End If
         Catch ex As Exception
+            TemplateHelp.Ret = False
             MsgBox(ex.ToString)
         End Try
     End Function
@@ -172,7 +174,7 @@ Partial Public Class clsGblSearch
                 GrNoHelp.FinFabric_Gr_Id = Val(HelpDT.Rows(0).Item(0))
                 GrNoHelp.FinFabric_Gr_No = Val(HelpDT.Rows(0).Item(1))
                 GrNoHelp.FinFabric_Gr_Date = Trim(HelpDT.Rows(0).Item(2))
-                GrNoHelp.FinFabric_Dc_No = Trim(HelpDT.Rows(0).Item(3))
+                GrNoHelp.FinFabric_Dc_No = Trim(HelpDT.Rows(0).Item(3).ToString)
                 GrNoHelp.FinFabric_Dc_Date = Trim(HelpDT.Rows(0).Item(4))
                 GrNoHelp.FinFabric_Pono = Trim(HelpDT.Rows(0).Item(5))
                 GrNoHelp.FinFabric_PoDate = Trim(HelpDT.Rows(0).Item(6))
@@ -181,6 +183,7 @@ Partial Public Class clsGblSearch
                 GrNoHelp.Ret = False
             End If
         Catch ex As Exception
+            GrNoHelp.Ret = False
             MsgBox(ex.ToString)
         End Try
     End Function
@@ -254,17 +257,18 @@ Partial Public Class clsGblSearch
                 FinishedFabric_DistinctPONO_Help.PurNo = Trim(HelpDT.Rows(0).Item("PurNo"))
                 FinishedFabric_DistinctPONO_Help.PONO = Val(HelpDT.Rows(0).Item(0))
                 FinishedFabric_DistinctPONO_Help.PoDt = Trim(HelpDT.Rows(0).Item("PoDt"))
-                FinishedFabric_DistinctPONO_Help.DelDt = Trim(HelpDT.Rows(0).Item("DelDt"))
+                FinishedFabric_DistinctPONO_Help.DelDt = Trim(HelpDT.Rows(0).Item("DelDt").ToString)
                 FinishedFabric_DistinctPONO_Help.Vendor = Trim(HelpDT.Rows(0).Item("AccName"))
                 FinishedFabric_DistinctPONO_Help.vendorId = Val(HelpDT.Rows(0).Item("Vendor_Id"))
                 FinishedFabric_DistinctPONO_Help.Company = Trim(HelpDT.Rows(0).Item("Company"))
                 FinishedFabric_DistinctPONO_Help.CompanyId = Val(HelpDT.Rows(0).Item("Company_Id"))
-                FinishedFabric_DistinctPONO_Help.PoType = Trim(HelpDT.Rows(0).Item("PoType"))
-                FinishedFabric_DistinctPONO_Help.PurType = Trim(HelpDT.Rows(0).Item("PurType"))
-                FinishedFabric_DistinctPONO_Help.Source = Trim(HelpDT.Rows(0).Item("Source"))
-                FinishedFabric_DistinctPONO_Help.Curr = Trim(HelpDT.Rows(0).Item("Curr"))
+                FinishedFabric_DistinctPONO_Help.PoType = Trim(HelpDT.Rows(0).Item("PoType").ToString)
+                FinishedFabric_DistinctPONO_Help.PurType = Trim(HelpDT.Rows(0).Item("PurType").ToString)
+                FinishedFabric_DistinctPONO_Help.Source = Trim(HelpDT.Rows(0).Item("Source").ToString)
+                FinishedFabric_DistinctPONO_Help.Curr = Trim(HelpDT.Rows(0).Item("Curr").ToString)
             End If
         Catch ex As Exception
+            FinishedFabric_DistinctPONO_Help.Ret = False
             MsgBox(ex.ToString)
         End Try
 
@@ -343,17 +347,18 @@ Partial Public Class clsGblSearch
                 TrimGRNoHelp.TrimPoId = Val(HelpDT.Rows(0)("TrimPoId"))
                 TrimGRNoHelp.TrimPONo = Val(HelpDT.Rows(0)("TrimPONo"))
                 TrimGRNoHelp.TrimPoDate = Trim(HelpDT.Rows(0)("TrimPoDate"))
-                TrimGRNoHelp.TrimDelDate = Trim(HelpDT.Rows(0)("TrimDelDate"))
+                TrimGRNoHelp.TrimDelDate = Trim(HelpDT.Rows(0)("TrimDelDate").ToString)
                 TrimGRNoHelp.vendorId = Val(HelpDT.Rows(0)("vendorId"))
                 TrimGRNoHelp.Vendor = Trim(HelpDT.Rows(0)("Vendor"))
-                TrimGRNoHelp.TrimDcNo = Trim(HelpDT.Rows(0)("TrimDcNo"))
-                TrimGRNoHelp.TrimDCDate = Trim(HelpDT.Rows(0)("TrimDCDate"))
-                TrimGRNoHelp.GatePassNo = Trim(HelpDT.Rows(0)("GatePassNo"))
-                TrimGRNoHelp.Remarks = Trim(HelpDT.Rows(0)("Remarks"))
+                TrimGRNoHelp.TrimDcNo = Trim(HelpDT.Rows(0)("TrimDcNo").ToString)
+                TrimGRNoHelp.TrimDCDate = Trim(HelpDT.Rows(0)("TrimDCDate").ToString)
+                TrimGRNoHelp.GatePassNo = Trim(HelpDT.Rows(0)("GatePassNo").ToString)
+                TrimGRNoHelp.Remarks = Trim(HelpDT.Rows(0)("Remarks").ToString)
                 TrimGRNoHelp.CompanyID = Val(HelpDT.Rows(0)("CompanyID"))
                 TrimGRNoHelp.Company = Trim(HelpDT.Rows(0)("Company"))
             End If
         Catch ex As Exception
+            TrimGRNoHelp.Ret = False
             MsgBox(ex.ToString)
         End Try
     End Function
