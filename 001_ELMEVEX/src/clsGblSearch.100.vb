@@ -97,23 +97,24 @@ Partial Public Class clsGblSearch
                 ELMEVEX_PaymentReceipt.Customer_Name = Trim(HelpDT.Rows(0)("Customer_Name"))
                 ELMEVEX_PaymentReceipt.Mode_Of_Payment = Trim(HelpDT.Rows(0)("Mode_Of_Payment"))
                 ELMEVEX_PaymentReceipt.Payment_Receipt_Amount = Val(HelpDT.Rows(0)("Payment_Receipt_Amount"))
-                ELMEVEX_PaymentReceipt.Mode_Of_Payment_No = Trim(HelpDT.Rows(0)("Mode_Of_Payment_No"))
-                ELMEVEX_PaymentReceipt.Mode_Of_Payment_Date = Trim(HelpDT.Rows(0)(8))
-                ELMEVEX_PaymentReceipt.Bank_Name = Trim(HelpDT.Rows(0)("Bank_Name"))
+                ELMEVEX_PaymentReceipt.Mode_Of_Payment_No = Trim(HelpDT.Rows(0)("Mode_Of_Payment_No").ToString)
+                ELMEVEX_PaymentReceipt.Mode_Of_Payment_Date = Trim(HelpDT.Rows(0)(8).ToString)
+                ELMEVEX_PaymentReceipt.Bank_Name = Trim(HelpDT.Rows(0)("Bank_Name").ToString)
                 ELMEVEX_PaymentReceipt.Deposit_Bank_Id = Val(HelpDT.Rows(0)("Deposit_Bank_Id"))
-                ELMEVEX_PaymentReceipt.Remarks = Trim(HelpDT.Rows(0)("Remarks"))
+                ELMEVEX_PaymentReceipt.Remarks = Trim(HelpDT.Rows(0)("Remarks").ToString)
                 ELMEVEX_PaymentReceipt.Type = Trim(HelpDT.Rows(0)("Type"))
                 ELMEVEX_PaymentReceipt.AgainstBill = HelpDT.Rows(0)("AgainstBill")
-                ELMEVEX_PaymentReceipt.Prefix = Trim(HelpDT.Rows(0)("Prefix"))
+                ELMEVEX_PaymentReceipt.Prefix = Trim(HelpDT.Rows(0)("Prefix").ToString)
                 ELMEVEX_PaymentReceipt.Branch_Id = Val(HelpDT.Rows(0)("Branch_Id"))
                 ELMEVEX_PaymentReceipt.Branch_Name = Trim(HelpDT.Rows(0)("Branch_Name"))
-                ELMEVEX_PaymentReceipt.Pdc = Trim(HelpDT.Rows(0)("Pdc"))
+                ELMEVEX_PaymentReceipt.Pdc = Trim(HelpDT.Rows(0)("Pdc").ToString)
                 ELMEVEX_PaymentReceipt.Paymode = Trim(HelpDT.Rows(0)("Paymode"))
-                ELMEVEX_PaymentReceipt.PdcDate = Trim(HelpDT.Rows(0)(17))
-                ELMEVEX_PaymentReceipt.UpdatedinTally = Trim(HelpDT.Rows(0)("Updated_In_Tally"))
+                ELMEVEX_PaymentReceipt.PdcDate = Trim(HelpDT.Rows(0)(17).ToString)
+                ELMEVEX_PaymentReceipt.UpdatedinTally = Trim(HelpDT.Rows(0)("Updated_In_Tally").ToString)
                 ELMEVEX_PaymentReceipt.Fiscal_Year = Trim(HelpDT.Rows(0)("Fiscal_Year"))
             End If
         Catch ex As Exception
+            ELMEVEX_PaymentReceipt.Ret = False
             MsgBox(ex.ToString)
         End Try
 
@@ -182,6 +183,7 @@ Partial Public Class clsGblSearch
 
             End If
         Catch ex As Exception
+            ELMEVEX_MaterialTransfer.Ret = False
             MsgBox(ex.ToString)
         End Try
 
@@ -335,9 +337,10 @@ Partial Public Class clsGblSearch
                 ELMEVEX_Contra.BankId = Val(HelpDT.Rows(0)("BankId"))
                 ELMEVEX_Contra.Bank = Trim(HelpDT.Rows(0)("Customer_Name"))
                 ELMEVEX_Contra.TotalAmount = Val(HelpDT.Rows(0)("TotalAmount"))
-                ELMEVEX_Contra.Narration = Trim(HelpDT.Rows(0)("Narration"))
+                ELMEVEX_Contra.Narration = Trim(HelpDT.Rows(0)("Narration").ToString)
             End If
         Catch ex As Exception
+            ELMEVEX_Contra.Ret = False
             MsgBox(ex.ToString)
         End Try
 
