@@ -62,11 +62,12 @@ Partial Public Class clsGblSearch
                 pDefaultType.Posting_Date = Trim(HelpDT.Rows(0)("PostingDate"))
                 pDefaultType.DebitAmount = Val(HelpDT.Rows(0)("TotalDebit"))
                 pDefaultType.CreditAmount = Val(HelpDT.Rows(0)("TotalCredit"))
-                pDefaultType.Narration = Trim(HelpDT.Rows(0)("Narration"))
-                pDefaultType.Updated_In_Tally = Trim(HelpDT.Rows(0)("Updated_In_Tally"))
+                pDefaultType.Narration = Trim(HelpDT.Rows(0)("Narration").ToString)
+                pDefaultType.Updated_In_Tally = Trim(HelpDT.Rows(0)("Updated_In_Tally").ToString)
                 pDefaultType.Fiscal_year = Trim(HelpDT.Rows(0)("Fiscal_year"))
             End If
         Catch ex As Exception
+            pDefaultType.Ret = False
             MsgBox(ex.ToString())
         End Try
         Return pDefaultType
@@ -174,7 +175,7 @@ Partial Public Class clsGblSearch
                 pDefaultType.Supplier_Id = Val(HelpDT.Rows(0)("Supplier_Id"))
                 pDefaultType.Supplier_Code = Trim(HelpDT.Rows(0)("Customer_Code"))
                 pDefaultType.Supplier_Name = Trim(HelpDT.Rows(0)("Customer_Name"))
-                pDefaultType.Remarks = Trim(HelpDT.Rows(0)("Remarks"))
+                pDefaultType.Remarks = Trim(HelpDT.Rows(0)("Remarks").ToString)
                 pDefaultType.VatAmt = Val(HelpDT.Rows(0)("VatAmt"))
                 pDefaultType.CstAmt = Val(HelpDT.Rows(0)("CstAmt"))
                 pDefaultType.DiscAmt = Val(HelpDT.Rows(0)("DiscAmt"))
@@ -191,6 +192,7 @@ Partial Public Class clsGblSearch
                 pDefaultType.BillDisc = Val(HelpDT.Rows(0)("BillDisc"))
             End If
         Catch ex As Exception
+            pDefaultType.Ret = False
             MsgBox(ex.ToString())
         End Try
         Return pDefaultType
