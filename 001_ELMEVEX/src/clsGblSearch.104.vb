@@ -160,8 +160,8 @@ Partial Public Class clsGblSearch
         CtrFrm.Dispose()
         Try
             If HelpDT.Rows.Count <> 0 Then
-                ' Ret is set True before the fields are copied. If a later read throws, the caller
-                ' still gets True with only part of the fields filled.
+                ' Ret is set True before the fields are copied. If a later read throws, the Catch
+                ' sets it back to False.
                 Ret.Ret = True
                 Ret.Order_Id = Val(HelpDT.Rows(0).Item("Order_Id"))
                 Ret.Order_No = Trim(HelpDT.Rows(0).Item("Order_No"))
@@ -169,16 +169,16 @@ Partial Public Class clsGblSearch
                 Ret.Customer_Code = Trim(HelpDT.Rows(0).Item("Customer_Code"))
                 Ret.Customer_Name = Trim(HelpDT.Rows(0).Item("Customer_Name"))
                 Ret.Customer_Id = Val(HelpDT.Rows(0).Item("Customer_Id"))
-                Ret.Remarks = Trim(HelpDT.Rows(0).Item("REMARKS"))
+                Ret.Remarks = Trim(HelpDT.Rows(0).Item("REMARKS").ToString)
                 Ret.Total_Amount = Val(HelpDT.Rows(0).Item("TOTAL_AMOUNT"))
                 Ret.Discount_Amount = Val(HelpDT.Rows(0).Item("DISCOUNT_AMOUNT"))
                 Ret.VAT_Amount = Val(HelpDT.Rows(0).Item("VAT_AMOUNT"))
                 Ret.CST_Amount = Val(HelpDT.Rows(0).Item("CST_AMOUNT"))
                 Ret.Net_Amount = Val(HelpDT.Rows(0).Item("NET_AMOUNT"))
                 Ret.Branch = Trim(HelpDT.Rows(0).Item("Branch"))
-                Ret.Delivery_Date = Trim(HelpDT.Rows(0).Item("Delivery_Date"))
-                Ret.Cust_PO_Ref = Trim(HelpDT.Rows(0).Item("cust_po_ref"))
-                Ret.Cust_PO_Ref_dt = Trim(HelpDT.Rows(0).Item("PO_Order_Ref_Date"))
+                Ret.Delivery_Date = Trim(HelpDT.Rows(0).Item("Delivery_Date").ToString)
+                Ret.Cust_PO_Ref = Trim(HelpDT.Rows(0).Item("cust_po_ref").ToString)
+                Ret.Cust_PO_Ref_dt = Trim(HelpDT.Rows(0).Item("PO_Order_Ref_Date").ToString)
                 Ret.CurrencyId = Val(HelpDT.Rows(0).Item("CurrencyId"))
                 Ret.Currency = Trim(HelpDT.Rows(0).Item("Currency"))
                 Ret.EXCHANGE_RATE = Val(HelpDT.Rows(0).Item("EXCHANGE_RATE"))
@@ -191,12 +191,12 @@ Partial Public Class clsGblSearch
                 Ret.User_Id = Val(HelpDT.Rows(0).Item("User_Id"))
                 ' Approve is a Char, so only the first character of the trimmed text is kept.
                 Ret.Approve = Trim(HelpDT.Rows(0).Item(24))
-                Ret.ApproveDate = Trim(HelpDT.Rows(0).Item(25))
+                Ret.ApproveDate = Trim(HelpDT.Rows(0).Item(25).ToString)
                 Ret.Approve_By = Val(HelpDT.Rows(0).Item(26))
                 Ret.So_TransType = Trim(HelpDT.Rows(0).Item(28))
                 Ret.SoInvoiceType = Trim(HelpDT.Rows(0).Item(29))
-                Ret.PIRef_No = Trim(HelpDT.Rows(0).Item(30))
-                Ret.PIRef_Date = Trim(HelpDT.Rows(0).Item(31))
+                Ret.PIRef_No = Trim(HelpDT.Rows(0).Item(30).ToString)
+                Ret.PIRef_Date = Trim(HelpDT.Rows(0).Item(31).ToString)
                 Ret.LPO_Id = Val(HelpDT.Rows(0).Item(32))
                 Ret.DutyAmt = Val(HelpDT.Rows(0).Item(27))
                 Ret.RoundOff = Trim(HelpDT.Rows(0).Item(33))
@@ -212,7 +212,8 @@ Partial Public Class clsGblSearch
                 Ret.Department = Trim(HelpDT.Rows(0).Item(40))
             End If
         Catch ex As Exception
-            ' Any read error is only shown to the user. The partly filled Ret is still returned.
+            Ret.Ret = False
+            ' Any read error is shown to the user, and Ret comes back False.
             MsgBox(ex.ToString)
         End Try
         Return Ret
@@ -309,14 +310,15 @@ Partial Public Class clsGblSearch
                 Ret.Order_Date = Trim(HelpDT.Rows(0).Item("Order_Date"))
                 Ret.Customer_Id = Val(HelpDT.Rows(0).Item("Customer_Id"))
                 Ret.Customer_Name = Trim(HelpDT.Rows(0).Item("Customer_Name"))
-                Ret.Remarks = Trim(HelpDT.Rows(0).Item("REMARKS"))
+                Ret.Remarks = Trim(HelpDT.Rows(0).Item("REMARKS").ToString)
                 Ret.Total_Amount = Val(HelpDT.Rows(0).Item("TOTAL_AMOUNT"))
                 Ret.Discount_Amount = Val(HelpDT.Rows(0).Item("DISCOUNT_AMOUNT"))
                 Ret.VAT_Amount = Val(HelpDT.Rows(0).Item("VAT_AMOUNT"))
                 Ret.Net_Amount = Val(HelpDT.Rows(0).Item("NET_AMOUNT"))
-                Ret.Delivery_Date = Trim(HelpDT.Rows(0).Item("Delivery_Date"))
+                Ret.Delivery_Date = Trim(HelpDT.Rows(0).Item("Delivery_Date").ToString)
             End If
         Catch ex As Exception
+            Ret.Ret = False
             MsgBox(ex.ToString)
         End Try
         Return Ret
@@ -363,6 +365,7 @@ Partial Public Class clsGblSearch
                 Ret.Branch_Name = Trim(HelpDT.Rows(0).Item("Branch_Name"))
             End If
         Catch ex As Exception
+            Ret.Ret = False
             MsgBox(ex.ToString)
         End Try
         Return Ret
