@@ -57,11 +57,12 @@ Partial Public Class clsGblSearch
                 soh.Customer_Id = Val(HelpDT.Rows(0)("Customer_Id"))
                 soh.Customer_Name = Trim(HelpDT.Rows(0)("Customer_Name"))
                 soh.Customer_Code = Val(HelpDT.Rows(0)("Customer_Code"))
-                soh.Cust_PO_Ref = Trim(HelpDT.Rows(0)("PO_Order_Ref_No"))
-                soh.Cust_PO_Ref_dt = Trim(HelpDT.Rows(0)("PO_Order_Ref_Date"))
+                soh.Cust_PO_Ref = Trim(HelpDT.Rows(0)("PO_Order_Ref_No").ToString)
+                soh.Cust_PO_Ref_dt = Trim(HelpDT.Rows(0)("PO_Order_Ref_Date").ToString)
 
             End If
         Catch ex As Exception
+            soh.Ret = False
             MsgBox(ex.ToString)
         End Try
         ELMEVEX_DC_Order_NoHelp = soh
