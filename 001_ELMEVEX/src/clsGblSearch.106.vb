@@ -104,9 +104,8 @@ Partial Public Class clsGblSearch
             ' strings Nothing.
             If HelpDT.Rows.Count = 0 Then
             Else
-                ' Ret is set before the fields, so if a later conversion throws, the message box
-                ' appears and the caller still gets Ret True, with every field after the failing
-                ' one left at its default.
+                ' Ret is set before the fields. If a later conversion throws, the message box
+                ' appears and the Catch sets Ret back to False.
                 ELMEVEX_Order_NoHelp_New.Ret = True
                 ' Unlike the other lookups, fields here are read by column name, so the query
                 ' aliases must keep these exact names, including Dealivery_At.
@@ -116,18 +115,19 @@ Partial Public Class clsGblSearch
                 ELMEVEX_Order_NoHelp_New.Customer_Id = Val(HelpDT.Rows(0).Item("Customer_Id"))
                 ELMEVEX_Order_NoHelp_New.Customer_Name = Trim(HelpDT.Rows(0).Item("Customer_Name"))
                 ELMEVEX_Order_NoHelp_New.Customer_Code = Trim(HelpDT.Rows(0).Item("Customer_Code"))
-                ELMEVEX_Order_NoHelp_New.Remarks = Trim(HelpDT.Rows(0).Item("REMARKS"))
+                ELMEVEX_Order_NoHelp_New.Remarks = Trim(HelpDT.Rows(0).Item("REMARKS").ToString)
                 ELMEVEX_Order_NoHelp_New.Total_Amount = Val(HelpDT.Rows(0).Item("TOTAL_AMOUNT"))
                 ELMEVEX_Order_NoHelp_New.Discount_Amount = Val(HelpDT.Rows(0).Item("DISCOUNT_AMOUNT"))
                 ELMEVEX_Order_NoHelp_New.VAT_Amount = Val(HelpDT.Rows(0).Item("VAT_AMOUNT"))
                 ELMEVEX_Order_NoHelp_New.CST_Amount = Val(HelpDT.Rows(0).Item("CST_AMOUNT"))
                 ELMEVEX_Order_NoHelp_New.Net_Amount = Val(HelpDT.Rows(0).Item("NET_AMOUNT"))
-                ELMEVEX_Order_NoHelp_New.Delivery_At = Trim(HelpDT.Rows(0).Item("Dealivery_At"))
-                ELMEVEX_Order_NoHelp_New.Delivery_Date = Trim(HelpDT.Rows(0).Item("Delivery_Date"))
-                ELMEVEX_Order_NoHelp_New.Cust_PO_Ref = Trim(HelpDT.Rows(0).Item("Cust_PO_Ref"))
-                ELMEVEX_Order_NoHelp_New.Cust_PO_Ref_dt = Trim(HelpDT.Rows(0).Item("Cust_PO_Ref_dt"))
+                ELMEVEX_Order_NoHelp_New.Delivery_At = Trim(HelpDT.Rows(0).Item("Dealivery_At").ToString)
+                ELMEVEX_Order_NoHelp_New.Delivery_Date = Trim(HelpDT.Rows(0).Item("Delivery_Date").ToString)
+                ELMEVEX_Order_NoHelp_New.Cust_PO_Ref = Trim(HelpDT.Rows(0).Item("Cust_PO_Ref").ToString)
+                ELMEVEX_Order_NoHelp_New.Cust_PO_Ref_dt = Trim(HelpDT.Rows(0).Item("Cust_PO_Ref_dt").ToString)
             End If
         Catch ex As Exception
+            ELMEVEX_Order_NoHelp_New.Ret = False
             MsgBox(ex.ToString())
         End Try
     End Function
@@ -184,6 +184,7 @@ Partial Public Class clsGblSearch
                 ELMEVEX_TemplateHelp.ZeroSales = HelpDT.Rows(0)(4)
             End If
         Catch ex As Exception
+            ELMEVEX_TemplateHelp.Ret = False
             MsgBox(ex.ToString())
         End Try
     End Function
@@ -285,16 +286,17 @@ Partial Public Class clsGblSearch
                 ' with banker's rounding, so a stored 12.5 comes back as 12 and 13.5 as 14.
                 ELMEVEX_DealerHelp.COMMISSION_PERCENTAGE = Val(HelpDT.Rows(0)(7))
                 ELMEVEX_DealerHelp.COMMISSION_AMOUNT = Val(HelpDT.Rows(0)(8))
-                ELMEVEX_DealerHelp.QUARTERLY_TARGET_ONE = Val(HelpDT.Rows(0)(9))
-                ELMEVEX_DealerHelp.QUARTERLY_TARGET_TWO = Val(HelpDT.Rows(0)(10))
-                ELMEVEX_DealerHelp.QUARTERLY_TARGET_THREE = Val(HelpDT.Rows(0)(11))
-                ELMEVEX_DealerHelp.QUARTERLY_TARGET_FOUR = Val(HelpDT.Rows(0)(12))
-                ELMEVEX_DealerHelp.HALF_TARGET_ONE = Val(HelpDT.Rows(0)(13))
-                ELMEVEX_DealerHelp.HALF_TARGET_TWO = Val(HelpDT.Rows(0)(14))
-                ELMEVEX_DealerHelp.YEARLY_TARGET = Val(HelpDT.Rows(0)(15))
+                ELMEVEX_DealerHelp.QUARTERLY_TARGET_ONE = Val(HelpDT.Rows(0)(9).ToString)
+                ELMEVEX_DealerHelp.QUARTERLY_TARGET_TWO = Val(HelpDT.Rows(0)(10).ToString)
+                ELMEVEX_DealerHelp.QUARTERLY_TARGET_THREE = Val(HelpDT.Rows(0)(11).ToString)
+                ELMEVEX_DealerHelp.QUARTERLY_TARGET_FOUR = Val(HelpDT.Rows(0)(12).ToString)
+                ELMEVEX_DealerHelp.HALF_TARGET_ONE = Val(HelpDT.Rows(0)(13).ToString)
+                ELMEVEX_DealerHelp.HALF_TARGET_TWO = Val(HelpDT.Rows(0)(14).ToString)
+                ELMEVEX_DealerHelp.YEARLY_TARGET = Val(HelpDT.Rows(0)(15).ToString)
 
             End If
         Catch ex As Exception
+            ELMEVEX_DealerHelp.Ret = False
             MsgBox(ex.ToString())
         End Try
     End Function
