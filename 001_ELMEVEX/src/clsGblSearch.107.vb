@@ -187,6 +187,7 @@ Partial Public Class clsGblSearch
                 ELMEVEX.Active = Trim(HelpDT.Rows(0).Item("Active"))
             End If
         Catch ex As Exception
+            ELMEVEX.Ret = False
             MsgBox(ex.ToString)
         End Try
 
@@ -274,6 +275,7 @@ Partial Public Class clsGblSearch
                 ELMEVEX.Active = Trim(HelpDT.Rows(0).Item("Active"))
             End If
         Catch ex As Exception
+            ELMEVEX.Ret = False
             MsgBox(ex.ToString)
         End Try
 
@@ -312,6 +314,7 @@ Partial Public Class clsGblSearch
                 State.Tax_Percentage = Trim(HelpDT.Rows(0).Item("Tax_Percentage"))
             End If
         Catch ex As Exception
+            State.Ret = False
             MsgBox(ex.ToString)
         End Try
 
@@ -351,6 +354,7 @@ Partial Public Class clsGblSearch
                 State.Tax_Percentage = Trim(HelpDT.Rows(0).Item("Tax_Percentage"))
             End If
         Catch ex As Exception
+            State.Ret = False
             MsgBox(ex.ToString)
         End Try
 
