@@ -68,8 +68,8 @@ Partial Public Class clsGblSearch
             ' False, the result comes from whatever rows HelpDT already holds.
             If HelpDT.Rows.Count <> 0 Then
                 ' Ret turns True before the fields are copied. A NULL in any column passed to Trim
-                ' cannot convert to String and throws. The catch then shows the message and
-                ' returns with Ret True and the later fields unset.
+                ' without ToString cannot convert to String and throws. The catch then shows the
+                ' message and returns with Ret False.
                 ELMEVEX_SerialNo_Help.Ret = True
 
                 ' Only the first row is copied, even when HelpDT holds several.
@@ -78,7 +78,7 @@ Partial Public Class clsGblSearch
                 ELMEVEX_SerialNo_Help.SerialNo = Trim(HelpDT.Rows(0)("SerialNo"))
                 ELMEVEX_SerialNo_Help.BranchId = Trim(HelpDT.Rows(0)("BranchId"))
                 ELMEVEX_SerialNo_Help.SlDate = Trim(HelpDT.Rows(0)("SerialDate"))
-                ELMEVEX_SerialNo_Help.ExpDate = Trim(HelpDT.Rows(0)("ExpiryDate"))
+                ELMEVEX_SerialNo_Help.ExpDate = Trim(HelpDT.Rows(0)("ExpiryDate").ToString)
                 ELMEVEX_SerialNo_Help.Type = Trim(HelpDT.Rows(0)("Type"))
                 ELMEVEX_SerialNo_Help.Product_Details_Description = Trim(HelpDT.Rows(0)("Product_Details_Description"))
                 ELMEVEX_SerialNo_Help.Category_Description = Trim(HelpDT.Rows(0)("Category_Description"))
@@ -86,8 +86,8 @@ Partial Public Class clsGblSearch
                 ELMEVEX_SerialNo_Help.ItemCode = Trim(HelpDT.Rows(0)("ItemCode"))
             End If
         Catch ex As Exception
-            ' ex.ToString shows the full exception with its stack trace. The function still
-            ' returns whatever was assigned before the failure.
+            ELMEVEX_SerialNo_Help.Ret = False
+            ' ex.ToString shows the full exception with its stack trace.
             MsgBox(ex.ToString)
         End Try
     End Function
@@ -150,11 +150,12 @@ Partial Public Class clsGblSearch
                     ELMEVEX_DCReturn_multi.SerialNo(j) = Trim(HelpDT.Rows(j)("SerialNo"))
                     ELMEVEX_DCReturn_multi.BranchId(j) = Trim(HelpDT.Rows(j)("BranchId"))
                     ELMEVEX_DCReturn_multi.SlDate(j) = Trim(HelpDT.Rows(j)("SerialDate"))
-                    ELMEVEX_DCReturn_multi.ExpDate(j) = Trim(HelpDT.Rows(j)("ExpiryDate"))
+                    ELMEVEX_DCReturn_multi.ExpDate(j) = Trim(HelpDT.Rows(j)("ExpiryDate").ToString)
                     ELMEVEX_DCReturn_multi.Type(j) = Trim(HelpDT.Rows(j)("Type"))
                 Next
             End If
         Catch ex As Exception
+            ELMEVEX_DCReturn_multi.Ret = False
             MsgBox(ex.ToString)
         End Try
     End Function
@@ -217,11 +218,12 @@ Partial Public Class clsGblSearch
                     ELMEVEX_Sales_DCSerial_multi.SerialNo(j) = Trim(HelpDT.Rows(j)("SerialNo"))
                     ELMEVEX_Sales_DCSerial_multi.BranchId(j) = Trim(HelpDT.Rows(j)("BranchId"))
                     ELMEVEX_Sales_DCSerial_multi.SlDate(j) = Trim(HelpDT.Rows(j)("SerialDate"))
-                    ELMEVEX_Sales_DCSerial_multi.ExpDate(j) = Trim(HelpDT.Rows(j)("ExpiryDate"))
+                    ELMEVEX_Sales_DCSerial_multi.ExpDate(j) = Trim(HelpDT.Rows(j)("ExpiryDate").ToString)
                     ELMEVEX_Sales_DCSerial_multi.Type(j) = Trim(HelpDT.Rows(j)("Type"))
                 Next
             End If
         Catch ex As Exception
+            ELMEVEX_Sales_DCSerial_multi.Ret = False
             MsgBox(ex.ToString)
         End Try
     End Function
@@ -282,11 +284,12 @@ Partial Public Class clsGblSearch
                     ELMEVEX_SuppilerReturn_multi.SerialNo(j) = Trim(HelpDT.Rows(j)("SerialNo"))
                     ELMEVEX_SuppilerReturn_multi.BranchId(j) = Trim(HelpDT.Rows(j)("BranchId"))
                     ELMEVEX_SuppilerReturn_multi.SlDate(j) = Trim(HelpDT.Rows(j)("SerialDate"))
-                    ELMEVEX_SuppilerReturn_multi.ExpDate(j) = Trim(HelpDT.Rows(j)("ExpiryDate"))
+                    ELMEVEX_SuppilerReturn_multi.ExpDate(j) = Trim(HelpDT.Rows(j)("ExpiryDate").ToString)
                     ELMEVEX_SuppilerReturn_multi.Type(j) = Trim(HelpDT.Rows(j)("Type"))
                 Next
             End If
         Catch ex As Exception
+            ELMEVEX_SuppilerReturn_multi.Ret = False
             MsgBox(ex.ToString)
         End Try
     End Function
@@ -347,11 +350,12 @@ Partial Public Class clsGblSearch
                     ELMEVEX_ItemReturnFromCust_multi.SerialNo(j) = Trim(HelpDT.Rows(j)("SerialNo"))
                     ELMEVEX_ItemReturnFromCust_multi.BranchId(j) = Trim(HelpDT.Rows(j)("BranchId"))
                     ELMEVEX_ItemReturnFromCust_multi.SlDate(j) = Trim(HelpDT.Rows(j)("SerialDate"))
-                    ELMEVEX_ItemReturnFromCust_multi.ExpDate(j) = Trim(HelpDT.Rows(j)("ExpiryDate"))
+                    ELMEVEX_ItemReturnFromCust_multi.ExpDate(j) = Trim(HelpDT.Rows(j)("ExpiryDate").ToString)
                     ELMEVEX_ItemReturnFromCust_multi.Type(j) = Trim(HelpDT.Rows(j)("Type"))
                 Next
             End If
         Catch ex As Exception
+            ELMEVEX_ItemReturnFromCust_multi.Ret = False
             MsgBox(ex.ToString)
         End Try
     End Function
@@ -421,7 +425,7 @@ Partial Public Class clsGblSearch
                     ELMEVEX_MTReceipt_multi.SerialNo(j) = Trim(HelpDT.Rows(j)("SerialNo"))
                     ELMEVEX_MTReceipt_multi.BranchId(j) = Trim(HelpDT.Rows(j)("BranchId"))
                     ELMEVEX_MTReceipt_multi.SerialDate(j) = Trim(HelpDT.Rows(j)("SerialDate"))
-                    ELMEVEX_MTReceipt_multi.ExpiryDate(j) = Trim(HelpDT.Rows(j)("ExpiryDate"))
+                    ELMEVEX_MTReceipt_multi.ExpiryDate(j) = Trim(HelpDT.Rows(j)("ExpiryDate").ToString)
                     ELMEVEX_MTReceipt_multi.Type(j) = Trim(HelpDT.Rows(j)("Type"))
                     ' TransferId is stored as trimmed text, so a NULL here throws like the other
                     ' Trim columns.
@@ -429,6 +433,7 @@ Partial Public Class clsGblSearch
                 Next
             End If
         Catch ex As Exception
+            ELMEVEX_MTReceipt_multi.Ret = False
             MsgBox(ex.ToString)
         End Try
     End Function
