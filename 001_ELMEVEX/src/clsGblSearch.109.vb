@@ -48,6 +48,7 @@ Partial Public Class clsGblSearch
                 ItemdetailsStruct.Sec_Purchase_Rate = Trim(HelpDT.Rows(0)("Sec_Purchase_Rate")) : ItemdetailsStruct.Snd_UOM = Val(HelpDT.Rows(0)("Snd_UOM")) : ItemdetailsStruct.SUOM_Description = Trim(HelpDT.Rows(0)("SUOM_Description"))
             End If
         Catch ex As Exception
+            ItemdetailsStruct.Ret = False
             MsgBox(ex.ToString)
         End Try
 
@@ -101,6 +102,7 @@ Partial Public Class clsGblSearch
                 ItemdetailsStruct.Sec_Purchase_Rate = Trim(HelpDT.Rows(0)("Sec_Purchase_Rate")) : ItemdetailsStruct.Snd_UOM = Val(HelpDT.Rows(0)("Snd_UOM")) : ItemdetailsStruct.SUOM_Description = Trim(HelpDT.Rows(0)("SUOM_Description"))
             End If
         Catch ex As Exception
+            ItemdetailsStruct.Ret = False
             MsgBox(ex.ToString)
         End Try
 
