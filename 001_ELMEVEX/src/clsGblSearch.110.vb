@@ -924,15 +924,15 @@ Partial Public Class clsGblSearch
                 HelpRet.CheckBoxSerialNo = Trim(CStr(HelpDT.Rows(0)("CheckBoxSerialNo")))
                 ' Sec_Purchase_Rate goes through CDbl on raw text with no Val, so an empty or
                 ' non-numeric value throws here. The Catch then shows the message and returns
-                ' HelpRet with Ret already True, every earlier field filled, and Snd_UOM and
-                ' SUOM_Description left at their defaults.
+                ' HelpRet with Ret False.
                 HelpRet.Sec_Purchase_Rate = CDbl(Trim(CStr(HelpDT.Rows(0)("Sec_Purchase_Rate"))))
                 HelpRet.Snd_UOM = CLng(Val(HelpDT.Rows(0)("Snd_UOM")))
                 HelpRet.SUOM_Description = Trim(CStr(HelpDT.Rows(0)("SUOM_Description")))
             End If
         Catch ex As Exception
-            ' Any conversion error is shown with the full exception text and then swallowed. The
-            ' caller receives whatever fields were assigned before the failing line.
+            HelpRet.Ret = False
+            ' Any conversion error is shown with the full exception text and then swallowed, with
+            ' Ret False.
             MsgBox(ex.ToString(), MsgBoxStyle.OkOnly)
         End Try
         Return HelpRet
@@ -1008,8 +1008,8 @@ Partial Public Class clsGblSearch
                 HelpRet.JvDtlId = Val(HelpDT.Rows(0)("JvDtlId"))
             End If
         Catch ex As Exception
-            ' A failed conversion is reported and swallowed, so fields after the failing line keep
-            ' their defaults while Ret is already True.
+            HelpRet.Ret = False
+            ' A failed conversion is reported and swallowed, and Ret comes back False.
             MsgBox(ex.ToString(), MsgBoxStyle.OkOnly)
         End Try
         Return HelpRet
