@@ -77,7 +77,7 @@ Partial Public Class clsGblSearch
                 ' culture, so the result depends on the machine's date settings.
                 TrimPurchaseReturnHelp.Trim_Return_Date = VB.Trim(HelpDT.Rows(0).Item("Trim_Return_Date"))
                 TrimPurchaseReturnHelp.Trim_Gr_Id = VB.Val(HelpDT.Rows(0).Item("Trim_Gr_Id"))
-                TrimPurchaseReturnHelp.Trim_Dc_No = VB.Trim(HelpDT.Rows(0).Item("Trim_Dc_No"))
+                TrimPurchaseReturnHelp.Trim_Dc_No = VB.Trim(HelpDT.Rows(0).Item("Trim_Dc_No").ToString)
                 TrimPurchaseReturnHelp.Trim_Gr_No = VB.Val(HelpDT.Rows(0).Item("Trim_Gr_No"))
                 TrimPurchaseReturnHelp.Trim_Gr_Date = VB.Trim(HelpDT.Rows(0).Item("Trim_Gr_Date"))
                 TrimPurchaseReturnHelp.AccId = VB.Val(HelpDT.Rows(0).Item("AccId"))
@@ -86,6 +86,7 @@ Partial Public Class clsGblSearch
                 TrimPurchaseReturnHelp.Ret = False
             End If
         Catch ex As Exception
+            TrimPurchaseReturnHelp.Ret = False
             MsgBox(ex.ToString)
         End Try
 
@@ -148,13 +149,14 @@ Partial Public Class clsGblSearch
                 QCPassNo_Help.FinFabric_Gr_Id = VB.Val(HelpDT.Rows(0).Item(2))
                 QCPassNo_Help.FinFabric_Gr_No = VB.Val(HelpDT.Rows(0).Item(3))
                 QCPassNo_Help.FinFabric_Gr_Date = VB.Trim(HelpDT.Rows(0).Item(4))
-                QCPassNo_Help.FinFabric_Dc_No = VB.Trim(HelpDT.Rows(0).Item(5))
+                QCPassNo_Help.FinFabric_Dc_No = VB.Trim(HelpDT.Rows(0).Item(5).ToString)
                 QCPassNo_Help.FinFabric_Dc_Date = VB.Trim(HelpDT.Rows(0).Item(6))
 
             Else
                 QCPassNo_Help.Ret = False
             End If
         Catch ex As Exception
+            QCPassNo_Help.Ret = False
             MsgBox(ex.ToString)
         End Try
 
@@ -224,7 +226,7 @@ Partial Public Class clsGblSearch
                 TrimQCPassNo_Help.Trim_Gr_Id = VB.Val(HelpDT.Rows(0).Item(2))
                 TrimQCPassNo_Help.Trim_Gr_No = VB.Val(HelpDT.Rows(0).Item(3))
                 TrimQCPassNo_Help.Trim_Gr_Date = VB.Trim(HelpDT.Rows(0).Item(4))
-                TrimQCPassNo_Help.Trim_Dc_No = VB.Trim(HelpDT.Rows(0).Item(5))
+                TrimQCPassNo_Help.Trim_Dc_No = VB.Trim(HelpDT.Rows(0).Item(5).ToString)
                 TrimQCPassNo_Help.Trim_Dc_Date = VB.Trim(HelpDT.Rows(0).Item(6))
                 ' AccId goes through Trim as text before it is stored in a Long. A non-numeric
                 ' value throws and ends in the message box.
@@ -234,6 +236,7 @@ Partial Public Class clsGblSearch
                 TrimQCPassNo_Help.Ret = False
             End If
         Catch ex As Exception
+            TrimQCPassNo_Help.Ret = False
             MsgBox(ex.ToString)
         End Try
 
