@@ -195,12 +195,13 @@ Partial Public Class clsGblSearch
                     .Trim_IssueNo = Val(HelpDT.Rows(0)(1))
                     .Trim_Issue_Date = Trim(HelpDT.Rows(0)(2))
                     .Wono = Trim(HelpDT.Rows(0)(3))
-                    .Receiver_Name = Trim(HelpDT.Rows(0)(4))
+                    .Receiver_Name = Trim(HelpDT.Rows(0)(4).ToString)
                 Else
                     .Ret = False
                 End If
             End With
         Catch ex As Exception
+            TrimIssueNoHelp.Ret = False
             MsgBox(ex.ToString)
         End Try
     End Function
@@ -339,7 +340,7 @@ Partial Public Class clsGblSearch
                     .Gr_Id = Val(HelpDT.Rows(0)(0))
                     .Gr_No = Val(HelpDT.Rows(0)(1))
                     .Gr_Date = Trim(HelpDT.Rows(0)(2))
-                    .Dc_No = Trim(HelpDT.Rows(0)(3))
+                    .Dc_No = Trim(HelpDT.Rows(0)(3).ToString)
                     .Dc_Date = Trim(HelpDT.Rows(0)(4))
                     .Pono = Trim(HelpDT.Rows(0)(5))
                     .PoDate = Trim(HelpDT.Rows(0)(6))
@@ -350,6 +351,7 @@ Partial Public Class clsGblSearch
                 End If
             End With
         Catch ex As Exception
+            Yarn_GrNoHelp.Ret = False
             MsgBox(ex.ToString)
         End Try
     End Function
@@ -403,13 +405,14 @@ Partial Public Class clsGblSearch
                     .Yarn_Gr_Id = Val(HelpDT.Rows(0)(3))
                     .Yarn_Gr_No = Val(HelpDT.Rows(0)(4))
                     .Yarn_Gr_Date = Trim(HelpDT.Rows(0)(5))
-                    .Yarn_Dc_No = Trim(HelpDT.Rows(0)(6))
+                    .Yarn_Dc_No = Trim(HelpDT.Rows(0)(6).ToString)
                     .Yarn_Dc_Date = Trim(HelpDT.Rows(0)(7))
                 Else
                     .Ret = False
                 End If
             End With
         Catch ex As Exception
+            Yarn_QCPassNo_Help.Ret = False
             MsgBox(ex.ToString)
         End Try
     End Function
