@@ -112,7 +112,7 @@ Partial Public Class clsGblSearch
                 BuyerHelpRet.BuyerId = Val(HelpDT.Rows(0).Item("BuyerId"))
                 BuyerHelpRet.Buyer = Trim(HelpDT.Rows(0).Item("Buyer"))
             End If
-        Catch err As Exception : MsgBox(err.ToString)
+        Catch err As Exception : BuyerHelpRet.Ret = False : MsgBox(err.ToString)
         End Try
     End Function
 
@@ -135,9 +135,9 @@ Partial Public Class clsGblSearch
             If HelpDT.Rows.Count <> 0 Then
                 IPONOHelp.Ret = True
                 IPONOHelp.IpoNo = Val(HelpDT.Rows(0).Item("IpoNo"))
-                IPONOHelp.Style = Trim(HelpDT.Rows(0).Item("Style"))
+                IPONOHelp.Style = Trim(HelpDT.Rows(0).Item("Style").ToString)
             End If
-        Catch err As Exception : MsgBox(err.ToString)
+        Catch err As Exception : IPONOHelp.Ret = False : MsgBox(err.ToString)
         End Try
 
     End Function
@@ -163,7 +163,7 @@ Partial Public Class clsGblSearch
                 SupplierHelp.VendorId = Val(HelpDT.Rows(0).Item("VendorId"))
                 SupplierHelp.Supplier = Trim(HelpDT.Rows(0).Item("Supplier"))
             End If
-        Catch err As Exception : MsgBox(err.ToString)
+        Catch err As Exception : SupplierHelp.Ret = False : MsgBox(err.ToString)
         End Try
 
     End Function
@@ -197,11 +197,11 @@ Partial Public Class clsGblSearch
                 PoNoHelp.BuyerId = Val(HelpDT.Rows(0).Item("BuyerID"))
                 PoNoHelp.Buyer = Trim(HelpDT.Rows(0).Item("Buyer"))
                 PoNoHelp.IpoNo = Val(HelpDT.Rows(0).Item("IpoNo"))
-                PoNoHelp.Style = Trim(HelpDT.Rows(0).Item("Style"))
+                PoNoHelp.Style = Trim(HelpDT.Rows(0).Item("Style").ToString)
                 PoNoHelp.VendorId = Val(HelpDT.Rows(0).Item("VendorId"))
                 PoNoHelp.Supplier = Trim(HelpDT.Rows(0).Item("Supplier"))
             End If
-        Catch err As Exception : MsgBox(err.ToString)
+        Catch err As Exception : PoNoHelp.Ret = False : MsgBox(err.ToString)
         End Try
 
     End Function
@@ -224,7 +224,7 @@ Partial Public Class clsGblSearch
                 ItemDescHelp.Ret = True
                 ItemDescHelp.ItemDesc = Trim(HelpDT.Rows(0).Item("ItemDesc"))
             End If
-        Catch err As Exception : MsgBox(err.ToString)
+        Catch err As Exception : ItemDescHelp.Ret = False : MsgBox(err.ToString)
         End Try
 
     End Function
@@ -258,11 +258,11 @@ Partial Public Class clsGblSearch
                 FabricPoNoHelp.BuyerId = Val(HelpDT.Rows(0).Item("BuyerID"))
                 FabricPoNoHelp.Buyer = Trim(HelpDT.Rows(0).Item("Buyer"))
                 FabricPoNoHelp.IpoNo = Val(HelpDT.Rows(0).Item("IpoNo"))
-                FabricPoNoHelp.Style = Trim(HelpDT.Rows(0).Item("Style"))
+                FabricPoNoHelp.Style = Trim(HelpDT.Rows(0).Item("Style").ToString)
                 FabricPoNoHelp.VendorId = Val(HelpDT.Rows(0).Item("VendorId"))
                 FabricPoNoHelp.Supplier = Trim(HelpDT.Rows(0).Item("Supplier"))
             End If
-        Catch err As Exception : MsgBox(err.ToString)
+        Catch err As Exception : FabricPoNoHelp.Ret = False : MsgBox(err.ToString)
         End Try
 
     End Function
@@ -293,7 +293,7 @@ Partial Public Class clsGblSearch
                 YarnPoNoHelp.VendorId = Val(HelpDT.Rows(0).Item("VendorId"))
                 YarnPoNoHelp.Supplier = Trim(HelpDT.Rows(0).Item("Supplier"))
             End If
-        Catch err As Exception : MsgBox(err.ToString)
+        Catch err As Exception : YarnPoNoHelp.Ret = False : MsgBox(err.ToString)
         End Try
 
     End Function
