@@ -20,6 +20,7 @@ Partial Public Class clsGblSearch
         MerchandiserHelp.Merchand = Trim(HelpDT.Rows(0).Item("Merchandiser"))
       End If
     Catch Ex As Exception
+      MerchandiserHelp.Ret = False
       MsgBox(Ex.ToString)
     Finally
       iH.Dispose()
@@ -42,6 +43,7 @@ Partial Public Class clsGblSearch
         Gauge_Help.Ret = False
       End If
     Catch Ex As Exception
+      Gauge_Help.Ret = False
       MsgBox(Ex.ToString)
     Finally
     End Try
@@ -63,6 +65,7 @@ Partial Public Class clsGblSearch
         Dia_Help.Ret = False
       End If
     Catch Ex As Exception
+      Dia_Help.Ret = False
       MsgBox(Ex.ToString)
     Finally
     End Try
@@ -218,7 +221,7 @@ Partial Public Class clsGblSearch
         GRNO_HELP.KP_Receipt_Date = Trim(HelpDT.Rows(0).Item(2))
         GRNO_HELP.KP_WorkOrder_Id = Val(HelpDT.Rows(0).Item(3))
         GRNO_HELP.KP_WorkOrder_No = Val(HelpDT.Rows(0).Item(4))
-        GRNO_HELP.KP_Receipt_Dc_No = Trim(HelpDT.Rows(0).Item(5))
+        GRNO_HELP.KP_Receipt_Dc_No = Trim(HelpDT.Rows(0).Item(5).ToString)
         GRNO_HELP.KP_Receipt_Dc_Date = Trim(HelpDT.Rows(0).Item(6))
         GRNO_HELP.Supplier_Id = Val(HelpDT.Rows(0).Item(7))
         GRNO_HELP.AccName = Trim(HelpDT.Rows(0).Item(8))
@@ -226,6 +229,7 @@ Partial Public Class clsGblSearch
         GRNO_HELP.Ret = False
       End If
     Catch Ex As Exception
+      GRNO_HELP.Ret = False
       MsgBox(Ex.ToString)
     Finally
     End Try
