@@ -105,14 +105,15 @@ Partial Public Class clsGblSearch
                 YarnReturnReceiptForGeneral_Help.AccId = Val(HelpDT.Rows(0)("AccId"))
                 YarnReturnReceiptForGeneral_Help.AccName = Trim(HelpDT.Rows(0)("AccName"))
                 YarnReturnReceiptForGeneral_Help.ReturnType = Trim(HelpDT.Rows(0)("ReturnType"))
-                YarnReturnReceiptForGeneral_Help.Yarn_ReturnReceipt_Dc_No = Trim(HelpDT.Rows(0)("Yarn_ReturnReceipt_Dc_No"))
+                YarnReturnReceiptForGeneral_Help.Yarn_ReturnReceipt_Dc_No = Trim(HelpDT.Rows(0)("Yarn_ReturnReceipt_Dc_No").ToString)
                 YarnReturnReceiptForGeneral_Help.Yarn_ReturnReceipt_Dc_Date = Trim(HelpDT.Rows(0)("Yarn_ReturnReceipt_Dc_Date"))
-                YarnReturnReceiptForGeneral_Help.Gate_Pass_No = Trim(HelpDT.Rows(0)("Gate_Pass_No"))
+                YarnReturnReceiptForGeneral_Help.Gate_Pass_No = Trim(HelpDT.Rows(0)("Gate_Pass_No").ToString)
             Else
                 YarnReturnReceiptForGeneral_Help.Ret = False
             End If
 
         Catch ex As Exception
+            YarnReturnReceiptForGeneral_Help.Ret = False
             MsgBox(ex.ToString)
         End Try
 
@@ -160,6 +161,7 @@ Partial Public Class clsGblSearch
             End If
 
         Catch ex As Exception
+            YarnStockTransfer_Help.Ret = False
             MsgBox(ex.ToString)
         End Try
 
@@ -200,7 +202,7 @@ Partial Public Class clsGblSearch
                 QCNO_HELP.KP_Receipt_No = Val(HelpDT.Rows(0).Item(4))
                 QCNO_HELP.KP_WorkOrder_Id = Val(HelpDT.Rows(0).Item(5))
                 QCNO_HELP.KP_WorkOrder_No = Val(HelpDT.Rows(0).Item(6))
-                QCNO_HELP.KP_Receipt_Dc_No = Trim(HelpDT.Rows(0).Item(7))
+                QCNO_HELP.KP_Receipt_Dc_No = Trim(HelpDT.Rows(0).Item(7).ToString)
                 QCNO_HELP.KP_Receipt_Dc_Date = Trim(HelpDT.Rows(0).Item(8))
                 QCNO_HELP.Supplier_Id = Val(HelpDT.Rows(0).Item(9))
                 QCNO_HELP.AccName = Trim(HelpDT.Rows(0).Item(10))
@@ -209,6 +211,7 @@ Partial Public Class clsGblSearch
             End If
 
         Catch ex As Exception
+            QCNO_HELP.Ret = False
             MsgBox(ex.ToString)
         End Try
 
