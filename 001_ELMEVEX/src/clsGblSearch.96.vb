@@ -77,9 +77,9 @@ Partial Public Class clsGblSearch
                 Wono.KP_WorkOrder_Date = VB.Trim(HelpDT.Rows(0).Item(2))
                 Wono.Supplier_Id = Val(HelpDT.Rows(0).Item(3))
                 Wono.AccName = VB.Trim(HelpDT.Rows(0).Item(4))
-                Wono.JWPNo = VB.Trim(HelpDT.Rows(0).Item(5))
+                Wono.JWPNo = VB.Trim(HelpDT.Rows(0).Item(5).ToString)
                 Wono.IpoNo = Val(HelpDT.Rows(0).Item(6))
-                Wono.StyleNo = VB.Trim(HelpDT.Rows(0).Item(7))
+                Wono.StyleNo = VB.Trim(HelpDT.Rows(0).Item(7).ToString)
                 Wono.BuyerId = Val(HelpDT.Rows(0).Item(8))
                 Wono.Buyer = VB.Trim(HelpDT.Rows(0).Item(9))
                 Wono.KP_Id = Val(HelpDT.Rows(0).Item(10))
@@ -88,6 +88,7 @@ Partial Public Class clsGblSearch
                 Wono.Ret = False
             End If
         Catch ex As Exception
+            Wono.Ret = False
             MsgBox(ex.ToString)
         End Try
         Return Wono
@@ -161,13 +162,13 @@ Partial Public Class clsGblSearch
                 Issue.GreyFabric_Issue_Id = Val(HelpDT.Rows(0).Item(0))
                 Issue.GreyFabric_IssueNo = Val(HelpDT.Rows(0).Item(1))
                 Issue.GreyFabric_Issue_Date = VB.Trim(HelpDT.Rows(0).Item(2))
-                Issue.StyleNo = VB.Trim(HelpDT.Rows(0).Item(3))
+                Issue.StyleNo = VB.Trim(HelpDT.Rows(0).Item(3).ToString)
                 Issue.KP_WorkOrder_Id = Val(HelpDT.Rows(0).Item(4))
                 Issue.KP_WorkOrder_No = Val(HelpDT.Rows(0).Item(5))
                 Issue.KP_WorkOrder_Date = VB.Trim(HelpDT.Rows(0).Item(6))
                 Issue.Supplier_Id = Val(HelpDT.Rows(0).Item(7))
                 Issue.AccName = VB.Trim(HelpDT.Rows(0).Item(8))
-                Issue.JWPNo = VB.Trim(HelpDT.Rows(0).Item(9))
+                Issue.JWPNo = VB.Trim(HelpDT.Rows(0).Item(9).ToString)
                 Issue.IpoNo = Val(HelpDT.Rows(0).Item(10))
                 Issue.BuyerId = Val(HelpDT.Rows(0).Item(11))
                 Issue.Buyer = VB.Trim(HelpDT.Rows(0).Item(12))
@@ -175,6 +176,7 @@ Partial Public Class clsGblSearch
                 Issue.Ret = False
             End If
         Catch ex As Exception
+            Issue.Ret = False
             MsgBox(ex.ToString)
         End Try
         Return Issue
@@ -208,6 +210,7 @@ Partial Public Class clsGblSearch
                 DistinctBuyerHelp.Buyer = VB.Trim(HelpDT.Rows(0).Item("Buyer"))
             End If
         Catch ex As Exception
+            DistinctBuyerHelp.Ret = False
             MsgBox(ex.ToString)
         End Try
         Return DistinctBuyerHelp
@@ -241,6 +244,7 @@ Partial Public Class clsGblSearch
                 DistinctGarmentHelp.Garment = VB.Trim(HelpDT.Rows(0).Item("Garment"))
             End If
         Catch ex As Exception
+            DistinctGarmentHelp.Ret = False
             MsgBox(ex.ToString)
         End Try
         Return DistinctGarmentHelp
@@ -310,6 +314,7 @@ Partial Public Class clsGblSearch
                 GRNO.Ret = False
             End If
         Catch ex As Exception
+            GRNO.Ret = False
             MsgBox(ex.ToString)
         End Try
         Return GRNO
