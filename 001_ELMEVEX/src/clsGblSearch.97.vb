@@ -76,6 +76,7 @@ Partial Public Class clsGblSearch
                 Dyed_QCNO_HELP.Ret = False
             End If
         Catch ex As Exception
+            Dyed_QCNO_HELP.Ret = False
             MsgBox(ex.ToString)
         End Try
 
@@ -160,15 +161,16 @@ Partial Public Class clsGblSearch
                 Dye_ReProc_Help.DP_WorkOrder_Date = Trim(HelpDT.Rows(0)(5))
                 Dye_ReProc_Help.Supplier_Id = Val(HelpDT.Rows(0)(6))
                 Dye_ReProc_Help.AccName = Trim(HelpDT.Rows(0)(7))
-                Dye_ReProc_Help.JWPNo = Trim(HelpDT.Rows(0)(8))
+                Dye_ReProc_Help.JWPNo = Trim(HelpDT.Rows(0)(8).ToString)
                 Dye_ReProc_Help.IpoNo = Val(HelpDT.Rows(0)(9))
-                Dye_ReProc_Help.StyleNo = Trim(HelpDT.Rows(0)(10))
+                Dye_ReProc_Help.StyleNo = Trim(HelpDT.Rows(0)(10).ToString)
                 Dye_ReProc_Help.BuyerId = Val(HelpDT.Rows(0)(11))
                 Dye_ReProc_Help.Buyer = Trim(HelpDT.Rows(0)(12))
             Else
                 Dye_ReProc_Help.Ret = False
             End If
         Catch ex As Exception
+            Dye_ReProc_Help.Ret = False
             MsgBox(ex.ToString)
         End Try
 
@@ -237,11 +239,12 @@ Partial Public Class clsGblSearch
                 FinishFabric_Issue_Help.DP_WorkOrder_No = Val(HelpDT.Rows(0)(4))
                 FinishFabric_Issue_Help.Supplier_Id = Val(HelpDT.Rows(0)(5))
                 FinishFabric_Issue_Help.Supplier = Trim(HelpDT.Rows(0)(6))
-                FinishFabric_Issue_Help.RefNo = Trim(HelpDT.Rows(0)(7))
+                FinishFabric_Issue_Help.RefNo = Trim(HelpDT.Rows(0)(7).ToString)
             Else
                 FinishFabric_Issue_Help.Ret = False
             End If
         Catch ex As Exception
+            FinishFabric_Issue_Help.Ret = False
             MsgBox(ex.ToString)
         End Try
 
@@ -311,6 +314,7 @@ Partial Public Class clsGblSearch
                 FinishedFabric_GRNO_HELP.Ret = False
             End If
         Catch ex As Exception
+            FinishedFabric_GRNO_HELP.Ret = False
             MsgBox(ex.ToString)
         End Try
 
@@ -391,6 +395,7 @@ Partial Public Class clsGblSearch
                 FinishedFabric_QCNO_HELP.Ret = False
             End If
         Catch ex As Exception
+            FinishedFabric_QCNO_HELP.Ret = False
             MsgBox(ex.ToString)
         End Try
 
