@@ -139,6 +139,7 @@ Partial Public Class clsGblSearch
                 Ret.Ret = False
             End If
         Catch ex As Exception
+            Ret.Ret = False
             MsgBox(ex.ToString)
         End Try
         Return Ret
@@ -177,6 +178,7 @@ Partial Public Class clsGblSearch
                 Ret.SizeCode = Trim(HelpDT.Rows(0).Item(1))
             End If
         Catch ex As Exception
+            Ret.Ret = False
             MsgBox(ex.ToString)
         End Try
         Return Ret
@@ -283,13 +285,14 @@ Partial Public Class clsGblSearch
                 Ret.KP_Receipt_Date = Trim(HelpDT.Rows(0).Item(2))
                 Ret.KP_WorkOrder_No = Val(HelpDT.Rows(0).Item(3))
                 Ret.KP_WorkOrder_No = Val(HelpDT.Rows(0).Item(3))
-                Ret.Remarks = Trim(HelpDT.Rows(0).Item(4))
+                Ret.Remarks = Trim(HelpDT.Rows(0).Item(4).ToString)
 
             Else
                 Ret.Ret = False
 
             End If
         Catch ex As Exception
+            Ret.Ret = False
             MsgBox(ex.ToString)
         End Try
         Return Ret
@@ -339,12 +342,13 @@ Partial Public Class clsGblSearch
                 Ret.Yarn_Issue_Date = Trim(HelpDT.Rows(0).Item(2))
                 Ret.Factory_Id = Val(HelpDT.Rows(0).Item(3))
                 Ret.Factory = Trim(HelpDT.Rows(0).Item(4))
-                Ret.Receiver_Name = Trim(HelpDT.Rows(0).Item(5))
+                Ret.Receiver_Name = Trim(HelpDT.Rows(0).Item(5).ToString)
 
             Else
                 Ret.Ret = False
             End If
         Catch ex As Exception
+            Ret.Ret = False
             MsgBox(ex.ToString)
         End Try
         Return Ret
@@ -380,6 +384,7 @@ Partial Public Class clsGblSearch
                 Ret.ColorDesc = Trim(HelpDT.Rows(0).Item("ColorDesc"))
             End If
         Catch ex As Exception
+            Ret.Ret = False
             MsgBox(ex.ToString)
         End Try
         Return Ret
@@ -425,6 +430,7 @@ Partial Public Class clsGblSearch
                 Ret.SizeId = CInt(Val(HelpDT.Rows(0).Item(0)))
             End If
         Catch ex As Exception
+            Ret.Ret = False
             MsgBox(ex.ToString)
         End Try
         Return Ret
