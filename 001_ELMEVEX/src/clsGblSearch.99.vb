@@ -65,17 +65,18 @@ Namespace ELMEVEX
                     YarnPurchaseReturn.COMPANY_NAME = Trim(HelpDT.Rows(0)("Company"))
                     YarnPurchaseReturn.Yarn_Return_Date = CDate(Trim(HelpDT.Rows(0)("Yarn_Return_Date")))
                     YarnPurchaseReturn.Purpose = Trim(HelpDT.Rows(0)("Purpose"))
-                    YarnPurchaseReturn.Remarks = Trim(HelpDT.Rows(0)("Remarks"))
+                    YarnPurchaseReturn.Remarks = Trim(HelpDT.Rows(0)("Remarks").ToString)
                     YarnPurchaseReturn.Yarn_Gr_Id = Val((HelpDT.Rows(0)("Yarn_Gr_Id")))
                     YarnPurchaseReturn.Yarn_Gr_No = Val((HelpDT.Rows(0)("Yarn_Gr_No")))
                     YarnPurchaseReturn.Yarn_Gr_Date = CDate(Trim(HelpDT.Rows(0)("Yarn_Gr_Date")))
-                    YarnPurchaseReturn.Yarn_Dc_No = Trim(HelpDT.Rows(0)("Yarn_Dc_No"))
+                    YarnPurchaseReturn.Yarn_Dc_No = Trim(HelpDT.Rows(0)("Yarn_Dc_No").ToString)
                     YarnPurchaseReturn.Yarn_Dc_Date = CDate(Trim(HelpDT.Rows(0)("Yarn_Dc_Date")))
-                    YarnPurchaseReturn.Gate_Pass_No = Trim(HelpDT.Rows(0)("Gate_Pass_No"))
+                    YarnPurchaseReturn.Gate_Pass_No = Trim(HelpDT.Rows(0)("Gate_Pass_No").ToString)
                 Else
                     YarnPurchaseReturn.Ret = False
                 End If
             Catch Ex As Exception
+                YarnPurchaseReturn.Ret = False
                 MsgBox(Ex.ToString)
             End Try
             Return YarnPurchaseReturn
@@ -107,6 +108,7 @@ Namespace ELMEVEX
                     Position.Ret = False
                 End If
             Catch Ex As Exception
+                Position.Ret = False
                 MsgBox(Ex.ToString)
             End Try
             Return Position
@@ -137,6 +139,7 @@ Namespace ELMEVEX
                     GSM.Ret = False
                 End If
             Catch Ex As Exception
+                GSM.Ret = False
                 MsgBox(Ex.ToString)
             End Try
             Return GSM
@@ -168,6 +171,7 @@ Namespace ELMEVEX
                     WashType.Ret = False
                 End If
             Catch Ex As Exception
+                WashType.Ret = False
                 MsgBox(Ex.ToString)
             End Try
             Return WashType
@@ -218,6 +222,7 @@ Namespace ELMEVEX
                     Deying.Ret = False
                 End If
             Catch Ex As Exception
+                Deying.Ret = False
                 MsgBox(Ex.ToString)
             End Try
             Return Deying
@@ -259,6 +264,7 @@ Namespace ELMEVEX
                     Garment.Garment = Trim(HelpDT.Rows(0)(3))
                 End If
             Catch Ex As Exception
+                Garment.Ret = False
                 MsgBox(Ex.ToString)
             End Try
             Return Garment
@@ -315,6 +321,7 @@ Namespace ELMEVEX
                     COURIER.Ret = False
                 End If
             Catch Ex As Exception
+                COURIER.Ret = False
                 MsgBox(Ex.ToString)
             End Try
             Return COURIER
