@@ -56,7 +56,7 @@ Partial Public Class clsGblSearch
                 soh.Order_Date = Trim(HelpDT.Rows(0)("Order_Date"))
                 soh.Customer_Id = Val(HelpDT.Rows(0)("Customer_Id"))
                 soh.Customer_Name = Trim(HelpDT.Rows(0)("Customer_Name"))
-                soh.Customer_Code = Val(HelpDT.Rows(0)("Customer_Code"))
+                soh.Customer_Code = Trim(HelpDT.Rows(0)("Customer_Code"))
                 soh.Cust_PO_Ref = Trim(HelpDT.Rows(0)("PO_Order_Ref_No").ToString)
                 soh.Cust_PO_Ref_dt = Trim(HelpDT.Rows(0)("PO_Order_Ref_Date").ToString)
 
