@@ -276,8 +276,9 @@ Partial Public Class SalesEwayGenerateoldReport
                         AxfpSpread4.Row = i
                         AxfpSpread4.Col = 1
                         Dim Btype As String = Trim(.Text)
+                        AxfpSpread4.Col = 2
                         Try
-                            Log_Save(0, "", "", "", "IRNEway", "0", ExError, "", "Edit", Btype, Salesbillid)
+                            Log_Save(0, "", "", "", "IRNEway", "0", ExError, "", "Edit", Btype, .CellTag)
                             ' For any exception that is not a WebException, or one without a
                             ' response, the exception message is shown instead.
                             Dim resp As WebResponse = Nothing
@@ -715,19 +716,25 @@ Partial Public Class SalesEwayGenerateoldReport
                         AxfpSpread4.Row = i
                         AxfpSpread4.Col = 1
                         Dim Btype As String = Trim(.Text)
+                        AxfpSpread4.Col = 2
                         Try
-                            Log_Save(0, "", "", "", "Ewaybill", "0", ExError, "", "Edit", Btype, Salesbillid)
-                            ' As in the IRN flow, a non-web exception leaves resp as Nothing. The
-                            ' swallowed inner error means only the log line records the failure.
-                            Dim resp As WebResponse = TryCast(ex, WebException).Response
-                            Using stream_1 As Stream = resp.GetResponseStream()
-                                Using sr As New StreamReader(stream_1)
-                                    ExError = sr.ReadToEnd()
-                                    MsgBox(ExError.ToString)
-                                    sr.Dispose()
-                                    sr.Close()
+                            Log_Save(0, "", "", "", "Ewaybill", "0", ExError, "", "Edit", Btype, .CellTag)
+                            ' As in the IRN flow, an exception without a response body shows its
+                            ' message.
+                            Dim resp As WebResponse = Nothing
+                            If TypeOf ex Is WebException Then resp = DirectCast(ex, WebException).Response
+                            If resp Is Nothing Then
+                                MsgBox(ex.Message)
+                            Else
+                                Using stream_1 As Stream = resp.GetResponseStream()
+                                    Using sr As New StreamReader(stream_1)
+                                        ExError = sr.ReadToEnd()
+                                        MsgBox(ExError.ToString)
+                                        sr.Dispose()
+                                        sr.Close()
+                                    End Using
                                 End Using
-                            End Using
+                            End If
                         Catch ex1 As Exception
                         End Try
                     End Try
