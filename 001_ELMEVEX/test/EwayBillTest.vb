@@ -213,6 +213,27 @@ Public Class EwayBillTest
     End Sub
 
     <Test>
+    Public Sub IrnEwayBillOfABillNotEInvoicedToldAndLogged()
+        ClientSession.InMessageLoop(AddressOf IrnNotEInvoicedJob)
+    End Sub
+
+    ''' <summary>Irn With E-Way on a bill never e-invoiced (its transport details saved): the failure is shown, and logged under
+    ''' that bill.</summary>
+    Private Shared Sub IrnNotEInvoicedJob()
+        LogIn()
+        Dim Day As New Date(2001, 4, 12)
+        Dim Bill = NewBill(Day, 100).Split(","c)
+        Dim Form = Listed(frmLogin.FMain.MnuEway, Day, False)
+        Form.CheckIrn.Checked = True
+        Tick(Form, Bill(0))
+        AnsweringOk(Sub() Form.Button5.PerformClick())
+        Assert.That(Messages, [Is].Not.EqualTo("Do You Want to Generate E-Way Bill Generate ?;"), "the failure told")
+        Assert.That(Rows("select count(*) from tbl_Log_EInv_Eway where Etype='IRNEway' and Trans_Id=" & Bill(0)), [Is].EqualTo("1"), "logged under the bill")
+        Form.Dispose()
+        frmLogin.FMain.Dispose()
+    End Sub
+
+    <Test>
     Public Sub PartBVehicleUpdatedAtThePortalRefusedWithoutVehicle()
         ClientSession.InMessageLoop(AddressOf PartBJob)
     End Sub
