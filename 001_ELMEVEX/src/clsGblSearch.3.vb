@@ -255,16 +255,17 @@ Partial Public Class clsGblSearch
                 BuyerTyp.Ret = True
                 BuyerTyp.Buyer = Trim(HelpDT.Rows(0).Item(1))
                 BuyerTyp.BuyerId = Val(HelpDT.Rows(0).Item(0))
-                BuyerTyp.ShCode = Trim(HelpDT.Rows(0).Item(2))
-                BuyerTyp.Agent = Trim(HelpDT.Rows(0).Item(3))
-                BuyerTyp.AgShCode = Trim(HelpDT.Rows(0).Item(4))
-                BuyerTyp.PortFolio = Trim(HelpDT.Rows(0).Item(5))
+                BuyerTyp.ShCode = Trim(HelpDT.Rows(0).Item(2) & "")
+                BuyerTyp.Agent = Trim(HelpDT.Rows(0).Item(3) & "")
+                BuyerTyp.AgShCode = Trim(HelpDT.Rows(0).Item(4) & "")
+                BuyerTyp.PortFolio = Trim(HelpDT.Rows(0).Item(5) & "")
                 BuyerTyp.BufferDays = Val(HelpDT.Rows(0).Item(6))
             Else
                 BuyerTyp.Ret = False
             End If
         Catch ex As Exception
             MsgBox(ex.ToString)
+            BuyerTyp.Ret = False
         End Try
         Return BuyerTyp
     End Function
@@ -462,27 +463,28 @@ Partial Public Class clsGblSearch
                 ELMEVEX_CompanyMstTyp.Company_Id = Val(HelpDT.Rows(0)("Company_Id"))
                 ELMEVEX_CompanyMstTyp.Company_Name = Trim(HelpDT.Rows(0)("Company_Name"))
                 ELMEVEX_CompanyMstTyp.Company_Code = Val(HelpDT.Rows(0)("Company_Code"))
-                ELMEVEX_CompanyMstTyp.Contact_Person = Trim(HelpDT.Rows(0)("Contact_Person"))
-                ELMEVEX_CompanyMstTyp.Address1 = Trim(HelpDT.Rows(0)("Address1"))
-                ELMEVEX_CompanyMstTyp.Address2 = Trim(HelpDT.Rows(0)("Address2"))
-                ELMEVEX_CompanyMstTyp.Area_Code = Trim(HelpDT.Rows(0)("Area_Code"))
-                ELMEVEX_CompanyMstTyp.City = Trim(HelpDT.Rows(0)("City"))
-                ELMEVEX_CompanyMstTyp.Zip_Code = Trim(HelpDT.Rows(0)("Zip_Code"))
-                ELMEVEX_CompanyMstTyp.State = Trim(HelpDT.Rows(0)("State"))
-                ELMEVEX_CompanyMstTyp.Country = Trim(HelpDT.Rows(0)("Country"))
-                ELMEVEX_CompanyMstTyp.Phone = Trim(HelpDT.Rows(0)("Phone"))
-                ELMEVEX_CompanyMstTyp.Fax = Trim(HelpDT.Rows(0)("Fax"))
-                ELMEVEX_CompanyMstTyp.EmailId = Trim(HelpDT.Rows(0)("EmailId"))
-                ELMEVEX_CompanyMstTyp.TNGST = Trim(HelpDT.Rows(0)("TNGST"))
-                ELMEVEX_CompanyMstTyp.CST = Trim(HelpDT.Rows(0)("CST"))
-                ELMEVEX_CompanyMstTyp.TIN_No = Trim(HelpDT.Rows(0)("TIN_No"))
-                ELMEVEX_CompanyMstTyp.WebSit = Trim(HelpDT.Rows(0)("WebSit"))
-                ELMEVEX_CompanyMstTyp.Remarks = Trim(HelpDT.Rows(0)("Remarks"))
-                ELMEVEX_CompanyMstTyp.Banner = Trim(HelpDT.Rows(0)("Banner"))
-                ELMEVEX_CompanyMstTyp.Active = Trim(HelpDT.Rows(0)("Active"))
+                ELMEVEX_CompanyMstTyp.Contact_Person = Trim(HelpDT.Rows(0)("Contact_Person") & "")
+                ELMEVEX_CompanyMstTyp.Address1 = Trim(HelpDT.Rows(0)("Address1") & "")
+                ELMEVEX_CompanyMstTyp.Address2 = Trim(HelpDT.Rows(0)("Address2") & "")
+                ELMEVEX_CompanyMstTyp.Area_Code = Trim(HelpDT.Rows(0)("Area_Code") & "")
+                ELMEVEX_CompanyMstTyp.City = Trim(HelpDT.Rows(0)("City") & "")
+                ELMEVEX_CompanyMstTyp.Zip_Code = Trim(HelpDT.Rows(0)("Zip_Code") & "")
+                ELMEVEX_CompanyMstTyp.State = Trim(HelpDT.Rows(0)("State") & "")
+                ELMEVEX_CompanyMstTyp.Country = Trim(HelpDT.Rows(0)("Country") & "")
+                ELMEVEX_CompanyMstTyp.Phone = Trim(HelpDT.Rows(0)("Phone") & "")
+                ELMEVEX_CompanyMstTyp.Fax = Trim(HelpDT.Rows(0)("Fax") & "")
+                ELMEVEX_CompanyMstTyp.EmailId = Trim(HelpDT.Rows(0)("EmailId") & "")
+                ELMEVEX_CompanyMstTyp.TNGST = Trim(HelpDT.Rows(0)("TNGST") & "")
+                ELMEVEX_CompanyMstTyp.CST = Trim(HelpDT.Rows(0)("CST") & "")
+                ELMEVEX_CompanyMstTyp.TIN_No = Trim(HelpDT.Rows(0)("TIN_No") & "")
+                ELMEVEX_CompanyMstTyp.WebSit = Trim(HelpDT.Rows(0)("WebSit") & "")
+                ELMEVEX_CompanyMstTyp.Remarks = Trim(HelpDT.Rows(0)("Remarks") & "")
+                ELMEVEX_CompanyMstTyp.Banner = Trim(HelpDT.Rows(0)("Banner") & "")
+                ELMEVEX_CompanyMstTyp.Active = Trim(HelpDT.Rows(0)("Active") & "")
             End If
         Catch ex As Exception
             MsgBox(ex.ToString)
+            ELMEVEX_CompanyMstTyp.Ret = False
         End Try
         Return ELMEVEX_CompanyMstTyp
 
