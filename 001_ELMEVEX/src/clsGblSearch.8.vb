@@ -157,13 +157,14 @@ Partial Public Class clsGblSearch
                 typ.Ret = True
                 typ.Company_Id = Val(HelpDT.Rows(0).Item("Company_Id"))
                 typ.Company_Name = Trim(HelpDT.Rows(0).Item("Company_Name"))
-                typ.With_DCRate = Trim(HelpDT.Rows(0).Item("With_DCRate"))
-                typ.Direct_Print = Trim(HelpDT.Rows(0).Item("Direct_Print"))
-                typ.With_Inventory = Trim(HelpDT.Rows(0).Item("With_Inventory"))
-                typ.Signature_Required = Trim(HelpDT.Rows(0).Item("Signature_Required"))
+                typ.With_DCRate = Trim(HelpDT.Rows(0).Item("With_DCRate") & "")
+                typ.Direct_Print = Trim(HelpDT.Rows(0).Item("Direct_Print") & "")
+                typ.With_Inventory = Trim(HelpDT.Rows(0).Item("With_Inventory") & "")
+                typ.Signature_Required = Trim(HelpDT.Rows(0).Item("Signature_Required") & "")
             End If
         Catch ex As System.Exception
             MsgBox(ex.ToString)
+            typ.Ret = False
         End Try
         Return typ
     End Function
@@ -213,15 +214,16 @@ Partial Public Class clsGblSearch
                 type.Ret = True
                 type.Tax_Id = Val(HelpDT.Rows(0).Item(0))
                 type.Tax_Description = Trim(HelpDT.Rows(0).Item(1))
-                type.Tax_Code = Trim(HelpDT.Rows(0).Item(2))
+                type.Tax_Code = Trim(HelpDT.Rows(0).Item(2) & "")
                 type.Tax_Percentage = Format(Val(HelpDT.Rows(0).Item(3)), "#0.00")
-                type.Tax_Active = Trim(HelpDT.Rows(0).Item(4))
-                type.Tax_Type = Trim(HelpDT.Rows(0).Item(5))
+                type.Tax_Active = Trim(HelpDT.Rows(0).Item(4) & "")
+                type.Tax_Type = Trim(HelpDT.Rows(0).Item(5) & "")
                 type.Company_Id = Val(HelpDT.Rows(0).Item(6))
 
             End If
         Catch ex As System.Exception
             MsgBox(ex.ToString)
+            type.Ret = False
         End Try
         Return type
     End Function
@@ -269,12 +271,13 @@ Partial Public Class clsGblSearch
                 type.UOM_Id = Val(HelpDT.Rows(0).Item(0))
                 type.UOM_Code = Val(HelpDT.Rows(0).Item(1))
                 type.UOM_Description = Trim(HelpDT.Rows(0).Item(2))
-                type.formalName = Trim(HelpDT.Rows(0).Item(3))
-                type.UQC = Trim(HelpDT.Rows(0).Item(4))
-                type.Active = Trim(HelpDT.Rows(0).Item(5))
+                type.formalName = Trim(HelpDT.Rows(0).Item(3) & "")
+                type.UQC = Trim(HelpDT.Rows(0).Item(4) & "")
+                type.Active = Trim(HelpDT.Rows(0).Item(5) & "")
             End If
         Catch ex As System.Exception
             MsgBox(ex.ToString)
+            type.Ret = False
         End Try
         Return type
     End Function
@@ -329,14 +332,15 @@ Partial Public Class clsGblSearch
                 type.Category_Id = Val(HelpDT.Rows(0).Item(0))
                 type.Category_Code = Val(HelpDT.Rows(0).Item(1))
                 type.Category_Description = Trim(HelpDT.Rows(0).Item(2))
-                type.HsnCode = Trim(HelpDT.Rows(0).Item(3))
-                type.Active = Trim(HelpDT.Rows(0).Item("Active"))
+                type.HsnCode = Trim(HelpDT.Rows(0).Item(3) & "")
+                type.Active = Trim(HelpDT.Rows(0).Item("Active") & "")
                 type.Tax_Id = Val(HelpDT.Rows(0).Item(5))
                 type.VAT_Percentage = Val(HelpDT.Rows(0).Item(6))
-                type.ApplicableForAll = Trim(HelpDT.Rows(0).Item("ApplicableForAll"))
+                type.ApplicableForAll = Trim(HelpDT.Rows(0).Item("ApplicableForAll") & "")
             End If
         Catch ex As System.Exception
             MsgBox(ex.ToString)
+            type.Ret = False
         End Try
         Return type
     End Function
@@ -374,10 +378,11 @@ Partial Public Class clsGblSearch
                 type.Ret = True
                 type.Brand_Id = Val(HelpDT.Rows(0).Item(0))
                 type.Brand = Trim(HelpDT.Rows(0).Item(1))
-                type.Active = Trim(HelpDT.Rows(0).Item("Active"))
+                type.Active = Trim(HelpDT.Rows(0).Item("Active") & "")
             End If
         Catch ex As System.Exception
             MsgBox(ex.ToString)
+            type.Ret = False
         End Try
         Return type
     End Function
@@ -431,14 +436,15 @@ Partial Public Class clsGblSearch
                 type.CurrencyId = Val(HelpDT.Rows(0).Item(0))
                 type.CurrencyCode = Trim(HelpDT.Rows(0).Item(1))
                 type.Currency = Trim(HelpDT.Rows(0).Item(2))
-                type.Symbol = Trim(HelpDT.Rows(0).Item(3))
-                type.Active = Trim(HelpDT.Rows(0).Item("Active"))
-                type.BaseCurrency = Trim(HelpDT.Rows(0).Item("BaseCurrency"))
-                type.CURRENCY_DECIMAL = Trim(HelpDT.Rows(0).Item("CURRENCY_DECIMAL"))
+                type.Symbol = Trim(HelpDT.Rows(0).Item(3) & "")
+                type.Active = Trim(HelpDT.Rows(0).Item("Active") & "")
+                type.BaseCurrency = Trim(HelpDT.Rows(0).Item("BaseCurrency") & "")
+                type.CURRENCY_DECIMAL = Trim(HelpDT.Rows(0).Item("CURRENCY_DECIMAL") & "")
                 type.EXCHANGE_RATE = Val(HelpDT.Rows(0).Item("EXCHANGE_RATE"))
             End If
         Catch ex As System.Exception
             MsgBox(ex.ToString)
+            type.Ret = False
         End Try
         Return type
     End Function
