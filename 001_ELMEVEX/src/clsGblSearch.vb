@@ -18,6 +18,7 @@ Partial Public Class clsGblSearch
         Dim SType1 As SType
         Dim cellval As String
         If RSampleTypeMaster.PopulateControls(1, "SampleType Selection", 1, Trim(strDefText), True) = True Then RSampleTypeMaster.ShowDialog()
+        RSampleTypeMaster.Dispose()
         Try
 
             ' HelpDT is read after the dialog closes. When PopulateControls returns False the
@@ -54,6 +55,7 @@ Partial Public Class clsGblSearch
         Dim SType1 As SType
         Dim cellval As String
         If RSampleTypeMaster.PopulateControls(1, "SampleType Selection", 1, Trim(strDefText), True) = True Then RSampleTypeMaster.ShowDialog()
+        RSampleTypeMaster.Dispose()
         Try
 
             If HelpDT.Rows.Count <> 0 Then
@@ -83,6 +85,7 @@ Partial Public Class clsGblSearch
         Dim RTBS_ApiConfigHelp As New frmHelp
         Dim ELMEVEX_Company_ApiConfigHelpType1 As ELMEVEX_Company_ApiConfigHelpType
         If RTBS_ApiConfigHelp.PopulateControls(3, "Company ApiConfig Help", 1, Trim(StrDefText), True) = True Then RTBS_ApiConfigHelp.ShowDialog()
+        RTBS_ApiConfigHelp.Dispose()
         Try
             ' No Else branch is needed here, because Ret is already False in the zeroed struct.
             If HelpDT.Rows.Count <> 0 Then
@@ -126,6 +129,7 @@ Partial Public Class clsGblSearch
         Dim RTBS_ApiConfigHelp As New frmHelp
         Dim ELMEVEX_ApiConfigType1 As ELMEVEX_ApiConfigType
         If RTBS_ApiConfigHelp.PopulateControls(3, "Api Config Help", 1, Trim(StrDefText), True) = True Then RTBS_ApiConfigHelp.ShowDialog()
+        RTBS_ApiConfigHelp.Dispose()
         Try
             If HelpDT.Rows.Count <> 0 Then
                 ELMEVEX_ApiConfigType1.Ret = True
@@ -180,6 +184,7 @@ Partial Public Class clsGblSearch
         Dim RTBS_CustomerHelpCon As New frmHelp
         Dim ELMEVEX_CustomerType1 As ELMEVEX_CustomerType
         If RTBS_CustomerHelpCon.PopulateControls(2, " Contact Person Help", 1, Trim(StrDefText), True) = True Then RTBS_CustomerHelpCon.ShowDialog()
+        RTBS_CustomerHelpCon.Dispose()
         Try
             If HelpDT.Rows.Count <> 0 Then
                 ELMEVEX_CustomerType1.Ret = True
@@ -218,6 +223,7 @@ Partial Public Class clsGblSearch
         Dim RTBS_CustomerHelpCon As New frmHelp
         Dim ELMEVEX_CustomerType1 As ELMEVEX_CustomerType
         If RTBS_CustomerHelpCon.PopulateControls(3, " Contact Person Help", 1, Trim(StrDefText), True) = True Then RTBS_CustomerHelpCon.ShowDialog()
+        RTBS_CustomerHelpCon.Dispose()
         Try
             If HelpDT.Rows.Count <> 0 Then
                 ELMEVEX_CustomerType1.Ret = True
@@ -245,6 +251,7 @@ Partial Public Class clsGblSearch
         ' YarnTypeMst_Type refers to the variable.
         Dim YarnTypeMst_Type As YarnTypeMst_Type
         If RYarnTypeMst.PopulateControls(1, StrDefHelpName, 1, Trim(StrDefText), True) = True Then RYarnTypeMst.ShowDialog()
+        RYarnTypeMst.Dispose()
         Try
             If HelpDT.Rows.Count <> 0 Then
                 YarnTypeMst_Type.Ret = True
@@ -274,6 +281,7 @@ Partial Public Class clsGblSearch
         Dim RYarnCountMst As New frmHelp
         Dim YarnCount_Type As YarnCount_Type
         If RYarnCountMst.PopulateControls(1, StrDefHelpName, 1, Trim(StrDefText), True) = True Then RYarnCountMst.ShowDialog()
+        RYarnCountMst.Dispose()
         Try
             If HelpDT.Rows.Count <> 0 Then
                 YarnCount_Type.Ret = True
