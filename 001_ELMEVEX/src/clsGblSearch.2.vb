@@ -45,6 +45,7 @@ Partial Public Class clsGblSearch
         If ObjFrmHelp.PopulateControls(1, "Accounts Payment Help", 1, Trim(StrDefText), True) Then
             ObjFrmHelp.ShowDialog()
         End If
+        ObjFrmHelp.Dispose()
 
         Try
             ' HelpDT is taken as holding the chosen voucher, and only its first row is read. With
@@ -121,6 +122,7 @@ Partial Public Class clsGblSearch
         If ObjFrmHelp.PopulateControls(0, "Payment Report Help", 1, Trim(StrDefText), True) Then
             ObjFrmHelp.ShowDialog()
         End If
+        ObjFrmHelp.Dispose()
 
         Try
             If HelpDT.Rows.Count <> 0 Then
