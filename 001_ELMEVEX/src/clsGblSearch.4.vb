@@ -52,6 +52,7 @@ Partial Public Class clsGblSearch
         Dim HlpFrm As frmHelp
         HlpFrm = New frmHelp
         If HlpFrm.PopulateControls(1, "USER HELP", 1, Trim(StrDefText), True) Then HlpFrm.ShowDialog()
+        HlpFrm.Dispose()
         Try
             If HelpDT.Rows.Count <> 0 Then
                 retval.Ret = True
@@ -138,6 +139,7 @@ Partial Public Class clsGblSearch
         Dim retval As New ELMEVEX_UserType
         Dim HlpFrm As New frmHelp
         If HlpFrm.PopulateControls(2, "USER HELP", 1, Trim(StrDefText), True) Then HlpFrm.ShowDialog()
+        HlpFrm.Dispose()
         Try
             If HelpDT.Rows.Count <> 0 Then
                 retval.Ret = True
@@ -189,6 +191,7 @@ Partial Public Class clsGblSearch
         Dim retval As New ELMEVEX_UserType_Device
         Dim HlpFrm As New frmHelp
         If HlpFrm.PopulateControls(1, "USER HELP", 1, Trim(StrDefText), True) Then HlpFrm.ShowDialog()
+        HlpFrm.Dispose()
         Try
             If HelpDT.Rows.Count <> 0 Then
                 retval.Ret = True
