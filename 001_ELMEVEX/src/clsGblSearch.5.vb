@@ -233,6 +233,7 @@ Partial Public Class clsGblSearch
         If frmHlp.PopulateControls(2, "Ledger Help", 1, Trim(StrDefText), True) = True Then
             frmHlp.ShowDialog()
         End If
+        frmHlp.Dispose()
         Try
             If HelpDT.Rows.Count <> 0 Then
                 clsHlp.Customer_Id = VB.Val(HelpDT.Rows(0).Item("Customer_Id"))
