@@ -177,6 +177,7 @@ Partial Public Class clsGblSearch
         If objCustomerHelp.PopulateControls(43, "Cess Ledger Help", 1, VB.Trim(StrDefText), True) = True Then
             objCustomerHelp.ShowDialog()
         End If
+        objCustomerHelp.Dispose()
 
         Try
             If HelpDT.Rows.Count <> 0 Then
