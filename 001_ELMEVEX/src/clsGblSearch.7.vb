@@ -140,6 +140,7 @@ Partial Public Class clsGblSearch
         If frmHelpmulti.PopulateControls(1, "Ledger Help", 1, Trim(StrDefText)) Then
             frmHelpmulti.ShowDialog()
         End If
+        frmHelpmulti.Dispose()
         Try
             Dim i As Integer
             If HelpDT.Rows.Count <> 0 Then
@@ -268,6 +269,7 @@ Partial Public Class clsGblSearch
         If frmHelp.PopulateControls(1, "Customer Help", 1, Trim(StrDefText), True) Then
             frmHelp.ShowDialog()
         End If
+        frmHelp.Dispose()
         Try
             If HelpDT.Rows.Count <> 0 Then
                 ELMEVEX_CustomerandLogHelp.Ret = True
@@ -334,6 +336,7 @@ Partial Public Class clsGblSearch
         If frmHelp.PopulateControls(1, "Ledger Help", 1, Trim(StrDefText), True) Then
             frmHelp.ShowDialog()
         End If
+        frmHelp.Dispose()
         Try
             If HelpDT.Rows.Count <> 0 Then
                 LedgerHelp.Ret = True
