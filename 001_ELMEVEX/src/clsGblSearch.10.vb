@@ -55,6 +55,7 @@ Partial Public Class clsGblSearch
         If frmH.PopulateControls(1, "Account Payment", 1, Trim(StrDefText)) = True Then
             frmH.ShowDialog()
         End If
+        frmH.Dispose()
         Try
             If HelpDT.Rows.Count <> 0 Then
                 Dim i As Integer
@@ -149,6 +150,7 @@ Partial Public Class clsGblSearch
         If frmH.PopulateControls(1, "Ledger Help", 1, Trim(StrDefText)) = True Then
             frmH.ShowDialog()
         End If
+        frmH.Dispose()
         Try
             If HelpDT.Rows.Count <> 0 Then
                 Dim i As Integer
@@ -251,6 +253,7 @@ Partial Public Class clsGblSearch
         If frmH.PopulateControls(3, "Ledger Help", 1, Trim(StrDefText)) = True Then
             frmH.ShowDialog()
         End If
+        frmH.Dispose()
         Try
             If HelpDT.Rows.Count <> 0 Then
                 Dim i As Integer
@@ -341,6 +344,7 @@ Partial Public Class clsGblSearch
         If objHelp.PopulateControls(1, "Ledger Help", 1, Trim(StrDefText), True) = True Then
             objHelp.ShowDialog()
         End If
+        objHelp.Dispose()
         Try
             If HelpDT.Rows.Count <> 0 Then
                 [Ctype].Ret = True
