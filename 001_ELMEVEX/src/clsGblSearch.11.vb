@@ -43,6 +43,7 @@ Partial Public Class clsGblSearch
         Dim RetTop As New ELMEVEX_ColdCallType
         Dim Help As New frmHelp
         If Help.PopulateControls(5, "Cold Call Help", 1, Trim(StrDefText), True) = True Then Help.ShowDialog()
+        Help.Dispose()
         Try
             If HelpDT.Rows.Count <> 0 Then
                 RetTop.Ret = True
@@ -114,6 +115,7 @@ Partial Public Class clsGblSearch
         Dim RetTop As New ELMEVEX_ColdCallType
         Dim Help As New frmHelp
         If Help.PopulateControls(4, "Cold Call Help", 1, Trim(StrDefText), True) = True Then Help.ShowDialog()
+        Help.Dispose()
         Try
             If HelpDT.Rows.Count <> 0 Then
                 RetTop.Ret = True
@@ -186,6 +188,7 @@ Partial Public Class clsGblSearch
         Dim RetTop As New ELMEVEX_ColdCallType
         Dim Help As New frmHelp
         If Help.PopulateControls(4, "Cold Call Help", 1, Trim(StrDefText), True) = True Then Help.ShowDialog()
+        Help.Dispose()
         Try
             If HelpDT.Rows.Count <> 0 Then
                 RetTop.Ret = True
