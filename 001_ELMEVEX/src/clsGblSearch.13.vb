@@ -124,6 +124,7 @@ Partial Public Class clsGblSearch
         If ObjForm.PopulateControls(1, "Company Branch Help", 1, Trim(StrDefText), True) = True Then
             ObjForm.ShowDialog()
         End If
+        ObjForm.Dispose()
         Try
             ' With no rows nothing is filled and Ret is never set to True, so callers should test
             ' Ret before using the other fields.
@@ -294,6 +295,7 @@ Partial Public Class clsGblSearch
         If ObjForm.PopulateControls(1, "Warehouse Help", 1, Trim(StrDefText), True) = True Then
             ObjForm.ShowDialog()
         End If
+        ObjForm.Dispose()
         Try
             If HelpDT.Rows.Count = 0 Then
                 Exit Try
@@ -418,6 +420,7 @@ Partial Public Class clsGblSearch
         If ObjForm.PopulateControls(1, "Company Branch Help", 1, Trim(StrDefText), True) = True Then
             ObjForm.ShowDialog()
         End If
+        ObjForm.Dispose()
         Try
             If HelpDT.Rows.Count = 0 Then
                 Exit Try
