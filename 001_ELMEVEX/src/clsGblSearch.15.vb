@@ -250,6 +250,8 @@ Partial Public Class clsGblSearch
                 End If
             End If
         End If
+        frm.Dispose()
+        frm1.Dispose()
 
         Try
             Dim I As Integer
