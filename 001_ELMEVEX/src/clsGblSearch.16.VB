@@ -46,6 +46,7 @@ Partial Public Class clsGblSearch
                 OBJPopulatecls.ShowDialog()
             End If
         End If
+        OBJPopulatecls.Dispose()
         Try
             If HelpDT.Rows.Count <> 0 Then
                 Dim i As Integer
@@ -127,6 +128,7 @@ Partial Public Class clsGblSearch
                 OBJPopulatecls.ShowDialog()
             End If
         End If
+        OBJPopulatecls.Dispose()
         Try
             If HelpDT.Rows.Count <> 0 Then
                 Dim i As Integer
