@@ -103,6 +103,7 @@ Partial Public Class clsGblSearch
         ' HelpDT is read below whether or not the dialog was shown. When PopulateControls returns
         ' False, the result depends on whatever HelpDT already holds.
         If HelpForm.PopulateControls(1, "Product Details Help", 1, Trim(StrDefText), True) = True Then HelpForm.ShowDialog()
+        HelpForm.Dispose()
         Try
             ' Only the first row is used. With no rows, Ret is never set and every field keeps its
             ' default.
@@ -252,6 +253,7 @@ Partial Public Class clsGblSearch
         Dim Result As ELMEVEX_ProductDetailsType
         Dim HelpForm As New frmHelp
         If HelpForm.PopulateControls(1, "Product Details Help", 1, Trim(StrDefText), True) = True Then HelpForm.ShowDialog()
+        HelpForm.Dispose()
         Try
             If HelpDT.Rows.Count <> 0 Then
                 Result.Ret = True
