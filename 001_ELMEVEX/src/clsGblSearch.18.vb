@@ -38,6 +38,7 @@ Partial Public Class clsGblSearch
         Dim PHelp As New frmHelp
         Dim RetStr As ELMEVEX_ProductDetailsType
         If PHelp.PopulateControls(1, "Product Details Help", 1, Trim(StrDefText), True) Then PHelp.ShowDialog()
+        PHelp.Dispose()
 
         Try
             If HelpDT.Rows.Count <> 0 Then
@@ -94,6 +95,7 @@ Partial Public Class clsGblSearch
         Dim PHelp As New frmHelp
         Dim RetStr As ELMEVEX_MaterialTrans
         If PHelp.PopulateControls(3, "Product Details Help", 1, Trim(StrDefText), True) Then PHelp.ShowDialog()
+        PHelp.Dispose()
         Try
             If HelpDT.Rows.Count <> 0 Then
                 RetStr.Ret = True
@@ -137,6 +139,7 @@ Partial Public Class clsGblSearch
         Dim PHelp As New frmHelpmulti
         Dim RetStr As ELMEVEX_MaterialTransMulti
         If PHelp.PopulateControls(search, "Product Details Help", 1, Trim(StrDefText)) Then PHelp.ShowDialog()
+        PHelp.Dispose()
         Try
             If HelpDT.Rows.Count <> 0 Then
                 Dim [rem] As Integer = 0
