@@ -114,6 +114,7 @@ Partial Public Class clsGblSearch
                 F1.ShowDialog()
             End If
         End If
+        F1.Dispose()
         Try
             If HelpDT.Rows.Count <> 0 Then
                 Dim UpperI As Integer = HelpDT.Rows.Count - 1
@@ -280,6 +281,7 @@ Partial Public Class clsGblSearch
         If F1.PopulateControls(1, "Product Details Help", 1, Trim(StrDefText), True) = True Then
             F1.ShowDialog()
         End If
+        F1.Dispose()
         Try
             If HelpDT.Rows.Count <> 0 Then
                 ELMEVEX_ProductDetails.Ret = True
