@@ -110,6 +110,7 @@ Partial Public Class clsGblSearch
         Dim help As New frmHelp
         ' HelpDT is read below whether or not the dialog was shown.
         If help.PopulateControls(1, "Product Details Help", 1, Trim(StrDefText), True) = True Then help.ShowDialog()
+        help.Dispose()
         Try
             ' With no rows, Ret is never set and every field keeps its default.
             If HelpDT.Rows.Count <> 0 Then
@@ -272,6 +273,7 @@ Partial Public Class clsGblSearch
         Else
             If help.PopulateControls(3, "Product Details Help", 1, Trim(StrDefText)) = True Then help.ShowDialog()
         End If
+        help.Dispose()
 
         Try
             If HelpDT.Rows.Count <> 0 Then
