@@ -426,30 +426,30 @@ Partial Public Class clsGblSearch
                 Exit Try
             End If
 
-            ' Ret is set first, so a failing conversion below leaves a partly filled result with
-            ' Ret True.
+            ' Ret is set first; a failing conversion below makes the Catch reset it to False.
             ELMEVEX_CompanyBranchTransHelp.Ret = True
             ELMEVEX_CompanyBranchTransHelp.Branch_Id = Val(HelpDT.Rows(0).Item(0))
             ELMEVEX_CompanyBranchTransHelp.Branch_Name = Trim(HelpDT.Rows(0).Item(1))
-            ELMEVEX_CompanyBranchTransHelp.Head_Office = Trim(HelpDT.Rows(0).Item(2))
+            ELMEVEX_CompanyBranchTransHelp.Head_Office = Trim(HelpDT.Rows(0).Item(2) & "")
             ELMEVEX_CompanyBranchTransHelp.Company_Id = Val(HelpDT.Rows(0).Item(3))
-            ELMEVEX_CompanyBranchTransHelp.Contact_Person = Trim(HelpDT.Rows(0).Item(4))
-            ELMEVEX_CompanyBranchTransHelp.Address1 = Trim(HelpDT.Rows(0).Item(5))
-            ELMEVEX_CompanyBranchTransHelp.Address2 = Trim(HelpDT.Rows(0).Item(6))
-            ELMEVEX_CompanyBranchTransHelp.Area_Code = Trim(HelpDT.Rows(0).Item(7))
-            ELMEVEX_CompanyBranchTransHelp.City = Trim(HelpDT.Rows(0).Item(8))
-            ELMEVEX_CompanyBranchTransHelp.Zip_Code = Trim(HelpDT.Rows(0).Item(9))
-            ELMEVEX_CompanyBranchTransHelp.State = Trim(HelpDT.Rows(0).Item(10))
-            ELMEVEX_CompanyBranchTransHelp.Country = Trim(HelpDT.Rows(0).Item(11))
-            ELMEVEX_CompanyBranchTransHelp.Phone = Trim(HelpDT.Rows(0).Item(12))
-            ELMEVEX_CompanyBranchTransHelp.Fax = Trim(HelpDT.Rows(0).Item(13))
-            ELMEVEX_CompanyBranchTransHelp.EmailId = Trim(HelpDT.Rows(0).Item(14))
-            ELMEVEX_CompanyBranchTransHelp.VAT_No = Trim(HelpDT.Rows(0).Item(15))
-            ELMEVEX_CompanyBranchTransHelp.Active = Trim(HelpDT.Rows(0).Item(16))
+            ELMEVEX_CompanyBranchTransHelp.Contact_Person = Trim(HelpDT.Rows(0).Item(4) & "")
+            ELMEVEX_CompanyBranchTransHelp.Address1 = Trim(HelpDT.Rows(0).Item(5) & "")
+            ELMEVEX_CompanyBranchTransHelp.Address2 = Trim(HelpDT.Rows(0).Item(6) & "")
+            ELMEVEX_CompanyBranchTransHelp.Area_Code = Trim(HelpDT.Rows(0).Item(7) & "")
+            ELMEVEX_CompanyBranchTransHelp.City = Trim(HelpDT.Rows(0).Item(8) & "")
+            ELMEVEX_CompanyBranchTransHelp.Zip_Code = Trim(HelpDT.Rows(0).Item(9) & "")
+            ELMEVEX_CompanyBranchTransHelp.State = Trim(HelpDT.Rows(0).Item(10) & "")
+            ELMEVEX_CompanyBranchTransHelp.Country = Trim(HelpDT.Rows(0).Item(11) & "")
+            ELMEVEX_CompanyBranchTransHelp.Phone = Trim(HelpDT.Rows(0).Item(12) & "")
+            ELMEVEX_CompanyBranchTransHelp.Fax = Trim(HelpDT.Rows(0).Item(13) & "")
+            ELMEVEX_CompanyBranchTransHelp.EmailId = Trim(HelpDT.Rows(0).Item(14) & "")
+            ELMEVEX_CompanyBranchTransHelp.VAT_No = Trim(HelpDT.Rows(0).Item(15) & "")
+            ELMEVEX_CompanyBranchTransHelp.Active = Trim(HelpDT.Rows(0).Item(16) & "")
             ELMEVEX_CompanyBranchTransHelp.Company_Name = Trim(HelpDT.Rows(0).Item(17))
 
         Catch ex As Exception
             MsgBox(ex.ToString)
+            ELMEVEX_CompanyBranchTransHelp.Ret = False
         End Try
 
     End Function
