@@ -149,12 +149,12 @@ Partial Public Class clsGblSearch
                     .Product_Details_Description = Trim(CStr(HelpDT.Rows(0).Item("Product_Details_Description")))
                     .Product_Details_Code = Val(HelpDT.Rows(0).Item("Product_Details_Code"))
                     .Category_Id = Val(HelpDT.Rows(0).Item("Category_Id"))
-                    .PHsnCode = Trim(CStr(HelpDT.Rows(0).Item("PHSNCode")))
-                    .Category_Description = Trim(CStr(HelpDT.Rows(0).Item("Category_Description")))
+                    .PHsnCode = Trim(CStr(HelpDT.Rows(0).Item("PHSNCode") & ""))
+                    .Category_Description = Trim(CStr(HelpDT.Rows(0).Item("Category_Description") & ""))
                     .UOM_Id = Val(HelpDT.Rows(0).Item("UOM_Id"))
-                    .UOM_Description = Trim(CStr(HelpDT.Rows(0).Item("UOM_Description")))
+                    .UOM_Description = Trim(CStr(HelpDT.Rows(0).Item("UOM_Description") & ""))
                     .Tax_Id = Val(HelpDT.Rows(0).Item("Tax_Id"))
-                    .Tax_Description = Trim(CStr(HelpDT.Rows(0).Item("Tax_Description")))
+                    .Tax_Description = Trim(CStr(HelpDT.Rows(0).Item("Tax_Description") & ""))
                     .Tax_Percentage = Val(HelpDT.Rows(0).Item("Tax_Percentage"))
                     .Brand_Id = Val(HelpDT.Rows(0).Item("Brand_Id"))
                     .Purchase_Rate = Format(Val(HelpDT.Rows(0).Item("Purchase_Rate")), "#0.00")
@@ -163,27 +163,28 @@ Partial Public Class clsGblSearch
                     .Purchase_Qty = Val(HelpDT.Rows(0).Item("Purchase_Qty"))
                     .Sales_Qty = Val(HelpDT.Rows(0).Item("Sales_Qty"))
                     .Qty_On_Hand = Val(HelpDT.Rows(0).Item("Qty_On_Hand"))
-                    .Active = Trim(CStr(HelpDT.Rows(0).Item("Active")))
-                    .ItemCode = Trim(CStr(HelpDT.Rows(0).Item("ItemCode")))
+                    .Active = Trim(CStr(HelpDT.Rows(0).Item("Active") & ""))
+                    .ItemCode = Trim(CStr(HelpDT.Rows(0).Item("ItemCode") & ""))
                     .Brand = Trim(CStr(HelpDT.Rows(0).Item("Brand")))
-                    .CheckBoxSerialNo = Trim(CStr(HelpDT.Rows(0).Item("CheckBoxSerialNo")))
+                    .CheckBoxSerialNo = Trim(CStr(HelpDT.Rows(0).Item("CheckBoxSerialNo") & ""))
                     .WarrantyYears = Val(HelpDT.Rows(0).Item("WarrantyYears"))
                     .WarrantyMonths = Val(HelpDT.Rows(0).Item("WarrantyMonths"))
-                    .CheckG = Trim(CStr(HelpDT.Rows(0).Item("CheckGNL")))
+                    .CheckG = Trim(CStr(HelpDT.Rows(0).Item("CheckGNL") & ""))
                     .ConQty = Val(HelpDT.Rows(0).Item("ConQty"))
                     .Snd_UOM = Val(HelpDT.Rows(0).Item("Snd_UOM"))
-                    .SUOM_Description = Trim(CStr(HelpDT.Rows(0).Item("SUOM_Description")))
+                    .SUOM_Description = Trim(CStr(HelpDT.Rows(0).Item("SUOM_Description") & ""))
                     .Sec_Purchase_Rate = Trim(CStr(HelpDT.Rows(0).Item("Sec_Purchase_Rate")))
                     .ProcessRate = Trim(CStr(HelpDT.Rows(0).Item("ProcessRate")))
                     .CGSTPer = Trim(CStr(HelpDT.Rows(0).Item("CGSTPer")))
                     .SGSTPer = Trim(CStr(HelpDT.Rows(0).Item("SGSTPer")))
                     .mrp = Trim(CStr(HelpDT.Rows(0).Item("MRP_Rate")))
-                    .Imagepath = Trim(CStr(HelpDT.Rows(0).Item("Imagepath")))
-                    .Servicetype = Trim(CStr(HelpDT.Rows(0).Item("Servicetype")))
+                    .Imagepath = Trim(CStr(HelpDT.Rows(0).Item("Imagepath") & ""))
+                    .Servicetype = Trim(CStr(HelpDT.Rows(0).Item("Servicetype") & ""))
 
                 End If
             Catch ex As Exception
                 MsgBox(ex.ToString)
+                .Ret = False
             End Try
 
         End With
@@ -320,15 +321,15 @@ Partial Public Class clsGblSearch
                 If HelpDT.Rows.Count <> 0 Then
                     .Ret = True
                     .Product_Details_Id = Val(HelpDT.Rows(0).Item("Product_Details_Id"))
-                    .ItemCode = Trim(CStr(HelpDT.Rows(0).Item("ItemCode")))
+                    .ItemCode = Trim(CStr(HelpDT.Rows(0).Item("ItemCode") & ""))
                     .Product_Details_Description = Trim(CStr(HelpDT.Rows(0).Item("Product_Details_Description")))
                     .Product_Details_Code = Val(HelpDT.Rows(0).Item("Product_Details_Code"))
                     .Category_Id = Val(HelpDT.Rows(0).Item("Category_Id"))
-                    .Category_Description = Trim(CStr(HelpDT.Rows(0).Item("Category_Description")))
+                    .Category_Description = Trim(CStr(HelpDT.Rows(0).Item("Category_Description") & ""))
                     .UOM_Id = Val(HelpDT.Rows(0).Item("UOM_Id"))
-                    .UOM_Description = Trim(CStr(HelpDT.Rows(0).Item("UOM_Description")))
+                    .UOM_Description = Trim(CStr(HelpDT.Rows(0).Item("UOM_Description") & ""))
                     .Tax_Id = Val(HelpDT.Rows(0).Item("Tax_Id"))
-                    .Tax_Description = Trim(CStr(HelpDT.Rows(0).Item("Tax_Description")))
+                    .Tax_Description = Trim(CStr(HelpDT.Rows(0).Item("Tax_Description") & ""))
                     .Tax_Percentage = Val(HelpDT.Rows(0).Item("Tax_Percentage"))
                     .Brand_Id = Val(HelpDT.Rows(0).Item("Brand_Id"))
                     .Purchase_Rate = Format(Val(HelpDT.Rows(0).Item("Purchase_Rate")), "#0.00")
@@ -337,23 +338,24 @@ Partial Public Class clsGblSearch
                     .Purchase_Qty = Val(HelpDT.Rows(0).Item("Purchase_Qty"))
                     .Sales_Qty = Val(HelpDT.Rows(0).Item("Sales_Qty"))
                     .Qty_On_Hand = Val(HelpDT.Rows(0).Item("Qty_On_Hand"))
-                    .Active = Trim(CStr(HelpDT.Rows(0).Item("Active")))
+                    .Active = Trim(CStr(HelpDT.Rows(0).Item("Active") & ""))
                     .Brand = Trim(CStr(HelpDT.Rows(0).Item("Brand")))
-                    .CheckBoxSerialNo = Trim(CStr(HelpDT.Rows(0).Item("CheckBoxSerialNo")))
+                    .CheckBoxSerialNo = Trim(CStr(HelpDT.Rows(0).Item("CheckBoxSerialNo") & ""))
                     .WarrantyYears = Val(HelpDT.Rows(0).Item("WarrantyYears"))
                     .WarrantyMonths = Val(HelpDT.Rows(0).Item("WarrantyMonths"))
-                    .CheckG = Trim(CStr(HelpDT.Rows(0).Item("CheckGNL")))
+                    .CheckG = Trim(CStr(HelpDT.Rows(0).Item("CheckGNL") & ""))
                     .ConQty = Val(HelpDT.Rows(0).Item("ConQty"))
                     .Snd_UOM = Val(HelpDT.Rows(0).Item("Snd_UOM"))
-                    .SUOM_Description = Trim(CStr(HelpDT.Rows(0).Item("SUOM_Description")))
+                    .SUOM_Description = Trim(CStr(HelpDT.Rows(0).Item("SUOM_Description") & ""))
                     .Sec_Purchase_Rate = Trim(CStr(HelpDT.Rows(0).Item("Sec_Purchase_Rate")))
                     .ProcessRate = Trim(CStr(HelpDT.Rows(0).Item("ProcessRate")))
-                    .HsnCode = Trim(CStr(HelpDT.Rows(0).Item("PHSNCode")))
+                    .HsnCode = Trim(CStr(HelpDT.Rows(0).Item("PHSNCode") & ""))
 
 
                 End If
             Catch ex As Exception
                 MsgBox(ex.ToString)
+                .Ret = False
             End Try
 
         End With
