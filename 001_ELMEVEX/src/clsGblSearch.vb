@@ -91,11 +91,12 @@ Partial Public Class clsGblSearch
             If HelpDT.Rows.Count <> 0 Then
                 ELMEVEX_Company_ApiConfigHelpType1.Ret = True
                 ELMEVEX_Company_ApiConfigHelpType1.CompanyID = Val(HelpDT.Rows(0)("CompanyID"))
-                ELMEVEX_Company_ApiConfigHelpType1.USERName = Trim(HelpDT.Rows(0)("USERName"))
-                ELMEVEX_Company_ApiConfigHelpType1.Password = Trim(HelpDT.Rows(0)("Password"))
+                ELMEVEX_Company_ApiConfigHelpType1.USERName = Trim(HelpDT.Rows(0)("USERName") & "")
+                ELMEVEX_Company_ApiConfigHelpType1.Password = Trim(HelpDT.Rows(0)("Password") & "")
             End If
         Catch ex As Exception
             MsgBox(ex.ToString)
+            ELMEVEX_Company_ApiConfigHelpType1.Ret = False
         End Try
         Return ELMEVEX_Company_ApiConfigHelpType1
     End Function
@@ -139,22 +140,22 @@ Partial Public Class clsGblSearch
                 ELMEVEX_ApiConfigType1.CompanyID = Val(HelpDT.Rows(0)("CompanyID"))
                 ELMEVEX_ApiConfigType1.BranchID = Val(HelpDT.Rows(0)("BranchID"))
                 ELMEVEX_ApiConfigType1.USERName = Trim(HelpDT.Rows(0)("USERName"))
-                ELMEVEX_ApiConfigType1.BillType = Trim(HelpDT.Rows(0)("BillType"))
-                ELMEVEX_ApiConfigType1.Productiontype = Trim(HelpDT.Rows(0)("Productiontype"))
-                ELMEVEX_ApiConfigType1.URL = Trim(HelpDT.Rows(0)("URL"))
-                ELMEVEX_ApiConfigType1.CustomerCode = Trim(HelpDT.Rows(0)("CustomerCode"))
-                ELMEVEX_ApiConfigType1.APIId = Trim(HelpDT.Rows(0)("APIId"))
-                ELMEVEX_ApiConfigType1.APISecret = Trim(HelpDT.Rows(0)("APISecret"))
+                ELMEVEX_ApiConfigType1.BillType = Trim(HelpDT.Rows(0)("BillType") & "")
+                ELMEVEX_ApiConfigType1.Productiontype = Trim(HelpDT.Rows(0)("Productiontype") & "")
+                ELMEVEX_ApiConfigType1.URL = Trim(HelpDT.Rows(0)("URL") & "")
+                ELMEVEX_ApiConfigType1.CustomerCode = Trim(HelpDT.Rows(0)("CustomerCode") & "")
+                ELMEVEX_ApiConfigType1.APIId = Trim(HelpDT.Rows(0)("APIId") & "")
+                ELMEVEX_ApiConfigType1.APISecret = Trim(HelpDT.Rows(0)("APISecret") & "")
                 ' Company_Name and Branch_Name come from left outer joins, so they are NULL when
-                ' no company or branch row matches. Trim then throws and the catch below takes
-                ' over.
-                ELMEVEX_ApiConfigType1.Company_Name = Trim(HelpDT.Rows(0)("Company_Name"))
-                ELMEVEX_ApiConfigType1.Branch_Name = Trim(HelpDT.Rows(0)("Branch_Name"))
-                ELMEVEX_ApiConfigType1.Password = Trim(HelpDT.Rows(0)("Password"))
+                ' no company or branch row matches; they then read as empty text.
+                ELMEVEX_ApiConfigType1.Company_Name = Trim(HelpDT.Rows(0)("Company_Name") & "")
+                ELMEVEX_ApiConfigType1.Branch_Name = Trim(HelpDT.Rows(0)("Branch_Name") & "")
+                ELMEVEX_ApiConfigType1.Password = Trim(HelpDT.Rows(0)("Password") & "")
 
             End If
         Catch ex As Exception
             MsgBox(ex.ToString)
+            ELMEVEX_ApiConfigType1.Ret = False
         End Try
         Return ELMEVEX_ApiConfigType1
     End Function
@@ -190,11 +191,12 @@ Partial Public Class clsGblSearch
                 ELMEVEX_CustomerType1.Ret = True
                 ELMEVEX_CustomerType1.Customer_Id = Val(HelpDT.Rows(0)("Customer_Id"))
                 ELMEVEX_CustomerType1.Customer_Name = Trim(HelpDT.Rows(0)("Customer_Name"))
-                ELMEVEX_CustomerType1.Contact_Person = Trim(HelpDT.Rows(0)("Contact_Person"))
-                ELMEVEX_CustomerType1.Area_Code = Trim(HelpDT.Rows(0)("Area_Code"))
+                ELMEVEX_CustomerType1.Contact_Person = Trim(HelpDT.Rows(0)("Contact_Person") & "")
+                ELMEVEX_CustomerType1.Area_Code = Trim(HelpDT.Rows(0)("Area_Code") & "")
             End If
         Catch ex As Exception
             MsgBox(ex.ToString)
+            ELMEVEX_CustomerType1.Ret = False
         End Try
         Return ELMEVEX_CustomerType1
     End Function
@@ -229,11 +231,12 @@ Partial Public Class clsGblSearch
                 ELMEVEX_CustomerType1.Ret = True
                 ELMEVEX_CustomerType1.Customer_Id = Val(HelpDT.Rows(0)("Customer_Id"))
                 ELMEVEX_CustomerType1.Customer_Name = Trim(HelpDT.Rows(0)("Customer_Name"))
-                ELMEVEX_CustomerType1.Contact_Person = Trim(HelpDT.Rows(0)("Contact_Person"))
-                ELMEVEX_CustomerType1.Area_Code = Trim(HelpDT.Rows(0)("Area_Code"))
+                ELMEVEX_CustomerType1.Contact_Person = Trim(HelpDT.Rows(0)("Contact_Person") & "")
+                ELMEVEX_CustomerType1.Area_Code = Trim(HelpDT.Rows(0)("Area_Code") & "")
             End If
         Catch ex As Exception
             MsgBox(ex.ToString)
+            ELMEVEX_CustomerType1.Ret = False
         End Try
         Return ELMEVEX_CustomerType1
     End Function
