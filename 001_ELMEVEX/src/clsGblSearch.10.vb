@@ -351,7 +351,7 @@ Partial Public Class clsGblSearch
                 [Ctype].Ledger_Id = Val(HelpDT.Rows(0).Item(0))
                 [Ctype].Customer_Name = Trim(HelpDT.Rows(0).Item(1))
                 [Ctype].PaymentReq_NO = Val(HelpDT.Rows(0).Item(2))
-                [Ctype].Remarks = Trim(HelpDT.Rows(0).Item(3))
+                [Ctype].Remarks = Trim(HelpDT.Rows(0).Item(3) & "")
                 [Ctype].TotalPay = Val(HelpDT.Rows(0).Item(4))
                 [Ctype].PurNo = Val(HelpDT.Rows(0).Item(5))
                 [Ctype].BillNo = Val(HelpDT.Rows(0).Item(6))
@@ -361,6 +361,7 @@ Partial Public Class clsGblSearch
             End If
         Catch ex As Exception
             MsgBox(ex.ToString)
+            [Ctype].Ret = False
             Exit Try
         End Try
         Return [Ctype]
