@@ -117,7 +117,7 @@ Partial Public Class clsGblSearch
                 Result.UOM_Id = Val((HelpDT.Rows(0)("UOM_Id")))
                 Result.UOM_Description = Trim(HelpDT.Rows(0)("UOM_Description"))
                 Result.Tax_Id = Val((HelpDT.Rows(0)("Tax_Id")))
-                Result.Tax_Description = Val(HelpDT.Rows(0)("Tax_Description"))
+                Result.Tax_Description = Trim(HelpDT.Rows(0)("Tax_Description"))
                 Result.Tax_Percentage = Val(HelpDT.Rows(0)("Tax_Percentage"))
                 Result.Brand_Id = Val((HelpDT.Rows(0)("Brand_Id")))
 
@@ -265,7 +265,7 @@ Partial Public Class clsGblSearch
                 Result.UOM_Id = Val((HelpDT.Rows(0)("UOM_Id")))
                 Result.UOM_Description = Trim(HelpDT.Rows(0)("UOM_Description"))
                 Result.Tax_Id = Val((HelpDT.Rows(0)("Tax_Id")))
-                Result.Tax_Description = Val(HelpDT.Rows(0)("Tax_Description"))
+                Result.Tax_Description = Trim(HelpDT.Rows(0)("Tax_Description"))
                 Result.Tax_Percentage = Val(HelpDT.Rows(0)("Tax_Percentage"))
                 Result.Brand_Id = Val((HelpDT.Rows(0)("Brand_Id")))
                 Result.Purchase_Rate = Format(Val(HelpDT.Rows(0)("Purchase_Rate")), "#0.00")
