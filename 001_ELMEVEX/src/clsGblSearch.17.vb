@@ -113,11 +113,11 @@ Partial Public Class clsGblSearch
                 Result.Product_Details_Description = Trim(HelpDT.Rows(0)("Product_Details_Description"))
                 Result.Product_Details_Code = Val((HelpDT.Rows(0)("Product_Details_Code")))
                 Result.Category_Id = Val((HelpDT.Rows(0)("Category_Id")))
-                Result.Category_Description = Trim(HelpDT.Rows(0)("Category_Description"))
+                Result.Category_Description = Trim(HelpDT.Rows(0)("Category_Description") & "")
                 Result.UOM_Id = Val((HelpDT.Rows(0)("UOM_Id")))
-                Result.UOM_Description = Trim(HelpDT.Rows(0)("UOM_Description"))
+                Result.UOM_Description = Trim(HelpDT.Rows(0)("UOM_Description") & "")
                 Result.Tax_Id = Val((HelpDT.Rows(0)("Tax_Id")))
-                Result.Tax_Description = Trim(HelpDT.Rows(0)("Tax_Description"))
+                Result.Tax_Description = Trim(HelpDT.Rows(0)("Tax_Description") & "")
                 Result.Tax_Percentage = Val(HelpDT.Rows(0)("Tax_Percentage"))
                 Result.Brand_Id = Val((HelpDT.Rows(0)("Brand_Id")))
 
@@ -129,19 +129,20 @@ Partial Public Class clsGblSearch
                 Result.Purchase_Qty = Val((HelpDT.Rows(0)("Purchase_Qty")))
                 Result.Sales_Qty = Val((HelpDT.Rows(0)("Sales_Qty")))
                 Result.Qty_On_Hand = Val((HelpDT.Rows(0)("Qty_On_Hand")))
-                Result.Active = Trim(HelpDT.Rows(0)("Active"))
+                Result.Active = Trim(HelpDT.Rows(0)("Active") & "")
 
-                Result.ItemCode = Trim(HelpDT.Rows(0)("ItemCode"))
+                Result.ItemCode = Trim(HelpDT.Rows(0)("ItemCode") & "")
                 Result.Brand = Trim(HelpDT.Rows(0)("Brand"))
-                Result.CheckBoxSerialNo = Trim(HelpDT.Rows(0)("CheckBoxSerialNo"))
+                Result.CheckBoxSerialNo = Trim(HelpDT.Rows(0)("CheckBoxSerialNo") & "")
                 Result.WarrantyYears = Val(HelpDT.Rows(0)("WarrantyYears"))
                 Result.WarrantyMonths = Val(HelpDT.Rows(0)("WarrantyMonths"))
-                Result.CheckG = Trim(HelpDT.Rows(0)("CheckGNL"))
+                Result.CheckG = Trim(HelpDT.Rows(0)("CheckGNL") & "")
             End If
         Catch ex As Exception
-            ' Fields assigned before the failing line keep their values, and Ret is already True
-            ' by then. A caller can therefore receive a partly filled result after this message.
+            ' Fields assigned before the failing line keep their values, and Ret is reset to
+            ' False, so the caller does not take the partly filled result for a pick.
             MsgBox(ex.ToString)
+            Result.Ret = False
         End Try
 
         ' Ret tells the caller whether a row was read; the other fields are only meaningful when
@@ -261,11 +262,11 @@ Partial Public Class clsGblSearch
                 Result.Product_Details_Description = Trim(HelpDT.Rows(0)("Product_Details_Description"))
                 Result.Product_Details_Code = Val((HelpDT.Rows(0)("Product_Details_Code")))
                 Result.Category_Id = Val((HelpDT.Rows(0)("Category_Id")))
-                Result.Category_Description = Trim(HelpDT.Rows(0)("Category_Description"))
+                Result.Category_Description = Trim(HelpDT.Rows(0)("Category_Description") & "")
                 Result.UOM_Id = Val((HelpDT.Rows(0)("UOM_Id")))
-                Result.UOM_Description = Trim(HelpDT.Rows(0)("UOM_Description"))
+                Result.UOM_Description = Trim(HelpDT.Rows(0)("UOM_Description") & "")
                 Result.Tax_Id = Val((HelpDT.Rows(0)("Tax_Id")))
-                Result.Tax_Description = Trim(HelpDT.Rows(0)("Tax_Description"))
+                Result.Tax_Description = Trim(HelpDT.Rows(0)("Tax_Description") & "")
                 Result.Tax_Percentage = Val(HelpDT.Rows(0)("Tax_Percentage"))
                 Result.Brand_Id = Val((HelpDT.Rows(0)("Brand_Id")))
                 Result.Purchase_Rate = Format(Val(HelpDT.Rows(0)("Purchase_Rate")), "#0.00")
@@ -274,21 +275,22 @@ Partial Public Class clsGblSearch
                 Result.Purchase_Qty = Val((HelpDT.Rows(0)("Purchase_Qty")))
                 Result.Sales_Qty = Val((HelpDT.Rows(0)("Sales_Qty")))
                 Result.Qty_On_Hand = Val((HelpDT.Rows(0)("Qty_On_Hand")))
-                Result.Active = Trim(HelpDT.Rows(0)("Active"))
-                Result.ItemCode = Trim(HelpDT.Rows(0)("ItemCode"))
+                Result.Active = Trim(HelpDT.Rows(0)("Active") & "")
+                Result.ItemCode = Trim(HelpDT.Rows(0)("ItemCode") & "")
                 Result.Brand = Trim(HelpDT.Rows(0)("Brand"))
-                Result.CheckBoxSerialNo = Trim(HelpDT.Rows(0)("CheckBoxSerialNo"))
+                Result.CheckBoxSerialNo = Trim(HelpDT.Rows(0)("CheckBoxSerialNo") & "")
                 Result.WarrantyYears = Val(HelpDT.Rows(0)("WarrantyYears"))
                 Result.WarrantyMonths = Val(HelpDT.Rows(0)("WarrantyMonths"))
                 ' Snd_UOM and ConQty go through Val, so a text value that does not start with a
                 ' number becomes 0 instead of raising an error.
                 Result.Snd_UOM = Val((HelpDT.Rows(0)("Snd_UOM")))
                 Result.ConQty = Val(HelpDT.Rows(0)("ConQty"))
-                Result.SUOM_Description = Trim(HelpDT.Rows(0)("SUOM_Description"))
+                Result.SUOM_Description = Trim(HelpDT.Rows(0)("SUOM_Description") & "")
                 Result.Sec_Purchase_Rate = Trim(HelpDT.Rows(0)("Sec_Purchase_Rate"))
             End If
         Catch ex As Exception
             MsgBox(ex.ToString)
+            Result.Ret = False
         End Try
 
         Return Result
