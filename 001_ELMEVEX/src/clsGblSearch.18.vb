@@ -47,11 +47,11 @@ Partial Public Class clsGblSearch
                 RetStr.Product_Details_Description = Trim(HelpDT.Rows(0)("Product_Details_Description"))
                 RetStr.Product_Details_Code = Val(HelpDT.Rows(0)("Product_Details_Code"))
                 RetStr.Category_Id = Val(HelpDT.Rows(0)("Category_Id"))
-                RetStr.Category_Description = Trim(HelpDT.Rows(0)("Category_Description"))
+                RetStr.Category_Description = Trim(HelpDT.Rows(0)("Category_Description") & "")
                 RetStr.UOM_Id = Val(HelpDT.Rows(0)("UOM_Id"))
-                RetStr.UOM_Description = Trim(HelpDT.Rows(0)("UOM_Description"))
+                RetStr.UOM_Description = Trim(HelpDT.Rows(0)("UOM_Description") & "")
                 RetStr.Tax_Id = Val(HelpDT.Rows(0)("Tax_Id"))
-                RetStr.Tax_Description = Trim(HelpDT.Rows(0)("Tax_Description"))
+                RetStr.Tax_Description = Trim(HelpDT.Rows(0)("Tax_Description") & "")
                 RetStr.Tax_Percentage = Val(HelpDT.Rows(0)("Tax_Percentage"))
                 RetStr.Brand_Id = Val(HelpDT.Rows(0)("Brand_Id"))
                 RetStr.Purchase_Rate = VB.Format(Val(HelpDT.Rows(0)("Purchase_Rate")), "#0.00")
@@ -60,16 +60,17 @@ Partial Public Class clsGblSearch
                 RetStr.Purchase_Qty = Val(HelpDT.Rows(0)("Purchase_Qty"))
                 RetStr.Sales_Qty = Val(HelpDT.Rows(0)("Sales_Qty"))
                 RetStr.Qty_On_Hand = Val(HelpDT.Rows(0)("Qty_On_Hand"))
-                RetStr.Active = Trim(HelpDT.Rows(0)("Active"))
-                RetStr.ItemCode = Trim(HelpDT.Rows(0)("ItemCode"))
+                RetStr.Active = Trim(HelpDT.Rows(0)("Active") & "")
+                RetStr.ItemCode = Trim(HelpDT.Rows(0)("ItemCode") & "")
                 RetStr.Brand = Trim(HelpDT.Rows(0)("Brand"))
-                RetStr.CheckBoxSerialNo = Trim(HelpDT.Rows(0)("CheckBoxSerialNo"))
+                RetStr.CheckBoxSerialNo = Trim(HelpDT.Rows(0)("CheckBoxSerialNo") & "")
                 RetStr.WarrantyYears = Val(HelpDT.Rows(0)("WarrantyYears"))
                 RetStr.WarrantyMonths = Val(HelpDT.Rows(0)("WarrantyMonths"))
 
             End If
         Catch ex As Exception
             MsgBox(ex.ToString)
+            RetStr.Ret = False
         End Try
 
 
@@ -100,16 +101,17 @@ Partial Public Class clsGblSearch
             If HelpDT.Rows.Count <> 0 Then
                 RetStr.Ret = True
                 RetStr.Category_Id = Val(HelpDT.Rows(0)("Category_Id"))
-                RetStr.Category_Description = Trim(HelpDT.Rows(0)("Category_Description"))
+                RetStr.Category_Description = Trim(HelpDT.Rows(0)("Category_Description") & "")
                 RetStr.Product_Id = Val(HelpDT.Rows(0)("Product_Id"))
                 RetStr.Product_Details_Description = Trim(HelpDT.Rows(0)("Product_Details_Description"))
                 RetStr.UOM_Id = Val(HelpDT.Rows(0)("UOM_Id"))
-                RetStr.UOM_Description = Trim(HelpDT.Rows(0)("UOM_Description"))
+                RetStr.UOM_Description = Trim(HelpDT.Rows(0)("UOM_Description") & "")
                 RetStr.Transfer_Qty = Val(HelpDT.Rows(0)("Transfer_Qty"))
-                RetStr.CheckBoxSerialNo = Trim(HelpDT.Rows(0)("CheckBoxSerialNo"))
+                RetStr.CheckBoxSerialNo = Trim(HelpDT.Rows(0)("CheckBoxSerialNo") & "")
             End If
         Catch ex As Exception
             MsgBox(ex.ToString)
+            RetStr.Ret = False
         End Try
 
 
