@@ -289,31 +289,32 @@ Partial Public Class clsGblSearch
                 ELMEVEX_ProductDetails.Product_Details_Description = Trim(HelpDT.Rows(0).Item("Product_Details_Description"))
                 ELMEVEX_ProductDetails.Product_Details_Code = Val(HelpDT.Rows(0).Item("Product_Details_Code"))
                 ELMEVEX_ProductDetails.Category_Id = Val(HelpDT.Rows(0).Item("Category_Id"))
-                ELMEVEX_ProductDetails.Category_Description = Trim(HelpDT.Rows(0).Item("Category_Description"))
+                ELMEVEX_ProductDetails.Category_Description = Trim(HelpDT.Rows(0).Item("Category_Description").ToString())
                 ELMEVEX_ProductDetails.UOM_Id = Val(HelpDT.Rows(0).Item("UOM_Id"))
-                ELMEVEX_ProductDetails.UOM_Description = Trim(HelpDT.Rows(0).Item("UOM_Description"))
+                ELMEVEX_ProductDetails.UOM_Description = Trim(HelpDT.Rows(0).Item("UOM_Description").ToString())
                 ELMEVEX_ProductDetails.Tax_Id = Val(HelpDT.Rows(0).Item("Tax_Id"))
                 ELMEVEX_ProductDetails.Tax_Description = Trim(HelpDT.Rows(0).Item("Tax_Description").ToString())
                 ELMEVEX_ProductDetails.Tax_Percentage = Val(HelpDT.Rows(0).Item("Tax_Percentage"))
-                ELMEVEX_ProductDetails.Brand = Trim(HelpDT.Rows(0).Item("Brand"))
+                ELMEVEX_ProductDetails.Brand = Trim(HelpDT.Rows(0).Item("Brand").ToString())
                 ELMEVEX_ProductDetails.Purchase_Rate = Format(Val(HelpDT.Rows(0).Item("Purchase_Rate")), "#0.00")
                 ELMEVEX_ProductDetails.Sales_Rate = Format(Val(Trim(HelpDT.Rows(0).Item("Sales_Rate"))), "#0.00")
                 ELMEVEX_ProductDetails.Openning_Balance = Val(HelpDT.Rows(0).Item("Openning_Balance"))
                 ELMEVEX_ProductDetails.Purchase_Qty = Val(HelpDT.Rows(0).Item("Purchase_Qty"))
                 ELMEVEX_ProductDetails.Sales_Qty = Val(HelpDT.Rows(0).Item("Sales_Qty"))
                 ELMEVEX_ProductDetails.Qty_On_Hand = Val(HelpDT.Rows(0).Item("Qty_On_Hand"))
-                ELMEVEX_ProductDetails.Active = Trim(HelpDT.Rows(0).Item("Active"))
-                ELMEVEX_ProductDetails.ItemCode = Trim(HelpDT.Rows(0).Item("ItemCode"))
-                ELMEVEX_ProductDetails.CheckBoxSerialNo = Trim(HelpDT.Rows(0).Item("CheckBoxSerialNo"))
+                ELMEVEX_ProductDetails.Active = Trim(HelpDT.Rows(0).Item("Active").ToString())
+                ELMEVEX_ProductDetails.ItemCode = Trim(HelpDT.Rows(0).Item("ItemCode").ToString())
+                ELMEVEX_ProductDetails.CheckBoxSerialNo = Trim(HelpDT.Rows(0).Item("CheckBoxSerialNo").ToString())
                 ELMEVEX_ProductDetails.Sec_Purchase_Rate = Trim(HelpDT.Rows(0).Item("Sec_Purchase_Rate"))
 
                 ELMEVEX_ProductDetails.Snd_UOM = Val(HelpDT.Rows(0).Item("Snd_UOM"))
-                ELMEVEX_ProductDetails.SUOM_Description = Trim(HelpDT.Rows(0).Item("SUOM_Description"))
+                ELMEVEX_ProductDetails.SUOM_Description = Trim(HelpDT.Rows(0).Item("SUOM_Description").ToString())
 
 
             End If
         Catch ex As Exception
             MsgBox(ex.ToString)
+            ELMEVEX_ProductDetails.Ret = False
 
         End Try
         Return ELMEVEX_ProductDetails
