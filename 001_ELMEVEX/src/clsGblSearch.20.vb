@@ -114,25 +114,26 @@ Partial Public Class clsGblSearch
         Try
             ' With no rows, Ret is never set and every field keeps its default.
             If HelpDT.Rows.Count <> 0 Then
-                ' Ret is set before the fields are copied. If a later line throws, the caller
-                ' still sees Ret True with a partly filled result.
+                ' Ret is set before the fields are copied. If a later line throws, the Catch
+                ' resets it to False.
                 ELMEVEX_ProductDetailsHelp_StockFromQuotation.Ret = True
                 ' Val reads only the leading number in the text. For example, "12A" gives 12 and
                 ' "A12" gives 0.
                 ELMEVEX_ProductDetailsHelp_StockFromQuotation.Product_Details_Id = Val(HelpDT.Rows(0)("Product_Details_Id"))
                 ' Trim on a DBNull column throws InvalidCastException, which ends the copy in the
-                ' Catch below. Any column that can be NULL in the view stops the copy there.
+                ' Catch below; the optional text columns are read with & "" so a NULL there reads
+                ' as empty text.
                 ELMEVEX_ProductDetailsHelp_StockFromQuotation.Product_Details_Description = Trim(HelpDT.Rows(0)("Product_Details_Description"))
                 ' The code is turned into a number, so a code such as "P-100" comes back as 0.
                 ELMEVEX_ProductDetailsHelp_StockFromQuotation.Product_Details_Code = Val(HelpDT.Rows(0)("Product_Details_Code"))
                 ELMEVEX_ProductDetailsHelp_StockFromQuotation.Category_Id = Val(HelpDT.Rows(0)("Category_Id"))
-                ELMEVEX_ProductDetailsHelp_StockFromQuotation.Category_Description = Trim(HelpDT.Rows(0)("Category_Description"))
+                ELMEVEX_ProductDetailsHelp_StockFromQuotation.Category_Description = Trim(HelpDT.Rows(0)("Category_Description") & "")
                 ELMEVEX_ProductDetailsHelp_StockFromQuotation.UOM_Id = Val(HelpDT.Rows(0)("UOM_Id"))
-                ELMEVEX_ProductDetailsHelp_StockFromQuotation.UOM_Description = Trim(HelpDT.Rows(0)("UOM_Description"))
+                ELMEVEX_ProductDetailsHelp_StockFromQuotation.UOM_Description = Trim(HelpDT.Rows(0)("UOM_Description") & "")
                 ELMEVEX_ProductDetailsHelp_StockFromQuotation.Tax_Id = Val(HelpDT.Rows(0)("Tax_Id"))
-                ELMEVEX_ProductDetailsHelp_StockFromQuotation.Tax_Description = Trim(HelpDT.Rows(0)("Tax_Description"))
+                ELMEVEX_ProductDetailsHelp_StockFromQuotation.Tax_Description = Trim(HelpDT.Rows(0)("Tax_Description") & "")
                 ELMEVEX_ProductDetailsHelp_StockFromQuotation.Tax_Percentage = Val(HelpDT.Rows(0)("Tax_Percentage"))
-                ELMEVEX_ProductDetailsHelp_StockFromQuotation.Brand = Trim(HelpDT.Rows(0)("Brand"))
+                ELMEVEX_ProductDetailsHelp_StockFromQuotation.Brand = Trim(HelpDT.Rows(0)("Brand") & "")
                 ' The rate is returned as text with two decimals. For example, 12.5 becomes
                 ' "12.50" and 0 becomes "0.00".
                 ELMEVEX_ProductDetailsHelp_StockFromQuotation.Purchase_Rate = Format(Val(HelpDT.Rows(0)("Purchase_Rate")), "#0.00")
@@ -141,18 +142,19 @@ Partial Public Class clsGblSearch
                 ELMEVEX_ProductDetailsHelp_StockFromQuotation.Purchase_Qty = Val(HelpDT.Rows(0)("Purchase_Qty"))
                 ELMEVEX_ProductDetailsHelp_StockFromQuotation.Sales_Qty = Val(HelpDT.Rows(0)("Sales_Qty"))
                 ELMEVEX_ProductDetailsHelp_StockFromQuotation.Qty_On_Hand = Val(HelpDT.Rows(0)("Qty_On_Hand"))
-                ELMEVEX_ProductDetailsHelp_StockFromQuotation.Active = Trim(HelpDT.Rows(0)("Active"))
-                ELMEVEX_ProductDetailsHelp_StockFromQuotation.ItemCode = Trim(HelpDT.Rows(0)("ItemCode"))
-                ELMEVEX_ProductDetailsHelp_StockFromQuotation.CheckBoxSerialNo = Trim(HelpDT.Rows(0)("CheckBoxSerialNo"))
+                ELMEVEX_ProductDetailsHelp_StockFromQuotation.Active = Trim(HelpDT.Rows(0)("Active") & "")
+                ELMEVEX_ProductDetailsHelp_StockFromQuotation.ItemCode = Trim(HelpDT.Rows(0)("ItemCode") & "")
+                ELMEVEX_ProductDetailsHelp_StockFromQuotation.CheckBoxSerialNo = Trim(HelpDT.Rows(0)("CheckBoxSerialNo") & "")
                 ELMEVEX_ProductDetailsHelp_StockFromQuotation.Sec_Purchase_Rate = Trim(HelpDT.Rows(0)("Sec_Purchase_Rate"))
                 ELMEVEX_ProductDetailsHelp_StockFromQuotation.Snd_UOM = Val(HelpDT.Rows(0)("Snd_UOM"))
-                ELMEVEX_ProductDetailsHelp_StockFromQuotation.SUOM_Description = Trim(HelpDT.Rows(0)("SUOM_Description"))
+                ELMEVEX_ProductDetailsHelp_StockFromQuotation.SUOM_Description = Trim(HelpDT.Rows(0)("SUOM_Description") & "")
 
             End If
         Catch ex As Exception
             ' The error is only shown to the user and the function still returns, so callers must
             ' check Ret.
             MsgBox(ex.ToString)
+            ELMEVEX_ProductDetailsHelp_StockFromQuotation.Ret = False
         End Try
     End Function
 
