@@ -210,6 +210,24 @@ Public Class SalesBillTest
     End Function
 
     <Test>
+    Public Sub FractionalTaxRateKeptOnTheLine()
+        ClientSession.InMessageLoop(AddressOf FractionJob)
+    End Sub
+
+    ''' <summary>A product taxed at 2.5% (CGST and SGST 1.25% each) picked on a bill through the product help: the line's GST
+    ''' rate is 2.5, not a whole number.</summary>
+    Private Shared Sub FractionJob()
+        Dim N = CStr(Now.Ticks)
+        Masters(N)
+        Rows("update ELMEVEX_TAX_MST set Tax_Percentage=2.5 where Tax_Description='GST 18 " & N & "' returning Tax_Id")
+        Rows("update ELMEVEX_Product_Details_Mst set CGSTPer=1.25,SGSTPer=1.25 where ItemCode='SBI" & N & "' returning Product_Details_Id")
+        Dim Form = NewBill(N, "2")
+        Assert.That(Cell(Form.Controls.Find("GridDetails", True).First(), 35, 1), [Is].EqualTo("2.50"), "the line's GST rate")
+        Form.Dispose()
+        frmLogin.FMain.Dispose()
+    End Sub
+
+    <Test>
     Public Sub PlaceOfSupplyIsTheCustomersState()
         ClientSession.InMessageLoop(AddressOf PlaceJob)
     End Sub
