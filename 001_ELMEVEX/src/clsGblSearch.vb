@@ -137,8 +137,8 @@ Partial Public Class clsGblSearch
                 ' Columns are read by name, so the names in HelpQry decide which value lands in
                 ' which field, not their order.
                 ELMEVEX_ApiConfigType1.AId = Val(HelpDT.Rows(0)("AId"))
-                ELMEVEX_ApiConfigType1.CompanyID = Val(HelpDT.Rows(0)("CompanyID"))
-                ELMEVEX_ApiConfigType1.BranchID = Val(HelpDT.Rows(0)("BranchID"))
+                ELMEVEX_ApiConfigType1.CompanyID = Val(HelpDT.Rows(0)("CompanyID") & "")
+                ELMEVEX_ApiConfigType1.BranchID = Val(HelpDT.Rows(0)("BranchID") & "")
                 ELMEVEX_ApiConfigType1.USERName = Trim(HelpDT.Rows(0)("USERName"))
                 ELMEVEX_ApiConfigType1.BillType = Trim(HelpDT.Rows(0)("BillType") & "")
                 ELMEVEX_ApiConfigType1.Productiontype = Trim(HelpDT.Rows(0)("Productiontype") & "")
