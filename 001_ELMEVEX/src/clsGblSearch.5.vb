@@ -254,9 +254,9 @@ Partial Public Class clsGblSearch
                 clsHlp.AccountsEmailId = Trim(HelpDT.Rows(0).Item("AccountsMailId") & "")
                 clsHlp.PurchaseEmailId = Trim(HelpDT.Rows(0).Item("PurchaseMailId") & "")
                 clsHlp.TIN_No = Trim(HelpDT.Rows(0).Item("TIN_No") & "")
-                clsHlp.Exceed_Days = VB.Val(HelpDT.Rows(0).Item("Exceed_Days"))
-                clsHlp.Company_Id = VB.Val(HelpDT.Rows(0).Item("Company_Id"))
-                clsHlp.apprvllevel = VB.Val(HelpDT.Rows(0).Item("apprvllevel"))
+                clsHlp.Exceed_Days = VB.Val(HelpDT.Rows(0).Item("Exceed_Days") & "")
+                clsHlp.Company_Id = VB.Val(HelpDT.Rows(0).Item("Company_Id") & "")
+                clsHlp.apprvllevel = VB.Val(HelpDT.Rows(0).Item("apprvllevel") & "")
                 clsHlp.indendreq = Trim(HelpDT.Rows(0).Item("indendreq") & "")
 
                 clsHlp.Common = Trim(HelpDT.Rows(0).Item("Common") & "")
@@ -266,10 +266,10 @@ Partial Public Class clsGblSearch
                 Else
                     clsHlp.ZeroSales = VB.Val(0)
                 End If
-                clsHlp.Group_Id = VB.Val(HelpDT.Rows(0).Item("Group_Id"))
+                clsHlp.Group_Id = VB.Val(HelpDT.Rows(0).Item("Group_Id") & "")
                 clsHlp.GroupName = Trim(HelpDT.Rows(0).Item("GroupName") & "")
                 clsHlp.Under_GrpName = Trim(HelpDT.Rows(0).Item("Under_GrpName") & "")
-                clsHlp.OpeningBal = VB.Val(HelpDT.Rows(0).Item("OpeningBal"))
+                clsHlp.OpeningBal = VB.Val(HelpDT.Rows(0).Item("OpeningBal") & "")
 
                 clsHlp.PANNo = Trim(HelpDT.Rows(0).Item("PANNo") & "")
                 clsHlp.STNo = Trim(HelpDT.Rows(0).Item("STNo") & "")
@@ -281,30 +281,30 @@ Partial Public Class clsGblSearch
                 clsHlp.MICRCode = Trim(HelpDT.Rows(0).Item("MICRCode") & "")
                 clsHlp.SwiftCode = Trim(HelpDT.Rows(0).Item("SwiftCode") & "")
                 clsHlp.Promotional = Trim(HelpDT.Rows(0).Item("Promotional") & "")
-                clsHlp.CreditLimit = VB.Val(HelpDT.Rows(0).Item("CreditLimit"))
+                clsHlp.CreditLimit = VB.Val(HelpDT.Rows(0).Item("CreditLimit") & "")
                 clsHlp.IssueDate = Trim(HelpDT.Rows(0).Item("IssueDate") & "")
                 clsHlp.ExpiryDate = Trim(HelpDT.Rows(0).Item("ExpiryDate") & "")
                 clsHlp.Bank = Trim(HelpDT.Rows(0).Item("Bank") & "")
                 clsHlp.OpenBalType = Trim(HelpDT.Rows(0).Item("OpenBalType") & "")
                 clsHlp.Prefix = Trim(HelpDT.Rows(0).Item("cusInitial") & "")
                 clsHlp.TaxType = Trim(HelpDT.Rows(0).Item("TaxType") & "")
-                clsHlp.TaxPer = VB.Val(HelpDT.Rows(0).Item("TaxPer"))
+                clsHlp.TaxPer = VB.Val(HelpDT.Rows(0).Item("TaxPer") & "")
                 clsHlp.WalkIN = Trim(HelpDT.Rows(0).Item("WalkIN") & "")
                 clsHlp.TaxCat = Trim(HelpDT.Rows(0).Item("TaxCat") & "")
                 clsHlp.RegType = Trim(HelpDT.Rows(0).Item("RegisterType") & "")
-                clsHlp.StateId = VB.Val(HelpDT.Rows(0).Item("StateId"))
-                clsHlp.CountryId = VB.Val(HelpDT.Rows(0).Item("CountryId"))
+                clsHlp.StateId = VB.Val(HelpDT.Rows(0).Item("StateId") & "")
+                clsHlp.CountryId = VB.Val(HelpDT.Rows(0).Item("CountryId") & "")
                 clsHlp.StateCode = Trim(HelpDT.Rows(0).Item("StateCode") & "")
 
                 clsHlp.hldmailstatus = Trim(HelpDT.Rows(0).Item("Holdmail_Status") & "")
-                clsHlp.Cold_Call_Id = VB.Val(HelpDT.Rows(0).Item("Cold_Call_Id"))
+                clsHlp.Cold_Call_Id = VB.Val(HelpDT.Rows(0).Item("Cold_Call_Id") & "")
                 clsHlp.NatureOfTrans = Trim(HelpDT.Rows(0).Item("NatureOfTrans") & "")
-                clsHlp.TransPer = VB.Val(HelpDT.Rows(0).Item("TransPer"))
+                clsHlp.TransPer = VB.Val(HelpDT.Rows(0).Item("TransPer") & "")
                 clsHlp.IGSTApplicable = Trim(HelpDT.Rows(0).Item("IGSTApplicable") & "")
 
                 clsHlp.GPAY_NO = Trim(HelpDT.Rows(0).Item("GPAY_NO") & "")
-                clsHlp.Distance = VB.Val(HelpDT.Rows(0).Item("Distance"))
-                clsHlp.CustomerHo_id = VB.Val(HelpDT.Rows(0).Item("CustomerHo_id"))
+                clsHlp.Distance = VB.Val(HelpDT.Rows(0).Item("Distance") & "")
+                clsHlp.CustomerHo_id = VB.Val(HelpDT.Rows(0).Item("CustomerHo_id") & "")
                 clsHlp.CustomerHO = Trim(HelpDT.Rows(0).Item("CustomerHO") & "")
                 clsHlp.CustomerHo_Name = Trim(HelpDT.Rows(0).Item("CustomerHo_Name") & "")
 
@@ -312,10 +312,10 @@ Partial Public Class clsGblSearch
                 clsHlp.Webportal = Trim(HelpDT.Rows(0).Item("Webportal") & "")
                 clsHlp.Credit_Limit_Flg = Trim(HelpDT.Rows(0).Item("Credit_Limit_Flg") & "")
 
-                clsHlp.ClosingBal = VB.Val(HelpDT.Rows(0).Item("ClosingBal"))
+                clsHlp.ClosingBal = VB.Val(HelpDT.Rows(0).Item("ClosingBal") & "")
                 clsHlp.ClosingBalType = Trim(HelpDT.Rows(0).Item("ClosingBalType") & "")
                 clsHlp.ClosingDate = Trim(HelpDT.Rows(0).Item("ClosingDate") & "")
-                clsHlp.OnAccount = Trim(HelpDT.Rows(0).Item("OnAccount"))
+                clsHlp.OnAccount = VB.Val(HelpDT.Rows(0).Item("OnAccount") & "")
                 clsHlp.Ret = True
 
             End If
