@@ -200,8 +200,8 @@ Partial Public Class clsGblSearch
                 ELMEVEX_CustomerHelp_Cess.AccountsEmailId = VB.Trim(HelpDT.Rows(0).Item("AccountsMailId") & "")
                 ELMEVEX_CustomerHelp_Cess.PurchaseEmailId = VB.Trim(HelpDT.Rows(0).Item("PurchaseMailId") & "")
                 ELMEVEX_CustomerHelp_Cess.TIN_No = VB.Trim(HelpDT.Rows(0).Item("TIN_No") & "")
-                ELMEVEX_CustomerHelp_Cess.Exceed_Days = Val(HelpDT.Rows(0).Item("Exceed_Days"))
-                ELMEVEX_CustomerHelp_Cess.Company_Id = Val(HelpDT.Rows(0).Item("Company_Id"))
+                ELMEVEX_CustomerHelp_Cess.Exceed_Days = Val(HelpDT.Rows(0).Item("Exceed_Days") & "")
+                ELMEVEX_CustomerHelp_Cess.Company_Id = Val(HelpDT.Rows(0).Item("Company_Id") & "")
                 ELMEVEX_CustomerHelp_Cess.Common = VB.Trim(HelpDT.Rows(0).Item("Common") & "")
                 ELMEVEX_CustomerHelp_Cess.Active = VB.Trim(HelpDT.Rows(0).Item("Active") & "")
                 If HelpDT.Rows(0).Item("ZeroSales") = True Then
@@ -209,10 +209,10 @@ Partial Public Class clsGblSearch
                 Else
                     ELMEVEX_CustomerHelp_Cess.ZeroSales = Val(0)
                 End If
-                ELMEVEX_CustomerHelp_Cess.Group_Id = Val(HelpDT.Rows(0).Item("Group_Id"))
+                ELMEVEX_CustomerHelp_Cess.Group_Id = Val(HelpDT.Rows(0).Item("Group_Id") & "")
                 ELMEVEX_CustomerHelp_Cess.GroupName = VB.Trim(HelpDT.Rows(0).Item("GroupName") & "")
                 ELMEVEX_CustomerHelp_Cess.Under_GrpName = VB.Trim(HelpDT.Rows(0).Item("Under_GrpName") & "")
-                ELMEVEX_CustomerHelp_Cess.OpeningBal = Val(HelpDT.Rows(0).Item("OpeningBal"))
+                ELMEVEX_CustomerHelp_Cess.OpeningBal = Val(HelpDT.Rows(0).Item("OpeningBal") & "")
                 ELMEVEX_CustomerHelp_Cess.PANNo = VB.Trim(HelpDT.Rows(0).Item("PANNo") & "")
                 ELMEVEX_CustomerHelp_Cess.STNo = VB.Trim(HelpDT.Rows(0).Item("STNo") & "")
                 ELMEVEX_CustomerHelp_Cess.GSTNo = VB.Trim(HelpDT.Rows(0).Item("GSTNo") & "")
@@ -224,7 +224,7 @@ Partial Public Class clsGblSearch
                 ELMEVEX_CustomerHelp_Cess.MICRCode = VB.Trim(HelpDT.Rows(0).Item("MICRCode") & "")
                 ELMEVEX_CustomerHelp_Cess.SwiftCode = VB.Trim(HelpDT.Rows(0).Item("SwiftCode") & "")
                 ELMEVEX_CustomerHelp_Cess.Promotional = VB.Trim(HelpDT.Rows(0).Item("Promotional") & "")
-                ELMEVEX_CustomerHelp_Cess.CreditLimit = Val(HelpDT.Rows(0).Item("CreditLimit"))
+                ELMEVEX_CustomerHelp_Cess.CreditLimit = Val(HelpDT.Rows(0).Item("CreditLimit") & "")
                 ELMEVEX_CustomerHelp_Cess.IssueDate = VB.Trim(HelpDT.Rows(0).Item("IssueDate") & "")
                 ELMEVEX_CustomerHelp_Cess.ExpiryDate = VB.Trim(HelpDT.Rows(0).Item("ExpiryDate") & "")
                 ELMEVEX_CustomerHelp_Cess.Bank = VB.Trim(HelpDT.Rows(0).Item("Bank") & "")
@@ -232,13 +232,13 @@ Partial Public Class clsGblSearch
                 ELMEVEX_CustomerHelp_Cess.OpenBalType = VB.Trim(HelpDT.Rows(0).Item("OpenBalType") & "")
                 ELMEVEX_CustomerHelp_Cess.Prefix = VB.Trim(HelpDT.Rows(0).Item("cusInitial") & "")
                 ELMEVEX_CustomerHelp_Cess.TaxType = VB.Trim(HelpDT.Rows(0).Item("TaxType") & "")
-                ELMEVEX_CustomerHelp_Cess.TaxPer = Val(HelpDT.Rows(0).Item("TaxPer"))
+                ELMEVEX_CustomerHelp_Cess.TaxPer = Val(HelpDT.Rows(0).Item("TaxPer") & "")
                 ELMEVEX_CustomerHelp_Cess.WalkIN = VB.Trim(HelpDT.Rows(0).Item("WalkIN") & "")
                 ELMEVEX_CustomerHelp_Cess.TaxCat = VB.Trim(HelpDT.Rows(0).Item("TaxCat") & "")
                 ELMEVEX_CustomerHelp_Cess.RegType = VB.Trim(HelpDT.Rows(0).Item("RegisterType") & "")
 
-                ELMEVEX_CustomerHelp_Cess.StateId = Val(HelpDT.Rows(0).Item("StateId"))
-                ELMEVEX_CustomerHelp_Cess.CountryId = Val(HelpDT.Rows(0).Item("CountryId"))
+                ELMEVEX_CustomerHelp_Cess.StateId = Val(HelpDT.Rows(0).Item("StateId") & "")
+                ELMEVEX_CustomerHelp_Cess.CountryId = Val(HelpDT.Rows(0).Item("CountryId") & "")
                 ELMEVEX_CustomerHelp_Cess.StateCode = VB.Trim(HelpDT.Rows(0).Item("StateCode") & "")
             End If
         Catch ex As Exception
