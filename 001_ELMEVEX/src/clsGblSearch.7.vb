@@ -343,12 +343,12 @@ Partial Public Class clsGblSearch
                 LedgerHelp.Customer_Id = Val(HelpDT.Rows(0)("Customer_Id"))
                 LedgerHelp.Customer_Name = Trim(HelpDT.Rows(0)(1))
                 LedgerHelp.Contact_Person = Trim(HelpDT.Rows(0)("Contact_Person"))
-                LedgerHelp.Credit = Val(HelpDT.Rows(0)("Credit"))
-                LedgerHelp.Debit = Val(HelpDT.Rows(0)("Debit"))
+                LedgerHelp.Credit = Val(HelpDT.Rows(0)("Credit") & "")
+                LedgerHelp.Debit = Val(HelpDT.Rows(0)("Debit") & "")
                 LedgerHelp.Balance = Trim(HelpDT.Rows(0)("Balance"))
                 LedgerHelp.GroupName = Trim(HelpDT.Rows(0)("GroupName").ToString) '---25-04-2017
-                LedgerHelp.Group_Id = Val(HelpDT.Rows(0)("Group_Id")) '---26-04-2017
-                LedgerHelp.OnAccount = Val(HelpDT.Rows(0)("OnAccount")) '---13-06-2017
+                LedgerHelp.Group_Id = Val(HelpDT.Rows(0)("Group_Id") & "") '---26-04-2017
+                LedgerHelp.OnAccount = Val(HelpDT.Rows(0)("OnAccount") & "") '---13-06-2017
             End If
         Catch ex As Exception
             MsgBox(ex.ToString)
