@@ -155,7 +155,7 @@ Partial Public Class clsGblSearch
         Try
             If HelpDT.Rows.Count <> 0 Then
                 typ.Ret = True
-                typ.Company_Id = Val(HelpDT.Rows(0).Item("Company_Id"))
+                typ.Company_Id = Val(HelpDT.Rows(0).Item("Company_Id") & "")
                 typ.Company_Name = Trim(HelpDT.Rows(0).Item("Company_Name"))
                 typ.With_DCRate = Trim(HelpDT.Rows(0).Item("With_DCRate") & "")
                 typ.Direct_Print = Trim(HelpDT.Rows(0).Item("Direct_Print") & "")
@@ -215,10 +215,10 @@ Partial Public Class clsGblSearch
                 type.Tax_Id = Val(HelpDT.Rows(0).Item(0))
                 type.Tax_Description = Trim(HelpDT.Rows(0).Item(1))
                 type.Tax_Code = Trim(HelpDT.Rows(0).Item(2) & "")
-                type.Tax_Percentage = Format(Val(HelpDT.Rows(0).Item(3)), "#0.00")
+                type.Tax_Percentage = Format(Val(HelpDT.Rows(0).Item(3) & ""), "#0.00")
                 type.Tax_Active = Trim(HelpDT.Rows(0).Item(4) & "")
                 type.Tax_Type = Trim(HelpDT.Rows(0).Item(5) & "")
-                type.Company_Id = Val(HelpDT.Rows(0).Item(6))
+                type.Company_Id = Val(HelpDT.Rows(0).Item(6) & "")
 
             End If
         Catch ex As System.Exception
@@ -269,7 +269,7 @@ Partial Public Class clsGblSearch
             If HelpDT.Rows.Count <> 0 Then
                 type.Ret = True
                 type.UOM_Id = Val(HelpDT.Rows(0).Item(0))
-                type.UOM_Code = Val(HelpDT.Rows(0).Item(1))
+                type.UOM_Code = Val(HelpDT.Rows(0).Item(1) & "")
                 type.UOM_Description = Trim(HelpDT.Rows(0).Item(2))
                 type.formalName = Trim(HelpDT.Rows(0).Item(3) & "")
                 type.UQC = Trim(HelpDT.Rows(0).Item(4) & "")
@@ -330,12 +330,12 @@ Partial Public Class clsGblSearch
             If HelpDT.Rows.Count <> 0 Then
                 type.Ret = True
                 type.Category_Id = Val(HelpDT.Rows(0).Item(0))
-                type.Category_Code = Val(HelpDT.Rows(0).Item(1))
+                type.Category_Code = Val(HelpDT.Rows(0).Item(1) & "")
                 type.Category_Description = Trim(HelpDT.Rows(0).Item(2))
                 type.HsnCode = Trim(HelpDT.Rows(0).Item(3) & "")
                 type.Active = Trim(HelpDT.Rows(0).Item("Active") & "")
-                type.Tax_Id = Val(HelpDT.Rows(0).Item(5))
-                type.VAT_Percentage = Val(HelpDT.Rows(0).Item(6))
+                type.Tax_Id = Val(HelpDT.Rows(0).Item(5) & "")
+                type.VAT_Percentage = Val(HelpDT.Rows(0).Item(6) & "")
                 type.ApplicableForAll = Trim(HelpDT.Rows(0).Item("ApplicableForAll") & "")
             End If
         Catch ex As System.Exception
@@ -440,7 +440,7 @@ Partial Public Class clsGblSearch
                 type.Active = Trim(HelpDT.Rows(0).Item("Active") & "")
                 type.BaseCurrency = Trim(HelpDT.Rows(0).Item("BaseCurrency") & "")
                 type.CURRENCY_DECIMAL = Trim(HelpDT.Rows(0).Item("CURRENCY_DECIMAL") & "")
-                type.EXCHANGE_RATE = Val(HelpDT.Rows(0).Item("EXCHANGE_RATE"))
+                type.EXCHANGE_RATE = Val(HelpDT.Rows(0).Item("EXCHANGE_RATE") & "")
             End If
         Catch ex As System.Exception
             MsgBox(ex.ToString)
