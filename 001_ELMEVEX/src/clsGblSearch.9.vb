@@ -235,7 +235,7 @@ Partial Public Class clsGblSearch
                 ELMEVEX_SupplierHelp.Ret = True
                 ELMEVEX_SupplierHelp.Supplier_Id = Val(HelpDT.Rows(0).Item(0))
                 ELMEVEX_SupplierHelp.Supplier_Name = Trim(HelpDT.Rows(0).Item(1))
-                ELMEVEX_SupplierHelp.Supplier_Code = Val(HelpDT.Rows(0).Item(2))
+                ELMEVEX_SupplierHelp.Supplier_Code = Val(HelpDT.Rows(0).Item(2) & "")
                 ELMEVEX_SupplierHelp.Contact_Person = Trim(HelpDT.Rows(0).Item(3).ToString)
                 ELMEVEX_SupplierHelp.Address1 = Trim(HelpDT.Rows(0).Item(4).ToString)
                 ELMEVEX_SupplierHelp.Address2 = Trim(HelpDT.Rows(0).Item(5).ToString)
@@ -432,14 +432,14 @@ Partial Public Class clsGblSearch
                 ELMEVEX_AccountPaymentHelp.Ret = True
                 ELMEVEX_AccountPaymentHelp.Ledger_Id = Val(HelpDT.Rows(0).Item(0))
                 ELMEVEX_AccountPaymentHelp.Customer_Name = Trim(HelpDT.Rows(0).Item(1))
-                ELMEVEX_AccountPaymentHelp.PaymentReq_NO = Val(HelpDT.Rows(0).Item(2))
+                ELMEVEX_AccountPaymentHelp.PaymentReq_NO = Val(HelpDT.Rows(0).Item(2) & "")
                 ELMEVEX_AccountPaymentHelp.Remarks = Trim(HelpDT.Rows(0).Item(3).ToString)
-                ELMEVEX_AccountPaymentHelp.TotalPay = Val(HelpDT.Rows(0).Item(4))
-                ELMEVEX_AccountPaymentHelp.PurNo = Val(HelpDT.Rows(0).Item(5))
-                ELMEVEX_AccountPaymentHelp.BillNo = Val(HelpDT.Rows(0).Item(6))
+                ELMEVEX_AccountPaymentHelp.TotalPay = Val(HelpDT.Rows(0).Item(4) & "")
+                ELMEVEX_AccountPaymentHelp.PurNo = Val(HelpDT.Rows(0).Item(5) & "")
+                ELMEVEX_AccountPaymentHelp.BillNo = Val(HelpDT.Rows(0).Item(6) & "")
                 ELMEVEX_AccountPaymentHelp.PurDate = Trim(HelpDT.Rows(0).Item(7))
-                ELMEVEX_AccountPaymentHelp.NetAmt = Val(HelpDT.Rows(0).Item(8))
-                ELMEVEX_AccountPaymentHelp.AlreadyPaid = Val(HelpDT.Rows(0).Item(9))
+                ELMEVEX_AccountPaymentHelp.NetAmt = Val(HelpDT.Rows(0).Item(8) & "")
+                ELMEVEX_AccountPaymentHelp.AlreadyPaid = Val(HelpDT.Rows(0).Item(9) & "")
             End If
         Catch ex As Exception
             MsgBox(ex.ToString)
