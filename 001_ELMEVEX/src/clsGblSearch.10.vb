@@ -350,14 +350,14 @@ Partial Public Class clsGblSearch
                 [Ctype].Ret = True
                 [Ctype].Ledger_Id = Val(HelpDT.Rows(0).Item(0))
                 [Ctype].Customer_Name = Trim(HelpDT.Rows(0).Item(1))
-                [Ctype].PaymentReq_NO = Val(HelpDT.Rows(0).Item(2))
+                [Ctype].PaymentReq_NO = Val(HelpDT.Rows(0).Item(2) & "")
                 [Ctype].Remarks = Trim(HelpDT.Rows(0).Item(3) & "")
-                [Ctype].TotalPay = Val(HelpDT.Rows(0).Item(4))
-                [Ctype].PurNo = Val(HelpDT.Rows(0).Item(5))
-                [Ctype].BillNo = Val(HelpDT.Rows(0).Item(6))
+                [Ctype].TotalPay = Val(HelpDT.Rows(0).Item(4) & "")
+                [Ctype].PurNo = Val(HelpDT.Rows(0).Item(5) & "")
+                [Ctype].BillNo = Val(HelpDT.Rows(0).Item(6) & "")
                 [Ctype].PurDate = Trim(HelpDT.Rows(0).Item(7))
-                [Ctype].NetAmt = Val(HelpDT.Rows(0).Item(8))
-                [Ctype].AlreadyPaid = Val(HelpDT.Rows(0).Item(9))
+                [Ctype].NetAmt = Val(HelpDT.Rows(0).Item(8) & "")
+                [Ctype].AlreadyPaid = Val(HelpDT.Rows(0).Item(9) & "")
             End If
         Catch ex As Exception
             MsgBox(ex.ToString)
