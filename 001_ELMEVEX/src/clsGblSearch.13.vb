@@ -141,7 +141,7 @@ Partial Public Class clsGblSearch
             ' Appending "" turns a database NULL into an empty string before Trim.
             ELMEVEX_CompanyBranchTypeHelp.Branch_Name = Trim(HelpDT.Rows(0).Item(1) & "")
             ELMEVEX_CompanyBranchTypeHelp.Head_Office = Trim(HelpDT.Rows(0).Item(2) & "")
-            ELMEVEX_CompanyBranchTypeHelp.Company_Id = Val(HelpDT.Rows(0).Item(3))
+            ELMEVEX_CompanyBranchTypeHelp.Company_Id = Val(HelpDT.Rows(0).Item(3) & "")
             ELMEVEX_CompanyBranchTypeHelp.Contact_Person = Trim(HelpDT.Rows(0).Item(4) & "")
             ELMEVEX_CompanyBranchTypeHelp.Address1 = Trim(HelpDT.Rows(0).Item(5) & "")
             ELMEVEX_CompanyBranchTypeHelp.Address2 = Trim(HelpDT.Rows(0).Item(6) & "")
@@ -167,7 +167,7 @@ Partial Public Class clsGblSearch
             ELMEVEX_CompanyBranchTypeHelp.issuedate = Trim(HelpDT.Rows(0).Item(24) & "")
             ELMEVEX_CompanyBranchTypeHelp.expirydate = Trim(HelpDT.Rows(0).Item(25) & "")
             ELMEVEX_CompanyBranchTypeHelp.StateCode = Trim(HelpDT.Rows(0).Item(26) & "")
-            ELMEVEX_CompanyBranchTypeHelp.StateId = Val(HelpDT.Rows(0).Item(27))
+            ELMEVEX_CompanyBranchTypeHelp.StateId = Val(HelpDT.Rows(0).Item(27) & "")
 
         Catch ex As Exception
             ' Shows the full exception text, including the stack trace, and returns Ret False
@@ -305,7 +305,7 @@ Partial Public Class clsGblSearch
             ELMEVEX_WarehouseHelp.Warehouse_Id = Val(HelpDT.Rows(0).Item(0))
             ELMEVEX_WarehouseHelp.Warehouse_Name = Trim(HelpDT.Rows(0).Item(1) & "")
             ELMEVEX_WarehouseHelp.Head_Office = Trim(HelpDT.Rows(0).Item(2) & "")
-            ELMEVEX_WarehouseHelp.Company_Id = Val(HelpDT.Rows(0).Item(3))
+            ELMEVEX_WarehouseHelp.Company_Id = Val(HelpDT.Rows(0).Item(3) & "")
             ELMEVEX_WarehouseHelp.Contact_Person = Trim(HelpDT.Rows(0).Item(4) & "")
             ELMEVEX_WarehouseHelp.Address1 = Trim(HelpDT.Rows(0).Item(5) & "")
             ELMEVEX_WarehouseHelp.Address2 = Trim(HelpDT.Rows(0).Item(6) & "")
@@ -331,7 +331,7 @@ Partial Public Class clsGblSearch
             ' Index 26 is the DefultWH alias. Keep this assignment in step with the SELECT order.
             ELMEVEX_WarehouseHelp.DefulatWH = Trim(HelpDT.Rows(0).Item(26) & "")
             ELMEVEX_WarehouseHelp.StateCode = Trim(HelpDT.Rows(0).Item(27) & "")
-            ELMEVEX_WarehouseHelp.StateId = Val(HelpDT.Rows(0).Item(28))
+            ELMEVEX_WarehouseHelp.StateId = Val(HelpDT.Rows(0).Item(28) & "")
 
         Catch ex As Exception
             MsgBox(ex.ToString)
@@ -431,7 +431,7 @@ Partial Public Class clsGblSearch
             ELMEVEX_CompanyBranchTransHelp.Branch_Id = Val(HelpDT.Rows(0).Item(0))
             ELMEVEX_CompanyBranchTransHelp.Branch_Name = Trim(HelpDT.Rows(0).Item(1))
             ELMEVEX_CompanyBranchTransHelp.Head_Office = Trim(HelpDT.Rows(0).Item(2) & "")
-            ELMEVEX_CompanyBranchTransHelp.Company_Id = Val(HelpDT.Rows(0).Item(3))
+            ELMEVEX_CompanyBranchTransHelp.Company_Id = Val(HelpDT.Rows(0).Item(3) & "")
             ELMEVEX_CompanyBranchTransHelp.Contact_Person = Trim(HelpDT.Rows(0).Item(4) & "")
             ELMEVEX_CompanyBranchTransHelp.Address1 = Trim(HelpDT.Rows(0).Item(5) & "")
             ELMEVEX_CompanyBranchTransHelp.Address2 = Trim(HelpDT.Rows(0).Item(6) & "")
