@@ -623,8 +623,10 @@ Partial Public Class MdiMain
             FrmSales.Show()
         Else
             TFrm.WindowState = FormWindowState.Normal
+            FrmSales.Dispose()
+            FrmSales = DirectCast(TFrm, FormSalesEventTitleMaster)
         End If
-        ' The new FormSalesEventTitleMaster instance is passed here whether or not it was shown.
+        ' The window on screen, new or restored, is passed here.
         AuthenticateToolbars(FrmSales, sender.TAG)
     End Sub
 
