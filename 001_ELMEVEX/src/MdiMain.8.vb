@@ -390,7 +390,7 @@ Partial Public Class MdiMain
 
     ''' <summary>
     ''' A new form is created first only to read its Name. If a window of that name is already open
-    ''' it is restored instead, and the new instance is never shown, so each master screen has one
+    ''' it is restored instead, and the new instance is disposed unshown, so each master screen has one
     ''' open window. The same pattern is used by the master screens below.
     ''' </summary>
     Private Sub CategoryToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CategoryToolStripMenuItem.Click
@@ -404,6 +404,7 @@ Partial Public Class MdiMain
             objForm.Show()
         Else
             frm.WindowState = FormWindowState.Normal
+            objForm.Dispose()
         End If
     End Sub
 
@@ -417,6 +418,7 @@ Partial Public Class MdiMain
             objForm.Show()
         Else
             frm.WindowState = FormWindowState.Normal
+            objForm.Dispose()
         End If
     End Sub
 
@@ -430,6 +432,7 @@ Partial Public Class MdiMain
             objForm.Show()
         Else
             frm.WindowState = FormWindowState.Normal
+            objForm.Dispose()
         End If
     End Sub
 
@@ -443,6 +446,7 @@ Partial Public Class MdiMain
             objForm.Show()
         Else
             frm.WindowState = FormWindowState.Normal
+            objForm.Dispose()
         End If
     End Sub
 
@@ -456,6 +460,7 @@ Partial Public Class MdiMain
             objForm.Show()
         Else
             frm.WindowState = FormWindowState.Normal
+            objForm.Dispose()
         End If
     End Sub
 
@@ -469,6 +474,7 @@ Partial Public Class MdiMain
             objForm.Show()
         Else
             frm.WindowState = FormWindowState.Normal
+            objForm.Dispose()
         End If
     End Sub
 
@@ -482,6 +488,7 @@ Partial Public Class MdiMain
             objForm.Show()
         Else
             frm.WindowState = FormWindowState.Normal
+            objForm.Dispose()
         End If
     End Sub
 
@@ -495,6 +502,7 @@ Partial Public Class MdiMain
             objForm.Show()
         Else
             frm.WindowState = FormWindowState.Normal
+            objForm.Dispose()
         End If
     End Sub
 
@@ -508,6 +516,7 @@ Partial Public Class MdiMain
             objForm.Show()
         Else
             frm.WindowState = FormWindowState.Normal
+            objForm.Dispose()
         End If
     End Sub
 
