@@ -477,7 +477,9 @@ Partial Public Class UpdateCustomerMaster
     ''' Binds a list to the rows of a query (value and display columns); a query with no rows leaves it empty.
     ''' </summary>
     Private Function FillList(ByVal Cmb As ComboBox, ByVal Sql As String, ByVal ValueCol As String, ByVal TextCol As String) As DataSet
-        Dim Ds As DataSet = GetDataSet(New WovenServ.WovenService().ExecuteQuery(Sql).OuterXml, "")
+        Dim CmpClient As New WovenServ.WovenService
+        Dim Ds As DataSet = GetDataSet(CmpClient.ExecuteQuery(Sql).OuterXml, "")
+        CmpClient.Dispose()
         If Ds Is Nothing OrElse Ds.Tables.Count = 0 Then Return Ds
         Cmb.DisplayMember = TextCol
         Cmb.ValueMember = ValueCol
