@@ -70,5 +70,28 @@ Public Class ContractMasterTest
         frmLogin.FMain.Dispose()
     End Sub
 
+    <Test>
+    Public Sub ReopenedWithADeniedRight()
+        ClientSession.InMessageLoop(AddressOf ReopenJob)
+    End Sub
+
+    ' Contract Details clicked again while its window is open, Delete denied: the open window comes back, no message.
+    Private Shared Sub ReopenJob()
+        Dim Where = " where UserId=1 and MenuName='MnuItemContractDetails'"
+        Rows("update tblUserRights set Del='N'" & Where & " returning Del")
+        Try
+            LogIn()
+            Answering(Sub()
+                          frmLogin.FMain.MnuItemContractDetails.PerformClick()
+                          frmLogin.FMain.MnuItemContractDetails.PerformClick()
+                      End Sub)
+            Assert.That(Messages, [Is].Empty)
+            Assert.That(frmLogin.FMain.MdiChildren.OfType(Of FormContractMaster).Count(), [Is].EqualTo(1))
+        Finally
+            Rows("update tblUserRights set Del='Y'" & Where & " returning Del")
+        End Try
+        frmLogin.FMain.Dispose()
+    End Sub
+
 End Class
 End Namespace
