@@ -41,8 +41,8 @@ Partial Public Class clsGblSearch
         StrColCap(11) = "Net Amount"
         StrColCap(12) = "CurrencyId"
         StrColCap(13) = "Currency"
-        StrColName(14) = "Branch_Id"
-        StrColName(15) = "Branch_Name"
+        StrColCap(14) = "Branch_Id"
+        StrColCap(15) = "Branch_Name"
         StrColCap(16) = "AmountinAED"
         StrColCap(17) = "EXCHANGE_RATE"
         StrColCap(18) = "Category_Id"
@@ -81,6 +81,7 @@ Partial Public Class clsGblSearch
         HelpQry += " Order by PO_ID Desc"
         Dim H As New frmHelp
         If H.PopulateControls(19, " Purchase Order Help", 1, Trim(StrDefText), True) = True Then H.ShowDialog()
+        H.Dispose()
         Try
             If HelpDT.Rows.Count <> 0 Then
                 PO_Categoryhelp.PO_Id = Val(HelpDT.Rows(0)("PO_ID"))
@@ -150,8 +151,8 @@ Partial Public Class clsGblSearch
         StrColCap(11) = "Net Amount"
         StrColCap(12) = "CurrencyId"
         StrColCap(13) = "Currency"
-        StrColName(14) = "Branch_Id"
-        StrColName(15) = "Branch_Name"
+        StrColCap(14) = "Branch_Id"
+        StrColCap(15) = "Branch_Name"
         StrColCap(16) = "AmountinAED"
         StrColCap(17) = "EXCHANGE_RATE"
         StrColCap(18) = "Category_Id"
@@ -192,6 +193,7 @@ Partial Public Class clsGblSearch
         HelpQry += " Order by PO_ID Desc"
         Dim H As New frmHelp
         If H.PopulateControls(19, " Purchase Order Help", 1, Trim(StrDefText), True) = True Then H.ShowDialog()
+        H.Dispose()
         Try
             If HelpDT.Rows.Count <> 0 Then
                 ELMEVEX_POHelpcategory.PO_Id = Val(HelpDT.Rows(0)("PO_ID"))

@@ -60,7 +60,7 @@ Partial Public Class clsGblSearch
         StrColName(42) = "IGSTPer"
         StrColName(43) = "Pri_ReturnedRate"
         StrColCap(0) = "Category_Id"
-        StrColName(1) = "PurNo"
+        StrColCap(1) = "PurNo"
         StrColCap(2) = "Category_Description"
         StrColCap(3) = "Product_Details_Id"
         StrColCap(4) = "Product_Details_Description"
@@ -154,6 +154,7 @@ Partial Public Class clsGblSearch
         If ctrl.PopulateControls(4, " Purchase Bill Help", 1, Trim(StrDefText)) = True Then
             ctrl.ShowDialog()
         End If
+        ctrl.Dispose()
         Dim i As Integer
         Try
             If HelpDT.Rows.Count <> 0 Then
@@ -322,18 +323,19 @@ Partial Public Class clsGblSearch
         If ctrl.PopulateControls(1, " PO Receipt Help", 1, Trim(StrDefText), True) = True Then
             ctrl.ShowDialog()
         End If
+        ctrl.Dispose()
         Try
             If HelpDT.Rows.Count <> 0 Then
                 ELMEVEX_POReceiptHelp_New.Ret = True
                 ELMEVEX_POReceiptHelp_New.PO_Receipt_Id = Val(HelpDT.Rows(0)("PO_Receipt_Id"))
                 ELMEVEX_POReceiptHelp_New.PO_Receipt_No = Val(HelpDT.Rows(0)("PO_Receipt_No"))
                 ELMEVEX_POReceiptHelp_New.PO_Receipt_Date = Trim(HelpDT.Rows(0)("PO_Receipt_Date"))
-                ELMEVEX_POReceiptHelp_New.DC_No = Trim(HelpDT.Rows(0)("DC_NO"))
-                ELMEVEX_POReceiptHelp_New.DC_Date = Trim(HelpDT.Rows(0)("DC_Date"))
+                ELMEVEX_POReceiptHelp_New.DC_No = Trim(HelpDT.Rows(0)("DC_NO").ToString)
+                ELMEVEX_POReceiptHelp_New.DC_Date = Trim(HelpDT.Rows(0)("DC_Date").ToString)
                 ELMEVEX_POReceiptHelp_New.Supplier_Id = Val(HelpDT.Rows(0)("SUPPLIER_ID"))
                 ELMEVEX_POReceiptHelp_New.Supplier_Name = Trim(HelpDT.Rows(0)("Customer_NAME"))
                 ELMEVEX_POReceiptHelp_New.Supplier_Code = Val(HelpDT.Rows(0)("Customer_CODE"))
-                ELMEVEX_POReceiptHelp_New.Remarks = Trim(HelpDT.Rows(0)("REMARKS"))
+                ELMEVEX_POReceiptHelp_New.Remarks = Trim(HelpDT.Rows(0)("REMARKS").ToString)
                 ELMEVEX_POReceiptHelp_New.Total_Amount = Val(HelpDT.Rows(0)("TOTAL_AMOUNT"))
                 ELMEVEX_POReceiptHelp_New.Net_Amount = Val(HelpDT.Rows(0)("Net_Amount"))
                 ELMEVEX_POReceiptHelp_New.Update_Bill_Amount = Val(HelpDT.Rows(0)("Update_Bill_Amount"))
@@ -341,6 +343,7 @@ Partial Public Class clsGblSearch
                 ELMEVEX_POReceiptHelp_New.PurBill_Raised = Trim(HelpDT.Rows(0)("PurBill_Raised"))
             End If
         Catch ex As Exception
+            ELMEVEX_POReceiptHelp_New.Ret = False
             MsgBox(ex.ToString)
         End Try
 

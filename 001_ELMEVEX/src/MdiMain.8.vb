@@ -37,7 +37,7 @@ Partial Public Class MdiMain
                                         ' Tag is the button's key; it is overwritten with 0 once a
                                         ' right is denied, so a second pass over the same form no
                                         ' longer matches that button.
-                                        Select Case .Tag
+                                        Select Case Convert.ToString(.Tag)
                                             Case "Add"
                                                 If obj(4) <> "Y" Then
                                                     .Tag = 0
@@ -159,7 +159,7 @@ Partial Public Class MdiMain
         ' taken out of the user's own rights, so the user cannot see a menu the admin cannot see.
         If gblAdminUser = "N" Then
             Dim dsAdmin As DataSet = LoadUserDetails(GetAdminUser)
-            If dsAdmin.Tables.Count <> 0 Then
+            If dsAdmin.Tables.Count <> 0 AndAlso dsUserDtls.Tables.Count <> 0 Then
                 If dsAdmin.Tables(0).Rows.Count <> 0 Then
                     Dim lstdr As DataRow()
                     lstdr = dsAdmin.Tables(0).Select("Visible='N'")
@@ -390,7 +390,7 @@ Partial Public Class MdiMain
 
     ''' <summary>
     ''' A new form is created first only to read its Name. If a window of that name is already open
-    ''' it is restored instead, and the new instance is never shown, so each master screen has one
+    ''' it is restored instead, and the new instance is disposed unshown, so each master screen has one
     ''' open window. The same pattern is used by the master screens below.
     ''' </summary>
     Private Sub CategoryToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CategoryToolStripMenuItem.Click
@@ -404,6 +404,7 @@ Partial Public Class MdiMain
             objForm.Show()
         Else
             frm.WindowState = FormWindowState.Normal
+            objForm.Dispose()
         End If
     End Sub
 
@@ -417,6 +418,7 @@ Partial Public Class MdiMain
             objForm.Show()
         Else
             frm.WindowState = FormWindowState.Normal
+            objForm.Dispose()
         End If
     End Sub
 
@@ -430,6 +432,7 @@ Partial Public Class MdiMain
             objForm.Show()
         Else
             frm.WindowState = FormWindowState.Normal
+            objForm.Dispose()
         End If
     End Sub
 
@@ -443,6 +446,7 @@ Partial Public Class MdiMain
             objForm.Show()
         Else
             frm.WindowState = FormWindowState.Normal
+            objForm.Dispose()
         End If
     End Sub
 
@@ -456,6 +460,7 @@ Partial Public Class MdiMain
             objForm.Show()
         Else
             frm.WindowState = FormWindowState.Normal
+            objForm.Dispose()
         End If
     End Sub
 
@@ -469,6 +474,7 @@ Partial Public Class MdiMain
             objForm.Show()
         Else
             frm.WindowState = FormWindowState.Normal
+            objForm.Dispose()
         End If
     End Sub
 
@@ -482,6 +488,7 @@ Partial Public Class MdiMain
             objForm.Show()
         Else
             frm.WindowState = FormWindowState.Normal
+            objForm.Dispose()
         End If
     End Sub
 
@@ -495,6 +502,7 @@ Partial Public Class MdiMain
             objForm.Show()
         Else
             frm.WindowState = FormWindowState.Normal
+            objForm.Dispose()
         End If
     End Sub
 
@@ -508,6 +516,7 @@ Partial Public Class MdiMain
             objForm.Show()
         Else
             frm.WindowState = FormWindowState.Normal
+            objForm.Dispose()
         End If
     End Sub
 

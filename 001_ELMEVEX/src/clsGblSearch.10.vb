@@ -55,6 +55,7 @@ Partial Public Class clsGblSearch
         If frmH.PopulateControls(1, "Account Payment", 1, Trim(StrDefText)) = True Then
             frmH.ShowDialog()
         End If
+        frmH.Dispose()
         Try
             If HelpDT.Rows.Count <> 0 Then
                 Dim i As Integer
@@ -149,6 +150,7 @@ Partial Public Class clsGblSearch
         If frmH.PopulateControls(1, "Ledger Help", 1, Trim(StrDefText)) = True Then
             frmH.ShowDialog()
         End If
+        frmH.Dispose()
         Try
             If HelpDT.Rows.Count <> 0 Then
                 Dim i As Integer
@@ -251,6 +253,7 @@ Partial Public Class clsGblSearch
         If frmH.PopulateControls(3, "Ledger Help", 1, Trim(StrDefText)) = True Then
             frmH.ShowDialog()
         End If
+        frmH.Dispose()
         Try
             If HelpDT.Rows.Count <> 0 Then
                 Dim i As Integer
@@ -316,9 +319,9 @@ Partial Public Class clsGblSearch
         StrColCap(4) = "Total Pay"
         StrColCap(5) = "Bill No"
         StrColCap(6) = "BillNumber"
-        StrColName(7) = "BillDate"
-        StrColName(8) = "NetAmt"
-        StrColName(9) = "Already Paid"
+        StrColCap(7) = "BillDate"
+        StrColCap(8) = "NetAmt"
+        StrColCap(9) = "Already Paid"
 
         StrColWidth(0) = 0
         StrColWidth(1) = 300
@@ -341,22 +344,24 @@ Partial Public Class clsGblSearch
         If objHelp.PopulateControls(1, "Ledger Help", 1, Trim(StrDefText), True) = True Then
             objHelp.ShowDialog()
         End If
+        objHelp.Dispose()
         Try
             If HelpDT.Rows.Count <> 0 Then
                 [Ctype].Ret = True
                 [Ctype].Ledger_Id = Val(HelpDT.Rows(0).Item(0))
                 [Ctype].Customer_Name = Trim(HelpDT.Rows(0).Item(1))
-                [Ctype].PaymentReq_NO = Val(HelpDT.Rows(0).Item(2))
-                [Ctype].Remarks = Trim(HelpDT.Rows(0).Item(3))
-                [Ctype].TotalPay = Val(HelpDT.Rows(0).Item(4))
-                [Ctype].PurNo = Val(HelpDT.Rows(0).Item(5))
-                [Ctype].BillNo = Val(HelpDT.Rows(0).Item(6))
+                [Ctype].PaymentReq_NO = Val(HelpDT.Rows(0).Item(2) & "")
+                [Ctype].Remarks = Trim(HelpDT.Rows(0).Item(3) & "")
+                [Ctype].TotalPay = Val(HelpDT.Rows(0).Item(4) & "")
+                [Ctype].PurNo = Val(HelpDT.Rows(0).Item(5) & "")
+                [Ctype].BillNo = Val(HelpDT.Rows(0).Item(6) & "")
                 [Ctype].PurDate = Trim(HelpDT.Rows(0).Item(7))
-                [Ctype].NetAmt = Val(HelpDT.Rows(0).Item(8))
-                [Ctype].AlreadyPaid = Val(HelpDT.Rows(0).Item(9))
+                [Ctype].NetAmt = Val(HelpDT.Rows(0).Item(8) & "")
+                [Ctype].AlreadyPaid = Val(HelpDT.Rows(0).Item(9) & "")
             End If
         Catch ex As Exception
             MsgBox(ex.ToString)
+            [Ctype].Ret = False
             Exit Try
         End Try
         Return [Ctype]

@@ -86,6 +86,7 @@ Partial Public Class clsGblSearch
         If HelpDg.PopulateControls(DefaultID, "Account Receipt Help", 1, Trim(StrDefText), True) = True Then
             HelpDg.ShowDialog()
         End If
+        HelpDg.Dispose()
         Dim ELMEVEX_PaymentReceipt As ELMEVEX_PaymentReceiptType
         Try
             If HelpDT.Rows.Count <> 0 Then
@@ -96,23 +97,24 @@ Partial Public Class clsGblSearch
                 ELMEVEX_PaymentReceipt.Customer_Name = Trim(HelpDT.Rows(0)("Customer_Name"))
                 ELMEVEX_PaymentReceipt.Mode_Of_Payment = Trim(HelpDT.Rows(0)("Mode_Of_Payment"))
                 ELMEVEX_PaymentReceipt.Payment_Receipt_Amount = Val(HelpDT.Rows(0)("Payment_Receipt_Amount"))
-                ELMEVEX_PaymentReceipt.Mode_Of_Payment_No = Trim(HelpDT.Rows(0)("Mode_Of_Payment_No"))
-                ELMEVEX_PaymentReceipt.Mode_Of_Payment_Date = Trim(HelpDT.Rows(0)(8))
-                ELMEVEX_PaymentReceipt.Bank_Name = Trim(HelpDT.Rows(0)("Bank_Name"))
+                ELMEVEX_PaymentReceipt.Mode_Of_Payment_No = Trim(HelpDT.Rows(0)("Mode_Of_Payment_No").ToString)
+                ELMEVEX_PaymentReceipt.Mode_Of_Payment_Date = Trim(HelpDT.Rows(0)(8).ToString)
+                ELMEVEX_PaymentReceipt.Bank_Name = Trim(HelpDT.Rows(0)("Bank_Name").ToString)
                 ELMEVEX_PaymentReceipt.Deposit_Bank_Id = Val(HelpDT.Rows(0)("Deposit_Bank_Id"))
-                ELMEVEX_PaymentReceipt.Remarks = Trim(HelpDT.Rows(0)("Remarks"))
+                ELMEVEX_PaymentReceipt.Remarks = Trim(HelpDT.Rows(0)("Remarks").ToString)
                 ELMEVEX_PaymentReceipt.Type = Trim(HelpDT.Rows(0)("Type"))
                 ELMEVEX_PaymentReceipt.AgainstBill = HelpDT.Rows(0)("AgainstBill")
-                ELMEVEX_PaymentReceipt.Prefix = Trim(HelpDT.Rows(0)("Prefix"))
+                ELMEVEX_PaymentReceipt.Prefix = Trim(HelpDT.Rows(0)("Prefix").ToString)
                 ELMEVEX_PaymentReceipt.Branch_Id = Val(HelpDT.Rows(0)("Branch_Id"))
                 ELMEVEX_PaymentReceipt.Branch_Name = Trim(HelpDT.Rows(0)("Branch_Name"))
-                ELMEVEX_PaymentReceipt.Pdc = Trim(HelpDT.Rows(0)("Pdc"))
+                ELMEVEX_PaymentReceipt.Pdc = Trim(HelpDT.Rows(0)("Pdc").ToString)
                 ELMEVEX_PaymentReceipt.Paymode = Trim(HelpDT.Rows(0)("Paymode"))
-                ELMEVEX_PaymentReceipt.PdcDate = Trim(HelpDT.Rows(0)(17))
-                ELMEVEX_PaymentReceipt.UpdatedinTally = Trim(HelpDT.Rows(0)("Updated_In_Tally"))
+                ELMEVEX_PaymentReceipt.PdcDate = Trim(HelpDT.Rows(0)(17).ToString)
+                ELMEVEX_PaymentReceipt.UpdatedinTally = Trim(HelpDT.Rows(0)("Updated_In_Tally").ToString)
                 ELMEVEX_PaymentReceipt.Fiscal_Year = Trim(HelpDT.Rows(0)("Fiscal_Year"))
             End If
         Catch ex As Exception
+            ELMEVEX_PaymentReceipt.Ret = False
             MsgBox(ex.ToString)
         End Try
 
@@ -165,6 +167,7 @@ Partial Public Class clsGblSearch
         If HelpDg.PopulateControls(DefaultID, "Material Transfer Help ", 1, Trim(StrDefText), True) = True Then
             HelpDg.ShowDialog()
         End If
+        HelpDg.Dispose()
 
 
         Try
@@ -180,6 +183,7 @@ Partial Public Class clsGblSearch
 
             End If
         Catch ex As Exception
+            ELMEVEX_MaterialTransfer.Ret = False
             MsgBox(ex.ToString)
         End Try
 
@@ -234,7 +238,7 @@ Partial Public Class clsGblSearch
         StrColWidth(11) = 0
 
         HelpQry = " select MTH.Mt_Return_Id,MTH.Tr_No,MTH.FromBranch_Id,Branch_Name,Convert(varchar(10),MTH.Tr_Date,103) as Tr_Date,BRH.Mtr_No,Convert(varchar(10),BRH.Mtr_Date,103) as Mtr_Date, " & _
-                  " MTH.Remarks,BRH.Return_Id,isnull(CM.WareHouse_Name,'') as WareHouse_Name,isnull(MTH.WareHouse_Id,0) as WareHouse_Id,CMM.WareHouse_Name as FromWareHouse_Name from ELMEVEX_MaterialTransfer_Header as MTH" & _
+                  " isnull(MTH.Remarks,'') as Remarks,BRH.Return_Id,isnull(CM.WareHouse_Name,'') as WareHouse_Name,isnull(MTH.WareHouse_Id,0) as WareHouse_Id,isnull(CMM.WareHouse_Name,'') as FromWareHouse_Name from ELMEVEX_MaterialTransfer_Header as MTH" & _
                   " left outer join ELMEVEX_COMPANY_WAREHOUSE CM on CM.WareHouse_Id=MTH.WareHouse_Id left outer join ELMEVEX_COMPANY_WAREHOUSE as  CMM" & _
                   " on FromBranch_id = CMM.WareHouse_Id,ELMEVEX_BrachReturn_Header as BRH,ELMEVEX_COMPANY_BRANCH as BM" & _
                   " where  MTH.MTR_No = BRH.Return_Id and MTH.Branch_Id =BM.Branch_Id"
@@ -247,6 +251,7 @@ Partial Public Class clsGblSearch
         If HelpDg.PopulateControls(DefaultID, "Item Transfer Receipt Help ", 1, Trim(StrDefText), True) = True Then
             HelpDg.ShowDialog()
         End If
+        HelpDg.Dispose()
 
 
         Try
@@ -266,6 +271,7 @@ Partial Public Class clsGblSearch
                 ELMEVEX_MaterialTransfer.FromWareHouse_Name = Trim(HelpDT.Rows(0)(11))
             End If
         Catch ex As Exception
+            ELMEVEX_MaterialTransfer.Ret = False
             MsgBox(ex.ToString)
         End Try
 
@@ -320,6 +326,7 @@ Partial Public Class clsGblSearch
         If HelpDg.PopulateControls(DefaultID, "Contra Help", 1, Trim(StrDefText), True) = True Then
             HelpDg.ShowDialog()
         End If
+        HelpDg.Dispose()
         Try
             If HelpDT.Rows.Count <> 0 Then
                 ELMEVEX_Contra.Ret = 1
@@ -330,9 +337,10 @@ Partial Public Class clsGblSearch
                 ELMEVEX_Contra.BankId = Val(HelpDT.Rows(0)("BankId"))
                 ELMEVEX_Contra.Bank = Trim(HelpDT.Rows(0)("Customer_Name"))
                 ELMEVEX_Contra.TotalAmount = Val(HelpDT.Rows(0)("TotalAmount"))
-                ELMEVEX_Contra.Narration = Trim(HelpDT.Rows(0)("Narration"))
+                ELMEVEX_Contra.Narration = Trim(HelpDT.Rows(0)("Narration").ToString)
             End If
         Catch ex As Exception
+            ELMEVEX_Contra.Ret = False
             MsgBox(ex.ToString)
         End Try
 

@@ -47,6 +47,7 @@ Partial Public Class clsGblSearch
         If frmh.PopulateControls(1, " Order Help", 1, Trim(StrDefText), True) Then
             frmh.ShowDialog()
         End If
+        frmh.Dispose()
         Try
             If HelpDT.Rows.Count Then
                 soh.Ret = True
@@ -55,12 +56,13 @@ Partial Public Class clsGblSearch
                 soh.Order_Date = Trim(HelpDT.Rows(0)("Order_Date"))
                 soh.Customer_Id = Val(HelpDT.Rows(0)("Customer_Id"))
                 soh.Customer_Name = Trim(HelpDT.Rows(0)("Customer_Name"))
-                soh.Customer_Code = Val(HelpDT.Rows(0)("Customer_Code"))
-                soh.Cust_PO_Ref = Trim(HelpDT.Rows(0)("PO_Order_Ref_No"))
-                soh.Cust_PO_Ref_dt = Trim(HelpDT.Rows(0)("PO_Order_Ref_Date"))
+                soh.Customer_Code = Trim(HelpDT.Rows(0)("Customer_Code"))
+                soh.Cust_PO_Ref = Trim(HelpDT.Rows(0)("PO_Order_Ref_No").ToString)
+                soh.Cust_PO_Ref_dt = Trim(HelpDT.Rows(0)("PO_Order_Ref_Date").ToString)
 
             End If
         Catch ex As Exception
+            soh.Ret = False
             MsgBox(ex.ToString)
         End Try
         ELMEVEX_DC_Order_NoHelp = soh
@@ -131,6 +133,7 @@ Partial Public Class clsGblSearch
         If frmh.PopulateControls(1, " Order Help", 1, Trim(StrDefText)) Then
             frmh.ShowDialog()
         End If
+        frmh.Dispose()
         Try
             If HelpDT.Rows.Count Then
                 ReDim som.Order_Id(HelpDT.Rows.Count - 1)
@@ -230,6 +233,7 @@ Partial Public Class clsGblSearch
         If frmh.PopulateControls(1, " Sales Bill Help", 1, Trim(StrDefText)) Then
             frmh.ShowDialog()
         End If
+        frmh.Dispose()
         Try
             If HelpDT.Rows.Count Then
                 ReDim som.Sales_Bill_Id(HelpDT.Rows.Count - 1)
@@ -332,6 +336,7 @@ Partial Public Class clsGblSearch
         Dim frmh As New frmHelpmulti
 
         If frmh.PopulateControls(3, " Product Help", 1, Trim(StrDefText)) Then frmh.ShowDialog()
+        frmh.Dispose()
         Try
             If HelpDT.Rows.Count Then
                 ReDim pd.Category_Id(HelpDT.Rows.Count - 1)

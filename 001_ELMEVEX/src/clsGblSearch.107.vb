@@ -107,40 +107,42 @@ Partial Public Class clsGblSearch
         If Frm.PopulateControls(1, "Sales Man Commission Help", 1, Trim(StrDefText), True) Then
             Frm.ShowDialog()
         End If
+        Frm.Dispose()
 
         Try
             If HelpDT.Rows.Count <> 0 Then
                 ELMEVEX.Ret = True
                 ELMEVEX.User_Id = Val(HelpDT.Rows(0).Item(0))
                 ELMEVEX.User_Name = Trim(HelpDT.Rows(0).Item(1))
-                ELMEVEX.COMMISSION_ID = Val(HelpDT.Rows(0).Item(2))
+                ELMEVEX.COMMISSION_ID = Val(HelpDT.Rows(0).Item(2) & "")
                 ELMEVEX.SALES_MAN_ID = Val(HelpDT.Rows(0).Item(3))
-                ELMEVEX.YEAR = Trim(HelpDT.Rows(0).Item(4))
-                ELMEVEX.COMMISSION_BY = Trim(HelpDT.Rows(0).Item(5))
-                ELMEVEX.COMMISSION_PERCENTAGE = Val(HelpDT.Rows(0).Item(6))
-                ELMEVEX.COMMISSION_AMOUNT = Val(HelpDT.Rows(0).Item(7))
-                ELMEVEX.MONTHLY_TARGET_JAN = Val(HelpDT.Rows(0).Item(8))
-                ELMEVEX.MONTHLY_TARGET_FEB = Val(HelpDT.Rows(0).Item(9))
-                ELMEVEX.MONTHLY_TARGET_MAR = Val(HelpDT.Rows(0).Item(10))
-                ELMEVEX.MONTHLY_TARGET_APR = Val(HelpDT.Rows(0).Item(11))
-                ELMEVEX.MONTHLY_TARGET_MAY = Val(HelpDT.Rows(0).Item(12))
-                ELMEVEX.MONTHLY_TARGET_JUN = Val(HelpDT.Rows(0).Item(13))
-                ELMEVEX.MONTHLY_TARGET_JUL = Val(HelpDT.Rows(0).Item(14))
-                ELMEVEX.MONTHLY_TARGET_AUG = Val(HelpDT.Rows(0).Item(15))
-                ELMEVEX.MONTHLY_TARGET_SEP = Val(HelpDT.Rows(0).Item(16))
-                ELMEVEX.MONTHLY_TARGET_OCT = Val(HelpDT.Rows(0).Item(17))
-                ELMEVEX.MONTHLY_TARGET_NOV = Val(HelpDT.Rows(0).Item(18))
-                ELMEVEX.MONTHLY_TARGET_DEC = Val(HelpDT.Rows(0).Item(19))
-                ELMEVEX.QUARTERLY_TARGET_ONE = Val(HelpDT.Rows(0).Item(20))
-                ELMEVEX.QUARTERLY_TARGET_TWO = Val(HelpDT.Rows(0).Item(21))
-                ELMEVEX.QUARTERLY_TARGET_THREE = Val(HelpDT.Rows(0).Item(22))
-                ELMEVEX.QUARTERLY_TARGET_FOUR = Val(HelpDT.Rows(0).Item(23))
-                ELMEVEX.HALF_TARGET_ONE = Val(HelpDT.Rows(0).Item(24))
-                ELMEVEX.HALF_TARGET_TWO = Val(HelpDT.Rows(0).Item(25))
-                ELMEVEX.YEARLY_TARGET = Val(HelpDT.Rows(0).Item(26))
-                ELMEVEX.User_Code = Trim(HelpDT.Rows(0).Item(27))
+                ELMEVEX.YEAR = Trim(HelpDT.Rows(0).Item(4) & "")
+                ELMEVEX.COMMISSION_BY = Trim(HelpDT.Rows(0).Item(5) & "")
+                ELMEVEX.COMMISSION_PERCENTAGE = Val(HelpDT.Rows(0).Item(6) & "")
+                ELMEVEX.COMMISSION_AMOUNT = Val(HelpDT.Rows(0).Item(7) & "")
+                ELMEVEX.MONTHLY_TARGET_JAN = Val(HelpDT.Rows(0).Item(8) & "")
+                ELMEVEX.MONTHLY_TARGET_FEB = Val(HelpDT.Rows(0).Item(9) & "")
+                ELMEVEX.MONTHLY_TARGET_MAR = Val(HelpDT.Rows(0).Item(10) & "")
+                ELMEVEX.MONTHLY_TARGET_APR = Val(HelpDT.Rows(0).Item(11) & "")
+                ELMEVEX.MONTHLY_TARGET_MAY = Val(HelpDT.Rows(0).Item(12) & "")
+                ELMEVEX.MONTHLY_TARGET_JUN = Val(HelpDT.Rows(0).Item(13) & "")
+                ELMEVEX.MONTHLY_TARGET_JUL = Val(HelpDT.Rows(0).Item(14) & "")
+                ELMEVEX.MONTHLY_TARGET_AUG = Val(HelpDT.Rows(0).Item(15) & "")
+                ELMEVEX.MONTHLY_TARGET_SEP = Val(HelpDT.Rows(0).Item(16) & "")
+                ELMEVEX.MONTHLY_TARGET_OCT = Val(HelpDT.Rows(0).Item(17) & "")
+                ELMEVEX.MONTHLY_TARGET_NOV = Val(HelpDT.Rows(0).Item(18) & "")
+                ELMEVEX.MONTHLY_TARGET_DEC = Val(HelpDT.Rows(0).Item(19) & "")
+                ELMEVEX.QUARTERLY_TARGET_ONE = Val(HelpDT.Rows(0).Item(20) & "")
+                ELMEVEX.QUARTERLY_TARGET_TWO = Val(HelpDT.Rows(0).Item(21) & "")
+                ELMEVEX.QUARTERLY_TARGET_THREE = Val(HelpDT.Rows(0).Item(22) & "")
+                ELMEVEX.QUARTERLY_TARGET_FOUR = Val(HelpDT.Rows(0).Item(23) & "")
+                ELMEVEX.HALF_TARGET_ONE = Val(HelpDT.Rows(0).Item(24) & "")
+                ELMEVEX.HALF_TARGET_TWO = Val(HelpDT.Rows(0).Item(25) & "")
+                ELMEVEX.YEARLY_TARGET = Val(HelpDT.Rows(0).Item(26) & "")
+                ELMEVEX.User_Code = Trim(HelpDT.Rows(0).Item(27) & "")
             End If
         Catch ex As Exception
+            ELMEVEX.Ret = False
             MsgBox(ex.ToString)
         End Try
 
@@ -175,6 +177,7 @@ Partial Public Class clsGblSearch
         If Frm.PopulateControls(1, "Category Help", 1, Trim(StrDefText), True) Then
             Frm.ShowDialog()
         End If
+        Frm.Dispose()
 
         Try
             If HelpDT.Rows.Count <> 0 Then
@@ -184,6 +187,7 @@ Partial Public Class clsGblSearch
                 ELMEVEX.Active = Trim(HelpDT.Rows(0).Item("Active"))
             End If
         Catch ex As Exception
+            ELMEVEX.Ret = False
             MsgBox(ex.ToString)
         End Try
 
@@ -216,6 +220,7 @@ Partial Public Class clsGblSearch
         If Frm.PopulateControls(1, "Product Help", 1, Trim(StrDefText)) Then
             Frm.ShowDialog()
         End If
+        Frm.Dispose()
 
         Try
             If HelpDT.Rows.Count <> 0 Then
@@ -260,6 +265,7 @@ Partial Public Class clsGblSearch
         If Frm.PopulateControls(1, "Product Help", 1, Trim(StrDefText), True) Then
             Frm.ShowDialog()
         End If
+        Frm.Dispose()
 
         Try
             If HelpDT.Rows.Count <> 0 Then
@@ -269,6 +275,7 @@ Partial Public Class clsGblSearch
                 ELMEVEX.Active = Trim(HelpDT.Rows(0).Item("Active"))
             End If
         Catch ex As Exception
+            ELMEVEX.Ret = False
             MsgBox(ex.ToString)
         End Try
 
@@ -297,6 +304,7 @@ Partial Public Class clsGblSearch
         If Frm.PopulateControls(0, "VAT Help", 1, Trim(StrDefText), True) Then
             Frm.ShowDialog()
         End If
+        Frm.Dispose()
 
         Try
             If HelpDT.Rows.Count <> 0 Then
@@ -306,6 +314,7 @@ Partial Public Class clsGblSearch
                 State.Tax_Percentage = Trim(HelpDT.Rows(0).Item("Tax_Percentage"))
             End If
         Catch ex As Exception
+            State.Ret = False
             MsgBox(ex.ToString)
         End Try
 
@@ -335,6 +344,7 @@ Partial Public Class clsGblSearch
         If Frm.PopulateControls(1, "GST Help", 1, Trim(StrDefText), True) Then
             Frm.ShowDialog()
         End If
+        Frm.Dispose()
 
         Try
             If HelpDT.Rows.Count <> 0 Then
@@ -344,6 +354,7 @@ Partial Public Class clsGblSearch
                 State.Tax_Percentage = Trim(HelpDT.Rows(0).Item("Tax_Percentage"))
             End If
         Catch ex As Exception
+            State.Ret = False
             MsgBox(ex.ToString)
         End Try
 
@@ -393,6 +404,7 @@ Partial Public Class clsGblSearch
         If Frm.PopulateControls(2, "Serial Number Help", 1, Trim(StrDefText)) Then
             Frm.ShowDialog()
         End If
+        Frm.Dispose()
 
         Try
             If HelpDT.Rows.Count <> 0 Then
@@ -406,16 +418,17 @@ Partial Public Class clsGblSearch
                 ReDim ELMEVEX.[Type](rowcnt)
                 ELMEVEX.Ret = True
                 For i As Integer = 0 To rowcnt
-                    ELMEVEX.SerialId(i) = Val(HelpDT.Rows(i).Item("SerialId"))
-                    ELMEVEX.ProductId(i) = Val(HelpDT.Rows(i).Item("ProductId"))
-                    ELMEVEX.SerialNo(i) = Trim(HelpDT.Rows(i).Item("SerialNo"))
-                    ELMEVEX.BranchId(i) = Trim(HelpDT.Rows(i).Item("BranchId"))
-                    ELMEVEX.SlDate(i) = Trim(HelpDT.Rows(i).Item("SerialDate"))
-                    ELMEVEX.ExpDate(i) = Trim(HelpDT.Rows(i).Item("ExpiryDate"))
-                    ELMEVEX.[Type](i) = Trim(HelpDT.Rows(i).Item("Type"))
+                    ELMEVEX.SerialId(i) = Val(HelpDT.Rows(i).Item("SerialId") & "")
+                    ELMEVEX.ProductId(i) = Val(HelpDT.Rows(i).Item("ProductId") & "")
+                    ELMEVEX.SerialNo(i) = Trim(HelpDT.Rows(i).Item("SerialNo") & "")
+                    ELMEVEX.BranchId(i) = Val(HelpDT.Rows(i).Item("BranchId") & "")
+                    ELMEVEX.SlDate(i) = Trim(HelpDT.Rows(i).Item("SerialDate") & "")
+                    ELMEVEX.ExpDate(i) = Trim(HelpDT.Rows(i).Item("ExpiryDate") & "")
+                    ELMEVEX.[Type](i) = Trim(HelpDT.Rows(i).Item("Type") & "")
                 Next
             End If
         Catch ex As Exception
+            ELMEVEX.Ret = False
             MsgBox(ex.ToString)
         End Try
 

@@ -62,13 +62,14 @@ Partial Public Class clsGblSearch
         If StrDefText.Length > 0 Then HelpQry &= " and SerialNo like '" & Replace(Trim(StrDefText), "'", "''") & "%' "
         Dim frmObj As New frmHelp
         If frmObj.PopulateControls(2, "Serial Number Help", 1, Trim(StrDefText), True) Then frmObj.ShowDialog()
+        frmObj.Dispose()
         Try
             ' HelpDT is read whether or not the dialog was shown. When PopulateControls returns
             ' False, the result comes from whatever rows HelpDT already holds.
             If HelpDT.Rows.Count <> 0 Then
                 ' Ret turns True before the fields are copied. A NULL in any column passed to Trim
-                ' cannot convert to String and throws. The catch then shows the message and
-                ' returns with Ret True and the later fields unset.
+                ' without ToString cannot convert to String and throws. The catch then shows the
+                ' message and returns with Ret False.
                 ELMEVEX_SerialNo_Help.Ret = True
 
                 ' Only the first row is copied, even when HelpDT holds several.
@@ -77,7 +78,7 @@ Partial Public Class clsGblSearch
                 ELMEVEX_SerialNo_Help.SerialNo = Trim(HelpDT.Rows(0)("SerialNo"))
                 ELMEVEX_SerialNo_Help.BranchId = Trim(HelpDT.Rows(0)("BranchId"))
                 ELMEVEX_SerialNo_Help.SlDate = Trim(HelpDT.Rows(0)("SerialDate"))
-                ELMEVEX_SerialNo_Help.ExpDate = Trim(HelpDT.Rows(0)("ExpiryDate"))
+                ELMEVEX_SerialNo_Help.ExpDate = Trim(HelpDT.Rows(0)("ExpiryDate").ToString)
                 ELMEVEX_SerialNo_Help.Type = Trim(HelpDT.Rows(0)("Type"))
                 ELMEVEX_SerialNo_Help.Product_Details_Description = Trim(HelpDT.Rows(0)("Product_Details_Description"))
                 ELMEVEX_SerialNo_Help.Category_Description = Trim(HelpDT.Rows(0)("Category_Description"))
@@ -85,8 +86,8 @@ Partial Public Class clsGblSearch
                 ELMEVEX_SerialNo_Help.ItemCode = Trim(HelpDT.Rows(0)("ItemCode"))
             End If
         Catch ex As Exception
-            ' ex.ToString shows the full exception with its stack trace. The function still
-            ' returns whatever was assigned before the failure.
+            ELMEVEX_SerialNo_Help.Ret = False
+            ' ex.ToString shows the full exception with its stack trace.
             MsgBox(ex.ToString)
         End Try
     End Function
@@ -125,6 +126,7 @@ Partial Public Class clsGblSearch
         If StrDefText.Length > 0 Then HelpQry &= " and SerialNo like '" & Replace(Trim(StrDefText), "'", "''") & "%' "
         Dim frmObj As New frmHelpmulti
         If frmObj.PopulateControls(2, "Serial Number Help", 1, Trim(StrDefText)) Then frmObj.ShowDialog()
+        frmObj.Dispose()
         Try
             If HelpDT.Rows.Count <> 0 Then
                 Dim i As Integer
@@ -148,11 +150,12 @@ Partial Public Class clsGblSearch
                     ELMEVEX_DCReturn_multi.SerialNo(j) = Trim(HelpDT.Rows(j)("SerialNo"))
                     ELMEVEX_DCReturn_multi.BranchId(j) = Trim(HelpDT.Rows(j)("BranchId"))
                     ELMEVEX_DCReturn_multi.SlDate(j) = Trim(HelpDT.Rows(j)("SerialDate"))
-                    ELMEVEX_DCReturn_multi.ExpDate(j) = Trim(HelpDT.Rows(j)("ExpiryDate"))
+                    ELMEVEX_DCReturn_multi.ExpDate(j) = Trim(HelpDT.Rows(j)("ExpiryDate").ToString)
                     ELMEVEX_DCReturn_multi.Type(j) = Trim(HelpDT.Rows(j)("Type"))
                 Next
             End If
         Catch ex As Exception
+            ELMEVEX_DCReturn_multi.Ret = False
             MsgBox(ex.ToString)
         End Try
     End Function
@@ -194,6 +197,7 @@ Partial Public Class clsGblSearch
         If StrDefText.Length > 0 Then HelpQry &= " and SerialNo like '" & Replace(Trim(StrDefText), "'", "''") & "%' "
         Dim frmObj As New frmHelpmulti
         If frmObj.PopulateControls(2, "Serial Number Help", 1, Trim(StrDefText)) Then frmObj.ShowDialog()
+        frmObj.Dispose()
         Try
             ' Sizing and copying work as in ELMEVEX_DCReturn_multi: the arrays get one entry per
             ' HelpDT row.
@@ -214,11 +218,12 @@ Partial Public Class clsGblSearch
                     ELMEVEX_Sales_DCSerial_multi.SerialNo(j) = Trim(HelpDT.Rows(j)("SerialNo"))
                     ELMEVEX_Sales_DCSerial_multi.BranchId(j) = Trim(HelpDT.Rows(j)("BranchId"))
                     ELMEVEX_Sales_DCSerial_multi.SlDate(j) = Trim(HelpDT.Rows(j)("SerialDate"))
-                    ELMEVEX_Sales_DCSerial_multi.ExpDate(j) = Trim(HelpDT.Rows(j)("ExpiryDate"))
+                    ELMEVEX_Sales_DCSerial_multi.ExpDate(j) = Trim(HelpDT.Rows(j)("ExpiryDate").ToString)
                     ELMEVEX_Sales_DCSerial_multi.Type(j) = Trim(HelpDT.Rows(j)("Type"))
                 Next
             End If
         Catch ex As Exception
+            ELMEVEX_Sales_DCSerial_multi.Ret = False
             MsgBox(ex.ToString)
         End Try
     End Function
@@ -258,6 +263,7 @@ Partial Public Class clsGblSearch
         If StrDefText.Length > 0 Then HelpQry &= " and SerialNo like '" & Replace(Trim(StrDefText), "'", "''") & "%' "
         Dim frmObj As New frmHelpmulti
         If frmObj.PopulateControls(2, "Serial Number Help", 1, Trim(StrDefText)) Then frmObj.ShowDialog()
+        frmObj.Dispose()
         Try
             ' Sizing and copying work as in ELMEVEX_DCReturn_multi: the arrays get one entry per
             ' HelpDT row.
@@ -278,11 +284,12 @@ Partial Public Class clsGblSearch
                     ELMEVEX_SuppilerReturn_multi.SerialNo(j) = Trim(HelpDT.Rows(j)("SerialNo"))
                     ELMEVEX_SuppilerReturn_multi.BranchId(j) = Trim(HelpDT.Rows(j)("BranchId"))
                     ELMEVEX_SuppilerReturn_multi.SlDate(j) = Trim(HelpDT.Rows(j)("SerialDate"))
-                    ELMEVEX_SuppilerReturn_multi.ExpDate(j) = Trim(HelpDT.Rows(j)("ExpiryDate"))
+                    ELMEVEX_SuppilerReturn_multi.ExpDate(j) = Trim(HelpDT.Rows(j)("ExpiryDate").ToString)
                     ELMEVEX_SuppilerReturn_multi.Type(j) = Trim(HelpDT.Rows(j)("Type"))
                 Next
             End If
         Catch ex As Exception
+            ELMEVEX_SuppilerReturn_multi.Ret = False
             MsgBox(ex.ToString)
         End Try
     End Function
@@ -322,6 +329,7 @@ Partial Public Class clsGblSearch
         If StrDefText.Length > 0 Then HelpQry &= " and SerialNo like '" & Replace(Trim(StrDefText), "'", "''") & "%' "
         Dim frmObj As New frmHelpmulti
         If frmObj.PopulateControls(2, "Serial Number Help", 1, Trim(StrDefText)) Then frmObj.ShowDialog()
+        frmObj.Dispose()
         Try
             ' Sizing and copying work as in ELMEVEX_DCReturn_multi: the arrays get one entry per
             ' HelpDT row.
@@ -342,11 +350,12 @@ Partial Public Class clsGblSearch
                     ELMEVEX_ItemReturnFromCust_multi.SerialNo(j) = Trim(HelpDT.Rows(j)("SerialNo"))
                     ELMEVEX_ItemReturnFromCust_multi.BranchId(j) = Trim(HelpDT.Rows(j)("BranchId"))
                     ELMEVEX_ItemReturnFromCust_multi.SlDate(j) = Trim(HelpDT.Rows(j)("SerialDate"))
-                    ELMEVEX_ItemReturnFromCust_multi.ExpDate(j) = Trim(HelpDT.Rows(j)("ExpiryDate"))
+                    ELMEVEX_ItemReturnFromCust_multi.ExpDate(j) = Trim(HelpDT.Rows(j)("ExpiryDate").ToString)
                     ELMEVEX_ItemReturnFromCust_multi.Type(j) = Trim(HelpDT.Rows(j)("Type"))
                 Next
             End If
         Catch ex As Exception
+            ELMEVEX_ItemReturnFromCust_multi.Ret = False
             MsgBox(ex.ToString)
         End Try
     End Function
@@ -392,6 +401,7 @@ Partial Public Class clsGblSearch
         If StrDefText.Length > 0 Then HelpQry &= " and SD.SerialNo like '" & Replace(Trim(StrDefText), "'", "''") & "%' "
         Dim frmObj As New frmHelpmulti
         If frmObj.PopulateControls(2, "Serial Number Help", 1, Trim(StrDefText)) Then frmObj.ShowDialog()
+        frmObj.Dispose()
         Try
             ' Sizing and copying work as in ELMEVEX_DCReturn_multi, plus a TransferId array of
             ' the same length.
@@ -415,7 +425,7 @@ Partial Public Class clsGblSearch
                     ELMEVEX_MTReceipt_multi.SerialNo(j) = Trim(HelpDT.Rows(j)("SerialNo"))
                     ELMEVEX_MTReceipt_multi.BranchId(j) = Trim(HelpDT.Rows(j)("BranchId"))
                     ELMEVEX_MTReceipt_multi.SerialDate(j) = Trim(HelpDT.Rows(j)("SerialDate"))
-                    ELMEVEX_MTReceipt_multi.ExpiryDate(j) = Trim(HelpDT.Rows(j)("ExpiryDate"))
+                    ELMEVEX_MTReceipt_multi.ExpiryDate(j) = Trim(HelpDT.Rows(j)("ExpiryDate").ToString)
                     ELMEVEX_MTReceipt_multi.Type(j) = Trim(HelpDT.Rows(j)("Type"))
                     ' TransferId is stored as trimmed text, so a NULL here throws like the other
                     ' Trim columns.
@@ -423,6 +433,7 @@ Partial Public Class clsGblSearch
                 Next
             End If
         Catch ex As Exception
+            ELMEVEX_MTReceipt_multi.Ret = False
             MsgBox(ex.ToString)
         End Try
     End Function

@@ -33,6 +33,7 @@ Partial Public Class clsGblSearch
         Dim ItemdetailsStruct As New ELMEVEX_ProductDetailsType
         Dim frmobj_Help As New frmHelp
         If frmobj_Help.PopulateControls(1, "Product Details Help", 1, Trim(StrDefText), True) = True Then frmobj_Help.ShowDialog()
+        frmobj_Help.Dispose()
         Try
             If HelpDT.Rows.Count <> 0 Then
                 ItemdetailsStruct.Ret = True
@@ -47,6 +48,7 @@ Partial Public Class clsGblSearch
                 ItemdetailsStruct.Sec_Purchase_Rate = Trim(HelpDT.Rows(0)("Sec_Purchase_Rate")) : ItemdetailsStruct.Snd_UOM = Val(HelpDT.Rows(0)("Snd_UOM")) : ItemdetailsStruct.SUOM_Description = Trim(HelpDT.Rows(0)("SUOM_Description"))
             End If
         Catch ex As Exception
+            ItemdetailsStruct.Ret = False
             MsgBox(ex.ToString)
         End Try
 
@@ -85,6 +87,7 @@ Partial Public Class clsGblSearch
         Dim ItemdetailsStruct As New ELMEVEX_ProductDetailsType
         Dim frmobj_Help As New frmHelp
         If frmobj_Help.PopulateControls(18, "Product Details Help", 1, Trim(StrDefText), True) = True Then frmobj_Help.ShowDialog()
+        frmobj_Help.Dispose()
         Try
             If HelpDT.Rows.Count <> 0 Then
                 ItemdetailsStruct.Ret = True
@@ -99,6 +102,7 @@ Partial Public Class clsGblSearch
                 ItemdetailsStruct.Sec_Purchase_Rate = Trim(HelpDT.Rows(0)("Sec_Purchase_Rate")) : ItemdetailsStruct.Snd_UOM = Val(HelpDT.Rows(0)("Snd_UOM")) : ItemdetailsStruct.SUOM_Description = Trim(HelpDT.Rows(0)("SUOM_Description"))
             End If
         Catch ex As Exception
+            ItemdetailsStruct.Ret = False
             MsgBox(ex.ToString)
         End Try
 

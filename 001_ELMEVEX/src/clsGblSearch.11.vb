@@ -43,6 +43,7 @@ Partial Public Class clsGblSearch
         Dim RetTop As New ELMEVEX_ColdCallType
         Dim Help As New frmHelp
         If Help.PopulateControls(5, "Cold Call Help", 1, Trim(StrDefText), True) = True Then Help.ShowDialog()
+        Help.Dispose()
         Try
             If HelpDT.Rows.Count <> 0 Then
                 RetTop.Ret = True
@@ -51,26 +52,27 @@ Partial Public Class clsGblSearch
                 RetTop.COMPANY_ID = Trim(HelpDT.Rows(0)("COMPANY_ID"))
                 RetTop.BRANCH_ID = Trim(HelpDT.Rows(0)("BRANCH_ID"))
                 RetTop.CUSTOMER_NAME = Trim(HelpDT.Rows(0)("CUSTOMER_NAME"))
-                RetTop.CONTACT_PERSON = Trim(HelpDT.Rows(0)(5))
-                RetTop.ADDRESS1 = Trim(HelpDT.Rows(0)("ADDRESS1"))
-                RetTop.ADDRESS2 = Trim(HelpDT.Rows(0)("ADDRESS2"))
-                RetTop.PINCODE = Trim(HelpDT.Rows(0)("PINCODE"))
-                RetTop.CITY = Trim(HelpDT.Rows(0)("CITY"))
+                RetTop.CONTACT_PERSON = Trim(HelpDT.Rows(0)(5) & "")
+                RetTop.ADDRESS1 = Trim(HelpDT.Rows(0)("ADDRESS1") & "")
+                RetTop.ADDRESS2 = Trim(HelpDT.Rows(0)("ADDRESS2") & "")
+                RetTop.PINCODE = Trim(HelpDT.Rows(0)("PINCODE") & "")
+                RetTop.CITY = Trim(HelpDT.Rows(0)("CITY") & "")
                 RetTop.STATE_ID = Trim(HelpDT.Rows(0)("STATE_ID"))
-                RetTop.STATE_CODE = Trim(HelpDT.Rows(0)("STATE_CODE"))
-                RetTop.STATE_NAME = Trim(HelpDT.Rows(0)("STATE_NAME"))
-                RetTop.COUNTRY = Trim(HelpDT.Rows(0)("COUNTRY"))
-                RetTop.EMAIL_ID = Trim(HelpDT.Rows(0)("EMAIL_ID"))
-                RetTop.CUSTOMER_STATUS = Trim(HelpDT.Rows(0)("CUSTOMER_STATUS"))
-                RetTop.CALL_DESC = Trim(HelpDT.Rows(0)("CALL_DESC"))
-                RetTop.GSTIN = Trim(HelpDT.Rows(0)("GSTIN"))
-                RetTop.PHONE = Trim(HelpDT.Rows(0)("PHONE"))
-                RetTop.MOBILE = Trim(HelpDT.Rows(0)("MOBILE"))
-                RetTop.FAX = Trim(HelpDT.Rows(0)("FAX"))
-                RetTop.RegType = Trim(HelpDT.Rows(0)("RegisterType"))
+                RetTop.STATE_CODE = Trim(HelpDT.Rows(0)("STATE_CODE") & "")
+                RetTop.STATE_NAME = Trim(HelpDT.Rows(0)("STATE_NAME") & "")
+                RetTop.COUNTRY = Trim(HelpDT.Rows(0)("COUNTRY") & "")
+                RetTop.EMAIL_ID = Trim(HelpDT.Rows(0)("EMAIL_ID") & "")
+                RetTop.CUSTOMER_STATUS = Trim(HelpDT.Rows(0)("CUSTOMER_STATUS") & "")
+                RetTop.CALL_DESC = Trim(HelpDT.Rows(0)("CALL_DESC") & "")
+                RetTop.GSTIN = Trim(HelpDT.Rows(0)("GSTIN") & "")
+                RetTop.PHONE = Trim(HelpDT.Rows(0)("PHONE") & "")
+                RetTop.MOBILE = Trim(HelpDT.Rows(0)("MOBILE") & "")
+                RetTop.FAX = Trim(HelpDT.Rows(0)("FAX") & "")
+                RetTop.RegType = Trim(HelpDT.Rows(0)("RegisterType") & "")
             End If
         Catch ex As Exception
             MsgBox(ex.ToString)
+            RetTop.Ret = False
         End Try
         Return RetTop
     End Function
@@ -114,6 +116,7 @@ Partial Public Class clsGblSearch
         Dim RetTop As New ELMEVEX_ColdCallType
         Dim Help As New frmHelp
         If Help.PopulateControls(4, "Cold Call Help", 1, Trim(StrDefText), True) = True Then Help.ShowDialog()
+        Help.Dispose()
         Try
             If HelpDT.Rows.Count <> 0 Then
                 RetTop.Ret = True
@@ -122,26 +125,27 @@ Partial Public Class clsGblSearch
                 RetTop.COMPANY_ID = Trim(HelpDT.Rows(0)("COMPANY_ID"))
                 RetTop.BRANCH_ID = Trim(HelpDT.Rows(0)("BRANCH_ID"))
                 RetTop.CUSTOMER_NAME = Trim(HelpDT.Rows(0)("CUSTOMER_NAME"))
-                RetTop.CONTACT_PERSON = Trim(HelpDT.Rows(0)("CONTACT_PERSON"))
-                RetTop.ADDRESS1 = Trim(HelpDT.Rows(0)("ADDRESS1"))
-                RetTop.ADDRESS2 = Trim(HelpDT.Rows(0)("ADDRESS2"))
-                RetTop.PINCODE = Trim(HelpDT.Rows(0)("PINCODE"))
-                RetTop.CITY = Trim(HelpDT.Rows(0)("CITY"))
+                RetTop.CONTACT_PERSON = Trim(HelpDT.Rows(0)("CONTACT_PERSON") & "")
+                RetTop.ADDRESS1 = Trim(HelpDT.Rows(0)("ADDRESS1") & "")
+                RetTop.ADDRESS2 = Trim(HelpDT.Rows(0)("ADDRESS2") & "")
+                RetTop.PINCODE = Trim(HelpDT.Rows(0)("PINCODE") & "")
+                RetTop.CITY = Trim(HelpDT.Rows(0)("CITY") & "")
                 RetTop.STATE_ID = Trim(HelpDT.Rows(0)("STATE_ID"))
-                RetTop.STATE_CODE = Trim(HelpDT.Rows(0)("STATE_CODE"))
-                RetTop.STATE_NAME = Trim(HelpDT.Rows(0)("STATE_NAME"))
-                RetTop.COUNTRY = Trim(HelpDT.Rows(0)("COUNTRY"))
-                RetTop.EMAIL_ID = Trim(HelpDT.Rows(0)("EMAIL_ID"))
-                RetTop.CUSTOMER_STATUS = Trim(HelpDT.Rows(0)("CUSTOMER_STATUS"))
-                RetTop.CALL_DESC = Trim(HelpDT.Rows(0)("CALL_DESC"))
-                RetTop.GSTIN = Trim(HelpDT.Rows(0)("GSTIN"))
-                RetTop.PHONE = Trim(HelpDT.Rows(0)("PHONE"))
-                RetTop.MOBILE = Trim(HelpDT.Rows(0)("MOBILE"))
-                RetTop.FAX = Trim(HelpDT.Rows(0)("FAX"))
-                RetTop.RegType = Trim(HelpDT.Rows(0)("RegisterType"))
+                RetTop.STATE_CODE = Trim(HelpDT.Rows(0)("STATE_CODE") & "")
+                RetTop.STATE_NAME = Trim(HelpDT.Rows(0)("STATE_NAME") & "")
+                RetTop.COUNTRY = Trim(HelpDT.Rows(0)("COUNTRY") & "")
+                RetTop.EMAIL_ID = Trim(HelpDT.Rows(0)("EMAIL_ID") & "")
+                RetTop.CUSTOMER_STATUS = Trim(HelpDT.Rows(0)("CUSTOMER_STATUS") & "")
+                RetTop.CALL_DESC = Trim(HelpDT.Rows(0)("CALL_DESC") & "")
+                RetTop.GSTIN = Trim(HelpDT.Rows(0)("GSTIN") & "")
+                RetTop.PHONE = Trim(HelpDT.Rows(0)("PHONE") & "")
+                RetTop.MOBILE = Trim(HelpDT.Rows(0)("MOBILE") & "")
+                RetTop.FAX = Trim(HelpDT.Rows(0)("FAX") & "")
+                RetTop.RegType = Trim(HelpDT.Rows(0)("RegisterType") & "")
             End If
         Catch ex As Exception
             MsgBox(ex.ToString)
+            RetTop.Ret = False
         End Try
         Return RetTop
     End Function
@@ -186,6 +190,7 @@ Partial Public Class clsGblSearch
         Dim RetTop As New ELMEVEX_ColdCallType
         Dim Help As New frmHelp
         If Help.PopulateControls(4, "Cold Call Help", 1, Trim(StrDefText), True) = True Then Help.ShowDialog()
+        Help.Dispose()
         Try
             If HelpDT.Rows.Count <> 0 Then
                 RetTop.Ret = True
@@ -194,26 +199,27 @@ Partial Public Class clsGblSearch
                 RetTop.COMPANY_ID = Trim(HelpDT.Rows(0)("COMPANY_ID"))
                 RetTop.BRANCH_ID = Trim(HelpDT.Rows(0)("BRANCH_ID"))
                 RetTop.CUSTOMER_NAME = Trim(HelpDT.Rows(0)("CUSTOMER_NAME"))
-                RetTop.CONTACT_PERSON = Trim(HelpDT.Rows(0)("CONTACT_PERSON"))
-                RetTop.ADDRESS1 = Trim(HelpDT.Rows(0)("ADDRESS1"))
-                RetTop.ADDRESS2 = Trim(HelpDT.Rows(0)("ADDRESS2"))
-                RetTop.PINCODE = Trim(HelpDT.Rows(0)("PINCODE"))
-                RetTop.CITY = Trim(HelpDT.Rows(0)("CITY"))
+                RetTop.CONTACT_PERSON = Trim(HelpDT.Rows(0)("CONTACT_PERSON") & "")
+                RetTop.ADDRESS1 = Trim(HelpDT.Rows(0)("ADDRESS1") & "")
+                RetTop.ADDRESS2 = Trim(HelpDT.Rows(0)("ADDRESS2") & "")
+                RetTop.PINCODE = Trim(HelpDT.Rows(0)("PINCODE") & "")
+                RetTop.CITY = Trim(HelpDT.Rows(0)("CITY") & "")
                 RetTop.STATE_ID = Trim(HelpDT.Rows(0)("STATE_ID"))
-                RetTop.STATE_CODE = Trim(HelpDT.Rows(0)("STATE_CODE"))
-                RetTop.STATE_NAME = Trim(HelpDT.Rows(0)("STATE_NAME"))
-                RetTop.COUNTRY = Trim(HelpDT.Rows(0)("COUNTRY"))
-                RetTop.EMAIL_ID = Trim(HelpDT.Rows(0)("EMAIL_ID"))
-                RetTop.CUSTOMER_STATUS = Trim(HelpDT.Rows(0)("CUSTOMER_STATUS"))
-                RetTop.CALL_DESC = Trim(HelpDT.Rows(0)("CALL_DESC"))
-                RetTop.GSTIN = Trim(HelpDT.Rows(0)("GSTIN"))
-                RetTop.PHONE = Trim(HelpDT.Rows(0)("PHONE"))
-                RetTop.MOBILE = Trim(HelpDT.Rows(0)("MOBILE"))
-                RetTop.FAX = Trim(HelpDT.Rows(0)("FAX"))
-                RetTop.RegType = Trim(HelpDT.Rows(0)("RegisterType"))
+                RetTop.STATE_CODE = Trim(HelpDT.Rows(0)("STATE_CODE") & "")
+                RetTop.STATE_NAME = Trim(HelpDT.Rows(0)("STATE_NAME") & "")
+                RetTop.COUNTRY = Trim(HelpDT.Rows(0)("COUNTRY") & "")
+                RetTop.EMAIL_ID = Trim(HelpDT.Rows(0)("EMAIL_ID") & "")
+                RetTop.CUSTOMER_STATUS = Trim(HelpDT.Rows(0)("CUSTOMER_STATUS") & "")
+                RetTop.CALL_DESC = Trim(HelpDT.Rows(0)("CALL_DESC") & "")
+                RetTop.GSTIN = Trim(HelpDT.Rows(0)("GSTIN") & "")
+                RetTop.PHONE = Trim(HelpDT.Rows(0)("PHONE") & "")
+                RetTop.MOBILE = Trim(HelpDT.Rows(0)("MOBILE") & "")
+                RetTop.FAX = Trim(HelpDT.Rows(0)("FAX") & "")
+                RetTop.RegType = Trim(HelpDT.Rows(0)("RegisterType") & "")
             End If
         Catch ex As Exception
             MsgBox(ex.ToString)
+            RetTop.Ret = False
         End Try
         Return RetTop
     End Function

@@ -38,6 +38,7 @@ Partial Public Class clsGblSearch
         Dim PHelp As New frmHelp
         Dim RetStr As ELMEVEX_ProductDetailsType
         If PHelp.PopulateControls(1, "Product Details Help", 1, Trim(StrDefText), True) Then PHelp.ShowDialog()
+        PHelp.Dispose()
 
         Try
             If HelpDT.Rows.Count <> 0 Then
@@ -46,11 +47,11 @@ Partial Public Class clsGblSearch
                 RetStr.Product_Details_Description = Trim(HelpDT.Rows(0)("Product_Details_Description"))
                 RetStr.Product_Details_Code = Val(HelpDT.Rows(0)("Product_Details_Code"))
                 RetStr.Category_Id = Val(HelpDT.Rows(0)("Category_Id"))
-                RetStr.Category_Description = Trim(HelpDT.Rows(0)("Category_Description"))
+                RetStr.Category_Description = Trim(HelpDT.Rows(0)("Category_Description") & "")
                 RetStr.UOM_Id = Val(HelpDT.Rows(0)("UOM_Id"))
-                RetStr.UOM_Description = Trim(HelpDT.Rows(0)("UOM_Description"))
+                RetStr.UOM_Description = Trim(HelpDT.Rows(0)("UOM_Description") & "")
                 RetStr.Tax_Id = Val(HelpDT.Rows(0)("Tax_Id"))
-                RetStr.Tax_Description = Val(HelpDT.Rows(0)("Tax_Description"))
+                RetStr.Tax_Description = Trim(HelpDT.Rows(0)("Tax_Description") & "")
                 RetStr.Tax_Percentage = Val(HelpDT.Rows(0)("Tax_Percentage"))
                 RetStr.Brand_Id = Val(HelpDT.Rows(0)("Brand_Id"))
                 RetStr.Purchase_Rate = VB.Format(Val(HelpDT.Rows(0)("Purchase_Rate")), "#0.00")
@@ -59,16 +60,17 @@ Partial Public Class clsGblSearch
                 RetStr.Purchase_Qty = Val(HelpDT.Rows(0)("Purchase_Qty"))
                 RetStr.Sales_Qty = Val(HelpDT.Rows(0)("Sales_Qty"))
                 RetStr.Qty_On_Hand = Val(HelpDT.Rows(0)("Qty_On_Hand"))
-                RetStr.Active = Trim(HelpDT.Rows(0)("Active"))
-                RetStr.ItemCode = Trim(HelpDT.Rows(0)("ItemCode"))
+                RetStr.Active = Trim(HelpDT.Rows(0)("Active") & "")
+                RetStr.ItemCode = Trim(HelpDT.Rows(0)("ItemCode") & "")
                 RetStr.Brand = Trim(HelpDT.Rows(0)("Brand"))
-                RetStr.CheckBoxSerialNo = Trim(HelpDT.Rows(0)("CheckBoxSerialNo"))
+                RetStr.CheckBoxSerialNo = Trim(HelpDT.Rows(0)("CheckBoxSerialNo") & "")
                 RetStr.WarrantyYears = Val(HelpDT.Rows(0)("WarrantyYears"))
                 RetStr.WarrantyMonths = Val(HelpDT.Rows(0)("WarrantyMonths"))
 
             End If
         Catch ex As Exception
             MsgBox(ex.ToString)
+            RetStr.Ret = False
         End Try
 
 
@@ -94,20 +96,22 @@ Partial Public Class clsGblSearch
         Dim PHelp As New frmHelp
         Dim RetStr As ELMEVEX_MaterialTrans
         If PHelp.PopulateControls(3, "Product Details Help", 1, Trim(StrDefText), True) Then PHelp.ShowDialog()
+        PHelp.Dispose()
         Try
             If HelpDT.Rows.Count <> 0 Then
                 RetStr.Ret = True
                 RetStr.Category_Id = Val(HelpDT.Rows(0)("Category_Id"))
-                RetStr.Category_Description = Trim(HelpDT.Rows(0)("Category_Description"))
+                RetStr.Category_Description = Trim(HelpDT.Rows(0)("Category_Description") & "")
                 RetStr.Product_Id = Val(HelpDT.Rows(0)("Product_Id"))
                 RetStr.Product_Details_Description = Trim(HelpDT.Rows(0)("Product_Details_Description"))
                 RetStr.UOM_Id = Val(HelpDT.Rows(0)("UOM_Id"))
-                RetStr.UOM_Description = Trim(HelpDT.Rows(0)("UOM_Description"))
+                RetStr.UOM_Description = Trim(HelpDT.Rows(0)("UOM_Description") & "")
                 RetStr.Transfer_Qty = Val(HelpDT.Rows(0)("Transfer_Qty"))
-                RetStr.CheckBoxSerialNo = Trim(HelpDT.Rows(0)("CheckBoxSerialNo"))
+                RetStr.CheckBoxSerialNo = Trim(HelpDT.Rows(0)("CheckBoxSerialNo") & "")
             End If
         Catch ex As Exception
             MsgBox(ex.ToString)
+            RetStr.Ret = False
         End Try
 
 
@@ -125,6 +129,7 @@ Partial Public Class clsGblSearch
 
         StrColCap(0) = "Category_Id" : StrColCap(1) = "Category_Description" : StrColCap(2) = "Product_Id" : StrColCap(3) = "Product_Details_Description"
         StrColName(4) = "UOM" : StrColName(5) = "UOM_Desc" : StrColName(6) = "StockQty" : StrColName(7) = "TransferredQty" : StrColCap(8) = "UOM_Id"
+        StrColCap(4) = "UOM" : StrColCap(5) = "UOM_Desc" : StrColCap(6) = "StockQty" : StrColCap(7) = "TransferredQty"
         StrColCap(9) = "UOM_Description" : StrColCap(10) = "Transfer_Qty" : StrColCap(11) = "CheckBoxSerialNo"
         StrColCap(12) = "Snd_UOM" : StrColCap(13) = "SUOM_Description" : StrColCap(14) = "ReceiptQty" : StrColCap(15) = "ConQty" : StrColCap(16) = "ItemCode"
 
@@ -136,6 +141,7 @@ Partial Public Class clsGblSearch
         Dim PHelp As New frmHelpmulti
         Dim RetStr As ELMEVEX_MaterialTransMulti
         If PHelp.PopulateControls(search, "Product Details Help", 1, Trim(StrDefText)) Then PHelp.ShowDialog()
+        PHelp.Dispose()
         Try
             If HelpDT.Rows.Count <> 0 Then
                 Dim [rem] As Integer = 0

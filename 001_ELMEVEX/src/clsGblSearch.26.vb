@@ -69,7 +69,9 @@ Partial Public Class clsGblSearch
 		StrColCap(15) = "CurrencyId"
 		StrColCap(16) = "Currency"
 		StrColCap(17) = "Branch_Name"
-		StrColCap(18) = "EXCHANGE_RATE"
+		StrColCap(18) = "User_Name"
+		StrColCap(19) = "User_Id"
+		StrColCap(20) = "EXCHANGE_RATE"
 		StrColCap(21) = "Approve"
 		StrColCap(22) = "ApproveDate"
 		StrColCap(23) = "Approve_By"
@@ -153,7 +155,7 @@ Partial Public Class clsGblSearch
 					"begin " & _
 					" Drop table Tempquotationhelp " & _
 					"end " & _
-					"select qh.quotation_id as quotation_id,qh.quotation_no as quotation_no,convert(char(10),qh.quotation_date,103) as quotation_date," & _
+					"select distinct qh.quotation_id as quotation_id,qh.quotation_no as quotation_no,convert(char(10),qh.quotation_date,103) as quotation_date," & _
 						"qh.customer_id as customer_id,cm.customer_code as customer_code, cm.customer_name as customer_name,brl.branch_id as branch_id," & _
 						"refno,qh.remarks as remarks,payment,delivery,tax,totalamount,vatamount,netamount,qh.currencyid as currencyid," & _
 						"currency,brl.branch_name as branch_name,isnull(tum.user_name,'') as user_name,isnull(tum.user_id,'') as user_id,qh.exchange_rate as exchange_rate, " & _
@@ -170,6 +172,7 @@ Partial Public Class clsGblSearch
 		HelpQry = "Select * from Tempquotationhelp"
 		Dim objFrh As New frmHelp
 		If objFrh.PopulateControls(1, "Quotation Help", 1, Trim(StrDefText), True) = True Then objFrh.ShowDialog()
+		objFrh.Dispose()
 		Try
 			If HelpDT.Rows.Count <> 0 Then
 				ELMEVEX_QuotationHelp.Ret = True
@@ -196,8 +199,8 @@ Partial Public Class clsGblSearch
 				ELMEVEX_QuotationHelp.User_Name = Trim(HelpDT.Rows(0)("User_Name"))
 				ELMEVEX_QuotationHelp.User_Id = Val(HelpDT.Rows(0)("User_Id"))
 				ELMEVEX_QuotationHelp.EXCHANGE_RATE = Format(Val(HelpDT.Rows(0)("EXCHANGE_RATE")), "#0.00")
-				ELMEVEX_QuotationHelp.Approve = CChar(Trim(HelpDT.Rows(0).Item(21)))
-				ELMEVEX_QuotationHelp.ApproveDate = Trim(HelpDT.Rows(0).Item(22))
+				ELMEVEX_QuotationHelp.Approve = CChar(Trim(HelpDT.Rows(0).Item(21).ToString))
+				ELMEVEX_QuotationHelp.ApproveDate = Trim(HelpDT.Rows(0).Item(22).ToString)
 				ELMEVEX_QuotationHelp.Approve_By = Val(HelpDT.Rows(0).Item(23))
 				ELMEVEX_QuotationHelp.BankID = Val(HelpDT.Rows(0).Item(24))
 				ELMEVEX_QuotationHelp.BankName = Trim(HelpDT.Rows(0).Item(25))
@@ -223,6 +226,7 @@ Partial Public Class clsGblSearch
 				ELMEVEX_QuotationHelp.registertype = Trim(HelpDT.Rows(0).Item(44))
 			End If
 		Catch exp As Exception
+			ELMEVEX_QuotationHelp.Ret = False
 			MsgBox(exp.ToString)
 		End Try
 	End Function
@@ -259,7 +263,7 @@ Partial Public Class clsGblSearch
 		StrColWidth(6) = 80
 		StrColWidth(7) = 80
 
-		HelpQry = " select qh.quotation_id as quotation_id,qh.quotation_no as quotation_no,convert(char(10),qh.quotation_date,103) as quotation_date," & _
+		HelpQry = " select distinct qh.quotation_id as quotation_id,qh.quotation_no as quotation_no,convert(char(10),qh.quotation_date,103) as quotation_date," & _
 				  "qh.customer_id as customer_id,cm.customer_code as customer_code, cm.customer_name as customer_name,NetAmount,refno " & _
 				  " from  elmevex_quotation_header as qh   left outer join elmevex_customer_mst as cm on (cm.customer_id = qh.customer_id) " & _
 				   " left outer join tbl_customerlog_dtl as cl on(qh.customer_id =cl.customer_id) " & _
@@ -271,6 +275,7 @@ Partial Public Class clsGblSearch
 
 		Dim objFrh As New frmHelp
 		If objFrh.PopulateControls(1, "Quotation Help", 1, Trim(StrDefText), True) = True Then objFrh.ShowDialog()
+		objFrh.Dispose()
 		Try
 			If HelpDT.Rows.Count <> 0 Then
 				ELMEVEX_Quotation_HeaderHelp.Ret = True

@@ -174,6 +174,7 @@ Partial Public Class clsGblSearch
             If frmHelp.PopulateControls(1, "Proforma Invoice Help", 1, (Trim(StrDefText))) = True Then
                 Call frmHelp.ShowDialog()
             End If
+            frmHelp.Dispose()
             Try
                 If HelpDT.Rows.Count = 0 Then
                     Exit Function
@@ -229,11 +230,11 @@ Partial Public Class clsGblSearch
                     .Quotation_No(i) = Trim(HelpDT.Rows(i).Item("Quotation_No"))
                     .Quotation_Date(i) = Trim(HelpDT.Rows(i).Item("Quotation_Date"))
                     .Customer_Id(i) = Val(HelpDT.Rows(i).Item("Customer_Id"))
-                    .Customer_Code(i) = Val(HelpDT.Rows(i).Item("Customer_Code"))
+                    .Customer_Code(i) = Trim(HelpDT.Rows(i).Item("Customer_Code"))
                     .Customer_Name(i) = Trim(HelpDT.Rows(i).Item("Customer_Name"))
                     .Branch_Id(i) = Trim(HelpDT.Rows(i).Item("Branch_Id"))
                     .RefNo(i) = Trim(HelpDT.Rows(i).Item("RefNo"))
-                    .Remarks(i) = Trim(HelpDT.Rows(i).Item("Remarks"))
+                    .Remarks(i) = Trim(HelpDT.Rows(i).Item("Remarks") & "")
 
                     .Payment(i) = Trim(HelpDT.Rows(i).Item("Payment"))
                     .Delivery(i) = Trim(HelpDT.Rows(i).Item("Delivery"))
@@ -249,7 +250,7 @@ Partial Public Class clsGblSearch
                     .User_Id(i) = Val(HelpDT.Rows(i).Item("User_Id"))
                     .EXCHANGE_RATE(i) = Format(Val(HelpDT.Rows(i).Item("EXCHANGE_RATE")), "#0.00")
                     .Approve(i) = Trim(HelpDT.Rows(i).Item(20))
-                    .ApproveDate(i) = Trim(HelpDT.Rows(i).Item(21))
+                    .ApproveDate(i) = Trim(HelpDT.Rows(i).Item(21) & "")
                     .Approve_By(i) = Val(HelpDT.Rows(i).Item(22))
                     .BankID(i) = Val(HelpDT.Rows(i).Item(23))
                     .BankName(i) = Trim(HelpDT.Rows(i).Item(24))
@@ -258,8 +259,8 @@ Partial Public Class clsGblSearch
                     .ExciseAmt(i) = Val(HelpDT.Rows(i).Item(27))
                     .Dis_Amt(i) = Val(HelpDT.Rows(i).Item(28))
                     .QuoType(i) = Trim(HelpDT.Rows(i).Item(29))
-                    .Lpono(i) = Trim(HelpDT.Rows(i).Item(30))
-                    .LpoDate(i) = Trim(HelpDT.Rows(i).Item(31))
+                    .Lpono(i) = Trim(HelpDT.Rows(i).Item(30) & "")
+                    .LpoDate(i) = Trim(HelpDT.Rows(i).Item(31) & "")
                     .RoundOff(i) = Trim(HelpDT.Rows(i).Item(32))
                     .RoundOffAmt(i) = Val(HelpDT.Rows(i).Item(33))
                     .Paydetails(i) = Trim(HelpDT.Rows(i).Item(34))

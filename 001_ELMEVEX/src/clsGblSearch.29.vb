@@ -66,7 +66,9 @@ Partial Public Class clsGblSearch
         StrColCap(15) = "CurrencyId"
         StrColCap(16) = "Currency"
         StrColCap(17) = "Branch_Name"
-        StrColCap(18) = "EXCHANGE_RATE"
+        StrColCap(18) = "User_Name"
+        StrColCap(19) = "User_Id"
+        StrColCap(20) = "EXCHANGE_RATE"
         StrColCap(21) = "Approve"
         StrColCap(22) = "ApproveDate"
         StrColCap(23) = "Approve_By"
@@ -116,7 +118,7 @@ Partial Public Class clsGblSearch
         StrColWidth(31) = 0
         StrColWidth(32) = 0
 
-        HelpQry = "  select Quotation_Id,Quotation_No ,convert(char(10),Quotation_Date,103) as Quotation_Date,QH.Customer_Id,CM.Customer_Code, CM.Customer_Name,BRL.Branch_Id,RefNo,Remarks,Payment,  Delivery,Tax,TotalAmount,VatAmount,NetAmount,QH.CurrencyId,  Currency,BRL.Branch_Name,isnull(TUM.User_Name,'') as User_Name,isnull(TUM.User_Id,'') as User_Id,QH.EXCHANGE_RATE,  QH.Approve, convert(varchar(10),QH.ApproveDate,103) as ApproveDate,QH.Approve_By,QH.Bank_Id,  isnull(BM.Customer_Name,'') as Bank_Name,OtherChargers,OtherChargersAED,ExciseAmt,Discount_Amount,QuoType,LpoNo,LpoDate from ELMEVEX_ProformaInvoice_Header as QH   Left outer join ELMEVEX_USER_MST as TUM on (QH.SalesMan_Id=TUM.User_Id)  Left outer join ELMEVEX_CUSTOMER_MST as BM on (QH.Bank_Id=BM.Customer_Id ) left outer join tbl_CustomerLog_dtl as CL on(QH.Customer_Id = CL.Customer_Id)  left outer join ELMEVEX_USER_MST as UM on CL.userID = UM.User_Id   left outer join ELMEVEX_CUSTOMER_MST as CM on (CM.Customer_Id = QH.Customer_Id),ELMEVEX_COMPANY_BRANCH as BRL,  CurrencyMaster as CU where QH.Customer_Id=CM.Customer_Id  and QH.CurrencyId=CU.CurrencyId and QH.Branch_Id=BRL.Branch_Id  "
+        HelpQry = "  select distinct Quotation_Id,Quotation_No ,convert(char(10),Quotation_Date,103) as Quotation_Date,QH.Customer_Id,CM.Customer_Code, CM.Customer_Name,BRL.Branch_Id,RefNo,Remarks,Payment,  Delivery,Tax,TotalAmount,VatAmount,NetAmount,QH.CurrencyId,  Currency,BRL.Branch_Name,isnull(TUM.User_Name,'') as User_Name,isnull(TUM.User_Id,'') as User_Id,QH.EXCHANGE_RATE,  QH.Approve, convert(varchar(10),QH.ApproveDate,103) as ApproveDate,QH.Approve_By,QH.Bank_Id,  isnull(BM.Customer_Name,'') as Bank_Name,OtherChargers,OtherChargersAED,ExciseAmt,Discount_Amount,QuoType,LpoNo,LpoDate from ELMEVEX_ProformaInvoice_Header as QH   Left outer join ELMEVEX_USER_MST as TUM on (QH.SalesMan_Id=TUM.User_Id)  Left outer join ELMEVEX_CUSTOMER_MST as BM on (QH.Bank_Id=BM.Customer_Id ) left outer join tbl_CustomerLog_dtl as CL on(QH.Customer_Id = CL.Customer_Id)  left outer join ELMEVEX_USER_MST as UM on CL.userID = UM.User_Id   left outer join ELMEVEX_CUSTOMER_MST as CM on (CM.Customer_Id = QH.Customer_Id),ELMEVEX_COMPANY_BRANCH as BRL,  CurrencyMaster as CU where QH.Customer_Id=CM.Customer_Id  and QH.CurrencyId=CU.CurrencyId and QH.Branch_Id=BRL.Branch_Id  "
 
         HelpQry = HelpQry & StrCond
         HelpQry = HelpQry & " Order by Quotation_Id Desc"
@@ -127,6 +129,7 @@ Partial Public Class clsGblSearch
         If Frmhelp.PopulateControls(1, "Proforma Invoice Help", 1, Trim(StrDefText), True) = True Then
             Frmhelp.ShowDialog()
         End If
+        Frmhelp.Dispose()
         Try
             If HelpDT.Rows.Count <> 0 Then
                 ELMEVEX_PIObj.Ret = True
@@ -134,11 +137,11 @@ Partial Public Class clsGblSearch
                 ELMEVEX_PIObj.Quotation_No = Trim(HelpDT.Rows(0).Item("Quotation_No"))
                 ELMEVEX_PIObj.Quotation_Date = Trim(HelpDT.Rows(0).Item("Quotation_Date"))
                 ELMEVEX_PIObj.Customer_Id = Val(HelpDT.Rows(0).Item("Customer_Id"))
-                ELMEVEX_PIObj.Customer_Code = Val(HelpDT.Rows(0).Item("Customer_Code"))
+                ELMEVEX_PIObj.Customer_Code = Trim(HelpDT.Rows(0).Item("Customer_Code"))
                 ELMEVEX_PIObj.Customer_Name = Trim(HelpDT.Rows(0).Item("Customer_Name"))
                 ELMEVEX_PIObj.Branch_Id = Trim(HelpDT.Rows(0).Item("Branch_Id"))
                 ELMEVEX_PIObj.RefNo = Trim(HelpDT.Rows(0).Item("RefNo"))
-                ELMEVEX_PIObj.Remarks = Trim(HelpDT.Rows(0).Item("Remarks"))
+                ELMEVEX_PIObj.Remarks = Trim(HelpDT.Rows(0).Item("Remarks") & "")
                 ELMEVEX_PIObj.Payment = Trim(HelpDT.Rows(0).Item("Payment"))
                 ELMEVEX_PIObj.Delivery = Trim(HelpDT.Rows(0).Item("Delivery"))
                 ELMEVEX_PIObj.Tax = Trim(HelpDT.Rows(0).Item("Tax"))
@@ -151,9 +154,9 @@ Partial Public Class clsGblSearch
                 ELMEVEX_PIObj.Branch_Name = Trim(HelpDT.Rows(0).Item("Branch_Name"))
                 ELMEVEX_PIObj.User_Name = Trim(HelpDT.Rows(0).Item("User_Name"))
                 ELMEVEX_PIObj.User_Id = Val(HelpDT.Rows(0).Item("User_Id"))
-                ELMEVEX_PIObj.EXCHANGE_RATE = Format(Val(HelpDT.Rows(0).Item("EXCHANGE_RATE")), "#0.00")
+                ELMEVEX_PIObj.EXCHANGE_RATE = Val(HelpDT.Rows(0).Item("EXCHANGE_RATE"))
                 ELMEVEX_PIObj.Approve = Trim(HelpDT.Rows(0).Item(21))
-                ELMEVEX_PIObj.ApproveDate = Trim(HelpDT.Rows(0).Item(22))
+                ELMEVEX_PIObj.ApproveDate = Trim(HelpDT.Rows(0).Item(22) & "")
                 ELMEVEX_PIObj.Approve_By = Val(HelpDT.Rows(0).Item(23))
 
                 ELMEVEX_PIObj.BankID = Val(HelpDT.Rows(0).Item(24))
@@ -163,11 +166,12 @@ Partial Public Class clsGblSearch
                 ELMEVEX_PIObj.ExciseAmt = Val(HelpDT.Rows(0).Item(28))
                 ELMEVEX_PIObj.Dis_Amt = Val(HelpDT.Rows(0).Item(29))
                 ELMEVEX_PIObj.QuoType = Trim(HelpDT.Rows(0).Item(30))
-                ELMEVEX_PIObj.Lpono = Trim(HelpDT.Rows(0).Item(31))
-                ELMEVEX_PIObj.LpoDate = Trim(HelpDT.Rows(0).Item(32))
+                ELMEVEX_PIObj.Lpono = Trim(HelpDT.Rows(0).Item(31) & "")
+                ELMEVEX_PIObj.LpoDate = Trim(HelpDT.Rows(0).Item(32) & "")
             End If
         Catch Excep As Exception
             MsgBox(Excep.ToString)
+            ELMEVEX_PIObj.Ret = False
         End Try
         Return ELMEVEX_PIObj
     End Function
@@ -221,6 +225,7 @@ Partial Public Class clsGblSearch
         If Frmhelp.PopulateControls(5, " Product Details Help", 1, Trim(StrDefText), True) = True Then
             Frmhelp.ShowDialog()
         End If
+        Frmhelp.Dispose()
         Try
             If HelpDT.Rows.Count <> 0 Then
                 ProductObj.Ret = True
@@ -238,6 +243,7 @@ Partial Public Class clsGblSearch
             End If
         Catch Excep As Exception
             MsgBox(Excep.ToString)
+            ProductObj.Ret = False
         End Try
         Return ProductObj
     End Function
@@ -294,6 +300,7 @@ Partial Public Class clsGblSearch
         If Frmhelp.PopulateControls(5, " Product Details Help", 1, Trim(StrDefText)) = True Then
             Frmhelp.ShowDialog()
         End If
+        Frmhelp.Dispose()
         Try
             If HelpDT.Rows.Count <> 0 Then
                 Dim ItemIndex As Integer

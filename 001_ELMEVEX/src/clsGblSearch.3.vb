@@ -98,32 +98,32 @@ Partial Public Class clsGblSearch
         If Helpfrm.PopulateControls(0, "Account Receipt Help", 1, Trim(StrDefText), True) = True Then
             Helpfrm.ShowDialog()
         End If
+        Helpfrm.Dispose()
 
 
         Try
             If HelpDT.Rows.Count <> 0 Then
-                ELMEVEX_PaymentReceiptMstTyp.Ret = True
-
                 ELMEVEX_PaymentReceiptMstTyp.Payment_Receipt_Id = Val(HelpDT.Rows(0)("Payment_Receipt_Id"))
                 ELMEVEX_PaymentReceiptMstTyp.Payment_Receipt_No = Trim(HelpDT.Rows(0)("Payment_Receipt_No"))
                 ELMEVEX_PaymentReceiptMstTyp.Payment_Receipt_Date = Trim(HelpDT.Rows(0).Item(4))
-                ELMEVEX_PaymentReceiptMstTyp.Customer_Id = Val(HelpDT.Rows(0)("Customer_Id"))
+                ELMEVEX_PaymentReceiptMstTyp.Customer_Id = Val(HelpDT.Rows(0)("Customer_Id") & "")
                 ELMEVEX_PaymentReceiptMstTyp.Customer_Name = Trim(HelpDT.Rows(0)("Customer_Name"))
                 ELMEVEX_PaymentReceiptMstTyp.Customer_Code = Trim(HelpDT.Rows(0)("Customer_Code"))
                 ELMEVEX_PaymentReceiptMstTyp.Mode_Of_Payment = Trim(HelpDT.Rows(0)("Mode_Of_Payment"))
-                ELMEVEX_PaymentReceiptMstTyp.Payment_Receipt_Amount = Val(HelpDT.Rows(0)("Payment_Receipt_Amount"))
-                ELMEVEX_PaymentReceiptMstTyp.Mode_Of_Payment_No = Trim(HelpDT.Rows(0)("Mode_Of_Payment_No"))
-                ELMEVEX_PaymentReceiptMstTyp.Mode_Of_Payment_Date = Trim(HelpDT.Rows(0).Item(10))
-                ELMEVEX_PaymentReceiptMstTyp.Bank_Name = Trim(HelpDT.Rows(0)("Bank_Name"))
-                ELMEVEX_PaymentReceiptMstTyp.Deposit_Bank_Id = Val(HelpDT.Rows(0)("Deposit_Bank_Id"))
-                ELMEVEX_PaymentReceiptMstTyp.Remarks = Trim(HelpDT.Rows(0)("Remarks"))
-                ELMEVEX_PaymentReceiptMstTyp.Type = Trim(HelpDT.Rows(0)("Type"))
+                ELMEVEX_PaymentReceiptMstTyp.Payment_Receipt_Amount = Val(HelpDT.Rows(0)("Payment_Receipt_Amount") & "")
+                ELMEVEX_PaymentReceiptMstTyp.Mode_Of_Payment_No = Trim(HelpDT.Rows(0)("Mode_Of_Payment_No") & "")
+                ELMEVEX_PaymentReceiptMstTyp.Mode_Of_Payment_Date = Trim(HelpDT.Rows(0).Item(10) & "")
+                ELMEVEX_PaymentReceiptMstTyp.Bank_Name = Trim(HelpDT.Rows(0)("Bank_Name") & "")
+                ELMEVEX_PaymentReceiptMstTyp.Deposit_Bank_Id = Val(HelpDT.Rows(0)("Deposit_Bank_Id") & "")
+                ELMEVEX_PaymentReceiptMstTyp.Remarks = Trim(HelpDT.Rows(0)("Remarks") & "")
+                ELMEVEX_PaymentReceiptMstTyp.Type = Trim(HelpDT.Rows(0)("Type") & "")
                 ELMEVEX_PaymentReceiptMstTyp.AgainstBill = HelpDT.Rows(0)("AgainstBill")
-                ELMEVEX_PaymentReceiptMstTyp.Prefix = Trim(HelpDT.Rows(0)("Prefix"))
-                ELMEVEX_PaymentReceiptMstTyp.Branch_Id = Val(HelpDT.Rows(0)("Branch_Id"))
+                ELMEVEX_PaymentReceiptMstTyp.Prefix = Trim(HelpDT.Rows(0)("Prefix") & "")
+                ELMEVEX_PaymentReceiptMstTyp.Branch_Id = Val(HelpDT.Rows(0)("Branch_Id") & "")
                 ELMEVEX_PaymentReceiptMstTyp.Branch_Name = Trim(HelpDT.Rows(0)("Branch_Name"))
-                ELMEVEX_PaymentReceiptMstTyp.Pdc = Trim(HelpDT.Rows(0)("Pdc"))
-                ELMEVEX_PaymentReceiptMstTyp.PdcDate = Trim(HelpDT.Rows(0).Item(19))
+                ELMEVEX_PaymentReceiptMstTyp.Pdc = Trim(HelpDT.Rows(0)("Pdc") & "")
+                ELMEVEX_PaymentReceiptMstTyp.PdcDate = Trim(HelpDT.Rows(0).Item(19) & "")
+                ELMEVEX_PaymentReceiptMstTyp.Ret = True
             End If
         Catch ex As Exception
             MsgBox(ex.ToString)
@@ -173,6 +173,7 @@ Partial Public Class clsGblSearch
         If Helpfrm.PopulateControls(2, "Count Construction Help", 1, Trim(StrDefText), True) = True Then
             Helpfrm.ShowDialog()
         End If
+        Helpfrm.Dispose()
 
         Try
             If HelpDT.Rows.Count <> 0 Then
@@ -247,22 +248,24 @@ Partial Public Class clsGblSearch
         If Helpfrm.PopulateControls(1, "Buyer Selection ", 1, Trim(StrDefText), True) = True Then
             Helpfrm.ShowDialog()
         End If
+        Helpfrm.Dispose()
 
         Try
             If HelpDT.Rows.Count <> 0 Then
                 BuyerTyp.Ret = True
                 BuyerTyp.Buyer = Trim(HelpDT.Rows(0).Item(1))
                 BuyerTyp.BuyerId = Val(HelpDT.Rows(0).Item(0))
-                BuyerTyp.ShCode = Trim(HelpDT.Rows(0).Item(2))
-                BuyerTyp.Agent = Trim(HelpDT.Rows(0).Item(3))
-                BuyerTyp.AgShCode = Trim(HelpDT.Rows(0).Item(4))
-                BuyerTyp.PortFolio = Trim(HelpDT.Rows(0).Item(5))
-                BuyerTyp.BufferDays = Val(HelpDT.Rows(0).Item(6))
+                BuyerTyp.ShCode = Trim(HelpDT.Rows(0).Item(2) & "")
+                BuyerTyp.Agent = Trim(HelpDT.Rows(0).Item(3) & "")
+                BuyerTyp.AgShCode = Trim(HelpDT.Rows(0).Item(4) & "")
+                BuyerTyp.PortFolio = Trim(HelpDT.Rows(0).Item(5) & "")
+                BuyerTyp.BufferDays = Val(HelpDT.Rows(0).Item(6) & "")
             Else
                 BuyerTyp.Ret = False
             End If
         Catch ex As Exception
             MsgBox(ex.ToString)
+            BuyerTyp.Ret = False
         End Try
         Return BuyerTyp
     End Function
@@ -298,6 +301,7 @@ Partial Public Class clsGblSearch
         If Helpfrm.PopulateControls(1, "Buyer/Agent Help", 0, Trim(StrDefText), True) = True Then
             Helpfrm.ShowDialog()
         End If
+        Helpfrm.Dispose()
 
         Try
             If HelpDT.Rows.Count <> 0 Then
@@ -345,6 +349,7 @@ Partial Public Class clsGblSearch
         If Helpfrm.PopulateControls(0, "MOQ HELP", 1, Trim(StrDefText), True) = True Then
             Helpfrm.ShowDialog()
         End If
+        Helpfrm.Dispose()
 
         Try
             If HelpDT.Rows.Count <> 0 Then
@@ -449,6 +454,7 @@ Partial Public Class clsGblSearch
         If Helpfrm.PopulateControls(1, "Company Help", 1, Trim(StrDefText), True) = True Then
             Helpfrm.ShowDialog()
         End If
+        Helpfrm.Dispose()
 
         Try
             If HelpDT.Rows.Count <> 0 Then
@@ -456,28 +462,29 @@ Partial Public Class clsGblSearch
 
                 ELMEVEX_CompanyMstTyp.Company_Id = Val(HelpDT.Rows(0)("Company_Id"))
                 ELMEVEX_CompanyMstTyp.Company_Name = Trim(HelpDT.Rows(0)("Company_Name"))
-                ELMEVEX_CompanyMstTyp.Company_Code = Val(HelpDT.Rows(0)("Company_Code"))
-                ELMEVEX_CompanyMstTyp.Contact_Person = Trim(HelpDT.Rows(0)("Contact_Person"))
-                ELMEVEX_CompanyMstTyp.Address1 = Trim(HelpDT.Rows(0)("Address1"))
-                ELMEVEX_CompanyMstTyp.Address2 = Trim(HelpDT.Rows(0)("Address2"))
-                ELMEVEX_CompanyMstTyp.Area_Code = Trim(HelpDT.Rows(0)("Area_Code"))
-                ELMEVEX_CompanyMstTyp.City = Trim(HelpDT.Rows(0)("City"))
-                ELMEVEX_CompanyMstTyp.Zip_Code = Trim(HelpDT.Rows(0)("Zip_Code"))
-                ELMEVEX_CompanyMstTyp.State = Trim(HelpDT.Rows(0)("State"))
-                ELMEVEX_CompanyMstTyp.Country = Trim(HelpDT.Rows(0)("Country"))
-                ELMEVEX_CompanyMstTyp.Phone = Trim(HelpDT.Rows(0)("Phone"))
-                ELMEVEX_CompanyMstTyp.Fax = Trim(HelpDT.Rows(0)("Fax"))
-                ELMEVEX_CompanyMstTyp.EmailId = Trim(HelpDT.Rows(0)("EmailId"))
-                ELMEVEX_CompanyMstTyp.TNGST = Trim(HelpDT.Rows(0)("TNGST"))
-                ELMEVEX_CompanyMstTyp.CST = Trim(HelpDT.Rows(0)("CST"))
-                ELMEVEX_CompanyMstTyp.TIN_No = Trim(HelpDT.Rows(0)("TIN_No"))
-                ELMEVEX_CompanyMstTyp.WebSit = Trim(HelpDT.Rows(0)("WebSit"))
-                ELMEVEX_CompanyMstTyp.Remarks = Trim(HelpDT.Rows(0)("Remarks"))
-                ELMEVEX_CompanyMstTyp.Banner = Trim(HelpDT.Rows(0)("Banner"))
-                ELMEVEX_CompanyMstTyp.Active = Trim(HelpDT.Rows(0)("Active"))
+                ELMEVEX_CompanyMstTyp.Company_Code = Val(HelpDT.Rows(0)("Company_Code") & "")
+                ELMEVEX_CompanyMstTyp.Contact_Person = Trim(HelpDT.Rows(0)("Contact_Person") & "")
+                ELMEVEX_CompanyMstTyp.Address1 = Trim(HelpDT.Rows(0)("Address1") & "")
+                ELMEVEX_CompanyMstTyp.Address2 = Trim(HelpDT.Rows(0)("Address2") & "")
+                ELMEVEX_CompanyMstTyp.Area_Code = Trim(HelpDT.Rows(0)("Area_Code") & "")
+                ELMEVEX_CompanyMstTyp.City = Trim(HelpDT.Rows(0)("City") & "")
+                ELMEVEX_CompanyMstTyp.Zip_Code = Trim(HelpDT.Rows(0)("Zip_Code") & "")
+                ELMEVEX_CompanyMstTyp.State = Trim(HelpDT.Rows(0)("State") & "")
+                ELMEVEX_CompanyMstTyp.Country = Trim(HelpDT.Rows(0)("Country") & "")
+                ELMEVEX_CompanyMstTyp.Phone = Trim(HelpDT.Rows(0)("Phone") & "")
+                ELMEVEX_CompanyMstTyp.Fax = Trim(HelpDT.Rows(0)("Fax") & "")
+                ELMEVEX_CompanyMstTyp.EmailId = Trim(HelpDT.Rows(0)("EmailId") & "")
+                ELMEVEX_CompanyMstTyp.TNGST = Trim(HelpDT.Rows(0)("TNGST") & "")
+                ELMEVEX_CompanyMstTyp.CST = Trim(HelpDT.Rows(0)("CST") & "")
+                ELMEVEX_CompanyMstTyp.TIN_No = Trim(HelpDT.Rows(0)("TIN_No") & "")
+                ELMEVEX_CompanyMstTyp.WebSit = Trim(HelpDT.Rows(0)("WebSit") & "")
+                ELMEVEX_CompanyMstTyp.Remarks = Trim(HelpDT.Rows(0)("Remarks") & "")
+                ELMEVEX_CompanyMstTyp.Banner = Trim(HelpDT.Rows(0)("Banner") & "")
+                ELMEVEX_CompanyMstTyp.Active = Trim(HelpDT.Rows(0)("Active") & "")
             End If
         Catch ex As Exception
             MsgBox(ex.ToString)
+            ELMEVEX_CompanyMstTyp.Ret = False
         End Try
         Return ELMEVEX_CompanyMstTyp
 

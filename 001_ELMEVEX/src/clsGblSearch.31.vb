@@ -128,7 +128,7 @@ Partial Public Class clsGblSearch
         StrColWidth(37) = 0
         StrColWidth(38) = 0
 
-        HelpQry = "select DCH.Delivery_Chellan_Id,DCH.Prefix,DCH.Delivery_Chellan_No,convert(varchar(10),DCH.Delivery_Chellan_Date,103) as Delivery_Chellan_Date ," _
+        HelpQry = "select distinct DCH.Delivery_Chellan_Id,DCH.Prefix,DCH.Delivery_Chellan_No,convert(varchar(10),DCH.Delivery_Chellan_Date,103) as Delivery_Chellan_Date ," _
                 & " DCH.Customer_Id,CM.Customer_Code,CM.Customer_Name,DCH.Remarks,DCH.Total_Amount,isnull(DCH.Branch_Id,0) as Branch_Id,DCH.Type,DCH.department,DCH.Consignee_Id,isnull(CO.Consignee_Name,'')as Consignee_Name ,isnull(CO.Consignee_Code,'')as Consignee_Code,DCH.CBranch_Id,BRL.Branch_Name,isnull(BM.Branch_Name,'') as BBranchName,DCH.CURRENCY_ID,isnull(CU.Currency,'') as  Currency,isnull(DCH.Warehouse_Id,0) as Warehouse_Id,isnull(WR.Warehouse_Name,'') as Warehouse_Name,DeliveryNote,DeliveryType,isnull(DCH.Order_Ref_Num,'') as  Order_Ref_Num,convert(varchar(10),DCH.Order_Ref_date,103) as  Order_Ref_date," _
                 & "DCH.EXCHANGE_RATE,dch.Add1,dch.Add2,DCH.DC_PO_NO,DCH.DC_PO_Date,RoundOff,isnull(RoundOffAmt,0) as RoundOffAmt,CPerson,CContactNo,OrderedBy,DispatchedBy,DCH.Get_Product_From_Pi,DCH.Get_Product_From_Quotation   " _
                 & " from  ELMEVEX_Delivery_Chellan_Header as DCH left outer join  Elmevex_branch_Mst  as BM on ( DCH.Branch_Id = BM.Branch_Id) left outer join TblConsigneeMaster as CO on CO.Consignee_Id=DCH.Consignee_Id  left outer join CURRENCYMASTER as CU on (DCH.CURRENCY_ID = CU.CurrencyId) left outer join tbl_CustomerLog_dtl as CL on CL.Customer_Id = DCH.Customer_Id left outer join ELMEVEX_USER_MST as UM on CL.userID = UM.User_Id left outer" _
@@ -141,6 +141,7 @@ Partial Public Class clsGblSearch
         If obj.PopulateControls(2, " Delivery Challan Help", 1, Trim(StrDefText), True) = True Then
             obj.ShowDialog()
         End If
+        obj.Dispose()
         Try
             If HelpDT.Rows.Count <> 0 Then
                 ELMEVEX_DeliveryChellanHelp.Ret = True
@@ -148,45 +149,46 @@ Partial Public Class clsGblSearch
                 ELMEVEX_DeliveryChellanHelp.Delivery_Chellan_No = Trim(HelpDT.Rows(0)("Delivery_Chellan_No"))
                 ELMEVEX_DeliveryChellanHelp.Delivery_Chellan_Date = Trim(HelpDT.Rows(0)("Delivery_Chellan_Date"))
                 ELMEVEX_DeliveryChellanHelp.Customer_Id = Val(HelpDT.Rows(0)("Customer_Id"))
-                ELMEVEX_DeliveryChellanHelp.Customer_Code = Trim(HelpDT.Rows(0)("Customer_Code"))
-                ELMEVEX_DeliveryChellanHelp.Customer_Name = Trim(HelpDT.Rows(0)("Customer_Name"))
-                ELMEVEX_DeliveryChellanHelp.Remarks = Trim(HelpDT.Rows(0)("Remarks"))
+                ELMEVEX_DeliveryChellanHelp.Customer_Code = Trim(Convert.ToString(HelpDT.Rows(0)("Customer_Code")))
+                ELMEVEX_DeliveryChellanHelp.Customer_Name = Trim(Convert.ToString(HelpDT.Rows(0)("Customer_Name")))
+                ELMEVEX_DeliveryChellanHelp.Remarks = Trim(Convert.ToString(HelpDT.Rows(0)("Remarks")))
                 ELMEVEX_DeliveryChellanHelp.Total_Amount = Val(HelpDT.Rows(0)("Total_Amount"))
                 ELMEVEX_DeliveryChellanHelp.Branch_Id = Trim(HelpDT.Rows(0)("Branch_Id"))
                 ELMEVEX_DeliveryChellanHelp.Type = Val(HelpDT.Rows(0)("Type"))
-                ELMEVEX_DeliveryChellanHelp.Prefix = Trim(HelpDT.Rows(0)("Prefix"))
-                ELMEVEX_DeliveryChellanHelp.department = Trim(HelpDT.Rows(0)("department"))
+                ELMEVEX_DeliveryChellanHelp.Prefix = Trim(Convert.ToString(HelpDT.Rows(0)("Prefix")))
+                ELMEVEX_DeliveryChellanHelp.department = Trim(Convert.ToString(HelpDT.Rows(0)("department")))
                 ELMEVEX_DeliveryChellanHelp.Consignee_Id = Val(HelpDT.Rows(0)("Consignee_Id"))
                 ELMEVEX_DeliveryChellanHelp.Consignee_Name = Trim(HelpDT.Rows(0)("Consignee_Name"))
-                ELMEVEX_DeliveryChellanHelp.Consignee_Code = Val(HelpDT.Rows(0)("Consignee_Code"))
-                ELMEVEX_DeliveryChellanHelp.CBranch_Name = Trim(HelpDT.Rows(0)("Branch_Name"))
-                ELMEVEX_DeliveryChellanHelp.CBranch_Id = Trim(HelpDT.Rows(0)("CBranch_Id"))
+                ELMEVEX_DeliveryChellanHelp.Consignee_Code = Trim(Convert.ToString(HelpDT.Rows(0)("Consignee_Code")))
+                ELMEVEX_DeliveryChellanHelp.CBranch_Name = Trim(Convert.ToString(HelpDT.Rows(0)("Branch_Name")))
+                ELMEVEX_DeliveryChellanHelp.CBranch_Id = Trim(Convert.ToString(HelpDT.Rows(0)("CBranch_Id")))
                 ELMEVEX_DeliveryChellanHelp.BBranchName = Trim(HelpDT.Rows(0)("BBranchName"))
                 ELMEVEX_DeliveryChellanHelp.CURRENCY_ID = Val(HelpDT.Rows(0)("CURRENCY_ID"))
                 ELMEVEX_DeliveryChellanHelp.CURRENCY_DESC = Trim(HelpDT.Rows(0)("Currency"))
                 ELMEVEX_DeliveryChellanHelp.WarehouseID = Val(HelpDT.Rows(0)("Warehouse_Id"))
                 ELMEVEX_DeliveryChellanHelp.WarehouseName = Trim(HelpDT.Rows(0)("Warehouse_Name"))
-                ELMEVEX_DeliveryChellanHelp.DeliveryNote = Trim(HelpDT.Rows(0)("DeliveryNote"))
-                ELMEVEX_DeliveryChellanHelp.DeliveryType = Trim(HelpDT.Rows(0)("DeliveryType"))
+                ELMEVEX_DeliveryChellanHelp.DeliveryNote = Trim(Convert.ToString(HelpDT.Rows(0)("DeliveryNote")))
+                ELMEVEX_DeliveryChellanHelp.DeliveryType = Trim(Convert.ToString(HelpDT.Rows(0)("DeliveryType")))
                 ELMEVEX_DeliveryChellanHelp.Order_Ref_Num = Trim(HelpDT.Rows(0)("Order_Ref_Num"))
-                ELMEVEX_DeliveryChellanHelp.Order_Ref_date = Trim(HelpDT.Rows(0)("Order_Ref_date"))
+                ELMEVEX_DeliveryChellanHelp.Order_Ref_date = Trim(Convert.ToString(HelpDT.Rows(0)("Order_Ref_date")))
                 ELMEVEX_DeliveryChellanHelp.EXCHANGE_RATE = Val(HelpDT.Rows(0)("EXCHANGE_RATE"))
-                ELMEVEX_DeliveryChellanHelp.add1 = Trim(HelpDT.Rows(0)("Add1"))
-                ELMEVEX_DeliveryChellanHelp.add2 = Trim(HelpDT.Rows(0)("Add2"))
-                ELMEVEX_DeliveryChellanHelp.PO_No = Trim(HelpDT.Rows(0)("DC_PO_NO"))
-                ELMEVEX_DeliveryChellanHelp.Po_Date = Trim(HelpDT.Rows(0)("DC_PO_Date"))
-                ELMEVEX_DeliveryChellanHelp.RoundOff = Trim(HelpDT.Rows(0)("RoundOff"))
+                ELMEVEX_DeliveryChellanHelp.add1 = Trim(Convert.ToString(HelpDT.Rows(0)("Add1")))
+                ELMEVEX_DeliveryChellanHelp.add2 = Trim(Convert.ToString(HelpDT.Rows(0)("Add2")))
+                ELMEVEX_DeliveryChellanHelp.PO_No = Trim(Convert.ToString(HelpDT.Rows(0)("DC_PO_NO")))
+                ELMEVEX_DeliveryChellanHelp.Po_Date = Trim(Convert.ToString(HelpDT.Rows(0)("DC_PO_Date")))
+                ELMEVEX_DeliveryChellanHelp.RoundOff = Trim(Convert.ToString(HelpDT.Rows(0)("RoundOff")))
                 ELMEVEX_DeliveryChellanHelp.RoundOffAmt = Val(HelpDT.Rows(0)("RoundOffAmt"))
-                ELMEVEX_DeliveryChellanHelp.CPerson = Trim(HelpDT.Rows(0)("CPerson"))
-                ELMEVEX_DeliveryChellanHelp.CContactNo = Trim(HelpDT.Rows(0)("CContactNo"))
-                ELMEVEX_DeliveryChellanHelp.OrderedBy = Trim(HelpDT.Rows(0)("OrderedBy"))
-                ELMEVEX_DeliveryChellanHelp.DispatchedBy = Trim(HelpDT.Rows(0)("DispatchedBy"))
-                ELMEVEX_DeliveryChellanHelp.GetProductFromPi = Trim(HelpDT.Rows(0)("Get_Product_From_Pi"))
-                ELMEVEX_DeliveryChellanHelp.GetProductFromQuotation = Trim(HelpDT.Rows(0)("Get_Product_From_Quotation"))
+                ELMEVEX_DeliveryChellanHelp.CPerson = Trim(Convert.ToString(HelpDT.Rows(0)("CPerson")))
+                ELMEVEX_DeliveryChellanHelp.CContactNo = Trim(Convert.ToString(HelpDT.Rows(0)("CContactNo")))
+                ELMEVEX_DeliveryChellanHelp.OrderedBy = Trim(Convert.ToString(HelpDT.Rows(0)("OrderedBy")))
+                ELMEVEX_DeliveryChellanHelp.DispatchedBy = Trim(Convert.ToString(HelpDT.Rows(0)("DispatchedBy")))
+                ELMEVEX_DeliveryChellanHelp.GetProductFromPi = Trim(Convert.ToString(HelpDT.Rows(0)("Get_Product_From_Pi")))
+                ELMEVEX_DeliveryChellanHelp.GetProductFromQuotation = Trim(Convert.ToString(HelpDT.Rows(0)("Get_Product_From_Quotation")))
 
             End If
         Catch ex As Exception
             MsgBox(ex.ToString)
+            ELMEVEX_DeliveryChellanHelp.Ret = False
         End Try
     End Function
 
@@ -230,7 +232,7 @@ Partial Public Class clsGblSearch
         StrColWidth(9) = 0
         StrColWidth(10) = 80
 
-        HelpQry = "select DCH.Delivery_Chellan_Id,DCH.Delivery_Chellan_No,convert(varchar(10),DCH.Delivery_Chellan_Date,103) as Delivery_Chellan_Date , DCH.Customer_Id,CM.Customer_Code,CM.Customer_Name,DCH.Type,DCH.CURRENCY_ID,DC_PO_NO,DCH.E_WaybillStatus,DCH.Total_Amount  " _
+        HelpQry = "select distinct DCH.Delivery_Chellan_Id,DCH.Delivery_Chellan_No,convert(varchar(10),DCH.Delivery_Chellan_Date,103) as Delivery_Chellan_Date , DCH.Customer_Id,CM.Customer_Code,CM.Customer_Name,DCH.Type,DCH.CURRENCY_ID,DC_PO_NO,DCH.E_WaybillStatus,DCH.Total_Amount  " _
                 & "from  ELMEVEX_Delivery_Chellan_Header as DCH    left outer join tbl_CustomerLog_dtl as CL on CL.Customer_Id = DCH.Customer_Id left outer join ELMEVEX_USER_MST as UM on CL.userID = UM.User_Id    left outer join  elmevex_customer_mst as cm on cm.Customer_Id=dch.Customer_Id  " _
                 & "LEFT OUTER JOIN ELMEVEX_BRANCH_MST AS bm ON bM.Branch_Id=DCH.Branch_Id  where 1=1"
         HelpQry = HelpQry & StrCond
@@ -240,6 +242,7 @@ Partial Public Class clsGblSearch
         If obj.PopulateControls(1, " Delivery Challan Help", 1, Trim(StrDefText), True) = True Then
             obj.ShowDialog()
         End If
+        obj.Dispose()
         Try
             If HelpDT.Rows.Count <> 0 Then
                 ELMEVEX_DeliveryChellan_header_Help.Ret = True
@@ -247,16 +250,17 @@ Partial Public Class clsGblSearch
                 ELMEVEX_DeliveryChellan_header_Help.Delivery_Chellan_No = Trim(HelpDT.Rows(0)("Delivery_Chellan_No"))
                 ELMEVEX_DeliveryChellan_header_Help.Delivery_Chellan_Date = Trim(HelpDT.Rows(0)("Delivery_Chellan_Date"))
                 ELMEVEX_DeliveryChellan_header_Help.Customer_Id = Val(HelpDT.Rows(0)("Customer_Id"))
-                ELMEVEX_DeliveryChellan_header_Help.Customer_Code = Trim(HelpDT.Rows(0)("Customer_Code"))
-                ELMEVEX_DeliveryChellan_header_Help.Customer_Name = Trim(HelpDT.Rows(0)("Customer_Name"))
+                ELMEVEX_DeliveryChellan_header_Help.Customer_Code = Trim(Convert.ToString(HelpDT.Rows(0)("Customer_Code")))
+                ELMEVEX_DeliveryChellan_header_Help.Customer_Name = Trim(Convert.ToString(HelpDT.Rows(0)("Customer_Name")))
                 ELMEVEX_DeliveryChellan_header_Help.DC_PO_NO = Val(HelpDT.Rows(0)("DC_PO_NO"))
                 ELMEVEX_DeliveryChellan_header_Help.Type = Val(HelpDT.Rows(0)("Type"))
                 ELMEVEX_DeliveryChellan_header_Help.CURRENCY_ID = Val(HelpDT.Rows(0)("CURRENCY_ID"))
-                ELMEVEX_DeliveryChellan_header_Help.E_WaybillStatus = Trim(HelpDT.Rows(0)("E_WaybillStatus"))
+                ELMEVEX_DeliveryChellan_header_Help.E_WaybillStatus = Trim(Convert.ToString(HelpDT.Rows(0)("E_WaybillStatus")))
                 ELMEVEX_DeliveryChellan_header_Help.Total_Amount = Val(HelpDT.Rows(0)("Total_Amount"))
             End If
         Catch ex As Exception
             MsgBox(ex.ToString)
+            ELMEVEX_DeliveryChellan_header_Help.Ret = False
         End Try
     End Function
 
@@ -301,6 +305,7 @@ Partial Public Class clsGblSearch
         If obj.PopulateControls(1, "DELIVERY Help", 2, Trim(StrDeftext), True) = True Then
             obj.ShowDialog()
         End If
+        obj.Dispose()
         Try
             If HelpDT.Rows.Count <> 0 Then
                 Dim i As Integer

@@ -63,6 +63,7 @@ Partial Public Class clsGblSearch
         If Frmobj.PopulateControls(1, "DN Help", 1, Trim(StrDeftext)) = True Then
             Frmobj.ShowDialog()
         End If
+        Frmobj.Dispose()
         Try
             If HelpDT.Rows.Count <> 0 Then
                 ReDim ELMEVEX_SalesBillMultipleDeliveryChellanHelp.Delivery_Chellan_Id(HelpDT.Rows.Count - 1)
@@ -142,6 +143,7 @@ Partial Public Class clsGblSearch
         If Frmobj.PopulateControls(0, "Opening Balance Help", 2, Trim(StrDeftext)) = True Then
             Frmobj.ShowDialog()
         End If
+        Frmobj.Dispose()
         Try
             If HelpDT.Rows.Count <> 0 Then
                 ReDim ELMEVEX_OpenBalanceDetMultipleHelp.BillNo(HelpDT.Rows.Count - 1)
@@ -237,11 +239,16 @@ Partial Public Class clsGblSearch
         HelpQry = " select Sales_Bill_No,Sales_Bill_Id,SBH.Prefix,Convert(varchar(10),Sales_Bill_Date,103) as Sales_Bill_Date,SBH.Customer_Id,Customer_Name,Branch_Id,Department,Order_Reference_No, Order_Reference_Date,Total_Amount,Discount_Amount,VAT_Amount,CST_Amount,Net_Amount,Update_Received_Amount,Update_Credit_Note_Amount,Remarks,SBH.Type ,(Net_Amount - (Update_Received_Amount+Update_Credit_Note_Amount)) as Balance From elmevex_sales_Bill_Header as SBH,ELMEVEX_Customer_Mst as CM where SBH.Customer_Id=CM.Customer_Id "
 
         HelpQry = HelpQry & StrCond
-        HelpQry = HelpQry & " Order by Sales_Bill_Id Desc"
+        If Orderby_Decending = True Then
+            HelpQry = HelpQry & " Order by Sales_Bill_Id Desc"
+        Else
+            HelpQry = HelpQry & " Order by Sales_Bill_Id Asc"
+        End If
         Dim Frmobj As New frmHelpmulti
         If Frmobj.PopulateControls(0, " Sales Bill Help", 1, Trim(StrDeftext)) = True Then
             Frmobj.ShowDialog()
         End If
+        Frmobj.Dispose()
 
         Try
             If HelpDT.Rows.Count <> 0 Then
@@ -332,9 +339,10 @@ Partial Public Class clsGblSearch
 
         Dim Frmobj As New frmHelp
 
-        If Frmobj.PopulateControls(1, "Opening Balance Help", 1, "", True) = True Then
+        If Frmobj.PopulateControls(1, "Opening Balance Help", 1, Trim(StrDefText), True) = True Then
             Frmobj.ShowDialog()
         End If
+        Frmobj.Dispose()
         Try
             If HelpDT.Rows.Count <> 0 Then
                 ELMEVEX_BranchOpeninigbalanceHelp.Ret = True

@@ -55,6 +55,7 @@ Partial Public Class clsGblSearch
             If VarHelpF1.PopulateControls(0, " Purchase Bill Help", 1, Trim(StrDeftext)) Then
                 VarHelpF1.ShowDialog()
             End If
+            VarHelpF1.Dispose()
 
             Try
                 If HelpDT.Rows.Count <> 0 Then
@@ -154,6 +155,7 @@ Partial Public Class clsGblSearch
             If VarHelpF1.PopulateControls(2, " Delivery Chellan Help", 2, Trim(StrDefText), True) Then
                 VarHelpF1.ShowDialog()
             End If
+            VarHelpF1.Dispose()
 
             Try
 
@@ -224,12 +226,17 @@ Partial Public Class clsGblSearch
 
             HelpQry = HelpQry & StrCond
 
-            HelpQry = HelpQry & "  ORDER BY SALES_BILL_ID DESC "
+            If Orderby_Decending = True Then
+                HelpQry = HelpQry & "  ORDER BY SALES_BILL_ID DESC "
+            Else
+                HelpQry = HelpQry & "  ORDER BY SALES_BILL_ID ASC "
+            End If
 
             VarHelpF1 = New frmHelp
             If VarHelpF1.PopulateControls(1, " Sales Bill Help", 1, Trim(StrDefText), True) Then
                 VarHelpF1.ShowDialog()
             End If
+            VarHelpF1.Dispose()
 
             Try
 

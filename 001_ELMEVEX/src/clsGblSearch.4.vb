@@ -52,47 +52,49 @@ Partial Public Class clsGblSearch
         Dim HlpFrm As frmHelp
         HlpFrm = New frmHelp
         If HlpFrm.PopulateControls(1, "USER HELP", 1, Trim(StrDefText), True) Then HlpFrm.ShowDialog()
+        HlpFrm.Dispose()
         Try
             If HelpDT.Rows.Count <> 0 Then
                 retval.Ret = True
                 retval.User_Id = Val(HelpDT.Rows(0).Item("User_Id"))
                 retval.User_Code = Trim(HelpDT.Rows(0).Item("User_Code"))
                 retval.User_Name = Trim(HelpDT.Rows(0).Item("User_Name"))
-                retval.Password = Trim(HelpDT.Rows(0).Item("Password"))
-                retval.Department = Trim(HelpDT.Rows(0).Item("Department"))
-                retval.Designation = Trim(HelpDT.Rows(0).Item("Designation"))
-                retval.Emailid = Trim(HelpDT.Rows(0).Item("Emailid"))
-                retval.User_Active = Trim(HelpDT.Rows(0).Item("User_Active"))
-                retval.Special_User = Trim(HelpDT.Rows(0).Item("Special_User"))
-                retval.SalesMan = Trim(HelpDT.Rows(0).Item("ApprovalReq"))
-                retval.Customer_Log = Val(HelpDT.Rows(0).Item("Customer_Log"))
-                retval.CustomerName = Trim(HelpDT.Rows(0).Item("CustomerName"))
-                retval.Branch_Log = Val(HelpDT.Rows(0).Item("Branch_Log"))
-                retval.BranchName = Trim(HelpDT.Rows(0).Item("BranchName"))
-                retval.AdminUser = Trim(HelpDT.Rows(0).Item("AdminUser"))
-                retval.Auth_User = Trim(HelpDT.Rows(0).Item("Auth_User"))
-                retval.Trans_Alert_Reqd = Trim(HelpDT.Rows(0).Item("Trans_Alert_Reqd"))
-                retval.SalesInvAlert = Trim(HelpDT.Rows(0).Item("SalesInvAlert"))
-                retval.PhoneNo = Trim(HelpDT.Rows(0).Item("PhoneNo"))
-                retval.MobileNo = Trim(HelpDT.Rows(0).Item("MobileNo"))
-                retval.EmailPassword = Trim(HelpDT.Rows(0).Item("mailpassword"))
-                retval.SMTPServer = Trim(HelpDT.Rows(0).Item("SMTPServer"))
-                retval.SMTPPort = Val(HelpDT.Rows(0).Item("SMTPPort"))
-                retval.SSLRequired = Not (Val(HelpDT.Rows(0).Item("SSLRequired")) = 0)
-                retval.EmailPassword = Trim(HelpDT.Rows(0).Item("mailpassword"))
-                retval.SMTPServer = Trim(HelpDT.Rows(0).Item("SMTPServer"))
-                retval.SMTPPort = Val(HelpDT.Rows(0).Item("SMTPPort"))
-                retval.Approval2 = Trim(HelpDT.Rows(0).Item("Approval2"))
-                retval.Approval3 = Trim(HelpDT.Rows(0).Item("Approval3"))
-                retval.Indend = Trim(HelpDT.Rows(0).Item("Indend"))
-                retval.ccmailid = Trim(HelpDT.Rows(0).Item("ccmailid"))
-                retval.CustomerHo_Name = Trim(HelpDT.Rows(0).Item("CustomerHo_Name"))
-                retval.CustomerHo_Id = Val(HelpDT.Rows(0).Item("CustomerHo_Id"))
+                retval.Password = Trim(HelpDT.Rows(0).Item("Password") & "")
+                retval.Department = Trim(HelpDT.Rows(0).Item("Department") & "")
+                retval.Designation = Trim(HelpDT.Rows(0).Item("Designation") & "")
+                retval.Emailid = Trim(HelpDT.Rows(0).Item("Emailid") & "")
+                retval.User_Active = Trim(HelpDT.Rows(0).Item("User_Active") & "")
+                retval.Special_User = Trim(HelpDT.Rows(0).Item("Special_User") & "")
+                retval.SalesMan = Trim(HelpDT.Rows(0).Item("ApprovalReq") & "")
+                retval.Customer_Log = Val(HelpDT.Rows(0).Item("Customer_Log") & "")
+                retval.CustomerName = Trim(HelpDT.Rows(0).Item("CustomerName") & "")
+                retval.Branch_Log = Val(HelpDT.Rows(0).Item("Branch_Log") & "")
+                retval.BranchName = Trim(HelpDT.Rows(0).Item("BranchName") & "")
+                retval.AdminUser = Trim(HelpDT.Rows(0).Item("AdminUser") & "")
+                retval.Auth_User = Trim(HelpDT.Rows(0).Item("Auth_User") & "")
+                retval.Trans_Alert_Reqd = Trim(HelpDT.Rows(0).Item("Trans_Alert_Reqd") & "")
+                retval.SalesInvAlert = Trim(HelpDT.Rows(0).Item("SalesInvAlert") & "")
+                retval.PhoneNo = Trim(HelpDT.Rows(0).Item("PhoneNo") & "")
+                retval.MobileNo = Trim(HelpDT.Rows(0).Item("MobileNo") & "")
+                retval.EmailPassword = Trim(HelpDT.Rows(0).Item("mailpassword") & "")
+                retval.SMTPServer = Trim(HelpDT.Rows(0).Item("SMTPServer") & "")
+                retval.SMTPPort = Val(HelpDT.Rows(0).Item("SMTPPort") & "")
+                retval.SSLRequired = Not (Val(HelpDT.Rows(0).Item("SSLRequired") & "") = 0)
+                retval.EmailPassword = Trim(HelpDT.Rows(0).Item("mailpassword") & "")
+                retval.SMTPServer = Trim(HelpDT.Rows(0).Item("SMTPServer") & "")
+                retval.SMTPPort = Val(HelpDT.Rows(0).Item("SMTPPort") & "")
+                retval.Approval2 = Trim(HelpDT.Rows(0).Item("Approval2") & "")
+                retval.Approval3 = Trim(HelpDT.Rows(0).Item("Approval3") & "")
+                retval.Indend = Trim(HelpDT.Rows(0).Item("Indend") & "")
+                retval.ccmailid = Trim(HelpDT.Rows(0).Item("ccmailid") & "")
+                retval.CustomerHo_Name = Trim(HelpDT.Rows(0).Item("CustomerHo_Name") & "")
+                retval.CustomerHo_Id = Val(HelpDT.Rows(0).Item("CustomerHo_Id") & "")
             Else
                 retval.Ret = False
             End If
         Catch ex As Exception
             MsgBox(ex.ToString)
+            retval.Ret = False
         End Try
         Return retval
     End Function
@@ -138,6 +140,7 @@ Partial Public Class clsGblSearch
         Dim retval As New ELMEVEX_UserType
         Dim HlpFrm As New frmHelp
         If HlpFrm.PopulateControls(2, "USER HELP", 1, Trim(StrDefText), True) Then HlpFrm.ShowDialog()
+        HlpFrm.Dispose()
         Try
             If HelpDT.Rows.Count <> 0 Then
                 retval.Ret = True
@@ -189,6 +192,7 @@ Partial Public Class clsGblSearch
         Dim retval As New ELMEVEX_UserType_Device
         Dim HlpFrm As New frmHelp
         If HlpFrm.PopulateControls(1, "USER HELP", 1, Trim(StrDefText), True) Then HlpFrm.ShowDialog()
+        HlpFrm.Dispose()
         Try
             If HelpDT.Rows.Count <> 0 Then
                 retval.Ret = True

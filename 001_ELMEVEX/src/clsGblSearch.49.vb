@@ -72,6 +72,7 @@ Partial Public Class clsGblSearch
         If hlp.PopulateControls((17), " Product Help", 1, Trim(StrDefText)) = True Then
             hlp.ShowDialog()
         End If
+        hlp.Dispose()
 
         Dim objPOReceipt As New ELMEVEX_POReceiptType
         Try
@@ -80,12 +81,12 @@ Partial Public Class clsGblSearch
                 objPOReceipt.PO_Receipt_Id = Val(HelpDT.Rows(0).Item("PO_Receipt_Id"))
                 objPOReceipt.PO_Receipt_No = Val(HelpDT.Rows(0).Item("PO_Receipt_No"))
                 objPOReceipt.PO_Receipt_Date = Trim(HelpDT.Rows(0).Item("PO_Receipt_Date"))
-                objPOReceipt.DC_No = Trim(HelpDT.Rows(0).Item("DC_NO"))
-                objPOReceipt.DC_Date = Trim(HelpDT.Rows(0).Item("DC_Date"))
+                objPOReceipt.DC_No = Trim(HelpDT.Rows(0).Item("DC_NO").ToString)
+                objPOReceipt.DC_Date = Trim(HelpDT.Rows(0).Item("DC_Date").ToString)
                 objPOReceipt.Supplier_Id = Val(HelpDT.Rows(0).Item("SUPPLIER_ID"))
                 objPOReceipt.Supplier_Name = Trim(HelpDT.Rows(0).Item(7))
                 objPOReceipt.Supplier_Code = Val(HelpDT.Rows(0).Item(6))
-                objPOReceipt.Remarks = Trim(HelpDT.Rows(0).Item("REMARKS"))
+                objPOReceipt.Remarks = Trim(HelpDT.Rows(0).Item("REMARKS").ToString)
 
                 objPOReceipt.Total_Amount = Val(HelpDT.Rows(0).Item("TOTAL_AMOUNT"))
                 objPOReceipt.Net_Amount = Val(HelpDT.Rows(0).Item("Net_Amount"))
@@ -98,6 +99,7 @@ Partial Public Class clsGblSearch
                 objPOReceipt.Product_Details_Description = Trim(HelpDT.Rows(0).Item("Product_Details_Description"))
             End If
         Catch ex As Exception
+            objPOReceipt.Ret = False
             MsgBox(ex.ToString)
         End Try
 
@@ -150,6 +152,7 @@ Partial Public Class clsGblSearch
         If hlp.PopulateControls((1), " Matrial Receipt", 1, Trim(StrDefText)) = True Then
             hlp.ShowDialog()
         End If
+        hlp.Dispose()
 
         Dim objPOReceipt As New ELMEVEX_POReceiptType
         Try
@@ -161,12 +164,13 @@ Partial Public Class clsGblSearch
                 objPOReceipt.Supplier_Id = Val(HelpDT.Rows(0).Item("SUPPLIER_ID"))
                 objPOReceipt.Customer_Name = Trim(HelpDT.Rows(0).Item("Customer_Name"))
                 objPOReceipt.WarehouseID = Val(HelpDT.Rows(0).Item(5))
-                objPOReceipt.WarehouseName = Trim(HelpDT.Rows(0).Item(6))
+                objPOReceipt.WarehouseName = Trim(HelpDT.Rows(0).Item(6).ToString)
                 objPOReceipt.CURRENCY_ID = Val(HelpDT.Rows(0).Item("CurrencyId"))
                 objPOReceipt.Currency = Trim(HelpDT.Rows(0).Item("Currency"))
                 objPOReceipt.EXCHANGE_RATE = Val(HelpDT.Rows(0).Item("EXCHANGE_RATE"))
             End If
         Catch ex As Exception
+            objPOReceipt.Ret = False
             MsgBox(ex.ToString)
         End Try
 
@@ -219,9 +223,10 @@ Partial Public Class clsGblSearch
 
 
         Dim hlp As New frmHelp
-        If hlp.PopulateControls((2), " PO Receipt Help", 1, "") = True Then
+        If hlp.PopulateControls((2), " PO Receipt Help", 1, Trim(StrDefText)) = True Then
             hlp.ShowDialog()
         End If
+        hlp.Dispose()
 
         Dim objPurchase As New ELMEVEX_MatrialReturnGrid
         Try
@@ -236,9 +241,10 @@ Partial Public Class clsGblSearch
                 objPurchase.Order_Quantity = Val(HelpDT.Rows(0).Item("Order_Quantity"))
                 objPurchase.Received_Quantity = Val(HelpDT.Rows(0).Item("Received_Quantity"))
                 objPurchase.Ret_Qty = Val(HelpDT.Rows(0).Item(8))
-                objPurchase.CheckBoxSerialNo = Trim(HelpDT.Rows(0).Item("CheckBoxSerialNo"))
+                objPurchase.CheckBoxSerialNo = Trim(HelpDT.Rows(0).Item("CheckBoxSerialNo").ToString)
             End If
         Catch ex As Exception
+            objPurchase.Ret = False
             MsgBox(ex.ToString)
         End Try
 

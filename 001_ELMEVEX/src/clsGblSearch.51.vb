@@ -28,6 +28,7 @@ Partial Public Class clsGblSearch
         If ObjHelp.PopulateControls(1, " PO Receipt Help", 1, Trim(StrDefText)) = True Then
             ObjHelp.ShowDialog()
         End If
+        ObjHelp.Dispose()
 
         Try
             If HelpDT.Rows.Count <> 0 Then
@@ -84,13 +85,14 @@ Partial Public Class clsGblSearch
         If ObjHelp.PopulateControls(1, " PO Receipt Help", 1, Trim(StrDefText), True) = True Then
             ObjHelp.ShowDialog()
         End If
+        ObjHelp.Dispose()
         Try
             ' Only the first row of HelpDT is copied, so the caller gets one PO detail line even
             ' if more rows are present.
             If HelpDT.Rows.Count <> 0 Then
                 With ELMEVEX_ReceiptPO_Help
-                    ' Ret is set before the fields, so an exception in a later line leaves Ret
-                    ' True with the remaining fields at their defaults.
+                    ' Ret is set before the fields; an exception in a later line sets it back
+                    ' to False in the Catch.
                     .Ret = True
                     .PO_ID = (Val(HelpDT.Rows(0).Item("PO_ID")))
                     .PO_NO = (Val(HelpDT.Rows(0).Item("PO_NO")))
@@ -113,6 +115,7 @@ Partial Public Class clsGblSearch
                 End With
             End If
         Catch ex As Exception
+            ELMEVEX_ReceiptPO_Help.Ret = False
             MsgBox(ex.ToString)
         End Try
     End Function
@@ -134,6 +137,7 @@ Partial Public Class clsGblSearch
         If ObjHelp.PopulateControls(0, "PO Help", 1, Trim(StrDefText)) = True Then
             ObjHelp.ShowDialog()
         End If
+        ObjHelp.Dispose()
         Try
             If HelpDT.Rows.Count <> 0 Then
                 With ELMEVEX_ReceiptMultiPO_Help

@@ -79,14 +79,15 @@ Partial Public Class clsGblSearch
         If ObjHelp.PopulateControls(2, "CreditNote Help", 2, Trim(StrDefText), True) = True Then
             ObjHelp.ShowDialog()
         End If
+        ObjHelp.Dispose()
         Try
             ' Row 0 of HelpDT is taken as the chosen row, and Ret is set True only when that row
             ' exists.
             If HelpDT.Rows.Count <> 0 Then
                 ELMEVEX_CreditNoteHelp.Ret = True
                 ELMEVEX_CreditNoteHelp.Credit_Note_Id = Val(HelpDT.Rows(0).Item("CREDIT_NOTE_ID"))
-                ' Trim throws on a NULL column. The Catch then shows the message, Ret is already
-                ' True, and the fields after the failing one are not set.
+                ' Trim throws on a NULL column. The Catch then shows the message and sets Ret back
+                ' to False, so the fields after the failing one are not used.
                 ELMEVEX_CreditNoteHelp.Credit_Note_No = Trim(HelpDT.Rows(0).Item("CREDIT_NOTE_NO"))
                 ' Read by position, so CREDIT_NOTE_DATE must stay the fourth column of the SELECT.
                 ELMEVEX_CreditNoteHelp.Credit_Note_Date = Trim(HelpDT.Rows(0).Item(3))
@@ -95,7 +96,7 @@ Partial Public Class clsGblSearch
                 ' 0.
                 ELMEVEX_CreditNoteHelp.Customer_Code = Val(HelpDT.Rows(0).Item("Customer_Code"))
                 ELMEVEX_CreditNoteHelp.Customer_Name = Trim(HelpDT.Rows(0).Item("CUSTOMER_NAME"))
-                ELMEVEX_CreditNoteHelp.Remarks = Trim(HelpDT.Rows(0).Item("REMARKS"))
+                ELMEVEX_CreditNoteHelp.Remarks = Trim(HelpDT.Rows(0).Item("REMARKS") & "")
                 ELMEVEX_CreditNoteHelp.Type = Trim(HelpDT.Rows(0).Item("TYPE"))
                 ELMEVEX_CreditNoteHelp.Prefix = Trim(HelpDT.Rows(0).Item("Prefix"))
                 ELMEVEX_CreditNoteHelp.Branch_Id = Val(HelpDT.Rows(0).Item("Branch_Id"))
@@ -103,10 +104,11 @@ Partial Public Class clsGblSearch
 
                 ELMEVEX_CreditNoteHelp.Approve = Trim(HelpDT.Rows(0).Item("Approve"))
                 ELMEVEX_CreditNoteHelp.ApprovedBy = Val(HelpDT.Rows(0).Item("ApprovedBy"))
-                ELMEVEX_CreditNoteHelp.ApprovedDate = Trim(HelpDT.Rows(0).Item("ApprovedDate"))
+                ELMEVEX_CreditNoteHelp.ApprovedDate = Trim(HelpDT.Rows(0).Item("ApprovedDate") & "")
 
             End If
         Catch Ex As Exception
+            ELMEVEX_CreditNoteHelp.Ret = False
             MsgBox(Ex.ToString)
         End Try
     End Function
@@ -180,6 +182,7 @@ Partial Public Class clsGblSearch
         If ObjHelp.PopulateControls(1, "DebitNote Help", 1, Trim(StrDefText), True) = True Then
             ObjHelp.ShowDialog()
         End If
+        ObjHelp.Dispose()
         Try
             If HelpDT.Rows.Count <> 0 Then
                 ELMEVEX_DebitNoteHelp.Ret = True
@@ -189,15 +192,16 @@ Partial Public Class clsGblSearch
                 ELMEVEX_DebitNoteHelp.Supplier_Id = Val(HelpDT.Rows(0).Item("SUPPLIER_ID"))
                 ELMEVEX_DebitNoteHelp.Supplier_Code = Val(HelpDT.Rows(0).Item("SUPPLIER_CODE"))
                 ELMEVEX_DebitNoteHelp.Supplier_Name = Trim(HelpDT.Rows(0).Item("SUPPLIER_NAME"))
-                ELMEVEX_DebitNoteHelp.Remarks = Trim(HelpDT.Rows(0).Item("REMARKS"))
+                ELMEVEX_DebitNoteHelp.Remarks = Trim(HelpDT.Rows(0).Item("REMARKS") & "")
                 ELMEVEX_DebitNoteHelp.Branch_Id = Val(HelpDT.Rows(0).Item("Branch_Id"))
                 ELMEVEX_DebitNoteHelp.Branch_Name = Trim(HelpDT.Rows(0).Item("Branch_Name"))
 
                 ELMEVEX_DebitNoteHelp.Approve = Trim(HelpDT.Rows(0).Item("Approve"))
-                ELMEVEX_DebitNoteHelp.ApproveDate = Trim(HelpDT.Rows(0).Item("ApproveDate"))
+                ELMEVEX_DebitNoteHelp.ApproveDate = Trim(HelpDT.Rows(0).Item("ApproveDate") & "")
                 ELMEVEX_DebitNoteHelp.Approve_By = Val(HelpDT.Rows(0).Item("Approve_By"))
             End If
         Catch Ex As Exception
+            ELMEVEX_DebitNoteHelp.Ret = False
             MsgBox(Ex.ToString)
         End Try
     End Function
@@ -256,6 +260,7 @@ Partial Public Class clsGblSearch
         ' must not change.
         Dim ObjHelp As New frmHelp
         If ObjHelp.PopulateControls(1, "Company Help", 1, Trim(StrDefText), True) = True Then ObjHelp.ShowDialog()
+        ObjHelp.Dispose()
         Try
             If HelpDT.Rows.Count <> 0 Then
                 CompanyHelp.Ret = True
@@ -266,15 +271,16 @@ Partial Public Class clsGblSearch
                 CompanyHelp.CompanyId = Val(HelpDT.Rows(0).Item(0))
                 CompanyHelp.ShCode = Trim(HelpDT.Rows(0).Item(2))
                 CompanyHelp.Addr1 = Trim(HelpDT.Rows(0).Item(3))
-                CompanyHelp.Addr2 = Trim(HelpDT.Rows(0).Item(4))
-                CompanyHelp.Addr3 = Trim(HelpDT.Rows(0).Item(5))
-                CompanyHelp.Area = Trim(HelpDT.Rows(0).Item(6))
+                CompanyHelp.Addr2 = Trim(HelpDT.Rows(0).Item(4) & "")
+                CompanyHelp.Addr3 = Trim(HelpDT.Rows(0).Item(5) & "")
+                CompanyHelp.Area = Trim(HelpDT.Rows(0).Item(6) & "")
                 CompanyHelp.City = Trim(HelpDT.Rows(0).Item(7))
                 CompanyHelp.Pincode = Trim(HelpDT.Rows(0).Item(8))
-                CompanyHelp.Contactperson = Trim(HelpDT.Rows(0).Item("Contact_Person"))
+                CompanyHelp.Contactperson = Trim(HelpDT.Rows(0).Item("Contact_Person") & "")
 
             End If
         Catch Ex As Exception
+            CompanyHelp.Ret = False
             MsgBox(Ex.ToString)
         End Try
     End Function
@@ -305,6 +311,7 @@ Partial Public Class clsGblSearch
 
         Dim ObjHelp As New frmHelp
         If ObjHelp.PopulateControls(1, "Account Type", 1, Trim(StrDefText), True) = True Then ObjHelp.ShowDialog()
+        ObjHelp.Dispose()
         Try
             If HelpDT.Rows.Count <> 0 Then
                 AccountMaster.Ret = True
@@ -315,6 +322,7 @@ Partial Public Class clsGblSearch
 
             End If
         Catch Ex As Exception
+            AccountMaster.Ret = False
             MsgBox(Ex.ToString)
         End Try
     End Function
@@ -352,15 +360,17 @@ Partial Public Class clsGblSearch
 
         Dim ObjHelp As New frmHelp
         If ObjHelp.PopulateControls(1, StrHelpCap, 1, Trim(StrDefText), True) = True Then ObjHelp.ShowDialog()
+        ObjHelp.Dispose()
         Try
             If HelpDT.Rows.Count <> 0 Then
                 ProcessHlp.Ret = True
                 ProcessHlp.AccName = Trim(HelpDT.Rows(0).Item(1))
                 ProcessHlp.AccId = Val(HelpDT.Rows(0).Item(0))
-                ProcessHlp.AccCode = Trim(HelpDT.Rows(0).Item(2))
+                ProcessHlp.AccCode = Trim(HelpDT.Rows(0).Item(2) & "")
                 ProcessHlp.UnitPerProd = Trim(HelpDT.Rows(0).Item(3))
             End If
         Catch Ex As Exception
+            ProcessHlp.Ret = False
             MsgBox(Ex.ToString)
         End Try
     End Function
@@ -398,15 +408,17 @@ Partial Public Class clsGblSearch
 
         Dim ObjHelp As New frmHelp
         If ObjHelp.PopulateControls(1, StrHelpCap, 1, Trim(StrDefText), True) = True Then ObjHelp.ShowDialog()
+        ObjHelp.Dispose()
         Try
             If HelpDT.Rows.Count <> 0 Then
                 GeneralMaster.Ret = True
                 GeneralMaster.AccName = Trim(HelpDT.Rows(0).Item(1))
                 GeneralMaster.AccId = Val(HelpDT.Rows(0).Item(0))
-                GeneralMaster.AccCode = Trim(HelpDT.Rows(0).Item(2))
+                GeneralMaster.AccCode = Trim(HelpDT.Rows(0).Item(2) & "")
                 GeneralMaster.UnitPerProd = Trim(HelpDT.Rows(0).Item(3))
             End If
         Catch Ex As Exception
+            GeneralMaster.Ret = False
             MsgBox(Ex.ToString)
         End Try
     End Function
@@ -448,15 +460,17 @@ Partial Public Class clsGblSearch
 
         Dim ObjHelp As New frmHelp
         If ObjHelp.PopulateControls(1, StrHelpCap, 1, Trim(StrDefText), True) = True Then ObjHelp.ShowDialog()
+        ObjHelp.Dispose()
         Try
             If HelpDT.Rows.Count <> 0 Then
                 FactoryUnit.Ret = True
                 FactoryUnit.AccName = Trim(HelpDT.Rows(0).Item(1))
                 FactoryUnit.AccId = Val(HelpDT.Rows(0).Item(0))
-                FactoryUnit.AccCode = Trim(HelpDT.Rows(0).Item(2))
+                FactoryUnit.AccCode = Trim(HelpDT.Rows(0).Item(2) & "")
                 FactoryUnit.UnitPerProd = Trim(HelpDT.Rows(0).Item(3))
             End If
         Catch Ex As Exception
+            FactoryUnit.Ret = False
             MsgBox(Ex.ToString)
         End Try
     End Function

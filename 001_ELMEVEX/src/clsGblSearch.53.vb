@@ -28,6 +28,7 @@ Partial Public Class clsGblSearch
         Dim HP As frmHelp
         HP = New frmHelp
         If HP.PopulateControls(1, StrHelpCap, 1, Trim(StrDefText)) Then HP.ShowDialog()
+        HP.Dispose()
         'STE7 20160618
         Try
             If HelpDT.Rows.Count = 0 Then
@@ -38,6 +39,7 @@ Partial Public Class clsGblSearch
                 ProdProcHelp.ProcessID = Val(HelpDT.Rows(0)(0))
             End If
         Catch ex As Exception
+            ProdProcHelp.Ret = False
             MsgBox(ex.ToString)
         End Try
     End Function
@@ -81,7 +83,8 @@ Partial Public Class clsGblSearch
         Dim FC As Long = FirstColumn
         If Len(StrHelpCap) = 0 Then StrHelpCap = "Country(Master)"
         HP = New frmHelp
-        If HP.PopulateControls(0, StrHelpCap, 1, Trim(strDefText)) Then HP.ShowDialog()
+        If HP.PopulateControls(FC, StrHelpCap, 1, Trim(strDefText)) Then HP.ShowDialog()
+        HP.Dispose()
         Try
             If HelpDT.Rows.Count = 0 Then Exit Function
             With CountryMaster
@@ -89,13 +92,14 @@ Partial Public Class clsGblSearch
                 .Currency = Trim(HelpDT.Rows(0)(0))
                 .CountryId = Val(HelpDT.Rows(0)(1))
                 .Country = Trim(HelpDT.Rows(0)(2))
-                .Symbol = Trim(HelpDT.Rows(0)(3))
+                .Symbol = Trim(HelpDT.Rows(0)(3) & "")
                 .dblExchange = Val(HelpDT.Rows(0)(4))
-                .IntegerPart = Trim(HelpDT.Rows(0)(5))
-                .RealPart = Trim(HelpDT.Rows(0)(6))
+                .IntegerPart = Trim(HelpDT.Rows(0)(5) & "")
+                .RealPart = Trim(HelpDT.Rows(0)(6) & "")
             End With
         Catch ex As Exception
             MsgBox(ex.ToString)
+            CountryMaster.Ret = False
         End Try
 
     End Function
@@ -130,7 +134,8 @@ Partial Public Class clsGblSearch
         Dim FC As Long = FirstColumn
         If Len(StrHelpCap) = 0 Then StrHelpCap = "Color(Master)"
         HP = New frmHelp
-        If HP.PopulateControls(1, "Color Help", 1, Trim(strDefText)) Then HP.ShowDialog()
+        If HP.PopulateControls(1, StrHelpCap, 1, Trim(strDefText)) Then HP.ShowDialog()
+        HP.Dispose()
 
         Try
             If HelpDT.Rows.Count = 0 Then Exit Function
@@ -138,9 +143,10 @@ Partial Public Class clsGblSearch
                 .Ret = True
                 .ColorId = Val(HelpDT.Rows(0)(0))
                 .ColorDesc = Trim(HelpDT.Rows(0)(1))
-                .ColorCode = Trim(HelpDT.Rows(0)(2))
+                .ColorCode = Trim(HelpDT.Rows(0)(2) & "")
             End With
         Catch ex As Exception
+            ColorMaster.Ret = False
             MsgBox(ex.ToString)
         End Try
     End Function
@@ -179,6 +185,7 @@ Partial Public Class clsGblSearch
         If Len(StrHelpCap) = 0 Then StrHelpCap = "Country(Master)"
         HP = New frmHelpmulti
         If HP.PopulateControls(FC, StrHelpCap, 1, Trim(strDefText)) Then HP.ShowDialog()
+        HP.Dispose()
         Try
             If HelpDT.Rows.Count = 0 Then
                 Exit Function
@@ -194,12 +201,13 @@ Partial Public Class clsGblSearch
                         .Country(K1) = Trim(HelpDT.Rows(K1)(0))
                         .CountryId(K1) = Val(HelpDT.Rows(K1)(1))
                         .Currency(K1) = Trim(HelpDT.Rows(K1)(2))
-                        .Symbol(K1) = Trim(HelpDT.Rows(K1)(3))
+                        .Symbol(K1) = Trim(HelpDT.Rows(K1)(3) & "")
                         .dblExchange(K1) = Val(HelpDT.Rows(K1)(4))
                     End With
                 Next
             End If
         Catch ex As Exception
+            CountryMasterNew.Ret = False
             MsgBox(ex.ToString)
         End Try
 
@@ -248,6 +256,7 @@ Partial Public Class clsGblSearch
         Dim HP As frmHelp
         HP = New frmHelp
         If HP.PopulateControls(1, "Component Master", 1, Trim(strDefText)) Then HP.ShowDialog()
+        HP.Dispose()
         Try
             If HelpDT.Rows.Count = 0 Then
                 ComponentMaster.Ret = False
@@ -259,6 +268,7 @@ Partial Public Class clsGblSearch
                 End With
             End If
         Catch ex As Exception
+            ComponentMaster.Ret = False
             MsgBox(ex.ToString)
         End Try
     End Function
@@ -284,6 +294,7 @@ Partial Public Class clsGblSearch
         Dim HP As FrmHelp
         HP = New FrmHelp
         If HP.PopulateControls(1, "Department Master", 1, Trim(strDefText)) Then HP.ShowDialog()
+        HP.Dispose()
 
         Try
             If HelpDT.Rows.Count = 0 Then
@@ -296,6 +307,7 @@ Partial Public Class clsGblSearch
                 End With
             End If
         Catch ex As Exception
+            DivisionMaster.Ret = False
             MsgBox(ex.ToString)
         End Try
     End Function
@@ -322,6 +334,7 @@ Partial Public Class clsGblSearch
         Dim HP As FrmHelp
         HP = New FrmHelp
         If HP.PopulateControls(1, "Stylish Help", 1, Trim(strDefText)) Then HP.ShowDialog()
+        HP.Dispose()
 
         Try
             If HelpDT.Rows.Count = 0 Then
@@ -334,6 +347,7 @@ Partial Public Class clsGblSearch
                 End With
             End If
         Catch ex As Exception
+            StylishMaster.Ret = False
             MsgBox(ex.ToString)
         End Try
     End Function
@@ -360,6 +374,7 @@ Partial Public Class clsGblSearch
         Dim HP As FrmHelp
         HP = New FrmHelp
         If HP.PopulateControls(1, "Season Selection", 1, Trim(strDefText)) Then HP.ShowDialog()
+        HP.Dispose()
 
         Try
             If HelpDT.Rows.Count = 0 Then
@@ -372,6 +387,7 @@ Partial Public Class clsGblSearch
                 End With
             End If
         Catch ex As Exception
+            SeasonMaster.Ret = False
             MsgBox(ex.ToString)
         End Try
     End Function
@@ -450,6 +466,7 @@ Partial Public Class clsGblSearch
             Dim HP As FrmHelp
             HP = New FrmHelp
         If HP.PopulateControls(1, StrHelpMstText, 1, Trim(StrDefText)) Then HP.ShowDialog()
+        HP.Dispose()
 
         Try
             If HelpDT.Rows.Count = 0 Then
@@ -463,6 +480,7 @@ Partial Public Class clsGblSearch
                 End With
             End If
         Catch ex As Exception
+            ItemTypeMaster.Ret = False
             MsgBox(ex.ToString)
         End Try
     End Function
@@ -506,6 +524,7 @@ Partial Public Class clsGblSearch
         Dim HP As FrmHelp
         HP = New FrmHelp
         If HP.PopulateControls(1, StrWidthText, 1, Trim(StrDefText)) Then HP.ShowDialog()
+        HP.Dispose()
 
         Try
             If HelpDT.Rows.Count = 0 Then
@@ -519,6 +538,7 @@ Partial Public Class clsGblSearch
                 End With
             End If
         Catch ex As Exception
+            UOMMaster.Ret = False
             MsgBox(ex.ToString)
         End Try
     End Function

@@ -28,6 +28,7 @@ Partial Public Class clsGblSearch
 
         Dim FRMHLP As New frmHelp
         If FRMHLP.PopulateControls(1, StrDispCol, 1, Trim(strDefText), True) = True Then FRMHLP.ShowDialog()
+        FRMHLP.Dispose()
         Try
             If HelpDT.Rows.Count <> 0 Then
                 OrderItemType.Ret = True
@@ -35,6 +36,7 @@ Partial Public Class clsGblSearch
                 OrderItemType.ah = Trim(HelpDT.Rows(0).Item("Trims"))
             End If
         Catch ex As Exception
+            OrderItemType.Ret = False
             MsgBox(ex.ToString)
         End Try
     End Function
@@ -61,6 +63,7 @@ Partial Public Class clsGblSearch
         HelpQry = " Select ContentId, Content From  tblContentMst  " & StrCond & " Order by ContentId Desc "
         Dim FRMHLP As New frmHelp
         If FRMHLP.PopulateControls(1, "Composition", 1, Trim(StrDefText), True) = True Then FRMHLP.ShowDialog()
+        FRMHLP.Dispose()
         Try
             If HelpDT.Rows.Count <> 0 Then
                 ContentMaster.Ret = True
@@ -70,6 +73,7 @@ Partial Public Class clsGblSearch
                 ContentMaster.Ret = False
             End If
         Catch ex As Exception
+            ContentMaster.Ret = False
             MsgBox(ex.ToString)
         End Try
     End Function
@@ -91,6 +95,7 @@ Partial Public Class clsGblSearch
         HelpQry = " Select ProcessId, Process From  tblProcessMst  " & StrCond & " Order by ProcessID "
         Dim FRMHLP As New frmHelp
         If FRMHLP.PopulateControls(1, "Process Help", 1, Trim(StrDefText), True) = True Then FRMHLP.ShowDialog()
+        FRMHLP.Dispose()
         Try
             If HelpDT.Rows.Count <> 0 Then
                 ProcessHelp.Ret = True
@@ -98,6 +103,7 @@ Partial Public Class clsGblSearch
                 ProcessHelp.Process = Trim(HelpDT.Rows(0).Item(1))
             End If
         Catch ex As Exception
+            ProcessHelp.Ret = False
             MsgBox(ex.ToString)
         End Try
     End Function
@@ -136,6 +142,7 @@ Partial Public Class clsGblSearch
                          "Where  T.Type = G.Type And d.DivID=G.DivID " & StrCond & " Order by GarmentId Desc "
         Dim FRMHLP As New frmHelp
         If FRMHLP.PopulateControls(1, "Garment Master", 1, Trim(strDefText), True) = True Then FRMHLP.ShowDialog()
+        FRMHLP.Dispose()
         Try
             If HelpDT.Rows.Count <> 0 Then
                 GarmentMaster.Ret = True
@@ -148,6 +155,7 @@ Partial Public Class clsGblSearch
                 GarmentMaster.DivId = Val(HelpDT.Rows(0).Item(6))
             End If
         Catch ex As Exception
+            GarmentMaster.Ret = False
             MsgBox(ex.ToString)
         End Try
     End Function
@@ -201,6 +209,7 @@ Partial Public Class clsGblSearch
 
         Dim FRMHLP As New frmHelp
         If FRMHLP.PopulateControls(0, "Yarn Master", 1, Trim(strDefText), True) = True Then FRMHLP.ShowDialog()
+        FRMHLP.Dispose()
         Try
             If HelpDT.Rows.Count <> 0 Then
                 YarnITemCode.Ret = True
@@ -212,11 +221,12 @@ Partial Public Class clsGblSearch
                 YarnITemCode.ContentId = Val(HelpDT.Rows(0).Item(5))
                 YarnITemCode.CntCns = Trim(HelpDT.Rows(0).Item("Counts"))
                 YarnITemCode.CountId = Val(HelpDT.Rows(0).Item("CountId"))
-                YarnITemCode.Color = Trim(HelpDT.Rows(0).Item("Color"))
+                YarnITemCode.Color = Trim(HelpDT.Rows(0).Item("Color") & "")
                 YarnITemCode.YarnName = Trim(HelpDT.Rows(0).Item("YarnName"))
                 YarnITemCode.YarnRate = Trim(HelpDT.Rows(0).Item("Rate"))
             End If
         Catch ex As Exception
+            YarnITemCode.Ret = False
             MsgBox(ex.ToString)
         End Try
     End Function
@@ -319,6 +329,7 @@ Partial Public Class clsGblSearch
         End If
         Dim FRMHLP As New frmHelp
         If FRMHLP.PopulateControls(SearchBy, "Fabric Master", 1, Trim(strDefText), True) = True Then FRMHLP.ShowDialog()
+        FRMHLP.Dispose()
         Try
             If HelpDT.Rows.Count <> 0 Then
                 FabITemCode.Ret = True
@@ -337,10 +348,10 @@ Partial Public Class clsGblSearch
                 FabITemCode.Width = Trim(HelpDT.Rows(0).Item("Width"))
                 FabITemCode.FabRate = Val(HelpDT.Rows(0).Item("Rate"))
                 FabITemCode.FabWeaveId = Val(HelpDT.Rows(0).Item("WeavenId"))
-                FabITemCode.FabWeaveType = Trim(HelpDT.Rows(0).Item("WeavenType"))
+                FabITemCode.FabWeaveType = Trim(HelpDT.Rows(0).Item("WeavenType") & "")
                 FabITemCode.Stock = Val(HelpDT.Rows(0).Item("Stock"))
                 FabITemCode.Unit = Trim(HelpDT.Rows(0).Item("Unit"))
-                FabITemCode.FabRef = Trim(HelpDT.Rows(0).Item("Reference"))
+                FabITemCode.FabRef = Trim(HelpDT.Rows(0).Item("Reference") & "")
                 FabITemCode.WidthUnit = Trim(HelpDT.Rows(0).Item("WidthUnit"))
                 FabITemCode.StockQty = Val(HelpDT.Rows(0).Item("StockQty"))
                 FabITemCode.StockQtyA = Val(HelpDT.Rows(0).Item("STockQtyA"))
@@ -349,6 +360,7 @@ Partial Public Class clsGblSearch
 
             End If
         Catch ex As Exception
+            FabITemCode.Ret = False
             MsgBox(ex.ToString)
         End Try
     End Function

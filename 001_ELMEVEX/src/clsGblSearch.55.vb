@@ -102,18 +102,21 @@ Partial Public Class clsGblSearch
                  " F.Width,F.OpStock+F.StockQty+F.OpStockA+F.OpstockB+F.StockQtyA+F.StockQtyB as Stock,F.Reference as FabRef,0 as POSLNO, " & _
                   " F.OpStock+F.StockQty as StockQty,F.OpStockA+F.StockQtyA as StockQtyA,F.OpStockB+F.StockQtyB as StockQtyB " & _
                  " from FabricMst F  Where 1=1 " & strCond
+        Else
+            Exit Function
         End If
 
         Dim frmobjHelp As New frmHelp
         ' The dialog is shown only when PopulateControls returns True. HelpDT is read either way.
         If frmobjHelp.PopulateControls(0, "Fabric Master", 1, Trim(strDefText), True) = True Then frmobjHelp.ShowDialog()
+        frmobjHelp.Dispose()
         Try
             ' HelpDT holds the picked row, and Rows(0) is the selection. With no rows, Ret is not
             ' set and the other fields stay at their defaults.
             If HelpDT.Rows.Count <> 0 Then
                 RegIssITemCode.Ret = True
-                ' A DBNull passed to Trim throws. The catch then shows the error, and the fields
-                ' already filled are returned with Ret already True.
+                ' A DBNull passed to Trim throws. The catch then shows the error and sets Ret back
+                ' to False.
                 RegIssITemCode.ItemCode = Trim(HelpDT.Rows(0)("ItemCode"))
                 RegIssITemCode.FabId = Val(HelpDT.Rows(0)("FabId"))
                 RegIssITemCode.FabType = Trim(HelpDT.Rows(0)("FabType"))
@@ -125,17 +128,18 @@ Partial Public Class clsGblSearch
                 RegIssITemCode.Color = Trim(HelpDT.Rows(0)("Color"))
                 RegIssITemCode.Width = Trim(HelpDT.Rows(0)("Width"))
                 RegIssITemCode.FabWeaveId = Val(HelpDT.Rows(0)("FabWeaveID"))
-                RegIssITemCode.FabWeaveType = Trim(HelpDT.Rows(0)("FabWeaveType"))
+                RegIssITemCode.FabWeaveType = Trim(HelpDT.Rows(0)("FabWeaveType") & "")
                 RegIssITemCode.Stock = Val(HelpDT.Rows(0)("Stock"))
                 RegIssITemCode.StockQty = Val(HelpDT.Rows(0)("StockQty"))
                 RegIssITemCode.StockQtyA = Val(HelpDT.Rows(0)("StockQtyA"))
                 RegIssITemCode.StockQtyB = Val(HelpDT.Rows(0)("StockQtyB"))
-                RegIssITemCode.FabRef = Trim(HelpDT.Rows(0)("FabRef"))
+                RegIssITemCode.FabRef = Trim(HelpDT.Rows(0)("FabRef") & "")
                 RegIssITemCode.POSLNO = Val(HelpDT.Rows(0)("POSLNO"))
 
             End If
         Catch ex As Exception
             MsgBox(ex.ToString)
+            RegIssITemCode.Ret = False
         End Try
     End Function
     Public Function FabHelpForrpt(Optional ByVal strDefText As String = "", Optional ByVal strCond As String = "") As FabItemType
@@ -170,6 +174,7 @@ Partial Public Class clsGblSearch
         HelpQry = " Select Distinct Color,Counts,Width,Reference,Itemcode,Fabid From " & strCond
         Dim frmobjHelp As New frmHelp
         If frmobjHelp.PopulateControls(0, "Used Fabric List", 1, Trim(strDefText), True) = True Then frmobjHelp.ShowDialog()
+        frmobjHelp.Dispose()
         Try
             If HelpDT.Rows.Count <> 0 Then
                 FabHelpForrpt.Ret = True
@@ -179,9 +184,10 @@ Partial Public Class clsGblSearch
                 FabHelpForrpt.CntCns = Trim(HelpDT.Rows(0)("Counts"))
                 FabHelpForrpt.Color = Trim(HelpDT.Rows(0)("Color"))
                 FabHelpForrpt.Width = Trim(HelpDT.Rows(0)("Width"))
-                FabHelpForrpt.FabRef = Trim(HelpDT.Rows(0)("Reference"))
+                FabHelpForrpt.FabRef = Trim(HelpDT.Rows(0)("Reference") & "")
             End If
         Catch ex As Exception
+            FabHelpForrpt.Ret = False
             MsgBox(ex.ToString)
         End Try
     End Function
@@ -215,16 +221,18 @@ Partial Public Class clsGblSearch
         HelpQry = " Select Distinct TrimType,ItemDesc,ItColor,ItSize,ItStyle,Trimid From " & strCond
         Dim frmobjHelp As New frmHelp
         If frmobjHelp.PopulateControls(0, "Used Trims List", 1, Trim(strDefText), True) = True Then frmobjHelp.ShowDialog()
+        frmobjHelp.Dispose()
         Try
             If HelpDT.Rows.Count <> 0 Then
                 TrimHelpForrpt.Ret = True
                 TrimHelpForrpt.TrimID = Val(HelpDT.Rows(0)("TrimId"))
                 TrimHelpForrpt.TrimType = Trim(HelpDT.Rows(0)("TrimType"))
-                TrimHelpForrpt.TrimColor = Trim(HelpDT.Rows(0)("ItColor"))
-                TrimHelpForrpt.TrimSize = Trim(HelpDT.Rows(0)("ItSize"))
-                TrimHelpForrpt.TrimStyle = Trim(HelpDT.Rows(0)("ItStyle"))
+                TrimHelpForrpt.TrimColor = Trim(HelpDT.Rows(0)("ItColor") & "")
+                TrimHelpForrpt.TrimSize = Trim(HelpDT.Rows(0)("ItSize") & "")
+                TrimHelpForrpt.TrimStyle = Trim(HelpDT.Rows(0)("ItStyle") & "")
             End If
         Catch ex As Exception
+            TrimHelpForrpt.Ret = False
             MsgBox(ex.ToString)
         End Try
     End Function
@@ -267,18 +275,20 @@ Partial Public Class clsGblSearch
         HelpQry = " Select Distinct ItemCode,FabColor,CntCns,Width,Fabid,Weaven,Content From " & strCond
         Dim frmobjHelp As New frmHelp
         If frmobjHelp.PopulateControls(0, strHelpHdr, 1, Trim(strDefText), True) = True Then frmobjHelp.ShowDialog()
+        frmobjHelp.Dispose()
         Try
             If HelpDT.Rows.Count <> 0 Then
                 FabHelpForOrd.Ret = True
                 FabHelpForOrd.Content = Trim(HelpDT.Rows(0)("Content"))
                 FabHelpForOrd.ItemCode = Trim(HelpDT.Rows(0)("ItemCode"))
-                FabHelpForOrd.FabWeaveType = Trim(HelpDT.Rows(0)("Weaven"))
+                FabHelpForOrd.FabWeaveType = Trim(HelpDT.Rows(0)("Weaven") & "")
                 FabHelpForOrd.FabId = Val(HelpDT.Rows(0)("FabId"))
                 FabHelpForOrd.CntCns = Trim(HelpDT.Rows(0)("CntCns"))
                 FabHelpForOrd.Color = Trim(HelpDT.Rows(0)("FabColor"))
                 FabHelpForOrd.Width = Trim(HelpDT.Rows(0)("Width"))
             End If
         Catch ex As Exception
+            FabHelpForOrd.Ret = False
             MsgBox(ex.ToString)
         End Try
     End Function
@@ -343,6 +353,7 @@ Partial Public Class clsGblSearch
 
         Dim frmobjHelp As New frmHelp
         If frmobjHelp.PopulateControls(0, "Used Fabric List", 1, Trim(strDefText), True) = True Then frmobjHelp.ShowDialog()
+        frmobjHelp.Dispose()
         Try
             If HelpDT.Rows.Count <> 0 Then
                 FabHelpForOrdStk.Ret = True
@@ -351,14 +362,15 @@ Partial Public Class clsGblSearch
                 ' Positions 6, 3 and 1 are read by ordinal because their names differ between the
                 ' two modes. The Select lists above must keep Weave, Counts and Colour at those
                 ' positions.
-                FabHelpForOrdStk.FabWeaveType = Trim(HelpDT.Rows(0)(6))
+                FabHelpForOrdStk.FabWeaveType = Trim(HelpDT.Rows(0)(6) & "")
                 FabHelpForOrdStk.FabId = Val(HelpDT.Rows(0)("FabId"))
                 FabHelpForOrdStk.CntCns = Trim(HelpDT.Rows(0)(3))
                 FabHelpForOrdStk.Color = Trim(HelpDT.Rows(0)(1))
                 FabHelpForOrdStk.Width = Trim(HelpDT.Rows(0)("Width"))
-                FabHelpForOrdStk.FabRef = Trim(HelpDT.Rows(0)("Reference"))
+                FabHelpForOrdStk.FabRef = Trim(HelpDT.Rows(0)("Reference") & "")
             End If
         Catch ex As Exception
+            FabHelpForOrdStk.Ret = False
             MsgBox(ex.ToString)
         End Try
     End Function
@@ -410,17 +422,19 @@ Partial Public Class clsGblSearch
         End If
         Dim frmobjHelp As New frmHelp
         If frmobjHelp.PopulateControls(0, Title, 1, Trim(strDefText), True) = True Then frmobjHelp.ShowDialog()
+        frmobjHelp.Dispose()
         Try
             If HelpDT.Rows.Count <> 0 Then
                 TrimHelpForOrd.Ret = True
                 TrimHelpForOrd.TrimID = Val(HelpDT.Rows(0)("TrimId"))
                 ' Position 1 is either Type or TrimType, depending on Hlptype.
                 TrimHelpForOrd.TrimType = Trim(HelpDT.Rows(0)(1))
-                TrimHelpForOrd.TrimColor = Trim(HelpDT.Rows(0)("ItColor"))
-                TrimHelpForOrd.TrimSize = Trim(HelpDT.Rows(0)("ItSize"))
-                TrimHelpForOrd.TrimStyle = Trim(HelpDT.Rows(0)("ItStyle"))
+                TrimHelpForOrd.TrimColor = Trim(HelpDT.Rows(0)("ItColor") & "")
+                TrimHelpForOrd.TrimSize = Trim(HelpDT.Rows(0)("ItSize") & "")
+                TrimHelpForOrd.TrimStyle = Trim(HelpDT.Rows(0)("ItStyle") & "")
             End If
         Catch ex As Exception
+            TrimHelpForOrd.Ret = False
             MsgBox(ex.ToString)
         End Try
     End Function

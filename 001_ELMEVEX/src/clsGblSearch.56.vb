@@ -99,18 +99,20 @@ Partial Public Class clsGblSearch
                                        " From tblTrimMst T,tblContentMst C,tblTypeMSt M,tblCostTrimDtl as CT Where " & _
                                        " M.TypeID=T.TypeID And C.ContentID=T.ContentID And CT.Trimid=T.Trimid and T.Active='" & Trim(StrActive) & "' " & strCond
             Case "S"
-                If SelectType <> "C" Then
+                If SelectType <> "S" Then
                     Tds.Clear()
 
                     GuIdentity = "T"
                 End If
-                SelectType = "C"
+                SelectType = "S"
                 HelpQry = " Select Distinct ItemCode,UserCode, T.TrimID,M.ItemType as ItemType,T.TypeID as TypeID,C.Content as Content, " & _
                            " C.ContentID as ContentID,T.ItemDesc as ItemDesc,T.ITColor , " & _
                            " T.ItSize as ITSize, T.ITStyle as ItStyle, (T.OpStock + T.StockQty) as Stock,T.Rate,T.Unit,T.StockReq " & _
                            " From tblOrderDtl as O,tblSamplehdr H,tblSampleTrims S,tblTrimMst T,tblContentMst C,tblTypeMSt M Where " & _
                            " O.Style=H.Style and O.SeasonId=H.SeasonId and H.SampNo=S.SampNo and T.TrimId=S.Trimid and " & _
                            "M.TypeID=T.TypeID And C.ContentID=T.ContentID And T.Active='" & Trim(StrActive) & "' " & strCond
+            Case Else
+                Exit Function
         End Select
 
         Dim frmH_Help As New frmHelp
@@ -119,6 +121,7 @@ Partial Public Class clsGblSearch
                 If HelpDT.Rows.Count <> 1 Then .ShowDialog()
             End If
         End With
+        frmH_Help.Dispose()
         Try
 
             If HelpDT.Rows.Count <> 0 Then
@@ -130,15 +133,16 @@ Partial Public Class clsGblSearch
                 TrimITemCode.TrimContent = Trim(HelpDT.Rows(0).Item("Content"))
                 TrimITemCode.ContentID = Val(HelpDT.Rows(0).Item("ContentId"))
                 TrimITemCode.TrimDesc = Trim(HelpDT.Rows(0).Item("ItemDesc"))
-                TrimITemCode.TrimSize = Trim(HelpDT.Rows(0).Item("ITSize"))
-                TrimITemCode.TrimColor = Trim(HelpDT.Rows(0).Item("ItColor"))
-                TrimITemCode.TrimStyle = Trim(HelpDT.Rows(0).Item("ItStyle"))
+                TrimITemCode.TrimSize = Trim(HelpDT.Rows(0).Item("ITSize") & "")
+                TrimITemCode.TrimColor = Trim(HelpDT.Rows(0).Item("ItColor") & "")
+                TrimITemCode.TrimStyle = Trim(HelpDT.Rows(0).Item("ItStyle") & "")
                 TrimITemCode.Stock = Val(HelpDT.Rows(0).Item("Stock"))
                 TrimITemCode.TrimRate = Val(HelpDT.Rows(0).Item("Rate"))
-                TrimITemCode.Unit = Trim(HelpDT.Rows(0).Item("Unit"))
+                TrimITemCode.Unit = Trim(HelpDT.Rows(0).Item("Unit") & "")
                 TrimITemCode.StockReq = Trim(HelpDT.Rows(0).Item("StockReq"))
             End If
         Catch ex As Exception
+            TrimITemCode.Ret = False
             MsgBox(ex.ToString)
         End Try
     End Function
@@ -161,6 +165,7 @@ Partial Public Class clsGblSearch
                 .ShowDialog()
             End If
         End With
+        frmH_Help.Dispose()
         Try
 
             If HelpDT.Rows.Count <> 0 Then
@@ -188,6 +193,7 @@ Partial Public Class clsGblSearch
                 .ShowDialog()
             End If
         End With
+        frmH_Help.Dispose()
         Try
             If HelpDT.Rows.Count <> 0 Then
                 FabColorHelp.Color = HelpDT.Rows(0)("Color")
@@ -211,6 +217,8 @@ Partial Public Class clsGblSearch
             HelpQry = "Select Distinct Unit from tblFabricMst " & StrCondition
         ElseIf Type = "Y" Then
             HelpQry = "Select Distinct Unit from tblYarnMst " & StrCondition
+        Else
+            Exit Function
         End If
         Dim frmH_Help As New frmHelp
         With frmH_Help
@@ -218,12 +226,14 @@ Partial Public Class clsGblSearch
                 .ShowDialog()
             End If
         End With
+        frmH_Help.Dispose()
         Try
             If HelpDT.Rows.Count <> 0 Then
                 UnitHelp.Ret = True
                 UnitHelp.Unit = Trim(HelpDT.Rows(0).Item(0))
             End If
         Catch ex As Exception
+            UnitHelp.Ret = False
             MsgBox(ex.ToString)
         End Try
 
@@ -246,6 +256,7 @@ Partial Public Class clsGblSearch
                 .ShowDialog()
             End If
         End With
+        frmH_Help.Dispose()
         Try
             If HelpDT.Rows.Count <> 0 Then
                 PositionHelp.Ret = True
@@ -253,6 +264,7 @@ Partial Public Class clsGblSearch
             Else : PositionHelp.Ret = False
             End If
         Catch ex As Exception
+            PositionHelp.Ret = False
             MsgBox(ex.ToString)
         End Try
 
@@ -271,6 +283,8 @@ Partial Public Class clsGblSearch
             HelpQry = "Select Distinct Reference from tblFabricMst " & StrCondition
         ElseIf Type = "Y" Then
             HelpQry = "Select Distinct Reference from tblYarnMst " & StrCondition
+        Else
+            Exit Function
         End If
         Dim frmH_Help As New frmHelp
         With frmH_Help
@@ -278,6 +292,7 @@ Partial Public Class clsGblSearch
                 .ShowDialog()
             End If
         End With
+        frmH_Help.Dispose()
         Try
             If HelpDT.Rows.Count <> 0 Then
                 RefHelp.Ret = True
@@ -285,6 +300,7 @@ Partial Public Class clsGblSearch
             Else : RefHelp.Ret = False
             End If
         Catch ex As Exception
+            RefHelp.Ret = False
             MsgBox(ex.ToString)
         End Try
 
@@ -302,6 +318,8 @@ Partial Public Class clsGblSearch
             HelpQry = "Select Distinct Color from tblFabricMst where color <>''" & StrCondition
         ElseIf Type = "Y" Then
             HelpQry = "Select Distinct Color from tblYarnMst where color <>''" & StrCondition
+        Else
+            Exit Function
         End If
         Dim frmH_Help As New frmHelp
         With frmH_Help
@@ -309,6 +327,7 @@ Partial Public Class clsGblSearch
                 .ShowDialog()
             End If
         End With
+        frmH_Help.Dispose()
         Try
             If HelpDT.Rows.Count <> 0 Then
                 ColPATHelp.Ret = True
@@ -316,6 +335,7 @@ Partial Public Class clsGblSearch
             Else : ColPATHelp.Ret = False
             End If
         Catch ex As Exception
+            ColPATHelp.Ret = False
             MsgBox(ex.ToString)
         End Try
 
@@ -346,6 +366,7 @@ Partial Public Class clsGblSearch
                 .ShowDialog()
             End If
         End With
+        frmH_Help.Dispose()
         Try
             If HelpDT.Rows.Count <> 0 Then
                 IPONOHelp.Ret = True
@@ -357,6 +378,7 @@ Partial Public Class clsGblSearch
                 IPONOHelp.BuyerId = Trim(HelpDT.Rows(0)(5))
             End If
         Catch ex As Exception
+            IPONOHelp.Ret = False
             MsgBox(ex.ToString)
         End Try
 

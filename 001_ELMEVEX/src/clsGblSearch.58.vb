@@ -130,13 +130,14 @@ Partial Public Class clsGblSearch
         ' HelpDT is read whether or not the dialog was shown, so when PopulateControls returns
         ' False the result depends on what HelpDT already holds.
         If FrmObj.PopulateControls(1, "  Credit Note Help", 1, StrDefText, True) = True Then FrmObj.ShowDialog()
+        FrmObj.Dispose()
         Try
             ' Rows.Count is used as a Boolean, so any nonzero count counts as a pick. Only row 0
             ' is ever read.
             If HelpDT.Rows.Count Then
                 With ItemReturnCustomer
-                    ' Ret is set before any field is read. If a later read throws, the caller
-                    ' still gets Ret = True with only the earlier fields filled.
+                    ' Ret is set before any field is read. If a later read throws, the Catch
+                    ' sets it back to False.
                     .Ret = True
                     .Return_id = Val(HelpDT.Rows(0).Item("Return_id"))
                     .Return_no = Val(HelpDT.Rows(0).Item("Return_no"))
@@ -144,12 +145,12 @@ Partial Public Class clsGblSearch
                     .Sales_Bill_Date = Trim(HelpDT.Rows(0).Item("Sales_Bill_Date"))
                     .company_id = Val(HelpDT.Rows(0).Item("company_id"))
                     .Branch_id = Val(HelpDT.Rows(0).Item("Branch_id"))
-                    .Branch_Name = Trim(HelpDT.Rows(0).Item("Branch_Name"))
+                    .Branch_Name = Trim(HelpDT.Rows(0).Item("Branch_Name").ToString)
                     .Customer_id = Val(HelpDT.Rows(0).Item("Customer_id"))
                     .Customer_Name = Trim(HelpDT.Rows(0).Item("Customer_Name"))
                     .company_id = Val(HelpDT.Rows(0).Item("company_id"))
                     .Warehouse_id = Val(HelpDT.Rows(0).Item("Warehouse_id"))
-                    .Warehouse_Name = Trim(HelpDT.Rows(0).Item("Warehouse_Name"))
+                    .Warehouse_Name = Trim(HelpDT.Rows(0).Item("Warehouse_Name").ToString)
                     .CurrencyId = Val(HelpDT.Rows(0).Item("CurrencyId"))
                     .Currency = Trim(HelpDT.Rows(0).Item("Currency"))
                     .EXCHANGE_RATE = Val(HelpDT.Rows(0).Item("EXCHANGE_RATE"))
@@ -173,13 +174,14 @@ Partial Public Class clsGblSearch
                     .Round_off_status = Trim(HelpDT.Rows(0).Item("Round_off_status"))
                     .CNType = Trim(HelpDT.Rows(0).Item("CNType"))
                     .IGSTApplicable = Trim(HelpDT.Rows(0).Item("IGSTApplicable"))
-                    .RegisterType = Trim(HelpDT.Rows(0).Item("RegisterType"))
+                    .RegisterType = Trim(HelpDT.Rows(0).Item("RegisterType").ToString)
                     .OnAccount = Val(HelpDT.Rows(0).Item("OnAccount"))
                     .Return_DiscAmt = Val(HelpDT.Rows(0).Item("Return_DiscAmt"))
                     .Return_Discid = Val(HelpDT.Rows(0).Item("Return_Discid"))
                 End With
             End If
         Catch ex As Exception
+            ItemReturnCustomer.Ret = False
             ' Shows the full exception text, including the stack trace.
             MsgBox(ex.ToString)
         End Try
@@ -239,6 +241,7 @@ Partial Public Class clsGblSearch
             FrmObj.lblLog.Visible = False
         End If
         If FrmObj.PopulateControls(0, "IPONO Help", 1, strDefText, True) = True Then FrmObj.ShowDialog()
+        FrmObj.Dispose()
         Try
             If HelpDT.Rows.Count Then
                 With IPONOHelpOnly
@@ -246,11 +249,11 @@ Partial Public Class clsGblSearch
                     .IPONO = Val(HelpDT.Rows(0).Item(0))
                     .JWPNo = Trim(HelpDT.Rows(0).Item(1))
                     .OurRefNo = Trim(HelpDT.Rows(0).Item(2))
-                    ' IpoDt is dd/mm/yyyy text, and its implicit conversion to DateTime follows
+                    ' IpoDt is dd/mm/yyyy text and is parsed with that exact pattern, whatever
                     ' the current culture's date order.
-                    .IPODate = Trim(HelpDT.Rows(0).Item("IpoDt"))
+                    .IPODate = DateTime.ParseExact(Trim(HelpDT.Rows(0).Item("IpoDt")), "dd/MM/yyyy", System.Globalization.CultureInfo.InvariantCulture)
                     .StyleNo = Trim(HelpDT.Rows(0).Item("StyleNo"))
-                    .Fabric = Trim(HelpDT.Rows(0).Item("Fabric"))
+                    .Fabric = Trim(HelpDT.Rows(0).Item("Fabric").ToString)
                     ' These fields are assigned without Val or Trim, so they rely on the column
                     ' values converting directly to the field types.
                     .GarmentID = HelpDT.Rows(0).Item("GarmentID")
@@ -268,13 +271,14 @@ Partial Public Class clsGblSearch
                     .SamplesNo = Val(HelpDT.Rows(0).Item(17))
                     .CostNo = Val(HelpDT.Rows(0).Item(18))
                     .CostSno = Val(HelpDT.Rows(0).Item(19))
-                    .OrderNos = Trim(HelpDT.Rows(0).Item("BuyerOrderNos"))
+                    .OrderNos = Trim(HelpDT.Rows(0).Item("BuyerOrderNos").ToString)
                     .OrderType = Trim(HelpDT.Rows(0).Item("OrderType"))
                     .DeptId = Val(HelpDT.Rows(0).Item("DivId"))
                     .Department = Trim(HelpDT.Rows(0).Item("Division"))
                 End With
             End If
         Catch ex As Exception
+            IPONOHelpOnly.Ret = False
             ' Only the message is shown here, without the stack trace.
             MsgBox(ex.Message)
         End Try

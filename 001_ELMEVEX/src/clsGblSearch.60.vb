@@ -63,7 +63,11 @@ Partial Public Class clsGblSearch
 
         HelpQry = " Select Distinct Q.Orderid,Q.Ipono,Q.Orderno,Q.Style,Q.ArtNo, Q.Buyer, Q.Company, CompanyId, BuyerId,Q.Country,Q.CountryID " & _
          " From QryBookedOrders Q,tblTrimSpec S" & _
-                  " Where S.OrderID=Q.OrderID " & StrCond & " Order by Q.IPoNo Desc "
+                  " Where S.OrderID=Q.OrderID " & StrCond
+        If blnChkBuyerLog Then
+            HelpQry = HelpQry & " And Q.BuyerId in " & Trim(gblUserDet.strBuyerIds)
+        End If
+        HelpQry = HelpQry & " Order by Q.IPoNo Desc "
 
 
         Dim stRET As IPONO
@@ -72,6 +76,7 @@ Partial Public Class clsGblSearch
         ' The first row of HelpDT is treated as the chosen record. It is read whether or not the
         ' dialog was shown.
         If FSearch.PopUlateControls(1, "IPO Selection", 1, Trim(StrDeftext), True) Then FSearch.ShowDialog()
+        FSearch.Dispose()
         Try
             ' If no row is present, the function returns its default value, whose Ret is False.
             ' Callers should test Ret before using any field.
@@ -118,6 +123,7 @@ Partial Public Class clsGblSearch
         Dim stRET As PPMType
         Dim FSearch As New frmHelp
         If FSearch.PopUlateControls(1, "PPM Selection", 1, Trim(StrDeftext), True) Then FSearch.ShowDialog()
+        FSearch.Dispose()
 
         Try
             If HelpDT.Rows.Count = 0 Then Exit Function
@@ -283,9 +289,6 @@ Partial Public Class clsGblSearch
         End If
 
 
-        ' Anything added from here on still lands before the Order by, which has to come last.
-        If Len(StrCond) > 0 Then HelpQry += StrCond
-
         HelpQry += " Order by Ipono Desc"
 
         Dim stRET As IPONO
@@ -303,6 +306,7 @@ Partial Public Class clsGblSearch
         End If
 
         If FSearch.PopUlateControls(1, "IPO Selection", 1, Trim(StrDeftext), True) Then FSearch.ShowDialog()
+        FSearch.Dispose()
         Try
             If HelpDT.Rows.Count = 0 Then Exit Function
             stRET.Orderid = HelpDT.Rows(0).Item("Orderid")

@@ -38,6 +38,7 @@ Partial Public Class clsGblSearch
         End If
         ret1 = FGen.PopulateControls(1, "IPO Selection", 1, Trim(StrDeftext), True)
         If ret1 = True Then FGen.ShowDialog()
+        FGen.Dispose()
         Try
             If HelpDT.Rows.Count <> 0 Then
                 EndorsIPOHelp.Orderid = HelpDT.Rows(0)("Orderid")
@@ -75,11 +76,15 @@ Partial Public Class clsGblSearch
             " Company,O.CompanyId, Buyer, BuyerId, Country, CountryID  " & _
             " From QryBookedOrders O,tblFabPurHdr P,TblFabSpec S,tblFabPurDtl D  " & _
             " Where 1 = 1 And P.PoNo=D.PoNo And s.SpNo=D.SpNo And O.OrderID=S.OrderID " & StrCond & " And POType='G' "
+        If blnChkBuyerLog Then
+            HelpQry = HelpQry & " And O.BuyerId in " & Trim(gblUserDet.strBuyerIds)
+        End If
         HelpQry = HelpQry & " Order by Ipono Desc"
         Dim FGen As frmHelp, ret1 As Boolean
         FGen = New frmHelp
         ret1 = FGen.PopulateControls(1, "IPO Selection", 1, Trim(StrDeftext), True)
         If ret1 = True Then FGen.ShowDialog()
+        FGen.Dispose()
         Try
             If HelpDT.Rows.Count <> 0 Then
                 GreyIPOHelp.Orderid = HelpDT.Rows(0)("Orderid")
@@ -119,11 +124,15 @@ Partial Public Class clsGblSearch
                   " From QryBookedOrders O,tblTrimPurHdr P,tblTrimPurDtl D,tblTrimSpec s " & _
                   " Where 1 = 1  and P.Pono=d.PONO And POType='P' " & StrCond & _
                   " And S.SpNo=D.SPNo And S.OrderID=O.OrderID "
+        If blnChkBuyerLog Then
+            HelpQry = HelpQry & " And O.BuyerId in " & Trim(gblUserDet.strBuyerIds)
+        End If
         HelpQry = HelpQry & " Order by Ipono Desc"
         Dim FGen As frmHelp, ret1 As Boolean
         FGen = New frmHelp
         ret1 = FGen.PopulateControls(1, "IPO Selection", 1, Trim(StrDeftext), True)
         If ret1 = True Then FGen.ShowDialog()
+        FGen.Dispose()
         Try
             If HelpDT.Rows.Count <> 0 Then
                 TrimGreyIPOHelp.Orderid = HelpDT.Rows(0)("Orderid")
@@ -198,6 +207,7 @@ Partial Public Class clsGblSearch
 
         ret1 = FGen.PopulateControls(0, "Factory Order Sheet HELP", 1, Trim(StrDeftext), True)
         If ret1 = True Then FGen.ShowDialog()
+        FGen.Dispose()
         Try
             If HelpDT.Rows.Count <> 0 Then
                 WOHelp.WONO = HelpDT.Rows(0)(0)
@@ -246,7 +256,7 @@ Partial Public Class clsGblSearch
         StrColName(9) = "BuyerID" : StrColCap(9) = "BuyerId" : StrColWidth(9) = 0
         StrColName(10) = "Company" : StrColCap(10) = "Company" : StrColWidth(10) = 100
         StrColName(11) = "CompanyId" : StrColCap(11) = "CompanyId" : StrColWidth(11) = 0
-        StrColName(12) = "OrderID" : StrColName(12) = "OrderID" : StrColWidth(12) = 0
+        StrColName(12) = "OrderID" : StrColCap(12) = "OrderID" : StrColWidth(12) = 0
 
         HelpQry = " Select Distinct B.WONO,Convert(Varchar(10),W.WoDt,103) as WoDt,G.AccName as unit,G.AccId as UnitID, " & _
                     " O.IPONO, O.OrderNo, O.Style, O.ArtNo, O.Buyer, O.BuyerId, O.Company, O.CompanyID, O.OrderID " & _
@@ -257,6 +267,7 @@ Partial Public Class clsGblSearch
         FGen = New frmHelp
         ret1 = FGen.PopulateControls(0, "Wo No HELP", 1, Trim(StrDeftext), True)
         If ret1 = True Then FGen.ShowDialog()
+        FGen.Dispose()
         Try
             If HelpDT.Rows.Count <> 0 Then
                 WOIssHelp.WONO = HelpDT.Rows(0)("WONO")

@@ -83,6 +83,7 @@ Partial Public Class clsGblSearch
         If FrmObj.PopulateControls(0, "Fabric Purchase Help", 1, DefText, True) Then
             FrmObj.ShowDialog()
         End If
+        FrmObj.Dispose()
         Try
             If HelpDT.Rows.Count <> 0 Then
                 Retpara.Ret = True
@@ -90,8 +91,8 @@ Partial Public Class clsGblSearch
                 Retpara.Finyear = Val(HelpDT.Rows(0)("FinYear"))
                 Retpara.PONO = Val(HelpDT.Rows(0)(2))
                 Retpara.PoDt = VB.Trim(HelpDT.Rows(0)(3))
-                Retpara.DelDt = VB.Trim(HelpDT.Rows(0)(4))
-                Retpara.Reference = VB.Trim(HelpDT.Rows(0)(5))
+                Retpara.DelDt = VB.Trim(HelpDT.Rows(0)(4) & "")
+                Retpara.Reference = VB.Trim(HelpDT.Rows(0)(5) & "")
                 Retpara.Vendor = VB.Trim(HelpDT.Rows(0)("AccName"))
                 Retpara.vendorId = Val(HelpDT.Rows(0)("AccId"))
                 Retpara.Curr = VB.Trim(HelpDT.Rows(0)(8))
@@ -102,6 +103,7 @@ Partial Public Class clsGblSearch
                 Retpara.PoType = VB.Trim(HelpDT.Rows(0)("PoType"))
             End If
         Catch ex As Exception
+            Retpara.Ret = False
             MsgBox(ex.ToString)
         End Try
         Return Retpara
@@ -116,33 +118,31 @@ Partial Public Class clsGblSearch
         StrColName(2) = "FinFabric_Allocation_Date"
         StrColName(3) = "WoNo"
         StrColName(4) = "WoDt"
-        StrColName(5) = "RefNo"
-        StrColName(6) = "CompanyId"
-        StrColName(7) = "Company"
-        StrColName(8) = "AccName"
-        StrColName(9) = "AccId"
+        StrColName(5) = "CompanyId"
+        StrColName(6) = "Company"
+        StrColName(7) = "AccName"
+        StrColName(8) = "AccId"
 
         StrColCap(0) = "Allocation Id"
         StrColCap(1) = "Allocation No"
         StrColCap(2) = "Date"
         StrColCap(3) = "Wo No"
         StrColCap(4) = "Wo Date"
-        StrColCap(5) = "Ref No"
-        StrColCap(6) = "CompanyId"
-        StrColCap(7) = "Company"
-        StrColCap(8) = "Supplier"
-        StrColCap(9) = "Id"
+        StrColCap(5) = "CompanyId"
+        StrColCap(6) = "Company"
+        StrColCap(7) = "Supplier"
+        StrColCap(8) = "Id"
 
         StrColWidth(0) = 0
         StrColWidth(1) = 80
         StrColWidth(2) = 80
         StrColWidth(3) = 0
         StrColWidth(4) = 80
-        StrColWidth(5) = 100
-        StrColWidth(6) = 80
-        StrColWidth(7) = 0
+        StrColWidth(5) = 80
+        StrColWidth(6) = 0
+        StrColWidth(7) = 80
         StrColWidth(8) = 80
-        StrColWidth(9) = 80
+        StrColWidth(9) = 0
         StrColWidth(10) = 0
 
         HelpQry = " Select tblFinFabricAllocationHdr.FinFabric_Allocation_Id,tblFinFabricAllocationHdr.FinFabric_Allocation_No, " & _
@@ -154,6 +154,7 @@ Partial Public Class clsGblSearch
         If FrmObj.PopulateControls(1, StrDefHelpName, 1, VB.Trim(StrDefText), True) Then
             FrmObj.ShowDialog()
         End If
+        FrmObj.Dispose()
         Try
             If HelpDT.Rows.Count <> 0 Then
                 Retpara.Ret = True
@@ -170,6 +171,7 @@ Partial Public Class clsGblSearch
                 Retpara.Ret = False
             End If
         Catch ex As Exception
+            Retpara.Ret = False
             MsgBox(ex.ToString)
         End Try
         Return Retpara
@@ -220,6 +222,7 @@ Partial Public Class clsGblSearch
         If FrmObj.PopulateControls(1, StrDefHelpName, 1, VB.Trim(StrDefText), True) Then
             FrmObj.ShowDialog()
         End If
+        FrmObj.Dispose()
         Try
             If HelpDT.Rows.Count <> 0 Then
                 Retpara.Ret = True
@@ -229,13 +232,14 @@ Partial Public Class clsGblSearch
                 Retpara.DP_WorkOrder_Id = Val(HelpDT.Rows(0)(3))
                 Retpara.DP_WorkOrder_No = Val(HelpDT.Rows(0)(4))
                 Retpara.DP_WorkOrder_Date = VB.Trim(HelpDT.Rows(0)(5))
-                Retpara.RefNo = VB.Trim(HelpDT.Rows(0)(6))
+                Retpara.RefNo = VB.Trim(HelpDT.Rows(0)(6) & "")
                 Retpara.CompanyId = Val(HelpDT.Rows(0)(7))
                 Retpara.Company = VB.Trim(HelpDT.Rows(0)(8))
             Else
                 Retpara.Ret = False
             End If
         Catch ex As Exception
+            Retpara.Ret = False
             MsgBox(ex.ToString)
         End Try
         Return Retpara
@@ -292,13 +296,14 @@ Partial Public Class clsGblSearch
         If FrmObj.PopulateControls(1, "Trim Purchase Help", 1, DefText, True) Then
             FrmObj.ShowDialog()
         End If
+        FrmObj.Dispose()
         Try
             If HelpDT.Rows.Count <> 0 Then
                 Retpara.Ret = True
                 Retpara.PurNo = Trim(HelpDT.Rows(0)(1))
                 Retpara.Pono = Val(HelpDT.Rows(0)(0))
                 Retpara.Podt = Trim(HelpDT.Rows(0)(4))
-                Retpara.DelDt = Trim(HelpDT.Rows(0)(5))
+                Retpara.DelDt = Trim(HelpDT.Rows(0)(5) & "")
                 Retpara.Vendor = Trim(HelpDT.Rows(0)(2))
                 Retpara.Vendorid = Val(HelpDT.Rows(0)(3))
                 Retpara.CompanyId = Val(HelpDT.Rows(0)(6))
@@ -307,6 +312,7 @@ Partial Public Class clsGblSearch
                 Retpara.Ret = False
             End If
         Catch ex As Exception
+            Retpara.Ret = False
             MsgBox(ex.ToString, MsgBoxStyle.Information, "Trims Po Help")
         End Try
         Return Retpara

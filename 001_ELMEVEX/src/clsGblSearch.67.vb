@@ -36,6 +36,7 @@ Partial Public Class clsGblSearch
         If frmOrdHlp.PopulateControls(0, "Trim Receipt Help", 1, Trim(DefText), True) = True Then
             frmOrdHlp.ShowDialog()
         End If
+        frmOrdHlp.Dispose()
         Try
             If HelpDT.Rows.Count <> 0 Then
                 MultiTrimRecHelp.ret = True
@@ -44,19 +45,20 @@ Partial Public Class clsGblSearch
                 MultiTrimRecHelp.PoNo = Val(HelpDT.Rows(0)("PONO"))
                 MultiTrimRecHelp.PoDt = Trim(HelpDT.Rows(0)("PoDt"))
                 MultiTrimRecHelp.DelDt = Trim(HelpDT.Rows(0)("DelDt"))
-                MultiTrimRecHelp.DcDt = Trim(HelpDT.Rows(0)("DcDt"))
-                MultiTrimRecHelp.RecDt = Trim(HelpDT.Rows(0)("RecDt"))
-                MultiTrimRecHelp.Vendor = Trim(HelpDT.Rows(0)(5))
+                MultiTrimRecHelp.DcDt = Trim(HelpDT.Rows(0)("DcDt").ToString)
+                MultiTrimRecHelp.RecDt = Trim(HelpDT.Rows(0)("RecDt").ToString)
+                MultiTrimRecHelp.Vendor = Trim(HelpDT.Rows(0)(5).ToString)
                 MultiTrimRecHelp.VendorId = Val(HelpDT.Rows(0)("VendorId"))
-                MultiTrimRecHelp.PoType = Trim(HelpDT.Rows(0)("PoType"))
-                MultiTrimRecHelp.DcNo = Trim(HelpDT.Rows(0)("DcNo"))
-                MultiTrimRecHelp.Remarks = Trim(HelpDT.Rows(0)(11))
+                MultiTrimRecHelp.PoType = Trim(HelpDT.Rows(0)("PoType").ToString)
+                MultiTrimRecHelp.DcNo = Trim(HelpDT.Rows(0)("DcNo").ToString)
+                MultiTrimRecHelp.Remarks = Trim(HelpDT.Rows(0)(11).ToString)
                 MultiTrimRecHelp.PurNo = Trim(HelpDT.Rows(0)("PurNo"))
-                MultiTrimRecHelp.Company = Trim(HelpDT.Rows(0)("Company"))
+                MultiTrimRecHelp.Company = Trim(HelpDT.Rows(0)("Company").ToString)
                 MultiTrimRecHelp.CompanyId = Val(HelpDT.Rows(0)("CompanyID"))
                 MultiTrimRecHelp.ToUnit = Val(HelpDT.Rows(0)("ToUnit"))
             End If
         Catch ex As Exception
+            MultiTrimRecHelp.ret = False
             MsgBox(ex.ToString)
         End Try
     End Function
@@ -86,6 +88,7 @@ Partial Public Class clsGblSearch
         If frmOrdHlp.PopulateControls(0, "Fabric Return Help", 1, Trim(DefText), True) = True Then
             frmOrdHlp.ShowDialog()
         End If
+        frmOrdHlp.Dispose()
         Try
             If HelpDT.Rows.Count <> 0 Then
                 MultiFabRetHelp.Ret = True
@@ -98,10 +101,11 @@ Partial Public Class clsGblSearch
                 MultiFabRetHelp.VendorId = Val(HelpDT.Rows(0)("VendorId"))
                 MultiFabRetHelp.Company = Trim(HelpDT.Rows(0)("Company"))
                 MultiFabRetHelp.CompanyID = Val(HelpDT.Rows(0)("CompanyID"))
-                MultiFabRetHelp.Purpose = Trim(HelpDT.Rows(0)("Purpose"))
+                MultiFabRetHelp.Purpose = Trim(HelpDT.Rows(0)("Purpose").ToString)
                 MultiFabRetHelp.RecDt = Trim(HelpDT.Rows(0)("Recdt"))
             End If
         Catch ex As Exception
+            MultiFabRetHelp.Ret = False
             MsgBox(ex.ToString)
         End Try
     End Function
@@ -132,6 +136,7 @@ Partial Public Class clsGblSearch
         If frmOrdHlp.PopulateControls(0, "Fabric Return Help", 1, Trim(DefText), True) = True Then
             frmOrdHlp.ShowDialog()
         End If
+        frmOrdHlp.Dispose()
         Try
             If HelpDT.Rows.Count <> 0 Then
                 FabRetHelp.Ret = True
@@ -146,10 +151,11 @@ Partial Public Class clsGblSearch
                 FabRetHelp.VendorId = Val(HelpDT.Rows(0)("VendorId"))
                 FabRetHelp.Company = Trim(HelpDT.Rows(0)("Company"))
                 FabRetHelp.CompanyID = Val(HelpDT.Rows(0)("CompanyID"))
-                FabRetHelp.Purpose = Trim(HelpDT.Rows(0)("Purpose"))
+                FabRetHelp.Purpose = Trim(HelpDT.Rows(0)("Purpose").ToString)
                 FabRetHelp.PoType = Trim(HelpDT.Rows(0)("Potype"))
             End If
         Catch ex As Exception
+            FabRetHelp.Ret = False
             MsgBox(ex.ToString)
         End Try
     End Function
@@ -182,6 +188,7 @@ Partial Public Class clsGblSearch
         If frmOrdHlp.PopulateControls(0, "Trim Return Help", 1, Trim(DefText), True) = True Then
             frmOrdHlp.ShowDialog()
         End If
+        frmOrdHlp.Dispose()
         Try
             If HelpDT.Rows.Count <> 0 Then
                 MultiTrimRetHelp.Ret = True
@@ -194,11 +201,12 @@ Partial Public Class clsGblSearch
                 MultiTrimRetHelp.VendorId = Val(HelpDT.Rows(0)("VendorId"))
                 MultiTrimRetHelp.Company = Trim(HelpDT.Rows(0)("Company"))
                 MultiTrimRetHelp.CompanyID = Val(HelpDT.Rows(0)("CompanyID"))
-                MultiTrimRetHelp.Purpose = Trim(HelpDT.Rows(0)("Purpose"))
+                MultiTrimRetHelp.Purpose = Trim(HelpDT.Rows(0)("Purpose").ToString)
                 MultiTrimRetHelp.PoType = Trim(HelpDT.Rows(0)("Potype"))
                 MultiTrimRetHelp.RecDt = Trim(HelpDT.Rows(0)("Recdt"))
             End If
         Catch ex As Exception
+            MultiTrimRetHelp.Ret = False
             MsgBox(ex.ToString)
         End Try
     End Function

@@ -42,7 +42,7 @@ Partial Public Class clsGblSearch
         StrColWidth(5) = 0 : StrColWidth(6) = 300 : StrColWidth(7) = 50 : StrColWidth(8) = 100 : StrColWidth(9) = 100 : StrColWidth(10) = 0
         StrColWidth(11) = 0 : StrColWidth(12) = 50 : StrColWidth(13) = 0
         If InStr(LCase(StrCond), "tounit") > 0 Then StrColWidth(14) = 0 Else StrColWidth(14) = 100
-        If type = 2 Then
+        If Val(type) = 2 Then
             HelpQry = " Select Distinct Q.QcsNo,Q.Finyear,QcNo,convert(char(10),QcDt,103) as QcDt,'' as Vendor,0 as VendorID, " & _
                     "Q.Remarks,R.Recsno,R.RecNo,convert(char(10),R.RecDt,103) as RecDt, " & _
                     " convert(char(10),R.DcDt,103) as DcDt,0 as PoNo,'J' as PoType, " & _
@@ -60,17 +60,18 @@ Partial Public Class clsGblSearch
         Dim mTrimQcInterface As New TrimQcType
         Dim ObjFrmHelp As New frmHelp
         If ObjFrmHelp.PopulateControls(0, "Trim QC Help", 1, Trim(DefText), True) Then ObjFrmHelp.ShowDialog()
+        ObjFrmHelp.Dispose()
         Try
             If HelpDT.Rows.Count <> 0 Then
                 mTrimQcInterface.Ret = True
                 mTrimQcInterface.QcSNo = Val(HelpDT.Rows(0).Item("QcsNo"))
                 mTrimQcInterface.QcNo = Val(HelpDT.Rows(0).Item("QcNO"))
                 mTrimQcInterface.QcDt = Trim(HelpDT.Rows(0).Item("QcDt"))
-                mTrimQcInterface.DcDt = Trim(HelpDT.Rows(0).Item("DcDt"))
+                mTrimQcInterface.DcDt = Trim(HelpDT.Rows(0).Item("DcDt") & "")
                 mTrimQcInterface.RecDt = Trim(HelpDT.Rows(0).Item("RecDt"))
                 mTrimQcInterface.Vendor = Trim(HelpDT.Rows(0).Item(4))
                 mTrimQcInterface.VendorId = Val(HelpDT.Rows(0).Item("VendorId"))
-                mTrimQcInterface.Remarks = Trim(HelpDT.Rows(0).Item(6))
+                mTrimQcInterface.Remarks = Trim(HelpDT.Rows(0).Item(6) & "")
                 mTrimQcInterface.PONO = Val(HelpDT.Rows(0).Item("PONO"))
                 mTrimQcInterface.RecsNo = Val(HelpDT.Rows(0).Item("RecsNo"))
                 mTrimQcInterface.RecNo = Val(HelpDT.Rows(0).Item("RecNo"))
@@ -80,6 +81,7 @@ Partial Public Class clsGblSearch
                 mTrimQcInterface.Company = Trim(HelpDT.Rows(0).Item("Company"))
             End If
         Catch ex As Exception : MsgBox(ex.ToString)
+            mTrimQcInterface.Ret = False
         End Try
         Return mTrimQcInterface
     End Function
@@ -139,7 +141,8 @@ Partial Public Class clsGblSearch
 
         Dim mFabGrInterface As New FabGrType
         Dim ObjFrmHelp As New frmHelp
-        If ObjFrmHelp.PopulateControls(0, "Grey Receipt Help", 1, "", True) Then ObjFrmHelp.ShowDialog()
+        If ObjFrmHelp.PopulateControls(0, "Grey Receipt Help", 1, Trim(DefText), True) Then ObjFrmHelp.ShowDialog()
+        ObjFrmHelp.Dispose()
         Try
             If HelpDT.Rows.Count <> 0 Then
                 mFabGrInterface.ret = True
@@ -150,19 +153,20 @@ Partial Public Class clsGblSearch
                 mFabGrInterface.PoNo = Val(HelpDT.Rows(0).Item("PONO"))
                 mFabGrInterface.PoDt = Trim(HelpDT.Rows(0).Item("PoDt"))
                 mFabGrInterface.DelDt = Trim(HelpDT.Rows(0).Item("DelDt"))
-                mFabGrInterface.DcDt = Trim(HelpDT.Rows(0).Item("DcDt"))
+                mFabGrInterface.DcDt = Trim(HelpDT.Rows(0).Item("DcDt") & "")
                 mFabGrInterface.RecDt = Trim(HelpDT.Rows(0).Item("RecDt"))
                 mFabGrInterface.Vendor = Trim(HelpDT.Rows(0).Item(5))
                 mFabGrInterface.VendorId = Val(HelpDT.Rows(0).Item("VendorId"))
                 mFabGrInterface.Curr = Trim(HelpDT.Rows(0).Item("Curr"))
                 mFabGrInterface.PurType = Trim(HelpDT.Rows(0).Item("PurType"))
                 mFabGrInterface.PoType = Trim(HelpDT.Rows(0).Item("PoType"))
-                mFabGrInterface.DcNo = Trim(HelpDT.Rows(0).Item("DcNo"))
-                mFabGrInterface.Remarks = Trim(HelpDT.Rows(0).Item("Remarks"))
+                mFabGrInterface.DcNo = Trim(HelpDT.Rows(0).Item("DcNo") & "")
+                mFabGrInterface.Remarks = Trim(HelpDT.Rows(0).Item("Remarks") & "")
                 mFabGrInterface.ToUnit = Val(HelpDT.Rows(0).Item("ToUnit"))
                 mFabGrInterface.Company = Trim(HelpDT.Rows(0).Item("Company"))
             End If
         Catch ex As Exception : MsgBox(ex.ToString)
+            mFabGrInterface.ret = False
         End Try
         Return mFabGrInterface
     End Function
@@ -201,6 +205,7 @@ Partial Public Class clsGblSearch
         Dim mTrimReturntoSubcontractorInterface As New TrimReturntoSubcontractorType
         Dim ObjFrmHelp As New frmHelp
         If ObjFrmHelp.PopulateControls(1, StrDefHelpName, 1, Trim(StrDefText), True) Then ObjFrmHelp.ShowDialog()
+        ObjFrmHelp.Dispose()
 
         Try
             If HelpDT.Rows.Count <> 0 Then
@@ -208,7 +213,7 @@ Partial Public Class clsGblSearch
                 mTrimReturntoSubcontractorInterface.Trim_ReturnReceipt_Id = Val(HelpDT.Rows(0).Item("Trim_ReturnReceipt_Id"))
                 mTrimReturntoSubcontractorInterface.Trim_ReturnReceipt_No = Val(HelpDT.Rows(0).Item("Trim_ReturnReceipt_No"))
                 mTrimReturntoSubcontractorInterface.Trim_ReturnReceipt_Date = Trim(HelpDT.Rows(0).Item("Trim_ReturnReceipt_Date"))
-                mTrimReturntoSubcontractorInterface.Trim_ReturnReceipt_Dc_No = Trim(HelpDT.Rows(0).Item("Trim_ReturnReceipt_Dc_No"))
+                mTrimReturntoSubcontractorInterface.Trim_ReturnReceipt_Dc_No = Trim(HelpDT.Rows(0).Item("Trim_ReturnReceipt_Dc_No") & "")
                 mTrimReturntoSubcontractorInterface.Trim_ReturnReceipt_Dc_Date = Trim(HelpDT.Rows(0).Item("Trim_ReturnReceipt_Dc_Date"))
                 mTrimReturntoSubcontractorInterface.WoNo = Val(HelpDT.Rows(0).Item("WoNo"))
                 mTrimReturntoSubcontractorInterface.WoDt = Trim(HelpDT.Rows(0).Item("WoDt"))
@@ -219,6 +224,7 @@ Partial Public Class clsGblSearch
                 mTrimReturntoSubcontractorInterface.Ret = False
             End If
         Catch ex As Exception : MsgBox(ex.ToString)
+            mTrimReturntoSubcontractorInterface.Ret = False
         End Try
         Return mTrimReturntoSubcontractorInterface
     End Function
@@ -255,6 +261,7 @@ Partial Public Class clsGblSearch
         Dim mTrimReturntoSubcontractorInterface As New TrimReturntoSubcontractorType
         Dim ObjFrmHelp As New frmHelp
         If ObjFrmHelp.PopulateControls(1, StrDefHelpName, 1, Trim(StrDefText), True) Then ObjFrmHelp.ShowDialog()
+        ObjFrmHelp.Dispose()
 
         Try
             If HelpDT.Rows.Count <> 0 Then
@@ -262,13 +269,14 @@ Partial Public Class clsGblSearch
                 mTrimReturntoSubcontractorInterface.Trim_ReturnReceipt_Id = Val(HelpDT.Rows(0).Item("Trim_ReturnReceipt_Id"))
                 mTrimReturntoSubcontractorInterface.Trim_ReturnReceipt_No = Val(HelpDT.Rows(0).Item("Trim_ReturnReceipt_No"))
                 mTrimReturntoSubcontractorInterface.Trim_ReturnReceipt_Date = Trim(HelpDT.Rows(0).Item("Trim_ReturnReceipt_Date"))
-                mTrimReturntoSubcontractorInterface.Trim_ReturnReceipt_Dc_No = Trim(HelpDT.Rows(0).Item("Trim_ReturnReceipt_Dc_No"))
+                mTrimReturntoSubcontractorInterface.Trim_ReturnReceipt_Dc_No = Trim(HelpDT.Rows(0).Item("Trim_ReturnReceipt_Dc_No") & "")
                 mTrimReturntoSubcontractorInterface.Trim_ReturnReceipt_Dc_Date = Trim(HelpDT.Rows(0).Item("Trim_ReturnReceipt_Dc_Date"))
 
             Else
                 mTrimReturntoSubcontractorInterface.Ret = False
             End If
         Catch ex As Exception : MsgBox(ex.ToString)
+            mTrimReturntoSubcontractorInterface.Ret = False
         End Try
         Return mTrimReturntoSubcontractorInterface
     End Function

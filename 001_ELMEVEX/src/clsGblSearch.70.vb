@@ -80,9 +80,10 @@ Partial Public Class clsGblSearch
             & " And RD.PONO=P.PONO And RD.REcNo=R.RecNo and C.CompanyID=P.CompanyID" + StrCond + " Order by R.RecNO desc "
 
         Dim cntFrm As New frmHelp
-        If cntFrm.PopulateControls(1, "Grey Receipt Help", 1, "", True) Then
+        If cntFrm.PopulateControls(1, "Grey Receipt Help", 1, Trim(DefText), True) Then
             cntFrm.ShowDialog()
         End If
+        cntFrm.Dispose()
         Try
             If HelpDT.Rows.Count Then
                 MultiGreyRecHelp.ret = True
@@ -99,12 +100,13 @@ Partial Public Class clsGblSearch
                 MultiGreyRecHelp.Curr = Trim(HelpDT.Rows(0)("Curr"))
                 MultiGreyRecHelp.PurType = Trim(HelpDT.Rows(0)("PurType"))
                 MultiGreyRecHelp.PoType = Trim(HelpDT.Rows(0)("PoType"))
-                MultiGreyRecHelp.DcNo = Trim(HelpDT.Rows(0)("DcNo"))
-                MultiGreyRecHelp.Remarks = Trim(HelpDT.Rows(0)("Remarks"))
+                MultiGreyRecHelp.DcNo = Trim(HelpDT.Rows(0)("DcNo") & "")
+                MultiGreyRecHelp.Remarks = Trim(HelpDT.Rows(0)("Remarks") & "")
                 MultiGreyRecHelp.ToUnit = Val(HelpDT.Rows(0)("ToUnit"))
                 MultiGreyRecHelp.Company = Trim(HelpDT.Rows(0)("Company"))
             End If
         Catch ex As Exception
+            MultiGreyRecHelp.ret = False
             MsgBox(ex.ToString)
         End Try
     End Function
@@ -186,9 +188,10 @@ Partial Public Class clsGblSearch
             & " And RD.PONO=P.PONO And RD.REcNo=R.RecNo And C.CompanyID=P.companyID " + StrCond + " Order by R.RecNO desc "
 
         Dim cntFrm As New frmHelp
-        If cntFrm.PopulateControls(1, "Grey Receipt Help", 1, "", True) Then
+        If cntFrm.PopulateControls(1, "Grey Receipt Help", 1, Trim(DefText), True) Then
             cntFrm.ShowDialog()
         End If
+        cntFrm.Dispose()
         Try
             If HelpDT.Rows.Count Then
                 MultiTrimGenRecHelp.ret = True
@@ -205,8 +208,8 @@ Partial Public Class clsGblSearch
                 MultiTrimGenRecHelp.Curr = Trim(HelpDT.Rows(0)("Curr"))
                 MultiTrimGenRecHelp.PurType = Trim(HelpDT.Rows(0)("PurType"))
                 MultiTrimGenRecHelp.PoType = Trim(HelpDT.Rows(0)("PoType"))
-                MultiTrimGenRecHelp.DcNo = Trim(HelpDT.Rows(0)("DcNo"))
-                MultiTrimGenRecHelp.Remarks = Trim(HelpDT.Rows(0)("Remarks"))
+                MultiTrimGenRecHelp.DcNo = Trim(HelpDT.Rows(0)("DcNo") & "")
+                MultiTrimGenRecHelp.Remarks = Trim(HelpDT.Rows(0)("Remarks") & "")
                 MultiTrimGenRecHelp.Company = Trim(HelpDT.Rows(0)("Company"))
                 MultiTrimGenRecHelp.CompanyId = Val(HelpDT.Rows(0)("CompanyID"))
                 MultiTrimGenRecHelp.ToUnit = Val(HelpDT.Rows(0)("ToUnit"))
@@ -214,6 +217,7 @@ Partial Public Class clsGblSearch
 
 
         Catch ex As Exception
+            MultiTrimGenRecHelp.ret = False
             MsgBox(ex.ToString)
         End Try
     End Function
@@ -274,25 +278,27 @@ Partial Public Class clsGblSearch
         If cntFrm.PopulateControls(1, StrDefHelpName, 1, Trim(StrDefText), True) Then
             cntFrm.ShowDialog()
         End If
+        cntFrm.Dispose()
         Try
             If HelpDT.Rows.Count Then
                 GreyFabricReturnReceipt_Help.Ret = True
                 GreyFabricReturnReceipt_Help.Fabric_ReturnReceipt_Id = Val(HelpDT.Rows(0)(0))
                 GreyFabricReturnReceipt_Help.Fabric_ReturnReceipt_No = Val(HelpDT.Rows(0)(1))
-                GreyFabricReturnReceipt_Help.Fabric_ReturnReceipt_Date = Trim(HelpDT.Rows(0)(2))
+                GreyFabricReturnReceipt_Help.Fabric_ReturnReceipt_Date = Date.ParseExact(Trim(HelpDT.Rows(0)(2)), "dd/MM/yyyy", System.Globalization.CultureInfo.InvariantCulture)
                 GreyFabricReturnReceipt_Help.Fabric_ReturnReceipt_Dc_No = Trim(HelpDT.Rows(0)(3))
-                GreyFabricReturnReceipt_Help.Fabric_ReturnReceipt_Dc_Date = Trim(HelpDT.Rows(0)(4))
-                GreyFabricReturnReceipt_Help.Gate_Pass_No = Trim(HelpDT.Rows(0)(5))
+                GreyFabricReturnReceipt_Help.Fabric_ReturnReceipt_Dc_Date = Date.ParseExact(Trim(HelpDT.Rows(0)(4)), "dd/MM/yyyy", System.Globalization.CultureInfo.InvariantCulture)
+                GreyFabricReturnReceipt_Help.Gate_Pass_No = Trim(HelpDT.Rows(0)(5) & "")
                 GreyFabricReturnReceipt_Help.AccId = Val(HelpDT.Rows(0)(6))
                 GreyFabricReturnReceipt_Help.AccName = Trim(HelpDT.Rows(0)(7))
                 GreyFabricReturnReceipt_Help.DP_WorkOrder_No = Val(HelpDT.Rows(0)(8))
-                GreyFabricReturnReceipt_Help.DP_WorkOrder_Date = Trim(HelpDT.Rows(0)(9))
+                GreyFabricReturnReceipt_Help.DP_WorkOrder_Date = Date.ParseExact(Trim(HelpDT.Rows(0)(9)), "dd/MM/yyyy", System.Globalization.CultureInfo.InvariantCulture)
                 GreyFabricReturnReceipt_Help.DP_WorkOrder_DelDate = Trim(HelpDT.Rows(0)(10))
-                GreyFabricReturnReceipt_Help.RefNo = Trim(HelpDT.Rows(0)(11))
+                GreyFabricReturnReceipt_Help.RefNo = Trim(HelpDT.Rows(0)(11) & "")
             Else
                 GreyFabricReturnReceipt_Help.Ret = False
             End If
         Catch ex As Exception
+            GreyFabricReturnReceipt_Help.Ret = False
             MsgBox(ex.ToString)
         End Try
     End Function

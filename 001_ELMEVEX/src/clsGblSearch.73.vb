@@ -19,6 +19,7 @@ Partial Public Class clsGblSearch
         If objHelp.PopulateControls(1, "Fabric Details Help", 1, "", True) = True Then
             objHelp.ShowDialog()
         End If
+        objHelp.Dispose()
         Try
             If HelpDT.Rows.Count <> 0 Then
                 Ret.Ret = True
@@ -31,20 +32,21 @@ Partial Public Class clsGblSearch
                 Ret.Counts = HelpDT.Rows(0).Item("Counts")
                 Ret.WeavenType = HelpDT.Rows(0).Item("WeavenType")
                 Ret.WeavenId = HelpDT.Rows(0).Item("WeavenId")
-                Ret.Color = HelpDT.Rows(0).Item("Color")
+                Ret.Color = HelpDT.Rows(0).Item("Color") & ""
                 Ret.Rate = HelpDT.Rows(0).Item("Rate")
                 Ret.OpStock = Val(HelpDT.Rows(0).Item("OpStock"))
                 Ret.StockQTy = Val(HelpDT.Rows(0).Item("StockQty"))
                 Ret.Active = HelpDT.Rows(0).Item("Active")
                 Ret.Unit = HelpDT.Rows(0).Item("Unit")
-                Ret.secUnit = HelpDT.Rows(0).Item("SecUnit")
+                Ret.secUnit = HelpDT.Rows(0).Item("SecUnit") & ""
                 Ret.ItemCode = HelpDT.Rows(0).Item("ItemCode")
-                Ret.USerCode = HelpDT.Rows(0).Item("USerCode")
-                Ret.WidthUnit = HelpDT.Rows(0).Item("WidthUnit")
-                Ret.Width = HelpDT.Rows(0).Item("GSM")
+                Ret.USerCode = HelpDT.Rows(0).Item("USerCode") & ""
+                Ret.WidthUnit = HelpDT.Rows(0).Item("WidthUnit") & ""
+                Ret.Width = HelpDT.Rows(0).Item("GSM") & ""
 
             End If
         Catch ex As Exception
+            Ret.Ret = False
             MsgBox(ex.ToString)
         End Try
         Return Ret
@@ -68,6 +70,7 @@ Partial Public Class clsGblSearch
         If objHelp.PopulateControls(1, "Yarn Details Help", 1, "", True) = True Then
             objHelp.ShowDialog()
         End If
+        objHelp.Dispose()
         Try
             If HelpDT.Rows.Count <> 0 Then
                 Ret.Ret = True
@@ -78,16 +81,17 @@ Partial Public Class clsGblSearch
                 Ret.ContentId = HelpDT.Rows(0).Item("ContentId")
                 Ret.Content = HelpDT.Rows(0).Item("Content")
                 Ret.Counts = HelpDT.Rows(0).Item("Counts")
-                Ret.Color = HelpDT.Rows(0).Item("Color")
+                Ret.Color = HelpDT.Rows(0).Item("Color") & ""
                 Ret.Rate = HelpDT.Rows(0).Item("Rate")
                 Ret.OpStock = HelpDT.Rows(0).Item("OpStock")
                 Ret.Unit = HelpDT.Rows(0).Item("Unit")
-                Ret.secUnit = HelpDT.Rows(0).Item("SecUnit")
+                Ret.secUnit = HelpDT.Rows(0).Item("SecUnit") & ""
                 Ret.ItemCode = HelpDT.Rows(0).Item("ItemCode")
-                Ret.USerCode = HelpDT.Rows(0).Item("USerCode")
+                Ret.USerCode = HelpDT.Rows(0).Item("USerCode") & ""
 
             End If
         Catch ex As Exception
+            Ret.Ret = False
             MsgBox(ex.ToString)
         End Try
         Return Ret
@@ -106,18 +110,20 @@ Partial Public Class clsGblSearch
         If objHelp.PopulateControls(0, "BuyerOrder Comments Help", 1, Trim(StrDefText), True) = True Then
             objHelp.ShowDialog()
         End If
+        objHelp.Dispose()
         Try
             If HelpDT.Rows.Count <> 0 Then
                 Ret.Ret = True
                 Ret.CommentNo = HelpDT.Rows(0).Item("CommentNo")
                 Ret.CommentDt = HelpDT.Rows(0).Item("CommentDt")
-                Ret.Refer = HelpDT.Rows(0).Item("Refer")
-                Ret.OrderNo = HelpDT.Rows(0).Item("OrderNo")
-                Ret.Style = HelpDT.Rows(0).Item("Style")
-                Ret.ArtNo = HelpDT.Rows(0).Item("ArtNo")
+                Ret.Refer = HelpDT.Rows(0).Item("Refer") & ""
+                Ret.OrderNo = HelpDT.Rows(0).Item("OrderNo") & ""
+                Ret.Style = HelpDT.Rows(0).Item("Style") & ""
+                Ret.ArtNo = HelpDT.Rows(0).Item("ArtNo") & ""
                 Ret.Type = HelpDT.Rows(0).Item("Type")
             End If
         Catch ex As Exception
+            Ret.Ret = False
             MsgBox(ex.Message)
         End Try
         Return Ret
@@ -139,6 +145,7 @@ Partial Public Class clsGblSearch
         If objHelp.PopulateControls(0, "Trim Issues Help", 1, Trim(DefText), True) = True Then
             objHelp.ShowDialog()
         End If
+        objHelp.Dispose()
         Try
             If HelpDT.Rows.Count <> 0 Then
                 Ret.Ret = True
@@ -148,9 +155,10 @@ Partial Public Class clsGblSearch
                 Ret.unitId = Val(HelpDT.Rows(0).Item("UnitId"))
                 Ret.WONO = Val(HelpDT.Rows(0).Item(5))
                 Ret.Unit = Trim(HelpDT.Rows(0).Item("AccName"))
-                Ret.Remarks = Trim(HelpDT.Rows(0).Item("Pupose"))
+                Ret.Remarks = Trim(HelpDT.Rows(0).Item("Pupose") & "")
             End If
         Catch ex As Exception
+            Ret.Ret = False
             MsgBox(ex.ToString)
         End Try
         Return Ret
@@ -172,6 +180,7 @@ Partial Public Class clsGblSearch
         If objHelp.PopulateControls(0, "Costing Help", 1, Trim(strDefText), True) Then
             objHelp.ShowDialog()
         End If
+        objHelp.Dispose()
         Try
             If HelpDT.Rows.Count <> 0 Then
                 Ret.Ret = True
@@ -180,16 +189,17 @@ Partial Public Class clsGblSearch
                 Ret.CostNo = HelpDT.Rows(0).Item("CostNo")
                 Ret.CostDt = HelpDT.Rows(0).Item("CostDt")
                 Ret.Buyer = HelpDT.Rows(0).Item("Buyer")
-                Ret.Style = HelpDT.Rows(0).Item("Style")
-                Ret.Garment = HelpDT.Rows(0).Item("Garment")
-                Ret.Reference = HelpDT.Rows(0).Item("EnqRef")
+                Ret.Style = HelpDT.Rows(0).Item("Style") & ""
+                Ret.Garment = HelpDT.Rows(0).Item("Garment") & ""
+                Ret.Reference = HelpDT.Rows(0).Item("EnqRef") & ""
                 Ret.Fob = HelpDT.Rows(0).Item("ArrivedPrice")
-                Ret.OrderNo = HelpDT.Rows(0).Item("OrderNo")
+                Ret.OrderNo = HelpDT.Rows(0).Item("OrderNo") & ""
                 Ret.Company = HelpDT.Rows(0).Item("Company")
                 Ret.CompanyId = HelpDT.Rows(0).Item("CompanyId")
                 Ret.BuyerId = Val(HelpDT.Rows(0).Item("BuyerID"))
             End If
         Catch ex As Exception
+            Ret.Ret = False
             MsgBox(ex.ToString, MsgBoxStyle.Information, "Costing Help")
         End Try
         Return Ret
@@ -206,16 +216,17 @@ Partial Public Class clsGblSearch
         HelpQry = " Select PcostNo,convert(Varchar(10),CostDt,103) as CostDT,O.IPONO, " & _
             " O.OrderNo, O.Style, O.company, O.companyID, O.Buyer, O.BuyerID, P.ExRate,O.ORderID " & _
             " from tblPostCosthdr P,QryBookedOrders O " & _
-            " Where O.ORderID = P.OrderID Order by PcostNo Desc"
+            " Where O.ORderID = P.OrderID "
 
-        If Len(StrCond) > 0 Then HelpQry = HelpQry & " Where 1=1 " & StrCond
-        HelpQry = HelpQry & " Order by Costno desc"
+        If Len(StrCond) > 0 Then HelpQry = HelpQry & " " & StrCond
+        HelpQry = HelpQry & " Order by PcostNo Desc"
 
         Dim Ret As Costtype
         Dim objHelp As New frmHelp
         If objHelp.PopulateControls(0, "Costing Help", 1, Trim(strDefText), True) Then
             objHelp.ShowDialog()
         End If
+        objHelp.Dispose()
 
         Try
             If HelpDT.Rows.Count <> 0 Then
@@ -223,8 +234,8 @@ Partial Public Class clsGblSearch
                 Ret.CostNo = HelpDT.Rows(0).Item("PCostNo")
                 Ret.CostDt = HelpDT.Rows(0).Item("CostDt")
                 Ret.IPONO = Val(HelpDT.Rows(0).Item("IPONO"))
-                Ret.OrderNo = Trim(HelpDT.Rows(0).Item("OrderNo"))
-                Ret.Style = Trim(HelpDT.Rows(0).Item("Style"))
+                Ret.OrderNo = Trim(HelpDT.Rows(0).Item("OrderNo") & "")
+                Ret.Style = Trim(HelpDT.Rows(0).Item("Style") & "")
                 Ret.Company = Trim(HelpDT.Rows(0).Item("company"))
                 Ret.CompanyId = Val(HelpDT.Rows(0).Item("companyID"))
                 Ret.Buyer = Trim(HelpDT.Rows(0).Item("Buyer"))
@@ -233,6 +244,7 @@ Partial Public Class clsGblSearch
                 Ret.OrderID = Val(HelpDT.Rows(0).Item("OrderID"))
             End If
         Catch ex As Exception
+            Ret.Ret = False
             MsgBox(ex.ToString, MsgBoxStyle.Information, "Costing Help")
         End Try
         Return Ret

@@ -83,9 +83,10 @@ Partial Public Class clsGblSearch
                   " Order by H.IssueNo Desc"
         Dim FromFabIssType As New FabIssType
         Dim nfrmHelp As New frmHelp
-        If nfrmHelp.PopulateControls(0, "Fabric Issues Help", 1, "", True) = True Then
+        If nfrmHelp.PopulateControls(0, "Fabric Issues Help", 1, Trim(DefText), True) = True Then
             nfrmHelp.ShowDialog()
         End If
+        nfrmHelp.Dispose()
         Try
             If HelpDT.Rows.Count <> 0 Then
                 FromFabIssType.Ret = True
@@ -97,8 +98,8 @@ Partial Public Class clsGblSearch
                 FromFabIssType.Unit = Trim(HelpDT.Rows(0).Item("Unit"))
                 FromFabIssType.unitId = Val(HelpDT.Rows(0).Item("UnitId"))
                 FromFabIssType.OrderNo = Trim(HelpDT.Rows(0).Item("OrderNo"))
-                FromFabIssType.Style = Trim(HelpDT.Rows(0).Item("Style"))
-                FromFabIssType.ArtNo = Trim(HelpDT.Rows(0).Item("ArtNo"))
+                FromFabIssType.Style = Trim(HelpDT.Rows(0).Item("Style") & "")
+                FromFabIssType.ArtNo = Trim(HelpDT.Rows(0).Item("ArtNo") & "")
                 FromFabIssType.IPONO = Val(HelpDT.Rows(0).Item("IPONO"))
                 FromFabIssType.OrderID = Val(HelpDT.Rows(0).Item("OrderId"))
                 FromFabIssType.Company = Trim(HelpDT.Rows(0).Item("Company"))
@@ -107,10 +108,11 @@ Partial Public Class clsGblSearch
                 FromFabIssType.BuyerId = Val(HelpDT.Rows(0).Item("BuyerId"))
                 FromFabIssType.Deliver = Trim(HelpDT.Rows(0).Item("Deliver"))
                 FromFabIssType.AccId = Val(HelpDT.Rows(0).Item("AccID"))
-                FromFabIssType.Remarks = Trim(HelpDT.Rows(0).Item("Remarks"))
+                FromFabIssType.Remarks = Trim(HelpDT.Rows(0).Item("Remarks") & "")
                 FromFabIssType.Garment = Trim(HelpDT.Rows(0).Item("garment"))
             End If
         Catch ex As Exception
+            FromFabIssType.Ret = False
             MsgBox(ex.ToString)
         End Try
         Return FromFabIssType
@@ -173,6 +175,7 @@ Partial Public Class clsGblSearch
         StrColWidth(8) = 100
         StrColWidth(9) = 100
         StrColWidth(10) = 100
+        StrColWidth(11) = 100
         StrColWidth(12) = 0
         StrColWidth(13) = 100
         StrColWidth(14) = 0
@@ -198,20 +201,21 @@ Partial Public Class clsGblSearch
         If nfrmHelp.PopulateControls(0, "Grey Fabric Issues Help", 1, Trim(DefText), True) = True Then
             nfrmHelp.ShowDialog()
         End If
+        nfrmHelp.Dispose()
         Try
             If HelpDT.Rows.Count <> 0 Then
                 FromFabIssType.Ret = True
                 FromFabIssType.IssueSNo = Val(HelpDT.Rows(0).Item("IssuesNo"))
                 FromFabIssType.Issueno = Val(HelpDT.Rows(0).Item("IssueNo"))
                 FromFabIssType.IssueDt = Trim(HelpDT.Rows(0).Item("IssueDt"))
-                FromFabIssType.PurNo = Val(HelpDT.Rows(0).Item("PurNo"))
+                FromFabIssType.PurNo = Trim(HelpDT.Rows(0).Item("PurNo"))
                 FromFabIssType.PONO = Val(HelpDT.Rows(0).Item("PONO"))
                 FromFabIssType.PoDT = Trim(HelpDT.Rows(0).Item("PODt"))
                 FromFabIssType.Unit = Trim(HelpDT.Rows(0).Item("Unit"))
                 FromFabIssType.unitId = Val(HelpDT.Rows(0).Item("UnitId"))
                 FromFabIssType.OrderNo = Trim(HelpDT.Rows(0).Item("OrderNo"))
-                FromFabIssType.Style = Trim(HelpDT.Rows(0).Item("Style"))
-                FromFabIssType.ArtNo = Trim(HelpDT.Rows(0).Item("ArtNo"))
+                FromFabIssType.Style = Trim(HelpDT.Rows(0).Item("Style") & "")
+                FromFabIssType.ArtNo = Trim(HelpDT.Rows(0).Item("ArtNo") & "")
                 FromFabIssType.IPONO = Val(HelpDT.Rows(0).Item("IPONO"))
                 FromFabIssType.OrderID = Val(HelpDT.Rows(0).Item("OrderId"))
                 FromFabIssType.Company = Trim(HelpDT.Rows(0).Item("Company"))
@@ -220,9 +224,10 @@ Partial Public Class clsGblSearch
                 FromFabIssType.BuyerId = Val(HelpDT.Rows(0).Item("BuyerId"))
                 FromFabIssType.Deliver = Trim(HelpDT.Rows(0).Item("Deliver"))
                 FromFabIssType.AccId = Val(HelpDT.Rows(0).Item("AccID"))
-                FromFabIssType.Remarks = Trim(HelpDT.Rows(0).Item("Remarks"))
+                FromFabIssType.Remarks = Trim(HelpDT.Rows(0).Item("Remarks") & "")
             End If
         Catch ex As Exception
+            FromFabIssType.Ret = False
             MsgBox(ex.ToString)
         End Try
         Return FromFabIssType
@@ -305,9 +310,10 @@ Partial Public Class clsGblSearch
 
         Dim FromFabIssType As New FabIssType
         Dim nfrmHelp As New frmHelp
-        If nfrmHelp.PopulateControls(1, "Grey Fabric Issues Help", 1, "", True) = True Then
+        If nfrmHelp.PopulateControls(1, "Grey Fabric Issues Help", 1, Trim(DefText), True) = True Then
             nfrmHelp.ShowDialog()
         End If
+        nfrmHelp.Dispose()
         Try
 
             If HelpDT.Rows.Count <> 0 Then
@@ -321,17 +327,18 @@ Partial Public Class clsGblSearch
                 FromFabIssType.Unit = Trim(HelpDT.Rows(0).Item("Unit"))
                 FromFabIssType.unitId = Val(HelpDT.Rows(0).Item("UnitId"))
                 FromFabIssType.OrderNo = Trim(HelpDT.Rows(0).Item("OrderNo"))
-                FromFabIssType.Style = Trim(HelpDT.Rows(0).Item("Style"))
-                FromFabIssType.ArtNo = Trim(HelpDT.Rows(0).Item("ArtNo"))
+                FromFabIssType.Style = Trim(HelpDT.Rows(0).Item("Style") & "")
+                FromFabIssType.ArtNo = Trim(HelpDT.Rows(0).Item("ArtNo") & "")
                 FromFabIssType.IPONO = Val(HelpDT.Rows(0).Item("IPONO"))
                 FromFabIssType.OrderID = Val(HelpDT.Rows(0).Item("OrderId"))
                 FromFabIssType.Company = Trim(HelpDT.Rows(0).Item("Company"))
                 FromFabIssType.CompanyId = Val(HelpDT.Rows(0).Item("CompanyID"))
                 FromFabIssType.Buyer = Trim(HelpDT.Rows(0).Item("Buyer"))
                 FromFabIssType.BuyerId = Val(HelpDT.Rows(0).Item("BuyerId"))
-                FromFabIssType.Remarks = Trim(HelpDT.Rows(0).Item("PuPose"))
+                FromFabIssType.Remarks = Trim(HelpDT.Rows(0).Item("PuPose") & "")
             End If
         Catch ex As Exception
+            FromFabIssType.Ret = False
             MsgBox(ex.ToString)
         End Try
         Return FromFabIssType

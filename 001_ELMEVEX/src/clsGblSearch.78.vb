@@ -57,32 +57,34 @@ Partial Public Class clsGblSearch
 
         'reckonning the frmHelp
         Dim objHelp As New frmHelp
-        If objHelp.PopulateControls(0, "Grey PoNo Help", 1, "", True) = True Then objHelp.ShowDialog()
+        If objHelp.PopulateControls(0, "Grey PoNo Help", 1, Trim(DefText), True) = True Then objHelp.ShowDialog()
+        objHelp.Dispose()
         Dim FabTyp As New FabIssType
         Try
             If HelpDT.Rows.Count <> 0 Then
                 FabTyp.Ret = True
 
-                FabTyp.PurNo = Val(HelpDT.Rows(0).Item("Purno"))
+                FabTyp.PurNo = Trim(HelpDT.Rows(0).Item("Purno"))
                 FabTyp.PONO = Val(HelpDT.Rows(0).Item("PoNo"))
                 FabTyp.PoDT = Trim(HelpDT.Rows(0).Item("PoDt"))
                 FabTyp.IPONO = Val(HelpDT.Rows(0).Item("IPoNo"))
                 FabTyp.OrderID = Val(HelpDT.Rows(0).Item("OrderID"))
                 FabTyp.OrderNo = Trim(HelpDT.Rows(0).Item("OrderNO"))
-                FabTyp.Style = Trim(HelpDT.Rows(0).Item("Style"))
-                FabTyp.ArtNo = Trim(HelpDT.Rows(0).Item("ArtNo"))
+                FabTyp.Style = Trim(HelpDT.Rows(0).Item("Style") & "")
+                FabTyp.ArtNo = Trim(HelpDT.Rows(0).Item("ArtNo") & "")
                 FabTyp.Company = Trim(HelpDT.Rows(0).Item("Company"))
                 FabTyp.CompanyId = Val(HelpDT.Rows(0).Item("companyID"))
                 FabTyp.Buyer = Trim(HelpDT.Rows(0).Item("Buyer"))
                 FabTyp.BuyerId = Val(HelpDT.Rows(0).Item("BuyerID"))
                 FabTyp.Unit = Trim(HelpDT.Rows(0).Item("Unit"))
                 FabTyp.unitId = Val(HelpDT.Rows(0).Item("UnitID"))
-                FabTyp.ProcessPoNo = Val(HelpDT.Rows(0).Item("ProcessPoNo"))
+                FabTyp.ProcessPoNo = Val(HelpDT.Rows(0).Item("ProcessPoNo") & "")
                 FabTyp.Vendor = Trim(HelpDT.Rows(0).Item("Vendor"))
                 FabTyp.vendorID = Val(HelpDT.Rows(0).Item("VendorID"))
             End If
 
         Catch ex As Exception
+            FabTyp.Ret = False
             MsgBox(ex.ToString)
         End Try
 
@@ -111,11 +113,11 @@ Partial Public Class clsGblSearch
         StrColCap(15) = "ProcessPoNo"
 
         StrColWidth(0) = 70 : StrColWidth(1) = 70 : StrColWidth(2) = 70
-        StrColWidth(3) = 0 : StrColWidth(4) = 100
-        StrColWidth(5) = 50 : StrColWidth(6) = 60
-        StrColWidth(7) = 100 : StrColWidth(8) = 0
-        StrColWidth(9) = 100 : StrColWidth(10) = 0
-        StrColWidth(11) = 100 : StrColWidth(12) = 0
+        StrColWidth(3) = 70 : StrColWidth(4) = 0
+        StrColWidth(5) = 100 : StrColWidth(6) = 50
+        StrColWidth(7) = 60 : StrColWidth(8) = 100
+        StrColWidth(9) = 0 : StrColWidth(10) = 100
+        StrColWidth(11) = 0 : StrColWidth(12) = 100
         StrColWidth(13) = 0 : StrColWidth(14) = 0
         StrColWidth(15) = 0
         If blnPoClose = True Then StrCOnd += " and P.PoClose='N'"
@@ -127,7 +129,8 @@ Partial Public Class clsGblSearch
                   "And F.TrimID=D.TrimID And S.SpNo=D.spNo " & _
                    StrCOnd & "  And S.OrderID=Q.ORderID  Order by P.PONo Desc "
         Dim objHelp As New frmHelp
-        If objHelp.PopulateControls(0, "Trim Process PoNo Help", 1, "", True) = True Then objHelp.ShowDialog()
+        If objHelp.PopulateControls(0, "Trim Process PoNo Help", 1, Trim(DefText), True) = True Then objHelp.ShowDialog()
+        objHelp.Dispose()
         Dim FabTyp As New FabIssType
         Try
             If HelpDT.Rows.Count <> 0 Then
@@ -138,18 +141,19 @@ Partial Public Class clsGblSearch
                 FabTyp.IPONO = Val(HelpDT.Rows(0).Item("IPoNo"))
                 FabTyp.OrderID = Val(HelpDT.Rows(0).Item("OrderID"))
                 FabTyp.OrderNo = Trim(HelpDT.Rows(0).Item("OrderNO"))
-                FabTyp.Style = Trim(HelpDT.Rows(0).Item("Style"))
-                FabTyp.ArtNo = Trim(HelpDT.Rows(0).Item("ArtNo"))
+                FabTyp.Style = Trim(HelpDT.Rows(0).Item("Style") & "")
+                FabTyp.ArtNo = Trim(HelpDT.Rows(0).Item("ArtNo") & "")
                 FabTyp.Company = Trim(HelpDT.Rows(0).Item("Company"))
                 FabTyp.CompanyId = Val(HelpDT.Rows(0).Item("companyID"))
                 FabTyp.Buyer = Trim(HelpDT.Rows(0).Item("Buyer"))
                 FabTyp.BuyerId = Val(HelpDT.Rows(0).Item("BuyerID"))
                 FabTyp.Unit = Trim(HelpDT.Rows(0).Item("Unit"))
                 FabTyp.unitId = Val(HelpDT.Rows(0).Item("UnitID"))
-                FabTyp.ProcPurNo = Trim(HelpDT.Rows(0).Item("ProcPurNo"))
+                FabTyp.ProcPurNo = Trim(HelpDT.Rows(0).Item("ProcPurNo") & "")
                 FabTyp.ProcPoNo = Val(HelpDT.Rows(0).Item("ProcPoNo"))
             End If
         Catch ex As Exception
+            FabTyp.Ret = False
             MsgBox(ex.ToString)
         End Try
 
@@ -168,7 +172,8 @@ Partial Public Class clsGblSearch
         HelpQry = " Select AccName as Unit,AccId as UnitID from tblGenMst G Where G.AccType='P' or G.AccType='F'  " & _
 "Order by Unit "
         Dim objHelp As New frmHelp
-        If objHelp.PopulateControls(0, "Unit Help", 1, "", True) = True Then objHelp.ShowDialog()
+        If objHelp.PopulateControls(0, "Unit Help", 1, Trim(DefText), True) = True Then objHelp.ShowDialog()
+        objHelp.Dispose()
         Dim FabTyp As New FabIssType
         Try
             If HelpDT.Rows.Count <> 0 Then
@@ -232,6 +237,7 @@ Partial Public Class clsGblSearch
 
         Dim objHelp As New frmHelp
         If objHelp.PopulateControls(0, "Trim PoNo Help", 1, Trim(DefText), True) = True Then objHelp.ShowDialog()
+        objHelp.Dispose()
         Dim TrimPO As New TrimPOType
         Try
             If HelpDT.Rows.Count <> 0 Then
@@ -239,7 +245,7 @@ Partial Public Class clsGblSearch
                 TrimPO.PurNo = Trim(HelpDT.Rows(0).Item("Trim_Pono"))
                 TrimPO.Trim_Po_ID = Val(HelpDT.Rows(0).Item("Trim_Po_Id"))
                 TrimPO.PoDt = Trim(HelpDT.Rows(0).Item("PoDt"))
-                TrimPO.DelDt = Trim(HelpDT.Rows(0).Item("DelDt"))
+                TrimPO.DelDt = Trim(HelpDT.Rows(0).Item("DelDt") & "")
                 TrimPO.vendorId = Val(HelpDT.Rows(0).Item("VendorId"))
                 TrimPO.Vendor = Trim(HelpDT.Rows(0).Item("Vendor"))
                 TrimPO.PoType = Trim(HelpDT.Rows(0).Item("POType"))
@@ -247,6 +253,7 @@ Partial Public Class clsGblSearch
                 TrimPO.CompanyId = Val(HelpDT.Rows(0).Item("ToUnit"))
             End If
         Catch ex As Exception
+            TrimPO.Ret = False
             MsgBox(ex.ToString)
         End Try
         Return TrimPO
@@ -284,21 +291,23 @@ Partial Public Class clsGblSearch
                 "as ShipDt,D.Buyerid,B.Buyer,D.CompanyId,C.Company  From tblDocHdr as D,tblCompanyMst as C,tblBuyerMst as B " & _
                 "Where D.CompanyId=C.CompanyId and  D.BuyerId=B.BuyerId " & StrCond & " Order by Docid desc"
         Dim objHelp As New frmHelp
-        If objHelp.PopulateControls(0, "Endorsment Help", 1, "", True) = True Then objHelp.ShowDialog()
+        If objHelp.PopulateControls(0, "Endorsment Help", 1, Trim(DefText), True) = True Then objHelp.ShowDialog()
+        objHelp.Dispose()
         Dim TrimPO As New EndorsType
         Try
             If HelpDT.Rows.Count <> 0 Then
                 TrimPO.Ret = True
                 TrimPO.DocId = Val(HelpDT.Rows(0).Item(0))
                 TrimPO.DocDt = Trim(HelpDT.Rows(0).Item(1))
-                TrimPO.OrderDtls = Trim(HelpDT.Rows(0).Item(2))
-                TrimPO.ShipDt = Trim(HelpDT.Rows(0).Item(3))
+                TrimPO.OrderDtls = Trim(HelpDT.Rows(0).Item(2) & "")
+                TrimPO.ShipDt = Trim(HelpDT.Rows(0).Item(3) & "")
                 TrimPO.BuyerId = Val(HelpDT.Rows(0).Item(4))
                 TrimPO.Buyer = Trim(HelpDT.Rows(0).Item(5))
                 TrimPO.CompanyId = Val(HelpDT.Rows(0).Item(6))
                 TrimPO.Company = Trim(HelpDT.Rows(0).Item(7))
             End If
         Catch ex As Exception
+            TrimPO.Ret = False
             MsgBox(ex.ToString)
         End Try
 

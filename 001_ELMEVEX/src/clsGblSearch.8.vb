@@ -83,32 +83,34 @@ Partial Public Class clsGblSearch
         If FRMHLP.PopulateControls(1, "Consignee Help", 1, Trim(StrDefText), True) = True Then
             FRMHLP.ShowDialog()
         End If
+        FRMHLP.Dispose()
         Try
             If HelpDT.Rows.Count <> 0 Then
                 type.Ret = True
-                type.Consignee_Id = Val(HelpDT.Rows(0).Item("Consignee_Id"))
-                type.Consignee_Name = Trim(HelpDT.Rows(0).Item("Consignee_Name"))
-                type.Consignee_Code = Val(HelpDT.Rows(0).Item("Consignee_Code"))
-                type.Customer_Id = Val(HelpDT.Rows(0).Item("Customer_Id"))
-                type.Contact_Person = Trim(HelpDT.Rows(0).Item("Contact_Person"))
-                type.Address1 = Trim(HelpDT.Rows(0).Item("Address1"))
-                type.Address2 = Trim(HelpDT.Rows(0).Item("Address2"))
-                type.Area_Code = Trim(HelpDT.Rows(0).Item("Area_Code"))
-                type.City = Trim(HelpDT.Rows(0).Item("City"))
-                type.Zip_Code = Trim(HelpDT.Rows(0).Item("Zip_Code"))
-                type.State = Trim(HelpDT.Rows(0).Item("State"))
-                type.Country = Trim(HelpDT.Rows(0).Item("Country"))
-                type.Phone = Trim(HelpDT.Rows(0).Item("Phone"))
-                type.Fax = Trim(HelpDT.Rows(0).Item("Fax"))
-                type.EmailId = Trim(HelpDT.Rows(0).Item("EmailId"))
-                type.TIN_No = Trim(HelpDT.Rows(0).Item("TIN_No"))
-                type.Company_Id = Trim(HelpDT.Rows(0).Item("Company_Id"))
-                type.Active = Trim(HelpDT.Rows(0).Item("Active"))
-                type.Customer_Code = Val(HelpDT.Rows(0).Item("Customer_Code"))
-                type.Customer_Name = Trim(HelpDT.Rows(0).Item("Customer_Name"))
+                type.Consignee_Id = Val(HelpDT.Rows(0).Item("Consignee_Id") & "")
+                type.Consignee_Name = Trim(HelpDT.Rows(0).Item("Consignee_Name") & "")
+                type.Consignee_Code = Val(HelpDT.Rows(0).Item("Consignee_Code") & "")
+                type.Customer_Id = Val(HelpDT.Rows(0).Item("Customer_Id") & "")
+                type.Contact_Person = Trim(HelpDT.Rows(0).Item("Contact_Person") & "")
+                type.Address1 = Trim(HelpDT.Rows(0).Item("Address1") & "")
+                type.Address2 = Trim(HelpDT.Rows(0).Item("Address2") & "")
+                type.Area_Code = Trim(HelpDT.Rows(0).Item("Area_Code") & "")
+                type.City = Trim(HelpDT.Rows(0).Item("City") & "")
+                type.Zip_Code = Trim(HelpDT.Rows(0).Item("Zip_Code") & "")
+                type.State = Trim(HelpDT.Rows(0).Item("State") & "")
+                type.Country = Trim(HelpDT.Rows(0).Item("Country") & "")
+                type.Phone = Trim(HelpDT.Rows(0).Item("Phone") & "")
+                type.Fax = Trim(HelpDT.Rows(0).Item("Fax") & "")
+                type.EmailId = Trim(HelpDT.Rows(0).Item("EmailId") & "")
+                type.TIN_No = Trim(HelpDT.Rows(0).Item("TIN_No") & "")
+                type.Company_Id = Val(HelpDT.Rows(0).Item("Company_Id") & "")
+                type.Active = Trim(HelpDT.Rows(0).Item("Active") & "")
+                type.Customer_Code = Val(HelpDT.Rows(0).Item("Customer_Code") & "")
+                type.Customer_Name = Trim(HelpDT.Rows(0).Item("Customer_Name") & "")
             End If
         Catch ex As System.Exception
             MsgBox(ex.ToString)
+            type.Ret = False
         End Try
         Return type
     End Function
@@ -149,18 +151,20 @@ Partial Public Class clsGblSearch
         If FRMHLP.PopulateControls(1, "Parameter Help", 1, Trim(StrDefText), True) = True Then
             FRMHLP.ShowDialog()
         End If
+        FRMHLP.Dispose()
         Try
             If HelpDT.Rows.Count <> 0 Then
                 typ.Ret = True
-                typ.Company_Id = Val(HelpDT.Rows(0).Item("Company_Id"))
+                typ.Company_Id = Val(HelpDT.Rows(0).Item("Company_Id") & "")
                 typ.Company_Name = Trim(HelpDT.Rows(0).Item("Company_Name"))
-                typ.With_DCRate = Trim(HelpDT.Rows(0).Item("With_DCRate"))
-                typ.Direct_Print = Trim(HelpDT.Rows(0).Item("Direct_Print"))
-                typ.With_Inventory = Trim(HelpDT.Rows(0).Item("With_Inventory"))
-                typ.Signature_Required = Trim(HelpDT.Rows(0).Item("Signature_Required"))
+                typ.With_DCRate = Trim(HelpDT.Rows(0).Item("With_DCRate") & "")
+                typ.Direct_Print = Trim(HelpDT.Rows(0).Item("Direct_Print") & "")
+                typ.With_Inventory = Trim(HelpDT.Rows(0).Item("With_Inventory") & "")
+                typ.Signature_Required = Trim(HelpDT.Rows(0).Item("Signature_Required") & "")
             End If
         Catch ex As System.Exception
             MsgBox(ex.ToString)
+            typ.Ret = False
         End Try
         Return typ
     End Function
@@ -204,20 +208,22 @@ Partial Public Class clsGblSearch
         If FRMHLP.PopulateControls(1, "Tax Help", 1, Trim(StrDefText), True) = True Then
             FRMHLP.ShowDialog()
         End If
+        FRMHLP.Dispose()
         Try
             If HelpDT.Rows.Count <> 0 Then
                 type.Ret = True
                 type.Tax_Id = Val(HelpDT.Rows(0).Item(0))
                 type.Tax_Description = Trim(HelpDT.Rows(0).Item(1))
-                type.Tax_Code = Trim(HelpDT.Rows(0).Item(2))
-                type.Tax_Percentage = Format(Val(HelpDT.Rows(0).Item(3)), "#0.00")
-                type.Tax_Active = Trim(HelpDT.Rows(0).Item(4))
-                type.Tax_Type = Trim(HelpDT.Rows(0).Item(5))
-                type.Company_Id = Val(HelpDT.Rows(0).Item(6))
+                type.Tax_Code = Trim(HelpDT.Rows(0).Item(2) & "")
+                type.Tax_Percentage = Format(Val(HelpDT.Rows(0).Item(3) & ""), "#0.00")
+                type.Tax_Active = Trim(HelpDT.Rows(0).Item(4) & "")
+                type.Tax_Type = Trim(HelpDT.Rows(0).Item(5) & "")
+                type.Company_Id = Val(HelpDT.Rows(0).Item(6) & "")
 
             End If
         Catch ex As System.Exception
             MsgBox(ex.ToString)
+            type.Ret = False
         End Try
         Return type
     End Function
@@ -258,18 +264,20 @@ Partial Public Class clsGblSearch
         If FRMHLP.PopulateControls(2, "UOM Help", 1, Trim(StrDefText), True) = True Then
             FRMHLP.ShowDialog()
         End If
+        FRMHLP.Dispose()
         Try
             If HelpDT.Rows.Count <> 0 Then
                 type.Ret = True
                 type.UOM_Id = Val(HelpDT.Rows(0).Item(0))
-                type.UOM_Code = Val(HelpDT.Rows(0).Item(1))
+                type.UOM_Code = Val(HelpDT.Rows(0).Item(1) & "")
                 type.UOM_Description = Trim(HelpDT.Rows(0).Item(2))
-                type.formalName = Trim(HelpDT.Rows(0).Item(3))
-                type.UQC = Trim(HelpDT.Rows(0).Item(4))
-                type.Active = Trim(HelpDT.Rows(0).Item(5))
+                type.formalName = Trim(HelpDT.Rows(0).Item(3) & "")
+                type.UQC = Trim(HelpDT.Rows(0).Item(4) & "")
+                type.Active = Trim(HelpDT.Rows(0).Item(5) & "")
             End If
         Catch ex As System.Exception
             MsgBox(ex.ToString)
+            type.Ret = False
         End Try
         Return type
     End Function
@@ -317,20 +325,22 @@ Partial Public Class clsGblSearch
         If FRMHLP.PopulateControls(2, "Product Category Help", 1, Trim(StrDefText), True) = True Then
             FRMHLP.ShowDialog()
         End If
+        FRMHLP.Dispose()
         Try
             If HelpDT.Rows.Count <> 0 Then
                 type.Ret = True
                 type.Category_Id = Val(HelpDT.Rows(0).Item(0))
-                type.Category_Code = Val(HelpDT.Rows(0).Item(1))
+                type.Category_Code = Val(HelpDT.Rows(0).Item(1) & "")
                 type.Category_Description = Trim(HelpDT.Rows(0).Item(2))
-                type.HsnCode = Trim(HelpDT.Rows(0).Item(3))
-                type.Active = Trim(HelpDT.Rows(0).Item("Active"))
-                type.Tax_Id = Val(HelpDT.Rows(0).Item(5))
-                type.VAT_Percentage = Val(HelpDT.Rows(0).Item(6))
-                type.ApplicableForAll = Trim(HelpDT.Rows(0).Item("ApplicableForAll"))
+                type.HsnCode = Trim(HelpDT.Rows(0).Item(3) & "")
+                type.Active = Trim(HelpDT.Rows(0).Item("Active") & "")
+                type.Tax_Id = Val(HelpDT.Rows(0).Item(5) & "")
+                type.VAT_Percentage = Val(HelpDT.Rows(0).Item(6) & "")
+                type.ApplicableForAll = Trim(HelpDT.Rows(0).Item("ApplicableForAll") & "")
             End If
         Catch ex As System.Exception
             MsgBox(ex.ToString)
+            type.Ret = False
         End Try
         Return type
     End Function
@@ -362,15 +372,17 @@ Partial Public Class clsGblSearch
         If FRMHLP.PopulateControls(1, "Brand Help", 1, Trim(StrDefText), True) = True Then
             FRMHLP.ShowDialog()
         End If
+        FRMHLP.Dispose()
         Try
             If HelpDT.Rows.Count <> 0 Then
                 type.Ret = True
                 type.Brand_Id = Val(HelpDT.Rows(0).Item(0))
                 type.Brand = Trim(HelpDT.Rows(0).Item(1))
-                type.Active = Trim(HelpDT.Rows(0).Item("Active"))
+                type.Active = Trim(HelpDT.Rows(0).Item("Active") & "")
             End If
         Catch ex As System.Exception
             MsgBox(ex.ToString)
+            type.Ret = False
         End Try
         Return type
     End Function
@@ -417,20 +429,22 @@ Partial Public Class clsGblSearch
         If FRMHLP.PopulateControls(2, "Currency Help", 1, Trim(StrDefText), True) = True Then
             FRMHLP.ShowDialog()
         End If
+        FRMHLP.Dispose()
         Try
             If HelpDT.Rows.Count <> 0 Then
                 type.Ret = True
                 type.CurrencyId = Val(HelpDT.Rows(0).Item(0))
                 type.CurrencyCode = Trim(HelpDT.Rows(0).Item(1))
                 type.Currency = Trim(HelpDT.Rows(0).Item(2))
-                type.Symbol = Trim(HelpDT.Rows(0).Item(3))
-                type.Active = Trim(HelpDT.Rows(0).Item("Active"))
-                type.BaseCurrency = Trim(HelpDT.Rows(0).Item("BaseCurrency"))
-                type.CURRENCY_DECIMAL = Trim(HelpDT.Rows(0).Item("CURRENCY_DECIMAL"))
-                type.EXCHANGE_RATE = Val(HelpDT.Rows(0).Item("EXCHANGE_RATE"))
+                type.Symbol = Trim(HelpDT.Rows(0).Item(3) & "")
+                type.Active = Trim(HelpDT.Rows(0).Item("Active") & "")
+                type.BaseCurrency = Trim(HelpDT.Rows(0).Item("BaseCurrency") & "")
+                type.CURRENCY_DECIMAL = Trim(HelpDT.Rows(0).Item("CURRENCY_DECIMAL") & "")
+                type.EXCHANGE_RATE = Val(HelpDT.Rows(0).Item("EXCHANGE_RATE") & "")
             End If
         Catch ex As System.Exception
             MsgBox(ex.ToString)
+            type.Ret = False
         End Try
         Return type
     End Function
@@ -447,6 +461,7 @@ Partial Public Class clsGblSearch
         Dim type As ELMEVEX_UOMType
         Dim FRMHLP As New frmHelp
         If FRMHLP.PopulateControls(2, "Department Help", 1, Trim(StrDefText), True) = True Then FRMHLP.ShowDialog()
+        FRMHLP.Dispose()
         Try
             If HelpDT.Rows.Count <> 0 Then
                 type.Ret = True
@@ -469,6 +484,7 @@ Partial Public Class clsGblSearch
         Dim type As ELMEVEX_UOMType
         Dim FRMHLP As New frmHelp
         If FRMHLP.PopulateControls(2, "Designation Help", 1, Trim(StrDefText), True) = True Then FRMHLP.ShowDialog()
+        FRMHLP.Dispose()
         Try
             If HelpDT.Rows.Count <> 0 Then
                 type.Ret = True
@@ -494,6 +510,7 @@ Partial Public Class clsGblSearch
         Dim type As ELMEVEX_DriverType
         Dim FRMHLP As New frmHelp
         If FRMHLP.PopulateControls(2, "Driver Help", 1, Trim(StrDefText), True) = True Then FRMHLP.ShowDialog()
+        FRMHLP.Dispose()
         Try
             If HelpDT.Rows.Count <> 0 Then
                 type.Ret = True
@@ -521,6 +538,7 @@ Partial Public Class clsGblSearch
         Dim type As ELMEVEX_TransporterType
         Dim FRMHLP As New frmHelp
         If FRMHLP.PopulateControls(2, "Transporter Help", 1, Trim(StrDefText), True) = True Then FRMHLP.ShowDialog()
+        FRMHLP.Dispose()
         Try
             If HelpDT.Rows.Count <> 0 Then
                 type.Ret = True
@@ -558,6 +576,7 @@ Partial Public Class clsGblSearch
         Dim type As ELMEVEX_BankType
         Dim FRMHLP As New frmHelp
         If FRMHLP.PopulateControls(2, "Bank Help", 1, Trim(StrDefText), True) = True Then FRMHLP.ShowDialog()
+        FRMHLP.Dispose()
         Try
             If HelpDT.Rows.Count <> 0 Then
                 type.Ret = True
@@ -602,6 +621,7 @@ Partial Public Class clsGblSearch
         Dim type As ELMEVEX_BranchType
         Dim FRMHLP As New frmHelp
         If FRMHLP.PopulateControls(1, "Customer Branch Help", 1, Trim(StrDefText), True) = True Then FRMHLP.ShowDialog()
+        FRMHLP.Dispose()
         Try
             If HelpDT.Rows.Count <> 0 Then
                 type.Ret = True

@@ -34,6 +34,7 @@ Partial Public Class clsGblSearch
 
         Dim h As New frmHelp
         If h.PopulateControls(1, "Issue No Help", 1, Trim(StrDefText)) = True Then h.ShowDialog()
+        h.Dispose()
         Try
             If HelpDT.Rows.Count <> 0 Then
                 Yarn_IssueNoHelp.Ret = True
@@ -42,11 +43,11 @@ Partial Public Class clsGblSearch
                 Yarn_IssueNoHelp.Yarn_Issue_Date = Trim(HelpDT.Rows(0).Item(2))
                 Yarn_IssueNoHelp.Factory_Id = Val(HelpDT.Rows(0).Item(3))
                 Yarn_IssueNoHelp.Factory = Trim(HelpDT.Rows(0).Item(4))
-                Yarn_IssueNoHelp.Receiver_Name = Trim(HelpDT.Rows(0).Item(5))
+                Yarn_IssueNoHelp.Receiver_Name = Trim(HelpDT.Rows(0).Item(5).ToString)
             Else
                 Yarn_IssueNoHelp.Ret = False
             End If
-        Catch err As Exception : MsgBox(err.ToString)
+        Catch err As Exception : Yarn_IssueNoHelp.Ret = False : MsgBox(err.ToString)
         End Try
 
     End Function
@@ -68,15 +69,16 @@ Partial Public Class clsGblSearch
                     " order by tblYarnStockRequestHdr.Yarn_Stock_Request_Id desc"
         Dim h As New frmHelp
         If h.PopulateControls(1, StrDefHelpName, 1, Trim(StrDefText)) = True Then h.ShowDialog()
+        h.Dispose()
         Try
             If HelpDT.Rows.Count <> 0 Then
                 YarnStockTransferRequest_Help.Ret = True
                 YarnStockTransferRequest_Help.Yarn_Stock_Request_Id = Val(HelpDT.Rows(0).Item("Yarn_Stock_Request_Id"))
                 YarnStockTransferRequest_Help.Yarn_Stock_RequestNo = Val(HelpDT.Rows(0).Item("Yarn_Stock_RequestNo"))
                 YarnStockTransferRequest_Help.Yarn_Stock_RequestDate = Trim(HelpDT.Rows(0).Item("Yarn_Stock_RequestDate"))
-                YarnStockTransferRequest_Help.StyleRef = Trim(HelpDT.Rows(0).Item("StyleRef"))
-                YarnStockTransferRequest_Help.Purpose = Trim(HelpDT.Rows(0).Item("Purpose"))
-                YarnStockTransferRequest_Help.Remarks = Trim(HelpDT.Rows(0).Item("Remarks"))
+                YarnStockTransferRequest_Help.StyleRef = Trim(HelpDT.Rows(0).Item("StyleRef").ToString)
+                YarnStockTransferRequest_Help.Purpose = Trim(HelpDT.Rows(0).Item("Purpose").ToString)
+                YarnStockTransferRequest_Help.Remarks = Trim(HelpDT.Rows(0).Item("Remarks").ToString)
                 YarnStockTransferRequest_Help.CompanyId = Val(HelpDT.Rows(0).Item("CompanyId"))
                 YarnStockTransferRequest_Help.Company = Trim(HelpDT.Rows(0).Item("Company"))
                 YarnStockTransferRequest_Help.UserId = Val(HelpDT.Rows(0).Item("UserId"))
@@ -86,6 +88,7 @@ Partial Public Class clsGblSearch
                 YarnStockTransferRequest_Help.Ret = False
             End If
         Catch err As Exception
+            YarnStockTransferRequest_Help.Ret = False
             MsgBox(err.ToString)
         End Try
     End Function
@@ -102,13 +105,14 @@ Partial Public Class clsGblSearch
 
         Dim h As New frmHelp
         If h.PopulateControls(1, "Buyer Help", 1, Trim(DefText)) = True Then h.ShowDialog()
+        h.Dispose()
         Try
             If HelpDT.Rows.Count <> 0 Then
                 BuyerHelpRet.Ret = True
                 BuyerHelpRet.BuyerId = Val(HelpDT.Rows(0).Item("BuyerId"))
                 BuyerHelpRet.Buyer = Trim(HelpDT.Rows(0).Item("Buyer"))
             End If
-        Catch err As Exception : MsgBox(err.ToString)
+        Catch err As Exception : BuyerHelpRet.Ret = False : MsgBox(err.ToString)
         End Try
     End Function
 
@@ -126,13 +130,14 @@ Partial Public Class clsGblSearch
 
         Dim h As New frmHelp
         If h.PopulateControls(0, "IPoNo Help", 1, Trim(DefText)) = True Then h.ShowDialog()
+        h.Dispose()
         Try
             If HelpDT.Rows.Count <> 0 Then
                 IPONOHelp.Ret = True
                 IPONOHelp.IpoNo = Val(HelpDT.Rows(0).Item("IpoNo"))
-                IPONOHelp.Style = Trim(HelpDT.Rows(0).Item("Style"))
+                IPONOHelp.Style = Trim(HelpDT.Rows(0).Item("Style").ToString)
             End If
-        Catch err As Exception : MsgBox(err.ToString)
+        Catch err As Exception : IPONOHelp.Ret = False : MsgBox(err.ToString)
         End Try
 
     End Function
@@ -151,13 +156,14 @@ Partial Public Class clsGblSearch
 
         Dim h As New frmHelp
         If h.PopulateControls(0, "Supplier Help", 1, Trim(DefText)) = True Then h.ShowDialog()
+        h.Dispose()
         Try
             If HelpDT.Rows.Count <> 0 Then
                 SupplierHelp.Ret = True
                 SupplierHelp.VendorId = Val(HelpDT.Rows(0).Item("VendorId"))
                 SupplierHelp.Supplier = Trim(HelpDT.Rows(0).Item("Supplier"))
             End If
-        Catch err As Exception : MsgBox(err.ToString)
+        Catch err As Exception : SupplierHelp.Ret = False : MsgBox(err.ToString)
         End Try
 
     End Function
@@ -180,6 +186,7 @@ Partial Public Class clsGblSearch
 
         Dim h As New frmHelp
         If h.PopulateControls(1, "Trim PoNo Help", 1, Trim(DefText)) = True Then h.ShowDialog()
+        h.Dispose()
         Try
             If HelpDT.Rows.Count <> 0 Then
                 PoNoHelp.Ret = True
@@ -190,11 +197,11 @@ Partial Public Class clsGblSearch
                 PoNoHelp.BuyerId = Val(HelpDT.Rows(0).Item("BuyerID"))
                 PoNoHelp.Buyer = Trim(HelpDT.Rows(0).Item("Buyer"))
                 PoNoHelp.IpoNo = Val(HelpDT.Rows(0).Item("IpoNo"))
-                PoNoHelp.Style = Trim(HelpDT.Rows(0).Item("Style"))
+                PoNoHelp.Style = Trim(HelpDT.Rows(0).Item("Style").ToString)
                 PoNoHelp.VendorId = Val(HelpDT.Rows(0).Item("VendorId"))
                 PoNoHelp.Supplier = Trim(HelpDT.Rows(0).Item("Supplier"))
             End If
-        Catch err As Exception : MsgBox(err.ToString)
+        Catch err As Exception : PoNoHelp.Ret = False : MsgBox(err.ToString)
         End Try
 
     End Function
@@ -211,12 +218,13 @@ Partial Public Class clsGblSearch
 
         Dim h As New frmHelp
         If h.PopulateControls(0, "Item Description Help", 1, Trim(DefText)) = True Then h.ShowDialog()
+        h.Dispose()
         Try
             If HelpDT.Rows.Count <> 0 Then
                 ItemDescHelp.Ret = True
                 ItemDescHelp.ItemDesc = Trim(HelpDT.Rows(0).Item("ItemDesc"))
             End If
-        Catch err As Exception : MsgBox(err.ToString)
+        Catch err As Exception : ItemDescHelp.Ret = False : MsgBox(err.ToString)
         End Try
 
     End Function
@@ -239,6 +247,7 @@ Partial Public Class clsGblSearch
 
         Dim h As New frmHelp
         If h.PopulateControls(0, "Fabric PoNo Help", 1, Trim(DefText)) = True Then h.ShowDialog()
+        h.Dispose()
         Try
             If HelpDT.Rows.Count <> 0 Then
                 FabricPoNoHelp.Ret = True
@@ -249,11 +258,11 @@ Partial Public Class clsGblSearch
                 FabricPoNoHelp.BuyerId = Val(HelpDT.Rows(0).Item("BuyerID"))
                 FabricPoNoHelp.Buyer = Trim(HelpDT.Rows(0).Item("Buyer"))
                 FabricPoNoHelp.IpoNo = Val(HelpDT.Rows(0).Item("IpoNo"))
-                FabricPoNoHelp.Style = Trim(HelpDT.Rows(0).Item("Style"))
+                FabricPoNoHelp.Style = Trim(HelpDT.Rows(0).Item("Style").ToString)
                 FabricPoNoHelp.VendorId = Val(HelpDT.Rows(0).Item("VendorId"))
                 FabricPoNoHelp.Supplier = Trim(HelpDT.Rows(0).Item("Supplier"))
             End If
-        Catch err As Exception : MsgBox(err.ToString)
+        Catch err As Exception : FabricPoNoHelp.Ret = False : MsgBox(err.ToString)
         End Try
 
     End Function
@@ -273,6 +282,7 @@ Partial Public Class clsGblSearch
 
         Dim h As New frmHelp
         If h.PopulateControls(0, "Yarn PoNo Help", 1, Trim(DefText)) = True Then h.ShowDialog()
+        h.Dispose()
         Try
             If HelpDT.Rows.Count <> 0 Then
                 YarnPoNoHelp.Ret = True
@@ -283,7 +293,7 @@ Partial Public Class clsGblSearch
                 YarnPoNoHelp.VendorId = Val(HelpDT.Rows(0).Item("VendorId"))
                 YarnPoNoHelp.Supplier = Trim(HelpDT.Rows(0).Item("Supplier"))
             End If
-        Catch err As Exception : MsgBox(err.ToString)
+        Catch err As Exception : YarnPoNoHelp.Ret = False : MsgBox(err.ToString)
         End Try
 
     End Function

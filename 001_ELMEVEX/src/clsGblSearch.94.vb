@@ -20,8 +20,10 @@ Partial Public Class clsGblSearch
         MerchandiserHelp.Merchand = Trim(HelpDT.Rows(0).Item("Merchandiser"))
       End If
     Catch Ex As Exception
+      MerchandiserHelp.Ret = False
       MsgBox(Ex.ToString)
     Finally
+      iH.Dispose()
     End Try
   End Function
   Public Function Gauge_Help(Optional ByVal StrDefText As String = "", Optional ByVal StrDefHelpName As String = "") As Gauge_Type
@@ -31,6 +33,7 @@ Partial Public Class clsGblSearch
     HelpQry = " Select tblGaugeMst.Gauge_Id,tblGaugeMst.Gauge_Description From tblGaugeMst Where 1=1 Order By Gauge_Id Desc"
     Dim iH As New frmHelp
     If iH.PopulateControls(1, StrDefHelpName, 1, Trim(StrDefText), True) = True Then iH.ShowDialog()
+    iH.Dispose()
     Try
       If HelpDT.Rows.Count <> 0 Then
         Gauge_Help.Ret = True
@@ -40,6 +43,7 @@ Partial Public Class clsGblSearch
         Gauge_Help.Ret = False
       End If
     Catch Ex As Exception
+      Gauge_Help.Ret = False
       MsgBox(Ex.ToString)
     Finally
     End Try
@@ -51,6 +55,7 @@ Partial Public Class clsGblSearch
     HelpQry = " Select tblDiaMst.Dia_Id,tblDiaMst.Dia_Description From tblDiaMst Where 1=1 Order by Dia_Id Desc"
     Dim iH As New frmHelp
     If iH.PopulateControls(1, StrDefHelpName, 1, Trim(StrDefText), True) = True Then iH.ShowDialog()
+    iH.Dispose()
     Try
       If HelpDT.Rows.Count <> 0 Then
         Dia_Help.Ret = True
@@ -60,6 +65,7 @@ Partial Public Class clsGblSearch
         Dia_Help.Ret = False
       End If
     Catch Ex As Exception
+      Dia_Help.Ret = False
       MsgBox(Ex.ToString)
     Finally
     End Try
@@ -93,6 +99,7 @@ Partial Public Class clsGblSearch
               StrCond & " Order By tblKnitProgramHdr.KP_Id Desc"
     Dim iH As New frmHelp
     If iH.PopulateControls(1, StrDefHelpName, 1, Trim(StrDefText), True) = True Then iH.ShowDialog()
+    iH.Dispose()
     Try
       If HelpDT.Rows.Count <> 0 Then
         KPNO_HELP.Ret = True
@@ -104,14 +111,15 @@ Partial Public Class clsGblSearch
         KPNO_HELP.Company = Trim(HelpDT.Rows(0).Item(5))
         KPNO_HELP.BuyerId = Val(HelpDT.Rows(0).Item(6))
         KPNO_HELP.Buyer = Trim(HelpDT.Rows(0).Item(7))
-        KPNO_HELP.StyleNo = Trim(HelpDT.Rows(0).Item(8))
-        KPNO_HELP.JWPNo = Trim(HelpDT.Rows(0).Item(9))
-        KPNO_HELP.Fabric = Trim(HelpDT.Rows(0).Item(10))
-        KPNO_HELP.BuyerOrderNos = Trim(HelpDT.Rows(0).Item(11))
+        KPNO_HELP.StyleNo = Trim(HelpDT.Rows(0).Item(8).ToString)
+        KPNO_HELP.JWPNo = Trim(HelpDT.Rows(0).Item(9).ToString)
+        KPNO_HELP.Fabric = Trim(HelpDT.Rows(0).Item(10).ToString)
+        KPNO_HELP.BuyerOrderNos = Trim(HelpDT.Rows(0).Item(11).ToString)
       Else
         KPNO_HELP.Ret = False
       End If
     Catch Ex As Exception
+      KPNO_HELP.Ret = False
       MsgBox(Ex.ToString)
     Finally
     End Try
@@ -152,6 +160,7 @@ Partial Public Class clsGblSearch
               " Order By tblKnitWorkOrderHdr.KP_WorkOrder_Id Desc"
     Dim iH As New frmHelp
     If iH.PopulateControls(1, StrDefHelpName, 1, Trim(StrDefText), True) = True Then iH.ShowDialog()
+    iH.Dispose()
     Try
       If HelpDT.Rows.Count <> 0 Then
         WONO_Help.Ret = True
@@ -160,16 +169,17 @@ Partial Public Class clsGblSearch
         WONO_Help.KP_WorkOrder_Date = Trim(HelpDT.Rows(0).Item(2))
         WONO_Help.Supplier_Id = Val(HelpDT.Rows(0).Item(3))
         WONO_Help.AccName = Trim(HelpDT.Rows(0).Item(4))
-        WONO_Help.JWPNo = Trim(HelpDT.Rows(0).Item(5))
+        WONO_Help.JWPNo = Trim(HelpDT.Rows(0).Item(5).ToString)
         WONO_Help.IpoNo = Val(HelpDT.Rows(0).Item(6))
-        WONO_Help.StyleNo = Trim(HelpDT.Rows(0).Item(7))
+        WONO_Help.StyleNo = Trim(HelpDT.Rows(0).Item(7).ToString)
         WONO_Help.BuyerId = Val(HelpDT.Rows(0).Item(8))
         WONO_Help.Buyer = Trim(HelpDT.Rows(0).Item(9))
-        WONO_Help.RefNo = Trim(HelpDT.Rows(0).Item(10))
+        WONO_Help.RefNo = Trim(HelpDT.Rows(0).Item(10).ToString)
       Else
         WONO_Help.Ret = False
       End If
     Catch Ex As Exception
+      WONO_Help.Ret = False
       MsgBox(Ex.ToString)
     Finally
     End Try
@@ -202,6 +212,7 @@ Partial Public Class clsGblSearch
               " Order By tblKnitProgramReceiptHdr.KP_Receipt_Id Desc"
     Dim iH As New frmHelp
     If iH.PopulateControls(1, StrDefHelpName, 1, Trim(StrDefText), True) = True Then iH.ShowDialog()
+    iH.Dispose()
     Try
       If HelpDT.Rows.Count <> 0 Then
         GRNO_HELP.Ret = True
@@ -210,7 +221,7 @@ Partial Public Class clsGblSearch
         GRNO_HELP.KP_Receipt_Date = Trim(HelpDT.Rows(0).Item(2))
         GRNO_HELP.KP_WorkOrder_Id = Val(HelpDT.Rows(0).Item(3))
         GRNO_HELP.KP_WorkOrder_No = Val(HelpDT.Rows(0).Item(4))
-        GRNO_HELP.KP_Receipt_Dc_No = Trim(HelpDT.Rows(0).Item(5))
+        GRNO_HELP.KP_Receipt_Dc_No = Trim(HelpDT.Rows(0).Item(5).ToString)
         GRNO_HELP.KP_Receipt_Dc_Date = Trim(HelpDT.Rows(0).Item(6))
         GRNO_HELP.Supplier_Id = Val(HelpDT.Rows(0).Item(7))
         GRNO_HELP.AccName = Trim(HelpDT.Rows(0).Item(8))
@@ -218,6 +229,7 @@ Partial Public Class clsGblSearch
         GRNO_HELP.Ret = False
       End If
     Catch Ex As Exception
+      GRNO_HELP.Ret = False
       MsgBox(Ex.ToString)
     Finally
     End Try

@@ -38,6 +38,7 @@ Partial Public Class clsGblSearch
         If FindGen.PopulateControls(1, StrDefHelpName, 1, Trim(StrDefText), True) = True Then
             FindGen.ShowDialog()
         End If
+        FindGen.Dispose()
 
         Try
             If HelpDT.Rows.Count <> 0 Then
@@ -53,16 +54,18 @@ Partial Public Class clsGblSearch
                 YarnReturnReceipt_Help.KP_WorkOrder_DelDate = Trim(HelpDT.Rows(0)("KP_WorkOrder_DelDate"))
                 YarnReturnReceipt_Help.IpoNo = Val(HelpDT.Rows(0)("IpoNo"))
                 YarnReturnReceipt_Help.IpoDt = Trim(HelpDT.Rows(0)("IpoDt"))
-                YarnReturnReceipt_Help.StyleNo = Trim(HelpDT.Rows(0)("StyleNo"))
-                YarnReturnReceipt_Help.JWPNo = Trim(HelpDT.Rows(0)("JWPNo"))
+                YarnReturnReceipt_Help.StyleNo = Trim(HelpDT.Rows(0)("StyleNo").ToString)
+                YarnReturnReceipt_Help.JWPNo = Trim(HelpDT.Rows(0)("JWPNo").ToString)
                 YarnReturnReceipt_Help.ReturnType = Trim(HelpDT.Rows(0)("ReturnType"))
-                YarnReturnReceipt_Help.Yarn_ReturnReceipt_Dc_No = Trim(HelpDT.Rows(0)("Yarn_ReturnReceipt_Dc_No"))
-                YarnReturnReceipt_Help.Yarn_ReturnReceipt_Dc_Date = Trim(HelpDT.Rows(0)("Yarn_ReturnReceipt_Dc_Date"))
+                YarnReturnReceipt_Help.Yarn_ReturnReceipt_Dc_No = Trim(HelpDT.Rows(0)("Yarn_ReturnReceipt_Dc_No").ToString)
+                YarnReturnReceipt_Help.Yarn_ReturnReceipt_Dc_Date = Trim(HelpDT.Rows(0)("Yarn_ReturnReceipt_Dc_Date").ToString)
+                YarnReturnReceipt_Help.Gate_Pass_No = Trim(HelpDT.Rows(0)("Gate_Pass_No").ToString)
             Else
                 YarnReturnReceipt_Help.Ret = False
             End If
 
         Catch ex As Exception
+            YarnReturnReceipt_Help.Ret = False
             MsgBox(ex.ToString)
         End Try
 
@@ -91,6 +94,7 @@ Partial Public Class clsGblSearch
         If FindGen.PopulateControls(1, StrDefHelpName, 1, Trim(StrDefText), True) = True Then
             FindGen.ShowDialog()
         End If
+        FindGen.Dispose()
 
         Try
             If HelpDT.Rows.Count <> 0 Then
@@ -101,14 +105,15 @@ Partial Public Class clsGblSearch
                 YarnReturnReceiptForGeneral_Help.AccId = Val(HelpDT.Rows(0)("AccId"))
                 YarnReturnReceiptForGeneral_Help.AccName = Trim(HelpDT.Rows(0)("AccName"))
                 YarnReturnReceiptForGeneral_Help.ReturnType = Trim(HelpDT.Rows(0)("ReturnType"))
-                YarnReturnReceiptForGeneral_Help.Yarn_ReturnReceipt_Dc_No = Trim(HelpDT.Rows(0)("Yarn_ReturnReceipt_Dc_No"))
+                YarnReturnReceiptForGeneral_Help.Yarn_ReturnReceipt_Dc_No = Trim(HelpDT.Rows(0)("Yarn_ReturnReceipt_Dc_No").ToString)
                 YarnReturnReceiptForGeneral_Help.Yarn_ReturnReceipt_Dc_Date = Trim(HelpDT.Rows(0)("Yarn_ReturnReceipt_Dc_Date"))
-                YarnReturnReceiptForGeneral_Help.Gate_Pass_No = Trim(HelpDT.Rows(0)("Gate_Pass_No"))
+                YarnReturnReceiptForGeneral_Help.Gate_Pass_No = Trim(HelpDT.Rows(0)("Gate_Pass_No").ToString)
             Else
                 YarnReturnReceiptForGeneral_Help.Ret = False
             End If
 
         Catch ex As Exception
+            YarnReturnReceiptForGeneral_Help.Ret = False
             MsgBox(ex.ToString)
         End Try
 
@@ -139,6 +144,7 @@ Partial Public Class clsGblSearch
         If FindGen.PopulateControls(1, StrDefHelpName, 1, Trim(StrDefText), True) = True Then
             FindGen.ShowDialog()
         End If
+        FindGen.Dispose()
 
         Try
             If HelpDT.Rows.Count <> 0 Then
@@ -155,6 +161,7 @@ Partial Public Class clsGblSearch
             End If
 
         Catch ex As Exception
+            YarnStockTransfer_Help.Ret = False
             MsgBox(ex.ToString)
         End Try
 
@@ -183,6 +190,7 @@ Partial Public Class clsGblSearch
         If FindGen.PopulateControls(1, StrDefHelpName, 1, Trim(StrDefText), True) = True Then
             FindGen.ShowDialog()
         End If
+        FindGen.Dispose()
 
         Try
             If HelpDT.Rows.Count <> 0 Then
@@ -194,7 +202,7 @@ Partial Public Class clsGblSearch
                 QCNO_HELP.KP_Receipt_No = Val(HelpDT.Rows(0).Item(4))
                 QCNO_HELP.KP_WorkOrder_Id = Val(HelpDT.Rows(0).Item(5))
                 QCNO_HELP.KP_WorkOrder_No = Val(HelpDT.Rows(0).Item(6))
-                QCNO_HELP.KP_Receipt_Dc_No = Trim(HelpDT.Rows(0).Item(7))
+                QCNO_HELP.KP_Receipt_Dc_No = Trim(HelpDT.Rows(0).Item(7).ToString)
                 QCNO_HELP.KP_Receipt_Dc_Date = Trim(HelpDT.Rows(0).Item(8))
                 QCNO_HELP.Supplier_Id = Val(HelpDT.Rows(0).Item(9))
                 QCNO_HELP.AccName = Trim(HelpDT.Rows(0).Item(10))
@@ -203,6 +211,7 @@ Partial Public Class clsGblSearch
             End If
 
         Catch ex As Exception
+            QCNO_HELP.Ret = False
             MsgBox(ex.ToString)
         End Try
 

@@ -68,6 +68,7 @@ Partial Public Class clsGblSearch
         If FrmObj.PopulateControls((1), StrDefHelpName, 1, VB.Trim(StrDefText), True) Then
             FrmObj.ShowDialog()
         End If
+        FrmObj.Dispose()
         Try
             If HelpDT.Rows.Count <> 0 Then
                 Wono.Ret = True
@@ -76,9 +77,9 @@ Partial Public Class clsGblSearch
                 Wono.KP_WorkOrder_Date = VB.Trim(HelpDT.Rows(0).Item(2))
                 Wono.Supplier_Id = Val(HelpDT.Rows(0).Item(3))
                 Wono.AccName = VB.Trim(HelpDT.Rows(0).Item(4))
-                Wono.JWPNo = VB.Trim(HelpDT.Rows(0).Item(5))
+                Wono.JWPNo = VB.Trim(HelpDT.Rows(0).Item(5).ToString)
                 Wono.IpoNo = Val(HelpDT.Rows(0).Item(6))
-                Wono.StyleNo = VB.Trim(HelpDT.Rows(0).Item(7))
+                Wono.StyleNo = VB.Trim(HelpDT.Rows(0).Item(7).ToString)
                 Wono.BuyerId = Val(HelpDT.Rows(0).Item(8))
                 Wono.Buyer = VB.Trim(HelpDT.Rows(0).Item(9))
                 Wono.KP_Id = Val(HelpDT.Rows(0).Item(10))
@@ -87,6 +88,7 @@ Partial Public Class clsGblSearch
                 Wono.Ret = False
             End If
         Catch ex As Exception
+            Wono.Ret = False
             MsgBox(ex.ToString)
         End Try
         Return Wono
@@ -153,19 +155,20 @@ Partial Public Class clsGblSearch
         If FrmObj.PopulateControls(1, StrDefHelpName, 1, VB.Trim(StrDefText), True) Then
             FrmObj.ShowDialog()
         End If
+        FrmObj.Dispose()
         Try
             If HelpDT.Rows.Count <> 0 Then
                 Issue.Ret = True
                 Issue.GreyFabric_Issue_Id = Val(HelpDT.Rows(0).Item(0))
                 Issue.GreyFabric_IssueNo = Val(HelpDT.Rows(0).Item(1))
                 Issue.GreyFabric_Issue_Date = VB.Trim(HelpDT.Rows(0).Item(2))
-                Issue.StyleNo = VB.Trim(HelpDT.Rows(0).Item(3))
+                Issue.StyleNo = VB.Trim(HelpDT.Rows(0).Item(3).ToString)
                 Issue.KP_WorkOrder_Id = Val(HelpDT.Rows(0).Item(4))
                 Issue.KP_WorkOrder_No = Val(HelpDT.Rows(0).Item(5))
                 Issue.KP_WorkOrder_Date = VB.Trim(HelpDT.Rows(0).Item(6))
                 Issue.Supplier_Id = Val(HelpDT.Rows(0).Item(7))
                 Issue.AccName = VB.Trim(HelpDT.Rows(0).Item(8))
-                Issue.JWPNo = VB.Trim(HelpDT.Rows(0).Item(9))
+                Issue.JWPNo = VB.Trim(HelpDT.Rows(0).Item(9).ToString)
                 Issue.IpoNo = Val(HelpDT.Rows(0).Item(10))
                 Issue.BuyerId = Val(HelpDT.Rows(0).Item(11))
                 Issue.Buyer = VB.Trim(HelpDT.Rows(0).Item(12))
@@ -173,6 +176,7 @@ Partial Public Class clsGblSearch
                 Issue.Ret = False
             End If
         Catch ex As Exception
+            Issue.Ret = False
             MsgBox(ex.ToString)
         End Try
         Return Issue
@@ -198,6 +202,7 @@ Partial Public Class clsGblSearch
         If frmObj.PopulateControls(1, "Buyer Help", 1, VB.Trim(DefText), True) Then
             frmObj.ShowDialog()
         End If
+        frmObj.Dispose()
         Try
             If HelpDT.Rows.Count <> 0 Then
                 DistinctBuyerHelp.Ret = True
@@ -205,6 +210,7 @@ Partial Public Class clsGblSearch
                 DistinctBuyerHelp.Buyer = VB.Trim(HelpDT.Rows(0).Item("Buyer"))
             End If
         Catch ex As Exception
+            DistinctBuyerHelp.Ret = False
             MsgBox(ex.ToString)
         End Try
         Return DistinctBuyerHelp
@@ -230,6 +236,7 @@ Partial Public Class clsGblSearch
         If frmObj.PopulateControls(1, "Garment Help", 1, VB.Trim(DefText), True) Then
             frmObj.ShowDialog()
         End If
+        frmObj.Dispose()
         Try
             If HelpDT.Rows.Count <> 0 Then
                 DistinctGarmentHelp.Ret = True
@@ -237,6 +244,7 @@ Partial Public Class clsGblSearch
                 DistinctGarmentHelp.Garment = VB.Trim(HelpDT.Rows(0).Item("Garment"))
             End If
         Catch ex As Exception
+            DistinctGarmentHelp.Ret = False
             MsgBox(ex.ToString)
         End Try
         Return DistinctGarmentHelp
@@ -290,6 +298,7 @@ Partial Public Class clsGblSearch
         If FrmObj.PopulateControls(1, StrDefHelpName, 1, VB.Trim(StrDefText), True) Then
             FrmObj.ShowDialog()
         End If
+        FrmObj.Dispose()
 
         Try
             If HelpDT.Rows.Count <> 0 Then
@@ -305,6 +314,7 @@ Partial Public Class clsGblSearch
                 GRNO.Ret = False
             End If
         Catch ex As Exception
+            GRNO.Ret = False
             MsgBox(ex.ToString)
         End Try
         Return GRNO
@@ -371,6 +381,7 @@ Partial Public Class clsGblSearch
         If FrmObj.PopulateControls(1, StrDefHelpName, 1, VB.Trim(StrDefText), True) Then
             FrmObj.ShowDialog()
         End If
+        FrmObj.Dispose()
 
         Try
             If HelpDT.Rows.Count <> 0 Then
@@ -385,11 +396,12 @@ Partial Public Class clsGblSearch
                 GRNO.WorkOrderNo = Val(HelpDT.Rows(0).Item("DP_WorkOrder_No"))
                 GRNO.SupplierId = Val(HelpDT.Rows(0).Item("Supplier_Id"))
                 GRNO.Supplier = VB.Trim(HelpDT.Rows(0).Item("AccName"))
-                GRNO.RefNo = VB.Trim(HelpDT.Rows(0).Item("RefNo"))
+                GRNO.RefNo = VB.Trim(HelpDT.Rows(0).Item("RefNo").ToString)
             Else
                 GRNO.Ret = False
             End If
         Catch ex As Exception
+            GRNO.Ret = False
             MsgBox(ex.ToString)
         End Try
         Return GRNO

@@ -62,6 +62,7 @@ Partial Public Class clsGblSearch
         If BBox.PopulateControls(1, StrDefHelpName, 1, Trim(StrDefText), True) = True Then
             BBox.ShowDialog()
         End If
+        BBox.Dispose()
         Dim Ret As FinishFabricReProcess_Type
 
         Try
@@ -72,19 +73,20 @@ Partial Public Class clsGblSearch
                 Ret.FinFabric_ReProcess_No = Val(HelpDT.Rows(0).Item(1))
                 Ret.FinFabric_ReProcess_Date = Trim(HelpDT.Rows(0).Item(2))
                 Ret.FinFabric_ReProcess_DelDate = Trim(HelpDT.Rows(0).Item(3))
-                Ret.AttnPerson = Trim(HelpDT.Rows(0).Item(4))
-                Ret.Remarks = Trim(HelpDT.Rows(0).Item(5))
-                Ret.ReasonForReprocess = Trim(HelpDT.Rows(0).Item(6))
+                Ret.AttnPerson = Trim(HelpDT.Rows(0).Item(4).ToString)
+                Ret.Remarks = Trim(HelpDT.Rows(0).Item(5).ToString)
+                Ret.ReasonForReprocess = Trim(HelpDT.Rows(0).Item(6).ToString)
                 Ret.DP_WorkOrder_Id = Val(HelpDT.Rows(0).Item(7))
                 Ret.DP_WorkOrder_No = Val(HelpDT.Rows(0).Item(8))
                 Ret.DP_WorkOrder_Date = Trim(HelpDT.Rows(0).Item(9))
                 Ret.DP_WorkOrder_DelDate = Trim(HelpDT.Rows(0).Item(10))
-                Ret.RefNo = Trim(HelpDT.Rows(0).Item(11))
+                Ret.RefNo = Trim(HelpDT.Rows(0).Item(11).ToString)
 
             Else
                 Ret.Ret = False
             End If
         Catch ex As Exception
+            Ret.Ret = False
             MsgBox(ex.ToString)
         End Try
         Return Ret
@@ -121,6 +123,7 @@ Partial Public Class clsGblSearch
         If BBox.PopulateControls(1, StrDefHelpName, 1, Trim(StrDefText), True) = True Then
             BBox.ShowDialog()
         End If
+        BBox.Dispose()
         Dim Ret As BASICTEMPLATE_TYPE
         Try
             If HelpDT.Rows.Count <> 0 Then
@@ -136,6 +139,7 @@ Partial Public Class clsGblSearch
                 Ret.Ret = False
             End If
         Catch ex As Exception
+            Ret.Ret = False
             MsgBox(ex.ToString)
         End Try
         Return Ret
@@ -166,6 +170,7 @@ Partial Public Class clsGblSearch
         If BBox.PopulateControls(1, "Size Help", 1, Trim(strDefText), True) = True Then
             BBox.ShowDialog()
         End If
+        BBox.Dispose()
         Try
             If HelpDT.Rows.Count <> 0 Then
                 Ret.Ret = True
@@ -173,6 +178,7 @@ Partial Public Class clsGblSearch
                 Ret.SizeCode = Trim(HelpDT.Rows(0).Item(1))
             End If
         Catch ex As Exception
+            Ret.Ret = False
             MsgBox(ex.ToString)
         End Try
         Return Ret
@@ -215,6 +221,7 @@ Partial Public Class clsGblSearch
         If BBox.PopulateControls(1, StrDefHelpName, 1, Trim(StrDefText), True) = True Then
             BBox.ShowDialog()
         End If
+        BBox.Dispose()
         Dim Ret As GRNO_TYPE
         Try
             If HelpDT.Rows.Count <> 0 Then
@@ -224,14 +231,15 @@ Partial Public Class clsGblSearch
                 Ret.KP_Receipt_Date = Trim(HelpDT.Rows(0).Item(2))
                 Ret.KP_WorkOrder_Id = Val(HelpDT.Rows(0).Item(3))
                 Ret.KP_WorkOrder_No = Val(HelpDT.Rows(0).Item(4))
-                Ret.YarnAllow_Percent = Trim(HelpDT.Rows(0).Item(5))
-                Ret.Remarks = Trim(HelpDT.Rows(0).Item(6))
+                Ret.YarnAllow_Percent = Val(HelpDT.Rows(0).Item(5).ToString)
+                Ret.Remarks = Trim(HelpDT.Rows(0).Item(6).ToString)
 
             Else
                 Ret.Ret = False
 
             End If
         Catch ex As Exception
+            Ret.Ret = False
             MsgBox(ex.ToString)
         End Try
         Return Ret
@@ -267,6 +275,7 @@ Partial Public Class clsGblSearch
         If BBox.PopulateControls(1, StrDefHelpName, 1, Trim(StrDefText), True) = True Then
             BBox.ShowDialog()
         End If
+        BBox.Dispose()
         Dim Ret As GRNO_TYPE
         Try
             If HelpDT.Rows.Count <> 0 Then
@@ -276,13 +285,14 @@ Partial Public Class clsGblSearch
                 Ret.KP_Receipt_Date = Trim(HelpDT.Rows(0).Item(2))
                 Ret.KP_WorkOrder_No = Val(HelpDT.Rows(0).Item(3))
                 Ret.KP_WorkOrder_No = Val(HelpDT.Rows(0).Item(3))
-                Ret.Remarks = Trim(HelpDT.Rows(0).Item(4))
+                Ret.Remarks = Trim(HelpDT.Rows(0).Item(4).ToString)
 
             Else
                 Ret.Ret = False
 
             End If
         Catch ex As Exception
+            Ret.Ret = False
             MsgBox(ex.ToString)
         End Try
         Return Ret
@@ -323,6 +333,7 @@ Partial Public Class clsGblSearch
         If BBox.PopulateControls(1, "Issue No Help", 1, Trim(StrDefText), True) = True Then
             BBox.ShowDialog()
         End If
+        BBox.Dispose()
         Try
             If HelpDT.Rows.Count <> 0 Then
                 Ret.Ret = True
@@ -331,12 +342,13 @@ Partial Public Class clsGblSearch
                 Ret.Yarn_Issue_Date = Trim(HelpDT.Rows(0).Item(2))
                 Ret.Factory_Id = Val(HelpDT.Rows(0).Item(3))
                 Ret.Factory = Trim(HelpDT.Rows(0).Item(4))
-                Ret.Receiver_Name = Trim(HelpDT.Rows(0).Item(5))
+                Ret.Receiver_Name = Trim(HelpDT.Rows(0).Item(5).ToString)
 
             Else
                 Ret.Ret = False
             End If
         Catch ex As Exception
+            Ret.Ret = False
             MsgBox(ex.ToString)
         End Try
         Return Ret
@@ -362,6 +374,7 @@ Partial Public Class clsGblSearch
         If BBox.PopulateControls(IntDefCol, "Color Master", 1, Trim(strDefText), True) = True Then
             BBox.ShowDialog()
         End If
+        BBox.Dispose()
         Dim Ret As ColorCode
         Try
             If HelpDT.Rows.Count <> 0 Then
@@ -371,6 +384,7 @@ Partial Public Class clsGblSearch
                 Ret.ColorDesc = Trim(HelpDT.Rows(0).Item("ColorDesc"))
             End If
         Catch ex As Exception
+            Ret.Ret = False
             MsgBox(ex.ToString)
         End Try
         Return Ret
@@ -408,6 +422,7 @@ Partial Public Class clsGblSearch
         If BBox.PopulateControls(FirstColumn, StrHelpCap, 1, Trim(strDefText), True) = True Then
             BBox.ShowDialog()
         End If
+        BBox.Dispose()
         Try
             If HelpDT.Rows.Count <> 0 Then
                 Ret.Ret = True
@@ -415,6 +430,7 @@ Partial Public Class clsGblSearch
                 Ret.SizeId = CInt(Val(HelpDT.Rows(0).Item(0)))
             End If
         Catch ex As Exception
+            Ret.Ret = False
             MsgBox(ex.ToString)
         End Try
         Return Ret

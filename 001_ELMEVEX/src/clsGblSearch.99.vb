@@ -55,6 +55,7 @@ Namespace ELMEVEX
             Dim YarnPurchaseReturn As YarnPurchaseReturn_Type
             Dim frmh As New frmHelp
             If frmh.PopulateControls(1, StrDefHelpName, 1, Trim(StrDefText), True) = True Then frmh.ShowDialog()
+            frmh.Dispose()
             Try
                 If HelpDT.Rows.Count <> 0 Then
                     YarnPurchaseReturn.Ret = True
@@ -64,17 +65,18 @@ Namespace ELMEVEX
                     YarnPurchaseReturn.COMPANY_NAME = Trim(HelpDT.Rows(0)("Company"))
                     YarnPurchaseReturn.Yarn_Return_Date = CDate(Trim(HelpDT.Rows(0)("Yarn_Return_Date")))
                     YarnPurchaseReturn.Purpose = Trim(HelpDT.Rows(0)("Purpose"))
-                    YarnPurchaseReturn.Remarks = Trim(HelpDT.Rows(0)("Remarks"))
+                    YarnPurchaseReturn.Remarks = Trim(HelpDT.Rows(0)("Remarks").ToString)
                     YarnPurchaseReturn.Yarn_Gr_Id = Val((HelpDT.Rows(0)("Yarn_Gr_Id")))
                     YarnPurchaseReturn.Yarn_Gr_No = Val((HelpDT.Rows(0)("Yarn_Gr_No")))
                     YarnPurchaseReturn.Yarn_Gr_Date = CDate(Trim(HelpDT.Rows(0)("Yarn_Gr_Date")))
-                    YarnPurchaseReturn.Yarn_Dc_No = Trim(HelpDT.Rows(0)("Yarn_Dc_No"))
+                    YarnPurchaseReturn.Yarn_Dc_No = Trim(HelpDT.Rows(0)("Yarn_Dc_No").ToString)
                     YarnPurchaseReturn.Yarn_Dc_Date = CDate(Trim(HelpDT.Rows(0)("Yarn_Dc_Date")))
-                    YarnPurchaseReturn.Gate_Pass_No = Trim(HelpDT.Rows(0)("Gate_Pass_No"))
+                    YarnPurchaseReturn.Gate_Pass_No = Trim(HelpDT.Rows(0)("Gate_Pass_No").ToString)
                 Else
                     YarnPurchaseReturn.Ret = False
                 End If
             Catch Ex As Exception
+                YarnPurchaseReturn.Ret = False
                 MsgBox(Ex.ToString)
             End Try
             Return YarnPurchaseReturn
@@ -96,6 +98,7 @@ Namespace ELMEVEX
             Dim Position As Position_Type
             Dim frmh As New frmHelp
             If frmh.PopulateControls(1, StrDefHelpName, 1, Trim(StrDefText), True) = True Then frmh.ShowDialog()
+            frmh.Dispose()
             Try
                 If HelpDT.Rows.Count <> 0 Then
                     Position.Ret = True
@@ -105,6 +108,7 @@ Namespace ELMEVEX
                     Position.Ret = False
                 End If
             Catch Ex As Exception
+                Position.Ret = False
                 MsgBox(Ex.ToString)
             End Try
             Return Position
@@ -125,6 +129,7 @@ Namespace ELMEVEX
             Dim GSM As GSM_TYPE
             Dim frmh As New frmHelp
             If frmh.PopulateControls(1, StrDefHelpName, 1, Trim(StrDefText), True) = True Then frmh.ShowDialog()
+            frmh.Dispose()
             Try
                 If HelpDT.Rows.Count <> 0 Then
                     GSM.Ret = True
@@ -134,6 +139,7 @@ Namespace ELMEVEX
                     GSM.Ret = False
                 End If
             Catch Ex As Exception
+                GSM.Ret = False
                 MsgBox(Ex.ToString)
             End Try
             Return GSM
@@ -155,6 +161,7 @@ Namespace ELMEVEX
             Dim WashType As WashType_Type
             Dim frmh As New frmHelp
             If frmh.PopulateControls(1, StrDefHelpName, 1, Trim(StrDefText), True) = True Then frmh.ShowDialog()
+            frmh.Dispose()
             Try
                 If HelpDT.Rows.Count <> 0 Then
                     WashType.Ret = True
@@ -164,6 +171,7 @@ Namespace ELMEVEX
                     WashType.Ret = False
                 End If
             Catch Ex As Exception
+                WashType.Ret = False
                 MsgBox(Ex.ToString)
             End Try
             Return WashType
@@ -199,6 +207,7 @@ Namespace ELMEVEX
             Dim Deying As Deying_Type
             Dim frmh As New frmHelp
             If frmh.PopulateControls(2, StrDefHelpName, 1, Trim(StrDefText), True) = True Then frmh.ShowDialog()
+            frmh.Dispose()
             Try
                 If HelpDT.Rows.Count <> 0 Then
                     Deying.Ret = True
@@ -213,6 +222,7 @@ Namespace ELMEVEX
                     Deying.Ret = False
                 End If
             Catch Ex As Exception
+                Deying.Ret = False
                 MsgBox(Ex.ToString)
             End Try
             Return Deying
@@ -244,6 +254,7 @@ Namespace ELMEVEX
             Dim Garment As GarmentType
             Dim frmh As New frmHelp
             If frmh.PopulateControls(1, "Division Master", 1, Trim(strDefText), True) = True Then frmh.ShowDialog()
+            frmh.Dispose()
             Try
                 If HelpDT.Rows.Count <> 0 Then
                     Garment.Ret = True
@@ -253,6 +264,7 @@ Namespace ELMEVEX
                     Garment.Garment = Trim(HelpDT.Rows(0)(3))
                 End If
             Catch Ex As Exception
+                Garment.Ret = False
                 MsgBox(Ex.ToString)
             End Try
             Return Garment
@@ -294,6 +306,7 @@ Namespace ELMEVEX
             Dim COURIER As COURIER_TYPE
             Dim frmh As New frmHelp
             If frmh.PopulateControls(1, StrDefHelpName, 1, Trim(StrDefText), True) = True Then frmh.ShowDialog()
+            frmh.Dispose()
             Try
                 If HelpDT.Rows.Count <> 0 Then
                     COURIER.Ret = True
@@ -308,6 +321,7 @@ Namespace ELMEVEX
                     COURIER.Ret = False
                 End If
             Catch Ex As Exception
+                COURIER.Ret = False
                 MsgBox(Ex.ToString)
             End Try
             Return COURIER

@@ -18,6 +18,7 @@ Partial Public Class clsGblSearch
         Dim SType1 As SType
         Dim cellval As String
         If RSampleTypeMaster.PopulateControls(1, "SampleType Selection", 1, Trim(strDefText), True) = True Then RSampleTypeMaster.ShowDialog()
+        RSampleTypeMaster.Dispose()
         Try
 
             ' HelpDT is read after the dialog closes. When PopulateControls returns False the
@@ -54,6 +55,7 @@ Partial Public Class clsGblSearch
         Dim SType1 As SType
         Dim cellval As String
         If RSampleTypeMaster.PopulateControls(1, "SampleType Selection", 1, Trim(strDefText), True) = True Then RSampleTypeMaster.ShowDialog()
+        RSampleTypeMaster.Dispose()
         Try
 
             If HelpDT.Rows.Count <> 0 Then
@@ -83,16 +85,18 @@ Partial Public Class clsGblSearch
         Dim RTBS_ApiConfigHelp As New frmHelp
         Dim ELMEVEX_Company_ApiConfigHelpType1 As ELMEVEX_Company_ApiConfigHelpType
         If RTBS_ApiConfigHelp.PopulateControls(3, "Company ApiConfig Help", 1, Trim(StrDefText), True) = True Then RTBS_ApiConfigHelp.ShowDialog()
+        RTBS_ApiConfigHelp.Dispose()
         Try
             ' No Else branch is needed here, because Ret is already False in the zeroed struct.
             If HelpDT.Rows.Count <> 0 Then
                 ELMEVEX_Company_ApiConfigHelpType1.Ret = True
                 ELMEVEX_Company_ApiConfigHelpType1.CompanyID = Val(HelpDT.Rows(0)("CompanyID"))
-                ELMEVEX_Company_ApiConfigHelpType1.USERName = Trim(HelpDT.Rows(0)("USERName"))
-                ELMEVEX_Company_ApiConfigHelpType1.Password = Trim(HelpDT.Rows(0)("Password"))
+                ELMEVEX_Company_ApiConfigHelpType1.USERName = Trim(HelpDT.Rows(0)("USERName") & "")
+                ELMEVEX_Company_ApiConfigHelpType1.Password = Trim(HelpDT.Rows(0)("Password") & "")
             End If
         Catch ex As Exception
             MsgBox(ex.ToString)
+            ELMEVEX_Company_ApiConfigHelpType1.Ret = False
         End Try
         Return ELMEVEX_Company_ApiConfigHelpType1
     End Function
@@ -126,31 +130,32 @@ Partial Public Class clsGblSearch
         Dim RTBS_ApiConfigHelp As New frmHelp
         Dim ELMEVEX_ApiConfigType1 As ELMEVEX_ApiConfigType
         If RTBS_ApiConfigHelp.PopulateControls(3, "Api Config Help", 1, Trim(StrDefText), True) = True Then RTBS_ApiConfigHelp.ShowDialog()
+        RTBS_ApiConfigHelp.Dispose()
         Try
             If HelpDT.Rows.Count <> 0 Then
                 ELMEVEX_ApiConfigType1.Ret = True
                 ' Columns are read by name, so the names in HelpQry decide which value lands in
                 ' which field, not their order.
                 ELMEVEX_ApiConfigType1.AId = Val(HelpDT.Rows(0)("AId"))
-                ELMEVEX_ApiConfigType1.CompanyID = Val(HelpDT.Rows(0)("CompanyID"))
-                ELMEVEX_ApiConfigType1.BranchID = Val(HelpDT.Rows(0)("BranchID"))
+                ELMEVEX_ApiConfigType1.CompanyID = Val(HelpDT.Rows(0)("CompanyID") & "")
+                ELMEVEX_ApiConfigType1.BranchID = Val(HelpDT.Rows(0)("BranchID") & "")
                 ELMEVEX_ApiConfigType1.USERName = Trim(HelpDT.Rows(0)("USERName"))
-                ELMEVEX_ApiConfigType1.BillType = Trim(HelpDT.Rows(0)("BillType"))
-                ELMEVEX_ApiConfigType1.Productiontype = Trim(HelpDT.Rows(0)("Productiontype"))
-                ELMEVEX_ApiConfigType1.URL = Trim(HelpDT.Rows(0)("URL"))
-                ELMEVEX_ApiConfigType1.CustomerCode = Trim(HelpDT.Rows(0)("CustomerCode"))
-                ELMEVEX_ApiConfigType1.APIId = Trim(HelpDT.Rows(0)("APIId"))
-                ELMEVEX_ApiConfigType1.APISecret = Trim(HelpDT.Rows(0)("APISecret"))
+                ELMEVEX_ApiConfigType1.BillType = Trim(HelpDT.Rows(0)("BillType") & "")
+                ELMEVEX_ApiConfigType1.Productiontype = Trim(HelpDT.Rows(0)("Productiontype") & "")
+                ELMEVEX_ApiConfigType1.URL = Trim(HelpDT.Rows(0)("URL") & "")
+                ELMEVEX_ApiConfigType1.CustomerCode = Trim(HelpDT.Rows(0)("CustomerCode") & "")
+                ELMEVEX_ApiConfigType1.APIId = Trim(HelpDT.Rows(0)("APIId") & "")
+                ELMEVEX_ApiConfigType1.APISecret = Trim(HelpDT.Rows(0)("APISecret") & "")
                 ' Company_Name and Branch_Name come from left outer joins, so they are NULL when
-                ' no company or branch row matches. Trim then throws and the catch below takes
-                ' over.
-                ELMEVEX_ApiConfigType1.Company_Name = Trim(HelpDT.Rows(0)("Company_Name"))
-                ELMEVEX_ApiConfigType1.Branch_Name = Trim(HelpDT.Rows(0)("Branch_Name"))
-                ELMEVEX_ApiConfigType1.Password = Trim(HelpDT.Rows(0)("Password"))
+                ' no company or branch row matches; they then read as empty text.
+                ELMEVEX_ApiConfigType1.Company_Name = Trim(HelpDT.Rows(0)("Company_Name") & "")
+                ELMEVEX_ApiConfigType1.Branch_Name = Trim(HelpDT.Rows(0)("Branch_Name") & "")
+                ELMEVEX_ApiConfigType1.Password = Trim(HelpDT.Rows(0)("Password") & "")
 
             End If
         Catch ex As Exception
             MsgBox(ex.ToString)
+            ELMEVEX_ApiConfigType1.Ret = False
         End Try
         Return ELMEVEX_ApiConfigType1
     End Function
@@ -180,16 +185,18 @@ Partial Public Class clsGblSearch
         Dim RTBS_CustomerHelpCon As New frmHelp
         Dim ELMEVEX_CustomerType1 As ELMEVEX_CustomerType
         If RTBS_CustomerHelpCon.PopulateControls(2, " Contact Person Help", 1, Trim(StrDefText), True) = True Then RTBS_CustomerHelpCon.ShowDialog()
+        RTBS_CustomerHelpCon.Dispose()
         Try
             If HelpDT.Rows.Count <> 0 Then
                 ELMEVEX_CustomerType1.Ret = True
                 ELMEVEX_CustomerType1.Customer_Id = Val(HelpDT.Rows(0)("Customer_Id"))
                 ELMEVEX_CustomerType1.Customer_Name = Trim(HelpDT.Rows(0)("Customer_Name"))
-                ELMEVEX_CustomerType1.Contact_Person = Trim(HelpDT.Rows(0)("Contact_Person"))
-                ELMEVEX_CustomerType1.Area_Code = Trim(HelpDT.Rows(0)("Area_Code"))
+                ELMEVEX_CustomerType1.Contact_Person = Trim(HelpDT.Rows(0)("Contact_Person") & "")
+                ELMEVEX_CustomerType1.Area_Code = Trim(HelpDT.Rows(0)("Area_Code") & "")
             End If
         Catch ex As Exception
             MsgBox(ex.ToString)
+            ELMEVEX_CustomerType1.Ret = False
         End Try
         Return ELMEVEX_CustomerType1
     End Function
@@ -218,16 +225,18 @@ Partial Public Class clsGblSearch
         Dim RTBS_CustomerHelpCon As New frmHelp
         Dim ELMEVEX_CustomerType1 As ELMEVEX_CustomerType
         If RTBS_CustomerHelpCon.PopulateControls(3, " Contact Person Help", 1, Trim(StrDefText), True) = True Then RTBS_CustomerHelpCon.ShowDialog()
+        RTBS_CustomerHelpCon.Dispose()
         Try
             If HelpDT.Rows.Count <> 0 Then
                 ELMEVEX_CustomerType1.Ret = True
                 ELMEVEX_CustomerType1.Customer_Id = Val(HelpDT.Rows(0)("Customer_Id"))
                 ELMEVEX_CustomerType1.Customer_Name = Trim(HelpDT.Rows(0)("Customer_Name"))
-                ELMEVEX_CustomerType1.Contact_Person = Trim(HelpDT.Rows(0)("Contact_Person"))
-                ELMEVEX_CustomerType1.Area_Code = Trim(HelpDT.Rows(0)("Area_Code"))
+                ELMEVEX_CustomerType1.Contact_Person = Trim(HelpDT.Rows(0)("Contact_Person") & "")
+                ELMEVEX_CustomerType1.Area_Code = Trim(HelpDT.Rows(0)("Area_Code") & "")
             End If
         Catch ex As Exception
             MsgBox(ex.ToString)
+            ELMEVEX_CustomerType1.Ret = False
         End Try
         Return ELMEVEX_CustomerType1
     End Function
@@ -245,6 +254,7 @@ Partial Public Class clsGblSearch
         ' YarnTypeMst_Type refers to the variable.
         Dim YarnTypeMst_Type As YarnTypeMst_Type
         If RYarnTypeMst.PopulateControls(1, StrDefHelpName, 1, Trim(StrDefText), True) = True Then RYarnTypeMst.ShowDialog()
+        RYarnTypeMst.Dispose()
         Try
             If HelpDT.Rows.Count <> 0 Then
                 YarnTypeMst_Type.Ret = True
@@ -274,6 +284,7 @@ Partial Public Class clsGblSearch
         Dim RYarnCountMst As New frmHelp
         Dim YarnCount_Type As YarnCount_Type
         If RYarnCountMst.PopulateControls(1, StrDefHelpName, 1, Trim(StrDefText), True) = True Then RYarnCountMst.ShowDialog()
+        RYarnCountMst.Dispose()
         Try
             If HelpDT.Rows.Count <> 0 Then
                 YarnCount_Type.Ret = True
