@@ -32,8 +32,8 @@ Public Class clsHTML
     Dim dtbl As DataTable
     Dim RepTitle As String
     ''' <summary>
-    ''' strbul is never cleared, so each PrintTable call appends to earlier output, and
-    ''' DisplayReport writes all of it.
+    ''' strbul is cleared at the start of each PrintTable call, and DisplayReport writes the
+    ''' latest report.
     ''' </summary>
     Dim strbul As System.Text.StringBuilder
     Dim Slno As Boolean
@@ -127,6 +127,9 @@ Public Class clsHTML
         Dim bDisplay As Boolean
 
 
+        strbul.Length = 0
+        ReDim empname(MaxColumn)
+        ReDim total(MaxColumn)
         strbul.Append("<html>")
         strbul.Append("<STYLE TYPE=" & Chr(34) & "text/css" & Chr(34) & ">" & vbNewLine)
         strbul.Append("td {Font:0.3cm " & Chr(34) & "Verdana" & Chr(34) & "; }" & vbNewLine)
@@ -152,9 +155,9 @@ Public Class clsHTML
                 ReDim RptString(4)
 
                 Try
-                    ' The label drops the character just before the colon: "Party :X" gives
-                    ' "Party". Without a colon the call throws, and the label stays empty.
-                    RptString(0) = Microsoft.VisualBasic.Left(Head(i), Head(i).IndexOf(":") - 1)
+                    ' The label is the text before the colon, trimmed: "Party :X" and "Party:X" give
+                    ' "Party". Without a colon the label is empty.
+                    RptString(0) = Microsoft.VisualBasic.Left(Head(i), Math.Max(Head(i).IndexOf(":"), 0)).TrimEnd()
                 Catch ex As Exception
 
                 End Try
@@ -165,8 +168,8 @@ Public Class clsHTML
                     RptString(2) = ""
                     RptString(3) = ""
                 Else
-                    ' This parse has no Try, so a second entry without a colon stops the report.
-                    RptString(2) = Microsoft.VisualBasic.Left(Head(i + 1), Head(i + 1).IndexOf(":") - 1)
+                    ' A second entry without a colon gets an empty label.
+                    RptString(2) = Microsoft.VisualBasic.Left(Head(i + 1), Math.Max(Head(i + 1).IndexOf(":"), 0)).TrimEnd()
                     RptString(3) = Head(i + 1).Substring(Head(i + 1).IndexOf(":") + 1)
                 End If
                 ' Only indices 0 to 3 become cells; RptString(4) is never written out.
@@ -207,16 +210,17 @@ Public Class clsHTML
                 End Select
 
                 Dim data As String
-                ' The cell value is an Object, so Length is late-bound. For example, with Width
+                ' The cell value is read as text. For example, with Width
                 ' 10, a 14-character value gets a line break inserted after its tenth character.
-                If ColProp(j).Width >= dtbl.Rows(i)(dtbl.Columns(j).ColumnName).Length Then
-                    data = dtbl.Rows(i)(dtbl.Columns(j).ColumnName)
+                Dim cellText As String = dtbl.Rows(i)(dtbl.Columns(j).ColumnName).ToString
+                If ColProp(j).Width >= cellText.Length Then
+                    data = cellText
                 Else
-                    data = dtbl.Rows(i)(dtbl.Columns(j).ColumnName).Insert(ColProp(j).Width, vbNewLine)
+                    data = cellText.Insert(ColProp(j).Width, vbNewLine)
                 End If
 
 
-                If "Slno" = SerlNo1 Then
+                If dtbl.Columns(j).ColumnName = "Slno" Then
                     strbul.Append(">" & (i + 1) & "&nbsp;</td>")
                 Else
                     If ColProp(j).supress = True Then
@@ -247,7 +251,7 @@ Public Class clsHTML
                                 ' With Digits 2 the format is "#0.00", so 0.5 shows as "0.50". Val
                                 ' reads only a leading number with "." as the separator, so text
                                 ' that does not start with a number shows as 0.00.
-                                strbul.Append(">" & Format(Val(dtbl.Rows(i)(dtbl.Columns(j).ColumnName)), "#0." & DecStr) & "&nbsp;</td>")
+                                strbul.Append(">" & Format(Val(cellText), "#0." & DecStr) & "&nbsp;</td>")
                             End If
                         Else
                             strbul.Append(">" & data & "&nbsp;</td>")
@@ -258,7 +262,7 @@ Public Class clsHTML
                     ' Totals accumulate for suppressed columns too.
                     If ColProp(j).Summary = True Then
                         bDisplay = True
-                        total(j) += Val(dtbl.Rows(i)(dtbl.Columns(j).ColumnName))
+                        total(j) += Val(cellText)
                     End If
                 End If
             Next
@@ -294,6 +298,8 @@ Public Class clsHTML
                             Next
                             strbul.Append("><b>" & Format(Val(total(j)), "#0." & DecStr_x) & " &nbsp;</td>")
                         End If
+                    Else
+                        strbul.Append("><b>" & total(j) & "&nbsp;</td>")
                     End If
                 Else : strbul.Append(">&nbsp;</td>")
                 End If
