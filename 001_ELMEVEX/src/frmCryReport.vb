@@ -496,7 +496,13 @@ Public Class frmCryReport
                 message.Body = MailBody
                 message.IsBodyHtml = True
             End If
-            smtp.Send(message)
+            Try
+                smtp.Send(message)
+            Catch
+                message.Dispose()
+                smtp.Dispose()
+                Throw
+            End Try
             If message.Attachments.Count <> 0 Then
                 For Index = 0 To message.Attachments.Count - 1
                     If ServiceAttachmentPath(Index) <> Nothing And ServiceAttachmentPath(Index) <> "" Then
@@ -505,6 +511,7 @@ Public Class frmCryReport
                 Next
             End If
             message.Dispose()
+            smtp.Dispose()
             Return ("Mail Sent Successfully")
         Catch ex As Exception
             Return ex.Message
@@ -583,7 +590,7 @@ Public Class frmCryReport
             fsLocal.Dispose()
             Return fileName
         Catch ex As Exception
-            Return ex.Message.ToString
+            Return String.Empty
         End Try
     End Function
     Private Function CreatePDF() As String
