@@ -28,8 +28,8 @@ Partial Public Class FrmExcelExportGSTR2B
             strXml = objService.FillDatasetFromProcedure("ExportToB2B", pParam).OuterXml
             ds = GetDataSet(strXml, "")
 
-            ' Later steps read table 0 and table 1, so stop when nothing came back.
-            If ds.Tables.Count = 0 Then
+            ' Later steps read the first row of table 0, so stop when it is missing; table 1 is left out when no bill has a GSTIN.
+            If ds.Tables.Count = 0 OrElse ds.Tables(0).Rows.Count = 0 Then
                 MsgBox("Record Not Found", MsgBoxStyle.Critical, Me.Text)
                 Exit Sub
             End If
@@ -97,12 +97,15 @@ Partial Public Class FrmExcelExportGSTR2B
                 ' down by one, so after the loop Row is 4 plus that table's row count. DoEvents
                 ' keeps the form responsive meanwhile.
                 Dim Row As Integer = 4
-                For Each dr As DataRow In ds.Tables(1).Rows
-                    Row += 1
-                    Application.DoEvents()
-                Next
+                If ds.Tables.Count > 1 Then
+                    For Each dr As DataRow In ds.Tables(1).Rows
+                        Row += 1
+                        Application.DoEvents()
+                    Next
+                End If
             End With
         Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.Critical, Me.Text)
         End Try
     End Sub
 
