@@ -80,6 +80,7 @@ Public Class frmHelp
 
                 Try
                     HelpDS = New DataSet
+                    If HelpObj IsNot Nothing Then HelpObj.Dispose()
                     HelpObj = New WovenService
                     If FromOtherDB Then
                         If GblConnectDB_Bhouse Then
@@ -108,6 +109,7 @@ Public Class frmHelp
                 HelpDS = New DataSet
 
                 Try
+                    If HelpObj IsNot Nothing Then HelpObj.Dispose()
                     HelpObj = New WovenService
                     If FromOtherDB Then
                         If GblConnectDB_Bhouse = False Then
@@ -120,6 +122,7 @@ Public Class frmHelp
                     End If
 
                 Catch svcEx As Exception
+                    MsgBox(svcEx.Message, MsgBoxStyle.Critical, Header)
                     HelpDT.Clear()
                     QueryString = ""
                     First = 1
@@ -313,7 +316,7 @@ Public Class frmHelp
                     End If
                 Else
                     If SearchHeader = "UOM Help" Then
-                        StrComb = " and " & StrColName(CmbColChk.SelectedIndex) & " Like '" & SrchText & "%'"
+                        StrComb = " and " & StrColName(CmbColChk.SelectedIndex) & " Like '%" & SrchText & "%'"
 
                     Else
                         StrComb = StrWhere & " And " & StrColName(CmbColChk.SelectedIndex) & " Like '%" & SrchText & "%'"
@@ -346,6 +349,9 @@ Public Class frmHelp
 
         If SearchHeader = "UOM Help" Then
             StrSelect = "select UOM_Id,UOM_Code,UOM_Description,formalName,UQC,active from ELMEVEX_UOM_MST where 1=1"
+            If Microsoft.VisualBasic.Left(StrComb, 7) = " where " Then
+                StrComb = " and " & Mid(StrComb, 8)
+            End If
 
             HelpQry = StrSelect & StrComb & StrOrderBy
 
