@@ -53,6 +53,7 @@ Public Class frmHelpmulti
             Dim FirstTimeRef As New XmlDocument
             Try
                 HelpDS = New DataSet
+                If HelpObj IsNot Nothing Then HelpObj.Dispose()
                 HelpObj = New ELMEVEX.WovenServ.WovenService
                 Dim ab As String = HelpObj.ExecuteQuery(FirstTimeQuery).OuterXml
                 FirstTimeRef.LoadXml(ab)
@@ -72,11 +73,13 @@ Public Class frmHelpmulti
             Dim SecondTimeRef As New XmlDocument
             HelpDS = New DataSet
             Try
+                If HelpObj IsNot Nothing Then HelpObj.Dispose()
                 HelpObj = New ELMEVEX.WovenServ.WovenService
                 Dim cd As String = HelpObj.ExecuteQuery(QueryString).OuterXml
                 SecondTimeRef.LoadXml(cd)
                 HelpDS = cnvtToDs(SecondTimeRef)
             Catch ex As Exception
+                MsgBox(ex.Message, MsgBoxStyle.Critical, Header)
                 HelpDT.Clear()
                 QueryString = ""
                 First = 1
@@ -234,7 +237,7 @@ Public Class frmHelpmulti
                 End If
             Else
                 If modHelp.SearchHeader = "UOM Help" Then
-                    StrXTWhere = " and " & (modHelp.StrColName(CmbColChk.SelectedIndex)) & " Like '" & StrSrchValue & "%'"
+                    StrXTWhere = " and " & (modHelp.StrColName(CmbColChk.SelectedIndex)) & " Like '%" & StrSrchValue & "%'"
                 Else
                     StrXTWhere = " where " & (modHelp.StrColName(CmbColChk.SelectedIndex)) & " Like '%" & StrSrchValue & "%'"
                 End If
@@ -373,7 +376,7 @@ Public Class frmHelpmulti
 
     Private Sub txtSrch_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtSrch.KeyDown
         If e.KeyCode = Keys.Enter Then
-            If lstView.SelectedItems.Count = 0 Then
+            If lstView.CheckedItems.Count = 0 Then
                 MsgBox("Please Select A Item Form The List...", MsgBoxStyle.Critical, Me.Text)
                 txtSrch.Focus()
                 Exit Sub
