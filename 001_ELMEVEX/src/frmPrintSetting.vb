@@ -162,7 +162,7 @@ Public Class frmPrintSetting
                     Case RepType.DOS
             
                     Case RepType.HTML
-                        Dim prtdoc As System.Drawing.Printing.PrintDocument
+                        Dim prtdoc As New System.Drawing.Printing.PrintDocument
                         prtdoc.DocumentName = System.Windows.Forms.Application.CommonAppDataPath & "\Report.html"
                         prtdoc.PrinterSettings.Copies = NoOfCopies
                         prtdoc.Print()
@@ -196,7 +196,7 @@ Public Class frmPrintSetting
 
                     Case RepType.Crystal
                         Try
-                            Obj.PrintToPrinter(2, False, 0, 0)
+                            Obj.PrintToPrinter(NoOfCopies, False, 0, 0)
                         Catch ex As Exception
                             MsgBox(ex.Message, MsgBoxStyle.Critical, Me.Text)
                         End Try
