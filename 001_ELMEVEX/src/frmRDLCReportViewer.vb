@@ -101,7 +101,7 @@ Public Class frmRDLCReportViewer
                 Dim Body As String = "Dear Sir/Madam, " & vbCrLf & vbCrLf & "Hope you are doing good." & vbCrLf & "Thank you for your business,Please find the attachment which can be viewed , printed and downloaded."
                 If CheckCompanyTOMSPG(0) = "Y" Then
                     Dim Result As Object = CheckCustomerTOMPG(Val(LedgerId))
-                    If Result.Ret = True Then
+                    If Result IsNot Nothing AndAlso Result.Ret = True Then
                         Dim emailid As String
                         Dim CusAccPassWord As String
                         Dim LoginLink As String = Nothing
@@ -221,6 +221,10 @@ Public Class frmRDLCReportViewer
             Dim MailBody As String = String.Empty
             Dim objService As New ELMEVEX.WovenServ.WovenService
             AttachmentPath(0) = CreatePDF()
+            If AttachmentPath(0) = String.Empty Then
+                panelMessage.Visible = False
+                Exit Sub
+            End If
             ToList = Trim(textBoxTo.Text)
             If ToList.Contains(";") Then
                 toAddress = ToList.Split(";"c)
@@ -321,7 +325,12 @@ Public Class frmRDLCReportViewer
                 msg.IsBodyHtml = True
             End If
 
-            SMTPClient.Send(msg)
+            Try
+                SMTPClient.Send(msg)
+            Catch
+                msg.Dispose()
+                Throw
+            End Try
             If msg.Attachments.Count <> Nothing Then
                 For i As Integer = 0 To msg.Attachments.Count - 1
                     If Not (ServiceAttachmentPath(i) = Nothing) And Not (ServiceAttachmentPath(i) = "") Then
@@ -395,6 +404,7 @@ Public Class frmRDLCReportViewer
             fs.Close()
 
         Catch ex As Exception
+            MessageBox.Show(ex.Message, "Mail Alert")
             Return String.Empty
         End Try
 
@@ -462,7 +472,7 @@ Public Class frmRDLCReportViewer
             newFileStream.Dispose()
             Return fileName
         Catch ex As Exception
-            Return ex.Message.ToString
+            Return String.Empty
         End Try
     End Function
     Private Sub frmRDLCReportViewer_KeyDown(sender As Object, e As KeyEventArgs) Handles MyBase.KeyDown
