@@ -155,9 +155,11 @@ Public Class frmReports
             If result = MsgBoxResult.No Then
                 Exit Sub
             End If
+            If Fb.ShowDialog() <> DialogResult.OK Then
+                Exit Sub
+            End If
             ' Removes the whole "Path" section before the new folder is saved.
             DeleteSetting("Mail", "Path")
-            Fb.ShowDialog()
 
             Regval = Fb.SelectedPath
             SaveSetting("Mail", "Path", "CopyFolder", Regval)
