@@ -149,17 +149,18 @@ Public Class frmUserRights
         Dim xml As New XmlDocument
         ' GetXml gives the whole DataSet as one XML text, with one tblUserRights element per row.
         xml.LoadXml(ds.GetXml)
-        ' This runs before the Try, so an error writing this file is not shown by the message
-        ' boxes below and the service is not called.
-        ds.WriteXml("C:\XmlData\Delivary.xml")
         Try
 
 
-            ' Success and failure are both reported here in a message box, so the caller gets no
-            ' result back.
+            ' Success and failure are both reported here in a message box, and the caller gets
+            ' True back only when the service call succeeded.
             wServ.sSaveUserRights(xml)
 
             MsgBox("Saved !", MsgBoxStyle.Information, Me.Text)
+            SaveUserDetails = True
+            ' This runs after the service call, so an error writing this file is shown by the
+            ' message box below and does not stop the save.
+            ds.WriteXml("C:\XmlData\Delivary.xml")
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Critical, Me.Text)
         End Try
@@ -642,7 +643,7 @@ Public Class frmUserRights
             tbuserCode.Focus()
             Exit Sub
         End If
-        SaveUserDetails(Val(tbuserCode.Tag), tv1)
+        If Not CBool(SaveUserDetails(Val(tbuserCode.Tag), tv1)) Then Exit Sub
         ' Saved rights apply to the signed-in user only after a new login, so the form closes.
         If (Val(tbuserCode.Tag) = gblUserDet.intUserId) Then
             MsgBox("Log off To Take Effect !", MsgBoxStyle.Information, Me.Text)
@@ -658,6 +659,7 @@ Public Class frmUserRights
         Dim C As CheckBox = CType(sender, CheckBox)
         If tmp Is Nothing Then Exit Sub
         Dim Atag() As Object = tmp.Tag
+        If Atag Is Nothing Then Exit Sub
         Dim idx As Integer = -1
         '    cbnew,cbEdit,cbSave,cbPrint,cbSearch,cbDelete,cbCancel
         Select Case C.Name.ToUpper
