@@ -121,12 +121,12 @@ Public Class frmUserShortcuts
         Dim ws As ELMEVEX.WovenServ.WovenService = New ELMEVEX.WovenServ.WovenService()
         Dim xd As XmlDocument = New XmlDocument()
         xd.LoadXml(DsMenu.GetXml())
-        ' This runs before the Try, so an exception while writing this file ends the save before
-        ' the service is called.
-        DsMenu.WriteXml("C:\XmlData\Shortcuts.xml")
+        ' This runs inside the Try after the service call, so an exception while writing this file
+        ' is shown in the message box.
         Try
             ws.sSaveUserShortcuts(xd)
             MsgBox("Saved !", MsgBoxStyle.Information, Me.Text)
+            DsMenu.WriteXml("C:\XmlData\Shortcuts.xml")
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Critical, Me.Text)
         End Try
@@ -511,7 +511,7 @@ Public Class frmUserShortcuts
         If IsNothing(Frm) = True Then
             Exit Sub
         End If
-        s.BtnRefresh.Visible = True
+        CType(Frm, FrmDisplayShortcuts).BtnRefresh.Visible = True
 
         Me.Close()
     End Sub
