@@ -15,7 +15,7 @@ Public Class item
     Public Property OrgCntry() As Object
     Public Property OrdLineRef() As Object
     Public Property TotItemVal As Double
-    Public Property OthChrg As Integer
+    Public Property OthChrg As Double
     Public Property StateCesNonAdvlAmt As Double
     Public Property StateCesAmt As Double
     Public Property StateCesRt As Double
