@@ -489,7 +489,8 @@ Public Module modCommon
     '*************************************************
     Public Function GetDSet(ByVal Qry As String) As DataSet
         ' There is no error handling here, so service and XML errors reach the caller.
-        ' UpdateCM_Template also uses this to run a statement whose result it ignores.
+        ' UpdateCM_Template also uses this to run a statement and reads only whether an Error table
+        ' came back.
         Dim str As String
         Dim ds As New DataSet
         Dim wService As New WovenService()
@@ -628,8 +629,8 @@ Public Module modCommon
         Dim client As New WovenService()
         Dim strXmlSerializeddata As String
 
-        ' Every failure is swallowed and the function then returns Nothing, so callers must check
-        ' for Nothing before reading Tables.
+        ' A failure shows its message and the function then returns an empty DataSet, so callers
+        ' must check Tables.Count before reading Tables.
         Try
             strXmlSerializeddata = client.ExecuteQuery(StrQuery).OuterXml
             xmlDoc.LoadXml(strXmlSerializeddata)
@@ -637,6 +638,8 @@ Public Module modCommon
             ExecuateQuery = Ds
             client = Nothing
         Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.Critical, "ExecuateQuery")
+            Return New DataSet
         End Try
     End Function
 
@@ -648,8 +651,9 @@ Public Module modCommon
     End Sub
 
     Public Sub ShowError(ByVal cntl As Control, ByVal ErrMsg As String)
-        ' Each call puts a new provider into gblErrCont, so DisposeError acts only on the most
-        ' recent one.
+        ' Each call disposes the previous provider and puts a new one into gblErrCont, so
+        ' DisposeError acts on the only live one.
+        gblErrCont.Dispose()
         gblErrCont = New ErrorProvider
         gblErrCont.SetError(cntl, ErrMsg)
     End Sub
@@ -1502,13 +1506,13 @@ Public Module modCommon
         Dim strValidChars As Object
         Dim kbdChar As String
         kbdChar = e.KeyChar
-        strValidChars = "1234567890."
+        strValidChars = "1234567890.-"
 
         'Always allow backspace 
         If Asc(kbdChar) = System.Windows.Forms.Keys.Back Then
             Return False
         ElseIf InStr(CStr(strValidChars), e.KeyChar) < 1 Then
-            'Is this character not 0-9 or period?  (All valid characters) 
+            'Is this character not 0-9, period or minus?  (All valid characters) 
             Return True
 
         ElseIf Decimals = 0 And e.KeyChar = "." Then
@@ -1744,8 +1748,9 @@ Err_Handler:
                     Exit Function
                 End If
             End With
-            ' BlockGrid is called with False before filling and with True only after every row has
-            ' loaded. On an exception the True call is skipped and the function returns False.
+            ' BlockGrid is called with False before filling and with True after every row has
+            ' loaded. On an exception the error is shown, BlockGrid True still runs and the function
+            ' returns False.
             BlockGrid(grd, False)
 
             With grd
@@ -1809,7 +1814,7 @@ Err_Handler:
                                 ' for a two-underscore column that directly follows a column
                                 ' already taken as a tag. Its value goes to the CellTag of grid
                                 ' column 12 in the same row, whatever column is being filled.
-                                If Right(DsGrid.Tables(tblDirt).Columns(i + 1).ColumnName, 2) = "__" Then
+                                If i < DsGrid.Tables(tblDirt).Columns.Count - 1 AndAlso Right(DsGrid.Tables(tblDirt).Columns(i + 1).ColumnName, 2) = "__" Then
                                     .Col = 12
 
                                     grd.CellTag = ob1.Item(i + 1).ToString
@@ -1829,8 +1834,11 @@ Err_Handler:
             Exit Function
 
         Catch ex As NullReferenceException
+            MsgBox(ex.Message, MsgBoxStyle.Critical, "LoadGrid")
         Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.Critical, "LoadGrid")
         End Try
+        BlockGrid(grd, True)
         LoadGrid = False
     End Function
 
@@ -2166,7 +2174,7 @@ Err_Handler:
     Public Sub RetUser(ByVal lngUserId As Long)
         Dim xmlDoc As XmlDocument
         Dim Ds As New DataSet
-        ' Defaults are set before the query, so an empty result or a swallowed error leaves the
+        ' Defaults are set before the query, so an empty result or a failed query leaves the
         ' user name None and the buyer ids "(0)".
         gblPassword = ""
         gblUserDet.strUserCode = ""
@@ -2560,7 +2568,7 @@ Err_Handler:
                 " drop View [dbo].[ViewCMTemplate]   " & vbCrLf & _
                 " End  Exec('create View ViewCMTemplate  As  " & vbCrLf & _
                 " Select " & NoofMachineRequired & " as  NoofMachineRequired, " & OutputPerHour & " as  OutputPerHour, " & CostPerHour & " as CostPerHour')"
-        GetDSet(strSql)
+        Return Not GetDSet(strSql).Tables.Contains("Error")
     End Function
     Public Sub RetParmeter(Optional ByVal lngCompanyId As Long = 0)
         Try
@@ -2568,7 +2576,7 @@ Err_Handler:
             xmlDoc = New XmlDocument
             gblConfigDs = New DataSet("ParaMeters")
             ' Loads the parameters of all companies, ordered by Company_Id. If the query fails,
-            ' ExecuateQuery returns Nothing and gblConfigDs becomes Nothing.
+            ' ExecuateQuery returns an empty DataSet and gblConfigDs becomes that empty DataSet.
             gblConfigDs = ExecuateQuery("Select * From ELMEVEX_PARAMETERS_MST Order by Company_Id")
 
         Catch Excep As NullReferenceException
@@ -2586,7 +2594,7 @@ Err_Handler:
             xmlDoc = New XmlDocument
             gblUserConfigDs = New DataSet("UserParaMeters")
             ' Loads the rows of all companies, ordered by Company_Id. On failure gblUserConfigDs
-            ' becomes Nothing.
+            ' becomes an empty DataSet.
             gblUserConfigDs = ExecuateQuery("Select * From ELMEVEX_USER_PARAMETERS_MST Order by Company_Id")
 
         Catch Excep As NullReferenceException
