@@ -39,6 +39,7 @@ Module modGen
                         With ds.Tables("Color").Rows(2)
                             FormColor = System.Drawing.Color.FromArgb(CInt(.Item("R")), CInt(.Item("G")), CInt(.Item("B")))
                         End With
+                        TextColor = Color.Navy
                     Else
                         HeadingColor = Color.FromArgb(255, 128, 0)
                         PanelColor = Color.Gainsboro
@@ -58,6 +59,10 @@ Module modGen
                 TextColor = Color.Navy
             End If
         Catch ex As Exception
+            HeadingColor = Color.FromArgb(255, 128, 0)
+            PanelColor = Color.Gainsboro
+            FormColor = Color.LightSteelBlue
+            TextColor = Color.Navy
 
         End Try
     End Function
