@@ -91,5 +91,49 @@ Public Class BalanceSheetTest
         frmLogin.FMain.Dispose()
     End Sub
 
+    <Test>
+    Public Sub ChangePathCancelledKeepsTheFolder()
+        ClientSession.InMessageLoop(AddressOf CancelledPathJob)
+    End Sub
+
+    ''' <summary>The viewer's Change Path, confirmed and then cancelled in the folder browser, keeps the folder that Move To
+    ''' copies into.</summary>
+    Private Shared Sub CancelledPathJob()
+        LogIn()
+        Dim N = CStr(Now.Ticks), Folder = IO.Path.Combine(IO.Path.GetTempPath(), "kept" & N)
+        Dim Cash = TrialBalanceTest.LedgerIn("BSC " & N, "Cash K" & N), Income = TrialBalanceTest.LedgerIn("BSI " & N, "Indirect Incomes " & N)
+        Dim Jv = TrialBalanceTest.Post("2002-06-10", Cash, Income, 500)
+        IO.Directory.CreateDirectory(Folder)
+        SaveSetting("Mail", "Path", "CopyFolder", Folder)
+        Dim Click = Sub(Target As Control) Answering(Sub() GetType(Control).GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Target, {EventArgs.Empty}))
+        Dim Browser As New System.Windows.Forms.Timer With {.Interval = 300} ' presses Cancel in the folder browser
+        AddHandler Browser.Tick, Sub()
+                                     For Each f As Form In Application.OpenForms.Cast(Of Form).ToArray()
+                                         Dim Cancel = f.Controls.OfType(Of Button).FirstOrDefault(Function(b) b.Text.Replace("&", "") = "Cancel")
+                                         If f.GetType().Name <> "MessageBoxForm" AndAlso Cancel IsNot Nothing Then Cancel.PerformClick()
+                                     Next
+                                 End Sub
+        Try
+            frmLogin.FMain.MnuBalanceSheet.PerformClick()
+            Dim Form = frmLogin.FMain.MdiChildren.OfType(Of BalanceSheetReport).Single()
+            Form.DTPFrom.Value = #6/1/2002#
+            Form.DTPTo.Value = #6/30/2002#
+            Answering(Sub() Form.Print())
+            Dim Viewer = Application.OpenForms.OfType(Of frmReports).Single()
+            Browser.Start()
+            Click(Viewer.Txt_ChPath)
+            Browser.Stop()
+            Assert.That(Messages, [Is].EqualTo("Do You want to Change to Folder;"), "no folder set")
+            Click(Viewer.Txt_Mtf)
+            Assert.That(Messages, [Is].EqualTo("Report Moved to " & Folder & ";"))
+            Viewer.Dispose()
+            Form.Dispose()
+        Finally
+            TrialBalanceTest.CleanUp(Jv, Cash & "," & Income)
+            DeleteSetting("Mail", "Path")
+        End Try
+        frmLogin.FMain.Dispose()
+    End Sub
+
 End Class
 End Namespace
