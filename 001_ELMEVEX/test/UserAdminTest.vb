@@ -286,5 +286,27 @@ Public Class UserAdminTest
         Main.Dispose()
     End Sub
 
+    <Test>
+    Public Sub UserRightsSavedWhereTheCopyFolderIsMissing()
+        ClientSession.InMessageLoop(AddressOf NoCopyFolderJob)
+    End Sub
+
+    ' C:\XmlData, where the screen writes its copy of the rights, is no folder of this machine: the rights are still saved.
+    Private Shared Sub NoCopyFolderJob()
+        LogIn()
+        NewUser("C").Dispose()
+        Dim Code = Rows("select User_Code from ELMEVEX_User_Mst where User_Id = (select max(User_Id) from ELMEVEX_User_Mst)")
+        If IO.Directory.Exists("C:/XmlData") Then IO.Directory.Delete("C:/XmlData", True)
+        frmLogin.FMain.MenuItemUserRights.PerformClick()
+        Dim Form = Opened(GetType(frmUserRights))
+        Box(Form, "tbuserCode").Text = Code
+        OpeningStockTest.F2(Form, "tbuserCode")
+        Answering(Sub() CType(Form.Controls.Find("btnSave", True).First(), Button).PerformClick())
+        Assert.That(Messages, Does.StartWith("Saved !;"))
+        Assert.That(Rows("select count(*) from tblUserRights r join ELMEVEX_User_Mst u on u.User_Id = r.UserId where u.User_Code = '" & Code & "'"), [Is].Not.EqualTo("0"), "the rights saved")
+        Form.Dispose()
+        frmLogin.FMain.Dispose()
+    End Sub
+
 End Class
 End Namespace
