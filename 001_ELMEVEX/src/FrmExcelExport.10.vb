@@ -33,7 +33,7 @@ Partial Public Class FrmExcelExport
             str = objBL.FillDatasetFromProcedure("ExportToB2B", spar).OuterXml
             dsResult = GetDataSet(str, "")
             ' Stops before any cell is written, so an empty result leaves the sheet untouched.
-            If dsResult.Tables.Count < 2 OrElse dsResult.Tables(0).Rows.Count = 0 Then
+            If dsResult.Tables.Count = 0 OrElse dsResult.Tables(0).Rows.Count = 0 Then
                 MsgBox("Record Not Found", MsgBoxStyle.Critical, Me.Text)
                 Exit Sub
             End If
@@ -89,11 +89,13 @@ Partial Public Class FrmExcelExport
                 .Cells(4, 4).BorderAround(, Excel.XlBorderWeight.xlThin, 48, RGB(156, 156, 156))
                 ' Row 4 holds the column headings, so data rows start at row 5.
                 Dim rowno As Integer = 4
-                For Each drg As DataRow In dsResult.Tables(1).Rows
-                    rowno = rowno + 1
-                    ' Lets the form handle pending messages on each row.
-                    System.Windows.Forms.Application.DoEvents()
-                Next
+                If dsResult.Tables.Count > 1 Then
+                    For Each drg As DataRow In dsResult.Tables(1).Rows
+                        rowno = rowno + 1
+                        ' Lets the form handle pending messages on each row.
+                        System.Windows.Forms.Application.DoEvents()
+                    Next
+                End If
             End With
 
 
