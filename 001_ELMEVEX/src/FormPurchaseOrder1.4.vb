@@ -228,7 +228,7 @@ Partial Public Class FormPurchaseOrder1
         Dim rptDs As DataSet
         Sql = "Select OrderId from ELMEVEX_Delivery_Chellan_Header where Order_Id=" & Val(txtSalesOrderNo.Tag) & ""
         rptDs = ExecuateQuery(Sql)
-        ' A Nothing result exits with the Boolean default, False.
+        ' A failed query gives an empty DataSet, and so the Boolean default, False.
         If rptDs Is Nothing Then Exit Function
         If rptDs.Tables.Count <> 0 Then
             Chk_DCRaised = True

@@ -2232,8 +2232,8 @@ Partial Public Class FormSalesBill
                     DeliveryChellan = DeliveryChellan & " And DC.Customer_Id = " & Val(TextBoxCustomerName.Tag)
                     Retrive_New(DeliveryChellan)
                     If DChellanHelp.Ret = True Then
-                        ' The branch is read from the first picked chellan only. A Nothing result
-                        ' ends the method here.
+                        ' The branch is read from the first picked chellan only. A failed query
+                        ' gives an empty DataSet, which the check below skips.
                         DS = ExecuateQuery("select DH.Branch_Id,Branch_Name from elmevex_delivery_chellan_header  as DH inner join elmevex_branch_mst AS BM on DH.Branch_Id=BM.Branch_Id where Delivery_Chellan_Id=" & DChellanHelp.Delivery_Chellan_Id(0) & " ")
                         If DS Is Nothing Then Exit Sub
                         If DS.Tables.Count <> 0 Then
