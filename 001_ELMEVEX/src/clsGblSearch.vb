@@ -179,7 +179,7 @@ Partial Public Class clsGblSearch
         If Orderby_Decending = True Then
             HelpQry = HelpQry & " Order by Customer_Id desc"
         Else
-            HelpQry = HelpQry & " Order by Customer_Id desc"
+            HelpQry = HelpQry & " Order by Customer_Id asc"
         End If
 
         Dim RTBS_CustomerHelpCon As New frmHelp
@@ -219,7 +219,7 @@ Partial Public Class clsGblSearch
         If Orderby_Decending = True Then
             HelpQry = HelpQry & " Order by Customer_Id desc"
         Else
-            HelpQry = HelpQry & " Order by Customer_Id desc"
+            HelpQry = HelpQry & " Order by Customer_Id asc"
         End If
 
         Dim RTBS_CustomerHelpCon As New frmHelp
