@@ -48,6 +48,29 @@ Public Class UOMMasterTest
         Return If(Ds Is Nothing OrElse Ds.Tables.Count = 0, New DataTable, Ds.Tables(0))
     End Function
 
+    ''' <summary>Clicks Help while a timer drives the help window: the containing option, Text searched with Go,
+    ''' then the found row picked with Enter. Listed gets the rows the search listed.</summary>
+    Private Shared Function Containing(ByVal Form As FormUOMMaster, ByVal Text As String, ByRef Listed As Integer) As String
+        Dim Searched As Boolean = False, Count As Integer = -1
+        Dim Driver As New System.Windows.Forms.Timer With {.Interval = 300}
+        AddHandler Driver.Tick, Sub()
+                                    For Each Help In Application.OpenForms.OfType(Of frmHelp).Where(Function(f) f.Visible AndAlso Not Searched).ToArray()
+                                        Searched = True
+                                        Help.OptContaining.Checked = True
+                                        Help.txtSrch.Text = Text
+                                        Help.btnGo.PerformClick()
+                                        Count = Help.lstView.Items.Count
+                                        Help.txtSrch.Text = "" : Help.txtSrch.Text = Text
+                                        GetType(Control).GetMethod("OnKeyDown", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Help.txtSrch, {New KeyEventArgs(Keys.Enter)})
+                                    Next
+                                End Sub
+        Driver.Start()
+        Dim Shown = Click(Form, "Help")
+        Driver.Stop()
+        Listed = Count
+        Return Shown
+    End Function
+
     <Test>
     Public Sub UnitIsAddedFoundRefusedTwiceEditedAndDeleted()
         ClientSession.InMessageLoop(AddressOf UOMJob)
@@ -92,6 +115,18 @@ Public Class UOMMasterTest
         Assert.That(Click(UOM, "Save"), [Is].EqualTo("Same Description Already Exists;"))
         Assert.That(Stored(Name).Rows.Count, [Is].EqualTo(1))
         Click(UOM, "Mode")
+
+        ' With a second unit the help lists both; the containing search finds the first by a middle part.
+        Click(UOM, "Add")
+        Box(UOM, "TextBoxSymbol").Text = Name.Replace("BOXES", "CRATES")
+        Box(UOM, "ComboBoxUQC").Text = "BOX-BOX"
+        Box(UOM, "TextBoxFormalName").Text = "CRATES"
+        Assert.That(Click(UOM, "Save"), [Is].EqualTo("Record Saved;"))
+        Box(UOM, "TextBoxSymbol").Text = ""
+        Dim Listed As Integer
+        Assert.That(Containing(UOM, Mid(Name, 2), Listed), [Is].Empty)
+        Assert.That(Listed, [Is].EqualTo(1), "the search lists the unit whose description contains the text")
+        Assert.That(Box(UOM, "TextboxCode").Text, [Is].EqualTo(CStr(Row("UOM_Code"))))
 
         Box(UOM, "TextBoxSymbol").Text = Name
         Click(UOM, "Help")
