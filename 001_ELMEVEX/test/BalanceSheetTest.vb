@@ -49,7 +49,7 @@ Public Class BalanceSheetTest
     End Sub
 
     ''' <summary>The balance sheet's print shows it in the report viewer (frmReports); its Move To copies the report into the folder
-    ''' that Change Path keeps, and its Mail opens the mail window with that copy to attach: sent, the mail holds it.</summary>
+    ''' that Change Path keeps, also after a Change Path cancelled in the folder browser, and its Mail opens the mail window with that copy to attach: sent, the mail holds it.</summary>
     Private Shared Sub ViewerJob()
         LogIn()
         CRMMailTest.UseTheClientMailSettings()
@@ -67,6 +67,17 @@ Public Class BalanceSheetTest
             Answering(Sub() Form.Print()) ' what its Print button runs; the designer keeps the button hidden
             Assert.That(Messages, [Is].Empty, "printed")
             Dim Viewer = Application.OpenForms.OfType(Of frmReports).Single()
+            Dim Browser As New System.Windows.Forms.Timer With {.Interval = 300} ' presses Cancel in the folder browser
+            AddHandler Browser.Tick, Sub()
+                                         For Each f As Form In Application.OpenForms.Cast(Of Form).ToArray()
+                                             Dim Cancel = f.Controls.OfType(Of Button).FirstOrDefault(Function(b) b.Text.Replace("&", "") = "Cancel")
+                                             If f.GetType().Name <> "MessageBoxForm" AndAlso Cancel IsNot Nothing Then Cancel.PerformClick()
+                                         Next
+                                     End Sub
+            Browser.Start()
+            Click(Viewer.Txt_ChPath)
+            Browser.Stop()
+            Assert.That(Messages, [Is].EqualTo("Do You want to Change to Folder;"), "Change Path cancelled: no folder set")
             Click(Viewer.Txt_Mtf)
             Assert.That(Messages, [Is].EqualTo("Report Moved to " & Folder & ";"))
             Assert.That(IO.File.ReadAllText(IO.Path.Combine(Folder, "Report.html")), Does.Contain(CashGroup).And.Contain("500.00"), "the balance sheet moved")
@@ -82,50 +93,6 @@ Public Class BalanceSheetTest
             Assert.That(Sent.Length, [Is].EqualTo(1))
             Assert.That(CRMMailTest.Attached(Sent(0), "Report.html"), Does.Contain(CashGroup), "the moved balance sheet attached")
             Mail.Dispose()
-            Viewer.Dispose()
-            Form.Dispose()
-        Finally
-            TrialBalanceTest.CleanUp(Jv, Cash & "," & Income)
-            DeleteSetting("Mail", "Path")
-        End Try
-        frmLogin.FMain.Dispose()
-    End Sub
-
-    <Test>
-    Public Sub ChangePathCancelledKeepsTheFolder()
-        ClientSession.InMessageLoop(AddressOf CancelledPathJob)
-    End Sub
-
-    ''' <summary>The viewer's Change Path, confirmed and then cancelled in the folder browser, keeps the folder that Move To
-    ''' copies into.</summary>
-    Private Shared Sub CancelledPathJob()
-        LogIn()
-        Dim N = CStr(Now.Ticks), Folder = IO.Path.Combine(IO.Path.GetTempPath(), "kept" & N)
-        Dim Cash = TrialBalanceTest.LedgerIn("BSC " & N, "Cash K" & N), Income = TrialBalanceTest.LedgerIn("BSI " & N, "Indirect Incomes " & N)
-        Dim Jv = TrialBalanceTest.Post("2002-06-10", Cash, Income, 500)
-        IO.Directory.CreateDirectory(Folder)
-        SaveSetting("Mail", "Path", "CopyFolder", Folder)
-        Dim Click = Sub(Target As Control) Answering(Sub() GetType(Control).GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Target, {EventArgs.Empty}))
-        Dim Browser As New System.Windows.Forms.Timer With {.Interval = 300} ' presses Cancel in the folder browser
-        AddHandler Browser.Tick, Sub()
-                                     For Each f As Form In Application.OpenForms.Cast(Of Form).ToArray()
-                                         Dim Cancel = f.Controls.OfType(Of Button).FirstOrDefault(Function(b) b.Text.Replace("&", "") = "Cancel")
-                                         If f.GetType().Name <> "MessageBoxForm" AndAlso Cancel IsNot Nothing Then Cancel.PerformClick()
-                                     Next
-                                 End Sub
-        Try
-            frmLogin.FMain.MnuBalanceSheet.PerformClick()
-            Dim Form = frmLogin.FMain.MdiChildren.OfType(Of BalanceSheetReport).Single()
-            Form.DTPFrom.Value = #6/1/2002#
-            Form.DTPTo.Value = #6/30/2002#
-            Answering(Sub() Form.Print())
-            Dim Viewer = Application.OpenForms.OfType(Of frmReports).Single()
-            Browser.Start()
-            Click(Viewer.Txt_ChPath)
-            Browser.Stop()
-            Assert.That(Messages, [Is].EqualTo("Do You want to Change to Folder;"), "no folder set")
-            Click(Viewer.Txt_Mtf)
-            Assert.That(Messages, [Is].EqualTo("Report Moved to " & Folder & ";"))
             Viewer.Dispose()
             Form.Dispose()
         Finally
