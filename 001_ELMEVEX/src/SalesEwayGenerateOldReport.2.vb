@@ -86,6 +86,10 @@ Partial Public Class SalesEwayGenerateoldReport
                                 ' rows, that string stays Nothing and the concatenation below adds
                                 ' nothing for it.
                                 Dim json1, json2, json3, json4, json5, json6, json7, json8, json10, json11 As String
+                                ' A local declared in this loop keeps the last bill's value, so the two
+                                ' sections that J1 leaves out when empty are cleared for each bill.
+                                json7 = ""
+                                json8 = ""
 
                                 'eInvoice_New
                                 Dim TranDtls As List(Of TranDtls) = New List(Of TranDtls)()

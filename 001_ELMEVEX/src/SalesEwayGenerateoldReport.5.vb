@@ -116,7 +116,8 @@ Partial Public Class SalesEwayGenerateoldReport
 
                                 ' Val makes the number a Double before it is stored as a string,
                                 ' so leading zeros are dropped ("00123" becomes "123"). Blank or
-                                ' non-numeric text leaves Ewbno empty for the check below.
+                                ' non-numeric text leaves Ewbno empty: no request body is built
+                                ' below, and the row ends in the Catch.
                                 If IsNumeric(DS.Tables(0).Rows(0).Item("EwbNo")) Then Ewbno = Val(DS.Tables(0).Rows(0).Item("EwbNo"))
                                 Dim jsonstr As String
                                 Dim Jobj As Object

@@ -106,7 +106,7 @@ Partial Public Class clsGblSearch
                 YarnReturnReceiptForGeneral_Help.AccName = Trim(HelpDT.Rows(0)("AccName"))
                 YarnReturnReceiptForGeneral_Help.ReturnType = Trim(HelpDT.Rows(0)("ReturnType"))
                 YarnReturnReceiptForGeneral_Help.Yarn_ReturnReceipt_Dc_No = Trim(HelpDT.Rows(0)("Yarn_ReturnReceipt_Dc_No").ToString)
-                YarnReturnReceiptForGeneral_Help.Yarn_ReturnReceipt_Dc_Date = Trim(HelpDT.Rows(0)("Yarn_ReturnReceipt_Dc_Date"))
+                YarnReturnReceiptForGeneral_Help.Yarn_ReturnReceipt_Dc_Date = Trim(HelpDT.Rows(0)("Yarn_ReturnReceipt_Dc_Date").ToString)
                 YarnReturnReceiptForGeneral_Help.Gate_Pass_No = Trim(HelpDT.Rows(0)("Gate_Pass_No").ToString)
             Else
                 YarnReturnReceiptForGeneral_Help.Ret = False
