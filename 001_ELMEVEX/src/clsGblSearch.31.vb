@@ -161,7 +161,7 @@ Partial Public Class clsGblSearch
                 ELMEVEX_DeliveryChellanHelp.Consignee_Name = Trim(HelpDT.Rows(0)("Consignee_Name"))
                 ELMEVEX_DeliveryChellanHelp.Consignee_Code = Trim(Convert.ToString(HelpDT.Rows(0)("Consignee_Code")))
                 ELMEVEX_DeliveryChellanHelp.CBranch_Name = Trim(Convert.ToString(HelpDT.Rows(0)("Branch_Name")))
-                ELMEVEX_DeliveryChellanHelp.CBranch_Id = Trim(Convert.ToString(HelpDT.Rows(0)("CBranch_Id")))
+                ELMEVEX_DeliveryChellanHelp.CBranch_Id = Val(Convert.ToString(HelpDT.Rows(0)("CBranch_Id")))
                 ELMEVEX_DeliveryChellanHelp.BBranchName = Trim(HelpDT.Rows(0)("BBranchName"))
                 ELMEVEX_DeliveryChellanHelp.CURRENCY_ID = Val(HelpDT.Rows(0)("CURRENCY_ID"))
                 ELMEVEX_DeliveryChellanHelp.CURRENCY_DESC = Trim(HelpDT.Rows(0)("Currency"))

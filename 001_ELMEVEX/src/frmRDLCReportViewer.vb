@@ -101,7 +101,7 @@ Public Class frmRDLCReportViewer
                 Dim Body As String = "Dear Sir/Madam, " & vbCrLf & vbCrLf & "Hope you are doing good." & vbCrLf & "Thank you for your business,Please find the attachment which can be viewed , printed and downloaded."
                 If CheckCompanyTOMSPG(0) = "Y" Then
                     Dim Result As Object = CheckCustomerTOMPG(Val(LedgerId))
-                    If Result IsNot Nothing AndAlso Result.Ret = True Then
+                    If Result.Ret = True Then
                         Dim emailid As String
                         Dim CusAccPassWord As String
                         Dim LoginLink As String = Nothing
