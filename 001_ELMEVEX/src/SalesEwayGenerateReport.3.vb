@@ -51,7 +51,7 @@ Partial Public Class SalesEwayGenerateReport
             AxfpSpread4.Col = ColEwayNo
             AxfpSpread4.ColHidden = False
 
-            AxfpSpread4.SetText(16, 0, "Cancelled Date")
+            AxfpSpread4.SetText(ColCancelledDate, 0, "Cancelled Date")
             AxfpSpread4.SetText(ColCancelledBy, 0, "Cancelled By")
 
             checkcancel.Enabled = True

@@ -227,7 +227,7 @@ Partial Public Class clsGblSearch
         StrColWidth(66) = 0
 
         ' The select list order must match StrColName, because some fields are read back by
-        ' position (3, 5 and 25). CM, CU and BRL are joined through the WHERE clause, so they act
+        ' position (3, 5, 25 and 66). CM, CU and BRL are joined through the WHERE clause, so they act
         ' as inner joins: a bill with no matching customer, currency or company-branch row is not
         ' listed. The other tables are left joins, and most of their columns are wrapped in isnull
         ' so the reads below get '' or 0 instead of DBNull. Total and Net are cast to

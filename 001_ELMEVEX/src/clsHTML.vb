@@ -37,7 +37,6 @@ Public Class clsHTML
     ''' </summary>
     Dim strbul As System.Text.StringBuilder
     Dim Slno As Boolean
-    Dim SerlNo, SerlNo1 As String
 
     Public Sub New()
         strbul = New System.Text.StringBuilder
@@ -190,8 +189,6 @@ Public Class clsHTML
         For i = 0 To dtbl.Columns.Count - 1
             ' Width is emitted as a percentage here but used as a character count when wrapping.
             strbul.Append("<td align=center width=" & ColProp(i).Width & "%><b>" & dtbl.Columns(i).ColumnName & "&nbsp;</td>")
-            SerlNo = dtbl.Columns(i).ColumnName
-            If SerlNo = "Slno" Then SerlNo1 = dtbl.Columns(i).ColumnName
         Next
         strbul.Append("</tr>")
 

@@ -80,8 +80,7 @@ Public Class frmHelp
 
                 Try
                     HelpDS = New DataSet
-                    If HelpObj IsNot Nothing Then HelpObj.Dispose()
-                    HelpObj = New WovenService
+                    If HelpObj Is Nothing Then HelpObj = New WovenService
                     If FromOtherDB Then
                         If GblConnectDB_Bhouse Then
                             HelpDS = HelpObj.ReturnDatasetFromQuery_FromBHouseDB(FirstTimeQuery)
@@ -109,8 +108,7 @@ Public Class frmHelp
                 HelpDS = New DataSet
 
                 Try
-                    If HelpObj IsNot Nothing Then HelpObj.Dispose()
-                    HelpObj = New WovenService
+                    If HelpObj Is Nothing Then HelpObj = New WovenService
                     If FromOtherDB Then
                         If GblConnectDB_Bhouse = False Then
                             HelpDS = HelpObj.ReturnDatasetFromQuery_FromOtherDB(QueryString)

@@ -53,8 +53,7 @@ Public Class frmHelpmulti
             Dim FirstTimeRef As New XmlDocument
             Try
                 HelpDS = New DataSet
-                If HelpObj IsNot Nothing Then HelpObj.Dispose()
-                HelpObj = New ELMEVEX.WovenServ.WovenService
+                If HelpObj Is Nothing Then HelpObj = New ELMEVEX.WovenServ.WovenService
                 Dim ab As String = HelpObj.ExecuteQuery(FirstTimeQuery).OuterXml
                 FirstTimeRef.LoadXml(ab)
                 HelpDS = cnvtToDs(FirstTimeRef)
@@ -73,8 +72,7 @@ Public Class frmHelpmulti
             Dim SecondTimeRef As New XmlDocument
             HelpDS = New DataSet
             Try
-                If HelpObj IsNot Nothing Then HelpObj.Dispose()
-                HelpObj = New ELMEVEX.WovenServ.WovenService
+                If HelpObj Is Nothing Then HelpObj = New ELMEVEX.WovenServ.WovenService
                 Dim cd As String = HelpObj.ExecuteQuery(QueryString).OuterXml
                 SecondTimeRef.LoadXml(cd)
                 HelpDS = cnvtToDs(SecondTimeRef)

@@ -1833,8 +1833,6 @@ Err_Handler:
             End With
             Exit Function
 
-        Catch ex As NullReferenceException
-            MsgBox(ex.Message, MsgBoxStyle.Critical, "LoadGrid")
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Critical, "LoadGrid")
         End Try
