@@ -27,7 +27,7 @@ Public Class AdminScreensTest
 
     ''' <summary>Runs Act as Answering does; a help window shown meanwhile gets Pick typed into its search box and Enter.</summary>
     Friend Shared Sub Picking(ByVal Pick As String, ByVal Act As Action)
-        Dim Picker As New System.Windows.Forms.Timer With {.Interval = 200}
+        Dim Picker As New System.Windows.Forms.Timer With {.Interval = 50}
         AddHandler Picker.Tick, Sub()
                                     For Each Help In Application.OpenForms.OfType(Of frmHelp).Where(Function(f) f.Visible).ToArray()
                                         Help.txtSrch.Text = Pick

@@ -67,7 +67,7 @@ Public Class BalanceSheetTest
             Answering(Sub() Form.Print()) ' what its Print button runs; the designer keeps the button hidden
             Assert.That(Messages, [Is].Empty, "printed")
             Dim Viewer = Application.OpenForms.OfType(Of frmReports).Single()
-            Dim Browser As New System.Windows.Forms.Timer With {.Interval = 300} ' presses Cancel in the folder browser
+            Dim Browser As New System.Windows.Forms.Timer With {.Interval = 50} ' presses Cancel in the folder browser
             AddHandler Browser.Tick, Sub()
                                          For Each f As Form In Application.OpenForms.Cast(Of Form).ToArray()
                                              Dim Cancel = f.Controls.OfType(Of Button).FirstOrDefault(Function(b) b.Text.Replace("&", "") = "Cancel")

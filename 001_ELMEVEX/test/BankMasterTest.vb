@@ -11,7 +11,7 @@ Public Class BankMasterTest
     ''' answering Yes where a box asks.</summary>
     Private Shared Function Click(ByVal Bank As FormBankMaster, ByVal Tag As String) As String
         Dim Shown As String = ""
-        Dim Closer As New System.Windows.Forms.Timer With {.Interval = 300}
+        Dim Closer As New System.Windows.Forms.Timer With {.Interval = 50}
         AddHandler Closer.Tick, Sub()
                                     For Each f As Form In Application.OpenForms.Cast(Of Form).ToArray()
                                         If f.GetType().Name <> "MessageBoxForm" Then Continue For

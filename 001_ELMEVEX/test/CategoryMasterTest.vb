@@ -13,7 +13,7 @@ Public Class CategoryMasterTest
     ''' </summary>
     Private Shared Function Answering(ByVal Action As Action, ByVal Form As FormCategoryMaster, Optional ByRef Code As String = "") As String
         Dim Shown As String = "", Seen As String = ""
-        Dim Closer As New System.Windows.Forms.Timer With {.Interval = 300}
+        Dim Closer As New System.Windows.Forms.Timer With {.Interval = 50}
         AddHandler Closer.Tick, Sub()
                                     For Each f As Form In Application.OpenForms.Cast(Of Form).ToArray()
                                         If f.GetType().Name <> "MessageBoxForm" Then Continue For

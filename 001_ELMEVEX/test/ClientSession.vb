@@ -23,7 +23,7 @@ Public Class ClientSession
     ''' <summary>Runs Body inside a message loop and rethrows what it threw.</summary>
     Public Shared Sub InMessageLoop(ByVal Body As Action)
         Dim Failure As Runtime.ExceptionServices.ExceptionDispatchInfo = Nothing
-        Dim Starter As New System.Windows.Forms.Timer With {.Interval = 100}
+        Dim Starter As New System.Windows.Forms.Timer With {.Interval = 50}
         AddHandler Starter.Tick, Sub()
                                      Starter.Stop()
                                      Try
@@ -44,7 +44,7 @@ Public Class ClientSession
     ''' <summary>Runs Act while a timer answers the message boxes it shows: their text is kept, Yes (or Press) is pressed where offered.</summary>
     Public Shared Sub Answering(ByVal Act As Action, Optional ByVal Press As String = "Yes")
         Messages = ""
-        Dim Closer As New System.Windows.Forms.Timer With {.Interval = 300}
+        Dim Closer As New System.Windows.Forms.Timer With {.Interval = 50}
         AddHandler Closer.Tick, Sub()
                                     For Each f As Form In Application.OpenForms.Cast(Of Form).ToArray()
                                         If f.GetType().Name = "MessageBoxForm" Then

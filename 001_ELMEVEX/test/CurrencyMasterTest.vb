@@ -12,7 +12,7 @@ Public Class CurrencyMasterTest
     ''' window shown meanwhile gets Pick typed into its search box and Enter.</summary>
     Private Shared Function Run(ByVal Body As Action, Optional ByVal Pick As String = "") As String
         Dim Shown As String = ""
-        Dim Closer As New System.Windows.Forms.Timer With {.Interval = 300}
+        Dim Closer As New System.Windows.Forms.Timer With {.Interval = 50}
         AddHandler Closer.Tick, Sub()
                                     For Each f As Form In Application.OpenForms.Cast(Of Form).ToArray()
                                         If f.GetType().Name = "MessageBoxForm" Then

@@ -10,7 +10,7 @@ Public Class DriverMasterTest
     ''' <summary>Runs Act; returns the texts of the message boxes it showed, answering Yes where a box asks.</summary>
     Private Shared Function Answering(ByVal Act As Action) As String
         Dim Shown As String = ""
-        Dim Closer As New System.Windows.Forms.Timer With {.Interval = 300}
+        Dim Closer As New System.Windows.Forms.Timer With {.Interval = 50}
         AddHandler Closer.Tick, Sub()
                                     For Each f As Form In Application.OpenForms.Cast(Of Form).ToArray()
                                         If f.GetType().Name <> "MessageBoxForm" Then Continue For

@@ -53,7 +53,7 @@ Public Class EInvoiceGenerateTest
         Dim Grid As Object = Form.Controls.Find("AxfpSpread4", True).First()
         Assert.That(RowOf(Form, Id), [Is].GreaterThan(0), "listed")
         Grid.Row = RowOf(Form, Id) : Grid.Col = 13 : Grid.Text = "1"
-        Dim Ok As New System.Windows.Forms.Timer With {.Interval = 150}
+        Dim Ok As New System.Windows.Forms.Timer With {.Interval = 50}
         AddHandler Ok.Tick, Sub()
                                 For Each f As Form In Application.OpenForms.Cast(Of Form).ToArray()
                                     Dim B = f.Controls.OfType(Of Button).ToList()

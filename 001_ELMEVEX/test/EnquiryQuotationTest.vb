@@ -16,7 +16,7 @@ Public Class EnquiryQuotationTest
     ''' <summary>A key pressed in a control, as it raises it, with its message boxes answered; a help list shown meanwhile
     ''' (several numbers start alike) gets the row of exactly Pick chosen.</summary>
     Friend Shared Sub Press(ByVal Ctl As Control, ByVal Key As Keys, Optional ByVal Pick As String = "")
-        Dim Chooser As New System.Windows.Forms.Timer With {.Interval = 200}
+        Dim Chooser As New System.Windows.Forms.Timer With {.Interval = 50}
         AddHandler Chooser.Tick, Sub()
                                      For Each Help In Application.OpenForms.OfType(Of frmHelp).Where(Function(h) h.Visible).ToArray()
                                          Help.OptExactWith.Checked = True

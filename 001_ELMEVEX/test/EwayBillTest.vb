@@ -13,7 +13,7 @@ Public Class EwayBillTest
     ''' <summary>Act with its message boxes answered (OK where offered, else closed); their texts in Messages, each followed by ";".</summary>
     Private Shared Sub AnsweringOk(ByVal Act As Action)
         Messages = ""
-        Dim Ok As New System.Windows.Forms.Timer With {.Interval = 200}
+        Dim Ok As New System.Windows.Forms.Timer With {.Interval = 50}
         AddHandler Ok.Tick, Sub()
                                 For Each f As Form In Application.OpenForms.Cast(Of Form).Where(Function(x) x.GetType().Name = "MessageBoxForm").ToArray()
                                     Dim Text = f.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
@@ -298,7 +298,7 @@ Public Class EwayBillTest
         Dim Code = EwayBillDetailsTest.Find(Of TextBox)(Form, "txtCode")
         Code.Text = Rows("select Sales_Bill_No from ELMEVEX_Sales_Bill_Header where Sales_Bill_Id=" & Bill(0))
         ' Other bills of this number may have live e-way bills too: the help list shown then is searched by the e-way bill number.
-        Dim Picker As New System.Windows.Forms.Timer With {.Interval = 200}
+        Dim Picker As New System.Windows.Forms.Timer With {.Interval = 50}
         AddHandler Picker.Tick, Sub()
                                     For Each Help In Application.OpenForms.OfType(Of frmHelp).Where(Function(f) f.Visible).ToArray()
                                         Help.CmbColumns.SelectedItem = "EwbNo"

@@ -44,15 +44,26 @@ Public Class GSTR1ReportTest
 
     ''' <summary>Runs Act while a timer answers the save dialog it opens (its name box and Save button) with Path.</summary>
     Friend Shared Sub SavingAs(ByVal Path As String, ByVal Act As Action)
-        Dim Saver As New System.Windows.Forms.Timer With {.Interval = 300}
+        Dim Saver As New System.Windows.Forms.Timer With {.Interval = 50}
         AddHandler Saver.Tick, Sub()
                                    For Each f As Form In Application.OpenForms.Cast(Of Form).ToArray()
                                        Dim Owner = f.GetType().GetField("owner", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
                                        Dim Dialog = If(Owner Is Nothing, Nothing, TryCast(Owner.GetValue(f), FileDialog))
                                        If Dialog Is Nothing Then Continue For
                                        Dim Part = Function(Name As String) GetType(FileDialog).GetField(Name, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(Dialog)
-                                       CType(Part("fileNameComboBox"), ComboBox).Text = Path
-                                       CType(Part("openSaveButton"), Button).PerformClick()
+                                       Dim Inner = Function(Holder As Object, Name As String) Holder.GetType().GetField(Name, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(Holder)
+                                       ' Mono's file view makes the thumbnails of the images it lists on a thread that, holding a lock, waits
+                                       ' for this loop, and the dialog's close takes that lock: the button is pressed only while the lock is free,
+                                       ' and it is held through the press.
+                                       Dim Thumbs = Inner(Part("mwfFileView"), "thumbCreator")
+                                       Dim Lock = If(Thumbs Is Nothing, New Object, Inner(Thumbs, "lockobject"))
+                                       If Not Threading.Monitor.TryEnter(Lock) Then Continue For
+                                       Try
+                                           CType(Part("fileNameComboBox"), ComboBox).Text = Path
+                                           CType(Part("openSaveButton"), Button).PerformClick()
+                                       Finally
+                                           Threading.Monitor.Exit(Lock)
+                                       End Try
                                    Next
                                End Sub
         Saver.Start()

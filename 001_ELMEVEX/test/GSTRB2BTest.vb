@@ -66,24 +66,6 @@ Public Class GSTRB2BTest
         Return Text
     End Function
 
-    ''' <summary>Runs Act while a timer answers the save dialog it opens (the file dialog's name box and its Save button) with Path.</summary>
-    Private Shared Sub SavingAs(ByVal Path As String, ByVal Act As Action)
-        Dim Saver As New System.Windows.Forms.Timer With {.Interval = 300}
-        AddHandler Saver.Tick, Sub()
-                                   For Each f As Form In Application.OpenForms.Cast(Of Form).ToArray()
-                                       Dim Owner = f.GetType().GetField("owner", BindingFlags.NonPublic Or BindingFlags.Instance)
-                                       Dim Dialog = If(Owner Is Nothing, Nothing, TryCast(Owner.GetValue(f), FileDialog))
-                                       If Dialog Is Nothing Then Continue For
-                                       Dim Part = Function(Name As String) GetType(FileDialog).GetField(Name, BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(Dialog)
-                                       CType(Part("fileNameComboBox"), ComboBox).Text = Path
-                                       CType(Part("openSaveButton"), Button).PerformClick()
-                                   Next
-                               End Sub
-        Saver.Start()
-        Act()
-        Saver.Stop()
-    End Sub
-
     <Test>
     Public Sub B2BSummaryShownAndExported()
         ClientSession.InMessageLoop(AddressOf B2BJob)
@@ -103,7 +85,7 @@ Public Class GSTRB2BTest
 
         Form.chkExcel.Checked = True
         Dim Book = IO.Path.Combine(IO.Path.GetTempPath(), "b2b" & N)
-        SavingAs(Book, Sub() Answering(AddressOf Form.ButtonShowReport.PerformClick))
+        GSTR1ReportTest.SavingAs(Book, Sub() Answering(AddressOf Form.ButtonShowReport.PerformClick))
         Assert.That(Messages, [Is].Empty)
         Using Wb As New ClosedXML.Excel.XLWorkbook(Book & ".xlsx")
             Dim Sheet = Wb.Worksheets.First()
@@ -151,7 +133,7 @@ Public Class GSTRB2BTest
 
         Form.chkExcel.Checked = True
         Dim Book = IO.Path.Combine(IO.Path.GetTempPath(), "b2c" & N)
-        SavingAs(Book, Sub() Answering(AddressOf Form.ButtonShowReport.PerformClick))
+        GSTR1ReportTest.SavingAs(Book, Sub() Answering(AddressOf Form.ButtonShowReport.PerformClick))
         Assert.That(Messages, [Is].Empty)
         Using Wb As New ClosedXML.Excel.XLWorkbook(Book & ".xlsx")
             Dim Sheet = Wb.Worksheets.First()

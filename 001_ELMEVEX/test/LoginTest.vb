@@ -19,7 +19,7 @@ Public Class LoginTest
     ''' <summary>Clicks Login; returns the captions of the message boxes it showed, which are closed.</summary>
     Private Shared Function ClickLogin(ByVal Login As frmLogin, ByVal UserCode As String, ByVal Password As String) As String
         Dim Shown As String = ""
-        Dim Closer As New System.Windows.Forms.Timer With {.Interval = 300}
+        Dim Closer As New System.Windows.Forms.Timer With {.Interval = 50}
         AddHandler Closer.Tick, Sub()
                                     For Each f As Form In Application.OpenForms.Cast(Of Form).ToArray()
                                         If f.GetType().Name = "MessageBoxForm" Then Shown &= f.Text & ";" : f.Close()

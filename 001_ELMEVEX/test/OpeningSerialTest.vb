@@ -41,7 +41,7 @@ Public Class OpeningSerialTest
         frmLogin.FMain.MenuItemOpeningSerial.PerformClick()
         Form = Application.OpenForms.OfType(Of OpeningSerialNo).Single()
         Form.TextBoxProduct.Text = Name : OpeningStockTest.F2(Form, "TextBoxProduct")
-        Dim Picker As New System.Windows.Forms.Timer With {.Interval = 300}
+        Dim Picker As New System.Windows.Forms.Timer With {.Interval = 50}
         AddHandler Picker.Tick, Sub()
                                     For Each Help In Application.OpenForms.OfType(Of frmHelp).Where(Function(f) f.Visible).ToArray()
                                         Help.txtSrch.Text = "A-"

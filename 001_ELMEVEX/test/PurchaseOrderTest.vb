@@ -14,7 +14,7 @@ Public Class PurchaseOrderTest
 
     ''' <summary>Act with its message boxes answered; the save's OK/Cancel question gets OK.</summary>
     Friend Shared Sub AnsweringOk(ByVal Act As Action)
-        Dim Ok As New System.Windows.Forms.Timer With {.Interval = 100}
+        Dim Ok As New System.Windows.Forms.Timer With {.Interval = 50}
         AddHandler Ok.Tick, Sub()
                                 For Each f As Form In Application.OpenForms.Cast(Of Form).Where(Function(x) x.GetType().Name = "MessageBoxForm").ToArray()
                                     Dim b = f.Controls.OfType(Of Button)

@@ -200,7 +200,7 @@ Public Class SalesBillHelpsTest
         Dim Other = Rows("select User_Id from ELMEVEX_User_Mst where User_Name='" & NewUserName("L") & "'")
         Rows("insert into tbl_CustomerLog_dtl (Customer_Id,userID) select Customer_Id,U from ELMEVEX_Sales_Bill_Header,(values (1),(" & Other & ")) as L(U) where Sales_Bill_Id=" & Id & " returning Customer_Id")
         Dim Listed = 0
-        Dim Closer As New System.Windows.Forms.Timer With {.Interval = 200}
+        Dim Closer As New System.Windows.Forms.Timer With {.Interval = 50}
         AddHandler Closer.Tick, Sub()
                                     For Each Help In Application.OpenForms.OfType(Of frmHelp).Where(Function(f) f.Visible).ToArray()
                                         Listed = Help.lstView.Items.Count

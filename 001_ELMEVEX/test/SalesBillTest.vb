@@ -22,7 +22,7 @@ Public Class SalesBillTest
 
     ''' <summary>Runs Act while a timer answers the multi-select help it opens: Pick ticks rows of its list, Enter takes them.</summary>
     Friend Shared Sub Picking(ByVal Pick As Action(Of ListView), ByVal Act As Action)
-        Dim Picker As New System.Windows.Forms.Timer With {.Interval = 300}
+        Dim Picker As New System.Windows.Forms.Timer With {.Interval = 50}
         AddHandler Picker.Tick, Sub()
                                     For Each Help In Application.OpenForms.OfType(Of frmHelpmulti).ToArray()
                                         Picker.Stop()
@@ -354,7 +354,7 @@ Public Class SalesBillTest
         DblClick.DynamicInvoke(Grid, New AxFPSpreadADO._DSpreadEvents_DblClickEvent With {.col = 45, .row = 1})
         Assert.That(Find("PanelSpread").Visible And Find("TxtProduct").Text = "SB Item " & N And Val(Find("TxtQty").Text) = 2, [Is].True, "the serial panel of the line")
 
-        Dim Picker As New System.Windows.Forms.Timer With {.Interval = 300}
+        Dim Picker As New System.Windows.Forms.Timer With {.Interval = 50}
         AddHandler Picker.Tick, Sub()
                                     For Each Help In Application.OpenForms.OfType(Of frmHelpmulti).ToArray()
                                         Picker.Stop()

@@ -13,7 +13,7 @@ Public Class TemplateMasterTest
     ''' where the search lists templates, double-clicks the one named Pick (one row alone is taken without a list).</summary>
     Private Shared Sub Answering(ByVal Act As Action)
         Messages = ""
-        Dim Closer As New System.Windows.Forms.Timer With {.Interval = 300}
+        Dim Closer As New System.Windows.Forms.Timer With {.Interval = 50}
         AddHandler Closer.Tick, Sub()
                                     For Each f As Form In Application.OpenForms.Cast(Of Form).ToArray()
                                         If f.GetType().Name = "MessageBoxForm" Then

@@ -12,7 +12,7 @@ Public Class UOMMasterTest
     ''' </summary>
     Private Shared Function Answering(ByVal Action As Action, ByVal Form As FormUOMMaster, Optional ByRef Code As String = "") As String
         Dim Shown As String = "", Seen As String = ""
-        Dim Closer As New System.Windows.Forms.Timer With {.Interval = 300}
+        Dim Closer As New System.Windows.Forms.Timer With {.Interval = 50}
         AddHandler Closer.Tick, Sub()
                                     For Each f As Form In Application.OpenForms.Cast(Of Form).ToArray()
                                         If f.GetType().Name <> "MessageBoxForm" Then Continue For
@@ -52,7 +52,7 @@ Public Class UOMMasterTest
     ''' then the found row picked with Enter. Listed gets the rows the search listed.</summary>
     Private Shared Function Containing(ByVal Form As FormUOMMaster, ByVal Text As String, ByRef Listed As Integer) As String
         Dim Searched As Boolean = False, Count As Integer = -1
-        Dim Driver As New System.Windows.Forms.Timer With {.Interval = 300}
+        Dim Driver As New System.Windows.Forms.Timer With {.Interval = 50}
         AddHandler Driver.Tick, Sub()
                                     For Each Help In Application.OpenForms.OfType(Of frmHelp).Where(Function(f) f.Visible AndAlso Not Searched).ToArray()
                                         Searched = True

@@ -215,7 +215,7 @@ Public Class UserAdminTest
     Private Shared Sub ExitNoJob()
         Dim Main = LogIn()
         Dim Asked = ""
-        Dim No As New System.Windows.Forms.Timer With {.Interval = 300}
+        Dim No As New System.Windows.Forms.Timer With {.Interval = 50}
         AddHandler No.Tick, Sub()
                                 For Each f In Application.OpenForms.Cast(Of Form).Where(Function(x) x.GetType().Name = "MessageBoxForm").ToArray()
                                     Asked &= CStr(f.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(f)) & ";"
