@@ -45,7 +45,9 @@ Partial Public Class SplashScreen
             ds = cnvtToDs(domDoc)
             gblCompanyDS = cnvtToDs(domDoc)
             Dim dispDel As New Display(AddressOf DIS)
-            While Not IsHandleCreated
+            ' Under Mono the handle stands a moment before the form knows the thread that made it; Invoke would then run
+            ' DIS on the loading thread.
+            While Not IsHandleCreated OrElse (Threading.Thread.CurrentThread Is tLoadUser AndAlso Not InvokeRequired)
             End While
             Me.Invoke(dispDel)
         Catch Ex As Exception
