@@ -11,8 +11,7 @@ listening() { (</dev/tcp/127.0.0.1/1133) 2>/dev/null; }
 listening && exit 0
 dotnet build stubs/WovenService/WovenService.vbproj -v q -nologo > /tmp/elmevex-host-build.log 2>&1 \
   || { cat /tmp/elmevex-host-build.log; exit 1; }
-# No diagnostics pipes: a killed host would leave them in /tmp, where the client's file dialogs block on them.
-DOTNET_EnableDiagnostics=0 nohup dotnet stubs/WovenService/bin/Debug/net10.0/WovenService.dll > /tmp/elmevex-host.log 2>&1 &
+nohup dotnet stubs/WovenService/bin/Debug/net10.0/WovenService.dll > /tmp/elmevex-host.log 2>&1 &
 echo $!
 for i in $(seq 1 150); do listening && exit 0; sleep 0.2; done
 echo "the host did not start: see /tmp/elmevex-host.log" >&2; exit 1
