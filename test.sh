@@ -20,8 +20,8 @@ host=$(bash stubs/WovenService/up.sh --fresh) || { echo "the database or the hos
 if dotnet build 001_ELMEVEX/test/AppTest.vbproj > TestResults/app-build.log 2>&1; then
   runner="$(dotnet nuget locals global-packages -l | sed 's/^global-packages: //; s:/*$::')/nunit.consolerunner/3.16.3/tools/nunit3-console.exe"
   rm -rf TestResults/nunit.xml TestResults/home TestResults/tmp; mkdir -p TestResults/home TestResults/tmp
-  # The client runs with a home and temp folder of its own, so that nothing that earlier runs or other programs left
-  # there (the file dialogs' last folder, registry settings, pipes in /tmp) reaches its screens.
+  # The client runs with a home and temp folder of its own, so that nothing that earlier runs left there (the file
+  # dialogs' last folder, registry settings, images) reaches its screens.
   HOME="$PWD/TestResults/home" TMPDIR="$PWD/TestResults/tmp" xvfb-run -a mono "$runner" 001_ELMEVEX/test/bin/Debug/net48/AppTest.dll --skipnontestassemblies --inprocess \
     --result=TestResults/nunit.xml; rc=$?
   run=$(grep -o '<test-run [^>]*>' TestResults/nunit.xml 2>/dev/null | head -n1)
