@@ -1,4 +1,4 @@
-' Export to Excel GSTR 1: Accounts > GST Export > Export to Excel GSTR 1 (and its "(no code)" twin Accounts > Export to
+' Export to Excel GSTR 1: Accounts > GST Export > Export to Excel GSTR 1 (and its twin Accounts > Export to
 ' Excel GSTR 1) opens FrmExcelExportGSTR1, which writes the GSTR 1 sections of the chosen dates to a workbook, one sheet
 ' each, from the GST export API (stubs/WovenService/PortalGstr1.vb, db/procs/GetExport*.sql).
 Imports System.Threading
