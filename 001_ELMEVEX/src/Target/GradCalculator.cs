@@ -84,8 +84,7 @@ namespace Target
             var S = points.Sum(point=>(point-mean)*(point-mean));
             // Dividing by Count gives the population deviation. For 90 and 80 the mean is 85 and
             // the deviation is 5.
-            var std = Math.Sqrt(S / points.Count);
-            return std;
+            return Math.Sqrt(S / points.Count);
         }
     }
 }
