@@ -1,4 +1,4 @@
-' Not yet written: stands as a bare form until its area's issue writes the screen.
+' Not yet written: stands as a bare form.
 Namespace ELMEVEX
 Public Class FormPaymentReceipt
     Inherits System.Windows.Forms.Form
