@@ -41,24 +41,24 @@ Partial Public Class FormMaterialReturn
         Try
             With GridDetails
                 For k As Integer = 1 To .MaxRows
-                    .Row = k : .Col = 4
+                    .Row = k : .Col = COLProduct
                     If Val(.CellTag) <> 0 Then FilterStr = FilterStr & Val(.CellTag) & ","
                 Next
                 If FilterStr <> "" Then strWhere = strWhere & " And Product_Details_Id Not in (" & Strings.Left(FilterStr, FilterStr.Length - 1) & ")"
                 If WithInv = "Y" And Val(TxtWarehouse.Tag) <> 0 Then strWhere = strWhere & " and Warehouse_Id = " & Val(TxtWarehouse.Tag)
                 .Row = lngActRow : .Col = lngActCol
-                rsItems = objSearch.ELMEVEX_ProductDetailsMutliHelp(Trim(.Text), strWhere, If(lngActCol = 3, "COLItemCode", "COLProduct"))
+                rsItems = objSearch.ELMEVEX_ProductDetailsMutliHelp(Trim(.Text), strWhere, If(lngActCol = COLItemCode, "COLItemCode", "COLProduct"))
                 If Not rsItems.Ret Then Exit Sub
                 TaxDs.ReadXml(Application.StartupPath & "\Taxledgetdetails.Xml")
                 .MaxRows = .MaxRows + rsItems.Product_Details_Id.Length
                 lngActRow = .ActiveRow
                 For I As Integer = 0 To rsItems.Product_Details_Id.Length - 1
                     .Row = lngActRow
-                    .Col = 1 : .Text = 1
-                    .Col = 2 : .Text = Trim(rsItems.Category_Description(I)) : .CellTag = Val(rsItems.Category_Id(I))
-                    .Col = 3 : .Text = Trim(rsItems.ItemCode(I))
-                    .Col = 4 : .Text = Trim(rsItems.Product_Details_Description(I)) : .CellTag = Val(rsItems.Product_Details_Id(I))
-                    .Col = 5 : .Text = Trim(rsItems.P_HSNCode(I))
+                    .Col = COLSel : .Text = 1
+                    .Col = COLCategory : .Text = Trim(rsItems.Category_Description(I)) : .CellTag = Val(rsItems.Category_Id(I))
+                    .Col = COLItemCode : .Text = Trim(rsItems.ItemCode(I))
+                    .Col = COLProduct : .Text = Trim(rsItems.Product_Details_Description(I)) : .CellTag = Val(rsItems.Product_Details_Id(I))
+                    .Col = COLHSNCode : .Text = Trim(rsItems.P_HSNCode(I))
                     .Col = COLAct_Unit : .Text = Trim(rsItems.UOM_Description(I)) : .CellTag = Val(rsItems.UOM_Id(I))
                     .Col = COLUnit : .Text = Trim(rsItems.UOM_Description(I)) : .CellTag = Val(rsItems.UOM_Id(I))
                     .Col = COLSecUnit : .Text = Trim(rsItems.SUOM_Description(I)) : .CellTag = Val(rsItems.Snd_UOM(I))
@@ -104,7 +104,7 @@ Partial Public Class FormMaterialReturn
         Calc_Rate_Qty(IntActRow)
         With GridDetails
             For IntRow As Integer = 1 To .MaxRows
-                .Row = IntRow : .Col = 1
+                .Row = IntRow : .Col = COLSel
                 If Val(.Text) = 0 Then Continue For
                 .Col = ColAct_Ret_Qty : dblAmt = Val(.Text)
                 .Col = ColReturnRate : dblAmt = Val(Format(dblAmt * Val(.Text), Gen_Roundoff_Format))
