@@ -203,7 +203,7 @@ Partial Public Class FormPurchaseBillNew
         Try
             With GridDetails
                 For IntRow As Integer = 1 To .MaxRows
-                    .Row = IntRow : .Col = 5
+                    .Row = IntRow : .Col = COLItemCode
                     If Val(.CellTag) <> 0 Then strIds = strIds & Val(.CellTag) & ","
                 Next
                 If strIds <> "" Then Strcond = Strcond & " And PD.PO_Detail_Id Not in (" & Microsoft.VisualBasic.Left(strIds, strIds.Length - 1) & ")"
@@ -216,14 +216,14 @@ Partial Public Class FormPurchaseBillNew
                 .MaxRows = .MaxRows + DS.Tables(0).Rows.Count
                 For Each Dr As DataRow In DS.Tables(0).Rows
                     .Row = IntRow2
-                    .Col = 1 : .Text = 1
-                    .Col = 2 : .Text = Trim(Dr.Item("PO_No")) : .CellTag = Val(Dr.Item("PO_Id"))
-                    .Col = 4 : .Text = Trim(Dr.Item("Category_Description")) : .CellTag = Val(Dr.Item("Category_Id"))
-                    .Col = 5 : .Text = Trim(Dr.Item(If(ProductCodeRequired = "Y", "Product_Details_Code", "ItemCode"))) : .CellTag = Val(Dr.Item("PO_Detail_Id"))
-                    .Col = 6 : .Text = Trim(Dr.Item("Product_Details_Description")) : .CellTag = Val(Dr.Item("Product_Details_Id"))
-                    .Col = 7 : .Text = Trim(Dr.Item("Brand"))
-                    .Col = 8 : .Text = Trim(Dr.Item("PHSNCode"))
-                    .Col = 9 : .Text = Trim(Dr.Item("OtherDesc"))
+                    .Col = COLSel : .Text = 1
+                    .Col = COLPONO : .Text = Trim(Dr.Item("PO_No")) : .CellTag = Val(Dr.Item("PO_Id"))
+                    .Col = COLCategory : .Text = Trim(Dr.Item("Category_Description")) : .CellTag = Val(Dr.Item("Category_Id"))
+                    .Col = COLItemCode : .Text = Trim(Dr.Item(If(ProductCodeRequired = "Y", "Product_Details_Code", "ItemCode"))) : .CellTag = Val(Dr.Item("PO_Detail_Id"))
+                    .Col = COLProduct : .Text = Trim(Dr.Item("Product_Details_Description")) : .CellTag = Val(Dr.Item("Product_Details_Id"))
+                    .Col = COLBrand : .Text = Trim(Dr.Item("Brand"))
+                    .Col = COLHSNCode : .Text = Trim(Dr.Item("PHSNCode"))
+                    .Col = COLOtherDesc : .Text = Trim(Dr.Item("OtherDesc"))
                     .Col = ColActUOM : .Text = Trim(Dr.Item("ActUOM_Description")) : .CellTag = Val(Dr.Item("Act_UOM"))
                     .Col = COLUnit : .Text = Trim(Dr.Item("UOM_Description")) : .CellTag = Val(Dr.Item("UOM_Id"))
                     .Col = COLS_Unit : .Text = Trim(Dr.Item("SUOM_Description")) : .CellTag = Val(Dr.Item("Snd_UOM"))
@@ -293,7 +293,7 @@ Partial Public Class FormPurchaseBillNew
     Private Sub GridCalculationRows(ByVal IntActRow As Integer)
         Dim dblAmt, dblRate As Double
         With GridDetails
-            .Row = IntActRow : .Col = 1
+            .Row = IntActRow : .Col = COLSel
             If Val(.Text) <> 0 Then
                 .Col = ColActRate : dblRate = Val(.Text)
                 .Col = ColActQuantity : dblAmt = Val(Format(Val(.Text) * dblRate, Gen_Roundoff_Format))
@@ -341,7 +341,7 @@ Partial Public Class FormPurchaseBillNew
         Dim blnIntra As Boolean = gblCompDet.StateCode = Trim(txtStateCode.Text)
         With GridDetails
             For IntRow As Integer = 1 To .MaxRows
-                .Row = IntRow : .Col = 1
+                .Row = IntRow : .Col = COLSel
                 If Val(.Text) = 0 Then Continue For
                 .Col = ColActQuantity : dblQty += Val(.Text)
                 .Col = COLAmount : dblAmt = Val(.Text)
