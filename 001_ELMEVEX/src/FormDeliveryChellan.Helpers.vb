@@ -60,7 +60,7 @@ Partial Public Class FormDeliveryChellan
         Calc_Rate_Qty(IntActRow)
         With GridDetails
             For IntRow As Integer = 1 To .MaxRows
-                .Row = IntRow : .Col = 1
+                .Row = IntRow : .Col = COLSel
                 If Val(.Text) = 0 Then Continue For
                 .Col = COLAct_Qty : dblAmt = Val(.Text) : dblQty += dblAmt
                 .Col = COLAct_Rate : dblAmt = dblAmt * Val(.Text)
