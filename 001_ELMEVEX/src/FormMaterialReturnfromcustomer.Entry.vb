@@ -41,7 +41,7 @@ Partial Public Class FormMaterialReturnfromcustomer
         ComboBoxBillType.SelectedIndex = 0
         cmbRoundOff.SelectedIndex = 0
         ClearText_BillType()
-        GrdBillRef.Row = 1 : GrdBillRef.Col = 2 : GrdBillRef.Text = "Bill Ref"
+        GrdBillRef.Row = 1 : GrdBillRef.Col = COLRType : GrdBillRef.Text = "Bill Ref"
     End Sub
 
     Private Sub FormMaterialReturnfromcustomer_Activated(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Activated
@@ -299,14 +299,14 @@ Partial Public Class FormMaterialReturnfromcustomer
                 For i As Integer = 0 To Refs.Tables(0).Rows.Count - 1
                     Dim r As DataRow = Refs.Tables(0).Rows(i)
                     .Row = i + 1
-                    .Col = 1 : .Text = 1
-                    .Col = 2 : .Text = Trim(r("BillType").ToString)
-                    .Col = 3 : .Text = Trim(r("BillNo").ToString) : .CellTag = Val(r("BillId"))
-                    .Col = 5 : .Text = Format(Val(r("BillAmount")), Gen_Roundoff_Format)
-                    .Col = 6 : .Text = Format(Val(r("SettledAmount")), Gen_Roundoff_Format)
-                    .Col = 7 : .Text = Format(Val(r("Amount")), Gen_Roundoff_Format)
+                    .Col = COLRSel : .Text = 1
+                    .Col = COLRType : .Text = Trim(r("BillType").ToString)
+                    .Col = COLRBillNO : .Text = Trim(r("BillNo").ToString) : .CellTag = Val(r("BillId"))
+                    .Col = COLRAmount : .Text = Format(Val(r("BillAmount")), Gen_Roundoff_Format)
+                    .Col = COLRAlreadypaidAmt : .Text = Format(Val(r("SettledAmount")), Gen_Roundoff_Format)
+                    .Col = COLRPayAmt : .Text = Format(Val(r("Amount")), Gen_Roundoff_Format)
                 Next
-                .Row = .MaxRows : .Col = 2 : .Text = "Bill Ref"
+                .Row = .MaxRows : .Col = COLRType : .Text = "Bill Ref"
             End With
             GridCalc_BillRef()
         End If
@@ -407,16 +407,16 @@ Partial Public Class FormMaterialReturnfromcustomer
             Next
             With GrdBillRef
                 For IntRow As Integer = 1 To .MaxRows
-                    .Row = IntRow : .Col = 1
+                    .Row = IntRow : .Col = COLRSel
                     If Val(.Text) = 0 Then Continue For
-                    .Col = 7
+                    .Col = COLRPayAmt
                     If Val(.Text) = 0 Then Continue For
                     row = Dt.NewRow
                     row("LedgerId") = Val(TextBoxName.Tag) : row("Amount") = Val(.Text) : row("Return_id") = Val(TextBoxMRNo.Tag)
-                    .Col = 2 : row("BillType") = Trim(.Text)
-                    .Col = 3 : row("BillNo") = Trim(.Text) : row("BillId") = Val(.CellTag)
-                    .Col = 5 : row("BillAmount") = Val(.Text)
-                    .Col = 6 : row("SettledAmount") = Val(.Text)
+                    .Col = COLRType : row("BillType") = Trim(.Text)
+                    .Col = COLRBillNO : row("BillNo") = Trim(.Text) : row("BillId") = Val(.CellTag)
+                    .Col = COLRAmount : row("BillAmount") = Val(.Text)
+                    .Col = COLRAlreadypaidAmt : row("SettledAmount") = Val(.Text)
                     row("OpType") = "New"
                     Dt.Rows.Add(row)
                 Next

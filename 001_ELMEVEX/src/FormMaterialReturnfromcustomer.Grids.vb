@@ -76,7 +76,7 @@ Partial Public Class FormMaterialReturnfromcustomer
                         Dim rsCat As clsGblSearch.ELMEVEX_ProductCategoryType = objSearch.ELMEVEX_ProductCategoryHelp(Trim(.Text), " and Active = 'Y'")
                         If rsCat.Ret Then
                             .Text = Trim(rsCat.Category_Description) : .CellTag = Val(rsCat.Category_Id)
-                            .Col = 1 : .Text = 1
+                            .Col = COLSel : .Text = 1
                         End If
                     Case COLItemCode, COLProduct
                         .Col = COLProduct
@@ -100,7 +100,7 @@ Partial Public Class FormMaterialReturnfromcustomer
                         lngActRow = .ActiveRow
                         For I As Integer = 0 To rsItems.Product_Details_Id.Length - 1
                             .Row = lngActRow
-                            .Col = 1 : .Text = 1
+                            .Col = COLSel : .Text = 1
                             .Col = COLCategory : .Text = Trim(rsItems.Category_Description(I)) : .CellTag = Val(rsItems.Category_Id(I))
                             .Col = COLItemCode : .Text = Trim(rsItems.ItemCode(I))
                             .Col = COLProduct : .Text = Trim(rsItems.Product_Details_Description(I)) : .CellTag = Val(rsItems.Product_Details_Id(I))
@@ -187,7 +187,7 @@ Partial Public Class FormMaterialReturnfromcustomer
         Dim blnIGST As Boolean = (blnGST And Not blnIntra) Or (ChckboxIgstapplicable.Checked And Trim(txtRegType.Text) = "SEZ")
         With GridDetails
             For IntRow As Integer = 1 To .MaxRows
-                .Row = IntRow : .Col = 1
+                .Row = IntRow : .Col = COLSel
                 If Val(.Text) = 0 Then Continue For
                 .Col = COLAct_Return : dblAmt = Val(.Text)
                 .Col = ColReturnRate : dblAmt = Val(Format(dblAmt * Val(.Text), Gen_Roundoff_Format))
