@@ -331,7 +331,7 @@ Partial Public Class FormProformaInvoice
     Private Sub GridCalculationRows(ByVal IntActRow As Integer)
         Dim dblAmt, dblRate As Double
         With GridDetails
-            .Row = IntActRow : .Col = 1
+            .Row = IntActRow : .Col = COLSel
             If Val(.Text) = 0 Then Exit Sub
             .Col = COLQUANTITY : dblAmt = Val(.Text)
             .Col = COLRate : dblRate = Val(.Text) : dblAmt = Format(dblAmt * dblRate, Gen_Roundoff_Format)
@@ -357,7 +357,7 @@ Partial Public Class FormProformaInvoice
         With GridDetails
             For IntRow As Integer = 1 To .MaxRows
                 GridCalculationRows(IntRow)
-                .Row = IntRow : .Col = 1
+                .Row = IntRow : .Col = COLSel
                 If Val(.Text) = 0 Then Continue For
                 .Col = COLQUANTITY : dblQty += Val(.Text)
                 .Col = COLAMOUNT : dblAmt = Val(.Text)
@@ -496,11 +496,11 @@ Partial Public Class FormProformaInvoice
                     ' free rows.
                     Do
                         If k > .MaxRows Then .MaxRows = k
-                        .Row = k : .Col = 1
+                        .Row = k : .Col = COLSel
                         If Val(.Text) = 0 Then Exit Do
                         k += 1
                     Loop
-                    .Col = 1 : .Text = 1
+                    .Col = COLSel : .Text = 1
                     .Col = COLCategory : .Text = Trim(r("Category_Description").ToString) : .CellTag = Val(r("Category_Id"))
                     .Col = COLDCNo : .Text = Trim(r("Delivery_Chellan_No").ToString) : .CellTag = Val(r("Delivery_Chellan_Detail_Id"))
                     ' The code tag is "P" for a line in the primary unit and "S" otherwise.
@@ -596,7 +596,7 @@ Partial Public Class FormProformaInvoice
         Dim Lines As Integer = 0
         With GridDetails
             For IntRow As Integer = 1 To .MaxRows
-                .Row = IntRow : .Col = 1
+                .Row = IntRow : .Col = COLSel
                 If Val(.Text) = 0 Then Continue For
                 Lines += 1
                 .Col = COLProduct
@@ -792,7 +792,7 @@ Partial Public Class FormProformaInvoice
                 For i As Integer = 0 To ds.Tables(0).Rows.Count - 1
                     Dim r As DataRow = ds.Tables(0).Rows(i)
                     .Row = i + 1
-                    .Col = 1 : .Text = 1
+                    .Col = COLSel : .Text = 1
                     .Col = COLCategory : .Text = Trim(r("Category_Description").ToString) : .CellTag = Val(r("Category_Id"))
                     .Col = COLDCNo : .Text = Trim(r("RefDC_No").ToString) : .CellTag = Val(r("Delivery_Chellan_Detail_Id"))
                     .Col = COLItemCode : .Text = Trim(IIf(ProductCodeRequired = "Y", r("Product_Details_Code"), r("ItemCode")).ToString) : .CellTag = Trim(r("UOMtype").ToString)
