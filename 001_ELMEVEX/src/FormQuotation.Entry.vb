@@ -169,7 +169,7 @@ Partial Public Class FormQuotation
         Dim blnIGST As Boolean = (blnGST And Not blnIntra) Or (ChckboxIgstapplicable.Checked And Trim(txtRegType.Text) = "SEZ")
         With GridDetails
             For IntRow As Integer = 1 To .MaxRows
-                .Row = IntRow : .Col = 1
+                .Row = IntRow : .Col = COLSel
                 If Val(.Text) = 0 Then Continue For
                 .Col = COLQUANTITY : dblQty += Val(.Text) : dblAmt = Val(.Text)
                 .Col = COLRate : dblRate = Val(.Text) : dblAmt = Format(dblAmt * dblRate, Gen_Roundoff_Format)
@@ -227,7 +227,7 @@ Partial Public Class FormQuotation
         Dim dblAmt, dblDis As Double
         With GridDetails
             For IntRow As Integer = 1 To .MaxRows
-                .Row = IntRow : .Col = 1
+                .Row = IntRow : .Col = COLSel
                 If Val(.Text) = 0 Then Continue For
                 .Col = COLAMOUNT : dblAmt = Val(.Text)
                 .Col = COLDisAmt : dblDis = Val(.Text)
@@ -554,7 +554,7 @@ Partial Public Class FormQuotation
         With GridDetails
             ' A line is saved only when column 1 holds a non-zero value; blank rows are skipped.
             For IntRow As Integer = 1 To .MaxRows
-                .Row = IntRow : .Col = 1
+                .Row = IntRow : .Col = COLSel
                 If Val(.Text) = 0 Then Continue For
                 row = Dt.NewRow
                 row("Quotation_Id") = Val(TextboxQuotationNo.Tag)
