@@ -289,7 +289,7 @@ Partial Public Class FormSalesBill
         With GridDetails
             For intCnt As Integer = 1 To .MaxRows
                 .Row = intCnt
-                .Col = 1
+                .Col = COLSno
                 If Val(.Value) <> 0 Then
                     .Col = SrcCol
                     If Trim(.Text) = Trim(transNo) Then
@@ -575,7 +575,7 @@ Partial Public Class FormSalesBill
                        End Function
             For IntRow As Integer = 1 To .MaxRows
                 .Row = IntRow
-                .Col = 1
+                .Col = COLSno
                 If Val(.Value) = 0 Then Continue For
                 row = Dt.NewRow
                 row("Sales_Bill_Id") = BillId
