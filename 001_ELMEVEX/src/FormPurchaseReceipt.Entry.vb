@@ -291,7 +291,7 @@ Partial Public Class FormPurchaseReceipt
                 .Col = COLUnit : row("UOM_Id") = Val(.CellTag)
                 .Col = COLS_Unit : row("Snd_UomId") = Val(.CellTag)
                 .Col = ColActUOM : row("Act_UOM") = Val(.CellTag)
-                .Col = 16 : row("ConQty") = Val(.CellTag) : row("Snd_Rate") = Val(.Text)
+                .Col = COLS_Rate : row("ConQty") = Val(.CellTag) : row("Snd_Rate") = Val(.Text)
                 .Col = COLOrderQunatity : row("Order_Quantity") = Val(.Text)
                 .Col = ColActQuantity : row("Act_Qty") = Val(.Text)
                 .Col = COLReceivedQunatity : row("Received_Quantity") = Val(.Text)
