@@ -236,7 +236,7 @@ Partial Public Class FormMaterialReturnfromcustomer
     ''' emptied bill number does in the bill references (GrdBillRef_KeyUpEvent); arrows and Enter change nothing.
     ''' </summary>
     Private Sub GridDetails_KeyUpEvent(ByVal sender As Object, ByVal e As AxFPSpreadADO._DSpreadEvents_KeyUpEvent) Handles GridDetails.KeyUpEvent
-        If e.keyCode = 38 Or e.keyCode = 40 Or e.keyCode = 13 Then Exit Sub
+        If e.keyCode = Keys.Up Or e.keyCode = Keys.Down Or e.keyCode = Keys.Enter Then Exit Sub
         With GridDetails
             If .ActiveCol <> COLProduct Then Exit Sub
             .Row = .ActiveRow : .Col = COLProduct
