@@ -473,7 +473,7 @@ Partial Public Class FormPurchaseBillNew
                        End Function
             Dim CTag = Function(Col As Integer) As String
                            .Col = Col
-                           Return CStr(.CellTag)
+                           Return .CellTag
                        End Function
             For IntRow As Integer = 1 To .MaxRows
                 .Row = IntRow
