@@ -25,7 +25,7 @@ Public Class FormImport
     Private Sub ImportHSN()
         Dim Data As Newtonsoft.Json.Linq.JToken
         Try
-            Dim Request As System.Net.HttpWebRequest = System.Net.WebRequest.Create(My.Settings.hsnurl2.ToString & CType(Me.MdiParent, MdiMain).CreatedDate)
+            Dim Request As System.Net.HttpWebRequest = System.Net.WebRequest.Create(My.Settings.hsnurl2 & CType(Me.MdiParent, MdiMain).CreatedDate)
             Request.Method = "GET"
             Using Response As System.Net.WebResponse = Request.GetResponse(), Reader As New IO.StreamReader(Response.GetResponseStream())
                 Data = Newtonsoft.Json.JsonConvert.DeserializeObject(Of Newtonsoft.Json.Linq.JToken)(Reader.ReadToEnd()).SelectToken("Data")
