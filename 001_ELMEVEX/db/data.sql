@@ -260,8 +260,8 @@ select (jsonb_populate_record(null::ELMEVEX_CUSTOMER_MST, (select jsonb_object_a
  where G.GroupName = 'Purchase Accounts'
    and not exists (select 1 from ELMEVEX_CUSTOMER_MST C where C.Group_Id = G.Group_Id);
 
--- g10join (issue 10): the e-invoice and e-way bill portals (host stand-ins PortalEInvoice.vb, PortalEway.vb) for
--- company 1, branch 1, environment SANDBOX (the Etype parameter). Replaces g10einv and g10eway's data.
+-- The e-invoice and e-way bill portals (host stand-ins PortalEInvoice.vb, PortalEway.vb) for
+-- company 1, branch 1, environment SANDBOX (the Etype parameter).
 update ELMEVEX_PARAMETERS_MST set Etype = 'SANDBOX' where coalesce(Etype, '') = '';
 insert into TblApiConfig (AId, CompanyID, BranchID, USERName, Password, BillType, Productiontype, URL, CustomerCode, APIId, APISecret)
 select (select coalesce(max(AId), 0) from TblApiConfig) + row_number() over (), 1, 1, 'demo', 'demo', B, 'SANDBOX',

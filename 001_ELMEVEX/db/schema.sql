@@ -789,7 +789,7 @@ create table if not exists TblSerialNoHdr (
 -- E-invoice / e-way answers of a bill (the sales bill helps join it by SalesBillId).
 create table if not exists TBL_SALES_E_Invoice_E_WAY (
     SalesBillId bigint primary key);
--- g33 (issue 33): an e-way bill's validity is kept as yyyymmdd, whichever path wrote it: the e-invoice's answer gives
+-- An e-way bill's validity is kept as yyyymmdd, whichever path wrote it: the e-invoice's answer gives
 -- it as 'yyyy-mm-dd hh:mi:ss' (SalesEwayGenerateReport), the e-way paths as yyyymmdd, and the Part-B help keeps bills
 -- with convert(varchar(10),EwbValidTill,112) >= today (FormUdateBEwayBillDetails), which on text is its first 10 characters.
 create or replace function g33ewb_till() returns trigger language plpgsql as $$
@@ -806,7 +806,7 @@ create table if not exists tbl_CustomerLog_dtl (Customer_Id bigint, userID bigin
 -- Advances and on-account credits the credit check (DueAmtCalc) sums per ledger.
 create table if not exists ELMEVEX_Payment_Receipt_Detail (LedgerId bigint, BillType citext, Bill_Amount_Paid numeric(18,4));
 create table if not exists tbl_Item_return_customer_BillRef (LedgerId bigint, BillType citext, Amount numeric(18,4));
--- Credit note bill references (issue 33): the rows of FormMaterialReturnfromcustomer's GrdBillRef (Bill Ref: a sales bill,
+-- Credit note bill references: the rows of FormMaterialReturnfromcustomer's GrdBillRef (Bill Ref: a sales bill,
 -- Other: an opening bill, On account), saved with the note through ItemReturnFromCust (db/ops/ItemReturnFromCust.sql
 -- drops a note's old ones when it is edited or deleted) and shown again with it; the sales invoice's credit check sums
 -- the customer's "On account" amounts.
@@ -833,7 +833,7 @@ end $$;
 create or replace trigger ELMEVEX_Sales_Bill_Header_No before insert on ELMEVEX_Sales_Bill_Header
     for each row execute function ELMEVEX_Sales_Bill_Header_No();
 
--- Stock (p8stock's ELMEVEX_Inventory): each line of a bill that is not made from a delivery challan, itself or through
+-- Stock (ELMEVEX_Inventory): each line of a bill that is not made from a delivery challan, itself or through
 -- a proforma's line (the challan moved the goods), sends its primary quantity out of the bill's warehouse (TransType 3), where the company's
 -- SalesBillBasedStockUpdate is 'Y'. An edited or deleted bill's moves are removed first (SalesBillSave / SalesBillDelete).
 create or replace function ELMEVEX_Sales_Bill_Detail_Stock() returns trigger language plpgsql as $$
@@ -971,7 +971,7 @@ create table if not exists ELMEVEX_CRM_QUOTATION_HEADER (
 );
 
 -- The products as the transaction screens read them (ELMEVEX_View_Product_Details_ForAllTrans and
--- ..._ForAllTransNonStock): defined in /tmp/p6/s7bill.schema.sql, with the same first columns as this job needs.
+-- ..._ForAllTransNonStock): the first is defined with the stock below, with the same first columns as the quotation needs.
 
 -- Read by the quotation print: the company's terms and conditions (USP_Quotation_TermsConDetails_RdlcPrint; the
 -- terms screen stores them), the branch's greeting line (getkindatt), the company's logo and seal (CompanyLogoRetrieve).
@@ -1163,18 +1163,18 @@ create or replace trigger ELMEVEX_SalesOrder_No before insert on ELMEVEX_SalesOr
 
 -- Sales invoices uploaded in the customer portal (FromSalesUploadPortal saves through SalesUpdateInPortal; the screen's
 -- list leaves them out, clsGblSearch.ELMEVEX_SalesBillWebportalHelp lists them). One row per bill.
--- The flags the other after-sale screens set live on ELMEVEX_Sales_Bill_Header (s7bill.schema.sql): Cancellation
+-- The flags the other after-sale screens set live on ELMEVEX_Sales_Bill_Header: Cancellation
 -- (FormSalesBillCancellation), APPROVED/ApprovedDate/ApprovedBy (FormSalesApproval), UpdatedInTally (FromSalesTallyInUpdate).
 create table if not exists ELMEVEX_SALES_PORTAL_UPLOAD (Sales_Bill_Id bigint primary key, Customer_Id bigint);
 
 -- Payment follow-up (FormPaymentFollowUp: SalesFollowUpSave stores the DataSet's table ELMEVEX_Sales_FollowUp):
 -- one note per call on an unpaid sales invoice of a customer, with the date of the next call; the screen lists
--- the customer's notes again. Invoices: ELMEVEX_Sales_Bill_Header (s7bill).
+-- the customer's notes again. Invoices: ELMEVEX_Sales_Bill_Header.
 create table if not exists ELMEVEX_Sales_FollowUp (
     FollowUp_Id bigint primary key, Sales_Bill_Id bigint, Customer_Id bigint, Company_Id bigint,
     FollowUp_Date timestamp, Next_FollowUp_Date timestamp, Remarks citext, Created_By bigint);
 
--- Stock (issue 8): how much of a product a company holds, per branch and warehouse. Note: /tmp/p6/p8stock.NOTE.md.
+-- Stock: how much of a product a company holds, per branch and warehouse.
 -- The stock is the opening stock (ELMEVEX_Branch_Wise_Opening_Balance) plus the stock moves of the documents
 -- (ELMEVEX_Inventory: Inward / Outward), summed per product, company, branch and warehouse (ELMEVEX_Stock_Warehouse);
 -- the product helps (ELMEVEX_View_Product_Details_ForAllTrans/_Stock, ELMEVEX_View_Product_Details), the product
@@ -1245,7 +1245,7 @@ create or replace view ELMEVEX_View_Product_Details as select * from ELMEVEX_Vie
 
 -- Serial numbers (OpeningSerialNo: OpeningSlNoSAVE / OpeningSlNoDELETE store TblSerialNoHdr rows of Type 'OP' with the
 -- company and warehouse; clsGblSearch.ELMEVEX_SerialNo_Help / ELMEVEX_serial_multi join TblSerialNoDtl by SerialId).
--- TblSerialNoHdr is the sales bill's table (s7bill); a serial that is not a bill's (Sales_Bill_Id empty) is in stock:
+-- TblSerialNoHdr is the sales bill's table; a serial that is not a bill's (Sales_Bill_Id empty) is in stock:
 -- it gets its TblSerialNoDtl row (product, branch, type) with it, and loses it when a bill sells it or it is deleted.
 alter table TblSerialNoHdr add column if not exists CompanyId bigint default 0, add column if not exists WareHouseId bigint default 0;
 create table if not exists TblSerialNoDtl (SerialId bigint primary key, ProductId bigint, BranchId bigint, Type citext);
@@ -1364,7 +1364,7 @@ begin
     return null;
 end $$;
 
--- Purchase invoice (FormPurchaseBillNew, issue 8): the header and lines that PurchaseBillSave stores, the
+-- Purchase invoice (FormPurchaseBillNew): the header and lines that PurchaseBillSave stores, the
 -- purchase bill helps (clsGblSearch ELMEVEX_PurchaseBillNewHelp ...), the previous-rate panels and the
 -- payment/ledger helps and reports read. Both spellings the readers use are kept (NetAmt and Net_Amount,
 -- VatAmt and VAT_Amount, CURRENCY_ID and CurrencyId ...): the form saves both.
@@ -1427,7 +1427,7 @@ end $$;
 create or replace trigger Elmevex_PurchaseBill_Hdr_Paid before insert or update on Elmevex_PurchaseBill_Hdr
     for each row execute function Elmevex_PurchaseBill_Hdr_Paid();
 
--- Stock (p8stock's ELMEVEX_Inventory, TransType 11 purchase bill): a line that brings the goods itself (not billed
+-- Stock (ELMEVEX_Inventory, TransType 11 purchase bill): a line that brings the goods itself (not billed
 -- from an item receipt, which wrote them already) comes in, in the primary unit, into the bill's warehouse; its
 -- move goes with the line (an edited bill's lines are replaced, a deleted bill's removed).
 create or replace function Elmevex_PurchaseBill_Dtl_Stock() returns trigger language plpgsql as $$
@@ -1449,7 +1449,7 @@ create or replace trigger Elmevex_PurchaseBill_Dtl_Stock after insert or update 
 create or replace trigger p8pb_po_billedqty after insert or delete on Elmevex_PurchaseBill_Dtl
     for each row execute function p8pb_po_billedqty();
 
--- p8move: Item Receipt (FormPurchaseReceipt: POReceiptSave, ELMEVEX_POReceiptHelp, USP_PURCHASE_RECEIPT_RETRIVE_EDIT),
+-- Item Receipt (FormPurchaseReceipt: POReceiptSave, ELMEVEX_POReceiptHelp, USP_PURCHASE_RECEIPT_RETRIVE_EDIT),
 -- Item Transfer To Warehouse (FormMaterialTransfer: BranchTransferSave, ELMEVEX_BranchTransferHelp) and
 -- Item Transfer Receipt (FormMaterialTransferReceipt: MaterialTransferReceiptSave, ELMEVEX_MaterialTransferHelp,
 -- ELMEVEX_MatTransRecSearchHelp). Spelled as the client spells them.
@@ -1602,9 +1602,9 @@ create or replace trigger p8move_no before insert on ELMEVEX_PURCHASE_RECEIPT_HE
 create or replace trigger p8move_no before insert on ELMEVEX_BrachReturn_Header for each row execute function next_code('Mtr_No', 'Company_Id');
 create or replace trigger p8move_no before insert on ELMEVEX_MaterialTransfer_Header for each row execute function next_code('Tr_No', 'Company_Id');
 
--- Stock moves (/tmp/p6/p8stock.NOTE.md): each stored line writes its move into ELMEVEX_Inventory in the product's
+-- Stock moves (see Stock above): each stored line writes its move into ELMEVEX_Inventory in the product's
 -- primary unit (1 item receipt: Inward into the receipt's warehouse, and a PO line's Update_Receipt_Quantity
--- (/tmp/p6/p8po.schema.sql) grows by what was received against it; 8 transfer: Outward from the source warehouse;
+-- (ELMEVEX_PO_Detail) grows by what was received against it; 8 transfer: Outward from the source warehouse;
 -- 9 transfer receipt: Inward into the receiving warehouse, and the transfer line's ReceiptQty grows); a line removed
 -- (an edited or deleted document, db/ops hooks) takes its move with it.
 create or replace function p8move_stock() returns trigger language plpgsql as $$
@@ -1645,7 +1645,7 @@ create or replace trigger p8move_stock after insert or delete on ELMEVEX_PURCHAS
 create or replace trigger p8move_stock after insert or delete on ELMEVEX_BrachReturn_Detail for each row execute function p8move_stock();
 create or replace trigger p8move_stock after insert or delete on ELMEVEX_MaterialTransfer_Detail for each row execute function p8move_stock();
 
--- p8pb_ir: purchase invoice "Receipt Against PO" (FormPurchaseBillNew: the receipt help offers a receipt while one of
+-- Purchase invoice "Receipt Against PO" (FormPurchaseBillNew: the receipt help offers a receipt while one of
 -- its lines has Act_Qty > BilledQty; USP_PURCHASE_RECEIPT_RETRIVE_EDIT_PB offers Act_Qty - IRUpdatedQty of a line). A
 -- bill line taken from a receipt line (PO_Receipt_Detail_Id) raises what was billed of it, in the actual unit: BilledQty
 -- and IRUpdatedQty (which the item receipt screen reads as "Purchase Bill Raised": no more edit or delete); a removed
@@ -1669,7 +1669,7 @@ end $$;
 create or replace trigger p8pb_ir_billed after insert or update or delete on Elmevex_PurchaseBill_Dtl
     for each row execute function p8pb_ir_billed();
 
--- p8dc: Delivery Challan (FormDeliveryChellan: DeliveryChellanSave, DeliveryChellanDelete, ELMEVEX_DeliveryChellanHelp,
+-- Delivery Challan (FormDeliveryChellan: DeliveryChellanSave, DeliveryChellanDelete, ELMEVEX_DeliveryChellanHelp,
 -- print USP_Delivery_Challan_Details_Report) and its cancel screen (FormDeliveryChellanCancellation:
 -- DeliveryChellanCancellation). Also read by the sales bill's "invoice from DC" help
 -- (ELMEVEX_SalesBillMultipleDeliveryChellanHelp: DeliveryType, Cancellation, Quantity > SaleQty, PF_Inv_Raised, RoundOff),
@@ -1746,7 +1746,7 @@ create table if not exists ELMEVEX_Delivery_Chellan_Detail (
     Invoice_Raised citext default 'N',
     PF_Inv_Raised citext default 'N'
 );
--- The consignee ("delivery to") the DC help joins; no screen of this issue writes it.
+-- The consignee ("delivery to") the DC help joins; the delivery challan screens do not write it.
 create table if not exists TblConsigneeMaster (
     Consignee_Id bigint primary key,
     Consignee_Code citext,
@@ -1774,7 +1774,7 @@ end $$;
 drop trigger if exists p8dc_no on ELMEVEX_Delivery_Chellan_Header;
 create trigger p8dc_no before insert on ELMEVEX_Delivery_Chellan_Header for each row execute function p8dc_next_no();
 
--- Stock (/tmp/p6/p8stock.NOTE.md): each stored line takes its goods out of the challan's warehouse (code 2, Outward, in
+-- Stock (see Stock above): each stored line takes its goods out of the challan's warehouse (code 2, Outward, in
 -- the primary unit) and counts as delivered on its sales order line; a line removed (edit, delete) takes both back.
 -- A cancelled challan's moves are removed by DeliveryChellanCancellation.
 create or replace function p8dc_stock() returns trigger language plpgsql as $$
@@ -1796,7 +1796,7 @@ create trigger p8dc_stock after insert or delete on ELMEVEX_Delivery_Chellan_Det
 
 -- The delivery challan's sales order help (ELMEVEX_DC_Order_NoHelp_Multi, FormDeliveryChellan.OrderNo_Help_Grid) filters
 -- the orders by PH.Closed, PH.APPROVED, PriOrder_Quantity > Update_DC_Qty and update_sales_bill_qty = 0: the names it
--- reads for s7so's closing flag, approval, the line's primary quantity and what sales bills took (kept by p8sb_orderqty).
+-- reads for the sales order's closing flag, approval, the line's primary quantity and what sales bills took (kept by p8sb_orderqty).
 alter table ELMEVEX_SalesOrder_Hdr add column if not exists Closed citext generated always as (coalesce(SOCancellation, 'N')) stored;
 alter table ELMEVEX_SalesOrder_Hdr add column if not exists APPROVED citext generated always as (coalesce(Approve, 'N')) stored;
 alter table ELMEVEX_SalesOrder_Dtl add column if not exists PriOrder_Quantity numeric(18,4)
@@ -1868,10 +1868,10 @@ end $$;
 drop trigger if exists p8pi_dcraised on ELMEVEX_ProformaInvoice_Detail;
 create trigger p8pi_dcraised after insert or delete on ELMEVEX_ProformaInvoice_Detail for each row execute function p8pi_dcraised();
 
--- p8disp: Delivery Note Return Receipt (FormDeliveryReturnReceipt: DCReturnSave, DCReturnDelete,
+-- Delivery Note Return Receipt (FormDeliveryReturnReceipt: DCReturnSave, DCReturnDelete,
 -- ELMEVEX_DCReturnDisplayHelp / ELMEVEX_DCReturnDisplaySearchHelp), Dispatch Advice (FormDispatchAdvice: DispatchSave,
 -- ELMEVEX_DISPATCH_Help) and Delivery Notification (FormDeliveryNotification: Delivary_Notify_Save, ELMEVEX_Delivery_Help).
--- Delivery challan tables are p8dc's (/tmp/p6/p8dc.schema.sql); stock rows follow /tmp/p6/p8stock.NOTE.md.
+-- Delivery challan tables: see Delivery Challan above; stock rows follow Stock above.
 
 -- Delivery note return: the header read by ELMEVEX_DCReturnDisplaySearchHelp, the lines taken back.
 create table if not exists ELMEVEX_DCReturn_Header (
@@ -1994,7 +1994,7 @@ end $$;
 create or replace trigger p8disp_mark after insert or delete on ELMEVEX_DISPATCH_ADC_DTL for each row execute function p8disp_mark();
 create or replace trigger p8disp_mark after insert or delete on ELMEVEX_DELIVERY_NFY_DETAIL for each row execute function p8disp_mark();
 
--- Accounts postings (issue 9, a9ledger). Load AFTER db/schema.sql, s7bill and p8pi (the view reads their tables).
+-- Accounts postings (the view reads the sales bill and purchase bill tables above).
 -- Journal voucher (FormJournal: JournalSave stores tbl_Journal_Hdr + tbl_Journal_Dtl; clsGblSearch.JournalHelp,
 -- Acc_JournalHelp (receipts/payments against a JV line) and USP_JV_Register read them).
 create table if not exists tbl_Journal_Hdr (
@@ -2133,7 +2133,7 @@ select LedgerId as CustomerId, sum(Debit) as Debit, sum(Credit) as Credit, sum(D
        (to_char(abs(sum(Debit) - sum(Credit)), 'FM9999999999990.00') || case when sum(Debit) >= sum(Credit) then ' Dr' else ' Cr' end)::citext as Balance
 from View_Acc_Ledger group by LedgerId;
 
--- Receipts and payments (issue 9): FormPaymentReceipt_Acc (PaymentReceiptSave/Delete) and FormPayment_Acc
+-- Receipts and payments: FormPaymentReceipt_Acc (PaymentReceiptSave/Delete) and FormPayment_Acc
 -- (BillPaymentSave/Delete) store these; clsGblSearch.ELMEVEX_PaymentReceiptHelp / ELMEVEX_BillPaymentHelp find them again;
 -- FormPaymentReport (USP_ReceiptRegister_Report / USP_PaymentRegister_Report), the dashboard and the bill helps read them.
 create table if not exists ELMEVEX_PAYMENT_RECEIPT_HEADER (
@@ -2177,7 +2177,7 @@ create table if not exists ELMEVEX_Bill_Payment_Detail (
 -- The payment help joins the payment request (left join): only the columns it reads.
 create table if not exists Elmevex_PaymentReq_Header (PaymentReq_Id bigint primary key, PaymentReq_NO bigint, PaymentReq_Date timestamp);
 
--- Postings (a9ledger's ELMEVEX_Acc_Posting; load after its file): a receipt debits its cash/bank ledger and credits each
+-- Postings (ELMEVEX_Acc_Posting): a receipt debits its cash/bank ledger and credits each
 -- customer ledger with what it set against; a payment debits the supplier and credits its cash/bank ledger. Rewritten
 -- whenever a voucher's rows change, dropped with the voucher.
 create or replace function a9rcpt_post(Kind text, Id bigint) returns void language plpgsql as $$
@@ -2217,9 +2217,9 @@ create or replace trigger ELMEVEX_Bill_Payment_Header_Post after insert or updat
 create or replace trigger ELMEVEX_Bill_Payment_Detail_Post after insert or update or delete on ELMEVEX_Bill_Payment_Detail
     for each row execute function a9rcpt_post_row('PAY');
 
--- a9notes (issue 9): Credit Note (FormMaterialReturnfromcustomer: ItemReturnFromCust, clsGblSearch.ItemReturnCustomer),
+-- Credit Note (FormMaterialReturnfromcustomer: ItemReturnFromCust, clsGblSearch.ItemReturnCustomer),
 -- Debit Note (FormMaterialReturn: SuppilerReturnSave / SuppilerReturnDelete, clsGblSearch.MartialRetSearchHead) and
--- their register (FormPurSalesRtnReport). Spelled as the client spells them. Sales bill: s7bill; purchase bill: p8pi.
+-- their register (FormPurSalesRtnReport). Spelled as the client spells them. The bills: the sales and purchase bill tables above.
 
 -- Credit note: goods a customer returns against a sales bill (Sales_id; OSalesBillNo for a new reference).
 create table if not exists tbl_Item_return_customer_header (
@@ -2291,7 +2291,7 @@ end $$;
 create or replace trigger a9notes_bill after insert or update or delete on tbl_Item_return_customer_header for each row execute function a9notes_bill();
 create or replace trigger a9notes_bill after insert or update or delete on ELMEVEX_MaterialReturn_Header for each row execute function a9notes_bill();
 
--- Stock (/tmp/p6/p8stock.NOTE.md): a credit note line brings its goods back in (10, Inward), a debit note line sends them
+-- Stock (see Stock above): a credit note line brings its goods back in (10, Inward), a debit note line sends them
 -- out (6, Outward), in the primary unit, in the note's warehouse; the bill line counts what came back
 -- (Sales_Bill_Detail.Sec_SoldQty, PurchaseBill_Dtl.ReturnQty). A removed line takes its move with it.
 create or replace function a9notes_stock() returns trigger language plpgsql as $$
@@ -2326,7 +2326,7 @@ end $$;
 create or replace trigger a9notes_stock after insert or delete on tbl_Item_return_customer_detail for each row execute function a9notes_stock();
 create or replace trigger a9notes_stock after insert or delete on ELMEVEX_MaterialReturn_Detail for each row execute function a9notes_stock();
 
--- Postings (/tmp/p6/a9ledger.NOTE.md: ELMEVEX_Acc_Posting, read through View_Acc_Ledger), the reverse of the bill's:
+-- Postings (ELMEVEX_Acc_Posting, read through View_Acc_Ledger), the reverse of the bill's:
 -- credit note (CN): customer Cr the net amount; the tax ledgers (ELMEVEX_TAX_MST.LedgerId of the first line's TaxId,
 -- SGSTId, IGSTId) Dr the CGST, SGST and IGST amounts; the sales bill's sales ledger (AccLedgerId, 0 when none) Dr the rest.
 -- Debit note (DN): supplier Dr the net amount; the tax ledgers Cr; the first 'Purchase Accounts' ledger Cr the rest.
@@ -2380,9 +2380,9 @@ drop trigger if exists a9notes_post on ELMEVEX_MaterialReturn_Header;
 create constraint trigger a9notes_post after insert or update or delete on ELMEVEX_MaterialReturn_Header
     deferrable initially deferred for each row execute function a9notes_post();
 
--- a9req (issue 9): payment request (FormPaymentRequest, PaymentReqSave) and its approval (FormPaymentApproval),
+-- Payment request (FormPaymentRequest, PaymentReqSave) and its approval (FormPaymentApproval),
 -- credit/debit note approval columns (FormCreditNoteApproval, FormDebitNoteApproval).
--- The header exists already with the columns the payment help reads (/tmp/p6/a9rcpt.schema.sql); the screen's own here.
+-- The header exists already with the columns the payment help reads (Receipts and payments above); the screen's own here.
 create table if not exists Elmevex_PaymentReq_Header (PaymentReq_Id bigint primary key, PaymentReq_NO bigint, PaymentReq_Date timestamp);
 alter table Elmevex_PaymentReq_Header add column if not exists Company_Id bigint;
 alter table Elmevex_PaymentReq_Header add column if not exists Branch_Id bigint;
@@ -2408,7 +2408,7 @@ end $$;
 create or replace trigger Elmevex_PaymentReq_No before insert on Elmevex_PaymentReq_Header
     for each row execute function Elmevex_PaymentReq_No();
 
--- Approval of the notes a9notes' tables hold (/tmp/p6/a9notes.schema.sql), spelled as clsGblSearch's note helps read them:
+-- Approval of the notes (Credit Note and Debit Note above), spelled as clsGblSearch's note helps read them:
 -- credit note (FormCreditNoteApproval) Approve, ApprovedBy, ApprovedDate; debit note (FormDebitNoteApproval) Approve, ApproveDate, Approve_By.
 alter table tbl_Item_return_customer_header add column if not exists Approve citext default 'N';
 alter table tbl_Item_return_customer_header add column if not exists ApprovedBy bigint;
@@ -2417,10 +2417,10 @@ alter table ELMEVEX_MaterialReturn_Header add column if not exists Approve citex
 alter table ELMEVEX_MaterialReturn_Header add column if not exists ApproveDate timestamp;
 alter table ELMEVEX_MaterialReturn_Header add column if not exists Approve_By bigint;
 
--- a9misc (issue 9): accounts credit note (FormPayment: CreditNoteSave / CreditNoteDelete, clsGblSearch.ELMEVEX_CreditNoteHelp),
+-- Accounts credit note (FormPayment: CreditNoteSave / CreditNoteDelete, clsGblSearch.ELMEVEX_CreditNoteHelp),
 -- accounts debit note (FormDebitNote: DebitNoteSave / DebitNoteDelete, ELMEVEX_DebitNoteHelp), bank reconciliation
 -- (FormBankRecons: BankReconcliationUpdate), PDC status (PDCReport: PDCUpdate) and the payment collection slip
--- (FormPaymentCollection: PaymentCollectionSave, ELMEVEX_PaymentCollectionHelp). Load after a9ledger, a9rcpt, a9req.
+-- (FormPaymentCollection: PaymentCollectionSave, ELMEVEX_PaymentCollectionHelp).
 
 -- Credit note (A): amounts credited to a customer against his sales bills, no goods.
 create table if not exists ELMEVEX_CREDIT_NOTE_HEADER (
@@ -2446,7 +2446,7 @@ create or replace trigger ELMEVEX_DEBIT_NOTE_HEADER_No before insert on ELMEVEX_
     for each row execute function next_code('Debit_Note_No');
 
 -- A note's lines carry the bill: the sales bill's Update_Credit_Note_Amount / the purchase bill's Update_Debit_Note_Amount
--- (what receipts, payments and the outstanding read) follow them; the postings (a9ledger's ELMEVEX_Acc_Posting) are
+-- (what receipts, payments and the outstanding read) follow them; the postings (ELMEVEX_Acc_Posting) are
 -- rewritten: credit note 'CNA' = the bill's sales ledger (AccLedgerId) Dr, customer Cr; debit note 'DNA' = supplier Dr,
 -- the first ledger of group 'Purchase Accounts' Cr (0 when none), as the bills post.
 create or replace function a9misc_post(Kind text, Id bigint) returns void language plpgsql as $$
@@ -2520,8 +2520,8 @@ create table if not exists ELMEVEXPaymentCollectionSlip (
 create or replace trigger ELMEVEXPaymentCollectionSlip_No before insert on ELMEVEXPaymentCollectionSlip
     for each row execute function next_code('PCSNo');
 
--- Accounts statements (issue 9, a9final): trial balance, balance sheet, profit & loss, cash flow, fund flow.
--- Load after /tmp/p6/a9ledger.schema.sql (reads View_Acc_Ledger).
+-- Accounts statements: trial balance, balance sheet, profit & loss, cash flow, fund flow.
+-- They read View_Acc_Ledger (Accounts postings above).
 -- Each ledger with its top account group and that group's side: PL (income/expense groups: the group's
 -- Nature_Of_Group when set, else a name holding sales/purchase/income/expense) or BS (the rest); Cash marks
 -- ledgers of a group (or top group) named cash or bank.
@@ -2613,11 +2613,11 @@ select H.Return_id, H.Return_no::text, H.Return_date, null::timestamp, H.Return_
   left join ELMEVEX_UOM_MST U on U.UOM_Id = coalesce(nullif(D.Act_UOM, 0), D.UOM_Id)
  where coalesce(H.Cancellation, 'N') <> 'Y';
 
--- g10join (issue 10): e-invoice / e-credit note generate and cancel (SalesEwayGenerateReport), API response log
+-- E-invoice / e-credit note generate and cancel (SalesEwayGenerateReport), API response log
 -- (FormEInvoiceLogDetail), update e-invoice response (FormUpdateEInvoiceResponse), e-way bill generate / cancel
 -- (SalesEwayGenerateoldReport), part-B / vehicle update (FormUdateBEwayBillDetails), update e-way bill details
 -- (FormEwayBillDetails) and response (FormUpdateEwaybillResponse), GST limitation for e-way bill
--- (FormGstLimitationForEwayBill). Replaces g10einv, g10eway and g10ewb's DDL.
+-- (FormGstLimitationForEwayBill).
 
 -- Outside GST service settings per company/branch (BillType Einvoice, ECancel, Ewaybill ...; Productiontype = the Etype parameter).
 create table if not exists TblApiConfig (
@@ -2750,7 +2750,7 @@ create table if not exists ELMEVEX_ContractDetails (
 -- The company's banner and bank (QR) pictures that the sales bill prints read (BannerLogoRetrieve, BankImgRetrieve).
 alter table ELMEVEX_COMPANY_MST add column if not exists BannerLogo bytea, add column if not exists bankimg bytea;
 
--- a14b (issue 14): the device id and IMEI numbers of a user (FormTomsConnect: UserDeviceIdUpdate; ELMEVEX_UserHelp_Device reads them).
+-- The device id and IMEI numbers of a user (FormTomsConnect: UserDeviceIdUpdate; ELMEVEX_UserHelp_Device reads them).
 alter table ELMEVEX_User_Mst add column if not exists Deviceid citext, add column if not exists IMEINO1 citext,
     add column if not exists IMEINO2 citext;
 -- Execute Query (FrmExecuteQry): a statement the administrator typed, run as it is; answers the rows it touched (ExecuteNonQuery).
@@ -2764,7 +2764,7 @@ end $$;
 -- User Control Center (FormUserControlCenter): Active Y = the user works in that company's branch (UserPARAMETERSSave).
 alter table ELMEVEX_USER_PARAMETERS_MST add column if not exists Active citext default 'Y';
 
--- r11cat (issue 11): the item ledger (FormItemDetails, Item Wise Ledger Report: USP_ItemLedger_Report): one row per
+-- The item ledger (FormItemDetails, Item Wise Ledger Report: USP_ItemLedger_Report): one row per
 -- document line that moves an item, with the party (ledger), the company branch (Branch_Id), the customer's branch
 -- name, the document (InvoiceId, InvoiceNo, InvoiceDate) and the quantity in (Inward) or out (Outward) in the line's
 -- unit: the branch opening stock ('Opening'), purchase bills ('Purchase'), sales bills ('Sales', cancelled ones left
@@ -2804,7 +2804,7 @@ select 'Debit', H.Supp_Id, C.Customer_Name, coalesce(H.Branch_Id, 0), '', H.Retu
   from ELMEVEX_MaterialReturn_Header as H inner join ELMEVEX_MaterialReturn_Detail as D on D.Return_Id = H.Return_Id
        left outer join ELMEVEX_CUSTOMER_MST as C on C.Customer_Id = H.Supp_Id;
 
--- a14a (issue 14: control center, users, rights, password, terms and conditions).
+-- Control center, users, rights, password, terms and conditions.
 -- The users a company is open to (clsGblSearch.ELMEVEX_CompanyHelp joins it by Company_Id and UserId; the Company Log
 -- screen keeps it).
 create table if not exists TBl_Companylog_Dtl (
@@ -2868,7 +2868,7 @@ create table if not exists ELMEVEX_Customer_USER_MST (
     Created_By bigint
 );
 
--- a14c (issue 14: company, branch and customer logs, login history).
+-- Company, branch and customer logs, login history.
 -- Company log (FormCompanyLoginNew through CompanyLogsave; the company help of the reports joins it by UserId).
 -- Saved_At tells the rows of the running save (now() is the transaction's time) from the user's earlier list.
 create table if not exists TBl_Companylog_Dtl (Company_Id bigint, UserId bigint);
@@ -2887,7 +2887,7 @@ drop trigger if exists ELMEVEX_UserRights_Shortcuts on tblUserRights;
 create trigger ELMEVEX_UserRights_Shortcuts before insert or update on tblUserRights
     for each row execute function ELMEVEX_UserRights_Shortcuts();
 
--- CRM cold calls and enquiries (issue 13, c13b): FormColdCall saves through ColdCallSave, FormEnquiry through EnquirySave.
+-- CRM cold calls and enquiries: FormColdCall saves through ColdCallSave, FormEnquiry through EnquirySave.
 create table if not exists ELMEVEX_CRM_COLD_CALL (
     CALL_ID bigint primary key,
     CALL_DATE timestamp,
@@ -3019,7 +3019,7 @@ create table if not exists ELMEVEX_CRM_QUOTATION_FOLLOWUP (
     Created_By bigint
 );
 
--- CRM schedules (issue 13, c13c): CRM > Calendar Schedule (FormCRMCalendarReminder) stores a customer's call-back
+-- CRM schedules: CRM > Calendar Schedule (FormCRMCalendarReminder) stores a customer's call-back
 -- (USP_CRM_CALENDAR_SAVE); CRM > Schedule Reminder (FormCRMReminderold) lists the day's ones (USP_CRM_REMINDER_ALERT);
 -- CRM > CRM Dashboard (CRMDashboard) counts them with the cold calls, enquiries and quotations (USP_CRM_DASHBOARD).
 create table if not exists ELMEVEX_CRM_SCHEDULE (
@@ -3036,7 +3036,7 @@ create table if not exists ELMEVEX_CRM_SCHEDULE (
     CREATED_BY bigint
 );
 
--- g10dn (issue 10): e-debit note generate (SalesEwayGenerateReport, Tag EDebitNote; InvType DBN in TBL_SALES_E_Invoice_E_WAY).
+-- E-debit note generate (SalesEwayGenerateReport, Tag EDebitNote; InvType DBN in TBL_SALES_E_Invoice_E_WAY).
 -- The debit note's own e-invoice mark (as the credit note's CN_Einvoice_Staus) and its cancellation.
 alter table ELMEVEX_DEBIT_NOTE_HEADER add column if not exists DN_Einvoice_Staus citext default 'N',
     add column if not exists Cancellation citext default 'N';
@@ -3050,6 +3050,6 @@ create or replace trigger TBL_SALES_E_Invoice_E_WAY_DN after insert or update on
     when (new.InvType = 'DBN' and coalesce(new.Irn, '') <> '' and coalesce(new.Optype, 'Success') = 'Success')
     execute function g10dn_status();
 
--- a14d: Report Scheduler schedules (frmReportScheduler, ReportSchedularSave).
+-- Report Scheduler schedules (frmReportScheduler, ReportSchedularSave).
 create table if not exists ELMEVEX_Report_Schedular (Schedule_Id bigint primary key, Report_Name citext, Frequency citext,
     Schedule_Time citext, Email_Id citext, Company_Id bigint);
