@@ -247,7 +247,7 @@ insert into ELMEVEX_ACCGROUP_MST (Group_Id, GroupName, Under_Group_Id, Active)
     select (select coalesce(max(Group_Id), 0) from ELMEVEX_ACCGROUP_MST) + row_number() over (), g, 0, 'Y'
     from (values ('Purchase Accounts')) v(g)
     where not exists (select 1 from ELMEVEX_ACCGROUP_MST where GroupName = v.g);
--- The ledger the purchase bill and debit note postings take (View_Acc_Ledger, a9notes_post, a9misc_post: the first
+-- The ledger the purchase bill and debit note postings take (View_Acc_Ledger, return_note_post, credit_debit_note_post: the first
 -- ledger of group 'Purchase Accounts'), for every company, as the General Ledger screen saves one (texts '', numbers 0).
 insert into ELMEVEX_CUSTOMER_MST
 select (jsonb_populate_record(null::ELMEVEX_CUSTOMER_MST, (select jsonb_object_agg(column_name, case when data_type like 'timestamp%'

@@ -792,13 +792,13 @@ create table if not exists TBL_SALES_E_Invoice_E_WAY (
 -- An e-way bill's validity is kept as yyyymmdd, whichever path wrote it: the e-invoice's answer gives
 -- it as 'yyyy-mm-dd hh:mi:ss' (SalesEwayGenerateReport), the e-way paths as yyyymmdd, and the Part-B help keeps bills
 -- with convert(varchar(10),EwbValidTill,112) >= today (FormUdateBEwayBillDetails), which on text is its first 10 characters.
-create or replace function g33ewb_till() returns trigger language plpgsql as $$
+create or replace function eway_bill_valid_till() returns trigger language plpgsql as $$
 begin
     if new.EwbValidTill ~ '^[0-9]{4}-[0-9]{2}-[0-9]{2}' then new.EwbValidTill := replace(left(new.EwbValidTill, 10), '-', ''); end if;
     return new;
 end $$;
 create or replace trigger TBL_SALES_E_Invoice_E_WAY_Till before insert or update on TBL_SALES_E_Invoice_E_WAY
-    for each row execute function g33ewb_till();
+    for each row execute function eway_bill_valid_till();
 
 -- Users' customer log (the sales bill helps join it by Customer_Id).
 create table if not exists tbl_CustomerLog_dtl (Customer_Id bigint, userID bigint);
@@ -1349,10 +1349,10 @@ create or replace trigger ELMEVEX_PO_No before insert on ELMEVEX_PO_Header
 -- (PO_Receipt_Detail_Id; its PO line from the receipt line where the bill line lacks it). A line removed (an edited
 -- bill's old lines, a deleted bill: db/ops/PurchaseBillSave, PurchaseBillDelete) takes its quantity back. The stock of
 -- a bill against a PO comes in with the bill (Elmevex_PurchaseBill_Dtl_Stock), of one made from a receipt with the receipt.
--- The trigger p8pb_po_billedqty follows the table (after Elmevex_PurchaseBill_Dtl_Stock).
+-- The trigger purchase_bill_po_billed_qty follows the table (after Elmevex_PurchaseBill_Dtl_Stock).
 alter table ELMEVEX_PO_Detail add column if not exists BilledQty numeric(18,4) default 0;
 alter table ELMEVEX_PO_Detail add column if not exists IRBilledQty numeric(18,4) default 0;
-create or replace function p8pb_po_billedqty() returns trigger language plpgsql as $$
+create or replace function purchase_bill_po_billed_qty() returns trigger language plpgsql as $$
 declare L record; Way integer := 1;
 begin
     if tg_op = 'DELETE' then L := old; Way := -1; else L := new; end if;
@@ -1445,9 +1445,9 @@ begin
 end $$;
 create or replace trigger Elmevex_PurchaseBill_Dtl_Stock after insert or update or delete on Elmevex_PurchaseBill_Dtl
     for each row execute function Elmevex_PurchaseBill_Dtl_Stock();
--- What a bill line took of its PO line (p8pb_po_billedqty, with ELMEVEX_PO_Detail's BilledQty and IRBilledQty above).
-create or replace trigger p8pb_po_billedqty after insert or delete on Elmevex_PurchaseBill_Dtl
-    for each row execute function p8pb_po_billedqty();
+-- What a bill line took of its PO line (purchase_bill_po_billed_qty, with ELMEVEX_PO_Detail's BilledQty and IRBilledQty above).
+create or replace trigger purchase_bill_po_billed_qty after insert or delete on Elmevex_PurchaseBill_Dtl
+    for each row execute function purchase_bill_po_billed_qty();
 
 -- Item Receipt (FormPurchaseReceipt: POReceiptSave, ELMEVEX_POReceiptHelp, USP_PURCHASE_RECEIPT_RETRIVE_EDIT),
 -- Item Transfer To Warehouse (FormMaterialTransfer: BranchTransferSave, ELMEVEX_BranchTransferHelp) and
@@ -1598,16 +1598,16 @@ create table if not exists ELMEVEX_MaterialTransfer_Detail (
 );
 
 -- A new document (number 0) takes the next number of its company.
-create or replace trigger p8move_no before insert on ELMEVEX_PURCHASE_RECEIPT_HEADER for each row execute function next_code('PO_Receipt_No', 'Company_Id');
-create or replace trigger p8move_no before insert on ELMEVEX_BrachReturn_Header for each row execute function next_code('Mtr_No', 'Company_Id');
-create or replace trigger p8move_no before insert on ELMEVEX_MaterialTransfer_Header for each row execute function next_code('Tr_No', 'Company_Id');
+create or replace trigger goods_movement_no before insert on ELMEVEX_PURCHASE_RECEIPT_HEADER for each row execute function next_code('PO_Receipt_No', 'Company_Id');
+create or replace trigger goods_movement_no before insert on ELMEVEX_BrachReturn_Header for each row execute function next_code('Mtr_No', 'Company_Id');
+create or replace trigger goods_movement_no before insert on ELMEVEX_MaterialTransfer_Header for each row execute function next_code('Tr_No', 'Company_Id');
 
 -- Stock moves (see Stock above): each stored line writes its move into ELMEVEX_Inventory in the product's
 -- primary unit (1 item receipt: Inward into the receipt's warehouse, and a PO line's Update_Receipt_Quantity
 -- (ELMEVEX_PO_Detail) grows by what was received against it; 8 transfer: Outward from the source warehouse;
 -- 9 transfer receipt: Inward into the receiving warehouse, and the transfer line's ReceiptQty grows); a line removed
 -- (an edited or deleted document, db/ops hooks) takes its move with it.
-create or replace function p8move_stock() returns trigger language plpgsql as $$
+create or replace function goods_movement_stock() returns trigger language plpgsql as $$
 begin
     if tg_op = 'DELETE' then
         if tg_table_name = 'elmevex_purchase_receipt_detail' then
@@ -1641,9 +1641,9 @@ begin
     end if;
     return new;
 end $$;
-create or replace trigger p8move_stock after insert or delete on ELMEVEX_PURCHASE_RECEIPT_DETAIL for each row execute function p8move_stock();
-create or replace trigger p8move_stock after insert or delete on ELMEVEX_BrachReturn_Detail for each row execute function p8move_stock();
-create or replace trigger p8move_stock after insert or delete on ELMEVEX_MaterialTransfer_Detail for each row execute function p8move_stock();
+create or replace trigger goods_movement_stock after insert or delete on ELMEVEX_PURCHASE_RECEIPT_DETAIL for each row execute function goods_movement_stock();
+create or replace trigger goods_movement_stock after insert or delete on ELMEVEX_BrachReturn_Detail for each row execute function goods_movement_stock();
+create or replace trigger goods_movement_stock after insert or delete on ELMEVEX_MaterialTransfer_Detail for each row execute function goods_movement_stock();
 
 -- Purchase invoice "Receipt Against PO" (FormPurchaseBillNew: the receipt help offers a receipt while one of
 -- its lines has Act_Qty > BilledQty; USP_PURCHASE_RECEIPT_RETRIVE_EDIT_PB offers Act_Qty - IRUpdatedQty of a line). A
@@ -1652,7 +1652,7 @@ create or replace trigger p8move_stock after insert or delete on ELMEVEX_Materia
 -- bill line (an edited or deleted bill) takes it back. Its goods came with the receipt: no stock move (see
 -- Elmevex_PurchaseBill_Dtl_Stock).
 alter table ELMEVEX_PURCHASE_RECEIPT_DETAIL add column if not exists BilledQty numeric(18,4) default 0;
-create or replace function p8pb_ir_billed() returns trigger language plpgsql as $$
+create or replace function purchase_bill_item_receipt_billed() returns trigger language plpgsql as $$
 begin
     if tg_op <> 'INSERT' then
         update ELMEVEX_PURCHASE_RECEIPT_DETAIL set BilledQty = coalesce(BilledQty, 0) - coalesce(old.Act_Qty, 0),
@@ -1666,8 +1666,8 @@ begin
     end if;
     return null;
 end $$;
-create or replace trigger p8pb_ir_billed after insert or update or delete on Elmevex_PurchaseBill_Dtl
-    for each row execute function p8pb_ir_billed();
+create or replace trigger purchase_bill_item_receipt_billed after insert or update or delete on Elmevex_PurchaseBill_Dtl
+    for each row execute function purchase_bill_item_receipt_billed();
 
 -- Delivery Challan (FormDeliveryChellan: DeliveryChellanSave, DeliveryChellanDelete, ELMEVEX_DeliveryChellanHelp,
 -- print USP_Delivery_Challan_Details_Report) and its cancel screen (FormDeliveryChellanCancellation:
@@ -1762,7 +1762,7 @@ alter table TblConsigneeMaster add column if not exists Customer_Id bigint, add 
     add column if not exists Active citext;
 
 -- A new challan (number 0) takes the next number of its company and type; Prefix shows that number.
-create or replace function p8dc_next_no() returns trigger language plpgsql as $$
+create or replace function delivery_challan_next_no() returns trigger language plpgsql as $$
 begin
     if coalesce(new.Delivery_Chellan_No, 0) = 0 then
         new.Delivery_Chellan_No := (select coalesce(max(Delivery_Chellan_No), 0) + 1 from ELMEVEX_Delivery_Chellan_Header
@@ -1771,13 +1771,13 @@ begin
     if coalesce(new.Prefix, '') = '' then new.Prefix := new.Delivery_Chellan_No::text; end if;
     return new;
 end $$;
-drop trigger if exists p8dc_no on ELMEVEX_Delivery_Chellan_Header;
-create trigger p8dc_no before insert on ELMEVEX_Delivery_Chellan_Header for each row execute function p8dc_next_no();
+drop trigger if exists delivery_challan_no on ELMEVEX_Delivery_Chellan_Header;
+create trigger delivery_challan_no before insert on ELMEVEX_Delivery_Chellan_Header for each row execute function delivery_challan_next_no();
 
 -- Stock (see Stock above): each stored line takes its goods out of the challan's warehouse (code 2, Outward, in
 -- the primary unit) and counts as delivered on its sales order line; a line removed (edit, delete) takes both back.
 -- A cancelled challan's moves are removed by DeliveryChellanCancellation.
-create or replace function p8dc_stock() returns trigger language plpgsql as $$
+create or replace function delivery_challan_stock() returns trigger language plpgsql as $$
 begin
     if tg_op = 'DELETE' then
         delete from ELMEVEX_Inventory where TransType = 2 and TransId = old.Delivery_Chellan_Id and TransDetailId = old.Delivery_Chellan_Detail_Id;
@@ -1791,12 +1791,12 @@ begin
     update ELMEVEX_SalesOrder_Dtl set Update_DC_Qty = Update_DC_Qty + coalesce(new.Quantity, 0) where Order_Dtl_ID = new.Order_Dtl_ID;
     return new;
 end $$;
-drop trigger if exists p8dc_stock on ELMEVEX_Delivery_Chellan_Detail;
-create trigger p8dc_stock after insert or delete on ELMEVEX_Delivery_Chellan_Detail for each row execute function p8dc_stock();
+drop trigger if exists delivery_challan_stock on ELMEVEX_Delivery_Chellan_Detail;
+create trigger delivery_challan_stock after insert or delete on ELMEVEX_Delivery_Chellan_Detail for each row execute function delivery_challan_stock();
 
 -- The delivery challan's sales order help (ELMEVEX_DC_Order_NoHelp_Multi, FormDeliveryChellan.OrderNo_Help_Grid) filters
 -- the orders by PH.Closed, PH.APPROVED, PriOrder_Quantity > Update_DC_Qty and update_sales_bill_qty = 0: the names it
--- reads for the sales order's closing flag, approval, the line's primary quantity and what sales bills took (kept by p8sb_orderqty).
+-- reads for the sales order's closing flag, approval, the line's primary quantity and what sales bills took (kept by sales_bill_order_qty).
 alter table ELMEVEX_SalesOrder_Hdr add column if not exists Closed citext generated always as (coalesce(SOCancellation, 'N')) stored;
 alter table ELMEVEX_SalesOrder_Hdr add column if not exists APPROVED citext generated always as (coalesce(Approve, 'N')) stored;
 alter table ELMEVEX_SalesOrder_Dtl add column if not exists PriOrder_Quantity numeric(18,4)
@@ -1807,7 +1807,7 @@ alter table ELMEVEX_SalesOrder_Dtl add column if not exists update_sales_bill_qt
 -- line (FormSalesBill "From Sales Order" saves its id in Order_Dtl_ID and SO_Dtl_Id, as Usp_SOOrderStatusReport counts
 -- them) adds its primary quantity; a deleted line (SalesBillDelete, an edit's old lines) takes it back, as
 -- SalesBillCancellation does for a cancelled bill.
-create or replace function p8sb_orderqty() returns trigger language plpgsql as $$
+create or replace function sales_bill_order_qty() returns trigger language plpgsql as $$
 begin
     if tg_op = 'DELETE' then
         update ELMEVEX_SalesOrder_Dtl set Update_Inv_Qty = Update_Inv_Qty - coalesce(old.Pri_Qty, 0)
@@ -1820,8 +1820,8 @@ begin
       and not exists (select 1 from ELMEVEX_Sales_Bill_Header where Sales_Bill_Id = new.Sales_Bill_Id and Cancellation = 'Y');
     return new;
 end $$;
-drop trigger if exists p8sb_orderqty on ELMEVEX_Sales_Bill_Detail;
-create trigger p8sb_orderqty after insert or delete on ELMEVEX_Sales_Bill_Detail for each row execute function p8sb_orderqty();
+drop trigger if exists sales_bill_order_qty on ELMEVEX_Sales_Bill_Detail;
+create trigger sales_bill_order_qty after insert or delete on ELMEVEX_Sales_Bill_Detail for each row execute function sales_bill_order_qty();
 
 -- Bills and proformas made from delivery challans (invoice type "From Delivery Challan": the challan helps and
 -- USP_MultipleDeliveryChellan_Retrive_DC). What sales bills took of a challan line (SaleQty, in the primary unit): each line
@@ -1832,7 +1832,7 @@ create trigger p8sb_orderqty after insert or delete on ELMEVEX_Sales_Bill_Detail
 -- PF_Inv_Raised: a proforma line keeps the challan line (ProformaInvoiceSave; its edit and ProformaDelete drop lines).
 alter table ELMEVEX_Delivery_Chellan_Detail add column if not exists SI_Raised citext
     generated always as ((case when coalesce(SaleQty, 0) > 0 then 'Y' else 'N' end)::citext) stored;
-create or replace function p8sb_dcqty() returns trigger language plpgsql as $$
+create or replace function sales_bill_challan_qty() returns trigger language plpgsql as $$
 declare L record; Way integer := 1;
 begin
     if tg_op = 'DELETE' then L := old; Way := -1; else L := new; end if;
@@ -1842,9 +1842,9 @@ begin
       and not exists (select 1 from ELMEVEX_Sales_Bill_Header where Sales_Bill_Id = L.Sales_Bill_Id and Cancellation = 'Y');
     return null;
 end $$;
-drop trigger if exists p8sb_dcqty on ELMEVEX_Sales_Bill_Detail;
-create trigger p8sb_dcqty after insert or delete on ELMEVEX_Sales_Bill_Detail for each row execute function p8sb_dcqty();
-create or replace function p8sb_dccancel() returns trigger language plpgsql as $$
+drop trigger if exists sales_bill_challan_qty on ELMEVEX_Sales_Bill_Detail;
+create trigger sales_bill_challan_qty after insert or delete on ELMEVEX_Sales_Bill_Detail for each row execute function sales_bill_challan_qty();
+create or replace function sales_bill_cancel_challan_qty() returns trigger language plpgsql as $$
 declare Way integer := case when new.Cancellation = 'Y' then -1 else 1 end;
 begin
     update ELMEVEX_Delivery_Chellan_Detail as DD set SaleQty = coalesce(DD.SaleQty, 0) + Way * B.Qty,
@@ -1854,10 +1854,10 @@ begin
      where DD.Delivery_Chellan_Detail_Id = B.Delivery_Chellan_Detail_Id;
     return new;
 end $$;
-drop trigger if exists p8sb_dccancel on ELMEVEX_Sales_Bill_Header;
-create trigger p8sb_dccancel after update of Cancellation on ELMEVEX_Sales_Bill_Header for each row
-    when ((coalesce(old.Cancellation, 'N') = 'Y') <> (coalesce(new.Cancellation, 'N') = 'Y')) execute function p8sb_dccancel();
-create or replace function p8pi_dcraised() returns trigger language plpgsql as $$
+drop trigger if exists sales_bill_cancel_challan_qty on ELMEVEX_Sales_Bill_Header;
+create trigger sales_bill_cancel_challan_qty after update of Cancellation on ELMEVEX_Sales_Bill_Header for each row
+    when ((coalesce(old.Cancellation, 'N') = 'Y') <> (coalesce(new.Cancellation, 'N') = 'Y')) execute function sales_bill_cancel_challan_qty();
+create or replace function proforma_challan_raised() returns trigger language plpgsql as $$
 declare Dtl bigint := case when tg_op = 'DELETE' then old.Delivery_Chellan_Detail_Id else new.Delivery_Chellan_Detail_Id end;
 begin
     update ELMEVEX_Delivery_Chellan_Detail
@@ -1865,8 +1865,8 @@ begin
      where Delivery_Chellan_Detail_Id = Dtl;
     return null;
 end $$;
-drop trigger if exists p8pi_dcraised on ELMEVEX_ProformaInvoice_Detail;
-create trigger p8pi_dcraised after insert or delete on ELMEVEX_ProformaInvoice_Detail for each row execute function p8pi_dcraised();
+drop trigger if exists proforma_challan_raised on ELMEVEX_ProformaInvoice_Detail;
+create trigger proforma_challan_raised after insert or delete on ELMEVEX_ProformaInvoice_Detail for each row execute function proforma_challan_raised();
 
 -- Delivery Note Return Receipt (FormDeliveryReturnReceipt: DCReturnSave, DCReturnDelete,
 -- ELMEVEX_DCReturnDisplayHelp / ELMEVEX_DCReturnDisplaySearchHelp), Dispatch Advice (FormDispatchAdvice: DispatchSave,
@@ -1954,13 +1954,13 @@ create table if not exists ELMEVEX_DELIVERY_NFY_DETAIL (
 );
 
 -- A new document (number 0) takes the next number of its company.
-create or replace trigger p8disp_no before insert on ELMEVEX_DCReturn_Header for each row execute function next_code('DRR_No', 'Company_Id');
-create or replace trigger p8disp_no before insert on ELMEVEX_DISPATCH_ADC_HDR for each row execute function next_code('Dispatch_No', 'Company_Id');
-create or replace trigger p8disp_no before insert on ELMEVEX_DELIVERY_NFY_HEADER for each row execute function next_code('Dc_Nfy_No', 'Company_Id');
+create or replace trigger dispatch_document_no before insert on ELMEVEX_DCReturn_Header for each row execute function next_code('DRR_No', 'Company_Id');
+create or replace trigger dispatch_document_no before insert on ELMEVEX_DISPATCH_ADC_HDR for each row execute function next_code('Dispatch_No', 'Company_Id');
+create or replace trigger dispatch_document_no before insert on ELMEVEX_DELIVERY_NFY_HEADER for each row execute function next_code('Dc_Nfy_No', 'Company_Id');
 
 -- A stored return line brings its goods back (7 DC return: Inward into the note's warehouse; the note's quantities,
 -- and so the return's, are in the product's primary unit) and counts as returned on the note's line (ReturnQty); a removed line takes both back.
-create or replace function p8disp_return_stock() returns trigger language plpgsql as $$
+create or replace function delivery_challan_return_stock() returns trigger language plpgsql as $$
 begin
     if tg_op = 'DELETE' then
         delete from ELMEVEX_Inventory where TransType = 7 and TransId = old.DCReturn_Id and TransDetailId = old.DCReturn_Dtl_Id;
@@ -1976,11 +1976,11 @@ begin
      where Delivery_Chellan_Detail_Id = new.Delivery_Chellan_Detail_Id;
     return new;
 end $$;
-create or replace trigger p8disp_stock after insert or delete on ELMEVEX_DCReturn_Detail for each row execute function p8disp_return_stock();
+create or replace trigger delivery_challan_return_stock after insert or delete on ELMEVEX_DCReturn_Detail for each row execute function delivery_challan_return_stock();
 
 -- A dispatched note is no longer offered for dispatch (Dispatch 'Y'); a notified dispatch line carries its
 -- notification's id (DC_NFY_ID), so the dispatch helps leave it out.
-create or replace function p8disp_mark() returns trigger language plpgsql as $$
+create or replace function dispatch_notify_mark() returns trigger language plpgsql as $$
 begin
     if tg_table_name = 'elmevex_dispatch_adc_dtl' then
         update ELMEVEX_Delivery_Chellan_Header set Dispatch = case when tg_op = 'DELETE' then 'N' else 'Y' end
@@ -1991,8 +1991,8 @@ begin
     end if;
     return null;
 end $$;
-create or replace trigger p8disp_mark after insert or delete on ELMEVEX_DISPATCH_ADC_DTL for each row execute function p8disp_mark();
-create or replace trigger p8disp_mark after insert or delete on ELMEVEX_DELIVERY_NFY_DETAIL for each row execute function p8disp_mark();
+create or replace trigger dispatch_notify_mark after insert or delete on ELMEVEX_DISPATCH_ADC_DTL for each row execute function dispatch_notify_mark();
+create or replace trigger dispatch_notify_mark after insert or delete on ELMEVEX_DELIVERY_NFY_DETAIL for each row execute function dispatch_notify_mark();
 
 -- Accounts postings (the view reads the sales bill and purchase bill tables above).
 -- Journal voucher (FormJournal: JournalSave stores tbl_Journal_Hdr + tbl_Journal_Dtl; clsGblSearch.JournalHelp,
@@ -2180,7 +2180,7 @@ create table if not exists Elmevex_PaymentReq_Header (PaymentReq_Id bigint prima
 -- Postings (ELMEVEX_Acc_Posting): a receipt debits its cash/bank ledger and credits each
 -- customer ledger with what it set against; a payment debits the supplier and credits its cash/bank ledger. Rewritten
 -- whenever a voucher's rows change, dropped with the voucher.
-create or replace function a9rcpt_post(Kind text, Id bigint) returns void language plpgsql as $$
+create or replace function receipt_payment_post(Kind text, Id bigint) returns void language plpgsql as $$
 begin
     delete from ELMEVEX_Acc_Posting where VoucherType = Kind and VoucherId = Id;
     if Kind = 'RCT' then
@@ -2201,21 +2201,21 @@ begin
          where H.Bill_Payment_Id = Id and coalesce(X.Dr, 0) + coalesce(X.Cr, 0) <> 0;
     end if;
 end $$;
-create or replace function a9rcpt_post_row() returns trigger language plpgsql as $$
+create or replace function receipt_payment_post_row() returns trigger language plpgsql as $$
 declare R record := coalesce(new, old); Id bigint;
 begin
     Id := case when TG_ARGV[0] = 'RCT' then (to_jsonb(R) ->> 'payment_receipt_id')::bigint else (to_jsonb(R) ->> 'bill_payment_id')::bigint end;
-    perform a9rcpt_post(TG_ARGV[0], Id);
+    perform receipt_payment_post(TG_ARGV[0], Id);
     return null;
 end $$;
 create or replace trigger ELMEVEX_PAYMENT_RECEIPT_HEADER_Post after insert or update or delete on ELMEVEX_PAYMENT_RECEIPT_HEADER
-    for each row execute function a9rcpt_post_row('RCT');
+    for each row execute function receipt_payment_post_row('RCT');
 create or replace trigger ELMEVEX_Payment_Receipt_Detail_Post after insert or update or delete on ELMEVEX_Payment_Receipt_Detail
-    for each row execute function a9rcpt_post_row('RCT');
+    for each row execute function receipt_payment_post_row('RCT');
 create or replace trigger ELMEVEX_Bill_Payment_Header_Post after insert or update or delete on ELMEVEX_Bill_Payment_Header
-    for each row execute function a9rcpt_post_row('PAY');
+    for each row execute function receipt_payment_post_row('PAY');
 create or replace trigger ELMEVEX_Bill_Payment_Detail_Post after insert or update or delete on ELMEVEX_Bill_Payment_Detail
-    for each row execute function a9rcpt_post_row('PAY');
+    for each row execute function receipt_payment_post_row('PAY');
 
 -- Credit Note (FormMaterialReturnfromcustomer: ItemReturnFromCust, clsGblSearch.ItemReturnCustomer),
 -- Debit Note (FormMaterialReturn: SuppilerReturnSave / SuppilerReturnDelete, clsGblSearch.MartialRetSearchHead) and
@@ -2264,12 +2264,12 @@ create index if not exists ELMEVEX_MaterialReturn_Detail_Return_Id on ELMEVEX_Ma
 alter table Elmevex_PurchaseBill_Dtl add column if not exists ReturnQty numeric(18,4) default 0;
 
 -- Numbers: 0 from the form -> next of the company.
-create or replace trigger a9notes_no before insert on tbl_Item_return_customer_header for each row execute function next_code('Return_no', 'company_id');
-create or replace trigger a9notes_no before insert on ELMEVEX_MaterialReturn_Header for each row execute function next_code('Mr_No', 'Company_Id');
+create or replace trigger return_note_no before insert on tbl_Item_return_customer_header for each row execute function next_code('Return_no', 'company_id');
+create or replace trigger return_note_no before insert on ELMEVEX_MaterialReturn_Header for each row execute function next_code('Mr_No', 'Company_Id');
 
 -- The bill's party is credited / debited by the note: the sales bill's Update_Credit_Note_Amount and the purchase bill's
 -- Update_Debit_Note_Amount (what the receipts, payments, outstanding and the credit check read) follow the note's net amount.
-create or replace function a9notes_bill() returns trigger language plpgsql as $$
+create or replace function return_note_bill() returns trigger language plpgsql as $$
 begin
     if tg_table_name = 'tbl_item_return_customer_header' then
         if tg_op <> 'INSERT' then
@@ -2288,13 +2288,13 @@ begin
     end if;
     return null;
 end $$;
-create or replace trigger a9notes_bill after insert or update or delete on tbl_Item_return_customer_header for each row execute function a9notes_bill();
-create or replace trigger a9notes_bill after insert or update or delete on ELMEVEX_MaterialReturn_Header for each row execute function a9notes_bill();
+create or replace trigger return_note_bill after insert or update or delete on tbl_Item_return_customer_header for each row execute function return_note_bill();
+create or replace trigger return_note_bill after insert or update or delete on ELMEVEX_MaterialReturn_Header for each row execute function return_note_bill();
 
 -- Stock (see Stock above): a credit note line brings its goods back in (10, Inward), a debit note line sends them
 -- out (6, Outward), in the primary unit, in the note's warehouse; the bill line counts what came back
 -- (Sales_Bill_Detail.Sec_SoldQty, PurchaseBill_Dtl.ReturnQty). A removed line takes its move with it.
-create or replace function a9notes_stock() returns trigger language plpgsql as $$
+create or replace function return_note_stock() returns trigger language plpgsql as $$
 begin
     if tg_table_name = 'tbl_item_return_customer_detail' then
         if tg_op = 'DELETE' then
@@ -2323,15 +2323,15 @@ begin
     end if;
     return new;
 end $$;
-create or replace trigger a9notes_stock after insert or delete on tbl_Item_return_customer_detail for each row execute function a9notes_stock();
-create or replace trigger a9notes_stock after insert or delete on ELMEVEX_MaterialReturn_Detail for each row execute function a9notes_stock();
+create or replace trigger return_note_stock after insert or delete on tbl_Item_return_customer_detail for each row execute function return_note_stock();
+create or replace trigger return_note_stock after insert or delete on ELMEVEX_MaterialReturn_Detail for each row execute function return_note_stock();
 
 -- Postings (ELMEVEX_Acc_Posting, read through View_Acc_Ledger), the reverse of the bill's:
 -- credit note (CN): customer Cr the net amount; the tax ledgers (ELMEVEX_TAX_MST.LedgerId of the first line's TaxId,
 -- SGSTId, IGSTId) Dr the CGST, SGST and IGST amounts; the sales bill's sales ledger (AccLedgerId, 0 when none) Dr the rest.
 -- Debit note (DN): supplier Dr the net amount; the tax ledgers Cr; the first 'Purchase Accounts' ledger Cr the rest.
 -- Written when the save commits (deferred, so the lines are stored), again on each edit, gone with the note.
-create or replace function a9notes_post() returns trigger language plpgsql as $$
+create or replace function return_note_post() returns trigger language plpgsql as $$
 declare
     cn boolean := tg_table_name = 'tbl_item_return_customer_header';
     vt citext := case when cn then 'CN' else 'DN' end;
@@ -2373,12 +2373,12 @@ begin
     end if;
     return null;
 end $$;
-drop trigger if exists a9notes_post on tbl_Item_return_customer_header;
-create constraint trigger a9notes_post after insert or update or delete on tbl_Item_return_customer_header
-    deferrable initially deferred for each row execute function a9notes_post();
-drop trigger if exists a9notes_post on ELMEVEX_MaterialReturn_Header;
-create constraint trigger a9notes_post after insert or update or delete on ELMEVEX_MaterialReturn_Header
-    deferrable initially deferred for each row execute function a9notes_post();
+drop trigger if exists return_note_post on tbl_Item_return_customer_header;
+create constraint trigger return_note_post after insert or update or delete on tbl_Item_return_customer_header
+    deferrable initially deferred for each row execute function return_note_post();
+drop trigger if exists return_note_post on ELMEVEX_MaterialReturn_Header;
+create constraint trigger return_note_post after insert or update or delete on ELMEVEX_MaterialReturn_Header
+    deferrable initially deferred for each row execute function return_note_post();
 
 -- Payment request (FormPaymentRequest, PaymentReqSave) and its approval (FormPaymentApproval),
 -- credit/debit note approval columns (FormCreditNoteApproval, FormDebitNoteApproval).
@@ -2449,7 +2449,7 @@ create or replace trigger ELMEVEX_DEBIT_NOTE_HEADER_No before insert on ELMEVEX_
 -- (what receipts, payments and the outstanding read) follow them; the postings (ELMEVEX_Acc_Posting) are
 -- rewritten: credit note 'CNA' = the bill's sales ledger (AccLedgerId) Dr, customer Cr; debit note 'DNA' = supplier Dr,
 -- the first ledger of group 'Purchase Accounts' Cr (0 when none), as the bills post.
-create or replace function a9misc_post(Kind text, Id bigint) returns void language plpgsql as $$
+create or replace function credit_debit_note_post(Kind text, Id bigint) returns void language plpgsql as $$
 begin
     delete from ELMEVEX_Acc_Posting where VoucherType = Kind and VoucherId = Id;
     if Kind = 'CNA' then
@@ -2474,37 +2474,37 @@ begin
          where H.Debit_Note_Id = Id and coalesce(X.Dr, 0) + coalesce(X.Cr, 0) <> 0;
     end if;
 end $$;
-create or replace function a9misc_note_row() returns trigger language plpgsql as $$
+create or replace function credit_debit_note_row() returns trigger language plpgsql as $$
 begin
     if tg_table_name = 'elmevex_credit_note_detail' then
         if tg_op <> 'INSERT' then
             update ELMEVEX_Sales_Bill_Header set Update_Credit_Note_Amount = Update_Credit_Note_Amount - coalesce(old.Credit_Note_Amount, 0) where Sales_Bill_Id = old.Sales_Bill_Id;
-            perform a9misc_post('CNA', old.Credit_Note_Id);
+            perform credit_debit_note_post('CNA', old.Credit_Note_Id);
         end if;
         if tg_op <> 'DELETE' then
             update ELMEVEX_Sales_Bill_Header set Update_Credit_Note_Amount = Update_Credit_Note_Amount + coalesce(new.Credit_Note_Amount, 0) where Sales_Bill_Id = new.Sales_Bill_Id;
-            perform a9misc_post('CNA', new.Credit_Note_Id);
+            perform credit_debit_note_post('CNA', new.Credit_Note_Id);
         end if;
     elsif tg_table_name = 'elmevex_debit_note_detail' then
         if tg_op <> 'INSERT' then
             update Elmevex_PurchaseBill_Hdr set Update_Debit_Note_Amount = coalesce(Update_Debit_Note_Amount, 0) - coalesce(old.Debit_Note_Amount, 0) where PurId = old.PurId;
-            perform a9misc_post('DNA', old.Debit_Note_Id);
+            perform credit_debit_note_post('DNA', old.Debit_Note_Id);
         end if;
         if tg_op <> 'DELETE' then
             update Elmevex_PurchaseBill_Hdr set Update_Debit_Note_Amount = coalesce(Update_Debit_Note_Amount, 0) + coalesce(new.Debit_Note_Amount, 0) where PurId = new.PurId;
-            perform a9misc_post('DNA', new.Debit_Note_Id);
+            perform credit_debit_note_post('DNA', new.Debit_Note_Id);
         end if;
     elsif tg_table_name = 'elmevex_credit_note_header' then
-        perform a9misc_post('CNA', coalesce(new.Credit_Note_Id, old.Credit_Note_Id));
+        perform credit_debit_note_post('CNA', coalesce(new.Credit_Note_Id, old.Credit_Note_Id));
     else
-        perform a9misc_post('DNA', coalesce(new.Debit_Note_Id, old.Debit_Note_Id));
+        perform credit_debit_note_post('DNA', coalesce(new.Debit_Note_Id, old.Debit_Note_Id));
     end if;
     return null;
 end $$;
-create or replace trigger a9misc_post after insert or update or delete on ELMEVEX_CREDIT_NOTE_DETAIL for each row execute function a9misc_note_row();
-create or replace trigger a9misc_post after insert or update or delete on ELMEVEX_DEBIT_NOTE_DETAIL for each row execute function a9misc_note_row();
-create or replace trigger a9misc_post after update or delete on ELMEVEX_CREDIT_NOTE_HEADER for each row execute function a9misc_note_row();
-create or replace trigger a9misc_post after update or delete on ELMEVEX_DEBIT_NOTE_HEADER for each row execute function a9misc_note_row();
+create or replace trigger credit_debit_note_post after insert or update or delete on ELMEVEX_CREDIT_NOTE_DETAIL for each row execute function credit_debit_note_row();
+create or replace trigger credit_debit_note_post after insert or update or delete on ELMEVEX_DEBIT_NOTE_DETAIL for each row execute function credit_debit_note_row();
+create or replace trigger credit_debit_note_post after update or delete on ELMEVEX_CREDIT_NOTE_HEADER for each row execute function credit_debit_note_row();
+create or replace trigger credit_debit_note_post after update or delete on ELMEVEX_DEBIT_NOTE_HEADER for each row execute function credit_debit_note_row();
 
 -- Bank reconciliation: the date the bank cleared a receipt's / payment's cheque (empty = not yet reconciled).
 alter table ELMEVEX_PAYMENT_RECEIPT_HEADER add column if not exists Bank_Date timestamp;
@@ -2674,7 +2674,7 @@ create table if not exists DCEwbDtls (
 
 -- A second answer for the same document (the e-way bill after the e-invoice) completes its row; an e-way bill
 -- number marks a challan's header e-way billed.
-create or replace function g10eway_merge() returns trigger language plpgsql as $$
+create or replace function eway_bill_merge() returns trigger language plpgsql as $$
 begin
     new.InvType := coalesce(nullif(new.InvType, ''), 'INV');
     if coalesce(new.EwbNo, '') <> '' and new.InvType = 'DC' then
@@ -2694,18 +2694,18 @@ begin
     return null;
 end $$;
 create or replace trigger TBL_SALES_E_Invoice_E_WAY_Merge before insert on TBL_SALES_E_Invoice_E_WAY
-    for each row execute function g10eway_merge();
+    for each row execute function eway_bill_merge();
 
 -- The helps read AckNo, Irn, EwbNo, EwbDt and EwbValidTill as text: a document's new row holds '' for those not given
 -- (this trigger runs after the merge trigger, so only for rows that are really inserted).
-create or replace function g10ewb_text() returns trigger language plpgsql as $$
+create or replace function eway_bill_empty_text() returns trigger language plpgsql as $$
 begin
     new.AckNo := coalesce(new.AckNo, ''); new.Irn := coalesce(new.Irn, ''); new.EwbNo := coalesce(new.EwbNo, '');
     new.EwbDt := coalesce(new.EwbDt, ''); new.EwbValidTill := coalesce(new.EwbValidTill, '');
     return new;
 end $$;
 create or replace trigger TBL_SALES_E_Invoice_E_WAY_Text before insert on TBL_SALES_E_Invoice_E_WAY
-    for each row execute function g10ewb_text();
+    for each row execute function eway_bill_empty_text();
 
 -- A sales bill's answer, once it brings an IRN (a successful one), marks the bill e-invoiced; once it brings an e-way bill
 -- number, e-way billed.
@@ -2724,14 +2724,14 @@ create or replace trigger TBL_SALES_E_Invoice_E_WAY_Status after insert or updat
     for each row execute function TBL_SALES_E_Invoice_E_WAY_Status();
 
 -- A new sales bill gets its (empty) answers row: the e-way helps join it (inner join), the bill helps read its CancelStatus.
-create or replace function g10einv_bill_state() returns trigger language plpgsql as $$
+create or replace function sales_bill_einvoice_row() returns trigger language plpgsql as $$
 begin
     insert into TBL_SALES_E_Invoice_E_WAY (SalesBillId, InvType) select new.Sales_Bill_Id, 'INV'
         where not exists (select 1 from TBL_SALES_E_Invoice_E_WAY where SalesBillId = new.Sales_Bill_Id and InvType = 'INV');
     return new;
 end $$;
 create or replace trigger ELMEVEX_Sales_Bill_Header_EInv after insert on ELMEVEX_Sales_Bill_Header
-    for each row execute function g10einv_bill_state();
+    for each row execute function sales_bill_einvoice_row();
 
 -- The e-way bill limits execGSTAmountIGSTAmount leaves for the e-way helps: the company's state code, the bill
 -- value from which an e-way bill is needed within the state (GST) and between states (IGST).
@@ -3041,14 +3041,14 @@ create table if not exists ELMEVEX_CRM_SCHEDULE (
 alter table ELMEVEX_DEBIT_NOTE_HEADER add column if not exists DN_Einvoice_Staus citext default 'N',
     add column if not exists Cancellation citext default 'N';
 -- A debit note's answer that brings an IRN (a successful one) marks the debit note e-invoiced.
-create or replace function g10dn_status() returns trigger language plpgsql as $$
+create or replace function debit_note_einvoice_status() returns trigger language plpgsql as $$
 begin
     update ELMEVEX_DEBIT_NOTE_HEADER set DN_Einvoice_Staus = 'Y' where Debit_Note_Id = new.SalesBillId;
     return null;
 end $$;
 create or replace trigger TBL_SALES_E_Invoice_E_WAY_DN after insert or update on TBL_SALES_E_Invoice_E_WAY for each row
     when (new.InvType = 'DBN' and coalesce(new.Irn, '') <> '' and coalesce(new.Optype, 'Success') = 'Success')
-    execute function g10dn_status();
+    execute function debit_note_einvoice_status();
 
 -- Report Scheduler schedules (frmReportScheduler, ReportSchedularSave).
 create table if not exists ELMEVEX_Report_Schedular (Schedule_Id bigint primary key, Report_Name citext, Frequency citext,

@@ -1,7 +1,7 @@
 ' Purchase > Purchase Invoice, "Against PO" (FormPurchaseBillNew): a purchase order saved through Purchase > Purchase Order
 ' is picked by the PO help of the bill's PO cell (clsGblSearch.ELMEVEX_ReceiptMultiPO_Help, its lines while IRBilledQty = 0
 ' and Order_Quantity > BilledQty), its open lines come in through USP_PO_Retrive_PB, and the saved bill raises the PO
-' lines' BilledQty (the p8pb_po triggers); the goods come into stock once, with the bill. The billed order is then no
+' lines' BilledQty (trigger purchase_bill_po_billed_qty); the goods come into stock once, with the bill. The billed order is then no
 ' longer changed or deleted on its screen (POSave, PODelete).
 Imports System.Threading
 

@@ -1,4 +1,4 @@
 -- CreditNoteSave hook (FormPayment, credit note (A)): an edited note sends all its bill lines again, so the ones stored
--- before are dropped when its header comes (their bill amounts and postings go back, see a9misc_note_row).
+-- before are dropped when its header comes (their bill amounts and postings go back, see credit_debit_note_row).
 delete from ELMEVEX_CREDIT_NOTE_DETAIL
 where lower(@TableName::text) = 'elmevex_credit_note_header' and lower(@OpType::text) = 'edit' and Credit_Note_Id = @Credit_Note_Id::bigint;

@@ -1,6 +1,6 @@
 -- SalesBillCancellation (FormSalesBillCancellation.Save): sets the bill's Cancellation flag ("Y" cancels it; the
 -- reports, GST returns and helps skip such bills) and gives its goods, and the quantities of the sales order lines it was
--- made from (p8sb_orderqty), back, as its delete does. The form takes an empty answer as done.
+-- made from (sales_bill_order_qty), back, as its delete does. The form takes an empty answer as done.
 update ELMEVEX_SalesOrder_Dtl as SD set Update_Inv_Qty = SD.Update_Inv_Qty - B.Qty
   from (select OD.Order_Dtl_ID, sum(coalesce(D.Pri_Qty, 0)) as Qty
           from ELMEVEX_Sales_Bill_Detail as D inner join ELMEVEX_Sales_Bill_Header as H on H.Sales_Bill_Id = D.Sales_Bill_Id

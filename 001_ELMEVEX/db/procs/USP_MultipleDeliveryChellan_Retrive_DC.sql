@@ -4,7 +4,7 @@
 -- the proforma's " and DC.SalesInv_Id = 0 and PF_Inv_Raised='N'"); SalesInv_Id is the sales bill (not cancelled) that
 -- took of the line, else 0. Quantity, Rate and ConQty are the line's in the secondary unit and its factor (the bill
 -- divides by it for the primary), BalQty and AlreadyBilledQty what is still to bill and what bills took (SaleQty, kept by
--- p8sb_dcqty) in the unit the challan was made in (Act_*), with its rate; the tax is the product's.
+-- sales_bill_challan_qty) in the unit the challan was made in (Act_*), with its rate; the tax is the product's.
 select DC.Delivery_Chellan_Id, DC.Delivery_Chellan_No, DC.Delivery_Chellan_Detail_Id, isnull(DC.Branch_Id, 0) as Branch_Id,
        isnull(DC.Order_Ref_Num, '') as Order_Ref_Num, coalesce(DC.Order_Ref_date, DC.Delivery_Chellan_Date) as DNOrder_Ref_date,
        isnull(DC.Order_Id, 0) as Order_Id, isnull(SO.prefix_order_no, '') as Order_No,
