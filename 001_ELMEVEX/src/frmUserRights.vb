@@ -26,20 +26,20 @@ Public Class frmUserRights
     Private Const Save As Integer = 11
 
     ''' <summary>
-    ''' ck and bk are counters shared by IsAllVisible and IsAllChecked: bk counts every node
-    ''' visited, ck the visible or checked ones. They are form-level and add up across calls, so
+    ''' MarkedCount and NodeCount are counters shared by IsAllVisible and IsAllChecked: NodeCount counts every node
+    ''' visited, MarkedCount the visible or checked ones. They are form-level and add up across calls, so
     ''' callers reset both to 0 first.
     ''' </summary>
-    Dim ck As Long = 0
-    Dim bk As Long = 0
+    Dim MarkedCount As Long = 0
+    Dim NodeCount As Long = 0
     Dim BC
     ''' <summary>
     ''' Set by RecursiveSearch when a match is found and reset by SearchMenu before each search; it
     ''' stops the rest of the walk.
     ''' </summary>
     Dim bfound As Boolean = False
-    '---- cup is True while the form itself updates the Enable All / Make All Visible check boxes
-    Dim cup As Boolean = False
+    '---- SettingAllBoxes is True while the form itself updates the Enable All / Make All Visible check boxes
+    Dim SettingAllBoxes As Boolean = False
 
     Public Sub New()
         MyBase.New()
@@ -237,12 +237,12 @@ Public Class frmUserRights
     ' Function	: RecursiveIsAllVisible
     '----------------------------------------------------
     Public Function RecursiveIsAllVisible(ByVal Node As TreeNode, ByRef State As System.Windows.Forms.CheckState)
-        ' Example: with 5 nodes and 3 visible, bk ends at 5 and ck at 3, so IsAllVisible returns
+        ' Example: with 5 nodes and 3 visible, NodeCount ends at 5 and MarkedCount at 3, so IsAllVisible returns
         ' Indeterminate.
-        bk += 1
+        NodeCount += 1
         If Node.ImageIndex = VisibleIndex Then
             If State = CheckState.Indeterminate Then Exit Function
-            ck += 1
+            MarkedCount += 1
             State = CheckState.Checked
         End If
         Dim n As TreeNode
@@ -261,10 +261,10 @@ Public Class frmUserRights
         For Each n In Tree.Nodes
             RecursiveIsAllVisible(n, State)
         Next
-        ' On an empty tree ck and bk are both 0, and this first test returns Checked.
-        If ck = bk Then
+        ' On an empty tree MarkedCount and NodeCount are both 0, and this first test returns Checked.
+        If MarkedCount = NodeCount Then
             Return CheckState.Checked
-        ElseIf ck = 0 Then
+        ElseIf MarkedCount = 0 Then
             Return CheckState.Unchecked
         End If
         Return CheckState.Indeterminate
@@ -324,13 +324,13 @@ Public Class frmUserRights
         Next
         ' Reset Busy
         Busy = False
-        ' cup stops cbVisAll_CheckedChanged from pushing the worked-out state back onto every
+        ' SettingAllBoxes stops cbVisAll_CheckedChanged from pushing the worked-out state back onto every
         ' node.
-        cup = True
-        bk = 0
-        ck = 0
+        SettingAllBoxes = True
+        NodeCount = 0
+        MarkedCount = 0
         cbVisAll.CheckState = IsAllVisible(tv1)
-        cup = False
+        SettingAllBoxes = False
 
         tmp.Expand()
     End Sub
@@ -443,11 +443,11 @@ Public Class frmUserRights
             tmp.ImageIndex = NotVisibleIndex
             tmp.SelectedImageIndex = NotVisibleIndex
         End If
-        cup = True
-        bk = 0
-        ck = 0
+        SettingAllBoxes = True
+        NodeCount = 0
+        MarkedCount = 0
         cbVisAll.CheckState = IsAllVisible(tv1)
-        cup = False
+        SettingAllBoxes = False
     End Sub
     '-------------------------------------------------
     ' Function	: mnuEnable_Click
@@ -498,11 +498,11 @@ Public Class frmUserRights
             Auth.LoadMenuItemsToTree(Form, tv1)
 
             tv1.ExpandAll()
-            cup = True
-            bk = 0
-            ck = 0
+            SettingAllBoxes = True
+            NodeCount = 0
+            MarkedCount = 0
             cbVisAll.CheckState = IsAllVisible(tv1)
-            cup = False
+            SettingAllBoxes = False
         End If
     End Sub
 
@@ -555,9 +555,9 @@ Public Class frmUserRights
     ' Function	: cbEnbALl_CheckedChanged
     '----------------------------------------------------
     Private Sub cbEnbALl_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cbEnbALl.CheckedChanged
-        ' cup is True while tv1_AfterCheck updates this box. Without this guard, that update would
+        ' SettingAllBoxes is True while tv1_AfterCheck updates this box. Without this guard, that update would
         ' enable or disable every node.
-        If cup Then Exit Sub
+        If SettingAllBoxes Then Exit Sub
         If cbEnbALl.CheckState = CheckState.Indeterminate Then Exit Sub
         EnableAllNode(tv1, cbEnbALl.Checked)
     End Sub
@@ -568,7 +568,7 @@ Public Class frmUserRights
     Private Sub cbVisAll_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cbVisAll.CheckedChanged
         ' Same guard as cbEnbALl: an update made by the form must not reset the image of every
         ' node.
-        If cup Then Exit Sub
+        If SettingAllBoxes Then Exit Sub
         If cbVisAll.CheckState = CheckState.Indeterminate Then Exit Sub
         Dim a As Integer
         If cbVisAll.Checked Then a = VisibleIndex Else a = NotVisibleIndex
@@ -584,12 +584,12 @@ Public Class frmUserRights
     ' Function	: RecursiveIsAllChecked
     '----------------------------------------------------
     Public Function RecursiveIsAllChecked(ByVal Node As TreeNode, ByRef State As System.Windows.Forms.CheckState)
-        bk += 1
+        NodeCount += 1
         ' Counts nodes the same way as RecursiveIsAllVisible, but uses the check box (Enable)
         ' instead of the image.
         If Node.Checked Then
             If State = CheckState.Indeterminate Then Exit Function
-            ck += 1
+            MarkedCount += 1
             State = CheckState.Checked
         End If
         Dim n As TreeNode
@@ -608,9 +608,9 @@ Public Class frmUserRights
         For Each n In Tree.Nodes
             RecursiveIsAllChecked(n, State)
         Next
-        If ck = bk Then
+        If MarkedCount = NodeCount Then
             Return CheckState.Checked
-        ElseIf ck = 0 Then
+        ElseIf MarkedCount = 0 Then
             Return CheckState.Unchecked
         End If
         Return CheckState.Indeterminate
@@ -706,8 +706,8 @@ Public Class frmUserRights
     ' Function	: tv1_AfterCheck
     '----------------------------------------------------
     Private Sub tv1_AfterCheck(ByVal sender As System.Object, ByVal e As System.Windows.Forms.TreeViewEventArgs) Handles tv1.AfterCheck
-        ' cup keeps cbEnbALl_CheckedChanged from acting on the state set below.
-        cup = True
+        ' SettingAllBoxes keeps cbEnbALl_CheckedChanged from acting on the state set below.
+        SettingAllBoxes = True
         Dim Busy As Boolean
         If Busy Then Exit Sub
         '   Set all Childs and all subchilds of Node to Checked.
@@ -720,10 +720,10 @@ Public Class frmUserRights
         Next
         ' Reset Busy
         Busy = False
-        bk = 0
-        ck = 0
+        NodeCount = 0
+        MarkedCount = 0
         cbEnbALl.CheckState = IsAllChecked(tv1)
-        cup = False
+        SettingAllBoxes = False
     End Sub
 
 #End Region

@@ -28,11 +28,11 @@ Public Class frmUserShortcuts
     Dim Parent As String
 
     Dim IntSLNo As Integer = 0
-    Dim ck As Long = 0
-    Dim bk As Long = 0
+    Dim MarkedCount As Long = 0
+    Dim NodeCount As Long = 0
     Dim BC As Object
     Dim bfound As Boolean = False
-    Dim cup As Boolean = False
+    Dim SettingAllBoxes As Boolean = False
 
     Private Sub PrintRecursive(ByVal n As TreeNode, ByVal DT As DataTable, ByVal Userid As Integer)
 
@@ -171,15 +171,15 @@ Public Class frmUserShortcuts
     End Sub
 
     ''' <summary>
-    ''' bk counts every node visited and ck counts the visible ones, both as shared fields. Callers
-    ''' must zero them first. For example, 5 nodes with 3 visible gives ck=3, bk=5, and IsAllVisible
+    ''' NodeCount counts every node visited and MarkedCount counts the visible ones, both as shared fields. Callers
+    ''' must zero them first. For example, 5 nodes with 3 visible gives MarkedCount=3, NodeCount=5, and IsAllVisible
     ''' returns Indeterminate.
     ''' </summary>
     Public Function RecursiveIsAllVisible(ByVal Node As TreeNode, ByRef State As CheckState)
-        bk += 1
+        NodeCount += 1
         If Node.ImageIndex = VisibleIndex Then
             If State = CheckState.Indeterminate Then Exit Function
-            ck += 1
+            MarkedCount += 1
             State = CheckState.Checked
         End If
 
@@ -192,9 +192,9 @@ Public Class frmUserShortcuts
         For Each Node As TreeNode In Tree.Nodes
             RecursiveIsAllVisible(Node, State)
         Next
-        If ck = bk Then
+        If MarkedCount = NodeCount Then
             Return CheckState.Checked
-        ElseIf ck = 0 Then
+        ElseIf MarkedCount = 0 Then
             Return CheckState.Unchecked
         Else
             Return CheckState.Indeterminate
@@ -237,12 +237,12 @@ Public Class frmUserShortcuts
         Next
         IsVis = False
 
-        ' cup makes the cbVisAll and cbEnbALl CheckedChanged handlers return. Without it, showing
+        ' SettingAllBoxes makes the cbVisAll and cbEnbALl CheckedChanged handlers return. Without it, showing
         ' the computed state would re-apply it to every node in the tree.
-        cup = True
-        bk = 0 : ck = 0
+        SettingAllBoxes = True
+        NodeCount = 0 : MarkedCount = 0
         cbVisAll.CheckState = IsAllVisible(tv1)
-        cup = False
+        SettingAllBoxes = False
 
         SelNode.Expand()
 
@@ -348,11 +348,11 @@ Public Class frmUserShortcuts
             SelNode.ImageIndex = NotVisibleIndex
             SelNode.SelectedImageIndex = NotVisibleIndex
         End If
-        cup = True
-        bk = 0
-        ck = 0
+        SettingAllBoxes = True
+        NodeCount = 0
+        MarkedCount = 0
         cbVisAll.CheckState = IsAllVisible(tv1)
-        cup = False
+        SettingAllBoxes = False
     End Sub
 
     Private Sub mnuEnable_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuEnable.Click
@@ -392,11 +392,11 @@ Public Class frmUserShortcuts
             Auth.Filter(mdi, Ds, VisibleIndex, 0)
             Auth.LoadMenuItemsToTree(mdi, tv1)
             tv1.ExpandAll()
-            cup = True
-            bk = 0
-            ck = 0
+            SettingAllBoxes = True
+            NodeCount = 0
+            MarkedCount = 0
             cbVisAll.CheckState = IsAllVisible(tv1)
-            cup = False
+            SettingAllBoxes = False
         End If
 
     End Sub
@@ -431,23 +431,23 @@ Public Class frmUserShortcuts
         End If
     End Sub
     Private Sub cbEnbALl_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cbEnbALl.CheckedChanged
-        If cup = True Then Exit Sub
+        If SettingAllBoxes = True Then Exit Sub
         If cbEnbALl.CheckState = CheckState.Indeterminate Then Exit Sub
         EnableAllNode(tv1, cbEnbALl.Checked)
     End Sub
 
     Private Sub cbVisAll_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cbVisAll.CheckedChanged
-        If cup = True Then Exit Sub
+        If SettingAllBoxes = True Then Exit Sub
         If cbVisAll.CheckState = CheckState.Indeterminate Then Exit Sub
         Dim Index As Integer = 0
         If cbVisAll.Checked = True Then Index = VisibleIndex
         SetImageIndexAllNode(tv1, Index)
     End Sub
     Public Function RecursiveIsAllChecked(ByVal Node As TreeNode, ByRef State As CheckState)
-        bk += 1
+        NodeCount += 1
         If Node.Checked = True Then
             If State = CheckState.Indeterminate Then Exit Function
-            ck += 1
+            MarkedCount += 1
             State = CheckState.Checked
         End If
 
@@ -456,7 +456,7 @@ Public Class frmUserShortcuts
         Next
     End Function
     ''' <summary>
-    ''' Same counting as IsAllVisible, but over node Checked states, and bk and ck must be zeroed
+    ''' Same counting as IsAllVisible, but over node Checked states, and NodeCount and MarkedCount must be zeroed
     ''' first.
     ''' </summary>
     Public Function IsAllChecked(ByVal Tree As TreeView) As CheckState
@@ -464,9 +464,9 @@ Public Class frmUserShortcuts
         For Each Node As TreeNode In Tree.Nodes
             RecursiveIsAllChecked(Node, State)
         Next
-        If ck = bk Then
+        If MarkedCount = NodeCount Then
             Return CheckState.Checked
-        ElseIf ck = 0 Then
+        ElseIf MarkedCount = 0 Then
             Return CheckState.Unchecked
         Else
             Return CheckState.Indeterminate
@@ -555,7 +555,7 @@ Public Class frmUserShortcuts
     ''' unchecking a node reaches every descendant, not just its direct children.
     ''' </summary>
     Private Sub tv1_AfterCheck(ByVal sender As Object, ByVal e As System.Windows.Forms.TreeViewEventArgs) Handles tv1.AfterCheck
-        cup = True
+        SettingAllBoxes = True
         Dim Chg As Boolean
         If Chg = True Then Exit Sub
         For Each Nos As TreeNode In e.Node.Nodes
@@ -563,10 +563,10 @@ Public Class frmUserShortcuts
             Nos.Checked = e.Node.Checked
         Next
         Chg = False
-        bk = 0
-        ck = 0
+        NodeCount = 0
+        MarkedCount = 0
         cbEnbALl.CheckState = IsAllChecked(tv1)
-        cup = False
+        SettingAllBoxes = False
     End Sub
     Public Function RecursiveSearch(ByVal Node As TreeNode)
         ' This is a case-insensitive substring match. An empty search box therefore matches the
