@@ -1534,10 +1534,10 @@ Public Class FrmDisplayShortcuts
 
     End Function
 #End Region
-    Public Function FindForm(ByVal frmName As String, ByVal rent As Form) As Form
+    Public Function FindForm(ByVal frmName As String, ByVal frmParent As Form) As Form
         Dim result As Form = Nothing
-        If rent.HasChildren = True Then
-            For Each frm As Form In rent.MdiChildren
+        If frmParent.HasChildren = True Then
+            For Each frm As Form In frmParent.MdiChildren
                 If frm.Name = frmName Then
                     result = frm
 

@@ -483,11 +483,11 @@ Public Class frmUserShortcuts
     ''' <summary>
     ''' Returns the last MDI child with that name, or Nothing when there is none.
     ''' </summary>
-    Public Function FindForm(ByVal frmName As String, ByVal rent As Form) As Form
+    Public Function FindForm(ByVal frmName As String, ByVal frmParent As Form) As Form
         Dim mdichild As Form
         FindForm = Nothing
-        If rent.HasChildren Then
-            For Each mdichild In rent.MdiChildren
+        If frmParent.HasChildren Then
+            For Each mdichild In frmParent.MdiChildren
                 If mdichild.Name = frmName Then FindForm = mdichild
             Next
         Else

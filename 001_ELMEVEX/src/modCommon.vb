@@ -210,11 +210,11 @@ Public Module modCommon
     ''' HasChildren tests child controls. When there are none, the result is Nothing without looking
     ''' at MdiChildren.
     ''' </summary>
-    Public Function FindForm(ByVal frmName As String, ByVal rent As Form) As Form
+    Public Function FindForm(ByVal frmName As String, ByVal frmParent As Form) As Form
         Dim frm As Form
         Dim frmChld As Form = Nothing
-        If rent.HasChildren Then
-            For Each frm In rent.MdiChildren
+        If frmParent.HasChildren Then
+            For Each frm In frmParent.MdiChildren
                 ' The loop does not stop at a match, so when several children share frmName the
                 ' last one in MdiChildren is returned.
                 If frm.Name = frmName Then
