@@ -571,18 +571,18 @@ Partial Public Class MdiMain
     End Sub
 
     Private Sub MaterialReceivedToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
-        Dim objFormPurchaseRequestForm As New FormPurchaseReceipt
+        Dim objFormPurchaseReceipt As New FormPurchaseReceipt
 
-        objFormPurchaseRequestForm.MdiParent = Me
-        objFormPurchaseRequestForm.tbrGeneral.ImageList = imgIcon
-        objFormPurchaseRequestForm.Show()
+        objFormPurchaseReceipt.MdiParent = Me
+        objFormPurchaseReceipt.tbrGeneral.ImageList = imgIcon
+        objFormPurchaseReceipt.Show()
     End Sub
 
     Private Sub PaymentToPartyToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
-        Dim objFormCurrencyRpt As New FormBillPayment
-        objFormCurrencyRpt.MdiParent = Me
-        objFormCurrencyRpt.tbrGeneral.ImageList = imgIcon
-        objFormCurrencyRpt.Show()
+        Dim objFormBillPayment As New FormBillPayment
+        objFormBillPayment.MdiParent = Me
+        objFormBillPayment.tbrGeneral.ImageList = imgIcon
+        objFormBillPayment.Show()
     End Sub
 
     Private Sub DebitNoteToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
