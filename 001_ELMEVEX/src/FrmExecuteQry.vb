@@ -77,8 +77,8 @@ Public Class FrmExecuteQry
                 ElseIf (UCase(Mid(lsCmdSql, 1, lngFirstSpace - 1)) = "CREATE" Or UCase(Mid(lsCmdSql, 1, lngFirstSpace - 1)) = "DROP" Or UCase(Mid(lsCmdSql, 1, lngFirstSpace - 1)) = "ALTER") Then
                     ' Page index 1 is the Output tab.
                     TabResult.SelectedTab = TabResult.TabPages(1)
-                    Dim ltiri As Integer
-                    ltiri = wovenService.ExecuteNonQuery(lsCmdSql)
+                    Dim lintResult As Integer
+                    lintResult = wovenService.ExecuteNonQuery(lsCmdSql)
                     If UCase(Mid(lsCmdSql, 1, lngFirstSpace - 1)) = "CREATE" Then
                         txtOutput.Text = " Table Created "
                     ElseIf UCase(Mid(lsCmdSql, 1, lngFirstSpace - 1)) = "ALTER" Then

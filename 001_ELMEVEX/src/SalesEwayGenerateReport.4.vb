@@ -604,8 +604,8 @@ Partial Public Class SalesEwayGenerateReport
                                         ' is swallowed and msg stays Nothing, which adds nothing
                                         ' to the text below.
                                         If EwbNo = Nothing Then
-                                            Dim x4sss As Object = _errMsg.ToString()
-                                            msg = x4sss.Replace("""", "").Trim()
+                                            Dim ErrText As Object = _errMsg.ToString()
+                                            msg = ErrText.Replace("""", "").Trim()
                                         Else
                                             msg = ""
                                         End If

@@ -260,11 +260,11 @@ Partial Public Class SalesEwayGenerateoldReport
                                             ' This path reads "Error" with a capital E; the other
                                             ' path reads "error".
                                             result1 = DirectCast(O, JToken).SelectToken("Error")
-                                            Dim aa = result1.ToString
+                                            Dim ErrText = result1.ToString
                                             MsgBox(result1.ToString)
 
 
-                                            Call Log_Save(1, urlpath, Params, strRes, "IRNEwayCancel", "", aa, "", "Edit", r_branchname, _SalesBillId)
+                                            Call Log_Save(1, urlpath, Params, strRes, "IRNEwayCancel", "", ErrText, "", "Edit", r_branchname, _SalesBillId)
                                         End If
                                     End Using
                                 End Using
@@ -520,14 +520,14 @@ Partial Public Class SalesEwayGenerateoldReport
                                             ' A failure reply keeps its text under lowercase
                                             ' "error". That text is both shown and logged as the
                                             ' error column.
-                                            Dim aa = (DirectCast(O, JToken).SelectToken("error"))
-                                            Dim bbbb As String = aa.ToString
-                                            MsgBox(aa.ToString)
+                                            Dim ErrToken = (DirectCast(O, JToken).SelectToken("error"))
+                                            Dim ErrText As String = ErrToken.ToString
+                                            MsgBox(ErrToken.ToString)
                                             Try
                                                 If Me.Tag = "SalesGenerateDCTag" = True Then
-                                                    Call Log_Save(1, urlpath, Jobj, strRes, "DCEwaycancel", status, bbbb, "", "Edit", r_branchname, _SalesBillId)
+                                                    Call Log_Save(1, urlpath, Jobj, strRes, "DCEwaycancel", status, ErrText, "", "Edit", r_branchname, _SalesBillId)
                                                 Else
-                                                    Call Log_Save(1, urlpath, Jobj, strRes, "Ewaycancel", status, bbbb, "", "Edit", r_branchname, _SalesBillId)
+                                                    Call Log_Save(1, urlpath, Jobj, strRes, "Ewaycancel", status, ErrText, "", "Edit", r_branchname, _SalesBillId)
                                                 End If
 
                                             Catch ex As Exception
