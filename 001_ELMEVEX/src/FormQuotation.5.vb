@@ -33,7 +33,7 @@ Partial Public Class FormQuotation
         Dim SoId As Integer
         Dim ds1, ds2, ds3, ds4, ds5, ds6 As DataSet
         Dim imag As Image
-        Dim Img_Path As String
+        Dim xmlResult As String
         Dim xmlDoc As New Xml.XmlDocument
         Dim strServerPath As String
         Dim TotalPipeString, coltaxvalue, docpath As String
@@ -75,17 +75,17 @@ Partial Public Class FormQuotation
         paramMain.Value = QuoteId
         ' Each procedure call gets a new one-element array around the same quotation id parameter.
         para = {paramMain}
-        Img_Path = service.FillDatasetFromProcedure("USP_Quotation_Print_Img", para).OuterXml
-        DS = GetDataSet(Img_Path, "")
+        xmlResult = service.FillDatasetFromProcedure("USP_Quotation_Print_Img", para).OuterXml
+        DS = GetDataSet(xmlResult, "")
         para = {paramMain}
-        Img_Path = service.FillDatasetFromProcedure("USP_Quotation_TermsConDetails_RdlcPrint", para).OuterXml
-        ds1 = GetDataSet(Img_Path, "")
+        xmlResult = service.FillDatasetFromProcedure("USP_Quotation_TermsConDetails_RdlcPrint", para).OuterXml
+        ds1 = GetDataSet(xmlResult, "")
         para = {paramMain}
-        Img_Path = service.FillDatasetFromProcedure("USP_Quotation_OtherCharges_RdlcPrint", para).OuterXml
-        ds3 = GetDataSet(Img_Path, "")
+        xmlResult = service.FillDatasetFromProcedure("USP_Quotation_OtherCharges_RdlcPrint", para).OuterXml
+        ds3 = GetDataSet(xmlResult, "")
         para = {para1}
-        Img_Path = service.FillDatasetFromProcedure("getkindatt", para).OuterXml
-        kndset = GetDataSet(Img_Path, "")
+        xmlResult = service.FillDatasetFromProcedure("getkindatt", para).OuterXml
+        kndset = GetDataSet(xmlResult, "")
         Dim SubjVal As String = ""
         Dim BodyVal As String = ""
 

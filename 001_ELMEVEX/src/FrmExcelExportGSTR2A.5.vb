@@ -23,7 +23,7 @@ Partial Public Class FrmExcelExportGSTR2A
         Try
 
             Dim cnt As Double = 0
-            Dim mark As String
+            Dim WhereCond As String
             Dim objWovenService As New WovenService
             Dim objPara As SqlParameter()
             Dim objData As New DataSet
@@ -32,11 +32,11 @@ Partial Public Class FrmExcelExportGSTR2A
             Dim msgBodyVar As String = Nothing
             Dim mailSignatureVar As String = Nothing
             Dim wovens As New WovenService
-            mark = " AND CONVERT(VARCHAR(10),PBH.PurInvDate,112) BETWEEN '" & DtToYMD(DateTimePickerFromDate.Value) & "' and '" & DtToYMD(DateTimePickerToDate.Value) & "' and Pbh.Company_id=" & gblCompId
+            WhereCond = " AND CONVERT(VARCHAR(10),PBH.PurInvDate,112) BETWEEN '" & DtToYMD(DateTimePickerFromDate.Value) & "' and '" & DtToYMD(DateTimePickerToDate.Value) & "' and Pbh.Company_id=" & gblCompId
             Dim ResultSet As Object = Nothing
             Dim XMLResult As XmlDocument
             Host = My.Settings.Host.ToString
-            Dim url As String = Host & "/GetGSTR2AExportToB2Cl/" & mark & "/" & gblCompId
+            Dim url As String = Host & "/GetGSTR2AExportToB2Cl/" & WhereCond & "/" & gblCompId
 
 
             Dim request As Object = DirectCast(WebRequest.Create(url), HttpWebRequest)
