@@ -535,7 +535,6 @@ Public Class FormUdateBEwayBillDetails
         Using httpResponse As WebResponse = httpWebRequest.GetResponse()
             Using reader As New StreamReader(httpResponse.GetResponseStream())
                 Dim objText = reader.ReadToEnd()
-                Dim kll As String = objText
                 Dim resp As JObject = JObject.Parse(objText)
                 Dim UpdServiceObj As New WovenServ.WovenService
 
@@ -569,7 +568,7 @@ Public Class FormUdateBEwayBillDetails
                     End If
                     MsgBox("Vehicle Details Successfully Updated  ")
                     Try
-                        Log_Save(1, Url, json, kll, "UpEwaybill", resstatus, "", "Vehicle Details Successfully Updated ", "Edit", doctype, Salesbillid)
+                        Log_Save(1, Url, json, objText, "UpEwaybill", resstatus, "", "Vehicle Details Successfully Updated ", "Edit", doctype, Salesbillid)
                     Catch ex As Exception
                     End Try
                 Else
@@ -577,7 +576,7 @@ Public Class FormUdateBEwayBillDetails
                     Dim resperr As String = If(status_code Is Nothing, "", status_code.ToString)
                     Try
                         MsgBox(status_code.ToString)
-                        Log_Save(1, Url, json, kll, "UpEwaybill", resstatus, resperr, "", "Edit", doctype, Salesbillid)
+                        Log_Save(1, Url, json, objText, "UpEwaybill", resstatus, resperr, "", "Edit", doctype, Salesbillid)
                     Catch ex As Exception
                     End Try
                 End If

@@ -142,9 +142,7 @@ Partial Public Class MdiMain
         Dim xBuilt As New Xml.XmlDocument
         xBuilt.LoadXml(objServ.sGetUserRights(UserID, "T").OuterXml)
         objServ.Dispose()
-        Dim objDs As New DataSet
-        objDs = cnvtToDs(xBuilt)
-        Return objDs
+        Return cnvtToDs(xBuilt)
     End Function
     ''' <summary>
     ''' The window stays hidden while the menus are filtered and is shown only when the user has a

@@ -28,8 +28,7 @@ Module ModMain
 
     Public Function ExecuteProcedure(ByVal ProcName As String, ByVal Param() As WovenServ.SqlParameter) As String
         If ServObj Is Nothing Then ServObj = New WovenServ.WovenService()
-        Dim MyDoc As String = ServObj.ExecuteProcedure(ProcName, Param)
-        Return MyDoc
+        Return ServObj.ExecuteProcedure(ProcName, Param)
     End Function
 
     Public Function FillDatasetFromProcedure(ByVal ProcName As String, ByVal Param() As WovenServ.SqlParameter) As DataSet

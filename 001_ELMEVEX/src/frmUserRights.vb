@@ -181,9 +181,7 @@ Public Class frmUserRights
         xml.LoadXml(wServ.sGetUserRights(UserID, "T").OuterXml)
         wServ.Dispose()
         '-- convert the xml to dataset
-        Dim ds As New DataSet
-        ds = cnvtToDs(xml)
-        Return ds
+        Return cnvtToDs(xml)
     End Function
 
     '-------------------------------------------------

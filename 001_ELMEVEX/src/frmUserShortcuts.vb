@@ -139,9 +139,7 @@ Public Class frmUserShortcuts
         ' "T" is the same product code that PrintRecursive writes into each row.
         xd.LoadXml(ws.sGetUserShortcuts(UserID, "T").OuterXml)
         ws.Dispose()
-        Dim DsMenu As New DataSet()
-        DsMenu = cnvtToDs(xd)
-        Return DsMenu
+        Return cnvtToDs(xd)
     End Function
     Public Sub EnableRecursive(ByVal Nodes As TreeNode, ByVal State As Boolean)
         Nodes.Checked = State

@@ -492,11 +492,9 @@ Public Module modCommon
         ' UpdateCM_Template also uses this to run a statement and reads only whether an Error table
         ' came back.
         Dim str As String
-        Dim ds As New DataSet
         Dim wService As New WovenService()
         str = wService.ExecuteQuery(Qry).OuterXml
-        ds = GetDataSet(str)
-        Return ds
+        Return GetDataSet(str)
     End Function
 
     '*****************************************************************
