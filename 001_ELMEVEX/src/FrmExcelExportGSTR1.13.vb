@@ -245,7 +245,7 @@ Partial Public Class FrmExcelExportGSTR1
                             .CellType = FPUSpreadADO.CellTypeConstants.CellTypeStaticText
                             .Row = k + 1
                             .Col = 2
-                            .Text = Format(CDate(dtnew), Frmt).ToString()
+                            .Text = Format(CDate(dtnew), Frmt)
                             .CellType = FPUSpreadADO.CellTypeConstants.CellTypeStaticText
                             .TypeHAlign = FPUSpreadADO.TypeHAlignConstants.TypeHAlignCenter
                             .Row = k + 1

@@ -499,7 +499,7 @@ Partial Public Class SalesEwayGenerateReport
             ' Both use the same path, and FileMode.Create truncates it.
             Dim fs1 As FileStream = New FileStream(HtmlFilePath_For_Write_FileName, FileMode.Open)
             Dim w1 As StreamReader = New StreamReader(fs1)
-            style = CStr(w1.ReadToEnd)
+            style = w1.ReadToEnd
             w1.Close()
             fs1.Close()
             ' The final file is the Rep() header followed by the grid's exported HTML, wrapped in
