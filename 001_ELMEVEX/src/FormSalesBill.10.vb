@@ -106,11 +106,11 @@ Partial Public Class FormSalesBill
                 If .MaxRows = .ActiveRow Then
                     For i As Integer = 0 To DS.Tables(0).Rows.Count - 1
                         .Row = .MaxRows
-                        .Col = 1
+                        .Col = COLSno
                         .Text = CStr(1)
 
                         .Row = .MaxRows
-                        .Col = 4
+                        .Col = COLCustDCNo
                         .Text = Trim(DS.Tables(0).Rows(i).Item("Delivery_Chellan_No"))
                         .CellTag = Val(DS.Tables(0).Rows(i).Item("Delivery_Chellan_Id"))
                         ' The detail id is stored only when the invoice type index is 2. Only
@@ -122,17 +122,17 @@ Partial Public Class FormSalesBill
                             .CellTag = Val(DS.Tables(0).Rows(i).Item("Delivery_Chellan_Detail_Id"))
                         End If
                         .Row = .MaxRows
-                        .Col = 5
+                        .Col = COLCategory
                         .Text = Trim(DS.Tables(0).Rows(i).Item("Category_Description"))
                         .CellTag = Val(DS.Tables(0).Rows(i).Item("Category_Id"))
 
                         .Row = .MaxRows
-                        .Col = 3
+                        .Col = COLOrderNo
                         .Text = Trim(DS.Tables(0).Rows(i).Item("Order_No"))
                         .CellTag = Val(DS.Tables(0).Rows(i).Item("Order_Id"))
 
                         .Row = .MaxRows
-                        .Col = 6
+                        .Col = COLItemCode
                         .Text = Trim(DS.Tables(0).Rows(i).Item("ItemCode"))
 
                         .Row = .MaxRows
@@ -193,16 +193,16 @@ Partial Public Class FormSalesBill
                             .CellType = CellTypeConstants.CellTypeNumber
                         End If
                         .Row = .MaxRows
-                        .Col = 7
+                        .Col = COLDesc
                         .Text = Trim(DS.Tables(0).Rows(i).Item("Product_Details_Description"))
                         .CellTag = Val(DS.Tables(0).Rows(i).Item("Product_Details_Id"))
 
                         .Row = .MaxRows
-                        .Col = 8
+                        .Col = COLBrand
                         .Text = Trim(DS.Tables(0).Rows(i).Item("Brand")) & "/" & Trim(DS.Tables(0).Rows(i).Item("Category_Description"))
 
                         .Row = .MaxRows
-                        .Col = 9
+                        .Col = COLHSNCode
                         .Text = Trim(DS.Tables(0).Rows(i).Item("PHSNCode"))
 
                         .Row = .MaxRows
@@ -234,7 +234,7 @@ Partial Public Class FormSalesBill
                         End If
 
                         .Row = .MaxRows
-                        .Col = 16
+                        .Col = COLPurRate
                         .Text = Val(DS.Tables(0).Rows(i).Item("Purchase_Rate")) * Val(txtExRate.Text)
 
                         .Row = .MaxRows
@@ -494,16 +494,16 @@ Partial Public Class FormSalesBill
                     For i As Integer = 0 To DS.Tables(0).Rows.Count - 1
                         .Row = k
                         .Row = k
-                        .Col = 4
+                        .Col = COLCustDCNo
                         If .CellTag <> "" Then
                             Call RowsManipulate(.Row, True)
                         End If
                         .Row = k
-                        .Col = 1
+                        .Col = COLSno
                         .Text = CStr(1)
 
                         .Row = k
-                        .Col = 4
+                        .Col = COLCustDCNo
                         .Text = Trim(DS.Tables(0).Rows(i).Item("Delivery_Chellan_No"))
                         .CellTag = Val(DS.Tables(0).Rows(i).Item("Delivery_Chellan_Id"))
                         If ComboBoxInvoice.SelectedIndex = 2 Then
@@ -513,7 +513,7 @@ Partial Public Class FormSalesBill
                         End If
                         ''Cat
                         .Row = k
-                        .Col = 5
+                        .Col = COLCategory
                         .Text = Trim(DS.Tables(0).Rows(i).Item("Category_Description"))
                         .CellTag = Val(DS.Tables(0).Rows(i).Item("Category_Id"))
 
@@ -522,7 +522,7 @@ Partial Public Class FormSalesBill
                         .Text = Trim(DS.Tables(0).Rows(i).Item("OtherDesc"))
 
                         .Row = k
-                        .Col = 6
+                        .Col = COLItemCode
                         If ProductCodeRequired = "Y" Then
                             .Text = Trim(DS.Tables(0).Rows(i).Item("Product_Details_Code"))
                         Else
@@ -530,7 +530,7 @@ Partial Public Class FormSalesBill
                         End If
 
                         .Row = k
-                        .Col = 7
+                        .Col = COLDesc
                         .Text = Trim(DS.Tables(0).Rows(i).Item("Product_Details_Description"))
                         .CellTag = Val(DS.Tables(0).Rows(i).Item("Product_Details_Id"))
 
@@ -597,7 +597,7 @@ Partial Public Class FormSalesBill
                         End If
 
                         .Row = k
-                        .Col = 16
+                        .Col = COLPurRate
                         .Text = Val(DS.Tables(0).Rows(i).Item("Purchase_Rate")) / Val(txtExRate.Text)
 
                         .Row = k

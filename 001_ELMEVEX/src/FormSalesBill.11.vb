@@ -64,7 +64,7 @@ Partial Public Class FormSalesBill
         With Grddetails
             For i = 1 To .MaxRows
                 .row = i
-                .col = 1
+                .col = COLSno
                 If Val(.text) <> 0 Then
                     .row = i
                     .col = COLAct_Qty '-------------- qty
@@ -109,7 +109,7 @@ Partial Public Class FormSalesBill
         Dim dblSecConvfac As Double = 0
 
         With GridDetails
-            .Row = IntActRow : .Col = 1
+            .Row = IntActRow : .Col = COLSno
             If Val(.Text) <> 0 Then
 
                 'Conversion Calculation
@@ -221,7 +221,7 @@ Partial Public Class FormSalesBill
             For IntTempRow = 1 To .MaxRows
 
                 .Row = IntTempRow
-                .Col = 1
+                .Col = COLSno
 
                 ' Column 1 non-zero marks a row in use. Rows with zero amount still count toward
                 ' the quantity but add no amount, discount or excise.
@@ -328,16 +328,16 @@ Partial Public Class FormSalesBill
                     dblSgstPer = 0
                     dblIgstPer = 0
                     .Row = i
-                    .Col = 1
+                    .Col = COLTSel
                     If Val(.Text) <> 0 Then
 
-                        .Row = i : .Col = 4
+                        .Row = i : .Col = COLTTaxType
                         If Trim(.Text) = "CGST" Then
                             .Row = i
-                            .Col = 5
+                            .Col = COLTTaxPer
                             dblCgstPer = Val(.Text)
                             .Row = i
-                            .Col = 3
+                            .Col = COLTAmount
 
                             ' The base is the item total less item discounts, without the bill
                             ' discount. For example, 10000 less 500 at 9% gives 855, rounded to
@@ -346,22 +346,22 @@ Partial Public Class FormSalesBill
                             dblCGST += Val(.Text)
                         ElseIf Trim(.Text) = "SGST" Then
                             .Row = i
-                            .Col = 5
+                            .Col = COLTTaxPer
                             dblSgstPer = Val(.Text)
                             .Row = i
-                            .Col = 3
+                            .Col = COLTAmount
 
                             .Text = Round((dblTotalAmt - dblTotalDiscAmount) * dblSgstPer / 100, intrdRoundOff, MidpointRounding.AwayFromZero)
-                            .Col = 3
+                            .Col = COLTAmount
                             dblSecVATPer += Val(.Text)
                         ElseIf Trim(.Text) = "IGST" Then
                             .Row = i
-                            .Col = 5
+                            .Col = COLTTaxPer
                             dblIgstPer = Val(.Text)
                             .Row = i
-                            .Col = 3
+                            .Col = COLTAmount
                             .Text = Round((dblTotalAmt - dblTotalDiscAmount) * dblIgstPer / 100, intrdRoundOff, MidpointRounding.AwayFromZero)
-                            .Col = 3
+                            .Col = COLTAmount
                             dblVATPer += Val(.Text)
 
                         End If

@@ -103,24 +103,24 @@ Partial Public Class FormSalesBill
                 .MaxRows = DS.Tables(1).Rows.Count
                 For a_int_tempcount = 0 To DS.Tables(1).Rows.Count - 1
                     .Row = a_int_tempcount + 1
-                    .Col = 1
+                    .Col = COLSno
                     .Value = 1
 
                     .Row = a_int_tempcount + 1
-                    .Col = 4
+                    .Col = COLCustDCNo
                     .Text = ""
                     .CellTag = ""
 
 
                     .Row = a_int_tempcount + 1
-                    .Col = 3
+                    .Col = COLOrderNo
                     .Text = ""
                     .CellTag = Val(DS.Tables(1).Rows(a_int_tempcount).Item("Order_Id"))
                     ' Order_Id and PIId are collected as comma-separated pairs for Me.getId.
                     getupdateId = getupdateId & Val(.CellTag) & ","
 
                     .Row = a_int_tempcount + 1
-                    .Col = 2
+                    .Col = COLPINo
                     .Text = ""
                     .CellTag = Val(DS.Tables(1).Rows(a_int_tempcount).Item("PIId"))
                     getupdateId = getupdateId & Val(.CellTag) & ","
@@ -130,12 +130,12 @@ Partial Public Class FormSalesBill
 
 
                     .Row = a_int_tempcount + 1
-                    .Col = 5
+                    .Col = COLCategory
                     .Text = Trim(DS.Tables(1).Rows(a_int_tempcount).Item("Category_Description"))
                     .CellTag = Val(DS.Tables(1).Rows(a_int_tempcount).Item("Category_Id"))
 
                     .Row = a_int_tempcount + 1
-                    .Col = 6
+                    .Col = COLItemCode
                     If ProductCodeRequired = "Y" Then
                         .Text = Trim(DS.Tables(1).Rows(a_int_tempcount).Item("Product_Details_Code"))
                     Else
@@ -143,16 +143,16 @@ Partial Public Class FormSalesBill
                     End If
 
                     .Row = a_int_tempcount + 1
-                    .Col = 7
+                    .Col = COLDesc
                     .Text = Trim(DS.Tables(1).Rows(a_int_tempcount).Item("Product_Details_Description"))
                     .CellTag = Val(DS.Tables(1).Rows(a_int_tempcount).Item("Product_Details_Id"))
 
                     .Row = a_int_tempcount + 1
-                    .Col = 8
+                    .Col = COLBrand
                     .Text = Trim(DS.Tables(1).Rows(a_int_tempcount).Item("Brand")) & "/" & Trim(DS.Tables(1).Rows(a_int_tempcount).Item("Category_Description"))
 
                     .Row = a_int_tempcount + 1
-                    .Col = 9
+                    .Col = COLHSNCode
                     .Text = Trim(DS.Tables(1).Rows(a_int_tempcount).Item("PHSNCode"))
 
                     .Row = a_int_tempcount + 1
@@ -189,7 +189,7 @@ Partial Public Class FormSalesBill
                     .CellTag = 0
 
                     .Row = a_int_tempcount + 1
-                    .Col = 16
+                    .Col = COLPurRate
                     .Text = Val(DS.Tables(1).Rows(a_int_tempcount).Item("Purchase_Rate"))
                     .CellTag = Val(DS.Tables(1).Rows(a_int_tempcount).Item("Delivery_Chellan_Detail_Id"))
 

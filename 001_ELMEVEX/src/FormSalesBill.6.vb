@@ -60,27 +60,27 @@ Partial Public Class FormSalesBill
                 Dim No As Integer
 
                 For No = 0 To DS.Tables(0).Rows.Count - 1
-                    .Row = i : .Col = 1 : .Text = 1
+                    .Row = i : .Col = COLSno : .Text = 1
 
-                    .Row = i : .Col = 3
+                    .Row = i : .Col = COLOrderNo
                     .Text = Trim(DS.Tables(0).Rows(No)("Order_No"))
                     .CellTag = Val(DS.Tables(0).Rows(No)("Order_Id"))
 
-                    .Row = i : .Col = 5
+                    .Row = i : .Col = COLCategory
                     .Text = Trim(DS.Tables(0).Rows(No)("Category_Description"))
                     .CellTag = Val(DS.Tables(0).Rows(No)("Category_Id"))
 
-                    .Row = i : .Col = 6
+                    .Row = i : .Col = COLItemCode
                     .Text = Trim(DS.Tables(0).Rows(No)("ItemCode"))
 
-                    .Row = i : .Col = 7
+                    .Row = i : .Col = COLDesc
                     .Text = Trim(DS.Tables(0).Rows(No)("Product_Details_Description"))
 
                     .CellTag = Val(DS.Tables(0).Rows(No)("Product_Details_Id"))
 
-                    .Row = i : .Col = 8 : .Text = Trim(DS.Tables(0).Rows(No)("Brand")) & "/" & Trim(DS.Tables(0).Rows(No)("Category_Description"))
+                    .Row = i : .Col = COLBrand : .Text = Trim(DS.Tables(0).Rows(No)("Brand")) & "/" & Trim(DS.Tables(0).Rows(No)("Category_Description"))
 
-                    .Row = i : .Col = 9 : .Text = Trim(DS.Tables(0).Rows(No)("PHSNCode"))
+                    .Row = i : .Col = COLHSNCode : .Text = Trim(DS.Tables(0).Rows(No)("PHSNCode"))
 
                     .Row = i : .Col = COLOtherDesc : .Text = Trim(DS.Tables(0).Rows(No)("OtherDesc")) : .CellTag = Val(DS.Tables(0).Rows(No)("Order_Dtl_ID"))
 
@@ -108,7 +108,7 @@ Partial Public Class FormSalesBill
                         .CellType = CellTypeConstants.CellTypeNumber
                     End If
 
-                    .Row = i : .Col = 16 : .Text = Val(DS.Tables(0).Rows(No)("Purchase_Rate")) / Val(txtExRate.Text)
+                    .Row = i : .Col = COLPurRate : .Text = Val(DS.Tables(0).Rows(No)("Purchase_Rate")) / Val(txtExRate.Text)
                     .Row = i : .Col = COLAct_PurchaseRate : .Text = Val(DS.Tables(0).Rows(No)("Purchase_Rate")) / Val(txtExRate.Text)
                     .Row = i : .Col = COLSec_PurchaseRate : .Text = Val(DS.Tables(0).Rows(No)("Purchase_Rate")) / Val(txtExRate.Text) / Val(DS.Tables(0).Rows(No)("ConQty"))
 

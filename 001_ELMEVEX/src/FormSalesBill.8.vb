@@ -33,11 +33,11 @@ Partial Public Class FormSalesBill
             Call Create_Stock_Table()
             For Curr_Active_Row = 1 To .MaxRows
                 .Row = Curr_Active_Row
-                .Col = 1
+                .Col = COLSno
                 If Val(.Text) <> 0 Then
                     rsProd = StockDt.NewRow
                     .Row = Curr_Active_Row
-                    .Col = 7
+                    .Col = COLDesc
                     rsProd("ProductId") = Val(.CellTag)
                     .Row = Curr_Active_Row
                     .Col = COLSec_Qty
@@ -260,13 +260,13 @@ Partial Public Class FormSalesBill
         With GrdOtherCharges
             For SNO = 1 To .MaxRows
                 .Row = SNO
-                .Col = 1
+                .Col = COLOSel
                 CurVal = Val(.Text)
                 If CurVal = 0 Then
                     GoTo NextSNO_SI
                 End If
                 .Row = SNO
-                .Col = 3
+                .Col = COLOAmount
 
                 CurVal = Val(.Text)
                 Total = Total + CurVal

@@ -123,10 +123,10 @@ Partial Public Class FormSalesBill
                 .MaxRows = DS.Tables(1).Rows.Count
                 For i As Integer = 0 To DS.Tables(1).Rows.Count - 1
                     .Row = i + 1
-                    .Col = 1
+                    .Col = COLSno
                     .Value = 1
                     .Row = i + 1
-                    .Col = 4
+                    .Col = COLCustDCNo
                     If Val(DS.Tables(1).Rows(i)("Delivery_Chellan_No")) <> 0 Then
                         .Text = Val(DS.Tables(1).Rows(i)("Delivery_Chellan_No"))
                         .CellTag = Val(DS.Tables(1).Rows(i)("Delivery_Chellan_Id"))
@@ -147,7 +147,7 @@ Partial Public Class FormSalesBill
                     If Val(DS.Tables(1).Rows(i)("Update_DN_Qty")) <> 0 Then
                         If Val(DS.Tables(1).Rows(i)("Order_Id")) <> 0 Then
                             .Row = i + 1
-                            .Col = 3
+                            .Col = COLOrderNo
                             .Text = Trim(DS.Tables(1).Rows(i)("Order_No"))
                             .CellTag = Val(DS.Tables(1).Rows(i)("Order_Id"))
                             LocalOrderID = Val(.CellTag)
@@ -155,21 +155,21 @@ Partial Public Class FormSalesBill
                             localDeliveryID = localDeliveryID & Val(.CellTag) & ","
                         Else
                             .Row = i + 1
-                            .Col = 3
+                            .Col = COLOrderNo
                             .Text = ""
                             .CellTag = Val(DS.Tables(1).Rows(i)("Order_Id"))
                             .CellType = CellTypeStaticText
                         End If
                         If Val(DS.Tables(1).Rows(i)("PIId")) <> 0 Then
                             .Row = i + 1
-                            .Col = 2
+                            .Col = COLPINo
                             .Text = Trim(DS.Tables(1).Rows(i)("Quotation_No"))
                             .CellTag = Val(DS.Tables(1).Rows(i)("PIId"))
                             .CellType = CellTypeStaticText
                             localDeliveryID = localDeliveryID & Val(.CellTag) & ","
                         Else
                             .Row = i + 1
-                            .Col = 2
+                            .Col = COLPINo
                             .Text = ""
                             .CellTag = Val(DS.Tables(1).Rows(i)("PIId"))
                             .CellType = CellTypeStaticText
@@ -182,12 +182,12 @@ Partial Public Class FormSalesBill
                         End If
 
                         .Row = i + 1
-                        .Col = 5
+                        .Col = COLCategory
                         .Text = Trim(DS.Tables(1).Rows(i)("Category_Description"))
                         .CellTag = Val(DS.Tables(1).Rows(i)("Category_Id"))
                         .CellType = CellTypeStaticText
                         .Row = i + 1
-                        .Col = 6
+                        .Col = COLItemCode
                         If ProductCodeRequired = "Y" Then
                             .Text = Trim(DS.Tables(1).Rows(i)("Product_Details_Code"))
                             .CellType = CellTypeStaticText
@@ -196,17 +196,17 @@ Partial Public Class FormSalesBill
                             .CellType = CellTypeStaticText
                         End If
                         .Row = i + 1
-                        .Col = 7
+                        .Col = COLDesc
                         .Text = Trim(DS.Tables(1).Rows(i)("Product_Details_Description"))
                         .CellTag = Val(DS.Tables(1).Rows(i)("Product_Details_Id"))
                         .CellType = CellTypeStaticText
                         .Row = i + 1
-                        .Col = 8
+                        .Col = COLBrand
                         .Text = Trim(DS.Tables(1).Rows(i)("Brand")) + "/" + Trim(DS.Tables(1).Rows(i)("Category_Description"))
                         .CellType = CellTypeStaticText
 
                         .Row = i + 1
-                        .Col = 9
+                        .Col = COLHSNCode
                         .Text = Trim(DS.Tables(1).Rows(i)("PHSNCode"))
                         .CellType = CellTypeStaticText
 
@@ -274,7 +274,7 @@ Partial Public Class FormSalesBill
                             .TypeHAlign = TypeHAlignConstants.TypeHAlignRight
                         End If
                         .Row = i + 1
-                        .Col = 16
+                        .Col = COLPurRate
                         .Text = Val(DS.Tables(1).Rows(i)("Purchase_Rate"))
                         .CellType = CellTypeStaticText
 
@@ -497,27 +497,27 @@ Partial Public Class FormSalesBill
                     Else
                         If Val(DS.Tables(1).Rows(i)("Order_Id")) <> 0 Then
                             .Row = i + 1
-                            .Col = 3
+                            .Col = COLOrderNo
                             .Text = Trim(DS.Tables(1).Rows(i)("Order_No"))
                             .CellTag = Val(DS.Tables(1).Rows(i)("Order_Id"))
                             LocalOrderID = Val(.CellTag)
                             localDeliveryID = localDeliveryID & Val(.CellTag) & ","
                         Else
                             .Row = i + 1
-                            .Col = 3
+                            .Col = COLOrderNo
                             .Text = ""
                             .CellTag = Val(DS.Tables(1).Rows(i)("Order_Id"))
                             localDeliveryID = localDeliveryID & Val(.CellTag) & ","
                         End If
                         If Val(DS.Tables(1).Rows(i)("PIId")) <> 0 Then
                             .Row = i + 1
-                            .Col = 2
+                            .Col = COLPINo
                             .Text = Trim(DS.Tables(1).Rows(i)("Quotation_No"))
                             .CellTag = Val(DS.Tables(1).Rows(i)("PIId"))
                             localDeliveryID = localDeliveryID & Val(.CellTag) & ","
                         Else
                             .Row = i + 1
-                            .Col = 2
+                            .Col = COLPINo
                             .Text = ""
                             .CellTag = Val(DS.Tables(1).Rows(i)("PIId"))
                             localDeliveryID = localDeliveryID & Val(.CellTag) & ","
@@ -527,12 +527,12 @@ Partial Public Class FormSalesBill
                         ' and PI 5 on a line with no DC give "0,5".
                         getId = Strings.Left(localDeliveryID, localDeliveryID.Length - 1)
                         .Row = i + 1
-                        .Col = 5
+                        .Col = COLCategory
                         .Text = Trim(DS.Tables(1).Rows(i)("Category_Description"))
                         .CellTag = Val(DS.Tables(1).Rows(i)("Category_Id"))
 
                         .Row = i + 1
-                        .Col = 6
+                        .Col = COLItemCode
                         If ProductCodeRequired = "Y" Then
                             .Text = Trim(DS.Tables(1).Rows(i)("Product_Details_Code"))
                         Else
@@ -541,14 +541,14 @@ Partial Public Class FormSalesBill
 
 
                         .Row = i + 1
-                        .Col = 7
+                        .Col = COLDesc
                         .Text = Trim(DS.Tables(1).Rows(i)("Product_Details_Description"))
                         .CellTag = Val(DS.Tables(1).Rows(i)("Product_Details_Id"))
                         .Row = i + 1
-                        .Col = 8
+                        .Col = COLBrand
                         .Text = Trim(DS.Tables(1).Rows(i)("Brand")) + "/" + Trim(DS.Tables(1).Rows(i)("Category_Description"))
                         .Row = i + 1
-                        .Col = 9
+                        .Col = COLHSNCode
                         .Text = Trim(DS.Tables(1).Rows(i)("PHSNCode"))
 
                         .Row = i + 1
@@ -587,7 +587,7 @@ Partial Public Class FormSalesBill
                         .CellTag = Val(DS.Tables(1).Rows(i)("Update_DN_Qty"))
 
                         .Row = i + 1
-                        .Col = 16
+                        .Col = COLPurRate
                         .Text = Val(DS.Tables(1).Rows(i)("Purchase_Rate"))
 
                         .Row = i + 1
