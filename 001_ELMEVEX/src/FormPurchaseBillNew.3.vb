@@ -80,7 +80,7 @@ Partial Public Class FormPurchaseBillNew
                     ' give "12,15", so those lines are not offered again.
                     For RowCnt = 1 To .MaxRows
                         .Row = RowCnt
-                        .Col = 5
+                        .Col = COLItemCode
                         If Val(.CellTag) <> 0 Then strProductDetailsId = strProductDetailsId & Val(.CellTag) & ","
                     Next
 
@@ -106,7 +106,7 @@ Partial Public Class FormPurchaseBillNew
                     Dim objGblType As New clsGblSearch.ELMEVEX_ReceiptMultiPOType
                     objGblSearch = New clsGblSearch
                     .Row = lngActRow
-                    .Col = 2
+                    .Col = COLPONO
                     objGblType = objGblSearch.ELMEVEX_ReceiptMultiPO_Help(Trim(.Text), SQLRead)
                     ' Nothing picked (no open order, or the help closed): the picked arrays are unset.
                     If Not objGblType.Ret Then Exit Sub
@@ -182,7 +182,7 @@ Partial Public Class FormPurchaseBillNew
                     For CNT = 1 To .MaxRows
                         .Row = CNT
                         ' Column 9 tags hold the receipt detail ids already in the grid.
-                        .Col = 9
+                        .Col = COLOtherDesc
                         If Val(.CellTag) <> 0 Then strProductDetailsId = strProductDetailsId & Val(.CellTag) & ","
                     Next
 
@@ -200,7 +200,7 @@ Partial Public Class FormPurchaseBillNew
                     SQLRead = SQLRead & " Order by PO_Receipt_Id Desc"
 
                     .Row = .ActiveRow
-                    .Col = 3
+                    .Col = COLIRNo
                     objGblType = objGblSearch.ELMEVEX_POReceiptMultiIR_Help(Trim(.Text), SQLRead)
 
                     ' Header fields are taken only from the first picked receipt (index 0). The
@@ -242,7 +242,7 @@ Partial Public Class FormPurchaseBillNew
                         Dim i As Integer
 
 
-                        .Col = 3
+                        .Col = COLIRNo
                         PoReceiptId_Str = ""
 
                         For i = 0 To objGblType.PO_Receipt_Id.Length - 1
@@ -280,7 +280,7 @@ Partial Public Class FormPurchaseBillNew
                         'Filter all product
                         For RowsCcnt = 1 To .MaxRows
                             .Row = RowsCcnt
-                            .Col = 6
+                            .Col = COLProduct
                             If Val(.CellTag) <> 0 Then
                                 strProductDetailsId = strProductDetailsId & Val(.CellTag) & ","
                             End If
@@ -304,7 +304,7 @@ Partial Public Class FormPurchaseBillNew
                     End If
 
                     SQLRead = SQLRead & "and V.Active = 'Y'"
-                    .Col = 5
+                    .Col = COLItemCode
                     objGblType = objGblSearch.ELMEVEX_ProductDetailsMutliHelp(Trim(.Text), SQLRead, "COLItemCode")
                     ' Rows are added for every pick, but the first pick reuses the active row.
                     ' When the active row is the last one, this leaves one blank row at the
@@ -322,13 +322,13 @@ Partial Public Class FormPurchaseBillNew
 
                         If objGblType.Ret = True Then
                             .Row = M_ProductId
-                            .Col = 1
+                            .Col = COLSel
                             .Text = 1
-                            .Col = 4
+                            .Col = COLCategory
                             .Text = Trim(objGblType.Category_Description(IK).ToString)
                             .CellTag = Val(objGblType.Category_Id(IK).ToString)
 
-                            .Col = 5
+                            .Col = COLItemCode
 
                             'Disable Product Code in Spread
                             If ProductCodeRequired = "Y" Then
@@ -337,14 +337,14 @@ Partial Public Class FormPurchaseBillNew
                                 .Text = Trim(objGblType.ItemCode(IK).ToString)
                             End If
 
-                            .Col = 6
+                            .Col = COLProduct
                             .Text = Trim(objGblType.Product_Details_Description(IK).ToString)
                             .CellTag = Val(objGblType.Product_Details_Id(IK).ToString)
 
-                            .Col = 7
+                            .Col = COLBrand
                             .Text = Trim(objGblType.Brand(IK).ToString)
 
-                            .Col = 8
+                            .Col = COLHSNCode
                             .Text = Trim(objGblType.P_HSNCode(IK).ToString)
 
                             .Col = ColActP_MRP
@@ -373,11 +373,11 @@ Partial Public Class FormPurchaseBillNew
                             ' both its text and its tag. For example, 367.25 at a rate of 3.6725
                             ' gives 100. A zero rate is written as 0 without dividing.
                             If Val(objGblType.Purchase_Rate(IK).ToString) <> 0 Then
-                                .Col = 16
+                                .Col = COLRate
                                 .Text = Format(Val(objGblType.Purchase_Rate(IK).ToString) / Val(txtExRate.Text), "")
                                 .CellTag = Format(Val(objGblType.Purchase_Rate(IK).ToString) / Val(txtExRate.Text), "")
                             Else
-                                .Col = 16
+                                .Col = COLRate
                                 .Text = Format(Val(objGblType.Purchase_Rate(IK).ToString), "")
                                 .CellTag = Format(Val(objGblType.Purchase_Rate(IK).ToString), "")
                             End If
@@ -512,14 +512,14 @@ Partial Public Class FormPurchaseBillNew
                     objGblType = New clsGblSearch.ELMEVEX_ProductCategoryType
 
                     .Row = lngActRow
-                    .Col = 4
+                    .Col = COLCategory
 
 
                     SQLRead = SQLRead & "and Active = 'Y'"
                     objGblType = objGblSearch.ELMEVEX_ProductCategoryHelp(Trim(.Text), SQLRead)
                     If objGblType.Ret = True Then
                         .Row = lngActRow
-                        .Col = 4
+                        .Col = COLCategory
                         .Text = Trim(objGblType.Category_Description)
                         .CellTag = Val(objGblType.Category_Id)
                     End If
@@ -527,7 +527,7 @@ Partial Public Class FormPurchaseBillNew
                     ' This tests the category tag as it stands, so a category chosen earlier also
                     ' sets column 1 to 1 even if the lookup was cancelled.
                     If Val(.CellTag) <> 0 Then
-                        .Col = 1
+                        .Col = COLSel
                         .Text = Val(1)
                     End If
 
@@ -543,7 +543,7 @@ Partial Public Class FormPurchaseBillNew
                         Exit Sub
                     End If
 
-                    .Col = 6
+                    .Col = COLProduct
 
                     If Val(.CellTag) = 0 Then
 
@@ -557,7 +557,7 @@ Partial Public Class FormPurchaseBillNew
                             'Filter all product except selected
                             For RowsCcnt = 1 To .MaxRows
                                 .Row = RowsCcnt
-                                .Col = 6
+                                .Col = COLProduct
                                 If Val(.CellTag) <> 0 Then
                                     strProductDetailsId = strProductDetailsId & Val(.CellTag) & ","
                                 End If
@@ -592,13 +592,13 @@ Partial Public Class FormPurchaseBillNew
 
                             If objGblType.Ret = True Then
                                 .Row = M_ProductId
-                                .Col = 1
+                                .Col = COLSel
                                 .Text = 1
-                                .Col = 4
+                                .Col = COLCategory
                                 .Text = Trim(objGblType.Category_Description(K).ToString)
                                 .CellTag = Val(objGblType.Category_Id(K).ToString)
 
-                                .Col = 5
+                                .Col = COLItemCode
 
                                 'Disable Product Code in Spread
                                 If ProductCodeRequired = "Y" Then
@@ -607,15 +607,15 @@ Partial Public Class FormPurchaseBillNew
                                     .Text = Trim(objGblType.ItemCode(K).ToString)
                                 End If
 
-                                .Col = 6
+                                .Col = COLProduct
                                 .Text = Trim(objGblType.Product_Details_Description(K).ToString)
                                 .CellTag = Val(objGblType.Product_Details_Id(K).ToString)
-                                .Col = 7
+                                .Col = COLBrand
                                 .Text = Trim(objGblType.Brand(K).ToString)
                                 .Col = ColActP_MRP
                                 .Text = Format(Val(objGblType.mRP_Rate(K).ToString), Gen_Roundoff_Format)
 
-                                .Col = 8
+                                .Col = COLHSNCode
                                 .Text = Trim(objGblType.P_HSNCode(K).ToString)
 
                                 'Warranty
@@ -646,11 +646,11 @@ Partial Public Class FormPurchaseBillNew
                                 End If
 
                                 If Val(objGblType.Purchase_Rate(K).ToString) <> 0 Then
-                                    .Col = 16
+                                    .Col = COLRate
                                     .Text = Format(Val(objGblType.Purchase_Rate(K).ToString) / Val(txtExRate.Text), "")
                                     .CellTag = Format(Val(objGblType.Purchase_Rate(K).ToString) / Val(txtExRate.Text), "")
                                 Else
-                                    .Col = 16
+                                    .Col = COLRate
                                     .Text = Format(Val(objGblType.Purchase_Rate(K).ToString), "")
                                     .CellTag = Format(Val(objGblType.Purchase_Rate(K).ToString), "")
                                 End If
@@ -755,7 +755,7 @@ Partial Public Class FormPurchaseBillNew
                         With GridDetails
                             .Row = .ActiveRow
 
-                            .Col = 6
+                            .Col = COLProduct
                             .Col = COLCGSTLedger
                             strCGSTLedger = .Text
                             .Text = ""
@@ -769,7 +769,7 @@ Partial Public Class FormPurchaseBillNew
 
 
                         If DupProduct = "N" Then
-                            .Col = 6
+                            .Col = COLProduct
                             .Row = .ActiveRow
 
                             ' CompCode is the product now on the active row. It is left out of the
@@ -777,7 +777,7 @@ Partial Public Class FormPurchaseBillNew
                             CompCode = Val(.CellTag)
                             For RowsCcnt = 1 To .MaxRows
                                 .Row = RowsCcnt
-                                .Col = 6
+                                .Col = COLProduct
 
                                 If Val(.CellTag) <> 0 And Val(.CellTag) <> CompCode Then
                                     strProductDetailsId = strProductDetailsId & Val(.CellTag) & ","
@@ -803,7 +803,7 @@ Partial Public Class FormPurchaseBillNew
                         End If
 
                         SQLRead = SQLRead & "and V.Active = 'Y'"
-                        .Col = 6
+                        .Col = COLProduct
                         objGblType = objGblSearch.ELMEVEX_ProductDetailsMutliHelp(Trim(.Text), SQLRead, "COLProduct")
                         .MaxRows = .MaxRows + objGblType.Product_Details_Id.Length
                         If objGblType.Product_Details_Id.Length > 1 Then .InsertRows(.ActiveRow + 1, objGblType.Product_Details_Id.Length - 1)
@@ -838,7 +838,7 @@ Partial Public Class FormPurchaseBillNew
                                 ' 3 and 72 goes to row 4.
                                 If objGblType.Product_Details_Id(K) = Val(CompCode) Then
                                     .Row = .ActiveRow
-                                    .Col = 6
+                                    .Col = COLProduct
                                     .Text = Trim(objGblType.Product_Details_Description(K).ToString)
                                     .Col = COLCGSTLedger
                                     .Text = strCGSTLedger
@@ -854,13 +854,13 @@ Partial Public Class FormPurchaseBillNew
                                         M_ProductId = M_ProductId
                                     End If
                                     .Row = M_ProductId
-                                    .Col = 1
+                                    .Col = COLSel
                                     .Text = 1
-                                    .Col = 4
+                                    .Col = COLCategory
                                     .Text = Trim(objGblType.Category_Description(K).ToString)
                                     .CellTag = Val(objGblType.Category_Id(K).ToString)
 
-                                    .Col = 5
+                                    .Col = COLItemCode
 
                                     'Disable Product Code in Spread
                                     If ProductCodeRequired = "Y" Then
@@ -869,16 +869,16 @@ Partial Public Class FormPurchaseBillNew
                                         .Text = Trim(objGblType.ItemCode(K).ToString)
                                     End If
 
-                                    .Col = 6
+                                    .Col = COLProduct
                                     .Text = Trim(objGblType.Product_Details_Description(K).ToString)
                                     .CellTag = Val(objGblType.Product_Details_Id(K).ToString)
 
-                                    .Col = 7
+                                    .Col = COLBrand
                                     .Text = Trim(objGblType.Brand(K).ToString)
                                     .Col = ColActP_MRP
                                     .Text = Format(Val(objGblType.mRP_Rate(K).ToString), Gen_Roundoff_Format)
 
-                                    .Col = 8
+                                    .Col = COLHSNCode
                                     .Text = Trim(objGblType.P_HSNCode(K).ToString)
 
                                     'Warranty
@@ -909,11 +909,11 @@ Partial Public Class FormPurchaseBillNew
                                     End If
 
                                     If Val(objGblType.Purchase_Rate(K).ToString) <> 0 Then
-                                        .Col = 16
+                                        .Col = COLRate
                                         .Text = Format(Val(objGblType.Purchase_Rate(K).ToString) / Val(txtExRate.Text), "")
                                         .CellTag = Format(Val(objGblType.Purchase_Rate(K).ToString) / Val(txtExRate.Text), "")
                                     Else
-                                        .Col = 16
+                                        .Col = COLRate
                                         .Text = Format(Val(objGblType.Purchase_Rate(K).ToString), "")
                                         .CellTag = Format(Val(objGblType.Purchase_Rate(K).ToString), "")
                                     End If
@@ -1053,8 +1053,8 @@ Partial Public Class FormPurchaseBillNew
                     Excise_Help()
 
                     GridCalculationRows(GridDetails.ActiveRow)
-                    GridDetails.SetActiveCell(5, .ActiveRow + 1)
-                    GridDetails.SetActiveCell(6, .ActiveRow)
+                    GridDetails.SetActiveCell(COLItemCode, .ActiveRow + 1)
+                    GridDetails.SetActiveCell(COLProduct, .ActiveRow)
 
                 Case 19
                     Call CalculationPrimarySec(.ActiveCol, lngActRow)

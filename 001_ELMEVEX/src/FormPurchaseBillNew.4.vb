@@ -56,7 +56,7 @@ Partial Public Class FormPurchaseBillNew
             ' 12, 0 and 15 give "12,15,".
             For irows = 1 To GridDetails.MaxRows
                 GridDetails.Row = irows
-                GridDetails.Col = 9
+                GridDetails.Col = COLOtherDesc
                 If Val(GridDetails.CellTag) = 0 Then
                     Continue For
                 End If
@@ -121,10 +121,10 @@ Partial Public Class FormPurchaseBillNew
                 For i = 0 To DS.Tables(1).Rows.Count - 1
 
                     .Row = Rowpos
-                    .Col = 1
+                    .Col = COLSel
                     .Text = 1
                     .Row = Rowpos
-                    .Col = 2
+                    .Col = COLPONO
                     .Text = Val(DS.Tables(1).Rows(i).Item("PO_No"))
 
                     .Row = Rowpos
@@ -137,7 +137,7 @@ Partial Public Class FormPurchaseBillNew
                     strid = strid & Val(GridDetails.Text) & ","
 
                     .Row = Rowpos
-                    .Col = 3
+                    .Col = COLIRNo
                     .Text = Val(DS.Tables(1).Rows(i).Item("PO_Receipt_No"))
                     ' Column 3 and column 9 both carry PO_Receipt_Detail_Id. Column 9 is the one
                     ' read by the exclusion loop at the top.
@@ -146,32 +146,32 @@ Partial Public Class FormPurchaseBillNew
 
                     .Row = Rowpos
 
-                    .Col = 4
+                    .Col = COLCategory
 
                     .Text = Trim(DS.Tables(1).Rows(i).Item("Category_Description"))
 
                     .Row = Rowpos
-                    .Col = 6
+                    .Col = COLProduct
                     .Text = Trim(DS.Tables(1).Rows(i).Item("Product_Details_Description"))
                     .CellTag = Val(DS.Tables(1).Rows(i).Item("Product_Details_Id"))
                     Get_Previous_InvoiceDtl(Val(DS.Tables(1).Rows(i).Item("Product_Details_Id")))
 
                     .Row = Rowpos
-                    .Col = 7
+                    .Col = COLBrand
                     .Text = Trim(DS.Tables(1).Rows(i).Item("Brand"))
 
                     .Row = Rowpos
-                    .Col = 8
+                    .Col = COLHSNCode
                     .Text = Trim(DS.Tables(1).Rows(i).Item("PHSNCode"))
 
                     .Row = Rowpos
-                    .Col = 9
+                    .Col = COLOtherDesc
                     .Text = Trim(DS.Tables(1).Rows(i).Item("OtherDesc"))
                     .CellTag = Val(DS.Tables(1).Rows(i).Item("PO_Receipt_Detail_Id"))
 
 
                     .Row = Rowpos
-                    .Col = 5
+                    .Col = COLItemCode
                     If ProductCodeRequired = "Y" Then
                         .Text = Trim(DS.Tables(1).Rows(i).Item("Product_Details_Code"))
                     Else
@@ -191,7 +191,7 @@ Partial Public Class FormPurchaseBillNew
                     .CellTag = Val(DS.Tables(1).Rows(i).Item("Snd_UomId"))
 
                     .Row = Rowpos
-                    .Col = 16
+                    .Col = COLRate
                     .Text = Val(DS.Tables(1).Rows(i).Item("Purchase_Rate"))
 
                     .Row = Rowpos
@@ -336,7 +336,7 @@ Partial Public Class FormPurchaseBillNew
                     cQty = cQty + Val(.Text)
 
                     .Row = Rowpos
-                    .Col = 16
+                    .Col = COLRate
                     ' Column 16's tag is reused here to hold IRBilledQty. A nonzero value selects
                     ' the already-received branch.
                     .CellTag = Val(DS.Tables(1).Rows(i).Item("IRBilledQty"))
@@ -375,7 +375,7 @@ Partial Public Class FormPurchaseBillNew
                         .Text = Val(DS.Tables(1).Rows(i).Item("Act_Qty")) - Val(DS.Tables(1).Rows(i).Item("IRUpdatedQty"))
                         .CellType = CellTypeConstants.CellTypeNumber
                         .CellType = CellTypeConstants.CellTypeStaticText
-                        .Col = 16
+                        .Col = COLRate
                         .CellTag = Val(DS.Tables(1).Rows(i).Item("IRBilledQty"))
                         If Val(.CellTag) <> 0 Then
                             .Col = COLAlreadyReceivedQunatity

@@ -27,7 +27,7 @@ Partial Public Class FormPurchaseBillNew
             If .ActiveCol = ColActRate Then
                 If e.keyCode = Keys.F1 Then
                     .Row = .ActiveRow
-                    .Col = 6
+                    .Col = COLProduct
                     If Val(.CellTag) = 0 Then
                     Else
                         Get_Previous_PurchaseDtl(Val(.CellTag))
@@ -39,7 +39,7 @@ Partial Public Class FormPurchaseBillNew
             If .ActiveCol = ColActRate Then
                 If e.keyCode = Keys.F1 Then
                     .Row = .ActiveRow
-                    .Col = 6
+                    .Col = COLProduct
                     If Val(.CellTag) = 0 Then
                     Else
                         Get_Previous_PurchaseDtl(Val(.CellTag))
@@ -53,7 +53,7 @@ Partial Public Class FormPurchaseBillNew
             ' and clearing column 6 resets it, so on most keys the previous invoice details are
             ' reloaded from the column 6 tag, or cleared when either tag is 0.
             .Row = .ActiveRow
-            .Col = 6
+            .Col = COLProduct
             If Me.CurrentRow <> .ActiveRow Then
                 If (Val(.CellTag) > 0) And (Val(TextBoxSupplierCode.Tag) > 0) Then
                     Get_Previous_InvoiceDtl(Val(.CellTag))
@@ -70,7 +70,7 @@ Partial Public Class FormPurchaseBillNew
             If e.keyCode = ColActQuantity Or e.keyCode = COLBalanceQunatity Or e.keyCode = COLAmount Then
 
                 Select Case .ActiveCol
-                    Case ColActQuantity, ColActRate, 16, COLS_Rate, ColActSalesRate, COLSalesPriRate, COLSalesSecRate, COLOrderQunatity, COLCSTPer, COLDiscountPer, COLDiscAmt, COLCGSTLedger, COLCGSTPer, COLReceivedQunatity, COLS_ReceivedQunatity, COLBalanceQunatity, COLAmount
+                    Case ColActQuantity, ColActRate, COLRate, COLS_Rate, ColActSalesRate, COLSalesPriRate, COLSalesSecRate, COLOrderQunatity, COLCSTPer, COLDiscountPer, COLDiscAmt, COLCGSTLedger, COLCGSTPer, COLReceivedQunatity, COLS_ReceivedQunatity, COLBalanceQunatity, COLAmount
                         CalculationPrimarySec(.ActiveCol, .ActiveRow)
                         ' Only these columns recalculate the whole row after the primary/secondary
                         ' conversion. The others update just the converted cell.
@@ -100,7 +100,7 @@ Partial Public Class FormPurchaseBillNew
                 End If
 
                 Select Case ColIndex
-                    Case 2
+                    Case COLPONO
                         ' With Cursorfocusdirecttoinvoice set to "Y", entry skips column 9 and
                         ' lands on quantity. Any other value goes to column 9 first.
                         If Cursorfocusdirecttoinvoice = "Y" Then
@@ -108,104 +108,104 @@ Partial Public Class FormPurchaseBillNew
                             GridDetails.Focus()
                         Else
 
-                            GridDetails.SetActiveCell(9, .ActiveRow)
+                            GridDetails.SetActiveCell(COLOtherDesc, .ActiveRow)
                             GridDetails.Focus()
                         End If
-                    Case 3
+                    Case COLIRNo
                         If Cursorfocusdirecttoinvoice = "Y" Then
                             GridDetails.SetActiveCell(ColActQuantity, .ActiveRow)
                             GridDetails.Focus()
                         Else
 
-                            GridDetails.SetActiveCell(9, .ActiveRow)
+                            GridDetails.SetActiveCell(COLOtherDesc, .ActiveRow)
                             GridDetails.Focus()
                         End If
-                    Case 5
+                    Case COLItemCode
                         If Cursorfocusdirecttoinvoice = "Y" Then
                             GridDetails.SetActiveCell(ColActQuantity, .ActiveRow)
                             GridDetails.Focus()
                         Else
 
-                            GridDetails.SetActiveCell(9, .ActiveRow)
+                            GridDetails.SetActiveCell(COLOtherDesc, .ActiveRow)
                             GridDetails.Focus()
                         End If
 
                     ' A product cell with no tag keeps the cursor on column 6, so the row cannot
                     ' move on until a product is picked.
-                    Case 6
-                        .Col = 6
+                    Case COLProduct
+                        .Col = COLProduct
                         If Val(.CellTag) <> 0 Then
                             If Cursorfocusdirecttoinvoice = "Y" Then
                                 GridDetails.SetActiveCell(ColActQuantity, .ActiveRow)
                                 GridDetails.Focus()
                             Else
 
-                                GridDetails.SetActiveCell(9, .ActiveRow)
+                                GridDetails.SetActiveCell(COLOtherDesc, .ActiveRow)
                                 GridDetails.Focus()
                             End If
 
                         Else
 
-                            GridDetails.SetActiveCell(6, .ActiveRow)
+                            GridDetails.SetActiveCell(COLProduct, .ActiveRow)
                             GridDetails.Focus()
                         End If
 
-                    Case 9
+                    Case COLOtherDesc
                         GridDetails.SetActiveCell(ColActQuantity, .ActiveRow)
                         GridDetails.Focus()
-                    Case 10
+                    Case ColActUOM
                         GridDetails.SetActiveCell(ColActQuantity, .ActiveRow)
                         GridDetails.Focus()
-                    Case 15
+                    Case ColActRate
                         GridDetails.SetActiveCell(COLDiscountPer, .ActiveRow)
                         GridDetails.Focus()
-                    Case 19
+                    Case ColActSalesRate
                         GridDetails.SetActiveCell(COLDiscountPer, .ActiveRow)
                         GridDetails.Focus()
-                    Case 24 'Discount %
+                    Case COLDiscountPer 'Discount %
                         GridDetails.SetActiveCell(COLExcisePer, .ActiveRow)
                         GridDetails.Focus()
-                    Case 13
+                    Case ColActQuantity
                         GridDetails.SetActiveCell(ColActRate, .ActiveRow)
                         GridDetails.Focus()
                     ' This moves to column 6 of the next row and records CurrentRow, which the
                     ' row-change check above compares with the active row.
-                    Case 28
-                        GridDetails.SetActiveCell(6, .ActiveRow + 1)
+                    Case COLExcisePer
+                        GridDetails.SetActiveCell(COLProduct, .ActiveRow + 1)
                         GridDetails.Focus()
                         Me.CurrentRow = .ActiveRow
                     ' If column 2 is filled on this row, the cursor goes to column 9 when the next
                     ' row also has column 2, else to column 2. Without column 2, it goes to column
                     ' 5 of the next row when that is empty, else to column 9.
-                    Case 41
-                        .Col = 2
+                    Case COLSerial
+                        .Col = COLPONO
                         .Row = .ActiveRow
                         If Trim(.Text) <> "" Then
-                            .Col = 2
+                            .Col = COLPONO
                             .Row = .ActiveRow + 1
                             If Trim(.Text) <> "" Then
-                                GridDetails.SetActiveCell(9, .ActiveRow + 1)
+                                GridDetails.SetActiveCell(COLOtherDesc, .ActiveRow + 1)
                                 GridDetails.Focus()
                             Else
-                                GridDetails.SetActiveCell(2, .ActiveRow + 1)
+                                GridDetails.SetActiveCell(COLPONO, .ActiveRow + 1)
                                 GridDetails.Focus()
                             End If
                         Else
-                            .Col = 5
+                            .Col = COLItemCode
                             .Row = .ActiveRow + 1
                             If Trim(.Text) = "" Then
 
-                                GridDetails.SetActiveCell(5, .ActiveRow + 1)
+                                GridDetails.SetActiveCell(COLItemCode, .ActiveRow + 1)
                                 GridDetails.Focus()
                             Else
-                                GridDetails.SetActiveCell(9, .ActiveRow + 1)
+                                GridDetails.SetActiveCell(COLOtherDesc, .ActiveRow + 1)
                                 GridDetails.Focus()
                             End If
                         End If
 
                     ' Only this case moves using RowIndex, the row captured before GridHelp. The
                     ' other cases read .ActiveRow after GridHelp has run.
-                    Case 25
+                    Case COLDiscAmt
                         GridDetails.SetActiveCell(COLCGSTLedger, RowIndex)
                         GridDetails.Focus()
                 End Select
@@ -231,7 +231,7 @@ Partial Public Class FormPurchaseBillNew
                 If GridDetails.Enabled = False Then Exit Sub
                 If GridDetails.MaxRows = 0 Then Exit Sub
                 GridDetails.Row = GridDetails.ActiveRow
-                GridDetails.Col = 1
+                GridDetails.Col = COLSel
                 Call Delete_Row(GridDetails.ActiveRow, GridDetails, 1)
                 ' MaxRows is reduced here, after Delete_Row, so each delete shrinks the row count
                 ' by exactly one.
@@ -245,7 +245,7 @@ Partial Public Class FormPurchaseBillNew
                 If GrdOtherCharges.Enabled = False Then Exit Sub
                 If GrdOtherCharges.MaxRows = 0 Then Exit Sub
                 GrdOtherCharges.Row = GrdOtherCharges.ActiveRow
-                GrdOtherCharges.Col = 1
+                GrdOtherCharges.Col = COLOSel
                 Call Delete_Row(GrdOtherCharges.ActiveRow, GrdOtherCharges, 1)
                 GrdOtherCharges.MaxRows = GrdOtherCharges.MaxRows - 1
                 GrdOtherCharges.Row = GrdOtherCharges.ActiveRow
@@ -261,7 +261,7 @@ Partial Public Class FormPurchaseBillNew
             If tabBody.SelectedIndex = 0 Then
                 If GridDetails.Enabled = False Then Exit Sub
                 GridDetails.Row = GridDetails.ActiveRow
-                GridDetails.Col = 1
+                GridDetails.Col = COLSel
                 GridDetails.MaxRows = GridDetails.MaxRows + 1
                 GridDetails.InsertRows(GridDetails.MaxRows, 1)
                 GridDetails.Row = Val(GridDetails.MaxRows)
@@ -272,7 +272,7 @@ Partial Public Class FormPurchaseBillNew
                 If GrdOtherCharges.MaxRows > 3 Then Exit Sub
                 If GrdOtherCharges.Enabled = False Then Exit Sub
                 GrdOtherCharges.Row = GrdOtherCharges.ActiveRow
-                GrdOtherCharges.Col = 1
+                GrdOtherCharges.Col = COLOSel
                 GrdOtherCharges.MaxRows = GrdOtherCharges.MaxRows + 1
                 GrdOtherCharges.InsertRows(GrdOtherCharges.MaxRows, 1)
                 GrdOtherCharges.Row = Val(GrdOtherCharges.MaxRows)
@@ -314,19 +314,19 @@ Partial Public Class FormPurchaseBillNew
                 End If
                 With GridDetails
                     .Row = .ActiveRow + addrow
-                    .Col = 6
+                    .Col = COLProduct
                     If Val(.CellTag) > 0 And (Val(TextBoxSupplierCode.Tag) > 0) Then
                         Get_Previous_InvoiceDtl(Val(.CellTag))
                     Else
                         Clear_InvoiceRate()
                     End If
-                    .Col = 6
+                    .Col = COLProduct
                     If Val(.CellTag) > 0 And (Val(TextBoxSupplierCode.Tag) > 0) Then
                         Get_Previous_InvoiceDtl(Val(.CellTag))
                     Else
                         Clear_InvoiceRate()
                     End If
-                    .Col = 6
+                    .Col = COLProduct
                     GridDetails.Focus()
                     .Focus()
                 End With
@@ -346,76 +346,76 @@ Partial Public Class FormPurchaseBillNew
                 ' is set to 0.
                 Case 2
                     .Row = .ActiveRow
-                    .Col = 2
+                    .Col = COLPONO
                     If Len(.Text) = 0 Then
                         .CellTag = ""
-                        .Col = 4
+                        .Col = COLCategory
                         .Text = ""
                         .CellTag = ""
-                        .Col = 1
+                        .Col = COLSel
                         .Text = Val(0)
-                        .Col = 6
+                        .Col = COLProduct
                         .Text = ""
                         .CellTag = ""
-                        .Col = 11
+                        .Col = COLUnit
                         .Text = ""
-                        .Col = 12
-                        .Text = ""
-                        .CellTag = ""
-                        .Col = 16
+                        .Col = COLS_Unit
                         .Text = ""
                         .CellTag = ""
-                        .Col = 17
+                        .Col = COLRate
                         .Text = ""
                         .CellTag = ""
-                        .Col = 22
-                        .Text = ""
-                        .Col = 23
+                        .Col = COLS_Rate
                         .Text = ""
                         .CellTag = ""
-                        .Col = 30
+                        .Col = COLOrderQunatity
+                        .Text = ""
+                        .Col = COLCSTPer
                         .Text = ""
                         .CellTag = ""
-                        .Col = 29
+                        .Col = COLCGSTPer
                         .Text = ""
                         .CellTag = ""
-                        .Col = 24
+                        .Col = COLCGSTLedger
                         .Text = ""
-                        .Col = 35
+                        .CellTag = ""
+                        .Col = COLDiscountPer
                         .Text = ""
-                        .Col = 36
+                        .Col = COLAlreadyReceivedQunatity
                         .Text = ""
-                        .Col = 37
+                        .Col = COLReceivedQunatity
                         .Text = ""
-                        .Col = 38
+                        .Col = COLS_ReceivedQunatity
                         .Text = ""
-                        .Col = 40
+                        .Col = COLBalanceQunatity
+                        .Text = ""
+                        .Col = COLAmount
                         .Text = ""
                     End If
                 Case 4
                     .Row = .ActiveRow
-                    .Col = 4
+                    .Col = COLCategory
                     If Len(.Text) = 0 Then
                         .Text = ""
                         .CellTag = ""
-                        .Col = 1
+                        .Col = COLSel
                         .Text = Val(0)
-                        .Col = 6
+                        .Col = COLProduct
                         .Text = ""
                         .CellTag = ""
-                        .Col = 11
+                        .Col = COLUnit
                         .Text = ""
                         .CellTag = ""
-                        .Col = 30
+                        .Col = COLCGSTPer
                         .Text = ""
                         .CellTag = ""
-                        .Col = 29
+                        .Col = COLCGSTLedger
                         .Text = ""
                         .CellTag = ""
-                        .Col = 16
+                        .Col = COLRate
                         .Text = ""
                         .CellTag = ""
-                        .Col = 40
+                        .Col = COLAmount
                         .Text = ""
                         .CellTag = ""
                     End If
@@ -426,95 +426,95 @@ Partial Public Class FormPurchaseBillNew
                 Case 6
                     .Row = .ActiveRow
 
-                    .Col = 6
+                    .Col = COLProduct
                     If Len(.Text) = 0 Then
                         .CellTag = ""
-                        .Col = 1
+                        .Col = COLSel
                         .Text = Val(0)
-                        .Col = 3
+                        .Col = COLIRNo
                         .Text = ""
                         .CellTag = ""
-                        .Col = 2
+                        .Col = COLPONO
                         .Text = ""
                         .CellTag = ""
-                        .Col = 4
+                        .Col = COLCategory
                         .Text = ""
                         .CellTag = ""
-                        .Col = 5
+                        .Col = COLItemCode
                         .Text = ""
                         .CellTag = ""
-                        .Col = 6
+                        .Col = COLProduct
                         .Text = ""
                         .CellTag = ""
-                        .Col = 7
+                        .Col = COLBrand
                         .Text = ""
                         .CellTag = ""
-                        .Col = 8
+                        .Col = COLHSNCode
                         .Text = ""
                         .CellTag = ""
-                        .Col = 9
+                        .Col = COLOtherDesc
                         .Text = ""
                         .CellTag = ""
-                        .Col = 15
+                        .Col = ColActRate
                         .Text = ""
                         .CellTag = ""
-                        .Col = 16
+                        .Col = COLRate
                         .Text = ""
                         .CellTag = ""
-                        .Col = 17
+                        .Col = COLS_Rate
                         .Text = ""
                         .CellTag = ""
-                        .Col = 18
+                        .Col = COLRateinAED
                         .Text = ""
                         .CellTag = ""
-                        .Col = 19
+                        .Col = ColActSalesRate
                         .Text = ""
                         .CellTag = ""
-                        .Col = 20
+                        .Col = COLSalesPriRate
                         .Text = ""
                         .CellTag = ""
-                        .Col = 21
+                        .Col = COLSalesSecRate
                         .Text = ""
                         .CellTag = ""
-                        .Col = 22
+                        .Col = COLOrderQunatity
                         .Text = ""
                         .CellTag = ""
-                        .Col = 36
+                        .Col = COLReceivedQunatity
                         .Text = ""
                         .CellTag = ""
-                        .Col = 37
+                        .Col = COLS_ReceivedQunatity
                         .Text = ""
                         .CellTag = ""
-                        .Col = 38
+                        .Col = COLBalanceQunatity
                         .Text = ""
                         .CellTag = ""
-                        .Col = 11
+                        .Col = COLUnit
                         .Text = ""
                         .CellTag = ""
-                        .Col = 10
+                        .Col = ColActUOM
                         .Text = ""
                         .CellTag = ""
-                        .Col = 23
+                        .Col = COLCSTPer
                         .Text = ""
                         .CellTag = ""
-                        .Col = 13
+                        .Col = ColActQuantity
                         .Text = ""
                         .CellTag = ""
-                        .Col = 14
+                        .Col = ColActP_MRP
                         .Text = ""
-                        .Col = 16
-                        .Text = ""
-                        .CellTag = ""
-                        .Col = 28
+                        .Col = COLRate
                         .Text = ""
                         .CellTag = ""
-                        .Col = 27
+                        .Col = COLExcisePer
                         .Text = ""
                         .CellTag = ""
-                        .Col = 24
+                        .Col = COLGSTPer
                         .Text = ""
                         .CellTag = ""
-                        .Col = 40
+                        .Col = COLDiscountPer
+                        .Text = ""
+                        .CellTag = ""
+                        .Col = COLAmount
                         .Text = ""
                         .CellTag = ""
                         CurrentRow = 0
@@ -522,30 +522,30 @@ Partial Public Class FormPurchaseBillNew
 
                 Case 5
                     .Row = .ActiveRow
-                    .Col = 5
+                    .Col = COLItemCode
                     If Len(.Text) = 0 Then
                         .Text = ""
                         .CellTag = ""
 
-                        .Col = 11
+                        .Col = COLUnit
                         .Text = ""
                         .CellTag = ""
-                        .Col = 17
+                        .Col = COLS_Rate
                         .Text = ""
                         .CellTag = ""
-                        .Col = 30
+                        .Col = COLCGSTPer
                         .Text = ""
                         .CellTag = ""
-                        .Col = 29
+                        .Col = COLCGSTLedger
                         .Text = ""
                         .CellTag = ""
-                        .Col = 17
+                        .Col = COLS_Rate
                         .Text = ""
                         .CellTag = ""
-                        .Col = 16
+                        .Col = COLRate
                         .Text = ""
                         .CellTag = ""
-                        .Col = 40
+                        .Col = COLAmount
                         .Text = ""
                         .CellTag = ""
                     End If
@@ -555,7 +555,7 @@ Partial Public Class FormPurchaseBillNew
                 ' emptied.
                 Case 29 'CGST Ledger
                     .Row = .ActiveRow
-                    .Col = 29
+                    .Col = COLCGSTLedger
                     If Len(.Text) = 0 Then
                         .Text = ""
                         .CellTag = ""
@@ -567,7 +567,7 @@ Partial Public Class FormPurchaseBillNew
                 Case 10 'uom
 
                     .Row = .ActiveRow
-                    .Col = 11
+                    .Col = COLUnit
                     If Len(.Text) = 0 Then
                         .CellTag = ""
                     End If
@@ -576,17 +576,17 @@ Partial Public Class FormPurchaseBillNew
                 ' tag and column 28's text, then recalculates the row.
                 Case 28
                     .Row = .ActiveRow
-                    .Col = 28
+                    .Col = COLExcisePer
                     If Len(.Text) = 0 Then
 
                         .Row = .ActiveRow
-                        .Col = 26
+                        .Col = COLExciseLedger
                         .Text = ""
                         .CellTag = ""
 
 
                         .Row = .ActiveRow
-                        .Col = 28
+                        .Col = COLExcisePer
                         .Text = ""
                         GridCalculationRows(.ActiveRow)
 
@@ -595,17 +595,17 @@ Partial Public Class FormPurchaseBillNew
 
                 Case 26
                     .Row = .ActiveRow
-                    .Col = 26
+                    .Col = COLExciseLedger
 
                     If Len(.Text) = 0 Then
                         .Row = .ActiveRow
-                        .Col = 26
+                        .Col = COLExciseLedger
                         .Text = ""
                         .CellTag = ""
 
 
                         .Row = .ActiveRow
-                        .Col = 28
+                        .Col = COLExcisePer
                         .Text = ""
                         GridCalculationRows(.ActiveRow)
 
@@ -616,29 +616,29 @@ Partial Public Class FormPurchaseBillNew
                 ' 24 tests length only. Both cells are reset to number type after clearing.
                 Case 25
                     .Row = .ActiveRow
-                    .Col = 25
+                    .Col = COLDiscAmt
                     If Val(.Text) = 0 Then
                         .Row = .ActiveRow
-                        .Col = 25
+                        .Col = COLDiscAmt
                         .Text = ""
                         .CellType = FPUSpreadADO.CellTypeConstants.CellTypeNumber
                         .Row = .ActiveRow
-                        .Col = 24
+                        .Col = COLDiscountPer
                         .Text = ""
                         .CellType = FPUSpreadADO.CellTypeConstants.CellTypeNumber
                     End If
 
                 Case 24
                     .Row = .ActiveRow
-                    .Col = 24
+                    .Col = COLDiscountPer
 
                     If Len(.Text) = 0 Then
                         .Row = .ActiveRow
-                        .Col = 25
+                        .Col = COLDiscAmt
                         .Text = ""
                         .CellType = FPUSpreadADO.CellTypeConstants.CellTypeNumber
                         .Row = .ActiveRow
-                        .Col = 24
+                        .Col = COLDiscountPer
                         .Text = ""
                         .CellType = FPUSpreadADO.CellTypeConstants.CellTypeNumber
                     End If
@@ -669,44 +669,44 @@ Partial Public Class FormPurchaseBillNew
     Private Sub Hide_PO()
         With GridDetails
             If CmbType.SelectedIndex = 0 Then
-                .Col = 2
+                .Col = COLPONO
                 .ColHidden = True
 
-                .Col = 22
+                .Col = COLOrderQunatity
                 .ColHidden = True
 
-                .Col = 35
+                .Col = COLAlreadyReceivedQunatity
                 .ColHidden = True
 
-                .Col = 38
+                .Col = COLBalanceQunatity
                 .ColHidden = True
-                .Col = 3
+                .Col = COLIRNo
                 .ColHidden = True
             ElseIf CmbType.SelectedIndex = 1 Then
-                .Col = 2
+                .Col = COLPONO
                 .ColHidden = False
-                .Col = 22
+                .Col = COLOrderQunatity
                 .ColHidden = True
-                .Col = 35
+                .Col = COLAlreadyReceivedQunatity
                 .ColHidden = True
 
-                .Col = 38
+                .Col = COLBalanceQunatity
                 .ColHidden = True
-                .Col = 3
+                .Col = COLIRNo
                 .ColHidden = True
             ElseIf CmbType.SelectedIndex = 2 Then
-                .Col = 2
+                .Col = COLPONO
                 .ColHidden = True
 
-                .Col = 22
+                .Col = COLOrderQunatity
                 .ColHidden = True
 
-                .Col = 35
+                .Col = COLAlreadyReceivedQunatity
                 .ColHidden = True
 
-                .Col = 38
+                .Col = COLBalanceQunatity
                 .ColHidden = True
-                .Col = 3
+                .Col = COLIRNo
                 .ColHidden = False
 
             End If
