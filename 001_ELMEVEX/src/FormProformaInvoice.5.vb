@@ -93,7 +93,7 @@ Partial Public Class FormProformaInvoice
                     ' The Spread reads and writes whichever cell Row and Col point at, so both are
                     ' set again before each cell is touched.
                     .Row = .ActiveRow
-                    .Col = 16
+                    .Col = COLDutyLedger
                     .Text = Trim(GetId.Customer_Name)
                     ' Save reads this CellTag back as Duty_Id.
                     .CellTag = Val(GetId.Customer_Id)
@@ -314,7 +314,7 @@ Partial Public Class FormProformaInvoice
             ' skipped.
             For intRowCount = 1 To GridDetails.MaxRows
                 .Row = intRowCount
-                .Col = 1
+                .Col = COLSel
                 If Val(.Value) <> 0 Then
                     row = Dt.NewRow
                     intQuo_frm_Id = intQuo_frm_Id + 1
@@ -323,21 +323,21 @@ Partial Public Class FormProformaInvoice
                     ' Cells hold two values, the Text and an id in the CellTag. Column 3 gives the
                     ' delivery note detail id and the reference number, column 8 the description
                     ' and the delivery note id.
-                    .Col = 5
+                    .Col = COLProduct
                     row("Product_Details_Id") = Val(.CellTag)
-                    .Col = 9
+                    .Col = COLUnit
                     row("UOM_Id") = Val(.CellTag)
                     .Col = COLQUANTITY
                     row("Quantity") = Trim(.Text)
                     .Col = COLRate
                     row("Rate") = Val(.Text)
-                    .Col = 8
+                    .Col = COLOtherDesc
                     row("OtherDesc") = Trim(.Text)
-                    .Col = 3
+                    .Col = COLDCNo
                     row("Delivery_Chellan_Detail_Id") = Val(.CellTag)
-                    .Col = 8
+                    .Col = COLOtherDesc
                     row("Delivery_Chellan_Id") = Val(.CellTag)
-                    .Col = 3
+                    .Col = COLDCNo
                     row("RefDC_No") = Trim(.Text)
                     .Col = COLRateinAED
                     row("RateinAED") = Trim(.Text)
@@ -345,11 +345,11 @@ Partial Public Class FormProformaInvoice
                     row("Disper") = Val(.Text)
                     .Col = COLDisAmt
                     row("DisAmt") = Val(.Text)
-                    .Col = 16
+                    .Col = COLDutyLedger
                     row("Duty_Id") = Val(.CellTag)
                     .Col = COLDutyPer
                     row("DutyPer") = Val(.Text)
-                    .Col = 4
+                    .Col = COLItemCode
                     row("UOMtype") = Trim(.CellTag)
 
                     ' GST split for registration types other than SEZ and Composition, only for
@@ -455,16 +455,16 @@ Partial Public Class FormProformaInvoice
             ' Column 2's CellTag is the ledger id and column 3 the amount.
             For intRowCount = 1 To GridOtherCharges.MaxRows
                 .Row = intRowCount
-                .Col = 1
+                .Col = COLOSel
                 If Val(.Value) <> 0 Then
                     row = Dt.NewRow
                     intQuo_frm_Id = intQuo_frm_Id + 1
                     .Row = intRowCount
                     ' Other charges are linked to the invoice through the same id as the header.
                     row("Sales_Bill_Id") = Val(TextboxQuotationNo.Tag)
-                    .Col = 2
+                    .Col = COLLedger
                     row("LedgerId") = Val(.CellTag)
-                    .Col = 3
+                    .Col = COLOAmount
                     row("Amount") = Val(.Text)
                     row("OpType") = Trim(Optype)
                     Dt.Rows.Add(row)

@@ -80,13 +80,13 @@ Partial Public Class FormProformaInvoice
     Private Sub ComboBoxInvoice_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs)
         If Me.ComboBoxInvoice.SelectedIndex = 0 Then
             Me.CBFromQuotation.Enabled = True
-            Me.GridDetails.Col = 3
+            Me.GridDetails.Col = COLDCNo
             Me.GridDetails.ColHidden = True
             Me.GridDetails.MaxRows = 0
 
             Me.GridDetails.MaxRows = 1
         Else
-            Me.GridDetails.Col = 3
+            Me.GridDetails.Col = COLDCNo
             Me.CBFromQuotation.Enabled = False
             Me.GridDetails.ColHidden = False
             Me.GridDetails.MaxRows = 0
@@ -185,20 +185,20 @@ Partial Public Class FormProformaInvoice
         If Prd_First_Row_Focus = "Y" Then
             intCnt = 1
             If ComboBoxInvoice.SelectedIndex = 0 Then
-                GridDetails.SetActiveCell(5, intCnt)
+                GridDetails.SetActiveCell(COLProduct, intCnt)
                 GridDetails.Focus()
             ElseIf ComboBoxInvoice.SelectedIndex = 1 Then
-                GridDetails.SetActiveCell(3, intCnt)
+                GridDetails.SetActiveCell(COLDCNo, intCnt)
                 GridDetails.Focus()
             End If
         Else
             Dim GrdRow As Integer
             GrdRow = 1
             If ComboBoxInvoice.SelectedIndex = 0 Then
-                GridDetails.SetActiveCell(5, GridDetails.MaxRows)
+                GridDetails.SetActiveCell(COLProduct, GridDetails.MaxRows)
                 GridDetails.Focus()
             ElseIf ComboBoxInvoice.SelectedIndex = 1 Then
-                GridDetails.SetActiveCell(3, GridDetails.MaxRows)
+                GridDetails.SetActiveCell(COLDCNo, GridDetails.MaxRows)
                 GridDetails.Focus()
             End If
         End If
@@ -237,26 +237,26 @@ Partial Public Class FormProformaInvoice
         With GridDetails
             For intCnt = 1 To .MaxRows
                 .Row = intCnt
-                .Col = 1
+                .Col = COLSel
                 If Val(.Value) <> 0 Then
 
                     If ComboBoxInvoice.SelectedIndex = 1 Then
-                        .Col = 3
+                        .Col = COLDCNo
                         If Trim(.Text) = transNo Then
                             .CellTag = ""
 
-                            .Col = 3
+                            .Col = COLDCNo
                             .Text = ""
                             .CellTag = ""
-                            .Col = 5
+                            .Col = COLProduct
                             .Text = ""
                             .CellTag = ""
-                            .Col = 1
+                            .Col = COLSel
                             .Text = Val(0)
-                            .Col = 4
+                            .Col = COLItemCode
                             .Text = ""
                             .CellTag = ""
-                            .Col = 9
+                            .Col = COLUnit
                             .Text = ""
                             .CellTag = ""
                             .Col = COLDisper
@@ -270,19 +270,19 @@ Partial Public Class FormProformaInvoice
                             .Col = COLDisper
                             .Text = ""
                             .CellTag = ""
-                            .Col = 7
+                            .Col = COLHSNCode
                             .Text = ""
                             .CellTag = ""
-                            .Col = 8
+                            .Col = COLOtherDesc
                             .Text = ""
                             .CellTag = ""
                             .Col = COLQUANTITY
                             .Text = ""
                             .CellTag = ""
-                            .Col = 2
+                            .Col = COLCategory
                             .Text = ""
                             .CellTag = ""
-                            .Col = 6
+                            .Col = COLBrand
                             .Text = ""
                             .CellTag = ""
                             .Col = COLCGSTDesc
@@ -309,7 +309,7 @@ Partial Public Class FormProformaInvoice
                             .Col = COLGSTPer
                             .Text = ""
                             .CellTag = ""
-                            .Col = 16
+                            .Col = COLDutyLedger
                             .Text = ""
                             .CellTag = ""
                             .Col = COLDutyPer
