@@ -38,27 +38,27 @@ Partial Public Class FormMaterialReturn
             Dim COLSecQty As Double
             Dim COLPoQty As Double
             Select Case lngActCol
-                Case 2
+                Case COLCategory
                     ' Only active categories are offered. The search starts from whatever text is
                     ' already in the cell.
                     strWhere = " and Active = 'Y'"
                     Dim objSearch As New clsGblSearch
                     Dim rsSales As New clsGblSearch.ELMEVEX_ProductCategoryType
-                    .Col = 2
+                    .Col = COLCategory
                     rsSales = objSearch.ELMEVEX_ProductCategoryHelp(Trim(.Text), strWhere)
                     If rsSales.Ret = True Then
                         .Row = lngActRow
-                        .Col = 2
+                        .Col = COLCategory
                         .Text = Trim(rsSales.Category_Description)
                         .CellTag = Val(rsSales.Category_Id)
-                        .Col = 1
+                        .Col = COLSel
                         ' Column 1 is set to 1 on every row this routine fills, both here and in
                         ' the item loops below.
                         .Text = 1
                     End If
                     objSearch = Nothing
                     rsSales = Nothing
-                Case 4
+                Case COLProduct
                     ' For bill type index 1, lines are picked through Item_Help and no receipt is
                     ' needed. All other bill types take their lines from the chosen receipt.
                     If ComboBoxBillType.SelectedIndex = 1 Then
@@ -78,7 +78,7 @@ Partial Public Class FormMaterialReturn
                         ' "12,35".
                         For k = 1 To .MaxRows
                             .Row = k
-                            .Col = 4
+                            .Col = COLProduct
                             If Val(.CellTag) = 0 Then
                             Else
                                 FilterStr = FilterStr & Val(.CellTag) & ","
@@ -95,13 +95,13 @@ Partial Public Class FormMaterialReturn
                         Dim rsItems As New clsGblSearch.ELMEVEX_MatrialReturnGridMulti
 
                         .Row = lngActRow
-                        .Col = 2
+                        .Col = COLCategory
                         ' If the current row already has a category in column 2, only items of
                         ' that category are offered.
                         If Val(.CellTag) > 0 Then
                             strWhere = strWhere & " and PDM.Category_Id = " & Val(.CellTag)
                         End If
-                        .Col = 4
+                        .Col = COLProduct
                         strWhere = strWhere & " And PRH.Company_Id =" & Val(gblCompDet.CompanyId)
                         If Val(TextBoxName.Tag) > 0 Then
                             strWhere = strWhere & " And PRH.Supplier_Id = " & Val(TextBoxName.Tag)
@@ -120,7 +120,7 @@ Partial Public Class FormMaterialReturn
                         ' it would land after the sort clause.
                         strWhere = strWhere & " Order by PRH.PurId Desc"
 
-                        .Col = 4
+                        .Col = COLProduct
                         ' The search runs only when the current row has no item yet. The column 3
                         ' branch below searches without this check.
                         If Val(.CellTag) = 0 Then
@@ -134,7 +134,7 @@ Partial Public Class FormMaterialReturn
                                 For I = 0 To rsItems.Product_Details_Id.Length - 1
 
                                     .Row = lngActRow
-                                    .Col = 1
+                                    .Col = COLSel
                                     .Text = 1
 
                                     If Optype = "Edit" Then
@@ -142,27 +142,27 @@ Partial Public Class FormMaterialReturn
 
                                     End If
 
-                                    .Col = 2
+                                    .Col = COLCategory
                                     .Text = Trim(rsItems.Category_Description(I).ToString())
                                     .CellTag = Val(rsItems.Category_Id(I).ToString())
 
-                                    .Col = 3
+                                    .Col = COLItemCode
                                     .Text = Trim(rsItems.ItemCode(I).ToString())
-                                    .Col = 4
+                                    .Col = COLProduct
                                     .Text = Trim(rsItems.Product_Details_Description(I).ToString())
                                     .CellTag = Val(rsItems.Product_Details_Id(I).ToString())
-                                    .Col = 5
+                                    .Col = COLHSNCode
                                     .Text = Trim(rsItems.P_hsnCode(I).ToString())
 
-                                    .Col = 7
+                                    .Col = COLUnit
                                     .Text = Trim(rsItems.UOM_Description(I).ToString())
                                     .CellTag = Val(rsItems.UOM_Id(I).ToString())
 
-                                    .Col = 8
+                                    .Col = COLSecUnit
                                     .Text = Trim(rsItems.secUOM_Description(I).ToString())
                                     .CellTag = Val(rsItems.Snd_UomId(I).ToString())
 
-                                    .Col = 9
+                                    .Col = COLOrderedQty
                                     .Text = Format(Val(rsItems.Order_Quantity(I).ToString()), "#0.00")
                                     ' Column 9 keeps the stock of the item in its actual unit (the
                                     ' column 6 tag). The stock box is overwritten per item, so it
@@ -227,7 +227,7 @@ Partial Public Class FormMaterialReturn
                                     .Col = ColDiscPer
                                     .Text = Trim(rsItems.Discount_Percentage(I).ToString("#0.00"))
 
-                                    .Col = 6
+                                    .Col = COLAct_Unit
                                     .Text = Trim(rsItems.ActualUOMDesc(I).ToString())
                                     .CellTag = Val(rsItems.Act_UOM(I).ToString())
 
@@ -285,7 +285,7 @@ Partial Public Class FormMaterialReturn
                                     ' returned.
                                     .CellTag = Val(rsItems.PurPriRetQty(I).ToString("#0.00"))
 
-                                    .Col = 16
+                                    .Col = ColSecReturn
                                     .CellTag = Val(rsItems.PurSecRetQty(I).ToString("#0.00"))
                                     Get_Stock(Val(rsItems.Product_Details_Id(I).ToString()), Val(rsItems.Act_UOM(I).ToString()))
 
@@ -308,7 +308,7 @@ Partial Public Class FormMaterialReturn
                     End If
                 ' Same fill as column 4, but the search text comes from the item-code cell. This
                 ' search runs even when the row already holds an item.
-                Case 3
+                Case COLItemCode
                     If ComboBoxBillType.SelectedIndex = 1 Then
                         Call Item_Help(lngActCol, lngActRow)
                     Else
@@ -322,7 +322,7 @@ Partial Public Class FormMaterialReturn
 
                         For k = 1 To .MaxRows
                             .Row = k
-                            .Col = 4
+                            .Col = COLProduct
                             If Val(.CellTag) = 0 Then
                             Else
                                 FilterStr = FilterStr & Val(.CellTag) & ","
@@ -337,11 +337,11 @@ Partial Public Class FormMaterialReturn
                         Dim rsItems As New clsGblSearch.ELMEVEX_MatrialReturnGridMulti
 
                         .Row = lngActRow
-                        .Col = 2
+                        .Col = COLCategory
                         If Val(.CellTag) > 0 Then
                             strWhere = strWhere & " and PDM.Category_Id = " & Val(.CellTag)
                         End If
-                        .Col = 3
+                        .Col = COLItemCode
                         ' The filters are always company, then supplier when one is set, then
                         ' remaining quantity and rate, then receipt, with the sort order last. The
                         ' same rules apply as in the column 4 branch.
@@ -357,7 +357,7 @@ Partial Public Class FormMaterialReturn
                         End If
 
                         strWhere = strWhere & " Order by PRH.PurId Desc"
-                        .Col = 3
+                        .Col = COLItemCode
                         rsItems = objSearch.ELMEVEX_MatrialRetPORecGrdHelpMultiHelp(Trim(.Text), strWhere)
                         If rsItems.Ret = True Then
                             .MaxRows = .MaxRows + rsItems.Product_Details_Id.Length
@@ -365,37 +365,37 @@ Partial Public Class FormMaterialReturn
 
                             For I = 0 To rsItems.Product_Details_Id.Length - 1
                                 .Row = lngActRow
-                                .Col = 1
+                                .Col = COLSel
                                 .Text = 1
 
                                 If Optype = "Edit" Then
                                     .CellTag = ""
 
                                 End If
-                                .Col = 2
+                                .Col = COLCategory
                                 .Text = Trim(rsItems.Category_Description(I).ToString())
                                 .CellTag = Val(rsItems.Category_Id(I).ToString())
 
-                                .Col = 3
+                                .Col = COLItemCode
                                 .Text = Trim(rsItems.ItemCode(I).ToString())
 
-                                .Col = 4
+                                .Col = COLProduct
                                 .Text = Trim(rsItems.Product_Details_Description(I).ToString())
                                 .CellTag = Val(rsItems.Product_Details_Id(I).ToString())
 
-                                .Col = 5
+                                .Col = COLHSNCode
                                 .Text = Trim(rsItems.P_hsnCode(I).ToString())
 
 
-                                .Col = 7
+                                .Col = COLUnit
                                 .Text = Trim(rsItems.UOM_Description(I).ToString())
                                 .CellTag = Val(rsItems.UOM_Id(I).ToString())
 
-                                .Col = 8
+                                .Col = COLSecUnit
                                 .Text = Trim(rsItems.secUOM_Description(I).ToString())
                                 .CellTag = Val(rsItems.Snd_UomId(I).ToString())
 
-                                .Col = 9
+                                .Col = COLOrderedQty
                                 .Text = Format(Val(rsItems.Order_Quantity(I).ToString()), "#0.00")
                                 .CellTag = Get_Stock(Val(rsItems.Product_Details_Id(I).ToString()), Val(rsItems.Act_UOM(I).ToString()))
                                 Me.TextBoxStockQty.Text = .CellTag
@@ -457,7 +457,7 @@ Partial Public Class FormMaterialReturn
                                 .Col = ColDiscPer
                                 .Text = Trim(rsItems.Discount_Percentage(I).ToString("#0.00"))
 
-                                .Col = 6
+                                .Col = COLAct_Unit
                                 .Text = Trim(rsItems.ActualUOMDesc(I).ToString())
                                 .CellTag = Val(rsItems.Act_UOM(I).ToString())
 
@@ -501,7 +501,7 @@ Partial Public Class FormMaterialReturn
                                 .Col = ColReturn
                                 .CellTag = Val(rsItems.PurPriRetQty(I).ToString("#0.00"))
 
-                                .Col = 16
+                                .Col = ColSecReturn
                                 .CellTag = Val(rsItems.PurSecRetQty(I).ToString("#0.00"))
                                 Get_Stock(Val(rsItems.Product_Details_Id(I).ToString()), Val(rsItems.Act_UOM(I).ToString()))
 
@@ -515,18 +515,18 @@ Partial Public Class FormMaterialReturn
                             Next I
                         End If
                     End If
-                Case 7
+                Case COLUnit
                     ' Only strWhere's starting value is passed here, so the unit list is not
                     ' filtered. The chosen unit id is stored in the tag as trimmed text.
                     Dim objSearch As New clsGblSearch
                     Dim rsUOM As New clsGblSearch.ELMEVEX_UOMType
 
                     .Row = lngActRow
-                    .Col = 7
+                    .Col = COLUnit
                     rsUOM = objSearch.ELMEVEX_UOMHelp(Trim(.Text), strWhere)
                     If rsUOM.Ret = True Then
                         .Row = lngActRow
-                        .Col = 7
+                        .Col = COLUnit
                         .Text = Trim(rsUOM.UOM_Description)
                         .CellTag = Trim(rsUOM.UOM_Id)
                     End If
