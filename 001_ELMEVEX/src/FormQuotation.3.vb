@@ -143,12 +143,12 @@ Partial Public Class FormQuotation
                                     ' Column 7 is addressed by number and holds OtherDesc. It is
                                     ' left blank when QuotationQtyNeeded is "Y", so the user
                                     ' enters it along with the quantity.
-                                    .Col = 7
+                                    .Col = COLOtherDesc
                                     .Text = ""
                                 Else
                                     .Col = COLQUANTITY
                                     .Text = Val(strMultiData.Quantity(i).ToString)
-                                    .Col = 7
+                                    .Col = COLOtherDesc
                                     .Text = Trim(strMultiData.OtherDesc(i).ToString)
                                 End If
 
@@ -292,7 +292,7 @@ Partial Public Class FormQuotation
                                                         .Text = ""
                                                         .CellTag = 0
 
-                                                        .Col = 7
+                                                        .Col = COLOtherDesc
                                                         .Text = ""
                                                     Else
                                                         .Col = COLQUANTITY
@@ -310,7 +310,7 @@ Partial Public Class FormQuotation
                                                         .Col = COLDISPer
                                                         .Text = Val(filterRows(0).Item("DisPer"))
 
-                                                        .Col = 7
+                                                        .Col = COLOtherDesc
                                                         .Text = Trim(filterRows(0).Item("OtherDesc"))
                                                     End If
 
@@ -572,13 +572,13 @@ Partial Public Class FormQuotation
 
                                         ' Column 7 holds OtherDesc and is blank when
                                         ' QuotationQtyNeeded is "Y".
-                                        .Col = 7
+                                        .Col = COLOtherDesc
                                         .Text = ""
                                     Else
                                         .Col = COLQUANTITY
                                         .Text = Val(strMultiData.Quantity(i).ToString)
 
-                                        .Col = 7
+                                        .Col = COLOtherDesc
                                         .Text = Trim(strMultiData.OtherDesc(i).ToString)
                                     End If
 
@@ -704,7 +704,7 @@ Partial Public Class FormQuotation
                                                             .Text = ""
                                                             .CellTag = 0
 
-                                                            .Col = 7
+                                                            .Col = COLOtherDesc
                                                             .Text = ""
                                                         Else
                                                             .Col = COLQUANTITY
@@ -722,7 +722,7 @@ Partial Public Class FormQuotation
                                                             .Col = COLDISPer
                                                             .Text = Val(filterRows(0).Item("DisPer"))
 
-                                                            .Col = 7
+                                                            .Col = COLOtherDesc
                                                             .Text = Trim(filterRows(0).Item("OtherDesc"))
                                                         End If
 
@@ -1037,7 +1037,7 @@ Partial Public Class FormQuotation
                                                 End If
                                             End If
 
-                                            .Col = 7
+                                            .Col = COLOtherDesc
                                             If strOldProductcode <> strProductCode Then
                                                 .Text = ""
                                             Else
@@ -1055,7 +1055,7 @@ Partial Public Class FormQuotation
                                                 End If
                                             End If
 
-                                            .Col = 7
+                                            .Col = COLOtherDesc
                                             If strOldProductcode <> strProductCode Then
                                                 .Text = Trim(strMultiData.OtherDesc(i).ToString)
                                             Else
@@ -1313,7 +1313,7 @@ Partial Public Class FormQuotation
                                                                 .Col = COLDISPer
                                                                 .Text = ""
 
-                                                                .Col = 7
+                                                                .Col = COLOtherDesc
                                                                 .Text = ""
                                                             Else
                                                                 .Col = COLQUANTITY
@@ -1352,7 +1352,7 @@ Partial Public Class FormQuotation
                                                                     End If
                                                                 End If
 
-                                                                .Col = 7
+                                                                .Col = COLOtherDesc
                                                                 If strOldProductcode <> strProductCode Then
                                                                     .Text = Trim(filterRows(0).Item("OtherDesc"))
                                                                 Else
@@ -1544,7 +1544,7 @@ Partial Public Class FormQuotation
                     .Row = .ActiveRow
                     ' The tag of column 4 is passed as the product id. A zero tag leaves
                     ' ProductCond empty, so the help lists every UOM.
-                    .Col = 4
+                    .Col = COLProduct
                     If Val(.CellTag) <> 0 Then
                         StrProdId = Get_Product_UOM(CInt(Val(.CellTag)))
                     End If
@@ -1557,7 +1557,7 @@ Partial Public Class FormQuotation
 
                     ' The text typed in column 8 is the search text, and the chosen UOM is written
                     ' back to this column.
-                    .Col = 8
+                    .Col = COLUnit
                     ' F1 always opens the full UOM list. Other keys limit it to the product's UOMs
                     ' when any were found.
                     If UOM = "F1" Then
@@ -1569,15 +1569,15 @@ Partial Public Class FormQuotation
                     ' When the help returns no choice, column 8 keeps its text and tag.
                     If Gblstructure.Ret = True Then
                         .Row = lngActRow
-                        .Col = 8
+                        .Col = COLUnit
                         .Text = Trim(Gblstructure.uom_Description)
                         .CellTag = Trim(Gblstructure.UOM_Id)
                     End If
 
                     If shortColActive = CDbl(.CellTag) Then
-                        .Col = 3
+                        .Col = COLItemCode
                     Else
-                        .Col = 3
+                        .Col = COLItemCode
                     End If
             End Select
         End With

@@ -271,11 +271,11 @@ Partial Public Class FormQuotation
                 ' the last row otherwise.
                 If Prd_First_Row_Focus = "Y" Then
                     K = 1
-                    GridDetails.SetActiveCell(4, K)
+                    GridDetails.SetActiveCell(COLProduct, K)
                     GridDetails.Focus()
                 Else
                     K = 1
-                    GridDetails.SetActiveCell(4, GridDetails.MaxRows)
+                    GridDetails.SetActiveCell(COLProduct, GridDetails.MaxRows)
                     GridDetails.Focus()
                 End If
                 With GridDetails
@@ -284,7 +284,7 @@ Partial Public Class FormQuotation
                     ' the shown rates are cleared.
                     If CurrentRow <> .ActiveRow Then
                         .Row = .ActiveRow
-                        .Col = 4
+                        .Col = COLProduct
                         If Val(.CellTag) > 0 And Val(TextBoxCustomerCode.Tag) > 0 Then
                             Get_Previous_InvoiceDtl(Val(.CellTag))
                         Else
