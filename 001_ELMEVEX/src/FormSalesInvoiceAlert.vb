@@ -114,27 +114,25 @@ Public Class FormSalesInvoiceAlert
                                 ' empty one, gets shaded.
                                 If Trim(dset.Tables(0).Rows(RowCount).Item("PayMode").ToString()) = "Credit" Then
                                 Else
-                                    ' These literal column numbers match the COL constants.
-                                    ' Renumbering the constants will not move the shading.
-                                    .Col = 1
+                                    .Col = COLSalesInvoiceNo
                                     .BackColor = Color.PeachPuff
-                                    .Col = 2
+                                    .Col = COLInvoiceDate
                                     .BackColor = Color.PeachPuff
-                                    .Col = 3
+                                    .Col = COLCustomer
                                     .BackColor = Color.PeachPuff
-                                    .Col = 4
+                                    .Col = COLInvoiceAmount
                                     .BackColor = Color.PeachPuff
-                                    .Col = 5
+                                    .Col = COLReceivedAmount
                                     .BackColor = Color.PeachPuff
-                                    .Col = 7
+                                    .Col = COLBalanceAmount
                                     .BackColor = Color.PeachPuff
-                                    .Col = 6
+                                    .Col = COLCreditNoteAmount
                                     .BackColor = Color.PeachPuff
-                                    .Col = 8
+                                    .Col = COLPaymentmode
                                     .BackColor = Color.PeachPuff
-                                    .Col = 9
+                                    .Col = COLPaymentReference
                                     .BackColor = Color.PeachPuff
-                                    .Col = 10
+                                    .Col = COLInvoicecreatedby
                                     .BackColor = Color.PeachPuff
                                 End If
                                 ' The grid writes to the current Row/Col, so both are set again
