@@ -54,7 +54,7 @@ Partial Public Class SalesEwayGenerateoldReport
                                 AxfpSpread4.Row = I
                                 ' Column 2 holds the serial number as text and the sales bill id
                                 ' in its CellTag. Both are read from the same cell.
-                                AxfpSpread4.Col = 2
+                                AxfpSpread4.Col = COLSONO
                                 Dim FSno As Integer
                                 FSno = Val(.Text)
                                 ' Val gives 0 for a tag that does not start with a number, so an
@@ -532,7 +532,7 @@ Partial Public Class SalesEwayGenerateoldReport
                             If AxfpSpread4.Text = "1" Then
 
                                 AxfpSpread4.Row = I
-                                AxfpSpread4.Col = 2
+                                AxfpSpread4.Col = COLSONO
 
                                 FSno = Val(.Text)
                                 Dim SlsBillId As Integer = Val(.CellTag)

@@ -67,14 +67,14 @@ Partial Public Class SalesEwayGenerateoldReport
                             Dim billno As Integer
                             Dim billid As Integer
                             AxfpSpread4.Row = i
-                            AxfpSpread4.Col = 2
+                            AxfpSpread4.Col = COLSONO
                             billid = Val(.Text)
                             ' The bill id passed to the procedure and the logs comes from the cell
                             ' tag, not the visible text of column 2. Val gives 0 when the tag is
                             ' empty or not numeric.
                             billno = Val(.CellTag)
                             AxfpSpread4.Row = i
-                            AxfpSpread4.Col = 1
+                            AxfpSpread4.Col = ColType
                             Dim type As String = Trim(.Text)
                             ' A False here ends the whole run, so rows below this one are not
                             ' processed either.
@@ -274,9 +274,9 @@ Partial Public Class SalesEwayGenerateoldReport
                         ' The cursor is moved back to column 1 because earlier reads left Row and
                         ' Col pointing elsewhere.
                         AxfpSpread4.Row = i
-                        AxfpSpread4.Col = 1
+                        AxfpSpread4.Col = ColType
                         Dim Btype As String = Trim(.Text)
-                        AxfpSpread4.Col = 2
+                        AxfpSpread4.Col = COLSONO
                         Try
                             Log_Save(0, "", "", "", "IRNEway", "0", ExError, "", "Edit", Btype, .CellTag)
                             ' For any exception that is not a WebException, or one without a
@@ -332,11 +332,11 @@ Partial Public Class SalesEwayGenerateoldReport
                             Dim billno As Integer
                             Dim billid As Integer
                             AxfpSpread4.Row = i
-                            AxfpSpread4.Col = 2
+                            AxfpSpread4.Col = COLSONO
                             billid = Val(.Text)
                             billno = Val(.CellTag)
                             AxfpSpread4.Row = i
-                            AxfpSpread4.Col = 1
+                            AxfpSpread4.Col = ColType
                             Dim type As String = Trim(.Text)
 
                             Dim strHdr As String
@@ -714,9 +714,9 @@ Partial Public Class SalesEwayGenerateoldReport
                     Catch ex As Exception
                         Dim ExError As String = ex.ToString
                         AxfpSpread4.Row = i
-                        AxfpSpread4.Col = 1
+                        AxfpSpread4.Col = ColType
                         Dim Btype As String = Trim(.Text)
-                        AxfpSpread4.Col = 2
+                        AxfpSpread4.Col = COLSONO
                         Try
                             Log_Save(0, "", "", "", "Ewaybill", "0", ExError, "", "Edit", Btype, .CellTag)
                             ' As in the IRN flow, an exception without a response body shows its

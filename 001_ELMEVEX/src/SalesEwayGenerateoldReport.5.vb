@@ -50,7 +50,7 @@ Partial Public Class SalesEwayGenerateoldReport
                 ' Text and CellTag act on the current cell.
                 For row = 1 To AxfpSpread4.MaxRows
                     AxfpSpread4.Row = row
-                    AxfpSpread4.Col = 1
+                    AxfpSpread4.Col = ColType
                     ' Only the column 1 tag decides the provider path; the tick in COLSEL is
                     ' checked separately inside each branch.
                     If Trim(AxfpSpread4.CellTag) = "IRN" Then
@@ -73,14 +73,14 @@ Partial Public Class SalesEwayGenerateoldReport
                             ' rows pass through without a message or a log entry.
                             If AxfpSpread4.Text = "1" Then
                                 AxfpSpread4.Row = row
-                                AxfpSpread4.Col = 2
+                                AxfpSpread4.Col = COLSONO
                                 ' The bill id lives in column 2's CellTag. Val turns an empty or
                                 ' non-numeric tag into 0.
                                 Dim _SalesBillId As Integer = Val(AxfpSpread4.CellTag)
 
 
                                 AxfpSpread4.Row = row
-                                AxfpSpread4.Col = 1
+                                AxfpSpread4.Col = ColType
                                 ' .Text refers to AxfpSpread4 through the With block; Row and Col
                                 ' were just reset to column 1. The branch name is only used for
                                 ' logging.
@@ -278,9 +278,9 @@ Partial Public Class SalesEwayGenerateoldReport
                             Dim sts As String = ex.ToString
 
                             .Row = row
-                            .Col = 1
+                            .Col = ColType
                             Dim r_branchname2 As String = Trim(AxfpSpread4.Text)
-                            .Col = 2
+                            .Col = COLSONO
                             Dim r_billid2 As Integer = Val(.CellTag)
 
                             Try
@@ -322,12 +322,12 @@ Partial Public Class SalesEwayGenerateoldReport
 
                             If AxfpSpread4.Text = "1" Then
                                 AxfpSpread4.Row = row
-                                AxfpSpread4.Col = 2
+                                AxfpSpread4.Col = COLSONO
                                 Dim _SalesBillId As Integer = Val(AxfpSpread4.CellTag)
 
 
                                 AxfpSpread4.Row = row
-                                AxfpSpread4.Col = 1
+                                AxfpSpread4.Col = ColType
                                 Dim r_branchname As String = Trim(.Text)
 
 
@@ -548,10 +548,10 @@ Partial Public Class SalesEwayGenerateoldReport
                             Dim sts As String = ex.ToString
 
                             .Row = row
-                            .Col = 1
+                            .Col = ColType
                             Dim r_branchname2 As String = Trim(AxfpSpread4.Text)
 
-                            .Col = 2
+                            .Col = COLSONO
                             Dim r_billid2 As Integer = Val(.CellTag)
 
                             Try
