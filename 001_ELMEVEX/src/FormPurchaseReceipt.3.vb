@@ -63,40 +63,40 @@ Partial Public Class FormPurchaseReceipt
                 .MaxRows = ModMain.DS.Tables(1).Rows.Count
                 For i As Integer = 0 To ModMain.DS.Tables(1).Rows.Count - 1
                     .Row = i + 1
-                    .Col = 1
+                    .Col = COLSel
                     .Text = 1
                     .Row = i + 1
-                    .Col = 2
+                    .Col = COLPur_No
                     .Text = Val(ModMain.DS.Tables(1).Rows(i).Item("PurNo"))
                     .CellTag = Val(ModMain.DS.Tables(1).Rows(i).Item("PurId"))
                     ' This collects each line's PurId as "12,15," and the trailing comma is
                     ' trimmed after the loop.
                     purchasedetailsids = purchasedetailsids & Val(GridDetails.CellTag) & ","
                     .Row = i + 1
-                    .Col = 3
+                    .Col = COLPONO
                     .Text = Val(ModMain.DS.Tables(1).Rows(i).Item("PO_No"))
                     .CellTag = Val(ModMain.DS.Tables(1).Rows(i).Item("PO_Id"))
                     .Row = i + 1
-                    .Col = 4
+                    .Col = COLCategory
                     .Text = Trim(ModMain.DS.Tables(1).Rows(i).Item("Category_Description"))
                     .CellTag = Val(ModMain.DS.Tables(1).Rows(i).Item("Category_Id"))
                     .Row = i + 1
-                    .Col = 6
+                    .Col = COLProduct
                     .Text = Trim(ModMain.DS.Tables(1).Rows(i).Item("Product_Details_Description"))
                     .CellTag = Val(ModMain.DS.Tables(1).Rows(i).Item("Product_Details_Id"))
                     .Row = i + 1
-                    .Col = 7
+                    .Col = COLBrand
                     .Text = Trim(ModMain.DS.Tables(1).Rows(i).Item("Brand"))
                     .Row = i + 1
-                    .Col = 8
+                    .Col = COLHSNCode
                     .Text = Trim(ModMain.DS.Tables(1).Rows(i).Item("PHSNCode"))
                     ' The Billed flag is kept in the HSN cell's tag.
                     .CellTag = Trim(ModMain.DS.Tables(1).Rows(i).Item("Billed"))
                     .Row = i + 1
-                    .Col = 9
+                    .Col = COLOtherDesc
                     .Text = Trim(ModMain.DS.Tables(1).Rows(i).Item("OtherDesc"))
                     .Row = i + 1
-                    .Col = 5
+                    .Col = COLItemCode
                     If ProductCodeRequired = "Y" Then
                         .Text = Trim(ModMain.DS.Tables(1).Rows(i).Item("Product_Details_Code"))
                     Else
@@ -121,7 +121,7 @@ Partial Public Class FormPurchaseReceipt
                     ' reads it back to tell PO-linked lines from free lines.
                     .CellTag = Val(ModMain.DS.Tables(1).Rows(i).Item("PO_Detail_Id"))
                     .Row = i + 1
-                    .Col = 16
+                    .Col = COLS_Rate
                     .Text = Val(ModMain.DS.Tables(1).Rows(i).Item("Snd_Rate"))
                     .CellTag = Val(ModMain.DS.Tables(1).Rows(i).Item("ConQty"))
 
@@ -149,7 +149,7 @@ Partial Public Class FormPurchaseReceipt
                     .Text = Trim(ModMain.DS.Tables(1).Rows(i).Item("ActUOM_Description"))
                     .CellTag = Val(ModMain.DS.Tables(1).Rows(i).Item("Act_UOM"))
                     .Row = i + 1
-                    .Col = 16
+                    .Col = COLS_Rate
                     .Text = Val(ModMain.DS.Tables(1).Rows(i).Item("Snd_Rate"))
                     .CellTag = Val(ModMain.DS.Tables(1).Rows(i).Item("ConQty"))
 
@@ -366,13 +366,13 @@ Partial Public Class FormPurchaseReceipt
                     If CmbType.SelectedItem = "Receipt Against PO" Then
                         If AllowPurPrice = "Y" Then
                             .Row = i + 1
-                            .Col = 16
+                            .Col = COLS_Rate
                             .CellType = FPUSpreadADO.CellTypeConstants.CellTypeEdit
                             .CellType = FPUSpreadADO.CellTypeConstants.CellTypeNumber
                             .TypeHAlign = FPUSpreadADO.TypeHAlignConstants.TypeHAlignRight
                         Else
                             .Row = i + 1
-                            .Col = 16
+                            .Col = COLS_Rate
                             .CellType = FPUSpreadADO.CellTypeConstants.CellTypeStaticText
                             .TypeHAlign = FPUSpreadADO.TypeHAlignConstants.TypeHAlignRight
                         End If
@@ -412,7 +412,7 @@ Partial Public Class FormPurchaseReceipt
                         End If
                     ElseIf CmbType.SelectedItem = "General Receipt" Then
                         .Row = i + 1
-                        .Col = 16
+                        .Col = COLS_Rate
                         .CellType = FPUSpreadADO.CellTypeConstants.CellTypeEdit
                         .CellType = FPUSpreadADO.CellTypeConstants.CellTypeNumber
                         .TypeHAlign = FPUSpreadADO.TypeHAlignConstants.TypeHAlignRight

@@ -84,7 +84,7 @@ Partial Public Class FormPurchaseReceipt
             ActUOM = Val(.CellTag)
             .Col = COLUnit
             Unit = Val(.CellTag)
-            .Col = 16
+            .Col = COLS_Rate
             ' Column 16's tag holds the factor between the primary and secondary unit. A zero or
             ' blank tag makes every Decimal division below raise DivideByZeroException.
             secRate = Val(.CellTag)
@@ -130,12 +130,12 @@ Partial Public Class FormPurchaseReceipt
                     If ActUOM = Unit Then
                         .Col = COLRate
                         .Text = Format(ActRate, Gen_Roundoff_Format)
-                        .Col = 16
+                        .Col = COLS_Rate
                         .Text = Format(ActRate / secRate, Gen_Roundoff_Format)
                     Else
                         .Col = COLRate
                         .Text = Format(ActRate * secRate, Gen_Roundoff_Format)
-                        .Col = 16
+                        .Col = COLS_Rate
                         .Text = Format(ActRate, Gen_Roundoff_Format)
                     End If
                 Case ColActSalesRate
@@ -177,12 +177,12 @@ Partial Public Class FormPurchaseReceipt
                     If ActUOM = Unit Then
                         .Col = COLRate
                         .Text = Format(ActRate, Gen_Roundoff_Format)
-                        .Col = 16
+                        .Col = COLS_Rate
                         .Text = Format(ActRate / secRate, Gen_Roundoff_Format)
                     Else
                         .Col = COLRate
                         .Text = Format(ActRate * secRate, Gen_Roundoff_Format)
-                        .Col = 16
+                        .Col = COLS_Rate
                         .Text = Format(ActRate, Gen_Roundoff_Format)
                     End If
 
@@ -335,7 +335,7 @@ Partial Public Class FormPurchaseReceipt
 
             For K As Integer = 1 To .MaxRows
                 .Row = K
-                .Col = 1
+                .Col = COLSel
                 ' Rows whose first column is zero or blank are skipped, and they add nothing to
                 ' the quantity total.
                 If Val(.Text) = 0 Then Continue For
@@ -419,10 +419,9 @@ Partial Public Class FormPurchaseReceipt
         Gross_Amount = Format(Cal_Cost(GridDetails, COLAmount), Gen_Roundoff_Format)
         AmountinAED = Format(Cal_AmountinAED(GridDetails, COLRateinAED), Gen_Roundoff_Format)
         Lancostvalue = Val(txtLandingCost.Text)
-        ' Column 24 is passed to the discount, excise and GST helpers alongside the amount column.
-        Discountpercentage = Format(Cal_DiscPercentage(GridDetails, 24, COLAmount), Gen_Roundoff_Format)
+        Discountpercentage = Format(Cal_DiscPercentage(GridDetails, COLDiscAmt, COLAmount), Gen_Roundoff_Format)
 
-        ExcisePercentage = Format(Cal_ExcisePercentage(GridDetails, COLExcisePer, COLAmount, 24), Gen_Roundoff_Format)
+        ExcisePercentage = Format(Cal_ExcisePercentage(GridDetails, COLExcisePer, COLAmount, COLDiscAmt), Gen_Roundoff_Format)
 
         ' GST stays zero for SEZ and Composition registrations and when RbtLocal is unchecked. A
         ' supplier in the company's own state gets CGST plus SGST (column 31). Any other state
@@ -430,13 +429,13 @@ Partial Public Class FormPurchaseReceipt
         If Trim(txtRegType.Text) <> "SEZ" And Trim(txtRegType.Text) <> "Composition" Then
             If RbtLocal.Checked = True Then
                 If gblCompDet.StateCode = Trim(txtStateCode.Text) Then
-                    CGSTAmount = Format(Cal_CSTVATPercentage(GridDetails, COLCGSTPer, COLAmount, 24, COLExcisePer), Gen_Roundoff_Format)
-                    SGSTAmount = Format(Cal_CSTVATPercentage(GridDetails, 31, COLAmount, 24, COLExcisePer), Gen_Roundoff_Format)
+                    CGSTAmount = Format(Cal_CSTVATPercentage(GridDetails, COLCGSTPer, COLAmount, COLDiscAmt, COLExcisePer), Gen_Roundoff_Format)
+                    SGSTAmount = Format(Cal_CSTVATPercentage(GridDetails, COLSGSTPer, COLAmount, COLDiscAmt, COLExcisePer), Gen_Roundoff_Format)
                     IGSTAmount = Format(0, Gen_Roundoff_Format)
                 Else
                     CGSTAmount = Format(0, Gen_Roundoff_Format)
                     SGSTAmount = Format(0, Gen_Roundoff_Format)
-                    IGSTAmount = Format(Cal_CSTVATPercentage(GridDetails, 33, COLAmount, 24, COLExcisePer), Gen_Roundoff_Format)
+                    IGSTAmount = Format(Cal_CSTVATPercentage(GridDetails, COLIGSTPer, COLAmount, COLDiscAmt, COLExcisePer), Gen_Roundoff_Format)
                 End If
             End If
         End If
@@ -515,14 +514,14 @@ Partial Public Class FormPurchaseReceipt
         Dim dblConv, dblRate, dblQty As Double
         With GridDetails
             .Row = introw
-            .Col = 16 : dblConv = Val(.CellTag)
+            .Col = COLS_Rate : dblConv = Val(.CellTag)
             If .ActiveCol = COLRate Or .ActiveCol = COLReceivedQunatity Then
                 .Col = COLRate : dblRate = Val(.Text)
                 .Col = COLReceivedQunatity : dblQty = Val(.Text)
-                .Col = 16 : .Text = Val(Format(dblRate / dblConv, Gen_Roundoff_Format))
+                .Col = COLS_Rate : .Text = Val(Format(dblRate / dblConv, Gen_Roundoff_Format))
                 .Col = COLS_ReceivedQunatity : .Text = Val(Format(dblQty * dblConv, Gen_Roundoff_Format))
-            ElseIf .ActiveCol = 16 Or .ActiveCol = COLS_ReceivedQunatity Then
-                .Col = 16 : dblRate = Val(.Text)
+            ElseIf .ActiveCol = COLS_Rate Or .ActiveCol = COLS_ReceivedQunatity Then
+                .Col = COLS_Rate : dblRate = Val(.Text)
                 .Col = COLS_ReceivedQunatity : dblQty = Val(.Text)
                 .Col = COLRate : .Text = Val(Format(dblRate * dblConv, Gen_Roundoff_Format))
                 .Col = COLReceivedQunatity : .Text = Val(Format(dblQty / dblConv, Gen_Roundoff_Format))
@@ -534,7 +533,7 @@ Partial Public Class FormPurchaseReceipt
     Private Function Cal_Cost(ByVal Grddetails As AxFPUSpreadADO.AxfpSpread, ByVal LCol As Long) As Double
         With Grddetails
             For I As Integer = 1 To .MaxRows
-                .Row = I : .Col = 1
+                .Row = I : .Col = COLSel
                 If Val(.Text) <> 0 Then .Col = LCol : Cal_Cost += Val(.Text)
             Next
         End With
@@ -545,7 +544,7 @@ Partial Public Class FormPurchaseReceipt
     Private Function Cal_AmountinAED(ByVal Grddetails As AxFPUSpreadADO.AxfpSpread, ByVal LCol As Long) As Double
         With Grddetails
             For I As Integer = 1 To .MaxRows
-                .Row = I : .Col = 1
+                .Row = I : .Col = COLSel
                 If Val(.Text) <> 0 Then .Col = LCol : Cal_AmountinAED += Val(.CellTag)
             Next
         End With
@@ -557,7 +556,7 @@ Partial Public Class FormPurchaseReceipt
         Dim Amount As Double
         With Grddetails
             For I As Integer = 1 To .MaxRows
-                .Row = I : .Col = 1
+                .Row = I : .Col = COLSel
                 If Val(.Text) <> 0 Then
                     .Col = AmountCol : Amount = Val(.Text)
                     .Col = COLDiscountPer : Amount = Amount * Val(.Text) / 100
@@ -574,7 +573,7 @@ Partial Public Class FormPurchaseReceipt
         Dim Amount As Double
         With Grddetails
             For I As Integer = 1 To .MaxRows
-                .Row = I : .Col = 1
+                .Row = I : .Col = COLSel
                 If Val(.Text) = 0 Then Continue For
                 .Col = COLExciseLedger
                 If Val(.CellTag) = 0 Then Continue For
@@ -591,7 +590,7 @@ Partial Public Class FormPurchaseReceipt
         Dim Amount As Double
         With Grddetails
             For I As Integer = 1 To .MaxRows
-                .Row = I : .Col = 1
+                .Row = I : .Col = COLSel
                 If Val(.Text) = 0 Then Continue For
                 .Col = LCol - 1
                 If Val(.CellTag) = 0 Then Continue For
