@@ -245,7 +245,7 @@ Partial Public Class FormPurchaseOrder1
         Dim dblAmt As Double
         Calc_Rate_Qty(IntActRow)
         With GridDetails
-            .Row = IntActRow : .Col = 1
+            .Row = IntActRow : .Col = COLSel
             If Val(.Text) = 0 Then Exit Sub
             .Col = COLAct_Qty : dblAmt = Val(.Text)
             .Col = COLAct_Rate : dblAmt = Format(dblAmt * Val(.Text), Gen_Roundoff_Format)
@@ -267,7 +267,7 @@ Partial Public Class FormPurchaseOrder1
         Dim blnIGST As Boolean = (blnGST And Not blnIntra) Or (ChckboxIgstapplicable.Checked And Trim(txtRegType.Text) = "SEZ")
         With GridDetails
             For IntRow As Integer = 1 To .MaxRows
-                .Row = IntRow : .Col = 1
+                .Row = IntRow : .Col = COLSel
                 If Val(.Text) = 0 Then Continue For
                 .Col = COLAct_Qty : dblQty += Val(.Text)
                 .Col = COLAmount : dblAmt = Val(.Text)
