@@ -193,16 +193,16 @@ Partial Public Class FrmExcelExportGSTR1
         Dim Uqc As String = ""
         With GridHSN
             .Row = .ActiveRow
-            .Col = 1
+            .Col = COLHSNPHSNCode
             itemcode = .Text
             Wherecond = " PHSNCode='" & Replace(itemcode, "'", "''") & "' and Company_id=" & gblCompId
             Wherecond += " And CONVERT(VARCHAR(10),VoucherDate,112) BETWEEN '" & DtToYMD(DateTimePickerFromDate.Value) & "' and '" & DtToYMD(DateTimePickerToDate.Value) & "' "
             .Row = .ActiveRow
-            .Col = 7
+            .Col = COLHSNGSTPer
             HSNper = .Text
             Wherecond += "And GSTper=" & HSNper
             .Row = .ActiveRow
-            .Col = 4
+            .Col = COLHSNUQC
             Uqc = .Text
             Wherecond += "And UQC='" & Replace(Uqc, "'", "''") & "'"
         End With
@@ -240,30 +240,30 @@ Partial Public Class FrmExcelExportGSTR1
                         Frmt = "dd/MM/yyyy"
                         With GridHSNHypl
                             .Row = k + 1
-                            .Col = 1
+                            .Col = COLHSNHylVoucherNo
                             .Text = VoucherNo.Replace("""", "").Trim
                             .CellType = FPUSpreadADO.CellTypeConstants.CellTypeStaticText
                             .Row = k + 1
-                            .Col = 2
+                            .Col = COLHSNHylVoucherDate
                             .Text = Format(CDate(dtnew), Frmt)
                             .CellType = FPUSpreadADO.CellTypeConstants.CellTypeStaticText
                             .TypeHAlign = FPUSpreadADO.TypeHAlignConstants.TypeHAlignCenter
                             .Row = k + 1
-                            .Col = 3
+                            .Col = COLHSNHylLedger
                             .Text = Customer_Name.Replace("""", "").Trim
                             .CellTag = Sales_Bill_Id.ToString
                             .CellType = FPUSpreadADO.CellTypeConstants.CellTypeStaticText
                             .Row = k + 1
-                            .Col = 4
+                            .Col = COLHSNHylGSTIN
                             .Text = GSTNo.Replace("""", "").Trim
                             .CellType = FPUSpreadADO.CellTypeConstants.CellTypeStaticText
                             .Row = k + 1
-                            .Col = 5
+                            .Col = COLHSNHylVoucherType
                             .Text = VoucherType.Replace("""", "").Trim
                             .CellType = FPUSpreadADO.CellTypeConstants.CellTypeStaticText
                             .TypeHAlign = FPUSpreadADO.TypeHAlignConstants.TypeHAlignCenter
                             .Row = k + 1
-                            .Col = 6
+                            .Col = COLHSNHylUQC
                             .Text = UQC.Replace("""", "").Trim
                             .CellType = FPUSpreadADO.CellTypeConstants.CellTypeStaticText
                             .TypeHAlign = FPUSpreadADO.TypeHAlignConstants.TypeHAlignCenter
@@ -271,7 +271,7 @@ Partial Public Class FrmExcelExportGSTR1
                             Dim Qty As Decimal
                             If Decimal.TryParse(item("Qty").ToString(), Qty) Then
                                 .Row = k + 1
-                                .Col = 7
+                                .Col = COLHSNHyltotalQty
                                 .Text = Qty.ToString("0.00")
                                 .CellType = FPUSpreadADO.CellTypeConstants.CellTypeStaticText
                                 .TypeHAlign = FPUSpreadADO.TypeHAlignConstants.TypeHAlignRight
@@ -279,7 +279,7 @@ Partial Public Class FrmExcelExportGSTR1
                             Dim net As Decimal
                             If Decimal.TryParse(item("Net_Amount").ToString(), net) Then
                                 .Row = k + 1
-                                .Col = 8
+                                .Col = COLHSNHyltotalAmt
                                 .Text = net.ToString("0.00")
                                 .CellType = FPUSpreadADO.CellTypeConstants.CellTypeStaticText
                                 .TypeHAlign = FPUSpreadADO.TypeHAlignConstants.TypeHAlignRight
@@ -288,7 +288,7 @@ Partial Public Class FrmExcelExportGSTR1
                             Dim taxval As Decimal
                             If Decimal.TryParse(item("TaxableValue").ToString(), taxval) Then
                                 .Row = k + 1
-                                .Col = 9
+                                .Col = COLHSNHyltaxableAmt
                                 .Text = taxval.ToString("0.00")
                                 .CellType = FPUSpreadADO.CellTypeConstants.CellTypeStaticText
                                 .TypeHAlign = FPUSpreadADO.TypeHAlignConstants.TypeHAlignRight
@@ -297,7 +297,7 @@ Partial Public Class FrmExcelExportGSTR1
                             Dim igst As Decimal
                             If Decimal.TryParse(item("IGST").ToString(), igst) Then
                                 .Row = k + 1
-                                .Col = 10
+                                .Col = COLHSNHylIGST
                                 .Text = igst.ToString("0.00")
                                 .CellType = FPUSpreadADO.CellTypeConstants.CellTypeStaticText
                                 .TypeHAlign = FPUSpreadADO.TypeHAlignConstants.TypeHAlignRight
@@ -305,7 +305,7 @@ Partial Public Class FrmExcelExportGSTR1
                             Dim cgst As Decimal
                             If Decimal.TryParse(item("CGST").ToString(), cgst) Then
                                 .Row = k + 1
-                                .Col = 11
+                                .Col = COLHSNHylCGST
                                 .Text = cgst.ToString("0.00")
                                 .CellType = FPUSpreadADO.CellTypeConstants.CellTypeStaticText
                                 .TypeHAlign = FPUSpreadADO.TypeHAlignConstants.TypeHAlignRight
@@ -314,7 +314,7 @@ Partial Public Class FrmExcelExportGSTR1
                             Dim sgst As Decimal
                             If Decimal.TryParse(item("SGST").ToString(), sgst) Then
                                 .Row = k + 1
-                                .Col = 12
+                                .Col = COLHSNHylSGST
                                 .Text = sgst.ToString("0.00")
                                 .CellType = FPUSpreadADO.CellTypeConstants.CellTypeStaticText
                                 .TypeHAlign = FPUSpreadADO.TypeHAlignConstants.TypeHAlignRight
@@ -322,7 +322,7 @@ Partial Public Class FrmExcelExportGSTR1
                             Dim excs As Decimal
                             If Decimal.TryParse(item("ExciseAmt").ToString(), excs) Then
                                 .Row = k + 1
-                                .Col = 13
+                                .Col = COLHSNHylExciseAmt
                                 .Text = excs.ToString("0.00")
                                 .CellType = FPUSpreadADO.CellTypeConstants.CellTypeStaticText
                                 .TypeHAlign = FPUSpreadADO.TypeHAlignConstants.TypeHAlignRight
