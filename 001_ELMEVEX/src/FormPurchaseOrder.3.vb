@@ -36,7 +36,7 @@ Partial Public Class FormPurchaseOrder
 
             Select Case lngActCol
 
-                Case 3
+                Case COLItemCode
 
                     ' Product help needs a supplier. With none chosen, focus moves to the supplier
                     ' name and boolgridValidation is left True.
@@ -58,7 +58,7 @@ Partial Public Class FormPurchaseOrder
 
                         For IntCnt2 = 1 To intCnt1
                             .Row = IntCnt2
-                            .Col = 4
+                            .Col = COLProduct
                             If Not Val(.CellTag) = 0 Then
                                 strFilterId = strFilterId & Val(.CellTag) & ","
                             End If
@@ -84,7 +84,7 @@ Partial Public Class FormPurchaseOrder
                     ' treats it as empty, so the filter is then only the active-products clause.
                     strMasHelp = strMasHelp & "and V.Active = 'Y'"
 
-                    .Col = 3
+                    .Col = COLItemCode
 
                     ' Column 3 searches on the code typed in the cell. The last argument picks the
                     ' code mode of the search help.
@@ -107,10 +107,10 @@ Partial Public Class FormPurchaseOrder
                         If objSupHelp.Ret Then
 
                             .Row = lngCurrRow
-                            .Col = 1
+                            .Col = COLSel
                             .Text = 1
 
-                            .Col = 3
+                            .Col = COLItemCode
                             If ProductCodeRequired = "Y" Then
                                 ' ProductCodeRequired "Y" shows the product code in column 3.
                                 ' Otherwise the item code is shown.
@@ -123,17 +123,17 @@ Partial Public Class FormPurchaseOrder
                             ' Snd_UOM.
                             .CellTag = "P"
 
-                            .Col = 4
+                            .Col = COLProduct
                             .Text = Trim(objSupHelp.Product_Details_Description(IntCnt2).ToString)
                             .CellTag = Val(objSupHelp.Product_Details_Id(IntCnt2).ToString)
 
-                            .Col = 5
+                            .Col = COLBrand
                             .Text = Trim(objSupHelp.Brand(IntCnt2).ToString)
 
-                            .Col = 6
+                            .Col = COLHSNCode
                             .Text = Trim(objSupHelp.P_HSNCode(IntCnt2).ToString)
 
-                            .Col = 8
+                            .Col = COLUnit
                             .Text = Trim(objSupHelp.UOM_Description(IntCnt2).ToString)
                             .CellTag = Val(objSupHelp.UOM_Id(IntCnt2).ToString)
 
@@ -187,7 +187,7 @@ Partial Public Class FormPurchaseOrder
                             ' unit help in column 8 reads it as the other allowed unit.
                             .CellTag = Val(objSupHelp.Snd_UOM(IntCnt2).ToString)
 
-                            .Col = 16
+                            .Col = COLGSTPer
                             ' Column 16 shows the full tax percentage, the same value that feeds
                             ' the IGST column below.
                             .Text = Format(Val(objSupHelp.Tax_Percentage(IntCnt2).ToString), Gen_Roundoff_Format)
@@ -277,10 +277,10 @@ Partial Public Class FormPurchaseOrder
                     objSupHelp = Nothing
 
 
-                Case 4
+                Case COLProduct
 
                     .Row = .ActiveRow
-                    .Col = 4
+                    .Col = COLProduct
 
                     ' Tag 0 means the row holds no product yet, so this is a fresh search like
                     ' column 3 but on the description text.
@@ -300,7 +300,7 @@ Partial Public Class FormPurchaseOrder
 
                             For IntCnt2 = 1 To intCnt1
                                 .Row = IntCnt2
-                                .Col = 4
+                                .Col = COLProduct
                                 If Not Val(.CellTag) = 0 Then
                                     strFilterId = strFilterId & Val(.CellTag) & ","
                                 End If
@@ -333,10 +333,10 @@ Partial Public Class FormPurchaseOrder
                             If objSupHelp.Ret Then
 
                                 .Row = lngCurrRow
-                                .Col = 1
+                                .Col = COLSel
                                 .Text = 1
 
-                                .Col = 3
+                                .Col = COLItemCode
                                 If ProductCodeRequired = "Y" Then
                                     .Text = Trim(objSupHelp.Product_Details_Code(IntCnt2).ToString)
                                 Else
@@ -344,17 +344,17 @@ Partial Public Class FormPurchaseOrder
                                 End If
                                 .CellTag = "P"
 
-                                .Col = 4
+                                .Col = COLProduct
                                 .Text = Trim(objSupHelp.Product_Details_Description(IntCnt2).ToString)
                                 .CellTag = Val(objSupHelp.Product_Details_Id(IntCnt2).ToString)
 
-                                .Col = 5
+                                .Col = COLBrand
                                 .Text = Trim(objSupHelp.Brand(IntCnt2).ToString)
 
-                                .Col = 6
+                                .Col = COLHSNCode
                                 .Text = Trim(objSupHelp.P_HSNCode(IntCnt2).ToString)
 
-                                .Col = 8
+                                .Col = COLUnit
                                 .Text = Trim(objSupHelp.UOM_Description(IntCnt2).ToString)
                                 .CellTag = Val(objSupHelp.UOM_Id(IntCnt2).ToString)
 
@@ -395,7 +395,7 @@ Partial Public Class FormPurchaseOrder
                                 .Col = COLAmount
                                 .CellTag = Val(objSupHelp.Snd_UOM(IntCnt2).ToString)
 
-                                .Col = 16
+                                .Col = COLGSTPer
                                 .Text = Format(Val(objSupHelp.Tax_Percentage(IntCnt2).ToString), Gen_Roundoff_Format)
                                 .CellType = CellTypeConstants.CellTypeStaticText
                                 .TypeHAlign = TypeHAlignConstants.TypeHAlignRight
@@ -478,7 +478,7 @@ Partial Public Class FormPurchaseOrder
                         Dim strIGSTLedger As String
                         With GridDetails
                             .Row = .ActiveRow
-                            .Col = 4
+                            .Col = COLProduct
                             .Col = COLCGSTLedger
                             strCGSTLedger = .Text
                             .Text = ""
@@ -493,7 +493,7 @@ Partial Public Class FormPurchaseOrder
                         Dim intCnt1 As Integer
                         Dim IntCnt2 As Integer
                         If DupProduct = "N" Then
-                            .Col = 4
+                            .Col = COLProduct
                             .Row = .ActiveRow
                             ' strSplProd holds the row's current product id as text and is
                             ' compared numerically below.
@@ -503,7 +503,7 @@ Partial Public Class FormPurchaseOrder
 
                             For IntCnt2 = 1 To intCnt1
                                 .Row = IntCnt2
-                                .Col = 4
+                                .Col = COLProduct
                                 ' The row's own product id is left out of the exclusion list so
                                 ' the search can return it again.
                                 If Not Val(.CellTag) = 0 And Not Val(.CellTag) = strSplProd Then
@@ -530,7 +530,7 @@ Partial Public Class FormPurchaseOrder
                         strMasHelp = strMasHelp & "and V.Active = 'Y'"
 
 
-                        .Col = 4
+                        .Col = COLProduct
                         objSupHelp = objGblSearch.ELMEVEX_ProductDetailsMutliHelp(Trim(.Text), strMasHelp, "COLProduct")
                         .MaxRows = .MaxRows + objSupHelp.Product_Details_Id.Length
                         If objSupHelp.Product_Details_Id.Length > 1 Then .InsertRows(.ActiveRow + 1, objSupHelp.Product_Details_Id.Length - 1)
@@ -556,7 +556,7 @@ Partial Public Class FormPurchaseOrder
                                 ' are.
                                 If objSupHelp.Product_Details_Id(IntCnt2) = Val(strSplProd) Then
                                     .Row = .ActiveRow
-                                    .Col = 4
+                                    .Col = COLProduct
                                     .Text = Trim(objSupHelp.Product_Details_Description(IntCnt2).ToString)
                                     .Col = COLCGSTLedger
                                     .Text = strCGSTLedger
@@ -581,10 +581,10 @@ Partial Public Class FormPurchaseOrder
                                     End If
 
                                     .Row = lngCurrRow
-                                    .Col = 1
+                                    .Col = COLSel
                                     .Text = 1
 
-                                    .Col = 3
+                                    .Col = COLItemCode
 
                                     If ProductCodeRequired = "Y" Then
                                         .Text = Trim(objSupHelp.Product_Details_Code(IntCnt2).ToString)
@@ -593,17 +593,17 @@ Partial Public Class FormPurchaseOrder
                                     End If
                                     .CellTag = "P"
 
-                                    .Col = 4
+                                    .Col = COLProduct
                                     .Text = Trim(objSupHelp.Product_Details_Description(IntCnt2).ToString)
                                     .CellTag = Val(objSupHelp.Product_Details_Id(IntCnt2).ToString)
 
-                                    .Col = 5
+                                    .Col = COLBrand
                                     .Text = Trim(objSupHelp.Brand(IntCnt2).ToString)
 
-                                    .Col = 6
+                                    .Col = COLHSNCode
                                     .Text = Trim(objSupHelp.P_HSNCode(IntCnt2).ToString)
 
-                                    .Col = 8
+                                    .Col = COLUnit
                                     .Text = Trim(objSupHelp.UOM_Description(IntCnt2).ToString)
                                     .CellTag = Val(objSupHelp.UOM_Id(IntCnt2).ToString)
 
@@ -645,7 +645,7 @@ Partial Public Class FormPurchaseOrder
                                     .Col = COLAmount
                                     .CellTag = Val(objSupHelp.Snd_UOM(IntCnt2).ToString)
 
-                                    .Col = 16
+                                    .Col = COLGSTPer
                                     .Text = Format(Val(objSupHelp.Tax_Percentage(IntCnt2).ToString), Gen_Roundoff_Format)
                                     .CellType = CellTypeConstants.CellTypeStaticText
                                     .TypeHAlign = TypeHAlignConstants.TypeHAlignRight
@@ -723,7 +723,7 @@ Partial Public Class FormPurchaseOrder
                     End If
 
 
-                Case 8
+                Case COLUnit
 
 
                     Dim ObjGblSearch As clsGblSearch
@@ -752,7 +752,7 @@ Partial Public Class FormPurchaseOrder
                     ' For tags 12 and 3 the filter becomes " and UOM_Id in( 12,3)".
                     strMasHelp = " and UOM_Id in( " & PurchaseUOM & "," & SalesUOM & ")"
 
-                    .Col = 8
+                    .Col = COLUnit
 
                     ' F1 lists every unit. Any other key limits the list to the product's two
                     ' units.
@@ -765,7 +765,7 @@ Partial Public Class FormPurchaseOrder
                     If ObjUOM.Ret Then
 
                         .Row = lngActRow
-                        .Col = 8
+                        .Col = COLUnit
                         .Text = Trim(ObjUOM.UOM_Description)
                         .CellTag = Trim(ObjUOM.UOM_Id)
 
@@ -775,17 +775,17 @@ Partial Public Class FormPurchaseOrder
                     ' amount cell, and "P" otherwise. If the help returned nothing, this compares
                     ' the unit already in the cell.
                     If PurchaseUOM = .CellTag Then
-                        .Col = 3
+                        .Col = COLItemCode
                         .CellTag = "S"
                     Else
-                        .Col = 3
+                        .Col = COLItemCode
                         .CellTag = "P"
                     End If
 
                     ObjGblSearch = Nothing
                     ObjUOM = Nothing
 
-                Case 17
+                Case COLExcisePer
 
                     ' Excise help opens only for F2. The active row is recalculated after the help
                     ' returns.

@@ -250,17 +250,17 @@ Partial Public Class FormPurchaseOrder
             For slNo = 1 To .MaxRows
 
                 .Row = slNo
-                .Col = 1
+                .Col = COLSel
                 If Not (Val(.Value) = 0) Then
                     dtRowHead = dtDetail.NewRow
                     nCtrl = nCtrl + 1
                     .Row = slNo
                     dtRowHead("PO_Id") = Val(TextboxPoNo.Tag)
-                    .Col = 4
+                    .Col = COLProduct
                     dtRowHead("Product_Details_Id") = Val(.CellTag)
-                    .Col = 8
+                    .Col = COLUnit
                     dtRowHead("UOM_Id") = Val(.CellTag)
-                    .Col = 9
+                    .Col = COLQuantity
                     dtRowHead("Order_Quantity") = Val(.Text)
                     .Col = COLRate
                     dtRowHead("Rate") = Val(.Text)
@@ -270,7 +270,7 @@ Partial Public Class FormPurchaseOrder
                     dtRowHead("Discount_Percentage") = Val(.Text)
                     .Col = COLRateInAED
                     dtRowHead("RateinAED") = Trim(.Text)
-                    .Col = 3
+                    .Col = COLItemCode
                     dtRowHead("UOMtype") = Trim(.CellTag)
 
                     If Trim(txtRegType.Text) <> "SEZ" And Trim(txtRegType.Text) <> "Composition" Then
@@ -320,7 +320,7 @@ Partial Public Class FormPurchaseOrder
                         dtRowHead("IGSTId") = Val(0)
                     End If
 
-                    .Col = 7
+                    .Col = COLOtherDesc
                     dtRowHead("OtherDesc") = Trim(.Text)
 
                     .Col = COLDiscAmt
@@ -329,7 +329,7 @@ Partial Public Class FormPurchaseOrder
                     dtRowHead("ExcisePer") = Val(.Text)
                     .Col = COLExciseLedger
                     dtRowHead("ExciseId") = Val(.CellTag)
-                    .Col = 16
+                    .Col = COLGSTPer
                     dtRowHead("GSTPer") = Val(.Text)
                     dtRowHead("OpType") = Trim(Optype)
                     dtDetail.Rows.Add(dtRowHead)
@@ -494,7 +494,7 @@ Partial Public Class FormPurchaseOrder
     Private Sub GridCalculationRows(ByVal IntActRow As Integer)
         Dim dblRate, dblAmt As Double
         With GridDetails
-            .Row = IntActRow : .Col = 1
+            .Row = IntActRow : .Col = COLSel
             If Val(.Text) = 0 Then Exit Sub
             .Col = COLRate : dblRate = Val(.Text)
             .Col = COLQuantity : dblAmt = Format(Val(.Text) * dblRate, Gen_Roundoff_Format)
@@ -521,7 +521,7 @@ Partial Public Class FormPurchaseOrder
         With GridDetails
             For IntRow As Integer = 1 To .MaxRows
                 GridCalculationRows(IntRow)
-                .Row = IntRow : .Col = 1
+                .Row = IntRow : .Col = COLSel
                 If Val(.Text) = 0 Then Continue For
                 .Col = COLAmount : dblAmt = Val(.Text)
                 .Col = COLRateInAED : dblAED += Val(.CellTag)
@@ -582,7 +582,7 @@ Partial Public Class FormPurchaseOrder
         Dim strMsg As String = ""
         With GridDetails
             For IntRow As Integer = 1 To .MaxRows
-                .Row = IntRow : .Col = 1
+                .Row = IntRow : .Col = COLSel
                 If Val(.Value) = 0 Then Continue For
                 GridValidation = True
                 .Col = COLProduct : If Val(.CellTag) = 0 Then strMsg = "Please Select the Product"
