@@ -290,19 +290,19 @@ Partial Public Class UpdateCustomerMaster
                 ' Columns 2 to 5 hold bill number, date, amount and type.
                 For ik = 1 To .MaxRows
                     .Row = ik
-                    .Col = 1
+                    .Col = ColSel
                     If Val(.Text) <> 0 Then
                         DR = DT.NewRow
                         .Row = ik
-                        .Col = 2
+                        .Col = ColBillno
                         DR.Item("BillNo") = Val(.Text)
-                        .Col = 3
+                        .Col = ColBillDate
                         ' The cell text is passed to DtToYMD as is, so it must be a date that the
                         ' function accepts.
                         DR.Item("BillDate") = DtToYMD(.Text)
-                        .Col = 4
+                        .Col = ColAmount
                         DR.Item("Amount") = Val(.Text)
-                        .Col = 5
+                        .Col = ColType
                         DR.Item("Type") = Trim(.Text)
                         DR.Item("OpType") = "Edit"
                         DR.Item("BranchId") = gblBranchId
