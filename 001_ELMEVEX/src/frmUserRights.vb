@@ -340,37 +340,37 @@ Public Class frmUserRights
         gbPrev.Text = e.Node.Text
         Dim Atag() As Object = e.Node.Tag
         If Atag Is Nothing Then Exit Sub
-        If Atag(4) = "Y" Then
+        If Atag([New]) = "Y" Then
             cbNew.Checked = True
         Else
             cbNew.Checked = False
         End If
-        If Atag(5) = "Y" Then
+        If Atag(Edit) = "Y" Then
             cbEdit.Checked = True
         Else
             cbEdit.Checked = False
         End If
-        If Atag(11) = "Y" Then
+        If Atag(Save) = "Y" Then
             cbSave.Checked = True
         Else
             cbSave.Checked = False
         End If
-        If Atag(7) = "Y" Then
+        If Atag(Search) = "Y" Then
             cbSearch.Checked = True
         Else
             cbSearch.Checked = False
         End If
-        If Atag(6) = "Y" Then
+        If Atag(Delete) = "Y" Then
             cbDelete.Checked = True
         Else
             cbDelete.Checked = False
         End If
-        If Atag(10) = "Y" Then
+        If Atag(Print) = "Y" Then
             cbPrint.Checked = True
         Else
             cbPrint.Checked = False
         End If
-        If Atag(11) = "Y" Then
+        If Atag(Save) = "Y" Then
             cbSave.Checked = True
         Else
             cbSave.Checked = False
@@ -387,37 +387,37 @@ Public Class frmUserRights
         Dim Atag() As Object = e.Node.Tag
         If Atag Is Nothing Then Exit Sub
         ' Any value other than "Y" leaves the box unchecked.
-        If Atag(4) = "Y" Then
+        If Atag([New]) = "Y" Then
             cbNew.Checked = True
         Else
             cbNew.Checked = False
         End If
-        If Atag(5) = "Y" Then
+        If Atag(Edit) = "Y" Then
             cbEdit.Checked = True
         Else
             cbEdit.Checked = False
         End If
-        If Atag(11) = "Y" Then
+        If Atag(Save) = "Y" Then
             cbSave.Checked = True
         Else
             cbSave.Checked = False
         End If
-        If Atag(7) = "Y" Then
+        If Atag(Search) = "Y" Then
             cbSearch.Checked = True
         Else
             cbSearch.Checked = False
         End If
-        If Atag(6) = "Y" Then
+        If Atag(Delete) = "Y" Then
             cbDelete.Checked = True
         Else
             cbDelete.Checked = False
         End If
-        If Atag(10) = "Y" Then
+        If Atag(Print) = "Y" Then
             cbPrint.Checked = True
         Else
             cbPrint.Checked = False
         End If
-        If Atag(11) = "Y" Then
+        If Atag(Save) = "Y" Then
             cbSave.Checked = True
         Else
             cbSave.Checked = False

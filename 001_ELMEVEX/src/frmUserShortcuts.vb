@@ -71,7 +71,7 @@ Public Class frmUserShortcuts
         dr("Save") = Dat(Save)
         dr("Product") = "T"
         dr("Parent") = Parent
-        If n.ImageIndex = 1 Then
+        If n.ImageIndex = VisibleIndex Then
             dr("Visible") = "Y"
         Else
             dr("Visible") = "N"
@@ -249,37 +249,37 @@ Public Class frmUserShortcuts
         gbPrev.Text = e.Node.Text
         Dim Dat() As Object = CType(e.Node.Tag, Object())
         If Dat Is Nothing Then Exit Sub
-        If Dat(4) = "Y" Then
+        If Dat([New]) = "Y" Then
             cbNew.Checked = True
         Else
             cbNew.Checked = False
         End If
-        If Dat(5) = "Y" Then
+        If Dat(Edit) = "Y" Then
             cbEdit.Checked = True
         Else
             cbEdit.Checked = False
         End If
-        If Dat(11) = "Y" Then
+        If Dat(Save) = "Y" Then
             cbSave.Checked = True
         Else
             cbSave.Checked = False
         End If
-        If Dat(7) = "Y" Then
+        If Dat(Search) = "Y" Then
             cbSearch.Checked = True
         Else
             cbSearch.Checked = False
         End If
-        If Dat(6) = "Y" Then
+        If Dat(Delete) = "Y" Then
             cbDelete.Checked = True
         Else
             cbDelete.Checked = False
         End If
-        If Dat(10) = "Y" Then
+        If Dat(Print) = "Y" Then
             cbPrint.Checked = True
         Else
             cbPrint.Checked = False
         End If
-        If Dat(11) = "Y" Then
+        If Dat(Save) = "Y" Then
             cbSave.Checked = True
         Else
             cbSave.Checked = False
@@ -295,12 +295,12 @@ Public Class frmUserShortcuts
 
         Dim Dat() As Object = CType(e.Node.Tag, Object())
         If Dat Is Nothing Then Exit Sub
-        If Dat(4) = "Y" Then
+        If Dat([New]) = "Y" Then
             cbNew.Checked = True
         Else
             cbNew.Checked = False
         End If
-        If Dat(5) = "Y" Then
+        If Dat(Edit) = "Y" Then
             cbEdit.Checked = True
         Else
             cbEdit.Checked = False
@@ -310,12 +310,12 @@ Public Class frmUserShortcuts
         Else
             cbSave.Checked = False
         End If
-        If Dat(7) = "Y" Then
+        If Dat(Search) = "Y" Then
             cbSearch.Checked = True
         Else
             cbSearch.Checked = False
         End If
-        If Dat(6) = "Y" Then
+        If Dat(Delete) = "Y" Then
             cbDelete.Checked = True
         Else
             cbDelete.Checked = False
