@@ -1476,7 +1476,7 @@ Public Module modCommon
     '**************************************
     Public Sub GridColumnPict(ByVal grdDetails As Object, ByVal lngColName As Long)
         ' A new MdiMain is created only to read image 0 of its imgIcon list; it is never shown.
-        Dim z As New MdiMain
+        Dim objMdiMain As New MdiMain
         BlockGrid(grdDetails, False)
         With grdDetails
             Dim strColName As String
@@ -1489,7 +1489,7 @@ Public Module modCommon
             .Col = lngColName
             strColName = Trim(.Text)
             .CellType = CellTypeConstants.CellTypeButton
-            .TypeButtonPicture = z.imgIcon.Images(0)
+            .TypeButtonPicture = objMdiMain.imgIcon.Images(0)
             .TypeButtonText = Trim(strColName)
             .TypeButtonAlign = 2
             .typebuttoncolor = System.Drawing.ColorTranslator.FromOle(RGB(224, 224, 224))
