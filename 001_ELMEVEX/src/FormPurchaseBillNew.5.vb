@@ -65,9 +65,7 @@ Partial Public Class FormPurchaseBillNew
 
 
 
-            ' The key code is compared with column constants, so this branch runs for key codes
-            ' 13, 38 and 40 (Enter, Up and Down), not for the columns those constants name.
-            If e.keyCode = ColActQuantity Or e.keyCode = COLBalanceQunatity Or e.keyCode = COLAmount Then
+            If e.keyCode = Keys.Return Or e.keyCode = Keys.Up Or e.keyCode = Keys.Down Then
 
                 Select Case .ActiveCol
                     Case ColActQuantity, ColActRate, COLRate, COLS_Rate, ColActSalesRate, COLSalesPriRate, COLSalesSecRate, COLOrderQunatity, COLCSTPer, COLDiscountPer, COLDiscAmt, COLCGSTLedger, COLCGSTPer, COLReceivedQunatity, COLS_ReceivedQunatity, COLBalanceQunatity, COLAmount
@@ -90,7 +88,7 @@ Partial Public Class FormPurchaseBillNew
             ' F2 and key code 13 (Enter) both open GridHelp and then move to the next cell. The
             ' Select uses the column captured before GridHelp runs, so the jump depends on where
             ' the key was pressed.
-            If e.keyCode = Keys.F2 Or e.keyCode = ColActQuantity Then
+            If e.keyCode = Keys.F2 Or e.keyCode = Keys.Return Then
                 ColIndex = .ActiveCol
                 RowIndex = .ActiveRow
                 If e.keyCode = Keys.F2 Then
@@ -306,10 +304,10 @@ Partial Public Class FormPurchaseBillNew
             ' so the lookup reads that row rather than the current one. For example, Down on row 5
             ' of 9 reads row 6. Down on the last row or Up on row 1 leaves addrow at 0 and reads
             ' the current row.
-            If e.keyCode = COLBalanceQunatity Or e.keyCode = COLAmount Then
-                If e.keyCode = COLAmount And Not (.ActiveRow = .MaxRows) Then
+            If e.keyCode = Keys.Up Or e.keyCode = Keys.Down Then
+                If e.keyCode = Keys.Down And Not (.ActiveRow = .MaxRows) Then
                     addrow = 1
-                ElseIf e.keyCode = COLBalanceQunatity And Not (.ActiveRow = 1) Then
+                ElseIf e.keyCode = Keys.Up And Not (.ActiveRow = 1) Then
                     addrow = -1
                 End If
                 With GridDetails
