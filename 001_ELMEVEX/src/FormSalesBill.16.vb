@@ -101,7 +101,7 @@ Partial Public Class FormSalesBill
         End If
     End Sub
     Private Sub TextBoxSaveUserPassword_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles TextBoxSaveUserPassword.KeyDown
-        If e.KeyCode = 13 Or e.KeyCode = 113 Then
+        If e.KeyCode = Keys.Return Or e.KeyCode = Keys.F2 Then
             Dim e1 As New System.Windows.Forms.KeyEventArgs(Keys.F2)
             Call ButtonPanelSaveUserPassword_Click(sender, e1)
         End If
@@ -124,7 +124,7 @@ Partial Public Class FormSalesBill
         tbrGeneral.Enabled = True
     End Sub
     Private Sub TextBoxDispatchFrom_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
-        If e.KeyCode = 13 Or e.KeyCode = 113 Then
+        If e.KeyCode = Keys.Return Or e.KeyCode = Keys.F2 Then
             Call CompanyBranch_Help()
         End If
     End Sub
@@ -225,7 +225,7 @@ Partial Public Class FormSalesBill
         CheckBoxNetrate.Enabled = True
     End Sub
     Private Sub TextBoxUserPsw_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles TextBoxUserPsw.KeyDown
-        If e.KeyCode = 13 Or e.KeyCode = 113 Then
+        If e.KeyCode = Keys.Return Or e.KeyCode = Keys.F2 Then
             Call ButtonCreditAccess_Click(sender, e)
         End If
     End Sub

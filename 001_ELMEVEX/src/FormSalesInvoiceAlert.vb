@@ -164,8 +164,7 @@ Public Class FormSalesInvoiceAlert
     End Sub
 
     Private Sub GridsalesInvAlert_KeyDownEvent(ByVal sender As Object, ByVal e As AxFPSpreadADO._DSpreadEvents_KeyDownEvent) Handles GridsalesInvAlert.KeyDownEvent
-        ' Key code 27 is Escape.
-        If e.keyCode = 27 Then
+        If e.keyCode = Keys.Escape Then
             Me.Close()
         Else
         End If

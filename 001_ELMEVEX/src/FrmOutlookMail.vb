@@ -174,9 +174,8 @@ Public Class FrmOutlookMail
     End Sub
 
     Private Sub TxtTo_KeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles TxtTo.KeyDown
-        ' 13 is the Enter key code. Enter moves on to the next field, and F2 opens the address
-        ' lookup.
-        If e.KeyCode = 13 Then
+        ' Enter moves on to the next field, and F2 opens the address lookup.
+        If e.KeyCode = Keys.Return Then
             TxtCC.Focus()
         ElseIf e.KeyCode = Keys.F2 Then
             callto()
@@ -184,7 +183,7 @@ Public Class FrmOutlookMail
     End Sub
 
     Private Sub TxtCC_KeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles TxtCC.KeyDown
-        If e.KeyCode = 13 Then
+        If e.KeyCode = Keys.Return Then
             TxtBCC.Focus()
         ElseIf e.KeyCode = Keys.F2 Then
             callcc()
@@ -192,7 +191,7 @@ Public Class FrmOutlookMail
     End Sub
 
     Private Sub TxtBCC_KeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles TxtBCC.KeyDown
-        If e.KeyCode = 13 Then
+        If e.KeyCode = Keys.Return Then
             TxtSub.Focus()
         ElseIf e.KeyCode = Keys.F2 Then
             callBCC()
@@ -200,13 +199,13 @@ Public Class FrmOutlookMail
     End Sub
 
     Private Sub TxtSub_KeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles TxtSub.KeyDown
-        If e.KeyCode = 13 Then
+        If e.KeyCode = Keys.Return Then
             Button2.Focus()
         End If
     End Sub
 
     Private Sub Button2_KeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Button2.KeyDown
-        If e.KeyCode = 13 And e.Modifiers = e.Control Then
+        If e.KeyCode = Keys.Return And e.Modifiers = e.Control Then
             TxtBody.Focus()
         End If
     End Sub
