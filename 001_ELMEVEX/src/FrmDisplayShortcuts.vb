@@ -1185,11 +1185,11 @@ Public Class FrmDisplayShortcuts
                 fGSTUpload.Show()
 
             Case "MnuVAT_SR"
-                Dim fVATPurchaseRegister As New FormVATSalesReport
-                fVATPurchaseRegister.Tag = "VATPurchaseRegister"
+                Dim fVATSalesRegister As New FormVATSalesReport
+                fVATSalesRegister.Tag = "VATPurchaseRegister"
                 ReportType = "R"
-                fVATPurchaseRegister.MdiParent = Me.MdiParent
-                fVATPurchaseRegister.Show()
+                fVATSalesRegister.MdiParent = Me.MdiParent
+                fVATSalesRegister.Show()
 
             Case "MnuPI"
                 If ChkControlCenter() = True Then
@@ -1413,10 +1413,10 @@ Public Class FrmDisplayShortcuts
                 fLedgerGroupReport.Show()
 
             Case "MnuVATExpenseReport"
-                Dim fVATPurchaseRegister As New FormVATCSTReport
-                fVATPurchaseRegister.Tag = "JV_VATExpenseReport"
-                fVATPurchaseRegister.MdiParent = Me.MdiParent
-                fVATPurchaseRegister.Show()
+                Dim fVATExpenseReport As New FormVATCSTReport
+                fVATExpenseReport.Tag = "JV_VATExpenseReport"
+                fVATExpenseReport.MdiParent = Me.MdiParent
+                fVATExpenseReport.Show()
 
             Case "MenuItemGSTRB2BSummary"
                 Dim fGSTRB2B As New FormGSTRB2B
