@@ -47,7 +47,7 @@ Partial Public Class BalanceSheetReport
         If Len(Dir(Application.CommonAppDataPath & "\Report.html")) Then Kill(Application.CommonAppDataPath & "\Report.html")
         StrCon = StrCon & " and D.Company_Id=" & gblCompId.ToString
         ' Dates use the DtToYMD form, the same form sent separately as @FromDate and @ToDate.
-        StrCon = StrCon & Convert.ToString(" and D.Vdate between '") & DtToYMD(DTPFrom.Value) & "' and '" & DtToYMD(DTPTo.Value) & "'"
+        StrCon = StrCon & " and D.Vdate between '" & DtToYMD(DTPFrom.Value) & "' and '" & DtToYMD(DTPTo.Value) & "'"
         Dim Fromdate As String = DtToYMD(DTPFrom.Value)
 
         Dim Param0 As New WovenServ.SqlParameter
@@ -236,7 +236,7 @@ Outcode2:
             ss = ss & " <H4 Width=1000 Align=Center  ><Font Face=Verdana color=Black> GSTIN :  <B> " & gblCompDet.tngst & "</B></Font> </H4>"
             ss = ss & " <br>"
             ss = ss & " <br>"
-            ss = ss & " <H3 Width=1000 Align=Center  ><Font Face=Verdana color=Black> <B> Balance Sheet between " & DTPFrom.Text.ToString & " and " & DTPTo.Text.ToString & " </B></Font> </H3>"
+            ss = ss & " <H3 Width=1000 Align=Center  ><Font Face=Verdana color=Black> <B> Balance Sheet between " & DTPFrom.Text & " and " & DTPTo.Text & " </B></Font> </H3>"
             ss = ss & " <br>"
 
             ss = ss & "<TABLE border=1 height =5 Width=1000 >"

@@ -248,19 +248,19 @@ Partial Public Class FormCustomerMaster
         ' Val stops at the first character it cannot read, so "12,500.50" saves an opening balance
         ' of 12.
         Dr("OpeningBal") = Val(txtOpeningBal.Text)
-        Dr("PANNo") = txtPanNo.Text.Trim.ToString()
-        Dr("STNo") = txtSTNo.Text.Trim.ToString()
-        Dr("GSTNo") = txtGSTNo.Text.Trim.ToString()
+        Dr("PANNo") = txtPanNo.Text.Trim
+        Dr("STNo") = txtSTNo.Text.Trim
+        Dr("GSTNo") = txtGSTNo.Text.Trim
         Dr("OpeningDate") = DtToYMD(DtpOpenDate.Value)
-        Dr("AccBranch") = txtBranch.Text.Trim.ToString()
-        Dr("AccNo") = txtAccNo.Text.Trim.ToString()
-        Dr("IFSCCode") = txtIFSC.Text.Trim.ToString()
+        Dr("AccBranch") = txtBranch.Text.Trim
+        Dr("AccNo") = txtAccNo.Text.Trim
+        Dr("IFSCCode") = txtIFSC.Text.Trim
 
-        Dr("GPAY_NO") = TextBoxGPAYNO.Text.Trim.ToString()
+        Dr("GPAY_NO") = TextBoxGPAYNO.Text.Trim
         Dr("Distance") = Val(TextBoxDistance.Text)
 
-        Dr("MICRCode") = txtMICR.Text.Trim.ToString()
-        Dr("SwiftCode") = txtSwiftCode.Text.Trim.ToString()
+        Dr("MICRCode") = txtMICR.Text.Trim
+        Dr("SwiftCode") = txtSwiftCode.Text.Trim
         If Chkpromotional.Checked = True Then
             Dr("Promotional") = Val(1)
         Else

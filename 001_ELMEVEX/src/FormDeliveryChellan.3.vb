@@ -239,7 +239,7 @@ Partial Public Class FormDeliveryChellan
                 'Round OFF Bind
                 If OrderId.Length <> 0 Then
                     OrderId = Strings.Left(OrderId, OrderId.Length - 1)
-                    Retrive_Edit("  PH.Order_Id in(" & OrderId.ToString() & ")")
+                    Retrive_Edit("  PH.Order_Id in(" & OrderId & ")")
                     ' The net round-off is shown without its sign. Index 0 is selected for a
                     ' positive total; a zero or negative total selects index 1.
                     txtRoundOff.Text = System.Math.Abs(roundoffamt)
@@ -270,7 +270,7 @@ Partial Public Class FormDeliveryChellan
                     Next
                     If strOrderid.Length <> 0 Then
                         strOrderid = Strings.Left(strOrderid, strOrderid.Length - 1)
-                        getId = strOrderid.ToString()
+                        getId = strOrderid
                         If (strOrderid.Contains(",") = False) Then
 
                         Else

@@ -278,7 +278,7 @@ Public Class FormGSTRBuyerReport
                 ' The HSN filter reads the typed text, not the Tag. A code typed by hand is used
                 ' as it stands, and quotes are doubled to keep the SQL literal intact.
                 If Trim(TextBoxHsnCode.Text) <> "" Then
-                    strsql = strsql & " and  PDM.PHSNCode='" & Replace(Trim(TextBoxHsnCode.Text).ToString, "'", "''") & "'"
+                    strsql = strsql & " and  PDM.PHSNCode='" & Replace(Trim(TextBoxHsnCode.Text), "'", "''") & "'"
                 End If
                 ' Style 112 renders dates as yyyymmdd, so a plain string BETWEEN keeps calendar
                 ' order, e.g. '20240101' to '20240131'. Only the check box decides whether dates

@@ -346,7 +346,7 @@ Partial Public Class FormInvReportBillWise
                 Paramlst.Add(param2)
                 Paramlst.Add(param3)
                 Paramlst.Add(param4)
-                frm.ReportViewer1.LocalReport.ReportPath = CStr(reportpath)
+                frm.ReportViewer1.LocalReport.ReportPath = reportpath
                 frm.ReportViewer1.LocalReport.DataSources.Add(New Microsoft.Reporting.WinForms.ReportDataSource("InvoicewiseReport", ds.Tables(0))) 'Change DS to the RDLC DataSet name
                 frm.ShowInTaskbar = True
                 frm.ReportViewer1.LocalReport.SetParameters(Paramlst)
