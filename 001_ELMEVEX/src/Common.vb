@@ -220,9 +220,7 @@ Module Common
     End Function
 
     Public Function CompressImage(ByVal imgSrc As Image) As Byte()
-        Dim Imgbyte As Byte()
-        Imgbyte = Common.ConvertImageToByteArray(SavePhoto(imgSrc, "", 200, 200, 100))
-        Return Imgbyte
+        Return Common.ConvertImageToByteArray(SavePhoto(imgSrc, "", 200, 200, 100))
     End Function
     Public Function ConvertByteArrayToImage(ByVal imgbytes As Byte()) As Image
         Dim ReturnImg As Image = Nothing
