@@ -366,18 +366,18 @@ Partial Public Class BalanceSheetReport
                             GrdSub.MaxRows = rsBal.Tables(0).Rows.Count
                             For idx = 0 To rsBal.Tables(0).Rows.Count - 1
                                 GrdSub.Row = idx + 1
-                                GrdSub.Col = 1
+                                GrdSub.Col = COLLedger
                                 GrdSub.Text = rsBal.Tables(0).Rows(idx).Item("Ledger").ToString
                                 ' AcParent is stored in CellTag. PandL_Second_DblClick reads it
                                 ' back as the account code for the next level down.
                                 GrdSub.CellTag = rsBal.Tables(0).Rows(idx).Item("AcParent").ToString
                                 GrdSub.Row = idx + 1
-                                GrdSub.Col = 2
+                                GrdSub.Col = COLDebit
                                 GrdSub.Text = rsBal.Tables(0).Rows(idx).Item("Debit").ToString
                                 OpeningBalDr += Val(rsBal.Tables(0).Rows(idx).Item("Debit"))
 
                                 GrdSub.Row = idx + 1
-                                GrdSub.Col = 3
+                                GrdSub.Col = COLCredit
                                 GrdSub.Text = rsBal.Tables(0).Rows(idx).Item("Credit").ToString
                                 OpeningBalCr += Val(rsBal.Tables(0).Rows(idx).Item("Credit"))
                             Next
@@ -416,7 +416,7 @@ Partial Public Class BalanceSheetReport
         Dim IWK As New WovenServ.WovenService
 
         Dim SsQuery As String
-        If (GrdSub.ActiveCol = 1) Then
+        If (GrdSub.ActiveCol = COLLedger) Then
             GrdSub.Row = GrdSub.ActiveRow
             GrdSub.Col = GrdSub.ActiveCol
             VType = GrdSub.Text
@@ -442,17 +442,17 @@ Partial Public Class BalanceSheetReport
                         GrdSub.MaxRows = rsBal.Tables(0).Rows.Count
                         For idx = 0 To rsBal.Tables(0).Rows.Count - 1
                             GrdSub.Row = idx + 1
-                            GrdSub.Col = 1
+                            GrdSub.Col = COLLedger
                             GrdSub.Text = rsBal.Tables(0).Rows(idx).Item("AcName").ToString
                             GrdSub.CellTag = rsBal.Tables(0).Rows(idx).Item("AcParent").ToString
 
                             GrdSub.Row = idx + 1
-                            GrdSub.Col = 2
+                            GrdSub.Col = COLDebit
                             GrdSub.Text = rsBal.Tables(0).Rows(idx).Item("Debit").ToString
                             OpeningBalDr += Val(rsBal.Tables(0).Rows(idx).Item("Debit"))
 
                             GrdSub.Row = idx + 1
-                            GrdSub.Col = 3
+                            GrdSub.Col = COLCredit
                             GrdSub.Text = rsBal.Tables(0).Rows(idx).Item("Credit").ToString
                             OpeningBalCr += Val(rsBal.Tables(0).Rows(idx).Item("Credit"))
                         Next

@@ -396,10 +396,10 @@ Outcode2:
 
             ' The spread reads Text and CellTag from the cell at the current Col and Row, so both
             ' are set before each read.
-            GrdSub.Col = 1
+            GrdSub.Col = COLLedger
             GrdSub.Row = GrdSub.ActiveRow
             vGroupId = GrdSub.Text
-            GrdSub.Col = 2
+            GrdSub.Col = COLDebit
             GrdSub.Row = GrdSub.ActiveRow
             ' Only rows whose column-2 tag is "Y" drill further. Other rows ignore the
             ' double-click.

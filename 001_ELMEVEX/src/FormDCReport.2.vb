@@ -104,28 +104,28 @@ Partial Public Class FormDCReport
                                 ' Grid rows are counted from 1 and DataTable rows from 0, hence i
                                 ' + 1.
                                 .Row = i + 1
-                                .Col = 1
+                                .Col = COLCusNameDN
                                 .Text = Trim(Dset.Tables(0).Rows(i).Item("Customer_Name"))
-                                .Col = 2
+                                .Col = COLBranchNameDC
                                 .Text = Trim(Dset.Tables(0).Rows(i).Item("Branch_Name"))
-                                .Col = 3
+                                .Col = COLDnNo
                                 .Text = Trim(Dset.Tables(0).Rows(i).Item("Delivery_Chellan_No"))
-                                .Col = 4
+                                .Col = COLDnDate
                                 .Text = Trim(Dset.Tables(0).Rows(i).Item("DCDate"))
-                                .Col = 5
+                                .Col = COLItemName
                                 .Text = Trim(Dset.Tables(0).Rows(i).Item("Product_Details_Description"))
-                                .Col = 6
+                                .Col = COLQty
                                 ' Val turns a non-numeric quantity into 0 rather than failing.
                                 .Text = Val(Dset.Tables(0).Rows(i).Item("Quantity"))
-                                .Col = 7
+                                .Col = COLUnit
                                 .Text = Trim(Dset.Tables(0).Rows(i).Item("UOM_Description"))
 
-                                .Col = 8
+                                .Col = ColStatus
                                 .Text = Trim(Dset.Tables(0).Rows(i).Item("Status"))
                                 ' Applies to the current cell (column 8), so only the status text
                                 ' is red.
                                 .ForeColor = Color.Red
-                                .Col = 9
+                                .Col = colprepareduser
                                 .Text = Trim(Dset.Tables(0).Rows(i).Item("User_Code"))
                             Next
                         End With
@@ -408,16 +408,16 @@ Partial Public Class FormDCReport
                 GridOSRecievable.MaxRows = Dset.Tables(0).Rows.Count
                 For i = 0 To GridOSRecievable.MaxRows - 1
                     .Row = i + 1
-                    .Col = 1
+                    .Col = COLCusNameR
                     .Text = Trim(Dset.Tables(0).Rows(i).Item("CustomerName"))
                     .Row = i + 1
-                    .Col = 2
+                    .Col = COLPhone
                     .Text = Trim(Dset.Tables(0).Rows(i).Item("Phone"))
                     .Row = i + 1
-                    .Col = 3
+                    .Col = COLMobileNo
                     .Text = Trim(Dset.Tables(0).Rows(i).Item("MobileNo"))
                     .Row = i + 1
-                    .Col = 5
+                    .Col = COLOpeningBalR
                     ' A zero opening balance is left blank. For example, −250 shows "250.00 Cr"
                     ' and 250 shows "250.00 Dr".
                     If Val(Dset.Tables(0).Rows(i).Item("OpeningBal")) = 0 Then
@@ -434,14 +434,14 @@ Partial Public Class FormDCReport
                     End If
 
                     OpenBalNum += Val(Dset.Tables(0).Rows(i).Item("OpeningBal"))
-                    .Col = 6
+                    .Col = COLTAmount
                     .Text = Val(Dset.Tables(0).Rows(i).Item("Debit"))
                     OSTAmount += Val(Dset.Tables(0).Rows(i).Item("Debit"))
-                    .Col = 7
+                    .Col = COLPAmount
                     .Text = Val(Dset.Tables(0).Rows(i).Item("Credit"))
                     OSPAmount += Val(Dset.Tables(0).Rows(i).Item("Credit"))
 
-                    .Col = 8
+                    .Col = COLBalnce
 
                     ' Net = opening + debit − credit. For example, opening 500, debit 1200 and
                     ' credit 900 give "800.00 Dr", while opening −300 and debit 100 give "200.00

@@ -206,19 +206,19 @@ Partial Public Class FormDCReport
                 For intRow = 0 To GrdCusWiseBilldtls.MaxRows - 1
                     .Row = intRow + 1
 
-                    .Col = 1
+                    .Col = ColInvNo
                     .Text = Trim(M_DataSet_ReportFormatCreation.Tables(0).Rows(intRow).Item("Sales_Bill_No"))
 
-                    .Col = 2
+                    .Col = ColInvDate
                     .Text = Trim(M_DataSet_ReportFormatCreation.Tables(0).Rows(intRow).Item("Sales_Bill_Date"))
 
-                    .Col = 3
+                    .Col = colcustomername
                     .Text = Trim(M_DataSet_ReportFormatCreation.Tables(0).Rows(intRow).Item("Customer_Name"))
 
-                    .Col = 4
+                    .Col = ColBranchName
                     .Text = Trim(M_DataSet_ReportFormatCreation.Tables(0).Rows(intRow).Item("Branch_Name"))
 
-                    .Col = 5
+                    .Col = colGrossAmt
                     ' With this custom pattern, .NET groups digits by the current culture's group
                     ' sizes, not by the comma positions written in the pattern.
                     .Text = (Format(Val(M_DataSet_ReportFormatCreation.Tables(0).Rows(intRow).Item("Total_Amount")), "#,##,##,##,##,##0.00"))
@@ -229,24 +229,24 @@ Partial Public Class FormDCReport
                     ' The tax column depends on the customer's state. When StateId matches the
                     ' company's StateCode, TaxAmount is shown; otherwise IGSTTaxAmount is shown.
                     If gblCompDet.StateCode = Val(M_DataSet_ReportFormatCreation.Tables(0).Rows(intRow).Item("StateId")) Then
-                        .Col = 6
+                        .Col = COlTaxAmount
                         .Text = (Format(Val(M_DataSet_ReportFormatCreation.Tables(0).Rows(intRow).Item("TaxAmount")), "#,##,##,##,##,##0.00"))
                         .TypeHAlign = FPSpreadADO.TypeHAlignConstants.TypeHAlignRight
                     Else
-                        .Col = 6
+                        .Col = COlTaxAmount
                         .Text = (Format(Val(M_DataSet_ReportFormatCreation.Tables(0).Rows(intRow).Item("IGSTTaxAmount")), "#,##,##,##,##,##0.00"))
                         .TypeHAlign = FPSpreadADO.TypeHAlignConstants.TypeHAlignRight
                     End If
 
-                    .Col = 7
+                    .Col = COlNetAmount
                     .Text = Format(Val(M_DataSet_ReportFormatCreation.Tables(0).Rows(intRow).Item("Net_Amount")), "#,##,##,##,##,##0.00")
                     .TypeHAlign = FPSpreadADO.TypeHAlignConstants.TypeHAlignRight
 
-                    .Col = 8
+                    .Col = colpono
                     .Text = Trim(M_DataSet_ReportFormatCreation.Tables(0).Rows(intRow).Item("Order_Reference_No"))
                     .TypeHAlign = FPSpreadADO.TypeHAlignConstants.TypeHAlignRight
 
-                    .Col = 9
+                    .Col = colpreparedby
                     .Text = Trim(M_DataSet_ReportFormatCreation.Tables(0).Rows(intRow).Item("preparedby"))
                     .TypeHAlign = FPSpreadADO.TypeHAlignConstants.TypeHAlignCenter
                 Next

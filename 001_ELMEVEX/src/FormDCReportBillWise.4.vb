@@ -168,23 +168,23 @@ Partial Public Class FormDCReportBillWise
                         .MaxRows = MyDataset.Tables(0).Rows.Count
                         For i = 0 To MyDataset.Tables(0).Rows.Count - 1
                             .Row = i + 1
-                            .Col = 1
+                            .Col = COLCustomer
                             .Text = Trim(MyDataset.Tables(0).Rows(i).Item("Customer_Name")) 'Customer_Name
                             ' Column 1 carries the customer id and column 4 the bill id in
                             ' CellTag.
                             .CellTag = Val(MyDataset.Tables(0).Rows(i).Item("Customer_Id"))
 
-                            .Col = 2
+                            .Col = COLBranch
                             .Text = Trim(MyDataset.Tables(0).Rows(i).Item("Branch_Name")) 'Branch Name
 
-                            .Col = 4
+                            .Col = COLBillNo
                             .Text = Trim(MyDataset.Tables(0).Rows(i).Item("Sales_Bill_No")) 'Bill Number
                             .CellTag = Val(MyDataset.Tables(0).Rows(i).Item("Sales_Bill_Id")) 'bill id
 
-                            .Col = 5
+                            .Col = COLBillDate
                             .Text = Trim(MyDataset.Tables(0).Rows(i).Item("Sales_Bill_Date")) 'Bill Date
 
-                            .Col = 6
+                            .Col = COLTotAmt
                             .Text = MyDataset.Tables(0).Rows(i).Item("Net_Amount")
                             TotalAmt = TotalAmt + MyDataset.Tables(0).Rows(i).Item("Net_Amount")
 
@@ -195,11 +195,11 @@ Partial Public Class FormDCReportBillWise
                             TotalRecp_Amt = Val(MyDataset.Tables(0).Rows(i).Item("Update_Received_Amount"))
                             TotalRecp_Amt = TotalRecp_Amt + crditamt
 
-                            .Col = 7
+                            .Col = COLPaidAmt
                             .Text = Format(Val(TotalRecp_Amt.ToString), "#0.00")
                             TotalRecAmt = TotalRecAmt + TotalRecp_Amt
 
-                            .Col = 8
+                            .Col = COLBal
                             .Text = Format(Val(MyDataset.Tables(0).Rows(i).Item("Balance")), "#0.00")
                             ' Each balance is rounded to two decimals through Format before it is
                             ' added back as a number, so the sum matches the displayed cells.
@@ -211,7 +211,7 @@ Partial Public Class FormDCReportBillWise
                             ' text raises an exception that the Catch reports.
                             If NegativeDelaydaysreq = "Y" Then
 
-                                .Col = 9
+                                .Col = COLExceedDays
 
                                 .Text = Trim(MyDataset.Tables(0).Rows(i).Item("CreditExceedDays"))
                                 .TypeHAlign = 2
@@ -222,12 +222,12 @@ Partial Public Class FormDCReportBillWise
                             Else
 
                                 If Trim(MyDataset.Tables(0).Rows(i).Item("CreditExceedDays")) > 0 Then
-                                    .Col = 9
+                                    .Col = COLExceedDays
                                     .Text = Trim(MyDataset.Tables(0).Rows(i).Item("CreditExceedDays"))
                                     .TypeHAlign = 2
 
                                 Else
-                                    .Col = 9
+                                    .Col = COLExceedDays
                                     .Text = 0
                                 End If
                                 If Trim(MyDataset.Tables(0).Rows(i).Item("DelayDays")) > 0 Then
@@ -245,7 +245,7 @@ Partial Public Class FormDCReportBillWise
 
                             .Col = COLPono
                             .Text = Trim(MyDataset.Tables(0).Rows(i).Item("Order_Reference_No"))
-                            .Col = 3
+                            .Col = ColMobile
                             ' Column 3 joins mobile and phone with ", ".
                             .Text = Trim(MyDataset.Tables(0).Rows(i).Item("MobileNo")) + ", " + Trim(MyDataset.Tables(0).Rows(i).Item("phone"))
 
@@ -266,13 +266,13 @@ Partial Public Class FormDCReportBillWise
 
                             .FontBold = True
                             .TypeHAlign = 1
-                            .Col = 5
+                            .Col = COLBillDate
                             .Text = ""
 
-                            .Col = 6
+                            .Col = COLTotAmt
                             .Text = ""
 
-                            .Col = 7
+                            .Col = COLPaidAmt
                             ' Only the first row of Tables(1) is used as this customer's
                             ' on-account receipt amount.
                             .Text = MyDataset.Tables(1).Rows(0).Item("payment_receipt_amount")
@@ -340,27 +340,27 @@ Partial Public Class FormDCReportBillWise
                                         GridDetails.MaxRows = GridDetails.MaxRows + 1
 
                                         .Row = GridDetails.MaxRows
-                                        .Col = 1
+                                        .Col = COLCustomer
 
                                         ' Column 1 first gets the customer list name, then Nam
                                         ' takes the bill row's own name for later rows of the set.
                                         .Text = Nam
                                         Nam = Trim(MyDataset.Tables(0).Rows(i).Item("Customer_name"))
-                                        .Col = 2
+                                        .Col = COLBranch
                                         .Text = Trim(dr(j).Item("Branch_Name")) 'Branch Name
                                         ' The CellTag values come from row i, while the cell text
                                         ' comes from dr(j). In this layout the customer id sits on
                                         ' column 2, not column 1 as in the single-customer layout.
                                         .CellTag = Val(MyDataset.Tables(0).Rows(i).Item("Customer_Id")) 'customer id
 
-                                        .Col = 4
+                                        .Col = COLBillNo
                                         .Text = Trim(dr(j).Item("Sales_Bill_No")) 'Bill Number
                                         .CellTag = Val(MyDataset.Tables(0).Rows(i).Item("Sales_Bill_Id")) 'bill id
 
-                                        .Col = 5
+                                        .Col = COLBillDate
                                         .Text = Trim(dr(j).Item("Sales_Bill_Date")) 'Bill Date
 
-                                        .Col = 6
+                                        .Col = COLTotAmt
                                         .Text = Trim(dr(j).Item("Net_Amount"))
                                         ' TotalAmt holds only the current row here. TotalAmt_c
                                         ' accumulates the customer's bill total.
@@ -372,7 +372,7 @@ Partial Public Class FormDCReportBillWise
                                         TotalRecp_Amt = Val(dr(j).Item("Update_Received_Amount"))
                                         TotalRecp_Amt = TotalRecp_Amt + crditamt
 
-                                        .Col = 7
+                                        .Col = COLPaidAmt
                                         .Text = Format(Val(TotalRecp_Amt.ToString), "#0.00")
 
                                         ' As with TotalAmt, only the current row is held.
@@ -380,13 +380,13 @@ Partial Public Class FormDCReportBillWise
                                         TotalRecAmt = TotalRecp_Amt
                                         TotalRecAmt_c = TotalRecAmt_c + TotalRecAmt
 
-                                        .Col = 8
+                                        .Col = COLBal
                                         .Text = Format(Val(dr(j).Item("Balance")), "#0.00")
                                         TotalBal_c = TotalBal_c + Format(Val(dr(j).Item("Balance")), "#0.00")
                                         TotalBal = TotalBal + Format(Val(dr(j).Item("Balance")), "#0.00")
                                         If NegativeDelaydaysreq = "Y" Then
 
-                                            .Col = 9
+                                            .Col = COLExceedDays
 
                                             .Text = Trim(dr(j).Item("CreditExceedDays"))
                                             .TypeHAlign = 2
@@ -397,12 +397,12 @@ Partial Public Class FormDCReportBillWise
                                         Else
 
                                             If Trim(dr(j).Item("CreditExceedDays")) > 0 Then
-                                                .Col = 9
+                                                .Col = COLExceedDays
                                                 .Text = Trim(dr(j).Item("CreditExceedDays"))
                                                 .TypeHAlign = 2
 
                                             Else
-                                                .Col = 9
+                                                .Col = COLExceedDays
                                                 .Text = 0
                                             End If
                                             If Trim(dr(j).Item("DelayDays")) > 0 Then
@@ -421,7 +421,7 @@ Partial Public Class FormDCReportBillWise
                                         .Col = COLPono
                                         .Text = Trim(dr(j).Item("Order_Reference_No"))
 
-                                        .Col = 3
+                                        .Col = ColMobile
                                         .Text = Trim(dr(j).Item("MobileNo")) + "," + Trim(dr(j).Item("phone"))
 
                                     Next j
@@ -452,23 +452,23 @@ Partial Public Class FormDCReportBillWise
                             .TypeHAlign = 1
 
                             .Row = GridDetails.MaxRows
-                            .Col = 2
+                            .Col = COLBranch
                             .Text = ""
 
                             .Row = GridDetails.MaxRows
-                            .Col = 4
+                            .Col = COLBillNo
                             .Text = ""
 
                             .Row = GridDetails.MaxRows
-                            .Col = 5
+                            .Col = COLBillDate
                             .Text = ""
 
                             .Row = GridDetails.MaxRows
-                            .Col = 6
+                            .Col = COLTotAmt
                             .Text = ""
 
                             .Row = GridDetails.MaxRows
-                            .Col = 7
+                            .Col = COLPaidAmt
                             ' Tables(2) is read by position z, so its rows must line up
                             ' one-for-one and in the same order with the customer rows in
                             ' Tables(1). A shorter Tables(2) raises an exception, which the Catch
@@ -477,7 +477,7 @@ Partial Public Class FormDCReportBillWise
                             OnAcc_Amt = Val(.Text)
 
                             .Row = GridDetails.MaxRows
-                            .Col = 8
+                            .Col = COLBal
                             .Text = ""
 
                             .Row = GridDetails.MaxRows
@@ -513,24 +513,24 @@ Partial Public Class FormDCReportBillWise
                                 .TypeHAlign = 1
 
                                 .Row = GridDetails.MaxRows
-                                .Col = 2
+                                .Col = COLBranch
                                 .Text = ""
 
                                 .Row = GridDetails.MaxRows
-                                .Col = 4
+                                .Col = COLBillNo
                                 .Text = ""
                                 .Row = GridDetails.MaxRows
-                                .Col = 5
+                                .Col = COLBillDate
                                 .Text = ""
 
                                 .Row = GridDetails.MaxRows
-                                .Col = 6
+                                .Col = COLTotAmt
                                 .Text = Format(Val(TotalAmt_c), "#0.00")
                                 ' The grand totals add the rounded cell text, not the raw sums.
                                 Tot_Total = Tot_Total + Val(.Text)
                                 .FontBold = True
                                 .Row = GridDetails.MaxRows
-                                .Col = 7
+                                .Col = COLPaidAmt
                                 ' Format returns a string, but adding a Double makes this numeric
                                 ' addition. Example: received 1500.00 plus on-account 200.00 gives
                                 ' 1700 in column 7.
@@ -540,7 +540,7 @@ Partial Public Class FormDCReportBillWise
                                 .FontBold = True
 
                                 .Row = GridDetails.MaxRows
-                                .Col = 8
+                                .Col = COLBal
                                 ' The customer's balance less its on-account receipts. Example:
                                 ' 800.00 - 200.00 = 600.
                                 .Text = Format(Val(TotalBal_c), "#0.00") - OnAcc_Amt
@@ -694,21 +694,21 @@ Partial Public Class FormDCReportBillWise
                     For i = 0 To MyDataset.Tables(0).Rows.Count - 1
 
                         .Row = i + 1
-                        .Col = 1
+                        .Col = COLCustomer
                         .Text = Trim(MyDataset.Tables(0).Rows(i).Item("Customer_Name")) 'Customer_Name
                         .CellTag = Val(MyDataset.Tables(0).Rows(i).Item("Customer_Id"))
 
-                        .Col = 2
+                        .Col = COLBranch
                         .Text = Trim(MyDataset.Tables(0).Rows(i).Item("Branch_Name")) 'Branch Name
 
-                        .Col = 4
+                        .Col = COLBillNo
                         .Text = Trim(MyDataset.Tables(0).Rows(i).Item("Sales_Bill_No")) 'Bill Number
                         .CellTag = Val(MyDataset.Tables(0).Rows(i).Item("Sales_Bill_Id")) 'bill id
 
-                        .Col = 5
+                        .Col = COLBillDate
                         .Text = Trim(MyDataset.Tables(0).Rows(i).Item("Sales_Bill_Date")) 'Bill Date
 
-                        .Col = 6
+                        .Col = COLTotAmt
                         .Text = MyDataset.Tables(0).Rows(i).Item("Net_Amount")
                         TotalAmt_c = TotalAmt_c + MyDataset.Tables(0).Rows(i).Item("Net_Amount")
 
@@ -718,16 +718,16 @@ Partial Public Class FormDCReportBillWise
                         TotalRecp_Amt = Val(MyDataset.Tables(0).Rows(i).Item("Update_Received_Amount"))
                         TotalRecp_Amt = TotalRecp_Amt + crditamt
 
-                        .Col = 7
+                        .Col = COLPaidAmt
                         .Text = Format(Val(TotalRecp_Amt.ToString), "#0.00")
                         TotalRecAmt_c = TotalRecAmt_c + TotalRecp_Amt
 
-                        .Col = 8
+                        .Col = COLBal
                         .Text = Format(Val(MyDataset.Tables(0).Rows(i).Item("Balance")), "#0.00")
                         TotalBal_c = TotalBal_c + Format(Val(MyDataset.Tables(0).Rows(i).Item("Balance")), "#0.00")
                         If NegativeDelaydaysreq = "Y" Then
 
-                            .Col = 9
+                            .Col = COLExceedDays
 
                             .Text = Trim(MyDataset.Tables(0).Rows(i).Item("CreditExceedDays"))
                             .TypeHAlign = 2
@@ -738,12 +738,12 @@ Partial Public Class FormDCReportBillWise
                         Else
 
                             If Trim(MyDataset.Tables(0).Rows(i).Item("CreditExceedDays")) > 0 Then
-                                .Col = 9
+                                .Col = COLExceedDays
                                 .Text = Trim(MyDataset.Tables(0).Rows(i).Item("CreditExceedDays"))
                                 .TypeHAlign = 2
 
                             Else
-                                .Col = 9
+                                .Col = COLExceedDays
                                 .Text = 0
                             End If
                             If Trim(MyDataset.Tables(0).Rows(i).Item("DelayDays")) > 0 Then
@@ -761,7 +761,7 @@ Partial Public Class FormDCReportBillWise
 
                         .Col = COLPono
                         .Text = Trim(MyDataset.Tables(0).Rows(i).Item("Order_Reference_No"))
-                        .Col = 3
+                        .Col = ColMobile
                         .Text = Trim(MyDataset.Tables(0).Rows(i).Item("MobileNo")) + ", " + Trim(MyDataset.Tables(0).Rows(i).Item("phone"))
 
                     Next i

@@ -210,7 +210,7 @@ Partial Public Class FormDCReportBillWise
             str_From = Rep()
             Footer_Value = Footer()
             With GridDetails
-                .Col = 2
+                .Col = COLBranch
                 .ColHidden = Not (blnbranch)
             End With
             ' The grid is first written to the file on its own. It is then read back and wrapped
@@ -243,7 +243,7 @@ Partial Public Class FormDCReportBillWise
             End If
         Finally
             With GridDetails
-                .Col = 2
+                .Col = COLBranch
                 .ColHidden = False
             End With
         End Try
@@ -335,8 +335,8 @@ Partial Public Class FormDCReportBillWise
             Dim frm As New FormSalesBill
             .Row = .ActiveRow
             ' Only column 4 opens a bill, and its cell tag holds the bill id.
-            If .ActiveCol = 4 Then
-                .Col = 4
+            If .ActiveCol = COLBillNo Then
+                .Col = COLBillNo
                 ' Salesbillid is set before the check, so a zero tag still overwrites it.
                 Salesbillid = Val(.CellTag)
                 If Val(.CellTag) > 0 Then

@@ -124,23 +124,23 @@ Partial Public Class FormDCReport
                 .MaxRows = Ds1.Tables(0).Rows.Count
                 For i = 0 To GridSalesRegister.MaxRows - 1
                     .Row = i + 1
-                    .Col = 1
+                    .Col = COLCusName
                     .Text = Trim(Ds1.Tables(0).Rows(i).Item("Customer_Name"))
 
                     ' The bill id is kept on the first cell of each row.
                     .CellTag = Val(Ds1.Tables(0).Rows(i).Item("Sales_Bill_ID"))
-                    .Col = 2
+                    .Col = ColTrNo
                     .Text = Trim(Ds1.Tables(0).Rows(i).Item("TrNo"))
-                    .Col = 3
+                    .Col = COLBillNo
                     .Text = Trim("Sales - " + Ds1.Tables(0).Rows(i).Item("Sales_Bill_No"))
-                    .Col = 4
+                    .Col = COLBillDate
                     .Text = Trim(Ds1.Tables(0).Rows(i).Item("Sales_Bill_Date"))
-                    .Col = 6
+                    .Col = COLSalseMan
                     .Text = Trim(Ds1.Tables(0).Rows(i).Item("user_name"))
-                    .Col = 7
+                    .Col = COLCommPer
                     .Text = Val(Ds1.Tables(0).Rows(i).Item("Commission"))
                     totComm = totComm + Val(Ds1.Tables(0).Rows(i).Item("Commission"))
-                    .Col = 8
+                    .Col = COLCommAmt
 
                     .Text = Format((Val(Ds1.Tables(0).Rows(i).Item("AmountUSD")) * Val(Ds1.Tables(0).Rows(i).Item("Commission"))) / 100, "#0.00")
 
@@ -148,12 +148,12 @@ Partial Public Class FormDCReport
                     ' shown cells; 123.456 at 5 percent is 6.1728, shown and added as 6.17.
                     totAnnualComm = totAnnualComm + (Format((Val(Ds1.Tables(0).Rows(i).Item("AmountUSD")) * Val(Ds1.Tables(0).Rows(i).Item("Commission"))) / 100, "#0.00"))
 
-                    .Col = 5
+                    .Col = ColGrossAmount
                     ' Column 5 and the discount in column 9 are shown as stored, without the
                     ' exchange rate.
                     .Text = .Text & Format(Val(Ds1.Tables(0).Rows(i).Item("Total_Amount")), "#0.00")
                     GrandTot = GrandTot + Format(Val(Ds1.Tables(0).Rows(i).Item("Total_Amount")), "#0.00")
-                    .Col = 9
+                    .Col = COLDisAmt
                     .Text = Val(Ds1.Tables(0).Rows(i).Item("Discount_Amount"))
                     DisTot = DisTot + Val(Ds1.Tables(0).Rows(i).Item("Discount_Amount"))
                     .Col = COLTaxableAmt
@@ -182,7 +182,7 @@ Partial Public Class FormDCReport
                     PurAmtPro = Format(Val(Ds1.Tables(0).Rows(i).Item("Purchase_Amount")) * Val(Ds1.Tables(0).Rows(i).Item("EXCHANGE_RATE")), "#0.00")
                     ' Columns 16 and 17 are filled only when profit is requested.
                     If ChkWithProfit.Checked = True Then
-                        .Col = 16
+                        .Col = COLPftAmt
                         ' Profit is (Total_Amount - Discount_Amount) * EXCHANGE_RATE minus
                         ' Purchase_Amount * EXCHANGE_RATE; (200 - 20) * 2 - 100 * 2 gives 160.00.
                         .Text = Format(((Val(Ds1.Tables(0).Rows(i).Item("Total_Amount")) - Val(Ds1.Tables(0).Rows(i).Item("Discount_Amount"))) * Val(Ds1.Tables(0).Rows(i).Item("EXCHANGE_RATE")) - Val(Ds1.Tables(0).Rows(i).Item("Purchase_Amount")) * Val(Ds1.Tables(0).Rows(i).Item("EXCHANGE_RATE"))), "#0.00")
@@ -219,11 +219,11 @@ Partial Public Class FormDCReport
                 .TypeHAlign = FPUSpreadADO.TypeHAlignConstants.TypeHAlignRight
                 .FontBold = True
                 .Row = col1
-                .Col = 5
+                .Col = ColGrossAmount
                 .Text = Format(Val(GrandTot), "#0.00")
                 .FontBold = True
                 .Row = col1
-                .Col = 9
+                .Col = COLDisAmt
                 .Text = Format(Val(DisTot), "#0.00")
                 .FontBold = True
                 .Row = col1
@@ -249,7 +249,7 @@ Partial Public Class FormDCReport
                 ' When profit is off, GrandPoint and ProfitPer stay 0, so these cells show 0.00
                 ' while the bill rows are left blank.
                 .Row = col1
-                .Col = 16
+                .Col = COLPftAmt
                 .Text = Format(Val(GrandPoint), "#0.00")
                 .FontBold = True
                 .Row = col1

@@ -378,34 +378,34 @@ Partial Public Class FormInvReportBillWise
                 For i As Integer = 0 To ds.Tables(0).Rows.Count - 1
                     ' Spread rows and columns are 1-based, so data row i goes to grid row i + 1.
                     .Row = i + 1
-                    .Col = 1
+                    .Col = ColBillNo
                     .Text = Trim(ds.Tables(0).Rows(i)("BillNo"))
                     ' Column 1 keeps the Sales_Bill_Id in CellTag; Val turns an empty id into 0.
                     .CellTag = Val(ds.Tables(0).Rows(i)("Sales_Bill_Id"))
 
-                    .Col = 2
+                    .Col = ColBilldate
                     .Text = Trim(ds.Tables(0).Rows(i)("Date"))
 
-                    .Col = 3
+                    .Col = ColLedger
                     .Text = Trim(ds.Tables(0).Rows(i)("LedgerName"))
 
-                    .Col = 4
+                    .Col = ColGstIn
                     .Text = Trim(ds.Tables(0).Rows(i)("GSTIN"))
 
-                    .Col = 5
+                    .Col = ColState
                     .Text = CStr(ds.Tables(0).Rows(i)("StateName"))
-                    .Col = 6
+                    .Col = COLItem
                     .Text = Trim(ds.Tables(0).Rows(i)("ItemName"))
 
-                    .Col = 7
+                    .Col = ColHsn
                     .Text = Trim(ds.Tables(0).Rows(i)("PHSNCode"))
 
-                    .Col = 8
+                    .Col = Colqty
                     ' Quantity and GSTPer are written through Val, so a non-numeric value shows as
                     ' 0. The other cells keep the text as returned.
                     .Text = Val(ds.Tables(0).Rows(i)("Quantity"))
 
-                    .Col = 9
+                    .Col = ColUom
                     .Text = Trim(ds.Tables(0).Rows(i)("UOM"))
 
                     .Col = ColTax
@@ -426,7 +426,7 @@ Partial Public Class FormInvReportBillWise
                     .Col = ColigstAmt
                     .Text = Trim(ds.Tables(0).Rows(i)("IGSTAmt"))
 
-                    .Col = 16
+                    .Col = ColSgstAmt
                     .Text = Trim(ds.Tables(0).Rows(i)("SGSTAmt"))
 
                     .Col = ColCgstAmt

@@ -520,8 +520,8 @@ Partial Public Class FormInvReportBillWise
             Select Case .ActiveCol
 
                 ' Only column 1 reacts, and it carries the sales bill id in its CellTag.
-                Case 1
-                    .Col = 1
+                Case ColBillNo
+                    .Col = ColBillNo
                     ' Salesbillid is assigned before the bill form is created, and it is assigned
                     ' even when the id is 0.
                     Salesbillid = Val(.CellTag)

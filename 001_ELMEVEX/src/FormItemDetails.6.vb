@@ -163,25 +163,25 @@ Partial Public Class FormItemDetails
                         .MaxRows = ds.Tables(1).Rows.Count + 1
                         For i = 0 To GridLedgerIW.MaxRows - 2
                             .Row = j + i + 1
-                            .Col = 1
+                            .Col = COLType
                             .Text = Trim(ds.Tables(1).Rows(i).Item("Type"))
                             .Row = j + i + 1
-                            .Col = 2
+                            .Col = COLLedger
                             .Text = Trim(ds.Tables(1).Rows(i).Item("Ledger"))
                             .Row = j + i + 1
-                            .Col = 3
+                            .Col = COLCuBranch
                             .Text = Trim(ds.Tables(1).Rows(i).Item("Branch_Name"))
                             .Row = j + i + 1
-                            .Col = 4
+                            .Col = COLInvNo
                             .Text = Trim(ds.Tables(1).Rows(i).Item("InvoiceNo"))
                             ' The InvoiceId is kept in the cell tag of the invoice number cell; it
                             ' is not shown.
                             .CellTag = Trim(ds.Tables(1).Rows(i).Item("InvoiceId"))
                             .Row = j + i + 1
-                            .Col = 5
+                            .Col = COLInvDate
                             .Text = Trim(ds.Tables(1).Rows(i).Item("InvoiceDate"))
                             .Row = j + i + 1
-                            .Col = 6
+                            .Col = COLPurQty
 
                             ' Quantity routing: Purchase and Credit go to column 6 and pQty, while
                             ' Sales and Debit go to column 7 and sQty. Any other Type leaves both
@@ -192,7 +192,7 @@ Partial Public Class FormItemDetails
                                 pQty = pQty + Val(ds.Tables(1).Rows(i).Item("Qty"))
                             End If
                             .Row = j + i + 1
-                            .Col = 7
+                            .Col = COLSalesQty
 
                             If Trim(ds.Tables(1).Rows(i).Item("Type")) = "Sales" Then
                                 .Text = Val(ds.Tables(1).Rows(i).Item("Qty"))
@@ -200,7 +200,7 @@ Partial Public Class FormItemDetails
                             End If
 
                             .Row = j + i + 1
-                            .Col = 7
+                            .Col = COLSalesQty
 
                             If Trim(ds.Tables(1).Rows(i).Item("Type")) = "Debit" Then
                                 .Text = Val(ds.Tables(1).Rows(i).Item("Qty"))
@@ -208,7 +208,7 @@ Partial Public Class FormItemDetails
                             End If
 
                             .Row = j + i + 1
-                            .Col = 6
+                            .Col = COLPurQty
 
                             If Trim(ds.Tables(1).Rows(i).Item("Type")) = "Credit" Then
                                 .Text = Val(ds.Tables(1).Rows(i).Item("Qty"))
@@ -216,16 +216,16 @@ Partial Public Class FormItemDetails
                             End If
 
                             .Row = j + i + 1
-                            .Col = 8
+                            .Col = COLUOM
 
                             .Text = Trim(ds.Tables(1).Rows(i).Item("UOM_Description"))
                             .Row = j + i + 1
-                            .Col = 9
+                            .Col = COLRate
 
                             .Text = Val(ds.Tables(1).Rows(i).Item("Rate"))
 
                             .Row = j + i + 1
-                            .Col = 10
+                            .Col = COLPurAmt
 
                             ' Amount routing follows the same split: Purchase and Credit go to
                             ' column 10 and pAmount, while Debit and Sales go to column 11
@@ -237,7 +237,7 @@ Partial Public Class FormItemDetails
                             End If
 
                             .Row = j + i + 1
-                            .Col = 10
+                            .Col = COLPurAmt
 
                             If Trim(ds.Tables(1).Rows(i).Item("Type")) = "Credit" Then
                                 .Text = Val(ds.Tables(1).Rows(i).Item("Amount"))
@@ -281,12 +281,12 @@ Partial Public Class FormItemDetails
                     .TypeHAlign = 1
                     .FontBold = True
                     .Row = row
-                    .Col = 6
+                    .Col = COLPurQty
                     .Text = Format(Val(pQty), "#0.00")
                     .FontBold = True
 
                     .Row = row
-                    .Col = 7
+                    .Col = COLSalesQty
                     .Text = Format(Val(sQty), "#0.00")
                     .FontBold = True
 
@@ -298,7 +298,7 @@ Partial Public Class FormItemDetails
                     .FontBold = True
 
                     .Row = row
-                    .Col = 10
+                    .Col = COLPurAmt
                     .Text = Format(Val(pAmount), "#0.00")
                     .FontBold = True
 
@@ -321,60 +321,60 @@ Partial Public Class FormItemDetails
                     .MaxRows = ds.Tables(1).Rows.Count + 1
                     For i = 0 To GridLedgerIW.MaxRows - 2
                         .Row = j + i + 1
-                        .Col = 1
+                        .Col = COLType
                         .Text = Trim(ds.Tables(1).Rows(i).Item("Type"))
 
                         .Row = j + i + 1
-                        .Col = 2
+                        .Col = COLLedger
                         .Text = Trim(ds.Tables(1).Rows(i).Item("Ledger"))
 
                         .Row = j + i + 1
-                        .Col = 4
+                        .Col = COLInvNo
                         .Text = Trim(ds.Tables(1).Rows(i).Item("InvoiceNo"))
                         .CellTag = Trim(ds.Tables(1).Rows(i).Item("InvoiceId"))
 
                         .Row = j + i + 1
-                        .Col = 5
+                        .Col = COLInvDate
                         .Text = Trim(ds.Tables(1).Rows(i).Item("InvoiceDate"))
 
                         .Row = j + i + 1
-                        .Col = 6
+                        .Col = COLPurQty
 
                         If Trim(ds.Tables(1).Rows(i).Item("Type")) = "Purchase" Then
                             .Text = Val(ds.Tables(1).Rows(i).Item("Qty"))
                             pQty = pQty + Val(ds.Tables(1).Rows(i).Item("Qty"))
                         End If
                         .Row = j + i + 1
-                        .Col = 7
+                        .Col = COLSalesQty
                         If Trim(ds.Tables(1).Rows(i).Item("Type")) = "Sales" Then
                             .Text = Val(ds.Tables(1).Rows(i).Item("Qty"))
                             sQty = sQty + Val(ds.Tables(1).Rows(i).Item("Qty"))
                         End If
                         .Row = j + i + 1
-                        .Col = 7
+                        .Col = COLSalesQty
                         If Trim(ds.Tables(1).Rows(i).Item("Type")) = "Debit" Then
                             .Text = Val(ds.Tables(1).Rows(i).Item("Qty"))
                             sQty = sQty + Val(ds.Tables(1).Rows(i).Item("Qty"))
                         End If
 
                         .Row = j + i + 1
-                        .Col = 6
+                        .Col = COLPurQty
                         If Trim(ds.Tables(1).Rows(i).Item("Type")) = "Credit" Then
                             .Text = Val(ds.Tables(1).Rows(i).Item("Qty"))
                             pQty = pQty + Val(ds.Tables(1).Rows(i).Item("Qty"))
                         End If
 
                         .Row = j + i + 1
-                        .Col = 8
+                        .Col = COLUOM
 
                         .Text = Trim(ds.Tables(1).Rows(i).Item("UOM_Description"))
                         .Row = j + i + 1
-                        .Col = 9
+                        .Col = COLRate
 
                         .Text = Val(ds.Tables(1).Rows(i).Item("Rate"))
 
                         .Row = j + i + 1
-                        .Col = 10
+                        .Col = COLPurAmt
 
                         If Trim(ds.Tables(1).Rows(i).Item("Type")) = "Purchase" Then
                             .Text = Val(ds.Tables(1).Rows(i).Item("Amount"))
@@ -383,7 +383,7 @@ Partial Public Class FormItemDetails
                         End If
 
                         .Row = j + i + 1
-                        .Col = 10
+                        .Col = COLPurAmt
 
                         If Trim(ds.Tables(1).Rows(i).Item("Type")) = "Credit" Then
                             .Text = Val(ds.Tables(1).Rows(i).Item("Amount"))
@@ -421,12 +421,12 @@ Partial Public Class FormItemDetails
                     .TypeHAlign = 1
                     .FontBold = True
                     .Row = row
-                    .Col = 6
+                    .Col = COLPurQty
                     .Text = Format(Val(pQty), "#0.00")
                     .FontBold = True
 
                     .Row = row
-                    .Col = 7
+                    .Col = COLSalesQty
                     .Text = Format(Val(sQty), "#0.00")
                     .FontBold = True
 
@@ -438,7 +438,7 @@ Partial Public Class FormItemDetails
                     .FontBold = True
 
                     .Row = row
-                    .Col = 10
+                    .Col = COLPurAmt
                     .Text = Format(Val(pAmount), "#0.00")
                     .FontBold = True
 

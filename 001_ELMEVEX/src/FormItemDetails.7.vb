@@ -31,13 +31,13 @@ Partial Public Class FormItemDetails
             .Row = .ActiveRow
             ' Only a double-click on column 4 opens a document. Column 1 holds the type text, and
             ' column 4's CellTag holds the document id.
-            If .ActiveCol = 4 Then
+            If .ActiveCol = COLInvNo Then
 
 
-                .Col = 1
+                .Col = COLType
                 strType = .Text
 
-                .Col = 4
+                .Col = COLInvNo
 
                 If strType = "Sales" Then
 

@@ -475,12 +475,12 @@ Partial Public Class FormLineReport
                         ' overwritten by the opening balance if one is found. Rows left from Show Report go first.
                         .MaxRows = 0 : .MaxRows = 1
                         .Row = 1
-                        .Col = 1
+                        .Col = COLVoucherNo
                         .Text = "Brought Forward"
                         .TypeHAlign = 1
-                        .Row = 1 : .Col = 5
+                        .Row = 1 : .Col = COLDebit
                         .Text = 0
-                        .Row = 1 : .Col = 6
+                        .Row = 1 : .Col = COLCredit
                         .Text = 0
 
                         ' All four boxes are emptied because only one of the two closing boxes is
@@ -509,12 +509,12 @@ Partial Public Class FormLineReport
                                     If Val(Ds1.Tables(0).Rows(0)("OpenBal")) < 0 Then
                                         CreditAmt = Ds1.Tables(0).Rows(0)("OpenBal")
                                         DebitAmt = 0
-                                        .Row = 1 : .Col = 6
+                                        .Row = 1 : .Col = COLCredit
                                         .Text = Math.Abs(CreditAmt)
                                     Else
                                         DebitAmt = Ds1.Tables(0).Rows(0)("OpenBal")
                                         CreditAmt = 0
-                                        .Row = 1 : .Col = 5
+                                        .Row = 1 : .Col = COLDebit
                                         .Text = Math.Abs(DebitAmt)
                                     End If
                                 End If
@@ -529,18 +529,18 @@ Partial Public Class FormLineReport
                         Dim r As Integer
                         For r = 0 To ds.Tables(0).Rows.Count - 1
                             .Row = r + 2
-                            .Col = 1 : .Text = ds.Tables(0).Rows(r)("Voucher_No")
-                            .Col = 2 : .Text = ds.Tables(0).Rows(r)("Voucher_Date")
-                            .Col = 3 : .Text = ds.Tables(0).Rows(r)("Narration")
+                            .Col = COLVoucherNo : .Text = ds.Tables(0).Rows(r)("Voucher_No")
+                            .Col = COLVoucherDate : .Text = ds.Tables(0).Rows(r)("Voucher_Date")
+                            .Col = COLNarration : .Text = ds.Tables(0).Rows(r)("Narration")
                             ' Totals add up only the voucher rows, not the opening balance.
-                            .Col = 5 : .Text = ds.Tables(0).Rows(r)("Debit") : TotalDebitAmt = TotalDebitAmt + ds.Tables(0).Rows(r)("Debit")
-                            .Col = 6 : .Text = ds.Tables(0).Rows(r)("Credit") : TotalCreditAmt = TotalCreditAmt + ds.Tables(0).Rows(r)("Credit")
+                            .Col = COLDebit : .Text = ds.Tables(0).Rows(r)("Debit") : TotalDebitAmt = TotalDebitAmt + ds.Tables(0).Rows(r)("Debit")
+                            .Col = COLCredit : .Text = ds.Tables(0).Rows(r)("Credit") : TotalCreditAmt = TotalCreditAmt + ds.Tables(0).Rows(r)("Credit")
                             ' CreditAmt holds the opening balance with its minus sign kept, so
                             ' DebitAmt + CreditAmt is the signed opening balance. Example: OpenBal
                             ' -500 gives CreditAmt -500; a voucher with Debit 800 gives 0 - 500 +
                             ' 800 - 0 = 300; a next voucher with Credit 200 gives 100.
                             CloseBal = DebitAmt + CreditAmt + TotalDebitAmt - TotalCreditAmt
-                            .Col = 7 : .Text = CloseBal
+                            .Col = COLBalance : .Text = CloseBal
                         Next
                         ' Totals are shown unsigned with two decimals and a thousands separator.
                         ' For example, 1234.5 is shown as 1,234.50.
