@@ -327,7 +327,7 @@ Public Class FormCustomerLog
                 With AxfpSpreadCompany
                     For i As Integer = 0 To DS.Tables(0).Rows.Count - 1
                         .Row = i + 1
-                        .Col = 2
+                        .Col = COLCOMPANYNAME
                         .CellTag = DS.Tables(0).Rows(i).Item("Customer_Id").ToString
                         .Text = DS.Tables(0).Rows(i).Item("Cutomer_Name").ToString
                         AxfpSpreadCompany.MaxRows = .MaxRows + 1

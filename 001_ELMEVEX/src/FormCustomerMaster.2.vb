@@ -325,23 +325,23 @@ Partial Public Class FormCustomerMaster
                 ' a nonzero number, and its data comes from columns 2 to 5.
                 For itemno = 1 To GridDetails.MaxRows
                     .Row = itemno
-                    .Col = 1
+                    .Col = ColSel
                     If Val(.Text) <> 0 Then
                         Dr = Dt.NewRow()
 
                         .Row = itemno
-                        .Col = 2
+                        .Col = ColBillno
                         Dr("BillNo") = Val(.Text)
 
-                        .Col = 3
+                        .Col = ColBillDate
                         ' A blank or unparsable date in column 3 makes CDate raise here. Nothing
                         ' is sent, and the wait cursor stays on.
                         Dr("BillDate") = DtToYMD(CDate(.Text))
 
-                        .Col = 4
+                        .Col = ColAmount
                         Dr("Amount") = Val(.Text)
 
-                        .Col = 5
+                        .Col = ColType
                         Dr("Type") = Trim(.Text)
                         Dr("OpType") = OpType
                         Dr("BranchId") = gblBranchId

@@ -41,7 +41,7 @@ Partial Public Class FormDeliveryChellan
                 PriQty = Val(.Text)
 
                 .Row = introw
-                .Col = 5
+                .Col = COLItemCode
                 ConFact = Val(.CellTag)
 
                 ' Primary to secondary divides the rate and multiplies the quantity, so the amount
@@ -68,7 +68,7 @@ Partial Public Class FormDeliveryChellan
                 SecQty = Val(.Text)
 
                 .Row = introw
-                .Col = 5
+                .Col = COLItemCode
                 ConFact = Val(.CellTag)
 
                 ' This is the inverse of the primary branch. For example, with a factor of 4, a
@@ -103,7 +103,7 @@ Partial Public Class FormDeliveryChellan
                 SecUnit = Val(.CellTag)
 
                 .Row = introw
-                .Col = 5
+                .Col = COLItemCode
                 ConFact = Val(.CellTag)
 
                 ' The unit ids are kept in the CellTags. When the actual unit is the secondary unit,
@@ -217,11 +217,11 @@ Partial Public Class FormDeliveryChellan
                 End If
             End If
             ' The help search starts from the text in column 3 of the active row.
-            GridDetails.Col = 3
+            GridDetails.Col = COLSalesOrder
             GridDetails.Row = GridDetails.ActiveRow
             selGrp = objBrandHelp.ELMEVEX_DC_Order_NoHelp_Multi(Trim(GridDetails.Text), StrFilter)
             If selGrp.Ret = True Then
-                GridDetails.Col = 3
+                GridDetails.Col = COLSalesOrder
                 GridDetails.Row = GridDetails.ActiveRow
                 Dim OrderId As String = ""
                 Dim roundoffamt As Double
@@ -258,7 +258,7 @@ Partial Public Class FormDeliveryChellan
                     ' as a comma-separated list.
                     For i As Integer = 1 To GridDetails.MaxRows
                         .Row = i
-                        .Col = 3
+                        .Col = COLSalesOrder
                         If Val(.CellTag) <> 0 Then
                             If ("," & strOrderid).Contains("," & Val(.CellTag) & ",") = True Then
 

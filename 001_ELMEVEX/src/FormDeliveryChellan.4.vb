@@ -27,7 +27,7 @@ Partial Public Class FormDeliveryChellan
             Dim irow As Integer
             For irow = 1 To GridDetails.MaxRows
                 GridDetails.Row = irow
-                GridDetails.Col = 9
+                GridDetails.Col = COLOtherDesc
                 If Val(GridDetails.CellTag) <> 0 Then
                     strhelpcond = strhelpcond & Val(GridDetails.CellTag) & ","
                 End If
@@ -61,38 +61,38 @@ Partial Public Class FormDeliveryChellan
                 For rows As Integer = 0 To DS.Tables(0).Rows.Count - 1
                     .Row = Temp_Currow
 
-                    .Col = 1
+                    .Col = COLSel
                     .Text = 1
                     .Row = Temp_Currow
-                    .Col = 3
+                    .Col = COLSalesOrder
                     .Text = Trim(DS.Tables(0).Rows(rows).Item("Order_No"))
                     .CellTag = Val(DS.Tables(0).Rows(rows).Item("Order_Id"))
 
                     .Row = Temp_Currow
-                    .Col = 4
+                    .Col = COLCategory
                     .Text = Trim(DS.Tables(0).Rows(rows).Item("Category_Description"))
                     .CellTag = Val(DS.Tables(0).Rows(rows).Item("Category_Id"))
 
                     .Row = Temp_Currow
-                    .Col = 9
+                    .Col = COLOtherDesc
                     .Text = Trim(DS.Tables(0).Rows(rows).Item("OtherDesc"))
                     .CellTag = Val(DS.Tables(0).Rows(rows).Item("Order_Dtl_ID"))
 
                     .Row = Temp_Currow
-                    .Col = 7
+                    .Col = COLBrand
                     .Text = Trim(DS.Tables(0).Rows(rows).Item("Brand")) & "/" & Trim(DS.Tables(0).Rows(rows).Item("Category_Description"))
                     .Row = Temp_Currow
-                    .Col = 5
+                    .Col = COLItemCode
                     .Text = Trim(DS.Tables(0).Rows(rows).Item("ItemCode"))
                     .CellTag = Val(DS.Tables(0).Rows(rows).Item("ConQty"))
 
                     .Row = Temp_Currow
-                    .Col = 6
+                    .Col = COLProduct
                     .Text = Trim(DS.Tables(0).Rows(rows).Item("Product_Details_Description"))
                     .CellTag = Val(DS.Tables(0).Rows(rows).Item("Product_Details_Id"))
 
                     .Row = Temp_Currow
-                    .Col = 8
+                    .Col = COLHSNCode
                     .Text = Trim(DS.Tables(0).Rows(rows).Item("PHSNCode"))
 
                     .Row = Temp_Currow
@@ -117,7 +117,7 @@ Partial Public Class FormDeliveryChellan
                     .TypeHAlign = FPUSpreadADO.TypeHAlignConstants.TypeHAlignRight
 
                     .Row = Temp_Currow
-                    .Col = 16
+                    .Col = COLSec_SOQty
                     .Text = Val(DS.Tables(0).Rows(rows).Item("Order_Qty")).ToString("#0.00")
                     .TypeHAlign = FPUSpreadADO.TypeHAlignConstants.TypeHAlignRight
 

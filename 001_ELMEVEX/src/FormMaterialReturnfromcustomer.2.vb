@@ -418,7 +418,7 @@ Partial Public Class FormMaterialReturnfromcustomer
                     ' then reused as the number of blank rows.
                     .MaxRows = 0 : .MaxRows = ColRateInAED
                     .Col = COLAct_SoldQty : .ColHidden = False
-                    .Col = 16 : .ColHidden = False
+                    .Col = ColAct_Rate : .ColHidden = False
                 End With
 
                 With GrdOtherCharges
@@ -445,7 +445,7 @@ Partial Public Class FormMaterialReturnfromcustomer
                 GridDetails.MaxRows = 0
                 GridDetails.MaxRows = ColRateInAED
                 GridDetails.Col = COLAct_SoldQty : GridDetails.ColHidden = True
-                GridDetails.Col = 16 : GridDetails.ColHidden = True
+                GridDetails.Col = ColAct_Rate : GridDetails.ColHidden = True
                 GrdOtherCharges.MaxRows = 0 : GrdOtherCharges.MaxRows = 4
                 GrdBillRef.MaxRows = 0 : GrdBillRef.MaxRows = 1
 
@@ -478,7 +478,7 @@ Partial Public Class FormMaterialReturnfromcustomer
                 ' F1 on a return column shows warehouse stock for the product id held in column 4.
                 If e.keyCode = 112 Then
                     .Row = .ActiveRow
-                    .Col = 4
+                    .Col = COLProduct
                     If Val(.CellTag) <> 0 Then
                         Call Get_WareHouse_Stock_Dtl(Val(.CellTag))
                     End If
@@ -527,12 +527,12 @@ Partial Public Class FormMaterialReturnfromcustomer
                 ' F3 opens the category master from column 2 or product details from column 4,
                 ' sharing this form's toolbar icons.
                 If e.keyCode = 114 Then
-                    If 2 = .ActiveCol Then
+                    If COLCategory = .ActiveCol Then
                         Dim frmBrandObj As New FormCategoryMaster
                         frmBrandObj.tbrGeneral.ImageList = imgIcon
 
                         frmBrandObj.Show()
-                    ElseIf 4 = .ActiveCol Then
+                    ElseIf COLProduct = .ActiveCol Then
                         Dim frmBrandObj As New FormProductDetails
                         frmBrandObj.tbrGeneral.ImageList = imgIcon
 
@@ -549,7 +549,7 @@ Partial Public Class FormMaterialReturnfromcustomer
                     tempRow = -1
                 End If
                 With GridDetails
-                    .Row = .ActiveRow + tempRow : .Col = 4
+                    .Row = .ActiveRow + tempRow : .Col = COLProduct
                 End With
             End If
         End With

@@ -144,7 +144,7 @@ Partial Public Class FormProformaInvoice
                         ' these values to another column changes what those reads see.
                         For I As Integer = 0 To typProducts.Product_Details_Id.Length - 1
                             .Row = lngActiveRw
-                            .Col = 1
+                            .Col = COLSel
                             .Text = Val(1)
                             .Col = COLItemCode
                             ' ProductCodeRequired "Y" shows the product code; any other value
@@ -624,10 +624,10 @@ Partial Public Class FormProformaInvoice
                                 For I As Integer = 0 To typProducts.Product_Details_Id.Length - 1
                                     If typProducts.Ret = True Then
                                         .Row = lngActiveRw
-                                        .Col = 1
+                                        .Col = COLSel
                                         .Text = Val(1)
                                         ' Column 2 gets the category name and id on this path.
-                                        .Col = 2
+                                        .Col = COLCategory
                                         .Text = Trim(typProducts.Category_Description(I).ToString)
                                         .CellTag = Val(typProducts.Category_Id(I).ToString)
                                         .Col = COLItemCode
@@ -1098,9 +1098,9 @@ Partial Public Class FormProformaInvoice
                                                     End If
 
                                                     .Row = lngActiveRw
-                                                    .Col = 1
+                                                    .Col = COLSel
                                                     .Text = Val(1)
-                                                    .Col = 2
+                                                    .Col = COLCategory
                                                     .Text = Trim(typProducts.Category_Description(I).ToString)
                                                     .CellTag = Val(typProducts.Category_Id(I).ToString)
                                                     .Col = COLItemCode
