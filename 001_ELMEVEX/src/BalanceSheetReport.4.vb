@@ -344,8 +344,7 @@ Partial Public Class BalanceSheetReport
     End Sub
 
     Private Sub GridDetails_KeyDownEvent(ByVal sender As Object, ByVal e As AxFPUSpreadADO._DSpreadEvents_KeyDownEvent)
-        ' Key code 13 is Enter.
-        If e.keyCode = 13 Then
+        If e.keyCode = Keys.Enter Then
             Main_DblClick_New()
         End If
 
@@ -362,8 +361,7 @@ Partial Public Class BalanceSheetReport
 
 
     Private Sub GrdSub_KeyDownEvent(ByVal sender As Object, ByVal e As AxFPSpreadADO._DSpreadEvents_KeyDownEvent)
-        ' Key code 13 is Enter.
-        If e.keyCode = 13 Then
+        If e.keyCode = Keys.Enter Then
             Callsubgroupdrilldown()
         End If
     End Sub
@@ -412,8 +410,7 @@ Partial Public Class BalanceSheetReport
     End Sub
 
     Private Sub DataGridStock_KeyDownEvent(ByVal sender As Object, ByVal e As AxFPSpreadADO._DSpreadEvents_KeyDownEvent)
-        ' Key code 13 is Enter.
-        If e.keyCode = 13 Then
+        If e.keyCode = Keys.Enter Then
             PandL_Main_DblClick("10", "3")
         End If
     End Sub

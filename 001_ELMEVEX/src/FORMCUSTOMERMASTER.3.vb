@@ -65,7 +65,7 @@ Partial Public Class FormCustomerMaster
 
     Private Sub GridDetails_KeyDownEvent(sender As Object, e As AxFPSpreadADO._DSpreadEvents_KeyDownEvent) Handles GridDetails.KeyDownEvent
         With GridDetails
-            If e.keyCode = 13 Then
+            If e.keyCode = Keys.Enter Then
                 Dim vCurrentColumn As Long
                 Dim vCurrentRow As Long
                 vCurrentColumn = .ActiveCol

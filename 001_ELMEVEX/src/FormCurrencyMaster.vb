@@ -367,56 +367,56 @@ Public Class FormCurrencyMaster
             Exit Sub
         End If
         ' Handles Alt+N
-        If Talt = 1 And e.KeyCode = 78 Then
+        If Talt = 1 And e.KeyCode = Keys.N Then
             Dim tempEventArgs As ToolBarButtonClickEventArgs
             tempEventArgs = New ToolBarButtonClickEventArgs(Me.tbrGeneral.Buttons(0))
             If tbrGeneral.Buttons(0).Visible = True Then tbrGeneral_ButtonClick(sender, tempEventArgs)
         End If
 
         ' Handles Alt+E
-        If Talt = 1 And e.KeyCode = 69 Then
+        If Talt = 1 And e.KeyCode = Keys.E Then
             Dim tempEventArgs As ToolBarButtonClickEventArgs
             tempEventArgs = New ToolBarButtonClickEventArgs(Me.tbrGeneral.Buttons(1))
             If tbrGeneral.Buttons(1).Visible = True Then tbrGeneral_ButtonClick(sender, tempEventArgs)
         End If
 
         'Handles Alt+C
-        If Talt = 1 And e.KeyCode = 67 Then
+        If Talt = 1 And e.KeyCode = Keys.C Then
             Dim tempEventArgs As ToolBarButtonClickEventArgs
             tempEventArgs = New ToolBarButtonClickEventArgs(Me.tbrGeneral.Buttons(5))
             If tbrGeneral.Buttons(5).Visible = True Then tbrGeneral_ButtonClick(sender, tempEventArgs)
         End If
 
         ' Handles Alt+D
-        If Talt = 1 And e.KeyCode = 68 Then
+        If Talt = 1 And e.KeyCode = Keys.D Then
             Dim tempEventArgs As ToolBarButtonClickEventArgs
             tempEventArgs = New ToolBarButtonClickEventArgs(Me.tbrGeneral.Buttons(2))
             If tbrGeneral.Buttons(2).Visible = True Then tbrGeneral_ButtonClick(sender, tempEventArgs)
         End If
 
         ' Handles Alt+P
-        If Talt = 1 And e.KeyCode = 80 Then
+        If Talt = 1 And e.KeyCode = Keys.P Then
             Dim tempEventArgs As ToolBarButtonClickEventArgs
             tempEventArgs = New ToolBarButtonClickEventArgs(Me.tbrGeneral.Buttons(9))
             If tbrGeneral.Buttons(9).Visible = True Then tbrGeneral_ButtonClick(sender, tempEventArgs)
         End If
 
         ' Handles Alt+X
-        If Talt = 1 And e.KeyCode = 88 Then
+        If Talt = 1 And e.KeyCode = Keys.X Then
             Dim tempEventArgs As ToolBarButtonClickEventArgs
             tempEventArgs = New ToolBarButtonClickEventArgs(Me.tbrGeneral.Buttons(7))
             If tbrGeneral.Buttons(7).Visible = True Then tbrGeneral_ButtonClick(sender, tempEventArgs)
         End If
 
         ' Handles Alt+S
-        If Talt = 1 And e.KeyCode = 83 Then
+        If Talt = 1 And e.KeyCode = Keys.S Then
             Dim tempEventArgs As ToolBarButtonClickEventArgs
             tempEventArgs = New ToolBarButtonClickEventArgs(Me.tbrGeneral.Buttons(4))
             If tbrGeneral.Buttons(4).Visible = True Then tbrGeneral_ButtonClick(sender, tempEventArgs)
         End If
 
         'Handles Alt+H
-        If Talt = 1 And e.KeyCode = 72 Then
+        If Talt = 1 And e.KeyCode = Keys.H Then
             Dim tempEventArgs As ToolBarButtonClickEventArgs
             tempEventArgs = New ToolBarButtonClickEventArgs(Me.tbrGeneral.Buttons(8))
             If tbrGeneral.Buttons(8).Visible = True Then tbrGeneral_ButtonClick(sender, tempEventArgs)
@@ -487,41 +487,41 @@ Public Class FormCurrencyMaster
             Exit Sub
         End If
         ' Handles Alt+N
-        If Talt = 1 And e.KeyCode = 78 Then
+        If Talt = 1 And e.KeyCode = Keys.N Then
             Dim tempEventArgs As ToolBarButtonClickEventArgs
             tempEventArgs = New ToolBarButtonClickEventArgs(Me.tbrGeneral.Buttons(0))
             If tbrGeneral.Buttons(0).Visible = True Then tbrGeneral_ButtonClick(sender, tempEventArgs)
         End If
 
         ' Handles Alt+E
-        If Talt = 1 And e.KeyCode = 69 Then
+        If Talt = 1 And e.KeyCode = Keys.E Then
             Dim tempEventArgs As ToolBarButtonClickEventArgs
             tempEventArgs = New ToolBarButtonClickEventArgs(Me.tbrGeneral.Buttons(1))
             If tbrGeneral.Buttons(1).Visible = True Then tbrGeneral_ButtonClick(sender, tempEventArgs)
         End If
         'Handles Alt+C
-        If Talt = 1 And e.KeyCode = 67 Then
+        If Talt = 1 And e.KeyCode = Keys.C Then
             Dim tempEventArgs As ToolBarButtonClickEventArgs
             tempEventArgs = New ToolBarButtonClickEventArgs(Me.tbrGeneral.Buttons(5))
             If tbrGeneral.Buttons(5).Visible = True Then tbrGeneral_ButtonClick(sender, tempEventArgs)
         End If
 
         ' Handles Alt+D
-        If Talt = 1 And e.KeyCode = 68 Then
+        If Talt = 1 And e.KeyCode = Keys.D Then
             Dim tempEventArgs As ToolBarButtonClickEventArgs
             tempEventArgs = New ToolBarButtonClickEventArgs(Me.tbrGeneral.Buttons(2))
             If tbrGeneral.Buttons(2).Visible = True Then tbrGeneral_ButtonClick(sender, tempEventArgs)
         End If
 
         ' Handles Alt+P
-        If Talt = 1 And e.KeyCode = 80 And tbrGeneral.Buttons.Count > 9 Then
+        If Talt = 1 And e.KeyCode = Keys.P And tbrGeneral.Buttons.Count > 9 Then
             Dim tempEventArgs As ToolBarButtonClickEventArgs
             tempEventArgs = New ToolBarButtonClickEventArgs(Me.tbrGeneral.Buttons(9))
             If tbrGeneral.Buttons(9).Visible = True Then tbrGeneral_ButtonClick(sender, tempEventArgs)
         End If
 
         ' Handles Alt+X
-        If Talt = 1 And e.KeyCode = 88 Then
+        If Talt = 1 And e.KeyCode = Keys.X Then
             Dim tempEventArgs As ToolBarButtonClickEventArgs
             tempEventArgs = New ToolBarButtonClickEventArgs(Me.tbrGeneral.Buttons(7))
             If tbrGeneral.Buttons(7).Visible = True Then tbrGeneral_ButtonClick(sender, tempEventArgs)
@@ -529,14 +529,14 @@ Public Class FormCurrencyMaster
 
 
         ' Handles Alt+S
-        If Talt = 1 And e.KeyCode = 83 Then
+        If Talt = 1 And e.KeyCode = Keys.S Then
             Dim tempEventArgs As ToolBarButtonClickEventArgs
             tempEventArgs = New ToolBarButtonClickEventArgs(Me.tbrGeneral.Buttons(4))
             If tbrGeneral.Buttons(4).Visible = True Then tbrGeneral_ButtonClick(sender, tempEventArgs)
         End If
 
         'Handles Alt+H
-        If Talt = 1 And e.KeyCode = 72 Then
+        If Talt = 1 And e.KeyCode = Keys.H Then
             Dim tempEventArgs As ToolBarButtonClickEventArgs
             tempEventArgs = New ToolBarButtonClickEventArgs(Me.tbrGeneral.Buttons(8))
             If tbrGeneral.Buttons(8).Visible = True Then tbrGeneral_ButtonClick(sender, tempEventArgs)

@@ -322,7 +322,7 @@ Partial Public Class FormDCReportBillWise
     End Function
 
     Private Sub GridDetails_KeyUpEvent(ByVal sender As Object, ByVal e As AxFPSpreadADO._DSpreadEvents_KeyUpEvent) Handles GridDetails.KeyUpEvent
-        If (e.keyCode <> 38) And (e.keyCode <> 40) And (e.keyCode <> 13) Then
+        If (e.keyCode <> Keys.Up) And (e.keyCode <> Keys.Down) And (e.keyCode <> Keys.Enter) Then
             With GridDetails
                 Dim cur_row As Integer = .ActiveCol
 

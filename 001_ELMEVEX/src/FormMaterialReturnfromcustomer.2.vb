@@ -476,7 +476,7 @@ Partial Public Class FormMaterialReturnfromcustomer
         With GridDetails
             If .ActiveCol = ColReturn Or .ActiveCol = ColSecReturn Then
                 ' F1 on a return column shows warehouse stock for the product id held in column 4.
-                If e.keyCode = 112 Then
+                If e.keyCode = Keys.F1 Then
                     .Row = .ActiveRow
                     .Col = COLProduct
                     If Val(.CellTag) <> 0 Then
@@ -485,10 +485,10 @@ Partial Public Class FormMaterialReturnfromcustomer
                 End If
             End If
 
-            If e.keyCode = 113 Or e.keyCode = Keys.Enter Then
+            If e.keyCode = Keys.F2 Or e.keyCode = Keys.Enter Then
                 ActSelCol = .ActiveCol
                 i = .ActiveRow
-                If e.keyCode = 113 Then
+                If e.keyCode = Keys.F2 Then
                     Call GridHelp(.ActiveCol, .ActiveRow, "F2")
                 Else
                     Call GridHelp(.ActiveCol, .ActiveRow, "E")
@@ -526,7 +526,7 @@ Partial Public Class FormMaterialReturnfromcustomer
             With GridDetails
                 ' F3 opens the category master from column 2 or product details from column 4,
                 ' sharing this form's toolbar icons.
-                If e.keyCode = 114 Then
+                If e.keyCode = Keys.F3 Then
                     If COLCategory = .ActiveCol Then
                         Dim frmBrandObj As New FormCategoryMaster
                         frmBrandObj.tbrGeneral.ImageList = imgIcon
@@ -540,12 +540,12 @@ Partial Public Class FormMaterialReturnfromcustomer
                     End If
                 End If
             End With
-            If e.keyCode = Keys.Enter Or e.keyCode = 38 Or e.keyCode = 40 Then
+            If e.keyCode = Keys.Enter Or e.keyCode = Keys.Up Or e.keyCode = Keys.Down Then
                 ' At the last row (down) or the first row (up) tempRow stays 0, so the row index
                 ' stays in range.
-                If e.keyCode = 40 And .ActiveRow <> .MaxRows Then
+                If e.keyCode = Keys.Down And .ActiveRow <> .MaxRows Then
                     tempRow = 1
-                ElseIf e.keyCode = 38 And .ActiveRow <> 1 Then
+                ElseIf e.keyCode = Keys.Up And .ActiveRow <> 1 Then
                     tempRow = -1
                 End If
                 With GridDetails
@@ -555,7 +555,7 @@ Partial Public Class FormMaterialReturnfromcustomer
         End With
 
 
-        If e.keyCode = 45 Then
+        If e.keyCode = Keys.Insert Then
             If DCAddRows = "Y" Then
                 Call RowsManipulate(GridDetails.ActiveRow, True)
             Else
@@ -570,7 +570,7 @@ Partial Public Class FormMaterialReturnfromcustomer
 
         ' Shift+Delete removes the active row unless the grid is disabled or empty, or column 1
         ' reads "Closed". Totals are recalculated before the row count shrinks.
-        If TShift = 1 And e.keyCode = 46 Then
+        If TShift = 1 And e.keyCode = Keys.Delete Then
             If Not GridDetails.Enabled Then Exit Sub
             If GridDetails.MaxRows = 0 Then Exit Sub
 
