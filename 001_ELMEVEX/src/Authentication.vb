@@ -283,8 +283,8 @@ Partial Public Class Authentication
     Public Function LoadUserDetails(ByVal UserID As Integer) As DataSet
         Dim strSQL As String
         Dim intColCount As Integer = 0
-        Dim xd As ELMEVEX.WovenServ.WovenService
-        xd = New ELMEVEX.WovenServ.WovenService
+        Dim objService As ELMEVEX.WovenServ.WovenService
+        objService = New ELMEVEX.WovenServ.WovenService
         Dim strxml As String
 
         ' This returns the user's rights rows marked Visible='N', joined with that user's master
@@ -293,7 +293,7 @@ Partial Public Class Authentication
         & "where Visible='N' and A.UserID = " & UserID _
         & " and b.User_Id =" & UserID
 
-        strxml = xd.ExecuteQuery(strSQL.ToString).OuterXml
+        strxml = objService.ExecuteQuery(strSQL.ToString).OuterXml
         ' The query result comes back as XML and is handed to GetDataSet.
         Return GetDataSet(strxml, "")
     End Function

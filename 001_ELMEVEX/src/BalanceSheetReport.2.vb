@@ -38,7 +38,7 @@ Partial Public Class BalanceSheetReport
         ' pickers again themselves.
         Dim Fromdate As String = DtToYMD(DTPFrom.Value)
         Dim Todate As String = DtToYMD(DTPTo.Value)
-        Dim IWK As New WovenServ.WovenService
+        Dim Ws As New WovenServ.WovenService
 
         Dim SsQuery As String
         Dim Row, NewRow As Integer
@@ -76,8 +76,8 @@ Partial Public Class BalanceSheetReport
                     Else
                         SsQuery = " Select Ledger,B.AcCode,B.AcName,B.AcParent,Sum(Debit) as Debit,Sum(Credit) as Credit from TempProfitFinal  DC  inner join (Select AcCode,AcName,AcParent from elmevex_Acc_Grp_Led  where left(AcParent," & TrimLevel & ") in ('" & AcCode & "'))  as B on (B.AcParent=left(DC.AcParent," & (Val(TrimLevel) + 5).ToString & "))  Group by B.AcCode,B.AcName,B.AcParent,Ledger "
                     End If
-                    msXML = IWK.ExecuteQuery("Select VType,Ledger,Debit,Credit from TempProfitFinal F WHERE 1=1 and  VType='" & VType & "' and (Debit<>0 or Credit<>0)").OuterXml
-                    msXML = IWK.ExecuteQuery(SsQuery.ToString).OuterXml
+                    msXML = Ws.ExecuteQuery("Select VType,Ledger,Debit,Credit from TempProfitFinal F WHERE 1=1 and  VType='" & VType & "' and (Debit<>0 or Credit<>0)").OuterXml
+                    msXML = Ws.ExecuteQuery(SsQuery.ToString).OuterXml
                     rsBal = GetDataSet(msXML, "")
                 ElseIf VType = "Opening Stock" Then
                     If IntegrateAccountswithInventry = "Y" Then
@@ -87,14 +87,14 @@ Partial Public Class BalanceSheetReport
                         ' and ISNULL then makes rate and value 0 instead of raising a divide
                         ' error.
                         SsQuery = " Select '' as VType,Product_Details_Description as AcName,'' as AcParent,ISNULL((Sum(Dqty)-Sum(CQty)) * (sum(Debit)/nullif(sum(dQty),0)),0) as Debit,0 as Credit,ISNULL(Sum(Dqty)-Sum(CQty),0) as Qty,ISNULL((sum(Debit)/nullif(sum(dQty),0)),0) as Rate from GetOpenBal O,elmevex_Product_Details_Mst PDM Where  Product_Details_Id=Product_Id and Company_Id=" & gblCompId.ToString & " and convert(varchar(10),Vdate,112) < '" & DtToYMD(DTPFrom.Value) & "' Group by Product_Details_Description "
-                        msXML = IWK.ExecuteQuery(SsQuery.ToString).OuterXml
+                        msXML = Ws.ExecuteQuery(SsQuery.ToString).OuterXml
                     Else
                         ' UNION ALL puts opening and closing figures in separate column pairs. The
                         ' outer GROUP BY then merges them into one row per customer. The same
                         ' query serves both Opening and Closing Stock, and the grid shows both
                         ' pairs.
                         SsQuery = "SELECT  Customer_Name,Customer_Id,AcName,AcLevel,Group_Id,SUM(DebitOpening) AS DebitOpening, SUM(CreditOpening) AS CreditOpening, SUM(DebitClosing) AS DebitClosing, SUM(CreditClosing) AS CreditClosing FROM ((select Customer_Name,Customer_Id,AcName,AcLevel,Group_Id,Debit as DebitOpening,Credit as  CreditOpening,0 as DebitClosing, 0 as CreditClosing  from GetOpenBalInv  ('" & Fromdate & "','" & Todate & "','" & CStr(Val(txtCompany.Tag)) & "')  WHERE VType='OPENING STOCK') UNION ALL (select Customer_Name,Customer_Id,AcName,AcLevel,Group_Id,0 as DebitOpening,0 as  CreditOpening,Debit as DebitClosing, Credit as CreditClosing from GetOpenBalInv  ('" & Fromdate & "','" & Todate & "','" & CStr(Val(txtCompany.Tag)) & "') WHERE VType='Closing Stock'  )) AS D GROUP BY Customer_Name,Customer_Id,AcName,AcLevel,Group_Id"
-                        msXML = IWK.ExecuteQuery(SsQuery.ToString).OuterXml
+                        msXML = Ws.ExecuteQuery(SsQuery.ToString).OuterXml
 
                     End If
                     rsBal = GetDataSet(msXML, "")
@@ -103,10 +103,10 @@ Partial Public Class BalanceSheetReport
                         ' Closing stock uses <= on the To date, so that day's movements count. Its
                         ' value is returned as Credit, with Debit set to 0.
                         SsQuery = " Select '' as VType,Product_Details_Description as AcName,'' as AcParent,0 as Debit,ISNULL((Sum(Dqty)-Sum(CQty)) * (sum(Debit)/nullif(sum(dQty),0)),0) as Credit,ISNULL(Sum(Dqty)-Sum(CQty),0) as Qty,ISNULL((sum(Debit)/nullif(sum(dQty),0)),0) as Rate  from GetOpenBal O,elmevex_Product_Details_Mst PDM Where  Product_Details_Id=Product_Id and Company_Id=" & gblCompId.ToString & " and convert(varchar(10),Vdate,112) <= '" & DtToYMD(DTPTo.Value) & "' Group by Product_Details_Description "
-                        msXML = IWK.ExecuteQuery(SsQuery.ToString).OuterXml
+                        msXML = Ws.ExecuteQuery(SsQuery.ToString).OuterXml
                     Else
                         SsQuery = "SELECT  Customer_Name,Customer_Id,AcName,AcLevel,Group_Id,SUM(DebitOpening) AS DebitOpening, SUM(CreditOpening) AS CreditOpening, SUM(DebitClosing) AS DebitClosing, SUM(CreditClosing) AS CreditClosing FROM ((select Customer_Name,Customer_Id,AcName,AcLevel,Group_Id,Debit as DebitOpening,Credit as  CreditOpening,0 as DebitClosing, 0 as CreditClosing  from GetOpenBalInv  ('" & Fromdate & "','" & Todate & "','" & CStr(Val(txtCompany.Tag)) & "')  WHERE VType='OPENING STOCK') UNION ALL (select Customer_Name,Customer_Id,AcName,AcLevel,Group_Id,0 as DebitOpening,0 as  CreditOpening,Debit as DebitClosing, Credit as CreditClosing from GetOpenBalInv  ('" & Fromdate & "','" & Todate & "','" & CStr(Val(txtCompany.Tag)) & "')  WHERE VType='Closing Stock'  )) AS D GROUP BY Customer_Name,Customer_Id,AcName,AcLevel,Group_Id"
-                        msXML = IWK.ExecuteQuery(SsQuery.ToString).OuterXml
+                        msXML = Ws.ExecuteQuery(SsQuery.ToString).OuterXml
                     End If
                     rsBal = GetDataSet(msXML, "")
                 End If
@@ -413,7 +413,7 @@ Partial Public Class BalanceSheetReport
         Dim OpeningBalCr As Double
 
 
-        Dim IWK As New WovenServ.WovenService
+        Dim Ws As New WovenServ.WovenService
 
         Dim SsQuery As String
         If (GrdSub.ActiveCol = COLLedger) Then
@@ -427,7 +427,7 @@ Partial Public Class BalanceSheetReport
                 ' invalid.
                 SsQuery = " Select B.AcCode,B.AcName,B.AcParent,Sum(Debit) as Debit,Sum(Credit) as Credit from TempProfitFinal  DC  inner join (Select AcCode,AcName,AcParent from elmevex_Acc_Grp_Led  where left(AcParent," & TrimLevel & ") in ('" & AcCode & "') and AcLevel in (" & AccLevel & ",-" & AccLevel & "))  as B on (B.AcParent=left(DC.AcParent," & (Val(TrimLevel) + 5).ToString & "))  Group by B.AcCode,B.AcName,B.AcParent "
 
-                msXML = IWK.ExecuteQuery(SsQuery.ToString).OuterXml
+                msXML = Ws.ExecuteQuery(SsQuery.ToString).OuterXml
                 rsBal = GetDataSet(msXML, "")
                 If rsBal.Tables.Count <> 0 Then
                     If rsBal.Tables(0).Rows.Count <> 0 Then

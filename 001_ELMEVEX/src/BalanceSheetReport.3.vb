@@ -360,14 +360,14 @@ Outcode2:
     ''' both paths match. Any error is swallowed and the fallback is returned.
     ''' </summary>
     Private Function Get_EndDate() As String
-        Dim objOutlook As New WovenServ.WovenService
+        Dim Ws As New WovenServ.WovenService
         Dim StrQuery As String = ""
         Get_EndDate = Date.Now.ToString("dd/MM/yyyy")
         Dim DSMAX As DataSet
         Try
             ' Transactions dated exactly 1900-01-01 midnight are left out of the maximum.
             StrQuery = "Select convert(varchar(10),max(trans_Date),103) as Dtt from trialMst where Trans_Date not in ('1900-01-01 00:00:00.000')"
-            Dim Xstr As String = objOutlook.ExecuteQuery(StrQuery.ToString).OuterXml
+            Dim Xstr As String = Ws.ExecuteQuery(StrQuery.ToString).OuterXml
             DSMAX = GetDataSet(Xstr, "")
             If DSMAX.Tables.Count <> 0 Then
                 If DSMAX.Tables(0).Rows.Count <> 0 Then

@@ -283,13 +283,13 @@ Partial Public Class FormCompanyMaster
         ds.Tables.Add(dt)
 
         Dim StrRes As String
-        Dim wCode As New WovenServ.WovenService
+        Dim Ws As New WovenServ.WovenService
         Try
             ' StateId: the state's place in the state list by name (-1: none), which the dispatch details select by it.
-            StateDS = GetDataSet(wCode.ExecuteQuery("Select StateId,StateName,StateCode from StateMst order by StateName asc").OuterXml, "")
+            StateDS = GetDataSet(Ws.ExecuteQuery("Select StateId,StateName,StateCode from StateMst order by StateName asc").OuterXml, "")
             dr("StateId") = Array.FindIndex(StateDS.Tables(0).Select(), Function(r) StrComp(r("StateName"), Trim(CmbState.Text), CompareMethod.Text) = 0)
             ' The logo and banner as loaded from their files or found stored (none when cleared).
-            StrRes = wCode.CompanySave(GetXMLDoc(ds), PictureBoxlogo.Tag, PictureBoxBannerlogo.Tag)
+            StrRes = Ws.CompanySave(GetXMLDoc(ds), PictureBoxlogo.Tag, PictureBoxBannerlogo.Tag)
             If Trim(StrRes) = "" Then StrRes = 1
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Critical, Me.Text)

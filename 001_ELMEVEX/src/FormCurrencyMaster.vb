@@ -211,12 +211,12 @@ Public Class FormCurrencyMaster
     End Function
     Private Sub RetriveCode()
         Dim xmlResultDoc As String
-        Dim objDaybook As New WovenServ.WovenService
+        Dim objService As New WovenServ.WovenService
         Dim stgSql As String
         Dim ds As New DataSet
         Try
             stgSql = "Select Category_Code from ELMEVEX_PRODUCT_CATEGORY_MST where Category_Id=" & Val(txtcurrency.Tag)
-            xmlResultDoc = objDaybook.ExecuteQuery(Trim(stgSql)).OuterXml
+            xmlResultDoc = objService.ExecuteQuery(Trim(stgSql)).OuterXml
             ds = GetDataSet(xmlResultDoc, "")
             If ds Is Nothing Then Exit Sub
             If ds.Tables(0).Rows.Count = 0 Then Exit Sub

@@ -279,10 +279,10 @@ Partial Public Class FormDealerCommission
     Private Sub RetriveCode()
         Dim strRetXMLDoc As String
         Dim strSQLString As String
-        Dim Purchase_Head As ELMEVEX.WovenServ.WovenService = New ELMEVEX.WovenServ.WovenService
+        Dim myWS As ELMEVEX.WovenServ.WovenService = New ELMEVEX.WovenServ.WovenService
         Dim dsCode As DataSet = New DataSet
         Try
-            strRetXMLDoc = Purchase_Head.ExecuteQuery(Trim(strSQLString)).OuterXml
+            strRetXMLDoc = myWS.ExecuteQuery(Trim(strSQLString)).OuterXml
             dsCode = GetDataSet(strRetXMLDoc, "")
         Catch ex As Exception
         End Try

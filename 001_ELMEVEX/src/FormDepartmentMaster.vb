@@ -286,10 +286,10 @@ Public Class FormDepartmentMaster
         ds.Tables.Add(dt)
 
         Dim StrRes As String
-        Dim wCode As New WovenServ.WovenService
+        Dim Obj As New WovenServ.WovenService
 
         Try
-            StrRes = wCode.DepartmentSave(GetXMLDoc(ds))
+            StrRes = Obj.DepartmentSave(GetXMLDoc(ds))
             ' An empty reply from the service counts as success (1).
             If Trim(StrRes) = "" Then
                 StrRes = 1

@@ -82,7 +82,7 @@ Public Class FormGSTRSellerReport
 
     Private Sub Get_Tax_Master()
 
-        Dim oww As New WovenServ.WovenService
+        Dim DL As New WovenServ.WovenService
         Dim Ods As New DataSet
         Dim xmlstring As String
         Dim SelQry As String
@@ -93,7 +93,7 @@ Public Class FormGSTRSellerReport
             ' Loads active rates for the current fiscal year, lowest first, so with two rates TAX1
             ' is the smaller. Quotes in the year are doubled.
             SelQry = " select Tax_Percentage from ELMEVEX_TAX_MST Where Active='Y' and Fiscal_Year = '" & Replace(Trim(gblFiscalYear), "'", "''") & "' order by Tax_Percentage "
-            xmlstring = oww.ExecuteQuery(Trim(SelQry)).OuterXml
+            xmlstring = DL.ExecuteQuery(Trim(SelQry)).OuterXml
             Ods = GetDataSet(xmlstring, "")
             ' An empty result leaves both rates at the 0 set before the Try, and so does a failed
             ' call, after its message.

@@ -95,9 +95,9 @@ Partial Public Class FormInvReportBillWise
             ' directory.
             Dim ReportPath As String = Application.StartupPath & "\RDLC\SalesRegister.rdlc"
             viewer.ReportViewer1.LocalReport.ReportPath = ReportPath
-            Dim Pompnam As New Microsoft.Reporting.WinForms.ReportParameter()
-            Pompnam.Name = "CompanyName"
-            Pompnam.Values.Add(Trim(dts.Tables(0).Rows(0)("Company_Name")))
+            Dim PCompname As New Microsoft.Reporting.WinForms.ReportParameter()
+            PCompname.Name = "CompanyName"
+            PCompname.Values.Add(Trim(dts.Tables(0).Rows(0)("Company_Name")))
             Dim PAdr As New Microsoft.Reporting.WinForms.ReportParameter()
             PAdr.Name = "CompanyAddress"
             PAdr.Values.Add(Trim(companyAddress))
@@ -257,7 +257,7 @@ Partial Public Class FormInvReportBillWise
             ' SetParameters throws and the outer Catch reports it.
             Dim reportParameters As New List(Of Microsoft.Reporting.WinForms.ReportParameter)()
 
-            reportParameters.Add(Pompnam)
+            reportParameters.Add(PCompname)
             reportParameters.Add(PAdr)
             reportParameters.Add(PReportHeading)
             reportParameters.Add(PCstname)
