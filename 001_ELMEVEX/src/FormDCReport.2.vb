@@ -349,7 +349,7 @@ Partial Public Class FormDCReport
             prmLedgerId.DbType = WovenServ.DbType.Int64
             prmLedgerId.Value = Val(TextBoxCustomer.Tag)
 
-            Dim prmGroup As New ELMEVEX.WovenServ.SqlParameter
+            Dim prmPdcStr As New ELMEVEX.WovenServ.SqlParameter
             Dim str As String = ""
             If ChkPDC.Checked = False Then
                 str = " and T.Regularized='Y'"
@@ -357,12 +357,12 @@ Partial Public Class FormDCReport
             ' The procedure receives SQL fragments, each starting with "and". With ChkPDC ticked,
             ' the filter is blank and unregularized entries are included. Otherwise only
             ' T.Regularized = 'Y' rows count.
-            prmGroup.ParameterName = "@PdcStr"
-            prmGroup.DbType = WovenServ.DbType.String
+            prmPdcStr.ParameterName = "@PdcStr"
+            prmPdcStr.DbType = WovenServ.DbType.String
             If ChkPDC.Checked = True Then
-                prmGroup.Value = " "
+                prmPdcStr.Value = " "
             Else
-                prmGroup.Value = " and T.Regularized ='Y'"
+                prmPdcStr.Value = " and T.Regularized ='Y'"
             End If
             prmGroup_Id.ParameterName = "@Group_Id"
             prmGroup_Id.DbType = WovenServ.DbType.String
@@ -379,7 +379,7 @@ Partial Public Class FormDCReport
 
             prmST = New ELMEVEX.WovenServ.SqlParameter() {prmCompanyId, prmLedgerId}
 
-            prmST = New ELMEVEX.WovenServ.SqlParameter() {prmStrCondition, prmFromDate, prmLedgerId, prmCompanyId, prmGroup, prmGroup_Id, prmOpenBal, prmToDate}
+            prmST = New ELMEVEX.WovenServ.SqlParameter() {prmStrCondition, prmFromDate, prmLedgerId, prmCompanyId, prmPdcStr, prmGroup_Id, prmOpenBal, prmToDate}
 
             CmdExcel = WovenService.FillDatasetFromProcedure("USP_Customer_Accounts_Summary", prmST).OuterXml
             Dset = GetDataSet(CmdExcel, "")

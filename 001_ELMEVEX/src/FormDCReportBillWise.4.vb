@@ -803,7 +803,7 @@ Partial Public Class FormDCReportBillWise
 
             Dim Ds As New DataSet
             Dim D1 As New System.Data.DataSet
-            Dim q_Strgsalesoutstandingnegative As New WovenServ.SqlParameter
+            Dim P_StrgLedgerId As New WovenServ.SqlParameter
 
 
             P_StrgCompanyId.ParameterName = "@Company_Id"
@@ -909,16 +909,16 @@ Partial Public Class FormDCReportBillWise
             ReportParameternegativedelaydaysreq.Name = "NegativeDelaydaysreq"
             ReportParameternegativedelaydaysreq.Values.Add(NegativeDelaydaysreq)
 
-            q_Strgsalesoutstandingnegative.ParameterName = "@LedgerId"
-            q_Strgsalesoutstandingnegative.DbType = WovenServ.DbType.Int64
+            P_StrgLedgerId.ParameterName = "@LedgerId"
+            P_StrgLedgerId.DbType = WovenServ.DbType.Int64
             ' The ledger lookup for the recipient address uses the selected customer's id.
-            q_Strgsalesoutstandingnegative.Value = Val(TextBoxCustomer.Tag)
+            P_StrgLedgerId.Value = Val(TextBoxCustomer.Tag)
 
             '---------------Mail part
             frmrdl.MailSubject = "Outstanding for the Customer :" & TextBoxCustomer.Text & "  Date Between  " & Trim(DateTimePickerFromDate.Text) & "  and  " & Trim(DateTimePickerToDate.Text)
             frmrdl.FileType = "Customer"
             frmrdl.BodyContent = "Dear Sir/Madam                                                                                                                      Please find the below attachment                                                                                      Thank You"
-            Param = New WovenServ.SqlParameter() {q_Strgsalesoutstandingnegative}
+            Param = New WovenServ.SqlParameter() {P_StrgLedgerId}
             StrAns = objData.FillDatasetFromProcedure("Usp_GetLedgerDetails", Param).OuterXml
             D1 = GetDataSet(StrAns, "")
             ' Only the table count is checked. A table with no rows raises an error here, the

@@ -174,7 +174,7 @@ Partial Public Class FormEInvoiceLogDetail
             Dim Ds As New DataSet
             Dim apParam_StrCond As New WovenServ.SqlParameter
             Dim ApParam_Company_Id As New WovenServ.SqlParameter
-            Dim apParam_SlaesBill As New WovenServ.SqlParameter
+            Dim apParam_CompanyId As New WovenServ.SqlParameter
             Dim Company_Dt As New DataSet
 
             ApParam_Company_Id.ParameterName = "@Company_Id"
@@ -206,11 +206,11 @@ Partial Public Class FormEInvoiceLogDetail
             End If
             ' The company id is passed again as its own parameter, apart from any company clause
             ' inside @StrCond.
-            apParam_SlaesBill.ParameterName = "@CompanyId"
-            apParam_SlaesBill.DbType = WovenServ.DbType.Int64
-            apParam_SlaesBill.Value = Val(TextBoxCompany.Tag)
+            apParam_CompanyId.ParameterName = "@CompanyId"
+            apParam_CompanyId.DbType = WovenServ.DbType.Int64
+            apParam_CompanyId.Value = Val(TextBoxCompany.Tag)
 
-            ApParam = New WovenServ.SqlParameter() {apParam_StrCond, apParam_SlaesBill}
+            ApParam = New WovenServ.SqlParameter() {apParam_StrCond, apParam_CompanyId}
             SqlStr = ApService.FillDatasetFromProcedure("USP_Delivery_Challan_Details_Report", ApParam).OuterXml
             Ds = GetDataSet(SqlStr, "")
             If Ds Is Nothing Then MsgBox("Records Not Found") : Exit Function

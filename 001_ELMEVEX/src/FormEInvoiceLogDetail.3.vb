@@ -214,7 +214,7 @@ Partial Public Class FormEInvoiceLogDetail
             Dim SqlprmStrCond As New WovenServ.SqlParameter
             Dim SqlprmStrCon As New WovenServ.SqlParameter
             Dim SqlprmCompId As New WovenServ.SqlParameter
-            Dim sqlprmTo As New WovenServ.SqlParameter
+            Dim sqlprmLedgerId As New WovenServ.SqlParameter
 
             Dim dsCheck As New DataSet
             Dim DsPassData As New DataSet
@@ -320,18 +320,18 @@ Partial Public Class FormEInvoiceLogDetail
             Delaydaysreq.Name = "NegativeDelaydaysreq"
             Delaydaysreq.Values.Add(Me.NegativeDelaydaysreq)
 
-            sqlprmTo.ParameterName = "@LedgerId"
-            sqlprmTo.DbType = WovenServ.DbType.Int64
+            sqlprmLedgerId.ParameterName = "@LedgerId"
+            sqlprmLedgerId.DbType = WovenServ.DbType.Int64
             ' The customer tag doubles as the ledger id for the e-mail lookup. In summary mode
             ' this sends 0.
-            sqlprmTo.Value = Val(Me.TextBoxCustomer.Tag)
+            sqlprmLedgerId.Value = Val(Me.TextBoxCustomer.Tag)
 
             ' The subject always uses the to-date, even when the heading repeats the from-date.
             RptViewer.MailSubject = "Outstanding for the Customer :" + Me.TextBoxCustomer.Text + "  Date Between  " & Trim(Me.DateTimePickerFromDate.Text) & "  and  " & Trim(Me.DateTimePickerToDate.Text)
             RptViewer.FileType = "Customer"
             RptViewer.BodyContent = "Dear Sir/Madam                                                                                                                      Please find the below attachment                                                                                      Thank You"
 
-            prmArray = New WovenServ.SqlParameter() {sqlprmTo}
+            prmArray = New WovenServ.SqlParameter() {sqlprmLedgerId}
             strDocument = WoodenServ.FillDatasetFromProcedure("Usp_GetLedgerDetails", prmArray).OuterXml
             DsPassData = GetDataSet(strDocument, "")
 

@@ -244,7 +244,7 @@ Public Class FormGSTRBuyerReport
 
             Dim ds_compdet As DataSet
 
-            Dim spdocnoFrom As WovenServ.SqlParameter
+            Dim spStrcon As WovenServ.SqlParameter
             Dim spdocnoTo As WovenServ.SqlParameter
             Dim spytype As WovenServ.SqlParameter
 
@@ -257,7 +257,7 @@ Public Class FormGSTRBuyerReport
                 ds_CompHead = New DataSet
                 ds_Tax = New DataSet
                 ds_Report = New DataSet
-                spdocnoFrom = New WovenServ.SqlParameter
+                spStrcon = New WovenServ.SqlParameter
                 spdocnoTo = New WovenServ.SqlParameter
                 spytype = New WovenServ.SqlParameter
                 Dim ds_RCNOBTW As New DataSet
@@ -287,10 +287,10 @@ Public Class FormGSTRBuyerReport
                     strsql = strsql & " and convert(varchar(10),SBH.Sales_Bill_Date,112) Between '" & DtToYMD(DateTimePickerFromDate.Value) & "' and '" & DtToYMD(If(ComboBoxDateType.SelectedIndex = 1, DateTimePickerFromDate.Value, DateTimePickerToDate.Value)) & "'"
                 End If
 
-                spdocnoFrom.ParameterName = "@Strcon"
-                spdocnoFrom.DbType = WovenServ.DbType.String
-                spdocnoFrom.Value = strsql
-                Sp_Array = {spdocnoFrom}
+                spStrcon.ParameterName = "@Strcon"
+                spStrcon.DbType = WovenServ.DbType.String
+                spStrcon.Value = strsql
+                Sp_Array = {spStrcon}
 
                 ' DoEvents lets the form repaint before the service call blocks the UI thread.
                 System.Windows.Forms.Application.DoEvents()
@@ -358,7 +358,7 @@ Public Class FormGSTRBuyerReport
             Dim ds_compdet As DataSet
             Dim ds_rcNo As DataSet
 
-            Dim spdocnoFrom As WovenServ.SqlParameter
+            Dim spStrcon As WovenServ.SqlParameter
             Dim spdocnoTo As WovenServ.SqlParameter
             Dim spytype As WovenServ.SqlParameter
 
@@ -370,7 +370,7 @@ Public Class FormGSTRBuyerReport
                 ds_CompHead = New DataSet
                 ds_Tax = New DataSet
                 ds_Report = New DataSet
-                spdocnoFrom = New WovenServ.SqlParameter
+                spStrcon = New WovenServ.SqlParameter
                 spdocnoTo = New WovenServ.SqlParameter
                 spytype = New WovenServ.SqlParameter
                 Dim ds_RCNOBTW As New DataSet
@@ -387,10 +387,10 @@ Public Class FormGSTRBuyerReport
                     strsql = strsql & " and Convert(varchar(10),prh.PurDate,112) Between '" & DtToYMD(DateTimePickerFromDate.Value) & "' and '" & DtToYMD(DateTimePickerToDate.Value) & "'"
                 End If
 
-                spdocnoFrom.ParameterName = "@Strcon"
-                spdocnoFrom.DbType = WovenServ.DbType.String
-                spdocnoFrom.Value = strsql
-                Sp_Array = {spdocnoFrom}
+                spStrcon.ParameterName = "@Strcon"
+                spStrcon.DbType = WovenServ.DbType.String
+                spStrcon.Value = strsql
+                Sp_Array = {spStrcon}
 
                 System.Windows.Forms.Application.DoEvents()
                 ssql = srvVchType.FillDatasetFromProcedure("USP_GSTR_Report", Sp_Array).OuterXml
@@ -751,11 +751,11 @@ Public Class FormGSTRBuyerReport
             Dim ds As DataSet
             Dim sp As WovenServ.SqlParameter
             Dim spdocno As WovenServ.SqlParameter
-            Dim spVenId As WovenServ.SqlParameter
+            Dim spVatPer2 As WovenServ.SqlParameter
             Dim spcomid As WovenServ.SqlParameter
             Dim spby_date As WovenServ.SqlParameter
-            Dim spcond As WovenServ.SqlParameter
-            Dim sprtamt As WovenServ.SqlParameter
+            Dim spCompanyId As WovenServ.SqlParameter
+            Dim spVatPer1 As WovenServ.SqlParameter
             Dim ssql9 As String
             Dim sp_Array() As WovenServ.SqlParameter
 
@@ -770,9 +770,9 @@ Public Class FormGSTRBuyerReport
             spcomid = New WovenServ.SqlParameter
             spdocno = New WovenServ.SqlParameter
             spby_date = New WovenServ.SqlParameter
-            sprtamt = New WovenServ.SqlParameter
-            spVenId = New WovenServ.SqlParameter
-            spcond = New WovenServ.SqlParameter
+            spVatPer1 = New WovenServ.SqlParameter
+            spVatPer2 = New WovenServ.SqlParameter
+            spCompanyId = New WovenServ.SqlParameter
             Dim ds999 As New DataSet
 
             spcomid.ParameterName = "@Company_Id"
@@ -809,20 +809,20 @@ Public Class FormGSTRBuyerReport
             sp.Value = Condition("SalesRegister")
 
             ' TAX1 and TAX2 are whatever Get_Tax_Master last stored. Both are 0 until it runs.
-            sprtamt.ParameterName = "@VatPer1"
-            sprtamt.DbType = WovenServ.DbType.Double
-            sprtamt.Value = TAX1
+            spVatPer1.ParameterName = "@VatPer1"
+            spVatPer1.DbType = WovenServ.DbType.Double
+            spVatPer1.Value = TAX1
 
-            spVenId.ParameterName = "@VatPer2"
-            spVenId.DbType = WovenServ.DbType.Double
-            spVenId.Value = TAX2
+            spVatPer2.ParameterName = "@VatPer2"
+            spVatPer2.DbType = WovenServ.DbType.Double
+            spVatPer2.Value = TAX2
 
-            spcond.ParameterName = "@Company_Id"
-            spcond.DbType = WovenServ.DbType.String
-            spcond.Value = Val(txtCompany.Tag)
+            spCompanyId.ParameterName = "@Company_Id"
+            spCompanyId.DbType = WovenServ.DbType.String
+            spCompanyId.Value = Val(txtCompany.Tag)
 
             System.Windows.Forms.Application.DoEvents()
-            sp_Array = {sp, sprtamt, spVenId, spcond}
+            sp_Array = {sp, spVatPer1, spVatPer2, spCompanyId}
             System.Windows.Forms.Application.DoEvents()
             ssql = srvVchType.FillDatasetFromProcedure("USP_Sales_Register_RdlcReport", sp_Array).OuterXml
             System.Windows.Forms.Application.DoEvents()

@@ -192,7 +192,7 @@ Public Class FormGSTRSellerReport
             Dim DL As New WovenServ.WovenService
             Dim DSTable As New DataSet
             Dim DbParameter(0) As WovenServ.SqlParameter
-            Dim DbCompanyId As New WovenServ.SqlParameter
+            Dim DbStrcon As New WovenServ.SqlParameter
             Dim dbPurId As New WovenServ.SqlParameter
             Dim dbSupId As New WovenServ.SqlParameter
             Dim ods As New DataSet
@@ -219,11 +219,11 @@ Public Class FormGSTRSellerReport
                 End If
             End If
 
-            DbCompanyId.ParameterName = "@Strcon"
-            DbCompanyId.DbType = WovenServ.DbType.String
-            DbCompanyId.Value = Cond
+            DbStrcon.ParameterName = "@Strcon"
+            DbStrcon.DbType = WovenServ.DbType.String
+            DbStrcon.Value = Cond
 
-            DbParameter(0) = DbCompanyId
+            DbParameter(0) = DbStrcon
 
             Application.DoEvents()
             xmlstring = DL.FillDatasetFromProcedure("Usp_GSTRSeller_Report", DbParameter).OuterXml
@@ -289,7 +289,7 @@ Public Class FormGSTRSellerReport
             Dim DSTable2 As New DataSet
             Dim DSTable3 As New DataSet
             Dim DbParameter(0) As WovenServ.SqlParameter
-            Dim DbCompanyId As New WovenServ.SqlParameter
+            Dim DbStrcon As New WovenServ.SqlParameter
             Dim dbPurId As New WovenServ.SqlParameter
             Dim dbSupId As New WovenServ.SqlParameter
             Dim ods As New DataSet
@@ -302,11 +302,11 @@ Public Class FormGSTRSellerReport
                 Cond &= " and Convert(varchar(10),prh.PurDate,112) Between '" & DtToYMD(DateTimePickerFromDate.Value) & "' and '" & DtToYMD(DateTimePickerToDate.Value) & "'"
             End If
 
-            DbCompanyId.ParameterName = "@Strcon"
-            DbCompanyId.DbType = WovenServ.DbType.String
-            DbCompanyId.Value = Cond
+            DbStrcon.ParameterName = "@Strcon"
+            DbStrcon.DbType = WovenServ.DbType.String
+            DbStrcon.Value = Cond
 
-            DbParameter(0) = DbCompanyId
+            DbParameter(0) = DbStrcon
 
             Application.DoEvents()
             xmlstring = DL.FillDatasetFromProcedure("USP_GSTR_Report", DbParameter).OuterXml
@@ -622,9 +622,9 @@ Public Class FormGSTRSellerReport
             Dim compid As New WovenServ.SqlParameter
             Dim dbCri As New WovenServ.SqlParameter
             Dim Disc As New WovenServ.SqlParameter
-            Dim dbTTLG As New WovenServ.SqlParameter
-            Dim DBTDS As New WovenServ.SqlParameter
-            Dim dbCess As New WovenServ.SqlParameter
+            Dim dbVatPer1 As New WovenServ.SqlParameter
+            Dim dbVatPer2 As New WovenServ.SqlParameter
+            Dim dbCompanyId As New WovenServ.SqlParameter
             Dim DbParameter(0) As WovenServ.SqlParameter
             Dim Pros As String
             Dim ods As New DataSet
@@ -670,26 +670,26 @@ Public Class FormGSTRSellerReport
             DbRePort.DbType = WovenServ.DbType.String
             DbRePort.Value = Condition("SalesRegister")
 
-            dbTTLG.ParameterName = "@VatPer1"
-            dbTTLG.DbType = WovenServ.DbType.Double
-            dbTTLG.Value = TAX1
+            dbVatPer1.ParameterName = "@VatPer1"
+            dbVatPer1.DbType = WovenServ.DbType.Double
+            dbVatPer1.Value = TAX1
 
 
-            DBTDS.ParameterName = "@VatPer2"
-            DBTDS.DbType = WovenServ.DbType.Double
-            DBTDS.Value = TAX2
+            dbVatPer2.ParameterName = "@VatPer2"
+            dbVatPer2.DbType = WovenServ.DbType.Double
+            dbVatPer2.Value = TAX2
 
-            dbCess.ParameterName = "@Company_Id"
-            dbCess.DbType = WovenServ.DbType.String
-            dbCess.Value = Val(txtCompany.Tag)
+            dbCompanyId.ParameterName = "@Company_Id"
+            dbCompanyId.DbType = WovenServ.DbType.String
+            dbCompanyId.Value = Val(txtCompany.Tag)
 
             Application.DoEvents()
 
             ReDim DbParameter(3)
             DbParameter(0) = DbRePort
-            DbParameter(1) = dbTTLG
-            DbParameter(2) = DBTDS
-            DbParameter(3) = dbCess
+            DbParameter(1) = dbVatPer1
+            DbParameter(2) = dbVatPer2
+            DbParameter(3) = dbCompanyId
             Application.DoEvents()
             Pros = DL.FillDatasetFromProcedure("USP_Sales_Register_RdlcReport", DbParameter).OuterXml
             Application.DoEvents()

@@ -24,12 +24,12 @@ Partial Public Class FormInvReportBillWise
             Dim param(3) As SqlParameter
             Dim ds As New DataSet
             Dim PFar, VF, TF, TFV As New SqlParameter
-            Dim CompanyAdr As New SqlParameter
-            CompanyAdr.ParameterName = "@Company_Id"
-            CompanyAdr.DbType = DbType.Int64
+            Dim PrmCompanyId As New SqlParameter
+            PrmCompanyId.ParameterName = "@Company_Id"
+            PrmCompanyId.DbType = DbType.Int64
             ' Val reads an empty or non-numeric Tag as 0.
-            CompanyAdr.Value = Val(TextBoxCompany.Tag)
-            param = {CompanyAdr}
+            PrmCompanyId.Value = Val(TextBoxCompany.Tag)
+            param = {PrmCompanyId}
             xmldata = objService.FillDatasetFromProcedure("USP_COMPANY_Header_RdlcPrint", param).OuterXml
             Dim dts As New DataSet
             dts = GetDataSet(xmldata)
@@ -327,11 +327,11 @@ Partial Public Class FormInvReportBillWise
             Dim ds As New DataSet
             Dim PFar As New SqlParameter
 
-            Dim CompanyAdr As New SqlParameter
-            CompanyAdr.ParameterName = "@Company_Id"
-            CompanyAdr.DbType = DbType.Int64
-            CompanyAdr.Value = Val(TextBoxCompany.Tag)
-            param = {CompanyAdr}
+            Dim PrmCompanyId As New SqlParameter
+            PrmCompanyId.ParameterName = "@Company_Id"
+            PrmCompanyId.DbType = DbType.Int64
+            PrmCompanyId.Value = Val(TextBoxCompany.Tag)
+            param = {PrmCompanyId}
             xmldata = objService.FillDatasetFromProcedure("USP_COMPANY_Header_RdlcPrint", param).OuterXml
             Dim dts As New DataSet
             dts = GetDataSet(xmldata)

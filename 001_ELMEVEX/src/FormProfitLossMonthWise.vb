@@ -148,7 +148,7 @@ Public Class FormProfitLossMonthWise
             Dim SqlPara() As WovenServ.SqlParameter
             Dim xmlstr As String = ""
             Dim dsTemp As New DataSet
-            Dim Paramirunno As New WovenServ.SqlParameter
+            Dim ParamWherecond As New WovenServ.SqlParameter
             Dim Paramcomp As New WovenServ.SqlParameter
             Dim Paramledrno As New WovenServ.SqlParameter
             Dim fromdt As New WovenServ.SqlParameter
@@ -194,10 +194,10 @@ Public Class FormProfitLossMonthWise
                 Trim((dsCom.Tables(0).Rows(0).Item("Zip_Code"))) & ", GSTIN : " &
                 Trim((dsCom.Tables(0).Rows(0).Item("TNGST")))
 
-            Paramirunno.ParameterName = "@Wherecond"
-            Paramirunno.DbType = WovenServ.DbType.String
-            Paramirunno.Value = Condition("Wherecond")
-            SqlPara = {Paramirunno}
+            ParamWherecond.ParameterName = "@Wherecond"
+            ParamWherecond.DbType = WovenServ.DbType.String
+            ParamWherecond.Value = Condition("Wherecond")
+            SqlPara = {ParamWherecond}
             ' The whole filter is sent as one string parameter. The same three emptiness checks
             ' stop the method before a viewer is created.
             xmlstr = objService.FillDatasetFromProcedure("USP_MonthWise_ProfitLoss_Report", SqlPara).OuterXml
@@ -731,7 +731,7 @@ Public Class FormProfitLossMonthWise
         Dim objService As New WovenServ.WovenService
         Dim SqlPara() As WovenServ.SqlParameter
         Dim dsTemp As New DataSet
-        Dim Paramirunno As New WovenServ.SqlParameter
+        Dim ParamWherecond As New WovenServ.SqlParameter
         Dim Paramcomp As New WovenServ.SqlParameter
         Dim Paramledrno As New WovenServ.SqlParameter
         Dim fromdt As New WovenServ.SqlParameter
@@ -752,10 +752,10 @@ Public Class FormProfitLossMonthWise
         Dim j As Integer = 0
         Dim FormBarChart As New FormBarChart
 
-        Paramirunno.ParameterName = "@Wherecond"
-        Paramirunno.DbType = WovenServ.DbType.String
-        Paramirunno.Value = Condition("Wherecond")
-        SqlPara = {Paramirunno}
+        ParamWherecond.ParameterName = "@Wherecond"
+        ParamWherecond.DbType = WovenServ.DbType.String
+        ParamWherecond.Value = Condition("Wherecond")
+        SqlPara = {ParamWherecond}
         ' With a ledger picked, the chart uses the same procedure as the report; without one it
         ' uses the _N variant. Both receive the same where condition.
         If Val(TextBoxCustomer.Tag) <> 0 Then
