@@ -1,7 +1,5 @@
 Option Strict Off
 Option Explicit On
-Imports System.Windows.Forms
-Imports ELMEVEX.WovenServ
 Namespace ELMEVEX
 ''' <summary>
 ''' Shows and changes the bill values above which an e-way bill is needed for the current company and branch: within
@@ -11,7 +9,7 @@ Public Class FormGstLimitationForEwayBill
 
     ''' <summary>Runs StrSql with the company and branch of the login, and the two limits, bound.</summary>
     Private Function Limits(ByVal StrSql As String) As DataSet
-        Dim ws As New WovenService
+        Dim ws As New WovenServ.WovenService
         Dim Param As New List(Of WovenServ.SqlParameter)
         For Each Item In {New Object() {"@Company_Id", gblCompDet.CompanyId}, New Object() {"@Branch_ID", gblBranchDet.Branch_Id},
                           New Object() {"@EwayGSTAmount", Val(TextBoxGstValue.Text)}, New Object() {"@EwayIGSTAmount", Val(TextBoxIgstValue.Text)}}
