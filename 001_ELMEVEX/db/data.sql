@@ -247,7 +247,7 @@ insert into ELMEVEX_ACCGROUP_MST (Group_Id, GroupName, Under_Group_Id, Active)
     select (select coalesce(max(Group_Id), 0) from ELMEVEX_ACCGROUP_MST) + row_number() over (), g, 0, 'Y'
     from (values ('Purchase Accounts')) v(g)
     where not exists (select 1 from ELMEVEX_ACCGROUP_MST where GroupName = v.g);
--- The ledger the purchase bill and debit note postings take (View_Acc_Ledger, a9notes_post, a9misc_post: the first
+-- The ledger the purchase bill and debit note postings take (View_Acc_Ledger, return_note_post, credit_debit_note_post: the first
 -- ledger of group 'Purchase Accounts'), for every company, as the General Ledger screen saves one (texts '', numbers 0).
 insert into ELMEVEX_CUSTOMER_MST
 select (jsonb_populate_record(null::ELMEVEX_CUSTOMER_MST, (select jsonb_object_agg(column_name, case when data_type like 'timestamp%'
@@ -260,8 +260,8 @@ select (jsonb_populate_record(null::ELMEVEX_CUSTOMER_MST, (select jsonb_object_a
  where G.GroupName = 'Purchase Accounts'
    and not exists (select 1 from ELMEVEX_CUSTOMER_MST C where C.Group_Id = G.Group_Id);
 
--- g10join (issue 10): the e-invoice and e-way bill portals (host stand-ins PortalEInvoice.vb, PortalEway.vb) for
--- company 1, branch 1, environment SANDBOX (the Etype parameter). Replaces g10einv and g10eway's data.
+-- The e-invoice and e-way bill portals (host stand-ins PortalEInvoice.vb, PortalEway.vb) for
+-- company 1, branch 1, environment SANDBOX (the Etype parameter).
 update ELMEVEX_PARAMETERS_MST set Etype = 'SANDBOX' where coalesce(Etype, '') = '';
 insert into TblApiConfig (AId, CompanyID, BranchID, USERName, Password, BillType, Productiontype, URL, CustomerCode, APIId, APISecret)
 select (select coalesce(max(AId), 0) from TblApiConfig) + row_number() over (), 1, 1, 'demo', 'demo', B, 'SANDBOX',

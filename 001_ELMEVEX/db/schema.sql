@@ -789,16 +789,16 @@ create table if not exists TblSerialNoHdr (
 -- E-invoice / e-way answers of a bill (the sales bill helps join it by SalesBillId).
 create table if not exists TBL_SALES_E_Invoice_E_WAY (
     SalesBillId bigint primary key);
--- g33 (issue 33): an e-way bill's validity is kept as yyyymmdd, whichever path wrote it: the e-invoice's answer gives
+-- An e-way bill's validity is kept as yyyymmdd, whichever path wrote it: the e-invoice's answer gives
 -- it as 'yyyy-mm-dd hh:mi:ss' (SalesEwayGenerateReport), the e-way paths as yyyymmdd, and the Part-B help keeps bills
 -- with convert(varchar(10),EwbValidTill,112) >= today (FormUdateBEwayBillDetails), which on text is its first 10 characters.
-create or replace function g33ewb_till() returns trigger language plpgsql as $$
+create or replace function eway_bill_valid_till() returns trigger language plpgsql as $$
 begin
     if new.EwbValidTill ~ '^[0-9]{4}-[0-9]{2}-[0-9]{2}' then new.EwbValidTill := replace(left(new.EwbValidTill, 10), '-', ''); end if;
     return new;
 end $$;
 create or replace trigger TBL_SALES_E_Invoice_E_WAY_Till before insert or update on TBL_SALES_E_Invoice_E_WAY
-    for each row execute function g33ewb_till();
+    for each row execute function eway_bill_valid_till();
 
 -- Users' customer log (the sales bill helps join it by Customer_Id).
 create table if not exists tbl_CustomerLog_dtl (Customer_Id bigint, userID bigint);
@@ -806,7 +806,7 @@ create table if not exists tbl_CustomerLog_dtl (Customer_Id bigint, userID bigin
 -- Advances and on-account credits the credit check (DueAmtCalc) sums per ledger.
 create table if not exists ELMEVEX_Payment_Receipt_Detail (LedgerId bigint, BillType citext, Bill_Amount_Paid numeric(18,4));
 create table if not exists tbl_Item_return_customer_BillRef (LedgerId bigint, BillType citext, Amount numeric(18,4));
--- Credit note bill references (issue 33): the rows of FormMaterialReturnfromcustomer's GrdBillRef (Bill Ref: a sales bill,
+-- Credit note bill references: the rows of FormMaterialReturnfromcustomer's GrdBillRef (Bill Ref: a sales bill,
 -- Other: an opening bill, On account), saved with the note through ItemReturnFromCust (db/ops/ItemReturnFromCust.sql
 -- drops a note's old ones when it is edited or deleted) and shown again with it; the sales invoice's credit check sums
 -- the customer's "On account" amounts.
@@ -833,7 +833,7 @@ end $$;
 create or replace trigger ELMEVEX_Sales_Bill_Header_No before insert on ELMEVEX_Sales_Bill_Header
     for each row execute function ELMEVEX_Sales_Bill_Header_No();
 
--- Stock (p8stock's ELMEVEX_Inventory): each line of a bill that is not made from a delivery challan, itself or through
+-- Stock (ELMEVEX_Inventory): each line of a bill that is not made from a delivery challan, itself or through
 -- a proforma's line (the challan moved the goods), sends its primary quantity out of the bill's warehouse (TransType 3), where the company's
 -- SalesBillBasedStockUpdate is 'Y'. An edited or deleted bill's moves are removed first (SalesBillSave / SalesBillDelete).
 create or replace function ELMEVEX_Sales_Bill_Detail_Stock() returns trigger language plpgsql as $$
@@ -971,7 +971,7 @@ create table if not exists ELMEVEX_CRM_QUOTATION_HEADER (
 );
 
 -- The products as the transaction screens read them (ELMEVEX_View_Product_Details_ForAllTrans and
--- ..._ForAllTransNonStock): defined in /tmp/p6/s7bill.schema.sql, with the same first columns as this job needs.
+-- ..._ForAllTransNonStock): the first is defined with the stock below, with the same first columns as the quotation needs.
 
 -- Read by the quotation print: the company's terms and conditions (USP_Quotation_TermsConDetails_RdlcPrint; the
 -- terms screen stores them), the branch's greeting line (getkindatt), the company's logo and seal (CompanyLogoRetrieve).
@@ -1163,18 +1163,18 @@ create or replace trigger ELMEVEX_SalesOrder_No before insert on ELMEVEX_SalesOr
 
 -- Sales invoices uploaded in the customer portal (FromSalesUploadPortal saves through SalesUpdateInPortal; the screen's
 -- list leaves them out, clsGblSearch.ELMEVEX_SalesBillWebportalHelp lists them). One row per bill.
--- The flags the other after-sale screens set live on ELMEVEX_Sales_Bill_Header (s7bill.schema.sql): Cancellation
+-- The flags the other after-sale screens set live on ELMEVEX_Sales_Bill_Header: Cancellation
 -- (FormSalesBillCancellation), APPROVED/ApprovedDate/ApprovedBy (FormSalesApproval), UpdatedInTally (FromSalesTallyInUpdate).
 create table if not exists ELMEVEX_SALES_PORTAL_UPLOAD (Sales_Bill_Id bigint primary key, Customer_Id bigint);
 
 -- Payment follow-up (FormPaymentFollowUp: SalesFollowUpSave stores the DataSet's table ELMEVEX_Sales_FollowUp):
 -- one note per call on an unpaid sales invoice of a customer, with the date of the next call; the screen lists
--- the customer's notes again. Invoices: ELMEVEX_Sales_Bill_Header (s7bill).
+-- the customer's notes again. Invoices: ELMEVEX_Sales_Bill_Header.
 create table if not exists ELMEVEX_Sales_FollowUp (
     FollowUp_Id bigint primary key, Sales_Bill_Id bigint, Customer_Id bigint, Company_Id bigint,
     FollowUp_Date timestamp, Next_FollowUp_Date timestamp, Remarks citext, Created_By bigint);
 
--- Stock (issue 8): how much of a product a company holds, per branch and warehouse. Note: /tmp/p6/p8stock.NOTE.md.
+-- Stock: how much of a product a company holds, per branch and warehouse.
 -- The stock is the opening stock (ELMEVEX_Branch_Wise_Opening_Balance) plus the stock moves of the documents
 -- (ELMEVEX_Inventory: Inward / Outward), summed per product, company, branch and warehouse (ELMEVEX_Stock_Warehouse);
 -- the product helps (ELMEVEX_View_Product_Details_ForAllTrans/_Stock, ELMEVEX_View_Product_Details), the product
@@ -1245,7 +1245,7 @@ create or replace view ELMEVEX_View_Product_Details as select * from ELMEVEX_Vie
 
 -- Serial numbers (OpeningSerialNo: OpeningSlNoSAVE / OpeningSlNoDELETE store TblSerialNoHdr rows of Type 'OP' with the
 -- company and warehouse; clsGblSearch.ELMEVEX_SerialNo_Help / ELMEVEX_serial_multi join TblSerialNoDtl by SerialId).
--- TblSerialNoHdr is the sales bill's table (s7bill); a serial that is not a bill's (Sales_Bill_Id empty) is in stock:
+-- TblSerialNoHdr is the sales bill's table; a serial that is not a bill's (Sales_Bill_Id empty) is in stock:
 -- it gets its TblSerialNoDtl row (product, branch, type) with it, and loses it when a bill sells it or it is deleted.
 alter table TblSerialNoHdr add column if not exists CompanyId bigint default 0, add column if not exists WareHouseId bigint default 0;
 create table if not exists TblSerialNoDtl (SerialId bigint primary key, ProductId bigint, BranchId bigint, Type citext);
@@ -1349,10 +1349,10 @@ create or replace trigger ELMEVEX_PO_No before insert on ELMEVEX_PO_Header
 -- (PO_Receipt_Detail_Id; its PO line from the receipt line where the bill line lacks it). A line removed (an edited
 -- bill's old lines, a deleted bill: db/ops/PurchaseBillSave, PurchaseBillDelete) takes its quantity back. The stock of
 -- a bill against a PO comes in with the bill (Elmevex_PurchaseBill_Dtl_Stock), of one made from a receipt with the receipt.
--- The trigger p8pb_po_billedqty follows the table (after Elmevex_PurchaseBill_Dtl_Stock).
+-- The trigger purchase_bill_po_billed_qty follows the table (after Elmevex_PurchaseBill_Dtl_Stock).
 alter table ELMEVEX_PO_Detail add column if not exists BilledQty numeric(18,4) default 0;
 alter table ELMEVEX_PO_Detail add column if not exists IRBilledQty numeric(18,4) default 0;
-create or replace function p8pb_po_billedqty() returns trigger language plpgsql as $$
+create or replace function purchase_bill_po_billed_qty() returns trigger language plpgsql as $$
 declare L record; Way integer := 1;
 begin
     if tg_op = 'DELETE' then L := old; Way := -1; else L := new; end if;
@@ -1364,7 +1364,7 @@ begin
     return null;
 end $$;
 
--- Purchase invoice (FormPurchaseBillNew, issue 8): the header and lines that PurchaseBillSave stores, the
+-- Purchase invoice (FormPurchaseBillNew): the header and lines that PurchaseBillSave stores, the
 -- purchase bill helps (clsGblSearch ELMEVEX_PurchaseBillNewHelp ...), the previous-rate panels and the
 -- payment/ledger helps and reports read. Both spellings the readers use are kept (NetAmt and Net_Amount,
 -- VatAmt and VAT_Amount, CURRENCY_ID and CurrencyId ...): the form saves both.
@@ -1427,7 +1427,7 @@ end $$;
 create or replace trigger Elmevex_PurchaseBill_Hdr_Paid before insert or update on Elmevex_PurchaseBill_Hdr
     for each row execute function Elmevex_PurchaseBill_Hdr_Paid();
 
--- Stock (p8stock's ELMEVEX_Inventory, TransType 11 purchase bill): a line that brings the goods itself (not billed
+-- Stock (ELMEVEX_Inventory, TransType 11 purchase bill): a line that brings the goods itself (not billed
 -- from an item receipt, which wrote them already) comes in, in the primary unit, into the bill's warehouse; its
 -- move goes with the line (an edited bill's lines are replaced, a deleted bill's removed).
 create or replace function Elmevex_PurchaseBill_Dtl_Stock() returns trigger language plpgsql as $$
@@ -1445,11 +1445,11 @@ begin
 end $$;
 create or replace trigger Elmevex_PurchaseBill_Dtl_Stock after insert or update or delete on Elmevex_PurchaseBill_Dtl
     for each row execute function Elmevex_PurchaseBill_Dtl_Stock();
--- What a bill line took of its PO line (p8pb_po_billedqty, with ELMEVEX_PO_Detail's BilledQty and IRBilledQty above).
-create or replace trigger p8pb_po_billedqty after insert or delete on Elmevex_PurchaseBill_Dtl
-    for each row execute function p8pb_po_billedqty();
+-- What a bill line took of its PO line (purchase_bill_po_billed_qty, with ELMEVEX_PO_Detail's BilledQty and IRBilledQty above).
+create or replace trigger purchase_bill_po_billed_qty after insert or delete on Elmevex_PurchaseBill_Dtl
+    for each row execute function purchase_bill_po_billed_qty();
 
--- p8move: Item Receipt (FormPurchaseReceipt: POReceiptSave, ELMEVEX_POReceiptHelp, USP_PURCHASE_RECEIPT_RETRIVE_EDIT),
+-- Item Receipt (FormPurchaseReceipt: POReceiptSave, ELMEVEX_POReceiptHelp, USP_PURCHASE_RECEIPT_RETRIVE_EDIT),
 -- Item Transfer To Warehouse (FormMaterialTransfer: BranchTransferSave, ELMEVEX_BranchTransferHelp) and
 -- Item Transfer Receipt (FormMaterialTransferReceipt: MaterialTransferReceiptSave, ELMEVEX_MaterialTransferHelp,
 -- ELMEVEX_MatTransRecSearchHelp). Spelled as the client spells them.
@@ -1598,16 +1598,16 @@ create table if not exists ELMEVEX_MaterialTransfer_Detail (
 );
 
 -- A new document (number 0) takes the next number of its company.
-create or replace trigger p8move_no before insert on ELMEVEX_PURCHASE_RECEIPT_HEADER for each row execute function next_code('PO_Receipt_No', 'Company_Id');
-create or replace trigger p8move_no before insert on ELMEVEX_BrachReturn_Header for each row execute function next_code('Mtr_No', 'Company_Id');
-create or replace trigger p8move_no before insert on ELMEVEX_MaterialTransfer_Header for each row execute function next_code('Tr_No', 'Company_Id');
+create or replace trigger goods_movement_no before insert on ELMEVEX_PURCHASE_RECEIPT_HEADER for each row execute function next_code('PO_Receipt_No', 'Company_Id');
+create or replace trigger goods_movement_no before insert on ELMEVEX_BrachReturn_Header for each row execute function next_code('Mtr_No', 'Company_Id');
+create or replace trigger goods_movement_no before insert on ELMEVEX_MaterialTransfer_Header for each row execute function next_code('Tr_No', 'Company_Id');
 
--- Stock moves (/tmp/p6/p8stock.NOTE.md): each stored line writes its move into ELMEVEX_Inventory in the product's
+-- Stock moves (see Stock above): each stored line writes its move into ELMEVEX_Inventory in the product's
 -- primary unit (1 item receipt: Inward into the receipt's warehouse, and a PO line's Update_Receipt_Quantity
--- (/tmp/p6/p8po.schema.sql) grows by what was received against it; 8 transfer: Outward from the source warehouse;
+-- (ELMEVEX_PO_Detail) grows by what was received against it; 8 transfer: Outward from the source warehouse;
 -- 9 transfer receipt: Inward into the receiving warehouse, and the transfer line's ReceiptQty grows); a line removed
 -- (an edited or deleted document, db/ops hooks) takes its move with it.
-create or replace function p8move_stock() returns trigger language plpgsql as $$
+create or replace function goods_movement_stock() returns trigger language plpgsql as $$
 begin
     if tg_op = 'DELETE' then
         if tg_table_name = 'elmevex_purchase_receipt_detail' then
@@ -1641,18 +1641,18 @@ begin
     end if;
     return new;
 end $$;
-create or replace trigger p8move_stock after insert or delete on ELMEVEX_PURCHASE_RECEIPT_DETAIL for each row execute function p8move_stock();
-create or replace trigger p8move_stock after insert or delete on ELMEVEX_BrachReturn_Detail for each row execute function p8move_stock();
-create or replace trigger p8move_stock after insert or delete on ELMEVEX_MaterialTransfer_Detail for each row execute function p8move_stock();
+create or replace trigger goods_movement_stock after insert or delete on ELMEVEX_PURCHASE_RECEIPT_DETAIL for each row execute function goods_movement_stock();
+create or replace trigger goods_movement_stock after insert or delete on ELMEVEX_BrachReturn_Detail for each row execute function goods_movement_stock();
+create or replace trigger goods_movement_stock after insert or delete on ELMEVEX_MaterialTransfer_Detail for each row execute function goods_movement_stock();
 
--- p8pb_ir: purchase invoice "Receipt Against PO" (FormPurchaseBillNew: the receipt help offers a receipt while one of
+-- Purchase invoice "Receipt Against PO" (FormPurchaseBillNew: the receipt help offers a receipt while one of
 -- its lines has Act_Qty > BilledQty; USP_PURCHASE_RECEIPT_RETRIVE_EDIT_PB offers Act_Qty - IRUpdatedQty of a line). A
 -- bill line taken from a receipt line (PO_Receipt_Detail_Id) raises what was billed of it, in the actual unit: BilledQty
 -- and IRUpdatedQty (which the item receipt screen reads as "Purchase Bill Raised": no more edit or delete); a removed
 -- bill line (an edited or deleted bill) takes it back. Its goods came with the receipt: no stock move (see
 -- Elmevex_PurchaseBill_Dtl_Stock).
 alter table ELMEVEX_PURCHASE_RECEIPT_DETAIL add column if not exists BilledQty numeric(18,4) default 0;
-create or replace function p8pb_ir_billed() returns trigger language plpgsql as $$
+create or replace function purchase_bill_item_receipt_billed() returns trigger language plpgsql as $$
 begin
     if tg_op <> 'INSERT' then
         update ELMEVEX_PURCHASE_RECEIPT_DETAIL set BilledQty = coalesce(BilledQty, 0) - coalesce(old.Act_Qty, 0),
@@ -1666,10 +1666,10 @@ begin
     end if;
     return null;
 end $$;
-create or replace trigger p8pb_ir_billed after insert or update or delete on Elmevex_PurchaseBill_Dtl
-    for each row execute function p8pb_ir_billed();
+create or replace trigger purchase_bill_item_receipt_billed after insert or update or delete on Elmevex_PurchaseBill_Dtl
+    for each row execute function purchase_bill_item_receipt_billed();
 
--- p8dc: Delivery Challan (FormDeliveryChellan: DeliveryChellanSave, DeliveryChellanDelete, ELMEVEX_DeliveryChellanHelp,
+-- Delivery Challan (FormDeliveryChellan: DeliveryChellanSave, DeliveryChellanDelete, ELMEVEX_DeliveryChellanHelp,
 -- print USP_Delivery_Challan_Details_Report) and its cancel screen (FormDeliveryChellanCancellation:
 -- DeliveryChellanCancellation). Also read by the sales bill's "invoice from DC" help
 -- (ELMEVEX_SalesBillMultipleDeliveryChellanHelp: DeliveryType, Cancellation, Quantity > SaleQty, PF_Inv_Raised, RoundOff),
@@ -1746,7 +1746,7 @@ create table if not exists ELMEVEX_Delivery_Chellan_Detail (
     Invoice_Raised citext default 'N',
     PF_Inv_Raised citext default 'N'
 );
--- The consignee ("delivery to") the DC help joins; no screen of this issue writes it.
+-- The consignee ("delivery to") the DC help joins; the delivery challan screens do not write it.
 create table if not exists TblConsigneeMaster (
     Consignee_Id bigint primary key,
     Consignee_Code citext,
@@ -1762,7 +1762,7 @@ alter table TblConsigneeMaster add column if not exists Customer_Id bigint, add 
     add column if not exists Active citext;
 
 -- A new challan (number 0) takes the next number of its company and type; Prefix shows that number.
-create or replace function p8dc_next_no() returns trigger language plpgsql as $$
+create or replace function delivery_challan_next_no() returns trigger language plpgsql as $$
 begin
     if coalesce(new.Delivery_Chellan_No, 0) = 0 then
         new.Delivery_Chellan_No := (select coalesce(max(Delivery_Chellan_No), 0) + 1 from ELMEVEX_Delivery_Chellan_Header
@@ -1771,13 +1771,13 @@ begin
     if coalesce(new.Prefix, '') = '' then new.Prefix := new.Delivery_Chellan_No::text; end if;
     return new;
 end $$;
-drop trigger if exists p8dc_no on ELMEVEX_Delivery_Chellan_Header;
-create trigger p8dc_no before insert on ELMEVEX_Delivery_Chellan_Header for each row execute function p8dc_next_no();
+drop trigger if exists delivery_challan_no on ELMEVEX_Delivery_Chellan_Header;
+create trigger delivery_challan_no before insert on ELMEVEX_Delivery_Chellan_Header for each row execute function delivery_challan_next_no();
 
--- Stock (/tmp/p6/p8stock.NOTE.md): each stored line takes its goods out of the challan's warehouse (code 2, Outward, in
+-- Stock (see Stock above): each stored line takes its goods out of the challan's warehouse (code 2, Outward, in
 -- the primary unit) and counts as delivered on its sales order line; a line removed (edit, delete) takes both back.
 -- A cancelled challan's moves are removed by DeliveryChellanCancellation.
-create or replace function p8dc_stock() returns trigger language plpgsql as $$
+create or replace function delivery_challan_stock() returns trigger language plpgsql as $$
 begin
     if tg_op = 'DELETE' then
         delete from ELMEVEX_Inventory where TransType = 2 and TransId = old.Delivery_Chellan_Id and TransDetailId = old.Delivery_Chellan_Detail_Id;
@@ -1791,12 +1791,12 @@ begin
     update ELMEVEX_SalesOrder_Dtl set Update_DC_Qty = Update_DC_Qty + coalesce(new.Quantity, 0) where Order_Dtl_ID = new.Order_Dtl_ID;
     return new;
 end $$;
-drop trigger if exists p8dc_stock on ELMEVEX_Delivery_Chellan_Detail;
-create trigger p8dc_stock after insert or delete on ELMEVEX_Delivery_Chellan_Detail for each row execute function p8dc_stock();
+drop trigger if exists delivery_challan_stock on ELMEVEX_Delivery_Chellan_Detail;
+create trigger delivery_challan_stock after insert or delete on ELMEVEX_Delivery_Chellan_Detail for each row execute function delivery_challan_stock();
 
 -- The delivery challan's sales order help (ELMEVEX_DC_Order_NoHelp_Multi, FormDeliveryChellan.OrderNo_Help_Grid) filters
 -- the orders by PH.Closed, PH.APPROVED, PriOrder_Quantity > Update_DC_Qty and update_sales_bill_qty = 0: the names it
--- reads for s7so's closing flag, approval, the line's primary quantity and what sales bills took (kept by p8sb_orderqty).
+-- reads for the sales order's closing flag, approval, the line's primary quantity and what sales bills took (kept by sales_bill_order_qty).
 alter table ELMEVEX_SalesOrder_Hdr add column if not exists Closed citext generated always as (coalesce(SOCancellation, 'N')) stored;
 alter table ELMEVEX_SalesOrder_Hdr add column if not exists APPROVED citext generated always as (coalesce(Approve, 'N')) stored;
 alter table ELMEVEX_SalesOrder_Dtl add column if not exists PriOrder_Quantity numeric(18,4)
@@ -1807,7 +1807,7 @@ alter table ELMEVEX_SalesOrder_Dtl add column if not exists update_sales_bill_qt
 -- line (FormSalesBill "From Sales Order" saves its id in Order_Dtl_ID and SO_Dtl_Id, as Usp_SOOrderStatusReport counts
 -- them) adds its primary quantity; a deleted line (SalesBillDelete, an edit's old lines) takes it back, as
 -- SalesBillCancellation does for a cancelled bill.
-create or replace function p8sb_orderqty() returns trigger language plpgsql as $$
+create or replace function sales_bill_order_qty() returns trigger language plpgsql as $$
 begin
     if tg_op = 'DELETE' then
         update ELMEVEX_SalesOrder_Dtl set Update_Inv_Qty = Update_Inv_Qty - coalesce(old.Pri_Qty, 0)
@@ -1820,8 +1820,8 @@ begin
       and not exists (select 1 from ELMEVEX_Sales_Bill_Header where Sales_Bill_Id = new.Sales_Bill_Id and Cancellation = 'Y');
     return new;
 end $$;
-drop trigger if exists p8sb_orderqty on ELMEVEX_Sales_Bill_Detail;
-create trigger p8sb_orderqty after insert or delete on ELMEVEX_Sales_Bill_Detail for each row execute function p8sb_orderqty();
+drop trigger if exists sales_bill_order_qty on ELMEVEX_Sales_Bill_Detail;
+create trigger sales_bill_order_qty after insert or delete on ELMEVEX_Sales_Bill_Detail for each row execute function sales_bill_order_qty();
 
 -- Bills and proformas made from delivery challans (invoice type "From Delivery Challan": the challan helps and
 -- USP_MultipleDeliveryChellan_Retrive_DC). What sales bills took of a challan line (SaleQty, in the primary unit): each line
@@ -1832,7 +1832,7 @@ create trigger p8sb_orderqty after insert or delete on ELMEVEX_Sales_Bill_Detail
 -- PF_Inv_Raised: a proforma line keeps the challan line (ProformaInvoiceSave; its edit and ProformaDelete drop lines).
 alter table ELMEVEX_Delivery_Chellan_Detail add column if not exists SI_Raised citext
     generated always as ((case when coalesce(SaleQty, 0) > 0 then 'Y' else 'N' end)::citext) stored;
-create or replace function p8sb_dcqty() returns trigger language plpgsql as $$
+create or replace function sales_bill_challan_qty() returns trigger language plpgsql as $$
 declare L record; Way integer := 1;
 begin
     if tg_op = 'DELETE' then L := old; Way := -1; else L := new; end if;
@@ -1842,9 +1842,9 @@ begin
       and not exists (select 1 from ELMEVEX_Sales_Bill_Header where Sales_Bill_Id = L.Sales_Bill_Id and Cancellation = 'Y');
     return null;
 end $$;
-drop trigger if exists p8sb_dcqty on ELMEVEX_Sales_Bill_Detail;
-create trigger p8sb_dcqty after insert or delete on ELMEVEX_Sales_Bill_Detail for each row execute function p8sb_dcqty();
-create or replace function p8sb_dccancel() returns trigger language plpgsql as $$
+drop trigger if exists sales_bill_challan_qty on ELMEVEX_Sales_Bill_Detail;
+create trigger sales_bill_challan_qty after insert or delete on ELMEVEX_Sales_Bill_Detail for each row execute function sales_bill_challan_qty();
+create or replace function sales_bill_cancel_challan_qty() returns trigger language plpgsql as $$
 declare Way integer := case when new.Cancellation = 'Y' then -1 else 1 end;
 begin
     update ELMEVEX_Delivery_Chellan_Detail as DD set SaleQty = coalesce(DD.SaleQty, 0) + Way * B.Qty,
@@ -1854,10 +1854,10 @@ begin
      where DD.Delivery_Chellan_Detail_Id = B.Delivery_Chellan_Detail_Id;
     return new;
 end $$;
-drop trigger if exists p8sb_dccancel on ELMEVEX_Sales_Bill_Header;
-create trigger p8sb_dccancel after update of Cancellation on ELMEVEX_Sales_Bill_Header for each row
-    when ((coalesce(old.Cancellation, 'N') = 'Y') <> (coalesce(new.Cancellation, 'N') = 'Y')) execute function p8sb_dccancel();
-create or replace function p8pi_dcraised() returns trigger language plpgsql as $$
+drop trigger if exists sales_bill_cancel_challan_qty on ELMEVEX_Sales_Bill_Header;
+create trigger sales_bill_cancel_challan_qty after update of Cancellation on ELMEVEX_Sales_Bill_Header for each row
+    when ((coalesce(old.Cancellation, 'N') = 'Y') <> (coalesce(new.Cancellation, 'N') = 'Y')) execute function sales_bill_cancel_challan_qty();
+create or replace function proforma_challan_raised() returns trigger language plpgsql as $$
 declare Dtl bigint := case when tg_op = 'DELETE' then old.Delivery_Chellan_Detail_Id else new.Delivery_Chellan_Detail_Id end;
 begin
     update ELMEVEX_Delivery_Chellan_Detail
@@ -1865,13 +1865,13 @@ begin
      where Delivery_Chellan_Detail_Id = Dtl;
     return null;
 end $$;
-drop trigger if exists p8pi_dcraised on ELMEVEX_ProformaInvoice_Detail;
-create trigger p8pi_dcraised after insert or delete on ELMEVEX_ProformaInvoice_Detail for each row execute function p8pi_dcraised();
+drop trigger if exists proforma_challan_raised on ELMEVEX_ProformaInvoice_Detail;
+create trigger proforma_challan_raised after insert or delete on ELMEVEX_ProformaInvoice_Detail for each row execute function proforma_challan_raised();
 
--- p8disp: Delivery Note Return Receipt (FormDeliveryReturnReceipt: DCReturnSave, DCReturnDelete,
+-- Delivery Note Return Receipt (FormDeliveryReturnReceipt: DCReturnSave, DCReturnDelete,
 -- ELMEVEX_DCReturnDisplayHelp / ELMEVEX_DCReturnDisplaySearchHelp), Dispatch Advice (FormDispatchAdvice: DispatchSave,
 -- ELMEVEX_DISPATCH_Help) and Delivery Notification (FormDeliveryNotification: Delivary_Notify_Save, ELMEVEX_Delivery_Help).
--- Delivery challan tables are p8dc's (/tmp/p6/p8dc.schema.sql); stock rows follow /tmp/p6/p8stock.NOTE.md.
+-- Delivery challan tables: see Delivery Challan above; stock rows follow Stock above.
 
 -- Delivery note return: the header read by ELMEVEX_DCReturnDisplaySearchHelp, the lines taken back.
 create table if not exists ELMEVEX_DCReturn_Header (
@@ -1954,13 +1954,13 @@ create table if not exists ELMEVEX_DELIVERY_NFY_DETAIL (
 );
 
 -- A new document (number 0) takes the next number of its company.
-create or replace trigger p8disp_no before insert on ELMEVEX_DCReturn_Header for each row execute function next_code('DRR_No', 'Company_Id');
-create or replace trigger p8disp_no before insert on ELMEVEX_DISPATCH_ADC_HDR for each row execute function next_code('Dispatch_No', 'Company_Id');
-create or replace trigger p8disp_no before insert on ELMEVEX_DELIVERY_NFY_HEADER for each row execute function next_code('Dc_Nfy_No', 'Company_Id');
+create or replace trigger dispatch_document_no before insert on ELMEVEX_DCReturn_Header for each row execute function next_code('DRR_No', 'Company_Id');
+create or replace trigger dispatch_document_no before insert on ELMEVEX_DISPATCH_ADC_HDR for each row execute function next_code('Dispatch_No', 'Company_Id');
+create or replace trigger dispatch_document_no before insert on ELMEVEX_DELIVERY_NFY_HEADER for each row execute function next_code('Dc_Nfy_No', 'Company_Id');
 
 -- A stored return line brings its goods back (7 DC return: Inward into the note's warehouse; the note's quantities,
 -- and so the return's, are in the product's primary unit) and counts as returned on the note's line (ReturnQty); a removed line takes both back.
-create or replace function p8disp_return_stock() returns trigger language plpgsql as $$
+create or replace function delivery_challan_return_stock() returns trigger language plpgsql as $$
 begin
     if tg_op = 'DELETE' then
         delete from ELMEVEX_Inventory where TransType = 7 and TransId = old.DCReturn_Id and TransDetailId = old.DCReturn_Dtl_Id;
@@ -1976,11 +1976,11 @@ begin
      where Delivery_Chellan_Detail_Id = new.Delivery_Chellan_Detail_Id;
     return new;
 end $$;
-create or replace trigger p8disp_stock after insert or delete on ELMEVEX_DCReturn_Detail for each row execute function p8disp_return_stock();
+create or replace trigger delivery_challan_return_stock after insert or delete on ELMEVEX_DCReturn_Detail for each row execute function delivery_challan_return_stock();
 
 -- A dispatched note is no longer offered for dispatch (Dispatch 'Y'); a notified dispatch line carries its
 -- notification's id (DC_NFY_ID), so the dispatch helps leave it out.
-create or replace function p8disp_mark() returns trigger language plpgsql as $$
+create or replace function dispatch_notify_mark() returns trigger language plpgsql as $$
 begin
     if tg_table_name = 'elmevex_dispatch_adc_dtl' then
         update ELMEVEX_Delivery_Chellan_Header set Dispatch = case when tg_op = 'DELETE' then 'N' else 'Y' end
@@ -1991,10 +1991,10 @@ begin
     end if;
     return null;
 end $$;
-create or replace trigger p8disp_mark after insert or delete on ELMEVEX_DISPATCH_ADC_DTL for each row execute function p8disp_mark();
-create or replace trigger p8disp_mark after insert or delete on ELMEVEX_DELIVERY_NFY_DETAIL for each row execute function p8disp_mark();
+create or replace trigger dispatch_notify_mark after insert or delete on ELMEVEX_DISPATCH_ADC_DTL for each row execute function dispatch_notify_mark();
+create or replace trigger dispatch_notify_mark after insert or delete on ELMEVEX_DELIVERY_NFY_DETAIL for each row execute function dispatch_notify_mark();
 
--- Accounts postings (issue 9, a9ledger). Load AFTER db/schema.sql, s7bill and p8pi (the view reads their tables).
+-- Accounts postings (the view reads the sales bill and purchase bill tables above).
 -- Journal voucher (FormJournal: JournalSave stores tbl_Journal_Hdr + tbl_Journal_Dtl; clsGblSearch.JournalHelp,
 -- Acc_JournalHelp (receipts/payments against a JV line) and USP_JV_Register read them).
 create table if not exists tbl_Journal_Hdr (
@@ -2133,7 +2133,7 @@ select LedgerId as CustomerId, sum(Debit) as Debit, sum(Credit) as Credit, sum(D
        (to_char(abs(sum(Debit) - sum(Credit)), 'FM9999999999990.00') || case when sum(Debit) >= sum(Credit) then ' Dr' else ' Cr' end)::citext as Balance
 from View_Acc_Ledger group by LedgerId;
 
--- Receipts and payments (issue 9): FormPaymentReceipt_Acc (PaymentReceiptSave/Delete) and FormPayment_Acc
+-- Receipts and payments: FormPaymentReceipt_Acc (PaymentReceiptSave/Delete) and FormPayment_Acc
 -- (BillPaymentSave/Delete) store these; clsGblSearch.ELMEVEX_PaymentReceiptHelp / ELMEVEX_BillPaymentHelp find them again;
 -- FormPaymentReport (USP_ReceiptRegister_Report / USP_PaymentRegister_Report), the dashboard and the bill helps read them.
 create table if not exists ELMEVEX_PAYMENT_RECEIPT_HEADER (
@@ -2177,10 +2177,10 @@ create table if not exists ELMEVEX_Bill_Payment_Detail (
 -- The payment help joins the payment request (left join): only the columns it reads.
 create table if not exists Elmevex_PaymentReq_Header (PaymentReq_Id bigint primary key, PaymentReq_NO bigint, PaymentReq_Date timestamp);
 
--- Postings (a9ledger's ELMEVEX_Acc_Posting; load after its file): a receipt debits its cash/bank ledger and credits each
+-- Postings (ELMEVEX_Acc_Posting): a receipt debits its cash/bank ledger and credits each
 -- customer ledger with what it set against; a payment debits the supplier and credits its cash/bank ledger. Rewritten
 -- whenever a voucher's rows change, dropped with the voucher.
-create or replace function a9rcpt_post(Kind text, Id bigint) returns void language plpgsql as $$
+create or replace function receipt_payment_post(Kind text, Id bigint) returns void language plpgsql as $$
 begin
     delete from ELMEVEX_Acc_Posting where VoucherType = Kind and VoucherId = Id;
     if Kind = 'RCT' then
@@ -2201,25 +2201,25 @@ begin
          where H.Bill_Payment_Id = Id and coalesce(X.Dr, 0) + coalesce(X.Cr, 0) <> 0;
     end if;
 end $$;
-create or replace function a9rcpt_post_row() returns trigger language plpgsql as $$
+create or replace function receipt_payment_post_row() returns trigger language plpgsql as $$
 declare R record := coalesce(new, old); Id bigint;
 begin
     Id := case when TG_ARGV[0] = 'RCT' then (to_jsonb(R) ->> 'payment_receipt_id')::bigint else (to_jsonb(R) ->> 'bill_payment_id')::bigint end;
-    perform a9rcpt_post(TG_ARGV[0], Id);
+    perform receipt_payment_post(TG_ARGV[0], Id);
     return null;
 end $$;
 create or replace trigger ELMEVEX_PAYMENT_RECEIPT_HEADER_Post after insert or update or delete on ELMEVEX_PAYMENT_RECEIPT_HEADER
-    for each row execute function a9rcpt_post_row('RCT');
+    for each row execute function receipt_payment_post_row('RCT');
 create or replace trigger ELMEVEX_Payment_Receipt_Detail_Post after insert or update or delete on ELMEVEX_Payment_Receipt_Detail
-    for each row execute function a9rcpt_post_row('RCT');
+    for each row execute function receipt_payment_post_row('RCT');
 create or replace trigger ELMEVEX_Bill_Payment_Header_Post after insert or update or delete on ELMEVEX_Bill_Payment_Header
-    for each row execute function a9rcpt_post_row('PAY');
+    for each row execute function receipt_payment_post_row('PAY');
 create or replace trigger ELMEVEX_Bill_Payment_Detail_Post after insert or update or delete on ELMEVEX_Bill_Payment_Detail
-    for each row execute function a9rcpt_post_row('PAY');
+    for each row execute function receipt_payment_post_row('PAY');
 
--- a9notes (issue 9): Credit Note (FormMaterialReturnfromcustomer: ItemReturnFromCust, clsGblSearch.ItemReturnCustomer),
+-- Credit Note (FormMaterialReturnfromcustomer: ItemReturnFromCust, clsGblSearch.ItemReturnCustomer),
 -- Debit Note (FormMaterialReturn: SuppilerReturnSave / SuppilerReturnDelete, clsGblSearch.MartialRetSearchHead) and
--- their register (FormPurSalesRtnReport). Spelled as the client spells them. Sales bill: s7bill; purchase bill: p8pi.
+-- their register (FormPurSalesRtnReport). Spelled as the client spells them. The bills: the sales and purchase bill tables above.
 
 -- Credit note: goods a customer returns against a sales bill (Sales_id; OSalesBillNo for a new reference).
 create table if not exists tbl_Item_return_customer_header (
@@ -2264,12 +2264,12 @@ create index if not exists ELMEVEX_MaterialReturn_Detail_Return_Id on ELMEVEX_Ma
 alter table Elmevex_PurchaseBill_Dtl add column if not exists ReturnQty numeric(18,4) default 0;
 
 -- Numbers: 0 from the form -> next of the company.
-create or replace trigger a9notes_no before insert on tbl_Item_return_customer_header for each row execute function next_code('Return_no', 'company_id');
-create or replace trigger a9notes_no before insert on ELMEVEX_MaterialReturn_Header for each row execute function next_code('Mr_No', 'Company_Id');
+create or replace trigger return_note_no before insert on tbl_Item_return_customer_header for each row execute function next_code('Return_no', 'company_id');
+create or replace trigger return_note_no before insert on ELMEVEX_MaterialReturn_Header for each row execute function next_code('Mr_No', 'Company_Id');
 
 -- The bill's party is credited / debited by the note: the sales bill's Update_Credit_Note_Amount and the purchase bill's
 -- Update_Debit_Note_Amount (what the receipts, payments, outstanding and the credit check read) follow the note's net amount.
-create or replace function a9notes_bill() returns trigger language plpgsql as $$
+create or replace function return_note_bill() returns trigger language plpgsql as $$
 begin
     if tg_table_name = 'tbl_item_return_customer_header' then
         if tg_op <> 'INSERT' then
@@ -2288,13 +2288,13 @@ begin
     end if;
     return null;
 end $$;
-create or replace trigger a9notes_bill after insert or update or delete on tbl_Item_return_customer_header for each row execute function a9notes_bill();
-create or replace trigger a9notes_bill after insert or update or delete on ELMEVEX_MaterialReturn_Header for each row execute function a9notes_bill();
+create or replace trigger return_note_bill after insert or update or delete on tbl_Item_return_customer_header for each row execute function return_note_bill();
+create or replace trigger return_note_bill after insert or update or delete on ELMEVEX_MaterialReturn_Header for each row execute function return_note_bill();
 
--- Stock (/tmp/p6/p8stock.NOTE.md): a credit note line brings its goods back in (10, Inward), a debit note line sends them
+-- Stock (see Stock above): a credit note line brings its goods back in (10, Inward), a debit note line sends them
 -- out (6, Outward), in the primary unit, in the note's warehouse; the bill line counts what came back
 -- (Sales_Bill_Detail.Sec_SoldQty, PurchaseBill_Dtl.ReturnQty). A removed line takes its move with it.
-create or replace function a9notes_stock() returns trigger language plpgsql as $$
+create or replace function return_note_stock() returns trigger language plpgsql as $$
 begin
     if tg_table_name = 'tbl_item_return_customer_detail' then
         if tg_op = 'DELETE' then
@@ -2323,15 +2323,15 @@ begin
     end if;
     return new;
 end $$;
-create or replace trigger a9notes_stock after insert or delete on tbl_Item_return_customer_detail for each row execute function a9notes_stock();
-create or replace trigger a9notes_stock after insert or delete on ELMEVEX_MaterialReturn_Detail for each row execute function a9notes_stock();
+create or replace trigger return_note_stock after insert or delete on tbl_Item_return_customer_detail for each row execute function return_note_stock();
+create or replace trigger return_note_stock after insert or delete on ELMEVEX_MaterialReturn_Detail for each row execute function return_note_stock();
 
--- Postings (/tmp/p6/a9ledger.NOTE.md: ELMEVEX_Acc_Posting, read through View_Acc_Ledger), the reverse of the bill's:
+-- Postings (ELMEVEX_Acc_Posting, read through View_Acc_Ledger), the reverse of the bill's:
 -- credit note (CN): customer Cr the net amount; the tax ledgers (ELMEVEX_TAX_MST.LedgerId of the first line's TaxId,
 -- SGSTId, IGSTId) Dr the CGST, SGST and IGST amounts; the sales bill's sales ledger (AccLedgerId, 0 when none) Dr the rest.
 -- Debit note (DN): supplier Dr the net amount; the tax ledgers Cr; the first 'Purchase Accounts' ledger Cr the rest.
 -- Written when the save commits (deferred, so the lines are stored), again on each edit, gone with the note.
-create or replace function a9notes_post() returns trigger language plpgsql as $$
+create or replace function return_note_post() returns trigger language plpgsql as $$
 declare
     cn boolean := tg_table_name = 'tbl_item_return_customer_header';
     vt citext := case when cn then 'CN' else 'DN' end;
@@ -2373,16 +2373,16 @@ begin
     end if;
     return null;
 end $$;
-drop trigger if exists a9notes_post on tbl_Item_return_customer_header;
-create constraint trigger a9notes_post after insert or update or delete on tbl_Item_return_customer_header
-    deferrable initially deferred for each row execute function a9notes_post();
-drop trigger if exists a9notes_post on ELMEVEX_MaterialReturn_Header;
-create constraint trigger a9notes_post after insert or update or delete on ELMEVEX_MaterialReturn_Header
-    deferrable initially deferred for each row execute function a9notes_post();
+drop trigger if exists return_note_post on tbl_Item_return_customer_header;
+create constraint trigger return_note_post after insert or update or delete on tbl_Item_return_customer_header
+    deferrable initially deferred for each row execute function return_note_post();
+drop trigger if exists return_note_post on ELMEVEX_MaterialReturn_Header;
+create constraint trigger return_note_post after insert or update or delete on ELMEVEX_MaterialReturn_Header
+    deferrable initially deferred for each row execute function return_note_post();
 
--- a9req (issue 9): payment request (FormPaymentRequest, PaymentReqSave) and its approval (FormPaymentApproval),
+-- Payment request (FormPaymentRequest, PaymentReqSave) and its approval (FormPaymentApproval),
 -- credit/debit note approval columns (FormCreditNoteApproval, FormDebitNoteApproval).
--- The header exists already with the columns the payment help reads (/tmp/p6/a9rcpt.schema.sql); the screen's own here.
+-- The header exists already with the columns the payment help reads (Receipts and payments above); the screen's own here.
 create table if not exists Elmevex_PaymentReq_Header (PaymentReq_Id bigint primary key, PaymentReq_NO bigint, PaymentReq_Date timestamp);
 alter table Elmevex_PaymentReq_Header add column if not exists Company_Id bigint;
 alter table Elmevex_PaymentReq_Header add column if not exists Branch_Id bigint;
@@ -2408,7 +2408,7 @@ end $$;
 create or replace trigger Elmevex_PaymentReq_No before insert on Elmevex_PaymentReq_Header
     for each row execute function Elmevex_PaymentReq_No();
 
--- Approval of the notes a9notes' tables hold (/tmp/p6/a9notes.schema.sql), spelled as clsGblSearch's note helps read them:
+-- Approval of the notes (Credit Note and Debit Note above), spelled as clsGblSearch's note helps read them:
 -- credit note (FormCreditNoteApproval) Approve, ApprovedBy, ApprovedDate; debit note (FormDebitNoteApproval) Approve, ApproveDate, Approve_By.
 alter table tbl_Item_return_customer_header add column if not exists Approve citext default 'N';
 alter table tbl_Item_return_customer_header add column if not exists ApprovedBy bigint;
@@ -2417,10 +2417,10 @@ alter table ELMEVEX_MaterialReturn_Header add column if not exists Approve citex
 alter table ELMEVEX_MaterialReturn_Header add column if not exists ApproveDate timestamp;
 alter table ELMEVEX_MaterialReturn_Header add column if not exists Approve_By bigint;
 
--- a9misc (issue 9): accounts credit note (FormPayment: CreditNoteSave / CreditNoteDelete, clsGblSearch.ELMEVEX_CreditNoteHelp),
+-- Accounts credit note (FormPayment: CreditNoteSave / CreditNoteDelete, clsGblSearch.ELMEVEX_CreditNoteHelp),
 -- accounts debit note (FormDebitNote: DebitNoteSave / DebitNoteDelete, ELMEVEX_DebitNoteHelp), bank reconciliation
 -- (FormBankRecons: BankReconcliationUpdate), PDC status (PDCReport: PDCUpdate) and the payment collection slip
--- (FormPaymentCollection: PaymentCollectionSave, ELMEVEX_PaymentCollectionHelp). Load after a9ledger, a9rcpt, a9req.
+-- (FormPaymentCollection: PaymentCollectionSave, ELMEVEX_PaymentCollectionHelp).
 
 -- Credit note (A): amounts credited to a customer against his sales bills, no goods.
 create table if not exists ELMEVEX_CREDIT_NOTE_HEADER (
@@ -2446,10 +2446,10 @@ create or replace trigger ELMEVEX_DEBIT_NOTE_HEADER_No before insert on ELMEVEX_
     for each row execute function next_code('Debit_Note_No');
 
 -- A note's lines carry the bill: the sales bill's Update_Credit_Note_Amount / the purchase bill's Update_Debit_Note_Amount
--- (what receipts, payments and the outstanding read) follow them; the postings (a9ledger's ELMEVEX_Acc_Posting) are
+-- (what receipts, payments and the outstanding read) follow them; the postings (ELMEVEX_Acc_Posting) are
 -- rewritten: credit note 'CNA' = the bill's sales ledger (AccLedgerId) Dr, customer Cr; debit note 'DNA' = supplier Dr,
 -- the first ledger of group 'Purchase Accounts' Cr (0 when none), as the bills post.
-create or replace function a9misc_post(Kind text, Id bigint) returns void language plpgsql as $$
+create or replace function credit_debit_note_post(Kind text, Id bigint) returns void language plpgsql as $$
 begin
     delete from ELMEVEX_Acc_Posting where VoucherType = Kind and VoucherId = Id;
     if Kind = 'CNA' then
@@ -2474,37 +2474,37 @@ begin
          where H.Debit_Note_Id = Id and coalesce(X.Dr, 0) + coalesce(X.Cr, 0) <> 0;
     end if;
 end $$;
-create or replace function a9misc_note_row() returns trigger language plpgsql as $$
+create or replace function credit_debit_note_row() returns trigger language plpgsql as $$
 begin
     if tg_table_name = 'elmevex_credit_note_detail' then
         if tg_op <> 'INSERT' then
             update ELMEVEX_Sales_Bill_Header set Update_Credit_Note_Amount = Update_Credit_Note_Amount - coalesce(old.Credit_Note_Amount, 0) where Sales_Bill_Id = old.Sales_Bill_Id;
-            perform a9misc_post('CNA', old.Credit_Note_Id);
+            perform credit_debit_note_post('CNA', old.Credit_Note_Id);
         end if;
         if tg_op <> 'DELETE' then
             update ELMEVEX_Sales_Bill_Header set Update_Credit_Note_Amount = Update_Credit_Note_Amount + coalesce(new.Credit_Note_Amount, 0) where Sales_Bill_Id = new.Sales_Bill_Id;
-            perform a9misc_post('CNA', new.Credit_Note_Id);
+            perform credit_debit_note_post('CNA', new.Credit_Note_Id);
         end if;
     elsif tg_table_name = 'elmevex_debit_note_detail' then
         if tg_op <> 'INSERT' then
             update Elmevex_PurchaseBill_Hdr set Update_Debit_Note_Amount = coalesce(Update_Debit_Note_Amount, 0) - coalesce(old.Debit_Note_Amount, 0) where PurId = old.PurId;
-            perform a9misc_post('DNA', old.Debit_Note_Id);
+            perform credit_debit_note_post('DNA', old.Debit_Note_Id);
         end if;
         if tg_op <> 'DELETE' then
             update Elmevex_PurchaseBill_Hdr set Update_Debit_Note_Amount = coalesce(Update_Debit_Note_Amount, 0) + coalesce(new.Debit_Note_Amount, 0) where PurId = new.PurId;
-            perform a9misc_post('DNA', new.Debit_Note_Id);
+            perform credit_debit_note_post('DNA', new.Debit_Note_Id);
         end if;
     elsif tg_table_name = 'elmevex_credit_note_header' then
-        perform a9misc_post('CNA', coalesce(new.Credit_Note_Id, old.Credit_Note_Id));
+        perform credit_debit_note_post('CNA', coalesce(new.Credit_Note_Id, old.Credit_Note_Id));
     else
-        perform a9misc_post('DNA', coalesce(new.Debit_Note_Id, old.Debit_Note_Id));
+        perform credit_debit_note_post('DNA', coalesce(new.Debit_Note_Id, old.Debit_Note_Id));
     end if;
     return null;
 end $$;
-create or replace trigger a9misc_post after insert or update or delete on ELMEVEX_CREDIT_NOTE_DETAIL for each row execute function a9misc_note_row();
-create or replace trigger a9misc_post after insert or update or delete on ELMEVEX_DEBIT_NOTE_DETAIL for each row execute function a9misc_note_row();
-create or replace trigger a9misc_post after update or delete on ELMEVEX_CREDIT_NOTE_HEADER for each row execute function a9misc_note_row();
-create or replace trigger a9misc_post after update or delete on ELMEVEX_DEBIT_NOTE_HEADER for each row execute function a9misc_note_row();
+create or replace trigger credit_debit_note_post after insert or update or delete on ELMEVEX_CREDIT_NOTE_DETAIL for each row execute function credit_debit_note_row();
+create or replace trigger credit_debit_note_post after insert or update or delete on ELMEVEX_DEBIT_NOTE_DETAIL for each row execute function credit_debit_note_row();
+create or replace trigger credit_debit_note_post after update or delete on ELMEVEX_CREDIT_NOTE_HEADER for each row execute function credit_debit_note_row();
+create or replace trigger credit_debit_note_post after update or delete on ELMEVEX_DEBIT_NOTE_HEADER for each row execute function credit_debit_note_row();
 
 -- Bank reconciliation: the date the bank cleared a receipt's / payment's cheque (empty = not yet reconciled).
 alter table ELMEVEX_PAYMENT_RECEIPT_HEADER add column if not exists Bank_Date timestamp;
@@ -2520,8 +2520,8 @@ create table if not exists ELMEVEXPaymentCollectionSlip (
 create or replace trigger ELMEVEXPaymentCollectionSlip_No before insert on ELMEVEXPaymentCollectionSlip
     for each row execute function next_code('PCSNo');
 
--- Accounts statements (issue 9, a9final): trial balance, balance sheet, profit & loss, cash flow, fund flow.
--- Load after /tmp/p6/a9ledger.schema.sql (reads View_Acc_Ledger).
+-- Accounts statements: trial balance, balance sheet, profit & loss, cash flow, fund flow.
+-- They read View_Acc_Ledger (Accounts postings above).
 -- Each ledger with its top account group and that group's side: PL (income/expense groups: the group's
 -- Nature_Of_Group when set, else a name holding sales/purchase/income/expense) or BS (the rest); Cash marks
 -- ledgers of a group (or top group) named cash or bank.
@@ -2613,11 +2613,11 @@ select H.Return_id, H.Return_no::text, H.Return_date, null::timestamp, H.Return_
   left join ELMEVEX_UOM_MST U on U.UOM_Id = coalesce(nullif(D.Act_UOM, 0), D.UOM_Id)
  where coalesce(H.Cancellation, 'N') <> 'Y';
 
--- g10join (issue 10): e-invoice / e-credit note generate and cancel (SalesEwayGenerateReport), API response log
+-- E-invoice / e-credit note generate and cancel (SalesEwayGenerateReport), API response log
 -- (FormEInvoiceLogDetail), update e-invoice response (FormUpdateEInvoiceResponse), e-way bill generate / cancel
 -- (SalesEwayGenerateoldReport), part-B / vehicle update (FormUdateBEwayBillDetails), update e-way bill details
 -- (FormEwayBillDetails) and response (FormUpdateEwaybillResponse), GST limitation for e-way bill
--- (FormGstLimitationForEwayBill). Replaces g10einv, g10eway and g10ewb's DDL.
+-- (FormGstLimitationForEwayBill).
 
 -- Outside GST service settings per company/branch (BillType Einvoice, ECancel, Ewaybill ...; Productiontype = the Etype parameter).
 create table if not exists TblApiConfig (
@@ -2674,7 +2674,7 @@ create table if not exists DCEwbDtls (
 
 -- A second answer for the same document (the e-way bill after the e-invoice) completes its row; an e-way bill
 -- number marks a challan's header e-way billed.
-create or replace function g10eway_merge() returns trigger language plpgsql as $$
+create or replace function eway_bill_merge() returns trigger language plpgsql as $$
 begin
     new.InvType := coalesce(nullif(new.InvType, ''), 'INV');
     if coalesce(new.EwbNo, '') <> '' and new.InvType = 'DC' then
@@ -2694,18 +2694,18 @@ begin
     return null;
 end $$;
 create or replace trigger TBL_SALES_E_Invoice_E_WAY_Merge before insert on TBL_SALES_E_Invoice_E_WAY
-    for each row execute function g10eway_merge();
+    for each row execute function eway_bill_merge();
 
 -- The helps read AckNo, Irn, EwbNo, EwbDt and EwbValidTill as text: a document's new row holds '' for those not given
 -- (this trigger runs after the merge trigger, so only for rows that are really inserted).
-create or replace function g10ewb_text() returns trigger language plpgsql as $$
+create or replace function eway_bill_empty_text() returns trigger language plpgsql as $$
 begin
     new.AckNo := coalesce(new.AckNo, ''); new.Irn := coalesce(new.Irn, ''); new.EwbNo := coalesce(new.EwbNo, '');
     new.EwbDt := coalesce(new.EwbDt, ''); new.EwbValidTill := coalesce(new.EwbValidTill, '');
     return new;
 end $$;
 create or replace trigger TBL_SALES_E_Invoice_E_WAY_Text before insert on TBL_SALES_E_Invoice_E_WAY
-    for each row execute function g10ewb_text();
+    for each row execute function eway_bill_empty_text();
 
 -- A sales bill's answer, once it brings an IRN (a successful one), marks the bill e-invoiced; once it brings an e-way bill
 -- number, e-way billed.
@@ -2724,14 +2724,14 @@ create or replace trigger TBL_SALES_E_Invoice_E_WAY_Status after insert or updat
     for each row execute function TBL_SALES_E_Invoice_E_WAY_Status();
 
 -- A new sales bill gets its (empty) answers row: the e-way helps join it (inner join), the bill helps read its CancelStatus.
-create or replace function g10einv_bill_state() returns trigger language plpgsql as $$
+create or replace function sales_bill_einvoice_row() returns trigger language plpgsql as $$
 begin
     insert into TBL_SALES_E_Invoice_E_WAY (SalesBillId, InvType) select new.Sales_Bill_Id, 'INV'
         where not exists (select 1 from TBL_SALES_E_Invoice_E_WAY where SalesBillId = new.Sales_Bill_Id and InvType = 'INV');
     return new;
 end $$;
 create or replace trigger ELMEVEX_Sales_Bill_Header_EInv after insert on ELMEVEX_Sales_Bill_Header
-    for each row execute function g10einv_bill_state();
+    for each row execute function sales_bill_einvoice_row();
 
 -- The e-way bill limits execGSTAmountIGSTAmount leaves for the e-way helps: the company's state code, the bill
 -- value from which an e-way bill is needed within the state (GST) and between states (IGST).
@@ -2750,7 +2750,7 @@ create table if not exists ELMEVEX_ContractDetails (
 -- The company's banner and bank (QR) pictures that the sales bill prints read (BannerLogoRetrieve, BankImgRetrieve).
 alter table ELMEVEX_COMPANY_MST add column if not exists BannerLogo bytea, add column if not exists bankimg bytea;
 
--- a14b (issue 14): the device id and IMEI numbers of a user (FormTomsConnect: UserDeviceIdUpdate; ELMEVEX_UserHelp_Device reads them).
+-- The device id and IMEI numbers of a user (FormTomsConnect: UserDeviceIdUpdate; ELMEVEX_UserHelp_Device reads them).
 alter table ELMEVEX_User_Mst add column if not exists Deviceid citext, add column if not exists IMEINO1 citext,
     add column if not exists IMEINO2 citext;
 -- Execute Query (FrmExecuteQry): a statement the administrator typed, run as it is; answers the rows it touched (ExecuteNonQuery).
@@ -2764,7 +2764,7 @@ end $$;
 -- User Control Center (FormUserControlCenter): Active Y = the user works in that company's branch (UserPARAMETERSSave).
 alter table ELMEVEX_USER_PARAMETERS_MST add column if not exists Active citext default 'Y';
 
--- r11cat (issue 11): the item ledger (FormItemDetails, Item Wise Ledger Report: USP_ItemLedger_Report): one row per
+-- The item ledger (FormItemDetails, Item Wise Ledger Report: USP_ItemLedger_Report): one row per
 -- document line that moves an item, with the party (ledger), the company branch (Branch_Id), the customer's branch
 -- name, the document (InvoiceId, InvoiceNo, InvoiceDate) and the quantity in (Inward) or out (Outward) in the line's
 -- unit: the branch opening stock ('Opening'), purchase bills ('Purchase'), sales bills ('Sales', cancelled ones left
@@ -2804,7 +2804,7 @@ select 'Debit', H.Supp_Id, C.Customer_Name, coalesce(H.Branch_Id, 0), '', H.Retu
   from ELMEVEX_MaterialReturn_Header as H inner join ELMEVEX_MaterialReturn_Detail as D on D.Return_Id = H.Return_Id
        left outer join ELMEVEX_CUSTOMER_MST as C on C.Customer_Id = H.Supp_Id;
 
--- a14a (issue 14: control center, users, rights, password, terms and conditions).
+-- Control center, users, rights, password, terms and conditions.
 -- The users a company is open to (clsGblSearch.ELMEVEX_CompanyHelp joins it by Company_Id and UserId; the Company Log
 -- screen keeps it).
 create table if not exists TBl_Companylog_Dtl (
@@ -2868,7 +2868,7 @@ create table if not exists ELMEVEX_Customer_USER_MST (
     Created_By bigint
 );
 
--- a14c (issue 14: company, branch and customer logs, login history).
+-- Company, branch and customer logs, login history.
 -- Company log (FormCompanyLoginNew through CompanyLogsave; the company help of the reports joins it by UserId).
 -- Saved_At tells the rows of the running save (now() is the transaction's time) from the user's earlier list.
 create table if not exists TBl_Companylog_Dtl (Company_Id bigint, UserId bigint);
@@ -2887,7 +2887,7 @@ drop trigger if exists ELMEVEX_UserRights_Shortcuts on tblUserRights;
 create trigger ELMEVEX_UserRights_Shortcuts before insert or update on tblUserRights
     for each row execute function ELMEVEX_UserRights_Shortcuts();
 
--- CRM cold calls and enquiries (issue 13, c13b): FormColdCall saves through ColdCallSave, FormEnquiry through EnquirySave.
+-- CRM cold calls and enquiries: FormColdCall saves through ColdCallSave, FormEnquiry through EnquirySave.
 create table if not exists ELMEVEX_CRM_COLD_CALL (
     CALL_ID bigint primary key,
     CALL_DATE timestamp,
@@ -3019,7 +3019,7 @@ create table if not exists ELMEVEX_CRM_QUOTATION_FOLLOWUP (
     Created_By bigint
 );
 
--- CRM schedules (issue 13, c13c): CRM > Calendar Schedule (FormCRMCalendarReminder) stores a customer's call-back
+-- CRM schedules: CRM > Calendar Schedule (FormCRMCalendarReminder) stores a customer's call-back
 -- (USP_CRM_CALENDAR_SAVE); CRM > Schedule Reminder (FormCRMReminderold) lists the day's ones (USP_CRM_REMINDER_ALERT);
 -- CRM > CRM Dashboard (CRMDashboard) counts them with the cold calls, enquiries and quotations (USP_CRM_DASHBOARD).
 create table if not exists ELMEVEX_CRM_SCHEDULE (
@@ -3036,20 +3036,20 @@ create table if not exists ELMEVEX_CRM_SCHEDULE (
     CREATED_BY bigint
 );
 
--- g10dn (issue 10): e-debit note generate (SalesEwayGenerateReport, Tag EDebitNote; InvType DBN in TBL_SALES_E_Invoice_E_WAY).
+-- E-debit note generate (SalesEwayGenerateReport, Tag EDebitNote; InvType DBN in TBL_SALES_E_Invoice_E_WAY).
 -- The debit note's own e-invoice mark (as the credit note's CN_Einvoice_Staus) and its cancellation.
 alter table ELMEVEX_DEBIT_NOTE_HEADER add column if not exists DN_Einvoice_Staus citext default 'N',
     add column if not exists Cancellation citext default 'N';
 -- A debit note's answer that brings an IRN (a successful one) marks the debit note e-invoiced.
-create or replace function g10dn_status() returns trigger language plpgsql as $$
+create or replace function debit_note_einvoice_status() returns trigger language plpgsql as $$
 begin
     update ELMEVEX_DEBIT_NOTE_HEADER set DN_Einvoice_Staus = 'Y' where Debit_Note_Id = new.SalesBillId;
     return null;
 end $$;
 create or replace trigger TBL_SALES_E_Invoice_E_WAY_DN after insert or update on TBL_SALES_E_Invoice_E_WAY for each row
     when (new.InvType = 'DBN' and coalesce(new.Irn, '') <> '' and coalesce(new.Optype, 'Success') = 'Success')
-    execute function g10dn_status();
+    execute function debit_note_einvoice_status();
 
--- a14d: Report Scheduler schedules (frmReportScheduler, ReportSchedularSave).
+-- Report Scheduler schedules (frmReportScheduler, ReportSchedularSave).
 create table if not exists ELMEVEX_Report_Schedular (Schedule_Id bigint primary key, Report_Name citext, Frequency citext,
     Schedule_Time citext, Email_Id citext, Company_Id bigint);

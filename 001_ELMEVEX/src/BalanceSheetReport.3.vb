@@ -47,7 +47,7 @@ Partial Public Class BalanceSheetReport
         If Len(Dir(Application.CommonAppDataPath & "\Report.html")) Then Kill(Application.CommonAppDataPath & "\Report.html")
         StrCon = StrCon & " and D.Company_Id=" & gblCompId.ToString
         ' Dates use the DtToYMD form, the same form sent separately as @FromDate and @ToDate.
-        StrCon = StrCon & Convert.ToString(" and D.Vdate between '") & DtToYMD(DTPFrom.Value) & "' and '" & DtToYMD(DTPTo.Value) & "'"
+        StrCon = StrCon & " and D.Vdate between '" & DtToYMD(DTPFrom.Value) & "' and '" & DtToYMD(DTPTo.Value) & "'"
         Dim Fromdate As String = DtToYMD(DTPFrom.Value)
 
         Dim Param0 As New WovenServ.SqlParameter
@@ -236,7 +236,7 @@ Outcode2:
             ss = ss & " <H4 Width=1000 Align=Center  ><Font Face=Verdana color=Black> GSTIN :  <B> " & gblCompDet.tngst & "</B></Font> </H4>"
             ss = ss & " <br>"
             ss = ss & " <br>"
-            ss = ss & " <H3 Width=1000 Align=Center  ><Font Face=Verdana color=Black> <B> Balance Sheet between " & DTPFrom.Text.ToString & " and " & DTPTo.Text.ToString & " </B></Font> </H3>"
+            ss = ss & " <H3 Width=1000 Align=Center  ><Font Face=Verdana color=Black> <B> Balance Sheet between " & DTPFrom.Text & " and " & DTPTo.Text & " </B></Font> </H3>"
             ss = ss & " <br>"
 
             ss = ss & "<TABLE border=1 height =5 Width=1000 >"
@@ -360,14 +360,14 @@ Outcode2:
     ''' both paths match. Any error is swallowed and the fallback is returned.
     ''' </summary>
     Private Function Get_EndDate() As String
-        Dim objOutlook As New WovenServ.WovenService
+        Dim Ws As New WovenServ.WovenService
         Dim StrQuery As String = ""
         Get_EndDate = Date.Now.ToString("dd/MM/yyyy")
         Dim DSMAX As DataSet
         Try
             ' Transactions dated exactly 1900-01-01 midnight are left out of the maximum.
             StrQuery = "Select convert(varchar(10),max(trans_Date),103) as Dtt from trialMst where Trans_Date not in ('1900-01-01 00:00:00.000')"
-            Dim Xstr As String = objOutlook.ExecuteQuery(StrQuery.ToString).OuterXml
+            Dim Xstr As String = Ws.ExecuteQuery(StrQuery.ToString).OuterXml
             DSMAX = GetDataSet(Xstr, "")
             If DSMAX.Tables.Count <> 0 Then
                 If DSMAX.Tables(0).Rows.Count <> 0 Then
@@ -396,10 +396,10 @@ Outcode2:
 
             ' The spread reads Text and CellTag from the cell at the current Col and Row, so both
             ' are set before each read.
-            GrdSub.Col = 1
+            GrdSub.Col = COLLedger
             GrdSub.Row = GrdSub.ActiveRow
             vGroupId = GrdSub.Text
-            GrdSub.Col = 2
+            GrdSub.Col = COLDebit
             GrdSub.Row = GrdSub.ActiveRow
             ' Only rows whose column-2 tag is "Y" drill further. Other rows ignore the
             ' double-click.

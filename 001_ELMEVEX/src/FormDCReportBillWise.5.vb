@@ -210,7 +210,7 @@ Partial Public Class FormDCReportBillWise
             str_From = Rep()
             Footer_Value = Footer()
             With GridDetails
-                .Col = 2
+                .Col = COLBranch
                 .ColHidden = Not (blnbranch)
             End With
             ' The grid is first written to the file on its own. It is then read back and wrapped
@@ -243,7 +243,7 @@ Partial Public Class FormDCReportBillWise
             End If
         Finally
             With GridDetails
-                .Col = 2
+                .Col = COLBranch
                 .ColHidden = False
             End With
         End Try
@@ -322,7 +322,7 @@ Partial Public Class FormDCReportBillWise
     End Function
 
     Private Sub GridDetails_KeyUpEvent(ByVal sender As Object, ByVal e As AxFPSpreadADO._DSpreadEvents_KeyUpEvent) Handles GridDetails.KeyUpEvent
-        If (e.keyCode <> 38) And (e.keyCode <> 40) And (e.keyCode <> 13) Then
+        If (e.keyCode <> Keys.Up) And (e.keyCode <> Keys.Down) And (e.keyCode <> Keys.Enter) Then
             With GridDetails
                 Dim cur_row As Integer = .ActiveCol
 
@@ -335,8 +335,8 @@ Partial Public Class FormDCReportBillWise
             Dim frm As New FormSalesBill
             .Row = .ActiveRow
             ' Only column 4 opens a bill, and its cell tag holds the bill id.
-            If .ActiveCol = 4 Then
-                .Col = 4
+            If .ActiveCol = COLBillNo Then
+                .Col = COLBillNo
                 ' Salesbillid is set before the check, so a zero tag still overwrites it.
                 Salesbillid = Val(.CellTag)
                 If Val(.CellTag) > 0 Then

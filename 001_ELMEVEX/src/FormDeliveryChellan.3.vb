@@ -41,7 +41,7 @@ Partial Public Class FormDeliveryChellan
                 PriQty = Val(.Text)
 
                 .Row = introw
-                .Col = 5
+                .Col = COLItemCode
                 ConFact = Val(.CellTag)
 
                 ' Primary to secondary divides the rate and multiplies the quantity, so the amount
@@ -68,7 +68,7 @@ Partial Public Class FormDeliveryChellan
                 SecQty = Val(.Text)
 
                 .Row = introw
-                .Col = 5
+                .Col = COLItemCode
                 ConFact = Val(.CellTag)
 
                 ' This is the inverse of the primary branch. For example, with a factor of 4, a
@@ -103,7 +103,7 @@ Partial Public Class FormDeliveryChellan
                 SecUnit = Val(.CellTag)
 
                 .Row = introw
-                .Col = 5
+                .Col = COLItemCode
                 ConFact = Val(.CellTag)
 
                 ' The unit ids are kept in the CellTags. When the actual unit is the secondary unit,
@@ -217,11 +217,11 @@ Partial Public Class FormDeliveryChellan
                 End If
             End If
             ' The help search starts from the text in column 3 of the active row.
-            GridDetails.Col = 3
+            GridDetails.Col = COLSalesOrder
             GridDetails.Row = GridDetails.ActiveRow
             selGrp = objBrandHelp.ELMEVEX_DC_Order_NoHelp_Multi(Trim(GridDetails.Text), StrFilter)
             If selGrp.Ret = True Then
-                GridDetails.Col = 3
+                GridDetails.Col = COLSalesOrder
                 GridDetails.Row = GridDetails.ActiveRow
                 Dim OrderId As String = ""
                 Dim roundoffamt As Double
@@ -239,7 +239,7 @@ Partial Public Class FormDeliveryChellan
                 'Round OFF Bind
                 If OrderId.Length <> 0 Then
                     OrderId = Strings.Left(OrderId, OrderId.Length - 1)
-                    Retrive_Edit("  PH.Order_Id in(" & OrderId.ToString() & ")")
+                    Retrive_Edit("  PH.Order_Id in(" & OrderId & ")")
                     ' The net round-off is shown without its sign. Index 0 is selected for a
                     ' positive total; a zero or negative total selects index 1.
                     txtRoundOff.Text = System.Math.Abs(roundoffamt)
@@ -258,7 +258,7 @@ Partial Public Class FormDeliveryChellan
                     ' as a comma-separated list.
                     For i As Integer = 1 To GridDetails.MaxRows
                         .Row = i
-                        .Col = 3
+                        .Col = COLSalesOrder
                         If Val(.CellTag) <> 0 Then
                             If ("," & strOrderid).Contains("," & Val(.CellTag) & ",") = True Then
 
@@ -270,7 +270,7 @@ Partial Public Class FormDeliveryChellan
                     Next
                     If strOrderid.Length <> 0 Then
                         strOrderid = Strings.Left(strOrderid, strOrderid.Length - 1)
-                        getId = strOrderid.ToString()
+                        getId = strOrderid
                         If (strOrderid.Contains(",") = False) Then
 
                         Else

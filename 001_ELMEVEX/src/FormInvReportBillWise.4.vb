@@ -24,12 +24,12 @@ Partial Public Class FormInvReportBillWise
             Dim param(3) As SqlParameter
             Dim ds As New DataSet
             Dim PFar, VF, TF, TFV As New SqlParameter
-            Dim CompanyAdr As New SqlParameter
-            CompanyAdr.ParameterName = "@Company_Id"
-            CompanyAdr.DbType = DbType.Int64
+            Dim PrmCompanyId As New SqlParameter
+            PrmCompanyId.ParameterName = "@Company_Id"
+            PrmCompanyId.DbType = DbType.Int64
             ' Val reads an empty or non-numeric Tag as 0.
-            CompanyAdr.Value = Val(TextBoxCompany.Tag)
-            param = {CompanyAdr}
+            PrmCompanyId.Value = Val(TextBoxCompany.Tag)
+            param = {PrmCompanyId}
             xmldata = objService.FillDatasetFromProcedure("USP_COMPANY_Header_RdlcPrint", param).OuterXml
             Dim dts As New DataSet
             dts = GetDataSet(xmldata)
@@ -95,9 +95,9 @@ Partial Public Class FormInvReportBillWise
             ' directory.
             Dim ReportPath As String = Application.StartupPath & "\RDLC\SalesRegister.rdlc"
             viewer.ReportViewer1.LocalReport.ReportPath = ReportPath
-            Dim Pompnam As New Microsoft.Reporting.WinForms.ReportParameter()
-            Pompnam.Name = "CompanyName"
-            Pompnam.Values.Add(Trim(dts.Tables(0).Rows(0)("Company_Name")))
+            Dim PCompname As New Microsoft.Reporting.WinForms.ReportParameter()
+            PCompname.Name = "CompanyName"
+            PCompname.Values.Add(Trim(dts.Tables(0).Rows(0)("Company_Name")))
             Dim PAdr As New Microsoft.Reporting.WinForms.ReportParameter()
             PAdr.Name = "CompanyAddress"
             PAdr.Values.Add(Trim(companyAddress))
@@ -257,7 +257,7 @@ Partial Public Class FormInvReportBillWise
             ' SetParameters throws and the outer Catch reports it.
             Dim reportParameters As New List(Of Microsoft.Reporting.WinForms.ReportParameter)()
 
-            reportParameters.Add(Pompnam)
+            reportParameters.Add(PCompname)
             reportParameters.Add(PAdr)
             reportParameters.Add(PReportHeading)
             reportParameters.Add(PCstname)
@@ -327,11 +327,11 @@ Partial Public Class FormInvReportBillWise
             Dim ds As New DataSet
             Dim PFar As New SqlParameter
 
-            Dim CompanyAdr As New SqlParameter
-            CompanyAdr.ParameterName = "@Company_Id"
-            CompanyAdr.DbType = DbType.Int64
-            CompanyAdr.Value = Val(TextBoxCompany.Tag)
-            param = {CompanyAdr}
+            Dim PrmCompanyId As New SqlParameter
+            PrmCompanyId.ParameterName = "@Company_Id"
+            PrmCompanyId.DbType = DbType.Int64
+            PrmCompanyId.Value = Val(TextBoxCompany.Tag)
+            param = {PrmCompanyId}
             xmldata = objService.FillDatasetFromProcedure("USP_COMPANY_Header_RdlcPrint", param).OuterXml
             Dim dts As New DataSet
             dts = GetDataSet(xmldata)
@@ -378,34 +378,34 @@ Partial Public Class FormInvReportBillWise
                 For i As Integer = 0 To ds.Tables(0).Rows.Count - 1
                     ' Spread rows and columns are 1-based, so data row i goes to grid row i + 1.
                     .Row = i + 1
-                    .Col = 1
+                    .Col = ColBillNo
                     .Text = Trim(ds.Tables(0).Rows(i)("BillNo"))
                     ' Column 1 keeps the Sales_Bill_Id in CellTag; Val turns an empty id into 0.
                     .CellTag = Val(ds.Tables(0).Rows(i)("Sales_Bill_Id"))
 
-                    .Col = 2
+                    .Col = ColBilldate
                     .Text = Trim(ds.Tables(0).Rows(i)("Date"))
 
-                    .Col = 3
+                    .Col = ColLedger
                     .Text = Trim(ds.Tables(0).Rows(i)("LedgerName"))
 
-                    .Col = 4
+                    .Col = ColGstIn
                     .Text = Trim(ds.Tables(0).Rows(i)("GSTIN"))
 
-                    .Col = 5
+                    .Col = ColState
                     .Text = CStr(ds.Tables(0).Rows(i)("StateName"))
-                    .Col = 6
+                    .Col = COLItem
                     .Text = Trim(ds.Tables(0).Rows(i)("ItemName"))
 
-                    .Col = 7
+                    .Col = ColHsn
                     .Text = Trim(ds.Tables(0).Rows(i)("PHSNCode"))
 
-                    .Col = 8
+                    .Col = Colqty
                     ' Quantity and GSTPer are written through Val, so a non-numeric value shows as
                     ' 0. The other cells keep the text as returned.
                     .Text = Val(ds.Tables(0).Rows(i)("Quantity"))
 
-                    .Col = 9
+                    .Col = ColUom
                     .Text = Trim(ds.Tables(0).Rows(i)("UOM"))
 
                     .Col = ColTax
@@ -426,7 +426,7 @@ Partial Public Class FormInvReportBillWise
                     .Col = ColigstAmt
                     .Text = Trim(ds.Tables(0).Rows(i)("IGSTAmt"))
 
-                    .Col = 16
+                    .Col = ColSgstAmt
                     .Text = Trim(ds.Tables(0).Rows(i)("SGSTAmt"))
 
                     .Col = ColCgstAmt

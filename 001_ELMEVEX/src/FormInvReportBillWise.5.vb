@@ -346,7 +346,7 @@ Partial Public Class FormInvReportBillWise
                 Paramlst.Add(param2)
                 Paramlst.Add(param3)
                 Paramlst.Add(param4)
-                frm.ReportViewer1.LocalReport.ReportPath = CStr(reportpath)
+                frm.ReportViewer1.LocalReport.ReportPath = reportpath
                 frm.ReportViewer1.LocalReport.DataSources.Add(New Microsoft.Reporting.WinForms.ReportDataSource("InvoicewiseReport", ds.Tables(0))) 'Change DS to the RDLC DataSet name
                 frm.ShowInTaskbar = True
                 frm.ReportViewer1.LocalReport.SetParameters(Paramlst)
@@ -520,8 +520,8 @@ Partial Public Class FormInvReportBillWise
             Select Case .ActiveCol
 
                 ' Only column 1 reacts, and it carries the sales bill id in its CellTag.
-                Case 1
-                    .Col = 1
+                Case ColBillNo
+                    .Col = ColBillNo
                     ' Salesbillid is assigned before the bill form is created, and it is assigned
                     ' even when the id is 0.
                     Salesbillid = Val(.CellTag)

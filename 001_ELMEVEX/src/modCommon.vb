@@ -210,11 +210,11 @@ Public Module modCommon
     ''' HasChildren tests child controls. When there are none, the result is Nothing without looking
     ''' at MdiChildren.
     ''' </summary>
-    Public Function FindForm(ByVal frmName As String, ByVal rent As Form) As Form
+    Public Function FindForm(ByVal frmName As String, ByVal frmParent As Form) As Form
         Dim frm As Form
         Dim frmChld As Form = Nothing
-        If rent.HasChildren Then
-            For Each frm In rent.MdiChildren
+        If frmParent.HasChildren Then
+            For Each frm In frmParent.MdiChildren
                 ' The loop does not stop at a match, so when several children share frmName the
                 ' last one in MdiChildren is returned.
                 If frm.Name = frmName Then
@@ -492,11 +492,9 @@ Public Module modCommon
         ' UpdateCM_Template also uses this to run a statement and reads only whether an Error table
         ' came back.
         Dim str As String
-        Dim ds As New DataSet
         Dim wService As New WovenService()
         str = wService.ExecuteQuery(Qry).OuterXml
-        ds = GetDataSet(str)
-        Return ds
+        Return GetDataSet(str)
     End Function
 
     '*****************************************************************
@@ -1478,7 +1476,7 @@ Public Module modCommon
     '**************************************
     Public Sub GridColumnPict(ByVal grdDetails As Object, ByVal lngColName As Long)
         ' A new MdiMain is created only to read image 0 of its imgIcon list; it is never shown.
-        Dim z As New MdiMain
+        Dim objMdiMain As New MdiMain
         BlockGrid(grdDetails, False)
         With grdDetails
             Dim strColName As String
@@ -1491,7 +1489,7 @@ Public Module modCommon
             .Col = lngColName
             strColName = Trim(.Text)
             .CellType = CellTypeConstants.CellTypeButton
-            .TypeButtonPicture = z.imgIcon.Images(0)
+            .TypeButtonPicture = objMdiMain.imgIcon.Images(0)
             .TypeButtonText = Trim(strColName)
             .TypeButtonAlign = 2
             .typebuttoncolor = System.Drawing.ColorTranslator.FromOle(RGB(224, 224, 224))
