@@ -408,9 +408,8 @@ Partial Public Class clsGblSearch
                 ELMEVEX_CRMQuotation__.pincode = Trim(HelpDT.Rows(0)("PINCODE"))
                 ELMEVEX_CRMQuotation__.City = Trim(HelpDT.Rows(0)("CITY"))
                 ELMEVEX_CRMQuotation__.sTATEID = Val(HelpDT.Rows(0)("STATE_ID"))
-                ' CLng is stricter than Val. "33" gives 33, but an empty or non-numeric STATE_CODE
-                ' throws, and the structure comes back empty with Ret False.
-                ELMEVEX_CRMQuotation__.sTATE_cODE = CLng(Trim(HelpDT.Rows(0)("STATE_CODE")))
+                ' Val reads an empty or non-numeric STATE_CODE as 0, as STATE_ID above.
+                ELMEVEX_CRMQuotation__.sTATE_cODE = Val(HelpDT.Rows(0)("STATE_CODE"))
                 ELMEVEX_CRMQuotation__.sTATE_NAME = Trim(HelpDT.Rows(0)("STATE_NAME"))
                 ELMEVEX_CRMQuotation__.Country = Trim(HelpDT.Rows(0)("COUNTRY"))
                 ELMEVEX_CRMQuotation__.Emaild = Trim(HelpDT.Rows(0)("EMAIL_ID"))

@@ -73,13 +73,12 @@ Partial Public Class clsGblSearch
                 ' and text with no leading digits gives 0.
                 TrimPurchaseReturnHelp.Trim_Return_Id = VB.Val(HelpDT.Rows(0).Item("Trim_Return_Id"))
                 TrimPurchaseReturnHelp.Trim_Return_No = VB.Val(HelpDT.Rows(0).Item("Trim_Return_No"))
-                ' The dd/mm/yyyy text is turned into a Date on assignment using the current
-                ' culture, so the result depends on the machine's date settings.
-                TrimPurchaseReturnHelp.Trim_Return_Date = VB.Trim(HelpDT.Rows(0).Item("Trim_Return_Date"))
+                ' The dd/mm/yyyy text is read as day, month, year whatever the machine's culture.
+                TrimPurchaseReturnHelp.Trim_Return_Date = Date.ParseExact(VB.Trim(HelpDT.Rows(0).Item("Trim_Return_Date")), "dd/MM/yyyy", System.Globalization.CultureInfo.InvariantCulture)
                 TrimPurchaseReturnHelp.Trim_Gr_Id = VB.Val(HelpDT.Rows(0).Item("Trim_Gr_Id"))
                 TrimPurchaseReturnHelp.Trim_Dc_No = VB.Trim(HelpDT.Rows(0).Item("Trim_Dc_No").ToString)
                 TrimPurchaseReturnHelp.Trim_Gr_No = VB.Val(HelpDT.Rows(0).Item("Trim_Gr_No"))
-                TrimPurchaseReturnHelp.Trim_Gr_Date = VB.Trim(HelpDT.Rows(0).Item("Trim_Gr_Date"))
+                TrimPurchaseReturnHelp.Trim_Gr_Date = Date.ParseExact(VB.Trim(HelpDT.Rows(0).Item("Trim_Gr_Date")), "dd/MM/yyyy", System.Globalization.CultureInfo.InvariantCulture)
                 TrimPurchaseReturnHelp.AccId = VB.Val(HelpDT.Rows(0).Item("AccId"))
                 TrimPurchaseReturnHelp.AccName = VB.Trim(HelpDT.Rows(0).Item("AccName"))
             Else
@@ -148,9 +147,9 @@ Partial Public Class clsGblSearch
                 QCPassNo_Help.FinFabric_QC_No = VB.Val(HelpDT.Rows(0).Item(1))
                 QCPassNo_Help.FinFabric_Gr_Id = VB.Val(HelpDT.Rows(0).Item(2))
                 QCPassNo_Help.FinFabric_Gr_No = VB.Val(HelpDT.Rows(0).Item(3))
-                QCPassNo_Help.FinFabric_Gr_Date = VB.Trim(HelpDT.Rows(0).Item(4))
+                QCPassNo_Help.FinFabric_Gr_Date = Date.ParseExact(VB.Trim(HelpDT.Rows(0).Item(4)), "dd/MM/yyyy", System.Globalization.CultureInfo.InvariantCulture)
                 QCPassNo_Help.FinFabric_Dc_No = VB.Trim(HelpDT.Rows(0).Item(5).ToString)
-                QCPassNo_Help.FinFabric_Dc_Date = VB.Trim(HelpDT.Rows(0).Item(6))
+                QCPassNo_Help.FinFabric_Dc_Date = Date.ParseExact(VB.Trim(HelpDT.Rows(0).Item(6)), "dd/MM/yyyy", System.Globalization.CultureInfo.InvariantCulture)
 
             Else
                 QCPassNo_Help.Ret = False
@@ -225,9 +224,9 @@ Partial Public Class clsGblSearch
                 TrimQCPassNo_Help.Trim_QC_No = VB.Val(HelpDT.Rows(0).Item(1))
                 TrimQCPassNo_Help.Trim_Gr_Id = VB.Val(HelpDT.Rows(0).Item(2))
                 TrimQCPassNo_Help.Trim_Gr_No = VB.Val(HelpDT.Rows(0).Item(3))
-                TrimQCPassNo_Help.Trim_Gr_Date = VB.Trim(HelpDT.Rows(0).Item(4))
+                TrimQCPassNo_Help.Trim_Gr_Date = Date.ParseExact(VB.Trim(HelpDT.Rows(0).Item(4)), "dd/MM/yyyy", System.Globalization.CultureInfo.InvariantCulture)
                 TrimQCPassNo_Help.Trim_Dc_No = VB.Trim(HelpDT.Rows(0).Item(5).ToString)
-                TrimQCPassNo_Help.Trim_Dc_Date = VB.Trim(HelpDT.Rows(0).Item(6))
+                TrimQCPassNo_Help.Trim_Dc_Date = Date.ParseExact(VB.Trim(HelpDT.Rows(0).Item(6)), "dd/MM/yyyy", System.Globalization.CultureInfo.InvariantCulture)
                 ' AccId goes through Trim as text before it is stored in a Long. A non-numeric
                 ' value throws and ends in the message box.
                 TrimQCPassNo_Help.AccId = VB.Trim(HelpDT.Rows(0).Item(7))
