@@ -116,14 +116,24 @@ Partial Public Class FormEInvoiceLogDetail
     End Sub
     ''' <summary>
     ''' Builds a SQL fragment where each clause starts with " and", so it can be appended to an
-    ''' existing WHERE. Only "EInvoiceLogDetail" adds clauses. Any other name returns an empty
-    ''' string.
+    ''' existing WHERE. "All" and "PendingDC" (the delivery note report) and "EInvoiceLogDetail"
+    ''' add clauses. Any other name returns an empty string.
     ''' </summary>
     Private Function Condition(ByVal RptName As String) As String
         ' StrCond is a form field, so it is cleared on every call to stop filters from an earlier
         ' call piling up.
         StrCond = ""
         Select Case RptName
+            Case "All", "PendingDC"
+                If Val(TextBoxCustomer.Tag) <> 0 Then StrCond = " and DCH.Customer_Id = " & Val(TextBoxCustomer.Tag)
+                If Val(txtBranchName.Tag) <> 0 Then StrCond = StrCond & " and DCH.CBranch_Id = " & Val(txtBranchName.Tag)
+                StrCond = StrCond & " and DCH.Type = '" & Trim(CommonMessages.ReportType) & "'"
+                If ComboBoxDateType.SelectedIndex = 1 Then
+                    StrCond = StrCond & " and  Delivery_Chellan_Date = '" & DtToYMD(DateTimePickerFromDate.Value) & "'"
+                Else
+                    StrCond = StrCond & " and  Delivery_Chellan_Date between '" & DtToYMD(DateTimePickerFromDate.Value) & "' and '" & DtToYMD(DateTimePickerToDate.Value) & "'"
+                End If
+                If RptName = "PendingDC" Then StrCond = StrCond & " and DCH.Delivery_Chellan_Id in (select Delivery_Chellan_Id from ELMEVEX_Delivery_Chellan_Detail where Invoice_Raised = 'N')"
 
             Case "EInvoiceLogDetail"
 

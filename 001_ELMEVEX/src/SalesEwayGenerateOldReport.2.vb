@@ -19,12 +19,11 @@ Partial Public Class SalesEwayGenerateoldReport
 
     ''' <summary>
     ''' Handles button clicks in the bills grid. A click in the ColEinv column makes an
-    ''' e-invoice for every ticked row. A click in the COL_EWBGEN column makes an e-way bill for
+    ''' e-invoice for every ticked row. A click in the ColEwayNo column makes an e-way bill for
     ''' every ticked row. Each row runs inside its own Try, so a failed row shows a message and the
     ''' loop goes on to the next row.
     ''' </summary>
     Private Sub AxfpSpread4_ButtonClicked(ByVal sender As Object, ByVal e As AxFPSpreadADO._DSpreadEvents_ButtonClickedEvent)
-        Dim COL_EWBGEN As Object
         Dim Col As Long
         Dim Row As Long
         Dim I As Integer
@@ -481,7 +480,7 @@ Partial Public Class SalesEwayGenerateoldReport
                             End If
                         End Try
                     Next
-                Case COL_EWBGEN
+                Case ColEwayNo
                     For I = 1 To AxfpSpread4.MaxRows
                         ' This Try also covers the token request, so a failed token shows a
                         ' message and skips only this row.
