@@ -344,21 +344,22 @@ Partial Public Class FormProformaInvoice
             strSQL = "Select User_Id,User_Code,User_Name,Password from Elmevex_User_Mst where Credit_Access='Y' "
             strUserDs = oBookingsvr.ExecuteQuery(strSQL.ToString).OuterXml
             UserDs = GetDataSet(strUserDs, "")
-            UserCode = "'" & UserDs.Tables(0).Rows(0).Item("User_Code") & "'"
+            UserCode = UserDs.Tables(0).Rows(0).Item("User_Code")
             oParmUserCode.ParameterName = "@UserCode"
             oParmUserCode.DbType = WovenServ.DbType.String
             oParmUserCode.Value = UserCode
 
-            password = "'" & Replace(Trim(TextBoxUserPsw.Text), "'", "''") & "'"
+            password = Trim(TextBoxUserPsw.Text)
             oParmStatus.ParameterName = "@Password"
             oParmStatus.DbType = WovenServ.DbType.String
             oParmStatus.Value = password
 
 
             strQuery = "Select User_Id,User_Code,Password,Credit_Password from ELMEVEX_USER_MST " _
-                    & "where User_Code =" & UserCode & " And Credit_Password=" & password & ""
-            Dim strDs2 As String = oBookingsvr.ExecuteQuery(strQuery).OuterXml
+                    & "where User_Code =@UserCode And Credit_Password=@Password"
+            Dim strDs2 As String = oBookingsvr.FillDatasetFromQuery(strQuery, {oParmUserCode, oParmStatus}).OuterXml
             Dim credit As DataSet = GetDataSet(strDs2, "")
+            If credit.Tables.Contains("Error") Then Throw New Exception(credit.Tables("Error").Rows(0)("Message").ToString)
             If credit.Tables.Count = 1 Then
                 Return False
             Else

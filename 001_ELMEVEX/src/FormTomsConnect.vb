@@ -146,14 +146,18 @@ Public Class FormTomsConnect
             Dim UserPass As String
             Dim Imeno1 As String
             Dim Imeno2 As String
-
+            If Val(txtCode.Tag) = 0 Then
+                MsgBox("Please Select the USer", MsgBoxStyle.Critical, Me.Text)
+                txtCode.Focus()
+                Exit Function
+            End If
 
             ' Values are trimmed before sending. A box holding only spaces is sent as an empty
             ' string.
             UserPass = Trim(txtdeviceid.Text)
             Imeno1 = Trim(txtImeno1.Text)
             Imeno2 = Trim(txtImeno2.Text)
-            ' The user id comes from txtCode.Tag via Val, so a cleared Tag sends 0.
+            ' The user id comes from txtCode.Tag via Val; a cleared Tag stops at the check above.
             Response = .UserDeviceIdUpdate(Val(txtCode.Tag), Trim(UserPass), Trim(Imeno1), Trim(Imeno2))
             ' For a String, "= Nothing" is also True for "". So both a null and an empty response
             ' count as success, and any other text is treated as failure, shown in a message, with a

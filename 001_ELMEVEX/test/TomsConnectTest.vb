@@ -44,5 +44,22 @@ Public Class TomsConnectTest
         frmLogin.FMain.Dispose()
     End Sub
 
+    <Test>
+    Public Sub UpdateWithNoUserFoundIsRefused()
+        ClientSession.InMessageLoop(AddressOf NoUserJob)
+    End Sub
+
+    Private Shared Sub NoUserJob()
+        LogIn()
+        frmLogin.FMain.MnuUpdateDeviceid.PerformClick()
+        Dim Form = frmLogin.FMain.MdiChildren.OfType(Of FormTomsConnect).Single()
+        Form.txtCode.Text = "admin" : Form.txtdeviceid.Text = "DEV-1" : Form.txtImeno1.Text = "356938035643809"
+        Answering(Sub() Form.cmdChange.PerformClick())
+        Assert.That(Messages, [Is].EqualTo("Please Select the USer;"), "the code typed but not looked up: no user chosen")
+        Assert.That(Form.txtdeviceid.Text, [Is].EqualTo("DEV-1"), "kept to be sent once a user is found")
+        Form.Dispose()
+        frmLogin.FMain.Dispose()
+    End Sub
+
 End Class
 End Namespace
