@@ -10,9 +10,9 @@ Imports ELMEVEX.WovenServ
 
 Namespace ELMEVEX
 ''' <summary>
-''' Form that prints every sales invoice whose id lies between the two chosen bills, each in the
-''' number of copies entered. Print settings are read once on Load for the current company and
-''' branch and kept in the fields below while the form is open.
+''' Form that prints every sales invoice of the company, not cancelled, whose id lies between
+''' the two chosen bills, each in the number of copies entered. Print settings are read once on
+''' Load for the current company and branch and kept in the fields below while the form is open.
 ''' </summary>
 Public Class FormSalesBillPrint
 
@@ -126,14 +126,13 @@ Public Class FormSalesBillPrint
         Try
             Dim ds As New DataSet
             Dim Ws As New WovenService
-            ' The range is filtered by Sales_Bill_Id alone. The company, fiscal year and
-            ' cancellation conditions apply only when a bill is picked in SalesBill_Help, so every
-            ' header row whose id lies in between is printed.
+            ' The range keeps the company and cancellation conditions of SalesBill_Help, so a
+            ' cancelled bill or another company's bill whose id lies in between is not printed.
             Dim SqlStr As String = "" & _
-                        "  select Sales_Bill_Id from ELMEVEX_SALES_BILL_HEADER where Sales_Bill_Id between " & Val(FromBillID) & " and " & Val(ToBillID) & ""
+                        "  select Sales_Bill_Id from ELMEVEX_SALES_BILL_HEADER where Sales_Bill_Id between " & Val(FromBillID) & " and " & Val(ToBillID) & " and Company_Id=@Company_Id and Cancellation='N'"
             SqlStr = SqlStr.ToString
             Dim InvXML As String
-            InvXML = Ws.ExecuteQuery(Trim(SqlStr)).OuterXml
+            InvXML = Ws.FillDatasetFromQuery(Trim(SqlStr), {New SqlParameter With {.ParameterName = "@Company_Id", .DbType = DbType.Int64, .Value = Val(gblCompDet.CompanyId)}}).OuterXml
             ds = GetDataSet(InvXML)
             If ds.Tables.Count > 0 Then
                 Dim i As Integer

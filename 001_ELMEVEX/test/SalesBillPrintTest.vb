@@ -45,5 +45,40 @@ Public Class SalesBillPrintTest
             End Sub)
     End Sub
 
+    ''' <summary>Three bills of the company and one of another company stored one after another; the second, cancelled on the
+    ''' Sales Bill Cancel screen, and the other company's bill are not printed from the first bill to the last.</summary>
+    <Test>
+    Public Sub CancelledAndOtherCompanyBillsBetweenNotPrinted()
+        ClientSession.InMessageLoop(
+            Sub()
+                Dim N = CStr(Now.Ticks)
+                Dim First = DCReportBillWiseTest.Bill(N, 0), Cancelled = DCReportBillWiseTest.Bill(N & "C", 0)
+                Rows("update ELMEVEX_Sales_Bill_Header set Company_Id=2 where Sales_Bill_Id=" & DCReportBillWiseTest.Bill(N & "O", 0) & " returning Sales_Bill_Id")
+                Dim Last = DCReportBillWiseTest.Bill(N & "L", 0)
+                Rows("insert into CurrencyMaster (CurrencyId,CurrencyCode,Currency,Active,BaseCurrency,EXCHANGE_RATE,CURRENCY_DECIMAL) select isnull(max(CurrencyId),0)+1,'INR','Rupee',1,'Y',1,'Paise' from CurrencyMaster" &
+                     " having not exists (select 1 from CurrencyMaster where BaseCurrency='Y' and Active=1) returning CurrencyId")
+                LogIn()
+                Dim Cancel = SalesBillCancelTest.Listed(Of FormSalesBillCancellation)(frmLogin.FMain.MenuItemInvoiceCancellation, Today)
+                ClickToolbar(Cancel, "Help")
+                SalesBillCancelTest.BillRow(Cancel, Cancelled).Cells("Select").Value = True
+                ClickToolbar(Cancel, "Save")
+                Assert.That(Messages, [Is].EqualTo("Do you want to cancel the selected Invoice(s) ?;Record Cancelled;"))
+                Cancel.Dispose()
+                Answering(AddressOf frmLogin.FMain.MnuItemSalesPrint.PerformClick)
+                Dim Form = frmLogin.FMain.MdiChildren.OfType(Of FormSalesBillPrint).Single()
+                Form.Controls.Find("TextBoxFromBillNo", True).First().Tag = First
+                Form.Controls.Find("TextBoxToBillNo", True).First().Tag = Last
+                Form.Controls.Find("TextBoxNoOfCopies", True).First().Text = "1"
+                Dim Folder = IO.Path.Combine(IO.Path.GetTempPath(), "elmevex-print")
+                Dim Before = If(IO.Directory.Exists(Folder), IO.Directory.GetFiles(Folder), New String() {})
+                DCReportBillWiseTest.Press(Form, "ButtonShowReport")
+                Dim Printed = IO.Directory.GetFiles(Folder).Except(Before).Select(Function(f) IO.File.ReadAllText(f)).ToArray()
+                Assert.That(Messages & Printed.Length & String.Join("", Printed), Does.StartWith(Global_StrPrintMessage & ";2%PDF").And.Contain("pono = PO" & N & " /").And.Contain("pono = PO" & N & "L /"), "the first and the last bill alone")
+                IO.File.Delete(CryXmlPath & "\SalesBillPrint.xml")
+                Form.Dispose()
+                frmLogin.FMain.Dispose()
+            End Sub)
+    End Sub
+
 End Class
 End Namespace
