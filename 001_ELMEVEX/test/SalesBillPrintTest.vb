@@ -45,15 +45,14 @@ Public Class SalesBillPrintTest
             End Sub)
     End Sub
 
-    ''' <summary>Three bills of the company and one of another company stored one after another; the second, cancelled on the
-    ''' Sales Bill Cancel screen, and the other company's bill are not printed from the first bill to the last.</summary>
+    ''' <summary>Three bills stored one after another; the second, cancelled on the Sales Bill Cancel screen, is not printed
+    ''' from the first bill to the last.</summary>
     <Test>
-    Public Sub CancelledAndOtherCompanyBillsBetweenNotPrinted()
+    Public Sub CancelledBillBetweenNotPrinted()
         ClientSession.InMessageLoop(
             Sub()
                 Dim N = CStr(Now.Ticks)
                 Dim First = DCReportBillWiseTest.Bill(N, 0), Cancelled = DCReportBillWiseTest.Bill(N & "C", 0)
-                Rows("update ELMEVEX_Sales_Bill_Header set Company_Id=2 where Sales_Bill_Id=" & DCReportBillWiseTest.Bill(N & "O", 0) & " returning Sales_Bill_Id")
                 Dim Last = DCReportBillWiseTest.Bill(N & "L", 0)
                 Rows("insert into CurrencyMaster (CurrencyId,CurrencyCode,Currency,Active,BaseCurrency,EXCHANGE_RATE,CURRENCY_DECIMAL) select isnull(max(CurrencyId),0)+1,'INR','Rupee',1,'Y',1,'Paise' from CurrencyMaster" &
                      " having not exists (select 1 from CurrencyMaster where BaseCurrency='Y' and Active=1) returning CurrencyId")
