@@ -151,9 +151,9 @@ Partial Public Class clsGblSearch
 		Dim objWRp As New WovenServ.WovenService
 
 		objWRp.ExecuteQuery(" " & _
-					" IF EXISTS   (SELECT name FROM sysObjects  WHERE name = 'Tempquotationhelp') " & _
+					" IF EXISTS   (SELECT name FROM sysObjects  WHERE name = 'Tempquotationhelp" & gblUserId & "') " & _
 					"begin " & _
-					" Drop table Tempquotationhelp " & _
+					" Drop table Tempquotationhelp" & gblUserId & " " & _
 					"end " & _
 					"select distinct qh.quotation_id as quotation_id,qh.quotation_no as quotation_no,convert(char(10),qh.quotation_date,103) as quotation_date," & _
 						"qh.customer_id as customer_id,cm.customer_code as customer_code, cm.customer_name as customer_name,brl.branch_id as branch_id," & _
@@ -162,14 +162,14 @@ Partial Public Class clsGblSearch
 						"qh.approve, convert(varchar(10),qh.approvedate,103) as approvedate,qh.approve_by,qh.bank_id as bank_id,isnull(bm.customer_name,'') as bank_name," & _
 						"otherchargers,otherchargersaed,exciseamt,discount_amount,quotype,isnull(tbm.branch_id,0) as Cbranch_id ,isnull(tbm.branch_name,'') as cusbranchname,qh.department,isnull(crmquoid,0) as crmquoid ," & _
 						"isnull(cq.quotation_no,0) as crmquotation_no, qh.roundoff as roundoff,isnull(roundoffamt,0) as roundoffamt, " & _
-						"contactperson,contactno,comcontactperson,comcontactno,isnull(billdisc,0)  as billdisc,qh.igstapplicable,isnull(cm.RegisterType,'') as RegisterType into Tempquotationhelp " & _
+						"contactperson,contactno,comcontactperson,comcontactno,isnull(billdisc,0)  as billdisc,qh.igstapplicable,isnull(cm.RegisterType,'') as RegisterType into Tempquotationhelp" & gblUserId & " " & _
 					"from elmevex_quotation_header as qh  left outer join elmevex_user_mst as tum on (qh.salesman_id=tum.user_id)  left outer join elmevex_customer_mst as bm on (qh.bank_id=bm.customer_id ) left outer join tbl_customerlog_dtl as cl on(qh.customer_id =cl.customer_id) left outer join elmevex_branch_mst as tbm on (tbm.branch_id = qh.cusbranchid) left outer join elmevex_user_mst as um on cl.userid = um.user_id   left outer join elmevex_customer_mst as cm on (cm.customer_id = qh.customer_id) left outer join elmevex_crm_quotation_header as cq on (qh.crmquoid = cq.quotation_id) " & _
 						" ,elmevex_company_branch as brl, " & _
 						" currencymaster as cu  where  qh.customer_id=cm.customer_id " & _
 						" and qh.currencyid=cu.currencyid and qh.branch_id=brl.branch_id " & StrCond & _
 					 "Order by qh.Quotation_Id Desc")
 
-		HelpQry = "Select * from Tempquotationhelp"
+		HelpQry = "Select * from Tempquotationhelp" & gblUserId
 		Dim objFrh As New frmHelp
 		If objFrh.PopulateControls(1, "Quotation Help", 1, Trim(StrDefText), True) = True Then objFrh.ShowDialog()
 		objFrh.Dispose()
