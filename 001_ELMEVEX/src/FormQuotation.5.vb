@@ -73,7 +73,11 @@ Partial Public Class FormQuotation
         paramMain.ParameterName = "@Quotation_Id"
         paramMain.DbType = WovenServ.DbType.Int64
         paramMain.Value = QuoteId
-        ' Each procedure call gets a new one-element array around the same quotation id parameter.
+        para1.ParameterName = "@branch_id"
+        para1.DbType = WovenServ.DbType.Int64
+        para1.Value = Val(TextBoxBranch.Tag)
+        ' Each procedure call gets a new one-element array around the same quotation id parameter, the
+        ' greeting's around the branch's.
         para = {paramMain}
         xmlResult = service.FillDatasetFromProcedure("USP_Quotation_Print_Img", para).OuterXml
         DS = GetDataSet(xmlResult, "")
@@ -397,7 +401,7 @@ Partial Public Class FormQuotation
                 End Try
             End If
         End If
-
+        Get_Image_Path_Report = PdfFileName
     End Function
 End Class
 End Namespace
