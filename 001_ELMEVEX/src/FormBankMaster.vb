@@ -294,9 +294,10 @@ Public Class FormBankMaster
 
     Private Sub TextboxBankName_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles TextboxBankName.KeyUp
         If Trim(TextboxBankName.Text) = "" Then
-            ' Blanking the name, or leaving only spaces, also drops the loaded id, so a later save
-            ' is not tied to the old record.
-            TextboxBankName.Text = "" : TextboxBankName.Tag = ""
+            ' Blanking the name, or leaving only spaces, empties the box. An edit keeps the loaded
+            ' id (Edit refuses a search, so no other record can be loaded), so retyping the name
+            ' still saves to that record.
+            TextboxBankName.Text = "" : If OpType <> "Edit" Then TextboxBankName.Tag = ""
         End If
     End Sub
 

@@ -82,5 +82,36 @@ Public Class BankMasterTest
         Bank.Dispose()
     End Sub
 
+    <Test>
+    Public Sub EditAfterRetypingTheNameKeepsTheBank()
+        ClientSession.InMessageLoop(AddressOf RetypeJob)
+    End Sub
+
+    Private Shared Sub RetypeJob()
+        gblUserId = 1 : gblCompId = 1 : gblCompDet.CompanyId = 1 : gblBranchId = 1
+        Dim Shortcuts As New FrmDisplayShortcuts
+        Shortcuts.DisplayData("MenuItemBank")
+        Dim Bank = Application.OpenForms.OfType(Of FormBankMaster)().Single()
+        Dim Name = "Retyped Bank " & DateTime.Now.Ticks
+        Dim NameBox = Box(Bank, "TextboxBankName")
+        Click(Bank, "Add")
+        NameBox.Text = Name
+        Assert.That(Click(Bank, "Save"), Does.Contain("Record Saved"))
+        NameBox.Text = Name
+        Click(Bank, "Help")
+        Dim Id = Val(NameBox.Tag)
+
+        Click(Bank, "Edit")
+        NameBox.Text = ""
+        GetType(Control).GetMethod("OnKeyUp", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(NameBox, {New KeyEventArgs(Keys.Back)})
+        NameBox.Text = Name
+        Box(Bank, "TextBoxCity").Text = "Salem"
+        Assert.That(Click(Bank, "Save"), Does.Contain("Record Saved"))
+        NameBox.Text = Name
+        Click(Bank, "Help")
+        Assert.That(Val(NameBox.Tag) & "|" & Box(Bank, "TextBoxCity").Text, [Is].EqualTo(Id & "|Salem"), "the edit updated the loaded bank")
+        Bank.Dispose()
+    End Sub
+
 End Class
 End Namespace
