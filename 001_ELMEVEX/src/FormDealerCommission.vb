@@ -332,8 +332,8 @@ Partial Public Class FormDealerCommission
                 Enable_Disable_Controls(True)
                 txtCode.Enabled = False
                 ToolbarWhenAdd(tbrGeneral)
-                ' With OpType set to Edit, common() empties every target box and then enables only
-                ' the boxes of the checked period.
+                ' common() keeps the loaded targets and enables only the boxes of the checked
+                ' period.
                 common()
             Case "Delete"
                 ' Answering No leaves OpType and the fields unchanged.
@@ -523,9 +523,9 @@ Partial Public Class FormDealerCommission
     ''' cleared and the checked button, so it runs twice, with the same result.
     ''' </summary>
     Private Sub common()
-        ' Without an active operation the target boxes are only disabled, so values shown from a
-        ' loaded record stay visible.
-        If OpType = "" Then
+        ' Outside New the target boxes are only disabled, so values shown from a loaded record
+        ' stay visible, and stay to be saved when Edit opens them.
+        If OpType <> "New" Then
             QuartFirst.Enabled = False
             QuartSecond.Enabled = False
             QuartThird.Enabled = False

@@ -62,5 +62,40 @@ Public Class DealerCommissionTest
         frmLogin.FMain.Dispose()
     End Sub
 
+    <Test>
+    Public Sub EditKeepsTheLoadedTargets()
+        ClientSession.InMessageLoop(AddressOf EditJob)
+    End Sub
+
+    Private Shared Sub EditJob()
+        LogIn()
+        Dim Name = "Edited Dealer " & Now.Ticks
+        Dim DealerId = Rows("insert into ELMEVEX_CUSTOMER_MST (Customer_Id,Customer_Name,Type,Active,Common) select coalesce(max(Customer_Id),0)+1,'" & Name & "','Dealer','Y','1' from ELMEVEX_CUSTOMER_MST returning Customer_Id")
+        frmLogin.FMain.MenuItemDealerCommission.PerformClick()
+        Dim Form = frmLogin.FMain.MdiChildren.OfType(Of FormDealerCommission).Single()
+        Dim Find As Func(Of String, Control) = Function(n) Form.Controls.Find(n, True).First()
+        ClickToolbar(Form, "Add")
+        Find("txtSalesMan").Text = Name
+        Answering(Sub() GetType(Control).GetMethod("OnKeyDown", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(Find("txtSalesMan"), {New KeyEventArgs(Keys.F2)}))
+        CType(Find("Yearly"), ComboBox).SelectedItem = "2026"
+        CType(Find("RadioButtonHalfYearly"), RadioButton).Checked = True
+        Find("HalfYearlyFirst").Text = "400000" : Find("HalfYearlySecond").Text = "600000" : Find("CommPercent").Text = "2"
+        ClickToolbar(Form, "Save")
+        Find("txtSalesMan").Text = Name
+        ClickToolbar(Form, "Help")
+
+        ClickToolbar(Form, "Edit")
+        Find("CommPercent").Text = "3"
+        ClickToolbar(Form, "Save")
+        Assert.That(Messages, [Is].EqualTo("Record Saved;"))
+        Assert.That(Rows("select COMMISSION_BY,COMMISSION_PERCENTAGE,HALF_TARGET_ONE,HALF_TARGET_TWO from ELMEVEX_SalesManComm_MST where SALES_MAN_ID=" & DealerId),
+                    Does.Match("^HalfYearly,3(\.0+)?,400000,600000$"), "the edit kept the targets it did not change")
+
+        Rows("delete from ELMEVEX_SalesManComm_MST where SALES_MAN_ID=" & DealerId)
+        Rows("delete from ELMEVEX_CUSTOMER_MST where Customer_Id=" & DealerId)
+        Form.Dispose()
+        frmLogin.FMain.Dispose()
+    End Sub
+
 End Class
 End Namespace
