@@ -227,6 +227,7 @@ Module Common
         Try
             Using ms As New MemoryStream(imgbytes, 0, imgbytes.Length)
                 ms.Write(imgbytes, 0, imgbytes.Length)
+                ms.Position = 0
                 ReturnImg = Image.FromStream(ms, True)
             End Using
         Catch ex As Exception
