@@ -341,12 +341,13 @@ Public Class FormCurrencyMaster
         End If
     End Sub
     ''' <summary>
-    ''' Emptying the box also clears the id. Otherwise a later save would still carry the previous
-    ''' record's id.
+    ''' Emptying the box also clears the id, so a later save does not carry the previous record's
+    ''' id. An edit keeps the loaded id (Edit refuses a search, so no other record can be loaded),
+    ''' so retyping the name still saves to that record.
     ''' </summary>
     Private Sub TextboxDescription_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtcurrency.KeyUp
         If Trim(txtcurrency.Text) = "" Then
-            txtcurrency.Tag = ""
+            If OpType <> "Edit" Then txtcurrency.Tag = ""
         End If
     End Sub
     ''' <summary>

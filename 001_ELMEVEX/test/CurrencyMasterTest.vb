@@ -83,10 +83,13 @@ Public Class CurrencyMasterTest
         Assert.That(Click(Screen, "Save"), [Is].EqualTo("Same Description Already Exists;"))
         Click(Screen, "Mode")
 
-        ' Edit the symbol; Search shows the new one.
+        ' Edit the symbol, after erasing the name (its key-up) and retyping it; Search shows the new one, same id.
         Click(Screen, "Help", Name)
         Dim Id As Long = Val(Box(Screen, "txtcurrency").Tag)
         Click(Screen, "Edit")
+        Box(Screen, "txtcurrency").Text = ""
+        GetType(Control).GetMethod("OnKeyUp", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(Box(Screen, "txtcurrency"), {New KeyEventArgs(Keys.Back)})
+        Box(Screen, "txtcurrency").Text = Name
         Box(Screen, "txtSymbol").Text = "CR$"
         Assert.That(Click(Screen, "Save"), [Is].EqualTo("Record Saved;"))
         Click(Screen, "Help", Name)
