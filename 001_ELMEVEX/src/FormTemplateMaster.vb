@@ -258,12 +258,14 @@ Public Class FormTemplateMaster
     End Sub
 
     ''' <summary>
-    ''' Clearing the name also drops the loaded id, so a later save is treated as TemplateId 0.
+    ''' Clearing the name also drops the loaded id, so a later save is treated as TemplateId 0. An
+    ''' edit keeps the loaded id (Edit refuses a search, so no other template can be loaded), so
+    ''' retyping the name still saves to that template.
     ''' </summary>
     Private Sub TextBoxDescription_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles TxtTemplate.KeyUp
         If Trim(TxtTemplate.Text) = "" Then
             TxtTemplate.Text = ""
-            TxtTemplate.Tag = ""
+            If OpType <> "Edit" Then TxtTemplate.Tag = ""
         End If
     End Sub
 

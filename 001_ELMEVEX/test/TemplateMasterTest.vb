@@ -93,7 +93,10 @@ Public Class TemplateMasterTest
         Assert.That(Box(Form, "RichTemplate").Text, [Is].EqualTo("Dear Sir," & vbCrLf & "Your bill is overdue."))
         Assert.That(CType(Box(Form, "ChkZeroSales"), CheckBox).Checked, [Is].True)
 
+        ' Rename it by erasing the name (its key-up) and typing the new one: the loaded template is updated.
         Click(Form, "Edit")
+        Box(Form, "TxtTemplate").Text = ""
+        GetType(Control).GetMethod("OnKeyUp", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(Box(Form, "TxtTemplate"), {New KeyEventArgs(Keys.Back)})
         Box(Form, "TxtTemplate").Text = Pick & " Edited"
         CType(Box(Form, "ChkZeroSales"), CheckBox).Checked = False
         Assert.That(Click(Form, "Save"), [Is].EqualTo("Record Saved;"))
