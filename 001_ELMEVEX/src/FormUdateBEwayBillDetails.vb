@@ -462,6 +462,7 @@ Public Class FormUdateBEwayBillDetails
         End If
         Dim jsonstring As String = UpdateBody
 
+        Try
         Dim WovenServiceObj As New WovenServ.WovenService
         Dim strsql As String
 
@@ -583,6 +584,23 @@ Public Class FormUdateBEwayBillDetails
                 Clear()
             End Using
         End Using
+        Catch ex As Exception
+            ' No setting for this company, branch and environment, or a failed call (an error status, no network): told and
+            ' logged as the e-way bill screens do; the entries stay for another try.
+            Try
+                Log_Save(0, "", "", "", "UpEwaybill", "0", ex.ToString, "", "Edit", doctype, Salesbillid)
+                Dim resp As WebResponse = Nothing
+                If TypeOf ex Is WebException Then resp = DirectCast(ex, WebException).Response
+                If resp Is Nothing Then
+                    MsgBox(ex.Message)
+                Else
+                    Using sr As New StreamReader(resp.GetResponseStream())
+                        MsgBox(sr.ReadToEnd())
+                    End Using
+                End If
+            Catch ex1 As Exception
+            End Try
+        End Try
     End Sub
 
     Private Sub frmChangePass_Activated(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Activated

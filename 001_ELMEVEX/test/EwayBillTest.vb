@@ -274,9 +274,25 @@ Public Class EwayBillTest
         Assert.That(Rows(Stored), [Is].EqualTo(EwbNo & "," & DtToYMD(Today.AddDays(1))), "the validity given with the e-invoice, answered and stored")
     End Sub
 
+    <Test>
+    Public Sub PartBWithoutItsSettingOrPortalToldLoggedAndSentAgain()
+        ClientSession.InMessageLoop(AddressOf PartBFailingJob)
+    End Sub
+
+    ''' <summary>As PartBJob, the new vehicle sent first with no UpEwaybill setting for the environment, then with the portal unreachable
+    ''' (its setting at a closed port): each failure told and logged under the bill, the entries kept for the try that goes through.</summary>
+    Private Shared Sub PartBFailingJob()
+        Dim Bill = SalesBillTest.SavedBill("PF" & Now.Ticks, 12, "33ABCDE1234F1Z5", "450").Split(","c)
+        Dim Generate = Listed(frmLogin.FMain.MnuEway, Today, False)
+        Tick(Generate, Bill(0))
+        AnsweringOk(Sub() Generate.Button5.PerformClick())
+        Generate.Dispose()
+        PartB(Bill, EwbNo("INV", Bill(1), Today), True)
+    End Sub
+
     ''' <summary>Update Part-B / Vehicle (from its menu item) on the bill Bill ("id,number"), found through the help by its live e-way
     ''' bill EwbNo: refused without a vehicle, then its new vehicle TN10XY9876 sent from a new city in Tamil Nadu and stored.</summary>
-    Private Shared Sub PartB(ByVal Bill() As String, ByVal EwbNo As String)
+    Private Shared Sub PartB(ByVal Bill() As String, ByVal EwbNo As String, Optional ByVal Failing As Boolean = False)
         ' The bill (224.00) is under the e-way bill limits of the Part-B help: lowered through Masters > GST Limitation For Eway Bill, put back after.
         Dim Limit = Sub(Gst As String, Igst As String)
                         frmLogin.FMain.MenuItemGSTLimitationForEwayBill.PerformClick()
@@ -318,6 +334,19 @@ Public Class EwayBillTest
         States.SelectedIndex = States.FindStringExact("Tamil Nadu")
         Assert.That(EwayBillDetailsTest.Find(Of TextBox)(Form, "txtStateCode").Text, [Is].EqualTo("33"), "the place of change's state code")
         EwayBillDetailsTest.Find(Of ComboBox)(Form, "ComboBoxReason").SelectedIndex = 1
+        If Failing Then
+            Dim Setting = Sub(Env As String, Url As String) Rows("update TblApiConfig set Productiontype='" & Env & "',URL='" & Url & "' where BillType='UpEwaybill' and CompanyID=" & gblCompId & " returning AId")
+            Dim Logged = "select count(*) from tbl_Log_EInv_Eway where Etype='UpEwaybill' and ErrorMessage<>'' and Trans_Id=" & Bill(0)
+            Setting("NONE", "http://localhost:1133/portal/ewaybill/vehicle")
+            AnsweringOk(Sub() Change.PerformClick())
+            Assert.That(Messages, Does.Match("^Do You Want to Update  E-Way Bill Vehicle No \?;[^;]+;$"), "no setting: told")
+            Assert.That(Rows(Logged), [Is].EqualTo("1"), "logged under the bill")
+            Setting("SANDBOX", "http://127.0.0.1:9/portal/ewaybill/vehicle")
+            AnsweringOk(Sub() Change.PerformClick())
+            Assert.That(Messages, Does.Match("^Do You Want to Update  E-Way Bill Vehicle No \?;[^;]+;$").And.Not.Contains("Successfully"), "portal unreachable: told")
+            Assert.That(Rows(Logged), [Is].EqualTo("2"), "logged under the bill")
+            Setting("SANDBOX", "http://localhost:1133/portal/ewaybill/vehicle")
+        End If
         AnsweringOk(Sub() Change.PerformClick())
         Assert.That(Messages, [Is].EqualTo("Do You Want to Update  E-Way Bill Vehicle No ?;Vehicle Details Successfully Updated  ;"))
         Assert.That(Rows("select VehNo,VehType,TransMode from EwbDtls where Sales_Bill_Id=" & Bill(0)), [Is].EqualTo("TN10XY9876,R,1"), "the bill's mode Road kept as its code")
