@@ -557,7 +557,7 @@ Public Class FormUdateBEwayBillDetails
                         validUpto = validUpto.Replace("""", "").Trim()
                     End If
 
-                    Dim strsqlgst As String = "Update TBL_SALES_E_Invoice_E_WAY Set EwbDt='" & DtToYMD(vehUpdDate) & "' ,EwbValidTill='" & DtToYMD(validUpto) & "',Remarks='" & Replace(txtRemarks.Text, "'", "''") & " '   Where SalesBillId = " & Val(Salesbillid) & ""
+                    Dim strsqlgst As String = "Update TBL_SALES_E_Invoice_E_WAY Set EwbDt='" & DtToYMD(vehUpdDate) & "' ,EwbValidTill='" & DtToYMD(validUpto) & "',Remarks='" & Replace(txtRemarks.Text, "'", "''") & " '   Where SalesBillId = " & Val(Salesbillid) & " and InvType='" & doctype & "'"
                     UpdServiceObj.ExecuteQuery(strsqlgst)
                     Dim strsqlgsts As String
                     If RBSales.Checked = True Then

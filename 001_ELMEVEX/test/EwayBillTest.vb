@@ -250,8 +250,12 @@ Public Class EwayBillTest
         Dim Issued = EwbNo("INV", Bill(1), Today) & "," & DtToYMD(Today) & "," & DtToYMD(Today.AddDays(3))
         Dim Stored = "select EwbNo,EwbDt,EwbValidTill from TBL_SALES_E_Invoice_E_WAY where InvType='INV' and SalesBillId=" & Bill(0)
         Assert.That(Rows(Stored), [Is].EqualTo(Issued), "the e-way bill as issued")
+        ' A delivery challan numbered as this bill, with an e-way bill of its own (as Eway Bill Generate-DC stores it).
+        Dim Challan = "select EwbNo,EwbValidTill from TBL_SALES_E_Invoice_E_WAY where InvType='DC' and SalesBillId=" & Bill(0)
+        Rows("insert into TBL_SALES_E_Invoice_E_WAY (SalesBillId,InvType,EwbNo,EwbDt,EwbValidTill) values (" & Bill(0) & ",'DC','111122223333','" & DtToYMD(Today.AddDays(-9)) & "','" & DtToYMD(Today.AddDays(-8)) & "') returning SalesBillId")
         PartB(Bill, Issued.Split(","c)(0))
         Assert.That(Rows(Stored), [Is].EqualTo(Issued), "the validity issued with the e-way bill, answered and stored")
+        Assert.That(Rows(Challan), [Is].EqualTo("111122223333," & DtToYMD(Today.AddDays(-8))), "the challan's e-way bill left as it was")
     End Sub
 
     <Test>
