@@ -709,7 +709,7 @@ Public Class FormUdateBEwayBillDetails
         Dim RH As New clsGblSearch.ELMEVEX_EwaybillDetails
         Try
             strCondition = ConditionForEWaybill("")
-            strCondition = strCondition & " and E_WaybillStatus='Y' and SB.Company_Id = " & Val(gblCompDet.CompanyId)
+            strCondition = strCondition & " and E_WaybillStatus='Y' and SE.InvType='INV' and SB.Company_Id = " & Val(gblCompDet.CompanyId)
             strCondition = strCondition & "  and convert(varchar(10),EwbValidTill,112) > = '" & DtToYMD(Today) & "'"
             RH = objcommon.ELMEVEX_Sales_Eway(Trim(txtCode.Text), strCondition)
             If RH.Ret = True Then
@@ -752,7 +752,7 @@ Public Class FormUdateBEwayBillDetails
         Dim RH As New clsGblSearch.ELMEVEX_EwaybillDetails
         Try
             strCondition = ConditionForEWaybill_DC("")
-            strCondition = strCondition & " and E_WaybillStatus='Y' and DH.Company_Id = " & Val(gblCompDet.CompanyId)
+            strCondition = strCondition & " and E_WaybillStatus='Y' and SE.InvType='DC' and DH.Company_Id = " & Val(gblCompDet.CompanyId)
             strCondition = strCondition & "  and convert(varchar(10),EwbValidTill,112) > = '" & DtToYMD(Today) & "'"
             RH = objcommon.ELMEVEX_DC_Eway(Trim(txtCode.Text), strCondition)
             If RH.Ret = True Then
