@@ -462,6 +462,7 @@ Public Class FormUdateBEwayBillDetails
         End If
         Dim jsonstring As String = UpdateBody
 
+        Try
         Dim WovenServiceObj As New WovenServ.WovenService
         Dim strsql As String
 
@@ -556,7 +557,7 @@ Public Class FormUdateBEwayBillDetails
                         validUpto = validUpto.Replace("""", "").Trim()
                     End If
 
-                    Dim strsqlgst As String = "Update TBL_SALES_E_Invoice_E_WAY Set EwbDt='" & DtToYMD(vehUpdDate) & "' ,EwbValidTill='" & DtToYMD(validUpto) & "',Remarks='" & Replace(txtRemarks.Text, "'", "''") & " '   Where SalesBillId = " & Val(Salesbillid) & ""
+                    Dim strsqlgst As String = "Update TBL_SALES_E_Invoice_E_WAY Set EwbDt='" & DtToYMD(vehUpdDate) & "' ,EwbValidTill='" & DtToYMD(validUpto) & "',Remarks='" & Replace(txtRemarks.Text, "'", "''") & " '   Where SalesBillId = " & Val(Salesbillid) & " and InvType='" & doctype & "'"
                     UpdServiceObj.ExecuteQuery(strsqlgst)
                     Dim strsqlgsts As String
                     If RBSales.Checked = True Then
@@ -583,6 +584,23 @@ Public Class FormUdateBEwayBillDetails
                 Clear()
             End Using
         End Using
+        Catch ex As Exception
+            ' No setting for this company, branch and environment, or a failed call (an error status, no network): told and
+            ' logged as the e-way bill screens do; the entries stay for another try.
+            Try
+                Log_Save(0, "", "", "", "UpEwaybill", "0", ex.ToString, "", "Edit", doctype, Salesbillid)
+                Dim resp As WebResponse = Nothing
+                If TypeOf ex Is WebException Then resp = DirectCast(ex, WebException).Response
+                If resp Is Nothing Then
+                    MsgBox(ex.Message)
+                Else
+                    Using sr As New StreamReader(resp.GetResponseStream())
+                        MsgBox(sr.ReadToEnd())
+                    End Using
+                End If
+            Catch ex1 As Exception
+            End Try
+        End Try
     End Sub
 
     Private Sub frmChangePass_Activated(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Activated
@@ -691,7 +709,7 @@ Public Class FormUdateBEwayBillDetails
         Dim RH As New clsGblSearch.ELMEVEX_EwaybillDetails
         Try
             strCondition = ConditionForEWaybill("")
-            strCondition = strCondition & " and E_WaybillStatus='Y' and SB.Company_Id = " & Val(gblCompDet.CompanyId)
+            strCondition = strCondition & " and E_WaybillStatus='Y' and SE.InvType='INV' and SB.Company_Id = " & Val(gblCompDet.CompanyId)
             strCondition = strCondition & "  and convert(varchar(10),EwbValidTill,112) > = '" & DtToYMD(Today) & "'"
             RH = objcommon.ELMEVEX_Sales_Eway(Trim(txtCode.Text), strCondition)
             If RH.Ret = True Then
@@ -734,7 +752,7 @@ Public Class FormUdateBEwayBillDetails
         Dim RH As New clsGblSearch.ELMEVEX_EwaybillDetails
         Try
             strCondition = ConditionForEWaybill_DC("")
-            strCondition = strCondition & " and E_WaybillStatus='Y' and DH.Company_Id = " & Val(gblCompDet.CompanyId)
+            strCondition = strCondition & " and E_WaybillStatus='Y' and SE.InvType='DC' and DH.Company_Id = " & Val(gblCompDet.CompanyId)
             strCondition = strCondition & "  and convert(varchar(10),EwbValidTill,112) > = '" & DtToYMD(Today) & "'"
             RH = objcommon.ELMEVEX_DC_Eway(Trim(txtCode.Text), strCondition)
             If RH.Ret = True Then
