@@ -132,9 +132,15 @@ Partial Public Class clsGblSearch
                  " Else " & _
                  " 'No' " & _
                  " End " & _
-                 " as AppFlag,ArrivedPrice_Buyer,ImageId From preCostAmendHdr "
+                 " as AppFlag,ArrivedPrice_Buyer,ImageId From preCostAmendHdr Where 1=1 "
 
-        If Len(StrCond) > 0 Then HelpQry += " Where 1=1 " & StrCond
+        If Len(StrCond) > 0 Then HelpQry += StrCond
+        If blnChkBuyerLog Then
+            HelpQry += " And BuyerId in " & Trim(gblUserDet.strBuyerIds)
+            If gblUserDet.blnBuyerlog = True Then
+                HelpQry += " And Merch_UserId =" & Val(gblUserDet.intUserId)
+            End If
+        End If
         HelpQry += " Order by Costsno desc"
 
         Dim frmHlp As New frmHelp
