@@ -124,7 +124,7 @@ Partial Public Class clsGblSearch
                     ELMEVEX_DISPATCH_HelpNew.PLACE(i) = Trim(CStr(HelpDT.Rows(i)("place_of_supply")))
                     ELMEVEX_DISPATCH_HelpNew.Qty(i) = Val(HelpDT.Rows(i)("Total_Qty"))
                     ELMEVEX_DISPATCH_HelpNew.Driver_Contact_Number(i) = Trim(CStr(HelpDT.Rows(i)("Driver_Contact_Number")))
-                    ELMEVEX_DISPATCH_HelpNew.remarks(i) = Trim(CStr(HelpDT.Rows(i)("Remarks")))
+                    ELMEVEX_DISPATCH_HelpNew.remarks(i) = Trim(HelpDT.Rows(i)("Remarks") & "")
                     ' CLng is strict, unlike Val above. A blank or non-numeric Dispatch_Dtl_Id
                     ' throws instead of becoming 0, and ends in the MsgBox with Ret still False.
                     ELMEVEX_DISPATCH_HelpNew.DPDetailid(i) = CLng(Trim(CStr(HelpDT.Rows(i)("Dispatch_Dtl_Id"))))
@@ -200,8 +200,8 @@ Partial Public Class clsGblSearch
                 Cnt = HelpDT.Rows.Count - 1
                 ' Only the first row of HelpDT is returned. With Option Strict Off each value is
                 ' converted on assignment, so a DBNull in a column the query does not wrap in
-                ' isnull, such as Remarks or Driver_Contact_No, raises InvalidCastException and
-                ' reaches the MsgBox with Ret False.
+                ' isnull, such as Driver_Contact_No, raises InvalidCastException and reaches the
+                ' MsgBox with Ret False.
                 ELMEVEX_DISPATCH_Help.Dispatch_Id = HelpDT.Rows(0)("Dispatch_Id")
                 ELMEVEX_DISPATCH_Help.Dispatch_No = HelpDT.Rows(0)("Dispatch_No")
                 ELMEVEX_DISPATCH_Help.UserId = HelpDT.Rows(0)("UserID")
@@ -211,7 +211,7 @@ Partial Public Class clsGblSearch
                 ELMEVEX_DISPATCH_Help.Qty = HelpDT.Rows(0)("Total_Qty")
                 ELMEVEX_DISPATCH_Help.Driver_Contact_No = HelpDT.Rows(0)("Driver_Contact_No")
 
-                ELMEVEX_DISPATCH_Help.remarks = HelpDT.Rows(0)("Remarks")
+                ELMEVEX_DISPATCH_Help.remarks = HelpDT.Rows(0)("Remarks") & ""
                 ELMEVEX_DISPATCH_Help.Type = HelpDT.Rows(0)("DispathType")
                 ELMEVEX_DISPATCH_Help.Transport_Id = HelpDT.Rows(0)("Transport_Id")
                 ELMEVEX_DISPATCH_Help.Ret = True
