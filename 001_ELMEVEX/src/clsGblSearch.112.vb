@@ -869,15 +869,11 @@ Partial Public Class clsGblSearch
         Public Approve_By As Long
         Public BankID As Long
         Public BankName As String
-        ''' <summary>
-        ''' These charges, excise and discount amounts are Long, so any fractional part is rounded
-        ''' away on assignment.
-        ''' </summary>
-        Public OtherChargers As Long
-        Public OtherChargersAed As Long
+        Public OtherChargers As Double
+        Public OtherChargersAed As Double
         Public QuoType As String
-        Public ExciseAmt As Long
-        Public Dis_Amt As Long
+        Public ExciseAmt As Double
+        Public Dis_Amt As Double
         Public Lpono As String
         Public LpoDate As String
         Public department As String
@@ -1326,11 +1322,11 @@ Partial Public Class clsGblSearch
         Public Approve_By() As Long
         Public BankID() As Long
         Public BankName() As String
-        Public OtherChargers() As Long
-        Public OtherChargersAed() As Long
+        Public OtherChargers() As Double
+        Public OtherChargersAed() As Double
         Public QuoType() As String
-        Public ExciseAmt() As Long
-        Public Dis_Amt() As Long
+        Public ExciseAmt() As Double
+        Public Dis_Amt() As Double
         Public Lpono() As String
         Public LpoDate() As String
         Public RoundOff() As String

@@ -408,12 +408,12 @@ Partial Public Class clsGblSearch
         Dim BankID As Long
         Dim BankName As String
         Dim CRMQuoNo As Long
-        Dim OtherChargers As Long
-        Dim OtherChargersAed As Long
+        Dim OtherChargers As Double
+        Dim OtherChargersAed As Double
         Dim BillDisc As Double
         Dim QuoType As String
-        Dim ExciseAmt As Long
-        Dim Dis_Amt As Long
+        Dim ExciseAmt As Double
+        Dim Dis_Amt As Double
         Dim CusBranchid As Long
         Dim CusBranchName As String
         Dim department As String
