@@ -160,8 +160,8 @@ Public Class FormGSTRB2C
     ''' <summary>
     ''' Builds a filter on LogbyDate, plus a customer clause when one is chosen. FAILED keeps rows
     ''' whose Status differs from the exact sent text, and SUCCESSFUL keeps only rows equal to it,
-    ''' so that text must match the stored value character for character. Any other name returns an
-    ''' empty string, which adds no filter.
+    ''' so that text must match the stored value character for character. "SalesRegister" filters the
+    ''' sales bills (SBH) as GSTR1_Report does. Any other name returns an empty string, which adds no filter.
     ''' </summary>
     Private Function Condition(ByVal RptName As String) As String
         StrCond = ""
@@ -191,6 +191,10 @@ Public Class FormGSTRB2C
                 Else
                     StrCond = StrCond & " and  convert(varchar,LogbyDate,112)  between '" & DtToYMD(DateTimePickerFromDate.Value) & "' and '" & DtToYMD(DateTimePickerToDate.Value) & "'"
                 End If
+            Case "SalesRegister"
+                If Val(txtCustomer.Tag) <> 0 Then StrCond = " and SBH.Customer_Id = " & Val(txtCustomer.Tag)
+                If Val(txtInvoiceNo.Tag) <> 0 Then StrCond = StrCond & " and SBH.Sales_Bill_Id = " & Val(txtInvoiceNo.Tag)
+                If ChkFromDate.Checked = True Then StrCond = StrCond & " and convert(varchar(10),SBH.Sales_Bill_Date,112) Between '" & DtToYMD(DateTimePickerFromDate.Value) & "' and '" & DtToYMD(If(ComboBoxDateType.SelectedIndex = 1, DateTimePickerFromDate.Value, DateTimePickerToDate.Value)) & "'"
         End Select
         Condition = StrCond
 

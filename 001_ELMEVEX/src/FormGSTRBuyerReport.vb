@@ -186,8 +186,8 @@ Public Class FormGSTRBuyerReport
 
     ''' <summary>
     ''' Builds a filter on CustomerId, LogbyDate and Status, and also stores it in the StrCond
-    ''' field. Only "ALL", "FAILED" and "SUCCESSFUL" add anything. Any other name returns an empty
-    ''' string.
+    ''' field. "ALL", "FAILED" and "SUCCESSFUL" add these; "SalesRegister" filters the sales bills
+    ''' (SBH) as GSTR_Buyer_Report does. Any other name returns an empty string.
     ''' </summary>
     Private Function Condition(ByVal RptName As String) As String
         StrCond = ""
@@ -225,6 +225,10 @@ Public Class FormGSTRBuyerReport
                 Else
                     StrCond = StrCond + " and  convert(varchar,LogbyDate,112)  between '" & DtToYMD(DateTimePickerFromDate.Value) & "' and '" & DtToYMD(DateTimePickerToDate.Value) & "'"
                 End If
+            Case "SalesRegister"
+                If Val(txtBuyerName.Tag) <> 0 Then StrCond = " and SBH.Customer_Id = " & Val(txtBuyerName.Tag)
+                If Val(txtInvoiceNo.Tag) <> 0 Then StrCond = StrCond + " and SBH.Sales_Bill_Id = " & Val(txtInvoiceNo.Tag)
+                If ChkFromDate.Checked = True Then StrCond = StrCond + " and convert(varchar(10),SBH.Sales_Bill_Date,112) Between '" & DtToYMD(DateTimePickerFromDate.Value) & "' and '" & DtToYMD(If(ComboBoxDateType.SelectedIndex = 1, DateTimePickerFromDate.Value, DateTimePickerToDate.Value)) & "'"
         End Select
         Return StrCond
     End Function
@@ -435,7 +439,7 @@ Public Class FormGSTRBuyerReport
                         For j As Integer = 0 To ds_compdet.Tables(0).Rows.Count - 1
                             Dim drSuppRows() As DataRow
 
-                            drSuppRows = ds_compdet.Tables(0).Select("Supplier_Name='" & ds_compdet.Tables(0).Rows(0)("Supplier_Name").ToString & "'")
+                            drSuppRows = ds_compdet.Tables(0).Select("Supplier_Name='" & ds_compdet.Tables(0).Rows(0)("Supplier_Name").ToString.Replace("'", "''") & "'")
                             If drSuppRows.Length <> 0 Then
                                 SupplierRowCount = SupplierRowCount + 1
                                 For K As Integer = 0 To drSuppRows.Length - 1
@@ -804,8 +808,6 @@ Public Class FormGSTRBuyerReport
 
             sp.ParameterName = "@Strcond"
             sp.DbType = WovenServ.DbType.String
-            ' Condition has no branch for "SalesRegister", so this passes an empty string and the
-            ' procedure gets no extra filter.
             sp.Value = Condition("SalesRegister")
 
             ' TAX1 and TAX2 are whatever Get_Tax_Master last stored. Both are 0 until it runs.
