@@ -116,8 +116,8 @@ Partial Public Class FormEInvoiceLogDetail
     End Sub
     ''' <summary>
     ''' Builds a SQL fragment where each clause starts with " and", so it can be appended to an
-    ''' existing WHERE. "All" and "PendingDC" (the delivery note report), "CustomerOutstandingSummary"
-    ''' and "EInvoiceLogDetail" add clauses. Any other name returns an empty string.
+    ''' existing WHERE. "All" and "PendingDC" (the delivery note report), the outstanding and payment
+    ''' receipt reports and "EInvoiceLogDetail" add clauses. Any other name returns an empty string.
     ''' </summary>
     Private Function Condition(ByVal RptName As String) As String
         ' StrCond is a form field, so it is cleared on every call to stop filters from an earlier
@@ -134,14 +134,28 @@ Partial Public Class FormEInvoiceLogDetail
                     StrCond = StrCond & " and  Delivery_Chellan_Date between '" & DtToYMD(DateTimePickerFromDate.Value) & "' and '" & DtToYMD(DateTimePickerToDate.Value) & "'"
                 End If
                 If RptName = "PendingDC" Then StrCond = StrCond & " and DCH.Delivery_Chellan_Id in (select Delivery_Chellan_Id from ELMEVEX_Delivery_Chellan_Detail where Invoice_Raised = 'N')"
-            Case "CustomerOutstandingSummary"
-                ' The sales bills (SBH) of the customer, type and dates, as the summary's own print (FormLineReport) picks them.
+            Case "CustomerOutstandingSummary", "CustomerOutstandingReceipts"
+                ' The sales bills (SBH) of the customer, type and dates, as the reports' own prints (FormLineReport) pick them.
                 If Val(TextBoxCustomer.Tag) <> 0 Then StrCond = " and SBH.Customer_Id = " & Val(TextBoxCustomer.Tag)
                 StrCond = StrCond & " and SBH.Type = '" & Trim(CommonMessages.ReportType) & "'"
-                If ComboBoxDateType.SelectedIndex = 1 Then
+                If RptName = "CustomerOutstandingReceipts" And Val(TextBoxdelaydays.Text) <> 0 Then
+                    StrCond = StrCond & " And  DATEDIFF(day, SBH.Sales_Bill_Date, getdate()) <= " & Val(TextBoxdelaydays.Text)
+                ElseIf ComboBoxDateType.SelectedIndex = 1 Then
                     StrCond = StrCond & " and  Sales_Bill_Date = '" & DtToYMD(DateTimePickerFromDate.Value) & "'"
                 Else
                     StrCond = StrCond & " and  Sales_Bill_Date between '" & DtToYMD(DateTimePickerFromDate.Value) & "' and '" & DtToYMD(DateTimePickerToDate.Value) & "'"
+                End If
+                If RptName = "CustomerOutstandingReceipts" Then StrCond = StrCond & " order by CM.Customer_Name,SBH.Sales_Bill_No "
+            Case "CustomerOutstandingReceiptsLEDGER"
+                If Val(TextBoxCustomer.Tag) <> 0 Then StrCond = " and T.LedgerId = " & Val(TextBoxCustomer.Tag)
+                StrCond = StrCond & " and  convert(varchar(10),T.Trans_Date,112) between '" & DtToYMD(DateTimePickerFromDate.Value) & "' and '" & DtToYMD(DateTimePickerToDate.Value) & "'"
+            Case "PaymentReceiptDetails"
+                If Val(TextBoxCustomer.Tag) <> 0 Then StrCond = " and PRH.Customer_Id = " & Val(TextBoxCustomer.Tag)
+                StrCond = StrCond & " and PRH.Type = '" & Trim(CommonMessages.ReportType) & "'"
+                If ComboBoxDateType.SelectedIndex = 1 Then
+                    StrCond = StrCond & " and  PRH.Payment_Receipt_Date = '" & DtToYMD(DateTimePickerFromDate.Value) & "'"
+                Else
+                    StrCond = StrCond & " and  PRH.Payment_Receipt_Date between '" & DtToYMD(DateTimePickerFromDate.Value) & "' and '" & DtToYMD(DateTimePickerToDate.Value) & "'"
                 End If
 
             Case "EInvoiceLogDetail"
