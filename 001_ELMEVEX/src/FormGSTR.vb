@@ -144,9 +144,9 @@ Public Class FormGSTR
     End Sub
 
     ''' <summary>
-    ''' Builds a WHERE fragment over CustomerId, Status and LogbyDate. Only "ALL", "FAILED" and
-    ''' "SUCCESSFUL" add anything; any other name, including "SalesRegister", returns an empty
-    ''' string. StrCond is reset first so each call starts empty.
+    ''' Builds a WHERE fragment over CustomerId, Status and LogbyDate for "ALL", "FAILED" and
+    ''' "SUCCESSFUL"; "SalesRegister" limits the sales bills (SBH) to the screen's dates. Any other
+    ''' name returns an empty string. StrCond is reset first so each call starts empty.
     ''' </summary>
     Private Function Condition(ByVal RptName As String) As String
 
@@ -187,6 +187,9 @@ Public Class FormGSTR
                 Else
                     StrCond = StrCond & " and  convert(varchar,LogbyDate,112)  between '" & DtToYMD(DateTimePickerFromDate.Value) & "' and '" & DtToYMD(DateTimePickerToDate.Value) & "'"
                 End If
+            Case "SalesRegister"
+                ' The supplier and purchase bill chosen name no sales bill, so only the dates apply, as GSTR_Report takes them.
+                If ChkFromDate.Checked Then StrCond = " and convert(varchar(10),SBH.Sales_Bill_Date,112) Between '" & DtToYMD(DateTimePickerFromDate.Value) & "' and '" & DtToYMD(If(Me.ComboBoxDateType.SelectedIndex = 1, DateTimePickerFromDate.Value, DateTimePickerToDate.Value)) & "'"
         End Select
         Condition = StrCond
     End Function
@@ -816,7 +819,6 @@ Public Class FormGSTR
 
             DbParameter.ParameterName = "@Strcond"
             DbParameter.DbType = WovenServ.DbType.String
-            ' Condition returns an empty string for "SalesRegister", so no extra filter is sent.
             DbParameter.Value = Condition("SalesRegister")
             DbParameter8.ParameterName = "@VatPer1"
             DbParameter8.DbType = WovenServ.DbType.Double

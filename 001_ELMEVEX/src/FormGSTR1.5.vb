@@ -13,7 +13,8 @@ Partial Public Class FormGSTR1
 
     ''' <summary>
     ''' Filter text for the named log report (ALL, FAILED, SUCCESSFUL): customer and LogbyDate on
-    ''' the chosen date or range. Any other name gives "", no filter.
+    ''' the chosen date or range; "SalesRegister" picks the sales bills (SBH) by customer, bill and
+    ''' dates as GSTR1_Rdlc does. Any other name gives "", no filter.
     ''' </summary>
     Private Function Condition(ByVal RptName As String) As String
         StrCond = ""
@@ -27,6 +28,10 @@ Partial Public Class FormGSTR1
                 Else
                     StrCond = StrCond & " and  convert(varchar,LogbyDate,112)  between '" & DtToYMD(DateTimePickerFromDate.Value) & "' and '" & DtToYMD(DateTimePickerToDate.Value) & "'"
                 End If
+            Case "SalesRegister"
+                If Val(txtCustomer.Tag) <> 0 Then StrCond = " and SBH.Customer_Id = " & Val(txtCustomer.Tag)
+                If Val(txtInvoiceNo.Tag) <> 0 Then StrCond = StrCond & " and SBH.Sales_Bill_Id = " & Val(txtInvoiceNo.Tag)
+                If ChkFromDate.Checked = True Then StrCond = StrCond & " and convert(varchar(10),SBH.Sales_Bill_Date,112) Between '" & DtToYMD(DateTimePickerFromDate.Value) & "' and '" & DtToYMD(DateTimePickerToDate.Value) & "'"
         End Select
         Condition = StrCond
     End Function

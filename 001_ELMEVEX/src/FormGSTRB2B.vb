@@ -168,8 +168,9 @@ Public Class FormGSTRB2B
 
     ''' <summary>
     ''' Builds the where-clause tail for a log table, for the report names ALL, FAILED and
-    ''' SUCCESSFUL. Any other name matches no case and returns an empty string. The class field
-    ''' StrCond is overwritten either way.
+    ''' SUCCESSFUL; for SalesRegister, the sales bills (SBH) by customer, bill and dates as
+    ''' GSTR1_Report picks them. Any other name matches no case and returns an empty string. The
+    ''' class field StrCond is overwritten either way.
     ''' </summary>
     Private Function Condition(ByVal RptName As String) As String
 
@@ -230,6 +231,10 @@ Public Class FormGSTRB2B
 
                 End If
 
+            Case "SalesRegister"
+                If Val(txtCustomer.Tag) <> 0 Then StrCond = " and SBH.Customer_Id = " & Val(txtCustomer.Tag)
+                If Val(txtInvoiceNo.Tag) <> 0 Then StrCond = StrCond & " and SBH.Sales_Bill_Id = " & Val(txtInvoiceNo.Tag)
+                If ChkFromDate.Checked = True Then StrCond = StrCond & " and convert(varchar(10),SBH.Sales_Bill_Date,112) Between '" & DtToYMD(DateTimePickerFromDate.Value) & "' and '" & DtToYMD(If(ComboBoxDateType.SelectedIndex = 1, DateTimePickerFromDate.Value, DateTimePickerToDate.Value)) & "'"
 
         End Select
         Return (StrCond)
@@ -909,8 +914,6 @@ Public Class FormGSTRB2B
 
             Param0.ParameterName = "@Strcond"
             Param0.DbType = WovenServ.DbType.String
-            ' "SalesRegister" matches none of the cases in Condition, so @Strcond is sent as an
-            ' empty string.
             Param0.Value = Condition("SalesRegister")
 
             Param1.ParameterName = "@VatPer1"

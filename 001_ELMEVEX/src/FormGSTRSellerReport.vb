@@ -133,9 +133,9 @@ Public Class FormGSTRSellerReport
     End Sub
 
     ''' <summary>
-    ''' Filters on CustomerId, Status and LogbyDate for the three names it knows. Any other name
-    ''' leaves StrCond empty and returns "". For "On" (index 1) only the From date is compared;
-    ''' every other date type uses From..To inclusive.
+    ''' Filters on CustomerId, Status and LogbyDate for the three log names, and the sales bills (SBH)
+    ''' on the screen's dates for "SalesRegister". Any other name leaves StrCond empty and returns "".
+    ''' For "On" (index 1) only the From date is compared; every other date type uses From..To inclusive.
     ''' </summary>
     Private Function Condition(ByVal RptName As String) As String
         StrCond = ""
@@ -175,6 +175,9 @@ Public Class FormGSTRSellerReport
                     StrCond &= " and  convert(varchar,LogbyDate,112)  between '" & DtToYMD(DateTimePickerFromDate.Value) & "' and '" & DtToYMD(DateTimePickerToDate.Value) & "'"
                 End If
 
+            Case "SalesRegister"
+                ' The seller, purchase bill and HSN code chosen name no sales bill, so only the dates apply, as GSTR_Seller_Report takes them.
+                If ChkFromDate.Checked = True Then StrCond = " and convert(varchar(10),SBH.Sales_Bill_Date,112) Between '" & DtToYMD(DateTimePickerFromDate.Value) & "' and '" & DtToYMD(If(ComboBoxDateType.SelectedIndex = 1, DateTimePickerFromDate.Value, DateTimePickerToDate.Value)) & "'"
         End Select
 
         Return StrCond
