@@ -472,9 +472,10 @@ Partial Public Class FormInvReportBillWise
             Param = New WovenServ.SqlParameter() {P_StrgLedgerId}
             StrAns = objData.FillDatasetFromProcedure("Usp_GetLedgerDetails", Param).OuterXml
             D1 = GetDataSet(StrAns, "")
-            ' With no customer selected the lookup is sent ledger id 0 and finds no row, so the
-            ' all-customer report opens with no mail address.
-            If D1.Tables.Count <> 0 AndAlso D1.Tables(0).Rows.Count <> 0 Then
+            ' Only the table count is checked. A table with no rows raises an error here, the
+            ' Catch shows it, and no report window opens. With no customer selected, the lookup is
+            ' sent ledger id 0.
+            If D1.Tables.Count <> 0 Then
                 frmrdl.Tomail = D1.Tables(0).Rows(0).Item("EmailId")
             End If
             Dim reportParameters As New List(Of ReportParameter)()
