@@ -37,7 +37,7 @@ Partial Public Class FrmExcelExport
 
     ''' <summary>
     ''' Writes the B2CL sheet: summary labels and values in rows 1 to 3, column headers in row 4,
-    ''' then one invoice per row from row 5. Any exception ends the export without a message,
+    ''' then one invoice per row from row 5. Any exception ends the export with its message,
     ''' leaving whatever was already written on the sheet.
     ''' </summary>
     Private Sub Exportb2cl(ByRef ws As Excel.Worksheet)
@@ -374,6 +374,7 @@ Partial Public Class FrmExcelExport
             End If
 
         Catch ex As Exception
+            MsgBox(ex.Message)
         End Try
     End Sub
 

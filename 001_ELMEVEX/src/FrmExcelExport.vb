@@ -10,7 +10,7 @@ Partial Public Class FrmExcelExport
     ''' <summary>
     ''' Writes the B2B export onto ws: summary labels in row 2, summary values in row 3, column
     ''' headings in row 4, one row per invoice from row 5, and the sum of taxable values in L3. Any
-    ''' exception ends the export quietly, leaving whatever cells were already written.
+    ''' exception ends the export with its message, leaving whatever cells were already written.
     ''' </summary>
     Private Sub Exportb2b(ByRef ws As Excel.Worksheet)
         Dim TotTaxableValue As Double = 0
@@ -226,7 +226,7 @@ Partial Public Class FrmExcelExport
                     ' rowind starts at the heading row, so the first invoice lands on row 5,
                     ' directly under the headings.
                     Dim rowind As Integer = 4
-                    If Ds.Tables.Count > 0 Then
+                    If Ds.Tables.Count > 1 Then
                         For Each Dr As DataRow In Ds.Tables(1).Rows
                             rowind = rowind + 1
                             ' DoEvents keeps the form responsive during the many per-cell Excel
@@ -309,7 +309,7 @@ Partial Public Class FrmExcelExport
 
             End If
         Catch ex As Exception
-
+            MsgBox(ex.Message)
         End Try
 
     End Sub
