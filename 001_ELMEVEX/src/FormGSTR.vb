@@ -995,6 +995,8 @@ Public Class FormGSTR
                     .Cells(IngINV, 11).BorderAround(, 2, 48, RGB(156, 156, 156))
                     .Cells(IngINV, 12).Value = IIf(Val(pDataRow("SalesAmt")) = 0, "", Val(pDataRow("SalesAmt")))
                     .Cells(IngINV, 12).BorderAround(, 2, 48, RGB(156, 156, 156))
+                    .Cells(IngINV, 13).Value = IIf(Val(pDataRow("SalesAmt")) - Val(pDataRow("Total_VatAmount")) - Val(pDataRow("CST_Amount")) = 0, "", Val(pDataRow("SalesAmt")) - Val(pDataRow("Total_VatAmount")) - Val(pDataRow("CST_Amount")))
+                    .Cells(IngINV, 13).BorderAround(, 2, 48, RGB(156, 156, 156))
                     .Cells(IngINV, 14).Value = IIf(Val(pDataRow("Cancel_Amount")) = 0, "", Val(pDataRow("Cancel_Amount")))
                     .Cells(IngINV, 14).BorderAround(, 2, 48, RGB(156, 156, 156))
 

@@ -289,6 +289,8 @@ Partial Public Class FormGSTR1
                     .Cells(i, 11).BorderAround(, Excel.XlBorderWeight.xlThin, 48, RGB(156, 156, 156))
                     .Cells(i, 12).Value = IIf((Val(dr("SalesAmt")) <> 0), Val(dr("SalesAmt")), "")
                     .Cells(i, 12).BorderAround(, Excel.XlBorderWeight.xlThin, 48, RGB(156, 156, 156))
+                    .Cells(i, 13).Value = IIf((Val(dr("SalesAmt")) - Val(dr("Total_VatAmount")) - Val(dr("CST_Amount")) <> 0), Val(dr("SalesAmt")) - Val(dr("Total_VatAmount")) - Val(dr("CST_Amount")), "")
+                    .Cells(i, 13).BorderAround(, Excel.XlBorderWeight.xlThin, 48, RGB(156, 156, 156))
                     .Cells(i, 14).Value = IIf((Val(dr("Cancel_Amount")) <> 0), Val(dr("Cancel_Amount")), "")
                     .Cells(i, 14).BorderAround(, Excel.XlBorderWeight.xlThin, 48, RGB(156, 156, 156))
                     Application.DoEvents()

@@ -1003,6 +1003,8 @@ Public Class FormGSTRBuyerReport
 
                 xlWorkSheet1.Cells(i, 12).Value = IIf(Val(row("SalesAmt")) <> 0, Val(row("SalesAmt")), "")
                 xlWorkSheet1.Cells(i, 12).BorderAround(, Excel.XlBorderWeight.xlThin, 48, RGB(156, 156, 156))
+                xlWorkSheet1.Cells(i, 13).Value = IIf(Val(row("SalesAmt")) - Val(row("Total_VatAmount")) - Val(row("CST_Amount")) <> 0, Val(row("SalesAmt")) - Val(row("Total_VatAmount")) - Val(row("CST_Amount")), "")
+                xlWorkSheet1.Cells(i, 13).BorderAround(, Excel.XlBorderWeight.xlThin, 48, RGB(156, 156, 156))
 
                 xlWorkSheet1.Cells(i, 14).Value = IIf(Val(row("Cancel_Amount")) <> 0, Val(row("Cancel_Amount")), "")
                 xlWorkSheet1.Cells(i, 14).BorderAround(, Excel.XlBorderWeight.xlThin, 48, RGB(156, 156, 156))
