@@ -1109,6 +1109,8 @@ Public Class FormGSTRB2B
                     .Cells(K, 11).BorderAround(, , , RGB(156, 156, 156))
                     .Cells(K, 12).Value = (IIf(Val(dtrow("SalesAmt")) = 0, "", Val(dtrow("SalesAmt"))))
                     .Cells(K, 12).BorderAround(, , , RGB(156, 156, 156))
+                    .Cells(K, 13).Value = IIf(Val(dtrow("SalesAmt")) - Val(dtrow("Total_VatAmount")) - Val(dtrow("CST_Amount")) = 0, "", Val(dtrow("SalesAmt")) - Val(dtrow("Total_VatAmount")) - Val(dtrow("CST_Amount")))
+                    .Cells(K, 13).BorderAround(, , , RGB(156, 156, 156))
                     .Cells(K, 14).Value = IIf(Val(dtrow("Cancel_Amount")) = 0, "", Val(dtrow("Cancel_Amount")))
                     .Cells(K, 14).BorderAround(, , , RGB(156, 156, 156))
                     Application.DoEvents()

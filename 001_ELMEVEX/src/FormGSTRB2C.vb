@@ -982,6 +982,8 @@ EndHere:
                     .Cells(rowcout, 12).Value = IIf(Val(Row.Item("SalesAmt")) <> 0, Val(Row.Item("SalesAmt")), "")
                     .Cells(rowcout, 12).BorderAround(, Excel.XlBorderWeight.xlThin, 48, RGB(156, 156, 156))
 
+                    .Cells(rowcout, 13).Value = IIf(Val(Row.Item("SalesAmt")) - Val(Row.Item("Total_VatAmount")) - Val(Row.Item("CST_Amount")) <> 0, Val(Row.Item("SalesAmt")) - Val(Row.Item("Total_VatAmount")) - Val(Row.Item("CST_Amount")), "")
+                    .Cells(rowcout, 13).BorderAround(, Excel.XlBorderWeight.xlThin, 48, RGB(156, 156, 156))
 
                     .Cells(rowcout, 14).Value = IIf(Val(Row.Item("Cancel_Amount")) <> 0, Val(Row.Item("Cancel_Amount")), "")
                     .Cells(rowcout, 14).BorderAround(, Excel.XlBorderWeight.xlThin, 48, RGB(156, 156, 156))

@@ -876,6 +876,8 @@ Public Class FormGSTRSellerReport
 
                     .Cells(NewRow, 12).Value = IIf(Val(dr.Item("SalesAmt")) <> 0, Val(dr.Item("SalesAmt")), "")
                     .Cells(NewRow, 12).BorderAround(, Excel.XlBorderWeight.xlThin, 48, RGB(156, 156, 156))
+                    .Cells(NewRow, 13).Value = IIf(Val(dr.Item("SalesAmt")) - Val(dr.Item("Total_VatAmount")) - Val(dr.Item("CST_Amount")) <> 0, Val(dr.Item("SalesAmt")) - Val(dr.Item("Total_VatAmount")) - Val(dr.Item("CST_Amount")), "")
+                    .Cells(NewRow, 13).BorderAround(, Excel.XlBorderWeight.xlThin, 48, RGB(156, 156, 156))
                     .Cells(NewRow, 14).Value = IIf(Val(dr.Item("Cancel_Amount")) <> 0, Val(dr.Item("Cancel_Amount")), "")
                     .Cells(NewRow, 14).BorderAround(, Excel.XlBorderWeight.xlThin, 48, RGB(156, 156, 156))
 
