@@ -199,9 +199,8 @@ Partial Public Class clsGblSearch
             If (HelpDT.Rows.Count <> 0) Then
                 Cnt = HelpDT.Rows.Count - 1
                 ' Only the first row of HelpDT is returned. With Option Strict Off each value is
-                ' converted on assignment, so a DBNull in a column the query does not wrap in
-                ' isnull, such as Driver_Contact_No, raises InvalidCastException and reaches the
-                ' MsgBox with Ret False.
+                ' converted on assignment, so the columns the query does not wrap in isnull and
+                ' that may be null (Driver_Contact_No, Remarks, Transport_Id) are read through & "".
                 ELMEVEX_DISPATCH_Help.Dispatch_Id = HelpDT.Rows(0)("Dispatch_Id")
                 ELMEVEX_DISPATCH_Help.Dispatch_No = HelpDT.Rows(0)("Dispatch_No")
                 ELMEVEX_DISPATCH_Help.UserId = HelpDT.Rows(0)("UserID")
@@ -209,11 +208,11 @@ Partial Public Class clsGblSearch
                 ELMEVEX_DISPATCH_Help.Driver_Name = HelpDT.Rows(0)("Driver_Name")
                 ELMEVEX_DISPATCH_Help.Vechile = HelpDT.Rows(0)("Vehicle_NO")
                 ELMEVEX_DISPATCH_Help.Qty = HelpDT.Rows(0)("Total_Qty")
-                ELMEVEX_DISPATCH_Help.Driver_Contact_No = HelpDT.Rows(0)("Driver_Contact_No")
+                ELMEVEX_DISPATCH_Help.Driver_Contact_No = HelpDT.Rows(0)("Driver_Contact_No") & ""
 
                 ELMEVEX_DISPATCH_Help.remarks = HelpDT.Rows(0)("Remarks") & ""
                 ELMEVEX_DISPATCH_Help.Type = HelpDT.Rows(0)("DispathType")
-                ELMEVEX_DISPATCH_Help.Transport_Id = HelpDT.Rows(0)("Transport_Id")
+                ELMEVEX_DISPATCH_Help.Transport_Id = Val(HelpDT.Rows(0)("Transport_Id") & "")
                 ELMEVEX_DISPATCH_Help.Ret = True
 
             End If
